@@ -1,0 +1,49 @@
+Partial Class frmArtikliTrg
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents dgArtikli As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtPretraga As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtNazivKasa As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtNazivArtikla As System.Windows.Forms.TextBox
+    Friend WithEvents txtTraziSifraBarcode As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents nudAmbalaza As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cboOdjel As System.Windows.Forms.ComboBox
+    Friend WithEvents nudKalo As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbAmbALFE As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAmbSTAKLO As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAmbPET As System.Windows.Forms.RadioButton
+    Friend WithEvents rbUsluga As System.Windows.Forms.RadioButton
+    Friend WithEvents rbRoba As System.Windows.Forms.RadioButton
+    Friend WithEvents btnNoviUnos As System.Windows.Forms.Button
+    Friend WithEvents btnSpremi As System.Windows.Forms.Button
+    Friend WithEvents btnBrisi As System.Windows.Forms.Button
+    Friend WithEvents btnOdustani As System.Windows.Forms.Button
+    Friend WithEvents nudIDArtikla As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cboJMJ As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents cboPorez As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbAktivanNE As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAktivanDA As System.Windows.Forms.RadioButton
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents picAktivan As System.Windows.Forms.PictureBox
+    Friend WithEvents picNeaktivan As System.Windows.Forms.PictureBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmArtikliTrg
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtEAN As System.Windows.Forms.TextBox
+    Friend WithEvents btnDodajEAN As System.Windows.Forms.Button
+    Friend WithEvents btnBrisiEAN As System.Windows.Forms.Button
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtSifraBarcode As System.Windows.Forms.TextBox
+    Friend WithEvents txtSifra_Barcode1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents txtNaziv1 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbNaVaguNE As System.Windows.Forms.RadioButton
+    Friend WithEvents rbNaVaguDA As System.Windows.Forms.RadioButton
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents nudSifraNaVagi As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents nudDirTipka As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents nudIDOdjelaVanjski As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents nudIDArtiklaVanjski As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chkUskladjenje As System.Windows.Forms.CheckBox
+    Friend WithEvents chkHotel As System.Windows.Forms.CheckBox
+    Friend WithEvents txtStraniNaziv As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents EANBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents RenveRiaDataSet As SmartOffice.RenveRiaDataSet
+    Friend WithEvents dgEAN As System.Windows.Forms.DataGridView
+    Friend WithEvents GlavniEAN As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents EAN As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IDArtikla1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnSviArtikli As System.Windows.Forms.Button
+    Friend WithEvents lblIDArtikla As System.Windows.Forms.Label
+    Friend WithEvents chkDozvoljenHAKPopust As System.Windows.Forms.CheckBox
+    Friend WithEvents cboOdjeliSort As System.Windows.Forms.ComboBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents chkDozvoljenUnosCijeneUsluga As System.Windows.Forms.CheckBox
+    Friend WithEvents rbKonsignacija As System.Windows.Forms.RadioButton
+    Friend WithEvents nudPrinter As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txtNapomenaPlacanje As System.Windows.Forms.TextBox
+    Friend WithEvents txtSifra As System.Windows.Forms.TextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents txtPretragaPoSifri As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+End Class

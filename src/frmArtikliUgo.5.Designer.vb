@@ -1,0 +1,61 @@
+Partial Class frmArtikliUgo
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents cboPorez2 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblPorez2 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox15 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboSortOdjeli As System.Windows.Forms.ComboBox
+    Friend WithEvents ID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Naziv As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents txtRadarPCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents nudIDArtiklaZaZalihu As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblArtiklZaZalihu As System.Windows.Forms.Label
+    Friend WithEvents rbUslugaHotel As System.Windows.Forms.RadioButton
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox16 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnBrisiSliku2ndDisplay As System.Windows.Forms.Button
+    Friend WithEvents lblSlika2ndDisplay As System.Windows.Forms.Label
+    Friend WithEvents btnPostaviSliku2ndDisplay As System.Windows.Forms.Button
+    Friend WithEvents pic2ndDisplay As System.Windows.Forms.PictureBox
+    Friend WithEvents txtVanjskiID As System.Windows.Forms.TextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents btnInfo As System.Windows.Forms.Button
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents grd_mapiranja As System.Windows.Forms.DataGridView
+    Friend WithEvents btn_brisi_mapiranje As System.Windows.Forms.Button
+    Friend WithEvents btn_spremi_mapiranje As System.Windows.Forms.Button
+    Friend WithEvents btn_novo_mapiranje As System.Windows.Forms.Button
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents cboPartner As System.Windows.Forms.ComboBox
+    Friend WithEvents txtJMJPartner As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents txtNazivpartner As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents txtIDpartner As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents nudUdioJMJ As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudIdMapiranja As System.Windows.Forms.NumericUpDown
+    Friend WithEvents id_artikla_mapiranje As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents id_artikla As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents iddobavljac As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NazivTvrtke As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents id_artikladob As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents naziv_artikladob As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents udio_jmj As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents jmj_artikla_dob As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rbProdajniBIH As System.Windows.Forms.RadioButton
+    Friend WithEvents TabPage8 As System.Windows.Forms.TabPage
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents dgvKalo As System.Windows.Forms.DataGridView
+    Friend WithEvents IDKala As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NazivKala As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Postotak As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtIspisBonova As System.Windows.Forms.TextBox
+    Friend WithEvents chkIspisBonova As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox17 As System.Windows.Forms.GroupBox
+
+End Class

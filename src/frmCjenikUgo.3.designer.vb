@@ -1,0 +1,4 @@
+Partial Class frmCjenikUgo
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmGlavniForm
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+End Class

@@ -1,0 +1,176 @@
+Imports DevExpress.XtraEditors.Controls
+
+Partial Public Class frmKalkulacijaTrg
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private LockPeriod As Boolean = False
+    Private mFormLoaded As Boolean = False
+    Private mPostojiInventura As Boolean = False
+
+    Private Sub btnOtkljucaj_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Not modVI_Postavke.SmijeDOK_NaBazi(cboMT.SelectedValue, "KALK_TRG") Then
+            Poruka(MLString.ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
+            System.Windows.Forms.Application.DoEvents()
+            Exit Sub
+        End If
+
+        Try
+            If Not DozvolaOK(266, gUserID, True) Then Exit Sub
+
+            ' The fiscal day for the selected location must be open before anything is read from
+            ' the database.
+            If ZBO_Z(cboMT.SelectedValue) = Nothing Then
+                Poruka(MLString.ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
+                Exit Sub
+            End If
+
+            Dim mLockDatum As Long = 0
+            Dim dt As DataTable
+            Dim dtInventura As DataTable
+            Dim dtLock As DataTable
+
+            ' A missing receipt, an unclosed one or a cancelled one each stops here with its own
+            ' message.
+            dt = SelectResult("Select Zakljuceno, Storno, DatumZaklj from KalkulacijeG where ID=" & nudIDPrimke.Value, , True)
+            If dt.Rows.Count = 0 Then
+                DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4310, "PRIMKA KALKULACIJA NE POSTOJI"), MLString.ml_string(4311, "OTKLJUČAVANJE PRIMKE KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                Exit Sub
+            End If
+
+            If dt.Rows(0).Item("Zakljuceno") = False Then
+                DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4312, "NE ZAKLJUČENU PRIMKU KALKULACIJU NE MOŽETE OTKLJUČATI"), MLString.ml_string(4311, "OTKLJUČAVANJE PRIMKE KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                Exit Sub
+            End If
+
+            If dt.Rows(0).Item("Storno") = True Then
+                DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4313, "STORNIRANU PRIMKU KALKULACIJU NE MOŽETE OTKLJUČATI"), MLString.ml_string(4311, "OTKLJUČAVANJE PRIMKE KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                Exit Sub
+            End If
+
+            ' Only closed, non-cancelled stocktakes of type 1 on warehouse type 'T' for this
+            ' location count, and only those closed at or after the receipt's close time.
+            ' Unlocking is refused only when two or more match; a single match does not block it.
+            dtInventura = SelectResult(" Select ID, DatumZaklj from InventuraG where MT=" & CLng(cboMT.SelectedValue) & " and VrstaSkladista='T' and VrstaInventure=1 and Zakljuceno=1 and Storno=0 " _
+            & " and DatumZaklj >= '" & Format(dt.Rows(0).Item("DatumZaklj"), "yyyy-MM-dd HH:mm:ss") & "'", , True)
+            If dtInventura.Rows.Count > 1 Then
+                DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4136, "POSTOJI VIŠE OD JEDNA INVENTURA !") & vbCrLf & MLString.ml_string(4314, "PRIMKU KALKULACIJU JE NEMOGUĆE OTKLJUČATI"), MLString.ml_string(4311, "OTKLJUČAVANJE PRIMKE KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                Exit Sub
+            End If
+
+            ' Sorted newest first so row 0 holds the latest lock date. With no lock rows there is
+            ' no period limit; otherwise a lock date equal to or after the receipt's close date
+            ' blocks unlocking.
+            dtLock = SelectResult("Select LockDatum from Lock where MT=" & CLng(cboMT.SelectedValue) & " order by LockDatum DESC", , True)
+            If dtLock.Rows.Count > 0 Then
+                If dtLock.Rows(0).Item("LockDatum") >= dt.Rows(0).Item("DatumZaklj") Then
+                    DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4315, "POSLOVNI PERIOD U KOJEM SE PRIMKA KALKULACIJA NALAZI JE ZAKLJUČAN") & vbCrLf & MLString.ml_string(4314, "PRIMKU KALKULACIJU JE NEMOGUĆE OTKLJUČATI"), MLString.ml_string(4311, "OTKLJUČAVANJE PRIMKE KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+                    Exit Sub
+                End If
+            End If
+
+            ' *** OTKLJUCAVANJE PRIMKE KALKULACIJE ***
+            If DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(3310, "JESTE LI SIGURNI ?"), MLString.ml_string(3367, "OTKLJUČAVANJE DOKUMENTA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                Exit Sub
+            End If
+
+            ' Reached only after every check passed and the user confirmed. The outcome is
+            ' reported either way, and the form reloads whether or not unlocking succeeded.
+            If OtkljucajPrimkuKalkulaciju(CLng(nudIDPrimke.Value)) = True Then
+                Poruka(MLString.ml_string(4316, "PRIMKA KALKULACIJA USPJEŠNO OTKLJUČANA"))
+            Else
+                Poruka(MLString.ml_string(4317, "PRIMKA KALKULACIJA NIJE USPJEŠNO OTKLJUČANA"))
+            End If
+
+            dt = Nothing
+            dtInventura = Nothing
+            dtLock = Nothing
+
+            ' *** PRIKAZ NORMALNE PRIMKE KALKULACIJE ***
+            PrikaziKalk()
+            ' The setting defaults to "0"; only "1" picks the second item view.
+            If GetSetting("Bratenex", "OM", "PrimkaKalkulacija", "0") = "1" Then
+                PrikaziStavke2()
+            Else
+                PrikaziStavke()
+            End If
+            NovaStavka()
+            txtEAN.Select()
+
+        Catch ex As Exception
+            ' Any exception from the checks or the unlock ends in this one generic message.
+            DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4318, "GREŠKA PRI OTKLJUČAVANJU PRIMKE KALKULACIJE"), MLString.ml_string(4319, "DOKUMENT PRIMKE KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub nudUnesenaKolicina_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        nudUnesenaKolicina.Select(0, Len(nudUnesenaKolicina.Text))
+    End Sub
+
+    Private Sub nudUnesenaKolicina_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        ' Enter moves to the next control, so LostFocus fires and the quantity is recalculated.
+        If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send(vbTab)
+    End Sub
+
+    Private Sub nudUnesenaKolicina_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        Izracunaj()
+    End Sub
+
+    Private Sub nudUdioJMJ_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        nudUdioJMJ.Select(0, Len(nudUdioJMJ.Text))
+    End Sub
+
+    Private Sub nudUdioJMJ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send(vbTab)
+    End Sub
+
+    Private Sub nudUdioJMJ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+        Izracunaj()
+    End Sub
+
+    ''' <summary>
+    ''' Stock quantity is the entered quantity times the unit share, e.g. 3 packs with share 12 give
+    ''' 36. A zero share leaves the quantity unchanged and sends focus back to the share field.
+    ''' </summary>
+    Private Sub Izracunaj()
+        If nudUdioJMJ.Value = 0 Then
+            Poruka(MLString.ml_string(4150, "UPIŠITE UDIO U JMJ"))
+            nudUdioJMJ.Focus()
+        Else
+            nudKolicina.Value = nudUnesenaKolicina.Value * nudUdioJMJ.Value
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Each change to a non-zero share divides the invoice value by it, e.g. 120 with share 12
+    ''' becomes 10. Zero is skipped to avoid dividing by zero.
+    ''' </summary>
+    Private Sub nudUdioJMJ_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        If nudUdioJMJ.Value <> 0 Then
+            nudFakturna.Value = nudFakturna.Value / nudUdioJMJ.Value
+        End If
+    End Sub
+
+    Private Sub cboDobavljac_Losfocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDobavljac.LostFocus
+        ' Only an Int64 value is checked, and only while the document can still be closed and a
+        ' supplier is chosen.
+        If TypeOf cboDobavljac.SelectedValue Is Int64 Then
+            If btnZakljuci.Enabled And cboDobavljac.SelectedValue <> 0 Then
+                If (ProvjeriPartnera(CLng(cboDobavljac.SelectedValue), True) = False) Then
+                    DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4279, "Odabrani dobavljač nije aktivan!"), MLString.ml_string(4280, "Provjera dobavljača"), MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information)
+                    ' An inactive supplier is cleared and focus stays on the field until another
+                    ' is picked.
+                    cboDobavljac.SelectedValue = 0
+                    cboDobavljac.Focus()
+                End If
+            End If
+        End If
+    End Sub
+
+    Public Sub New()
+        InitializeComponent()
+        Me.BackColor = postavi_boje(Me)
+        ' Add any initialization after the InitializeComponent() call.
+        Localizer.Active = New MsgBoxLocalizer
+    End Sub
+
+End Class

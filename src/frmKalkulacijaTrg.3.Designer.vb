@@ -1,0 +1,6 @@
+Imports DevExpress.XtraEditors
+
+Partial Class frmKalkulacijaTrg
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

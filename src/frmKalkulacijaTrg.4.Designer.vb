@@ -1,0 +1,4 @@
+Partial Class frmKalkulacijaTrg
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmMT
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmPregledRacuna
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

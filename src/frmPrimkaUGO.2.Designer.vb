@@ -1,0 +1,54 @@
+Partial Class frmPrimkaUGO
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblStatusDok As System.Windows.Forms.Label
+    Friend WithEvents txtDokument As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents nudIDPrimke As System.Windows.Forms.NumericUpDown
+    Friend WithEvents btnUpdateGlave As System.Windows.Forms.Button
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents dtpDatum As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents nudGodina As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents nudBroj As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cboMT As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnZakljuci As System.Windows.Forms.Button
+    Friend WithEvents btnBriši As System.Windows.Forms.Button
+    Friend WithEvents btnSpremi As System.Windows.Forms.Button
+    Friend WithEvents btnIspis As System.Windows.Forms.Button
+    Friend WithEvents btnOdustani As System.Windows.Forms.Button
+    Friend WithEvents gbStavke As System.Windows.Forms.GroupBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtEAN As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents nudRabat As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents nudUdioJMJ As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents nudCijena As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents nudKolicina As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents dgvPrimkaUGO As System.Windows.Forms.DataGridView
+    Friend WithEvents PrimkeUGOBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents RenveRiaDataSet As SmartOffice.RenveRiaDataSet
+    Friend WithEvents nudIDArtikla As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudRB As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudIznos As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudCijenaJMJ As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudKolicinaJMJ As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblNazivArtikla As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents nudPDV As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudPDVID As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudPDVP As System.Windows.Forms.NumericUpDown
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmPrimkaUGO_DEV
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

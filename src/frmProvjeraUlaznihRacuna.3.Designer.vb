@@ -1,0 +1,4 @@
+Partial Class frmProvjeraUlaznihRacuna
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

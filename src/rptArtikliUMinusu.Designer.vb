@@ -1,0 +1,281 @@
+Imports System.ComponentModel
+
+Public Class rptArtikliUMinusu
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "rptArtikliUMinusu.rpt"
+        End Get
+        Set(ByVal value As String)
+            'Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            'Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "SmartOffice.rptArtikliUMinusu.rpt"
+        End Get
+        Set(ByVal value As String)
+            'Do nothing
+        End Set
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section1() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(0)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section2() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(1)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section3() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(2)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section4() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(3)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section5() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(4)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_Datum() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(0)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_MT() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(1)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_AdresaKorisnika() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(2)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_NazivKorisnika() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(3)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_VrstaDok() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(4)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_Otpremno() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(5)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_DatumDok() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(6)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_BrDok() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(7)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_rptInfo() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(8)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_Tel() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(9)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_Fax() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(10)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_Ziro() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(11)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_MB() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(12)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_mTel() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(13)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_mFax() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(14)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_mZiro() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(15)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_mMB() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(16)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_mOIB() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(17)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_OIB() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(18)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_mMT() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(19)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_mDatumDokumenta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(20)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_mBrojDokumenta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(21)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_mNaziv() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(22)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_mZaliha() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(23)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_mUnesenaKolicina() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(24)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Parameter_NazivDokumenta() As CrystalDecisions.Shared.IParameterField
+        Get
+            Return Me.DataDefinition.ParameterFields(25)
+        End Get
+    End Property
+
+End Class
