@@ -57,7 +57,7 @@ Partial Public Class frmArtikliTrg
         UcitajIdenGrupe()
         PuniTemplate()
         ' The default is "1", so when the setting is missing, all editing buttons stay locked.
-        If GetSetting("Petar", "OM", "Aplikacija", "1") = "1" Then
+        If GetSetting("Bratenex", "OM", "Aplikacija", "1") = "1" Then
             btnBrisi.Enabled = False
             btnSpremi.Enabled = False
             btnNoviUnos.Enabled = False
@@ -66,7 +66,7 @@ Partial Public Class frmArtikliTrg
         End If
 
         ' Only the value "4" hides the direct-key field. The default "0" shows it.
-        If GetSetting("Petar", "OM", "VagaVrsta", "0") = "4" Then
+        If GetSetting("Bratenex", "OM", "VagaVrsta", "0") = "4" Then
             nudDirTipka.Visible = False
         Else
             nudDirTipka.Visible = True
@@ -74,13 +74,13 @@ Partial Public Class frmArtikliTrg
 
         ' Values "1" and "2" both hide these boxes. Any value other than 0, 1 or 2 leaves them as
         ' the designer set them.
-        If GetSetting("Petar", "OM", "DefApp", "0") = "2" Then
+        If GetSetting("Bratenex", "OM", "DefApp", "0") = "2" Then
             chkPlaviDizel.Visible = False
             chkLozUlje.Visible = False
-        ElseIf GetSetting("Petar", "OM", "DefApp", "0") = "0" Then
+        ElseIf GetSetting("Bratenex", "OM", "DefApp", "0") = "0" Then
             chkPlaviDizel.Visible = True
             chkLozUlje.Visible = True
-        ElseIf GetSetting("Petar", "OM", "DefApp", "0") = "1" Then
+        ElseIf GetSetting("Bratenex", "OM", "DefApp", "0") = "1" Then
             chkPlaviDizel.Visible = False
             chkLozUlje.Visible = False
         End If
@@ -120,7 +120,7 @@ Partial Public Class frmArtikliTrg
         cboPartner.ValueMember = "id"
 
         ' Any country setting other than "0" hides the second tax.
-        If GetSetting("Petar", "OM", "Drzava", "0") <> "0" Then
+        If GetSetting("Bratenex", "OM", "Drzava", "0") <> "0" Then
             lblPorez2.Visible = False
             cboPorez2.Visible = False
         End If

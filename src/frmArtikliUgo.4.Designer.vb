@@ -19,7 +19,7 @@ Partial Class frmArtikliUgo
     Public Sub New()
         MyBase.New()
 
-        mAutoGenPlu = GetSetting("DevOwner", "OM", "AutoGenGastroPlu", "0")
+        mAutoGenPlu = GetSetting("Bratenex", "OM", "AutoGenGastroPlu", "0")
         myVrstaArtikla = -1
         ' This call is required by the Windows Form Designer.
         InitializeComponent()

@@ -51,7 +51,7 @@ Partial Public Class frmArtikliUgo
     Private Sub cboPorez_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cboPorez.SelectedIndexChanged
         ' When the Drzava setting is anything other than "0", the second tax follows the first
         ' tax's value. With the default "0", the two tax fields are chosen independently.
-        If GetSetting("OMVendor", "OM", "Drzava", "0") <> "0" Then
+        If GetSetting("Bratenex", "OM", "Drzava", "0") <> "0" Then
             cboPorez2.SelectedValue = cboPorez.SelectedValue
         End If
     End Sub
@@ -142,7 +142,7 @@ Partial Public Class frmArtikliUgo
 
             ' When the Orderman setting is "1", every Orderman row is flagged for
             ' re-initialisation, so the handhelds reload the changed barcodes.
-            If GetSetting("OMVendor", "OM", "Orderman", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "Orderman", "0") = "1" Then
                 sSQLquery = "UPDATE Orderman SET PotrebanInit=1"
                 myCommand.CommandText = sSQLquery
                 myCommand.ExecuteNonQuery()
@@ -196,7 +196,7 @@ Partial Public Class frmArtikliUgo
             myCommand.ExecuteNonQuery()
             PrikaziArtikl(nudIDArtikla.Value)
 
-            If GetSetting("OMVendor", "OM", "Orderman", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "Orderman", "0") = "1" Then
                 sSQLquery = "UPDATE Orderman SET PotrebanInit=1"
                 myCommand.CommandText = sSQLquery
                 myCommand.ExecuteNonQuery()

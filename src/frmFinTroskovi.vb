@@ -30,7 +30,7 @@ Public Class frmFinTroskovi
 
         ' When the setting is missing it reads as "1", which leaves Save and Delete disabled. They
         ' are enabled only when the stored value differs from "1".
-        If GetSetting("Petar", "OM", "Aplikacija", "1") = "1" Then
+        If GetSetting("Bratenex", "OM", "Aplikacija", "1") = "1" Then
             btnBrisi.Enabled = False
             btnSpremi.Enabled = False
         Else
@@ -83,7 +83,7 @@ Public Class frmFinTroskovi
 
             ' Copying to remote locations happens only after the local save has finished. A copy
             ' failure shows a message but leaves the local row saved.
-            If GetSetting("Petar", "OM", "KopirajMaticnePodatke", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "KopirajMaticnePodatke", "0") = "1" Then
                 poruka_radim(True, "", "")
                 poruka_radim(False, MLString.ml_string(3297, "AŽURIRAM UDALJENU LOKACIJU !"), "") 'AŽURIRAM UDALJENU LOKACIJU !
                 Application.DoEvents()

@@ -40,14 +40,14 @@ Public Class frmFindPLU1
     Private Sub txtInput_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInput.TextChanged
         ' The two settings branches run the same queries. Any other value of this setting leaves
         ' the grid as it was, and only Grid() runs.
-        If GetSetting("Branimir", "OM", "PretrazivanjePoSifri", "0") = "0" Then
-            If GetSetting("Branimir", "OM", "DefApp", "0") = "0" Or GetSetting("Branimir", "OM", "DefApp", "0") = "2" Then
+        If GetSetting("Bratenex", "OM", "PretrazivanjePoSifri", "0") = "0" Then
+            If GetSetting("Bratenex", "OM", "DefApp", "0") = "0" Or GetSetting("Bratenex", "OM", "DefApp", "0") = "2" Then
                 Artikli1DataGridView.DataSource = SelectResult("Select Artikli.ID,Artikli.Naziv,Artikli.Sifra,EAN.EAN from Artikli inner join EAN on Artikli.ID = EAN.IDArtikla where (Naziv like '%" & txtInput.Text.Replace("'", "''") & "%') and EAN.GlavniEAN = 1 and " & gFilt & " and Aktivan = 1 ORDER BY Naziv", Nothing, True)
             Else
                 Artikli1DataGridView.DataSource = SelectResult("Select ID,Naziv from Artikli where (Naziv like '%" & txtInput.Text.Replace("'", "''") & "%') and Aktivan = 1 and " & gFilt, Nothing, True)
             End If
-        ElseIf GetSetting("Branimir", "OM", "PretrazivanjePoSifri", "0") = "1" Then
-            If GetSetting("Branimir", "OM", "DefApp", "0") = "0" Or GetSetting("Branimir", "OM", "DefApp", "0") = "2" Then
+        ElseIf GetSetting("Bratenex", "OM", "PretrazivanjePoSifri", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "DefApp", "0") = "0" Or GetSetting("Bratenex", "OM", "DefApp", "0") = "2" Then
                 Artikli1DataGridView.DataSource = SelectResult("Select Artikli.ID, Artikli.Naziv, Artikli.Sifra, EAN.EAN from Artikli inner join EAN on Artikli.ID = EAN.IDArtikla where (Artikli.Naziv like '%" & txtInput.Text.Replace("'", "''") & "%') and EAN.GlavniEAN = 1 and " & gFilt & " and Aktivan = 1 ORDER BY Naziv", Nothing, True)
             Else
                 Artikli1DataGridView.DataSource = SelectResult("Select ID,Naziv from Artikli where (Naziv like '%" & txtInput.Text.Replace("'", "''") & "%') and Aktivan = 1 and " & gFilt, Nothing, True)
@@ -175,7 +175,7 @@ Public Class frmFindPLU1
 
         lblFilter.Text = gFilt
 
-        If GetSetting("Branimir", "OM", "DefApp", "0") = "0" Or GetSetting("Branimir", "OM", "DefApp", "0") = "2" Then
+        If GetSetting("Bratenex", "OM", "DefApp", "0") = "0" Or GetSetting("Bratenex", "OM", "DefApp", "0") = "2" Then
             Artikli1DataGridView.DataSource = SelectResult("Select Artikli.ID,Artikli.Naziv,Artikli.Sifra,EAN.EAN from Artikli inner join EAN on Artikli.ID = EAN.IDArtikla where EAN.GlavniEAN = 1 and " & gFilt & " and Aktivan = 1 ORDER BY Naziv", Nothing, True)
         Else
             Artikli1DataGridView.DataSource = SelectResult("Select ID,Naziv from Artikli where Aktivan = 1 and " & gFilt & " ORDER BY Naziv", Nothing, True)
@@ -221,7 +221,7 @@ exitSub:
     End Function
     Public Sub Grid()
 
-        If GetSetting("Branimir", "OM", "DefApp", "0") = "0" Or GetSetting("Branimir", "OM", "DefApp", "0") = "2" Then
+        If GetSetting("Bratenex", "OM", "DefApp", "0") = "0" Or GetSetting("Bratenex", "OM", "DefApp", "0") = "2" Then
 
             ' Index 1 is the bound ID column. It is hidden, but FindPLU still reads it by name.
             ' Widths 498 + 120 + 120 = 738 fill the same space as the single Naziv column in the
@@ -271,7 +271,7 @@ exitSub:
     ''' The narrow layout queries only ID and Naziv, so the EAN and code search boxes are hidden.
     ''' </summary>
     Private Sub frmFindPLU1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If GetSetting("Branimir", "OM", "DefApp", "0") = "0" Or GetSetting("Branimir", "OM", "DefApp", "0") = "2" Then
+        If GetSetting("Bratenex", "OM", "DefApp", "0") = "0" Or GetSetting("Bratenex", "OM", "DefApp", "0") = "2" Then
             lblNaziv.Visible = True
             lblEan.Visible = True
             lblSifra.Visible = True
@@ -310,15 +310,15 @@ exitSub:
     End Sub
 
     Private Sub txtEan_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEan.TextChanged
-        If GetSetting("Branimir", "OM", "PretrazivanjePoSifri", "0") = "0" Then
-            If GetSetting("Branimir", "OM", "DefApp", "0") = "0" Or GetSetting("Branimir", "OM", "DefApp", "0") = "2" Then
+        If GetSetting("Bratenex", "OM", "PretrazivanjePoSifri", "0") = "0" Then
+            If GetSetting("Bratenex", "OM", "DefApp", "0") = "0" Or GetSetting("Bratenex", "OM", "DefApp", "0") = "2" Then
                 Artikli1DataGridView.DataSource = SelectResult("Select Artikli.ID,Artikli.Naziv,Artikli.Sifra,EAN.EAN from Artikli inner join EAN on Artikli.ID = EAN.IDArtikla where (EAN.EAN like '%" & txtEan.Text.Replace("'", "''") & "%') and EAN.GlavniEAN = 1 and " & gFilt & " and Aktivan = 1 ORDER BY Naziv", Nothing, True)
             Else
                 ' In this layout the Ean box is hidden (see Load), so the query matches on Naziv.
                 Artikli1DataGridView.DataSource = SelectResult("Select ID,Naziv from Artikli where (Naziv like '%" & txtEan.Text.Replace("'", "''") & "%') and Aktivan = 1 and " & gFilt, Nothing, True)
             End If
-        ElseIf GetSetting("Branimir", "OM", "PretrazivanjePoSifri", "0") = "1" Then
-            If GetSetting("Branimir", "OM", "DefApp", "0") = "0" Or GetSetting("Branimir", "OM", "DefApp", "0") = "2" Then
+        ElseIf GetSetting("Bratenex", "OM", "PretrazivanjePoSifri", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "DefApp", "0") = "0" Or GetSetting("Bratenex", "OM", "DefApp", "0") = "2" Then
                 Artikli1DataGridView.DataSource = SelectResult("Select Artikli.ID, Artikli.Naziv, Artikli.Sifra, EAN.EAN from Artikli inner join EAN on Artikli.ID = EAN.IDArtikla where (EAN.EAN like '%" & txtEan.Text.Replace("'", "''") & "%') and EAN.GlavniEAN = 1 and " & gFilt & " and Aktivan = 1 ORDER BY Naziv", Nothing, True)
             Else
                 Artikli1DataGridView.DataSource = SelectResult("Select ID,Naziv from Artikli where (Naziv like '%" & txtEan.Text.Replace("'", "''") & "%') and Aktivan = 1 and " & gFilt, Nothing, True)
@@ -341,14 +341,14 @@ exitSub:
     End Sub
 
     Private Sub txtSifra_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSifra.TextChanged
-        If GetSetting("Branimir", "OM", "PretrazivanjePoSifri", "0") = "0" Then
-            If GetSetting("Branimir", "OM", "DefApp", "0") = "0" Or GetSetting("Branimir", "OM", "DefApp", "0") = "2" Then
+        If GetSetting("Bratenex", "OM", "PretrazivanjePoSifri", "0") = "0" Then
+            If GetSetting("Bratenex", "OM", "DefApp", "0") = "0" Or GetSetting("Bratenex", "OM", "DefApp", "0") = "2" Then
                 Artikli1DataGridView.DataSource = SelectResult("Select Artikli.ID,Artikli.Naziv,Artikli.Sifra,EAN.EAN from Artikli inner join EAN on Artikli.ID = EAN.IDArtikla where (Artikli.Sifra like '%" & txtSifra.Text.Replace("'", "''") & "%') and EAN.GlavniEAN = 1 and " & gFilt & " and Aktivan = 1 ORDER BY Naziv", Nothing, True)
             Else
                 Artikli1DataGridView.DataSource = SelectResult("Select ID,Naziv from Artikli where (Naziv like '%" & txtSifra.Text.Replace("'", "''") & "%') and Aktivan = 1 and " & gFilt, Nothing, True)
             End If
-        ElseIf GetSetting("Branimir", "OM", "PretrazivanjePoSifri", "0") = "1" Then
-            If GetSetting("Branimir", "OM", "DefApp", "0") = "0" Or GetSetting("Branimir", "OM", "DefApp", "0") = "2" Then
+        ElseIf GetSetting("Bratenex", "OM", "PretrazivanjePoSifri", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "DefApp", "0") = "0" Or GetSetting("Bratenex", "OM", "DefApp", "0") = "2" Then
                 Artikli1DataGridView.DataSource = SelectResult("Select Artikli.ID, Artikli.Naziv, Artikli.Sifra, EAN.EAN from Artikli inner join EAN on Artikli.ID = EAN.IDArtikla where (Artikli.Sifra like '%" & txtSifra.Text.Replace("'", "''") & "%') and EAN.GlavniEAN = 1 and " & gFilt & " and Aktivan = 1 ORDER BY Naziv", Nothing, True)
             Else
                 Artikli1DataGridView.DataSource = SelectResult("Select ID,Naziv from Artikli where (Naziv like '%" & txtSifra.Text.Replace("'", "''") & "%') and Aktivan = 1 and " & gFilt, Nothing, True)

@@ -58,13 +58,13 @@ Partial Public Class frmGlavniForm
         ' program settings. If the key is missing it returns "0", which falls through to the
         ' default settlement form. The comparison is on exact text, so only "1" and "2" select a
         ' country-specific form; values such as "01" or " 1" go to the default.
-        If GetSetting("Petar", "OM", "Drzava", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "Drzava", "0") = "1" Then
             ' Each country variant is its own form class with its own default instance. If the
             ' setting changes while one variant is open, that window stays open, and the next
             ' click opens the other variant beside it.
             frmPregledObracunaBlagajne_BIH.MdiParent = Me
             frmPregledObracunaBlagajne_BIH.Show()
-        ElseIf GetSetting("Petar", "OM", "Drzava", "0") = "2" Then
+        ElseIf GetSetting("Bratenex", "OM", "Drzava", "0") = "2" Then
             frmPregledObracunaBlagajne_SLO.MdiParent = Me
             frmPregledObracunaBlagajne_SLO.Show()
         Else

@@ -5,7 +5,7 @@ Public Class frmInventuraPopis
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT")
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("OfficeVendor", "OM", "DefMT", "0")
+        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
         ' Giving focus runs the GotFocus handler, which fills the count list for the default cost
         ' centre.
         cboMT.Select()
@@ -157,7 +157,7 @@ Public Class frmInventuraPopis
 
             ' Width 0 hides both the header and the value of the before-count column. 1080 twips
             ' shows them.
-            If GetSetting("OfficeVendor", "OM", "ZalihaInvLista", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "ZalihaInvLista", "0") = "1" Then
                 rpt.Section2.ReportObjects("txtKolicinaPrije").Width = 1080
                 rpt.Section3.ReportObjects("KolicinaPrije").Width = 1080
             Else

@@ -40,7 +40,7 @@ Partial Public Class frmIsporuke
             Dim dtLogo As DataTable = Nothing
             ' LogoNaDok takes precedence. LogoDokPlusTekst is read only when LogoNaDok is off.
             ' With neither on, dtLogo stays Nothing.
-            If GetSetting("OfficeApp", "OM", "LogoNaDok", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "LogoNaDok", "0") = "1" Then
                 dtLogo = SelectResult("Select Logo from Config")
                 ' Assumes Config has at least one row. An empty table throws here, and the outer
                 ' Catch ends the print.
@@ -52,7 +52,7 @@ Partial Public Class frmIsporuke
                     dtLogo = Nothing
                 End If
 
-            ElseIf GetSetting("OfficeApp", "OM", "LogoDokPlusTekst", "0") = "1" Then
+            ElseIf GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "1" Then
                 dtLogo = SelectResult("Select Logo from Config")
                 Dim sLogo As String = (New ASCIIEncoding).GetString(dtLogo.Rows(0).Item("Logo"))
                 'ako ima si postavio logo onda neka radi to što hoće
@@ -73,7 +73,7 @@ Partial Public Class frmIsporuke
 
             'Ako je uključeno obje opcije: logo + podaci o tvrtki ispiši samo logo:
             'ako nije uključeno niti jedno, onda nema podataka o tvrtki:
-            If GetSetting("OfficeApp", "OM", "IspisiNazivFirmeNaA4", "1") = "1" And GetSetting("OfficeApp", "OM", "LogoDokPlusTekst", "0") = "0" Then
+            If GetSetting("Bratenex", "OM", "IspisiNazivFirmeNaA4", "1") = "1" And GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "0" Then
                 ' Name-on-A4 is on and logo-plus-text is off.
                 rpt.PageHeaderSection5.SectionFormat.EnableSuppress = True 'Memorandum ne ispisuj
                 rpt.Section2.SectionFormat.EnableSuppress = True 'memorandum footer ne ispisuj
@@ -110,8 +110,8 @@ Partial Public Class frmIsporuke
                 rpt.SetParameterValue("Iban", mIban & IIf(Len(mIban2) > 0, "," & mIban2, "") & IIf(Len(mIban3) > 0, "," & mIban3, ""))
                 rpt.SetParameterValue("Swift", mSwift & IIf(Len(mSwift2) > 0, "," & mSwift2, "") & IIf(Len(mSwift3) > 0, "," & mSwift3, ""))
                 ' This overrides the mOIB set above, because the last SetParameterValue wins.
-                If GetSetting("OfficeApp", "OM", "Drzava", "0") = "1" Then rpt.SetParameterValue("mOIB", "PIB:") Else rpt.SetParameterValue("mOIB", "OIB:")
-            ElseIf GetSetting("OfficeApp", "OM", "IspisiNazivFirmeNaA4", "1") = "0" And GetSetting("OfficeApp", "OM", "LogoDokPlusTekst", "0") = "1" Then
+                If GetSetting("Bratenex", "OM", "Drzava", "0") = "1" Then rpt.SetParameterValue("mOIB", "PIB:") Else rpt.SetParameterValue("mOIB", "OIB:")
+            ElseIf GetSetting("Bratenex", "OM", "IspisiNazivFirmeNaA4", "1") = "0" And GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "1" Then
                 ' Name-on-A4 is off and logo-plus-text is on. Company data prints and
                 ' PageHeaderSection1 is hidden.
                 rpt.PageHeaderSection5.SectionFormat.EnableSuppress = True 'Memorandum ne ispisuj
@@ -146,11 +146,11 @@ Partial Public Class frmIsporuke
                 rpt.SetParameterValue("mSwift", ml_string(4211, "SWIFT:"))
                 rpt.SetParameterValue("Iban", mIban & IIf(Len(mIban2) > 0, "," & mIban2, "") & IIf(Len(mIban3) > 0, "," & mIban3, ""))
                 rpt.SetParameterValue("Swift", mSwift & IIf(Len(mSwift2) > 0, "," & mSwift2, "") & IIf(Len(mSwift3) > 0, "," & mSwift3, ""))
-                If GetSetting("OfficeApp", "OM", "Drzava", "0") = "1" Then rpt.SetParameterValue("mOIB", ml_string(3302, "PIB:")) Else rpt.SetParameterValue("mOIB", ml_string(15, "OIB:"))
+                If GetSetting("Bratenex", "OM", "Drzava", "0") = "1" Then rpt.SetParameterValue("mOIB", ml_string(3302, "PIB:")) Else rpt.SetParameterValue("mOIB", ml_string(15, "OIB:"))
             Else
                 ' Any other combination prints no company data. Every parameter still gets a
                 ' value, because Crystal Reports prompts for any parameter left unset.
-                If GetSetting("OfficeApp", "OM", "Drzava", "0") = "1" Then rpt.SetParameterValue("mOIB", "PIB:") Else rpt.SetParameterValue("mOIB", ml_string(15, "OIB:"))
+                If GetSetting("Bratenex", "OM", "Drzava", "0") = "1" Then rpt.SetParameterValue("mOIB", "PIB:") Else rpt.SetParameterValue("mOIB", ml_string(15, "OIB:"))
                 rpt.SetParameterValue("NazivKorisnika", "")
                 rpt.SetParameterValue("AdresaKorisnika", "")
                 rpt.SetParameterValue("Tel", "")
@@ -171,7 +171,7 @@ Partial Public Class frmIsporuke
 
             '------------------
             'Ovo se odnosi na ispis memoranduma na dnu:
-            If GetSetting("OfficeApp", "OM", "IspisNaMemorandum", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "IspisNaMemorandum", "0") = "1" Then
                 ' This block runs after the company block and overrides its section settings.
                 rpt.PageHeaderSection5.SectionFormat.EnableSuppress = True
                 rpt.Section2.SectionFormat.EnableSuppress = False
@@ -180,8 +180,8 @@ Partial Public Class frmIsporuke
                 ' The setting is in centimetres and is converted to twips (1440 / 2.54 ≈ 566.93
                 ' per cm). The default "2" gives about 1134 twips. A non-integer setting such as
                 ' "2.5" makes Convert.ToInt32 throw, and the outer Catch ends the print.
-                rpt.Section2.Height = (Convert.ToInt32(GetSetting("OfficeApp", "OM", "VisinaMemoranduma", "2")) * 566.929133858) 'Secondary header
-                rpt.PageFooterSection2.Height = Convert.ToInt32(GetSetting("OfficeApp", "OM", "VisinaMemorandumaFooter", "0")) * 566.929133858
+                rpt.Section2.Height = (Convert.ToInt32(GetSetting("Bratenex", "OM", "VisinaMemoranduma", "2")) * 566.929133858) 'Secondary header
+                rpt.PageFooterSection2.Height = Convert.ToInt32(GetSetting("Bratenex", "OM", "VisinaMemorandumaFooter", "0")) * 566.929133858
             Else
                 rpt.Section2.SectionFormat.EnableSuppress = True 'memorandum footer ne ispisuj
                 ' With no memorandum, the footer band takes no space.
@@ -189,7 +189,7 @@ Partial Public Class frmIsporuke
             End If
 
             'Ako je ispis LOGO na dok. odznači:
-            If GetSetting("OfficeApp", "OM", "LogoNaDok", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "LogoNaDok", "0") = "1" Then
                 ' LogoNaDok is checked last, so it overrides both the company and the memorandum
                 ' choices. The logo header shows only when a logo was found.
                 rpt.Section2.SectionFormat.EnableSuppress = True 'memorandum footer ne ispisuj

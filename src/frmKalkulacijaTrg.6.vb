@@ -238,7 +238,7 @@ Partial Public Class frmKalkulacijaTrg
                 End If
             Else
                 'Ispis Kalkulacije i primke
-                If GetSetting("AppKorisnik", "OM", "PrimkaKalkulacija", "0") = "1" Then
+                If GetSetting("Bratenex", "OM", "PrimkaKalkulacija", "0") = "1" Then
                     ' The layout is chosen by mDrzava the same way as under remote connections.
                     Dim rptPrimka As CrystalDecisions.CrystalReports.Engine.ReportClass = Nothing
                     If mDrzava = 2 Then

@@ -57,7 +57,7 @@ Partial Public Class frmKalkulacijaTrg
       Else
         ' Per-unit printing is offered only when PrimkaKalkulacija is "1" and the user answers
         ' Yes. Otherwise each item prints once.
-        If GetSetting("Postavke", "OM", "PrimkaKalkulacija", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "PrimkaKalkulacija", "0") = "1" Then
           If XtraMessageBox.Show(ml_string(4305, "ŽELITE LI ISPISATI ONOLIKO DEKLARACIJA KOLIKA JE KOLIČINA ZA SVAKI ARTIKL NA PRIMCI ?"), ml_string(4187, "ISPIS DEKLARACIJA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             dt_print.Columns.Add("Naziv", GetType(String))
             dt_print.Columns.Add("MPC", GetType(Decimal))
@@ -495,7 +495,7 @@ end_this_loop:
 
                 ' Each item is a separate job to the printer named in the LabelPrinter setting. If
                 ' that setting is empty, the name passed is empty.
-                RawPrinterHelper.SendStringToPrinter(GetSetting("Postavke", "OM", "LabelPrinter", ""), komande)
+                RawPrinterHelper.SendStringToPrinter(GetSetting("Bratenex", "OM", "LabelPrinter", ""), komande)
                 ' This pauses 2 seconds after each item on the UI thread, so 10 items block the
                 ' screen for about 20 seconds.
                 Threading.Thread.Sleep(2000)

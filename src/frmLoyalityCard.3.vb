@@ -26,25 +26,25 @@ Partial Public Class frmLoyalityCard
         End If
 
         'MSR READER - ukloni prefix i sufix
-        If GetSetting("OMPos", "OM", "MSRPrefix", "") <> "" Or GetSetting("OMPos", "OM", "MSRPrefix2", "") <> "" Or GetSetting("OMPos", "OM", "MSRPrefix3", "") <> "" Then
+        If GetSetting("Bratenex", "OM", "MSRPrefix", "") <> "" Or GetSetting("Bratenex", "OM", "MSRPrefix2", "") <> "" Or GetSetting("Bratenex", "OM", "MSRPrefix3", "") <> "" Then
             ' Prefixes are tried in order, and only the first match is removed.
-            If Mid(txtKartica.Text, 1, Len(GetSetting("OMPos", "OM", "MSRPrefix", ""))) = GetSetting("OMPos", "OM", "MSRPrefix", "") Then
-                Me.txtKartica.Text = Mid(txtKartica.Text, Len(GetSetting("OMPos", "OM", "MSRPrefix", "")) + 1)
-            ElseIf Mid(txtKartica.Text, 1, Len(GetSetting("OMPos", "OM", "MSRPrefix2", ""))) = GetSetting("OMPos", "OM", "MSRPrefix2", "") Then
-                txtKartica.Text = Mid(txtKartica.Text, Len(GetSetting("OMPos", "OM", "MSRPrefix2", "")) + 1)
-            ElseIf Mid(txtKartica.Text, 1, Len(GetSetting("OMPos", "OM", "MSRPrefix3", ""))) = GetSetting("OMPos", "OM", "MSRPrefix3", "") Then
-                txtKartica.Text = Mid(txtKartica.Text, Len(GetSetting("OMPos", "OM", "MSRPrefix3", "")) + 1)
+            If Mid(txtKartica.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix", "") Then
+                Me.txtKartica.Text = Mid(txtKartica.Text, Len(GetSetting("Bratenex", "OM", "MSRPrefix", "")) + 1)
+            ElseIf Mid(txtKartica.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix2", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix2", "") Then
+                txtKartica.Text = Mid(txtKartica.Text, Len(GetSetting("Bratenex", "OM", "MSRPrefix2", "")) + 1)
+            ElseIf Mid(txtKartica.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix3", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix3", "") Then
+                txtKartica.Text = Mid(txtKartica.Text, Len(GetSetting("Bratenex", "OM", "MSRPrefix3", "")) + 1)
             End If
         End If
 
-        If GetSetting("OMPos", "OM", "MSRSufix", "") <> "" Or GetSetting("OMPos", "OM", "MSRSufix2", "") <> "" Or GetSetting("OMPos", "OM", "MSRSufix3", "") <> "" Then
+        If GetSetting("Bratenex", "OM", "MSRSufix", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix2", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix3", "") <> "" Then
             ' Suffixes are tried in order, and only the first match is removed.
-            If Right(txtKartica.Text, Len(GetSetting("OMPos", "OM", "MSRSufix", ""))) = GetSetting("OMPos", "OM", "MSRSufix", "") Then
-                Me.txtKartica.Text = Mid(txtKartica.Text, 1, Len(txtKartica.Text) - Len(GetSetting("OMPos", "OM", "MSRSufix", "")))
-            ElseIf Right(txtKartica.Text, Len(GetSetting("OMPos", "OM", "MSRSufix2", ""))) = GetSetting("OMPos", "OM", "MSRSufix2", "") Then
-                txtKartica.Text = Mid(txtKartica.Text, 1, Len(txtKartica.Text) - Len(GetSetting("OMPos", "OM", "MSRSufix2", "")))
-            ElseIf Right(txtKartica.Text, Len(GetSetting("OMPos", "OM", "MSRSufix3", ""))) = GetSetting("OMPos", "OM", "MSRSufix3", "") Then
-                txtKartica.Text = Mid(txtKartica.Text, 1, Len(txtKartica.Text) - Len(GetSetting("OMPos", "OM", "MSRSufix3", "")))
+            If Right(txtKartica.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix", ""))) = GetSetting("Bratenex", "OM", "MSRSufix", "") Then
+                Me.txtKartica.Text = Mid(txtKartica.Text, 1, Len(txtKartica.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix", "")))
+            ElseIf Right(txtKartica.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix2", ""))) = GetSetting("Bratenex", "OM", "MSRSufix2", "") Then
+                txtKartica.Text = Mid(txtKartica.Text, 1, Len(txtKartica.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix2", "")))
+            ElseIf Right(txtKartica.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix3", ""))) = GetSetting("Bratenex", "OM", "MSRSufix3", "") Then
+                txtKartica.Text = Mid(txtKartica.Text, 1, Len(txtKartica.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix3", "")))
             End If
         End If
         'MSR READER - ukloni prefix i sufix

@@ -73,15 +73,15 @@ Partial Public Class frmLoyalityCard
             If Len(txtKartica.Text) > 0 Then
                 ' The RFIDCitac setting picks how raw reader input becomes a card number. Any
                 ' other value, including the default "0", leaves the text as typed.
-                If GetSetting("PosApp", "OM", "RFIDCitac", "0") = "6" Or GetSetting("PosApp", "OM", "RFIDCitac", "0") = "7" Then
+                If GetSetting("Bratenex", "OM", "RFIDCitac", "0") = "6" Or GetSetting("Bratenex", "OM", "RFIDCitac", "0") = "7" Then
                     txtKartica.Text = RFIDConvert(txtKartica.Text)
-                ElseIf GetSetting("PosApp", "OM", "RFIDCitac", "0") = "3" Then
+                ElseIf GetSetting("Bratenex", "OM", "RFIDCitac", "0") = "3" Then
                     Dim _pom As String = txtKartica.Text
                     ' Parses the text as hexadecimal, so "1A2B" becomes 6699. Input that is not
                     ' valid hex throws here, and no handler catches it.
                     Dim _pom1 As Long = CType("&H" & _pom.ToString, Long)
                     txtKartica.Text = _pom1
-                ElseIf GetSetting("PosApp", "OM", "RFIDCitac", "0") = "4" Then
+                ElseIf GetSetting("Bratenex", "OM", "RFIDCitac", "0") = "4" Then
                     Dim _pom As String = txtKartica.Text
                     ' Converts a decimal number to hex text, so "6699" becomes "1A2B". Non-numeric
                     ' input throws.
@@ -176,24 +176,24 @@ Partial Public Class frmLoyalityCard
     Public Sub Postavi()
         ' At most one prefix is removed, and the three settings are tried in order. With MSRPrefix
         ' "AB" and MSRSufix "Z", "AB1234Z" becomes "1234".
-        If GetSetting("PosApp", "OM", "MSRPrefix", "") <> "" Or GetSetting("PosApp", "OM", "MSRPrefix2", "") <> "" Or GetSetting("PosApp", "OM", "MSRPrefix3", "") <> "" Then
-            If Mid(txtKartica.Text, 1, Len(GetSetting("PosApp", "OM", "MSRPrefix", ""))) = GetSetting("PosApp", "OM", "MSRPrefix", "") Then
-                txtKartica.Text = Mid(txtKartica.Text, Len(GetSetting("PosApp", "OM", "MSRPrefix", "")) + 1)
-            ElseIf Mid(txtKartica.Text, 1, Len(GetSetting("PosApp", "OM", "MSRPrefix2", ""))) = GetSetting("PosApp", "OM", "MSRPrefix2", "") Then
-                txtKartica.Text = Mid(txtKartica.Text, Len(GetSetting("PosApp", "OM", "MSRPrefix2", "")) + 1)
-            ElseIf Mid(txtKartica.Text, 1, Len(GetSetting("PosApp", "OM", "MSRPrefix3", ""))) = GetSetting("PosApp", "OM", "MSRPrefix3", "") Then
-                txtKartica.Text = Mid(txtKartica.Text, Len(GetSetting("PosApp", "OM", "MSRPrefix3", "")) + 1)
+        If GetSetting("Bratenex", "OM", "MSRPrefix", "") <> "" Or GetSetting("Bratenex", "OM", "MSRPrefix2", "") <> "" Or GetSetting("Bratenex", "OM", "MSRPrefix3", "") <> "" Then
+            If Mid(txtKartica.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix", "") Then
+                txtKartica.Text = Mid(txtKartica.Text, Len(GetSetting("Bratenex", "OM", "MSRPrefix", "")) + 1)
+            ElseIf Mid(txtKartica.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix2", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix2", "") Then
+                txtKartica.Text = Mid(txtKartica.Text, Len(GetSetting("Bratenex", "OM", "MSRPrefix2", "")) + 1)
+            ElseIf Mid(txtKartica.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix3", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix3", "") Then
+                txtKartica.Text = Mid(txtKartica.Text, Len(GetSetting("Bratenex", "OM", "MSRPrefix3", "")) + 1)
             End If
         End If
         ' The suffix is tested on the text left after the prefix is removed, and at most one
         ' suffix is removed.
-        If GetSetting("PosApp", "OM", "MSRSufix", "") <> "" Or GetSetting("PosApp", "OM", "MSRSufix2", "") <> "" Or GetSetting("PosApp", "OM", "MSRSufix3", "") <> "" Then
-            If Right(txtKartica.Text, Len(GetSetting("PosApp", "OM", "MSRSufix", ""))) = GetSetting("PosApp", "OM", "MSRSufix", "") Then
-                txtKartica.Text = Mid(txtKartica.Text, 1, Len(txtKartica.Text) - Len(GetSetting("PosApp", "OM", "MSRSufix", "")))
-            ElseIf Right(txtKartica.Text, Len(GetSetting("PosApp", "OM", "MSRSufix2", ""))) = GetSetting("PosApp", "OM", "MSRSufix2", "") Then
-                txtKartica.Text = Mid(txtKartica.Text, 1, Len(txtKartica.Text) - Len(GetSetting("PosApp", "OM", "MSRSufix2", "")))
-            ElseIf Right(txtKartica.Text, Len(GetSetting("PosApp", "OM", "MSRSufix3", ""))) = GetSetting("PosApp", "OM", "MSRSufix3", "") Then
-                txtKartica.Text = Mid(txtKartica.Text, 1, Len(txtKartica.Text) - Len(GetSetting("PosApp", "OM", "MSRSufix3", "")))
+        If GetSetting("Bratenex", "OM", "MSRSufix", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix2", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix3", "") <> "" Then
+            If Right(txtKartica.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix", ""))) = GetSetting("Bratenex", "OM", "MSRSufix", "") Then
+                txtKartica.Text = Mid(txtKartica.Text, 1, Len(txtKartica.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix", "")))
+            ElseIf Right(txtKartica.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix2", ""))) = GetSetting("Bratenex", "OM", "MSRSufix2", "") Then
+                txtKartica.Text = Mid(txtKartica.Text, 1, Len(txtKartica.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix2", "")))
+            ElseIf Right(txtKartica.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix3", ""))) = GetSetting("Bratenex", "OM", "MSRSufix3", "") Then
+                txtKartica.Text = Mid(txtKartica.Text, 1, Len(txtKartica.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix3", "")))
             End If
         End If
 

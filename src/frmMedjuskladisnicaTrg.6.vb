@@ -109,7 +109,7 @@ Partial Public Class frmMedjuskladisnicaTrg
             If Not chkUlaz.Checked Then
                 ' Stock is shown only for outgoing transfers, and only when the TrenutnaZalihaDok
                 ' setting is "1".
-                If GetSetting("DemoUser", "OM", "TrenutnaZalihaDok", "0") = "1" Then
+                If GetSetting("Bratenex", "OM", "TrenutnaZalihaDok", "0") = "1" Then
                     Zaliha = ZalihaArtikla(cboOtpremno.SelectedValue, Format(dtpDatum.Value, "yyyy-MM-dd 23:59:59"), nudIDArtikla.Value)
                     lblZaliha.Text = Zaliha
                 End If
@@ -166,7 +166,7 @@ Partial Public Class frmMedjuskladisnicaTrg
             If ZBO_Z(IIf(chkUlaz.Checked, cboDopremno.SelectedValue, cboOtpremno.SelectedValue)) = Nothing Then Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !")) : Exit Sub
 
             ' provjera koji artikli imaju zalihu u minusu ( time i provjera ) -> jedna procedura
-            If GetSetting("DemoUser", "OM", "NedozvoljenOdlazakUminus", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "NedozvoljenOdlazakUminus", "0") = "1" Then
                 Dim ZalihaArt As Decimal = 0, dtArtZaPrikaz As System.Data.DataTable = Nothing
                 Dim dt As New System.Data.DataTable("dt"), _
                     EAN As New DataColumn("EAN", GetType(System.String)), Naziv As New DataColumn("Naziv", GetType(System.String)), _

@@ -24,7 +24,7 @@ Partial Public Class frmMedjuskladisnicaUgo
 
             ' The operator's side takes the saved default location, and the other side starts at 0
             ' until one is chosen.
-            cboDopremno.SelectedValue = GetSetting("DemoKorisnik", "OM", "DefMT", "0")
+            cboDopremno.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
             cboOtpremno.SelectedValue = 0
 
             ' The price can be edited only on the receiving side.
@@ -49,7 +49,7 @@ Partial Public Class frmMedjuskladisnicaUgo
             cboDopremno.ValueMember = "MT"
 
 
-            cboOtpremno.SelectedValue = GetSetting("DemoKorisnik", "OM", "DefMT", "0")
+            cboOtpremno.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
             cboDopremno.SelectedValue = 0
 
             nudCijena.Enabled = False
@@ -65,7 +65,7 @@ Partial Public Class frmMedjuskladisnicaUgo
 
         ' Editing is disabled only when both Aplikacija and KreiranjeDok are "0". If a setting is
         ' missing, GetSetting returns its default: "1" for Aplikacija and "0" for KreiranjeDok.
-        If GetSetting("DemoKorisnik", "OM", "Aplikacija", "1") = "0" And GetSetting("DemoKorisnik", "OM", "KreiranjeDok", "0") = "0" Then
+        If GetSetting("Bratenex", "OM", "Aplikacija", "1") = "0" And GetSetting("Bratenex", "OM", "KreiranjeDok", "0") = "0" Then
             btnBrisi.Enabled = False
             btnSpremi.Enabled = False
             btnZakljuci.Enabled = False
@@ -82,7 +82,7 @@ Partial Public Class frmMedjuskladisnicaUgo
 
         End If
 
-        If GetSetting("DemoKorisnik", "OM", "Aplikacija", "1") = "0" Or GetSetting("DemoKorisnik", "OM", "Aplikacija", "1") = "2" Then
+        If GetSetting("Bratenex", "OM", "Aplikacija", "1") = "0" Or GetSetting("Bratenex", "OM", "Aplikacija", "1") = "2" Then
             btnGenerirajUlaz.Visible = True
         Else
             btnGenerirajUlaz.Visible = False

@@ -278,7 +278,7 @@ Partial Public Class frmOtpisTrg
 
             ' Stock is shown only when this setting is "1". When the setting is missing it
             ' defaults to "0".
-            If GetSetting("DemoKorisnik", "OM", "TrenutnaZalihaDok", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "TrenutnaZalihaDok", "0") = "1" Then
                 Dim dZaliha As Decimal = 0
                 ' The date is passed as the end of that day, so stock includes every movement on
                 ' the document's date.

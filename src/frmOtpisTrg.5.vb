@@ -91,9 +91,9 @@ Partial Public Class frmOtpisTrg
 
         ' Every model except 2 is read by the external program named in RTProgram. Shell waits for
         ' that program to exit, so the import below only starts once it has finished.
-        If GetSetting("Petar", "OM", "RTModel", "0") <> "2" Then
+        If GetSetting("Bratenex", "OM", "RTModel", "0") <> "2" Then
 
-            Dim zLoad As String = CStr(GetSetting("Petar", "OM", "RTProgram", "C:\"))
+            Dim zLoad As String = CStr(GetSetting("Bratenex", "OM", "RTProgram", "C:\"))
             Try
                 Shell(zLoad, AppWinStyle.Hide, True)
             Catch ex As Exception
@@ -101,7 +101,7 @@ Partial Public Class frmOtpisTrg
                 Exit Sub
             End Try
         Else
-            If GetSetting("Petar", "OM", "RTModel", "0") = "2" Then
+            If GetSetting("Bratenex", "OM", "RTModel", "0") = "2" Then
                 poruka_radim(False, ml_string(4119, "PRIČEKAJTE POVLAČIM PODATKE SA TERMINALA..."))
                 Application.DoEvents()
                 Dim zIzvor As String = "C:\Smart\PT-90\GET\Dok.txt"
@@ -153,22 +153,22 @@ Partial Public Class frmOtpisTrg
 
         ' RTModel picks the reader: 0 (with RTVerzija choosing between two formats), 1, 2 or 3.
         ' Any other value leaves Uspio False and shows the error.
-        If GetSetting("Petar", "OM", "RTModel", "0") = "0" Then
-            If GetSetting("Petar", "OM", "RTVerzija", "1") = "2" Then
+        If GetSetting("Bratenex", "OM", "RTModel", "0") = "0" Then
+            If GetSetting("Bratenex", "OM", "RTVerzija", "1") = "2" Then
                 Uspio = FormulaF734(cboMT.SelectedValue)
             Else
                 Uspio = FormulaNova(cboMT.SelectedValue)
             End If
 
-        ElseIf GetSetting("Petar", "OM", "RTModel", "0") = "1" Then
+        ElseIf GetSetting("Bratenex", "OM", "RTModel", "0") = "1" Then
             Uspio = ZebexPDL20(cboMT.SelectedValue)
-        ElseIf GetSetting("Petar", "OM", "RTModel", "0") = "2" Then
+        ElseIf GetSetting("Bratenex", "OM", "RTModel", "0") = "2" Then
             Uspio = Argox_PT90(cboMT.SelectedValue)
             If Uspio = True Then
                 ' After a successful model 2 import, the BRISI directory is created on the device.
                 rapi.CreateDeviceDirectory("\SmartHandy\SYNC\BRISI")
             End If
-        ElseIf GetSetting("Petar", "OM", "RTModel", "0") = "3" Then
+        ElseIf GetSetting("Bratenex", "OM", "RTModel", "0") = "3" Then
             Uspio = Cipherlab8200(cboMT.SelectedValue)
         End If
 

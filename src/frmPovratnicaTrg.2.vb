@@ -39,12 +39,12 @@ Partial Public Class frmPovratnicaTrg
         cboDobavljac.ValueMember = "ID"
 
 
-        cboMT.SelectedValue = GetSetting("DemoAutor", "OM", "DefMT", "0")
+        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
 
         ' When the Lorraren setting is not "0" the fiscal-day check is skipped. When the day is not
         ' open, Exit Sub leaves the year, date, dtpDatumZaklj and the visibility settings below at
         ' their designer defaults.
-        If GetSetting("DemoAutor", "OM", "Lorraren", "0") = "0" Then
+        If GetSetting("Bratenex", "OM", "Lorraren", "0") = "0" Then
             If ZBO_Z(cboMT.SelectedValue) = Nothing Then
                 Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
                 Exit Sub
@@ -64,7 +64,7 @@ Partial Public Class frmPovratnicaTrg
 
         ' Purchase price and margin fields and the NC column are shown only when KalkVidNaDok is
         ' "1".
-        If GetSetting("DemoAutor", "OM", "KalkVidNaDok", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "KalkVidNaDok", "0") = "1" Then
             nudNC.Visible = True
             nudMarza.Visible = True
             nudMarzaP.Visible = True
@@ -83,7 +83,7 @@ Partial Public Class frmPovratnicaTrg
         End If
 
         ' The current stock labels are shown only when TrenutnaZalihaDok is "1".
-        If GetSetting("DemoAutor", "OM", "TrenutnaZalihaDok", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "TrenutnaZalihaDok", "0") = "1" Then
             lblZalihaTXT.Visible = True
             lblZaliha.Visible = True
         Else
@@ -250,7 +250,7 @@ Partial Public Class frmPovratnicaTrg
 
                     ' When ArtikliDobavDok is "1", the selected supplier's ID replaces 0 in the
                     ' search, so the search depends on the supplier chosen in the header.
-                    If GetSetting("DemoAutor", "OM", "ArtikliDobavDok", "0") = "1" Then
+                    If GetSetting("Bratenex", "OM", "ArtikliDobavDok", "0") = "1" Then
                         nudIDArtikla.Value = frmFindPLU.FindPLU(9, 96, 999, cboDobavljac.SelectedValue, 999, 999, 999, 0L, False, 999, Nothing)
                     Else
                         nudIDArtikla.Value = frmFindPLU.FindPLU(9, 96, 999, 0L, 999, 999, 999, 0L, False, 999, Nothing)
@@ -263,7 +263,7 @@ Partial Public Class frmPovratnicaTrg
                     frmFindPLU.nud4.Value = 999
                     frmFindPLU.nud5.Value = 999
 
-                    If GetSetting("DemoAutor", "OM", "ArtikliDobavDok", "0") = "1" Then
+                    If GetSetting("Bratenex", "OM", "ArtikliDobavDok", "0") = "1" Then
                         nudIDArtikla.Value = frmFindPLU.FindPLU(9, 96, 93, cboDobavljac.SelectedValue, 999, 999, 999, 0L, False, 999, Nothing)
                     Else
                         nudIDArtikla.Value = frmFindPLU.FindPLU(9, 96, 93, 0L, 999, 999, 999, 0L, False, 999, Nothing)

@@ -37,7 +37,7 @@ Partial Public Class frmPovratnicaTrg
 
                 ' The fiscal-day check is skipped only when this setting holds something other
                 ' than "0". A missing setting counts as "0".
-                If GetSetting("ExampleVendor", "OM", "Lorraren", "0") = "0" Then
+                If GetSetting("Bratenex", "OM", "Lorraren", "0") = "0" Then
 
                     If ZBO_Z(cboMT.SelectedValue) = "" Then
                         Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))

@@ -14,7 +14,7 @@ Partial Public Class frmPovratnicaTrg
 
         ' The Lorraren setting picks the price source. "1" takes the stock and price state for the
         ' day. Anything else takes the last trade calculation and can also show stock.
-        If GetSetting("SampleVendor", "OM", "Lorraren", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "Lorraren", "0") = "1" Then
             Try
                 Dim dt_Artikl As DataTable
                 Dim dt_Porez As DataTable
@@ -180,7 +180,7 @@ Partial Public Class frmPovratnicaTrg
 
                 ' The stock label is refreshed only when this setting is "1"; otherwise it keeps
                 ' its old text.
-                If GetSetting("SampleVendor", "OM", "TrenutnaZalihaDok", "0") = "1" Then
+                If GetSetting("Bratenex", "OM", "TrenutnaZalihaDok", "0") = "1" Then
 
                     Zaliha = ZalihaArtikla(cboMT.SelectedValue, Format(dtpDatum.Value, "yyyy-MM-dd 23:59:59"), nudIDArtikla.Value)
                     lblZaliha.Text = Zaliha
@@ -221,7 +221,7 @@ Partial Public Class frmPovratnicaTrg
 
         ' For delete, the open fiscal day is checked only when Lorraren is "0". Reversal checks it
         ' again below with no setting test.
-        If GetSetting("SampleVendor", "OM", "Lorraren", "0") = "0" Then
+        If GetSetting("Bratenex", "OM", "Lorraren", "0") = "0" Then
             If ZBO_Z(cboMT.SelectedValue) = vbNullString Then
                 Poruka(MLString.ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
                 Exit Sub
@@ -279,7 +279,7 @@ Partial Public Class frmPovratnicaTrg
 
             ' With the setting off, reversal goes straight to the confirmation with no stock
             ' check.
-            If GetSetting("SampleVendor", "OM", "NedozvoljenOdlazakUminus", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "NedozvoljenOdlazakUminus", "0") = "1" Then
 
                 Dim pStanje As Decimal = 0
                 Dim dt As DataTable = Nothing

@@ -54,7 +54,7 @@ Partial Public Class frmPreradaUGO
             Dim fDan As Boolean = False
             Dim d As Date = ZBO_Datum(cboMT.SelectedValue)
 
-            If GetSetting("Korisnik", "OM", "FiskalniDan", "1") = "1" Then
+            If GetSetting("Bratenex", "OM", "FiskalniDan", "1") = "1" Then
                 fDan = True
             Else
                 fDan = False

@@ -469,7 +469,7 @@ Partial Public Class frmPrimkaKalkulacijaDev
 
                 ' When this setting is "1", the selected supplier's ID is passed where the other
                 ' call passes 0.
-                If GetSetting("Marko", "OM", "ArtikliDobavDok", "0") = "1" Then
+                If GetSetting("Bratenex", "OM", "ArtikliDobavDok", "0") = "1" Then
                     nudIDArtikla.Value = frmFindPLU.FindPLU(9, 96, 999, CLng(cboDobavljac.SelectedValue), 999, 999, 999, 0L, False, 999, Nothing)
                 Else
                     nudIDArtikla.Value = frmFindPLU.FindPLU(9, 96, 999, 0, 999, 999, 999, 0L, False, 999, Nothing)

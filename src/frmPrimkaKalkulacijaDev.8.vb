@@ -389,7 +389,7 @@ SljedeciArtikl:
                                 ' The printer name is read again for every item from the user's VB
                                 ' registry settings. An empty string is the default when nothing
                                 ' is stored.
-                                Dim lptPrinter As String = GetSetting("Korisnik", "OM", "LabelPrinter", "")
+                                Dim lptPrinter As String = GetSetting("Bratenex", "OM", "LabelPrinter", "")
                                 RawPrinterHelper.SendStringToPrinter(lptPrinter, retVal)
 
                                 ' Each item waits 2 seconds after sending, so 30 items take at

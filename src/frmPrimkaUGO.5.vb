@@ -32,7 +32,7 @@ Partial Public Class frmPrimkaUGO
                 End If
             End If
 
-            If GetSetting("AppVendor", "OM", "TrenutnaZalihaDok", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "TrenutnaZalihaDok", "0") = "1" Then
                 Dim Zaliha As Decimal = 0
 
                 Zaliha = ZalihaArtikla(cboMT.SelectedValue, CDate(Format(dtpDatum.Value, "yyyy-MM-dd 23:59:59")), nudIDArtikla.Value)

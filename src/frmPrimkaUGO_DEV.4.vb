@@ -118,7 +118,7 @@ Partial Public Class frmPrimkaUGO_DEV
 
         Dim mFiskalniDaniUJednojBazi As Boolean
         ' The setting defaults to "1" when it is absent.
-        If GetSetting("AppAutor", "OM", "FiskalniDan", "1") = "1" Then mFiskalniDaniUJednojBazi = True Else mFiskalniDaniUJednojBazi = False
+        If GetSetting("Bratenex", "OM", "FiskalniDan", "1") = "1" Then mFiskalniDaniUJednojBazi = True Else mFiskalniDaniUJednojBazi = False
 
 
         ' IIf evaluates both branches, so the receipt's Datum is read even when the fiscal-day
@@ -133,7 +133,7 @@ Partial Public Class frmPrimkaUGO_DEV
 
         ' The negative-stock check runs only when the setting is "1". It defaults to "0", so by
         ' default stock may go negative.
-        If GetSetting("AppAutor", "OM", "NedozvoljenOdlazakUminus", "0") = "1" Then 'ovo iznad je novo jer se mogu ici u minus na nekim bazama
+        If GetSetting("Bratenex", "OM", "NedozvoljenOdlazakUminus", "0") = "1" Then 'ovo iznad je novo jer se mogu ici u minus na nekim bazama
 
             Dim dt2 As DataTable
             Dim Zaliha As Decimal
@@ -288,7 +288,7 @@ Partial Public Class frmPrimkaUGO_DEV
                 End If
             End If
 
-            If GetSetting("AppAutor", "OM", "NedozvoljenOdlazakUminus", "0") = "1" Then 'ovo iznad je novo jer se mogu ici u minus na nekim bazama
+            If GetSetting("Bratenex", "OM", "NedozvoljenOdlazakUminus", "0") = "1" Then 'ovo iznad je novo jer se mogu ici u minus na nekim bazama
 
                 Dim dt3 As DataTable
                 Dim Zaliha As Decimal

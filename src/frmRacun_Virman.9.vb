@@ -81,7 +81,7 @@ Partial Public Class frmRacun_Virman
                     datumCij = ZBO_Datum(cboMT.SelectedValue)
                     ' A missing setting falls back to "1", so the fiscal-day date is used unless
                     ' the setting is explicitly turned off.
-                    If GetSetting("Dario", "OM", "FiskalniDan", "1") = "1" Then
+                    If GetSetting("Bratenex", "OM", "FiskalniDan", "1") = "1" Then
                         nekeKupciJoosUvijekAlaSlozeni = True
                     Else
                         nekeKupciJoosUvijekAlaSlozeni = False

@@ -147,7 +147,7 @@ Partial Public Class frmSkladisnaKartica
 
 
             'Za kolone neto cijena i vrijednost stavu settings 1 ili 0
-            If GetSetting("OfficeApp", "OM", "FinStanjeNaSklKartici", "0") = "0" Then
+            If GetSetting("Bratenex", "OM", "FinStanjeNaSklKartici", "0") = "0" Then
 
                 obSkladisnaKarticaFIN = New rptSkladisnaKartica
 

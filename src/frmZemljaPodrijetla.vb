@@ -20,7 +20,7 @@ Public Class frmZemljaPodrijetla
         Call Ucitaj()
         ' When the setting is missing, the default "1" applies, so saving and deleting start
         ' disabled.
-        If GetSetting("OfficeVendor", "OM", "Aplikacija", "1") = "1" Then
+        If GetSetting("Bratenex", "OM", "Aplikacija", "1") = "1" Then
             Me.btnBrisi.Enabled = False
             Me.btnSpremi.Enabled = False
         Else
@@ -67,7 +67,7 @@ Public Class frmZemljaPodrijetla
 
             ' Copying runs only after the local save succeeded; a copy failure is reported but
             ' leaves the local change in place.
-            If GetSetting("OfficeVendor", "OM", "KopirajMaticnePodatke", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "KopirajMaticnePodatke", "0") = "1" Then
                 Call poruka_radim(True, "", "")
                 Call poruka_radim(False, ml_string(3297, "AŽURIRAM UDALJENU LOKACIJU !"), "")
                 Application.DoEvents()

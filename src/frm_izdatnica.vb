@@ -22,7 +22,7 @@ Public Class frm_izdatnica
         cboMT.ValueMember = "MT"
         ' The last default cost centre comes from the saved user setting, with "0" when none is
         ' stored.
-        cboMT.SelectedValue = GetSetting("Marko", "OM", "DefMT", "0")
+        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
     End Sub
 
 
@@ -537,7 +537,7 @@ Public Class frm_izdatnica
 
 
 
-            rst = IIf(GetSetting("Marko", "OM", "FiskalniDan", "1") = "1", True, False)
+            rst = IIf(GetSetting("Bratenex", "OM", "FiskalniDan", "1") = "1", True, False)
             ' With the FiskalniDan setting at "1" (also the default), the lock time is the fiscal
             ' day date plus the current time. Otherwise it is the document date plus the current
             ' time.

@@ -27,129 +27,129 @@ Partial Public Class frm_setup
 
         ' App holds two checkboxes as a number: 0 = neither, 1 = chkOM only, 2 = chkGO only, 3 =
         ' both. A missing key reads as "1". Any other value leaves both boxes as they were.
-        If GetSetting("RetailSuite", "OM", "App", "1") = "0" Then
+        If GetSetting("Bratenex", "OM", "App", "1") = "0" Then
             chkOM.Checked = False
             chkGO.Checked = False
-        ElseIf GetSetting("RetailSuite", "OM", "App", "1") = "1" Then
+        ElseIf GetSetting("Bratenex", "OM", "App", "1") = "1" Then
             chkOM.Checked = True
             chkGO.Checked = False
-        ElseIf GetSetting("RetailSuite", "OM", "App", "1") = "2" Then
+        ElseIf GetSetting("Bratenex", "OM", "App", "1") = "2" Then
             chkOM.Checked = False
             chkGO.Checked = True
-        ElseIf GetSetting("RetailSuite", "OM", "App", "1") = "3" Then
+        ElseIf GetSetting("Bratenex", "OM", "App", "1") = "3" Then
             chkOM.Checked = True
             chkGO.Checked = True
         End If
         ' An empty DefMT with a non-empty list falls back to nudID.Value. A missing key yields "0"
         ' and takes the Else branch, selecting MT "0".
-        If GetSetting("RetailSuite", "OM", "DefMT", "0") = "" And cboMT.Items.Count > 0 Then
+        If GetSetting("Bratenex", "OM", "DefMT", "0") = "" And cboMT.Items.Count > 0 Then
             cboMT.SelectedValue = nudID.Value
         Else
-            cboMT.SelectedValue = GetSetting("RetailSuite", "OM", "DefMT", "0")
+            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
         End If
         'AplikacijaStavi
-        If GetSetting("RetailSuite", "OM", "Aplikacija", "1") = "1" Then
+        If GetSetting("Bratenex", "OM", "Aplikacija", "1") = "1" Then
             rbBackOffice.Checked = True
-        ElseIf GetSetting("RetailSuite", "OM", "Aplikacija", "1") = "0" Then
+        ElseIf GetSetting("Bratenex", "OM", "Aplikacija", "1") = "0" Then
             rbCentrala.Checked = True
-        ElseIf GetSetting("RetailSuite", "OM", "Aplikacija", "1") = "2" Then
+        ElseIf GetSetting("Bratenex", "OM", "Aplikacija", "1") = "2" Then
             rbSamostalni.Checked = True
         End If
         '----------------------------------------------------------------------------------
         'DefUlazTrgovacko
-        If GetSetting("RetailSuite", "OM", "DefApp", "0") = "0" Then
+        If GetSetting("Bratenex", "OM", "DefApp", "0") = "0" Then
             rbDefTrg.Checked = True
-        ElseIf GetSetting("RetailSuite", "OM", "DefApp", "0") = "1" Then
+        ElseIf GetSetting("Bratenex", "OM", "DefApp", "0") = "1" Then
             rbDefUgo.Checked = True
         End If
         '-----------------------------------------------------------------------------------
         'Staviti Vagu
-        cboVaga_Vrsta.Text = GetSetting("RetailSuite", "OM", "VagaVrsta", "1")
-        cboVaga_Port.Text = GetSetting("RetailSuite", "OM", "VagaPort", "COM1")
-        cboVaga_Broj.Text = GetSetting("RetailSuite", "OM", "VagaBroj", "1")
+        cboVaga_Vrsta.Text = GetSetting("Bratenex", "OM", "VagaVrsta", "1")
+        cboVaga_Port.Text = GetSetting("Bratenex", "OM", "VagaPort", "COM1")
+        cboVaga_Broj.Text = GetSetting("Bratenex", "OM", "VagaBroj", "1")
         '-----------------------------------------------------------------------------------
         'rtmodel
-        If GetSetting("RetailSuite", "OM", "RTVerzija", "1") = "0" Then
+        If GetSetting("Bratenex", "OM", "RTVerzija", "1") = "0" Then
             rbFormulaStara.Checked = True
-        ElseIf GetSetting("RetailSuite", "OM", "RTVerzija", "1") = "1" Then
+        ElseIf GetSetting("Bratenex", "OM", "RTVerzija", "1") = "1" Then
             rbFormulaNova.Checked = True
-        ElseIf GetSetting("RetailSuite", "OM", "RTVerzija", "1") = "2" Then
+        ElseIf GetSetting("Bratenex", "OM", "RTVerzija", "1") = "2" Then
             rbFormulaF734Merge.Checked = True
         End If
 
-        If GetSetting("RetailSuite", "OM", "RTModel", "0") = "0" Then
+        If GetSetting("Bratenex", "OM", "RTModel", "0") = "0" Then
             rbDatalogic.Checked = True
-        ElseIf GetSetting("RetailSuite", "OM", "RTModel", "0") = "1" Then
+        ElseIf GetSetting("Bratenex", "OM", "RTModel", "0") = "1" Then
             rbZebexPDL20.Checked = True
-        ElseIf GetSetting("RetailSuite", "OM", "RTModel", "0") = "2" Then
+        ElseIf GetSetting("Bratenex", "OM", "RTModel", "0") = "2" Then
             rbArgoxPT90.Checked = True
-        ElseIf GetSetting("RetailSuite", "OM", "RTModel", "0") = "3" Then
+        ElseIf GetSetting("Bratenex", "OM", "RTModel", "0") = "3" Then
             rbCypherlab8200.Checked = True
         End If
-        txtProgramRT.Text = GetSetting("RetailSuite", "OM", "RTProgram", "C:\")
-        txtRTUlaz.Text = GetSetting("RetailSuite", "OM", "RTUlaz", "D:\")
-        txtRTIzlaz.Text = GetSetting("RetailSuite", "OM", "RTIzlaz", "D:\")
+        txtProgramRT.Text = GetSetting("Bratenex", "OM", "RTProgram", "C:\")
+        txtRTUlaz.Text = GetSetting("Bratenex", "OM", "RTUlaz", "D:\")
+        txtRTIzlaz.Text = GetSetting("Bratenex", "OM", "RTIzlaz", "D:\")
         '-----------------------------------------------------------------------------------
         'prijenosvage
-        chkPrijenosVage.Checked = GetSetting("RetailSuite", "OM", "PrijenosVage", "0")
+        chkPrijenosVage.Checked = GetSetting("Bratenex", "OM", "PrijenosVage", "0")
 
         'registry_kalkulacija_vidljiva
-        If GetSetting("RetailSuite", "OM", "KalkVidNaDok", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "KalkVidNaDok", "0") = "1" Then
             chkKalkVidljivaUDok.Checked = True
         Else
             chkKalkVidljivaUDok.Checked = False
         End If
 
         ''PlaticGrupaPlu
-        If GetSetting("RetailSuite", "OM", "AutoGenGastroPlu", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "AutoGenGastroPlu", "0") = "1" Then
             chkAutoGenGastroPlu.Checked = True
         Else
             chkAutoGenGastroPlu.Checked = False
         End If
         'registry_Vanjski Dok
-        If GetSetting("RetailSuite", "OM", "ObavezanIDartiklaVanjski", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "ObavezanIDartiklaVanjski", "0") = "1" Then
             chkIDArtiklaVanjski.Checked = True
         Else
             chkIDArtiklaVanjski.Checked = False
         End If
 
-        If GetSetting("RetailSuite", "OM", "ObavezanIDodjelaVanjski", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "ObavezanIDodjelaVanjski", "0") = "1" Then
             chkIDOdjelaVanjski.Checked = True
         Else
             chkIDOdjelaVanjski.Checked = False
         End If
 
-        If GetSetting("RetailSuite", "OM", "ObavezanIDPartneraVanjski", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "ObavezanIDPartneraVanjski", "0") = "1" Then
             chkIDPartneraVanjski.Checked = True
         Else
             chkIDPartneraVanjski.Checked = False
         End If
 
-        If GetSetting("RetailSuite", "OM", "ObavezanIDMTVanjski", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "ObavezanIDMTVanjski", "0") = "1" Then
             chkIDMTVanjski.Checked = True
         Else
             chkIDMTVanjski.Checked = False
         End If
 
-        If GetSetting("RetailSuite", "OM", "ObavezanIDPlacanjaVanjski", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "ObavezanIDPlacanjaVanjski", "0") = "1" Then
             chkIDPlacanjaVanjski.Checked = True
         Else
             chkIDPlacanjaVanjski.Checked = False
         End If
         'hotel
-        If GetSetting("RetailSuite", "OM", "Orderman", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "Orderman", "0") = "1" Then
             chkOrderman.Checked = True
         Else
             chkOrderman.Checked = False
         End If
         'htj
-        If GetSetting("RetailSuite", "OM", "HotelTuristSoft", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "HotelTuristSoft", "0") = "1" Then
             chkHotelTuristSoft.Checked = True
         Else
             chkHotelTuristSoft.Checked = False
         End If
         'Deviznakalk
-        If GetSetting("RetailSuite", "OM", "DeviznaKalkulacija", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "DeviznaKalkulacija", "0") = "1" Then
             chkDeviznaKalkulacija.Checked = True
         Else
             chkDeviznaKalkulacija.Checked = False
@@ -158,164 +158,164 @@ Partial Public Class frm_setup
         ' A missing key defaults to checked here. The same holds for AutoBrojDok,
         ' AutoKreiranjeZapisnika, PitajZaPotvrduCjenika and IspisiNazivFirmeNaA4; the other flags
         ' default to unchecked.
-        If GetSetting("RetailSuite", "OM", "FiskalniDan", "1") = "1" Then
+        If GetSetting("Bratenex", "OM", "FiskalniDan", "1") = "1" Then
             chkFiskalniDan.Checked = True
         Else
             chkFiskalniDan.Checked = False
         End If
 
-        If GetSetting("RetailSuite", "OM", "AutoBrojDok", "1") = "1" Then
+        If GetSetting("Bratenex", "OM", "AutoBrojDok", "1") = "1" Then
             chkAutoBrojDok.Checked = True
         Else
             chkAutoBrojDok.Checked = False
         End If
 
         'PrimkaKalkulacija
-        If GetSetting("RetailSuite", "OM", "PrimkaKalkulacija", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "PrimkaKalkulacija", "0") = "1" Then
             chkPrimkaKalkulacija.Checked = True
         Else
             chkPrimkaKalkulacija.Checked = False
         End If
 
         'ArtiklalUDobavljacimaDokumenti
-        If GetSetting("RetailSuite", "OM", "ArtikliDobavDok", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "ArtikliDobavDok", "0") = "1" Then
             chkArtikliDobavDokumenti.Checked = True
         Else
             chkArtikliDobavDokumenti.Checked = False
         End If
 
         'Logo-Dokumenti
-        If GetSetting("RetailSuite", "OM", "LogoNaDok", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "LogoNaDok", "0") = "1" Then
             chkLogoDok.Checked = True
         Else
             chkLogoDok.Checked = False
         End If
 
         'AutoZapisnik
-        If GetSetting("RetailSuite", "OM", "AutoKreiranjeZapisnika", "1") = "1" Then
+        If GetSetting("Bratenex", "OM", "AutoKreiranjeZapisnika", "1") = "1" Then
             chkAutoKreiranjeZapisnika.Checked = True
         Else
             chkAutoKreiranjeZapisnika.Checked = False
         End If
         'VPCOtpremnica
-        If GetSetting("RetailSuite", "OM", "DozvoljenUnosVPCOtpremnica", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "DozvoljenUnosVPCOtpremnica", "0") = "1" Then
             chkVPCUOtpremnici.Checked = True
         Else
             chkVPCUOtpremnici.Checked = False
         End If
 
         'AutoGenTRGMedjuskl
-        If GetSetting("RetailSuite", "OM", "AutoGeneriranjeMedjuskladisniceTRG", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "AutoGeneriranjeMedjuskladisniceTRG", "0") = "1" Then
             chkAutoGenTrgMedjuskl.Checked = True
         Else
             chkAutoGenTrgMedjuskl.Checked = False
         End If
 
         'PretvorbaPristigliPodaci
-        If GetSetting("RetailSuite", "OM", "PretvorbaPristigliPodaci", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "PretvorbaPristigliPodaci", "0") = "1" Then
             chkPretvorbaPristigliPodaci.Checked = True
         Else
             chkPretvorbaPristigliPodaci.Checked = False
         End If
 
         'ZakljucavanjePoslovanja
-        If GetSetting("RetailSuite", "OM", "ZakljucavanjePoslovanja", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "ZakljucavanjePoslovanja", "0") = "1" Then
             chkZakljucavanjePoslovanja.Checked = True
         Else
             chkZakljucavanjePoslovanja.Checked = False
         End If
 
         'ZalihaInvLista
-        If GetSetting("RetailSuite", "OM", "ZalihaInvLista", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "ZalihaInvLista", "0") = "1" Then
             chkZalihaInvLista.Checked = True
         Else
             chkZalihaInvLista.Checked = False
         End If
 
         'ZapisnikOMPCNC
-        If GetSetting("RetailSuite", "OM", "ZapisnikMPCNC", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "ZapisnikMPCNC", "0") = "1" Then
             chkZapisnikMPCNC.Checked = True
         Else
             chkZapisnikMPCNC.Checked = False
         End If
 
         'TrenutnaZalihaDok
-        If GetSetting("RetailSuite", "OM", "TrenutnaZalihaDok", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "TrenutnaZalihaDok", "0") = "1" Then
             chkTrenutnaZalihaDok.Checked = True
         Else
             chkTrenutnaZalihaDok.Checked = False
         End If
 
         'UvijekZapisnik
-        If GetSetting("RetailSuite", "OM", "UvijekZapisnik", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "UvijekZapisnik", "0") = "1" Then
             chkUvijekZapisnik.Checked = True
         Else
             chkUvijekZapisnik.Checked = False
         End If
         'lorraren
-        If GetSetting("RetailSuite", "OM", "Lorraren", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "Lorraren", "0") = "1" Then
             chkLorraren.Checked = True
         Else
             chkLorraren.Checked = False
         End If
 
         'NeStavljajUknjiguPopisa
-        If GetSetting("RetailSuite", "OM", "NeStavljajUKnjiguPopisa", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "NeStavljajUKnjiguPopisa", "0") = "1" Then
             chkNeStavljajUKnjiguPopisa.Checked = True
         Else
             chkNeStavljajUKnjiguPopisa.Checked = False
         End If
 
-        cboDrzava.SelectedValue = GetSetting("RetailSuite", "OM", "Drzava", "0")
+        cboDrzava.SelectedValue = GetSetting("Bratenex", "OM", "Drzava", "0")
         'registry_Kopiraj artikle u druge baze
-        If GetSetting("RetailSuite", "OM", "KopirajMaticnePodatke", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "KopirajMaticnePodatke", "0") = "1" Then
             chkKopirajMaticnePodatkeUDrugeBaze.Checked = True
         Else
             chkKopirajMaticnePodatkeUDrugeBaze.Checked = False
         End If
 
-        If GetSetting("RetailSuite", "OM", "Konsignacija", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "Konsignacija", "0") = "1" Then
             'registry_Konsignacija
             chkKonsignacija.Checked = True
         Else
             chkKonsignacija.Checked = False
         End If
         'registry-PretrazivanjePoSifri
-        If GetSetting("RetailSuite", "OM", "PretrazivanjePoSifri", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "PretrazivanjePoSifri", "0") = "1" Then
             chkPretrazivanjePoSifri.Checked = True
         Else
             chkPretrazivanjePoSifri.Checked = False
         End If
 
         'registry-PretrazivanjePoIdentGrupe
-        If GetSetting("RetailSuite", "OM", "PretrazivanjePoIdentGrupe", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "PretrazivanjePoIdentGrupe", "0") = "1" Then
             chkPretrazivanjePoIdentGrupe.Checked = True
         Else
             chkPretrazivanjePoIdentGrupe.Checked = False
         End If
 
         'registry_DKOM
-        If GetSetting("RetailSuite", "OM", "DirektnaKomunikacija", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "DirektnaKomunikacija", "0") = "1" Then
             chkDirektnaKomunikacija.Checked = True
         Else
             chkDirektnaKomunikacija.Checked = False
         End If
 
         'MSRPrefix
-        txtMSRPrefix.Text = GetSetting("RetailSuite", "OM", "MSRPrefix", "")
+        txtMSRPrefix.Text = GetSetting("Bratenex", "OM", "MSRPrefix", "")
 
         'MSRSufix
-        txtMSRSufix.Text = GetSetting("RetailSuite", "OM", "MSRSufix", "")
+        txtMSRSufix.Text = GetSetting("Bratenex", "OM", "MSRSufix", "")
 
         ' Up to three prefix/suffix pairs are kept; each defaults to empty.
-        txtMSRPrefix2.Text = GetSetting("RetailSuite", "OM", "MSRPrefix2", "")
-        txtMSRSufix2.Text = GetSetting("RetailSuite", "OM", "MSRSufix2", "")
+        txtMSRPrefix2.Text = GetSetting("Bratenex", "OM", "MSRPrefix2", "")
+        txtMSRSufix2.Text = GetSetting("Bratenex", "OM", "MSRSufix2", "")
 
-        txtMSRPrefix3.Text = GetSetting("RetailSuite", "OM", "MSRPrefix3", "")
-        txtMSRSufix3.Text = GetSetting("RetailSuite", "OM", "MSRSufix3", "")
+        txtMSRPrefix3.Text = GetSetting("Bratenex", "OM", "MSRPrefix3", "")
+        txtMSRSufix3.Text = GetSetting("Bratenex", "OM", "MSRSufix3", "")
 
         'registry_ Zbroji Količinu
-        If GetSetting("RetailSuite", "OM", "ZbrojiKolicinuNaDokumentima", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "ZbrojiKolicinuNaDokumentima", "0") = "1" Then
             chkZbrojiKolicinuNaDokumentima.Checked = True
         Else
             chkZbrojiKolicinuNaDokumentima.Checked = False
@@ -323,24 +323,24 @@ Partial Public Class frm_setup
 
         ' The stored value is used as a list index, so it must be within cboRFIDTip's items. The
         ' default "0" selects the first one.
-        cboRFIDTip.SelectedIndex = GetSetting("RetailSuite", "OM", "RFIDCitac", "0")
+        cboRFIDTip.SelectedIndex = GetSetting("Bratenex", "OM", "RFIDCitac", "0")
 
         'registry-PitajZaPotvrduCjenika
-        If GetSetting("RetailSuite", "OM", "PitajZaPotvrduCjenika", "1") = "1" Then
+        If GetSetting("Bratenex", "OM", "PitajZaPotvrduCjenika", "1") = "1" Then
             chkPitajZaPotvrduCjenika.Checked = True
         Else
             chkPitajZaPotvrduCjenika.Checked = False
         End If
 
         'registry-NazivFirmeNaA4
-        If GetSetting("RetailSuite", "OM", "IspisiNazivFirmeNaA4", "1") = "1" Then
+        If GetSetting("Bratenex", "OM", "IspisiNazivFirmeNaA4", "1") = "1" Then
             chkIspisiNazivFirmeNaA4.Checked = True
         Else
             chkIspisiNazivFirmeNaA4.Checked = False
         End If
 
         'registry-ispisNaMemorandum
-        If GetSetting("RetailSuite", "OM", "IspisNaMemorandum", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "IspisNaMemorandum", "0") = "1" Then
             chkIspisMemorandum.Checked = True
         Else
             chkIspisMemorandum.Checked = False
@@ -350,52 +350,52 @@ Partial Public Class frm_setup
         ' NumericUpDown.Value must lie between the control's Minimum and Maximum, otherwise
         ' ArgumentOutOfRangeException is raised. Defaults are 2 for the header and 0 for the
         ' footer.
-        nudVisinaMemoranduma.Value = GetSetting("RetailSuite", "OM", "VisinaMemoranduma", "2")
-        nudVisinaMemorandumaFooter.Value = GetSetting("RetailSuite", "OM", "VisinaMemorandumaFooter", "0")
+        nudVisinaMemoranduma.Value = GetSetting("Bratenex", "OM", "VisinaMemoranduma", "2")
+        nudVisinaMemorandumaFooter.Value = GetSetting("Bratenex", "OM", "VisinaMemorandumaFooter", "0")
 
         'registry-LogoDokPlusTekst
-        If GetSetting("RetailSuite", "OM", "LogoDokPlusTekst", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "1" Then
             chkLogoDokPlusTekst.Checked = True
         Else
             chkLogoDokPlusTekst.Checked = False
         End If
 
         'UnosBrutoCijeneUGOPrimka
-        If GetSetting("RetailSuite", "OM", "UnosBrutoCijeneUGOPrimka", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "UnosBrutoCijeneUGOPrimka", "0") = "1" Then
             chkUnosBrutoCijeneUGOPrimka.Checked = True
         Else
             chkUnosBrutoCijeneUGOPrimka.Checked = False
         End If
 
         'FinStanjeNaSklKartici
-        If GetSetting("RetailSuite", "OM", "FinStanjeNaSklKartici", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "FinStanjeNaSklKartici", "0") = "1" Then
             chkFinStanjeNaSklKartici.Checked = True
         Else
             chkFinStanjeNaSklKartici.Checked = False
         End If
 
-        If GetSetting("RetailSuite", "OM", "NedozvoljenOdlazakUminus", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "NedozvoljenOdlazakUminus", "0") = "1" Then
             ' Migration of the older single flag NedozvoljenOdlazakUminus: if it is "1" and
             ' neither split flag is "1" yet, both split flags are written as "1" to the registry.
             ' Opening this form can therefore change stored settings. This must run before the two
             ' reads below so their checkboxes show the migrated values. If either split flag is
             ' already "1", nothing is written.
-            If GetSetting("RetailSuite", "OM", "NedozvoljenOdlazakUminusUGO", "0") = "0" And GetSetting("RetailSuite", "OM", "NedozvoljenOdlazakUminusTRG", "0") = "0" Then
-                SaveSetting("RetailSuite", "OM", "NedozvoljenOdlazakUminusUGO", "1")
-                SaveSetting("RetailSuite", "OM", "NedozvoljenOdlazakUminusTRG", "1")
+            If GetSetting("Bratenex", "OM", "NedozvoljenOdlazakUminusUGO", "0") = "0" And GetSetting("Bratenex", "OM", "NedozvoljenOdlazakUminusTRG", "0") = "0" Then
+                SaveSetting("Bratenex", "OM", "NedozvoljenOdlazakUminusUGO", "1")
+                SaveSetting("Bratenex", "OM", "NedozvoljenOdlazakUminusTRG", "1")
             End If
 
         End If
 
         'NedozvoljenOdlazakUMinusUGO
-        If GetSetting("RetailSuite", "OM", "NedozvoljenOdlazakUminusUGO", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "NedozvoljenOdlazakUminusUGO", "0") = "1" Then
             chkNedozvoljenOdlazakUMinusUGO.Checked = True
         Else
             chkNedozvoljenOdlazakUMinusUGO.Checked = False
         End If
 
         'NedozvoljenOdlazakUMinusTRG
-        If GetSetting("RetailSuite", "OM", "NedozvoljenOdlazakUminusTRG", "0") = "1" Then
+        If GetSetting("Bratenex", "OM", "NedozvoljenOdlazakUminusTRG", "0") = "1" Then
             chkNedozvoljenOdlazakUMinusTRG.Checked = True
         Else
             chkNedozvoljenOdlazakUMinusTRG.Checked = False
@@ -406,7 +406,7 @@ Partial Public Class frm_setup
         ' registry is not changed here.
         If chkPretrazivanjePoIdentGrupe.Checked = True Then
             If cboIdentGrupe.Items.Count > 0 Then
-                cboIdentGrupe.SelectedValue = GetSetting("RetailSuite", "OM", "IdentGrupe", "0")
+                cboIdentGrupe.SelectedValue = GetSetting("Bratenex", "OM", "IdentGrupe", "0")
                 cboIdentGrupe.Visible = True
             Else
                 chkPretrazivanjePoIdentGrupe.Checked = False

@@ -24,7 +24,7 @@ Module modRT
         mjesec = Date.Now.Month
         godina = Date.Now.Year
         ' Here RTIzlaz is read as the full path of one export file, not a folder.
-        direktorij = GetSetting("Marin", "OM", "RTIzlaz", "D:\Marin\Formula")
+        direktorij = GetSetting("Bratenex", "OM", "RTIzlaz", "D:\Marin\Formula")
 
         Try
             If IO.File.Exists(direktorij) Then ' Da li postoji file
@@ -81,7 +81,7 @@ Module modRT
                 ' RTVerzija "1" means fixed-width lines and "0" means semicolon-separated lines.
                 ' Any other value reads nothing, yet the file is still renamed and True is
                 ' returned.
-                If GetSetting("Marin", "OM", "RTVerzija", "1") = "1" Then
+                If GetSetting("Bratenex", "OM", "RTVerzija", "1") = "1" Then
                     Do
                         strLine = readerS.ReadLine
 
@@ -122,7 +122,7 @@ Module modRT
                     Loop Until strLine Is Nothing
                     readerS.Close()
                     '---------------------------------------------------------------------------------------------
-                ElseIf GetSetting("Marin", "OM", "RTVerzija", "1") = "0" Then
+                ElseIf GetSetting("Bratenex", "OM", "RTVerzija", "1") = "0" Then
                     Do
                         strLine = readerS.ReadLine
 
@@ -263,7 +263,7 @@ Module modRT
         mjesec = Date.Now.Month
         godina = Date.Now.Year
         ' Here RTIzlaz names a folder, and every *.txt file in it is read.
-        direktorij = GetSetting("Marin", "OM", "RTIzlaz", "D:\Marin\Formula")
+        direktorij = GetSetting("Bratenex", "OM", "RTIzlaz", "D:\Marin\Formula")
 
         Try
             Dim retD As IO.DirectoryInfo
@@ -458,7 +458,7 @@ Module modRT
 
         mjesec = Date.Now.Month
         godina = Date.Now.Year
-        direktorij = GetSetting("Marin", "OM", "RTIzlaz", "D:\Marin\Formula")
+        direktorij = GetSetting("Bratenex", "OM", "RTIzlaz", "D:\Marin\Formula")
 
         Try
             If IO.File.Exists(direktorij) Then ' Da li postoji file 
@@ -669,7 +669,7 @@ Module modRT
 
         mjesec = Date.Now.Month
         godina = Date.Now.Year
-        direktorij = GetSetting("Marin", "OM", "RTIzlaz", "D:\Marin\Formula")
+        direktorij = GetSetting("Bratenex", "OM", "RTIzlaz", "D:\Marin\Formula")
 
         Try
             If IO.File.Exists(direktorij) Then ' Da li postoji file 

@@ -38,7 +38,7 @@ Partial Module modSmartOffice
             BrojOtpisa = DtOtpis.Rows(0)("BrojOtpisa")
             DatumUnosa = ZBO_Datum(mMT)
             TrgFiskal = False
-            If GetSetting("Ivica", "OM", "FiskalniDan", "1") = "1" Then
+            If GetSetting("Bratenex", "OM", "FiskalniDan", "1") = "1" Then
                 TrgFiskal = True
             Else
                 TrgFiskal = False

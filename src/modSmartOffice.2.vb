@@ -27,7 +27,7 @@ Partial Module modSmartOffice
         ' False at the first failure after showing a message, and True when every branch was
         ' updated. While the setting KopirajMaticnePodatke has its default "0", copying is
         ' switched off and the call still reports success.
-        If GetSetting("AppAuthor", "OM", "KopirajMaticnePodatke", "0") = "0" Then Return True
+        If GetSetting("Bratenex", "OM", "KopirajMaticnePodatke", "0") = "0" Then Return True
 
         Dim dt As DataTable = Nothing
         Dim cmdstring As String = ""

@@ -14,14 +14,14 @@ Partial Module modSmartOffice
         Dim _Naziv As String
         Dim _WColorDesc As String
         Dim VagaVrsta As Integer
-        VagaVrsta = GetSetting("OfficeUser", "OM", "VagaVrsta", "0")
+        VagaVrsta = GetSetting("Bratenex", "OM", "VagaVrsta", "0")
 
         If VagaVrsta = 0 Then DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(6258, "Nije definirana niti jedna vaga !"), MLString.ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub
 
         ' #TempVage exists only in the session that created it, so the query that reads it must
         ' run in that same session. The cutoff is today at 23:59:59, so calculations dated later
         ' today are still included.
-        SQL_CMD = "CREATE TABLE #TempVage ( IDArtikla bigint,  Sifra nvarchar(80), EAN nvarchar(80), naziv nvarchar(50), odjel int, NC decimal (18,3) , MPC decimal (18,3), Vrsta int ) INSERT INTO #TempVage EXEC dbo.ZadnjeKalkulacijeTRGNew " & CLng(Val(GetSetting("OfficeUser", "OM", "DefMT", "0"))) & ", '" & Format(Date.Now, "yyyy-MM-dd 23:59:59") & "'"
+        SQL_CMD = "CREATE TABLE #TempVage ( IDArtikla bigint,  Sifra nvarchar(80), EAN nvarchar(80), naziv nvarchar(50), odjel int, NC decimal (18,3) , MPC decimal (18,3), Vrsta int ) INSERT INTO #TempVage EXEC dbo.ZadnjeKalkulacijeTRGNew " & CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0"))) & ", '" & Format(Date.Now, "yyyy-MM-dd 23:59:59") & "'"
         SQL_CMD2.CommandText = SQL_CMD
         SQL_CMD2.ExecuteNonQuery()
 
@@ -193,7 +193,7 @@ Partial Module modSmartOffice
                 ' without writing a file or showing a message.
                 If vg.Rows.Count = 0 Then Exit Select
 
-                Dim vgp As DataTable = SelectResult("Select * from VagaPostavke where MT=" & CLng(Val(GetSetting("OfficeUser", "OM", "DefMT", "0"))) & " and Aktivno = 1", Nothing, True)
+                Dim vgp As DataTable = SelectResult("Select * from VagaPostavke where MT=" & CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0"))) & " and Aktivno = 1", Nothing, True)
                 If vgp.Rows.Count = 0 Then Exit Select
 
                 poruka_radim(False, "", "")

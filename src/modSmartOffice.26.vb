@@ -231,7 +231,7 @@ kf:
                     ' GetSetting reads the per-user VB registry settings and defaults to "0". Only
                     ' "1" flags every Orderman row for re-initialisation, because a product it may
                     ' still show has been removed.
-                    If GetSetting("AppUser", "OM", "Orderman", "0") = "1" Then
+                    If GetSetting("Bratenex", "OM", "Orderman", "0") = "1" Then
                         query = "UPDATE Orderman SET PotrebanInit=1"
                         cmd.CommandText = query : cmd.ExecuteNonQuery()
                     End If

@@ -216,7 +216,7 @@ Module modUpdateBazeAccess
             ' "0" when that value is missing. Val reads leading digits and yields 0 for
             ' non-numeric text, and CInt rounds. For example, "1" gives 1, "abc" gives 0, and
             ' "2.6" gives 3.
-            cn.Execute("Update Config SET NedozvoljenOdlazakUMinusUGO = " & CInt(Val(GetSetting("Marko", "OM", "NedozvoljenOdlazakUminus", "0"))))
+            cn.Execute("Update Config SET NedozvoljenOdlazakUMinusUGO = " & CInt(Val(GetSetting("Bratenex", "OM", "NedozvoljenOdlazakUminus", "0"))))
             cn.Close()
             Exit Sub
         Catch ex As Exception
@@ -234,7 +234,7 @@ Module modUpdateBazeAccess
             cn.Execute("ALTER TABLE [Config] ADD COLUMN NedozvoljenOdlazakUMinusTRG int NOT NULL")
             ' Same seed as the UGO column, so both flags start with the value of the one registry
             ' setting.
-            cn.Execute("Update Config SET NedozvoljenOdlazakUMinusTRG = " & CInt(Val(GetSetting("Marko", "OM", "NedozvoljenOdlazakUminus", "0"))))
+            cn.Execute("Update Config SET NedozvoljenOdlazakUMinusTRG = " & CInt(Val(GetSetting("Bratenex", "OM", "NedozvoljenOdlazakUminus", "0"))))
             cn.Close()
             Exit Sub
         Catch ex As Exception

@@ -60,7 +60,7 @@ Partial Public Class frmKalkulacijaTrg
                 If btnZakljuci.Enabled Then Me.SpremiGlavuTroskovi()
             End If
         Else
-            If GetSetting("Marko", "OM", "PrimkaKalkulacija", "0") = "1" Then
+            If GetSetting("Bratenex", "OM", "PrimkaKalkulacija", "0") = "1" Then
                 If btnZakljuci.Enabled = True Then Me.SpremiGlavuTroskovi2()
             Else
                 If btnZakljuci.Enabled = True Then Me.SpremiGlavuTroskovi()
@@ -138,7 +138,7 @@ Partial Public Class frmKalkulacijaTrg
 
                 End If
             Else
-                If GetSetting("Marko", "OM", ml_string(4306, "PrimkaKalkulacija"), "0") = "1" Then
+                If GetSetting("Bratenex", "OM", ml_string(4306, "PrimkaKalkulacija"), "0") = "1" Then
                     Me.PrikaziStavke2()
                 Else
                     Me.PrikaziStavke()
@@ -199,7 +199,7 @@ Partial Public Class frmKalkulacijaTrg
                     Me.PrikaziStavke()
                 End If
             Else
-                If GetSetting("Marko", "OM", "PrimkaKalkulacija", "0") = "1" Then
+                If GetSetting("Bratenex", "OM", "PrimkaKalkulacija", "0") = "1" Then
                     Me.PrikaziStavke2()
                 Else
                     Me.PrikaziStavke()
