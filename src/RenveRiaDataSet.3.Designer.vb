@@ -6,7 +6,7 @@ Partial Public Class RenveRiaDataSet
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-    Friend Sub InitVars(ByVal initTable As Boolean)
+    Friend Overloads Sub InitVars(ByVal initTable As Boolean)
         Me.tableKalkulacijeGrid = CType(MyBase.Tables("KalkulacijeGrid"),KalkulacijeGridDataTable)
         If (initTable = true) Then
             If (Not (Me.tableKalkulacijeGrid) Is Nothing) Then

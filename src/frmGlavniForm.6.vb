@@ -171,8 +171,8 @@ Partial Public Class frmGlavniForm
     End Sub
 
     Private Sub bb_identifikatori_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bb_identifikatori.ItemClick
-        frmIdentGastroArtikala.MdiParent = Me
-        frmIdentGastroArtikala.Show()
+        frmArtikliIdentifikatori.MdiParent = Me
+        frmArtikliIdentifikatori.Show()
     End Sub
 
     Private Sub bb_menu_design_priprema_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bb_menu_design_priprema.ItemClick

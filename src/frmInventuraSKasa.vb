@@ -36,7 +36,7 @@ Partial Public Class frmInventuraSKasa
                 btnDodajNaknadno.Visible = False
             Case RTDokument.InventuraUskladjenje
                 Me.Text = MLString.ml_string(4064, "INVENTURA USKLAĐENJE - Artikli učitani sa RT-a")
-                lblMT.Text = frmInventuraUskladjenje.cboMT.Text
+                lblMT.Text = frmInventuraUskladjenjeUGO.cboMT.Text
                 cboKasa.Visible = False
                 cboLista.Visible = False
                 lblBrivovik.Visible = False

@@ -166,6 +166,129 @@ Partial Public Class frmKalkulacijaTrg
         End If
     End Sub
 
+    Private Sub frmKalkulacijaTrg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Only the cost centres linked to the user in MTOper; user 99999999 sees them all.
+        cboMT.DataSource = SelectResult("Select mt.MT,NazivMT from MT inner join MTOper on mt.mt = mtoper.MT where MTOper.IDOper = " & gUserID & " or " & gUserID & " = 99999999 group by mt.mt, nazivmt order by NazivMT", Nothing, True)
+        cboMT.DisplayMember = "NazivMT"
+        cboMT.ValueMember = "MT"
+
+        cboDobavljac.DataSource = SelectResult("Select ID,NazivTvrtke from Adresar WHERE Dobavljac=1 order by NazivTvrtke", Nothing, True)
+        cboDobavljac.DisplayMember = "NazivTvrtke"
+        cboDobavljac.ValueMember = "ID"
+
+        ' The countries whose prices and rates PostaviValutu shows.
+        cboDrzava.DataSource = SelectResult("Select ID,Drzava from Drzave order by ID", Nothing, True)
+        cboDrzava.DisplayMember = "Drzava"
+        cboDrzava.ValueMember = "ID"
+
+        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+
+        If ZBO_Z(cboMT.SelectedValue) = vbNullString Then
+            Poruka(MLString.ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
+            Exit Sub
+        End If
+
+        ' The year comes from the fiscal day, the dates from the clock. Setting the year raises
+        ' nudGodina_ValueChanged, which proposes the next document number.
+        nudGodina.Value = ZBO_Datum(cboMT.SelectedValue).Year
+        dtpDatum.Value = Date.Now
+        dtpVrijediOd.Value = Date.Now
+        ' The closing date starts at 1 January 1900, as on the receipt.
+        dtpDatumZaklj.Value = Format(Convert.ToDateTime("1900-01-01 00:00:00.000"), "dd.MM.yyyy")
+    End Sub
+
+    ''' <summary>
+    ''' Escape with an EAN typed clears the current line and stays on the form; only an empty EAN
+    ''' closes it.
+    ''' </summary>
+    Private Sub frmKalkulacijaTrg_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            If txtEAN.Text <> "" Then
+                NovaStavka()
+                txtEAN.Select()
+            Else
+                Me.Close()
+            End If
+        End If
+    End Sub
+
+    Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOdustani.Click
+        Me.Close()
+    End Sub
+
+    Private Sub nudBroj_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudBroj.GotFocus
+        ' Selects the whole number so that typing replaces it.
+        nudBroj.Select(0, Len(nudBroj.Text))
+        NovaStavka()
+    End Sub
+
+    Private Sub nudBroj_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudBroj.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
+    End Sub
+
+    Private Sub nudBroj_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudBroj.LostFocus
+        ' The header is loaded before its lines.
+        PrikaziKalk()
+        PrikaziStavke()
+    End Sub
+
+    Private Sub nudBroj_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudBroj.ValueChanged
+        ' Skips reloading while a save changes the number (nudSpremanje).
+        If nudSpremanje = True Then Exit Sub
+        PrikaziKalk()
+        PrikaziStavke()
+    End Sub
+
+    Private Sub nudMPC_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudMPC.GotFocus
+        nudMPC.Select(0, Len(nudMPC.Text))
+    End Sub
+
+    Private Sub nudMPC_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudMPC.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
+    End Sub
+
+    Private Sub txtEAN_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEAN.GotFocus
+        txtEAN.Select(0, Len(txtEAN.Text))
+    End Sub
+
+    ''' <summary>
+    ''' Enter with a barcode loads that article; Enter on an empty box opens the article lookup.
+    ''' </summary>
+    Private Sub txtEAN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEAN.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        lblNazivArtikla.Text = ""
+        If txtEAN.Text <> "" Then
+            Try
+                Dim cmdEAN As New SqlClient.SqlCommand("Select IDArtikla from EAN where EAN=@EAN", myConnection)
+                cmdEAN.Parameters.AddWithValue("@EAN", txtEAN.Text)
+                Dim oIDArtikla As Object = cmdEAN.ExecuteScalar()
+                If oIDArtikla Is Nothing Then
+                    Poruka(MLString.ml_string(3333, "NEPOSTOJEĆI ARTIKL !!!"))
+                    Exit Sub
+                End If
+                nudIDArtikla.Value = oIDArtikla
+                PostaviArtikl(nudIDArtikla.Value)
+            Catch greska As Exception
+                Poruka(MLString.ml_string(3334, "GREŠKA - ") & greska.Message)
+            End Try
+        Else
+            ' Trade articles, limited to the chosen supplier when ArtikliDobavDok is "1".
+            frmFindPLU.nud0.Value = 9
+            frmFindPLU.nud1.Value = 96
+            frmFindPLU.nud2.Value = 999
+            frmFindPLU.nud3.Value = 999
+            frmFindPLU.nud4.Value = 999
+            frmFindPLU.nud5.Value = 999
+            If GetSetting("Bratenex", "OM", "ArtikliDobavDok", "0") = "1" Then
+                nudIDArtikla.Value = frmFindPLU.FindPLU(9, 96, 999, cboDobavljac.SelectedValue, 999, 999, 999, 0, False, 999, Nothing)
+            Else
+                nudIDArtikla.Value = frmFindPLU.FindPLU(9, 96, 999, 0, 999, 999, 999, 0, False, 999, Nothing)
+            End If
+            If nudIDArtikla.Value = 0 Then Exit Sub
+            PostaviArtikl(nudIDArtikla.Value)
+        End If
+    End Sub
+
     Public Sub New()
         InitializeComponent()
         Me.BackColor = postavi_boje(Me)

@@ -374,6 +374,46 @@ Partial Public Class frmPovratUGO
         INFOdokumenta("PovratG", nudIDPov.Value)
     End Sub
 
+    Private Sub frmPovratUGO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            ' The first Escape clears a typed EAN; only Escape on an empty field closes the form.
+            If txtEAN.Text <> "" Then
+                txtEAN.Clear()
+                txtEAN.Select()
+            Else
+                Me.Close()
+            End If
+        End If
+    End Sub
+
+    Private Sub frmPovratUGO_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' User ID 99999999 sees every location; the group by removes duplicates from MTOper.
+        cboMT.DataSource = SelectResult("Select mt.MT,NazivMT from MT inner join MTOper on mt.mt = mtoper.MT where MTOper.IDOper = " & gUserID & " or " & gUserID & " = 99999999 group by mt.mt, nazivmt order by NazivMT", Nothing, True)
+        cboMT.DisplayMember = "NazivMT"
+        cboMT.ValueMember = "MT"
+
+        cboDobavljac.DataSource = SelectResult("Select ID,NazivTvrtke from Adresar WHERE Dobavljac=1 order by NazivTvrtke", Nothing, True)
+        cboDobavljac.DisplayMember = "NazivTvrtke"
+        cboDobavljac.ValueMember = "ID"
+
+        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+
+        ' On a closed fiscal day the year and date keep their designer values, as btnBrisi and
+        ' btnZakljuci refuse to work then.
+        If GetSetting("Bratenex", "OM", "Lorraren", "0") = "0" Then
+            If ZBO_Z(cboMT.SelectedValue) = "" Then
+                Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
+                Exit Sub
+            End If
+        End If
+
+        ' The year comes from the fiscal day, the date from the clock; setting the year proposes
+        ' the next return number.
+        nudGodina.Value = ZBO_Datum(cboMT.SelectedValue).Year
+        dtpDatum.Value = Date.Now
+        PrikaziBrojDok()
+    End Sub
+
     Private Sub frmPovratUGO_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Until Shown fires, nudGodina_ValueChanged skips its year prompts, so values set while
         ' the form is built raise no dialogs.

@@ -606,6 +606,113 @@ Partial Public Class frmPrimkaKalkulacijaDev
         End If
     End Sub
 
+    ''' <summary>
+    ''' The discount percent gives the discount per unit in both currencies, and the purchase
+    ''' price follows as in nudCarinaP_LostFocus: invoice price minus discount plus duty, excise
+    ''' and other cost. With 75, 20 % and no costs the discount is 15 and the price 60.
+    ''' </summary>
+    Private Sub nudRabatP_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudRabatP.LostFocus
+        Try
+            nudRbtValuta.Value = nudFakturnaValuta.Value * nudRabatP.Value / 100
+            nudRbt.Value = nudFakturna.Value * nudRabatP.Value / 100
+            nudNC.Value = nudFakturna.Value - nudRbt.Value + nudCarina.Value + nudTrosarina.Value + nudTrosak.Value
+            nudUKNC.Value = nudNC.Value * nudKolicina.Value
+            nudNCValuta.Value = nudNC.Value / nudTecaj.Value
+            Prikaz(0)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A discount typed in the currency sets the percent from the invoice price in the currency,
+    ''' e.g. 2 of 10 is 20 %, and the rest follows as for the percent.
+    ''' </summary>
+    Private Sub nudRbtValuta_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudRbtValuta.LostFocus
+        Try
+            If nudFakturnaValuta.Value <> 0 Then nudRabatP.Value = nudRbtValuta.Value / nudFakturnaValuta.Value * 100
+            nudRbt.Value = nudRbtValuta.Value * nudTecaj.Value
+            nudNC.Value = nudFakturna.Value - nudRbt.Value + nudCarina.Value + nudTrosarina.Value + nudTrosak.Value
+            nudUKNC.Value = nudNC.Value * nudKolicina.Value
+            nudNCValuta.Value = nudNC.Value / nudTecaj.Value
+            Prikaz(0)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub nudUKTrosak_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudUKTrosak.GotFocus
+        nudUKTrosak.Select(0, Len(nudUKTrosak.Text))
+    End Sub
+
+    Private Sub nudUKTrosak_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudUKTrosak.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            SendKeys.Send(ChrW(Keys.Tab))
+        End If
+    End Sub
+
+    Private Sub nudVPC_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudVPC.GotFocus
+        nudVPC.Select(0, Len(nudVPC.Text))
+    End Sub
+
+    Private Sub nudVPC_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudVPC.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            SendKeys.Send(ChrW(Keys.Tab))
+        End If
+    End Sub
+
+    Private Sub nudGodina_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudGodina.LostFocus
+        PrikaziBrojDok()
+    End Sub
+
+    Private Sub nudGodina_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudGodina.ValueChanged
+        ' The number of the new document follows the year, also while the form loads.
+        PrikaziBrojDok()
+    End Sub
+
+    Private Sub nudBroj_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudBroj.ValueChanged
+        ' While a save proposes the number (nudSpremanje), the receipt is not reloaded.
+        If nudSpremanje Then Exit Sub
+        PrikaziPrimku()
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the open receipt/calculation shown, with its lines, costs and country rates, in one
+    ''' transaction, as frmKalkulacijaTrg does for a combined receipt and calculation.
+    ''' </summary>
+    Private Sub btnBrisi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrisi.Click
+        If SmijeDOK_NaBazi(cboMT.SelectedValue, "KALK_TRG") = False Then
+            Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
+            Application.DoEvents()
+            Exit Sub
+        End If
+        If DozvolaOK(55, gUserID, True) = False Then Exit Sub
+        If nudIDKalk.Value = 0 Or dgvPrimkaKalk.RowCount = 0 Then
+            DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4270, "NE MOŽETE OBRISATI KALKULACIJU, KALKULACIJA NEMA STAVAKA."), ml_string(3999, "KALKULACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            Exit Sub
+        End If
+        If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(4038, "BRISANJE DOKUMENTA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = System.Windows.Forms.DialogResult.No Then
+            Exit Sub
+        End If
+
+        Dim comm As New SqlClient.SqlCommand("", myConnection)
+        comm.Parameters.AddWithValue("@ID", CLng(nudIDKalk.Value))
+        comm.Transaction = myConnection.BeginTransaction
+        Try
+            For Each upit As String In {"Delete from PrimkeS where IDGlave=@ID", "Delete from PrimkeT where ID=@ID", "Delete from PrimkeG where ID=@ID",
+                                        "Delete from KalkulacijeS where ID=@ID", "Delete from KalkulacijeT where ID=@ID", "Delete from KalkulacijeG_Tecaj where ID=@ID", "Delete from KalkulacijeG where ID=@ID"}
+                comm.CommandText = upit
+                comm.ExecuteNonQuery()
+            Next
+            comm.Transaction.Commit()
+        Catch ex As Exception
+            comm.Transaction.Rollback()
+            DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4273, "GREŠKA PRI BRISANJU KALKULACIJE !"), ml_string(4274, "BRISANJE KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
+        PrikaziPrimku()
+        Poruka(ml_string(4271, "PRIMKA/KALKULACIJA USPJEŠNO OBRISANA !"))
+        cboMT.Focus()
+    End Sub
+
 #End Region
 
 End Class

@@ -153,6 +153,190 @@ Partial Public Class frmPrimkaUGO
         nudRabat.Select(0, Len(nudRabat.Text))
     End Sub
 
+    Private Sub cboMT_GotFocus(sender As Object, e As System.EventArgs) Handles cboMT.GotFocus
+        cboMT.Select(0, Len(cboMT.Text))
+    End Sub
+
+    Private Sub nudGodina_GotFocus(sender As Object, e As System.EventArgs) Handles nudGodina.GotFocus
+        nudGodina.Select(0, Len(nudGodina.Text))
+    End Sub
+
+    Private Sub nudBroj_GotFocus(sender As Object, e As System.EventArgs) Handles nudBroj.GotFocus
+        nudBroj.Select(0, Len(nudBroj.Text))
+    End Sub
+
+#End Region
+
+#Region "Enter i izlaz iz polja"
+
+    ''' <summary>
+    ''' Enter moves on to the next field, as Tab does; leaving a quantity, price or share field
+    ''' recalculates the line.
+    ''' </summary>
+    Private Sub cboMT_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles cboMT.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
+    End Sub
+
+    Private Sub cboMT_LostFocus(sender As Object, e As System.EventArgs) Handles cboMT.LostFocus
+        ' This only warns; the location stays selected.
+        If SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") = False Then
+            Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
+            System.Windows.Forms.Application.DoEvents()
+        End If
+    End Sub
+
+    Private Sub dtpDatum_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles dtpDatum.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
+    End Sub
+
+    Private Sub nudGodina_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles nudGodina.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
+    End Sub
+
+    Private Sub nudGodina_LostFocus(sender As Object, e As System.EventArgs) Handles nudGodina.LostFocus
+        PrikaziBrojDok()
+    End Sub
+
+    Private Sub nudGodina_ValueChanged(sender As Object, e As System.EventArgs) Handles nudGodina.ValueChanged
+        ' The next number is proposed even while the form loads; the year prompts wait for Shown.
+        PrikaziBrojDok()
+        If Not mFormLoaded Then Exit Sub
+        If nudGodina.Value <> Date.Now.Year Then
+            If XtraMessageBox.Show(ml_string(3328, "Odabrana godina različita je od trenutne !!! ") & vbLf & ml_string(3329, "Želite li nastaviti ?"), ml_string(3330, "OPREZ"), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.No Then
+                nudGodina.Select()
+                Exit Sub
+            End If
+        End If
+        If Year(dtpDatum.Value) <> nudGodina.Value Then
+            XtraMessageBox.Show(ml_string(3331, "UPISANI DATUM NE ODGOVARA UPISANOJ GODINI!"), ml_string(3332, "NAPOMENA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
+    End Sub
+
+    Private Sub nudBroj_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles nudBroj.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
+    End Sub
+
+    Private Sub nudBroj_LostFocus(sender As Object, e As System.EventArgs) Handles nudBroj.LostFocus
+        PrikaziPrimku()
+        PrikaziStavke()
+    End Sub
+
+    Private Sub nudBroj_ValueChanged(sender As Object, e As System.EventArgs) Handles nudBroj.ValueChanged
+        ' A save that changes the number sets nudSpremanje, so the receipt is not reloaded then.
+        If nudSpremanje Then Exit Sub
+        PrikaziPrimku()
+        PrikaziStavke()
+    End Sub
+
+    Private Sub txtDokument_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtDokument.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
+    End Sub
+
+    ''' <summary>
+    ''' Enter with a barcode loads that article; Enter on an empty box opens the article lookup,
+    ''' limited to the receipt's supplier when ArtikliDobavDok is "1".
+    ''' </summary>
+    Private Sub txtEAN_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtEAN.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        lblNazivArtikla.Text = ""
+        If txtEAN.Text <> "" Then
+            Try
+                Dim cmdEAN As New SqlCommand("Select IDArtikla from EAN where EAN=@EAN", myConnection)
+                cmdEAN.Parameters.AddWithValue("@EAN", txtEAN.Text)
+                Dim oIDArtikla As Object = cmdEAN.ExecuteScalar()
+                If oIDArtikla Is Nothing Then
+                    Poruka(ml_string(3333, "NEPOSTOJEĆI ARTIKL !!!"))
+                    Exit Sub
+                End If
+                nudIDArtikla.Value = oIDArtikla
+                PostaviArtikl()
+            Catch ex As Exception
+                Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
+            End Try
+        Else
+            frmFindPLU.nud0.Value = 2
+            frmFindPLU.nud1.Value = 5
+            frmFindPLU.nud2.Value = 999
+            frmFindPLU.nud3.Value = 999
+            frmFindPLU.nud4.Value = 999
+            frmFindPLU.nud5.Value = 999
+            If GetSetting("Bratenex", "OM", "ArtikliDobavDok", "0") = "1" Then
+                nudIDArtikla.Value = frmFindPLU.FindPLU(2, 5, 999, Val(txt_dobavljac.Text), 999, 999, 999, 0L, False, 999, Nothing)
+            Else
+                nudIDArtikla.Value = frmFindPLU.FindPLU(2, 5, 999, 0, 999, 999, 999, 0L, False, 999, Nothing)
+            End If
+            If nudIDArtikla.Value = 0 Then Exit Sub
+            PostaviArtikl()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows the article in nudIDArtikla: name, VAT rate, its main barcode (else the first one)
+    ''' and, when TrenutnaZalihaDok is "1", its stock at the end of the receipt date.
+    ''' </summary>
+    Private Sub PostaviArtikl()
+        Try
+            Dim dt As DataTable = SelectResult("Select * From Artikli where ID=" & nudIDArtikla.Value, Nothing, True)
+            lblNazivArtikla.Text = dt.Rows(0).Item("Naziv")
+            nudPDVID.Value = dt.Rows(0).Item("Porez")
+            dt = SelectResult("Select * from PoreziPDV where ID=" & nudPDVID.Value, Nothing, True)
+            If dt.Rows.Count = 0 Then
+                XtraMessageBox.Show(ml_string(4147, "PDV nije definiran !!!"), ml_string(4148, "Pretraga poreza"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                txtEAN.Select(0, Len(txtEAN.Text))
+                txtEAN.Focus()
+            Else
+                nudPDVP.Value = dt.Rows(0).Item("Stopa")
+            End If
+
+            Dim dtEAN As DataTable = SelectResult("Select * from EAN where IDArtikla=" & nudIDArtikla.Value & " order by GlavniEAN desc", Nothing, True)
+            If dtEAN.Rows.Count > 0 Then txtEAN.Text = dtEAN.Rows(0).Item("EAN")
+        Catch ex As Exception
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
+            Exit Sub
+        End Try
+
+        If GetSetting("Bratenex", "OM", "TrenutnaZalihaDok", "0") = "1" Then
+            lblZaliha.Text = ZalihaArtikla(cboMT.SelectedValue, CDate(Format(dtpDatum.Value, "yyyy-MM-dd 23:59:59")), nudIDArtikla.Value)
+        End If
+        SendKeys.Send(vbTab)
+    End Sub
+
+    Private Sub nudKolicina_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles nudKolicina.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
+    End Sub
+
+    Private Sub nudKolicina_LostFocus(sender As Object, e As System.EventArgs) Handles nudKolicina.LostFocus
+        Izracunaj()
+    End Sub
+
+    Private Sub nudCijena_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles nudCijena.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
+    End Sub
+
+    Private Sub nudCijena_LostFocus(sender As Object, e As System.EventArgs) Handles nudCijena.LostFocus
+        ' The gross price follows the net one, e.g. 75.00 at 25% gives 93.75; a zero price leaves
+        ' the previous gross price.
+        Izracunaj()
+        If nudCijena.Value > 0 Then nudCijenaSPDV.Value = nudCijena.Value * (1 + (nudPDVP.Value / 100))
+    End Sub
+
+    Private Sub nudUdioJMJ_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles nudUdioJMJ.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
+    End Sub
+
+    Private Sub nudUdioJMJ_LostFocus(sender As Object, e As System.EventArgs) Handles nudUdioJMJ.LostFocus
+        Izracunaj()
+    End Sub
+
+    Private Sub nudRabat_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles nudRabat.KeyDown
+        ' Enter on the discount jumps to the save button.
+        If e.KeyCode = Keys.Enter Then btnSpremi.Focus()
+    End Sub
+
+    Private Sub nudRabat_LostFocus(sender As Object, e As System.EventArgs) Handles nudRabat.LostFocus
+        Izracunaj()
+    End Sub
+
 #End Region
 
 End Class

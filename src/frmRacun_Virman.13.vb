@@ -185,6 +185,69 @@ Partial Public Class frmRacun_Virman
 
     End Sub
 
+    Private Sub dgvRacuni_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvRacuni.KeyDown
+        ' Delete removes the line shown in the fields (nudRB) from the document, as btnBriši does
+        ' for the whole document: the invoice lines and, when the note was made with the invoice,
+        ' the delivery-note lines too. Lines above it move down by one.
+        If e.KeyCode <> Keys.Delete Then Exit Sub
+        If SmijeDOK_NaBazi(cboMT.SelectedValue, "IZLAZ") = False Then Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!")) : System.Windows.Forms.Application.DoEvents() : Exit Sub
+        If btnZakljuci.Enabled = False Or dgvRacuni.RowCount = 0 Or nudID.Value = 0 Then Exit Sub
+        If dgvRacuni.SelectedRows.Count = 0 Then Exit Sub
+        If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(3361, "BRISANJE STAVKE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
+
+        Dim sqlCom As New SqlClient.SqlCommand("", myConnection)
+        Dim tr As SqlClient.SqlTransaction = myConnection.BeginTransaction
+        sqlCom.Transaction = tr
+        Try
+            Dim Tablice As New List(Of String())
+            If chkOtpremnica.Checked = False Then
+                Tablice.Add({"VprNorm", nudID.Value.ToString})
+                Tablice.Add({"VprStavke", nudID.Value.ToString})
+                Tablice.Add({"VprStavkeValuta", nudID.Value.ToString})
+                If lblFakturaIzOtpremnice.Text = "0" And nudIDOtpremnice.Value <> 0 Then
+                    Tablice.Add({"OtpremnicaN", nudIDOtpremnice.Value.ToString})
+                    Tablice.Add({"OtpremnicaS", nudIDOtpremnice.Value.ToString})
+                End If
+            Else
+                Tablice.Add({"OtpremnicaN", nudID.Value.ToString})
+                Tablice.Add({"OtpremnicaS", nudID.Value.ToString})
+            End If
+            sqlCom.Parameters.AddWithValue("@BrStavke", CInt(nudRB.Value))
+            sqlCom.Parameters.Add("@ID", SqlDbType.BigInt)
+            For Each t As String() In Tablice
+                sqlCom.Parameters("@ID").Value = CLng(t(1))
+                sqlCom.CommandText = "Delete from " & t(0) & " where ID=@ID and BrStavke=@BrStavke"
+                sqlCom.ExecuteNonQuery()
+                sqlCom.CommandText = "Update " & t(0) & " set BrStavke=BrStavke-1 where ID=@ID and BrStavke>@BrStavke"
+                sqlCom.ExecuteNonQuery()
+            Next
+            tr.Commit()
+        Catch ex As Exception
+            tr.Rollback()
+            XtraMessageBox.Show(ml_string(3361, "BRISANJE STAVKE") & vbCrLf & ex.Message, ml_string(3382, "GREŠKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+        PostaviRacun()
+        PrikaziStavke()
+        NovaStavka()
+    End Sub
+
+    Private Sub dgvRacuni_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvRacuni.LostFocus
+        ' Leaves no cell current once focus leaves the grid.
+        dgvRacuni.CurrentCell = Nothing
+    End Sub
+
+    Private Sub dtpDospijece_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dtpDospijece.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send(Chr(9))
+    End Sub
+
+    Private Sub txtJMJ_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtJMJ.GotFocus
+        txtJMJ.Select(0, Len(txtJMJ.Text))
+    End Sub
+
+    Private Sub txtJMJ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtJMJ.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send(Chr(9))
+    End Sub
+
     Private Sub nudGodina_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudGodina.GotFocus
         ' Selecting the whole text lets typing replace the year instead of adding to it.
         nudGodina.Select(0, Len(nudGodina.Text))

@@ -119,7 +119,7 @@ Partial Public Class frmRacun_Virman
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOdustani.Click
         Me.Close()
     End Sub
 

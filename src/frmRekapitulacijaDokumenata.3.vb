@@ -1,15 +1,13 @@
 Partial Public Class frmRekapitulacijaDokumenata
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub btnIspisDetaljni_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnIspisDetaljni.Click
-        Dim dtStr As DataTable
-        Dim stMT, strSQL, csNazivDok, strTrazi As String
-        ' Typed as the catering layout class. The other three report variables are ReportClass so
-        ' they can hold either the default or the _SLO layout.
-        Dim rptVPC As rptRekapitulacijaDetaljnoUgo
-        Dim rptDetaljno As CrystalDecisions.CrystalReports.Engine.ReportClass
-        Dim rptDetaljnoVPC As CrystalDecisions.CrystalReports.Engine.ReportClass
-        Dim rptZapisnik As CrystalDecisions.CrystalReports.Engine.ReportClass
+    ''' <summary>
+    ''' The query of the chosen recapitulation, one row per document (MT, NazivMT, IDDok, Datum, Broj,
+    ''' NC, Marza, PDV, Uk, NazivTvrtke), read by the detailed print and by btnPrikazi. A failure
+    ''' while building it gives an empty string.
+    ''' </summary>
+    Private Function RekapitulacijaSQL() As String
+        Dim stMT, strSQL As String
 
         ' Transfer documents carry two cost centres, so the filter column follows the chosen
         ' direction. Incoming transfers are filtered on the receiving place Dopremno, outgoing
@@ -46,8 +44,8 @@ Partial Public Class frmRekapitulacijaDokumenata
             End If
         End If
 
-        ' Query building, running and report setup all sit in this block. An exception anywhere in
-        ' it skips the rest and goes to the handler at the end.
+        ' An exception while building the query goes to the handler at the end, which returns an
+        ' empty query.
         Try
             ' Starts empty so that a warehouse and document combination with no branch below
             ' leaves an empty string rather than Nothing.
@@ -1036,6 +1034,36 @@ Partial Public Class frmRekapitulacijaDokumenata
                 End If
                 '#################################################################################################
             End If
+            Return strSQL
+        Catch ex As Exception
+            Return ""
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Shows the recapitulation of the chosen document kind, MT, partner and period in the grid, which
+    ''' btnIspis then prints.
+    ''' </summary>
+    Private Sub btnPrikazi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrikazi.Click
+        Dim strSQL As String = RekapitulacijaSQL()
+        dgvRekapitulacija.DataSource = Nothing
+        If strSQL = "" Then Exit Sub
+        dgvRekapitulacija.AutoGenerateColumns = False
+        dgvRekapitulacija.DataSource = SelectResult(strSQL, Nothing, True)
+    End Sub
+
+    Private Sub btnIspisDetaljni_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnIspisDetaljni.Click
+        Dim dtStr As DataTable
+        Dim strSQL, csNazivDok, strTrazi As String
+        ' Typed as the catering layout class. The other three report variables are ReportClass so
+        ' they can hold either the default or the _SLO layout.
+        Dim rptVPC As rptRekapitulacijaDetaljnoUgo
+        Dim rptDetaljno As CrystalDecisions.CrystalReports.Engine.ReportClass
+        Dim rptDetaljnoVPC As CrystalDecisions.CrystalReports.Engine.ReportClass
+        Dim rptZapisnik As CrystalDecisions.CrystalReports.Engine.ReportClass
+
+        Try
+            strSQL = RekapitulacijaSQL()
             ' Runs the statement built above.
             dtStr = SelectResult(strSQL, Nothing, True)
             ' With zero rows the method returns at once. No report object is created, frmCR is not

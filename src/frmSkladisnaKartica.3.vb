@@ -115,6 +115,173 @@ Partial Public Class frmSkladisnaKartica
             End If
         End If
     End Sub
+    ''' <summary>
+    ''' Shows the stock card of the article in nudIDArtikla for the chosen MT and year: every closed
+    ''' document and its storno, in the order of the card that AzurirajNC rebuilds, with the running
+    ''' balance (Saldo) and its value at purchase price (NV). A full inventory (Ident 9) sets the
+    ''' balance to the counted quantity and its storno (Ident 10) takes it back. With chkZbirniPrikaz
+    ''' the rows of one document kind on one day are shown as one. The totals of inflows and outflows
+    ''' leave the inventories out, as the printed card says.
+    ''' </summary>
+    Private Sub btnPrikazi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrikazi.Click
+        DataGridView1.DataSource = Nothing
+        If nudIDArtikla.Value = 0 OrElse cboMT.SelectedValue Is Nothing Then Exit Sub
+        Try
+            Dim cmdKartica As New SqlClient.SqlCommand("SELECT x.Ident, x.Datum, x.Datum1, x.Dok, x.BrDok, x.Ulaz, x.Izlaz, x.NC, x.MPC FROM (" &
+                    "SELECT 9 as Ident, InventuraG.Godina, 'INVENTURA' as Dok,0 as Dok1, InventuraG.BrInventure as BrDok,InventuraG.DatumZaklj as Datum, " & _
+                    "cast(CONVERT(varchar,InventuraG.DatumZaklj,101)as DateTime) as Datum1, InventuraS.KolicinaPoslije as Ulaz, InventuraS.KolicinaPrije AS Izlaz, " & _
+                    "InventuraS.NC,  InventuraS.MPC, 0 As Saldo, InventuraG.ID " & _
+                    "FROM InventuraG INNER JOIN InventuraS ON InventuraG.ID = InventuraS.ID " & _
+                    "WHERE (InventuraG.MT = @MT) and InventuraG.Zakljuceno = 1 AND VrstaInventure=1 And (InventuraS.IDArtikla = @IDArtikla) " & _
+                    "and InventuraG.DatumZaklj >= @Od and InventuraG.DatumZaklj <= @Do " & _
+                    "UNION ALL SELECT 10 as Ident,InventuraG.Godina, 'INVENTURA - STORNO' as Dok,1 as Dok1, InventuraG.BrInventure as BrDok," & _
+                    "InventuraG.DatumStorno as Datum, cast(CONVERT(varchar,InventuraG.DatumStorno,101)as DateTime) as Datum1, -InventuraS.KolicinaPoslije as Ulaz, InventuraS.KolicinaPrije AS Izlaz, " & _
+                    "InventuraS.NC,  InventuraS.MPC, 0 As Saldo, InventuraG.ID " & _
+                    "FROM InventuraG INNER JOIN InventuraS ON InventuraG.ID = InventuraS.ID" & _
+                    " WHERE (InventuraG.Zakljuceno=1) and (InventuraG.Storno=1) AND VrstaInventure=1 and (InventuraG.MT = @MT) And (InventuraS.IDArtikla = @IDArtikla) " & _
+                    "and InventuraG.DatumStorno >= @Od and InventuraG.DatumStorno <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,MedjusklG.Godina,  'MEĐUSKLADIŠNI IZLAZ' as Dok,2 as Dok1, RBMedjuSkl as BrDok,MedjusklG.DatumZaklj as Datum, cast(CONVERT(varchar,MedjusklG.DatumZaklj,101)as DateTime) as Datum1, 0 as Ulaz, MedjusklS.Kolicina as Izlaz, MedjusklS.NC, MedjusklS.MPC, 0 As Saldo, MedjusklG.ID " & _
+                    "FROM MedjusklS INNER JOIN  MedjusklG ON MedjusklS.IDGlave = MedjusklG.ID " & _
+                    "WHERE (MedjuSklG.Zakljuceno=1 ) AND (Otpremno = @MT) AND (MedjusklS.IDArtikla = @IDArtikla) and (Ulaz=0) and MedjuSklG.DatumZaklj >= @Od and MedjuSklG.DatumZaklj <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,MedjusklG.Godina,  'MEĐUSKLADIŠNI IZLAZ - STORNO' as Dok,3 as Dok1, RBMedjuSkl as BrDok,MedjusklG.DatumStorno as Datum, cast(CONVERT(varchar,MedjusklG.DatumStorno,101)as DateTime) as Datum1, 0 as Ulaz, -MedjusklS.Kolicina as Izlaz, MedjusklS.NC, MedjusklS.MPC, 0 As Saldo, MedjusklG.ID " & _
+                    "FROM MedjusklS INNER JOIN  MedjusklG ON MedjusklS.IDGlave = MedjusklG.ID " & _
+                    "WHERE (MedjuSklG.Zakljuceno=1) and (MedjuSklG.Storno=1) AND (Otpremno = @MT) AND (MedjusklS.IDArtikla = @IDArtikla) and (Ulaz=0) and MedjuSklG.DatumStorno >= @Od and MedjuSklG.DatumStorno <= @Do " & _
+                    "UNION ALL SELECT 0 as Ident,MedjusklG.Godina,  'MEĐUSKLADIŠNI ULAZ' as Dok,4 as Dok1, RBMedjuSkl as BrDok,MedjusklG.DatumZaklj as Datum, cast(CONVERT(varchar,MedjusklG.DatumZaklj,101)as DateTime) as Datum1," & _
+                    " MedjusklS.Kolicina as Ulaz, 0 as Izlaz , MedjusklS.NC, MedjusklS.MPC, 0 As Saldo, MedjusklG.ID " & _
+                    "FROM MedjusklS INNER JOIN MedjusklG ON MedjusklS.IDGlave = MedjusklG.ID" & _
+                    " WHERE (MedjuSklG.Zakljuceno=1 ) AND (Dopremno = @MT) AND (MedjusklS.IDArtikla = @IDArtikla) and (Ulaz=1) and MedjuSklG.DatumZaklj >= @Od and MedjuSklG.DatumZaklj <= @Do " & _
+                    "UNION ALL SELECT 0 as Ident,MedjusklG.Godina,  'MEĐUSKLADIŠNI ULAZ - STORNO' as Dok,5 as Dok1, RBMedjuSkl as BrDok,MedjusklG.DatumStorno as Datum, cast(CONVERT(varchar,MedjusklG.DatumStorno,101)as DateTime) as Datum1, -MedjusklS.Kolicina as Ulaz, 0 as Izlaz , MedjusklS.NC, MedjusklS.MPC, 0 As Saldo, MedjusklG.ID " & _
+                    "FROM MedjusklS INNER JOIN MedjusklG ON MedjusklS.IDGlave = MedjusklG.ID" & _
+                    " WHERE (MedjuSklG.Zakljuceno=1) and (MedjuSklG.Storno=1) AND (Dopremno = @MT) AND (MedjusklS.IDArtikla = @IDArtikla) and (Ulaz=1) and MedjuSklG.DatumStorno >= @Od and MedjuSklG.DatumStorno <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,MPRGlava.Godina,  'RAČUN - KASA' as Dok,6 as Dok1, MPRGlava.BrRacuna as BrDok,MprGlava.Datum as Datum, cast(CONVERT(varchar,MprGlava.Datum,101)as DateTime) as Datum1, 0 as ulaz, MPRStavke.Kolicina as Izlaz, MPRStavke.NC, MPRStavke.MPC, 0 As Saldo, MPRGlava.ID " & _
+                    "FROM MPRGlava INNER JOIN MPRStavke ON MPRGlava.ID = MPRStavke.ID " & _
+                    "WHERE (MPRGlava.MT = @MT) AND (MPRStavke.IDArtikla = @IDArtikla)and cast(CONVERT(varchar,MprGlava.DatumRacuna,101)as DateTime) + cast(CONVERT(varchar,MprGlava.Datum,108)as DateTime) >= @Od and cast(CONVERT(varchar,MprGlava.DatumRacuna,101)as DateTime) + cast(CONVERT(varchar,MprGlava.Datum,108)as DateTime) <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,RacuniG.Godina,  'RAČUN - KASA' as Dok,7 as Dok1, RacuniG.BrRacuna as BrDok,RacuniG.Datum as Datum, cast(CONVERT(varchar,RacuniG.Datum,101)as DateTime) as Datum1, 0 as ulaz, RacuniS.Kolicina as Izlaz, RacuniS.NC, RacuniS.MPC, 0 As Saldo, RacuniG.ID " & _
+                    "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " & _
+                    "WHERE (RacuniG.MT = @MT) AND (RacuniS.IDArtikla = @IDArtikla)and cast(CONVERT(varchar,RacuniG.DatumRacuna,101)as DateTime) + cast(CONVERT(varchar,RacuniG.Datum,108)as DateTime) >= @Od and cast(CONVERT(varchar,RacuniG.DatumRacuna,101)as DateTime) + cast(CONVERT(varchar,RacuniG.Datum,108)as DateTime) <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,OtpisG.Godina,  'OTPIS ROBE' as Dok,8 as Dok1, OtpisG.BrojOtpisa as BrDok,OtpisG.DatumZaklj as Datum, cast(CONVERT(varchar,OtpisG.DatumZaklj,101)as DateTime) as Datum1, 0 as ulaz, OtpisS.Kolicina as Izlaz, OtpisS.NC, OtpisS.MPC, 0 As Saldo, OtpisG.ID " & _
+                    "FROM OtpisG INNER JOIN OtpisS ON OtpisG.ID = OtpisS.IDGlave " & _
+                    "WHERE (OtpisG.Zakljuceno=1 ) AND (OtpisG.MT = @MT) AND (OtpisS.IDArtikla = @IDArtikla)and OtpisG.DatumZaklj >= @Od and OtpisG.DatumZaklj <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,OtpisG.Godina,  'OTPIS ROBE - STORNO' as Dok,9 as Dok1, OtpisG.BrojOtpisa as BrDok,OtpisG.DatumStorno as Datum, cast(CONVERT(varchar,OtpisG.DatumStorno,101)as DateTime) as Datum1, 0 as ulaz, -OtpisS.Kolicina as Izlaz, OtpisS.NC, OtpisS.MPC, 0 As Saldo, OtpisG.ID " & _
+                    "FROM OtpisG INNER JOIN OtpisS ON OtpisG.ID = OtpisS.IDGlave " & _
+                    "WHERE (OtpisG.Zakljuceno=1) AND (OtpisG.Storno=1) AND (OtpisG.MT = @MT) AND (OtpisS.IDArtikla = @IDArtikla)and OtpisG.DatumStorno >= @Od and OtpisG.DatumStorno <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,PovratG.Godina,  'POVRAT ROBE' as Dok,10 as Dok1, PovratG.BrojPovrata as BrDok,PovratG.DatumZaklj as Datum, cast(CONVERT(varchar,PovratG.DatumZaklj,101)as DateTime) as Datum1, -PovratS.Kolicina as ulaz, 0 as Izlaz, PovratS.NC, PovratS.MPC, 0 As Saldo, PovratG.ID " & _
+                    "FROM PovratG INNER JOIN PovratS ON PovratG.ID = PovratS.IDGlave " & _
+                    "WHERE (PovratG.Zakljuceno=1 ) AND (PovratG.MT = @MT) AND (PovratS.IDArtikla = @IDArtikla)and PovratG.DatumZaklj >= @Od and PovratG.DatumZaklj <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,PovratG.Godina,  'POVRAT ROBE - STORNO' as Dok,11 as Dok1, PovratG.BrojPovrata as BrDok,PovratG.DatumStorno as Datum, cast(CONVERT(varchar,PovratG.DatumStorno,101)as DateTime) as Datum1, PovratS.Kolicina as ulaz, 0 as Izlaz, PovratS.NC, PovratS.MPC, 0 As Saldo, PovratG.ID " & _
+                    "FROM PovratG INNER JOIN PovratS ON PovratG.ID = PovratS.IDGlave " & _
+                    "WHERE (PovratG.Zakljuceno=1) AND (PovratG.Storno=1) AND (PovratG.MT = @MT) AND (PovratS.IDArtikla = @IDArtikla)and PovratG.DatumStorno >= @Od and PovratG.DatumStorno <= @Do " & _
+                    "UNION ALL SELECT 0 as Ident,PrimkeG.Godina,  'PRIMKA' as Dok,12 as Dok1, PrimkeG.BrojPrimke as BrDok,PrimkeG.DatumZaklj as Datum, cast(CONVERT(varchar,PrimkeG.DatumZaklj,101)as DateTime) as Datum1, PrimkeS.Kolicina as ulaz, 0 as Izlaz, PrimkeS.NC, PrimkeS.MPC, 0 As Saldo, PrimkeG.ID " & _
+                    "FROM PrimkeG INNER JOIN PrimkeS ON PrimkeG.ID = PrimkeS.IDGlave " & _
+                    "WHERE (PrimkeG.Zakljuceno=1 ) AND (PrimkeG.MT = @MT) AND (PrimkeS.IDArtikla = @IDArtikla)and PrimkeG.DatumZaklj >= @Od and PrimkeG.DatumZaklj <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,PrimkeG.Godina,  'PRIMKA - STORNO' as Dok,13 as Dok1, PrimkeG.BrojPrimke as BrDok,PrimkeG.DatumStorno as Datum, cast(CONVERT(varchar,PrimkeG.DatumStorno,101)as DateTime) as Datum1, -PrimkeS.Kolicina as ulaz, 0 as Izlaz, PrimkeS.NC, PrimkeS.MPC, 0 As Saldo, PrimkeG.ID " & _
+                    "FROM PrimkeG INNER JOIN PrimkeS ON PrimkeG.ID = PrimkeS.IDGlave " & _
+                    "WHERE (PrimkeG.Zakljuceno=1) AND (PrimkeG.Storno=1) AND (PrimkeG.MT = @MT) AND (PrimkeS.IDArtikla = @IDArtikla)and PrimkeG.DatumStorno >= @Od and PrimkeG.DatumStorno <= @Do " & _
+                    "UNION ALL SELECT 0 as Ident,ProizvodnjaG.Godina,  'SASTAVNICA' as Dok,14 as Dok1, ProizvodnjaG.BrojProizvodnje as BrDok,ProizvodnjaG.DatumZaklj as Datum, cast(CONVERT(varchar,ProizvodnjaG.DatumZaklj,101)as DateTime) as Datum1, ProizvodnjaS.Kolicina as ulaz, 0 as Izlaz, ProizvodnjaS.NC as NC, ProizvodnjaS.MPC, 0 As Saldo, ProizvodnjaG.ID " & _
+                    "FROM ProizvodnjaG INNER JOIN ProizvodnjaS ON ProizvodnjaG.ID = ProizvodnjaS.IDGlave " & _
+                    "WHERE (ProizvodnjaG.Zakljuceno=1 ) AND (ProizvodnjaG.MT = @MT) AND (ProizvodnjaS.IDArtikla = @IDArtikla)and ProizvodnjaG.DatumZaklj >= @Od and ProizvodnjaG.DatumZaklj <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,ProizvodnjaG.Godina,  'SASTAVNICA - STORNO' as Dok,15 as Dok1, ProizvodnjaG.BrojProizvodnje as BrDok,ProizvodnjaG.DatumStorno as Datum, cast(CONVERT(varchar,ProizvodnjaG.DatumStorno,101)as DateTime) as Datum1, -ProizvodnjaS.Kolicina as ulaz, 0 as Izlaz, ProizvodnjaS.NC as NC, ProizvodnjaS.MPC, 0 As Saldo, ProizvodnjaG.ID " & _
+                    "FROM ProizvodnjaG INNER JOIN ProizvodnjaS ON ProizvodnjaG.ID = ProizvodnjaS.IDGlave " & _
+                    "WHERE (ProizvodnjaG.Zakljuceno=1) AND (ProizvodnjaG.Storno=1) and (ProizvodnjaG.MT = @MT) AND (ProizvodnjaS.IDArtikla = @IDArtikla)and ProizvodnjaG.DatumStorno >= @Od and ProizvodnjaG.DatumStorno <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,ProizvodnjaG.Godina,  'SASTAVNICA' as Dok,16 as Dok1, ProizvodnjaG.BrojProizvodnje as BrDok,ProizvodnjaG.DatumZaklj as Datum, cast(CONVERT(varchar,ProizvodnjaG.DatumZaklj,101)as DateTime) as Datum1, 0 as ulaz, (ProizvodnjaN.Kolicina*ProizvodnjaN.NormativNetto) as Izlaz, ProizvodnjaN.NC, ProizvodnjaN.MPC, 0 As Saldo, ProizvodnjaG.ID " & _
+                    "FROM ProizvodnjaG INNER JOIN ProizvodnjaN ON ProizvodnjaG.ID = ProizvodnjaN.ID " & _
+                    "WHERE (ProizvodnjaG.Zakljuceno=1 ) AND (ProizvodnjaG.MT = @MT) AND (ProizvodnjaN.IDSastojka = @IDArtikla)and ProizvodnjaG.DatumZaklj >= @Od and ProizvodnjaG.DatumZaklj <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,ProizvodnjaG.Godina,  'SASTAVNICA - STORNO' as Dok,17 as Dok1, ProizvodnjaG.BrojProizvodnje as BrDok,ProizvodnjaG.DatumStorno as Datum, cast(CONVERT(varchar,ProizvodnjaG.DatumStorno,101)as DateTime) as Datum1, 0 as ulaz, -(ProizvodnjaN.Kolicina*ProizvodnjaN.NormativNetto) as Izlaz, ProizvodnjaN.NC, ProizvodnjaN.MPC, 0 As Saldo, ProizvodnjaG.ID " & _
+                    "FROM ProizvodnjaG INNER JOIN ProizvodnjaN ON ProizvodnjaG.ID = ProizvodnjaN.ID " & _
+                    "WHERE (ProizvodnjaG.Zakljuceno=1) AND (ProizvodnjaG.Storno=1) and (ProizvodnjaG.MT = @MT) AND (ProizvodnjaN.IDSastojka = @IDArtikla)and ProizvodnjaG.DatumStorno >= @Od and ProizvodnjaG.DatumStorno <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,MPRGlava.Godina,  'RAČUN - KASA' as Dok,18 as Dok1, MPRGlava.BrRacuna as BrDok,MprGlava.Datum as Datum, cast(CONVERT(varchar,MprGlava.Datum,101)as DateTime) as Datum1, 0 as ulaz, MPRNorm.Kolicina * MPRNorm.Normativ as Izlaz, MPRNorm.NC, 0 as MPC, 0 As Saldo, MPRGlava.ID " & _
+                    "FROM MPRGlava INNER JOIN MPRNorm ON MPRGlava.ID = MPRNorm.ID " & _
+                    "WHERE (MPRGlava.MT = @MT) AND (MPRNorm.IDSastojka = @IDArtikla)and MPRGlava.Datum >= @Od and MPRGlava.Datum <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,RacuniG.Godina,  'RAČUN - KASA' as Dok,19 as Dok1, RacuniG.BrRacuna as BrDok,RacuniG.Datum as Datum, cast(CONVERT(varchar,RacuniG.Datum,101)as DateTime) as Datum1, 0 as ulaz, RacuniN.Kolicina * RacuniN.Normativ as Izlaz, RacuniN.NC, 0 as MPC, 0 As Saldo, RacuniG.ID " & _
+                    "FROM RacuniG INNER JOIN RacuniN ON RacuniG.ID = RacuniN.ID " & _
+                    "WHERE (RacuniG.MT = @MT) AND (RacuniN.IDSastojka = @IDArtikla)and RacuniG.Datum >= @Od and RacuniG.Datum <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,OtpremnicaG.Godina,  'VELEPRODAJNI RAČUN' as Dok,20 as Dok1, OtpremnicaG.Broj as BrDok,OtpremnicaG.DatumZaklj as Datum, cast(CONVERT(varchar,OtpremnicaG.DatumZaklj,101)as DateTime) as Datum1, 0 as ulaz, OtpremnicaS.Kolicina as Izlaz, OtpremnicaS.NC, OtpremnicaS.MPC as MPC, 0 As Saldo, OtpremnicaG.ID " & _
+                    "FROM OtpremnicaG INNER JOIN OtpremnicaS ON OtpremnicaG.ID = OtpremnicaS.ID " & _
+                    "WHERE (OtpremnicaG.Zakljuceno=1 ) AND (OtpremnicaG.MT = @MT) AND (OtpremnicaS.IDArtikla = @IDArtikla)and OtpremnicaG.DatumZaklj >= @Od and OtpremnicaG.DatumZaklj <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,OtpremnicaG.Godina,  'VELEPRODAJNI RAČUN - STORNO' as Dok,21 as Dok1, OtpremnicaG.Broj as BrDok,OtpremnicaG.DatumStorno as Datum, cast(CONVERT(varchar,OtpremnicaG.DatumStorno,101)as DateTime) as datum1, 0 as ulaz, -OtpremnicaS.Kolicina as Izlaz, OtpremnicaS.NC, OtpremnicaS.MPC as MPC, 0 As Saldo, OtpremnicaG.ID " & _
+                    "FROM OtpremnicaG INNER JOIN OtpremnicaS ON OtpremnicaG.ID = OtpremnicaS.ID " & _
+                    "WHERE (OtpremnicaG.Zakljuceno=1) AND (OtpremnicaG.Storno=1) and (OtpremnicaG.MT = @MT) AND (OtpremnicaS.IDArtikla = @IDArtikla)and OtpremnicaG.DatumStorno >= @Od and OtpremnicaG.DatumStorno <= @Do " & _
+                    "UNION ALL SELECT 0 as Ident, InventuraG.Godina, 'INVENTURA USKLAĐENJE' as Dok,22 as Dok1, InventuraG.BrInventure as BrDok,InventuraG.DatumZaklj as Datum, " & _
+                    "cast(CONVERT(varchar,InventuraG.DatumZaklj,101)as DateTime) as Datum1, InventuraS.KolicinaPoslije as Ulaz, 0 AS Izlaz, " & _
+                    "InventuraS.NC,  InventuraS.MPC, 0 As Saldo, InventuraG.ID " & _
+                    "FROM InventuraG INNER JOIN InventuraS ON InventuraG.ID = InventuraS.ID " & _
+                    "WHERE (InventuraG.MT = @MT) AND InventuraG.Zakljuceno=1 and VrstaInventure=0 And (InventuraS.IDArtikla = @IDArtikla) " & _
+                    "and InventuraG.DatumZaklj >= @Od and InventuraG.DatumZaklj <= @Do " & _
+                    "UNION ALL SELECT 0 as Ident,InventuraG.Godina, 'INVENTURA USKLAĐENJE - STORNO' as Dok,23 as Dok1, InventuraG.BrInventure as BrDok," & _
+                    "InventuraG.DatumStorno as Datum, cast(CONVERT(varchar,InventuraG.DatumStorno,101)as DateTime) as Datum1, -InventuraS.KolicinaPoslije as Ulaz, 0 AS Izlaz, " & _
+                    "InventuraS.NC,  InventuraS.MPC, 0 As Saldo, InventuraG.ID " & _
+                    "FROM InventuraG INNER JOIN InventuraS ON InventuraG.ID = InventuraS.ID" & _
+                    " WHERE (InventuraG.Zakljuceno=1) and (InventuraG.Storno=1) AND VrstaInventure=0 and (InventuraG.MT = @MT) And (InventuraS.IDArtikla = @IDArtikla) " & _
+                    "and InventuraG.DatumStorno >= @Od and InventuraG.DatumStorno <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,H_Glava.Godina,  'RAČUN - KASA HOTEL' as Dok,24 as Dok1, H_Glava.BrRacuna as BrDok,H_Glava.Datum as Datum, cast(CONVERT(varchar,H_Glava.Datum,101)as DateTime) as Datum1, 0 as ulaz, H_Stavke.Kolicina as Izlaz, H_Stavke.NC, H_Stavke.MPC, 0 As Saldo, H_Glava.ID " & _
+                    "FROM H_Glava INNER JOIN H_Stavke ON H_Glava.ID = H_Stavke.ID " & _
+                    "WHERE (H_Glava.MT = @MT) AND (H_Stavke.IDArtikla = @IDArtikla)and cast(CONVERT(varchar,H_Glava.DatumRacuna,101)as DateTime) + cast(CONVERT(varchar,H_Glava.Datum,108)as DateTime) >= @Od and cast(CONVERT(varchar,H_Glava.DatumRacuna,101)as DateTime) + cast(CONVERT(varchar,H_Glava.Datum,108)as DateTime) <= @Do " & _
+                    "UNION ALL SELECT 1 as Ident,H_Glava.Godina,  'RAČUN - KASA HOTEL' as Dok,25 as Dok1, H_Glava.BrRacuna as BrDok,H_Glava.Datum as Datum, cast(CONVERT(varchar,H_Glava.Datum,101)as DateTime) as Datum1, 0 as ulaz, H_Norm.Kolicina * H_Norm.Normativ as Izlaz, H_Norm.NC, 0 as MPC, 0 As Saldo, H_Glava.ID " & _
+                    "FROM H_Glava INNER JOIN H_Norm ON H_Glava.ID = H_Norm.ID " & _
+                    "WHERE (H_Glava.MT = @MT) AND (H_Norm.IDSastojka = @IDArtikla)and H_Glava.Datum >= @Od and H_Glava.Datum <= @Do " &
+                    ") x Order by " & IIf(chkZbirniPrikaz.Checked, "Datum1, Dok, Ident", "Datum, Ident"), myConnection)
+            cmdKartica.Parameters.AddWithValue("@MT", CLng(cboMT.SelectedValue))
+            cmdKartica.Parameters.AddWithValue("@IDArtikla", CLng(nudIDArtikla.Value))
+            cmdKartica.Parameters.AddWithValue("@Od", DateSerial(CInt(nudGodina.Value), 1, 1))
+            cmdKartica.Parameters.AddWithValue("@Do", DateSerial(CInt(nudGodina.Value), 12, 31).AddDays(1).AddSeconds(-1))
+            cmdKartica.CommandTimeout = 0
+            Dim dtDokumenti As New DataTable
+            dtDokumenti.Load(cmdKartica.ExecuteReader())
+
+            myDataTableSkl = New DataTable("SkladisnaKartica")
+            myDataTableSkl.Columns.Add("Datum1", GetType(Date))
+            myDataTableSkl.Columns.Add("Ident", GetType(Integer))
+            myDataTableSkl.Columns.Add("Datum", GetType(Date))
+            myDataTableSkl.Columns.Add("Dokument", GetType(String))
+            myDataTableSkl.Columns.Add("Broj", GetType(String))
+            myDataTableSkl.Columns.Add("Ulaz", GetType(Decimal))
+            myDataTableSkl.Columns.Add("Izlaz", GetType(Decimal))
+            myDataTableSkl.Columns.Add("NC", GetType(Decimal))
+            myDataTableSkl.Columns.Add("MPC", GetType(Decimal))
+            myDataTableSkl.Columns.Add("Saldo", GetType(Decimal))
+            myDataTableSkl.Columns.Add("NV", GetType(Decimal))
+
+            Dim Saldo As Decimal = 0
+            Dim UkupnoUlaz As Decimal = 0
+            Dim UkupnoIzlaz As Decimal = 0
+            Dim zadnjiRed As DataRow = Nothing
+            For Each red As DataRow In dtDokumenti.Rows
+                Dim Ident As Integer = red("Ident")
+                Dim Ulaz As Decimal = IIf(IsDBNull(red("Ulaz")), 0, red("Ulaz"))
+                Dim Izlaz As Decimal = IIf(IsDBNull(red("Izlaz")), 0, red("Izlaz"))
+                If Ident = 9 Then
+                    Saldo = Ulaz
+                ElseIf Ident = 10 Then
+                    Saldo = Saldo + Ulaz + Izlaz
+                Else
+                    Saldo = Saldo + Ulaz - Izlaz
+                    UkupnoUlaz += Ulaz
+                    UkupnoIzlaz += Izlaz
+                End If
+                Dim NC As Decimal = IIf(IsDBNull(red("NC")), 0, red("NC"))
+                Dim MPC As Decimal = IIf(IsDBNull(red("MPC")), 0, red("MPC"))
+                If chkZbirniPrikaz.Checked AndAlso zadnjiRed IsNot Nothing AndAlso Ident <> 9 AndAlso Ident <> 10 _
+                   AndAlso zadnjiRed("Dokument") = red("Dok") AndAlso zadnjiRed("Datum1") = red("Datum1") Then
+                    zadnjiRed("Ulaz") += Ulaz
+                    zadnjiRed("Izlaz") += Izlaz
+                    zadnjiRed("Saldo") = Saldo
+                    zadnjiRed("NV") = Saldo * NC
+                    Continue For
+                End If
+                zadnjiRed = myDataTableSkl.Rows.Add(red("Datum1"), Ident, red("Datum"), red("Dok"), "" & red("BrDok"), Ulaz, Izlaz, NC, MPC, Saldo, Saldo * NC)
+            Next
+
+            DataGridView1.AutoGenerateColumns = False
+            DataGridView1.DataSource = myDataTableSkl
+            nudUlaz.Value = UkupnoUlaz
+            nudIzlaz.Value = UkupnoIzlaz
+            nudStanje.Value = Saldo
+            If zadnjiRed IsNot Nothing Then nudMPC.Value = zadnjiRed("MPC")
+        Catch exc As Exception
+            modSmartOffice.Poruka(ml_string(3334, "GREŠKA - ") & exc.Message)
+        End Try
+    End Sub
+
     Private Sub txtEAN_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEAN.LostFocus
     End Sub
     Private Sub txtEAN_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEAN.TextChanged

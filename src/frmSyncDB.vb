@@ -78,6 +78,47 @@ Partial Public Class frmSyncDB
     End Sub
 
     ''' <summary>
+    ''' Asks SmartComm to synchronise the selected location: SyncStatus.SO=2 is the
+    ''' synchronisation request (see PostaviSyncStatus). Timer2 then waits for SmartComm to
+    ''' report it done.
+    ''' </summary>
+    Private Sub btnSync_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSync.Click
+        If cboMT.Items.Count = 0 Then Exit Sub
+        If XtraMessageBox.Show(ml_string(3583, "JESTE LI SIGURNI !"), ml_string(5725, "USPOREDBA I SYNC"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+        DisableBtn()
+        If PostaviSyncStatus(2, cboMT.SelectedValue) = False Then
+            EnableBtn()
+            Postavi()
+            Exit Sub
+        End If
+        Timer2.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Once a second while a synchronisation runs: SmartComm sets SO to 3 when it has finished
+    ''' (PostaviSyncStatus resets 1 and 3 back to 0), and the buttons come back.
+    ''' </summary>
+    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+        Dim cmdStatus As New SqlClient.SqlCommand("Select SO from SyncStatus where MT=@MT and IDLic=@IDLic", myConnection)
+        cmdStatus.Parameters.AddWithValue("@MT", CLng(cboMT.SelectedValue))
+        cmdStatus.Parameters.AddWithValue("@IDLic", IDlicence)
+        Dim oSO As Object = cmdStatus.ExecuteScalar()
+        If oSO IsNot Nothing AndAlso CInt(oSO) = 2 Then Exit Sub
+        Timer2.Stop()
+        EnableBtn()
+        Postavi()
+        XtraMessageBox.Show(ml_string(5725, "USPOREDBA I SYNC"), ml_string(5742, "PROVJERA STATUSA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the SmartComm and SO state of every location from SyncStatus.
+    ''' </summary>
+    Private Sub btnSmartComm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSmartComm.Click
+        frmSmartCommStatus.dgv.DataSource = SelectResult("Select MT, SmartComm, SO from SyncStatus order by MT", Nothing, True)
+        frmSmartCommStatus.ShowDialog()
+    End Sub
+
+    ''' <summary>
     ''' Keep this list matched with EnableBtn so every control disabled here is enabled again.
     ''' </summary>
     Private Sub DisableBtn()

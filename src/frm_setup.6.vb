@@ -136,6 +136,39 @@ Partial Public Class frm_setup
     End Sub
 
     ''' <summary>
+    ''' Opened from the main window (the program's connection is open), the active connection, its
+    ''' MT and operators already exist: the MT/operator page of the first-run wizard is removed and
+    ''' the options are read at once. On the first run the wizard starts on the connection page, and
+    ''' the next page opens only after a successful test.
+    ''' </summary>
+    Private Sub frm_setup_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        UcitajKonekcije()
+        If myConnection.State = ConnectionState.Open Then
+            Dim dtKonekcije As DataTable = TryCast(dgvKonekcije.DataSource, DataTable)
+            If dtKonekcije IsNot Nothing Then
+                For Each red As DataRow In dtKonekcije.Select("ID=" & IDAktivneKonekcije)
+                    nudIDKonekcije.Value = red("ID")
+                    txtNazivKonekcije.Text = "" & red("Naziv")
+                    txtServer.Text = "" & red("Server")
+                    txtDatabase.Text = "" & red("Baza")
+                    txtUser.Text = "" & red("User")
+                    txtPassword.Text = "" & red("Zaporka")
+                    txtPasswordConfirm.Text = txtPassword.Text
+                    rbWinAuth.Checked = (Val("" & red("KonekcijaAuth")) = 1)
+                    rbSQLServerAuth.Checked = Not rbWinAuth.Checked
+                Next
+            End If
+            If ParseValues() Then mConnString = _ConnectionBuilder.ConnectionString
+            KonekcijaOK = True
+            TabControl1.TabPages.Remove(TabPage2)
+            NapuniOpcije()
+            UcitajLogo()
+        Else
+            btnDalje1.Enabled = False
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Reads the logo through the shared myConnection, which this method does not open. If there is
     ''' no row, or the value is NULL or not a readable image, the exception is swallowed and picLogo
     ''' keeps its current image.

@@ -14,7 +14,7 @@ Partial Public Class frm_setup
     ''' central step throws, the outer handler reports it and the rest is skipped.
     ''' </summary>
     Private Sub btn_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpremi.Click
-        Dim app, AppStr, FU, RR, RS, pz, vrsta_nc, TK, TG, TP As Integer
+        Dim app, AppStr, FU, RR, pz, vrsta_nc, TK, TG, TP As Integer
 
         ' DialogResult becomes OK as soon as ParseValues succeeds, before anything is written, and
         ' stays OK even if a later save step fails.
@@ -36,7 +36,6 @@ Partial Public Class frm_setup
             SaveSetting(My.Application.Info.AssemblyName, "Param", "VanjskiEXE", tx_vanjskiEXE.Text)
             FU = 0
             RR = 0
-            RS = 0
             AppStr = 0
             ' FU and RR are always 0 here, so the App field is always written as 0.
             AppStr = FU + RR

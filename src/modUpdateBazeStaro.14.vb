@@ -7,7 +7,7 @@ Imports System.Data.SqlClient
 ''' ExecuteNonQuery throws InvalidOperationException, which is swallowed too, so the schema stays
 ''' unchanged.
 ''' </summary>
-Module modUpdateBazeStaro
+Partial Module modUpdateBazeStaro
     ''' <summary>
     ''' Needs Artikli_Akcija to exist already. Without the table, the column check still passes, the
     ''' ALTER fails, and neither column is added. Run Artikli_Akcija first.

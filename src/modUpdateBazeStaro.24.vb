@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 
-Module modUpdateBazeStaro
+Partial Module modUpdateBazeStaro
 
     ''' <summary>
     ''' Moves the stock archive to a per-year layout. It drops ID, adds movement columns and Godina,

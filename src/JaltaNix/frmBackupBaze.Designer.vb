@@ -1,5 +1,4 @@
 Imports SmartOffice
-Namespace Global.JaltaNix
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmBackupBaze
     Inherits DevExpress.XtraEditors.XtraForm
@@ -149,4 +148,3 @@ Partial Class frmBackupBaze
     Friend WithEvents lblStatus As System.Windows.Forms.Label
     Friend WithEvents btnOdustani As System.Windows.Forms.Button
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports SmartOffice
-Namespace Global.JaltaNix
 Public Class frmBackupBaze
     Dim cmd As SqlClient.SqlCommand
     Dim dread As SqlClient.SqlDataReader
@@ -101,4 +100,3 @@ Public Class frmBackupBaze
 
     End Sub
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports SmartOffice
-Namespace Global.JaltaNix
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmInventuraRazlike
     Inherits DevExpress.XtraEditors.XtraForm
@@ -71,7 +70,7 @@ Partial Class frmInventuraRazlike
         Me.MPCDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.IznosDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.InventuraBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.RenveRiaDataSet = New JaltaNix.RenveRiaDataSet
+        Me.RenveRiaDataSet = New RenveRiaDataSet
         Me.GroupControl1 = New DevExpress.XtraEditors.GroupControl
         Me.rb_viskovi = New System.Windows.Forms.RadioButton
         Me.rb_manjkovi = New System.Windows.Forms.RadioButton
@@ -487,7 +486,7 @@ Partial Class frmInventuraRazlike
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
     Friend WithEvents dgvRazlikeINV As System.Windows.Forms.DataGridView
     Friend WithEvents InventuraBindingSource As System.Windows.Forms.BindingSource
-    Friend WithEvents RenveRiaDataSet As JaltaNix.RenveRiaDataSet
+    Friend WithEvents RenveRiaDataSet As RenveRiaDataSet
     Friend WithEvents btnPrikazi As System.Windows.Forms.Button
     Friend WithEvents lblStatusDok As System.Windows.Forms.Label
     Friend WithEvents BrStavkeDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -506,4 +505,3 @@ Partial Class frmInventuraRazlike
     Friend WithEvents rb_manjkovi As System.Windows.Forms.RadioButton
     Friend WithEvents rb_viskovi As System.Windows.Forms.RadioButton
 End Class
-End Namespace

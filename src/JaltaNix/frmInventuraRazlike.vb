@@ -1,6 +1,5 @@
 Imports SmartOffice
 Imports CrystalDecisions.Shared
-Namespace Global.JaltaNix
 Public Class frmInventuraRazlike
     Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOdustani.Click
         Me.Close()
@@ -252,4 +251,3 @@ Public Class frmInventuraRazlike
 
     End Sub
 End Class
-End Namespace

@@ -1,33 +1,9 @@
 Imports SmartOffice
 Imports DevExpress.XtraEditors
 
-Namespace Global.JaltaNix
 Partial Public Class frmKalkulacijaTrg
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Friend WithEvents cboMT As System.Windows.Forms.ComboBox
-    Friend WithEvents dtpDatum As System.Windows.Forms.DateTimePicker
-    Friend WithEvents nudGodina As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudBroj As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cboDobavljac As System.Windows.Forms.ComboBox
-    Friend WithEvents dtpVrijediOd As System.Windows.Forms.DateTimePicker
-    Friend WithEvents txtNapomena As System.Windows.Forms.TextBox
-    Friend WithEvents txtEAN As System.Windows.Forms.TextBox
-    Friend WithEvents lblNazivArtikla As System.Windows.Forms.Label
-    Friend WithEvents dgvKalkulacija As System.Windows.Forms.DataGridView
-    Friend WithEvents nudIDKalk As System.Windows.Forms.NumericUpDown
-    Friend WithEvents btnZakljuci As System.Windows.Forms.Button
-    Friend WithEvents dtpVrijediDo As System.Windows.Forms.DateTimePicker
-    Friend WithEvents nudIDPrimke As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudIznosRacuna As System.Windows.Forms.NumericUpDown
-    Friend WithEvents ID As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents MPC As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents nudTrosak As System.Windows.Forms.NumericUpDown
-    Friend WithEvents lblValuta As System.Windows.Forms.Label
-    Friend WithEvents nudMPC2 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents cboDrzava As System.Windows.Forms.ComboBox
-
-    Private mFormLoaded As Boolean
     Private Sub btnTroskovi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTroskovi.Click
 
         If Not SmijeDOK_NaBazi(cboMT.SelectedValue, "KALK_TRG") Then
@@ -310,4 +286,3 @@ Partial Public Class frmKalkulacijaTrg
         Me.mFormLoaded = True
     End Sub
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports SmartOffice
-Namespace Global.JaltaNix
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmOperateri
     Inherits DevExpress.XtraEditors.XtraForm
@@ -57,7 +56,7 @@ Partial Class frmOperateri
         Me.NazivGrupe = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Razina = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.OperateriBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.RenveRiaDataSet = New JaltaNix.RenveRiaDataSet
+        Me.RenveRiaDataSet = New RenveRiaDataSet
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.btnNoviUnos = New System.Windows.Forms.Button
         Me.btnSpremi = New System.Windows.Forms.Button
@@ -728,7 +727,7 @@ Partial Class frmOperateri
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents dgvOperateri As System.Windows.Forms.DataGridView
     Friend WithEvents OperateriBindingSource As System.Windows.Forms.BindingSource
-    Friend WithEvents RenveRiaDataSet As JaltaNix.RenveRiaDataSet
+    Friend WithEvents RenveRiaDataSet As RenveRiaDataSet
     Friend WithEvents SamoKasa As System.Windows.Forms.DataGridViewCheckBoxColumn
     Friend WithEvents MT As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents IDGrupeOpcijaOper As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -776,4 +775,3 @@ Partial Class frmOperateri
     Friend WithEvents chk_oib_ctrl As System.Windows.Forms.CheckBox
     Friend WithEvents chk_sifra_vidljiva_samo_operateru As System.Windows.Forms.CheckBox
 End Class
-End Namespace

@@ -1,7 +1,6 @@
 Imports SmartOffice
 Imports DevExpress.XtraEditors
 Imports System.Data.SqlClient
-Namespace Global.JaltaNix
 Public Class frmOperateri
 
     Public Sub New()
@@ -300,11 +299,11 @@ Public Class frmOperateri
                 End If
             End If
             If (GetSetting("Bratenex", "OM", "MSRSufix", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix2", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix3", "") <> "") Then
-                If Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix", ""))) = GetSetting("Bratenex", "OM", "MSRSufix", "") Then
+                If Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix", ""))) = GetSetting("Bratenex", "OM", "MSRSufix", "") Then
                     txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix", "")))
-                ElseIf Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix2", ""))) = GetSetting("Bratenex", "OM", "MSRSufix2", "") Then
+                ElseIf Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix2", ""))) = GetSetting("Bratenex", "OM", "MSRSufix2", "") Then
                     txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix2", "")))
-                ElseIf Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix3", ""))) = GetSetting("Bratenex", "OM", "MSRSufix3", "") Then
+                ElseIf Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix3", ""))) = GetSetting("Bratenex", "OM", "MSRSufix3", "") Then
                     txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix3", "")))
                 End If
             End If
@@ -899,4 +898,3 @@ Public Class frmOperateri
 
     End Sub
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports SmartOffice
-Namespace Global.JaltaNix
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmPregledNormativa
     Inherits DevExpress.XtraEditors.XtraForm
@@ -337,4 +336,3 @@ Partial Class frmPregledNormativa
     Friend WithEvents StraniNaziv As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Aktivan As System.Windows.Forms.DataGridViewCheckBoxColumn
 End Class
-End Namespace

@@ -1,7 +1,6 @@
 Imports SmartOffice
 Imports DevExpress.XtraEditors
 
-Namespace Global.JaltaNix
 Public Class frmPregledNormativa
 
     ''' <summary>
@@ -10,7 +9,7 @@ Public Class frmPregledNormativa
     Private Sub PrikazOdjela()
         Try
             Dim dtOdjeli As DataTable = Nothing
-            dtOdjeli = modJaltaNix.SelectResult("Select ID,Naziv,StraniNaziv,Aktivan from Odjeli order by Naziv", Nothing, True)
+            dtOdjeli = modSmartOffice.SelectResult("Select ID,Naziv,StraniNaziv,Aktivan from Odjeli order by Naziv", Nothing, True)
             dgv.DataSource = dtOdjeli
         Catch ex As Exception
             XtraMessageBox.Show(MLString.ml_string(5034, "GREŠKA PRI PRIKAZU ODJELA!") & vbNewLine & vbNewLine & ex.Message, MLString.ml_string(5035, "PREGLED NORMATIVA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -21,7 +20,7 @@ Public Class frmPregledNormativa
         'prikaz odjela
         PrikazOdjela()
         'prikaz mjesta troška
-        cboMT.DataSource = modJaltaNix.SelectResult("SELECT MT,NazivMT from MT where Aktivan=1" & " UNION SELECT -1 as MT, 'SVA MJESTA TROŠKA' as NazivMT from MT order by MT", Nothing, True)
+        cboMT.DataSource = modSmartOffice.SelectResult("SELECT MT,NazivMT from MT where Aktivan=1" & " UNION SELECT -1 as MT, 'SVA MJESTA TROŠKA' as NazivMT from MT order by MT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' Start on all cost centres, which matches the rbSviNormativi default.
@@ -116,7 +115,7 @@ Public Class frmPregledNormativa
                         "where ng.mt=-1 and ng.vrsta='" & IIf(rbProdajni.Checked = True, "U", "P") & "' and a.Odjel=" & dgv.Item("ID", i).Value & " and (a.Aktivan=" & IIf(rbAktivniNormativi.Checked = True, 1, 0) & " or " & IIf(rbAktivniNormativi.Checked = True, 1, 0) & "=0) " & " and ng.idartikla not in (select NormG.idartikla from NormG where NormG.mt=" & cboMT.SelectedValue & ") " & sWHERE
                     End If
 
-                    Dim dtResult As DataTable = modJaltaNix.SelectResult(SqlOdjel, Nothing, True)
+                    Dim dtResult As DataTable = modSmartOffice.SelectResult(SqlOdjel, Nothing, True)
                     ' Each ticked department is queried separately, and its rows are appended in
                     ' grid order.
                     For j = 0 To dtResult.Rows.Count - 1
@@ -214,7 +213,7 @@ Public Class frmPregledNormativa
         Try
             ' This also fires while cboMT is being bound in Load, before ValueMember is set. A
             ' failure there leaves the till list unchanged.
-            cboKasa.DataSource = modJaltaNix.SelectResult("Select MT, BrBrivovik, NazivBrivovik from Brivovik where MT=" & cboMT.SelectedValue & " order by BrBrivovik", Nothing, True)
+            cboKasa.DataSource = modSmartOffice.SelectResult("Select MT, BrBrivovik, NazivBrivovik from Brivovik where MT=" & cboMT.SelectedValue & " order by BrBrivovik", Nothing, True)
             cboKasa.DisplayMember = "NazivBrivovik"
             cboKasa.ValueMember = "BrBrivovik"
         Catch ex As Exception
@@ -224,7 +223,7 @@ Public Class frmPregledNormativa
     Private Sub frmPregledNormativa_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Try
             ' Loads the tills again once cboMT holds its final value of -1.
-            cboKasa.DataSource = modJaltaNix.SelectResult("Select MT, BrBrivovik, NazivBrivovik from Brivovik where MT=" & cboMT.SelectedValue & " order by BrBrivovik", Nothing, True)
+            cboKasa.DataSource = modSmartOffice.SelectResult("Select MT, BrBrivovik, NazivBrivovik from Brivovik where MT=" & cboMT.SelectedValue & " order by BrBrivovik", Nothing, True)
             cboKasa.DisplayMember = "NazivBrivovik"
             cboKasa.ValueMember = "BrBrivovik"
         Catch ex As Exception
@@ -270,4 +269,3 @@ Public Class frmPregledNormativa
         DevExpress.XtraEditors.Controls.Localizer.Active = New MsgBoxLocalizer
     End Sub
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports SmartOffice
-Namespace Global.JaltaNix
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmPregledProdajeMTGodinaDan
     Inherits DevExpress.XtraEditors.XtraForm
@@ -529,4 +528,3 @@ Partial Class frmPregledProdajeMTGodinaDan
     Friend WithEvents VanjskiID As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents btnExportExcel As System.Windows.Forms.Button
 End Class
-End Namespace

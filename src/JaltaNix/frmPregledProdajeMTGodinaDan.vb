@@ -1,5 +1,4 @@
 Imports SmartOffice
-Namespace Global.JaltaNix
 Public Class frmPregledProdajeMTGodinaDan
 
     Public Sub New()
@@ -25,7 +24,7 @@ Public Class frmPregledProdajeMTGodinaDan
         ' Adds -1 for all cost centres and 0 for groups ahead of the active ones; ORDER BY MT puts
         ' them first. UNION removes the copies produced per MT row, but an empty MT table yields
         ' neither entry.
-        dt = modJaltaNix.SelectResult("SELECT MT,NazivMT from MT where Aktivan=1 UNION SELECT -1 as MT, 'SVA MJESTA TROŠKA' as NazivMT from MT UNION SELECT 0 as MT, 'GRUPE MJESTA TROŠKA' as NazivMT from MT order by MT", Nothing, True)
+        dt = modSmartOffice.SelectResult("SELECT MT,NazivMT from MT where Aktivan=1 UNION SELECT -1 as MT, 'SVA MJESTA TROŠKA' as NazivMT from MT UNION SELECT 0 as MT, 'GRUPE MJESTA TROŠKA' as NazivMT from MT order by MT", Nothing, True)
         cboMT.DataSource = dt
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
@@ -78,11 +77,11 @@ Public Class frmPregledProdajeMTGodinaDan
                 Try
 
                     Dim dt As DataTable
-                    dt = modJaltaNix.SelectResult("Select * from EAN where EAN='" & txtEAN.Text.Replace("'", "''") & "'", Nothing, True)
+                    dt = modSmartOffice.SelectResult("Select * from EAN where EAN='" & txtEAN.Text.Replace("'", "''") & "'", Nothing, True)
 
                     If dt.Rows.Count = 0 Then
                         dt = Nothing
-                        modJaltaNix.Poruka(MLString.ml_string(3333, "NEPOSTOJEĆI ARTIKL !!!"))
+                        modSmartOffice.Poruka(MLString.ml_string(3333, "NEPOSTOJEĆI ARTIKL !!!"))
                         Exit Sub
                     End If
 
@@ -92,7 +91,7 @@ Public Class frmPregledProdajeMTGodinaDan
                     PostaviArtikl(nudIDArtikla.Value)
 
                 Catch ex As Exception
-                    modJaltaNix.Poruka(MLString.ml_string(3334, "GREŠKA - ") & ex.Message)
+                    modSmartOffice.Poruka(MLString.ml_string(3334, "GREŠKA - ") & ex.Message)
                 End Try
 
             Else
@@ -122,7 +121,7 @@ Public Class frmPregledProdajeMTGodinaDan
         Try
 
             Dim dt As DataTable
-            dt = modJaltaNix.SelectResult("Select * From Artikli where ID=" & nudIDArtikla.Value, Nothing, True)
+            dt = modSmartOffice.SelectResult("Select * From Artikli where ID=" & nudIDArtikla.Value, Nothing, True)
 
             lblNazivArtikla.Text = dt.Rows(0)("Naziv")
 
@@ -138,7 +137,7 @@ Public Class frmPregledProdajeMTGodinaDan
 
             Dim flg As Boolean = False
             Dim dt2 As DataTable
-            dt2 = modJaltaNix.SelectResult("Select * from EAN where IDArtikla=" & nudIDArtikla.Value, Nothing, True)
+            dt2 = modSmartOffice.SelectResult("Select * from EAN where IDArtikla=" & nudIDArtikla.Value, Nothing, True)
 
             ' Shows the main EAN when one is flagged, otherwise the first EAN found.
             If dt2.Rows.Count > 0 Then
@@ -159,7 +158,7 @@ Public Class frmPregledProdajeMTGodinaDan
 
         Catch ex As Exception
 
-            modJaltaNix.Poruka(MLString.ml_string(3334, "GREŠKA - ") & ex.Message)
+            modSmartOffice.Poruka(MLString.ml_string(3334, "GREŠKA - ") & ex.Message)
 
         End Try
 
@@ -207,7 +206,7 @@ Public Class frmPregledProdajeMTGodinaDan
             ' Each sales line yields one row per cost centre, article, year and month, with
             ' write-off 0. Each write-off yields a matching row with quantity, NBV, MPV and tax 0.
             ' The outer GROUP BY with MAX folds both into one grid row per key.
-            dt = modJaltaNix.SelectResult("SELECT x.mt,MAX(m.NazivMT) NazivMT,MAX(m.IDMTVanjski) IDMTVanjski,MAX(a.VanjskiID) VanjskiID,MAX(a.Naziv)+'/'+MAX(a.StraniNaziv) Naziv ,x.godina,x.mjesec,MAX(x.kolicina) kolicina,MAX(x.nbv) nbv,MAX(x.mpv) mpv,MAX(x.porez) porez,CAST(MAX(x.MPV)-MAX(x.porez) AS DECIMAL(18,2)) PRIHOD, CAST(MAX(x.MPV)-MAX(x.porez)-MAX(x.NBV) AS DECIMAL (18,2)) RUC,MAX(CAST(x.otpis AS DECIMAL(18,2))) otpis,MAX(o.ID) odjel,MAX(o.Naziv) OdjelNaziv,MAX(o.VanjskiID) OdjelVanjskiID FROM ( SELECT rg.mt,rs.IDArtikla,YEAR(rg.datum) godina,MONTH(rg.Datum) mjesec,CAST(SUM(rs.kolicina) AS DECIMAL(18,3)) kolicina,0 Otpis, CAST (SUM(kolicina*nc) AS DECIMAL(18,2)) NBV,CAST(SUM(rs.Kolicina*rs.mpc*(1-(rs.Popust/100))*(1-(rg.Popust/100))) AS DECIMAL(18,2)) MPV,CAST(SUM(por.porez) AS DECIMAL(18,2)) porez FROM dbo.MPRStavke rs LEFT JOIN dbo.MPRGlava rg ON rs.id=rg.ID LEFT JOIN (SELECT id,BrStavke,SUM(IznosPoreza) porez FROM dbo.MPRPorezi GROUP BY id,brstavke) por ON rs.id=por.id and rs.brstavke=por.brstavke WHERE (RG.MT=" & cboMT.SelectedValue & " OR " & cboMT.SelectedValue & " =-1) AND rg.Datum BETWEEN '" & Format(dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "' " _
+            dt = modSmartOffice.SelectResult("SELECT x.mt,MAX(m.NazivMT) NazivMT,MAX(m.IDMTVanjski) IDMTVanjski,MAX(a.VanjskiID) VanjskiID,MAX(a.Naziv)+'/'+MAX(a.StraniNaziv) Naziv ,x.godina,x.mjesec,MAX(x.kolicina) kolicina,MAX(x.nbv) nbv,MAX(x.mpv) mpv,MAX(x.porez) porez,CAST(MAX(x.MPV)-MAX(x.porez) AS DECIMAL(18,2)) PRIHOD, CAST(MAX(x.MPV)-MAX(x.porez)-MAX(x.NBV) AS DECIMAL (18,2)) RUC,MAX(CAST(x.otpis AS DECIMAL(18,2))) otpis,MAX(o.ID) odjel,MAX(o.Naziv) OdjelNaziv,MAX(o.VanjskiID) OdjelVanjskiID FROM ( SELECT rg.mt,rs.IDArtikla,YEAR(rg.datum) godina,MONTH(rg.Datum) mjesec,CAST(SUM(rs.kolicina) AS DECIMAL(18,3)) kolicina,0 Otpis, CAST (SUM(kolicina*nc) AS DECIMAL(18,2)) NBV,CAST(SUM(rs.Kolicina*rs.mpc*(1-(rs.Popust/100))*(1-(rg.Popust/100))) AS DECIMAL(18,2)) MPV,CAST(SUM(por.porez) AS DECIMAL(18,2)) porez FROM dbo.MPRStavke rs LEFT JOIN dbo.MPRGlava rg ON rs.id=rg.ID LEFT JOIN (SELECT id,BrStavke,SUM(IznosPoreza) porez FROM dbo.MPRPorezi GROUP BY id,brstavke) por ON rs.id=por.id and rs.brstavke=por.brstavke WHERE (RG.MT=" & cboMT.SelectedValue & " OR " & cboMT.SelectedValue & " =-1) AND rg.Datum BETWEEN '" & Format(dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "' " _
                                            & "GROUP BY rg.mt,rs.IDArtikla,YEAR(rg.datum),MONTH(rg.Datum) " _
                                            & "UNION ALL  " _
                                            & "SELECT rg.mt,rs.IDArtikla,YEAR(rg.datum) godina,MONTH(rg.Datum) mjesec,0 kolicina, CAST(SUM(rs.kolicina) AS DECIMAL(18,3)) Otpis, " _
@@ -312,11 +311,10 @@ Public Class frmPregledProdajeMTGodinaDan
 
             ' Exports the grid's current data source to a fixed file path.
             If ExportToExcel(filename, dgv.DataSource, "PregldMTGM", Nothing) = True Then
-                modJaltaNix.Poruka(MLString.ml_string(5102, "Kreirana je datoteka ") & filename)
+                modSmartOffice.Poruka(MLString.ml_string(5102, "Kreirana je datoteka ") & filename)
             End If
         End If
 
     End Sub
 
 End Class
-End Namespace

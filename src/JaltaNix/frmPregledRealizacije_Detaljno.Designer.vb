@@ -1,5 +1,4 @@
 Imports SmartOffice
-Namespace Global.JaltaNix
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmPregledRealizacije_Detaljno
     Inherits DevExpress.XtraEditors.XtraForm
@@ -546,4 +545,3 @@ Partial Class frmPregledRealizacije_Detaljno
     Friend WithEvents ReprNetto As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ReprNC As System.Windows.Forms.DataGridViewTextBoxColumn
 End Class
-End Namespace

@@ -3,7 +3,6 @@ Imports DevExpress.XtraCharts
 Imports System.Data.OleDb
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Controls
-Namespace Global.JaltaNix
 Public Class frmPregledRealizacije_Detaljno
     Private Sub frmPregledRealizacije_Detaljno_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -583,4 +582,3 @@ Public Class frmPregledRealizacije_Detaljno
     End Sub
       
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports SmartOffice
-Namespace Global.JaltaNix
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmPregledRobniTRG2
     Inherits DevExpress.XtraEditors.XtraForm
@@ -777,4 +776,3 @@ Partial Class frmPregledRobniTRG2
     Friend WithEvents UkPopust As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents UkAmb As System.Windows.Forms.DataGridViewTextBoxColumn
 End Class
-End Namespace

@@ -1,6 +1,5 @@
 Imports SmartOffice
 Imports DevExpress.XtraEditors
-Namespace Global.JaltaNix
 ''' <summary>
 ''' Review form for retail and wholesale turnover per item. It builds one SQL text from the filters
 ''' and, when a single cost centre is chosen, adds stock for that cost centre.
@@ -875,4 +874,3 @@ Public Class frmPregledRobniTRG2
         DevExpress.XtraEditors.Controls.Localizer.Active = New MsgBoxLocalizer
     End Sub
 End Class
-End Namespace

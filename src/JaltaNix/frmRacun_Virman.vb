@@ -2,49 +2,8 @@ Imports SmartOffice
 Imports System.Data.SqlClient
 Imports DevExpress.XtraEditors
 
-Namespace Global.JaltaNix
 Partial Public Class frmRacun_Virman
     Inherits DevExpress.XtraEditors.XtraForm
-
-    Friend WithEvents dtpDospijece As System.Windows.Forms.DateTimePicker
-    Friend WithEvents nudBroj As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudID As System.Windows.Forms.NumericUpDown
-    Friend WithEvents txtNapomena As System.Windows.Forms.TextBox
-    Friend WithEvents cboMT As System.Windows.Forms.ComboBox
-    Friend WithEvents dtpDatum As System.Windows.Forms.DateTimePicker
-    Friend WithEvents dgvRacuni As System.Windows.Forms.DataGridView
-    Friend WithEvents nudRB As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudRabatIznos As System.Windows.Forms.NumericUpDown
-    Friend WithEvents txtNazivArtikla As System.Windows.Forms.TextBox
-    Friend WithEvents txtEAN As System.Windows.Forms.TextBox
-    Friend WithEvents nudGodina As System.Windows.Forms.NumericUpDown
-    Friend WithEvents nudIDPartner As System.Windows.Forms.NumericUpDown
-    Friend WithEvents chkOtpremnica As System.Windows.Forms.CheckBox
-    Friend WithEvents lblOtpremnice As System.Windows.Forms.Label
-    Friend WithEvents lblFakturaIzOtpremnice As System.Windows.Forms.Label
-    Friend WithEvents txtNapomena2 As System.Windows.Forms.TextBox
-    Friend WithEvents cboIsporuka As System.Windows.Forms.ComboBox
-    Friend WithEvents cboOslobodjenja As System.Windows.Forms.ComboBox
-    Friend WithEvents ID As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents BrStavke As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents EAN As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents IDArtikla As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents NazivArtikla As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Kolicina As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents JMJ As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents NC As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents MPC As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents RabatIznos As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Marza As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents MarzaIznos As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents PDVID As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents PDVIznos As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Ambalaza As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents VPC As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Rabat As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Napomena As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents FakturnaCijena As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Vrsta As System.Windows.Forms.DataGridViewTextBoxColumn
 
     Private Sub UcitajOtpremnice()
         Dim rbr_ As Long
@@ -384,4 +343,3 @@ Partial Public Class frmRacun_Virman
     End Sub
 
 End Class
-End Namespace

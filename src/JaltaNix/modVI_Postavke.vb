@@ -1,7 +1,6 @@
 Imports SmartOffice
 Imports System.Data.SqlClient
 
-Namespace Global.JaltaNix
 Module modVI_Postavke
     Public Structure app_postavke
         Public upozori_na_promjenu_nc_posto As Integer
@@ -617,4 +616,3 @@ Module modVI_Postavke
 
 
 End Module
-End Namespace

@@ -1,0 +1,45 @@
+#!/bin/bash
+# Starts SmartOffice here: the SQL Server stand-in on a loopback port with a database made from
+# the schema script, the local connection list (SmartOffice.mdb) pointing at it, and the program
+# under a display with MONO_IOMAP=all. Log in as admin / admin.
+#
+#   ./run.sh            PORT=14333 and the local folder SMART_DIR=~/.smartoffice by default
+#
+# The local folder stands for C:\Smart: it holds SmartOffice.mdb and the stand-in's database
+# files, and is handed to the program as its first argument. The database is made on the first
+# start and kept after that; delete the folder to start from the schema again.
+set -e
+cd "$(dirname "$0")"
+PORT=${PORT:-14333}
+SMART_DIR=${SMART_DIR:-$HOME/.smartoffice}
+mkdir -p "$SMART_DIR/sql"
+
+dotnet build stubs/SqlServer/SqlServer.vbproj -v q -nologo
+dotnet build src/SmartOffice.vbproj -v q -nologo
+
+SQL_ARGS=("$PORT" --data "$SMART_DIR/sql")
+if [ ! -f "$SMART_DIR/sql/SmartOffice.db" ]; then
+  SQL_ARGS+=(--catalog SmartOffice --script src/Baza/SmartOffice.sql)
+fi
+mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe "${SQL_ARGS[@]}" &
+SQL_PID=$!
+trap 'kill $SQL_PID 2>/dev/null' EXIT
+until (exec 3<>"/dev/tcp/127.0.0.1/$PORT") 2>/dev/null; do
+  kill -0 $SQL_PID 2>/dev/null || { echo "the SQL Server stand-in did not start" >&2; exit 1; }
+  sleep 0.5
+done
+
+# The saved connection: SmartOffice.mdb is the ADODB stand-in's SQLite file.
+sqlite3 "$SMART_DIR/SmartOffice.mdb" <<SQL
+CREATE TABLE IF NOT EXISTS Config (ID INTEGER PRIMARY KEY, Naziv TEXT, Server TEXT, Baza TEXT,
+  "User" TEXT, Password TEXT, KonekcijaAuth INTEGER);
+INSERT OR REPLACE INTO Config (ID, Naziv, Server, Baza, "User", Password, KonekcijaAuth)
+  VALUES (1, 'SmartOffice', '127.0.0.1,$PORT', 'SmartOffice', 'sa', 'sa', 0);
+SQL
+
+export MONO_IOMAP=all
+if [ -n "$DISPLAY" ]; then
+  mono src/bin/Debug/net48/SmartOffice.exe "$SMART_DIR"
+else
+  xvfb-run -a mono src/bin/Debug/net48/SmartOffice.exe "$SMART_DIR"
+fi

@@ -1,0 +1,409 @@
+' Stand-in for the Infragistics grid (Infragistics.Win.UltraWinGrid.UltraGrid and UltraCombo). UltraGrid
+' is a DataGridView that shows its data source: each time a data source is bound it lists the data's
+' columns in band 0, raises InitializeLayout, puts the layout on its columns and raises InitializeRow for
+' each row. Its rows, cells and events are wrappers over the DataGridView's. UltraCombo is a ComboBox.
+' Written for this project from the program's calls; not the maker's code.
+Imports Infragistics.Win
+
+Namespace Infragistics.Win.UltraWinGrid
+
+    Public Class UltraGrid
+        Inherits DataGridView
+
+        Private mLayoutPending As Boolean
+
+        Public Event InitializeLayout As EventHandler(Of InitializeLayoutEventArgs)
+        Public Event InitializeRow As EventHandler(Of InitializeRowEventArgs)
+        Public Event ClickCellButton As EventHandler(Of CellEventArgs)
+        Public Event DoubleClickRow As EventHandler(Of DoubleClickRowEventArgs)
+        Public Event BeforeRowUpdate As EventHandler(Of CancelableRowEventArgs)
+        Public Event BeforeRowsDeleted As EventHandler(Of BeforeRowsDeletedEventArgs)
+        Public Event AfterRowInsert As EventHandler(Of RowEventArgs)
+
+        Public ReadOnly Property DisplayLayout As New UltraGridLayout()
+
+        ''' <summary>The data rows (the DataGridView's new-row line left out).</summary>
+        Public Shadows ReadOnly Property Rows As RowsCollection
+            Get
+                Return New RowsCollection(Me)
+            End Get
+        End Property
+
+        ''' <summary>The current row; setting it moves the current cell to that row.</summary>
+        Public Property ActiveRow As UltraGridRow
+            Get
+                If CurrentRow Is Nothing Then Return Nothing
+                Return New UltraGridRow(Me, CurrentRow)
+            End Get
+            Set(ByVal value As UltraGridRow)
+                If value Is Nothing Then
+                    CurrentCell = Nothing
+                    Return
+                End If
+                Dim r As DataGridViewRow = value.GridRow
+                Dim col As DataGridViewColumn = If(CurrentCell IsNot Nothing AndAlso CurrentCell.OwningColumn.Visible, CurrentCell.OwningColumn, Columns.GetFirstColumn(DataGridViewElementStates.Visible))
+                If col IsNot Nothing Then CurrentCell = r.Cells(col.Index)
+            End Set
+        End Property
+
+        Public ReadOnly Property ActiveCell As UltraGridCell
+            Get
+                If CurrentCell Is Nothing Then Return Nothing
+                Return New UltraGridCell(New UltraGridRow(Me, CurrentCell.OwningRow), CurrentCell)
+            End Get
+        End Property
+
+        Friend Function GridColumn(ByVal key As String) As DataGridViewColumn
+            For Each c As DataGridViewColumn In Columns
+                If String.Equals(ColumnKey(c), key, StringComparison.OrdinalIgnoreCase) Then Return c
+            Next
+            Return Nothing
+        End Function
+
+        Friend Shared Function ColumnKey(ByVal c As DataGridViewColumn) As String
+            Return If(String.IsNullOrEmpty(c.DataPropertyName), c.Name, c.DataPropertyName)
+        End Function
+
+        ''' <summary>The band-0 column of a grid column; one the layout does not list yet is added.</summary>
+        Friend Function LayoutColumn(ByVal c As DataGridViewColumn) As UltraGridColumn
+            Dim band As UltraGridBand = DisplayLayout.Bands(0)
+            Dim key As String = ColumnKey(c)
+            Return If(band.Columns.Find(key), band.Columns.Add(key))
+        End Function
+
+        Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
+            mLayoutPending = True
+            MyBase.OnDataSourceChanged(e)
+            CompleteBinding()
+        End Sub
+
+        Protected Overrides Sub OnDataBindingComplete(ByVal e As DataGridViewBindingCompleteEventArgs)
+            MyBase.OnDataBindingComplete(e)
+            CompleteBinding()
+        End Sub
+
+        ' Runs once the data's columns are there (Mono binds before DataSourceChanged, .NET may bind later):
+        ' the layout once per data source, then InitializeRow for each row.
+        Private Sub CompleteBinding()
+            If DataSource Is Nothing OrElse Columns.Count = 0 Then Return
+            If mLayoutPending Then
+                mLayoutPending = False
+                ApplyLayout()
+            End If
+            For Each r As DataGridViewRow In MyBase.Rows
+                If Not r.IsNewRow Then RaiseInitializeRow(r)
+            Next
+        End Sub
+
+        Private Sub ApplyLayout()
+            For Each c As DataGridViewColumn In Columns
+                LayoutColumn(c)
+            Next
+            RaiseEvent InitializeLayout(Me, New InitializeLayoutEventArgs(DisplayLayout))
+
+            Dim ov As UltraGridOverride = DisplayLayout.Override
+            If ov.RowSelectors <> DefaultableBoolean.Default Then RowHeadersVisible = (ov.RowSelectors = DefaultableBoolean.True)
+            If ov.CellClickAction = CellClickAction.RowSelect Then SelectionMode = DataGridViewSelectionMode.FullRowSelect
+            If ov.AllowAddNew <> AllowAddNew.Default Then AllowUserToAddRows = (ov.AllowAddNew <> AllowAddNew.No)
+            If ov.AllowDelete <> DefaultableBoolean.Default Then AllowUserToDeleteRows = (ov.AllowDelete = DefaultableBoolean.True)
+            If ov.HasAppearance("Cell") Then ov.CellAppearance.ApplyTo(DefaultCellStyle, Font)
+            If ov.HasAppearance("Row") Then ov.RowAppearance.ApplyTo(RowsDefaultCellStyle, Font)
+
+            For Each c As DataGridViewColumn In Columns
+                Dim lc As UltraGridColumn = LayoutColumn(c)
+                If Not String.IsNullOrEmpty(lc.Header.Caption) Then c.HeaderText = lc.Header.Caption
+                c.Visible = Not lc.Hidden
+                If lc.Width > 0 Then c.Width = lc.Width
+                If Not String.IsNullOrEmpty(lc.Format) Then c.DefaultCellStyle.Format = lc.Format
+                If lc.CellActivation <> Activation.AllowEdit Then c.ReadOnly = True
+                If lc.HasCellAppearance Then lc.CellAppearance.ApplyTo(c.DefaultCellStyle, Font)
+                If lc.SortIndicator = SortIndicator.Ascending Then Sort(c, System.ComponentModel.ListSortDirection.Ascending)
+                If lc.SortIndicator = SortIndicator.Descending Then Sort(c, System.ComponentModel.ListSortDirection.Descending)
+            Next
+            If DisplayLayout.AutoFitStyle = AutoFitStyle.ExtendLastColumn Then
+                Dim last As DataGridViewColumn = Columns.GetLastColumn(DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+                If last IsNot Nothing Then last.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+            End If
+        End Sub
+
+        Private Sub RaiseInitializeRow(ByVal r As DataGridViewRow)
+            Dim row As New UltraGridRow(Me, r)
+            RaiseEvent InitializeRow(Me, New InitializeRowEventArgs(row))
+            row.ApplyAppearance()
+        End Sub
+
+        Protected Overrides Sub OnCellClick(ByVal e As DataGridViewCellEventArgs)
+            MyBase.OnCellClick(e)
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            Dim r As DataGridViewRow = MyBase.Rows(e.RowIndex)
+            If r.IsNewRow Then Return
+            If LayoutColumn(Columns(e.ColumnIndex)).Style = ColumnStyle.Button Then
+                RaiseEvent ClickCellButton(Me, New CellEventArgs(New UltraGridCell(New UltraGridRow(Me, r), r.Cells(e.ColumnIndex))))
+            End If
+        End Sub
+
+        Protected Overrides Sub OnCellDoubleClick(ByVal e As DataGridViewCellEventArgs)
+            MyBase.OnCellDoubleClick(e)
+            If e.RowIndex < 0 Then Return
+            Dim r As DataGridViewRow = MyBase.Rows(e.RowIndex)
+            If Not r.IsNewRow Then RaiseEvent DoubleClickRow(Me, New DoubleClickRowEventArgs(New UltraGridRow(Me, r)))
+        End Sub
+
+        Protected Overrides Sub OnRowValidating(ByVal e As DataGridViewCellCancelEventArgs)
+            MyBase.OnRowValidating(e)
+            If e.Cancel OrElse Not IsCurrentRowDirty OrElse e.RowIndex < 0 Then Return
+            Dim args As New CancelableRowEventArgs(New UltraGridRow(Me, MyBase.Rows(e.RowIndex)))
+            RaiseEvent BeforeRowUpdate(Me, args)
+            e.Cancel = args.Cancel
+        End Sub
+
+        Protected Overrides Sub OnUserDeletingRow(ByVal e As DataGridViewRowCancelEventArgs)
+            MyBase.OnUserDeletingRow(e)
+            If e.Cancel Then Return
+            Dim args As New BeforeRowsDeletedEventArgs(New UltraGridRow() {New UltraGridRow(Me, e.Row)})
+            RaiseEvent BeforeRowsDeleted(Me, args)
+            e.Cancel = args.Cancel
+        End Sub
+
+        Protected Overrides Sub OnDefaultValuesNeeded(ByVal e As DataGridViewRowEventArgs)
+            MyBase.OnDefaultValuesNeeded(e)
+            RaiseEvent AfterRowInsert(Me, New RowEventArgs(New UltraGridRow(Me, e.Row)))
+        End Sub
+    End Class
+
+    Public Class RowsCollection
+        Implements IEnumerable(Of UltraGridRow)
+
+        Private ReadOnly mGrid As UltraGrid
+
+        Friend Sub New(ByVal grid As UltraGrid)
+            mGrid = grid
+        End Sub
+
+        Private ReadOnly Property Base As DataGridViewRowCollection
+            Get
+                Return DirectCast(mGrid, DataGridView).Rows
+            End Get
+        End Property
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Base.Count - If(mGrid.AllowUserToAddRows AndAlso Base.Count > 0 AndAlso Base(Base.Count - 1).IsNewRow, 1, 0)
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As UltraGridRow
+            Get
+                If index < 0 OrElse index >= Count Then Throw New ArgumentOutOfRangeException("index")
+                Return New UltraGridRow(mGrid, Base(index))
+            End Get
+        End Property
+
+        Public Function GetEnumerator() As IEnumerator(Of UltraGridRow) Implements IEnumerable(Of UltraGridRow).GetEnumerator
+            Return Enumerable.Range(0, Count).Select(Function(i) Item(i)).GetEnumerator()
+        End Function
+
+        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return GetEnumerator()
+        End Function
+    End Class
+
+    Public Class UltraGridRow
+        Private ReadOnly mGrid As UltraGrid
+        Private ReadOnly mRow As DataGridViewRow
+        Private mAppearance As Appearance
+
+        Friend Sub New(ByVal grid As UltraGrid, ByVal row As DataGridViewRow)
+            mGrid = grid
+            mRow = row
+        End Sub
+
+        Public ReadOnly Property Cells As New CellsCollection(Me)
+
+        ''' <summary>The grid shows one band: the data's, band 0.</summary>
+        Public ReadOnly Property Band As UltraGridBand
+            Get
+                Return mGrid.DisplayLayout.Bands(0)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Grid As UltraGrid
+            Get
+                Return mGrid
+            End Get
+        End Property
+
+        Friend ReadOnly Property GridRow As DataGridViewRow
+            Get
+                Return mRow
+            End Get
+        End Property
+
+        ''' <summary>True for the new-row line and for a new row not yet saved to its table.</summary>
+        Public ReadOnly Property IsAddRow As Boolean
+            Get
+                Dim drv As DataRowView = TryCast(mRow.DataBoundItem, DataRowView)
+                Return mRow.IsNewRow OrElse (drv IsNot Nothing AndAlso drv.IsNew)
+            End Get
+        End Property
+
+        Public Property Appearance As Appearance
+            Get
+                If mAppearance Is Nothing Then mAppearance = New Appearance()
+                Return mAppearance
+            End Get
+            Set(ByVal value As Appearance)
+                mAppearance = value
+                ApplyAppearance()
+            End Set
+        End Property
+
+        Friend Sub ApplyAppearance()
+            If mAppearance IsNot Nothing Then mAppearance.ApplyTo(mRow.DefaultCellStyle, mGrid.Font)
+        End Sub
+    End Class
+
+    Public Class CellsCollection
+        Private ReadOnly mRow As UltraGridRow
+
+        Friend Sub New(ByVal row As UltraGridRow)
+            mRow = row
+        End Sub
+
+        Default Public ReadOnly Property Item(ByVal key As String) As UltraGridCell
+            Get
+                Dim c As DataGridViewColumn = mRow.Grid.GridColumn(key)
+                If c Is Nothing Then Throw New ArgumentException("Key not found: " & key, "key")
+                Return New UltraGridCell(mRow, mRow.GridRow.Cells(c.Index))
+            End Get
+        End Property
+
+    End Class
+
+    Public Class UltraGridCell
+        Private ReadOnly mRow As UltraGridRow
+        Private ReadOnly mCell As DataGridViewCell
+
+        Friend Sub New(ByVal row As UltraGridRow, ByVal cell As DataGridViewCell)
+            mRow = row
+            mCell = cell
+        End Sub
+
+        Public ReadOnly Property Row As UltraGridRow
+            Get
+                Return mRow
+            End Get
+        End Property
+
+        Public ReadOnly Property Column As UltraGridColumn
+            Get
+                Return mRow.Grid.LayoutColumn(mCell.OwningColumn)
+            End Get
+        End Property
+
+        Public Property Value As Object
+            Get
+                Return mCell.Value
+            End Get
+            Set(ByVal v As Object)
+                mCell.Value = v
+            End Set
+        End Property
+
+        ''' <summary>The value as the grid shows it.</summary>
+        Public ReadOnly Property Text As String
+            Get
+                Dim v As Object = mCell.FormattedValue
+                Return If(v Is Nothing OrElse v Is DBNull.Value, "", v.ToString())
+            End Get
+        End Property
+    End Class
+
+    Public Class InitializeLayoutEventArgs
+        Inherits EventArgs
+
+        Public Sub New(ByVal layout As UltraGridLayout)
+            Me.Layout = layout
+        End Sub
+
+        Public ReadOnly Property Layout As UltraGridLayout
+    End Class
+
+    Public Class RowEventArgs
+        Inherits EventArgs
+
+        Public Sub New(ByVal row As UltraGridRow)
+            Me.Row = row
+        End Sub
+
+        Public ReadOnly Property Row As UltraGridRow
+    End Class
+
+    Public Class InitializeRowEventArgs
+        Inherits RowEventArgs
+
+        Public Sub New(ByVal row As UltraGridRow)
+            MyBase.New(row)
+        End Sub
+    End Class
+
+    Public Class DoubleClickRowEventArgs
+        Inherits RowEventArgs
+
+        Public Sub New(ByVal row As UltraGridRow)
+            MyBase.New(row)
+        End Sub
+    End Class
+
+    Public Class CancelableRowEventArgs
+        Inherits System.ComponentModel.CancelEventArgs
+
+        Public Sub New(ByVal row As UltraGridRow)
+            Me.Row = row
+        End Sub
+
+        Public ReadOnly Property Row As UltraGridRow
+    End Class
+
+    Public Class BeforeRowsDeletedEventArgs
+        Inherits System.ComponentModel.CancelEventArgs
+
+        Public Sub New(ByVal rows As UltraGridRow())
+            Me.Rows = rows
+        End Sub
+
+        Public ReadOnly Property Rows As UltraGridRow()
+        ''' <summary>The DataGridView asks no question of its own, so this is kept only.</summary>
+        Public Property DisplayPromptMsg As Boolean = True
+    End Class
+
+    Public Class CellEventArgs
+        Inherits EventArgs
+
+        Public Sub New(ByVal cell As UltraGridCell)
+            Me.Cell = cell
+        End Sub
+
+        Public ReadOnly Property Cell As UltraGridCell
+    End Class
+
+    ''' <summary>A drop-down list bound like a ComboBox; DisplayLayout keeps what the designer sets.</summary>
+    Public Class UltraCombo
+        Inherits ComboBox
+        Implements System.ComponentModel.ISupportInitialize
+
+        ' The designer brackets its settings with BeginInit/EndInit; nothing waits for the end here.
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+
+        Public Sub New()
+            DropDownStyle = ComboBoxStyle.DropDownList
+        End Sub
+
+        Public ReadOnly Property DisplayLayout As New UltraGridLayout()
+    End Class
+
+End Namespace

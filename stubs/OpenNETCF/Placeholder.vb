@@ -1,3 +1,0 @@
-' Stand-in placeholder: replaced by the stand-in for OpenNETCF.
-Namespace Global.StandIn
-End Namespace

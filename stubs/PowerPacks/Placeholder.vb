@@ -1,3 +1,0 @@
-' Stand-in placeholder: replaced by the stand-in for PowerPacks.
-Namespace Global.StandIn
-End Namespace
