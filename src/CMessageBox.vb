@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class CMessageBox
 
-    Public Shared Function Show(ByVal Tekst As String, ByVal Naslov As String, ByVal Gumbi As MessageBoxButtons, ByVal Ikona As MessageBoxIcon, Optional ByVal ZadaniGumb As MessageBoxDefaultButton = MessageBoxDefaultButton.Button1) As DialogResult
+    Public Shared Function Show(ByVal Tekst As String, ByVal Naslov As String, Optional ByVal Gumbi As MessageBoxButtons = MessageBoxButtons.OK, Optional ByVal Ikona As MessageBoxIcon = MessageBoxIcon.None, Optional ByVal ZadaniGumb As MessageBoxDefaultButton = MessageBoxDefaultButton.Button1) As DialogResult
         Return MessageBox.Show(Tekst, Naslov, Gumbi, Ikona, ZadaniGumb)
     End Function
 

@@ -43,7 +43,7 @@ Partial Public Class frmKonekcija2
         dgFlagVagano.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
     End Sub
 
-    Private Sub dgFlagVagano_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgFlagVagano_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgFlagVagano.Click
 
         Try
             If dgFlagVagano.RowCount > 0 Then
@@ -107,7 +107,7 @@ Partial Public Class frmKonekcija2
         Return "OK"
     End Function
 
-    Private Sub btnSpremiFlag_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSpremiFlag_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSpremiFlag.Click
         If CMessageBox.Show(MLString.ml_string(4369, "Jeste li sigurni da želite snimiti podatke ?"), MLString.ml_string(160, "Opcije"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
@@ -191,7 +191,7 @@ Partial Public Class frmKonekcija2
         End If
     End Sub
 
-    Private Sub btnBrisiFlag_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnBrisiFlag_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrisiFlag.Click
         ' An enabled text box means no prefix was taken from the grid, so there is nothing to
         ' delete.
         If Me.txtFlagVagano.Enabled = True Then
@@ -236,7 +236,7 @@ Partial Public Class frmKonekcija2
 
 #End Region
 
-    Private Sub btnRTUlaz_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnRTUlaz_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRTUlaz.Click
         OpenFileDialog1.Title = MLString.ml_string(4379, "Odaberite ulaznu datoteku ( puni terminal )...")
         OpenFileDialog1.Filter = MLString.ml_string(4380, "Ulaz (*.txt;*.tbl)|*.txt;*.tbl")
         OpenFileDialog1.FilterIndex = 2
@@ -247,7 +247,7 @@ Partial Public Class frmKonekcija2
         End If
     End Sub
 
-    Private Sub btnRTIzlaz_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnRTIzlaz_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRTIzlaz.Click
         ' The merge formula works on a folder of files from the terminal. Every other formula
         ' takes a single output file.
         If rbFormulaF734Merge.Checked = True Then
@@ -272,7 +272,7 @@ Partial Public Class frmKonekcija2
         End If
     End Sub
 
-    Private Sub btnProgramRT_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnProgramRT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnProgramRT.Click
         OpenFileDialog1.Title = MLString.ml_string(4384, "Odaberite program za ručni terminal...")
         OpenFileDialog1.Filter = MLString.ml_string(4385, "Programi (*.exe)|*.exe")
         OpenFileDialog1.FilterIndex = 2
@@ -287,7 +287,7 @@ Partial Public Class frmKonekcija2
     ''' The old formula has no input file. Clearing the text keeps a previous path from being kept
     ''' with it.
     ''' </summary>
-    Private Sub rbFormulaStara_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbFormulaStara_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFormulaStara.CheckedChanged
         If rbFormulaStara.Checked = True Then
             txtRTUlaz.Clear()
             txtRTUlaz.Enabled = False
@@ -295,7 +295,7 @@ Partial Public Class frmKonekcija2
         End If
     End Sub
 
-    Private Sub rbFormulaNova_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbFormulaNova_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFormulaNova.CheckedChanged
         If rbFormulaNova.Checked = True Then
             txtRTUlaz.Enabled = True
             btnRTUlaz.Enabled = True
@@ -303,11 +303,11 @@ Partial Public Class frmKonekcija2
     End Sub
 
 
-    Private Sub txtNazivKonekcije_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtNazivKonekcije_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNazivKonekcije.TextChanged
 
     End Sub
 
-    Private Sub dgvKonekcije_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dgvKonekcije_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvKonekcije.KeyDown
         Try
 
             If e.KeyCode = Windows.Forms.Keys.Delete Then
@@ -339,26 +339,26 @@ Partial Public Class frmKonekcija2
         End Try
     End Sub
 
-    Private Sub txtServer_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtServer_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtServer.TextChanged
     End Sub
 
-    Private Sub txtDatabase_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDatabase_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDatabase.TextChanged
     End Sub
 
-    Private Sub txtUser_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtUser_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtUser.TextChanged
     End Sub
 
-    Private Sub txtPassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPassword.TextChanged
     End Sub
 
-    Private Sub txtPasswordConfirm_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPasswordConfirm_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPasswordConfirm.TextChanged
     End Sub
 
-    Private Sub rbSQLServerAuth_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbSQLServerAuth_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbSQLServerAuth.CheckedChanged
 
     End Sub
 
-    Private Sub rbSQLServerAuth_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub rbSQLServerAuth_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles rbSQLServerAuth.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter acts as Tab, moving to the next control in tab order. The other KeyDown
             ' handlers below do the same.
@@ -366,7 +366,7 @@ Partial Public Class frmKonekcija2
         End If
     End Sub
 
-    Private Sub rbWinAuth_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbWinAuth_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbWinAuth.CheckedChanged
         If rbWinAuth.Checked = True Then
 
             txtUser.Clear()
@@ -377,21 +377,21 @@ Partial Public Class frmKonekcija2
         End If
     End Sub
 
-    Private Sub rbWinAuth_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub rbWinAuth_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles rbWinAuth.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send(vbTab)
         End If
     End Sub
 
-    Private Sub cboVaga_Vrsta_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboVaga_Vrsta_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboVaga_Vrsta.SelectedIndexChanged
 
     End Sub
 
-    Private Sub cboVaga_Vrsta_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboVaga_Vrsta_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboVaga_Vrsta.SelectedValueChanged
 
     End Sub
 
-    Private Sub cboVaga_Vrsta_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboVaga_Vrsta_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboVaga_Vrsta.SelectionChangeCommitted
         PostaviVage()
     End Sub
 
@@ -444,7 +444,7 @@ Partial Public Class frmKonekcija2
     ''' <summary>
     ''' ID 0 marks a new scale, and btnSpremiVagu_Click inserts when nudIDVage is 0.
     ''' </summary>
-    Private Sub btnNovaVaga_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnNovaVaga_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNovaVaga.Click
         txtNazivVage.Clear()
         txtIPAdresa.Clear()
         nudIDVage.Value = 0
@@ -455,53 +455,53 @@ Partial Public Class frmKonekcija2
         txtNazivVage.Focus()
     End Sub
 
-    Private Sub txtFlagVagano_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtFlagVagano_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFlagVagano.TextChanged
 
 
     End Sub
 
-    Private Sub txtNazivVage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtNazivVage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNazivVage.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send(vbTab)
         End If
     End Sub
 
-    Private Sub txtNazivVage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtNazivVage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNazivVage.TextChanged
 
     End Sub
 
-    Private Sub cboModelVage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboModelVage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboModelVage.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send(vbTab)
         End If
     End Sub
 
-    Private Sub cboModelVage_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboModelVage_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboModelVage.SelectedIndexChanged
     End Sub
 
-    Private Sub cboVrstaKomunikacije_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboVrstaKomunikacije_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboVrstaKomunikacije.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send(vbTab)
         End If
     End Sub
 
-    Private Sub cboVrstaKomunikacije_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboVrstaKomunikacije_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboVrstaKomunikacije.SelectedIndexChanged
     End Sub
 
-    Private Sub txtIPAdresa_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtIPAdresa_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtIPAdresa.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send(vbTab)
         End If
     End Sub
 
-    Private Sub txtIPAdresa_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtIPAdresa_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtIPAdresa.TextChanged
 
     End Sub
 
-    Private Sub chkAktivno_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkAktivno_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAktivno.CheckedChanged
     End Sub
 
-    Private Sub chkAktivno_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub chkAktivno_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkAktivno.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send(vbTab)
         End If
@@ -511,7 +511,7 @@ Partial Public Class frmKonekcija2
     ''' Uses its own connection built from mConnString. This local myConnection hides the form-level
     ''' one used by the prefix handlers.
     ''' </summary>
-    Private Sub btnSpremiVagu_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSpremiVagu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSpremiVagu.Click
         Dim myCMD As SqlClient.SqlCommand
         Dim myConnection As SqlClient.SqlConnection
         Dim SQL_s As String = ""
@@ -607,10 +607,10 @@ Partial Public Class frmKonekcija2
         End Try
     End Sub
 
-    Private Sub dgvVage_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvVage_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvVage.CellContentClick
     End Sub
 
-    Private Sub btnBrisiVagu_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnBrisiVagu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrisiVagu.Click
         Dim myCMD As SqlClient.SqlCommand
         Dim myConnection As SqlClient.SqlConnection
         Dim SQL_s As String = ""
@@ -653,7 +653,7 @@ Partial Public Class frmKonekcija2
         End Try
     End Sub
 
-    Private Sub dgvVage_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgvVage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvVage.Click
         Try
             If dgvVage.RowCount = 0 Then Exit Sub
 
@@ -678,11 +678,11 @@ Partial Public Class frmKonekcija2
         End Try
     End Sub
 
-    Private Sub dgvVage_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvVage_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvVage.RowEnter
 
     End Sub
 
-    Private Sub cboVrstaKomunikacije_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboVrstaKomunikacije_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboVrstaKomunikacije.SelectionChangeCommitted
         ' Index 0 is the communication type without an IP address. The address is cleared so a
         ' stale one is not saved with it.
         If cboVrstaKomunikacije.SelectedIndex = 0 Then
@@ -693,16 +693,16 @@ Partial Public Class frmKonekcija2
         End If
     End Sub
 
-    Private Sub cboBrojTipki_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboBrojTipki_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboBrojTipki.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send(vbTab)
         End If
     End Sub
 
-    Private Sub cboBrojTipki_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboBrojTipki_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboBrojTipki.SelectedIndexChanged
     End Sub
 
-    Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage1.Click
 
     End Sub
 

@@ -7,7 +7,7 @@ Partial Public Class frmKalkulacijaTrg
     Private mFormLoaded As Boolean = False
     Private mPostojiInventura As Boolean = False
 
-    Private Sub btnOtkljucaj_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnOtkljucaj_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOtkljucaj.Click
         If Not modVI_Postavke.SmijeDOK_NaBazi(cboMT.SelectedValue, "KALK_TRG") Then
             Poruka(MLString.ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             System.Windows.Forms.Application.DoEvents()
@@ -102,28 +102,28 @@ Partial Public Class frmKalkulacijaTrg
         End Try
     End Sub
 
-    Private Sub nudUnesenaKolicina_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudUnesenaKolicina_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudUnesenaKolicina.GotFocus
         nudUnesenaKolicina.Select(0, Len(nudUnesenaKolicina.Text))
     End Sub
 
-    Private Sub nudUnesenaKolicina_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub nudUnesenaKolicina_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudUnesenaKolicina.KeyDown
         ' Enter moves to the next control, so LostFocus fires and the quantity is recalculated.
         If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send(vbTab)
     End Sub
 
-    Private Sub nudUnesenaKolicina_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudUnesenaKolicina_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudUnesenaKolicina.LostFocus
         Izracunaj()
     End Sub
 
-    Private Sub nudUdioJMJ_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudUdioJMJ_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudUdioJMJ.GotFocus
         nudUdioJMJ.Select(0, Len(nudUdioJMJ.Text))
     End Sub
 
-    Private Sub nudUdioJMJ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub nudUdioJMJ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudUdioJMJ.KeyDown
         If e.KeyCode = Keys.Enter Then System.Windows.Forms.SendKeys.Send(vbTab)
     End Sub
 
-    Private Sub nudUdioJMJ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudUdioJMJ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudUdioJMJ.LostFocus
         Izracunaj()
     End Sub
 
@@ -144,7 +144,7 @@ Partial Public Class frmKalkulacijaTrg
     ''' Each change to a non-zero share divides the invoice value by it, e.g. 120 with share 12
     ''' becomes 10. Zero is skipped to avoid dividing by zero.
     ''' </summary>
-    Private Sub nudUdioJMJ_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudUdioJMJ_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudUdioJMJ.ValueChanged
         If nudUdioJMJ.Value <> 0 Then
             nudFakturna.Value = nudFakturna.Value / nudUdioJMJ.Value
         End If

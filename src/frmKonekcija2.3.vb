@@ -63,7 +63,7 @@ Partial Public Class frmKonekcija2
     ''' Without a confirmed connection there is no login to return to, so End terminates the whole
     ''' application instead of closing only this form.
     ''' </summary>
-    Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOdustani.Click
         If KonekcijaOK = False Then
             End
         Else

@@ -2,7 +2,7 @@ Imports ADODB
 Partial Public Class frmKonekcija2
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnSpremi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSpremi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpremi.Click
 
         Dim VrstaNC As Integer
         Dim stanje_artikala As Integer

@@ -195,7 +195,7 @@ Partial Public Class frmKonekcija2
 
     End Sub
 
-    Private Sub chkLogoDok_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkLogoDok_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkLogoDok.CheckedChanged
         If chkLogoDok.Checked = True Then
             chkIspisiNazivFirmeNaA4.Checked = False
             chkLogoDokPlusTekst.Checked = False
@@ -246,7 +246,7 @@ Partial Public Class frmKonekcija2
         End If
     End Sub
 
-    Private Sub rbBackOffice_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbBackOffice_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbBackOffice.CheckedChanged
         If rbBackOffice.Checked = True Then chkDirektnaKomunikacija.Checked = False
     End Sub
 
@@ -345,23 +345,23 @@ Partial Public Class frmKonekcija2
 
     End Sub
 
-    Private Sub GroupBox15_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GroupBox15_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox15.Enter
 
     End Sub
 
-    Private Sub Label22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label22.Click
 
     End Sub
 
-    Private Sub txtMB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtMB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMB.TextChanged
 
     End Sub
 
-    Private Sub GroupBox9_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GroupBox9_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox9.Enter
 
     End Sub
 
-    Private Sub TabPage3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TabPage3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage3.Click
 
     End Sub
 End Class

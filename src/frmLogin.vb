@@ -224,4 +224,14 @@ Public Class frmLogin
         End If
     End Sub
 
+    ''' <summary>
+    ''' A change of employee that is given up keeps the operator who was logged in, on his
+    ''' connection, which the main window closed before it asked.
+    ''' </summary>
+    Private Sub frmLogin_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If Me.Modal AndAlso Me.DialogResult <> DialogResult.OK AndAlso mPrijavljen Then
+            If myConnection.State <> ConnectionState.Open Then ConnectDB(myConnection.ConnectionString)
+        End If
+    End Sub
+
 End Class

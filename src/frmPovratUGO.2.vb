@@ -2,7 +2,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class frmPovratUGO
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub btnBrisi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBrisi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrisi.Click
         If Not SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then
             Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Application.DoEvents()
@@ -202,7 +202,7 @@ Partial Public Class frmPovratUGO
 
     End Sub
 
-    Private Sub btnZakljuci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnZakljuci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnZakljuci.Click
         If Not SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then
             Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Application.DoEvents()
@@ -336,7 +336,7 @@ Partial Public Class frmPovratUGO
 
     End Sub
 
-    Private Sub dgvPovratUGO_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgvPovratUGO_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvPovratUGO.Click
         If dgvPovratUGO.RowCount = 0 Then Exit Sub
 
         ' The EAN field stays disabled while an existing item is shown. It is enabled again after
@@ -350,7 +350,7 @@ Partial Public Class frmPovratUGO
         nudGridIndex.Value = dgvPovratUGO.SelectedRows(0).Index
     End Sub
 
-    Private Sub dgvPovratUGO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dgvPovratUGO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvPovratUGO.KeyDown
         If Not SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then
             Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Application.DoEvents()

@@ -9,7 +9,7 @@ Partial Public Class frmPovratUGO
     Private mPostojiInventura As Boolean = False
 
 #Region "CONTROL"
-    Private Sub btnUcitaj_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnUcitaj_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUcitaj.Click
         If Not modVI_Postavke.SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then
             modSmartOffice.Poruka(MLString.ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Application.DoEvents()
@@ -128,51 +128,51 @@ Partial Public Class frmPovratUGO
     End Sub
 
 #Region "PRVI TAB"
-    Private Sub nudCijena_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudCijena_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudCijena.GotFocus
         'ova metoda označi sav text kada uzme focus control
         nudCijena.Select(0, Len(nudCijena.Text))
     End Sub
-    Private Sub nudCijena_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub nudCijena_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudCijena.KeyDown
         ' Enter is turned into Tab to move focus on. The LostFocus handler then runs Izracunaj.
         If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
     End Sub
 
-    Private Sub nudCijena_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudCijena_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudCijena.LostFocus
         Izracunaj()
     End Sub
 
-    Private Sub nudCijena_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudCijena_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudCijena.ValueChanged
     End Sub
 
-    Private Sub nudUdioJMJ_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudUdioJMJ_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudUdioJMJ.GotFocus
         nudUdioJMJ.Select(0, Len(nudUdioJMJ.Text))
     End Sub
 
-    Private Sub nudUdioJMJ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub nudUdioJMJ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudUdioJMJ.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
     End Sub
 
-    Private Sub nudUdioJMJ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudUdioJMJ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudUdioJMJ.LostFocus
         Izracunaj()
     End Sub
 
-    Private Sub nudUdioJMJ_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudUdioJMJ_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudUdioJMJ.ValueChanged
 
     End Sub
 
-    Private Sub dgvPovratUGO_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvPovratUGO_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPovratUGO.CellContentClick
 
     End Sub
 
-    Private Sub cboMT_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboMT_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.SelectedIndexChanged
 
     End Sub
 
-    Private Sub cboMT_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboMT_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.SelectedValueChanged
 
     End Sub
 
-    Private Sub nudGodina_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudGodina_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudGodina.ValueChanged
         ' PrikaziBrojDok runs before the mFormLoaded test, so the next number is filled in even
         ' during initialisation, when the prompts below are skipped.
         PrikaziBrojDok()
@@ -186,7 +186,7 @@ Partial Public Class frmPovratUGO
 
     End Sub
 
-    Private Sub nudBroj_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudBroj_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudBroj.ValueChanged
         If nudSpremanje Then Exit Sub
         ' ovo zbog Rollback-a
         ' Poziv koji dovlači dokument kada je prešao "range" od min do max value
@@ -207,7 +207,7 @@ Partial Public Class frmPovratUGO
         End Try
     End Sub
 
-    Private Sub btnUpdateGlave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnUpdateGlave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUpdateGlave.Click
         If Not modVI_Postavke.SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then
             modSmartOffice.Poruka(MLString.ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Application.DoEvents()
@@ -235,7 +235,7 @@ Partial Public Class frmPovratUGO
 
     End Sub
 
-    Private Sub btnOtkljucaj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnOtkljucaj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOtkljucaj.Click
 
         If Not modVI_Postavke.SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then
             modSmartOffice.Poruka(MLString.ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
@@ -307,21 +307,21 @@ Partial Public Class frmPovratUGO
         End Try
     End Sub
 
-    Private Sub nudNesukladno_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudNesukladno_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudNesukladno.GotFocus
         nudNesukladno.Select(0, Len(nudNesukladno.Text))
     End Sub
 
-    Private Sub nudNesukladno_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub nudNesukladno_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudNesukladno.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
     End Sub
 
-    Private Sub nudNesukladno_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudNesukladno_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudNesukladno.LostFocus
     End Sub
 
-    Private Sub nudNesukladno_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudNesukladno_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudNesukladno.ValueChanged
     End Sub
 
-    Private Sub chkSlobodniUnosCijene_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkSlobodniUnosCijene_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSlobodniUnosCijene.CheckedChanged
         ' Without permission 315 the handler returns before nudCijena is touched. The checkbox
         ' keeps its new state while Enabled is left unchanged.
         If Not modSmartOffice.DozvolaOK(315, gUserID, True) Then Exit Sub
@@ -332,7 +332,7 @@ Partial Public Class frmPovratUGO
         End If
     End Sub
 
-    Private Sub dtpDatum_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtpDatum_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDatum.LostFocus
         ' Date checks run only while btnZakljuci is enabled.
         If Not btnZakljuci.Enabled Then Exit Sub
         If Not Year(dtpDatum.Value) = nudGodina.Value Then XtraMessageBox.Show(MLString.ml_string(3331, "UPISANI DATUM NE ODGOVARA UPISANOJ GODINI!"), MLString.ml_string(3332, "NAPOMENA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -365,7 +365,7 @@ Partial Public Class frmPovratUGO
         End If
     End Sub
 
-    Private Sub btnInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfo.Click
         If Not modVI_Postavke.SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then
             modSmartOffice.Poruka(MLString.ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Application.DoEvents()
@@ -422,7 +422,7 @@ Partial Public Class frmPovratUGO
 
 #End Region
 
-    Private Sub dtpDatum_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpDatum_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDatum.ValueChanged
 
     End Sub
 

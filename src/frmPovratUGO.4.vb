@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Partial Public Class frmPovratUGO
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub btn_ambalaza_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btn_ambalaza_Click(sender As System.Object, e As System.EventArgs) Handles btn_ambalaza.Click
         Dim dt As DataTable
         dt = frm_odabir_ambalaze.odabir_ambalaze(2, 1, nudIDPov.Value)
         ' Nothing is written when the dialog returns no table or when the return can no longer be

@@ -206,14 +206,14 @@ Partial Public Class frmPrimkaKalkulacijaDev
     Private Sub nudRbt_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudRbt.LostFocus
     End Sub
 
-    Private Sub nudNCValuta_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudNCValuta_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudNCValuta.GotFocus
         nudNCValuta.Select(0, Len(nudNCValuta.Text))
     End Sub
 
-    Private Sub nudNC_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudNC_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudNC.GotFocus
     End Sub
 
-    Private Sub nudNC_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudNC_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudNC.LostFocus
     End Sub
 
     Private Sub nudCarinaP_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudCarinaP.GotFocus

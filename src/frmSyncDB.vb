@@ -9,11 +9,11 @@ Partial Public Class frmSyncDB
         Me.Close()
     End Sub
 
-    Private Sub frmSyncDB_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmSyncDB_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         PostaviSyncStatus(0, -1L)
     End Sub
 
-    Private Sub frmSyncDB_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmSyncDB_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim colDokVrsta As DataColumn
         Dim colDokument As DataColumn
         Dim colIzvor As DataColumn

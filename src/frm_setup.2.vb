@@ -55,7 +55,7 @@ Partial Public Class frm_setup
 
     End Function
 
-    Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOdustani.Click
         ' End stops the whole application at once, so without a working connection the login form
         ' is never shown again.
         If KonekcijaOK = False Then

@@ -1,7 +1,7 @@
 Partial Public Class frm_setup
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub txtPwd_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtPwd_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPwd.LostFocus
         If PostojeOper = False Then Exit Sub
         Try
 
@@ -22,17 +22,17 @@ Partial Public Class frm_setup
 
     End Sub
 
-    Private Sub txtPwd_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPwd_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPwd.TextChanged
 
     End Sub
 
-    Private Sub nudKratkaSifra_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub nudKratkaSifra_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudKratkaSifra.KeyDown
         If e.KeyCode = System.Windows.Forms.Keys.Enter Then
             SendKeys.Send(Chr(9))
         End If
     End Sub
 
-    Private Sub nudKratkaSifra_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nudKratkaSifra_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudKratkaSifra.ValueChanged
 
     End Sub
 End Class

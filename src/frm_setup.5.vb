@@ -283,11 +283,11 @@ Partial Public Class frm_setup
     End Sub
 
 
-    Private Sub txtNazivKonekcije_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtNazivKonekcije_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNazivKonekcije.TextChanged
 
     End Sub
 
-    Private Sub dgvKonekcije_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub dgvKonekcije_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvKonekcije.KeyDown
         Try
             If e.KeyCode = Keys.Delete Then
                 ' Button2 is the default, so pressing Enter at the prompt answers No.
@@ -305,20 +305,20 @@ Partial Public Class frm_setup
         End Try
 
     End Sub
-    Private Sub txtServer_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtServer_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtServer.TextChanged
 
     End Sub
-    Private Sub txtDatabase_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtDatabase_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDatabase.TextChanged
 
     End Sub
 
-    Private Sub txtUser_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtUser_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtUser.TextChanged
 
     End Sub
-    Private Sub txtPassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPassword.TextChanged
 
     End Sub
-    Private Sub txtPasswordConfirm_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPasswordConfirm_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPasswordConfirm.TextChanged
 
     End Sub
     Private Sub rbSQLServerAuth_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbSQLServerAuth.CheckedChanged

@@ -25,7 +25,7 @@ Partial Public Class frm_setup
     Private Sub cboBrojTipki_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboBrojTipki.SelectedIndexChanged
     End Sub
 
-    Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage1.Click
 
     End Sub
 
@@ -445,7 +445,7 @@ Partial Public Class frm_setup
 
     End Sub
 
-    Private Sub TabPage3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TabPage3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage3.Click
 
     End Sub
 

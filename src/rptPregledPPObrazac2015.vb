@@ -1,6 +1,7 @@
 Imports System.ComponentModel
 
-' The report class of rptPregledPPObrazac2015.rpt, as the other rpt classes are written; its layout is not in the repository.
+' The report class of rptPregledPPObrazac2015.rpt, written as the program's other report classes are; its layout is not in
+' the repository (see README).
 Public Class rptPregledPPObrazac2015
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 

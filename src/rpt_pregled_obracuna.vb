@@ -1,6 +1,7 @@
 Imports System.ComponentModel
 
-' The report class of rpt_pregled_obracuna.rpt, as the other rpt classes are written; its layout is not in the repository.
+' The report class of rpt_pregled_obracuna.rpt, written as the program's other report classes are; its layout is not in
+' the repository (see README).
 Public Class rpt_pregled_obracuna
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 

@@ -1,6 +1,7 @@
 Imports System.ComponentModel
 
-' The report class of rpt_vanjsko_knjizenje.rpt, as the other rpt classes are written; its layout is not in the repository.
+' The report class of rpt_vanjsko_knjizenje.rpt, written as the program's other report classes are; its layout is not in
+' the repository (see README).
 Public Class rpt_vanjsko_knjizenje
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 

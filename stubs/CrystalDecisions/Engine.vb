@@ -153,8 +153,10 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 doc.PrinterSettings.Copies = CShort(Math.Max(1, nCopies))
                 doc.PrinterSettings.Collate = collated
                 Dim m As PageMargins = mPrintOptions.PageMargins
-                ' Margins are kept in twips; printing works in hundredths of an inch.
-                doc.DefaultPageSettings.Margins = New Margins(m.leftMargin \ 14, m.rightMargin \ 14, m.topMargin \ 14, m.bottomMargin \ 14)
+                ' Margins are kept in twips (1440 an inch); printing works in hundredths of an inch.
+                If m.leftMargin <> 0 OrElse m.topMargin <> 0 OrElse m.rightMargin <> 0 OrElse m.bottomMargin <> 0 Then
+                    doc.DefaultPageSettings.Margins = New Margins(CInt(m.leftMargin / 14.4), CInt(m.rightMargin / 14.4), CInt(m.topMargin / 14.4), CInt(m.bottomMargin / 14.4))
+                End If
                 Dim nextLine As Integer = 0
                 Dim page As Integer = 0
                 Using f As New Font(FontFamily.GenericMonospace, 9)
@@ -185,7 +187,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
         Private Sub AppendText(ByVal sb As StringBuilder, ByVal indent As String)
             sb.Append(indent).Append("Report: ").AppendLine(Name)
-            If mDataDefinition.ParameterFields.Count > 0 Then
+            If mDataDefinition.ParameterFields.Any() Then
                 sb.Append(indent).AppendLine("Parameters:")
                 For Each p As ParameterFieldDefinition In mDataDefinition.ParameterFields
                     sb.Append(indent).Append("  ").Append(p.Name).Append(" = ").AppendLine(FormatValue(p.CurrentValue))
@@ -285,18 +287,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
                     mItems.Add(New ParameterFieldDefinition(Nothing))
                 End While
                 Return mItems(index)
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal name As String) As ParameterFieldDefinition
-            Get
-                Return GetOrAdd(name)
-            End Get
-        End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return mItems.Count
             End Get
         End Property
 

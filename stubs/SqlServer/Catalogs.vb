@@ -41,6 +41,9 @@ Module Catalogs
             "CASE WHEN decl = 'integer' AND pk = 1 THEN 1 ELSE 0 END AS is_identity, CASE WHEN nn = 1 THEN 0 ELSE 1 END AS is_nullable, " &
             "CASE WHEN decl LIKE 'n%char(%' THEN 2 * CAST(substr(decl, instr(decl, '(') + 1) AS INTEGER) WHEN decl LIKE '%char(%' THEN CAST(substr(decl, instr(decl, '(') + 1) AS INTEGER) ELSE 8 END AS max_length, " &
             "0 AS system_type_id, 0 AS user_type_id FROM [__sys_columns_all]",
+        "CREATE TEMP VIEW IF NOT EXISTS [__sys_all_columns] AS SELECT object_id, name, column_id, is_identity, is_nullable, max_length, system_type_id, user_type_id, 0 AS default_object_id FROM [__sys_columns]",
+        "CREATE TEMP VIEW IF NOT EXISTS [__sys_schemas] AS SELECT 1 AS schema_id, 'dbo' COLLATE TSQL_CI AS name, 1 AS principal_id",
+        "CREATE TEMP VIEW IF NOT EXISTS [__sys_stats] AS SELECT object_id, name, 2 AS stats_id FROM [__sys_indexes]",
         "CREATE TEMP VIEW IF NOT EXISTS [__sys_syscolumns] AS SELECT object_id AS id, name, column_id AS colid FROM [__sys_columns]",
         "CREATE TEMP VIEW IF NOT EXISTS [__sys_default_constraints] AS SELECT NULL AS name, 0 AS object_id, 0 AS parent_object_id, 0 AS parent_column_id, NULL AS definition WHERE 0",
         "CREATE TEMP VIEW IF NOT EXISTS [__sys_foreign_keys] AS SELECT NULL AS name, 0 AS object_id, 0 AS parent_object_id, 0 AS referenced_object_id WHERE 0",

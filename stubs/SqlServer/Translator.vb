@@ -33,6 +33,8 @@ Public Class Translator
                 If nt.Alias IsNot Nothing Then Owner.mTables(nt.Alias.Value) = name
                 If Not Owner.mTables.ContainsKey(name) Then Owner.mTables(name) = name
             End If
+            If TypeOf node Is QuerySpecification Then Owner.OrderByNames(DirectCast(node, QuerySpecification))
+            If TypeOf node Is BinaryQueryExpression Then Owner.UnionOrderBy(DirectCast(node, BinaryQueryExpression))
             If TypeOf node Is BinaryQueryExpression Then
                 Owner.mInUnion.Add(DirectCast(node, BinaryQueryExpression).FirstQueryExpression)
                 Owner.mInUnion.Add(DirectCast(node, BinaryQueryExpression).SecondQueryExpression)
@@ -54,6 +56,60 @@ Public Class Translator
         End Sub
     End Class
 
+    Private ReadOnly mReplace As New Dictionary(Of TSqlFragment, String)
+
+    ''' <summary>
+    ''' ORDER BY Naziv after SELECT t.Naziv: SQL Server takes the select list's column, SQLite
+    ''' finds Naziv ambiguous when another table has one; the qualified name is written instead.
+    ''' </summary>
+    Private Sub OrderByNames(qs As QuerySpecification)
+        If qs.OrderByClause Is Nothing Then Return
+        For Each o In qs.OrderByClause.OrderByElements
+            Dim c = TryCast(o.Expression, ColumnReferenceExpression)
+            If c Is Nothing OrElse c.MultiPartIdentifier Is Nothing OrElse c.MultiPartIdentifier.Count <> 1 Then Continue For
+            Dim name As String = c.MultiPartIdentifier.Identifiers(0).Value
+            For Each e In qs.SelectElements
+                Dim se = TryCast(e, SelectScalarExpression)
+                If se Is Nothing Then Continue For
+                If se.ColumnName IsNot Nothing AndAlso String.Equals(se.ColumnName.Value, name, StringComparison.OrdinalIgnoreCase) Then Exit For
+                Dim sc = TryCast(se.Expression, ColumnReferenceExpression)
+                If se.ColumnName Is Nothing AndAlso sc IsNot Nothing AndAlso sc.MultiPartIdentifier IsNot Nothing AndAlso sc.MultiPartIdentifier.Count >= 2 AndAlso
+                   String.Equals(sc.MultiPartIdentifier.Identifiers.Last().Value, name, StringComparison.OrdinalIgnoreCase) Then
+                    Dim ids = sc.MultiPartIdentifier.Identifiers
+                    mReplace(c) = Quote(ids(ids.Count - 2).Value) & "." & Quote(ids(ids.Count - 1).Value)
+                    Exit For
+                End If
+            Next
+        Next
+    End Sub
+
+    ''' <summary>ORDER BY of a UNION: SQLite matches only the result's own names, so columns go by their position.</summary>
+    Private Sub UnionOrderBy(b As BinaryQueryExpression)
+        If b.OrderByClause Is Nothing Then Return
+        Dim first As QueryExpression = b.FirstQueryExpression
+        While TypeOf first Is BinaryQueryExpression
+            first = DirectCast(first, BinaryQueryExpression).FirstQueryExpression
+        End While
+        Dim qs = TryCast(first, QuerySpecification)
+        If qs Is Nothing OrElse qs.SelectElements.Any(Function(e) TypeOf e Is SelectStarExpression) Then Return
+        For Each o In b.OrderByClause.OrderByElements
+            Dim c = TryCast(o.Expression, ColumnReferenceExpression)
+            If c Is Nothing OrElse c.MultiPartIdentifier Is Nothing Then Continue For
+            Dim name As String = c.MultiPartIdentifier.Identifiers.Last().Value
+            For i As Integer = 0 To qs.SelectElements.Count - 1
+                Dim se = TryCast(qs.SelectElements(i), SelectScalarExpression)
+                If se Is Nothing Then Continue For
+                Dim sc = TryCast(se.Expression, ColumnReferenceExpression)
+                Dim colName As String = If(se.ColumnName IsNot Nothing, se.ColumnName.Value,
+                                           If(sc IsNot Nothing AndAlso sc.MultiPartIdentifier IsNot Nothing, sc.MultiPartIdentifier.Identifiers.Last().Value, Nothing))
+                If String.Equals(colName, name, StringComparison.OrdinalIgnoreCase) Then
+                    mReplace(c) = (i + 1).ToString()
+                    Exit For
+                End If
+            Next
+        Next
+    End Sub
+
     Private Sub Register(start As Integer, node As TSqlFragment)
         Dim l As List(Of TSqlFragment) = Nothing
         If Not mStarts.TryGetValue(start, l) Then
@@ -70,6 +126,7 @@ Public Class Translator
     End Sub
 
     Private Function NeedsRewrite(node As TSqlFragment) As Boolean
+        If mReplace.ContainsKey(node) Then Return True
         If TypeOf node Is FunctionCall OrElse TypeOf node Is ConvertCall OrElse TypeOf node Is CastCall OrElse
            TypeOf node Is TryConvertCall OrElse TypeOf node Is TryCastCall OrElse
            TypeOf node Is LeftFunctionCall OrElse TypeOf node Is RightFunctionCall OrElse
@@ -115,7 +172,10 @@ Public Class Translator
                 sb.Append(" ").Append(Handle(cand)).Append(" ")
                 i = cand.LastTokenIndex
             Else
-                sb.Append(TokenText(mToks(i)))
+                Dim t As String = TokenText(mToks(i))
+                ' SQL Server reads "5and" as 5 and; SQLite needs the space.
+                If sb.Length > 0 AndAlso t.Length > 0 AndAlso Char.IsDigit(sb(sb.Length - 1)) AndAlso Char.IsLetter(t(0)) Then sb.Append(" ")
+                sb.Append(t)
             End If
             Dim ins As String = Nothing
             If mAfter.TryGetValue(i, ins) Then
@@ -172,6 +232,7 @@ Public Class Translator
     Private Function Handle(f As TSqlFragment) As String
         mBusy.Add(f)
         Try
+            If mReplace.ContainsKey(f) Then Return mReplace(f)
             If TypeOf f Is FunctionCall Then Return HandleFunction(DirectCast(f, FunctionCall))
             If TypeOf f Is ConvertCall Then
                 Dim c = DirectCast(f, ConvertCall)
@@ -204,7 +265,11 @@ Public Class Translator
             End If
             If TypeOf f Is NamedTableReference Then
                 Dim nt = DirectCast(f, NamedTableReference)
-                Return TableName(nt.SchemaObject) & If(nt.Alias IsNot Nothing, " AS " & Quote(nt.Alias.Value), "")
+                Dim mapped As String = TableName(nt.SchemaObject)
+                If nt.Alias IsNot Nothing Then Return mapped & " AS " & Quote(nt.Alias.Value)
+                ' sys.tables is named tables in the rest of the statement.
+                If mapped.StartsWith("[__") Then Return mapped & " AS " & Quote(nt.SchemaObject.BaseIdentifier.Value)
+                Return mapped
             End If
             If TypeOf f Is GlobalVariableExpression Then
                 Return Literal(mSession.GlobalVariable(DirectCast(f, GlobalVariableExpression).Name))
@@ -279,7 +344,7 @@ Public Class Translator
             Dim s = DirectCast(dt, SqlDataTypeReference)
             name = s.SqlDataTypeOption.ToString().ToLowerInvariant()
             For Each p In s.Parameters
-                prms.Add(p.Value)
+                prms.Add(p.Value.ToLowerInvariant())
             Next
         Else
             name = dt.Name.BaseIdentifier.Value.ToLowerInvariant()
@@ -343,6 +408,7 @@ Public Class Translator
             Case "USER_NAME", "SUSER_SNAME", "SUSER_NAME", "CURRENT_USER" : Return "'dbo'"
             Case "HOST_NAME" : Return Literal(Environment.MachineName)
             Case "APP_NAME" : Return "''"
+            Case "OBJECT_NAME" : Return "(SELECT name FROM [__sys_objects_all] WHERE id = " & a(0) & ")"
             Case "COL_NAME" : Return "(SELECT name FROM [__sys_columns] WHERE object_id = " & a(0) & " AND column_id = " & a(1) & ")"
             Case "COL_LENGTH" : Return "(SELECT max_length FROM [__sys_columns] WHERE object_id = (SELECT id FROM [__sys_objects_all] WHERE name = tsql_objname(" & a(0) & ")) AND name = " & a(1) & ")"
         End Select
@@ -625,8 +691,34 @@ Public Class Translator
             sb.Append(")")
         End If
         sb.Append(" ")
+        If TypeOf ins.InsertSource Is ExecuteInsertSource Then
+            Dim pr = TryCast(DirectCast(ins.InsertSource, ExecuteInsertSource).Execute.ExecutableEntity, ExecutableProcedureReference)
+            Dim name As String = If(pr Is Nothing, "", pr.ProcedureReference.ProcedureReference.Name.BaseIdentifier.Value)
+            Throw New TSqlException(2812, "Could not find stored procedure '" & name & "'.")
+        End If
+        Dim rows As New List(Of QuerySpecification)
+        Dim src = TryCast(ins.InsertSource, SelectInsertSource)
+        If src IsNot Nothing AndAlso TypeOf src.Select Is BinaryQueryExpression AndAlso ConstantUnion(src.Select, rows) Then
+            ' SELECT 1, 'a' UNION ALL SELECT 2, 'b' ...: as VALUES, which has no limit on its rows in SQLite.
+            sb.Append("VALUES ")
+            sb.Append(String.Join(", ", rows.Select(Function(q) "(" & String.Join(", ", q.SelectElements.Select(Function(e) Emit(DirectCast(e, SelectScalarExpression).Expression))) & ")")))
+            Return sb.ToString()
+        End If
         sb.Append(Emit(ins.InsertSource))
         Return sb.ToString()
+    End Function
+
+    Private Shared Function ConstantUnion(q As QueryExpression, rows As List(Of QuerySpecification)) As Boolean
+        If TypeOf q Is BinaryQueryExpression Then
+            Dim b = DirectCast(q, BinaryQueryExpression)
+            If b.BinaryQueryExpressionType <> BinaryQueryExpressionType.Union OrElse Not b.All OrElse b.OrderByClause IsNot Nothing Then Return False
+            Return ConstantUnion(b.FirstQueryExpression, rows) AndAlso ConstantUnion(b.SecondQueryExpression, rows)
+        End If
+        Dim qs = TryCast(q, QuerySpecification)
+        If qs Is Nothing OrElse qs.FromClause IsNot Nothing OrElse qs.WhereClause IsNot Nothing OrElse qs.TopRowFilter IsNot Nothing Then Return False
+        If Not qs.SelectElements.All(Function(e) TypeOf e Is SelectScalarExpression) Then Return False
+        rows.Add(qs)
+        Return True
     End Function
 
     ''' <summary>A SELECT; with INTO it becomes CREATE TABLE ... AS SELECT.</summary>

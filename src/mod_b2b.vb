@@ -2,7 +2,13 @@
 ''' B2B documents from suppliers, through the B2B service (srv_b2b): whether this company (its OIB)
 ''' takes part, and whether new documents wait. A service that can't be reached answers "no".
 ''' </summary>
-Module modB2B
+Module mod_b2b
+
+    ''' <summary>
+    ''' The database of the B2B proxy that the incoming documents of the external interfaces are
+    ''' read from (modVI_Postavke); an interface's own Baza (JUPITER - UVOZ) takes its place.
+    ''' </summary>
+    Public proxy_database As String = ""
 
     ''' <summary>True while this company takes part in B2B; the main window polls only then.</summary>
     Public b2b_aktivan As Boolean = False

@@ -1,0 +1,50 @@
+Imports System.ComponentModel
+
+' The report class of rptPregledObracunaBlagajne_SLO.rpt, written as the program's other report classes are; its layout is not in
+' the repository (see README).
+Public Class rptPregledObracunaBlagajne_SLO
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "rptPregledObracunaBlagajne_SLO.rpt"
+        End Get
+        Set(ByVal value As String)
+            'Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            'Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "SmartOffice.rptPregledObracunaBlagajne_SLO.rpt"
+        End Get
+        Set(ByVal value As String)
+            'Do nothing
+        End Set
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section2() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(1)
+        End Get
+    End Property
+
+    <Browsable(False), _
+     DesignerSerializationVisibilityAttribute(DesignerSerializationVisibility.Hidden)> _
+    Public ReadOnly Property Section3() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(2)
+        End Get
+    End Property
+End Class

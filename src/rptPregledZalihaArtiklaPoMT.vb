@@ -1,0 +1,34 @@
+Imports System.ComponentModel
+
+' The report class of rptPregledZalihaArtiklaPoMT.rpt, written as the program's other report classes are; its layout is not in
+' the repository (see README).
+Public Class rptPregledZalihaArtiklaPoMT
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "rptPregledZalihaArtiklaPoMT.rpt"
+        End Get
+        Set(ByVal value As String)
+            'Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            'Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "SmartOffice.rptPregledZalihaArtiklaPoMT.rpt"
+        End Get
+        Set(ByVal value As String)
+            'Do nothing
+        End Set
+    End Property
+End Class
