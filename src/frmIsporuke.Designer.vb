@@ -313,7 +313,7 @@ Partial Class frmIsporuke
         'nudGodina
         '
         resources.ApplyResources(Me.nudGodina, "nudGodina")
-        Me.nudGodina.Maximum = New Decimal(New Integer() {2020, 0, 0, 0})
+        Me.nudGodina.Maximum = New Decimal(New Integer() {9999, 0, 0, 0})
         Me.nudGodina.Minimum = New Decimal(New Integer() {2009, 0, 0, 0})
         Me.nudGodina.Name = "nudGodina"
         Me.nudGodina.Value = New Decimal(New Integer() {2009, 0, 0, 0})

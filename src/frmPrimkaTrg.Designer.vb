@@ -335,7 +335,7 @@ Partial Class frmPrimkaTrg
         '
         Me.nudGodina.Cursor = System.Windows.Forms.Cursors.Hand
         resources.ApplyResources(Me.nudGodina, "nudGodina")
-        Me.nudGodina.Maximum = New Decimal(New Integer() {2020, 0, 0, 0})
+        Me.nudGodina.Maximum = New Decimal(New Integer() {9999, 0, 0, 0})
         Me.nudGodina.Minimum = New Decimal(New Integer() {2007, 0, 0, 0})
         Me.nudGodina.Name = "nudGodina"
         Me.nudGodina.Value = New Decimal(New Integer() {2007, 0, 0, 0})
@@ -997,7 +997,7 @@ Partial Class frmPrimkaTrg
         'nudGodinaKalk
         '
         resources.ApplyResources(Me.nudGodinaKalk, "nudGodinaKalk")
-        Me.nudGodinaKalk.Maximum = New Decimal(New Integer() {2020, 0, 0, 0})
+        Me.nudGodinaKalk.Maximum = New Decimal(New Integer() {9999, 0, 0, 0})
         Me.nudGodinaKalk.Minimum = New Decimal(New Integer() {2007, 0, 0, 0})
         Me.nudGodinaKalk.Name = "nudGodinaKalk"
         Me.nudGodinaKalk.Value = New Decimal(New Integer() {2007, 0, 0, 0})

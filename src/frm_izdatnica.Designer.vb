@@ -109,7 +109,7 @@ Partial Class frm_izdatnica
 		'
 		Me.nudGodina.Cursor = System.Windows.Forms.Cursors.Hand
 		resources.ApplyResources(Me.nudGodina, "nudGodina")
-		Me.nudGodina.Maximum = New Decimal(New Integer() {2020, 0, 0, 0})
+		Me.nudGodina.Maximum = New Decimal(New Integer() {9999, 0, 0, 0})
 		Me.nudGodina.Minimum = New Decimal(New Integer() {2007, 0, 0, 0})
 		Me.nudGodina.Name = "nudGodina"
 		Me.nudGodina.Value = New Decimal(New Integer() {2016, 0, 0, 0})

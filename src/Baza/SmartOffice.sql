@@ -1761,7 +1761,8 @@ CREATE TABLE [dbo].[RacuniG] (
     [VrstaReprez] int NOT NULL DEFAULT 0,
     [ZBO] int NOT NULL DEFAULT 0,
     [Dostava] bit NOT NULL DEFAULT 0,
-    [Napomena] nvarchar(255) NOT NULL DEFAULT ''
+    [Napomena] nvarchar(255) NOT NULL DEFAULT '',
+    [Fakturirano] bit NOT NULL DEFAULT 0
 )
 GO
 

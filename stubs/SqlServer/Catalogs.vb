@@ -23,6 +23,7 @@ Module Catalogs
             "SELECT m.rowid AS id, m.name AS name, CASE m.type WHEN 'table' THEN 'U' WHEN 'view' THEN 'V' ELSE 'X' END AS type, " &
             "CASE m.type WHEN 'table' THEN 'U' WHEN 'view' THEN 'V' ELSE 'X' END AS xtype, 0 AS parent_obj " &
             "FROM main.sqlite_schema m WHERE m.type IN ('table','view') AND m.name NOT LIKE 'sqlite%' AND m.name NOT LIKE '\_\_%' ESCAPE '\' " &
+            "UNION ALL SELECT 200000 + p.rowid, p.name, 'P', 'P', 0 FROM main.[__procs] p " &
             "UNION ALL SELECT 100000 + i.rowid, i.name, 'I', 'I', (SELECT t.rowid FROM main.sqlite_schema t WHERE t.type = 'table' AND t.name = i.tbl_name) " &
             "FROM main.sqlite_schema i WHERE i.type = 'index' AND i.name NOT LIKE 'sqlite%' " &
             "UNION ALL SELECT -t.rowid, t.name, 'U', 'U', 0 FROM temp.sqlite_temp_schema t WHERE t.type = 'table'",
@@ -74,6 +75,7 @@ Module Catalogs
         Exec(cn, "PRAGMA busy_timeout = 30000")
         Exec(cn, "PRAGMA journal_mode = WAL")
         Exec(cn, "CREATE TABLE IF NOT EXISTS [__identity] (tbl TEXT COLLATE NOCASE PRIMARY KEY, col TEXT, type TEXT)")
+        Exec(cn, "CREATE TABLE IF NOT EXISTS [__procs] (name TEXT COLLATE NOCASE PRIMARY KEY, sql TEXT)")
         For Each v In SystemViews
             Exec(cn, v)
         Next

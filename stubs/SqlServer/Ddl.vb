@@ -132,6 +132,13 @@ Module Ddl
         Return sb.ToString()
     End Function
 
+    Private Function Unwrap(e As ScalarExpression) As ScalarExpression
+        While TypeOf e Is ParenthesisExpression
+            e = DirectCast(e, ParenthesisExpression).Expression
+        End While
+        Return e
+    End Function
+
     Private Sub CreateTable(s As Session, ct As CreateTableStatement)
         Dim name As String = ct.SchemaObjectName.BaseIdentifier.Value
         Dim isTemp As Boolean = name.StartsWith("#")
@@ -188,6 +195,18 @@ Module Ddl
         End Using
         For Each cd In a.Definition.ColumnDefinitions
             s.RunSql("ALTER TABLE " & Translator.Quote(table) & " ADD COLUMN " & ColumnSql(s, cd, True, hasRows), Nothing)
+            If cd.DefaultConstraint IsNot Nothing AndAlso Not TypeOf Unwrap(cd.DefaultConstraint.Expression) Is Literal AndAlso
+               Not TypeOf Unwrap(cd.DefaultConstraint.Expression) Is UnaryExpression Then
+                ' SQLite adds columns with constant defaults only: existing rows got today's value,
+                ' new rows get the expression (e.g. GETDATE()) once the table is made anew.
+                Dim tr As New Translator(cd.DefaultConstraint.Expression, s)
+                Dim def As String = "(" & tr.Emit(cd.DefaultConstraint.Expression) & ")"
+                Dim col As String = cd.ColumnIdentifier.Value
+                Rebuild(s, table, Sub(cols)
+                                      Dim c = cols.FirstOrDefault(Function(x) String.Equals(x.Name, col, StringComparison.OrdinalIgnoreCase))
+                                      If c IsNot Nothing Then c.DefaultSql = def
+                                  End Sub)
+            End If
         Next
         For Each tc In a.Definition.TableConstraints
             If TypeOf tc Is UniqueConstraintDefinition AndAlso Not DirectCast(tc, UniqueConstraintDefinition).IsPrimaryKey Then

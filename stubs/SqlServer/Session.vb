@@ -29,6 +29,8 @@ Public Class Session
     Private mLastError As Integer
     Private mErrorMessage As String = ""
     Private mNoCount As Boolean
+    Private mCapture As List(Of Object())
+    Private ReadOnly mTableVars As New HashSet(Of String)
     Public LastErrorMessage As String = ""
     Private ReadOnly mColumnTypes As New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
 
@@ -56,6 +58,7 @@ Public Class Session
         For Each t In QueryColumn("SELECT name FROM temp.sqlite_temp_schema WHERE type = 'table'")
             Catalogs.Exec(mDb, "DROP TABLE temp." & Translator.Quote(CStr(t)))
         Next
+        mTableVars.Clear()
         mColumnTypes.Clear()
         mNoCount = False
     End Sub
@@ -108,8 +111,21 @@ Public Class Session
             Dim rest = If(params.Count > 2, params.Skip(2).ToList(), New List(Of RpcParam))
             Return ExecuteBatch(CStr(params(0).Value), rest, r, TdsResponse.TokDoneInProc)
         End If
-        r.WriteError(2812, 62, 16, "Could not find stored procedure '" & name & "'.")
-        Return False
+        mResponse = r
+        mDoneTok = TdsResponse.TokDoneInProc
+        Try
+            Dim outputs = CallProcedure(name, params)
+            For Each kv In outputs.OrderBy(Function(x) x.Key)
+                r.WriteReturnValue(kv.Key, kv.Value.Name, kv.Value.TypeName, kv.Value.Value)
+            Next
+            Return True
+        Catch ex As Exception
+            Dim e As TSqlException = ToTSql(ex)
+            mLastError = e.Number
+            LastErrorMessage = e.Message
+            r.WriteError(e.Number, e.State, e.Severity, e.Message)
+            Return False
+        End Try
     End Function
 
     Private Shared Function ToTSql(ex As Exception) As TSqlException
@@ -123,7 +139,8 @@ Public Class Session
             If i >= 0 Then Return New TSqlException(207, "Invalid column name '" & m.Substring(i + 15).Trim() & "'.")
             If m.Contains("UNIQUE constraint failed") Then Return New TSqlException(2627, "Violation of PRIMARY KEY or UNIQUE KEY constraint. Cannot insert duplicate key (" & m & ").", 14)
             If m.Contains("NOT NULL constraint failed") Then Return New TSqlException(515, "Cannot insert the value NULL into column; column does not allow nulls (" & m & ").")
-            If m.Contains("already exists") Then Return New TSqlException(2714, "There is already an object named in the database (" & m & ").")
+            Dim ae = Text.RegularExpressions.Regex.Match(m, "(table|index|view) \[?([^\]\s]+)\]? already exists")
+            If ae.Success Then Return New TSqlException(2714, "There is already an object named '" & ae.Groups(2).Value & "' in the database.")
         End If
         If TypeOf ex Is InvalidCastException OrElse TypeOf ex Is FormatException OrElse TypeOf ex Is OverflowException Then
             Return New TSqlException(245, "Conversion failed: " & m)
@@ -160,6 +177,10 @@ Public Class Session
             Case "ERROR_MESSAGE" : Return mErrorMessage
             Case Else : Return DBNull.Value
         End Select
+    End Function
+
+    Public Function IsTableVariable(name As String) As Boolean
+        Return mTableVars.Contains(name)
     End Function
 
     Public Function VariableType(name As String) As String
@@ -315,6 +336,31 @@ Public Class Session
             Throw New ContinueSignal()
         ElseIf TypeOf s Is ReturnStatement Then
             Throw New ReturnSignal()
+        ElseIf TypeOf s Is DeclareTableVariableStatement Then
+            Dim body = DirectCast(s, DeclareTableVariableStatement).Body
+            Dim n As String = body.VariableName.Value.ToLowerInvariant()
+            Catalogs.Exec(mDb, "DROP TABLE IF EXISTS temp.[" & n & "]")
+            Dim cols = body.Definition.ColumnDefinitions.Select(Function(c) Translator.Quote(c.ColumnIdentifier.Value) & " " & Translator.TypeText(c.DataType).Replace("(max)", "(-1)"))
+            Catalogs.Exec(mDb, "CREATE TEMP TABLE [" & n & "] (" & String.Join(", ", cols) & ")")
+            mTableVars.Add(n)
+            mColumnTypes.Clear()
+        ElseIf TypeOf s Is ProcedureStatementBody Then
+            Dim pb = DirectCast(s, ProcedureStatementBody)
+            Dim name As String = pb.ProcedureReference.Name.BaseIdentifier.Value
+            Dim text As New StringBuilder()
+            For i As Integer = s.FirstTokenIndex To s.LastTokenIndex
+                text.Append(s.ScriptTokenStream(i).Text)
+            Next
+            If TypeOf s Is CreateProcedureStatement AndAlso Not TypeOf s Is CreateOrAlterProcedureStatement AndAlso Not IsNull(Scalar("SELECT name FROM [__procs] WHERE name = @n", "@n", name)) Then
+                Throw New TSqlException(2714, "There is already an object named '" & name & "' in the database.")
+            End If
+            Scalar("INSERT OR REPLACE INTO [__procs] (name, sql) VALUES (@n, @s)", "@n", name, "@s", text.ToString())
+            Done(0, False)
+        ElseIf TypeOf s Is DropProcedureStatement Then
+            For Each o In DirectCast(s, DropProcedureStatement).Objects
+                Scalar("DELETE FROM [__procs] WHERE name = @n", "@n", o.BaseIdentifier.Value)
+            Next
+            Done(0, False)
         ElseIf TypeOf s Is DeclareVariableStatement Then
             For Each d In DirectCast(s, DeclareVariableStatement).Declarations
                 Dim v As New Variable With {.TypeName = Translator.TypeText(d.DataType)}
@@ -387,13 +433,15 @@ Public Class Session
             ExecExecute(DirectCast(s, ExecuteStatement))
         ElseIf TypeOf s Is SelectStatement Then
             ExecSelect(DirectCast(s, SelectStatement))
+        ElseIf TypeOf s Is InsertStatement AndAlso TypeOf DirectCast(s, InsertStatement).InsertSpecification.InsertSource Is ExecuteInsertSource Then
+            InsertExec(DirectCast(s, InsertStatement).InsertSpecification)
         ElseIf TypeOf s Is InsertStatement Then
             Dim ins = DirectCast(s, InsertStatement)
             Dim tr As New Translator(s, Me)
             Dim n As Integer = NonQuery(tr.Insert(ins.InsertSpecification), tr)
             If n > 0 Then
-                Dim table As String = DirectCast(ins.InsertSpecification.Target, NamedTableReference).SchemaObject.BaseIdentifier.Value
-                If IdentityColumn(table) IsNot Nothing Then mLastIdentity = Scalar("SELECT last_insert_rowid()")
+                Dim target = TryCast(ins.InsertSpecification.Target, NamedTableReference)
+                If target IsNot Nothing AndAlso IdentityColumn(target.SchemaObject.BaseIdentifier.Value) IsNot Nothing Then mLastIdentity = Scalar("SELECT last_insert_rowid()")
             End If
             Done(n, True, &HC3)
         ElseIf TypeOf s Is UpdateStatement Then
@@ -460,7 +508,100 @@ Public Class Session
         End If
         Dim pr = DirectCast(entity, ExecutableProcedureReference)
         Dim name As String = pr.ProcedureReference.ProcedureReference.Name.BaseIdentifier.Value
-        Throw New TSqlException(2812, "Could not find stored procedure '" & name & "'.")
+        Dim args As New List(Of RpcParam)
+        For Each p In pr.Parameters
+            args.Add(New RpcParam With {.Name = If(p.Variable Is Nothing, "", p.Variable.Name), .Value = Eval(p.ParameterValue), .IsOutput = p.IsOutput})
+        Next
+        Dim outputs = CallProcedure(name, args)
+        ' EXEC p @x = @local OUTPUT: the local variable gets the value back.
+        For i As Integer = 0 To pr.Parameters.Count - 1
+            Dim p = pr.Parameters(i)
+            Dim local = TryCast(p.ParameterValue, VariableReference)
+            If p.IsOutput AndAlso local IsNot Nothing AndAlso outputs.ContainsKey(i) AndAlso mVars.ContainsKey(local.Name.ToLowerInvariant()) Then
+                Dim v = mVars(local.Name.ToLowerInvariant())
+                v.Value = Coerce(v.TypeName, outputs(i).Value)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs a stored procedure made by CREATE PROCEDURE; args by name or by position. Returns the
+    ''' OUTPUT parameters' values by the position of the argument that asked for them.
+    ''' </summary>
+    Public Function CallProcedure(name As String, args As IList(Of RpcParam)) As Dictionary(Of Integer, RpcParam)
+        Dim shortName As String = name.Split("."c).Last().Trim("["c, "]"c)
+        Dim text = Scalar("SELECT sql FROM [__procs] WHERE name = @n", "@n", shortName)
+        If IsNull(text) Then Throw New TSqlException(2812, "Could not find stored procedure '" & shortName & "'.")
+        Dim parser As New TSql160Parser(True)
+        Dim errors As IList(Of ParseError) = Nothing
+        Dim script = DirectCast(parser.Parse(New IO.StringReader(CStr(text)), errors), TSqlScript)
+        Dim body = DirectCast(script.Batches(0).Statements(0), ProcedureStatementBody)
+        Dim saved = mVars
+        Dim scope As New Dictionary(Of String, Variable)
+        Dim outputs As New Dictionary(Of Integer, RpcParam)
+        Dim outNames As New Dictionary(Of String, Integer)
+        Try
+            mVars = scope
+            For i As Integer = 0 To body.Parameters.Count - 1
+                Dim pp = body.Parameters(i)
+                Dim n As String = pp.VariableName.Value.ToLowerInvariant()
+                Dim v As New Variable With {.TypeName = Translator.TypeText(pp.DataType)}
+                Dim argIndex As Integer = -1
+                For k As Integer = 0 To args.Count - 1
+                    If String.Equals(If(args(k).Name, "").TrimStart("@"c), n.TrimStart("@"c), StringComparison.OrdinalIgnoreCase) Then argIndex = k
+                Next
+                If argIndex < 0 AndAlso i < args.Count AndAlso String.IsNullOrEmpty(args(i).Name) Then argIndex = i
+                If argIndex >= 0 Then
+                    v.Value = Coerce(v.TypeName, Normalize(args(argIndex).Value))
+                    If args(argIndex).IsOutput Then outNames(n) = argIndex
+                ElseIf pp.Value IsNot Nothing Then
+                    v.Value = Coerce(v.TypeName, Eval(pp.Value))
+                Else
+                    Throw New TSqlException(201, "Procedure or function '" & shortName & "' expects parameter '" & pp.VariableName.Value & "', which was not supplied.")
+                End If
+                scope(n) = v
+            Next
+            Try
+                For Each st In body.StatementList.Statements
+                    Exec(st)
+                Next
+            Catch ex As ReturnSignal
+            End Try
+            For Each kv In outNames
+                outputs(kv.Value) = New RpcParam With {.Name = args(kv.Value).Name, .Value = scope(kv.Key).Value, .TypeName = scope(kv.Key).TypeName, .IsOutput = True}
+            Next
+        Finally
+            mVars = saved
+        End Try
+        Return outputs
+    End Function
+
+    ''' <summary>INSERT INTO t EXEC ...: the result rows of the call go into the table.</summary>
+    Private Sub InsertExec(spec As InsertSpecification)
+        Dim es = DirectCast(spec.InsertSource, ExecuteInsertSource)
+        Dim saved = mCapture
+        Dim rows As New List(Of Object())
+        mCapture = rows
+        Try
+            Dim entity = es.Execute.ExecutableEntity
+            Dim st As New ExecuteStatement With {.ExecuteSpecification = es.Execute}
+            ExecExecute(st)
+        Finally
+            mCapture = saved
+        End Try
+        Dim tr As New Translator(spec.Target, Me)
+        Dim target As String = tr.Emit(spec.Target)
+        Dim cols As String = ""
+        If spec.Columns.Count > 0 Then cols = " (" & String.Join(", ", spec.Columns.Select(Function(c) Translator.Quote(c.MultiPartIdentifier.Identifiers.Last().Value))) & ")"
+        For Each r In rows
+            Using cmd As New SqliteCommand("INSERT INTO " & target & cols & " VALUES (" & String.Join(", ", Enumerable.Range(0, r.Length).Select(Function(k) "@v" & k)) & ")", mDb)
+                For k As Integer = 0 To r.Length - 1
+                    cmd.Parameters.Add(New SqliteParameter("@v" & k, Normalize(r(k))))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
+        Done(rows.Count, True, &HC3)
     End Sub
 
     Private Sub ExecSelect(s As SelectStatement)
@@ -548,6 +689,11 @@ Public Class Session
                 Next
             End Using
         End Using
+        If mCapture IsNot Nothing Then
+            mCapture.AddRange(rows)
+            mRowCount = rows.Count
+            Return
+        End If
         mResponse.WriteColMetadata(cols)
         For Each row In rows
             mResponse.WriteRow(cols, row)
@@ -663,6 +809,12 @@ Public Class Session
         Next
         c.IsMax = rows.Any(Function(r) Not IsNull(r(i)) AndAlso CStr(r(i)).Length > 4000)
     End Sub
+
+    Public Shared Function OutputValue(c As ResultColumn, v As Object) As Object
+        Dim o As Object = Nothing
+        If ConvertOut(c, v, o) Then Return o
+        Return DBNull.Value
+    End Function
 
     Private Shared Function ConvertOut(c As ResultColumn, v As Object, ByRef o As Object) As Boolean
         If IsNull(v) Then o = DBNull.Value : Return True

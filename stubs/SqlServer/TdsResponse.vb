@@ -116,6 +116,29 @@ Public Class TdsResponse
         I32(value)
     End Sub
 
+    ''' <summary>RETURNVALUE of an OUTPUT parameter, with the parameter's declared type.</summary>
+    Public Sub WriteReturnValue(ordinal As Integer, name As String, typeName As String, value As Object)
+        Dim c As ResultColumn = Session.MapDeclType(If(typeName, "nvarchar"))
+        If c Is Nothing Then c = New ResultColumn With {.SqlType = "nvarchar"}
+        Dim meta As New TdsResponse()
+        meta.WriteColMetadata(New List(Of ResultColumn) From {c})
+        Dim m = meta.ToArray()
+        Dim row As New TdsResponse()
+        Dim v As Object = Session.OutputValue(c, value)
+        row.WriteRow(New List(Of ResultColumn) From {c}, New Object() {v})
+        Dim rv = row.ToArray()
+        B(&HAC)
+        U16(ordinal)
+        Dim n As String = If(name, "")
+        If n <> "" AndAlso Not n.StartsWith("@") Then n = "@" & n
+        BVarChar(n)
+        B(1)
+        ' user type, flags and TYPE_INFO as in COLMETADATA (after its token, count and before the name)
+        Dim nameBytes As Integer = 1 + 2 * If(c.Name, "").Length
+        WriteRaw(m.Skip(3).Take(m.Length - 3 - nameBytes).ToArray())
+        WriteRaw(rv.Skip(1).ToArray())
+    End Sub
+
     Public Sub WriteError(number As Integer, state As Integer, severity As Integer, message As String, Optional line As Integer = 1)
         WriteMessage(&HAA, number, state, severity, message, line)
     End Sub

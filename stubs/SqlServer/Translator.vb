@@ -198,6 +198,8 @@ Public Class Translator
                 Return StringLiteral(s.Substring(1, s.Length - 2).Replace("''", "'"))
             Case TSqlTokenType.Variable
                 Dim n As String = t.Text.ToLowerInvariant()
+                ' A table variable is a temp table named like it.
+                If mSession.IsTableVariable(n) Then Return "[" & n & "]"
                 Variables.Add(n)
                 Return n
             Case TSqlTokenType.Identifier
@@ -691,11 +693,6 @@ Public Class Translator
             sb.Append(")")
         End If
         sb.Append(" ")
-        If TypeOf ins.InsertSource Is ExecuteInsertSource Then
-            Dim pr = TryCast(DirectCast(ins.InsertSource, ExecuteInsertSource).Execute.ExecutableEntity, ExecutableProcedureReference)
-            Dim name As String = If(pr Is Nothing, "", pr.ProcedureReference.ProcedureReference.Name.BaseIdentifier.Value)
-            Throw New TSqlException(2812, "Could not find stored procedure '" & name & "'.")
-        End If
         Dim rows As New List(Of QuerySpecification)
         Dim src = TryCast(ins.InsertSource, SelectInsertSource)
         If src IsNot Nothing AndAlso TypeOf src.Select Is BinaryQueryExpression AndAlso ConstantUnion(src.Select, rows) Then

@@ -1,0 +1,7 @@
+Public Class frmAzurirajMPRNorm
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

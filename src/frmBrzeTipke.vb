@@ -1,0 +1,7 @@
+Public Class frmBrzeTipke
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

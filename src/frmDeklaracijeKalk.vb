@@ -1,0 +1,7 @@
+Public Class frmDeklaracijeKalk
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

@@ -1,0 +1,7 @@
+Public Class frmFavoriti
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

@@ -1,0 +1,7 @@
+Public Class frmGeneriranjeMprMenu
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

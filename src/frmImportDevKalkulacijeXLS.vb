@@ -1,0 +1,7 @@
+Public Class frmImportDevKalkulacijeXLS
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

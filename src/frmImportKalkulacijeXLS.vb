@@ -1,0 +1,7 @@
+Public Class frmImportKalkulacijeXLS
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

@@ -1,0 +1,7 @@
+Public Class frmInventuraLorraren
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

@@ -1,0 +1,7 @@
+Public Class frmIzradaNivelacijaPremaMPC
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

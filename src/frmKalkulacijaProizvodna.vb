@@ -1,0 +1,7 @@
+Public Class frmKalkulacijaProizvodna
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

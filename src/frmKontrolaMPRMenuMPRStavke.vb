@@ -1,0 +1,7 @@
+Public Class frmKontrolaMPRMenuMPRStavke
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

@@ -1,0 +1,7 @@
+Public Class frmMenuDesigner
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

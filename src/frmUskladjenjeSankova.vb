@@ -1,0 +1,7 @@
+Public Class frmUskladjenjeSankova
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

@@ -1,0 +1,7 @@
+Public Class frmZaduzenjeSankova
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class

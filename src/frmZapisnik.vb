@@ -1,0 +1,7 @@
+Public Class frmZapisnik
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class
