@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Opens a SQL Server connection with a short wait, so that an unreachable server (a remote site,
 ''' the second address of a connection) is reported as False within a few seconds instead of
@@ -11,10 +9,10 @@ Public Class clsTrySQLConnect
     ''' Opens the connection with its connect timeout cut to Sekundi. True when it is open;
     ''' False when it can't be opened, and the connection is left closed.
     ''' </summary>
-    Public Shared Function QuickOpen(ByVal Konekcija As SqlConnection, ByVal Sekundi As Integer) As Boolean
+    Public Shared Function QuickOpen(ByVal Konekcija As SqlClient.SqlConnection, ByVal Sekundi As Integer) As Boolean
         If Konekcija.State = ConnectionState.Open Then Return True
         Try
-            Dim csb As New SqlConnectionStringBuilder(Konekcija.ConnectionString)
+            Dim csb As New SqlClient.SqlConnectionStringBuilder(Konekcija.ConnectionString)
             If csb.ConnectTimeout > Sekundi Then
                 csb.ConnectTimeout = Sekundi
                 Konekcija.ConnectionString = csb.ConnectionString

@@ -281,11 +281,11 @@ Public Class frmFakturirajVI
                 End If
                 Dim NewID As Long = 0
 
-                NewID = Right(MT, 3).ToString.PadLeft(3, "0") &
+                NewID = Microsoft.VisualBasic.Right(MT, 3).ToString.PadLeft(3, "0") &
                         Mid(Dan.Year, 3, 2).ToString.PadLeft(2, "0") &
-                        Right(mKasaID, 3).ToString.PadLeft(3, "0") &
+                        Microsoft.VisualBasic.Right(mKasaID, 3).ToString.PadLeft(3, "0") &
                         Z.ToString.PadLeft(3, "0") &
-                        Right(BrFakture, 7).ToString.PadLeft(7, "0")
+                        Microsoft.VisualBasic.Right(BrFakture, 7).ToString.PadLeft(7, "0")
                 Dim sqlsqlsql As String = "SET IDENTITY_INSERT MprGlava ON;  INSERT INTO MPRGlava (ID,Godina,MT,Kasa,Z,BrRacuna,Datum,Sat,Stol,DatumRacuna,Operater,Kupac,BrojR1,Popust,ZBO, Konobar,Loyalty,Tekst,Dostava,Dostavljac, BezPoreza,Tecaj,DrugaValuta,TipGosta,Sank,ZKI,ParagonBrRacun,NazivStola," &
                 "USusPDV,IDPoziva,LoyalityRucnoID,PDVOslID,Orderman,Kupac2,PDV2Dostava,MTFakture) VALUES (" & NewID & "," & Dan.Year & "," & MT & "," & mKasaID & "," & Z & "," & BrFakture & ",'" & Format(Dan, "yyyy-MM-dd ") & Format(Date.Now, "HH:mm:ss") & "','" &
                 Format(Date.Now, "HH:mm:ss") & "'," & mBrStola & ",'" & Format(Date.Now.Date, "yyyy-MM-dd") & "'," & mIDOperatera & "," & mIDPartnera & "," & Br & ",0," & mZBO & "," & mIDOperatera & ",'','',0,0,0,0,'','',0,'','','',"

@@ -1,5 +1,3 @@
-Imports DevExpress.XtraBars
-
 Partial Public Class frmGlavniForm
 
     ''' <summary>
@@ -7,8 +5,8 @@ Partial Public Class frmGlavniForm
     ''' works only for an operator whose OperateriOpcije hold that right. Commands with no right of
     ''' their own (settings, messages, change of employee) stay as InitGlavneForme leaves them.
     ''' </summary>
-    Private Function PravaNaredbi() As Dictionary(Of BarItem, Integer)
-        Dim prava As New Dictionary(Of BarItem, Integer)
+    Private Function PravaNaredbi() As Dictionary(Of DevExpress.XtraBars.BarItem, Integer)
+        Dim prava As New Dictionary(Of DevExpress.XtraBars.BarItem, Integer)
         prava.Add(bb_jmj, 1)
         prava.Add(bb_pp_grupe, 4)
         prava.Add(bb_pdv, 7)
@@ -211,7 +209,7 @@ Partial Public Class frmGlavniForm
     ''' message), after a login and after a change of employee.
     ''' </summary>
     Public Sub enable_disable_kontrola()
-        For Each par As KeyValuePair(Of BarItem, Integer) In PravaNaredbi()
+        For Each par As KeyValuePair(Of DevExpress.XtraBars.BarItem, Integer) In PravaNaredbi()
             par.Key.Enabled = DozvolaOK(par.Value, gUserID, False)
         Next
     End Sub

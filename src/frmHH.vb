@@ -80,6 +80,7 @@ Public Class frmHH
     Private Sub UcitajArtikle(Optional ByVal SamoOznaceniArtikli As Boolean = False)
 
         Dim i As Integer
+        Dim Z As Integer
         Dim dt As DataTable
         Dim BrHH As Integer = 0
 

@@ -1,7 +1,3 @@
-Imports System.Data.SqlClient
-Imports System.Globalization
-Imports DevExpress.XtraEditors
-
 ''' <summary>
 ''' The program's startup form: the operator picks one of the saved connections (the Config table
 ''' of SmartOffice.mdb in mSmartOfficeTalvenor) and logs in with the user name and password of the
@@ -53,8 +49,8 @@ Public Class frmLogin
             Case Else : naziv = "hr-HR"
         End Select
         Try
-            System.Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo(naziv)
-            System.Threading.Thread.CurrentThread.CurrentUICulture = New CultureInfo(naziv)
+            System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo(naziv)
+            System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo(naziv)
         Catch ex As Exception
         End Try
     End Sub
@@ -108,7 +104,7 @@ Public Class frmLogin
     Private Function OdaberiRadnuKonekciju() As Boolean
         For i As Integer = 0 To cboKonekcija.Items.Count - 1
             Dim red As DataRow = CType(cboKonekcija.Items(i), DataRowView).Row
-            Dim test As New SqlConnection(KonekcijskiString(red))
+            Dim test As New SqlClient.SqlConnection(KonekcijskiString(red))
             If clsTrySQLConnect.QuickOpen(test, 3) Then
                 test.Close()
                 cboKonekcija.SelectedIndex = i
@@ -139,11 +135,11 @@ Public Class frmLogin
     ''' gUserEmail). False, and nothing changed, when they don't.
     ''' </summary>
     Public Function ProvjeriOperatera(ByVal KorisnickoIme As String, ByVal Lozinka As String) As Boolean
-        Dim cmd As New SqlCommand("Select * from Operateri where UserName=@UserName and Pwd=@Pwd", myConnection)
+        Dim cmd As New SqlClient.SqlCommand("Select * from Operateri where UserName=@UserName and Pwd=@Pwd", myConnection)
         cmd.Parameters.AddWithValue("@UserName", KorisnickoIme)
         cmd.Parameters.AddWithValue("@Pwd", Lozinka)
         Dim dt As New DataTable
-        Using rd As SqlDataReader = cmd.ExecuteReader()
+        Using rd As SqlClient.SqlDataReader = cmd.ExecuteReader()
             dt.Load(rd)
         End Using
         If dt.Rows.Count = 0 Then Return False
@@ -169,7 +165,7 @@ Public Class frmLogin
         If Not ConnectDB(cs) Then Return False
 
         If Not ProvjeriOperatera(txtKorisnik.Text, txtLozinka.Text) Then
-            XtraMessageBox.Show(ml_string(4366, "KORISNIČKO IME I ZAPORKA NISU ISPRAVNI !"), "SmartOffice", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4366, "KORISNIČKO IME I ZAPORKA NISU ISPRAVNI !"), "SmartOffice", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             txtLozinka.SelectAll()
             txtLozinka.Focus()
             Return False
@@ -186,7 +182,7 @@ Public Class frmLogin
                 ProvjeriVerziju(red("Server"), red("Baza"))
             Catch ex As Exception
                 poruka_radim(True, "", "")
-                XtraMessageBox.Show(ex.Message, ml_string(6093, "UPDATE BAZE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(6093, "UPDATE BAZE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
         OvaBaza = New clsOvaBaza

@@ -86,13 +86,13 @@ Partial Public Class frmMedjuskladisnicaTrg
                         nudNC.Value = NC
                         ' Margin is what is left of the retail price after cost, packaging and
                         ' VAT: MarzaIznos = MPC - NC - Ambalaza - VAT amount.
-                        nudMarza.Value = dt1.Rows(0)!MPC - dt1.Rows(0)!NC - dt1.Rows(0)!Ambalaza - IznosPoreza(PDVStopa(dt1.Rows(0)!PDVID), MPC)
+                        nudMarza.Value = dt1.Rows(0)!MPC - dt1.Rows(0)!NC - dt1.Rows(0)!Ambalaza - IznosPoreza(modSmartOffice.PDVStopa(dt1.Rows(0)!PDVID), MPC)
                         ' The cost is checked for zero so the percentage cannot divide by zero.
                         ' Example: margin 20 on a cost of 80 gives 25 %.
                         If NC = 0 Then nudMarzaP.Value = 0 Else nudMarzaP.Value = (nudMarza.Value / NC) * 100
-                        nudPDV.Value = IznosPoreza(PDVStopa(dt1.Rows(0)!PDVID), MPC)
+                        nudPDV.Value = IznosPoreza(modSmartOffice.PDVStopa(dt1.Rows(0)!PDVID), MPC)
                         nudPDVID.Value = dt1.Rows(0)!PDVID
-                        nudPDVP.Value = PDVStopa(dt1.Rows(0)!PDVID)
+                        nudPDVP.Value = modSmartOffice.PDVStopa(dt1.Rows(0)!PDVID)
                         nudMPC.Value = MPC
                         nudAmbalaza.Value = dt1.Rows(0)!Ambalaza
                         ' The Tab moves focus on from the EAN box once prices are filled. It is

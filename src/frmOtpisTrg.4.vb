@@ -91,7 +91,7 @@ Partial Public Class frmOtpisTrg
                         ' The margin is what remains of the retail price after cost, packaging and
                         ' the tax inside MPC. For example, MPC 12.50, NC 8.00, Ambalaza 0.50 and
                         ' tax 2.50 give a margin of 1.50.
-                        nudMarza.Value = dtArt.Rows(0).Item("MPC") - dtArt.Rows(0).Item("NC") - dtArt.Rows(0).Item("Ambalaza") - IznosPoreza(PDVStopa(dtArt.Rows(0).Item("PDVID")), iMPC)
+                        nudMarza.Value = dtArt.Rows(0).Item("MPC") - dtArt.Rows(0).Item("NC") - dtArt.Rows(0).Item("Ambalaza") - IznosPoreza(modSmartOffice.PDVStopa(dtArt.Rows(0).Item("PDVID")), iMPC)
                         ' A zero cost would divide by zero, so the percentage is set to 0.
                         ' Otherwise 1.50 / 8.00 * 100 = 18.75.
                         If nc = 0 Then
@@ -99,9 +99,9 @@ Partial Public Class frmOtpisTrg
                         Else
                             nudMarzaP.Value = (nudMarza.Value / nc) * 100
                         End If
-                        nudPDV.Value = IznosPoreza(PDVStopa(dtArt.Rows(0).Item("PDVID")), iMPC)
+                        nudPDV.Value = IznosPoreza(modSmartOffice.PDVStopa(dtArt.Rows(0).Item("PDVID")), iMPC)
                         nudPDVID.Value = dtArt.Rows(0).Item("PDVID")
-                        nudPDVP.Value = PDVStopa(dtArt.Rows(0).Item("PDVID"))
+                        nudPDVP.Value = modSmartOffice.PDVStopa(dtArt.Rows(0).Item("PDVID"))
                         nudMPC.Value = iMPC
                         nudAmbalaza.Value = dtArt.Rows(0).Item("Ambalaza")
                         ' Sends a Tab so focus moves on from the EAN field once the item is filled

@@ -122,7 +122,7 @@ Partial Public Class frmPregledRacuna
             ' from.
             If Len(dtG.Rows(0)("NazivStola")) > 0 Then
 
-                If Left(dtG.Rows(0)("NazivStola"), 1) = "ß" Then
+                If Microsoft.VisualBasic.Left(dtG.Rows(0)("NazivStola"), 1) = "ß" Then
 
                     Dim dtAdresar As DataTable = Nothing
                     ' After "ß" the rest of NazivStola is an ID into AdresarEvidencijski for this
@@ -135,7 +135,7 @@ Partial Public Class frmPregledRacuna
                         MjestoSt = dtAdresar.Rows(0)("PTT") & " " & dtAdresar.Rows(0)("Grad")
                         AdresaDostave = dtAdresar.Rows(0)("PB")
                     End If
-                ElseIf Left(dtG.Rows(0)("NazivStola"), 1) = "¤" Then
+                ElseIf Microsoft.VisualBasic.Left(dtG.Rows(0)("NazivStola"), 1) = "¤" Then
 
                     Dim sta(1) As String
                     ' After "¤" the rest must be two numbers, "ID,ID2", so "12,3" looks up ID 12

@@ -171,7 +171,7 @@ Partial Public Class frmPristigliPodaciLorraren
                                 ' Kasa 3 and BrRacuna 412 give "05" & "24" & "3" & "0000412" =
                                 ' "052430000412". Wider values keep only their leading digits, so
                                 ' MT 123 contributes "12" and Kasa 12 contributes "1".
-                                BrojR1 = Mid(dtGlava.Rows(k)("MT").ToString.PadLeft(2, "0"), 1, 2) & Right(dtGlava.Rows(k)("Godina"), 2).ToString & Mid(dtGlava.Rows(k)("Kasa").ToString.PadLeft(1, "0"), 1, 1) & Mid(dtGlava.Rows(k)("BrRacuna").ToString.PadLeft(7, "0"), 1, 7)
+                                BrojR1 = Mid(dtGlava.Rows(k)("MT").ToString.PadLeft(2, "0"), 1, 2) & Microsoft.VisualBasic.Right(dtGlava.Rows(k)("Godina"), 2).ToString & Mid(dtGlava.Rows(k)("Kasa").ToString.PadLeft(1, "0"), 1, 1) & Mid(dtGlava.Rows(k)("BrRacuna").ToString.PadLeft(7, "0"), 1, 7)
 
                                 'upisujem u interface promet glavu
                                 myOrsCmd18.CommandText = " INSERT INTO Prijenos_promet_glava ( Dokument, Broj, Skladiste, Datum," & _
@@ -310,7 +310,7 @@ Partial Public Class frmPristigliPodaciLorraren
                                 dtMT = SelectResult("Select VanjskiID from MT where MT = " & dtGlava.Rows(k)("MT"), Nothing, True)
                                 VanjskiIDMT = dtMT.Rows(0)("VanjskiID")
 
-                                BrojR1 = Mid(dtGlava.Rows(k)("MT").ToString.PadLeft(2, "0"), 1, 2) & Right(dtGlava.Rows(k)("Godina"), 2).ToString & Mid(dtGlava.Rows(k)("Kasa").ToString.PadLeft(1, "0"), 1, 1) & Mid(dtGlava.Rows(k)("BrRacuna").ToString.PadLeft(7, "0"), 1, 7)
+                                BrojR1 = Mid(dtGlava.Rows(k)("MT").ToString.PadLeft(2, "0"), 1, 2) & Microsoft.VisualBasic.Right(dtGlava.Rows(k)("Godina"), 2).ToString & Mid(dtGlava.Rows(k)("Kasa").ToString.PadLeft(1, "0"), 1, 1) & Mid(dtGlava.Rows(k)("BrRacuna").ToString.PadLeft(7, "0"), 1, 7)
                                 ' stringa identifies the MT and cash register being processed so
                                 ' the catch below can show it.
                                 stringa = "MT:" & dtGlava.Rows(k)("MT").ToString & " / Kasa:" & dgv1.Rows(j).Cells("Blagajna").Value
@@ -416,7 +416,7 @@ Partial Public Class frmPristigliPodaciLorraren
                                 dtMT = SelectResult("Select VanjskiID from MT where MT = " & dtGlava.Rows(k)("MT"), Nothing, True)
                                 VanjskiIDMT = dtMT.Rows(0)("VanjskiID")
 
-                                BrojR1 = Mid(dtGlava.Rows(k)("MT").ToString.PadLeft(2, "0"), 1, 2) & Right(dtGlava.Rows(k)("Godina"), 2).ToString & Mid(dtGlava.Rows(k)("Kasa").ToString.PadLeft(1, "0"), 1, 1) & Mid(dtGlava.Rows(k)("BrRacuna").ToString.PadLeft(7, "0"), 1, 7)
+                                BrojR1 = Mid(dtGlava.Rows(k)("MT").ToString.PadLeft(2, "0"), 1, 2) & Microsoft.VisualBasic.Right(dtGlava.Rows(k)("Godina"), 2).ToString & Mid(dtGlava.Rows(k)("Kasa").ToString.PadLeft(1, "0"), 1, 1) & Mid(dtGlava.Rows(k)("BrRacuna").ToString.PadLeft(7, "0"), 1, 7)
 
                                 'upisujem u interface promet glavu
                                 myOrsCmd18.CommandText = " INSERT INTO Prijenos_promet_glava ( Dokument, Broj, Skladiste, Datum," & _
@@ -512,7 +512,7 @@ Partial Public Class frmPristigliPodaciLorraren
                                 dtMT = SelectResult("Select VanjskiID from MT where MT = " & dtGlava.Rows(k)("MT"), Nothing, True)
                                 VanjskiIDMT = dtMT.Rows(0)("VanjskiID")
 
-                                BrojR1 = Mid(dtGlava.Rows(k)("MT").ToString.PadLeft(2, "0"), 1, 2) & Right(dtGlava.Rows(k)("Godina"), 2).ToString & Mid(dtGlava.Rows(k)("Kasa").ToString.PadLeft(1, "0"), 1, 1) & Mid(dtGlava.Rows(k)("BrRacuna").ToString.PadLeft(7, "0"), 1, 7)
+                                BrojR1 = Mid(dtGlava.Rows(k)("MT").ToString.PadLeft(2, "0"), 1, 2) & Microsoft.VisualBasic.Right(dtGlava.Rows(k)("Godina"), 2).ToString & Mid(dtGlava.Rows(k)("Kasa").ToString.PadLeft(1, "0"), 1, 1) & Mid(dtGlava.Rows(k)("BrRacuna").ToString.PadLeft(7, "0"), 1, 7)
 
                                 'upisujem u interface promet glavu
                                 myOrsCmd18.CommandText = " INSERT INTO Prijenos_promet_glava ( Dokument, Broj, Skladiste, Datum," & _
@@ -602,7 +602,7 @@ Partial Public Class frmPristigliPodaciLorraren
                                 dtMT = SelectResult("Select VanjskiID from MT where MT = " & dtGlava.Rows(k)("MT"), Nothing, True)
                                 VanjskiIDMT = dtMT.Rows(0)("VanjskiID")
 
-                                BrojR1 = Mid(dtGlava.Rows(k)("MT").ToString.PadLeft(2, "0"), 1, 2) & Right(dtGlava.Rows(k)("Godina"), 2).ToString & Mid(dtGlava.Rows(k)("Kasa").ToString.PadLeft(1, "0"), 1, 1) & Mid(dtGlava.Rows(k)("BrRacuna").ToString.PadLeft(7, "0"), 1, 7)
+                                BrojR1 = Mid(dtGlava.Rows(k)("MT").ToString.PadLeft(2, "0"), 1, 2) & Microsoft.VisualBasic.Right(dtGlava.Rows(k)("Godina"), 2).ToString & Mid(dtGlava.Rows(k)("Kasa").ToString.PadLeft(1, "0"), 1, 1) & Mid(dtGlava.Rows(k)("BrRacuna").ToString.PadLeft(7, "0"), 1, 7)
 
                                 'upisujem u interface promet glavu
                                 myOrsCmd18.CommandText = " INSERT INTO Prijenos_promet_glava ( Dokument, Broj, Skladiste, Datum," & _
@@ -698,7 +698,7 @@ Partial Public Class frmPristigliPodaciLorraren
                                 dtMT = SelectResult("Select VanjskiID from MT where MT = " & dtGlava.Rows(k)("MT"), Nothing, True)
                                 VanjskiIDMT = dtMT.Rows(0)("VanjskiID")
 
-                                BrojR1 = Mid(dtGlava.Rows(k)("MT").ToString.PadLeft(2, "0"), 1, 2) & Right(dtGlava.Rows(k)("Godina"), 2).ToString & Mid(dtGlava.Rows(k)("Kasa").ToString.PadLeft(1, "0"), 1, 1) & Mid(dtGlava.Rows(k)("BrRacuna").ToString.PadLeft(7, "0"), 1, 7)
+                                BrojR1 = Mid(dtGlava.Rows(k)("MT").ToString.PadLeft(2, "0"), 1, 2) & Microsoft.VisualBasic.Right(dtGlava.Rows(k)("Godina"), 2).ToString & Mid(dtGlava.Rows(k)("Kasa").ToString.PadLeft(1, "0"), 1, 1) & Mid(dtGlava.Rows(k)("BrRacuna").ToString.PadLeft(7, "0"), 1, 7)
 
                                 'upisujem u interface promet glavu
                                 myOrsCmd18.CommandText = " INSERT INTO Prijenos_promet_glava ( Dokument, Broj, Skladiste, Datum," & _

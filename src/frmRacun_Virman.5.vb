@@ -88,8 +88,8 @@ Partial Public Class frmRacun_Virman
 
 
                         If chkPP.Checked = True Then
-                            nudPPStopa.Value = PPStopa(PPID(nudIDArtikla.Value), cboMT.SelectedValue)
-                            nudPPID.Value = PPID(nudIDArtikla.Value)
+                            nudPPStopa.Value = modSmartOffice.PPStopa(modSmartOffice.PPID(nudIDArtikla.Value), cboMT.SelectedValue)
+                            nudPPID.Value = modSmartOffice.PPID(nudIDArtikla.Value)
                         Else
                             nudPPStopa.Value = 0
                             nudPPID.Value = 0
@@ -307,7 +307,7 @@ Partial Public Class frmRacun_Virman
                             If chkPP.Checked = True Then
                                 ' p2VPC is the gross-up factor. For example, 25% PDV plus 3% PP
                                 ' gives 1 + 28/100 = 1.28.
-                                p2VPC = 1 + ((PDVStopa(nudPDVID.Value) + PPStopa(PPID(CLng(nudIDArtikla.Value)), cboMT.SelectedValue)) / 100)
+                                p2VPC = 1 + ((PDVStopa(nudPDVID.Value) + modSmartOffice.PPStopa(modSmartOffice.PPID(CLng(nudIDArtikla.Value)), cboMT.SelectedValue)) / 100)
                             Else
                                 p2VPC = 1 + (PDVStopa(nudPDVID.Value) / 100)
                             End If
@@ -358,7 +358,7 @@ Partial Public Class frmRacun_Virman
                                 nudNC.Value = CDec(pltb.Rows(0).Item("nc_artikla"))
                             End If
                             If chkPP.Checked = True Then
-                                p2VPC = 1 + ((PDVStopa(nudPDVID.Value) + PPStopa(PPID(CLng(nudIDArtikla.Value)), cboMT.SelectedValue)) / 100)
+                                p2VPC = 1 + ((PDVStopa(nudPDVID.Value) + modSmartOffice.PPStopa(modSmartOffice.PPID(CLng(nudIDArtikla.Value)), cboMT.SelectedValue)) / 100)
                             Else
                                 p2VPC = 1 + (PDVStopa(nudPDVID.Value) / 100)
                             End If
@@ -405,7 +405,7 @@ Partial Public Class frmRacun_Virman
                             End If
 
                             If chkPP.Checked = True Then
-                                p2VPC = 1 + ((PDVStopa(nudPDVID.Value) + PPStopa(PPID(CLng(nudIDArtikla.Value)), cboMT.SelectedValue)) / 100)
+                                p2VPC = 1 + ((PDVStopa(nudPDVID.Value) + modSmartOffice.PPStopa(modSmartOffice.PPID(CLng(nudIDArtikla.Value)), cboMT.SelectedValue)) / 100)
                             Else
                                 p2VPC = 1 + (PDVStopa(nudPDVID.Value) / 100)
                             End If

@@ -30,13 +30,13 @@ Public Class frmRepkaKartice
             End If
         End If
         If GetSetting("Bratenex", "OM", "MSRSufix", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix2", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix3", "") <> "" Then
-            If Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix", ""))) = GetSetting("Bratenex", "OM", "MSRSufix", "") Then
+            If Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix", ""))) = GetSetting("Bratenex", "OM", "MSRSufix", "") Then
                 ' This removes the matched suffix from the end. For example, "1234?" with the
                 ' suffix "?" becomes "1234".
                 txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix", "")))
-            ElseIf Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix2", ""))) = GetSetting("Bratenex", "OM", "MSRSufix2", "") Then
+            ElseIf Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix2", ""))) = GetSetting("Bratenex", "OM", "MSRSufix2", "") Then
                 txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix2", "")))
-            ElseIf Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix3", ""))) = GetSetting("Bratenex", "OM", "MSRSufix3", "") Then
+            ElseIf Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix3", ""))) = GetSetting("Bratenex", "OM", "MSRSufix3", "") Then
                 txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix3", "")))
             End If
         End If
@@ -282,11 +282,11 @@ Public Class frmRepkaKartice
                 End If
             End If
             If GetSetting("Bratenex", "OM", "MSRSufix", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix2", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix3", "") <> "" Then
-                If Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix", ""))) = GetSetting("Bratenex", "OM", "MSRSufix", "") Then
+                If Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix", ""))) = GetSetting("Bratenex", "OM", "MSRSufix", "") Then
                     txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix", "")))
-                ElseIf Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix2", ""))) = GetSetting("Bratenex", "OM", "MSRSufix2", "") Then
+                ElseIf Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix2", ""))) = GetSetting("Bratenex", "OM", "MSRSufix2", "") Then
                     txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix2", "")))
-                ElseIf Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix3", ""))) = GetSetting("Bratenex", "OM", "MSRSufix3", "") Then
+                ElseIf Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix3", ""))) = GetSetting("Bratenex", "OM", "MSRSufix3", "") Then
                     txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix3", "")))
                 End If
             End If

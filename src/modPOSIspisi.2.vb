@@ -46,7 +46,7 @@ Partial Module modPOSIspisi
     ''' In window mode this centres by measured text width and prints at once, so it returns "". Raw
     ''' mode pads with spaces to centre within myPrinter.ZnakovaUredu characters.
     ''' </summary>
-    Private Function POS_Sredina(ByVal tekst As String, ByVal Bold As Boolean, ByVal Znakova As Integer) As String
+    Private Function POS_Sredina(ByVal tekst As String, Optional ByVal Bold As Boolean = False, Optional ByVal Znakova As Integer = 0) As String
         If mRawIspis = False Then
             p.CurrentX = p.ScaleWidth / 2 - p.TextWidth(tekst) / 2
             p.Print(tekst)
@@ -346,7 +346,7 @@ Partial Module modPOSIspisi
     ''' Draws a full-width rule below the current position. With Dupla it draws a second rule 50
     ''' units lower. The cursor is then left at the left margin, 50 units below the last rule.
     ''' </summary>
-    Private Sub POSCrtaWIN(ByVal Dupla As Boolean)
+    Private Sub POSCrtaWIN(Optional ByVal Dupla As Boolean = False)
         p.CurrentX = 0
         p.CurrentY = p.CurrentY + 80
         p.Line(p.ScaleWidth, p.CurrentY)

@@ -630,6 +630,34 @@ Partial Module modSmartOffice
                     End If
 
                     trans.Commit()
+
+                ElseIf mBrojTablice = 14 Then '14-FinTroskovi
+
+                    Try
+                        cmdstring = "DELETE FROM FinTroskovi where id_fintrosak = " & mID
+                        cmd.CommandText = cmdstring
+                        cmd.ExecuteNonQuery()
+                    Catch ex As Exception
+                        XtraMessageBox.Show((ml_string(3382, "GREŠKA") & " FinTroskovi" & vbCrLf & "ID: " & mID & vbCrLf & ex.Message), ml_string(6098, "KOPIRENJE MATIČNIH PODATAKA NA UDALJENE LOKACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Return False
+                    End Try
+
+                    rsF = SelectResultThread("Select * from FinTroskovi where id_fintrosak=" & mID)
+                    If rsF.Rows.Count > 0 Then
+                        Try
+                            Dim bulkCopy As New SqlClient.SqlBulkCopy(IIf(mKojaKonekcijaRadi = 1, K1, K2), SqlBulkCopyOptions.KeepIdentity, trans)
+                            For k As Integer = 0 To rsF.Columns.Count - 1
+                                bulkCopy.ColumnMappings.Add(rsF.Columns(k).ColumnName, rsF.Columns(k).ColumnName)
+                            Next
+                            bulkCopy.DestinationTableName = "FinTroskovi"
+                            bulkCopy.WriteToServer(rsF)
+                        Catch ex As Exception
+                            XtraMessageBox.Show(ml_string(3382, "GREŠKA") & " FinTroskovi" & vbCrLf & vbCrLf & ex.Message, ml_string(6098, "KOPIRENJE MATIČNIH PODATAKA NA UDALJENE LOKACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            Return False
+                        End Try
+                    End If
+
+                    trans.Commit()
                 End If
 
                 ' Only one of the two connections is open, depending on which server answered.

@@ -4,7 +4,7 @@ Imports System.Net.Sockets
 ''' <summary>
 ''' Starts the SQL Server stand-in (stubs/SqlServer) on a free loopback port under mono and hands
 ''' back a connection string to a new catalog. A schema script makes a catalog from it; without
-''' one the catalog starts empty. The servers are stopped when the test run ends.
+''' one the catalog starts empty. The servers end with the test process.
 ''' </summary>
 Public NotInheritable Class TestDatabase
 
@@ -39,7 +39,7 @@ Public NotInheritable Class TestDatabase
         ' CodeBase, not Location: the test runner may run a shadow copy of this assembly.
         Dim exe As String = IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(TestDatabase).Assembly.CodeBase).LocalPath), "SqlServer.exe")
         Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), "sqlstandin-" & Guid.NewGuid().ToString("N"))
-        Dim args As String = """" & exe & """ " & port & " --data """ & data & """"
+        Dim args As String = """" & exe & """ " & port & " --data """ & data & """ --parent " & Process.GetCurrentProcess().Id
         If scriptPath IsNot Nothing Then args &= " --catalog " & catalog & " --script """ & IO.Path.GetFullPath(scriptPath) & """"
         Dim psi As New ProcessStartInfo("mono", args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         Dim p As Process = Process.Start(psi)

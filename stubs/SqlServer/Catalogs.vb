@@ -77,7 +77,7 @@ Module Catalogs
         Exec(cn, "CREATE TABLE IF NOT EXISTS [__identity] (tbl TEXT COLLATE NOCASE PRIMARY KEY, col TEXT, type TEXT)")
         Exec(cn, "CREATE TABLE IF NOT EXISTS [__procs] (name TEXT COLLATE NOCASE PRIMARY KEY, sql TEXT)")
         For Each v In SystemViews
-            Exec(cn, v)
+            Exec(cn, v.Replace("'db' AS TABLE_CATALOG", "'" & name.Replace("'", "''") & "' AS TABLE_CATALOG"))
         Next
         Return cn
     End Function

@@ -4,6 +4,7 @@
 ' Command line: SqlServer.exe PORT [--data FOLDER] [--catalog NAME --script FILE]
 '   --data     folder that holds one NAME.db file per catalog (default: ./SqlServerData)
 '   --catalog  with --script: the catalog is made anew from the T-SQL script (batches split by GO)
+'   --parent   process id: the stand-in ends when that process has ended (used by the tests)
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
@@ -26,6 +27,7 @@ Module Program
                 Case "--data" : DataFolder = IO.Path.GetFullPath(args(i + 1))
                 Case "--catalog" : catalog = args(i + 1)
                 Case "--script" : script = args(i + 1)
+                Case "--parent" : WatchParent(CInt(args(i + 1)))
             End Select
             i += 2
         End While
@@ -51,6 +53,22 @@ Module Program
             t.Start()
         Loop
     End Function
+
+    Private Sub WatchParent(pid As Integer)
+        Dim t As New Thread(Sub()
+                                Do
+                                    Thread.Sleep(1000)
+                                    Try
+                                        If Process.GetProcessById(pid).HasExited Then Exit Do
+                                    Catch ex As ArgumentException
+                                        Exit Do
+                                    End Try
+                                Loop
+                                Environment.Exit(0)
+                            End Sub)
+        t.IsBackground = True
+        t.Start()
+    End Sub
 
     Private Sub RunClient(client As TcpClient)
         Try

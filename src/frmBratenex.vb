@@ -1,0 +1,4 @@
+Public Class frmBratenex
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Public Class frmInventura_ListaBezPripreme
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Public Class frmPregledNabavePoArtiklima
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

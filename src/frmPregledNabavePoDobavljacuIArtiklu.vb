@@ -1,0 +1,4 @@
+Public Class frmPregledNabavePoDobavljacuIArtiklu
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

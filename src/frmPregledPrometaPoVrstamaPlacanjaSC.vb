@@ -1,0 +1,4 @@
+Public Class frmPregledPrometaPoVrstamaPlacanjaSC
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Public Class frmPregledStornoRacuna
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Public Class frmPrijenosPodatakaBoltano
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

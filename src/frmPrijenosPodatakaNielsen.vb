@@ -1,0 +1,4 @@
+Public Class frmPrijenosPodatakaNielsen
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

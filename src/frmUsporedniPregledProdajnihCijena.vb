@@ -1,0 +1,4 @@
+Public Class frmUsporedniPregledProdajnihCijena
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

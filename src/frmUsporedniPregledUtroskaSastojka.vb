@@ -1,0 +1,4 @@
+Public Class frmUsporedniPregledUtroskaSastojka
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,4 @@
+Public Class frmZalihaNaUdaljenimLokacijama
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

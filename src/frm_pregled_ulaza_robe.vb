@@ -1,0 +1,4 @@
+Public Class frm_pregled_ulaza_robe
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class
