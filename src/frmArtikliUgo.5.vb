@@ -251,7 +251,7 @@ Partial Public Class frmArtikliUgo
                 myRow(0) = dtKalo.Rows(i).Item("IDKala")
                 myRow(1) = dtKalo.Rows(i).Item("NazivKala")
                 ' A share of 12.5 is shown as 12.50, with separators from the current culture.
-                myRow(2) = Format(dtKalo.Rows(i).Item("Postotak"), "#,##0.00")
+                myRow(2) = Microsoft.VisualBasic.Format(dtKalo.Rows(i).Item("Postotak"), "#,##0.00")
                 dgvKalo.Rows.Add(myRow)
             Next
             MyTabliceArt = Nothing

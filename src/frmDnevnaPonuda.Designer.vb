@@ -72,7 +72,6 @@ Partial Class frmDnevnaPonuda
         Me.dgv.MultiSelect = False
         Me.dgv.RowHeadersVisible = False
         Me.dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgv.BackgroundColor = System.Drawing.Color.White
         '
         'btnSpremi

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Daily menu (DnevnaPonuda): for one MT and date, tick which daily-menu articles
-''' (Artikli.DnevnaPonuda = 1) are offered. Saving replaces that day's rows of the MT.
+''' (Artikli_Dodatno.DnevnaPonuda = 1, ticked in frmArtikliUgo) are offered. Saving replaces that day's rows of the MT.
 ''' </summary>
 Public Class frmDnevnaPonuda
 
@@ -32,7 +32,7 @@ Public Class frmDnevnaPonuda
     ''' day.
     ''' </summary>
     Public Sub Ucitaj()
-        Dim dt As DataTable = SelectResult("Select ID as IDArtikla, Naziv from Artikli where DnevnaPonuda=1 order by Naziv", Nothing, True)
+        Dim dt As DataTable = SelectResult("Select Artikli.ID as IDArtikla, Artikli.Naziv from Artikli inner join Artikli_Dodatno on Artikli_Dodatno.IDArtikla = Artikli.ID where Artikli_Dodatno.DnevnaPonuda=1 order by Artikli.Naziv", Nothing, True)
         dt.Columns.Add("Odabir", GetType(Boolean)).SetOrdinal(0)
         For Each r As DataRow In dt.Rows
             r("Odabir") = False

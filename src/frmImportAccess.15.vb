@@ -40,7 +40,7 @@ Partial Public Class frmImportAccess
             ' Sorting newest first makes row 0 the latest match. The strict "<" leaves out
             ' costings closed exactly at mDatumDo.
             dt = SelectResult(" Select * From KalkulacijeS inner join KalkulacijeG on KalkulacijeS.ID=KalkulacijeG.ID " & _
-                                 " where KalkulacijeG.DatumZaklj < '" & Format(mDatumDo, "yyyy-MM-dd HH:mm:ss") _
+                                 " where KalkulacijeG.DatumZaklj < '" & Microsoft.VisualBasic.Format(mDatumDo, "yyyy-MM-dd HH:mm:ss") _
                                  & "' and KalkulacijeG.Zakljuceno=1 " & _
                                  " and KalkulacijeG.Storno=0 and KalkulacijeG.MT=" & mt & " and KalkulacijeS.IDArtikla=" & idartikla & " order by KalkulacijeG.DatumZaklj DESC ", Nothing, True)
             ' With no earlier costing, a row of fixed defaults is returned, so a successful call

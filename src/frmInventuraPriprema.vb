@@ -151,14 +151,14 @@ Public Class frmInventuraPriprema
             ' storage digit (0 for "U", 1 otherwise), "1" for VrstaInventure, then a 9-digit
             ' number. For example, MT 12, year 2024, "U", number 3 gives 000122401000000003,
             ' stored as 122401000000003. That is 18 digits, which fits in a Long.
-            Dim mID As Long = cboMT.SelectedValue.ToString.PadLeft(5, "0") & Mid(Year(dtpDatum.Value), 3, 2).PadLeft(2, "0") & brSkladiste & "1" & mBrojDok.ToString.PadLeft(9, "0")
+            Dim mID As Long = cboMT.SelectedValue.ToString.PadLeft(5, "0") & Microsoft.VisualBasic.Mid(Year(dtpDatum.Value), 3, 2).PadLeft(2, "0") & brSkladiste & "1" & mBrojDok.ToString.PadLeft(9, "0")
 
             'prvo zaglavlje
             sqlAzuriraj = "SET IDENTITY_INSERT InventuraG ON; " + _
                                 "INSERT INTO InventuraG (ID,Godina, MT, BrInventure, VrstaInventure, Datum, " + _
                                                             "Napomena, IznosPrije, IznosPoslije, Zakljuceno, Storno, VrstaSkladista, UserOrg, DatumOrg, " + _
                                                             "ExportZaklj,ExportStorno, Z) " + _
-                                                        "VALUES (" & mID.ToString & "," & Year(dtpDatum.Value) & "," & cboMT.SelectedValue & "," & mBrojDok.ToString & "," & "1,'" & Format(dteDatum, "yyyy-MM-dd HH:mm:ss") & "','" & Replace(Mid(txtNapomena.Text, 1, 50), "'", "''") & "',0,0,0,0,'" & lblVrstaSkladista.Text & "','" & Replace(My.User.Name, "'", "''") & "','" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "',0,0," & mZ.ToString & "); " & _
+                                                        "VALUES (" & mID.ToString & "," & Year(dtpDatum.Value) & "," & cboMT.SelectedValue & "," & mBrojDok.ToString & "," & "1,'" & Format(dteDatum, "yyyy-MM-dd HH:mm:ss") & "','" & Replace(Microsoft.VisualBasic.Mid(txtNapomena.Text, 1, 50), "'", "''") & "',0,0,0,0,'" & lblVrstaSkladista.Text & "','" & Replace(My.User.Name, "'", "''") & "','" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "',0,0," & mZ.ToString & "); " & _
                                 "SET IDENTITY_INSERT InventuraG OFF "
             ' The two branches differ only in @VrstaSkladista. Any label value other than "U" is
             ' sent as "T".

@@ -11,7 +11,7 @@ Partial Public Class frmKalkulacijaTrg
     Private Sub PrikaziKalk()
         Try
             Dim DT As DataTable
-            DT = SelectResult("Select * from KalkulacijeG where MT=" & cboMT.SelectedValue & " and Godina=" & nudGodina.Value & " and Broj=" & nudBroj.Value, Nothing, True)
+            DT = SelectResultPar("Select * from KalkulacijeG where MT=@p0 and Godina=@p1 and Broj=@p2", cboMT.SelectedValue, nudGodina.Value, nudBroj.Value)
 
             If DT.Rows.Count > 0 Then
                 cboDobavljac.SelectedValue = DT.Rows(0)("Dobavljac")
@@ -24,7 +24,7 @@ Partial Public Class frmKalkulacijaTrg
                 txtNapomena.Text = IIf(IsDBNull(DT.Rows(0)("Napomena")), "", DT.Rows(0)("Napomena"))
                 If DT.Columns.Contains("IznosRn") AndAlso Not IsDBNull(DT.Rows(0)("IznosRn")) Then nudIznosRacuna.Value = DT.Rows(0)("IznosRn")
 
-                Dim DTPrimka As DataTable = SelectResult("Select ID, VrstaSkladista from PrimkeG where ID=" & nudIDKalk.Value, Nothing, True)
+                Dim DTPrimka As DataTable = SelectResultPar("Select ID, VrstaSkladista from PrimkeG where ID=@p0", nudIDKalk.Value)
                 If DTPrimka.Rows.Count > 0 Then
                     nudIDPrimke.Value = DTPrimka.Rows(0)("ID")
                     chkKonsignacija.Checked = (DTPrimka.Rows(0)("VrstaSkladista") = "K")
@@ -93,262 +93,116 @@ Partial Public Class frmKalkulacijaTrg
     End Sub
 
     ''' <summary>
-    ''' Saves the line in receipt/calculation mode. It is SpremiStavku with two differences: a new
-    ''' document takes the next number free for both the calculation and the receipt
-    ''' (PrikaziBrojDok2), and after the calculation line is committed the receipt with the same ID
-    ''' gets the same line (KreirajPrimku creates its header the first time).
+    ''' Saves the line in receipt/calculation mode: the calculation line as SpremiStavku saves it
+    ''' (with its header the first time, and the prices for the other countries), then the line of
+    ''' the receipt that shares the calculation's ID (KreirajPrimku makes its header the first
+    ''' time). A new document takes the next number free for both the calculations and the
+    ''' receipts (PrikaziBrojDok2), since the receipt gets the same number.
     ''' </summary>
     Private Sub SpremiStavku2()
-
         If nudIDArtikla.Value = 0 Then
             Poruka(ml_string(3342, "ODABERITE ARTIKL"))
             txtEAN.Focus()
             Exit Sub
         End If
 
-        Dim intKalkVeza As Integer = 9 ' vrijednost kod kalkulacije primke sa dobavljaca.
-        Dim tblZaVezu As DataTable = modSmartOffice.SelectResult("Select Vrsta from Artikli where ID=" & nudIDArtikla.Value, Nothing, True)
-
-        Dim dtDrzave As New DataTable
-        dtDrzave = modSmartOffice.SelectResult("SELECT IDDRZAVE ,tecaj FROM dbo.KalkulacijeG_Tecaj WHERE id=" & nudIDKalk.Value, Nothing, True)
-
-        If tblZaVezu.Rows.Count > 0 Then
-            intKalkVeza = tblZaVezu.Rows(0)("Vrsta")
-        End If
-
+        Dim intKalkVeza As Integer = 9
+        Dim tblZaVezu As DataTable = SelectResultPar("Select Vrsta from Artikli where ID=@p0", nudIDArtikla.Value)
+        If tblZaVezu IsNot Nothing AndAlso tblZaVezu.Rows.Count > 0 Then intKalkVeza = tblZaVezu.Rows(0)("Vrsta")
         If intKalkVeza <> 1 And nudFakturna.Value = 0 Then
             Poruka(ml_string(4266, "NEDOZVOLJENA VRIJEDNOST !"))
             nudFakturna.Select()
             Exit Sub
         End If
-
         If dtpVrijediDo.Value < dtpVrijediOd.Value Then
             XtraMessageBox.Show(ml_string(3998, "Datum Aktivna do ne smije biti manji od Aktivna od !"), ml_string(3999, "KALKULACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
             dtpVrijediDo.Focus()
             Exit Sub
         End If
 
-        Dim sql As String = ""
-        Dim insert As New SqlCommand(sql, myConnection)
-        Dim tblIDKalkS As DataTable
-        tblIDKalkS = New DataTable
+        Dim dtDrzave As DataTable = SelectResultPar("SELECT IDDRZAVE, tecaj FROM KalkulacijeG_Tecaj WHERE id=@p0", nudIDKalk.Value)
+        Dim cmd As New SqlCommand("", myConnection)
 
         Try
+            cmd.Transaction = myConnection.BeginTransaction()
 
-            If nudIDKalk.Value = 0 Then ' ovo je nova kalkulacija, treba upisati zaglavlje i stavku ! 
-
+            If nudIDKalk.Value = 0 Then
                 nudSpremanje = True
                 PrikaziBrojDok2()
                 nudSpremanje = False
 
-                Dim intGodina As Integer
-                Dim longIDKalkZaglavlje As Long
-
-                intGodina = 1
-
-                longIDKalkZaglavlje = CLng(cboMT.SelectedValue.ToString.PadLeft(5, "0") & Mid(nudGodina.Value, 3, 2).PadLeft(2, "0") & intGodina & nudBroj.Value.ToString.PadLeft(10, "0"))
-
-                sql = "SET IDENTITY_INSERT KalkulacijeG ON; INSERT INTO KalkulacijeG (ID, MT, Godina, Broj, Datum, " & _
-                    "Dobavljac, VrijediOd, Napomena, Zakljuceno, Storno, UserOrg, DatumOrg, VrijediDo) VALUES (" & _
-                                   longIDKalkZaglavlje & "," & cboMT.SelectedValue & "," & nudGodina.Value & "," & nudBroj.Value & _
-                                     ",'" & Format(dtpDatum.Value, "yyyy-MM-dd") & "'," & _
-                                     cboDobavljac.SelectedValue & ",'" & Format(dtpVrijediOd.Value, "yyyy-MM-dd") & "'," & _
-                                     "@Napomena,0,0,'" & _
-                                     My.User.Name & "','" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "','" & _
-                                     Format(dtpVrijediDo.Value, "yyyy-MM-dd") & "'); SET IDENTITY_INSERT KalkulacijeG OFF "
-
-                Dim myTrans As SqlTransaction
-                myTrans = myConnection.BeginTransaction()
-                insert.Transaction = myTrans
-                insert.CommandText = sql
-                insert.Parameters.AddWithValue("@Napomena", txtNapomena.Text)
-                insert.ExecuteNonQuery()
-
-                nudIDKalk.Value = longIDKalkZaglavlje
-
-                sql = "INSERT INTO KalkulacijeS (ID, RB, IDArtikla, ZadnjaCijena, FakturnaCijena, " & _
-                    "RbtOsnovni_P, RbtOsnovni_KN, " & _
-                    "RbtDodatni1_P, RbtDodatni1_KN, " & _
-                    "RbtDodatni2_P, RbtDodatni2_KN, " & _
-                    "RbtDodatni3_P, RbtDodatni3_KN, " & _
-                    "RbtDodatni4_P, RbtDodatni4_KN, " & _
-                    "RbtDodatni5_P, RbtDodatni5_KN, " & _
-                    "UkupniRabat_P, UkupniRabat_KN, RbtZbroj, NC, " & _
-                    "Marza_P, Marza_KN, " & _
-                    "PDV_ID, PDV_P, PDV_KN, Ambalaza, MPC,EAN,ZavisniTrosak) " & _
-                    "VALUES(" & nudIDKalk.Value & "," & _
-                        nudRB.Value & "," & _
-                        nudIDArtikla.Value & "," & _
-                        Replace(nudZ_MPC.Value, ",", ".") & "," & _
-                        Replace(nudFakturna.Value, ",", ".") & "," & _
-                        Replace(nudRbtPosto.Value, ",", ".") & "," & _
-                        Replace(nudRabatOsnovni.Value, ",", ".") & "," & _
-                        Replace(nudRbtPostoDod1.Value, ",", ".") & "," & _
-                        Replace(nudRabatDodatni1.Value, ",", ".") & "," & _
-                        Replace(nudRbtPostoDod2.Value, ",", ".") & "," & _
-                        Replace(nudRabatDodatni2.Value, ",", ".") & "," & _
-                        Replace(nudRbtPostoDod3.Value, ",", ".") & "," & _
-                        Replace(nudRabatDodatni3.Value, ",", ".") & "," & _
-                        Replace(nudRbtPostoDod4.Value, ",", ".") & "," & _
-                        Replace(nudRabatDodatni4.Value, ",", ".") & "," & _
-                        Replace(nudRbtPostoDod5.Value, ",", ".") & "," & _
-                        Replace(nudRabatDodatni5.Value, ",", ".") & "," & _
-                        Replace(nudRbtUkP.Value, ",", ".") & "," & _
-                        Replace(nudRbtUk.Value, ",", ".") & "," & _
-                        IIf(chkRbtZbroj.Checked, 1, 0) & "," & _
-                        Replace(nudNC.Value, ",", ".") & "," & _
-                        Replace(nudMarzaPosto.Value, ",", ".") & "," & _
-                        Replace(nudMarza.Value, ",", ".") & "," & _
-                        nudPDVID.Value & ", " & _
-                        Replace(nudPDVPosto.Value, ",", ".") & "," & _
-                        Replace(nudPorez.Value, ",", ".") & "," & _
-                        Replace(nudAmbalaza.Value, ",", ".") & "," & _
-                        Replace(nudMPC.Value, ",", ".") & "," & _
-                        "@EAN," & _
-                        Replace(nudTrosak.Value, ",", ".") & ")"
-                insert.CommandText = sql
-                insert.Parameters.AddWithValue("@EAN", txtEAN.Text)
-                insert.ExecuteNonQuery()
-
-                If mAzurirajMaticneDrugeDrzave And dtDrzave.Rows.Count > 0 Then
-                    For I As Integer = 0 To dtDrzave.Rows.Count - 1
-                        sql = "INSERT into KalkulacijeS_Drzave (ID,RB,IDARTIKLA,IDDRZAVE,MPC) " _
-                              & "values (" & nudIDKalk.Value & "," _
-                               & nudRB.Value & "," _
-                               & nudIDArtikla.Value & "," _
-                               & dtDrzave.Rows(I)("IDDrzave") & "," _
-                               & Replace(nudMPC.Value / dtDrzave.Rows(I)("tecaj"), ",", ".") & ")"
-                        insert.CommandText = sql
-                        insert.ExecuteNonQuery()
-                    Next
-                End If
-
-            Else ' ovo je promjena vrijednosti stavki, govert stari insert.
-
-                tblIDKalkS = modSmartOffice.SelectResult("Select * from KalkulacijeS where ID=" & nudIDKalk.Value & " and RB=" & nudRB.Value, Nothing, True)
-
-                If tblIDKalkS.Rows.Count = 0 Then
-                    sql = "INSERT INTO KalkulacijeS (ID, RB, IDArtikla, ZadnjaCijena, FakturnaCijena, " & _
-                                                    "RbtOsnovni_P, RbtOsnovni_KN, " & _
-                                                    "RbtDodatni1_P, RbtDodatni1_KN, " & _
-                                                    "RbtDodatni2_P, RbtDodatni2_KN, " & _
-                                                    "RbtDodatni3_P, RbtDodatni3_KN, " & _
-                                                    "RbtDodatni4_P, RbtDodatni4_KN, " & _
-                                                    "RbtDodatni5_P, RbtDodatni5_KN, " & _
-                                                    "UkupniRabat_P, UkupniRabat_KN, RbtZbroj, NC, " & _
-                                                    "Marza_P, Marza_KN, " & _
-                                                    "PDV_ID, PDV_P, PDV_KN, Ambalaza, MPC, EAN,ZavisniTrosak) " & _
-                                                    "VALUES(" & nudIDKalk.Value & "," & _
-                                                    nudRB.Value & "," & _
-                                                    nudIDArtikla.Value & "," & _
-                                                    Replace(nudZ_MPC.Value, ",", ".") & "," & _
-                                                    Replace(nudFakturna.Value, ",", ".") & "," & _
-                                                    Replace(nudRbtPosto.Value, ",", ".") & "," & _
-                                                    Replace(nudRabatOsnovni.Value, ",", ".") & "," & _
-                                                    Replace(nudRbtPostoDod1.Value, ",", ".") & "," & _
-                                                    Replace(nudRabatDodatni1.Value, ",", ".") & "," & _
-                                                    Replace(nudRbtPostoDod2.Value, ",", ".") & "," & _
-                                                    Replace(nudRabatDodatni2.Value, ",", ".") & "," & _
-                                                    Replace(nudRbtPostoDod3.Value, ",", ".") & "," & _
-                                                    Replace(nudRabatDodatni3.Value, ",", ".") & "," & _
-                                                    Replace(nudRbtPostoDod4.Value, ",", ".") & "," & _
-                                                    Replace(nudRabatDodatni4.Value, ",", ".") & "," & _
-                                                    Replace(nudRbtPostoDod5.Value, ",", ".") & "," & _
-                                                    Replace(nudRabatDodatni5.Value, ",", ".") & "," & _
-                                                    Replace(nudRbtUkP.Value, ",", ".") & "," & _
-                                                    Replace(nudRbtUk.Value, ",", ".") & "," & _
-                                                    IIf(chkRbtZbroj.Checked, 1, 0) & "," & _
-                                                    Replace(nudNC.Value, ",", ".") & "," & _
-                                                    Replace(nudMarzaPosto.Value, ",", ".") & "," & _
-                                                    Replace(nudMarza.Value, ",", ".") & "," & _
-                                                    nudPDVID.Value & ", " & _
-                                                    Replace(nudPDVPosto.Value, ",", ".") & "," & _
-                                                    Replace(nudPorez.Value, ",", ".") & "," & _
-                                                    Replace(nudAmbalaza.Value, ",", ".") & "," & _
-                                                    Replace(nudMPC.Value, ",", ".") & ",@EAN," & _
-                                                    Replace(nudTrosak.Value, ",", ".") & ")"
-
-                    Debug.Print(sql)
-
-                Else
-                    sql = "UPDATE KalkulacijeS " & _
-                        "SET IDArtikla = " & nudIDArtikla.Value & ", " & _
-                        "ZadnjaCijena = " & Replace(nudZ_MPC.Value, ",", ".") & ", " & _
-                        "FakturnaCijena = " & Replace(nudFakturna.Value, ",", ".") & ", " & _
-                        "RbtOsnovni_P = " & Replace(nudRbtPosto.Value, ",", ".") & ", " & _
-                        "RbtOsnovni_KN = " & Replace(nudRabatOsnovni.Value, ",", ".") & ", " & _
-                        "RbtDodatni1_P = " & Replace(nudRbtPostoDod1.Value, ",", ".") & ", " & _
-                        "RbtDodatni1_KN = " & Replace(nudRabatDodatni1.Value, ",", ".") & ", " & _
-                        "RbtDodatni2_P = " & Replace(nudRbtPostoDod2.Value, ",", ".") & ", " & _
-                        "RbtDodatni2_KN = " & Replace(nudRabatDodatni2.Value, ",", ".") & ", " & _
-                        "RbtDodatni3_P = " & Replace(nudRbtPostoDod3.Value, ",", ".") & ", " & _
-                        "RbtDodatni3_KN = " & Replace(nudRabatDodatni3.Value, ",", ".") & ", " & _
-                        "RbtDodatni4_P = " & Replace(nudRbtPostoDod4.Value, ",", ".") & ", " & _
-                        "RbtDodatni4_KN = " & Replace(nudRabatDodatni4.Value, ",", ".") & ", " & _
-                        "RbtDodatni5_P = " & Replace(nudRbtPostoDod5.Value, ",", ".") & ", " & _
-                        "RbtDodatni5_KN = " & Replace(nudRabatDodatni5.Value, ",", ".") & ", " & _
-                        "UkupniRabat_P = " & Replace(nudRbtUkP.Value, ",", ".") & ", " & _
-                        "UkupniRabat_KN = " & Replace(nudRbtUk.Value, ",", ".") & ", " & _
-                        "RbtZbroj = " & IIf(chkRbtZbroj.Checked, 1, 0) & ", " & _
-                        "NC = " & Replace(nudNC.Value, ",", ".") & ", " & _
-                        "Marza_P = " & Replace(nudMarzaPosto.Value, ",", ".") & ", " & _
-                        "Marza_KN = " & Replace(nudMarza.Value, ",", ".") & ", " & _
-                        "PDV_ID = " & nudPDVID.Value & ", " & _
-                        "PDV_P = " & Replace(nudPDVPosto.Value, ",", ".") & ", " & _
-                        "PDV_KN = " & Replace(nudPorez.Value, ",", ".") & ", " & _
-                        "Ambalaza = " & Replace(nudAmbalaza.Value, ",", ".") & ", " & _
-                        "MPC = " & Replace(nudMPC.Value, ",", ".") & ", " & _
-                           "EAN = @EAN, " & _
-                                "ZavisniTrosak=" & Replace(nudTrosak.Value, ",", ".") & _
-                        " WHERE (ID = " & nudIDKalk.Value & ") AND (RB = " & nudRB.Value & ")"
-                End If
-                Dim myTrans As SqlTransaction
-                myTrans = myConnection.BeginTransaction()
-                insert.Transaction = myTrans
-                insert.CommandText = sql
-                insert.Parameters.AddWithValue("@EAN", txtEAN.Text)
-                insert.ExecuteNonQuery()
-
-                If mAzurirajMaticneDrugeDrzave And dtDrzave.Rows.Count > 0 Then
-                    sql = "delete from KalkulacijeS_Drzave where id=" & nudIDKalk.Value & " and rb = " & nudRB.Value
-                    insert.CommandText = sql
-                    insert.ExecuteNonQuery()
-                    For I As Integer = 0 To dtDrzave.Rows.Count - 1
-                        sql = "INSERT into KalkulacijeS_Drzave (ID,RB,IDARTIKLA,IDDRZAVE,MPC) values (" & nudIDKalk.Value & "," _
-                                                         & nudRB.Value & "," & nudIDArtikla.Value & "," & dtDrzave.Rows(I)("IDDrzave") & "," & Replace(nudMPC.Value / dtDrzave.Rows(I)("tecaj"), ",", ".") & ")"
-                        insert.CommandText = sql
-                        insert.ExecuteNonQuery()
-                    Next
-                End If
+                Dim IDKalk As Long = CLng(cboMT.SelectedValue.ToString.PadLeft(5, "0") & Mid(nudGodina.Value, 3, 2).PadLeft(2, "0") & "1" & nudBroj.Value.ToString.PadLeft(10, "0"))
+                cmd.CommandText = "SET IDENTITY_INSERT KalkulacijeG ON; INSERT INTO KalkulacijeG (ID, MT, Godina, Broj, Datum, Dobavljac, VrijediOd, Napomena, Zakljuceno, Storno, UserOrg, DatumOrg, VrijediDo) " & _
+                                  "VALUES (@ID, @MT, @Godina, @Broj, @Datum, @Dobavljac, @VrijediOd, @Napomena, 0, 0, @UserOrg, @DatumOrg, @VrijediDo); SET IDENTITY_INSERT KalkulacijeG OFF"
+                cmd.Parameters.AddWithValue("@ID", IDKalk)
+                cmd.Parameters.AddWithValue("@MT", cboMT.SelectedValue)
+                cmd.Parameters.AddWithValue("@Godina", nudGodina.Value)
+                cmd.Parameters.AddWithValue("@Broj", nudBroj.Value)
+                cmd.Parameters.AddWithValue("@Datum", dtpDatum.Value.Date)
+                cmd.Parameters.AddWithValue("@Dobavljac", cboDobavljac.SelectedValue)
+                cmd.Parameters.AddWithValue("@VrijediOd", dtpVrijediOd.Value.Date)
+                cmd.Parameters.AddWithValue("@Napomena", txtNapomena.Text)
+                cmd.Parameters.AddWithValue("@UserOrg", My.User.Name)
+                cmd.Parameters.AddWithValue("@DatumOrg", Date.Now)
+                cmd.Parameters.AddWithValue("@VrijediDo", dtpVrijediDo.Value.Date)
+                cmd.ExecuteNonQuery()
+                cmd.Parameters.Clear()
+                nudIDKalk.Value = IDKalk
             End If
 
-            insert.Transaction.Commit()
+            ' The line's columns and values, as SpremiStavku writes them.
+            Dim Polja As New List(Of KeyValuePair(Of String, Object))
+            For Each p As Object() In New Object()() { _
+                    New Object() {"IDArtikla", nudIDArtikla.Value}, New Object() {"ZadnjaCijena", nudZ_MPC.Value}, New Object() {"FakturnaCijena", nudFakturna.Value}, _
+                    New Object() {"RbtOsnovni_P", nudRbtPosto.Value}, New Object() {"RbtOsnovni_KN", nudRabatOsnovni.Value}, _
+                    New Object() {"RbtDodatni1_P", nudRbtPostoDod1.Value}, New Object() {"RbtDodatni1_KN", nudRabatDodatni1.Value}, _
+                    New Object() {"RbtDodatni2_P", nudRbtPostoDod2.Value}, New Object() {"RbtDodatni2_KN", nudRabatDodatni2.Value}, _
+                    New Object() {"RbtDodatni3_P", nudRbtPostoDod3.Value}, New Object() {"RbtDodatni3_KN", nudRabatDodatni3.Value}, _
+                    New Object() {"RbtDodatni4_P", nudRbtPostoDod4.Value}, New Object() {"RbtDodatni4_KN", nudRabatDodatni4.Value}, _
+                    New Object() {"RbtDodatni5_P", nudRbtPostoDod5.Value}, New Object() {"RbtDodatni5_KN", nudRabatDodatni5.Value}, _
+                    New Object() {"UkupniRabat_P", nudRbtUkP.Value}, New Object() {"UkupniRabat_KN", nudRbtUk.Value}, New Object() {"RbtZbroj", IIf(chkRbtZbroj.Checked, 1, 0)}, _
+                    New Object() {"NC", nudNC.Value}, New Object() {"Marza_P", nudMarzaPosto.Value}, New Object() {"Marza_KN", nudMarza.Value}, _
+                    New Object() {"PDV_ID", nudPDVID.Value}, New Object() {"PDV_P", nudPDVPosto.Value}, New Object() {"PDV_KN", nudPorez.Value}, _
+                    New Object() {"Ambalaza", nudAmbalaza.Value}, New Object() {"MPC", nudMPC.Value}, New Object() {"EAN", txtEAN.Text}, New Object() {"ZavisniTrosak", nudTrosak.Value}}
+                Polja.Add(New KeyValuePair(Of String, Object)(CStr(p(0)), p(1)))
+                cmd.Parameters.AddWithValue("@" & CStr(p(0)), p(1))
+            Next
+            cmd.Parameters.AddWithValue("@ID", nudIDKalk.Value)
+            cmd.Parameters.AddWithValue("@RB", nudRB.Value)
 
-            KreirajPrimku(CLng(nudIDKalk.Value))
-
-            If OvaBaza.ImaUdaljeneKonekcije Then
-                If DictPostavkeRadaMT(CLng(cboMT.SelectedValue)).MT_PRIMKAKALKULACIJA Then
-                    PrikaziStavke2()
-                Else
-                    PrikaziStavke()
-                End If
-
+            cmd.CommandText = "Select count(*) from KalkulacijeS where ID=@ID and RB=@RB"
+            If CInt(cmd.ExecuteScalar()) = 0 Then
+                cmd.CommandText = "INSERT INTO KalkulacijeS (ID, RB, " & String.Join(", ", Polja.Select(Function(x) x.Key)) & ") VALUES (@ID, @RB, " & String.Join(", ", Polja.Select(Function(x) "@" & x.Key)) & ")"
             Else
-                If GetSetting("Bratenex", "OM", "PrimkaKalkulacija", "0") = "1" Then
-                    PrikaziStavke2()
-                Else
-                    PrikaziStavke()
-                End If
+                cmd.CommandText = "UPDATE KalkulacijeS SET " & String.Join(", ", Polja.Select(Function(x) x.Key & "=@" & x.Key)) & " WHERE ID=@ID AND RB=@RB"
+            End If
+            cmd.ExecuteNonQuery()
+
+            If mAzurirajMaticneDrugeDrzave And dtDrzave IsNot Nothing AndAlso dtDrzave.Rows.Count > 0 Then
+                cmd.CommandText = "delete from KalkulacijeS_Drzave where id=@ID and rb=@RB"
+                cmd.ExecuteNonQuery()
+                cmd.CommandText = "INSERT into KalkulacijeS_Drzave (ID, RB, IDARTIKLA, IDDRZAVE, MPC) values (@ID, @RB, @IDArtikla, @IDDrzave, @MPCDrzave)"
+                cmd.Parameters.Add("@IDDrzave", SqlDbType.Int)
+                cmd.Parameters.Add("@MPCDrzave", SqlDbType.Decimal)
+                For Each drz As DataRow In dtDrzave.Rows
+                    cmd.Parameters("@IDDrzave").Value = drz("IDDrzave")
+                    cmd.Parameters("@MPCDrzave").Value = nudMPC.Value / drz("tecaj")
+                    cmd.ExecuteNonQuery()
+                Next
             End If
 
-            NovaStavka()
-            txtEAN.Select()
-
+            cmd.Transaction.Commit()
         Catch ex As Exception
-            If insert.Transaction IsNot Nothing Then insert.Transaction.Rollback()
+            If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
             XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbCrLf & ex.Message, ml_string(4267, "SPREMANJE KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
+        KreirajPrimku(CLng(nudIDKalk.Value))
+
+        PrikaziStavke2()
+        NovaStavka()
+        txtEAN.Select()
     End Sub
 
 End Class

@@ -45,7 +45,6 @@ Partial Class frmMTEmailAdrese
         Me.dgv.MultiSelect = False
         Me.dgv.RowHeadersVisible = False
         Me.dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgv.BackgroundColor = System.Drawing.Color.White
         '
         'lblMT

@@ -13,7 +13,13 @@ Public Class frmMTEmailAdrese
     End Sub
 
     Private Sub frmMTEmailAdrese_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        cboMT.DataSource = SelectResult("Select 0 as MT, '' as NazivMT union all Select MT, NazivMT from MT order by MT", Nothing, True)
+        ' MT 0 is the general list.
+        Dim dtMT As DataTable = SelectResult("Select MT, NazivMT from MT order by MT", Nothing, True)
+        Dim r As DataRow = dtMT.NewRow()
+        r("MT") = 0
+        r("NazivMT") = ""
+        dtMT.Rows.InsertAt(r, 0)
+        cboMT.DataSource = dtMT
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         Ucitaj()

@@ -56,7 +56,6 @@ Partial Class frmOrdermanSetup
         Me.dgv.MultiSelect = False
         Me.dgv.RowHeadersVisible = False
         Me.dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgv.BackgroundColor = System.Drawing.Color.White
         '
         'lblID

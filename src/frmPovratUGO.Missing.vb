@@ -8,7 +8,7 @@ Partial Public Class frmPovratUGO
     ''' </summary>
     Private Function ZadnjiPovrat() As Long
         Try
-            Dim temp As DataTable = SelectResult("Select Max(BrojPovrata) as Br from PovratG where VrstaSkladista='U' and MT=" & cboMT.SelectedValue & " And Godina = " & nudGodina.Value, Nothing, True)
+            Dim temp As DataTable = SelectResultPar("Select Max(BrojPovrata) as Br from PovratG where VrstaSkladista='U' and MT=@p0 And Godina=@p1", cboMT.SelectedValue, nudGodina.Value)
             If IsDBNull(temp.Rows(0).Item("Br")) Then
                 ZadnjiPovrat = 0
             Else
@@ -26,7 +26,7 @@ Partial Public Class frmPovratUGO
     Private Sub PrikaziPovrat()
         Try
             Dim temp As DataTable
-            temp = SelectResult("Select * from PovratG where VrstaSkladista='U' and MT=" & cboMT.SelectedValue & " and Godina=" & nudGodina.Value & " and BrojPovrata=" & nudBroj.Value, Nothing, True)
+            temp = SelectResultPar("Select * from PovratG where VrstaSkladista='U' and MT=@p0 and Godina=@p1 and BrojPovrata=@p2", cboMT.SelectedValue, nudGodina.Value, nudBroj.Value)
             If temp.Rows.Count > 0 Then
                 cboDobavljac.SelectedValue = temp.Rows(0).Item("PartnerID")
                 dtpDatum.Value = temp.Rows(0).Item("Datum")
@@ -87,7 +87,7 @@ Partial Public Class frmPovratUGO
             End If
 
             'provjera postoji li ambalaža
-            temp = SelectResult("select count(id) uk from ambalaza_inventar where vrsta_dokumenta=2 and id_dokumenta=" & nudIDPov.Value, Nothing, True)
+            temp = SelectResultPar("select count(id) uk from ambalaza_inventar where vrsta_dokumenta=2 and id_dokumenta=@p0", nudIDPov.Value)
             If temp.Rows(0).Item("uk") = 0 Then
                 btn_ambalaza.BackColor = btnIspis.BackColor
             Else

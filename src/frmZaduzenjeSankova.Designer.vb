@@ -2,6 +2,8 @@
 Partial Class frmZaduzenjeSankova
     Inherits DevExpress.XtraEditors.XtraForm
 
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
             If disposing AndAlso components IsNot Nothing Then
@@ -12,13 +14,403 @@ Partial Class frmZaduzenjeSankova
         End Try
     End Sub
 
+    'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.ClientSize = New System.Drawing.Size(800, 500)
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.cboMT = New System.Windows.Forms.ComboBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.nudBroj = New System.Windows.Forms.NumericUpDown
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.nudGodina = New System.Windows.Forms.NumericUpDown
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.cboOtpremno = New System.Windows.Forms.ComboBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.cboDopremno = New System.Windows.Forms.ComboBox
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.dtpDatum = New System.Windows.Forms.DateTimePicker
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.txtNapomena = New System.Windows.Forms.TextBox
+        Me.lblStatusDok = New System.Windows.Forms.Label
+        Me.nudIDZad = New System.Windows.Forms.NumericUpDown
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.txtEAN = New System.Windows.Forms.TextBox
+        Me.lblNazivArtikla = New System.Windows.Forms.Label
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.nudKolicina = New System.Windows.Forms.NumericUpDown
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.nudUdioJMJ = New System.Windows.Forms.NumericUpDown
+        Me.nudIDArtikla = New System.Windows.Forms.NumericUpDown
+        Me.nudRB = New System.Windows.Forms.NumericUpDown
+        Me.dgvZaduzenje = New System.Windows.Forms.DataGridView
+        Me.btnNovi = New System.Windows.Forms.Button
+        Me.btnSpremi = New System.Windows.Forms.Button
+        Me.btnZakljuci = New System.Windows.Forms.Button
+        Me.btnBrisi = New System.Windows.Forms.Button
+        Me.btnOdustani = New System.Windows.Forms.Button
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(12, 15)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(90, 13)
+        Me.Label1.TabIndex = 0
+        Me.Label1.AutoSize = True
+        Me.Label1.Text = "Mjesto troška:"
+        '
+        'cboMT
+        '
+        Me.cboMT.Location = New System.Drawing.Point(110, 12)
+        Me.cboMT.Name = "cboMT"
+        Me.cboMT.Size = New System.Drawing.Size(250, 21)
+        Me.cboMT.TabIndex = 1
+        Me.cboMT.FormattingEnabled = True
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(380, 15)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(40, 13)
+        Me.Label2.TabIndex = 2
+        Me.Label2.AutoSize = True
+        Me.Label2.Text = "Broj:"
+        '
+        'nudBroj
+        '
+        Me.nudBroj.Location = New System.Drawing.Point(430, 12)
+        Me.nudBroj.Name = "nudBroj"
+        Me.nudBroj.Size = New System.Drawing.Size(80, 20)
+        Me.nudBroj.TabIndex = 3
+        Me.nudBroj.DecimalPlaces = 0
+        Me.nudBroj.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
+        Me.nudBroj.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudBroj.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(520, 15)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(40, 13)
+        Me.Label3.TabIndex = 4
+        Me.Label3.AutoSize = True
+        Me.Label3.Text = "Godina:"
+        '
+        'nudGodina
+        '
+        Me.nudGodina.Location = New System.Drawing.Point(570, 12)
+        Me.nudGodina.Name = "nudGodina"
+        Me.nudGodina.Size = New System.Drawing.Size(70, 20)
+        Me.nudGodina.TabIndex = 5
+        Me.nudGodina.DecimalPlaces = 0
+        Me.nudGodina.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
+        Me.nudGodina.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudGodina.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label4
+        '
+        Me.Label4.Location = New System.Drawing.Point(12, 42)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(60, 13)
+        Me.Label4.TabIndex = 6
+        Me.Label4.AutoSize = True
+        Me.Label4.Text = "Otpremno:"
+        '
+        'cboOtpremno
+        '
+        Me.cboOtpremno.Location = New System.Drawing.Point(110, 39)
+        Me.cboOtpremno.Name = "cboOtpremno"
+        Me.cboOtpremno.Size = New System.Drawing.Size(250, 21)
+        Me.cboOtpremno.TabIndex = 7
+        Me.cboOtpremno.FormattingEnabled = True
+        '
+        'Label5
+        '
+        Me.Label5.Location = New System.Drawing.Point(380, 42)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(60, 13)
+        Me.Label5.TabIndex = 8
+        Me.Label5.AutoSize = True
+        Me.Label5.Text = "Dopremno:"
+        '
+        'cboDopremno
+        '
+        Me.cboDopremno.Location = New System.Drawing.Point(450, 39)
+        Me.cboDopremno.Name = "cboDopremno"
+        Me.cboDopremno.Size = New System.Drawing.Size(250, 21)
+        Me.cboDopremno.TabIndex = 9
+        Me.cboDopremno.FormattingEnabled = True
+        '
+        'Label6
+        '
+        Me.Label6.Location = New System.Drawing.Point(12, 69)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(60, 13)
+        Me.Label6.TabIndex = 10
+        Me.Label6.AutoSize = True
+        Me.Label6.Text = "Datum:"
+        '
+        'dtpDatum
+        '
+        Me.dtpDatum.Location = New System.Drawing.Point(110, 66)
+        Me.dtpDatum.Name = "dtpDatum"
+        Me.dtpDatum.Size = New System.Drawing.Size(150, 20)
+        Me.dtpDatum.TabIndex = 11
+        Me.dtpDatum.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        '
+        'Label7
+        '
+        Me.Label7.Location = New System.Drawing.Point(270, 69)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(60, 13)
+        Me.Label7.TabIndex = 12
+        Me.Label7.AutoSize = True
+        Me.Label7.Text = "Napomena:"
+        '
+        'txtNapomena
+        '
+        Me.txtNapomena.Location = New System.Drawing.Point(340, 66)
+        Me.txtNapomena.Name = "txtNapomena"
+        Me.txtNapomena.Size = New System.Drawing.Size(360, 20)
+        Me.txtNapomena.TabIndex = 13
+        '
+        'lblStatusDok
+        '
+        Me.lblStatusDok.Location = New System.Drawing.Point(660, 15)
+        Me.lblStatusDok.Name = "lblStatusDok"
+        Me.lblStatusDok.Size = New System.Drawing.Size(230, 13)
+        Me.lblStatusDok.TabIndex = 14
+        Me.lblStatusDok.AutoSize = True
+        '
+        'nudIDZad
+        '
+        Me.nudIDZad.Location = New System.Drawing.Point(880, 40)
+        Me.nudIDZad.Name = "nudIDZad"
+        Me.nudIDZad.Size = New System.Drawing.Size(20, 20)
+        Me.nudIDZad.TabIndex = 15
+        Me.nudIDZad.DecimalPlaces = 0
+        Me.nudIDZad.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
+        Me.nudIDZad.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIDZad.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.nudIDZad.Visible = False
+        '
+        'Label8
+        '
+        Me.Label8.Location = New System.Drawing.Point(12, 103)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(60, 13)
+        Me.Label8.TabIndex = 16
+        Me.Label8.AutoSize = True
+        Me.Label8.Text = "Šifra / EAN:"
+        '
+        'txtEAN
+        '
+        Me.txtEAN.Location = New System.Drawing.Point(110, 100)
+        Me.txtEAN.Name = "txtEAN"
+        Me.txtEAN.Size = New System.Drawing.Size(150, 20)
+        Me.txtEAN.TabIndex = 17
+        '
+        'lblNazivArtikla
+        '
+        Me.lblNazivArtikla.Location = New System.Drawing.Point(270, 103)
+        Me.lblNazivArtikla.Name = "lblNazivArtikla"
+        Me.lblNazivArtikla.Size = New System.Drawing.Size(250, 13)
+        Me.lblNazivArtikla.TabIndex = 18
+        Me.lblNazivArtikla.AutoSize = True
+        '
+        'Label9
+        '
+        Me.Label9.Location = New System.Drawing.Point(530, 103)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(50, 13)
+        Me.Label9.TabIndex = 19
+        Me.Label9.AutoSize = True
+        Me.Label9.Text = "Količina:"
+        '
+        'nudKolicina
+        '
+        Me.nudKolicina.Location = New System.Drawing.Point(590, 100)
+        Me.nudKolicina.Name = "nudKolicina"
+        Me.nudKolicina.Size = New System.Drawing.Size(100, 20)
+        Me.nudKolicina.TabIndex = 20
+        Me.nudKolicina.DecimalPlaces = 5
+        Me.nudKolicina.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
+        Me.nudKolicina.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudKolicina.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label10
+        '
+        Me.Label10.Location = New System.Drawing.Point(700, 103)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(50, 13)
+        Me.Label10.TabIndex = 21
+        Me.Label10.AutoSize = True
+        Me.Label10.Text = "Udio JMJ:"
+        '
+        'nudUdioJMJ
+        '
+        Me.nudUdioJMJ.Location = New System.Drawing.Point(755, 100)
+        Me.nudUdioJMJ.Name = "nudUdioJMJ"
+        Me.nudUdioJMJ.Size = New System.Drawing.Size(80, 20)
+        Me.nudUdioJMJ.TabIndex = 22
+        Me.nudUdioJMJ.DecimalPlaces = 5
+        Me.nudUdioJMJ.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
+        Me.nudUdioJMJ.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudUdioJMJ.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'nudIDArtikla
+        '
+        Me.nudIDArtikla.Location = New System.Drawing.Point(840, 100)
+        Me.nudIDArtikla.Name = "nudIDArtikla"
+        Me.nudIDArtikla.Size = New System.Drawing.Size(20, 20)
+        Me.nudIDArtikla.TabIndex = 23
+        Me.nudIDArtikla.DecimalPlaces = 0
+        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
+        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIDArtikla.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.nudIDArtikla.Visible = False
+        '
+        'nudRB
+        '
+        Me.nudRB.Location = New System.Drawing.Point(860, 100)
+        Me.nudRB.Name = "nudRB"
+        Me.nudRB.Size = New System.Drawing.Size(20, 20)
+        Me.nudRB.TabIndex = 24
+        Me.nudRB.DecimalPlaces = 0
+        Me.nudRB.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
+        Me.nudRB.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudRB.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.nudRB.Visible = False
+        '
+        'dgvZaduzenje
+        '
+        Me.dgvZaduzenje.Location = New System.Drawing.Point(12, 130)
+        Me.dgvZaduzenje.Name = "dgvZaduzenje"
+        Me.dgvZaduzenje.Size = New System.Drawing.Size(876, 400)
+        Me.dgvZaduzenje.TabIndex = 25
+        Me.dgvZaduzenje.AllowUserToAddRows = False
+        Me.dgvZaduzenje.AllowUserToDeleteRows = False
+        Me.dgvZaduzenje.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dgvZaduzenje.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvZaduzenje.ReadOnly = True
+        Me.dgvZaduzenje.MultiSelect = False
+        Me.dgvZaduzenje.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        '
+        'btnNovi
+        '
+        Me.btnNovi.Location = New System.Drawing.Point(12, 545)
+        Me.btnNovi.Name = "btnNovi"
+        Me.btnNovi.Size = New System.Drawing.Size(100, 35)
+        Me.btnNovi.TabIndex = 26
+        Me.btnNovi.Text = "Novi"
+        '
+        'btnSpremi
+        '
+        Me.btnSpremi.Location = New System.Drawing.Point(118, 545)
+        Me.btnSpremi.Name = "btnSpremi"
+        Me.btnSpremi.Size = New System.Drawing.Size(100, 35)
+        Me.btnSpremi.TabIndex = 27
+        Me.btnSpremi.Text = "Spremi"
+        '
+        'btnZakljuci
+        '
+        Me.btnZakljuci.Location = New System.Drawing.Point(224, 545)
+        Me.btnZakljuci.Name = "btnZakljuci"
+        Me.btnZakljuci.Size = New System.Drawing.Size(100, 35)
+        Me.btnZakljuci.TabIndex = 28
+        Me.btnZakljuci.Text = "Zaključi"
+        '
+        'btnBrisi
+        '
+        Me.btnBrisi.Location = New System.Drawing.Point(330, 545)
+        Me.btnBrisi.Name = "btnBrisi"
+        Me.btnBrisi.Size = New System.Drawing.Size(100, 35)
+        Me.btnBrisi.TabIndex = 29
+        Me.btnBrisi.Text = "Briši"
+        '
+        'btnOdustani
+        '
+        Me.btnOdustani.Location = New System.Drawing.Point(788, 545)
+        Me.btnOdustani.Name = "btnOdustani"
+        Me.btnOdustani.Size = New System.Drawing.Size(100, 35)
+        Me.btnOdustani.TabIndex = 30
+        Me.btnOdustani.Text = "Izlaz"
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.cboMT)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.nudBroj)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.nudGodina)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.cboOtpremno)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.cboDopremno)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.dtpDatum)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.txtNapomena)
+        Me.Controls.Add(Me.lblStatusDok)
+        Me.Controls.Add(Me.nudIDZad)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.txtEAN)
+        Me.Controls.Add(Me.lblNazivArtikla)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.nudKolicina)
+        Me.Controls.Add(Me.Label10)
+        Me.Controls.Add(Me.nudUdioJMJ)
+        Me.Controls.Add(Me.nudIDArtikla)
+        Me.Controls.Add(Me.nudRB)
+        Me.Controls.Add(Me.dgvZaduzenje)
+        Me.Controls.Add(Me.btnNovi)
+        Me.Controls.Add(Me.btnSpremi)
+        Me.Controls.Add(Me.btnZakljuci)
+        Me.Controls.Add(Me.btnBrisi)
+        Me.Controls.Add(Me.btnOdustani)
+        '
+        'frmZaduzenjeSankova
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(900, 600)
+        Me.KeyPreview = True
         Me.Name = "frmZaduzenjeSankova"
-        Me.Text = "frmZaduzenjeSankova"
-    End Sub
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "ZADUŽENJE ŠANKOVA"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
 
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cboMT As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents nudBroj As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents nudGodina As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cboOtpremno As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cboDopremno As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents dtpDatum As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtNapomena As System.Windows.Forms.TextBox
+    Friend WithEvents lblStatusDok As System.Windows.Forms.Label
+    Friend WithEvents nudIDZad As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtEAN As System.Windows.Forms.TextBox
+    Friend WithEvents lblNazivArtikla As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents nudKolicina As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents nudUdioJMJ As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudIDArtikla As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudRB As System.Windows.Forms.NumericUpDown
+    Friend WithEvents dgvZaduzenje As System.Windows.Forms.DataGridView
+    Friend WithEvents btnNovi As System.Windows.Forms.Button
+    Friend WithEvents btnSpremi As System.Windows.Forms.Button
+    Friend WithEvents btnZakljuci As System.Windows.Forms.Button
+    Friend WithEvents btnBrisi As System.Windows.Forms.Button
+    Friend WithEvents btnOdustani As System.Windows.Forms.Button
 End Class

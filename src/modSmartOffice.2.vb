@@ -634,15 +634,16 @@ Partial Module modSmartOffice
                 ElseIf mBrojTablice = 14 Then '14-FinTroskovi
 
                     Try
-                        cmdstring = "DELETE FROM FinTroskovi where id_fintrosak = " & mID
-                        cmd.CommandText = cmdstring
+                        cmd.CommandText = "DELETE FROM FinTroskovi where id_fintrosak = @id_fintrosak"
+                        cmd.Parameters.AddWithValue("@id_fintrosak", mID)
                         cmd.ExecuteNonQuery()
+                        cmd.Parameters.Clear()
                     Catch ex As Exception
                         XtraMessageBox.Show((ml_string(3382, "GREŠKA") & " FinTroskovi" & vbCrLf & "ID: " & mID & vbCrLf & ex.Message), ml_string(6098, "KOPIRENJE MATIČNIH PODATAKA NA UDALJENE LOKACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Return False
                     End Try
 
-                    rsF = SelectResultThread("Select * from FinTroskovi where id_fintrosak=" & mID)
+                    rsF = SelectResultPar("Select * from FinTroskovi where id_fintrosak=@p0", mID)
                     If rsF.Rows.Count > 0 Then
                         Try
                             Dim bulkCopy As New SqlClient.SqlBulkCopy(IIf(mKojaKonekcijaRadi = 1, K1, K2), SqlBulkCopyOptions.KeepIdentity, trans)

@@ -9,6 +9,13 @@ Partial Module modSmartOffice
     End Enum
 
     ''' <summary>
+    ''' Document kinds of frmUlazniPDV.UlazniPDV (1: the receipt, PrimkePretPorez).
+    ''' </summary>
+    Public Enum ev_IDDOK
+        PS = 1
+    End Enum
+
+    ''' <summary>
     ''' Operator options checked by DozvolaOK (OpcijeSOSP.IDOpcije, see modUpdate_opcijeSOSP).
     ''' </summary>
     Public Enum gUserDozvole
@@ -86,6 +93,134 @@ Partial Module modSmartOffice
         Next
         dt.Rows.Add(VPC, VPV, Osnovica, IznosPDV, IznosPP)
         Return dt
+    End Function
+
+    ''' <summary>
+    ''' Writes the table to an Excel workbook through Excel (Microsoft.Office.Interop.Excel): the
+    ''' column names in the first row, then one row per data row, on a sheet named NazivLista when
+    ''' one is given. Returns False with the error text in Greska when anything fails.
+    ''' </summary>
+    Public Function ExportToExcel(ByVal NazivDatoteke As String, ByVal dt As DataTable, ByVal NazivLista As String, ByRef Greska As String) As Boolean
+        Dim excelApp As Microsoft.Office.Interop.Excel.Application = Nothing
+        Try
+            excelApp = New Microsoft.Office.Interop.Excel.Application()
+            Dim excelBook As Microsoft.Office.Interop.Excel.Workbook = excelApp.Workbooks.Add(System.Reflection.Missing.Value)
+            Dim excelSheet As Microsoft.Office.Interop.Excel.Worksheet = excelBook.Sheets(1)
+            If Not String.IsNullOrEmpty(NazivLista) Then excelSheet.Name = NazivLista
+
+            For j As Integer = 0 To dt.Columns.Count - 1
+                excelSheet.Cells(1, j + 1) = dt.Columns(j).ColumnName
+            Next
+            For i As Integer = 0 To dt.Rows.Count - 1
+                For j As Integer = 0 To dt.Columns.Count - 1
+                    If Not IsDBNull(dt.Rows(i)(j)) Then excelSheet.Cells(i + 2, j + 1) = dt.Rows(i)(j)
+                Next
+            Next
+
+            excelBook.SaveAs(NazivDatoteke)
+            excelBook.Close(False)
+            excelApp.Quit()
+            Return True
+        Catch ex As Exception
+            Greska = ex.Message
+            If excelApp IsNot Nothing Then excelApp.Quit()
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Writes the table as a text file of values separated by semicolons in the given encoding:
+    ''' the column names in the first line, then one line per data row. A value holding a
+    ''' semicolon, a quote or a line break is put in quotes. A CSV file has no sheet, so Naziv is
+    ''' not written. Returns False with the error text in Greska when anything fails.
+    ''' </summary>
+    Public Function ExportToCSV(ByVal NazivDatoteke As String, ByVal dt As DataTable, ByVal Naziv As String, ByRef Greska As String, ByVal Kodiranje As System.Text.Encoding) As Boolean
+        Try
+            Using sw As New System.IO.StreamWriter(NazivDatoteke, False, Kodiranje)
+                Dim Polja As New List(Of String)
+                For j As Integer = 0 To dt.Columns.Count - 1
+                    Polja.Add(CSVPolje(dt.Columns(j).ColumnName))
+                Next
+                sw.WriteLine(String.Join(";", Polja))
+                For Each dr As DataRow In dt.Rows
+                    Polja.Clear()
+                    For j As Integer = 0 To dt.Columns.Count - 1
+                        Polja.Add(CSVPolje(IIf(IsDBNull(dr(j)), "", dr(j).ToString)))
+                    Next
+                    sw.WriteLine(String.Join(";", Polja))
+                Next
+            End Using
+            Return True
+        Catch ex As Exception
+            Greska = ex.Message
+            Return False
+        End Try
+    End Function
+
+    Private Function CSVPolje(ByVal Vrijednost As String) As String
+        If Vrijednost.IndexOfAny(New Char() {";"c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & Vrijednost.Replace("""", """""") & """"
+        End If
+        Return Vrijednost
+    End Function
+
+    ''' <summary>
+    ''' Sends a message with the files in Datoteke (paths separated by ";") attached, through the
+    ''' same mail server and sender as EmailSlanje, copying the operator (gUserEmail) and blind
+    ''' copying the firm's address (mEmailAdresa). PrikaziPoruku also confirms a sent message; a
+    ''' failure is always shown.
+    ''' </summary>
+    Public Sub SendMail(ByVal Tijelo As String, ByVal Prima As String, ByVal Naslov As String, ByVal Datoteke As String, ByVal PrikaziPoruku As Boolean)
+        Dim mailObj As New System.Net.Mail.MailMessage
+        Dim SmtpMail As New System.Net.Mail.SmtpClient("mail.reports.example")
+        Try
+            With mailObj
+                .From = New System.Net.Mail.MailAddress("slanje_prometa@reports.example", "SMART REPORT (" & mNazivKorisnika & ")", System.Text.Encoding.UTF8)
+                .To.Add(Prima)
+                If gUserEmail <> "" Then .CC.Add(gUserEmail)
+                If mEmailAdresa <> "" Then .Bcc.Add(mEmailAdresa)
+                .Subject = Naslov
+                .Body = Tijelo
+                For Each Datoteka As String In ("" & Datoteke).Split(";"c)
+                    If Datoteka <> "" Then .Attachments.Add(New System.Net.Mail.Attachment(Datoteka))
+                Next
+            End With
+
+            With SmtpMail
+                .Port = mSMTPServerPORT
+                .Credentials = New System.Net.NetworkCredential("slanje_prometa@reports.example", "SMTP_PASSWORD_PLACEHOLDER")
+                .EnableSsl = False
+                .Send(mailObj)
+            End With
+            If PrikaziPoruku Then Poruka(ml_string(5660, "PODACI UREDNO POSLANI !"))
+        Catch ex As Exception
+            DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4009, "PORUKA NIJE POSLANA") & vbNewLine & ex.Message, ml_string(3382, "GREŠKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            mailObj.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' SelectResult for a query that takes its values as parameters: @p0, @p1, ... in the text
+    ''' are the values in the order given. Returns Nothing when the query fails, as SelectResult
+    ''' does.
+    ''' </summary>
+    Friend Function SelectResultPar(ByVal SQL_Query As String, ByVal ParamArray Vrijednosti() As Object) As DataTable
+        Try
+            Using cmd As New SqlClient.SqlCommand(SQL_Query, myConnection)
+                For i As Integer = 0 To Vrijednosti.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, If(Vrijednosti(i), DBNull.Value))
+                Next
+                cmd.CommandTimeout = 0
+                Dim dt As New DataTable
+                Using rdr As SqlClient.SqlDataReader = cmd.ExecuteReader()
+                    dt.Load(rdr)
+                End Using
+                Return dt
+            End Using
+        Catch ex As Exception
+            Return Nothing
+        End Try
     End Function
 
 End Module

@@ -277,7 +277,7 @@ Partial Module modUpdateBaze
 
             Adresar2(myConnection)
 
-            PostaviGASTROBIT(myConnection)
+            PostaviRALTERIX(myConnection)
 
             PodsankoviArtikli(myConnection)
 

@@ -1,7 +1,8 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmImportDevKalkulacijeXLS
+Partial Class frmBratenex
     Inherits DevExpress.XtraEditors.XtraForm
 
+    <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
             If disposing AndAlso components IsNot Nothing Then
@@ -16,9 +17,15 @@ Partial Class frmImportDevKalkulacijeXLS
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.ClientSize = New System.Drawing.Size(800, 500)
-        Me.Name = "frmImportDevKalkulacijeXLS"
-        Me.Text = "frmImportDevKalkulacijeXLS"
+        Me.SuspendLayout()
+        '
+        'frmBratenex
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(600, 400)
+        Me.Name = "frmBratenex"
+        Me.Text = "POMOĆNE FUNKCIJE"
+        Me.ResumeLayout(False)
     End Sub
 
 End Class
