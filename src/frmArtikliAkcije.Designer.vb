@@ -28,7 +28,7 @@ Partial Class frmArtikliAkcije
         Me.txtNaziv = New System.Windows.Forms.TextBox()
         Me.lblIDArtikla = New System.Windows.Forms.Label()
         Me.nudIDArtikla = New System.Windows.Forms.NumericUpDown()
-        Me.lbllblNazivArtikla = New System.Windows.Forms.Label()
+        Me.lblNazivArtiklaNaslov = New System.Windows.Forms.Label()
         Me.lblNazivArtikla = New System.Windows.Forms.Label()
         Me.lblDatumOd = New System.Windows.Forms.Label()
         Me.dtpDatumOd = New System.Windows.Forms.DateTimePicker()
@@ -118,13 +118,13 @@ Partial Class frmArtikliAkcije
         Me.nudIDArtikla.Maximum = New Decimal(999999999999)
         Me.nudIDArtikla.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'lbllblNazivArtikla
+        'lblNazivArtiklaNaslov
         '
-        Me.lbllblNazivArtikla.Location = New System.Drawing.Point(12, 380)
-        Me.lbllblNazivArtikla.Size = New System.Drawing.Size(130, 20)
-        Me.lbllblNazivArtikla.Name = "lbllblNazivArtikla"
-        Me.lbllblNazivArtikla.Text = "Artikl"
-        Me.lbllblNazivArtikla.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblNazivArtiklaNaslov.Location = New System.Drawing.Point(12, 380)
+        Me.lblNazivArtiklaNaslov.Size = New System.Drawing.Size(130, 20)
+        Me.lblNazivArtiklaNaslov.Name = "lblNazivArtiklaNaslov"
+        Me.lblNazivArtiklaNaslov.Text = "Artikl"
+        Me.lblNazivArtiklaNaslov.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblNazivArtikla
         '
@@ -261,7 +261,7 @@ Partial Class frmArtikliAkcije
         Me.Controls.Add(Me.dtpDatumOd)
         Me.Controls.Add(Me.lblDatumOd)
         Me.Controls.Add(Me.lblNazivArtikla)
-        Me.Controls.Add(Me.lbllblNazivArtikla)
+        Me.Controls.Add(Me.lblNazivArtiklaNaslov)
         Me.Controls.Add(Me.nudIDArtikla)
         Me.Controls.Add(Me.lblIDArtikla)
         Me.Controls.Add(Me.txtNaziv)
@@ -290,7 +290,7 @@ Partial Class frmArtikliAkcije
     Friend WithEvents txtNaziv As System.Windows.Forms.TextBox
     Friend WithEvents lblIDArtikla As System.Windows.Forms.Label
     Friend WithEvents nudIDArtikla As System.Windows.Forms.NumericUpDown
-    Friend WithEvents lbllblNazivArtikla As System.Windows.Forms.Label
+    Friend WithEvents lblNazivArtiklaNaslov As System.Windows.Forms.Label
     Friend WithEvents lblNazivArtikla As System.Windows.Forms.Label
     Friend WithEvents lblDatumOd As System.Windows.Forms.Label
     Friend WithEvents dtpDatumOd As System.Windows.Forms.DateTimePicker

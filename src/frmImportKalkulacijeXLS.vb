@@ -141,6 +141,12 @@ Public Class frmImportKalkulacijeXLS
         mBroj = CLng(cmd.ExecuteScalar()) + 1
         Dim idKalk As Long = CLng(mMT.ToString.PadLeft(5, "0") & Mid(godina.ToString, 3, 2).PadLeft(2, "0") & "1" & mBroj.ToString.PadLeft(10, "0"))
         If Not mDevizna Then mTecaj = 1
+        ' The articles' tax and packaging are read before the transaction, which SelectResult's
+        ' command takes no part in.
+        Dim artikli As New Dictionary(Of Long, DataRow)
+        For Each r As DataRow In dt.Rows
+            artikli(CLng(r("IDArtikla"))) = SelectResult("Select Artikli.Porez, isnull(PoreziPDV.Stopa,0) as Stopa, isnull(Artikli.Ambalaza,0) as Ambalaza from Artikli left join PoreziPDV on PoreziPDV.ID = Artikli.Porez where Artikli.ID=" & CLng(r("IDArtikla")), Nothing, True).Rows(0)
+        Next
         cmd.Transaction = myConnection.BeginTransaction()
         Try
             cmd.CommandText = "SET IDENTITY_INSERT KalkulacijeG ON; INSERT INTO KalkulacijeG (ID, MT, Godina, Broj, Datum, Dobavljac, VrijediOd, VrijediDo, Napomena, Zakljuceno, Storno, UserOrg, DatumOrg, Valuta, Tecaj, IznosRn, DeviznaKalk) " & _
@@ -160,8 +166,8 @@ Public Class frmImportKalkulacijeXLS
             Dim rb As Integer = 0
             For Each r As DataRow In dt.Rows
                 rb += 1
-                Dim art As DataTable = SelectResult("Select Artikli.Porez, isnull(PoreziPDV.Stopa,0) as Stopa, isnull(Artikli.Ambalaza,0) as Ambalaza from Artikli left join PoreziPDV on PoreziPDV.ID = Artikli.Porez where Artikli.ID=" & CLng(r("IDArtikla")), Nothing, True)
-                Dim stopa As Decimal = art.Rows(0)("Stopa"), amb As Decimal = art.Rows(0)("Ambalaza")
+                Dim art As DataRow = artikli(CLng(r("IDArtikla")))
+                Dim stopa As Decimal = art("Stopa"), amb As Decimal = art("Ambalaza")
                 Dim fcVal As Decimal = r("FC"), rabat As Decimal = r("Rabat"), mpc As Decimal = r("MPC")
                 Dim fc As Decimal = Math.Round(fcVal * mTecaj, 5)
                 Dim rbtKn As Decimal = Math.Round(fc * rabat / 100, 5)
@@ -182,7 +188,7 @@ Public Class frmImportKalkulacijeXLS
                 cmd.Parameters.AddWithValue("@NC", nc)
                 cmd.Parameters.AddWithValue("@MarzaP", IIf(nc = 0, 0D, Math.Round(marza / IIf(nc = 0, 1D, nc) * 100, 5)))
                 cmd.Parameters.AddWithValue("@MarzaKn", marza)
-                cmd.Parameters.AddWithValue("@PDVID", art.Rows(0)("Porez"))
+                cmd.Parameters.AddWithValue("@PDVID", art("Porez"))
                 cmd.Parameters.AddWithValue("@PDVP", stopa)
                 cmd.Parameters.AddWithValue("@PDVKn", pdv)
                 cmd.Parameters.AddWithValue("@Amb", amb)

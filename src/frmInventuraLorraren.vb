@@ -134,11 +134,11 @@ Public Class frmInventuraLorraren
     ''' </summary>
     Friend Shared Function SpremiStavku(ByVal mIDInv As Long, ByVal mMT As Long, ByVal mGodina As Integer, ByRef mBroj As Long, ByVal mDatum As Date, ByVal mNapomena As String, _
                                         ByVal mIDArtikla As Long, ByVal mEAN As String, ByVal mKolicina As Decimal) As Long
+        If mIDInv = 0 Then mBroj = ZadnjaInventura(mMT, mGodina) + 1
         Dim cmd As New SqlCommand("", myConnection)
         cmd.Transaction = myConnection.BeginTransaction()
         Try
             If mIDInv = 0 Then
-                mBroj = ZadnjaInventura(mMT, mGodina) + 1
                 mIDInv = CLng(mMT.ToString.PadLeft(5, "0") & Mid(mGodina.ToString, 3, 2).PadLeft(2, "0") & "0" & "1" & mBroj.ToString.PadLeft(9, "0"))
                 cmd.CommandText = "SET IDENTITY_INSERT InventuraG ON; INSERT INTO InventuraG (ID, Godina, MT, BrInventure, VrstaInventure, Datum, Napomena, IznosPrije, IznosPoslije, Zakljuceno, Storno, VrstaSkladista, UserOrg, DatumOrg, ExportZaklj, ExportStorno, Z, LorrarenStatus) " & _
                                   " VALUES (@ID, @Godina, @MT, @Broj, 1, @Datum, @Napomena, 0, 0, 0, 0, 'U', @User, @DatumOrg, 0, 0, 0, 0); SET IDENTITY_INSERT InventuraG OFF"

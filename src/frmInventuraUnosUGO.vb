@@ -233,7 +233,7 @@ Public Class frmInventuraUnosUGO
     ''' Writes the count of one prepared line: UnesenaKolicina in the entered unit, KolicinaPoslije
     ''' in the base unit. Returns False when the article has no line in the stocktake.
     ''' </summary>
-    Friend Function SpremiKolicinu(ByVal mID As Long, ByVal mIDArtikla As Long, ByVal mKolicina As Decimal, ByVal mUdioJMJ As Decimal, ByVal mEAN As String) As Boolean
+    Friend Shared Function SpremiKolicinu(ByVal mID As Long, ByVal mIDArtikla As Long, ByVal mKolicina As Decimal, ByVal mUdioJMJ As Decimal, ByVal mEAN As String) As Boolean
         Dim cmd As New SqlCommand("UPDATE InventuraS SET UnesenaKolicina=@Kol, UdioJMJ=@Udio, KolicinaPoslije=@KolJMJ, EAN=@EAN WHERE ID=@ID AND IDArtikla=@IDArtikla", myConnection)
         cmd.Parameters.AddWithValue("@Kol", mKolicina)
         cmd.Parameters.AddWithValue("@Udio", mUdioJMJ)
@@ -281,7 +281,7 @@ Public Class frmInventuraUnosUGO
     ''' RealDatumZaklj the time of closing; the values before and after go to IznosPrije and
     ''' IznosPoslije at NC.
     ''' </summary>
-    Friend Sub ZakljuciInventuru(ByVal mID As Long, ByVal mZ As Integer)
+    Friend Shared Sub ZakljuciInventuru(ByVal mID As Long, ByVal mZ As Integer)
         Dim cmd As New SqlCommand("Update InventuraG SET Z=@Z, SmartCommStatus=1, Zakljuceno=1, DatumZaklj=Datum, UserZaklj=@User, RealDatumZaklj=@Real, " & _
                                   " IznosPrije=(Select isnull(sum(KolicinaPrije*NC),0) from InventuraS where ID=@ID), " & _
                                   " IznosPoslije=(Select isnull(sum(KolicinaPoslije*NC),0) from InventuraS where ID=@ID) WHERE ID=@ID", myConnection)

@@ -48,7 +48,7 @@ Public Class frmIzradaNivelacijaPremaMPC
     ''' The active trade articles (Vrsta 9, 93, 96) whose last retail price at mMT differs from that
     ''' at mMTIzvor. Articles without a price at the leading location are left alone.
     ''' </summary>
-    Friend Function Razlike(ByVal mMT As Long, ByVal mMTIzvor As Long, ByVal mDatum As Date) As DataTable
+    Friend Shared Function Razlike(ByVal mMT As Long, ByVal mMTIzvor As Long, ByVal mDatum As Date) As DataTable
         Dim dt As New DataTable
         dt.Columns.Add("IDArtikla", GetType(Long))
         dt.Columns.Add("EAN", GetType(String))
@@ -104,7 +104,7 @@ Public Class frmIzradaNivelacijaPremaMPC
     ''' Writes the listed differences as one open price-change record and returns its ID (mBroj its
     ''' number).
     ''' </summary>
-    Friend Function IzradiZapisnik(ByVal mMT As Long, ByVal mDatum As Date, ByVal mZ As Integer, ByVal dt As DataTable, ByRef mBroj As Long) As Long
+    Friend Shared Function IzradiZapisnik(ByVal mMT As Long, ByVal mDatum As Date, ByVal mZ As Integer, ByVal dt As DataTable, ByRef mBroj As Long) As Long
         Dim id As Long = 0
         Dim rb As Integer = 0
         For Each r As DataRow In dt.Rows

@@ -223,11 +223,11 @@ Public Class frmKalkulacijaProizvodna
                                         ByVal mRB As Integer, ByVal mIDArtikla As Long, ByVal mEAN As String, ByVal mNC As Decimal, ByVal mMarzaP As Decimal, ByVal mTrosak As Decimal, ByVal mVPCInterna As Decimal) As Long
         Dim c As Decimal() = Cijene(mIDArtikla, mNC, mMarzaP, mTrosak)
         Dim art As DataTable = SelectResult("Select Artikli.Porez, isnull(PoreziPDV.Stopa,0) as Stopa, Artikli.Ambalaza from Artikli left join PoreziPDV on PoreziPDV.ID = Artikli.Porez where Artikli.ID=" & mIDArtikla, Nothing, True)
+        If mIDKalk = 0 Then mBroj = ZadnjaKalkulacija(mMT, mGodina, mVrstaSkladista) + 1
         Dim cmd As New SqlCommand("", myConnection)
         cmd.Transaction = myConnection.BeginTransaction()
         Try
             If mIDKalk = 0 Then
-                mBroj = ZadnjaKalkulacija(mMT, mGodina, mVrstaSkladista) + 1
                 cmd.CommandText = "INSERT INTO KalkulacijeProizvG (Datum, MT, Broj, Godina, Zakljuceno, Storno, VrstaSkladista, Napomena, UserOrg, DatumOrg, Z, ExportZaklj, ExportStorno) " & _
                                   " VALUES (@Datum, @MT, @Broj, @Godina, 0, 0, @VS, @Napomena, @User, @DatumOrg, @Z, 0, 0); SELECT SCOPE_IDENTITY()"
                 cmd.Parameters.AddWithValue("@Datum", mDatum)

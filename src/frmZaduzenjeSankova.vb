@@ -195,11 +195,11 @@ Public Class frmZaduzenjeSankova
     ''' </summary>
     Friend Shared Function SpremiStavku(ByVal mIDZad As Long, ByVal mMT As Long, ByVal mOtpremno As Integer, ByVal mDopremno As Integer, ByVal mGodina As Integer, ByRef mBroj As Long, ByVal mDatum As Date, ByVal mNapomena As String, _
                                         ByVal mRB As Integer, ByVal mIDArtikla As Long, ByVal mEAN As String, ByVal mNaziv As String, ByVal mKolicina As Decimal, ByVal mUdioJMJ As Decimal) As Long
+        If mIDZad = 0 Then mBroj = ZadnjeZaduzenje(mMT, mGodina) + 1
         Dim cmd As New SqlCommand("", myConnection)
         cmd.Transaction = myConnection.BeginTransaction()
         Try
             If mIDZad = 0 Then
-                mBroj = ZadnjeZaduzenje(mMT, mGodina) + 1
                 cmd.CommandText = "INSERT INTO ZaduzenjeSankaG (MT, Otpremno, Dopremno, Godina, Broj, Datum, Napomena, UserOrg, Zakljuceno, Storno, SmartCommStatus) " & _
                                   " VALUES (@MT, @Otpremno, @Dopremno, @Godina, @Broj, @Datum, @Napomena, @User, 0, 0, 0); SELECT SCOPE_IDENTITY()"
                 cmd.Parameters.AddWithValue("@MT", mMT)

@@ -225,11 +225,14 @@ Public Class frmZapisnik
     Friend Shared Function SpremiStavku(ByVal mIDZap As Long, ByVal mMT As Long, ByVal mGodina As Integer, ByRef mBroj As Long, ByVal mDatum As Date, ByVal mZ As Integer, _
                                  ByVal mRB As Integer, ByVal mIDArtikla As Long, ByVal mEAN As String, ByVal mZaliha As Decimal, ByVal mStaraMPC As Decimal, ByVal mNovaMPC As Decimal, _
                                  Optional ByVal mRucnoKreiran As Boolean = True) As Long
+        ' The lookups run before the transaction: SelectResult's command takes no part in it.
+        Dim art As DataTable = SelectResult("Select Artikli.Porez, isnull(PoreziPDV.Stopa,0) as Stopa, Artikli.Ambalaza from Artikli left join PoreziPDV on PoreziPDV.ID = Artikli.Porez where Artikli.ID=" & mIDArtikla, Nothing, True)
+        Dim nc As Decimal = ZadnjaCijena(mMT, mDatum, mIDArtikla)(0)
+        If mIDZap = 0 Then mBroj = ZadnjiZapisnik(mMT, mGodina) + 1
         Dim cmd As New SqlCommand("", myConnection)
         cmd.Transaction = myConnection.BeginTransaction()
         Try
             If mIDZap = 0 Then
-                mBroj = ZadnjiZapisnik(mMT, mGodina) + 1
                 mIDZap = CLng(mMT.ToString.PadLeft(5, "0") & Mid(mGodina.ToString, 3, 2).PadLeft(2, "0") & "1" & mBroj.ToString.PadLeft(10, "0"))
                 cmd.CommandText = "SET IDENTITY_INSERT ZapisnikG ON; INSERT INTO ZapisnikG (ID,MT,Godina,BrojZapisnika,Datum,DokumentUzrokVrsta,DokumentUzrokID,Zakljuceno,Storno,VrstaSkladista,UserOrg,DatumOrg,ExportZaklj,ExportStorno,Z,SmartCommStatus,RucnoKreiran) " & _
                                   " VALUES (@ID,@MT,@Godina,@Broj,@Datum,'',0,0,0,'T',@User,@DatumOrg,0,0,@Z,0,@Rucno); SET IDENTITY_INSERT ZapisnikG OFF"
@@ -244,12 +247,10 @@ Public Class frmZapisnik
                 cmd.Parameters.AddWithValue("@Rucno", mRucnoKreiran)
                 cmd.ExecuteNonQuery()
             End If
-            Dim art As DataTable = SelectResult("Select Artikli.Porez, isnull(PoreziPDV.Stopa,0) as Stopa, Artikli.Ambalaza from Artikli left join PoreziPDV on PoreziPDV.ID = Artikli.Porez where Artikli.ID=" & mIDArtikla, Nothing, True)
             Dim pdvID As Integer = 0, stopa As Decimal = 0, amb As Decimal = 0
             If art IsNot Nothing AndAlso art.Rows.Count > 0 Then
                 pdvID = art.Rows(0)("Porez") : stopa = art.Rows(0)("Stopa") : amb = IIf(IsDBNull(art.Rows(0)("Ambalaza")), 0, art.Rows(0)("Ambalaza"))
             End If
-            Dim nc As Decimal = ZadnjaCijena(mMT, mDatum, mIDArtikla)(0)
             cmd.Parameters.Clear()
             cmd.CommandText = "DELETE FROM ZapisnikS WHERE IDZapisnika=@ID AND BrStavke=@RB; " & _
                               "INSERT INTO ZapisnikS (IDZapisnika,BrStavke,IDArtikla,Zaliha,NC,FakturnaCijena,Rabat,RabatIznos,PDVID,PDVStopa,PDVIznos,Ambalaza,StaraMPC,NovaMPC,EAN,StaraNC) " & _

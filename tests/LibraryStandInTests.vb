@@ -24,7 +24,8 @@ Public Class LibraryStandInTests
 
     ''' <summary>
     ''' The connection-list form adds a connection with AddNew/Fields/Update on an optimistic
-    ''' recordset, changes it the same way, and lists Config with a read-only one.
+    ''' recordset, the start-up upgrade adds a column to the list, the form changes the connection
+    ''' the same way, and the list is read with a read-only recordset.
     ''' </summary>
     <Fact>
     Public Sub AdodbRecordsetReadsBackTheConnectionTheSetupFormWrote()
@@ -32,8 +33,6 @@ Public Class LibraryStandInTests
         Dim rs As New ADODB.Recordset
         cnAcc.Open("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & _dir & "\SmartOffice.mdb;Jet OLEDB:Database Password=x;")
         cnAcc.Execute("CREATE TABLE Config (ID int, Naziv text(50), Server text(50), Baza text(50), [User] text(50), [Password] text(50))")
-        ' As modUpdateBazeAccess adds a column to a table that already has rows.
-        cnAcc.Execute("ALTER TABLE [Config] ADD COLUMN KonekcijaAuth int NOT NULL")
 
         Dim nudIDKonekcije As Decimal = 1D
         rs.Open("Select * from Config where ID=" & nudIDKonekcije, cnAcc, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
@@ -45,13 +44,18 @@ Public Class LibraryStandInTests
         rs.Fields("Baza").Value = "Smart"
         rs.Fields("User").Value = "sa"
         rs.Fields("Password").Value = "tajna"
-        rs.Fields("KonekcijaAuth").Value = 0
         rs.Update()
         rs.Close()
 
+        ' As modUpdateBazeAccess adds a column to the list that already holds connections.
+        cnAcc.Execute("ALTER TABLE [Config] ADD COLUMN KonekcijaAuth int NOT NULL")
+        cnAcc.Execute("Update Config SET KonekcijaAuth = 0")
+
         rs.Open("Select * from Config where ID=" & nudIDKonekcije, cnAcc, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Assert.False(rs.EOF)
+        Assert.Equal(0, CInt(rs.Fields("KonekcijaAuth").Value))
         rs.Fields("Baza").Value = "Smart2"
+        rs.Fields("KonekcijaAuth").Value = 1
         rs.Update()
         rs.Close()
         cnAcc.Close()
@@ -65,7 +69,7 @@ Public Class LibraryStandInTests
         Assert.Equal("Smart2", rs.Fields("Baza").Value)
         Assert.Equal("sa", rs.Fields("user").Value)
         Assert.Equal("tajna", rs.Fields("Password").Value)
-        Assert.Equal(0, CInt(rs.Fields("KonekcijaAuth").Value))
+        Assert.Equal(1, CInt(rs.Fields("KonekcijaAuth").Value))
         rs.MoveNext()
         Assert.True(rs.EOF)
         rs.Close()

@@ -88,13 +88,18 @@ Public Class SqlServerStandInTests
     End Sub
 
     <Fact>
-    Public Sub PlusJoinsStringsAndAddsNumbers()
+    Public Sub PlusJoinsStringsAndArithmeticKeepsTypes()
         Using cn = Open()
             Run(cn, "CREATE TABLE Artikli (Sifra nvarchar(10) NULL, Naziv nvarchar(50) NULL, Kolicina int NULL)")
             Run(cn, "INSERT INTO Artikli VALUES ('A1', N'Kava', 2)")
             Dim dt = Table(cn, "SELECT Naziv + ' (' + Sifra + ')' AS Opis, Kolicina + 3 AS Ukupno FROM Artikli")
             Assert.Equal("Kava (A1)", dt.Rows(0)("Opis"))
             Assert.Equal(5, dt.Rows(0)("Ukupno"))
+            Run(cn, "CREATE TABLE Stavke (Popust decimal(18,2) NULL, Kolicina int NULL)")
+            Run(cn, "INSERT INTO Stavke VALUES (10, 7)")
+            Dim dijeljenje = Table(cn, "SELECT 100 * (1 - Popust / 100) AS Iznos, Kolicina / 2 AS Pola FROM Stavke")
+            Assert.Equal(90D, Math.Round(CDec(dijeljenje.Rows(0)("Iznos")), 2))
+            Assert.Equal(3, dijeljenje.Rows(0)("Pola"))
         End Using
     End Sub
 

@@ -135,7 +135,7 @@ Public Class Translator
         If TypeOf node Is QuerySpecification Then Return DirectCast(node, QuerySpecification).TopRowFilter IsNot Nothing
         If TypeOf node Is SelectScalarExpression Then Return DirectCast(node, SelectScalarExpression).ColumnName IsNot Nothing
         If TypeOf node Is SelectSetVariable OrElse TypeOf node Is ExistsPredicate Then Return True
-        If TypeOf node Is BinaryExpression Then Return DirectCast(node, BinaryExpression).BinaryExpressionType = BinaryExpressionType.Add
+        If TypeOf node Is BinaryExpression Then Return DirectCast(node, BinaryExpression).BinaryExpressionType = BinaryExpressionType.Add OrElse DirectCast(node, BinaryExpression).BinaryExpressionType = BinaryExpressionType.Divide
         If TypeOf node Is ColumnReferenceExpression Then
             Dim c = DirectCast(node, ColumnReferenceExpression)
             Return c.MultiPartIdentifier IsNot Nothing AndAlso c.MultiPartIdentifier.Count > 2
@@ -296,6 +296,12 @@ Public Class Translator
             If TypeOf f Is SelectSetVariable Then Return Emit(DirectCast(f, SelectSetVariable).Expression)
             If TypeOf f Is BinaryExpression Then
                 Dim b = DirectCast(f, BinaryExpression)
+                If b.BinaryExpressionType = BinaryExpressionType.Divide Then
+                    ' SQLite keeps a whole decimal value as an integer and would divide it as one.
+                    Dim t As String = TypeOfExpression(b)
+                    If t IsNot Nothing AndAlso (t.StartsWith("decimal") OrElse t = "float") Then Return "(CAST(" & Emit(b.FirstExpression) & " AS REAL) / " & Emit(b.SecondExpression) & ")"
+                    Return EmitRange(f.FirstTokenIndex, f.LastTokenIndex, f)
+                End If
                 Dim ka As String = Kind(b.FirstExpression), kb As String = Kind(b.SecondExpression)
                 Dim x As String = Emit(b.FirstExpression), y As String = Emit(b.SecondExpression)
                 If ka = "n" AndAlso kb = "n" Then Return "(" & x & " + " & y & ")"

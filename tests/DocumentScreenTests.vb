@@ -1,0 +1,419 @@
+Imports System.Data.SqlClient
+Imports SmartOffice
+Imports Xunit
+
+''' <summary>
+''' The documents and batch tools of the main window (issue 16), each through its own save or run
+''' code on a new database of the SQL Server stand-in made from the schema script. The columns and
+''' tables that UpdateBaze adds for a real customer are added here as it adds them.
+''' </summary>
+Public Class DocumentScreenTests
+
+    Private Shared Function Skripta() As String
+        Dim dir As String = IO.Path.GetDirectoryName(New Uri(GetType(DocumentScreenTests).Assembly.CodeBase).LocalPath)
+        While Not IO.File.Exists(IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql"))
+            dir = IO.Path.GetDirectoryName(dir)
+        End While
+        Return IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql")
+    End Function
+
+    ''' <summary>A new catalog with myConnection open on it (its VAT 1 is 25 %): two articles (S1, S2) with EANs.</summary>
+    Private Shared Sub NovaBaza()
+        ' The program's routines that open a second connection (ZadnjaMpcTRG) need the password kept.
+        modSmartOffice.myConnection = New SqlConnection(TestDatabase.Start(Skripta()) & ";Persist Security Info=True")
+        modSmartOffice.myConnection.Open()
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('SOK', 9, 1, 'S1', 1, 1, 0, 0)")
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('VODA', 9, 1, 'S2', 1, 1, 0, 0)")
+        Izvrsi("INSERT INTO EAN (EAN, IDArtikla, GlavniEAN) SELECT '3850001', ID, 1 FROM Artikli WHERE Sifra = 'S1'")
+        Izvrsi("INSERT INTO EAN (EAN, IDArtikla, GlavniEAN) SELECT '3850002', ID, 1 FROM Artikli WHERE Sifra = 'S2'")
+    End Sub
+
+    Private Shared Sub Izvrsi(sql As String)
+        Using cmd As New SqlCommand(sql, modSmartOffice.myConnection)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Tablica(sql As String) As DataTable
+        Return modSmartOffice.SelectResult(sql, Nothing, True)
+    End Function
+
+    Private Shared Function Vrijednost(sql As String) As Object
+        Return Tablica(sql).Rows(0)(0)
+    End Function
+
+    Private Shared Function Artikl(sifra As String) As Long
+        Return CLng(Vrijednost("SELECT ID FROM Artikli WHERE Sifra = '" & sifra & "'"))
+    End Function
+
+    Private Shared ReadOnly Datum As Date = New Date(2026, 3, 10, 12, 0, 0)
+
+    ''' <summary>A retail receipt of one line on 10 March at MT 1.</summary>
+    Private Shared Function Racun(sifra As String, kolicina As Decimal) As Long
+        Izvrsi("INSERT INTO MPRGlava (Datum, MT, Kasa, Godina, BrRacuna, DatumRacuna) VALUES ('2026-03-10 12:00:00', 1, 1, 2026, 'R1', '2026-03-10')")
+        Dim id As Long = CLng(Vrijednost("SELECT MAX(ID) FROM MPRGlava"))
+        Izvrsi("INSERT INTO MPRStavke (ID, Kolicina, IDArtikla, BrStavke, MPC, Iznos, NazivArtikla) VALUES (" & id & ", " & Str(kolicina) & ", " & Artikl(sifra) & ", 1, 10, 10, '" & sifra & "')")
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub InventuraUnosUGOStoresTheCountInTheBaseUnitAndClosesAtNC()
+        NovaBaza()
+        Izvrsi("ALTER TABLE InventuraG ADD SmartCommStatus int NOT NULL DEFAULT 0")
+        Izvrsi("INSERT INTO InventuraG (Godina, MT, BrInventure, VrstaInventure, Datum, VrstaSkladista) VALUES (2026, 1, 1, 1, '2026-03-10', 'U')")
+        Dim id As Long = CLng(Vrijednost("SELECT MAX(ID) FROM InventuraG"))
+        Izvrsi("INSERT INTO InventuraS (ID, BrStavke, IDArtikla, KolicinaPrije, NC, UdioJMJ) VALUES (" & id & ", 1, " & Artikl("S1") & ", 10, 2, 1)")
+
+        Assert.True(frmInventuraUnosUGO.SpremiKolicinu(id, Artikl("S1"), 3, 2, "3850001"))
+        Assert.False(frmInventuraUnosUGO.SpremiKolicinu(id, Artikl("S2"), 1, 1, "3850002"))
+        frmInventuraUnosUGO.ZakljuciInventuru(id, 5)
+
+        Dim s As DataRow = Tablica("SELECT * FROM InventuraS WHERE ID = " & id).Rows(0)
+        Assert.Equal(6D, CDec(s("KolicinaPoslije")))
+        Assert.Equal(3D, CDec(s("UnesenaKolicina")))
+        Dim g As DataRow = Tablica("SELECT * FROM InventuraG WHERE ID = " & id).Rows(0)
+        Assert.True(CBool(g("Zakljuceno")))
+        Assert.Equal(20D, CDec(g("IznosPrije")))
+        Assert.Equal(12D, CDec(g("IznosPoslije")))
+    End Sub
+
+    <Fact>
+    Public Sub ZapisnikMakesAManualRecordWithTheNextNumberAndOneLinePerArticle()
+        NovaBaza()
+        Izvrsi("ALTER TABLE ZapisnikG ADD SmartCommStatus int NOT NULL DEFAULT 0")
+        Izvrsi("ALTER TABLE ZapisnikG ADD RucnoKreiran bit NOT NULL DEFAULT 0")
+        Izvrsi("INSERT INTO ZapisnikG (MT, Godina, BrojZapisnika, Datum, VrstaSkladista) VALUES (1, 2026, 4, '2026-03-01', 'T')")
+
+        Dim broj As Long = 0
+        Dim id As Long = frmZapisnik.SpremiStavku(0, 1, 2026, broj, Datum, 1, 1, Artikl("S1"), "3850001", 5, 10, 12.5D)
+        id = frmZapisnik.SpremiStavku(id, 1, 2026, broj, Datum, 1, 2, Artikl("S2"), "3850002", 2, 3, 2.5D)
+
+        Assert.Equal(5L, broj)
+        Dim g As DataRow = Tablica("SELECT * FROM ZapisnikG WHERE ID = " & id).Rows(0)
+        Assert.True(CBool(g("RucnoKreiran")))
+        Assert.False(CBool(g("Zakljuceno")))
+        Assert.Equal(5, CInt(g("BrojZapisnika")))
+        Dim s As DataTable = Tablica("SELECT * FROM ZapisnikS WHERE IDZapisnika = " & id & " ORDER BY BrStavke")
+        Assert.Equal(2, s.Rows.Count)
+        Assert.Equal(12.5D, CDec(s.Rows(0)("NovaMPC")))
+        Assert.Equal(2.5D, CDec(s.Rows(0)("PDVIznos")))
+        Assert.Equal(-1D, CDec(s.Rows(1)("Zaliha")) * (CDec(s.Rows(1)("NovaMPC")) - CDec(s.Rows(1)("StaraMPC"))))
+    End Sub
+
+    <Fact>
+    Public Sub IzradaNivelacijeWritesOneRecordNotMarkedManual()
+        NovaBaza()
+        Izvrsi("ALTER TABLE ZapisnikG ADD SmartCommStatus int NOT NULL DEFAULT 0")
+        Izvrsi("ALTER TABLE ZapisnikG ADD RucnoKreiran bit NOT NULL DEFAULT 0")
+        Dim dt As New DataTable
+        For Each c In {"IDArtikla", "EAN", "Zaliha", "StaraMPC", "NovaMPC"}
+            dt.Columns.Add(c, If(c = "EAN", GetType(String), If(c = "IDArtikla", GetType(Long), GetType(Decimal))))
+        Next
+        dt.Rows.Add(Artikl("S1"), "3850001", 4D, 10D, 11D)
+        dt.Rows.Add(Artikl("S2"), "3850002", 1D, 3D, 2D)
+
+        Dim broj As Long = 0
+        Dim id As Long = frmIzradaNivelacijaPremaMPC.IzradiZapisnik(1, Datum, 1, dt, broj)
+
+        Assert.Equal(1L, broj)
+        Assert.False(CBool(Vrijednost("SELECT RucnoKreiran FROM ZapisnikG WHERE ID = " & id)))
+        Assert.Equal(2, CInt(Vrijednost("SELECT COUNT(*) FROM ZapisnikS WHERE IDZapisnika = " & id)))
+    End Sub
+
+    <Fact>
+    Public Sub KalkulacijaProizvodnaPricesTheLineFromNcMarginAndCost()
+        NovaBaza()
+        Izvrsi("ALTER TABLE KalkulacijeProizvS ADD MPC decimal(18,2) NOT NULL DEFAULT 0")
+        Izvrsi("INSERT INTO KalkulacijeProizvG (MT, Broj, Godina, VrstaSkladista, Datum) VALUES (1, 2, 2026, 'U', '2026-03-01')")
+        Izvrsi("INSERT INTO KalkulacijeProizvG (MT, Broj, Godina, VrstaSkladista, Datum) VALUES (1, 7, 2026, 'T', '2026-03-01')")
+
+        Dim broj As Long = 0
+        Dim id As Long = frmKalkulacijaProizvodna.SpremiStavku(0, 1, 2026, broj, "U", Datum, "", 1, 1, Artikl("S1"), "3850001", 10, 20, 1, 0)
+        frmKalkulacijaProizvodna.SpremiStavku(id, 1, 2026, broj, "U", Datum, "", 1, 2, Artikl("S2"), "3850002", 4, 50, 0, 7)
+
+        Assert.Equal(3L, broj)
+        Dim s As DataTable = Tablica("SELECT * FROM KalkulacijeProizvS WHERE ID = " & id & " ORDER BY BrStavke")
+        Assert.Equal(2, s.Rows.Count)
+        Assert.Equal(13D, CDec(s.Rows(0)("VPC")))
+        Assert.Equal(13D, CDec(s.Rows(0)("VPCInterna")))
+        Assert.Equal(16.25D, CDec(s.Rows(0)("MPC")))
+        Assert.Equal(7D, CDec(s.Rows(1)("VPCInterna")))
+        Assert.Equal("U", CStr(Vrijednost("SELECT VrstaSkladista FROM KalkulacijeProizvG WHERE ID = " & id)))
+    End Sub
+
+    Private Shared Sub TabliceSankova()
+        Izvrsi("CREATE TABLE ZaduzenjeSankaG (ID bigint IDENTITY(1,1) NOT NULL PRIMARY KEY, MT bigint NOT NULL DEFAULT 0, Otpremno int NOT NULL DEFAULT 0, Dopremno int NOT NULL DEFAULT 0, Godina int NOT NULL DEFAULT 0, Broj bigint NOT NULL DEFAULT 0, Datum datetime NULL, Napomena nvarchar(255) NOT NULL DEFAULT '', DatumZaklj datetime NULL, RealDatumZaklj datetime NULL, DatumStorno datetime NULL, RealDatumStorno datetime NULL, UserOrg nvarchar(255) NOT NULL DEFAULT '', UserZaklj nvarchar(255) NOT NULL DEFAULT '', UserStorno nvarchar(255) NOT NULL DEFAULT '', Zakljuceno bit NOT NULL DEFAULT 0, Storno bit NOT NULL DEFAULT 0, SmartCommStatus int NOT NULL DEFAULT 0, Uskladjenje bit NOT NULL DEFAULT 0)")
+        Izvrsi("CREATE TABLE ZaduzenjeSankaS (ID bigint NOT NULL, BrStavke int NOT NULL, IDArtikla bigint NOT NULL DEFAULT 0, EAN nvarchar(80) NOT NULL DEFAULT '', NazivArtikla nvarchar(100) NOT NULL DEFAULT '', UnesenaKolicina decimal(18,3) NOT NULL DEFAULT 0, Kolicina decimal(18,3) NOT NULL DEFAULT 0, UdioJMJ decimal(18,3) NOT NULL DEFAULT 0, Ambalaza decimal(18,2) NOT NULL DEFAULT 0)")
+        Izvrsi("CREATE TABLE UskladjenjeSankaG (ID bigint NOT NULL PRIMARY KEY, MT int NOT NULL DEFAULT 0, Broj int NOT NULL DEFAULT 0, Godina int NOT NULL DEFAULT 0, Datum datetime NULL, UserZaklj nvarchar(255) NOT NULL DEFAULT '')")
+        Izvrsi("CREATE TABLE UskladjenjeSankaS (ID bigint NOT NULL, SaSanka bigint NOT NULL, NaSank bigint NOT NULL, IDArtikla bigint NOT NULL, Kolicina decimal(18,3) NOT NULL)")
+        Izvrsi("CREATE TABLE Podsankovi (MT int NOT NULL, ID bigint NOT NULL, Naziv nvarchar(50) NOT NULL)")
+        Izvrsi("CREATE TABLE InventuraSankG (ID bigint NOT NULL PRIMARY KEY, MT int NOT NULL, Sank int NOT NULL, Broj int NOT NULL, Godina int NOT NULL, DatumZaklj datetime NULL, UserZaklj nvarchar(255) NOT NULL DEFAULT '', Napomena nvarchar(255) NOT NULL DEFAULT '', Uskladjeno bit NOT NULL DEFAULT 1)")
+        Izvrsi("CREATE TABLE InventuraSankS (ID bigint NOT NULL, BrStavke int NOT NULL, IDArtikla bigint NOT NULL, Kolicina decimal(18,3) NOT NULL DEFAULT 0, Stanje decimal(18,3) NOT NULL DEFAULT 0, Popis decimal(18,3) NOT NULL DEFAULT 0, Razlika decimal(18,3) NOT NULL DEFAULT 0)")
+    End Sub
+
+    <Fact>
+    Public Sub ZaduzenjeSankovaStoresTheBaseQuantityAndClosesThenCancels()
+        NovaBaza()
+        TabliceSankova()
+
+        Dim broj As Long = 0
+        Dim id As Long = frmZaduzenjeSankova.SpremiStavku(0, 1, 0, 2, 2026, broj, Datum, "", 1, Artikl("S1"), "3850001", "SOK", 2, 0.5D)
+        frmZaduzenjeSankova.SpremiStavku(id, 1, 0, 2, 2026, broj, Datum, "", 2, Artikl("S2"), "3850002", "VODA", 6, 1)
+        frmZaduzenjeSankova.ZakljuciZaduzenje(id, True)
+        Assert.False(CBool(Vrijednost("SELECT Storno FROM ZaduzenjeSankaG WHERE ID = " & id)))
+        frmZaduzenjeSankova.ZakljuciZaduzenje(id, False)
+        frmZaduzenjeSankova.ZakljuciZaduzenje(id, True)
+
+        Assert.Equal(1D, CDec(Vrijednost("SELECT Kolicina FROM ZaduzenjeSankaS WHERE ID = " & id & " AND BrStavke = 1")))
+        Dim g As DataRow = Tablica("SELECT * FROM ZaduzenjeSankaG WHERE ID = " & id).Rows(0)
+        Assert.True(CBool(g("Zakljuceno")))
+        Assert.True(CBool(g("Storno")))
+        Assert.Equal(2, CInt(g("Dopremno")))
+    End Sub
+
+    <Fact>
+    Public Sub UskladjenjeSankovaMovesTheSurplusFromTheBarShortOfIt()
+        NovaBaza()
+        TabliceSankova()
+        Izvrsi("INSERT INTO InventuraSankG (ID, MT, Sank, Broj, Godina, DatumZaklj, Uskladjeno) VALUES (11, 1, 1, 1, 2026, '2026-03-09', 0)")
+        Izvrsi("INSERT INTO InventuraSankG (ID, MT, Sank, Broj, Godina, DatumZaklj, Uskladjeno) VALUES (12, 1, 2, 1, 2026, '2026-03-09', 0)")
+        Izvrsi("INSERT INTO InventuraSankS (ID, BrStavke, IDArtikla, Stanje, Popis, Razlika) VALUES (11, 1, " & Artikl("S1") & ", 10, 12, 2)")
+        Izvrsi("INSERT INTO InventuraSankS (ID, BrStavke, IDArtikla, Stanje, Popis, Razlika) VALUES (12, 1, " & Artikl("S1") & ", 10, 7, -3)")
+
+        Dim razlike As DataTable = frmUskladjenjeSankova.Razlike(1)
+        Dim prijenosi As DataTable = frmUskladjenjeSankova.Prijenosi(razlike)
+        Assert.Equal(1, prijenosi.Rows.Count)
+        Assert.Equal(2L, CLng(prijenosi.Rows(0)("SaSanka")))
+        Assert.Equal(1L, CLng(prijenosi.Rows(0)("NaSank")))
+        Assert.Equal(2D, CDec(prijenosi.Rows(0)("Kolicina")))
+
+        Assert.Equal(1L, frmUskladjenjeSankova.Uskladi(1, Datum, razlike, prijenosi))
+        Assert.Equal(1, CInt(Vrijednost("SELECT COUNT(*) FROM UskladjenjeSankaS")))
+        Assert.Equal(0, frmUskladjenjeSankova.Razlike(1).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub InventuraLorrarenAddsARepeatedArticleToItsLine()
+        NovaBaza()
+        Dim broj As Long = 0
+        Dim id As Long = frmInventuraLorraren.SpremiStavku(0, 1, 2026, broj, Datum, "", Artikl("S1"), "3850001", 2)
+        frmInventuraLorraren.SpremiStavku(id, 1, 2026, broj, Datum, "", Artikl("S2"), "3850002", 5)
+        frmInventuraLorraren.SpremiStavku(id, 1, 2026, broj, Datum, "", Artikl("S1"), "3850001", 1.5D)
+
+        Dim s As DataTable = Tablica("SELECT * FROM InventuraS WHERE ID = " & id & " ORDER BY BrStavke")
+        Assert.Equal(2, s.Rows.Count)
+        Assert.Equal(3.5D, CDec(s.Rows(0)("KolicinaPoslije")))
+        Dim g As DataRow = Tablica("SELECT * FROM InventuraG WHERE ID = " & id).Rows(0)
+        Assert.Equal("U", CStr(g("VrstaSkladista")))
+        Assert.Equal(1, CInt(g("VrstaInventure")))
+        Assert.Equal(0, CInt(g("LorrarenStatus")))
+    End Sub
+
+    Private Shared Sub TabliceNormativa()
+        Izvrsi("CREATE TABLE NormG (idNorm int IDENTITY(1,1) NOT NULL PRIMARY KEY, idartikla bigint NOT NULL, MT int NOT NULL)")
+        Izvrsi("CREATE TABLE NormS (idNorm int NOT NULL, IDSastojka bigint NOT NULL, NormativNeto decimal(18,4) NOT NULL DEFAULT 0, NormativBruto decimal(18,4) NOT NULL DEFAULT 0)")
+    End Sub
+
+    <Fact>
+    Public Sub AzurirajMPRNormRebuildsTheConsumptionFromTheNormative()
+        NovaBaza()
+        TabliceNormativa()
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez) VALUES ('SIRUP', 2, 1, 'Z1', 1, 1)")
+        Izvrsi("INSERT INTO NormG (idartikla, MT) VALUES (" & Artikl("S1") & ", -1)")
+        Izvrsi("INSERT INTO NormS (idNorm, IDSastojka, NormativNeto) VALUES (1, " & Artikl("Z1") & ", 0.2)")
+        Dim id As Long = Racun("S1", 3)
+        Izvrsi("INSERT INTO MPRNorm (ID, BrStavke, IDArtikla, IDSastojka, Kolicina, Normativ) VALUES (" & id & ", 1, 1, 99, 1, 1)")
+
+        Assert.Equal(1, frmAzurirajMPRNorm.AzurirajMPRNorm(1, -1, New Date(2026, 3, 1), New Date(2026, 3, 31)))
+
+        Dim n As DataRow = Tablica("SELECT * FROM MPRNorm WHERE ID = " & id).Rows(0)
+        Assert.Equal(Artikl("Z1"), CLng(n("IDSastojka")))
+        Assert.Equal(3D, CDec(n("Kolicina")))
+        Assert.Equal(0.2D, CDec(n("Normativ")))
+    End Sub
+
+    Private Shared Sub MenuTablice()
+        Izvrsi("ALTER TABLE MenuDesigner ADD Grupa int NOT NULL DEFAULT 0")
+        Izvrsi("ALTER TABLE MenuDesigner ADD NazivGrupe nvarchar(50) NOT NULL DEFAULT ''")
+        Izvrsi("ALTER TABLE MenuDesigner ADD Min int NOT NULL DEFAULT 0")
+        Izvrsi("ALTER TABLE MenuDesigner ADD Max int NOT NULL DEFAULT 1")
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP) VALUES ('MENU', 4, 1, 'M1', 1, 1, 0)")
+    End Sub
+
+    <Fact>
+    Public Sub MenuDesignerSavesAComponentAndRemovesItWithQuantityZero()
+        NovaBaza()
+        MenuTablice()
+        frmMenuDesigner.SpremiSastojak(Artikl("M1"), Artikl("S1"), 1, 0, "Grupa opcija 1", 3, 5)
+        frmMenuDesigner.SpremiSastojak(Artikl("M1"), Artikl("S2"), 2, 1, "Grupa opcija 2", 1, 2)
+        frmMenuDesigner.SpremiSastojak(Artikl("M1"), Artikl("S1"), 0, 0, "Grupa opcija 1", 1, 1)
+
+        Dim m As DataTable = Tablica("SELECT * FROM MenuDesigner WHERE IDMenu = " & Artikl("M1"))
+        Assert.Equal(1, m.Rows.Count)
+        Assert.Equal(Artikl("S2"), CLng(m.Rows(0)("IDArtikla")))
+        Assert.Equal(2, CInt(m.Rows(0)("Max")))
+    End Sub
+
+    <Fact>
+    Public Sub GeneriranjeMprMenuWritesOnlyTheFixedComponentsOfTheSoldMenus()
+        NovaBaza()
+        MenuTablice()
+        frmMenuDesigner.SpremiSastojak(Artikl("M1"), Artikl("S1"), 2, 0, "Grupa opcija 1", 1, 1)
+        frmMenuDesigner.SpremiSastojak(Artikl("M1"), Artikl("S2"), 1, 1, "Grupa opcija 2", 1, 1)
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez) VALUES ('SOK2', 9, 1, 'S3', 1, 1)")
+        frmMenuDesigner.SpremiSastojak(Artikl("M1"), Artikl("S3"), 1, 1, "Grupa opcija 2", 1, 1)
+        Dim id As Long = Racun("M1", 2)
+
+        Assert.Equal(1, frmGeneriranjeMprMenu.Generiraj(1, New Date(2026, 3, 1), New Date(2026, 3, 31), False, Nothing))
+        Assert.Equal(0, frmGeneriranjeMprMenu.Generiraj(1, New Date(2026, 3, 1), New Date(2026, 3, 31), False, Nothing))
+
+        Dim m As DataRow = Tablica("SELECT * FROM MPRMenu WHERE ID = " & id).Rows(0)
+        Assert.Equal(Artikl("S1"), CLng(m("IDArtikla")))
+        Assert.Equal(4D, CDec(m("Kolicina")))
+        Assert.Equal(Artikl("M1"), CLng(m("IDMenu")))
+    End Sub
+
+    <Fact>
+    Public Sub KontrolaMPRMenuListsTheMenuItemsWithoutTheirRows()
+        NovaBaza()
+        MenuTablice()
+        frmMenuDesigner.SpremiSastojak(Artikl("M1"), Artikl("S1"), 1, 0, "Grupa opcija 1", 1, 1)
+        Racun("M1", 1)
+        Racun("S2", 1)
+
+        Dim dt As DataTable = frmKontrolaMPRMenuMPRStavke.Kontrola(1, New Date(2026, 3, 1), New Date(2026, 3, 31))
+        Assert.Equal(1, dt.Rows.Count)
+        frmGeneriranjeMprMenu.Generiraj(1, New Date(2026, 3, 1), New Date(2026, 3, 31), True, dt)
+        Assert.Equal(0, frmKontrolaMPRMenuMPRStavke.Kontrola(1, New Date(2026, 3, 1), New Date(2026, 3, 31)).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub BrzeTipkeReplaceTheKeyAtAPositionAndClearIt()
+        NovaBaza()
+        frmBrzeTipke.SpremiTipku(1, 1, 1, 1, 0, Artikl("S1"), -16776961, "SOK")
+        frmBrzeTipke.SpremiTipku(1, 1, 1, 1, 0, Artikl("S2"), -16776961, "VODA")
+        frmBrzeTipke.SpremiTipku(1, 1, 0, 1, 0, Artikl("S1"), 0, "SOK")
+        frmBrzeTipke.SpremiTipku(1, 1, 1, 1, 1, Artikl("S1"), 0, "SOK")
+        frmBrzeTipke.SpremiTipku(1, 1, 1, 1, 1, 0, 0, "")
+
+        Dim t As DataTable = Tablica("SELECT * FROM Favoriti WHERE Mali = 1")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal("VODA", CStr(t.Rows(0)("Tekst")))
+        Assert.Equal(1, CInt(Vrijednost("SELECT COUNT(*) FROM Favoriti WHERE Mali = 0")))
+    End Sub
+
+    <Fact>
+    Public Sub MSIizPrometaIssuesTheIngredientsOfTheSoldItemsAfterTheLastLine()
+        NovaBaza()
+        Dim zatvori As EventHandler = Sub(dlg, ev) CType(dlg, Form).Close()
+        AddHandler DevExpress.XtraEditors.XtraMessageBox.DialogShown, zatvori
+        Try
+            Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez) VALUES ('SIRUP', 2, 1, 'Z1', 1, 1)")
+            Dim sok As Long = Racun("S1", 2)
+            Izvrsi("INSERT INTO MPRNorm (ID, BrStavke, IDArtikla, IDSastojka, Kolicina, Normativ) VALUES (" & sok & ", 1, " & Artikl("S1") & ", " & Artikl("Z1") & ", 2, 0.25)")
+            Racun("S2", 3)
+            Izvrsi("INSERT INTO MedjusklS (IDGlave, BrStavke, IDArtikla, Kolicina) VALUES (77, 1, " & Artikl("S2") & ", 1)")
+
+            Dim promet As DataTable = frmMSIizPrometa.Promet(1, New Date(2026, 3, 1), New Date(2026, 3, 31))
+            Assert.Equal(2, promet.Rows.Count)
+            frmMSIizPrometa.UpisiStavke(77, 2, New Date(2026, 3, 31), promet)
+        Finally
+            RemoveHandler DevExpress.XtraEditors.XtraMessageBox.DialogShown, zatvori
+        End Try
+
+        Dim s As DataTable = Tablica("SELECT * FROM MedjusklS WHERE IDGlave = 77 ORDER BY BrStavke")
+        Assert.Equal(3, s.Rows.Count)
+        Assert.Equal(0.5D, CDec(s.Select("IDArtikla = " & Artikl("Z1"))(0)("Kolicina")))
+        Assert.Equal(3D, CDec(s.Select("IDArtikla = " & Artikl("S2") & " AND BrStavke > 1")(0)("Kolicina")))
+        Assert.Equal("3850002", CStr(s.Select("IDArtikla = " & Artikl("S2") & " AND BrStavke > 1")(0)("EAN")))
+    End Sub
+
+    <Fact>
+    Public Sub BrziUnosSastojakaMakesAnIngredientWithItsMainEan()
+        NovaBaza()
+        Dim id As Long = frmArtikli_BrziUnos_Sastojci.SpremiSastojak(0, "BRAŠNO", "2000001", 1, 1, 1)
+        frmArtikli_BrziUnos_Sastojci.SpremiSastojak(id, "BRAŠNO T-500", "2000002", 1, 1, 1)
+
+        Dim a As DataRow = Tablica("SELECT * FROM Artikli WHERE ID = " & id).Rows(0)
+        Assert.Equal("BRAŠNO T-500", CStr(a("Naziv")))
+        Assert.Equal(2L, CLng(a("Vrsta")))
+        Assert.True(CBool(a("Uskladjenje")))
+        Assert.Equal("2000002", CStr(Vrijednost("SELECT EAN FROM EAN WHERE GlavniEAN = 1 AND IDArtikla = " & id)))
+        Assert.Equal(2, CInt(Vrijednost("SELECT COUNT(*) FROM EAN WHERE IDArtikla = " & id)))
+    End Sub
+
+    <Fact>
+    Public Sub ImportDevizneKalkulacijeConvertsAndRefusesAnUnknownCode()
+        NovaBaza()
+        Dim excel As New DataTable
+        For Each c In {"ean", "fc", "rabat", "mpc"}
+            excel.Columns.Add(c, GetType(String))
+        Next
+        excel.Rows.Add("3850001", "5", "10", "15")
+        excel.Rows.Add("3850002", "2", "", "5")
+        Dim greska As String = ""
+        Dim stavke As DataTable = frmImportKalkulacijeXLS.Stavke(excel, greska)
+        Assert.Equal("", greska)
+
+        Dim broj As Long = 0
+        Dim id As Long = frmImportKalkulacijeXLS.KreirajKalkulaciju(1, 0, Datum, "", True, "EUR", 2, 100, stavke, broj)
+        Dim s As DataRow = Tablica("SELECT * FROM KalkulacijeS WHERE ID = " & id & " AND RB = 1").Rows(0)
+        Assert.Equal(9D, CDec(s("NC")))
+        Assert.Equal(3D, CDec(s("Marza_KN")))
+        Assert.Equal(3D, CDec(s("PDV_KN")))
+        Assert.Equal(5D, CDec(s("FakturnaCijena_Valuta")))
+        Dim g As DataRow = Tablica("SELECT * FROM KalkulacijeG WHERE ID = " & id).Rows(0)
+        Assert.True(CBool(g("DeviznaKalk")))
+        Assert.False(CBool(g("Zakljuceno")))
+
+        excel.Rows.Add("999", "1", "", "2")
+        frmImportKalkulacijeXLS.Stavke(excel, greska)
+        Assert.NotEqual("", greska)
+    End Sub
+
+    <Fact>
+    Public Sub DeklaracijeKalkGivesOneLabelPerTickedLine()
+        NovaBaza()
+        Izvrsi("INSERT INTO KalkulacijeG (MT, Godina, Broj, Datum, Zakljuceno, Storno) VALUES (1, 2026, 3, '2026-03-10', 1, 0)")
+        Dim id As Long = CLng(Vrijednost("SELECT MAX(ID) FROM KalkulacijeG"))
+        Izvrsi("INSERT INTO KalkulacijeS (ID, RB, IDArtikla, MPC) VALUES (" & id & ", 1, " & Artikl("S1") & ", 12.5)")
+        Izvrsi("INSERT INTO KalkulacijeS (ID, RB, IDArtikla, MPC) VALUES (" & id & ", 2, " & Artikl("S2") & ", 3)")
+
+        Dim dt As DataTable = frmDeklaracijeKalk.StavkeKalkulacije(1, 2026, 3)
+        Assert.Equal(2, dt.Rows.Count)
+        dt.Rows(1)("Odabir") = True
+        Dim d As DataTable = frmDeklaracijeKalk.Deklaracije(dt, "Kalk. 3 / 2026")
+        Assert.Equal(1, d.Rows.Count)
+        Assert.Equal("VODA", CStr(d.Rows(0)("Naziv")))
+        Assert.Equal("3850002", CStr(d.Rows(0)("EAN")))
+        Assert.Equal("Kalk. 3 / 2026", CStr(d.Rows(0)("Napomena")))
+    End Sub
+
+    <Fact>
+    Public Sub DeklaracijeKalk2RepeatsTheLabelAndNamesProducerAndOrigin()
+        NovaBaza()
+        Izvrsi("CREATE TABLE Proizvodjac (ID bigint NOT NULL, Naziv nvarchar(100) NOT NULL)")
+        Izvrsi("CREATE TABLE ZemljaPodrijetla (ID bigint NOT NULL, Naziv nvarchar(100) NOT NULL)")
+        Izvrsi("CREATE TABLE Uvoznik (ID bigint NOT NULL, Naziv nvarchar(100) NOT NULL)")
+        Izvrsi("ALTER TABLE Artikli_Dodatno ADD ProizvodjacID bigint NOT NULL DEFAULT 0")
+        Izvrsi("ALTER TABLE Artikli_Dodatno ADD ZemljaPodrijetlaID bigint NOT NULL DEFAULT 0")
+        Izvrsi("ALTER TABLE Artikli_Dodatno ADD UvoznikID bigint NOT NULL DEFAULT 0")
+        Izvrsi("INSERT INTO Proizvodjac (ID, Naziv) VALUES (1, 'TVORNICA')")
+        Izvrsi("INSERT INTO ZemljaPodrijetla (ID, Naziv) VALUES (1, 'HRVATSKA')")
+        Izvrsi("INSERT INTO Artikli_Dodatno (IDArtikla, ProizvodjacID, ZemljaPodrijetlaID) VALUES (" & Artikl("S1") & ", 1, 1)")
+        Izvrsi("INSERT INTO KalkulacijeG (MT, Godina, Broj, Datum, Zakljuceno, Storno) VALUES (1, 2026, 1, '2026-03-10', 1, 0)")
+        Izvrsi("INSERT INTO KalkulacijeS (ID, RB, IDArtikla, MPC) SELECT MAX(ID), 1, " & Artikl("S1") & ", 12.5 FROM KalkulacijeG")
+        Izvrsi("INSERT INTO KalkulacijeS (ID, RB, IDArtikla, MPC) SELECT MAX(ID), 2, " & Artikl("S2") & ", 3 FROM KalkulacijeG")
+
+        Dim dt As DataTable = frmDeklaracijeKalk2.Stavke(1, 2026, 1)
+        Assert.Equal("TVORNICA", CStr(dt.Rows(0)("Proizvodjac")))
+        Assert.Equal("HRVATSKA", CStr(dt.Rows(0)("Porijeklo")))
+        dt.Rows(0)("Odabir") = True
+        dt.Rows(0)("BrojKomada") = 3
+        Dim d As DataTable = frmDeklaracijeKalk.Deklaracije(dt, "")
+        Assert.Equal(3, d.Rows.Count)
+        Assert.Contains("TVORNICA", CStr(d.Rows(0)("Napomena")))
+        Assert.Equal("SOK", CStr(d.Rows(2)("Naziv")))
+    End Sub
+
+End Class
