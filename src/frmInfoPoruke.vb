@@ -15,9 +15,13 @@ Public Class frmInfoPoruke
         DevExpress.XtraEditors.Controls.Localizer.Active = New MsgBoxLocalizer()
     End Sub
 
+    ''' <summary>False until Load has filled the list, so setting the filters there reads nothing twice.</summary>
+    Private mUcitano As Boolean = False
+
     Private Sub frmInfoPoruke_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         rbPrimljene.Checked = True
         Prikazi()
+        mUcitano = True
     End Sub
 
     ''' <summary>
@@ -47,7 +51,7 @@ Public Class frmInfoPoruke
     End Sub
 
     Private Sub Filter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbPrimljene.CheckedChanged, rbPoslane.CheckedChanged, chkNeprocitane.CheckedChanged
-        If Me.Visible Then Prikazi()
+        If mUcitano Then Prikazi()
     End Sub
 
     Private Sub OtvoriPoruku(ByVal ID As Long)

@@ -54,6 +54,7 @@ Public Class frmIzradaNivelacijaPremaMPC
         dt.Columns.Add("EAN", GetType(String))
         dt.Columns.Add("Naziv", GetType(String))
         dt.Columns.Add("Zaliha", GetType(Decimal))
+        dt.Columns.Add("NC", GetType(Decimal))
         dt.Columns.Add("StaraMPC", GetType(Decimal))
         dt.Columns.Add("NovaMPC", GetType(Decimal))
         Dim art As DataTable = SelectResult("Select Artikli.ID, Artikli.Naziv, isnull((Select top 1 EAN from EAN where EAN.IDArtikla = Artikli.ID order by GlavniEAN desc),'') as EAN from Artikli " & _
@@ -61,9 +62,9 @@ Public Class frmIzradaNivelacijaPremaMPC
         For Each r As DataRow In art.Rows
             Dim nova As Decimal = frmZapisnik.ZadnjaCijena(mMTIzvor, mDatum, r("ID"))(1)
             If nova = 0 Then Continue For
-            Dim stara As Decimal = frmZapisnik.ZadnjaCijena(mMT, mDatum, r("ID"))(1)
-            If stara = nova Then Continue For
-            dt.Rows.Add(r("ID"), r("EAN"), r("Naziv"), ZalihaArtikla(mMT, Format(mDatum, "yyyy-MM-dd 23:59:59"), r("ID")), stara, nova)
+            Dim stara As Decimal() = frmZapisnik.ZadnjaCijena(mMT, mDatum, r("ID"))
+            If stara(1) = nova Then Continue For
+            dt.Rows.Add(r("ID"), r("EAN"), r("Naziv"), ZalihaArtikla(mMT, Format(mDatum, "yyyy-MM-dd 23:59:59"), r("ID")), stara(0), stara(1), nova)
         Next
         Return dt
     End Function
@@ -109,7 +110,7 @@ Public Class frmIzradaNivelacijaPremaMPC
         Dim rb As Integer = 0
         For Each r As DataRow In dt.Rows
             rb += 1
-            id = frmZapisnik.SpremiStavku(id, mMT, Year(mDatum), mBroj, mDatum, mZ, rb, r("IDArtikla"), r("EAN"), r("Zaliha"), r("StaraMPC"), r("NovaMPC"), False)
+            id = frmZapisnik.SpremiStavku(id, mMT, Year(mDatum), mBroj, mDatum, mZ, rb, r("IDArtikla"), r("EAN"), r("Zaliha"), r("NC"), r("StaraMPC"), r("NovaMPC"), False)
         Next
         Return id
     End Function

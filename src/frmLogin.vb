@@ -38,6 +38,15 @@ Public Class frmLogin
         End If
     End Sub
 
+    ''' <summary>
+    ''' Shown modally again after it was hidden (the wizard, a change of employee), Mono's
+    ''' WinForms disables this form together with the other open ones; the dialog itself must take
+    ''' input.
+    ''' </summary>
+    Private Sub frmLogin_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Visible AndAlso Me.Modal AndAlso Not Me.Enabled Then Me.Enabled = True
+    End Sub
+
     ''' <summary>The culture of each language code that frmOdabirJezika saves.</summary>
     Private Sub PostaviJezik(ByVal kod As Integer)
         Dim naziv As String

@@ -11,6 +11,8 @@ Imports System.Data.SqlClient
 Public Class frmZapisnik
 
     Dim LockPeriod As Boolean = False
+    ''' <summary>The NC of the article shown, from PostaviArtikl.</summary>
+    Dim mNCArtikla As Decimal = 0
 
     Public Sub New()
         InitializeComponent()
@@ -109,7 +111,7 @@ Public Class frmZapisnik
     End Sub
 
     Private Sub PrikaziStavke()
-        dgvZapisnik.DataSource = SelectResult("Select ZapisnikS.BrStavke, ZapisnikS.IDArtikla, ZapisnikS.EAN, Artikli.Naziv as NazivArtikla, ZapisnikS.Zaliha, ZapisnikS.StaraMPC, ZapisnikS.NovaMPC, " & _
+        dgvZapisnik.DataSource = SelectResult("Select ZapisnikS.BrStavke, ZapisnikS.IDArtikla, ZapisnikS.EAN, Artikli.Naziv as NazivArtikla, ZapisnikS.Zaliha, ZapisnikS.NC, ZapisnikS.StaraMPC, ZapisnikS.NovaMPC, " & _
                                               " ZapisnikS.Zaliha * (ZapisnikS.NovaMPC - ZapisnikS.StaraMPC) as Razlika " & _
                                               " from ZapisnikS inner join Artikli on ZapisnikS.IDArtikla = Artikli.ID where ZapisnikS.IDZapisnika=" & nudIDZapisnika.Value & " order by ZapisnikS.BrStavke", Nothing, True)
         If dgvZapisnik.RowCount > 0 Then
@@ -154,6 +156,7 @@ Public Class frmZapisnik
             Dim dt As DataTable = SelectResult("Select Naziv from Artikli where ID=" & nudIDArtikla.Value, Nothing, True)
             lblNazivArtikla.Text = dt.Rows(0)("Naziv")
             Dim cijene As Decimal() = ZadnjaCijena(CLng(cboMT.SelectedValue), dtpDatum.Value, CLng(nudIDArtikla.Value))
+            mNCArtikla = cijene(0)
             nudStaraMPC.Value = cijene(1)
             nudZaliha.Value = ZalihaArtikla(cboMT.SelectedValue, Format(dtpDatum.Value, "yyyy-MM-dd 23:59:59"), nudIDArtikla.Value)
             nudNovaMPC.Select()
@@ -182,6 +185,7 @@ Public Class frmZapisnik
             nudZaliha.Value = .Cells("Zaliha").Value
             nudStaraMPC.Value = .Cells("StaraMPC").Value
             nudNovaMPC.Value = .Cells("NovaMPC").Value
+            mNCArtikla = .Cells("NC").Value
         End With
         txtEAN.Enabled = False
     End Sub
@@ -206,7 +210,7 @@ Public Class frmZapisnik
         Try
             Dim broj As Long = nudBroj.Value
             nudIDZapisnika.Value = SpremiStavku(CLng(nudIDZapisnika.Value), CLng(cboMT.SelectedValue), nudGodina.Value, broj, dtpDatum.Value, ZBO_Z(cboMT.SelectedValue), _
-                                                CInt(nudRB.Value), CLng(nudIDArtikla.Value), txtEAN.Text, nudZaliha.Value, nudStaraMPC.Value, nudNovaMPC.Value)
+                                                CInt(nudRB.Value), CLng(nudIDArtikla.Value), txtEAN.Text, nudZaliha.Value, mNCArtikla, nudStaraMPC.Value, nudNovaMPC.Value)
             nudBroj.Value = broj
             PrikaziZapisnik()
             txtEAN.Select()
@@ -216,18 +220,17 @@ Public Class frmZapisnik
     End Sub
 
     ''' <summary>
-    ''' Saves one line, creating the header first when mID is 0 (then mBroj comes back as the new
+    ''' Saves one line, creating the header first when mIDZap is 0 (then mBroj comes back as the new
     ''' number). The ID is built as in the records made by the documents: MT in 5 digits, the year
-    ''' in 2, 1, and the number in 10. The line takes the article's tax and NC; an existing line
-    ''' number is rewritten. Returns the record's ID. frmIzradaNivelacijaPremaMPC makes its records
-    ''' through here with mRucnoKreiran False.
+    ''' in 2, 1, and the number in 10. The line takes the article's tax; mNC (its NC at the date) is
+    ''' kept as NC and StaraNC. An existing line number is rewritten. Returns the record's ID.
+    ''' frmIzradaNivelacijaPremaMPC makes its records through here with mRucnoKreiran False.
     ''' </summary>
     Friend Shared Function SpremiStavku(ByVal mIDZap As Long, ByVal mMT As Long, ByVal mGodina As Integer, ByRef mBroj As Long, ByVal mDatum As Date, ByVal mZ As Integer, _
-                                 ByVal mRB As Integer, ByVal mIDArtikla As Long, ByVal mEAN As String, ByVal mZaliha As Decimal, ByVal mStaraMPC As Decimal, ByVal mNovaMPC As Decimal, _
+                                 ByVal mRB As Integer, ByVal mIDArtikla As Long, ByVal mEAN As String, ByVal mZaliha As Decimal, ByVal mNC As Decimal, ByVal mStaraMPC As Decimal, ByVal mNovaMPC As Decimal, _
                                  Optional ByVal mRucnoKreiran As Boolean = True) As Long
         ' The lookups run before the transaction: SelectResult's command takes no part in it.
         Dim art As DataTable = SelectResult("Select Artikli.Porez, isnull(PoreziPDV.Stopa,0) as Stopa, Artikli.Ambalaza from Artikli left join PoreziPDV on PoreziPDV.ID = Artikli.Porez where Artikli.ID=" & mIDArtikla, Nothing, True)
-        Dim nc As Decimal = ZadnjaCijena(mMT, mDatum, mIDArtikla)(0)
         If mIDZap = 0 Then mBroj = ZadnjiZapisnik(mMT, mGodina) + 1
         Dim cmd As New SqlCommand("", myConnection)
         cmd.Transaction = myConnection.BeginTransaction()
@@ -259,7 +262,7 @@ Public Class frmZapisnik
             cmd.Parameters.AddWithValue("@RB", mRB)
             cmd.Parameters.AddWithValue("@IDArtikla", mIDArtikla)
             cmd.Parameters.AddWithValue("@Zaliha", mZaliha)
-            cmd.Parameters.AddWithValue("@NC", nc)
+            cmd.Parameters.AddWithValue("@NC", mNC)
             cmd.Parameters.AddWithValue("@PDVID", pdvID)
             cmd.Parameters.AddWithValue("@Stopa", stopa)
             ' The tax contained in the new price, e.g. 12.50 at 25 % holds 2.50.

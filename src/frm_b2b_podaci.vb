@@ -14,9 +14,13 @@ Public Class frm_b2b_podaci
         DevExpress.XtraEditors.Controls.Localizer.Active = New MsgBoxLocalizer()
     End Sub
 
+    ''' <summary>False until Load has filled the list, so setting the filter there reads nothing twice.</summary>
+    Private mUcitano As Boolean = False
+
     Private Sub frm_b2b_podaci_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         rbNovi.Checked = True
         Prikazi()
+        mUcitano = True
     End Sub
 
     ''' <summary>0 new, 1 taken over, -1 rejected, as the service keeps Preuzeto.</summary>
@@ -107,7 +111,7 @@ Public Class frm_b2b_podaci
     End Sub
 
     Private Sub Filter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbNovi.CheckedChanged, rbPreuzeti.CheckedChanged, rbOdbijeni.CheckedChanged
-        If Me.Visible AndAlso CType(sender, RadioButton).Checked Then Prikazi()
+        If mUcitano AndAlso CType(sender, RadioButton).Checked Then Prikazi()
     End Sub
 
     Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOdustani.Click

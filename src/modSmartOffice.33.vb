@@ -259,12 +259,13 @@ Partial Module modSmartOffice
 
             .Filter = "All Files (*.*)|*.*|Excel files (*.xlsx)|*.xlsx|CSV Files (*.csv)|*.csv|XLS Files (*.xls)|*xls"
             If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                Dim workbook As Excel.Workbook = Nothing
                 If _sheet = "" Then
                     Dim ci As System.Globalization.CultureInfo
                     ci = System.Threading.Thread.CurrentThread.CurrentCulture
                     System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
                     Dim Exceel As New Microsoft.Office.Interop.Excel.Application
-                    Dim workbook As Excel.Workbook = Exceel.Workbooks.Open(.FileName)
+                    workbook = Exceel.Workbooks.Open(.FileName)
                     Dim worksheet As Object
                     For Each worksheet In workbook.Worksheets
                         MyList.Add(worksheet.Name)
@@ -275,7 +276,13 @@ Partial Module modSmartOffice
                 Dim path As String = .FileName
                 ' Jet 4.0 with Excel 8.0 reads the file through OLE DB, separately from the
                 ' Interop instance.
-                Dim conn As New OleDb.OleDbConnection("provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + path + ";Extended Properties=Excel 8.0;")
+                Dim conn As OleDb.OleDbConnection
+                Try
+                    conn = New OleDb.OleDbConnection("provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + path + ";Extended Properties=Excel 8.0;")
+                Catch ex As NotImplementedException When workbook IsNot Nothing
+                    ' Where OLE DB can't be had (Mono), the first worksheet is read through Excel.
+                    Return TablicaRadnogLista(CType(workbook.Worksheets(1), Excel.Worksheet))
+                End Try
                 Dim da As OleDb.OleDbDataAdapter
                 If _sheet = "" And MyList.Count > 0 Then
                     ' OLE DB addresses a worksheet as its name followed by $.
@@ -293,6 +300,24 @@ Partial Module modSmartOffice
             Else : ImportFromExcel = Nothing
             End If
         End With
+    End Function
+
+    ''' <summary>
+    ''' A worksheet as the OLE DB read gives it: the first row names the columns, the rows below it
+    ''' down to the first empty one are the data.
+    ''' </summary>
+    Private Function TablicaRadnogLista(ByVal worksheet As Excel.Worksheet) As DataTable
+        Dim dt As New DataTable("dstable")
+        Dim cells As Excel.Range = worksheet.Cells
+        While NullToString(cells(1, dt.Columns.Count + 1).Value) <> ""
+            dt.Columns.Add(NullToString(cells(1, dt.Columns.Count + 1).Value), GetType(Object))
+        End While
+        Dim r As Integer = 2
+        While dt.Columns.Count > 0 AndAlso Enumerable.Range(1, dt.Columns.Count).Any(Function(c) NullToString(cells(r, c).Value) <> "")
+            dt.Rows.Add(Enumerable.Range(1, dt.Columns.Count).Select(Function(c) cells(r, c).Value).ToArray())
+            r += 1
+        End While
+        Return dt
     End Function
 
     ''' <summary>

@@ -36,6 +36,7 @@ Module mod_style
                 ' grid_style builds a new style on each call, so every grid gets its own instance
                 ' and editing one grid's style leaves the others unchanged.
                 kk.DefaultCellStyle = grid_style()
+                kk.DefaultCellStyle.Font = kk.Font
                 ' Unlike the back color, the cell and alternating-row colors are fixed and do not
                 ' follow the skin.
                 kk.AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(255, 224, 192)
@@ -58,6 +59,7 @@ Module mod_style
                 For Each kk2 In kk.controls
                     If TypeOf kk2 Is DataGridView Then
                         kk2.DefaultCellStyle = grid_style()
+                        kk2.DefaultCellStyle.Font = kk2.Font
                         kk2.AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(255, 224, 192)
                         kk2.BackgroundColor = boja_backcolor
                     ElseIf TypeOf kk2 Is Label Or TypeOf kk2 Is GroupBox _
@@ -76,6 +78,7 @@ Module mod_style
                         For Each kk3 In kk2.controls
                             If TypeOf kk3 Is DataGridView Then
                                 kk3.DefaultCellStyle = grid_style()
+                                kk3.DefaultCellStyle.Font = kk3.Font
                                 kk3.AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(255, 224, 192)
                                 kk3.BackgroundColor = boja_backcolor
                             ElseIf TypeOf kk3 Is Label Or TypeOf kk3 Is GroupBox _
@@ -96,6 +99,7 @@ Module mod_style
                                 For Each kk4 In kk3.controls
                                     If TypeOf kk4 Is DataGridView Then
                                         kk4.DefaultCellStyle = grid_style()
+                                        kk4.DefaultCellStyle.Font = kk4.Font
                                         kk4.AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(255, 224, 192)
                                         kk4.BackgroundColor = boja_backcolor
                                     ElseIf TypeOf kk4 Is Label Or TypeOf kk4 Is GroupBox _

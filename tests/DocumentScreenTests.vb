@@ -19,8 +19,7 @@ Public Class DocumentScreenTests
 
     ''' <summary>A new catalog with myConnection open on it (its VAT 1 is 25 %): two articles (S1, S2) with EANs.</summary>
     Private Shared Sub NovaBaza()
-        ' The program's routines that open a second connection (ZadnjaMpcTRG) need the password kept.
-        modSmartOffice.myConnection = New SqlConnection(TestDatabase.Start(Skripta()) & ";Persist Security Info=True")
+        modSmartOffice.myConnection = New SqlConnection(TestDatabase.Start(Skripta()))
         modSmartOffice.myConnection.Open()
         Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('SOK', 9, 1, 'S1', 1, 1, 0, 0)")
         Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('VODA', 9, 1, 'S2', 1, 1, 0, 0)")
@@ -85,8 +84,8 @@ Public Class DocumentScreenTests
         Izvrsi("INSERT INTO ZapisnikG (MT, Godina, BrojZapisnika, Datum, VrstaSkladista) VALUES (1, 2026, 4, '2026-03-01', 'T')")
 
         Dim broj As Long = 0
-        Dim id As Long = frmZapisnik.SpremiStavku(0, 1, 2026, broj, Datum, 1, 1, Artikl("S1"), "3850001", 5, 10, 12.5D)
-        id = frmZapisnik.SpremiStavku(id, 1, 2026, broj, Datum, 1, 2, Artikl("S2"), "3850002", 2, 3, 2.5D)
+        Dim id As Long = frmZapisnik.SpremiStavku(0, 1, 2026, broj, Datum, 1, 1, Artikl("S1"), "3850001", 5, 7, 10, 12.5D)
+        id = frmZapisnik.SpremiStavku(id, 1, 2026, broj, Datum, 1, 2, Artikl("S2"), "3850002", 2, 1, 3, 2.5D)
 
         Assert.Equal(5L, broj)
         Dim g As DataRow = Tablica("SELECT * FROM ZapisnikG WHERE ID = " & id).Rows(0)
@@ -97,6 +96,7 @@ Public Class DocumentScreenTests
         Assert.Equal(2, s.Rows.Count)
         Assert.Equal(12.5D, CDec(s.Rows(0)("NovaMPC")))
         Assert.Equal(2.5D, CDec(s.Rows(0)("PDVIznos")))
+        Assert.Equal(7D, CDec(s.Rows(0)("StaraNC")))
         Assert.Equal(-1D, CDec(s.Rows(1)("Zaliha")) * (CDec(s.Rows(1)("NovaMPC")) - CDec(s.Rows(1)("StaraMPC"))))
     End Sub
 
@@ -106,11 +106,11 @@ Public Class DocumentScreenTests
         Izvrsi("ALTER TABLE ZapisnikG ADD SmartCommStatus int NOT NULL DEFAULT 0")
         Izvrsi("ALTER TABLE ZapisnikG ADD RucnoKreiran bit NOT NULL DEFAULT 0")
         Dim dt As New DataTable
-        For Each c In {"IDArtikla", "EAN", "Zaliha", "StaraMPC", "NovaMPC"}
+        For Each c In {"IDArtikla", "EAN", "Zaliha", "NC", "StaraMPC", "NovaMPC"}
             dt.Columns.Add(c, If(c = "EAN", GetType(String), If(c = "IDArtikla", GetType(Long), GetType(Decimal))))
         Next
-        dt.Rows.Add(Artikl("S1"), "3850001", 4D, 10D, 11D)
-        dt.Rows.Add(Artikl("S2"), "3850002", 1D, 3D, 2D)
+        dt.Rows.Add(Artikl("S1"), "3850001", 4D, 7D, 10D, 11D)
+        dt.Rows.Add(Artikl("S2"), "3850002", 1D, 1D, 3D, 2D)
 
         Dim broj As Long = 0
         Dim id As Long = frmIzradaNivelacijaPremaMPC.IzradiZapisnik(1, Datum, 1, dt, broj)

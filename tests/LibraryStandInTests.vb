@@ -4,7 +4,8 @@ Imports Xunit
 
 ''' <summary>
 ''' The stand-ins for outside libraries that do real work: ADODB over SQLite (the local connection
-''' list SmartOffice.mdb), Excel (cells to a file and back) and SQL Server Compact over SQLite.
+''' list SmartOffice.mdb, as the setup form and the start-up upgrade write it), Excel (cells to a
+''' file and back) and SQL Server Compact over SQLite.
 ''' </summary>
 Public Class LibraryStandInTests
     Implements IDisposable
@@ -24,15 +25,14 @@ Public Class LibraryStandInTests
 
     ''' <summary>
     ''' The connection-list form adds a connection with AddNew/Fields/Update on an optimistic
-    ''' recordset, the start-up upgrade adds a column to the list, the form changes the connection
-    ''' the same way, and the list is read with a read-only recordset.
+    ''' recordset, changes it the same way, and lists Config with a read-only one.
     ''' </summary>
     <Fact>
     Public Sub AdodbRecordsetReadsBackTheConnectionTheSetupFormWrote()
         Dim cnAcc As New ADODB.Connection
         Dim rs As New ADODB.Recordset
         cnAcc.Open("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & _dir & "\SmartOffice.mdb;Jet OLEDB:Database Password=x;")
-        cnAcc.Execute("CREATE TABLE Config (ID int, Naziv text(50), Server text(50), Baza text(50), [User] text(50), [Password] text(50))")
+        cnAcc.Execute("CREATE TABLE Config (ID int, Naziv text(50), Server text(50), Baza text(50), [User] text(50), [Password] text(50), KonekcijaAuth int)")
 
         Dim nudIDKonekcije As Decimal = 1D
         rs.Open("Select * from Config where ID=" & nudIDKonekcije, cnAcc, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
@@ -44,12 +44,9 @@ Public Class LibraryStandInTests
         rs.Fields("Baza").Value = "Smart"
         rs.Fields("User").Value = "sa"
         rs.Fields("Password").Value = "tajna"
+        rs.Fields("KonekcijaAuth").Value = 0
         rs.Update()
         rs.Close()
-
-        ' As modUpdateBazeAccess adds a column to the list that already holds connections.
-        cnAcc.Execute("ALTER TABLE [Config] ADD COLUMN KonekcijaAuth int NOT NULL")
-        cnAcc.Execute("Update Config SET KonekcijaAuth = 0")
 
         rs.Open("Select * from Config where ID=" & nudIDKonekcije, cnAcc, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Assert.False(rs.EOF)
@@ -77,6 +74,40 @@ Public Class LibraryStandInTests
         Assert.Equal(2, rs.Fields("ID").Value + 1)
         rs.Close()
         cnAcc.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The start-up upgrade (modUpdateBazeAccess) brings a connection list of an older version up
+    ''' to date with the Jet SQL it writes: columns added NOT NULL to a table that holds rows, each
+    ''' filled with its default, and the dropped column gone.
+    ''' </summary>
+    <Fact>
+    Public Sub StartUpUpgradeBringsAnOlderConnectionListUpToDate()
+        Dim talvenor As String = mSmartOfficeTalvenor
+        mSmartOfficeTalvenor = _dir
+        Try
+            Dim cn As New ADODB.Connection
+            cn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _dir & "\SmartOffice.mdb;")
+            cn.Execute("CREATE TABLE Config (ID int, Naziv text(50), OdlazakUMinus int)")
+            cn.Execute("INSERT INTO Config (ID, Naziv, OdlazakUMinus) VALUES (1, 'Lokalna', 1)")
+            cn.Close()
+
+            UpdateBazeAccess()
+
+            cn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & _dir & "\SmartOffice.mdb;")
+            Dim rs As New ADODB.Recordset
+            rs.Open("Select * from Config", cn, 3, 1)
+            Assert.Equal("Lokalna", rs.Fields("Naziv").Value)
+            Assert.Equal(0, CInt(rs.Fields("FinStanjeNaSklKartici").Value))
+            Assert.Equal(1, CInt(rs.Fields("IspisiNazivFirmeNaA4").Value))
+            Assert.Equal(2, CInt(rs.Fields("VisinaMemoranduma").Value))
+            Assert.Equal("", rs.Fields("Iban").Value)
+            Assert.Throws(Of IndexOutOfRangeException)(Function() rs.Fields("OdlazakUMinus"))
+            rs.Close()
+            cn.Close()
+        Finally
+            mSmartOfficeTalvenor = talvenor
+        End Try
     End Sub
 
     ''' <summary>Cells written the way the sales export writes them come back when the file is opened.</summary>

@@ -1288,7 +1288,14 @@ CREATE TABLE [dbo].[OperateriOpcije] (
 GO
 
 CREATE TABLE [dbo].[Orderman] (
-    [PotrebanInit] int NOT NULL DEFAULT 0
+    [ID] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [SerijskiBroj] bigint NULL,
+    [MT] bigint NULL,
+    [BrBrivovik] int NULL,
+    [PodBrBrivovik] int NULL,
+    [HardInit] bit NOT NULL DEFAULT 1,
+    [PotrebanInit] int NOT NULL DEFAULT 0,
+    [POSRAW] bit NOT NULL DEFAULT 1
 )
 GO
 

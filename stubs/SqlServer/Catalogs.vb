@@ -70,7 +70,7 @@ Module Catalogs
     ''' <summary>Opens (creating when new) the SQLite file of a catalog, with the T-SQL functions and system views.</summary>
     Public Function Open(name As String) As SqliteConnection
         SqlFunctions.Register()
-        Dim cn As New SqliteConnection("Data Source=" & CatalogPath(name) & ";Version=3;")
+        Dim cn As New SqliteConnection("Data Source=" & CatalogPath(name) & ";Version=3;Journal Mode=WAL;")
         cn.Open()
         Exec(cn, "PRAGMA busy_timeout = 30000")
         Exec(cn, "PRAGMA journal_mode = WAL")

@@ -1,0 +1,286 @@
+Imports System.Data.SqlClient
+Imports SmartOffice
+Imports Xunit
+
+''' <summary>
+''' The overviews, transfers and messages of the main window (issue 17), each through its own query
+''' code on a new database of the SQL Server stand-in made from the schema script.
+''' </summary>
+Public Class OverviewScreenTests
+
+    Private Shared Function Skripta() As String
+        Dim dir As String = IO.Path.GetDirectoryName(New Uri(GetType(OverviewScreenTests).Assembly.CodeBase).LocalPath)
+        While Not IO.File.Exists(IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql"))
+            dir = IO.Path.GetDirectoryName(dir)
+        End While
+        Return IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql")
+    End Function
+
+    ''' <summary>A new catalog from the schema script (MT 1, Odjel 1) with myConnection open on it; a second MT, two articles of Odjel 1, two suppliers.</summary>
+    Private Shared Sub NovaBaza()
+        modSmartOffice.myConnection = New SqlConnection(TestDatabase.Start(Skripta()))
+        modSmartOffice.myConnection.Open()
+        Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan) VALUES (2, 'MT 2', 1)")
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel) VALUES ('SOK', 2, 1, 'S1', 1)")
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel) VALUES ('VODA', 2, 1, 'S2', 1)")
+        Izvrsi("INSERT INTO EAN (EAN, IDArtikla, GlavniEAN) SELECT '3850001', ID, 1 FROM Artikli WHERE Sifra = 'S1'")
+        Izvrsi("INSERT INTO Adresar (NazivTvrtke, Dobavljac) VALUES ('DOB A', 1)")
+        Izvrsi("INSERT INTO Adresar (NazivTvrtke, Dobavljac) VALUES ('DOB B', 1)")
+    End Sub
+
+    Private Shared Sub Izvrsi(sql As String, Optional conn As SqlConnection = Nothing)
+        Using cmd As New SqlCommand(sql, If(conn, modSmartOffice.myConnection))
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Id(sql As String) As Long
+        Return CLng(modSmartOffice.SelectResult(sql, Nothing, True).Rows(0)(0))
+    End Function
+
+    Private Shared Function Artikl(sifra As String) As Long
+        Return Id("SELECT ID FROM Artikli WHERE Sifra = '" & sifra & "'")
+    End Function
+
+    ''' <summary>A closed receipt of one line.</summary>
+    Private Shared Sub Primka(mt As Integer, dobavljac As String, datum As String, sifra As String, kolicina As Decimal, nc As Decimal, Optional mpc As Decimal = 0, Optional pdv As Decimal = 0)
+        Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, PartnerID, Zakljuceno, Storno, VrstaSkladista, DatumZaklj) SELECT " & mt & ", 2026, 1, '" & datum & "', ID, 1, 0, 'U', '" & datum & "' FROM Adresar WHERE NazivTvrtke = '" & dobavljac & "'")
+        Izvrsi("INSERT INTO PrimkeS (IDGlave, Kolicina, IDArtikla, BrStavke, NC, MPC, PDVStopa, PDVIznos) SELECT MAX(ID), " & Str(kolicina) & ", " & Artikl(sifra) & ", 1, " & Str(nc) & ", " & Str(mpc) & ", 25, " & Str(pdv) & " FROM PrimkeG")
+    End Sub
+
+    ''' <summary>A retail receipt of one line, paid with one payment type.</summary>
+    Private Shared Sub Racun(mt As Integer, datum As String, sifra As String, kolicina As Decimal, mpc As Decimal, placanje As Integer)
+        Izvrsi("INSERT INTO MPRGlava (Datum, MT, Kasa, Godina, BrRacuna, DatumRacuna) VALUES ('" & datum & "', " & mt & ", 1, 2026, 'R" & datum & "', '" & datum & "')")
+        Izvrsi("INSERT INTO MPRStavke (ID, Kolicina, IDArtikla, BrStavke, MPC, Iznos, NazivArtikla) SELECT MAX(ID), " & Str(kolicina) & ", " & Artikl(sifra) & ", 1, " & Str(mpc) & ", " & Str(kolicina * mpc) & ", '" & sifra & "' FROM MPRGlava")
+        Izvrsi("INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum) SELECT MAX(ID), " & placanje & ", " & Str(kolicina * mpc) & ", '" & datum & "' FROM MPRGlava")
+    End Sub
+
+    Private Shared ReadOnly Ozujak As Date = New Date(2026, 3, 1)
+    Private Shared ReadOnly KrajOzujka As Date = New Date(2026, 3, 31)
+
+    <Fact>
+    Public Sub PregledUlazaRobeSumsTheReceiptLinesPerArticleForTheSupplier()
+        NovaBaza()
+        Primka(1, "DOB A", "2026-03-02 10:00:00", "S1", 10, 2, 5, 1)
+        Primka(1, "DOB A", "2026-03-05 10:00:00", "S1", 4, 2, 5, 1)
+        Primka(1, "DOB B", "2026-03-06 10:00:00", "S2", 7, 1, 3, 0.6D)
+
+        Dim dobA As Long = Id("SELECT ID FROM Adresar WHERE NazivTvrtke = 'DOB A'")
+        Dim dt As DataTable = frm_pregled_ulaza_robe.UlazRobe(1, dobA, Ozujak, KrajOzujka)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(14D, CDec(dt.Rows(0)("kolicina")))
+        Assert.Equal(28D, CDec(dt.Rows(0)("nc")))
+        Assert.Equal(70D, CDec(dt.Rows(0)("mpv")))
+        Assert.Equal(2, frm_pregled_ulaza_robe.UlazRobe(0, 0, Ozujak, KrajOzujka).Rows.Count)
+        Assert.Equal(0, frm_pregled_ulaza_robe.UlazRobe(0, 0, New Date(2026, 4, 1), New Date(2026, 4, 30)).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub PregledNabavePoArtiklimaTakesTheReturnsOffTheReceipts()
+        NovaBaza()
+        Primka(1, "DOB A", "2026-03-02 10:00:00", "S1", 10, 2)
+        Primka(2, "DOB A", "2026-03-03 10:00:00", "S1", 5, 2)
+        Izvrsi("INSERT INTO PovratG (MT, BrojPovrata, PartnerID, Zakljuceno, Storno, DatumZaklj) VALUES (1, 1, 1, 1, 0, '2026-03-04 10:00:00')")
+        Izvrsi("INSERT INTO PovratS (IDGlave, BrStavke, IDArtikla, Kolicina, NC) SELECT MAX(ID), 1, " & Artikl("S1") & ", 3, 2 FROM PovratG")
+
+        Dim dt As DataTable = frmPregledNabavePoArtiklima.NabavaPoArtiklima(1, -1, 0, Ozujak, KrajOzujka)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(10D, CDec(dt.Rows(0)("UkupnoPrimke")))
+        Assert.Equal(3D, CDec(dt.Rows(0)("UkupnoPovrat")))
+        Assert.Equal(7D, CDec(dt.Rows(0)("UkupnoNabava")))
+        Assert.Equal(14D, CDec(dt.Rows(0)("NBV")))
+        Assert.Equal(2, frmPregledNabavePoArtiklima.NabavaPoArtiklima(-1, -1, 0, Ozujak, KrajOzujka).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub PregledNabavePoDobavljacuIArtikluGivesOneRowPerSupplierAndArticle()
+        NovaBaza()
+        Primka(1, "DOB A", "2026-03-02 10:00:00", "S1", 10, 2)
+        Primka(1, "DOB B", "2026-03-03 10:00:00", "S1", 5, 3)
+        Primka(1, "DOB B", "2026-03-04 10:00:00", "S2", 1, 1)
+
+        Dim dt As DataTable = frmPregledNabavePoDobavljacuIArtiklu.NabavaPoDobavljacuIArtiklu(0, 0, Artikl("S1"), Ozujak, KrajOzujka)
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.Equal("DOB A", dt.Rows(0)("Dobavljac"))
+        Assert.Equal(20D, CDec(dt.Rows(0)("Iznos")))
+        Assert.Equal(15D, CDec(dt.Rows(1)("Iznos")))
+    End Sub
+
+    <Fact>
+    Public Sub PregledPrometaPoVrstamaPlacanjaSumsThePaymentsPerMTAndType()
+        NovaBaza()
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Racun(1, "2026-03-03 12:00:00", "S2", 1, 3, 1)
+        Racun(2, "2026-03-03 13:00:00", "S2", 4, 3, 1)
+
+        Dim dt As DataTable = frmPregledPrometaPoVrstamaPlacanjaSC.PrometPoVrstamaPlacanja(0, Ozujak, KrajOzujka)
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.Equal(13D, CDec(dt.Rows(0)("Iznos")))
+        Assert.Equal(2, CInt(dt.Rows(0)("BrojRacuna")))
+        Assert.Equal(12D, CDec(dt.Rows(1)("Iznos")))
+    End Sub
+
+    <Fact>
+    Public Sub PregledStornoRacunaListsTheCancellingReceiptsAndTheirLines()
+        NovaBaza()
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Racun(1, "2026-03-02 12:10:00", "S1", -2, 5, 1)
+        Izvrsi("UPDATE MPRGlava SET StornoVezaID = (SELECT MIN(ID) FROM MPRGlava) WHERE ID = (SELECT MAX(ID) FROM MPRGlava)")
+
+        Dim dt As DataTable = frmPregledStornoRacuna.StornoRacuni(1, Ozujak, KrajOzujka)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(-10D, CDec(dt.Rows(0)("Iznos")))
+        Dim stavke As DataTable = frmPregledStornoRacuna.Stavke(False, CLng(dt.Rows(0)("ID")), 1, 1)
+        Assert.Equal(-2D, CDec(stavke.Rows(0)("Kolicina")))
+    End Sub
+
+    <Fact>
+    Public Sub UsporedniPregledProdajnihCijenaShowsEachMTsPriceSideBySide()
+        NovaBaza()
+        Izvrsi("INSERT INTO Cjenik (MT, IDArtikla, Kasa, MPC1) VALUES (1, " & Artikl("S1") & ", 1, 5)")
+        Izvrsi("INSERT INTO Cjenik (MT, IDArtikla, Kasa, MPC1) VALUES (2, " & Artikl("S1") & ", 1, 6)")
+        Izvrsi("INSERT INTO Cjenik (MT, IDArtikla, Kasa, MPC1) VALUES (1, " & Artikl("S2") & ", 1, 3)")
+        Izvrsi("INSERT INTO Cjenik (MT, IDArtikla, Kasa, MPC1) VALUES (2, " & Artikl("S2") & ", 1, 3)")
+
+        Dim dt As DataTable = frmUsporedniPregledProdajnihCijena.UsporedbaCijena(-1, False)
+        Assert.Equal(2, dt.Rows.Count)
+        Dim razlike As DataTable = frmUsporedniPregledProdajnihCijena.UsporedbaCijena(-1, True)
+        Assert.Equal(1, razlike.Rows.Count)
+        Assert.Equal(5D, CDec(razlike.Rows(0)("1 MT 1")))
+        Assert.Equal(6D, CDec(razlike.Rows(0)("2 MT 2")))
+    End Sub
+
+    <Fact>
+    Public Sub UsporedniPregledUtroskaSastojkaSumsTheNormsOfTheSalesPerMT()
+        NovaBaza()
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Izvrsi("INSERT INTO MPRNorm (ID, IDSastojka, Kolicina, Normativ, IDArtikla) SELECT MAX(ID), " & Artikl("S2") & ", 2, 0.5, " & Artikl("S1") & " FROM MPRGlava")
+        Racun(2, "2026-03-03 12:00:00", "S1", 4, 5, 1)
+        Izvrsi("INSERT INTO MPRNorm (ID, IDSastojka, Kolicina, Normativ, IDArtikla) SELECT MAX(ID), " & Artikl("S2") & ", 4, 0.5, " & Artikl("S1") & " FROM MPRGlava")
+
+        Dim dt As DataTable = frmUsporedniPregledUtroskaSastojka.UsporedbaUtroska(Ozujak, KrajOzujka)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(1D, CDec(dt.Rows(0)("1 MT 1")))
+        Assert.Equal(2D, CDec(dt.Rows(0)("2 MT 2")))
+        Assert.Equal(3D, CDec(dt.Rows(0)("Ukupno")))
+    End Sub
+
+    <Fact>
+    Public Sub InventurnaListaBezPripremeListsTheBookStockOfTheMT()
+        NovaBaza()
+        mod_sql_procedures.KreirajSQLProcedure(True)
+        Primka(1, "DOB A", "2026-03-02 10:00:00", "S1", 10, 2)
+        Racun(1, "2026-03-03 12:00:00", "S1", 3, 5, 1)
+        Izvrsi("INSERT INTO Cjenik (MT, IDArtikla, Kasa, MPC1) VALUES (1, " & Artikl("S1") & ", 1, 5)")
+
+        Dim dt As DataTable = frmInventura_ListaBezPripreme.InventurnaLista(1, "U", 0)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("SOK", dt.Rows(0)("Naziv"))
+        Assert.Equal(7D, CDec(dt.Rows(0)("Kolicina")))
+        Assert.Equal(5D, CDec(dt.Rows(0)("MPC")))
+    End Sub
+
+    ''' <summary>A second catalog from the schema script, as a remote location; its row in UdaljeneKonekcije.</summary>
+    Private Shared Function UdaljenaBaza(citajZalihu As Boolean) As SqlConnection
+        Dim cs As New SqlConnectionStringBuilder(TestDatabase.Start(Skripta()))
+        Izvrsi("IF OBJECT_ID('UdaljeneKonekcije') IS NULL CREATE TABLE UdaljeneKonekcije (ID bigint IDENTITY(1,1) NOT NULL, Naziv nvarchar(100) NOT NULL DEFAULT '', " & _
+               "Server nvarchar(100) NOT NULL DEFAULT '', Port int NOT NULL DEFAULT 0, Server2 nvarchar(100) NOT NULL DEFAULT '', Port2 int NOT NULL DEFAULT 0, " & _
+               "Baza nvarchar(100) NOT NULL DEFAULT '', KorisnickoIme nvarchar(100) NOT NULL DEFAULT '', Lozinka nvarchar(100) NOT NULL DEFAULT '', " & _
+               "MT bigint NOT NULL DEFAULT 0, BrBrivovik bigint NOT NULL DEFAULT 0, CitajZalihu bit NOT NULL DEFAULT 0, SlanjeDirektnaKomunikacija bit NOT NULL DEFAULT 0)")
+        Dim adresa() As String = cs.DataSource.Split(","c)
+        Izvrsi("INSERT INTO UdaljeneKonekcije (Naziv, Server, Port, Baza, KorisnickoIme, Lozinka, MT, CitajZalihu, SlanjeDirektnaKomunikacija) VALUES ('UDALJENA', '" & _
+               adresa(0) & "', " & adresa(1) & ", '" & cs.InitialCatalog & "', '" & cs.UserID & "', '" & cs.Password & "', 1, " & If(citajZalihu, 1, 0) & ", 1)")
+        Dim conn As New SqlConnection(cs.ConnectionString)
+        conn.Open()
+        Return conn
+    End Function
+
+    <Fact>
+    Public Sub ZalihaNaUdaljenimLokacijamaReadsTheStockOfTheRemoteDatabase()
+        NovaBaza()
+        Dim lokalno As SqlConnection = modSmartOffice.myConnection
+        Dim udaljeno As SqlConnection = UdaljenaBaza(True)
+        ' The remote location has its own articles, documents and stock procedure.
+        modSmartOffice.myConnection = udaljeno
+        mod_sql_procedures.KreirajSQLProcedure(True)
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel) VALUES ('SOK', 2, 1, 'S1', 1)")
+        Izvrsi("INSERT INTO Adresar (NazivTvrtke, Dobavljac) VALUES ('DOB A', 1)")
+        Primka(1, "DOB A", "2026-03-02 10:00:00", "S1", 9, 2)
+        modSmartOffice.myConnection = lokalno
+        ' The screen opens the remote database on its own connection.
+        udaljeno.Close()
+        SqlConnection.ClearPool(udaljeno)
+
+        Dim dt As DataTable = frmZalihaNaUdaljenimLokacijama.ZalihaNaUdaljenimLokacijama(Artikl("S1"))
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("", dt.Rows(0)("Status"))
+        Assert.Equal(9D, CDec(dt.Rows(0)("Zaliha")))
+        Assert.Equal(18D, CDec(dt.Rows(0)("Iznos")))
+    End Sub
+
+    <Fact>
+    Public Sub InfoPorukeListsTheUnreadMessagesReceivedByTheMT()
+        NovaBaza()
+        Izvrsi("CREATE TABLE IPoruke (ID bigint NOT NULL, Godina int NOT NULL, MTSalje int NOT NULL, MTPrima int NOT NULL, MTSaljeNaziv nvarchar(100) NOT NULL, " & _
+               "MTPrimaNaziv nvarchar(100) NOT NULL, DatumKreiranja datetime NOT NULL, DatumSlanja datetime NOT NULL, DatumCitanja datetime NOT NULL, Kreirao nvarchar(200) NOT NULL, " & _
+               "Procitao nvarchar(200) NOT NULL, PredmetPoruke nvarchar(100) NOT NULL, Poruka nvarchar(max) NOT NULL, DaniUTjednu int NOT NULL, SmartCommStatus int NOT NULL)")
+        For Each p In {"1, 2, 1, 'PRVA', 0", "2, 2, 1, 'DRUGA', 3", "3, 1, 2, 'TRECA', 0"}
+            Dim v() As String = p.Split(","c)
+            Izvrsi("INSERT INTO IPoruke VALUES (" & v(0) & ", 2026, " & v(1) & ", " & v(2) & ", 'A', 'B', '2026-03-0" & v(0) & "', '1900-01-01', '1900-01-01', 'admin', '', " & v(3) & ", 'tekst', 0, " & v(4) & ")")
+        Next
+
+        Assert.Equal(2, frmInfoPoruke.Poruke(1, True, False).Rows.Count)
+        Dim neprocitane As DataTable = frmInfoPoruke.Poruke(1, True, True)
+        Assert.Equal(1, neprocitane.Rows.Count)
+        Assert.Equal("PRVA", neprocitane.Rows(0)("PredmetPoruke"))
+        Assert.Equal("TRECA", frmInfoPoruke.Poruke(1, False, False).Rows(0)("PredmetPoruke"))
+    End Sub
+
+    <Fact>
+    Public Sub DirektnaKomunikacijaSendsTheArticlesAndUnitsToTheRemoteDatabase()
+        NovaBaza()
+        Dim udaljeno As SqlConnection = UdaljenaBaza(False)
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra) VALUES ('STARI', 2, 1, 'X9')", udaljeno)
+        Izvrsi("INSERT INTO JMJ (NazivJMJ, Aktivan) VALUES ('lit', 1)")
+
+        Using frm As New frmDirektnaKomunikacija
+            Assert.True(frm.Slanje_JMJ(udaljeno, -1, True, True))
+            Assert.True(frm.Slanje_Artikli(udaljeno, -1, True, True, 0, 0))
+        End Using
+
+        Dim artikli As DataTable = modSmartOffice.SelectResult("SELECT ID, Naziv FROM Artikli ORDER BY ID", udaljeno, False)
+        Assert.Equal({"SOK", "VODA"}, artikli.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Naziv"))).ToArray())
+        Assert.Equal(Artikl("S1"), CLng(artikli.Rows(0)("ID")))
+        Assert.Equal("3850001", modSmartOffice.SelectResult("SELECT EAN FROM EAN", udaljeno, False).Rows(0)("EAN"))
+        Assert.Equal({"kom", "lit"}, modSmartOffice.SelectResult("SELECT NazivJMJ FROM JMJ ORDER BY IDJMJ", udaljeno, False).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("NazivJMJ"))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub PrijenosPodatakaBoltanoWritesTheSalesOfThePeriodAsCSV()
+        NovaBaza()
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Racun(1, "2026-03-02 14:00:00", "S1", 1, 5, 1)
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "boltano-" & Guid.NewGuid().ToString("N"))
+
+        Dim datoteka As String = frmPrijenosPodatakaBoltano.Izvoz(1, Ozujak, KrajOzujka, dir)
+        Dim linije() As String = IO.File.ReadAllLines(datoteka, System.Text.Encoding.GetEncoding(1250))
+        Assert.Equal(2, linije.Length)
+        Assert.StartsWith("02.03.2026;1;S1;3850001;SOK;3", linije(1))
+        Assert.EndsWith(";15", linije(1).Replace(",00", "").Replace(".00", ""))
+        Assert.Equal("", frmPrijenosPodatakaBoltano.Izvoz(1, New Date(2026, 4, 1), New Date(2026, 4, 30), dir))
+    End Sub
+
+    <Fact>
+    Public Sub PrijenosPodatakaNielsenWritesNoFileForAnEmptyPeriod()
+        NovaBaza()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "nielsen-" & Guid.NewGuid().ToString("N"))
+        Assert.Equal("", frmPrijenosPodatakaNielsen.Izvoz(1, Ozujak, KrajOzujka, dir))
+        Assert.False(IO.Directory.Exists(dir))
+    End Sub
+
+    <Fact>
+    Public Sub B2BPodaciFailsWhenTheB2BServiceCannotBeReached()
+        Assert.ThrowsAny(Of Exception)(Function() frm_b2b_podaci.Dokumenti("12345678901", 0))
+    End Sub
+
+End Class
