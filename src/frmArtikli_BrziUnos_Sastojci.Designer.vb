@@ -167,8 +167,8 @@ Partial Class frmArtikli_BrziUnos_Sastojci
         Me.nudIDArtikla.Size = New System.Drawing.Size(20, 20)
         Me.nudIDArtikla.TabIndex = 14
         Me.nudIDArtikla.DecimalPlaces = 0
-        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudIDArtikla.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudIDArtikla.Visible = False
         '

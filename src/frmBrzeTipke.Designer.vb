@@ -90,8 +90,8 @@ Partial Class frmBrzeTipke
         Me.nudLayer.Size = New System.Drawing.Size(60, 20)
         Me.nudLayer.TabIndex = 5
         Me.nudLayer.DecimalPlaces = 0
-        Me.nudLayer.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudLayer.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudLayer.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudLayer.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudLayer.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'dgv
@@ -124,8 +124,8 @@ Partial Class frmBrzeTipke
         Me.nudPozicija.Size = New System.Drawing.Size(80, 20)
         Me.nudPozicija.TabIndex = 8
         Me.nudPozicija.DecimalPlaces = 0
-        Me.nudPozicija.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudPozicija.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudPozicija.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudPozicija.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudPozicija.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label5
@@ -183,8 +183,8 @@ Partial Class frmBrzeTipke
         Me.nudIDArtikla.Size = New System.Drawing.Size(20, 20)
         Me.nudIDArtikla.TabIndex = 15
         Me.nudIDArtikla.DecimalPlaces = 0
-        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudIDArtikla.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudIDArtikla.Visible = False
         '

@@ -65,8 +65,8 @@ Partial Class frmDeklaracijeKalk2
         Me.nudBroj.Size = New System.Drawing.Size(80, 20)
         Me.nudBroj.TabIndex = 3
         Me.nudBroj.DecimalPlaces = 0
-        Me.nudBroj.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudBroj.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudBroj.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudBroj.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudBroj.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label3
@@ -85,8 +85,8 @@ Partial Class frmDeklaracijeKalk2
         Me.nudGodina.Size = New System.Drawing.Size(60, 20)
         Me.nudGodina.TabIndex = 5
         Me.nudGodina.DecimalPlaces = 0
-        Me.nudGodina.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudGodina.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudGodina.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudGodina.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudGodina.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'btnPrikazi

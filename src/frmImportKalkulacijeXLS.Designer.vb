@@ -139,8 +139,8 @@ Partial Class frmImportKalkulacijeXLS
         Me.nudTecaj.Size = New System.Drawing.Size(100, 20)
         Me.nudTecaj.TabIndex = 11
         Me.nudTecaj.DecimalPlaces = 5
-        Me.nudTecaj.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudTecaj.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudTecaj.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudTecaj.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudTecaj.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'lblIznosRn
@@ -159,8 +159,8 @@ Partial Class frmImportKalkulacijeXLS
         Me.nudIznosRn.Size = New System.Drawing.Size(120, 20)
         Me.nudIznosRn.TabIndex = 13
         Me.nudIznosRn.DecimalPlaces = 2
-        Me.nudIznosRn.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudIznosRn.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIznosRn.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudIznosRn.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudIznosRn.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label5

@@ -80,8 +80,8 @@ Partial Class frmInventuraLorraren
         Me.nudBroj.Size = New System.Drawing.Size(80, 20)
         Me.nudBroj.TabIndex = 3
         Me.nudBroj.DecimalPlaces = 0
-        Me.nudBroj.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudBroj.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudBroj.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudBroj.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudBroj.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label3
@@ -100,8 +100,8 @@ Partial Class frmInventuraLorraren
         Me.nudGodina.Size = New System.Drawing.Size(70, 20)
         Me.nudGodina.TabIndex = 5
         Me.nudGodina.DecimalPlaces = 0
-        Me.nudGodina.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudGodina.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudGodina.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudGodina.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudGodina.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label4
@@ -152,8 +152,8 @@ Partial Class frmInventuraLorraren
         Me.nudIDInv.Size = New System.Drawing.Size(20, 20)
         Me.nudIDInv.TabIndex = 11
         Me.nudIDInv.DecimalPlaces = 0
-        Me.nudIDInv.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudIDInv.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIDInv.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudIDInv.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudIDInv.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudIDInv.Visible = False
         '
@@ -197,8 +197,8 @@ Partial Class frmInventuraLorraren
         Me.nudKolicina.Size = New System.Drawing.Size(100, 20)
         Me.nudKolicina.TabIndex = 16
         Me.nudKolicina.DecimalPlaces = 5
-        Me.nudKolicina.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudKolicina.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudKolicina.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudKolicina.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudKolicina.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'nudIDArtikla
@@ -208,8 +208,8 @@ Partial Class frmInventuraLorraren
         Me.nudIDArtikla.Size = New System.Drawing.Size(20, 20)
         Me.nudIDArtikla.TabIndex = 17
         Me.nudIDArtikla.DecimalPlaces = 0
-        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudIDArtikla.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudIDArtikla.Visible = False
         '
@@ -220,8 +220,8 @@ Partial Class frmInventuraLorraren
         Me.nudRB.Size = New System.Drawing.Size(20, 20)
         Me.nudRB.TabIndex = 18
         Me.nudRB.DecimalPlaces = 0
-        Me.nudRB.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudRB.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudRB.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudRB.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudRB.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudRB.Visible = False
         '

@@ -102,8 +102,8 @@ Partial Class frmInventuraUnosUGO
         Me.nudBroj.Size = New System.Drawing.Size(80, 20)
         Me.nudBroj.TabIndex = 5
         Me.nudBroj.DecimalPlaces = 0
-        Me.nudBroj.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudBroj.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudBroj.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudBroj.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudBroj.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label3
@@ -122,8 +122,8 @@ Partial Class frmInventuraUnosUGO
         Me.nudGodina.Size = New System.Drawing.Size(70, 20)
         Me.nudGodina.TabIndex = 7
         Me.nudGodina.DecimalPlaces = 0
-        Me.nudGodina.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudGodina.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudGodina.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudGodina.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudGodina.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label4
@@ -208,8 +208,8 @@ Partial Class frmInventuraUnosUGO
         Me.nudKolicina.Size = New System.Drawing.Size(100, 20)
         Me.nudKolicina.TabIndex = 17
         Me.nudKolicina.DecimalPlaces = 5
-        Me.nudKolicina.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudKolicina.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudKolicina.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudKolicina.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudKolicina.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label9
@@ -228,8 +228,8 @@ Partial Class frmInventuraUnosUGO
         Me.nudUdioJMJ.Size = New System.Drawing.Size(80, 20)
         Me.nudUdioJMJ.TabIndex = 19
         Me.nudUdioJMJ.DecimalPlaces = 5
-        Me.nudUdioJMJ.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudUdioJMJ.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudUdioJMJ.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudUdioJMJ.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudUdioJMJ.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'nudIDArtikla
@@ -239,8 +239,8 @@ Partial Class frmInventuraUnosUGO
         Me.nudIDArtikla.Size = New System.Drawing.Size(20, 20)
         Me.nudIDArtikla.TabIndex = 20
         Me.nudIDArtikla.DecimalPlaces = 0
-        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudIDArtikla.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudIDArtikla.Visible = False
         '
@@ -251,8 +251,8 @@ Partial Class frmInventuraUnosUGO
         Me.nudRB.Size = New System.Drawing.Size(20, 20)
         Me.nudRB.TabIndex = 21
         Me.nudRB.DecimalPlaces = 0
-        Me.nudRB.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudRB.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudRB.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudRB.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudRB.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudRB.Visible = False
         '
@@ -263,8 +263,8 @@ Partial Class frmInventuraUnosUGO
         Me.nudGridIndex.Size = New System.Drawing.Size(20, 20)
         Me.nudGridIndex.TabIndex = 22
         Me.nudGridIndex.DecimalPlaces = 0
-        Me.nudGridIndex.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudGridIndex.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudGridIndex.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudGridIndex.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudGridIndex.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudGridIndex.Visible = False
         '

@@ -98,8 +98,8 @@ Partial Class frmKalkulacijaProizvodna
         Me.nudBroj.Size = New System.Drawing.Size(80, 20)
         Me.nudBroj.TabIndex = 4
         Me.nudBroj.DecimalPlaces = 0
-        Me.nudBroj.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudBroj.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudBroj.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudBroj.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudBroj.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label3
@@ -118,8 +118,8 @@ Partial Class frmKalkulacijaProizvodna
         Me.nudGodina.Size = New System.Drawing.Size(70, 20)
         Me.nudGodina.TabIndex = 6
         Me.nudGodina.DecimalPlaces = 0
-        Me.nudGodina.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudGodina.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudGodina.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudGodina.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudGodina.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label4
@@ -170,8 +170,8 @@ Partial Class frmKalkulacijaProizvodna
         Me.nudIDKalk.Size = New System.Drawing.Size(20, 20)
         Me.nudIDKalk.TabIndex = 12
         Me.nudIDKalk.DecimalPlaces = 0
-        Me.nudIDKalk.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudIDKalk.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIDKalk.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudIDKalk.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudIDKalk.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudIDKalk.Visible = False
         '
@@ -215,8 +215,8 @@ Partial Class frmKalkulacijaProizvodna
         Me.nudNC.Size = New System.Drawing.Size(90, 20)
         Me.nudNC.TabIndex = 17
         Me.nudNC.DecimalPlaces = 5
-        Me.nudNC.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudNC.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudNC.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudNC.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudNC.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label8
@@ -235,8 +235,8 @@ Partial Class frmKalkulacijaProizvodna
         Me.nudMarzaP.Size = New System.Drawing.Size(70, 20)
         Me.nudMarzaP.TabIndex = 19
         Me.nudMarzaP.DecimalPlaces = 2
-        Me.nudMarzaP.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudMarzaP.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudMarzaP.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudMarzaP.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudMarzaP.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label9
@@ -255,8 +255,8 @@ Partial Class frmKalkulacijaProizvodna
         Me.nudTrosak.Size = New System.Drawing.Size(80, 20)
         Me.nudTrosak.TabIndex = 21
         Me.nudTrosak.DecimalPlaces = 2
-        Me.nudTrosak.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudTrosak.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudTrosak.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudTrosak.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudTrosak.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label10
@@ -275,8 +275,8 @@ Partial Class frmKalkulacijaProizvodna
         Me.nudVPCInterna.Size = New System.Drawing.Size(80, 20)
         Me.nudVPCInterna.TabIndex = 23
         Me.nudVPCInterna.DecimalPlaces = 2
-        Me.nudVPCInterna.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudVPCInterna.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudVPCInterna.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudVPCInterna.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudVPCInterna.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label11
@@ -295,8 +295,8 @@ Partial Class frmKalkulacijaProizvodna
         Me.nudVPC.Size = New System.Drawing.Size(80, 20)
         Me.nudVPC.TabIndex = 25
         Me.nudVPC.DecimalPlaces = 2
-        Me.nudVPC.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudVPC.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudVPC.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudVPC.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudVPC.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label12
@@ -315,8 +315,8 @@ Partial Class frmKalkulacijaProizvodna
         Me.nudMPC.Size = New System.Drawing.Size(80, 20)
         Me.nudMPC.TabIndex = 27
         Me.nudMPC.DecimalPlaces = 2
-        Me.nudMPC.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudMPC.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudMPC.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudMPC.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudMPC.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'nudIDArtikla
@@ -326,8 +326,8 @@ Partial Class frmKalkulacijaProizvodna
         Me.nudIDArtikla.Size = New System.Drawing.Size(20, 20)
         Me.nudIDArtikla.TabIndex = 28
         Me.nudIDArtikla.DecimalPlaces = 0
-        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudIDArtikla.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudIDArtikla.Visible = False
         '
@@ -338,8 +338,8 @@ Partial Class frmKalkulacijaProizvodna
         Me.nudRB.Size = New System.Drawing.Size(20, 20)
         Me.nudRB.TabIndex = 29
         Me.nudRB.DecimalPlaces = 0
-        Me.nudRB.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudRB.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudRB.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudRB.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudRB.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudRB.Visible = False
         '

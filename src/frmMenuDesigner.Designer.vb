@@ -118,8 +118,8 @@ Partial Class frmMenuDesigner
         Me.nudKolicina.Size = New System.Drawing.Size(90, 20)
         Me.nudKolicina.TabIndex = 8
         Me.nudKolicina.DecimalPlaces = 5
-        Me.nudKolicina.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudKolicina.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudKolicina.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudKolicina.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudKolicina.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label4
@@ -155,8 +155,8 @@ Partial Class frmMenuDesigner
         Me.nudMin.Size = New System.Drawing.Size(45, 20)
         Me.nudMin.TabIndex = 12
         Me.nudMin.DecimalPlaces = 0
-        Me.nudMin.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudMin.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudMin.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudMin.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudMin.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label6
@@ -175,8 +175,8 @@ Partial Class frmMenuDesigner
         Me.nudMax.Size = New System.Drawing.Size(45, 20)
         Me.nudMax.TabIndex = 14
         Me.nudMax.DecimalPlaces = 0
-        Me.nudMax.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudMax.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudMax.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudMax.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudMax.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'dgvMenu

@@ -85,8 +85,8 @@ Partial Class frmZaduzenjeSankova
         Me.nudBroj.Size = New System.Drawing.Size(80, 20)
         Me.nudBroj.TabIndex = 3
         Me.nudBroj.DecimalPlaces = 0
-        Me.nudBroj.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudBroj.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudBroj.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudBroj.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudBroj.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label3
@@ -105,8 +105,8 @@ Partial Class frmZaduzenjeSankova
         Me.nudGodina.Size = New System.Drawing.Size(70, 20)
         Me.nudGodina.TabIndex = 5
         Me.nudGodina.DecimalPlaces = 0
-        Me.nudGodina.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudGodina.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudGodina.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudGodina.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudGodina.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label4
@@ -191,8 +191,8 @@ Partial Class frmZaduzenjeSankova
         Me.nudIDZad.Size = New System.Drawing.Size(20, 20)
         Me.nudIDZad.TabIndex = 15
         Me.nudIDZad.DecimalPlaces = 0
-        Me.nudIDZad.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudIDZad.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIDZad.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudIDZad.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudIDZad.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudIDZad.Visible = False
         '
@@ -236,8 +236,8 @@ Partial Class frmZaduzenjeSankova
         Me.nudKolicina.Size = New System.Drawing.Size(100, 20)
         Me.nudKolicina.TabIndex = 20
         Me.nudKolicina.DecimalPlaces = 5
-        Me.nudKolicina.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudKolicina.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudKolicina.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudKolicina.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudKolicina.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label10
@@ -256,8 +256,8 @@ Partial Class frmZaduzenjeSankova
         Me.nudUdioJMJ.Size = New System.Drawing.Size(80, 20)
         Me.nudUdioJMJ.TabIndex = 22
         Me.nudUdioJMJ.DecimalPlaces = 5
-        Me.nudUdioJMJ.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudUdioJMJ.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudUdioJMJ.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudUdioJMJ.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudUdioJMJ.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'nudIDArtikla
@@ -267,8 +267,8 @@ Partial Class frmZaduzenjeSankova
         Me.nudIDArtikla.Size = New System.Drawing.Size(20, 20)
         Me.nudIDArtikla.TabIndex = 23
         Me.nudIDArtikla.DecimalPlaces = 0
-        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudIDArtikla.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudIDArtikla.Visible = False
         '
@@ -279,8 +279,8 @@ Partial Class frmZaduzenjeSankova
         Me.nudRB.Size = New System.Drawing.Size(20, 20)
         Me.nudRB.TabIndex = 24
         Me.nudRB.DecimalPlaces = 0
-        Me.nudRB.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudRB.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudRB.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudRB.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudRB.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudRB.Visible = False
         '

@@ -82,8 +82,8 @@ Partial Class frmZapisnik
         Me.nudBroj.Size = New System.Drawing.Size(80, 20)
         Me.nudBroj.TabIndex = 3
         Me.nudBroj.DecimalPlaces = 0
-        Me.nudBroj.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudBroj.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudBroj.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudBroj.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudBroj.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label3
@@ -102,8 +102,8 @@ Partial Class frmZapisnik
         Me.nudGodina.Size = New System.Drawing.Size(70, 20)
         Me.nudGodina.TabIndex = 5
         Me.nudGodina.DecimalPlaces = 0
-        Me.nudGodina.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudGodina.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudGodina.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudGodina.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudGodina.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label4
@@ -138,8 +138,8 @@ Partial Class frmZapisnik
         Me.nudIDZapisnika.Size = New System.Drawing.Size(20, 20)
         Me.nudIDZapisnika.TabIndex = 9
         Me.nudIDZapisnika.DecimalPlaces = 0
-        Me.nudIDZapisnika.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudIDZapisnika.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIDZapisnika.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudIDZapisnika.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudIDZapisnika.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudIDZapisnika.Visible = False
         '
@@ -183,8 +183,8 @@ Partial Class frmZapisnik
         Me.nudZaliha.Size = New System.Drawing.Size(100, 20)
         Me.nudZaliha.TabIndex = 14
         Me.nudZaliha.DecimalPlaces = 5
-        Me.nudZaliha.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudZaliha.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudZaliha.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudZaliha.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudZaliha.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label7
@@ -203,8 +203,8 @@ Partial Class frmZapisnik
         Me.nudStaraMPC.Size = New System.Drawing.Size(100, 20)
         Me.nudStaraMPC.TabIndex = 16
         Me.nudStaraMPC.DecimalPlaces = 2
-        Me.nudStaraMPC.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudStaraMPC.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudStaraMPC.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudStaraMPC.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudStaraMPC.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label8
@@ -223,8 +223,8 @@ Partial Class frmZapisnik
         Me.nudNovaMPC.Size = New System.Drawing.Size(100, 20)
         Me.nudNovaMPC.TabIndex = 18
         Me.nudNovaMPC.DecimalPlaces = 2
-        Me.nudNovaMPC.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudNovaMPC.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudNovaMPC.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudNovaMPC.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudNovaMPC.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'nudIDArtikla
@@ -234,8 +234,8 @@ Partial Class frmZapisnik
         Me.nudIDArtikla.Size = New System.Drawing.Size(20, 20)
         Me.nudIDArtikla.TabIndex = 19
         Me.nudIDArtikla.DecimalPlaces = 0
-        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudIDArtikla.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudIDArtikla.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudIDArtikla.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudIDArtikla.Visible = False
         '
@@ -246,8 +246,8 @@ Partial Class frmZapisnik
         Me.nudRB.Size = New System.Drawing.Size(20, 20)
         Me.nudRB.TabIndex = 20
         Me.nudRB.DecimalPlaces = 0
-        Me.nudRB.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 0})
-        Me.nudRB.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147483648})
+        Me.nudRB.Maximum = New Decimal(New Integer() {-1486618625, 232830643, 0, 0})
+        Me.nudRB.Minimum = New Decimal(New Integer() {-1486618625, 232830643, 0, -2147483648})
         Me.nudRB.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nudRB.Visible = False
         '

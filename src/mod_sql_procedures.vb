@@ -22,6 +22,20 @@ Module mod_sql_procedures
         procedure.Add("UlazneKolicine", UlazneKolicine())
         procedure.Add("ZadnjeKalkulacijeTRGNew", ZadnjeKalkulacijeTRG(False))
         procedure.Add("ZadnjeKalkulacijeTRGJedanArtiklNew", ZadnjeKalkulacijeTRG(True))
+        procedure.Add("StanjeiNCnaDanNew", StanjeSaNC(True))
+        procedure.Add("StanjeBezNC", StanjeSaNC(False))
+        procedure.Add("AzurirajNC", AzurirajNCProc())
+        procedure.Add("DajNezakljDokNew", NezakljuceniDok(True))
+        procedure.Add("DajNezakljDok", NezakljuceniDok(False))
+        procedure.Add("DajNCpoDanima", DajNCpoDanima())
+        procedure.Add("DajNCArtikla", DajNCArtikla())
+        procedure.Add("ZadnjaPromjenaMT", ZadnjaPromjenaMT())
+        procedure.Add("PregledMinKolicine", PregledMinKolicine())
+        procedure.Add("PrviMinMaxMin", PrviMinMaxMin())
+        procedure.Add("KnjigaPrometaIZakljStanje", KnjigaSanka(False))
+        procedure.Add("BH_KnjigaSanka", KnjigaSanka(True))
+        procedure.Add("PregledProizvodnje_MSI_VPR", PregledProizvodnje())
+        procedure.Add("obracun_kala", ObracunKala())
 
         Dim greska As Exception = Nothing
         Dim com As New SqlCommand("", myConnection, mTransaction)
@@ -89,6 +103,23 @@ Module mod_sql_procedures
     End Function
 
     ''' <summary>
+    ''' The last closed full stocktake (VrstaInventure 1) of each store kind of one MT up to
+    ''' granica: @id_inv_U/@datum_inv_U, @id_inv_T/@datum_inv_T, and in @id_inv/@datum_inv the one
+    ''' of @VrstaSkladista (1900-01-01 where there is none).
+    ''' </summary>
+    Private Function InventuraMT(Optional ByVal granica As String = "@dateEnd") As String
+        Return "DECLARE @datum_inv_U datetime, @id_inv_U bigint, @datum_inv_T datetime, @id_inv_T bigint, @id_inv bigint, @datum_inv datetime " & vbLf & _
+            "SET @datum_inv_U = (SELECT MAX(DatumZaklj) FROM InventuraG WHERE MT = @MT AND VrstaSkladista = 'U' AND VrstaInventure = 1 AND Zakljuceno = 1 AND Storno = 0 AND DatumZaklj <= " & granica & ") " & vbLf & _
+            "SET @id_inv_U = ISNULL((SELECT MAX(ID) FROM InventuraG WHERE MT = @MT AND VrstaSkladista = 'U' AND VrstaInventure = 1 AND Zakljuceno = 1 AND Storno = 0 AND DatumZaklj = @datum_inv_U), 0) " & vbLf & _
+            "SET @datum_inv_T = (SELECT MAX(DatumZaklj) FROM InventuraG WHERE MT = @MT AND VrstaSkladista = 'T' AND VrstaInventure = 1 AND Zakljuceno = 1 AND Storno = 0 AND DatumZaklj <= " & granica & ") " & vbLf & _
+            "SET @id_inv_T = ISNULL((SELECT MAX(ID) FROM InventuraG WHERE MT = @MT AND VrstaSkladista = 'T' AND VrstaInventure = 1 AND Zakljuceno = 1 AND Storno = 0 AND DatumZaklj = @datum_inv_T), 0) " & vbLf & _
+            "IF @VrstaSkladista = 'T' " & vbLf & _
+            "BEGIN SET @id_inv = @id_inv_T SET @datum_inv = ISNULL(@datum_inv_T, '1900-01-01') END " & vbLf & _
+            "ELSE " & vbLf & _
+            "BEGIN SET @id_inv = @id_inv_U SET @datum_inv = ISNULL(@datum_inv_U, '1900-01-01') END " & vbLf
+    End Function
+
+    ''' <summary>
     ''' Stock of each article of one MT at @dateEnd: the quantity of the last closed full
     ''' stocktake (VrstaInventure 1) of that store kind plus the movements after it. Store kind
     ''' 'T' holds the articles of Vrsta 9, 93 and 96, 'U' all others (as ZalihaArtikla maps them).
@@ -100,15 +131,7 @@ Module mod_sql_procedures
             "AS " & vbLf & _
             "BEGIN " & vbLf & _
             "SET NOCOUNT ON " & vbLf & _
-            "DECLARE @datum_inv_U datetime, @id_inv_U bigint, @datum_inv_T datetime, @id_inv_T bigint, @id_inv bigint, @datum_inv datetime " & vbLf & _
-            "SET @datum_inv_U = (SELECT MAX(DatumZaklj) FROM InventuraG WHERE MT = @MT AND VrstaSkladista = 'U' AND VrstaInventure = 1 AND Zakljuceno = 1 AND Storno = 0 AND DatumZaklj <= @dateEnd) " & vbLf & _
-            "SET @id_inv_U = ISNULL((SELECT MAX(ID) FROM InventuraG WHERE MT = @MT AND VrstaSkladista = 'U' AND VrstaInventure = 1 AND Zakljuceno = 1 AND Storno = 0 AND DatumZaklj = @datum_inv_U), 0) " & vbLf & _
-            "SET @datum_inv_T = (SELECT MAX(DatumZaklj) FROM InventuraG WHERE MT = @MT AND VrstaSkladista = 'T' AND VrstaInventure = 1 AND Zakljuceno = 1 AND Storno = 0 AND DatumZaklj <= @dateEnd) " & vbLf & _
-            "SET @id_inv_T = ISNULL((SELECT MAX(ID) FROM InventuraG WHERE MT = @MT AND VrstaSkladista = 'T' AND VrstaInventure = 1 AND Zakljuceno = 1 AND Storno = 0 AND DatumZaklj = @datum_inv_T), 0) " & vbLf & _
-            "IF @VrstaSkladista = 'T' " & vbLf & _
-            "BEGIN SET @id_inv = @id_inv_T SET @datum_inv = ISNULL(@datum_inv_T, '1900-01-01') END " & vbLf & _
-            "ELSE " & vbLf & _
-            "BEGIN SET @id_inv = @id_inv_U SET @datum_inv = ISNULL(@datum_inv_U, '1900-01-01') END " & vbLf & _
+            InventuraMT() & _
             KretanjaMT() & _
             "SELECT a.ID AS IDArtikla, " & vbLf & _
             "ISNULL(i.Kolicina, 0) + ISNULL(u.UkUlaz, 0) - ISNULL(u.UkIzlaz, 0) AS Saldo, " & vbLf & _
@@ -118,7 +141,7 @@ Module mod_sql_procedures
             "FROM Artikli a " & vbLf & _
             "LEFT JOIN (SELECT IDArtikla, SUM(KolicinaPoslije) AS Kolicina, MAX(NC) AS NC FROM InventuraS WHERE ID = @id_inv GROUP BY IDArtikla) i ON i.IDArtikla = a.ID " & vbLf & _
             "LEFT JOIN (SELECT IDArtikla, SUM(Ulaz) AS UkUlaz, SUM(Izlaz + Prodano) AS UkIzlaz, " & vbLf & _
-            "  CASE WHEN SUM(Ulaz) <> 0 THEN SUM(Ulaz * NC) / SUM(Ulaz) ELSE 0 END AS ProsUlNC " & vbLf & _
+            "  CASE WHEN SUM(Ulaz) <> 0 THEN 1.0 * SUM(Ulaz * NC) / SUM(Ulaz) ELSE 0 END AS ProsUlNC " & vbLf & _
             "  FROM @k WHERE Datum > @datum_inv GROUP BY IDArtikla) u ON u.IDArtikla = a.ID " & vbLf & _
             "LEFT JOIN (SELECT IDArtikla, NC, ROW_NUMBER() OVER (PARTITION BY IDArtikla ORDER BY Datum DESC) AS rb FROM @k WHERE Ulaz > 0) n ON n.IDArtikla = a.ID AND n.rb = 1 " & vbLf & _
             "WHERE (@IDArtikla = 0 OR a.ID = @IDArtikla) AND (@odjel = 0 OR a.Odjel = @odjel) " & vbLf & _
@@ -195,7 +218,7 @@ Module mod_sql_procedures
             "SET NOCOUNT ON " & vbLf & _
             KretanjaMT() & _
             "SELECT a.ID AS IDArtikla, LEFT(a.Sifra, 80) AS Sifra, ISNULL(e.EAN, '') AS EAN, LEFT(a.Naziv, 50) AS Naziv, a.Odjel, LEFT(ISNULL(o.Naziv, ''), 50) AS OdjelNaziv, " & vbLf & _
-            "u.Primka, u.Otpis, u.Povrat, u.MSU, u.MSI, u.NBV, CASE WHEN u.NabavaKol <> 0 THEN u.NBV / u.NabavaKol ELSE 0 END AS NC, u.NabavaKol " & vbLf & _
+            "u.Primka, u.Otpis, u.Povrat, u.MSU, u.MSI, u.NBV, CASE WHEN u.NabavaKol <> 0 THEN 1.0 * u.NBV / u.NabavaKol ELSE 0 END AS NC, u.NabavaKol " & vbLf & _
             "FROM (SELECT IDArtikla, " & vbLf & _
             "  SUM(CASE WHEN Dok = 'PRI' THEN Ulaz ELSE 0 END) AS Primka, " & vbLf & _
             "  SUM(CASE WHEN Dok = 'OTP' THEN Izlaz ELSE 0 END) AS Otpis, " & vbLf & _
@@ -212,6 +235,19 @@ Module mod_sql_procedures
             "AND (@HranaPice = 3 OR (@HranaPice = 1 AND a.Hrana = 1) OR (@HranaPice = 2 AND a.Hrana = 0)) " & vbLf & _
             "ORDER BY a.ID " & vbLf & _
             "END"
+    End Function
+
+    ''' <summary>
+    ''' Every price of one MT up to @dateEnd, newest first per article (rb 1 is the one in force):
+    ''' closed, not cancelled calculations (from VrijediOd) and price change records (from Datum).
+    ''' </summary>
+    Private Function CijeneMT() As String
+        Return "(SELECT d.*, ROW_NUMBER() OVER (PARTITION BY d.IDArtikla ORDER BY d.Datum DESC, d.Broj DESC) AS rb FROM ( " & vbLf & _
+            "  SELECT s.IDArtikla, s.NC, s.MPC, s.PDV_ID AS PDVID, s.Ambalaza, g.Broj, g.Godina, 'Kalk' AS VrstaDok, ISNULL(g.VrijediOd, g.Datum) AS Datum " & vbLf & _
+            "  FROM KalkulacijeG g INNER JOIN KalkulacijeS s ON g.ID = s.ID WHERE g.MT = @MT AND g.Zakljuceno = 1 AND g.Storno = 0 AND ISNULL(g.VrijediOd, g.Datum) <= @dateEnd " & vbLf & _
+            "  UNION ALL SELECT s.IDArtikla, s.NC, s.NovaMPC, s.PDVID, s.Ambalaza, g.BrojZapisnika, g.Godina, 'Zap', g.Datum " & vbLf & _
+            "  FROM ZapisnikG g INNER JOIN ZapisnikS s ON g.ID = s.IDZapisnika WHERE g.MT = @MT AND g.Zakljuceno = 1 AND g.Storno = 0 AND g.Datum <= @dateEnd " & vbLf & _
+            "  ) d) z " & vbLf
     End Function
 
     ''' <summary>
@@ -233,17 +269,466 @@ Module mod_sql_procedures
             "SELECT a.ID AS IDArtikla, LEFT(a.Sifra, 80) AS Sifra, ISNULL(e.EAN, '') AS EAN, LEFT(a.Naziv, 50) AS naziv, a.Odjel AS odjel, z.NC, z.MPC, a.Vrsta"
         If jedanArtikl Then s &= ", z.PDVID, z.Ambalaza, z.Broj, z.Godina, z.VrstaDok"
         s &= " " & vbLf & _
-            "FROM (SELECT d.*, ROW_NUMBER() OVER (PARTITION BY d.IDArtikla ORDER BY d.Datum DESC, d.Broj DESC) AS rb FROM ( " & vbLf & _
-            "  SELECT s.IDArtikla, s.NC, s.MPC, s.PDV_ID AS PDVID, s.Ambalaza, g.Broj, g.Godina, 'Kalk' AS VrstaDok, ISNULL(g.VrijediOd, g.Datum) AS Datum " & vbLf & _
-            "  FROM KalkulacijeG g INNER JOIN KalkulacijeS s ON g.ID = s.ID WHERE g.MT = @MT AND g.Zakljuceno = 1 AND g.Storno = 0 AND ISNULL(g.VrijediOd, g.Datum) <= @dateEnd " & vbLf & _
-            "  UNION ALL SELECT s.IDArtikla, s.NC, s.NovaMPC, s.PDVID, s.Ambalaza, g.BrojZapisnika, g.Godina, 'Zap', g.Datum " & vbLf & _
-            "  FROM ZapisnikG g INNER JOIN ZapisnikS s ON g.ID = s.IDZapisnika WHERE g.MT = @MT AND g.Zakljuceno = 1 AND g.Storno = 0 AND g.Datum <= @dateEnd " & vbLf & _
-            "  ) d) z " & vbLf & _
+            "FROM " & CijeneMT() & _
             "INNER JOIN Artikli a ON a.ID = z.IDArtikla " & vbLf & _
             "LEFT JOIN (SELECT IDArtikla, MAX(EAN) AS EAN FROM EAN GROUP BY IDArtikla) e ON e.IDArtikla = a.ID " & vbLf & _
             "WHERE z.rb = 1"
         If jedanArtikl Then s &= " AND z.IDArtikla = @IDArtikla"
         s &= " " & vbLf & "ORDER BY a.ID " & vbLf & "END"
+        Return s
+    End Function
+
+    ''' <summary>
+    ''' The purchase price of each article through its inflows, as AzurirajNC (modSmartOffice)
+    ''' reckons it, from the movements in @k and the opening rows (Krug 0) in @nc: IDArtikla, the
+    ''' stock Kol at its price NC, counted from Od. Articles with movements and no opening row
+    ''' start at 0 from odBez (only those of Artikli a that fit artikli). @tip_nc 1 is the moving average: each receipt, transfer in,
+    ''' production or return after Od takes the stock before it at the old price plus its own
+    ''' quantity at its price (0 where the two make no stock), one Krug of @nc per inflow; 2 the
+    ''' plain average of the opening stock and all inflows (one Krug); any other value keeps the
+    ''' opening price. @n is the
+    ''' last Krug, and @c holds the price from each inflow's Datum on.
+    ''' </summary>
+    Private Function NabavneCijene(ByVal odBez As String, Optional ByVal artikli As String = "1 = 1") As String
+        Return "INSERT INTO @nc (IDArtikla, Kol, NC, Krug, Od) SELECT DISTINCT k.IDArtikla, 0, 0, 0, " & odBez & " FROM @k k INNER JOIN Artikli a ON a.ID = k.IDArtikla WHERE " & artikli & " AND NOT EXISTS (SELECT 1 FROM @nc n WHERE n.IDArtikla = k.IDArtikla) " & vbLf & _
+            "DECLARE @p TABLE (IDArtikla bigint, rb int, Datum datetime, Prije decimal(18,3), Ulaz decimal(18,3), NC decimal(18,5)) " & vbLf & _
+            "DECLARE @c TABLE (IDArtikla bigint, Datum datetime, NC decimal(18,5)) " & vbLf & _
+            "INSERT INTO @p (IDArtikla, rb, Datum, Prije, Ulaz, NC) " & vbLf & _
+            "SELECT x.IDArtikla, ROW_NUMBER() OVER (PARTITION BY x.IDArtikla ORDER BY x.Datum, x.Ulaz DESC), x.Datum, x.Prije, x.Ulaz, x.NC FROM ( " & vbLf & _
+            "  SELECT k.IDArtikla, k.Datum, k.Ulaz, k.NC, k.Dok, SUM(k.Ulaz - k.Izlaz - k.Prodano) OVER (PARTITION BY k.IDArtikla ORDER BY k.Datum, k.Ulaz DESC ROWS UNBOUNDED PRECEDING) - (k.Ulaz - k.Izlaz - k.Prodano) AS Prije " & vbLf & _
+            "  FROM @k k INNER JOIN @nc n ON n.IDArtikla = k.IDArtikla AND n.Krug = 0 WHERE k.Datum > n.Od) x " & vbLf & _
+            "WHERE x.Ulaz <> 0 AND x.Dok IN ('PRI', 'MSU', 'PRO', 'POV') " & vbLf & _
+            "IF @tip_nc = 1 " & vbLf & _
+            "BEGIN " & vbLf & _
+            "  SET @i = 1 " & vbLf & _
+            "  SET @n = ISNULL((SELECT MAX(rb) FROM @p), 0) " & vbLf & _
+            "  WHILE @i <= @n " & vbLf & _
+            "  BEGIN " & vbLf & _
+            "    INSERT INTO @nc (IDArtikla, Kol, NC, Krug, Od) SELECT n.IDArtikla, n.Kol, " & vbLf & _
+            "      CASE WHEN p.IDArtikla IS NULL THEN n.NC WHEN n.Kol + p.Prije + p.Ulaz <> 0 THEN 1.0 * ((n.Kol + p.Prije) * n.NC + p.Ulaz * p.NC) / (n.Kol + p.Prije + p.Ulaz) ELSE 0 END, @i, n.Od " & vbLf & _
+            "    FROM @nc n LEFT JOIN @p p ON p.IDArtikla = n.IDArtikla AND p.rb = @i WHERE n.Krug = @i - 1 " & vbLf & _
+            "    INSERT INTO @c (IDArtikla, Datum, NC) SELECT p.IDArtikla, p.Datum, n.NC FROM @p p INNER JOIN @nc n ON n.IDArtikla = p.IDArtikla AND n.Krug = @i WHERE p.rb = @i " & vbLf & _
+            "    SET @i = @i + 1 " & vbLf & _
+            "  END " & vbLf & _
+            "END " & vbLf & _
+            "ELSE IF @tip_nc = 2 " & vbLf & _
+            "BEGIN " & vbLf & _
+            "  SET @n = 1 " & vbLf & _
+            "  INSERT INTO @nc (IDArtikla, Kol, NC, Krug, Od) SELECT n.IDArtikla, n.Kol, " & vbLf & _
+            "    CASE WHEN n.Kol + ISNULL(t.Kol, 0) <> 0 THEN 1.0 * (n.Kol * n.NC + ISNULL(t.Iznos, 0)) / (n.Kol + ISNULL(t.Kol, 0)) ELSE n.NC END, 1, n.Od " & vbLf & _
+            "  FROM @nc n LEFT JOIN (SELECT IDArtikla, SUM(Ulaz * NC) AS Iznos, SUM(Ulaz) AS Kol FROM @p GROUP BY IDArtikla) t ON t.IDArtikla = n.IDArtikla WHERE n.Krug = 0 " & vbLf & _
+            "  INSERT INTO @c (IDArtikla, Datum, NC) SELECT IDArtikla, Od, NC FROM @nc WHERE Krug = 1 " & vbLf & _
+            "END " & vbLf
+    End Function
+
+    ''' <summary>
+    ''' The purchase prices of the articles that fit artikli (over Artikli a) in one MT: each
+    ''' starts from the last closed full stocktake of its store kind up to granica ('T' for Vrsta
+    ''' 9, 93 and 96, 'U' the rest), then NabavneCijene over the movements up to @dateEnd.
+    ''' </summary>
+    Private Function NCOdInventure(ByVal granica As String, ByVal artikli As String) As String
+        Return "DECLARE @datum_inv_U datetime, @id_inv_U bigint, @datum_inv_T datetime, @id_inv_T bigint " & vbLf & _
+            "SET @datum_inv_U = (SELECT MAX(DatumZaklj) FROM InventuraG WHERE MT = @MT AND VrstaSkladista = 'U' AND VrstaInventure = 1 AND Zakljuceno = 1 AND Storno = 0 AND DatumZaklj <= " & granica & ") " & vbLf & _
+            "SET @id_inv_U = ISNULL((SELECT MAX(ID) FROM InventuraG WHERE MT = @MT AND VrstaSkladista = 'U' AND VrstaInventure = 1 AND Zakljuceno = 1 AND Storno = 0 AND DatumZaklj = @datum_inv_U), 0) " & vbLf & _
+            "SET @datum_inv_T = (SELECT MAX(DatumZaklj) FROM InventuraG WHERE MT = @MT AND VrstaSkladista = 'T' AND VrstaInventure = 1 AND Zakljuceno = 1 AND Storno = 0 AND DatumZaklj <= " & granica & ") " & vbLf & _
+            "SET @id_inv_T = ISNULL((SELECT MAX(ID) FROM InventuraG WHERE MT = @MT AND VrstaSkladista = 'T' AND VrstaInventure = 1 AND Zakljuceno = 1 AND Storno = 0 AND DatumZaklj = @datum_inv_T), 0) " & vbLf & _
+            KretanjaMT() & _
+            "DECLARE @nc TABLE (IDArtikla bigint, Kol decimal(18,3), NC decimal(18,5), Krug int, Od datetime) " & vbLf & _
+            "DECLARE @i int, @n int " & vbLf & _
+            "SET @n = 0 " & vbLf & _
+            "INSERT INTO @nc (IDArtikla, Kol, NC, Krug, Od) SELECT s.IDArtikla, SUM(s.KolicinaPoslije), MAX(s.NC), 0, MAX(g.DatumZaklj) FROM InventuraS s INNER JOIN InventuraG g ON g.ID = s.ID INNER JOIN Artikli a ON a.ID = s.IDArtikla " & vbLf & _
+            "  WHERE ((s.ID = @id_inv_T AND a.Vrsta IN (9, 93, 96)) OR (s.ID = @id_inv_U AND a.Vrsta NOT IN (9, 93, 96))) AND " & artikli & " GROUP BY s.IDArtikla " & vbLf & _
+            NabavneCijene("CASE WHEN a.Vrsta IN (9, 93, 96) THEN ISNULL(@datum_inv_T, '1900-01-01') ELSE ISNULL(@datum_inv_U, '1900-01-01') END", artikli)
+    End Function
+
+    ''' <summary>
+    ''' DajNCpoDanima: the purchase price of the article(s) of one MT from each date on (datum, nc),
+    ''' as mNCArtikla reads it, taking the row with the latest datum: the stocktake's price from
+    ''' its date, then the price after each inflow up to @dateEnd.
+    ''' </summary>
+    Private Function DajNCpoDanima() As String
+        Return "CREATE PROCEDURE dbo.DajNCpoDanima @MT int, @dateStart datetime, @dateEnd datetime, @IDArtikla bigint, @VrstaArtikla bigint, @tip_nc int " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            NCOdInventure("@dateEnd", "(@IDArtikla = 0 OR a.ID = @IDArtikla) AND (@VrstaArtikla = 100 OR a.Vrsta = @VrstaArtikla)") & _
+            "SELECT x.IDArtikla, x.datum, CAST(x.nc AS decimal(18,5)) AS nc FROM ( " & vbLf & _
+            "  SELECT IDArtikla, Od AS datum, NC AS nc FROM @nc WHERE Krug = 0 AND Kol <> 0 " & vbLf & _
+            "  UNION ALL SELECT IDArtikla, Datum, NC FROM @c) x " & vbLf & _
+            "ORDER BY x.IDArtikla, x.datum " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' DajNCArtikla: the cost of an article from its normative in one MT at @dateEnd, as NCPLU_Sas
+    ''' reads it. The normative is the active NormG of the article for that MT, else the general one
+    ''' (MT -1), the sales kind ('U') before production ('P'). Per ingredient (NormS): idsastojka,
+    ''' its purchase price nc_sastojka, the net (normativ) and gross (normativ_bto) quantities, and in
+    ''' every row nc_artikla, the sum of the ingredients' price times net quantity.
+    ''' </summary>
+    Private Function DajNCArtikla() As String
+        Return "CREATE PROCEDURE dbo.DajNCArtikla @MT int, @IDArtikla bigint, @dateEnd datetime, @tip_nc int " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            "DECLARE @idNorm int " & vbLf & _
+            "SET @idNorm = (SELECT TOP 1 idNorm FROM NormG WHERE idartikla = @IDArtikla AND aktivan = 1 AND MT IN (@MT, -1) " & vbLf & _
+            "  ORDER BY CASE WHEN MT = @MT THEN 0 ELSE 1 END, CASE WHEN vrsta = 'U' THEN 0 ELSE 1 END) " & vbLf & _
+            NCOdInventure("@dateEnd", "a.ID IN (SELECT idsastojka FROM NormS WHERE idNorm = @idNorm)") & _
+            "DECLARE @s TABLE (idsastojka bigint, nc_sastojka decimal(18,5), normativ decimal(18,5), normativ_bto decimal(18,5)) " & vbLf & _
+            "INSERT INTO @s (idsastojka, nc_sastojka, normativ, normativ_bto) " & vbLf & _
+            "SELECT m.idsastojka, ISNULL(n.NC, 0), ISNULL(m.NormativNeto, 0), ISNULL(m.NormativBruto, 0) FROM NormS m LEFT JOIN @nc n ON n.IDArtikla = m.idsastojka AND n.Krug = @n WHERE m.idNorm = @idNorm " & vbLf & _
+            "SELECT @IDArtikla AS idartikla, idsastojka, CAST(nc_sastojka AS decimal(18,5)) AS nc_sastojka, normativ, normativ_bto, " & vbLf & _
+            "CAST((SELECT SUM(nc_sastojka * normativ) FROM @s) AS decimal(18,5)) AS nc_artikla FROM @s ORDER BY idsastojka " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' AzurirajNC: writes the purchase price in force (NabavneCijene) into the outgoing lines of
+    ''' one MT dated @dateStart to @dateEnd, in the tables that AzurirajNC (modSmartOffice) reprices:
+    ''' open stocktakes, transfers out, write-offs, production ingredients, sales and their
+    ''' ingredients, hotel bills, wholesale and delivery notes. Each article starts from the last
+    ''' closed full stocktake of its store kind up to @dateStart. @IDArtikla 0 means all articles,
+    ''' @vrstaArtikla 100 all kinds. @VPCInterna, @vrsta_dokumenta and @id_dokumenta name the
+    ''' screen or document that asked; the whole period is repriced either way.
+    ''' </summary>
+    Private Function AzurirajNCProc() As String
+        Dim artikli As String = "(@IDArtikla = 0 OR a.ID = @IDArtikla) AND (@vrstaArtikla = 100 OR a.Vrsta = @vrstaArtikla)"
+        Dim s As String = "CREATE PROCEDURE dbo.AzurirajNC @MT int, @dateStart datetime, @dateEnd datetime, @IDArtikla bigint, @vrstaArtikla int, @tip_nc int, @VPCInterna int = 0, @vrsta_dokumenta int = -1, @id_dokumenta bigint = 0 " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            NCOdInventure("@dateStart", artikli)
+        ' Lines table, its article column, key to the header, header table, header condition.
+        Dim stavke As String()() = { _
+            New String() {"InventuraS", "IDArtikla", "ID", "InventuraG", "MT = @MT AND Zakljuceno = 0"}, _
+            New String() {"MedjusklS", "IDArtikla", "IDGlave", "MedjusklG", "Otpremno = @MT AND Ulaz = 0"}, _
+            New String() {"OtpisS", "IDArtikla", "IDGlave", "OtpisG", "MT = @MT"}, _
+            New String() {"ProizvodnjaN", "IDSastojka", "ID", "ProizvodnjaG", "MT = @MT"}, _
+            New String() {"RacuniN", "IDSastojka", "ID", "RacuniG", "MT = @MT"}, _
+            New String() {"MPRNorm", "IDSastojka", "ID", "MPRGlava", "MT = @MT"}, _
+            New String() {"H_Norm", "IDSastojka", "ID", "H_Glava", "MT = @MT"}, _
+            New String() {"RacuniS", "IDArtikla", "ID", "RacuniG", "MT = @MT"}, _
+            New String() {"MPRStavke", "IDArtikla", "ID", "MPRGlava", "MT = @MT"}, _
+            New String() {"H_Stavke", "IDArtikla", "ID", "H_Glava", "MT = @MT"}, _
+            New String() {"VPRStavke", "IDArtikla", "ID", "VPRGlava", "MT = @MT"}, _
+            New String() {"OtpremnicaS", "IDArtikla", "ID", "OtpremnicaG", "MT = @MT"}}
+        For Each t As String() In stavke
+            s &= "UPDATE " & t(0) & " SET NC = ISNULL((SELECT TOP 1 c.NC FROM @c c WHERE c.IDArtikla = " & t(0) & "." & t(1) & " AND c.Datum <= (SELECT g.Datum FROM " & t(3) & " g WHERE g.ID = " & t(0) & "." & t(2) & ") ORDER BY c.Datum DESC), " & vbLf & _
+                "  (SELECT n.NC FROM @nc n WHERE n.IDArtikla = " & t(0) & "." & t(1) & " AND n.Krug = 0)) " & vbLf & _
+                "WHERE " & t(2) & " IN (SELECT ID FROM " & t(3) & " WHERE " & t(4) & " AND Datum >= @dateStart AND Datum <= @dateEnd) " & vbLf & _
+                "AND " & t(1) & " IN (SELECT IDArtikla FROM @nc) " & vbLf
+        Next
+        Return s & "END"
+    End Function
+
+    ''' <summary>
+    ''' The open (not closed) stock documents of one MT, as frmNezakljuceniDok(umenti) list them:
+    ''' vrstadok, brojdok, ID, datumdok. DajNezakljDok (day closing) takes those dated before the
+    ''' end of @datum's day; DajNezakljDokNew (stocktake preparation) those of @Godina up to @datum
+    ''' in the store kind @VrstaSkladista (calculations and price records belong to 'T').
+    ''' </summary>
+    Private Function NezakljuceniDok(ByVal zaInventuru As Boolean) As String
+        Dim s As String
+        Dim uvjet As String
+        If zaInventuru Then
+            s = "CREATE PROCEDURE dbo.DajNezakljDokNew @MT int, @datum datetime, @VrstaSkladista nvarchar(10), @Godina int " & vbLf
+            uvjet = "Zakljuceno = 0 AND Godina = @Godina AND Datum <= @datum"
+        Else
+            s = "CREATE PROCEDURE dbo.DajNezakljDok @MT int, @datum datetime " & vbLf
+            uvjet = "Zakljuceno = 0 AND Datum < DATEADD(day, 1, @datum)"
+        End If
+        Dim skladiste As String = If(zaInventuru, " AND VrstaSkladista = @VrstaSkladista", "")
+        Dim samoT As String = If(zaInventuru, " AND @VrstaSkladista = 'T'", "")
+        s &= "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            "SELECT x.vrstadok, x.brojdok, x.ID, x.datumdok FROM ( " & vbLf & _
+            "SELECT 'PRIMKA' AS vrstadok, BrojPrimke AS brojdok, ID, Datum AS datumdok FROM PrimkeG WHERE MT = @MT AND " & uvjet & skladiste & " " & vbLf & _
+            "UNION ALL SELECT 'MEĐUSKLADIŠNICA', RBMedjuskl, ID, Datum FROM MedjusklG WHERE ((Ulaz = 0 AND Otpremno = @MT) OR (Ulaz = 1 AND Dopremno = @MT)) AND " & uvjet & skladiste & " " & vbLf & _
+            "UNION ALL SELECT 'OTPIS', BrojOtpisa, ID, Datum FROM OtpisG WHERE MT = @MT AND " & uvjet & skladiste & " " & vbLf & _
+            "UNION ALL SELECT 'POVRAT', BrojPovrata, ID, Datum FROM PovratG WHERE MT = @MT AND " & uvjet & skladiste & " " & vbLf & _
+            "UNION ALL SELECT 'OTPREMNICA', Broj, ID, Datum FROM OtpremnicaG WHERE MT = @MT AND " & uvjet & skladiste & " " & vbLf & _
+            "UNION ALL SELECT 'VELEPRODAJA', Broj, ID, Datum FROM VPRGlava WHERE MT = @MT AND " & uvjet & skladiste & " " & vbLf & _
+            "UNION ALL SELECT 'PROIZVODNJA', BrojProizvodnje, ID, Datum FROM ProizvodnjaG WHERE MT = @MT AND " & uvjet & skladiste & " " & vbLf & _
+            "UNION ALL SELECT 'INVENTURA', BrInventure, ID, Datum FROM InventuraG WHERE MT = @MT AND " & uvjet & skladiste & " " & vbLf & _
+            "UNION ALL SELECT 'KALKULACIJA', Broj, ID, Datum FROM KalkulacijeG WHERE MT = @MT AND " & uvjet & samoT & " " & vbLf & _
+            "UNION ALL SELECT 'ZAPISNIK', BrojZapisnika, ID, Datum FROM ZapisnikG WHERE MT = @MT AND " & uvjet & skladiste & " " & vbLf & _
+            ") x ORDER BY x.datumdok, x.vrstadok " & vbLf & _
+            "END"
+        Return s
+    End Function
+
+    ''' <summary>
+    ''' ZadnjaPromjenaMT: notes in ZadnjaPromjena that the stock of an MT changed from @datum on
+    ''' (to @datumDo), so that its prices are to be worked out again from there. A note whose
+    ''' update has finished (ZavrsenoAzuriranje 1) is replaced; an open one keeps the earliest
+    ''' date and the latest end. Returns the MT's note.
+    ''' </summary>
+    Private Function ZadnjaPromjenaMT() As String
+        Return "CREATE PROCEDURE dbo.ZadnjaPromjenaMT @MT bigint, @datum datetime, @datumDo datetime " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            "IF NOT EXISTS (SELECT MT FROM ZadnjaPromjena WHERE MT = @MT) " & vbLf & _
+            "  INSERT INTO ZadnjaPromjena (MT, datum, DatumDo, ZavrsenoAzuriranje) VALUES (@MT, @datum, @datumDo, 0) " & vbLf & _
+            "ELSE " & vbLf & _
+            "  UPDATE ZadnjaPromjena SET " & vbLf & _
+            "    datum = CASE WHEN ZavrsenoAzuriranje = 1 OR @datum < datum THEN @datum ELSE datum END, " & vbLf & _
+            "    DatumDo = CASE WHEN ZavrsenoAzuriranje = 1 OR @datumDo > DatumDo THEN @datumDo ELSE DatumDo END, " & vbLf & _
+            "    ZavrsenoAzuriranje = 0 " & vbLf & _
+            "  WHERE MT = @MT " & vbLf & _
+            "SELECT MT, datum, DatumDo, ZavrsenoAzuriranje FROM ZadnjaPromjena WHERE MT = @MT " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' PregledMinKolicine (frmPregledMinKolicina): the articles of one MT with a minimum quantity
+    ''' (MinKolicine), their stock at @dateEnd (StanjeBezNC, both store kinds) and Razlika, the stock
+    ''' less the minimum. @IDArtikla 0 means all; @status 1 lists all, 2 those below the minimum.
+    ''' </summary>
+    Private Function PregledMinKolicine() As String
+        Return "CREATE PROCEDURE dbo.PregledMinKolicine @MT int, @dateEnd datetime, @IDArtikla bigint, @status int " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            "DECLARE @st TABLE (IDArtikla bigint, Sifra nvarchar(80), EAN nvarchar(50), NazivArtikla nvarchar(200), Vrsta bigint, Odjel int, OdjelNaziv nvarchar(50), MT int, Saldo decimal(18,3), " & vbLf & _
+            "  UkUlaz decimal(18,3), UkIzlaz decimal(18,3), id_inv_U bigint, datum_inv_U datetime, id_inv_T bigint, datum_inv_T datetime) " & vbLf & _
+            "INSERT INTO @st EXEC dbo.StanjeBezNC @MT, @dateEnd, 'U', @IDArtikla, 0, 2 " & vbLf & _
+            "INSERT INTO @st EXEC dbo.StanjeBezNC @MT, @dateEnd, 'T', @IDArtikla, 0, 2 " & vbLf & _
+            "SELECT m.MT, LEFT(ISNULL(t.NazivMT, ''), 100) AS NazivMT, a.Odjel AS OdjelID, LEFT(ISNULL(o.Naziv, ''), 50) AS OdjelNaziv, a.ID AS IDArtikla, LEFT(a.Naziv, 200) AS NazivArtikla, " & vbLf & _
+            "CAST(m.MinKolicina AS decimal(18,3)) AS MinKolicina, CAST(ISNULL(s.Saldo, 0) AS decimal(18,3)) AS Stanje, CAST(ISNULL(s.Saldo, 0) - m.MinKolicina AS decimal(18,3)) AS Razlika " & vbLf & _
+            "FROM MinKolicine m INNER JOIN Artikli a ON a.ID = m.IDArtikla " & vbLf & _
+            "LEFT JOIN @st s ON s.IDArtikla = m.IDArtikla " & vbLf & _
+            "LEFT JOIN MT t ON t.MT = m.MT " & vbLf & _
+            "LEFT JOIN Odjeli o ON o.ID = a.Odjel " & vbLf & _
+            "WHERE m.MT = @MT AND (@IDArtikla = 0 OR m.IDArtikla = @IDArtikla) " & vbLf & _
+            "AND (@status = 1 OR ISNULL(s.Saldo, 0) < m.MinKolicina) " & vbLf & _
+            "ORDER BY a.Odjel, a.ID " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' PrviMinMaxMin (frmPrviMinus, frmPregledPrvogMinusa): the articles of one MT and store kind
+    ''' whose stock (StanjeNaDanNew's: the stocktake plus the movements after it) went below zero
+    ''' from @dateStart to @dateEnd: DatumMinusa and Dokument (the kind of document, as in
+    ''' Kretanja) of the first movement that left it below zero, MaXMinus the lowest stock then.
+    ''' @VrstaArt 1 food, 2 drink, 0 all; @IDArtikla and @odjel 0 mean all.
+    ''' </summary>
+    Private Function PrviMinMaxMin() As String
+        Return "CREATE PROCEDURE dbo.PrviMinMaxMin @MT int, @dateStart datetime, @dateEnd datetime, @VrstaSkladista nvarchar(10), @IDArtikla bigint, @odjel bigint, @VrstaArt int " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            InventuraMT() & _
+            KretanjaMT() & _
+            "DECLARE @s TABLE (IDArtikla bigint, Datum datetime, Dok nvarchar(10), Saldo decimal(18,3), rb int) " & vbLf & _
+            "INSERT INTO @s (IDArtikla, Datum, Dok, Saldo, rb) " & vbLf & _
+            "SELECT x.IDArtikla, x.Datum, x.Dok, x.Saldo, ROW_NUMBER() OVER (PARTITION BY x.IDArtikla ORDER BY x.Datum, x.Ulaz DESC) FROM ( " & vbLf & _
+            "  SELECT k.IDArtikla, k.Datum, k.Dok, k.Ulaz, ISNULL(i.Kolicina, 0) + SUM(k.Ulaz - k.Izlaz - k.Prodano) OVER (PARTITION BY k.IDArtikla ORDER BY k.Datum, k.Ulaz DESC ROWS UNBOUNDED PRECEDING) AS Saldo " & vbLf & _
+            "  FROM @k k LEFT JOIN (SELECT IDArtikla, SUM(KolicinaPoslije) AS Kolicina FROM InventuraS WHERE ID = @id_inv GROUP BY IDArtikla) i ON i.IDArtikla = k.IDArtikla " & vbLf & _
+            "  WHERE k.Datum > @datum_inv) x " & vbLf & _
+            "WHERE x.Datum >= @dateStart AND x.Saldo < 0 " & vbLf & _
+            "SELECT a.ID AS IDArtikla, LEFT(a.Naziv, 200) AS NazivArtikla, s.Datum AS DatumMinusa, s.Dok AS Dokument, CAST(m.MaXMinus AS decimal(18,3)) AS MaXMinus " & vbLf & _
+            "FROM @s s INNER JOIN (SELECT IDArtikla, MIN(Saldo) AS MaXMinus FROM @s GROUP BY IDArtikla) m ON m.IDArtikla = s.IDArtikla " & vbLf & _
+            "INNER JOIN Artikli a ON a.ID = s.IDArtikla " & vbLf & _
+            "WHERE s.rb = 1 AND (@IDArtikla = 0 OR a.ID = @IDArtikla) AND (@odjel = 0 OR a.Odjel = @odjel) " & vbLf & _
+            "AND ((@VrstaSkladista = 'T' AND a.Vrsta IN (9, 93, 96)) OR (@VrstaSkladista <> 'T' AND a.Vrsta NOT IN (9, 93, 96))) " & vbLf & _
+            "AND (@VrstaArt = 0 OR (@VrstaArt = 1 AND a.Hrana = 1) OR (@VrstaArt = 2 AND a.Hrana = 0)) " & vbLf & _
+            "ORDER BY s.Datum, a.ID " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' The bar book of one MT's catering store ('U') from @dateStart to @dateEnd, per article:
+    ''' Jucer the stock before @dateStart (the stocktake up to then plus the movements after it),
+    ''' Primljeno what came in, Ukupno the two together, Prodano what went out or was sold, Ostatak
+    ''' what is left, at the retail price of the MT's active tills (Cjenik MPC1).
+    ''' KnjigaPrometaIZakljStanje adds Cijena and Iznos (Prodano at that price), and takes @odjel
+    ''' ('0' or Odjeli IDs with commas) and @hranapice (1 food, 2 drink, 3 both); BH_KnjigaSanka adds
+    ''' RB, JMJ, Visak (the partial stocktakes' surplus, counted apart from Primljeno) and MPV (Prodano at
+    ''' that price). @tip 2 lists every article, any other value those with stock or movement;
+    ''' @Sort 1 by name, 2 by department and name, 3 by ID.
+    ''' </summary>
+    Private Function KnjigaSanka(ByVal bh As Boolean) As String
+        Dim s As String
+        If bh Then
+            s = "CREATE PROCEDURE dbo.BH_KnjigaSanka @MT int, @dateStart datetime, @dateEnd datetime, @tip int, @Sort int " & vbLf
+        Else
+            s = "CREATE PROCEDURE dbo.KnjigaPrometaIZakljStanje @MT int, @dateStart datetime, @dateEnd datetime, @odjel nvarchar(4000), @hranapice int, @tip int, @Sort int " & vbLf
+        End If
+        s &= "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            "DECLARE @VrstaSkladista nvarchar(10) " & vbLf & _
+            "SET @VrstaSkladista = 'U' " & vbLf & _
+            InventuraMT("@dateStart") & _
+            KretanjaMT() & _
+            "DECLARE @r TABLE (IDArtikla bigint, Jucer decimal(18,3), Primljeno decimal(18,3), Visak decimal(18,3), Prodano decimal(18,3)) " & vbLf & _
+            "INSERT INTO @r (IDArtikla, Jucer, Primljeno, Visak, Prodano) " & vbLf & _
+            "SELECT x.IDArtikla, SUM(x.Jucer), SUM(x.Primljeno), SUM(x.Visak), SUM(x.Prodano) FROM ( " & vbLf & _
+            "  SELECT IDArtikla, SUM(KolicinaPoslije) AS Jucer, 0 AS Primljeno, 0 AS Visak, 0 AS Prodano FROM InventuraS WHERE ID = @id_inv GROUP BY IDArtikla " & vbLf & _
+            "  UNION ALL SELECT IDArtikla, CASE WHEN Datum < @dateStart THEN Ulaz - Izlaz - Prodano ELSE 0 END, " & vbLf & _
+            "    CASE WHEN Datum >= @dateStart AND Dok <> 'INV' THEN Ulaz ELSE 0 END, CASE WHEN Datum >= @dateStart AND Dok = 'INV' THEN Ulaz ELSE 0 END, " & vbLf & _
+            "    CASE WHEN Datum >= @dateStart THEN Izlaz + Prodano ELSE 0 END FROM @k WHERE Datum > @datum_inv " & vbLf & _
+            ") x GROUP BY x.IDArtikla " & vbLf & _
+            "SELECT a.ID AS IDArtikla, "
+        If bh Then s &= "ROW_NUMBER() OVER (ORDER BY CASE WHEN @Sort = 2 THEN a.Odjel ELSE 0 END, CASE WHEN @Sort = 3 THEN a.ID ELSE 0 END, a.Naziv, a.ID) AS RB, "
+        s &= "LEFT(a.Naziv, 200) AS NazivArtikla, "
+        If bh Then s &= "LEFT(ISNULL(j.NazivJMJ, ''), 50) AS JMJ, "
+        s &= vbLf & _
+            "CAST(ISNULL(r.Jucer, 0) AS decimal(18,3)) AS Jucer, CAST(ISNULL(r.Primljeno, 0) AS decimal(18,3)) AS Primljeno, " & vbLf & _
+            "CAST(ISNULL(r.Jucer, 0) + ISNULL(r.Primljeno, 0) AS decimal(18,3)) AS Ukupno, CAST(ISNULL(r.Prodano, 0) AS decimal(18,3)) AS Prodano, " & vbLf & _
+            "CAST(ISNULL(r.Jucer, 0) + ISNULL(r.Primljeno, 0) + ISNULL(r.Visak, 0) - ISNULL(r.Prodano, 0) AS decimal(18,3)) AS Ostatak, " & vbLf
+        If bh Then
+            s &= "CAST(ISNULL(r.Visak, 0) AS decimal(18,3)) AS Visak, CAST(ISNULL(r.Prodano, 0) * ISNULL(c.MPC, 0) AS decimal(18,2)) AS MPV " & vbLf
+        Else
+            s &= "CAST(ISNULL(c.MPC, 0) AS decimal(18,2)) AS Cijena, CAST(ISNULL(r.Prodano, 0) * ISNULL(c.MPC, 0) AS decimal(18,2)) AS Iznos " & vbLf
+        End If
+        s &= "FROM Artikli a " & vbLf & _
+            "LEFT JOIN @r r ON r.IDArtikla = a.ID " & vbLf & _
+            "LEFT JOIN (SELECT IDArtikla, MAX(MPC1) AS MPC FROM Cjenik WHERE MT = @MT AND Kasa IN (SELECT BrBrivovik FROM Brivovik WHERE MT = @MT AND Aktivno = 1) GROUP BY IDArtikla) c ON c.IDArtikla = a.ID " & vbLf
+        If bh Then s &= "LEFT JOIN JMJ j ON j.IDJMJ = a.JMJ " & vbLf
+        s &= "WHERE a.Vrsta NOT IN (9, 93, 96) " & vbLf & _
+            "AND (@tip = 2 OR ISNULL(r.Jucer, 0) <> 0 OR ISNULL(r.Primljeno, 0) <> 0 OR ISNULL(r.Visak, 0) <> 0 OR ISNULL(r.Prodano, 0) <> 0) " & vbLf
+        If Not bh Then
+            s &= "AND (@odjel = '0' OR @odjel = '' OR ',' + @odjel + ',' LIKE '%,' + CAST(a.Odjel AS nvarchar(20)) + ',%') " & vbLf & _
+                "AND (@hranapice = 3 OR (@hranapice = 1 AND a.Hrana = 1) OR (@hranapice = 2 AND a.Hrana = 0)) " & vbLf
+        End If
+        s &= "ORDER BY CASE WHEN @Sort = 2 THEN a.Odjel ELSE 0 END, CASE WHEN @Sort = 3 THEN a.ID ELSE 0 END, a.Naziv, a.ID " & vbLf & _
+            "END"
+        Return s
+    End Function
+
+    ''' <summary>
+    ''' PregledProizvodnje_MSI_VPR (frmPregledProizvedenihArtikalaSStanjem): the articles produced
+    ''' in one MT from @dateStart to @dateEnd (closed ProizvodnjaG), with Proizvedeno, the stock
+    ''' before @dateStart (StanjeDatumOd) and at @dateEnd (StanjeDatumDo), what went out by
+    ''' transfer (MSI) and delivery note (VPR) in the period, and Razlika: the stock at the start
+    ''' plus production less MSI, VPR and the stock at the end. Stock counts from the last closed
+    ''' full stocktake of the article's store kind up to @dateStart. @IDArtikla 0 means all.
+    ''' </summary>
+    Private Function PregledProizvodnje() As String
+        Return "CREATE PROCEDURE dbo.PregledProizvodnje_MSI_VPR @MT int, @dateStart datetime, @dateEnd datetime, @IDArtikla bigint " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            "DECLARE @VrstaSkladista nvarchar(10) " & vbLf & _
+            "SET @VrstaSkladista = 'U' " & vbLf & _
+            InventuraMT("@dateStart") & _
+            KretanjaMT() & _
+            "DECLARE @r TABLE (IDArtikla bigint, Od decimal(18,3), Pro decimal(18,3), MSI decimal(18,3), VPR decimal(18,3), Do decimal(18,3)) " & vbLf & _
+            "INSERT INTO @r (IDArtikla, Od, Pro, MSI, VPR, Do) " & vbLf & _
+            "SELECT x.IDArtikla, SUM(x.Od), SUM(x.Pro), SUM(x.MSI), SUM(x.VPR), SUM(x.Do) FROM ( " & vbLf & _
+            "  SELECT s.IDArtikla, s.KolicinaPoslije AS Od, 0 AS Pro, 0 AS MSI, 0 AS VPR, s.KolicinaPoslije AS Do FROM InventuraS s INNER JOIN Artikli a ON a.ID = s.IDArtikla " & vbLf & _
+            "    WHERE (s.ID = @id_inv_T AND a.Vrsta IN (9, 93, 96)) OR (s.ID = @id_inv_U AND a.Vrsta NOT IN (9, 93, 96)) " & vbLf & _
+            "  UNION ALL SELECT k.IDArtikla, CASE WHEN k.Datum < @dateStart THEN k.Ulaz - k.Izlaz - k.Prodano ELSE 0 END, " & vbLf & _
+            "    CASE WHEN k.Datum >= @dateStart AND k.Dok = 'PRO' THEN k.Ulaz ELSE 0 END, CASE WHEN k.Datum >= @dateStart AND k.Dok = 'MSI' THEN k.Izlaz ELSE 0 END, " & vbLf & _
+            "    CASE WHEN k.Datum >= @dateStart AND k.Dok = 'VPR' THEN k.Izlaz ELSE 0 END, k.Ulaz - k.Izlaz - k.Prodano " & vbLf & _
+            "  FROM @k k INNER JOIN Artikli a ON a.ID = k.IDArtikla " & vbLf & _
+            "  WHERE k.Datum > CASE WHEN a.Vrsta IN (9, 93, 96) THEN ISNULL(@datum_inv_T, '1900-01-01') ELSE ISNULL(@datum_inv_U, '1900-01-01') END " & vbLf & _
+            ") x WHERE x.IDArtikla IN (SELECT s.IDArtikla FROM ProizvodnjaG g INNER JOIN ProizvodnjaS s ON g.ID = s.IDGlave WHERE g.MT = @MT AND g.Zakljuceno = 1 AND g.Storno = 0 AND g.DatumZaklj >= @dateStart AND g.DatumZaklj <= @dateEnd) " & vbLf & _
+            "GROUP BY x.IDArtikla " & vbLf & _
+            "SELECT @MT AS MT, LEFT(ISNULL(t.NazivMT, ''), 100) AS NazivMT, a.Odjel AS OdjelID, LEFT(ISNULL(o.Naziv, ''), 50) AS OdjelNaziv, a.ID AS IDArtikla, LEFT(a.Naziv, 200) AS NazivArtikla, " & vbLf & _
+            "CAST(r.Pro AS decimal(18,3)) AS Proizvedeno, CAST(r.Od AS decimal(18,3)) AS StanjeDatumOd, CAST(r.MSI AS decimal(18,3)) AS MSI, CAST(r.VPR AS decimal(18,3)) AS VPR, " & vbLf & _
+            "CAST(r.Do AS decimal(18,3)) AS StanjeDatumDo, CAST(r.Od + r.Pro - r.MSI - r.VPR - r.Do AS decimal(18,3)) AS Razlika " & vbLf & _
+            "FROM @r r INNER JOIN Artikli a ON a.ID = r.IDArtikla " & vbLf & _
+            "LEFT JOIN MT t ON t.MT = @MT " & vbLf & _
+            "LEFT JOIN Odjeli o ON o.ID = a.Odjel " & vbLf & _
+            "WHERE (@IDArtikla = 0 OR a.ID = @IDArtikla) " & vbLf & _
+            "ORDER BY a.Odjel, a.Naziv " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' obracun_kala (frm_kalo): the allowed shrinkage of one MT from @datum_od to @datum_do, per
+    ''' article and kind of shrinkage set for it (Kalo_Artikli): utrosak the quantity used (sold,
+    ''' directly or through normatives, and taken into production), postotak the kind's percentage,
+    ''' kalo the shrinkage it allows, porez the article's PDV ID, nc its purchase price at
+    ''' @datum_do (Config.VrstaNC as AzurirajNC reckons it) and iznos kalo at that price.
+    ''' </summary>
+    Private Function ObracunKala() As String
+        Return "CREATE PROCEDURE dbo.obracun_kala @MT int, @datum_od datetime, @datum_do datetime " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            "DECLARE @dateEnd datetime, @tip_nc int " & vbLf & _
+            "SET @dateEnd = @datum_do " & vbLf & _
+            "SET @tip_nc = ISNULL((SELECT MAX(VrstaNC) FROM Config), 1) " & vbLf & _
+            NCOdInventure("@dateEnd", "a.ID IN (SELECT IDArtikla FROM Kalo_Artikli WHERE Postotak <> 0)") & _
+            "SELECT a.ID AS idartikla, v.IDKala AS idkala, LEFT(a.Naziv, 200) AS naziv, CAST(u.utrosak AS decimal(18,3)) AS utrosak, v.NazivKala, " & vbLf & _
+            "CAST(ka.Postotak AS decimal(18,2)) AS postotak, CAST(u.utrosak * ka.Postotak / 100.0 AS decimal(18,3)) AS kalo, a.Porez AS porez, " & vbLf & _
+            "CAST(ISNULL(n.NC, 0) AS decimal(18,5)) AS nc, CAST(u.utrosak * ka.Postotak / 100.0 * ISNULL(n.NC, 0) AS decimal(18,2)) AS iznos " & vbLf & _
+            "FROM (SELECT IDArtikla, SUM(Prodano + CASE WHEN Dok = 'PRO' THEN Izlaz ELSE 0 END) AS utrosak FROM @k WHERE Datum >= @datum_od GROUP BY IDArtikla) u " & vbLf & _
+            "INNER JOIN Kalo_Artikli ka ON ka.IDArtikla = u.IDArtikla " & vbLf & _
+            "INNER JOIN Kalo_Vrste v ON v.IDKala = ka.IDKala " & vbLf & _
+            "INNER JOIN Artikli a ON a.ID = u.IDArtikla " & vbLf & _
+            "LEFT JOIN @nc n ON n.IDArtikla = a.ID AND n.Krug = @n " & vbLf & _
+            "WHERE u.utrosak <> 0 AND ka.Postotak <> 0 " & vbLf & _
+            "ORDER BY a.Naziv, v.IDKala " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' Stock per article of one MT at @dateEnd as StanjeNaDanNew counts it, with the purchase price
+    ''' (StanjeiNCnaDanNew) or without it (StanjeBezNC). UkUlaz/UkIzlaz and their values count from
+    ''' the stocktake, or from @dateStart where that is later. The price starts at the stocktake's
+    ''' and takes in each receipt, transfer in, production and return after it as AzurirajNC does:
+    ''' @tip_nc 1 the moving average (stock before the inflow at the old price plus the inflow at
+    ''' its own, 0 where the two make no stock), 2 the plain average of the stocktake and all
+    ''' inflows. MPC, Porez (its PDV ID), PDV_P and Ambalaza are the calculation's in force (the
+    ''' article's tax and packaging where there is none); @bez_ambalaze 1 takes Ambalaza off MPC.
+    ''' @hrana_pice 1 food, 2 drink, 3 both.
+    ''' </summary>
+    Private Function StanjeSaNC(ByVal saNC As Boolean) As String
+        Dim s As String
+        If saNC Then
+            s = "CREATE PROCEDURE dbo.StanjeiNCnaDanNew @MT int, @dateEnd datetime, @VrstaSkladista nvarchar(10), @IDArtikla bigint, @odjel bigint, @tip int, @tip_nc int = 1, @dateStart datetime = NULL, @hrana_pice int = 3, @bez_ambalaze int = 0 " & vbLf
+        Else
+            s = "CREATE PROCEDURE dbo.StanjeBezNC @MT int, @dateEnd datetime, @VrstaSkladista nvarchar(10), @IDArtikla bigint, @odjel bigint, @tip int, @hrana_pice int = 3, @tip_nc int = 1, @dateStart datetime = NULL " & vbLf
+        End If
+        s &= "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            InventuraMT() & _
+            KretanjaMT() & _
+            "DECLARE @od datetime " & vbLf & _
+            "SET @od = @datum_inv " & vbLf & _
+            "IF @dateStart IS NOT NULL AND @dateStart > @od SET @od = @dateStart " & vbLf & _
+            "DECLARE @nc TABLE (IDArtikla bigint, Kol decimal(18,3), NC decimal(18,5), Krug int, Od datetime) " & vbLf & _
+            "DECLARE @i int, @n int " & vbLf & _
+            "SET @n = 0 " & vbLf & _
+            "INSERT INTO @nc (IDArtikla, Kol, NC, Krug, Od) SELECT IDArtikla, SUM(KolicinaPoslije), MAX(NC), 0, @datum_inv FROM InventuraS WHERE ID = @id_inv GROUP BY IDArtikla " & vbLf
+        If saNC Then s &= NabavneCijene("@datum_inv")
+        s &= "SELECT a.ID AS IDArtikla, LEFT(a.Sifra, 80) AS Sifra, ISNULL(e.EAN, '') AS EAN, LEFT(a.Naziv, 200) AS NazivArtikla, a.Vrsta, a.Odjel, LEFT(ISNULL(o.Naziv, ''), 50) AS OdjelNaziv, @MT AS MT, " & vbLf & _
+            "CAST(ISNULL(n.Kol, 0) + ISNULL(u.Ulaz, 0) - ISNULL(u.Izlaz, 0) AS decimal(18,3)) AS Saldo, " & vbLf
+        If saNC Then
+            s &= "CAST(ISNULL(n.NC, 0) AS decimal(18,5)) AS NC, CAST(z.MPC - CASE WHEN @bez_ambalaze = 1 THEN ISNULL(z.Ambalaza, 0) ELSE 0 END AS decimal(18,2)) AS MPC, " & vbLf & _
+                "CAST((ISNULL(n.Kol, 0) + ISNULL(u.Ulaz, 0) - ISNULL(u.Izlaz, 0)) * ISNULL(n.NC, 0) AS decimal(18,2)) AS Iznos, " & vbLf & _
+                "CAST(ISNULL(u.UkUlaz, 0) AS decimal(18,3)) AS UkUlaz, CAST(ISNULL(u.UkIzlaz, 0) AS decimal(18,3)) AS UkIzlaz, CAST(ISNULL(u.UlazFin, 0) AS decimal(18,2)) AS uk_ulaz_fin, CAST(ISNULL(u.IzlazFin, 0) AS decimal(18,2)) AS uk_izlaz_fin, " & vbLf & _
+                "ISNULL(z.PDVID, a.Porez) AS Porez, ISNULL(pdv.Stopa, 0) AS PDV_P, ISNULL(z.Ambalaza, a.Ambalaza) AS Ambalaza, " & vbLf
+        Else
+            s &= "CAST(ISNULL(u.UkUlaz, 0) AS decimal(18,3)) AS UkUlaz, CAST(ISNULL(u.UkIzlaz, 0) AS decimal(18,3)) AS UkIzlaz, " & vbLf
+        End If
+        s &= "@id_inv_U AS id_inv_U, @datum_inv_U AS datum_inv_U, @id_inv_T AS id_inv_T, @datum_inv_T AS datum_inv_T " & vbLf & _
+            "FROM Artikli a " & vbLf & _
+            "LEFT JOIN @nc n ON n.IDArtikla = a.ID AND n.Krug = @n " & vbLf & _
+            "LEFT JOIN (SELECT IDArtikla, SUM(Ulaz) AS Ulaz, SUM(Izlaz + Prodano) AS Izlaz, " & vbLf & _
+            "  SUM(CASE WHEN Datum > @od THEN Ulaz ELSE 0 END) AS UkUlaz, SUM(CASE WHEN Datum > @od THEN Izlaz + Prodano ELSE 0 END) AS UkIzlaz, " & vbLf & _
+            "  SUM(CASE WHEN Datum > @od THEN Ulaz * NC ELSE 0 END) AS UlazFin, SUM(CASE WHEN Datum > @od THEN (Izlaz + Prodano) * NC ELSE 0 END) AS IzlazFin " & vbLf & _
+            "  FROM @k WHERE Datum > @datum_inv GROUP BY IDArtikla) u ON u.IDArtikla = a.ID " & vbLf & _
+            "LEFT JOIN Odjeli o ON o.ID = a.Odjel " & vbLf & _
+            "LEFT JOIN (SELECT IDArtikla, MAX(EAN) AS EAN FROM EAN GROUP BY IDArtikla) e ON e.IDArtikla = a.ID " & vbLf
+        If saNC Then
+            s &= "LEFT JOIN " & CijeneMT() & " ON z.IDArtikla = a.ID AND z.rb = 1 " & vbLf & _
+                "LEFT JOIN PoreziPDV pdv ON pdv.ID = ISNULL(z.PDVID, a.Porez) " & vbLf
+        End If
+        s &= "WHERE (@IDArtikla = 0 OR a.ID = @IDArtikla) AND (@odjel = 0 OR a.Odjel = @odjel) " & vbLf & _
+            "AND ((@VrstaSkladista = 'T' AND a.Vrsta IN (9, 93, 96)) OR (@VrstaSkladista <> 'T' AND a.Vrsta NOT IN (9, 93, 96))) " & vbLf & _
+            "AND (@hrana_pice = 3 OR (@hrana_pice = 1 AND a.Hrana = 1) OR (@hrana_pice = 2 AND a.Hrana = 0)) " & vbLf & _
+            "AND (@tip = 2 OR n.IDArtikla IS NOT NULL OR u.IDArtikla IS NOT NULL) " & vbLf & _
+            "ORDER BY a.ID " & vbLf & _
+            "END"
         Return s
     End Function
 

@@ -54,6 +54,14 @@ Public Class FormResourcesTests
         Dim resources As New HashSet(Of String)(asm.GetManifestResourceNames())
         Dim failed As New List(Of String)
         Dim count = 0
+        ' Without a database some forms show a message while they are built; nobody is there to close it.
+        Dim zatvaranje As New Timer With {.Interval = 300}
+        AddHandler zatvaranje.Tick, Sub()
+                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                            f.Close()
+                                        Next
+                                    End Sub
+        zatvaranje.Start()
         For Each name In LocalizableForms(src)
             Dim t = asm.GetType("SmartOffice." & name, False)
             If t Is Nothing Then Continue For ' left out of the build (README)
@@ -70,6 +78,7 @@ Public Class FormResourcesTests
                 If IsResourceFault(inner) Then failed.Add(name & ": " & inner.GetType().Name & " " & inner.Message)
             End Try
         Next
+        zatvaranje.Dispose()
         Assert.True(count > 0, "no localizable form found in SmartOffice")
         Assert.True(failed.Count = 0, failed.Count & " of " & count & " forms fail on their resources:" & vbLf & String.Join(vbLf, failed))
     End Sub

@@ -1,0 +1,253 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports DevExpress.XtraEditors
+Imports SmartOffice
+Imports Xunit
+
+''' <summary>
+''' The events of issue 8 that were joined to their handlers: each test opens the screen on a
+''' catalog of the SQL Server stand-in (schema script plus UpdateBaze, as a customer's database is)
+''' and raises one joined event as a user would: a click, the form's Load through Show, a key sent
+''' into the control's own OnKeyDown, a control losing the focus.
+''' </summary>
+Public Class JoinedEventTests
+    Implements IDisposable
+
+    Private Shared mConn As SqlConnection
+    Private Shared mOvaBaza As clsOvaBaza
+    Private Shared mLokalno As String
+    Private ReadOnly mForms As New List(Of Form)
+    ''' <summary>The answer given to every message box (Yes where the screen asks to confirm).</summary>
+    Private mOdgovor As DialogResult = DialogResult.Cancel
+    Private ReadOnly mPoruke As New List(Of String)
+
+    Public Sub New()
+        If mConn Is Nothing Then
+            Dim dir As String = IO.Path.GetDirectoryName(New Uri(GetType(JoinedEventTests).Assembly.CodeBase).LocalPath)
+            While Not IO.File.Exists(IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql"))
+                dir = IO.Path.GetDirectoryName(dir)
+            End While
+            ' The program opens its own connections from myConnection.ConnectionString, so the password stays in it.
+            mConn = New SqlConnection(TestDatabase.Start(IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql")) & ";Persist Security Info=True")
+            mConn.Open()
+            modSmartOffice.myConnection = mConn
+            AddHandler XtraMessageBox.DialogShown, AddressOf Odgovori
+            Try
+                modUpdateBaze.UpdateBaze(True)
+            Finally
+                RemoveHandler XtraMessageBox.DialogShown, AddressOf Odgovori
+            End Try
+            Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('SOK', 9, 1, 'S1', 1, 1, 0, 0)")
+            Izvrsi("INSERT INTO EAN (EAN, IDArtikla, GlavniEAN) SELECT '3850001', ID, 1 FROM Artikli WHERE Sifra = 'S1'")
+            Izvrsi("INSERT INTO Adresar (NazivTvrtke, Dobavljac) VALUES ('Dobavljač d.o.o.', 1)")
+            mOvaBaza = New clsOvaBaza()
+            mOvaBaza.IsGlavna = True
+            ' The local list of connections (SmartOffice.mdb) with the active one pointing at this catalog.
+            Dim baza As New SqlConnectionStringBuilder(mConn.ConnectionString)
+            mLokalno = IO.Path.Combine(IO.Path.GetTempPath(), "smart-" & Guid.NewGuid().ToString("N"))
+            IO.Directory.CreateDirectory(mLokalno)
+            Dim acc As New ADODB.Connection
+            acc.Open("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & mLokalno & "\SmartOffice.mdb;")
+            acc.Execute("CREATE TABLE Config (ID int, Naziv varchar(50), Server varchar(50), Baza varchar(50), [User] varchar(50), Password varchar(50), KonekcijaAuth int)")
+            acc.Execute("INSERT INTO Config (ID, Naziv, Server, Baza, [User], Password, KonekcijaAuth) VALUES (1, 'Test', '" & baza.DataSource & "', '" & baza.InitialCatalog & "', '" & baza.UserID & "', '" & baza.Password & "', 0)")
+            acc.Close()
+        End If
+        modSmartOffice.myConnection = mConn
+        modSmartOffice.OvaBaza = mOvaBaza
+        mSmartOfficeTalvenor = mLokalno
+        modSmartOffice.IDAktivneKonekcije = 1
+        modSmartOffice.gUserID = 99999999
+        modSmartOffice.gUserName = "test"
+        AddHandler XtraMessageBox.DialogShown, AddressOf Odgovori
+    End Sub
+
+    Private Sub Odgovori(sender As Object, e As EventArgs)
+        Dim dlg = CType(sender, Form)
+        mPoruke.Add(dlg.Text & ": " & String.Join(" ", dlg.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control)).Select(Function(c) c.Text)))
+        dlg.DialogResult = mOdgovor
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        RemoveHandler XtraMessageBox.DialogShown, AddressOf Odgovori
+        For Each f In mForms
+            f.Close()
+            f.Dispose()
+        Next
+    End Sub
+
+    Private Function Otvori(Of T As Form)(f As T) As T
+        mForms.Add(f)
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>Raises a control's event through its own protected On... method (OnKeyDown, OnLostFocus, OnClick).</summary>
+    Private Shared Sub Podigni(c As Control, metoda As String, e As EventArgs)
+        GetType(Control).GetMethod(metoda, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {e})
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Sub Izvrsi(sql As String)
+        Using cmd As New SqlCommand(sql, mConn)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Tablica(sql As String) As DataTable
+        Return modSmartOffice.SelectResult(sql, Nothing, True)
+    End Function
+
+    Private Shared Function Artikl(sifra As String) As Long
+        Return CLng(Tablica("SELECT ID FROM Artikli WHERE Sifra = '" & sifra & "'").Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub ArtikliBrziUnos_SpremiSavesTheArticleWithItsBarcode()
+        Dim f = Otvori(New frmArtikli_BrziUnos())
+        f.txtNazivArtikla.Text = "Limunada"
+        f.txtNazivKasa.Text = "LIMUNADA"
+        f.txtSifra.Text = "2000123"
+        f.btnSpremi.PerformClick()
+        Assert.Empty(mPoruke)
+        Dim art = Tablica("SELECT ID, NazivKasa, JMJ, Odjel FROM Artikli WHERE Naziv = 'Limunada'")
+        Assert.Equal(1, art.Rows.Count)
+        Assert.Equal("LIMUNADA", art.Rows(0)("NazivKasa"))
+        Assert.Equal(CLng(art.Rows(0)("ID")), CLng(f.nudIDArtikla.Value))
+        Assert.Equal(CLng(art.Rows(0)("ID")), CLng(Tablica("SELECT IDArtikla FROM EAN WHERE EAN = '2000123' AND GlavniEAN = 1").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub SkladisnaKartica_PrikaziGivesTheBalanceAndTotalsOfTheYear()
+        ' An article of its own: the other tests' documents stay off its card.
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez) VALUES ('KAVA', 9, 1, 'S2', 1, 1)")
+        Dim id = Artikl("S2")
+        Dim god = Date.Now.Year
+        Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, DatumZaklj) VALUES (1, " & god & ", 71, '" & god & "-03-01', 1, 0, 'U', '" & god & "-03-01 10:00:00')")
+        Izvrsi("INSERT INTO PrimkeS (IDGlave, Kolicina, IDArtikla, BrStavke, NC, MPC) SELECT MAX(ID), 10, " & id & ", 1, 2.5, 5 FROM PrimkeG")
+        Izvrsi("INSERT INTO MPRGlava (Datum, MT, Godina, BrRacuna, DatumRacuna) VALUES ('" & god & "-03-02 12:00:00', 1, " & god & ", 'K71', '" & god & "-03-02')")
+        Izvrsi("INSERT INTO MPRStavke (ID, Kolicina, IDArtikla, BrStavke, NC, MPC) SELECT MAX(ID), 3, " & id & ", 1, 2.5, 5 FROM MPRGlava")
+        Dim f = Otvori(New frmSkladisnaKartica())
+        f.cboMT.SelectedValue = 1L
+        f.nudIDArtikla.Value = id
+        f.btnPrikazi.PerformClick()
+        Assert.Equal(10D, f.nudUlaz.Value)
+        Assert.Equal(3D, f.nudIzlaz.Value)
+        Assert.Equal(7D, f.nudStanje.Value)
+        Dim kartica = CType(f.DataGridView1.DataSource, DataTable)
+        Assert.Equal({"PRIMKA", "RAČUN - KASA"}, kartica.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Dokument"))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub RekapitulacijaDokumenata_PrikaziListsTheClosedReceipts()
+        Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, DatumZaklj) VALUES (1, 2026, 81, '2026-02-10', 1, 0, 'T', '2026-02-10 10:00:00')")
+        Izvrsi("INSERT INTO PrimkeS (IDGlave, Kolicina, IDArtikla, BrStavke, NC, MPC, PDVIznos) SELECT MAX(ID), 10, " & Artikl("S1") & ", 1, 8, 12.5, 2.5 FROM PrimkeG")
+        ' Not closed: not in the recapitulation.
+        Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista) VALUES (1, 2026, 82, '2026-02-11', 0, 0, 'T')")
+        Izvrsi("INSERT INTO PrimkeS (IDGlave, Kolicina, IDArtikla, BrStavke, NC, MPC, PDVIznos) SELECT MAX(ID), 1, " & Artikl("S1") & ", 1, 8, 12.5, 2.5 FROM PrimkeG")
+        Dim f = Otvori(New frmRekapitulacijaDokumenata())
+        f.rbTrgovina.Checked = True
+        f.rbPrimke.Checked = True
+        f.cboMT.SelectedValue = 1L
+        f.dtpDatumOd.Value = New Date(2026, 2, 1)
+        f.dtpDatumDo.Value = New Date(2026, 2, 28)
+        f.btnPrikazi.PerformClick()
+        Dim dt = CType(f.dgvRekapitulacija.DataSource, DataTable)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(81, CInt(dt.Rows(0)("Broj")))
+        Assert.Equal(125D, CDec(dt.Rows(0)("Uk")))
+        Assert.Equal(20D, CDec(dt.Rows(0)("Marza")))
+    End Sub
+
+    <Fact>
+    Public Sub Setup_LoadWithTheConnectionOpenDropsTheFirstRunPage()
+        Dim f = Otvori(New frm_setup())
+        Assert.Equal(2, f.TabControl1.TabPages.Count)
+        Assert.DoesNotContain(f.TabPage2, f.TabControl1.TabPages.Cast(Of TabPage)())
+    End Sub
+
+    <Fact>
+    Public Sub Konekcija2_LoadWithTheConnectionOpenDropsTheFirstRunPage()
+        Dim f = Otvori(New frmKonekcija2())
+        Assert.Equal(2, f.TabControl1.TabPages.Count)
+        Assert.DoesNotContain(f.TabPage2, f.TabControl1.TabPages.Cast(Of TabPage)())
+    End Sub
+
+    <Fact>
+    Public Sub PovratUGO_LoadListsTheSuppliers()
+        Dim f = Otvori(New frmPovratUGO())
+        Assert.Equal({"Dobavljač d.o.o."}, CType(f.cboDobavljac.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("NazivTvrtke"))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub KalkulacijaTrg_EnterOnTheBarcodeSetsTheArticle()
+        Dim f = Otvori(New frmKalkulacijaTrg())
+        f.txtEAN.Text = "3850001"
+        Podigni(f.txtEAN, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal(Artikl("S1"), CLng(f.nudIDArtikla.Value))
+        Assert.Equal("SOK ( S1 )", f.lblNazivArtikla.Text)
+        Assert.Equal(25D, f.nudPDVPosto.Value)
+    End Sub
+
+    <Fact>
+    Public Sub PrimkaUGO_EnterOnTheBarcodeSetsTheArticle()
+        Dim f = Otvori(New frmPrimkaUGO())
+        f.txtEAN.Text = "3850001"
+        Podigni(f.txtEAN, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal(Artikl("S1"), CLng(f.nudIDArtikla.Value))
+        Assert.Equal("SOK", f.lblNazivArtikla.Text)
+        Assert.Equal(25D, f.nudPDVP.Value)
+    End Sub
+
+    <Fact>
+    Public Sub PrimkaKalkulacijaDev_LeavingTheDiscountRecalculatesThePurchasePrice()
+        Dim f = Otvori(New frmPrimkaKalkulacijaDev())
+        f.nudTecaj.Value = 1
+        f.nudFakturnaValuta.Value = 75
+        f.nudFakturna.Value = 75
+        f.nudKolicina.Value = 2
+        f.nudRabatP.Value = 20
+        Podigni(f.nudRabatP, "OnLostFocus", EventArgs.Empty)
+        Assert.Equal(15D, f.nudRbt.Value)
+        Assert.Equal(60D, f.nudNC.Value)
+        Assert.Equal(120D, f.nudUKNC.Value)
+    End Sub
+
+    <Fact>
+    Public Sub RacunVirman_DeleteRemovesTheChosenLineAndRenumbersTheRest()
+        Izvrsi("INSERT INTO VPRGlava (MT, Godina, Broj, Datum) VALUES (1, 2026, 91, '2026-03-10')")
+        Dim id = CLng(Tablica("SELECT MAX(ID) FROM VPRGlava").Rows(0)(0))
+        For rb = 1 To 3
+            Izvrsi("INSERT INTO VPRStavke (ID, BrStavke, IDArtikla, Kolicina, NazivArtikla) VALUES (" & id & ", " & rb & ", " & Artikl("S1") & ", " & rb & ", 'SOK')")
+        Next
+        Dim f = Otvori(New frmRacun_Virman())
+        f.nudID.Value = id
+        f.PrikaziStavke()
+        ' The user picks the first line (the grid's click shows it in the fields) and presses Delete.
+        f.dgvRacuni.ClearSelection()
+        f.dgvRacuni.Rows(0).Selected = True
+        Podigni(f.dgvRacuni, "OnClick", EventArgs.Empty)
+        mOdgovor = DialogResult.Yes
+        Podigni(f.dgvRacuni, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        Dim stavke = Tablica("SELECT BrStavke, Kolicina FROM VPRStavke WHERE ID = " & id & " ORDER BY BrStavke")
+        Assert.Equal({"1:2", "2:3"}, stavke.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub SyncDB_SyncAsksSmartCommAndWaitsForIt()
+        Izvrsi("INSERT INTO UdaljeneKonekcije (Server, Baza, KorisnickoIme, Lozinka, Port, AzurirajMaticnePodatke, CitajZalihu, MT) VALUES ('127.0.0.1', 'Druga', 'sa', 'x', 1433, 0, 0, 1)")
+        Dim f = Otvori(New frmSyncDB())
+        ' As after a comparison that found differences.
+        f.btnSync.Enabled = True
+        mOdgovor = DialogResult.Yes
+        f.btnSync.PerformClick()
+        Try
+            Assert.Equal(2, CInt(Tablica("SELECT SO FROM SyncStatus WHERE MT = 1 AND IDLic = " & modSmartOffice.IDlicence).Rows(0)(0)))
+            Assert.True(f.Timer2.Enabled)
+            Assert.False(f.btnSync.Enabled)
+        Finally
+            f.Timer2.Stop()
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,447 @@
+Imports System.Data.SqlClient
+Imports DevExpress.XtraBars
+Imports SmartOffice
+Imports Xunit
+Imports Xunit.Abstractions
+
+''' <summary>
+''' The program as it starts: a new catalog from the schema script, the local connection list
+''' (SmartOffice.mdb) pointing at it, and frmLogin's own login of the seeded operator admin, which
+''' upgrades the catalog (UpdateBaze), runs InitGlavneForme and shows the main window.
+''' </summary>
+Public Class GlavniProzorFixture
+    Implements IDisposable
+
+    ''' <summary>The main window, the program's default instance, once the login has shown it.</summary>
+    Public ReadOnly Glavni As frmGlavniForm
+    ''' <summary>What the start showed on its way (message boxes and dialogs), as PokreniEkran records it.</summary>
+    Public ReadOnly Start As Ishod
+
+    Public Sub New()
+        Dim dir As String = IO.Path.GetDirectoryName(New Uri(GetType(GlavniProzorFixture).Assembly.CodeBase).LocalPath)
+        While Not IO.File.Exists(IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql"))
+            dir = IO.Path.GetDirectoryName(dir)
+        End While
+        Dim baza As New SqlConnectionStringBuilder(TestDatabase.Start(IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql")))
+
+        ' The local folder (C:\Smart) with its list of connections, as frm_setup saves it.
+        mSmartOfficeTalvenor = IO.Path.Combine(IO.Path.GetTempPath(), "smart-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(mSmartOfficeTalvenor)
+        Dim cn As New ADODB.Connection
+        cn.Open("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & mSmartOfficeTalvenor & "\SmartOffice.mdb;")
+        cn.Execute("CREATE TABLE Config (ID int, Naziv varchar(50), Server varchar(50), Baza varchar(50), [User] varchar(50), Password varchar(50), KonekcijaAuth int)")
+        cn.Execute("INSERT INTO Config (ID, Naziv, Server, Baza, [User], Password, KonekcijaAuth) VALUES (1, 'Test', '" & baza.DataSource & "', '" & baza.InitialCatalog & "', '" & baza.UserID & "', '" & baza.Password & "', 0)")
+        cn.Close()
+        ' The language was chosen on an earlier start.
+        SaveSetting(SmartOffice.My.MyProject.Application.Info.AssemblyName, "Param", "Jezik", "1")
+
+        Dim login As frmLogin = SmartOffice.My.MyProject.Forms.frmLogin
+        Start = Ishod.Prati(Sub()
+                                login.Show()
+                                Ishod.Cekaj(Function() login.cboKonekcija.SelectedIndex >= 0, 10000)
+                                login.txtKorisnik.Text = "admin"
+                                login.txtLozinka.Text = "admin"
+                                login.btnPrijava.PerformClick()
+                            End Sub, 500)
+        Glavni = SmartOffice.My.MyProject.Forms.frmGlavniForm
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+    End Sub
+
+End Class
+
+''' <summary>
+''' What a user's action opened: every form that came up (its type name), every message box
+''' ("poruka:" and its caption) and every exception that reached the message loop. Modal dialogs
+''' and message boxes are answered as they come up: No where there is a No, else Cancel, else OK.
+''' </summary>
+Public Class Ishod
+
+    Public ReadOnly Otvoreno As New List(Of String)
+    Public ReadOnly Poruke As New List(Of String)
+    Public ReadOnly Greske As New List(Of Exception)
+    Public ReadOnly Forme As New List(Of Form)
+
+    Public Shared Function Prati(radnja As Action, Optional pricekaj As Integer = 300) As Ishod
+        Dim ishod As New Ishod
+        Dim prije As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim zauzet As Boolean = False
+        Dim sat As New Timer With {.Interval = 50}
+        AddHandler sat.Tick, Sub()
+                                 If zauzet Then Return
+                                 zauzet = True
+                                 Try
+                                     ishod.Pregledaj(prije)
+                                 Finally
+                                     zauzet = False
+                                 End Try
+                             End Sub
+        Dim greska As Threading.ThreadExceptionEventHandler = Sub(s, e) ishod.Greske.Add(e.Exception)
+        AddHandler Application.ThreadException, greska
+        sat.Start()
+        Try
+            Try
+                radnja()
+            Catch ex As Exception
+                ishod.Greske.Add(ex)
+            End Try
+            Cekaj(Function() False, pricekaj)
+            ishod.Pregledaj(prije)
+        Finally
+            sat.Stop()
+            sat.Dispose()
+            RemoveHandler Application.ThreadException, greska
+        End Try
+        Return ishod
+    End Function
+
+    ''' <summary>Pumps the message loop until the condition holds or the time is up.</summary>
+    Public Shared Sub Cekaj(uvjet As Func(Of Boolean), ms As Integer)
+        Dim kraj As Date = Date.Now.AddMilliseconds(ms)
+        While Not uvjet() AndAlso Date.Now < kraj
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+    End Sub
+
+    Private Sub Pregledaj(prije As HashSet(Of Form))
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            ' A form the start left hidden (frmLogin) counts once it comes up as a dialog.
+            If prije.Contains(f) AndAlso Not (f.Modal AndAlso f.Visible) Then Continue For
+            If Not Forme.Contains(f) Then
+                Forme.Add(f)
+                Dim naziv As String = f.GetType().Name
+                If naziv = "MessageDialog" OrElse naziv = "MessageBoxForm" Then
+                    Poruke.Add(f.Text & ": " & String.Join(" ", Svi(f).OfType(Of Label)().Select(Function(l) l.Text)))
+                    Otvoreno.Add("poruka:" & f.Text)
+                Else
+                    Otvoreno.Add(naziv)
+                End If
+            End If
+            If f.Modal AndAlso f.Visible Then Odgovori(f)
+        Next
+    End Sub
+
+    Private Shared Sub Odgovori(f As Form)
+        Dim gumbi As List(Of Button) = Svi(f).OfType(Of Button)().ToList()
+        For Each odgovor In {DialogResult.No, DialogResult.Cancel, DialogResult.OK}
+            Dim gumb As Button = gumbi.FirstOrDefault(Function(b) b.DialogResult = odgovor)
+            If gumb IsNot Nothing Then
+                gumb.PerformClick()
+                Return
+            End If
+        Next
+        f.DialogResult = DialogResult.Cancel
+    End Sub
+
+    Private Shared Function Svi(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(d) {d}.Concat(Svi(d)))
+    End Function
+
+    ''' <summary>Closes what the action left open, answering what the closing asks.</summary>
+    Public Sub Zatvori()
+        Prati(Sub()
+                  For Each f In Forme
+                      If Not f.IsDisposed Then f.Close()
+                  Next
+              End Sub, 100)
+        For Each f In Forme
+            If Not f.IsDisposed Then f.Dispose()
+        Next
+    End Sub
+
+    Public Overrides Function ToString() As String
+        Return "otvoreno: [" & String.Join(", ", Otvoreno) & "]; poruke: [" & String.Join(" | ", Poruke) & "]; greške: [" & String.Join(" | ", Greske.Select(Function(e) e.ToString())) & "]"
+    End Function
+
+End Class
+
+''' <summary>
+''' Each command of the main window's ribbon, clicked as a user clicks it once the program has
+''' started: the screen it opens (an MDI child or a dialog of that type), or for a procedure the
+''' message box it asks with, no exception that reaches the message loop and no error message of its own.
+''' </summary>
+Public Class MainWindowJobsTests
+    Implements IClassFixture(Of GlavniProzorFixture)
+
+    Private ReadOnly mStart As GlavniProzorFixture
+    Private ReadOnly mIzlaz As ITestOutputHelper
+
+    Public Sub New(start As GlavniProzorFixture, izlaz As ITestOutputHelper)
+        mStart = start
+        mIzlaz = izlaz
+    End Sub
+
+    <Fact>
+    Public Sub TheLoginOfTheSeededOperatorShowsTheMainWindow()
+        mIzlaz.WriteLine(mStart.Start.ToString())
+        Assert.Empty(mStart.Start.Greske)
+        Assert.True(mStart.Glavni.Visible)
+        Assert.Equal(1L, gUserID)
+        Assert.True(gAdmin)
+    End Sub
+
+    ''' <summary>An empty expectation: the command opens nothing here (no data for it), and fails not.</summary>
+    <Theory>
+    <InlineData("bb_B2B", "frm_b2b_podaci")>
+    <InlineData("BarButtonItem1", "frmStaviGlavniEan")>
+    <InlineData("BarButtonItem2", "poruka:RFID konverzija")>
+    <InlineData("bb_BH_kalkulacija_hrane", "frmBH_KalkulacijaHrane")>
+    <InlineData("bb_BH_knjiga_sanka", "frmBH_KnjigaSanka")>
+    <InlineData("bb_adresar", "frmAdresar")>
+    <InlineData("bb_adresar_dostava", "frmAdresarDostava")>
+    <InlineData("bb_adresar_evidencijski", "frmAdresarEvidencijski")>
+    <InlineData("bb_akcije", "frmArtikliAkcije")>
+    <InlineData("bb_ambalaza", "frmAmbalaza2")>
+    <InlineData("bb_artikli_trgovacki", "frmArtikliTrg")>
+    <InlineData("bb_artikli_ugostiteljski", "frmArtikliUgo")>
+    <InlineData("bb_azur_mprnorm", "frmAzurirajMPRNorm")>
+    <InlineData("bb_azur_mprporezi", "frmAzurirajMPRPorezi")>
+    <InlineData("bb_azuriranje_ira", "frmAzurirajIRE")>
+    <InlineData("bb_azuriranje_knjige_popisa", "frmRegeneriranjeKP")>
+    <InlineData("bb_azuriranje_nc", "frmAzurirajNC")>
+    <InlineData("bb_azuriranje_normativa_za_prodanu_robu", "frmAzuriranjeNormativa")>
+    <InlineData("bb_azuriranje_zapisnika", "frmIzradaNivelacijaPremaMPC")>
+    <InlineData("bb_backup", "frmBackupBaze")>
+    <InlineData("bb_brisi_sve_artikle_koji_nisu_u_aktivnom_cjeniku", "frmBrisanjeArtikalaKojiNisuUAktivnomCjeniku")>
+    <InlineData("bb_broj_izdanih_racuna_po_grupi_artikala", "frmPregledBrojaIzdanihRacuna")>
+    <InlineData("bb_brze_tipke", "frmBrzeTipke")>
+    <InlineData("bb_brze_tipke_auto", "frmAutoBrzeTipke")>
+    <InlineData("bb_brze_tipke_kopiranje", "frmBrzeTipkeKopiraj")>
+    <InlineData("bb_brzi_odjeli", "frmBrziOdjeliZaTouchKasu")>
+    <InlineData("bb_brzi_unos", "frmArtikli_BrziUnos")>
+    <InlineData("bb_cjenik_ispis", "frmIspisCjenikaUGO")>
+    <InlineData("bb_cjenik_kopiranje", "frmKopiranjeCjenikaUgo")>
+    <InlineData("bb_cjenik_kreiranje", "frmCjenikUgo")>
+    <InlineData("bb_def_sheme_knjiz", "frmVKDefinicija")>
+    <InlineData("bb_definirqanje_dozvola_rada_po_mt", "frmDozvoleradaMT")>
+    <InlineData("bb_deklaracije_iz_cjenika", "frmIspisCjenika")>
+    <InlineData("bb_deklaracije_iz_kalkulacija", "frmDeklaracijeKalk")>
+    <InlineData("bb_deklaracije_iz_kalkulacija_s_odabirom", "frmDeklaracijeKalk2")>
+    <InlineData("bb_deklaracije_iz_zapisnika", "frmDeklaracijeZapisnik")>
+    <InlineData("bb_devizna_kalk", "frmPrimkaKalkulacijaDev")>
+    <InlineData("bb_devizna_primka_ugo", "frmPrimkaUGO_DEV")>
+    <InlineData("bb_direktna_komunikacija", "frmDirektnaKomunikacija")>
+    <InlineData("bb_dnevna_ponuda", "frmDnevnaPonuda")>
+    <InlineData("bb_dostava_po_dostavljacu", "frmPregledPoDostavljacima")>
+    <InlineData("bb_dostavljaci", "frmDostavljaci")>
+    <InlineData("bb_email_adrese", "frmMTEmailAdrese")>
+    <InlineData("bb_evidencija_plavog_dizela", "frmPregledPlavogDizela")>
+    <InlineData("bb_evidencija_radnog_vremena", "frmPregledEvidencijeRadnogVremena")>
+    <InlineData("bb_export_4dwand", "frmPrijenosPodatakaWand")>
+    <InlineData("bb_export_boltano", "frmPrijenosPodatakaBoltano")>
+    <InlineData("bb_export_nielsen", "frmPrijenosPodatakaNielsen")>
+    <InlineData("bb_export_qiqo", "frmPrijenosPodatakaQiQo")>
+    <InlineData("bb_export_ritam", "frmPrijenosPodatakaRitam")>
+    <InlineData("bb_export_synesis", "frmPrijenosPodatakaRitam")>
+    <InlineData("bb_export_syverel", "frmPrijenosPodatakaSYVEREL")>
+    <InlineData("bb_favoriti", "frmFavoriti")>
+    <InlineData("bb_financijski_indexi", "frm_financijski_index_na_proslu_godinu")>
+    <InlineData("bb_gastro_opcije", "frmOpcijeGastroArtikala")>
+    <InlineData("bb_genereiranje_MPRMenu_iz_menudesignera", "frmGeneriranjeMprMenu")>
+    <InlineData("bb_graficki_plan", "frmLayout")>
+    <InlineData("bb_graficki_pregled_prodaje_po_satima", "frmPregledPoSatimaGraficki")>
+    <InlineData("bb_grupe_konta", "frm_grupe_konta_pregled")>
+    <InlineData("bb_happy_hour_aktiviranje", "frmHappyHour")>
+    <InlineData("bb_happy_hour_kopiranje", "frmKopiranjeHappyHour")>
+    <InlineData("bb_happy_hour_kreiranje", "frmHH")>
+    <InlineData("bb_identifikatori", "frmIdentGastroArtikala")>
+    <InlineData("bb_info_poruke", "frmInfoPoruke")>
+    <InlineData("bb_inventura_trg_lista", "frmInventuraPopis")>
+    <InlineData("bb_inventura_trg_priprema", "frmInventuraPriprema")>
+    <InlineData("bb_inventura_trg_razlike", "frmInventuraRazlike")>
+    <InlineData("bb_inventura_trg_unos", "frmInventuraUnos")>
+    <InlineData("bb_inventura_ugo_lista", "frmInventuraPopis")>
+    <InlineData("bb_inventura_ugo_priprema", "frmInventuraPriprema")>
+    <InlineData("bb_inventura_ugo_razlike", "frmInventuraRazlikeUGO")>
+    <InlineData("bb_inventura_ugo_unos", "frmInventuraUnosUGO")>
+    <InlineData("bb_inventurna_lista_bez_pripreme", "frmInventura_ListaBezPripreme")>
+    <InlineData("bb_ispis_normativa", "frmPregledNormativa")>
+    <InlineData("bb_ispis_sifri", "frmCR")>
+    <InlineData("bb_ispravak_inventure", "frmIspravakInventure")>
+    <InlineData("bb_izdatnica", "frm_izdatnica")>
+    <InlineData("bb_jmj", "frmJMJ")>
+    <InlineData("bb_kalkulacija", "frmKalkulacijaTrg")>
+    <InlineData("bb_kalkulacije_po_artiklu", "frmPregledKalkulacijaPoArtiklu")>
+    <InlineData("bb_kalkulacije_po_dobavljacu", "frmPregledKalkulacijePoDobavljacu")>
+    <InlineData("bb_kartice_reprezentacije", "frmRepkaKartice")>
+    <InlineData("bb_knjiga_popisa", "frmKnjigaPopisa")>
+    <InlineData("bb_knjiga_popisa_i_zakljucno_stanje", "frmKnjigaPrometa_ZakljucnoStanje")>
+    <InlineData("bb_knjiga_prometa_ugostiteljstvo", "frm_knjiga_prometa_ugo")>
+    <InlineData("bb_kontrola_ispravak_normativa", "frmKontrolaNormativa")>
+    <InlineData("bb_kontrola_mprnorm_za_menu_artikle", "frmKontrolaMPRMenuMPRStavke")>
+    <InlineData("bb_konzumcija_osoblja", "frm_konzumacija_personal")>
+    <InlineData("bb_koristenje_konzumacije", "frmPregledKonzumacija")>
+    <InlineData("bb_koristenje_reprezentacije", "frmPregledRepke")>
+    <InlineData("bb_kreiraj_EAN_nasumice", "poruka:KREIRANJE EAN-A")>
+    <InlineData("bb_kreiranje_poc_stanja", "frmPocetnoStanje")>
+    <InlineData("bb_lock_perioda", "frmLock")>
+    <InlineData("bb_log", "frmLOG")>
+    <InlineData("bb_loyalty_artikli", "frmArtikliLoyality")>
+    <InlineData("bb_loyalty_definiranje", "frmLoyalityCard")>
+    <InlineData("bb_loyalty_kartice", "frmPregledPrometaLoyality")>
+    <InlineData("bb_loyalty_kopiranje_kartica", "frmLoyalityKopiranje")>
+    <InlineData("bb_loyalty_postavke_bodovanja", "frmPostavkeLoyalityBodovanja")>
+    <InlineData("bb_medjuskl_i_trg", "frmMedjuskladisnicaTrg")>
+    <InlineData("bb_medjuskl_i_ugo", "frmMedjuskladisnicaUgo")>
+    <InlineData("bb_medjuskl_u_trg", "frmMedjuskladisnicaTrg")>
+    <InlineData("bb_medjuskl_u_ugo", "frmMedjuskladisnicaUgo")>
+    <InlineData("bb_medjuskladisni_izlazi_bez_ulaza", "frmPregledMSIbezMSU")>
+    <InlineData("bb_menu_design_priprema", "frmMenuDesignerPriprema")>
+    <InlineData("bb_menu_design_unos", "frmMenuDesigner")>
+    <InlineData("bb_minimalne_kolicine", "frmPregledMinKolicina")>
+    <InlineData("bb_mt_brivovik_djelatnici", "frmMTBrivovikPPOper")>
+    <InlineData("bb_nabava_artikla", "frmPregledNabavePoArtiklimaRF")>
+    <InlineData("bb_nabava_po_artiklima", "frmPregledNabavePoArtiklima")>
+    <InlineData("bb_nabava_po_dobavljacu", "frmPregledNabavePoDobavljacu")>
+    <InlineData("bb_nabava_po_dobavljacu_i_artiklu", "frmPregledNabavePoDobavljacuIArtiklu")>
+    <InlineData("bb_nazivi_stolova", "frmNaziviStolova")>
+    <InlineData("bb_neprodani_artikli", "frmPregledNeprodanihArtikala")>
+    <InlineData("bb_normativi_prodajni", "frmNormativi")>
+    <InlineData("bb_normativi_proizvodni", "frmNormativi")>
+    <InlineData("bb_obracun_blagajne", "frmPregledObracunaBlagajne")>
+    <InlineData("bb_obracun_kala", "frm_kalo")>
+    <InlineData("bb_odjeli", "frmOdjeli")>
+    <InlineData("bb_one_click", "frmPreglediKnjigovodstvo")>
+    <InlineData("bb_orderman_menu", "frmOrdermanScanCodes")>
+    <InlineData("bb_orderman_prijava", "frmOrdermanSetup")>
+    <InlineData("bb_osnovni_podaci", "frmPodaciKorisnika")>
+    <InlineData("bb_ostvarena_razlika_u_cijeni", "frmPregledOstvareneRUC")>
+    <InlineData("bb_otpis_tg", "frmOtpisTrg")>
+    <InlineData("bb_otpis_ugo", "frmOtpisUGO")>
+    <InlineData("bb_otpremnica", "frmRacun_Virman")>
+    <InlineData("bb_otpremnica_trg", "frmRacun_Virman")>
+    <InlineData("bb_otvaranje_dana", "frmOtvaranjeDana")>
+    <InlineData("bb_otvaranje_stolova", "frmOtvaranjeStolova")>
+    <InlineData("bb_otvoreni_stolovi", "frmPregledOtvorenihStolova")>
+    <InlineData("bb_pdv", "frmPoreziPDV")>
+    <InlineData("bb_pdv_oslobodjenja", "frmPDVOslobodjenja")>
+    <InlineData("bb_pomocne_funkcije", "frmBratenex")>
+    <InlineData("bb_ponuda_trg", "frmPonuda")>
+    <InlineData("bb_ponuda_ugo", "frmPonuda")>
+    <InlineData("bb_popusti_u_periodu", "frmPregledPopustaZaPeriod")>
+    <InlineData("bb_popusti_u_periodu_detaljno", "frmPregledPopustaZaPeriodDetaljno")>
+    <InlineData("bb_porez_na_potrosnju", "frmPregledPorezaNaPotrosnju")>
+    <InlineData("bb_pos_printeri", "frmPOSPrinteri")>
+    <InlineData("bb_postavke", "frm_setup")>
+    <InlineData("bb_povrat_trg", "frmPovratnicaTrg")>
+    <InlineData("bb_povrat_ugo", "frmPovratUGO")>
+    <InlineData("bb_pp_grupe", "frmPoreziPP")>
+    <InlineData("bb_predef_poruke", "frmPredefiniranePoruke")>
+    <InlineData("bb_pregled_artikala_i_normativa", "frmPregledArtikalaNormativa")>
+    <InlineData("bb_pregled_artikala_u_sustavu", "frmPregledArtikalauBazi")>
+    <InlineData("bb_pregled_domumenata_vk", "frmPregldVK")>
+    <InlineData("bb_pregled_narudzbi", "frmPregledStornoRacuna")>
+    <InlineData("bb_pregled_prodaje_nezakljucene", "frmPregledFinancijskiTMP")>
+    <InlineData("bb_pregled_prodaje_po_satima", "frmPregledPrometaPoSatima1")>
+    <InlineData("bb_pregled_prodaje_zakljucene", "frmPregledFinancijski")>
+    <InlineData("bb_pregled_prometa_po_sankovima", "frm_pregled_po_sankovima")>
+    <InlineData("bb_pregled_storno_racuna", "frmPregledStornoRacuna")>
+    <InlineData("bb_pregled_ugo_artikala_bez_normativa", "frmArtikliBezNormativa")>
+    <InlineData("bb_pregled_uskladjenja_zaliha", "frmPregledUskladjenjaSastojaka")>
+    <InlineData("bb_pregled_virmanskih_racuna", "frmPregledVirmanskihRacuna")>
+    <InlineData("bb_prijenos_etiketa", "")>
+    <InlineData("bb_prijenos_u_vage", "poruka:PRIJENOS PODATAKA U VAGE")>
+    <InlineData("bb_primka_trg", "frmPrimkaTrg")>
+    <InlineData("bb_primka_ugo", "frmPrimkaUGO")>
+    <InlineData("bb_prodaja_artikla_po_vrsti_placanja", "frmPregledProdajeArtikliVrstePlacanjaSC")>
+    <InlineData("bb_prodaja_detaljno", "frmPregledRealizacije_Detaljno")>
+    <InlineData("bb_prodaja_grupe_artikala_u_odnosu_na_promet", "frmPregledRealizacijeUodnosuNaUkupanPromet")>
+    <InlineData("bb_prodaja_menu_artikala", "frmPregledProdajeMenuArtikala")>
+    <InlineData("bb_prodaja_mt_godina_mjesec", "frmPregledProdajeMTGodinaDan")>
+    <InlineData("bb_prodaja_po_danima", "frmPregledProdajePoDanima")>
+    <InlineData("bb_prodaja_po_grupama", "frm_pregled_prodaje_po_grupama")>
+    <InlineData("bb_prodaja_po_smjenama", "frmPregledPoSmjenamaFin")>
+    <InlineData("bb_proizv_kalk", "frmKalkulacijaProizvodna")>
+    <InlineData("bb_proizvedeni_artikli_sa_stanjem", "frmPregledProizvedenihArtikalaSStanjem")>
+    <InlineData("bb_proizvedeni_i_utroseni_artikli", "frmPregledProizvedenihArtikala")>
+    <InlineData("bb_proizvodne_kalkulacije", "frmPregledProizvodnihKalkulacija")>
+    <InlineData("bb_promet_jutro_dan_noc", "frmPregled_jutrodannoc")>
+    <InlineData("bb_promet_po_mjestima_troska", "frmPregledPrometaPoVrstamaPlacanjaSC")>
+    <InlineData("bb_promet_po_naplatnim_mjestima", "frmPregledPrometaPoNaplatnimMjestima")>
+    <InlineData("bb_promet_po_vrstama_placanja", "frmPregledFin2")>
+    <InlineData("bb_prometi_po_kupcima", "frmPregledPartnera")>
+    <InlineData("bb_promjena_djelatnika", "frmLogin")>
+    <InlineData("bb_provjera_ulaznih_racuna", "frmProvjeraUlaznihRacuna")>
+    <InlineData("bb_prvi_i_maksimalni_odlazak_u_minus", "frmPregledPrvogMinusa")>
+    <InlineData("bb_r1_racuni", "frmPregledPrometaR1")>
+    <InlineData("bb_racuni_vremenski", "frmPregledRacunaVremenski")>
+    <InlineData("bb_razlog_storna", "frmRazloziStornoRacuna")>
+    <InlineData("bb_realizacija_po_identifikatorima", "frmPregledPoIdentifikatorima")>
+    <InlineData("bb_realizacija_po_operaterima", "frmPregledPoOperaterima")>
+    <InlineData("bb_rekapitulacija_dokumenata", "frmRekapitulacijaDokumenata")>
+    <InlineData("bb_rekapitulacija_po_naplatnom_mjestu", "frmPregledRacuna")>
+    <InlineData("bb_rekapitulacija_poreza_po_vrstama_placanja", "frmRekapitulacijaPorezaPoPlacanjima")>
+    <InlineData("bb_retroaktivno_postavi_datume_na_dokumentima", "poruka:AŽURIRANJE DATUM ZAKLJ.")>
+    <InlineData("bb_rezervacije", "frmRezervacije")>
+    <InlineData("bb_robno_financijski_pregled_zaliha", "frmStanjeZalihaFinancijski")>
+    <InlineData("bb_robno_matrijalni_pregled", "frmPregledRealizacijeRobno")>
+    <InlineData("bb_sankovi_uskladjenje", "frmPodsankovi")>
+    <InlineData("bb_sastavnica", "frmPreradaUGO")>
+    <InlineData("bb_skladisna_kartica", "frmSkladisnaKartica")>
+    <InlineData("bb_slijedivost_zaprimanja_robe", "frmSlijedivostZaprimanjaRobe")>
+    <InlineData("bb_sortiranje", "frmSortiranjeOdjelaArtikala")>
+    <InlineData("bb_spajanje_artikala", "frm_spajanje_artikala")>
+    <InlineData("bb_specifikacija_izdanih_racuna", "frmSpecifikacijaRacuna")>
+    <InlineData("bb_stanje_sankova", "frmStanjePodsankova")>
+    <InlineData("bb_stanje_sankova_zbirno", "frmStanjeSankovaZbirno")>
+    <InlineData("bb_stanje_skladista", "frmStanjeSkladista")>
+    <InlineData("bb_stanje_zaliha", "frmStanjeZalihaIzr")>
+    <InlineData("bb_stanje_zaliha_bez_nc", "frmStanjeZalihaBezNC")>
+    <InlineData("bb_stanje_zaliha_trg", "frmStanjeZalihaTRG")>
+    <InlineData("bb_statistika_artikla", "frmArtikliStatistika")>
+    <InlineData("bb_subvencionirana_prehrana", "frm_pregled_subvencija")>
+    <InlineData("bb_tecaj", "frmTecaj")>
+    <InlineData("bb_test_fiscalphone", "frmFiscalPhone")>
+    <InlineData("bb_transformacija_artikla", "frmArtikli_pretvorba")>
+    <InlineData("bb_ucitaj_deviznu_kalk_excel", "frmImportDevKalkulacijeXLS")>
+    <InlineData("bb_ucitaj_kalk_excel", "frmImportKalkulacijeXLS")>
+    <InlineData("bb_udaljene_konekcije", "frmUdaljeneKonekcije")>
+    <InlineData("bb_ulaz_izlaz_ambalaze", "frmPregledAmbalaze")>
+    <InlineData("bb_ulazi_robe", "frm_pregled_ulaza_robe")>
+    <InlineData("bb_unos_ulaznih_racuna", "frmUnosUlaznogRacuna")>
+    <InlineData("bb_update_baze", "poruka:AŽURIRANJE BAZE PODATAKA")>
+    <InlineData("bb_ure_ire_kartice_partnera", "frmPregledUraIra")>
+    <InlineData("bb_uskladi_sankove", "frmUskladjenjeSankova")>
+    <InlineData("bb_uskladjenje", "frmInventuraUskladjenjeUGO")>
+    <InlineData("bb_usporedba_i_sync", "frmSyncDB")>
+    <InlineData("bb_usporedni_pregled_cijena_po_mt", "frmUsporedniPregledProdajnihCijena")>
+    <InlineData("bb_usporedni_pregled_utroska_po_mt", "frmUsporedniPregledUtroskaSastojka")>
+    <InlineData("bb_uvoz_studentske_prehrane", "poruka:Uvoz podataka")>
+    <InlineData("bb_vanjsko_knjizenje", "frm_vanjsko_knjizenje")>
+    <InlineData("bb_vp_racun_trg", "frmRacun_Virman")>
+    <InlineData("bb_vp_racun_ugo", "frmRacun_Virman")>
+    <InlineData("bb_vracanje_cjenika_iz_arhive", "frmVracanjeCjenika")>
+    <InlineData("bb_vrste_placanja", "frmVrstePlacanja")>
+    <InlineData("bb_zaduzenje_sankova", "frmZaduzenjeSankova")>
+    <InlineData("bb_zaliha_po_vrstama_dokumenata", "frmPregledZalihaFinancijskiPoVrstamaDokumenata")>
+    <InlineData("bb_zalihe_na_udaljenim_mt", "frmZalihaNaUdaljenimLokacijama")>
+    <InlineData("bb_zapisnik", "frmZapisnik")>
+    <InlineData("bb_zatvaranje_dana", "frmZatvaranjeDana")>
+    <InlineData("btnPodaci1", "frmPristigliPodaci")>
+    <InlineData("btnPodaciLorraren1", "frmPristigliPodaciLorraren")>
+    Public Sub CommandOpensItsScreen(komanda As String, ocekivano As String)
+        Dim stavka As BarItem = CType(GetType(frmGlavniForm).GetProperty(komanda, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(mStart.Glavni), BarItem)
+        Assert.True(stavka.Enabled AndAlso stavka.Visibility <> BarItemVisibility.Never, komanda & " is hidden or disabled")
+
+        Dim ishod As Ishod = Ishod.Prati(Sub() stavka.PerformClick())
+        Try
+            mIzlaz.WriteLine(ishod.ToString())
+            Assert.Empty(ishod.Greske)
+            ' A screen that catches its own failure says so in a message box ("GREŠKA ...").
+            Assert.DoesNotContain(ishod.Poruke, Function(p) p.ToUpper().Contains("GREŠK"))
+            If ocekivano = "" Then
+                Assert.Empty(ishod.Otvoreno)
+            Else
+                Assert.Contains(ocekivano, ishod.Otvoreno)
+            End If
+        Finally
+            ishod.Zatvori()
+        End Try
+    End Sub
+
+End Class
