@@ -14,7 +14,7 @@ Partial Public Class frmPovratUGO
         End If
 
         If GetSetting("Bratenex", "OM", "Lorraren", "0") = "0" Then
-            If ZBO_Z(cboMT.SelectedValue) = "" Then
+            If ZBO_Z(cboMT.SelectedValue) = Nothing Then
                 Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
                 Exit Sub
             End If
@@ -65,7 +65,7 @@ Partial Public Class frmPovratUGO
             End If
 
             ' Reversal checks the fiscal day whatever the Lorraren setting is.
-            If ZBO_Z(cboMT.SelectedValue) = "" Then
+            If ZBO_Z(cboMT.SelectedValue) = Nothing Then
                 Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
                 Exit Sub
             End If
@@ -224,7 +224,7 @@ Partial Public Class frmPovratUGO
         End If
         ' The open fiscal day is required only while the Lorraren setting is "0".
         If GetSetting("Bratenex", "OM", "Lorraren", "0") = "0" Then
-            If ZBO_Z(cboMT.SelectedValue) = "" Then
+            If ZBO_Z(cboMT.SelectedValue) = Nothing Then
                 Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
                 Exit Sub
             End If

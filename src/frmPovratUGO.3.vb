@@ -401,7 +401,7 @@ Partial Public Class frmPovratUGO
         ' On a closed fiscal day the year and date keep their designer values, as btnBrisi and
         ' btnZakljuci refuse to work then.
         If GetSetting("Bratenex", "OM", "Lorraren", "0") = "0" Then
-            If ZBO_Z(cboMT.SelectedValue) = "" Then
+            If ZBO_Z(cboMT.SelectedValue) = Nothing Then
                 Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
                 Exit Sub
             End If

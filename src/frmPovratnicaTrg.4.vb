@@ -39,7 +39,7 @@ Partial Public Class frmPovratnicaTrg
                 ' than "0". A missing setting counts as "0".
                 If GetSetting("Bratenex", "OM", "Lorraren", "0") = "0" Then
 
-                    If ZBO_Z(cboMT.SelectedValue) = "" Then
+                    If ZBO_Z(cboMT.SelectedValue) = Nothing Then
                         Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
                         Exit Sub
                     End If

@@ -17,7 +17,7 @@ Partial Public Class frmSyncDB
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Dim dtTmp As DataTable
+    Dim dtTmp As New DataTable
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  

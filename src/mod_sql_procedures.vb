@@ -36,6 +36,7 @@ Module mod_sql_procedures
         procedure.Add("BH_KnjigaSanka", KnjigaSanka(True))
         procedure.Add("PregledProizvodnje_MSI_VPR", PregledProizvodnje())
         procedure.Add("obracun_kala", ObracunKala())
+        procedure.Add("DajPregled_JutroDanNoc", PregledJutroDanNoc())
 
         Dim greska As Exception = Nothing
         Dim com As New SqlCommand("", myConnection, mTransaction)
@@ -666,6 +667,47 @@ Module mod_sql_procedures
             "LEFT JOIN @nc n ON n.IDArtikla = a.ID AND n.Krug = @n " & vbLf & _
             "WHERE u.utrosak <> 0 AND ka.Postotak <> 0 " & vbLf & _
             "ORDER BY a.Naziv, v.IDKala " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' DajPregled_JutroDanNoc (frmPregled_jutrodannoc): the sales (MPRStavke.Iznos) of one MT, or
+    ''' of all with @MT 0, from @datum_od to @datum_do per day, split into morning, day and night
+    ''' by the times of day given as 'HH:mm:ss' (night may run past midnight; its hours after
+    ''' midnight count to the day before), each with its share of the day's total in percent.
+    ''' @repka 1 takes in the representation bills (VrstaReprez), 0 leaves them out; with @MT 0,
+    ''' @skupno 1 sums all MTs, 0 gives a row per MT.
+    ''' </summary>
+    Private Function PregledJutroDanNoc() As String
+        Dim sek As String = "(DATEPART(hour, g.Datum) * 3600 + DATEPART(minute, g.Datum) * 60 + DATEPART(second, g.Datum))"
+        Return "CREATE PROCEDURE dbo.DajPregled_JutroDanNoc @MT int, @datum_od datetime, @datum_do datetime, @jutro_od nvarchar(20), @jutro_do nvarchar(20), @dan_od nvarchar(20), @dan_do nvarchar(20), @noc_od nvarchar(20), @noc_do nvarchar(20), @skupno bit, @repka bit " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            "DECLARE @jo int, @jd int, @do int, @dd int, @no int, @nd int " & vbLf & _
+            "SET @jo = CAST(LEFT(@jutro_od, 2) AS int) * 3600 + CAST(SUBSTRING(@jutro_od, 4, 2) AS int) * 60 + CAST(SUBSTRING(@jutro_od, 7, 2) AS int) " & vbLf & _
+            "SET @jd = CAST(LEFT(@jutro_do, 2) AS int) * 3600 + CAST(SUBSTRING(@jutro_do, 4, 2) AS int) * 60 + CAST(SUBSTRING(@jutro_do, 7, 2) AS int) " & vbLf & _
+            "SET @do = CAST(LEFT(@dan_od, 2) AS int) * 3600 + CAST(SUBSTRING(@dan_od, 4, 2) AS int) * 60 + CAST(SUBSTRING(@dan_od, 7, 2) AS int) " & vbLf & _
+            "SET @dd = CAST(LEFT(@dan_do, 2) AS int) * 3600 + CAST(SUBSTRING(@dan_do, 4, 2) AS int) * 60 + CAST(SUBSTRING(@dan_do, 7, 2) AS int) " & vbLf & _
+            "SET @no = CAST(LEFT(@noc_od, 2) AS int) * 3600 + CAST(SUBSTRING(@noc_od, 4, 2) AS int) * 60 + CAST(SUBSTRING(@noc_od, 7, 2) AS int) " & vbLf & _
+            "SET @nd = CAST(LEFT(@noc_do, 2) AS int) * 3600 + CAST(SUBSTRING(@noc_do, 4, 2) AS int) * 60 + CAST(SUBSTRING(@noc_do, 7, 2) AS int) " & vbLf & _
+            "DECLARE @r TABLE (MT bigint, Dan datetime, Jutro decimal(18,2), DanIznos decimal(18,2), Noc decimal(18,2)) " & vbLf & _
+            "INSERT INTO @r (MT, Dan, Jutro, DanIznos, Noc) " & vbLf & _
+            "SELECT CASE WHEN @MT = 0 AND @skupno = 1 THEN 0 ELSE g.MT END, " & vbLf & _
+            "  CASE WHEN @no > @nd AND " & sek & " <= @nd THEN DATEADD(day, -1, CAST(g.Datum AS date)) ELSE CAST(g.Datum AS date) END, " & vbLf & _
+            "  CASE WHEN " & sek & " BETWEEN @jo AND @jd THEN s.Iznos ELSE 0 END, " & vbLf & _
+            "  CASE WHEN " & sek & " BETWEEN @do AND @dd THEN s.Iznos ELSE 0 END, " & vbLf & _
+            "  CASE WHEN (@no <= @nd AND " & sek & " BETWEEN @no AND @nd) OR (@no > @nd AND (" & sek & " >= @no OR " & sek & " <= @nd)) THEN s.Iznos ELSE 0 END " & vbLf & _
+            "FROM MPRGlava g INNER JOIN MPRStavke s ON g.ID = s.ID " & vbLf & _
+            "WHERE (@MT = 0 OR g.MT = @MT) AND g.Datum >= @datum_od AND g.Datum <= @datum_do AND (@repka = 1 OR g.VrstaReprez = 0) " & vbLf & _
+            "SELECT DATEPART(week, x.Dan) AS tjedan, " & vbLf & _
+            "  CASE DATEPART(weekday, x.Dan) WHEN 1 THEN 'Nedjelja' WHEN 2 THEN 'Ponedjeljak' WHEN 3 THEN 'Utorak' WHEN 4 THEN 'Srijeda' WHEN 5 THEN 'Četvrtak' WHEN 6 THEN 'Petak' ELSE 'Subota' END AS danIme, " & vbLf & _
+            "  x.Dan AS datum, CAST(x.Jutro AS decimal(18,2)) AS jutro, CAST(CASE WHEN x.Uk <> 0 THEN 100.0 * x.Jutro / x.Uk ELSE 0 END AS decimal(18,2)) AS jutro_p, " & vbLf & _
+            "  CAST(x.DanIznos AS decimal(18,2)) AS dan, CAST(CASE WHEN x.Uk <> 0 THEN 100.0 * x.DanIznos / x.Uk ELSE 0 END AS decimal(18,2)) AS dan_p, " & vbLf & _
+            "  CAST(x.Noc AS decimal(18,2)) AS noc, CAST(CASE WHEN x.Uk <> 0 THEN 100.0 * x.Noc / x.Uk ELSE 0 END AS decimal(18,2)) AS noc_p, " & vbLf & _
+            "  CAST(x.Uk AS decimal(18,2)) AS ukupno, x.MT " & vbLf & _
+            "FROM (SELECT MT, Dan, SUM(Jutro) AS Jutro, SUM(DanIznos) AS DanIznos, SUM(Noc) AS Noc, SUM(Jutro + DanIznos + Noc) AS Uk FROM @r GROUP BY MT, Dan) x " & vbLf & _
+            "ORDER BY x.MT, x.Dan " & vbLf & _
             "END"
     End Function
 

@@ -39,8 +39,11 @@ Public Class FormResourcesTests
         While e IsNot Nothing
             If TypeOf e Is MissingManifestResourceException Then Return True
             ' GetString/GetObject of a missing key gives Nothing, which Items.AddRange and the like refuse
-            If (TypeOf e Is ArgumentNullException OrElse TypeOf e Is NullReferenceException) AndAlso
-               e.StackTrace IsNot Nothing AndAlso e.StackTrace.Contains("InitializeComponent") Then Return True
+            ' (thrown while InitializeComponent itself runs, not in a handler of the form that it sets off)
+            If (TypeOf e Is ArgumentNullException OrElse TypeOf e Is NullReferenceException) AndAlso e.StackTrace IsNot Nothing Then
+                Dim prvaVlastita = e.StackTrace.Split(ChrW(10)).FirstOrDefault(Function(l) l.Contains("SmartOffice."))
+                If prvaVlastita IsNot Nothing AndAlso prvaVlastita.Contains("InitializeComponent") Then Return True
+            End If
             e = e.InnerException
         End While
         Return False
