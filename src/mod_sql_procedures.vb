@@ -282,16 +282,16 @@ Module mod_sql_procedures
     ''' <summary>
     ''' The purchase price of each article through its inflows, as AzurirajNC (modSmartOffice)
     ''' reckons it, from the movements in @k and the opening rows (Krug 0) in @nc: IDArtikla, the
-    ''' stock Kol at its price NC, counted from Od. Articles with movements and no opening row
-    ''' start at 0 from odBez (only those of Artikli a that fit artikli). @tip_nc 1 is the moving average: each receipt, transfer in,
-    ''' production or return after Od takes the stock before it at the old price plus its own
-    ''' quantity at its price (0 where the two make no stock), one Krug of @nc per inflow; 2 the
-    ''' plain average of the opening stock and all inflows (one Krug); any other value keeps the
-    ''' opening price. @n is the
-    ''' last Krug, and @c holds the price from each inflow's Datum on.
+    ''' stock Kol at its price NC, counted from Od. Articles with movements after odBez and no
+    ''' opening row start at 0 from odBez (only those of Artikli a that fit artikli). @tip_nc 1 is
+    ''' the moving average: each receipt, transfer in, production or return after Od takes the
+    ''' stock before it at the old price plus its own quantity at its price (0 where the two make
+    ''' no stock), one Krug of @nc per inflow; 2 the plain average of the opening stock and all
+    ''' inflows (one Krug); any other value keeps the opening price. @n is the last Krug, and @c
+    ''' holds the price from each inflow's Datum on.
     ''' </summary>
     Private Function NabavneCijene(ByVal odBez As String, Optional ByVal artikli As String = "1 = 1") As String
-        Return "INSERT INTO @nc (IDArtikla, Kol, NC, Krug, Od) SELECT DISTINCT k.IDArtikla, 0, 0, 0, " & odBez & " FROM @k k INNER JOIN Artikli a ON a.ID = k.IDArtikla WHERE " & artikli & " AND NOT EXISTS (SELECT 1 FROM @nc n WHERE n.IDArtikla = k.IDArtikla) " & vbLf & _
+        Return "INSERT INTO @nc (IDArtikla, Kol, NC, Krug, Od) SELECT DISTINCT k.IDArtikla, 0, 0, 0, " & odBez & " FROM @k k INNER JOIN Artikli a ON a.ID = k.IDArtikla WHERE " & artikli & " AND k.Datum > " & odBez & " AND NOT EXISTS (SELECT 1 FROM @nc n WHERE n.IDArtikla = k.IDArtikla) " & vbLf & _
             "DECLARE @p TABLE (IDArtikla bigint, rb int, Datum datetime, Prije decimal(18,3), Ulaz decimal(18,3), NC decimal(18,5)) " & vbLf & _
             "DECLARE @c TABLE (IDArtikla bigint, Datum datetime, NC decimal(18,5)) " & vbLf & _
             "INSERT INTO @p (IDArtikla, rb, Datum, Prije, Ulaz, NC) " & vbLf & _

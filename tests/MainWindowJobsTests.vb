@@ -29,9 +29,22 @@ Public Class GlavniProzorFixture
         IO.Directory.CreateDirectory(mSmartOfficeTalvenor)
         Dim cn As New ADODB.Connection
         cn.Open("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & mSmartOfficeTalvenor & "\SmartOffice.mdb;")
-        cn.Execute("CREATE TABLE Config (ID int, Naziv varchar(50), Server varchar(50), Baza varchar(50), [User] varchar(50), Password varchar(50), KonekcijaAuth int)")
-        cn.Execute("INSERT INTO Config (ID, Naziv, Server, Baza, [User], Password, KonekcijaAuth) VALUES (1, 'Test', '" & baza.DataSource & "', '" & baza.InitialCatalog & "', '" & baza.UserID & "', '" & baza.Password & "', 0)")
+        ' MT 1 is the default; the shop locks its closed periods (the ribbon shows "lock perioda").
+        cn.Execute("CREATE TABLE Config (ID int, Naziv varchar(50), Server varchar(50), Baza varchar(50), [User] varchar(50), Password varchar(50), KonekcijaAuth int, " &
+                   "DefMT int, Aplikacija int, Drzava int, FiskalniDan int, ZakljucavanjePoslovanja int)")
+        cn.Execute("INSERT INTO Config (ID, Naziv, Server, Baza, [User], Password, KonekcijaAuth, DefMT, Aplikacija, Drzava, FiskalniDan, ZakljucavanjePoslovanja) VALUES (1, 'Test', '" &
+                   baza.DataSource & "', '" & baza.InitialCatalog & "', '" & baza.UserID & "', '" & baza.Password & "', 0, 1, 1, 0, 1, 1)")
         cn.Close()
+        ' The till has opened today's fiscal day on MT 1, and the shop has one registered customer.
+        Using sql As New SqlConnection(baza.ConnectionString)
+            sql.Open()
+            Using cmd As New SqlCommand("INSERT INTO Z (Z, MT, Datum, DatumOtvaranja, Otvoreno, UserOtvaranja, Godina) VALUES (1, 1, @Datum, @Datum, 1, 'admin', @Godina); " &
+                                        "INSERT INTO AdresarEvidencijski (Naziv, Kupac, MT) VALUES ('KUPAC 1', 1, 1)", sql)
+                cmd.Parameters.AddWithValue("@Datum", Date.Today)
+                cmd.Parameters.AddWithValue("@Godina", Date.Today.Year)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
         ' The language was chosen on an earlier start.
         SaveSetting(SmartOffice.My.MyProject.Application.Info.AssemblyName, "Param", "Jezik", "1")
 
@@ -127,11 +140,12 @@ Public Class Ishod
     End Sub
 
     Private Shared Sub Odgovori(f As Form)
+        ' The answer is set as the button would set it: a dialog shown again after it was hidden may
+        ' still be disabled under Mono, and a disabled button does not click.
         Dim gumbi As List(Of Button) = Svi(f).OfType(Of Button)().ToList()
         For Each odgovor In {DialogResult.No, DialogResult.Cancel, DialogResult.OK}
-            Dim gumb As Button = gumbi.FirstOrDefault(Function(b) b.DialogResult = odgovor)
-            If gumb IsNot Nothing Then
-                gumb.PerformClick()
+            If gumbi.Any(Function(b) b.DialogResult = odgovor) Then
+                f.DialogResult = odgovor
                 Return
             End If
         Next
@@ -185,7 +199,10 @@ Public Class MainWindowJobsTests
         Assert.True(gAdmin)
     End Sub
 
-    ''' <summary>An empty expectation: the command opens nothing here (no data for it), and fails not.</summary>
+    ''' <summary>
+    ''' An empty expectation: the command opens nothing here (no data for it) and fails not;
+    ''' "skriveno": the command is hidden for this shop (the Lorraren import is a customer's option).
+    ''' </summary>
     <Theory>
     <InlineData("bb_B2B", "frm_b2b_podaci")>
     <InlineData("BarButtonItem1", "frmStaviGlavniEan")>
@@ -423,9 +440,13 @@ Public Class MainWindowJobsTests
     <InlineData("bb_zapisnik", "frmZapisnik")>
     <InlineData("bb_zatvaranje_dana", "frmZatvaranjeDana")>
     <InlineData("btnPodaci1", "frmPristigliPodaci")>
-    <InlineData("btnPodaciLorraren1", "frmPristigliPodaciLorraren")>
+    <InlineData("btnPodaciLorraren1", "skriveno")>
     Public Sub CommandOpensItsScreen(komanda As String, ocekivano As String)
         Dim stavka As BarItem = CType(GetType(frmGlavniForm).GetProperty(komanda, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(mStart.Glavni), BarItem)
+        If ocekivano = "skriveno" Then
+            Assert.Equal(BarItemVisibility.Never, stavka.Visibility)
+            Return
+        End If
         Assert.True(stavka.Enabled AndAlso stavka.Visibility <> BarItemVisibility.Never, komanda & " is hidden or disabled")
 
         Dim ishod As Ishod = Ishod.Prati(Sub() stavka.PerformClick())
