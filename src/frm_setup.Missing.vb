@@ -67,6 +67,16 @@ Partial Public Class frm_setup
             txtSifra.Enabled = Not PostojeOper
             txtIme.Enabled = Not PostojeOper
             nudKratkaSifra.Enabled = Not PostojeOper
+            ' On the first run the options' lists and the save (ReadAccess) work on the program's own
+            ' connection, on a database of the program's version: both are made ready here, as at login.
+            If TabControl1.TabCount = 3 AndAlso ConnectDB(mConnString) Then
+                Try
+                    ProvjeriVerziju(txtServer.Text, txtDatabase.Text)
+                Catch ex As Exception
+                    poruka_radim(True, "", "")
+                    XtraMessageBox.Show(ex.Message, ml_string(6093, "UPDATE BAZE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
+            End If
 
             TabControl1.SelectedIndex = 1
         Catch ex As Exception

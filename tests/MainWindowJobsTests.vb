@@ -131,6 +131,10 @@ Public Class Ishod
                 If naziv = "MessageDialog" OrElse naziv = "MessageBoxForm" Then
                     Poruke.Add(f.Text & ": " & String.Join(" ", Svi(f).OfType(Of Label)().Select(Function(l) l.Text)))
                     Otvoreno.Add("poruka:" & f.Text)
+                ElseIf naziv = "frmPoruka" Then
+                    ' The program's own notice (Poruka).
+                    Poruke.Add("Poruka: " & String.Join(" ", Svi(f).OfType(Of Label)().Select(Function(l) l.Text)))
+                    Otvoreno.Add(naziv)
                 Else
                     Otvoreno.Add(naziv)
                 End If
@@ -201,7 +205,8 @@ Public Class MainWindowJobsTests
 
     ''' <summary>
     ''' An empty expectation: the command opens nothing here (no data for it) and fails not;
-    ''' "skriveno": the command is hidden for this shop (the Lorraren import is a customer's option).
+    ''' "skriveno": the command is hidden for this shop: the Lorraren import is a customer's option,
+    ''' arrived data (btnPodaci1) come only from remote locations, quick entry only with Aplikacija 2.
     ''' </summary>
     <Theory>
     <InlineData("bb_B2B", "frm_b2b_podaci")>
@@ -230,7 +235,7 @@ Public Class MainWindowJobsTests
     <InlineData("bb_brze_tipke_auto", "frmAutoBrzeTipke")>
     <InlineData("bb_brze_tipke_kopiranje", "frmBrzeTipkeKopiraj")>
     <InlineData("bb_brzi_odjeli", "frmBrziOdjeliZaTouchKasu")>
-    <InlineData("bb_brzi_unos", "frmArtikli_BrziUnos")>
+    <InlineData("bb_brzi_unos", "skriveno")>
     <InlineData("bb_cjenik_ispis", "frmIspisCjenikaUGO")>
     <InlineData("bb_cjenik_kopiranje", "frmKopiranjeCjenikaUgo")>
     <InlineData("bb_cjenik_kreiranje", "frmCjenikUgo")>
@@ -266,7 +271,7 @@ Public Class MainWindowJobsTests
     <InlineData("bb_happy_hour_aktiviranje", "frmHappyHour")>
     <InlineData("bb_happy_hour_kopiranje", "frmKopiranjeHappyHour")>
     <InlineData("bb_happy_hour_kreiranje", "frmHH")>
-    <InlineData("bb_identifikatori", "frmIdentGastroArtikala")>
+    <InlineData("bb_identifikatori", "frmArtikliIdentifikatori")>
     <InlineData("bb_info_poruke", "frmInfoPoruke")>
     <InlineData("bb_inventura_trg_lista", "frmInventuraPopis")>
     <InlineData("bb_inventura_trg_priprema", "frmInventuraPriprema")>
@@ -439,7 +444,7 @@ Public Class MainWindowJobsTests
     <InlineData("bb_zalihe_na_udaljenim_mt", "frmZalihaNaUdaljenimLokacijama")>
     <InlineData("bb_zapisnik", "frmZapisnik")>
     <InlineData("bb_zatvaranje_dana", "frmZatvaranjeDana")>
-    <InlineData("btnPodaci1", "frmPristigliPodaci")>
+    <InlineData("btnPodaci1", "skriveno")>
     <InlineData("btnPodaciLorraren1", "skriveno")>
     Public Sub CommandOpensItsScreen(komanda As String, ocekivano As String)
         Dim stavka As BarItem = CType(GetType(frmGlavniForm).GetProperty(komanda, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(mStart.Glavni), BarItem)
@@ -453,8 +458,9 @@ Public Class MainWindowJobsTests
         Try
             mIzlaz.WriteLine(ishod.ToString())
             Assert.Empty(ishod.Greske)
-            ' A screen that catches its own failure says so in a message box ("GREŠKA ...").
-            Assert.DoesNotContain(ishod.Poruke, Function(p) p.ToUpper().Contains("GREŠK"))
+            ' A screen that catches its own failure says so in a message box ("GREŠKA ..."); the day
+            ' the start opened is one no screen may miss.
+            Assert.DoesNotContain(ishod.Poruke, Function(p) p.ToUpper().Contains("GREŠK") OrElse p.ToUpper().Contains("FISKALNI DAN NIJE OTVOREN"))
             If ocekivano = "" Then
                 Assert.Empty(ishod.Otvoreno)
             Else

@@ -202,7 +202,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             If maxY = minY Then maxY = minY + 1
 
             ' Room for the Y values on the left and the X labels (turned upright when they don't fit) below.
-            Dim lijevo As Integer = CInt(Math.Max(g.MeasureString(maxY.ToString("N0"), Font).Width, g.MeasureString(minY.ToString("N0"), Font).Width)) + 6
+            Dim lijevo As Integer = CInt(Math.Max(g.MeasureString(maxY.ToString("#,##0.##"), Font).Width, g.MeasureString(minY.ToString("#,##0.##"), Font).Width)) + 6
             Dim oznake As List(Of ChartPoint) = osne.First(Function(s) s.Points.Count = n).Points
             Dim najsira As Single = oznake.Max(Function(p) g.MeasureString(p.XLabel, Font).Width)
             Dim uspravno As Boolean = najsira > (plot.Width - lijevo) / n
@@ -217,7 +217,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                     Dim v As Double = minY + (maxY - minY) * k / 5
                     Dim y As Single = yZa(v)
                     g.DrawLine(Pens.LightGray, graf.Left, y, graf.Right, y)
-                    Dim t As String = v.ToString("N0")
+                    Dim t As String = v.ToString("#,##0.##")
                     g.DrawString(t, Font, tekst, graf.Left - g.MeasureString(t, Font).Width - 2, y - Font.Height / 2.0F)
                 Next
                 g.DrawLine(pen, graf.Left, graf.Top, graf.Left, graf.Bottom)
