@@ -41,10 +41,15 @@ Public Class frmLogin
     ''' <summary>
     ''' Shown modally again after it was hidden (the wizard, a change of employee), Mono's
     ''' WinForms disables this form together with the other open ones; the dialog itself must take
-    ''' input.
+    ''' input. Shown modally before anyone has logged in, it is the wizard's login: the list read
+    ''' at the start lacks the connection the wizard has just saved.
     ''' </summary>
     Private Sub frmLogin_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible AndAlso Me.Modal AndAlso Not Me.Enabled Then Me.Enabled = True
+        If Me.Visible AndAlso Me.Modal AndAlso Not mPrijavljen Then
+            NapuniKonekcije()
+            OdaberiRadnuKonekciju()
+        End If
     End Sub
 
     ''' <summary>The culture of each language code that frmOdabirJezika saves.</summary>

@@ -84,6 +84,7 @@ Public Class SqlServerStandInTests
             Assert.Equal(0D, CDec(dt.Rows(0)("Iznos")))
             Assert.Equal("02.01.2024", dt.Rows(0)("Dan"))
             Assert.Equal(3, dt.Rows(1)("ID"))
+            Assert.Equal(New DateTime(1900, 1, 1, 10, 30, 0), CDate(Scalar(cn, "SELECT CONVERT(datetime, '10:30:00')")))
         End Using
     End Sub
 

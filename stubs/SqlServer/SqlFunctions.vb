@@ -37,7 +37,10 @@ Module SqlFunctions
             Return True
         End If
         Dim s As String = CStr(v).Trim()
-        Return DateTime.TryParseExact(s, DateFormats, Inv, DateTimeStyles.AllowWhiteSpaces, d)
+        If Not DateTime.TryParseExact(s, DateFormats, Inv, DateTimeStyles.AllowWhiteSpaces Or DateTimeStyles.NoCurrentDateDefault, d) Then Return False
+        ' A time alone is that time on SQL Server's day zero.
+        If d.Date = DateTime.MinValue.Date Then d = New DateTime(1900, 1, 1).Add(d.TimeOfDay)
+        Return True
     End Function
 
     Public Function DateText(d As DateTime) As String
