@@ -30,9 +30,8 @@ until (exec 3<>"/dev/tcp/127.0.0.1/$PORT") 2>/dev/null; do
 done
 
 # The saved connection: SmartOffice.mdb is the ADODB stand-in's SQLite file.
+sqlite3 "$SMART_DIR/SmartOffice.mdb" < src/Baza/SmartOffice.mdb.sql
 sqlite3 "$SMART_DIR/SmartOffice.mdb" <<SQL
-CREATE TABLE IF NOT EXISTS Config (ID INTEGER PRIMARY KEY, Naziv TEXT, Server TEXT, Baza TEXT,
-  "User" TEXT, Password TEXT, KonekcijaAuth INTEGER);
 INSERT OR REPLACE INTO Config (ID, Naziv, Server, Baza, "User", Password, KonekcijaAuth)
   VALUES (1, 'SmartOffice', '127.0.0.1,$PORT', 'SmartOffice', 'sa', 'sa', 0);
 SQL

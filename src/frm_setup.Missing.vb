@@ -56,7 +56,8 @@ Partial Public Class frm_setup
     ''' <summary>
     ''' Opens the MT/operator page on the tested database. Where it already holds MTs or an administrator,
     ''' none is entered again: btnDalje2 then adds no MT, and the administrator's own user name and
-    ''' password fill his data (txtPwd_LostFocus) until btnBrisiAdmin removes him.
+    ''' password fill his data (txtPwd_LostFocus) until btnBrisiAdmin removes him. On the first run the
+    ''' program's connection (myConnection) opens here on that database.
     ''' </summary>
     Private Sub btnDalje1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDalje1.Click
         Try

@@ -14,7 +14,7 @@ Public Class GlavniProzorFixture
 
     ''' <summary>The main window, the program's default instance, once the login has shown it.</summary>
     Public ReadOnly Glavni As frmGlavniForm
-    ''' <summary>What the start showed on its way (message boxes and dialogs), as PokreniEkran records it.</summary>
+    ''' <summary>What the start showed on its way (message boxes and dialogs).</summary>
     Public ReadOnly Start As Ishod
 
     Public Sub New()

@@ -36,4 +36,46 @@ Public Class StartTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TheWizardGoesOnOnlyAfterItsConnectionTestOpens()
+        Dim baza As New SqlConnectionStringBuilder(TestDatabase.Start())
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Dim mrtviPort As Integer = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+
+        Dim talvenor As String = mSmartOfficeTalvenor
+        mSmartOfficeTalvenor = IO.Path.Combine(IO.Path.GetTempPath(), "smart-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(mSmartOfficeTalvenor)
+        Dim zatvori As EventHandler = Sub(dlg, e) CType(dlg, Form).Close()
+        AddHandler DevExpress.XtraEditors.XtraMessageBox.DialogShown, zatvori
+        Dim f As New frm_setup()
+        Dim polje = Function(ime As String) GetType(frm_setup).GetField(ime, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+        Try
+            f.Show()
+            Assert.False(f.btnDalje1.Enabled)
+            CType(polje("_ConnectionBuilder"), SqlConnectionStringBuilder).ConnectTimeout = 3
+            f.txtServer.Text = "127.0.0.1," & mrtviPort
+            f.txtDatabase.Text = baza.InitialCatalog
+            f.txtUser.Text = baza.UserID
+            f.txtPassword.Text = baza.Password
+            f.txtPasswordConfirm.Text = baza.Password
+
+            f.btnTest.PerformClick()
+            Assert.False(CBool(polje("KonekcijaOK")))
+            Assert.Equal("", CStr(polje("mConnString")))
+            Assert.False(f.btnDalje1.Enabled)
+
+            f.txtServer.Text = baza.DataSource
+            f.btnTest.PerformClick()
+            Assert.True(CBool(polje("KonekcijaOK")))
+            Assert.Equal(baza.DataSource, New SqlConnectionStringBuilder(CStr(polje("mConnString"))).DataSource)
+            Assert.True(f.btnDalje1.Enabled)
+        Finally
+            f.Dispose()
+            RemoveHandler DevExpress.XtraEditors.XtraMessageBox.DialogShown, zatvori
+            mSmartOfficeTalvenor = talvenor
+        End Try
+    End Sub
+
 End Class
