@@ -36,7 +36,7 @@ INSERT OR REPLACE INTO Config (ID, Naziv, Server, Baza, "User", Password, Konekc
   VALUES (1, 'SmartOffice', '127.0.0.1,$PORT', 'SmartOffice', 'sa', 'sa', 0);
 SQL
 
-export MONO_IOMAP=all
+export MONO_IOMAP=all Temp=${Temp:-/tmp}  # the main window keeps its toolbar layout in %Temp%
 if [ -n "$DISPLAY" ]; then
   mono src/bin/Debug/net48/SmartOffice.exe "$SMART_DIR"
 else
