@@ -10,7 +10,7 @@ Public Class frmAdresarDostava
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' If no default has been stored, "0" is used.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
     End Sub
 

@@ -46,7 +46,7 @@ Public Class frmAmbalaza2
         cboMT.ValueMember = "MT"
         ' The default cost centre comes from the per-user VB registry settings, and "0" is used
         ' when no setting is stored.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         nudIDPartnera.Value = 0
         txtPartner.Clear()

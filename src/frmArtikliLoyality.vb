@@ -29,7 +29,7 @@ Public Class frmArtikliLoyality
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' The default store comes from the saved setting, or "0" when there is none.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The display text is the user name followed by the card, and the value is the card alone.
         cboKartice.DataSource = SelectResult("Select Kartica,NazivKorisnika+' '+ Kartica as NazivKorisnika from LoyalityCard order by NazivKorisnika", Nothing, True)

@@ -22,7 +22,7 @@ Public Class frmArtikliStatistika
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' The default "0" selects the cost centre group entry.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
     End Sub
 
     Private Sub cboMT_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.GotFocus

@@ -25,7 +25,7 @@ Public Class frmArtikli_pretvorba
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' The saved default comes from the registry. The fallback "0" selects the "all" row.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' lblPLU holds "0" when no search result is pending. Otherwise it holds the
         ' comma-separated IDs from the input search, and btnDodaj then uses it instead of

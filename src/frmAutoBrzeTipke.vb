@@ -37,7 +37,7 @@ Partial Public Class frmAutoBrzeTipke
             cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
             cboMT.DisplayMember = "NazivMT"
             cboMT.ValueMember = "MT"
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         Else
             XtraMessageBox.Show(ml_string(3508, "Mjesta troška nisu definirana."), ml_string(3509, "Brze tipke"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If

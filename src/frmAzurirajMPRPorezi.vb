@@ -15,7 +15,7 @@ Public Class frmAzurirajMPRPorezi
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", , True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The UNION adds -1 as the "all registers" choice, and every handler checks for that
         ' value. Because the extra row is selected from Brivovik, it only appears when Brivovik has at

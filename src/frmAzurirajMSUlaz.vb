@@ -7,7 +7,7 @@ Public Class frmAzurirajMSUlaz
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' The stored default location is preselected, falling back to "0" when no setting exists.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
     End Sub
 
     Private Sub btnAzuriraj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAzuriraj.Click

@@ -22,7 +22,7 @@ Public Class frmAzurirajNC
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' Preselects the location saved under Bratenex/OM/DefMT, with "0" when nothing is stored.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         Try
             Dim tLock As DataTable

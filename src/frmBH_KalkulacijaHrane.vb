@@ -13,7 +13,7 @@ Public Class frmBH_KalkulacijaHrane
         cboMT.DataSource = dt
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The range defaults to 1 January of the current year through today.
         dtpDatumOd.Value = DateSerial(Year(Date.Now), 1, 1)

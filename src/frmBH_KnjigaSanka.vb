@@ -13,7 +13,7 @@ Public Class frmBH_KnjigaSanka
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' The saved default cost centre is preselected, with "0" when none is stored.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         dtpDatum.Value = Now.Date
         lblOdjel.Text = "0"
     End Sub

@@ -322,7 +322,7 @@ IcnDalje:
         Me.cboMT.ValueMember = "MT"
         ' The default location comes from the stored setting. Setting it fires
         ' SelectedIndexChanged, which fills the register list.
-        Me.cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
     End Sub
 
     Private Sub cboMT_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboMT.SelectedIndexChanged

@@ -17,12 +17,12 @@ Public Class frmBrzeTipkeKopiraj
         cboMTSa.DataSource = modSmartOffice.SelectResult("Select MT,NazivMT from MT order by NazivMT", , True)
         cboMTSa.DisplayMember = "NazivMT"
         cboMTSa.ValueMember = "MT"
-        cboMTSa.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMTSa.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         cboMTNa.DataSource = modSmartOffice.SelectResult("Select MT,NazivMT from MT order by NazivMT", , True)
         cboMTNa.DisplayMember = "NazivMT"
         cboMTNa.ValueMember = "MT"
-        cboMTNa.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMTNa.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         lblPricekajte.Visible = False
         prog.Visible = False

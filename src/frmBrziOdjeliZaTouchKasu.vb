@@ -27,7 +27,7 @@ Public Class frmBrziOdjeliZaTouchKasu
             cboMT.ValueMember = "MT"
             ' The default cost centre is read from the user's settings, with "0" when none is
             ' stored.
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         Else
             XtraMessageBox.Show(ml_string(3635, "MJESTA TROŠKA NISU DEFINIRANA."), ml_string(3636, "BRZE TIPKE"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Exit Sub

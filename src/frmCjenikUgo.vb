@@ -35,7 +35,7 @@ Partial Public Class frmCjenikUgo
             cboMT.DataSource = modSmartOffice.SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
             cboMT.DisplayMember = "NazivMT"
             cboMT.ValueMember = "MT"
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
             ' Both calls use the cost centre chosen just above, so they must follow the
             ' SelectedValue assignment.
             PostaviCjenikLokalno()

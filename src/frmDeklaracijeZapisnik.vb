@@ -7,7 +7,7 @@ Public Class frmDeklaracijeZapisnik
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' The default store comes from a saved user setting, falling back to "0".
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
     End Sub
 
 

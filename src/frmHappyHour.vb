@@ -25,7 +25,7 @@ Public Class frmHappyHour
     cboMT.DisplayMember = "NazivMT"
     cboMT.ValueMember = "MT"
     ' This uses the default MT stored in the settings, or "0" when none is stored.
-    cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+    cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
     'Punjenje trenutne vrijednosti s stanjem na dan
     PostaviDefault()

@@ -54,7 +54,7 @@ Public Class frmInfoPoruke_NovaPoruka
             cboSalje.ValueMember = "MT"
             ' The sender defaults to the local DefMT. The list holds every MT so the sender can be
             ' changed.
-            cboSalje.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboSalje.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
             dgv.Enabled = True
             btnProcitano.Enabled = False
         Else

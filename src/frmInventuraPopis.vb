@@ -5,7 +5,7 @@ Public Class frmInventuraPopis
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT")
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         ' Giving focus runs the GotFocus handler, which fills the count list for the default cost
         ' centre.
         cboMT.Select()

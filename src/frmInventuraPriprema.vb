@@ -9,7 +9,7 @@ Public Class frmInventuraPriprema
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         Dim dtZBODatum As Date = ZBO_Datum(cboMT.SelectedValue)
         If GetSetting("Bratenex", "OM", "FiskalniDan", "1") = "1" Then
             ' The date comes from the fiscal day, but the time of day is the current time.

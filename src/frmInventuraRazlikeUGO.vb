@@ -199,7 +199,7 @@ Public Class frmInventuraRazlikeUGO
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT")
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         ' NumericUpDown throws if Value exceeds Maximum, so the designer cap of 2020 is raised to
         ' the current year before the year is assigned.
         If Date.Now.Year > nudGodina.Maximum Then nudGodina.Maximum = Date.Now.Year

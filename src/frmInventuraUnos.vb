@@ -34,7 +34,7 @@ Public Class frmInventuraUnos
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' The starting location comes from the DefMT setting, or "0" when absent.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         cboMT.Select()
     End Sub
 

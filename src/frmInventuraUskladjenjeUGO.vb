@@ -39,7 +39,7 @@ Public Class frmInventuraUskladjenjeUGO
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         cboMT.Select()
 
         ' Unless Lorraren is "1", an open fiscal day is required. Returning here skips the year,

@@ -24,7 +24,7 @@ Public Class frmIspisCjenika
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         dgvCjenik.Columns.Add("RB", "RB")
         dgvCjenik.Columns.Add("EAN", "EAN")

@@ -29,7 +29,7 @@ Public Class frmIspisCjenikaUGO
 
         ' The default location is read from the user's VB settings under DefMT. Changing it
         ' triggers cboMT_SelectedValueChanged, which fills the till list.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
     End Sub
 
 

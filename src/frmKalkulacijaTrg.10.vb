@@ -181,7 +181,7 @@ Partial Public Class frmKalkulacijaTrg
         cboDrzava.DisplayMember = "Drzava"
         cboDrzava.ValueMember = "ID"
 
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         If ZBO_Z(cboMT.SelectedValue) = vbNullString Then
             Poruka(MLString.ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))

@@ -6,7 +6,7 @@ Public Class frmKnjigaPopisa
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         ' The designer caps the year at 2020; raising Maximum first keeps the next line from
         ' throwing ArgumentOutOfRangeException in later years.
         If DateTime.Now.Year > nudGodina.Maximum Then nudGodina.Maximum = DateTime.Now.Year

@@ -10,7 +10,7 @@ Public Class frmKnjigaPrometa_ZakljucnoStanje
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
 
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         dtpDatum.Value = Date.Now.Date
 

@@ -50,7 +50,7 @@ Partial Public Class frmKonekcija2
         If GetSetting("Bratenex", "OM", "DefMT", "0") = "" And cboMT.Items.Count > 0 Then
             cboMT.SelectedValue = nudID.Value
         Else
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         End If
 
 

@@ -16,7 +16,7 @@ Public Class frmKontrolaNormativa
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The range defaults to the first of the current month through today. Setting the pickers
         ' raises dtpDo_ValueChanged, which reloads nothing while nudIDSastojka is still 0.

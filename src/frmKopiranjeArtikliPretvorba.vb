@@ -17,7 +17,7 @@ Public Class frmKopiranjeArtikliPretvorba
         cboMTSa.DataSource = SelectResult("SELECT MT,NazivMT from MT where Aktivan=1 order by MT", Nothing, True)
         cboMTSa.DisplayMember = "NazivMT"
         cboMTSa.ValueMember = "MT"
-        cboMTSa.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMTSa.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The row with MT 0 stands for every active cost centre, as in frmArtikli_pretvorba.
         cboMTNa.DataSource = SelectResult("SELECT MT,NazivMT from MT where Aktivan=1 UNION SELECT 0 as MT, 'SVA MJESTA TROŠKA' as NazivMT from MT order by MT", Nothing, True)

@@ -561,11 +561,11 @@ Public Class frmKopiranjeCjenikaUgo
         ' The default location comes from the "DefMT" setting, with "0" as the fallback. Assigning
         ' SelectedValue raises the change events, which load the registers and the price grid
         ' before the target list is filled below.
-        cboMTSa.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMTSa.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         cboMTNa.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
         cboMTNa.DisplayMember = "NazivMT"
         cboMTNa.ValueMember = "MT"
-        cboMTNa.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMTNa.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         ' Loads the grid once more after both combos are set, because the event-driven loads above
         ' may run before cboKasaSa has items.
         Postavi()

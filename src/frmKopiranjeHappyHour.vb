@@ -13,12 +13,12 @@ Public Class frmKopiranjeHappyHour
         cboMTSa.ValueMember = "MT"
         ' The default cost center comes from the user's saved settings, with "0" when none is
         ' stored.
-        cboMTSa.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMTSa.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         cboMTNa.DataSource = modSmartOffice.SelectResult("Select MT,NazivMT from MT order by NazivMT", , True)
         cboMTNa.DisplayMember = "NazivMT"
         cboMTNa.ValueMember = "MT"
-        cboMTNa.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMTNa.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         lblPricekajte.Visible = False
         lblProgArtikli.Visible = False

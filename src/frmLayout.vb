@@ -443,7 +443,7 @@ Public Class frmLayout
                 cboMT.DisplayMember = "NazivMT"
                 cboMT.ValueMember = "MT"
                 ' Falls back to "0" when no default location is stored.
-                cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+                cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
             Catch ex As Exception
 

@@ -11,7 +11,7 @@ Public Class frmLoyalityKopiranje
         cboMTSa.DisplayMember = "NazivMT"
         cboMTSa.ValueMember = "MT"
         ' Read from the VB settings store; "0" is used when the key is missing.
-        cboMTSa.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMTSa.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The extra row with MT = -1 stands for every cost centre. Code below tests SelectedValue
         ' > -1 to choose between one centre and all of them.

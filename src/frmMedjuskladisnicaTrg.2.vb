@@ -38,7 +38,7 @@ Partial Public Class frmMedjuskladisnicaTrg
 
             ' The stored default location goes on the operator's side only. The fiscal-day check
             ' and the year below are both taken from that side.
-            cboDopremno.SelectedValue = CStr(GetSetting("Bratenex", "OM", "DefMT", "0"))         'Defaultno mjesto troška koje želimo u maticnoj
+            cboDopremno.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))         'Defaultno mjesto troška koje želimo u maticnoj
             If GetSetting("Bratenex", "OM", "Lorraren", "0") = "0" Then
                 ' Comparing an Integer to Nothing in VB compares it to 0, so the warning shows
                 ' when ZBO_Z returns 0. Exit Sub then skips the rest of Load, including the
@@ -72,7 +72,7 @@ Partial Public Class frmMedjuskladisnicaTrg
             cboDopremno.DisplayMember = "NazivMT"
             cboDopremno.ValueMember = "MT"
 
-            cboOtpremno.SelectedValue = CStr(GetSetting("Bratenex", "OM", "DefMT", "0"))         'Defaultno mjesto troška koje želimo u maticnoj
+            cboOtpremno.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))         'Defaultno mjesto troška koje želimo u maticnoj
             If GetSetting("Bratenex", "OM", "Lorraren", "0") = "0" Then
                 If CInt(ZBO_Z(CInt(cboOtpremno.SelectedValue))) = Nothing Then
                     Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))

@@ -24,7 +24,7 @@ Partial Public Class frmMedjuskladisnicaUgo
 
             ' The operator's side takes the saved default location, and the other side starts at 0
             ' until one is chosen.
-            cboDopremno.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboDopremno.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
             cboOtpremno.SelectedValue = 0
 
             ' The price can be edited only on the receiving side.
@@ -49,7 +49,7 @@ Partial Public Class frmMedjuskladisnicaUgo
             cboDopremno.ValueMember = "MT"
 
 
-            cboOtpremno.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboOtpremno.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
             cboDopremno.SelectedValue = 0
 
             nudCijena.Enabled = False

@@ -50,7 +50,7 @@ Public Class frmMenuDesignerPriprema
         cboMT.ValueMember = "MT"
         ' Selecting the default cost centre reloads the start-date list using the picker's
         ' designer date, because the picker is only set to now on the following line.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
 
         ' Changing the picker does not reload the start-date list; btnPrikaz does that.

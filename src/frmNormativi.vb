@@ -679,7 +679,7 @@ Public Class frmNormativi
             Me.cboMT.DisplayMember = "NazivMT"
             Me.cboMT.ValueMember = "MT"
             ' The default cost centre comes from the stored DefMT setting.
-            Me.cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         Catch ex As Exception
         End Try
     End Sub

@@ -272,7 +272,7 @@ Public Class frmNormativiMT
             cboMT.ValueMember = "MT"
             ' The default cost centre comes from saved settings and must be selected before
             ' PostaviNormativ, which reads cboMT.SelectedValue.
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
             PostaviNormativ()
             If xIsProizvodni Then
                 Me.Text = ml_string(4688, "PROIZVODNI NORMATIV PO MT")

@@ -233,7 +233,7 @@ Partial Public Class frmOtpisUGO
         cboMT.DataSource = SelectResult("Select mt.MT,NazivMT from MT inner join MTOper on mt.mt = mtoper.MT where MTOper.IDOper = " & gUserID & " or " & gUserID & " = 99999999 group by mt.mt, nazivmt order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         ' On a closed fiscal day, the year and date fields keep their designer values.
         If ZBO_Z(cboMT.SelectedValue) = Nothing Then
             Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))

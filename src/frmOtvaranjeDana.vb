@@ -17,7 +17,7 @@ Public Class frmOtvaranjeDana
         cboMT.DataSource = my_mt()
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         dtpDatum.Value = Date.Today
         PrikaziStanje()
     End Sub

@@ -20,7 +20,7 @@ Public Class frmOtvaranjeStolova
 
         ' The default location comes from the stored DefMT setting, with "0" when no setting
         ' exists.
-        Me.cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         Isprazni()
         UcitajArtikleOtvaranjeStolova()

@@ -4,7 +4,7 @@ Public Class frmPocetnoStanje
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' This reads the default location from settings, not the selected one. The 0 + turns the
         ' stored string into a number. When this branch is taken, the year stays at its designer

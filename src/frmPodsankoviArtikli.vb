@@ -16,7 +16,7 @@ Public Class frmPodsankoviArtikli
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
 
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
     End Sub
 

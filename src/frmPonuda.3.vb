@@ -22,7 +22,7 @@ Partial Public Class frmPonuda
             Me.cboMT.DataSource = SelectResult("Select mt.MT,NazivMT from MT inner join MTOper on mt.mt = mtoper.MT where MTOper.IDOper = " & gUserID & " or " & gUserID & " = 99999999 group by mt.mt, nazivmt order by NazivMT", Nothing, True)
             Me.cboMT.DisplayMember = "NazivMT"
             Me.cboMT.ValueMember = "MT"
-            Me.cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
             ' When ZBO_Z returns an empty string, the rest of Load is skipped, so the year, dates,
             ' currency and stock labels keep their designer values.

@@ -396,7 +396,7 @@ Partial Public Class frmPovratUGO
         cboDobavljac.DisplayMember = "NazivTvrtke"
         cboDobavljac.ValueMember = "ID"
 
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' On a closed fiscal day the year and date keep their designer values, as btnBrisi and
         ' btnZakljuci refuse to work then.

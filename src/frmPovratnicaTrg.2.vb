@@ -39,7 +39,7 @@ Partial Public Class frmPovratnicaTrg
         cboDobavljac.ValueMember = "ID"
 
 
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' When the Lorraren setting is not "0" the fiscal-day check is skipped. When the day is not
         ' open, Exit Sub leaves the year, date, dtpDatumZaklj and the visibility settings below at

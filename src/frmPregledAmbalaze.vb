@@ -22,7 +22,7 @@ Public Class frmPregledAmbalaze
         Me.cboMT.ValueMember = "MT"
         ' SelectedValue is set after ValueMember so that it matches the MT column. The stored
         ' default is read with "0" as the fallback when nothing is saved.
-        Me.cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         'partner
         Me.nudIDPartnera.Value = 0
         Me.txtPartner.Clear()

@@ -176,7 +176,7 @@ Public Class frmPregledArtikalaUBaziTRG
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' Restores the cost centre saved in the user's settings, or "0" if none is saved.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
     End Sub
 
     Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOdustani.Click

@@ -39,7 +39,7 @@ Public Class frmPregledBrojaIzdanihRacuna
         cboMT.ValueMember = "MT"
         ' The stored default is "0" when nothing has been saved, which selects the
         ' all-cost-centres row.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The range defaults to the whole current month. For a 30-day month it is the 1st to the
         ' 30th; for February in a leap year, DaysInMonth gives 29.

@@ -27,7 +27,7 @@ Public Class frmPregledFinDokumenti
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' The stored default cost centre falls back to "0", which selects all cost centres.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         dtpOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)
         ' Last day of the month comes from DaysInMonth, so February and 30-day months are handled.
         dtpDo.Value = DateSerial(Date.Now.Year, Date.Now.Month, DateTime.DaysInMonth(Date.Now.Year, Date.Now.Month))

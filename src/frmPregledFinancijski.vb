@@ -13,7 +13,7 @@ Partial Public Class frmPregledFinancijski
 
         ' Restores the stored default cost centre. When none is stored, "0" asks for the
         ' all-cost-centres row.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The range defaults to the whole current month, first day to last.
         dtpOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)

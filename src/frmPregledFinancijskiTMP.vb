@@ -34,7 +34,7 @@ Public Class frmPregledFinancijskiTMP
 
         ' The stored default is a string, with "0" when nothing is saved, so the first run shows
         ' all cost centres.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' inicijalno prikazujem prvo i zadnji dan u tekućem mjesecu
         dtpOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)

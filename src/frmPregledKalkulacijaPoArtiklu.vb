@@ -21,7 +21,7 @@ Public Class frmPregledKalkulacijaPoArtiklu
             .DataSource = Rst
             .DisplayMember = "NazivMT"
             .ValueMember = "MT"
-            .SelectedValue = CStr(GetSetting("Bratenex", "OM", "DefMT", "0"))
+            .SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         End With
         ' The current year must lie within nudGodina's designer Minimum and Maximum, or assigning
         ' Value throws.

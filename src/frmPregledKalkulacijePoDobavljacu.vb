@@ -26,7 +26,7 @@ Public Class frmPregledKalkulacijePoDobavljacu
         Me.cboMT.ValueMember = "MT"
         ' The default cost centre comes from the per-user VB registry settings under
         ' "Bratenex"/"OM"/"DefMT", with "0" used when nothing is stored.
-        Me.cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The leading space in ' SVI DOBAVLJAČI' sorts it before names that start with a letter,
         ' so ID 0 normally heads the list. The WHERE applies only to the second SELECT, so the ID

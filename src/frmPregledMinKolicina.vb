@@ -27,7 +27,7 @@ Public Class frmPregledMinKolicina
         cboMT.ValueMember = "MT"
 
         ' Falls back to "0" when no default cost centre has been saved.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
 
     End Sub

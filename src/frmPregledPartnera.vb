@@ -34,7 +34,7 @@ Public Class frmPregledPartnera
         cboDobavljac.DisplayMember = "NazivTvrtke"
         cboDobavljac.ValueMember = "ID"
 
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         If cboDobavljac.Items.Count > 0 Then
             cboDobavljac.SelectedIndex = 0
         End If

@@ -20,7 +20,7 @@ Public Class frmPregledPoIdentifikatorima
         Me.cboMT.ValueMember = "MT"
         ' The default cost centre is read from the user's registry settings and falls back to "0",
         ' all cost centres.
-        Me.cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         Me.cboIdentifikator.DataSource = modSmartOffice.SelectResult("Select IDGrupe, NazivGrupe from IdentifikatoriGrupe order by NazivGrupe", Nothing, True)
         Me.cboIdentifikator.DisplayMember = "NazivGrupe"

@@ -98,7 +98,7 @@ Public Class frmPregledPoVrstamaPlacanja
         cboMT.ValueMember = "MT"
         ' The saved DefMT setting. When it is missing the default is "0", which selects all cost
         ' centres.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The period starts on the first day of the current month.
         dtpOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)

@@ -28,7 +28,7 @@ Public Class frmPregledPrimkeUlazniRacuni
         cboMT.ValueMember = "MT"
         ' The default cost centre comes from the stored setting DefMT. When none is stored, "0"
         ' selects the all-centres row.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         '
         dtpDatumOd.Value = DateSerial(Now.Year, Now.Month, 1)
         ' This is the last day of the current month, e.g. day 30 in a 30-day month. The default

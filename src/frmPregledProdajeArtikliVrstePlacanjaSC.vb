@@ -17,7 +17,7 @@ Public Class frmPregledProdajeArtikliVrstePlacanjaSC
         cboMT.DataSource = dt
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         Dim dt1 As DataTable
         dt1 = SelectResult("select ID,naziv from VrstePlacanja", Nothing, True)
         cboVrstaPlacanja.DataSource = dt1

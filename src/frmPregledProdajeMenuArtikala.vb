@@ -19,7 +19,7 @@ Public Class frmPregledProdajeMenuArtikala
         cboMT.ValueMember = "MT"
 
         ' The stored default is read as a string, and "0" is used when nothing is saved.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         dtpDatumOd.Value = DateSerial(DateTime.Now.Year, DateTime.Now.Month, 1)
         ' The last day comes from DaysInMonth, so a 30-day month ends on day 30. The text with the
         ' time appended is converted to a date under the current culture.

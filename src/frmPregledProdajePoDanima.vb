@@ -17,7 +17,7 @@ Public Class frmPregledProdajePoDanima
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' A missing setting falls back to "0", the "all" row.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         ' Defaults the range to the whole current month.
         dtpOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)
         dtpDo.Value = DateSerial(Date.Now.Year, Date.Now.Month, Date.DaysInMonth(Date.Now.Year, Date.Now.Month))

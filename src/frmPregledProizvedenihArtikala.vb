@@ -24,7 +24,7 @@ Public Class frmPregledProizvedenihArtikala
         cboMT.ValueMember = "MT"
         ' The default cost centre is read from the user's registry settings, with "0" when none is
         ' stored.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         dtpDatumOd.Value = DateSerial(Now.Year, Now.Month, 1)
         ' Appending " 23:59:59" makes the end date the last second of the current month. For
         ' example, in a 30-day month the range runs from the 1st to the 30th at 23:59:59.

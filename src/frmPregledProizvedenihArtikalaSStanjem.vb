@@ -13,7 +13,7 @@ Public Class frmPregledProizvedenihArtikalaSStanjem
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' Selects the stored default cost centre, or "0" when none is stored.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         dtpDatumOd.Value = DateSerial(Now.Year, Now.Month, 1)
         ' The string concatenation is converted back to a date, so the end picker starts at the

@@ -29,7 +29,7 @@ Public Class frmPregledProizvodnihKalkulacija
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' The default cost centre comes from the user's saved settings, or "0" if none is stored.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         ' Defaults to the current month. In February of a leap year, the range is the 1st to the
         ' 29th.
         dtpDatumOd.Value = DateSerial(Now.Year, Now.Month, 1)

@@ -12,7 +12,7 @@ Public Class frmPregledPrometaR1
         cboMT.ValueMember = "MT"
         ' Restores the saved default cost centre. Without a saved one, "0" selects all cost
         ' centres.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         ' The leading spaces in the "all customers" name are meant to sort it ahead of real names
         ' under order by Naziv. Its ID 0 means "no customer filter".
         cboKupac.DataSource = SelectResult("Select ID,Naziv from AdresarEvidencijski " & "UNION SELECT 0 as ID, '   S V I  K U P C I   ' as Naziv " & _

@@ -8,7 +8,7 @@ Partial Public Class frmPregledPrvogMinusa
         Me.cboMT.DataSource = t1
         Me.cboMT.DisplayMember = "NazivMT"
         Me.cboMT.ValueMember = "MT"
-        Me.cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
 
         ' DEFAULTNI pp i DP

@@ -14,7 +14,7 @@ Partial Public Class frmPregledRacuna
         ' Binding and then assigning SelectedValue both raise SelectedValueChanged, which reloads
         ' the register list for the selected location. The stored default is "0" when no setting
         ' exists.
-        Me.cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         Me.cboFilterOperater.DataSource = modSmartOffice.SelectResult("Select ID,ImeOperatera from Operateri order by ImeOperatera", Nothing, True)
         Me.cboFilterOperater.DisplayMember = "ImeOperatera"

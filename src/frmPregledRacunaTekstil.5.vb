@@ -86,7 +86,7 @@ Partial Public Class frmPregledRacunaTekstil
         cboMT.ValueMember = "MT"
         ' The default cost centre comes from the saved setting and falls back to "0" when none has
         ' been stored.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         cboFilterOperater.DataSource = SelectResult("Select ID,ImeOperatera from Operateri order by ImeOperatera", , True)
         cboFilterOperater.DisplayMember = "ImeOperatera"

@@ -14,7 +14,7 @@ Public Class frmPregledRobniIzmedjuInventura
         cboMT.ValueMember = "MT"
 
         'odaberi default MT
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         cboMT.Select()
     End Sub
 

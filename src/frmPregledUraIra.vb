@@ -15,7 +15,7 @@ Public Class frmPregledUraIra
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' The stored default cost centre is read as a string, falling back to "0".
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The default period runs from 1 January of the current year to today.
         dtpOd.Value = DateSerial(Year(Date.Now), 1, 1)

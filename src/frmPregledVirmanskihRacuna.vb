@@ -12,7 +12,7 @@ Partial Public Class frmPregledVirmanskihRacuna
         Me.cboMT.DisplayMember = "NazivMT"
         Me.cboMT.ValueMember = "MT"
         ' The stored default cost centre is used, and "0" selects the all-centres row.
-        Me.cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The leading spaces sort the ID 0 row ahead of company names that begin with a letter or
         ' digit.

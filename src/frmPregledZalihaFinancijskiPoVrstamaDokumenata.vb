@@ -26,7 +26,7 @@ Public Class frmPregledZalihaFinancijskiPoVrstamaDokumenata
         cboMT.DataSource = pomDT
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' DateSerial & text builds a string that is parsed back into a Date under the current
         ' culture. The range runs from the first of the month at 00:00:00 to its last day at

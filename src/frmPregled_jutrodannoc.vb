@@ -31,7 +31,7 @@ Public Class frmPregled_jutrodannoc
         cboMT.ValueMember = "MT"
         cboMT.DataSource = dt
         ' 0 selects all cost centres when no default has been saved.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
 
         ' The default range is the current month, e.g. 1 to 30 in a 30-day month.

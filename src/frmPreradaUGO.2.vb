@@ -221,7 +221,7 @@ Partial Public Class frmPreradaUGO
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' Preselects the stored default outlet. The setting falls back to "0" when it is missing.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' Stops before the year and date are set, so they keep their designer values when no
         ' fiscal day is open.

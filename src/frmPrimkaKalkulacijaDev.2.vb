@@ -35,7 +35,7 @@ Partial Public Class frmPrimkaKalkulacijaDev
         Me.cboMT.DisplayMember = "NazivMT"
         Me.cboMT.ValueMember = "MT"
         ' The default cost centre comes from the stored DefMT setting, with "0" when it is absent.
-        Me.cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         Me.cboDobavljac.DataSource = SelectResult("Select ID,NazivTvrtke from Adresar WHERE Dobavljac=1 order by NazivTvrtke", Nothing, True)
         Me.cboDobavljac.DisplayMember = "NazivTvrtke"

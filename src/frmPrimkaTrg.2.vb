@@ -44,7 +44,7 @@ Partial Public Class frmPrimkaTrg
         cboDobavljac.ValueMember = "ID"
         ' Set after ValueMember so the match is on the MT column. Falls back to "0" when no
         ' default is saved.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         'postavi datum primke na trenutni
         If ZBO_Z(cboMT.SelectedValue) = vbNullString Then

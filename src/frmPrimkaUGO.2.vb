@@ -63,7 +63,7 @@ Partial Public Class frmPrimkaUGO
 
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' An empty result means the fiscal day is not open. The sub then stops, leaving the year,
         ' the date and the visibility of the optional fields unset.

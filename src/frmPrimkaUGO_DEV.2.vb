@@ -14,7 +14,7 @@ Partial Public Class frmPrimkaUGO_DEV
         cboDobavljac.DisplayMember = "NazivTvrtke"
         cboDobavljac.ValueMember = "ID"
 
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         Dim dtFisk As Date
 

@@ -11,7 +11,7 @@ Public Class frmProvjeraTrenutnihPodatakaArtikla
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' The stored default location comes from the registry, or "0" when none was saved.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         ' In this form, the lbl* labels hold values and the txt* labels hold captions.
         nudIDArtikla.Value = 0
         nudStanje.Value = 0

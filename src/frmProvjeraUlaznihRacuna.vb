@@ -14,7 +14,7 @@ Partial Public Class frmProvjeraUlaznihRacuna
 
         ' The saved default cost centre is read from the user's settings, with "0" when none is
         ' stored.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         dtpOdDatuma.Value = DateSerial(Now.Year, Now.Month, 1)
         ' The range runs to the last day of the current month, so February of a leap year ends on
         ' day 29.

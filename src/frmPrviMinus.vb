@@ -14,7 +14,7 @@ Public Class frmPrviMinus
         cboMT.ValueMember = "MT"
 
         ' Cost centre comes from the saved user setting, falling back to "0".
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         dtpDatumOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)
         ' Defaults to the last day of the current month, e.g. day 30 in a 30-day month.
         dtpDatumDo.Value = DateSerial(Date.Now.Year, Date.Now.Month, (Date.DaysInMonth(Date.Now.Year, Date.Now.Month))) + " 23:59:59"

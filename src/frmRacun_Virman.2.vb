@@ -34,7 +34,7 @@ Partial Public Class frmRacun_Virman
             cboMT.DataSource = SelectResult("Select mt.MT,NazivMT from MT inner join MTOper on mt.mt = mtoper.MT where MTOper.IDOper = " & gUserID & " or " & gUserID & " = 99999999 group by mt.mt, nazivmt order by NazivMT", Nothing, True)
             cboMT.DisplayMember = "NazivMT"
             cboMT.ValueMember = "MT"
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
             ' The extra row with ID 0 makes the SelectedValue of 0 below a valid "no exemption"
             ' choice.
             cboOslobodjenja.DataSource = SelectResult("Select 0 id, 'Nema oslobođenja' Naziv union all Select id,naziv from PDVOslobodjenja ", Nothing, True)

@@ -16,7 +16,7 @@ Partial Public Class frmRegeneriranjeKP
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' Must follow ValueMember, so the saved key is matched against the MT column.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The current year must lie within the control's Minimum and Maximum, or assigning Value
         ' throws.

@@ -11,7 +11,7 @@ Partial Public Class frmRekapitulacijaDokumenata
         cboMT.ValueMember = "MT"
         ' The default cost center comes from the user's saved setting. "0" selects the "all cost
         ' centers" row.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' Same pattern as the cost centers: 0 stands for all suppliers. The list is rebuilt
         ' whenever the document kind changes.

@@ -66,7 +66,7 @@ Public Class frmRezervacije
             cboMT.DisplayMember = "NazivMT"
             cboMT.ValueMember = "MT"
             ' The default MT comes from stored user settings, with "0" when none is saved.
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
             ' This must run after cboMT is bound, because it reads cboMT.SelectedValue.
             PostaviKasu()
         Else

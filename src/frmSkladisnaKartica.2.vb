@@ -18,7 +18,7 @@ Partial Public Class frmSkladisnaKartica
     cboMT.ValueMember = "MT"
     ' Runs after ValueMember is set so the stored value is matched against the MT column rather
     ' than the row object.
-    cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+    cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
     nudGodina.Value = Date.Now.Year
 
     lblNapomenaSaldo.Visible = False

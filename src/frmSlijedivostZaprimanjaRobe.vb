@@ -69,7 +69,7 @@ Public Class frmSlijedivostZaprimanjaRobe
         cboMT.DataSource = modSmartOffice.SelectResult("Select 0 as MT, 'SVA MJESTA TROŠKA' as NazivMT from MT UNION select MT,NazivMT from MT where Aktivan = 1 order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' Each branch returns one row per Config row, and UNION merges the duplicates. The list
         ' therefore holds the four options only if Config has at least one row.

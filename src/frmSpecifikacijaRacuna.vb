@@ -148,7 +148,7 @@ Public Class frmSpecifikacijaRacuna
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT where Aktivan=1 UNION Select -1 as MT, 'SVA MJESTA TROŠKA' as NazivMT from MT order by MT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The default range is the current month, from day 1 to the last day; for a 30-day month
         ' that is 1 to 30.

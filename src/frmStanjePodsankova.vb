@@ -307,7 +307,7 @@ Public Class frmStanjePodsankova
         cboMT.ValueMember = "MT"
 
         ' The default cost centre comes from the registry through GetSetting, falling back to "0".
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' Bar 0 is the main store, added through the UNION. UNION drops duplicates, so any number
         ' of Config rows gives a single entry, and an empty Config gives none.

@@ -218,7 +218,7 @@ Public Class frmStanjeSankovaZbirno
         ' Only active cost centres are listed, sorted by name.
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT where Aktivan=1 order by NazivMT", Nothing, True) : cboMT.DisplayMember = "NazivMT" : cboMT.ValueMember = "MT"
         ' The saved default cost centre is read with GetSetting, with "0" when none is stored.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         ' nudGodina accepts 2013 to 9999, so a clock year outside that range makes this assignment
         ' throw.
         nudGodina.Value = Year(Date.Now)

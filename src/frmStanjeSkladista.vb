@@ -181,7 +181,7 @@ Public Class frmStanjeSkladista
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' The stored default cost centre is used when present, otherwise "0".
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         'Zadnji z u bazi podataka
 
         Postavi_Obracune()

@@ -157,7 +157,7 @@ Public Class frmStanjeZalihaBezNC
         cboMT.DataSource = rst
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         ' The -1 row is selected FROM Odjeli, so it exists only when Odjeli has rows. An empty
         ' result then means no departments are defined. ORDER BY ID puts -1 first.
         cboOdjeli.DataSource = SelectResult("Select ID,Naziv from Odjeli UNION SELECT -1 as ID, '_SVI ODJELI' as Naziv from Odjeli order by ID", Nothing, True)
@@ -280,7 +280,7 @@ Public Class frmStanjeZalihaBezNC
             cboMT.DataSource = rst
             cboMT.DisplayMember = "NazivMT"
             cboMT.ValueMember = "MT"
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
             txtEAN.Focus()
         Else
@@ -297,7 +297,7 @@ Public Class frmStanjeZalihaBezNC
             cboMT.DataSource = rst
             cboMT.DisplayMember = "NazivMT"
             cboMT.ValueMember = "MT"
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         End If
 
     End Sub

@@ -165,7 +165,7 @@ Public Class frmStanjeZalihaFinancijski
         cboMT.ValueMember = "MT"
         ' The default cost centre is read from the Bratenex/OM/DefMT registry setting, falling back
         ' to "0".
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The all-departments row with ID -1 is also selected FROM Odjeli. An empty Odjeli table
         ' therefore yields no rows at all, which is what the Count check below detects. UNION
@@ -307,7 +307,7 @@ Public Class frmStanjeZalihaFinancijski
             cboMT.DataSource = dt
             cboMT.DisplayMember = "NazivMT"
             cboMT.ValueMember = "MT"
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
             txtEAN.Focus()
         Else
@@ -324,7 +324,7 @@ Public Class frmStanjeZalihaFinancijski
             cboMT.DataSource = dt
             cboMT.DisplayMember = "NazivMT"
             cboMT.ValueMember = "MT"
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         End If
         Call IsprazniGrid()

@@ -139,7 +139,7 @@ Public Class frmStanjeZalihaIzr
         cboMT.ValueMember = "MT"
         ' The default cost centre comes from the per-user VB settings under "Bratenex"/"OM", with
         ' "0" when none is saved.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The UNION always adds the -1 "all departments" row. Ordering by ID puts -1 before any
         ' non-negative ID.
@@ -372,7 +372,7 @@ Public Class frmStanjeZalihaIzr
             cboMT.ValueMember = "MT"
             ' Replacing DataSource resets the selection, so the saved default cost centre is
             ' applied again.
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
             txtEAN.Focus()
         Else
             txtEAN.Enabled = False
@@ -384,7 +384,7 @@ Public Class frmStanjeZalihaIzr
             cboMT.DataSource = tablica
             cboMT.DisplayMember = "NazivMT"
             cboMT.ValueMember = "MT"
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         End If
 
     End Sub

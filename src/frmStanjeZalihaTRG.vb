@@ -110,7 +110,7 @@ slj:
         cboMT.DataSource = dtMT
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         'Datumi
         dtpDatumDo.Value = DateSerial(Date.Now.Year, Date.Now.Month, DateTime.DaysInMonth(Date.Now.Year, Date.Now.Month)) & " 23:59:59"

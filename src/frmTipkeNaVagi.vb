@@ -19,7 +19,7 @@ Public Class frmTipkeNaVagi
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' Preselects the location saved under Bratenex/OM/DefMT; "0" is used when nothing is saved.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
     End Sub
 
     Private Sub cboMT_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.SelectedIndexChanged

@@ -624,7 +624,7 @@ Public Class frmUdaljeneKonekcije
             cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
             cboMT.DisplayMember = "NazivMT"
             cboMT.ValueMember = "MT"
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
             cboMT.Visible = True
             cboKasa.Visible = True
 

@@ -15,7 +15,7 @@ Public Class frmZatvaranjeDana
         cboMT.DataSource = my_mt()
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         PrikaziStanje()
     End Sub
 

@@ -22,7 +22,7 @@ Public Class frm_izdatnica
         cboMT.ValueMember = "MT"
         ' The last default cost centre comes from the saved user setting, with "0" when none is
         ' stored.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
     End Sub
 
 

@@ -73,7 +73,7 @@ Public Class frm_knjiga_prometa_ugo
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT where Aktivan=1 order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' Defaults to the first day of the current month through today.
         dtpDatumOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)

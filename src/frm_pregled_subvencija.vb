@@ -8,7 +8,7 @@ Public Class frm_pregled_subvencija
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT union all select -1, ' SVA MJESTA TROŠKA' order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         cboDjelatnik.DataSource = SelectResult("Select id, imeoper + ' ' + prezimeoper naziv from operateri union all select -1, ' SVI DJELATNICI' order by Naziv", Nothing, True)
         cboDjelatnik.DisplayMember = "Naziv"

@@ -45,7 +45,7 @@ Partial Public Class frm_setup
         If GetSetting("Bratenex", "OM", "DefMT", "0") = "" And cboMT.Items.Count > 0 Then
             cboMT.SelectedValue = nudID.Value
         Else
-            cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+            cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         End If
         'AplikacijaStavi
         If GetSetting("Bratenex", "OM", "Aplikacija", "1") = "1" Then

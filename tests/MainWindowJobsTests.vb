@@ -16,6 +16,9 @@ Public Class GlavniProzorFixture
     Public ReadOnly Glavni As frmGlavniForm
     ''' <summary>What the start showed on its way (message boxes and dialogs).</summary>
     Public ReadOnly Start As Ishod
+    ''' <summary>The culture the login set for the chosen language; the program's one UI thread keeps it.</summary>
+    Public ReadOnly Kultura As Globalization.CultureInfo
+    Public ReadOnly KulturaSucelja As Globalization.CultureInfo
 
     Public Sub New()
         Dim dir As String = IO.Path.GetDirectoryName(New Uri(GetType(GlavniProzorFixture).Assembly.CodeBase).LocalPath)
@@ -29,11 +32,20 @@ Public Class GlavniProzorFixture
         IO.Directory.CreateDirectory(mSmartOfficeTalvenor)
         Dim cn As New ADODB.Connection
         cn.Open("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & mSmartOfficeTalvenor & "\SmartOffice.mdb;")
-        ' MT 1 is the default; the shop locks its closed periods (the ribbon shows "lock perioda").
-        cn.Execute("CREATE TABLE Config (ID int, Naziv varchar(50), Server varchar(50), Baza varchar(50), [User] varchar(50), Password varchar(50), KonekcijaAuth int, " &
-                   "DefMT int, Aplikacija int, Drzava int, FiskalniDan int, ZakljucavanjePoslovanja int)")
-        cn.Execute("INSERT INTO Config (ID, Naziv, Server, Baza, [User], Password, KonekcijaAuth, DefMT, Aplikacija, Drzava, FiskalniDan, ZakljucavanjePoslovanja) VALUES (1, 'Test', '" &
-                   baza.DataSource & "', '" & baza.InitialCatalog & "', '" & baza.UserID & "', '" & baza.Password & "', 0, 1, 1, 0, 1, 1)")
+        ' The row the setup wizard (frmKonekcija2) writes; the start's upgrade (UpdateBazeAccess) adds
+        ' the later columns with their defaults. MT 1 is the default, the fiscal day is kept and the
+        ' shop locks its closed periods (the ribbon shows the lock).
+        Dim tekst() As String = {"Naziv", "Server", "Baza", "[User]", "Password", "VagaVrsta", "VagaPort", "VagaBroj", "RTProgram", "RTUlaz", "RTIzlaz", "XMLPath"}
+        Dim broj() As String = {"ID", "KonekcijaAuth", "App", "DefMT", "Aplikacija", "DefApp", "RTVerzija", "PrijenosVage", "KalkVidNaDok", "AutoGenGastroPlu",
+                                "ObavezanIDartiklaVanjski", "ObavezanIDodjelaVanjski", "ObavezanIDPartneraVanjski", "ObavezanIDMTVanjski", "ObavezanIDPlacanjaVanjski",
+                                "Orderman", "HotelTuristSoft", "DeviznaKalkulacija", "FiskalniDan", "AutoBrojDok", "PrimkaKalkulacija", "ArtikliDobavDok", "LogoNaDok",
+                                "VrstaNC", "Drzava", "ZakljucavanjePoslovanja"}
+        Dim vrijednosti As New Dictionary(Of String, String) From {
+            {"Naziv", "'Test'"}, {"Server", "'" & baza.DataSource & "'"}, {"Baza", "'" & baza.InitialCatalog & "'"}, {"[User]", "'" & baza.UserID & "'"},
+            {"Password", "'" & baza.Password & "'"}, {"ID", "1"}, {"DefMT", "1"}, {"Aplikacija", "1"}, {"FiskalniDan", "1"}, {"VrstaNC", "1"}, {"ZakljucavanjePoslovanja", "1"}}
+        cn.Execute("CREATE TABLE Config (" & String.Join(", ", tekst.Select(Function(c) c & " varchar(100)").Concat(broj.Select(Function(c) c & " int"))) & ")")
+        cn.Execute("INSERT INTO Config (" & String.Join(", ", tekst.Concat(broj)) & ") VALUES (" &
+                   String.Join(", ", tekst.Select(Function(c) If(vrijednosti.ContainsKey(c), vrijednosti(c), "''")).Concat(broj.Select(Function(c) If(vrijednosti.ContainsKey(c), vrijednosti(c), "0")))) & ")")
         cn.Close()
         ' The till has opened today's fiscal day on MT 1, and the shop has one registered customer.
         Using sql As New SqlConnection(baza.ConnectionString)
@@ -57,12 +69,18 @@ Public Class GlavniProzorFixture
                                 login.btnPrijava.PerformClick()
                             End Sub, 500)
         Glavni = SmartOffice.My.MyProject.Forms.frmGlavniForm
+        Kultura = Threading.Thread.CurrentThread.CurrentCulture
+        KulturaSucelja = Threading.Thread.CurrentThread.CurrentUICulture
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             f.Dispose()
         Next
+        Try
+            IO.Directory.Delete(mSmartOfficeTalvenor, True)
+        Catch ex As IO.IOException
+        End Try
     End Sub
 
 End Class
@@ -70,7 +88,8 @@ End Class
 ''' <summary>
 ''' What a user's action opened: every form that came up (its type name), every message box
 ''' ("poruka:" and its caption) and every exception that reached the message loop. Modal dialogs
-''' and message boxes are answered as they come up: No where there is a No, else Cancel, else OK.
+''' and message boxes are answered as they come up: with the answer asked for (No unless told)
+''' where the dialog has it, else No, else Cancel, else OK.
 ''' </summary>
 Public Class Ishod
 
@@ -79,8 +98,10 @@ Public Class Ishod
     Public ReadOnly Greske As New List(Of Exception)
     Public ReadOnly Forme As New List(Of Form)
 
-    Public Shared Function Prati(radnja As Action, Optional pricekaj As Integer = 300) As Ishod
-        Dim ishod As New Ishod
+    Private mOdgovor As DialogResult = DialogResult.No
+
+    Public Shared Function Prati(radnja As Action, Optional pricekaj As Integer = 300, Optional odgovor As DialogResult = DialogResult.No) As Ishod
+        Dim ishod As New Ishod With {.mOdgovor = odgovor}
         Dim prije As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim zauzet As Boolean = False
         Dim sat As New Timer With {.Interval = 50}
@@ -143,11 +164,11 @@ Public Class Ishod
         Next
     End Sub
 
-    Private Shared Sub Odgovori(f As Form)
+    Private Sub Odgovori(f As Form)
         ' The answer is set as the button would set it: a dialog shown again after it was hidden may
         ' still be disabled under Mono, and a disabled button does not click.
         Dim gumbi As List(Of Button) = Svi(f).OfType(Of Button)().ToList()
-        For Each odgovor In {DialogResult.No, DialogResult.Cancel, DialogResult.OK}
+        For Each odgovor In {mOdgovor, DialogResult.No, DialogResult.Cancel, DialogResult.OK}
             If gumbi.Any(Function(b) b.DialogResult = odgovor) Then
                 f.DialogResult = odgovor
                 Return
@@ -205,13 +226,15 @@ Public Class MainWindowJobsTests
 
     ''' <summary>
     ''' An empty expectation: the command opens nothing here (no data for it) and fails not;
+    ''' A procedure (its confirmation as the expectation) marked True is confirmed and run through;
+    ''' the scales' transfer stops at its question (this shop has no scale).
     ''' "skriveno": the command is hidden for this shop: the Lorraren import is a customer's option,
     ''' arrived data (btnPodaci1) come only from remote locations, quick entry only with Aplikacija 2.
     ''' </summary>
     <Theory>
     <InlineData("bb_B2B", "frm_b2b_podaci")>
     <InlineData("BarButtonItem1", "frmStaviGlavniEan")>
-    <InlineData("BarButtonItem2", "poruka:RFID konverzija")>
+    <InlineData("BarButtonItem2", "poruka:RFID konverzija", True)>
     <InlineData("bb_BH_kalkulacija_hrane", "frmBH_KalkulacijaHrane")>
     <InlineData("bb_BH_knjiga_sanka", "frmBH_KnjigaSanka")>
     <InlineData("bb_adresar", "frmAdresar")>
@@ -299,7 +322,7 @@ Public Class MainWindowJobsTests
     <InlineData("bb_konzumcija_osoblja", "frm_konzumacija_personal")>
     <InlineData("bb_koristenje_konzumacije", "frmPregledKonzumacija")>
     <InlineData("bb_koristenje_reprezentacije", "frmPregledRepke")>
-    <InlineData("bb_kreiraj_EAN_nasumice", "poruka:KREIRANJE EAN-A")>
+    <InlineData("bb_kreiraj_EAN_nasumice", "poruka:KREIRANJE EAN-A", True)>
     <InlineData("bb_kreiranje_poc_stanja", "frmPocetnoStanje")>
     <InlineData("bb_lock_perioda", "frmLock")>
     <InlineData("bb_log", "frmLOG")>
@@ -398,7 +421,7 @@ Public Class MainWindowJobsTests
     <InlineData("bb_rekapitulacija_dokumenata", "frmRekapitulacijaDokumenata")>
     <InlineData("bb_rekapitulacija_po_naplatnom_mjestu", "frmPregledRacuna")>
     <InlineData("bb_rekapitulacija_poreza_po_vrstama_placanja", "frmRekapitulacijaPorezaPoPlacanjima")>
-    <InlineData("bb_retroaktivno_postavi_datume_na_dokumentima", "poruka:AŽURIRANJE DATUM ZAKLJ.")>
+    <InlineData("bb_retroaktivno_postavi_datume_na_dokumentima", "poruka:AŽURIRANJE DATUM ZAKLJ.", True)>
     <InlineData("bb_rezervacije", "frmRezervacije")>
     <InlineData("bb_robno_financijski_pregled_zaliha", "frmStanjeZalihaFinancijski")>
     <InlineData("bb_robno_matrijalni_pregled", "frmPregledRealizacijeRobno")>
@@ -426,14 +449,14 @@ Public Class MainWindowJobsTests
     <InlineData("bb_ulaz_izlaz_ambalaze", "frmPregledAmbalaze")>
     <InlineData("bb_ulazi_robe", "frm_pregled_ulaza_robe")>
     <InlineData("bb_unos_ulaznih_racuna", "frmUnosUlaznogRacuna")>
-    <InlineData("bb_update_baze", "poruka:AŽURIRANJE BAZE PODATAKA")>
+    <InlineData("bb_update_baze", "poruka:AŽURIRANJE BAZE PODATAKA", True)>
     <InlineData("bb_ure_ire_kartice_partnera", "frmPregledUraIra")>
     <InlineData("bb_uskladi_sankove", "frmUskladjenjeSankova")>
     <InlineData("bb_uskladjenje", "frmInventuraUskladjenjeUGO")>
     <InlineData("bb_usporedba_i_sync", "frmSyncDB")>
     <InlineData("bb_usporedni_pregled_cijena_po_mt", "frmUsporedniPregledProdajnihCijena")>
     <InlineData("bb_usporedni_pregled_utroska_po_mt", "frmUsporedniPregledUtroskaSastojka")>
-    <InlineData("bb_uvoz_studentske_prehrane", "poruka:Uvoz podataka")>
+    <InlineData("bb_uvoz_studentske_prehrane", "poruka:Uvoz podataka", True)>
     <InlineData("bb_vanjsko_knjizenje", "frm_vanjsko_knjizenje")>
     <InlineData("bb_vp_racun_trg", "frmRacun_Virman")>
     <InlineData("bb_vp_racun_ugo", "frmRacun_Virman")>
@@ -446,7 +469,7 @@ Public Class MainWindowJobsTests
     <InlineData("bb_zatvaranje_dana", "frmZatvaranjeDana")>
     <InlineData("btnPodaci1", "skriveno")>
     <InlineData("btnPodaciLorraren1", "skriveno")>
-    Public Sub CommandOpensItsScreen(komanda As String, ocekivano As String)
+    Public Sub CommandOpensItsScreen(komanda As String, ocekivano As String, Optional potvrdi As Boolean = False)
         Dim stavka As BarItem = CType(GetType(frmGlavniForm).GetProperty(komanda, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(mStart.Glavni), BarItem)
         If ocekivano = "skriveno" Then
             Assert.Equal(BarItemVisibility.Never, stavka.Visibility)
@@ -454,7 +477,10 @@ Public Class MainWindowJobsTests
         End If
         Assert.True(stavka.Enabled AndAlso stavka.Visibility <> BarItemVisibility.Never, komanda & " is hidden or disabled")
 
-        Dim ishod As Ishod = Ishod.Prati(Sub() stavka.PerformClick())
+        ' The test runner may run this on another thread than the start's.
+        Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
+        Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
+        Dim ishod As Ishod = Ishod.Prati(Sub() stavka.PerformClick(), 300, If(potvrdi, DialogResult.Yes, DialogResult.No))
         Try
             mIzlaz.WriteLine(ishod.ToString())
             Assert.Empty(ishod.Greske)

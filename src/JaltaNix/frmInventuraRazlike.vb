@@ -206,7 +206,7 @@ Public Class frmInventuraRazlike
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' The default cost centre comes from a saved user setting, with "0" if none is stored.
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
     End Sub
 
     ''' <summary>
