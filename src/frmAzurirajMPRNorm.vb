@@ -14,7 +14,7 @@ Public Class frmAzurirajMPRNorm
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", , True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         cboKasa.DataSource = SelectResult("Select BrBrivovik, NazivBrivovik from Brivovik UNION SELECT -1 as BrBrivovik, 'SVA NAPLATNA MJESTA - BRIVOVIK' as NazivBrivovik from Brivovik order by BrBrivovik", , True)
         cboKasa.DisplayMember = "NazivBrivovik"
         cboKasa.ValueMember = "BrBrivovik"

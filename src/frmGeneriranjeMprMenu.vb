@@ -20,7 +20,7 @@ Public Class frmGeneriranjeMprMenu
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", , True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         dtpDatumOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)
         dtpDatumDo.Value = Date.Now.Date
     End Sub

@@ -34,7 +34,7 @@ Public Class frmInventuraUnosUGO
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         NapuniPripreme()
         cboMT.Select()
     End Sub

@@ -233,8 +233,8 @@ Partial Public Class frmKalkulacijaTrg
     End Sub
 
     Private Sub nudBroj_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudBroj.ValueChanged
-        ' Skips reloading while a save changes the number (nudSpremanje).
-        If nudSpremanje = True Then Exit Sub
+        ' Skips reloading while a save changes the number (nudSpremanje) and while the form is being built.
+        If nudSpremanje = True OrElse LoadForme = True Then Exit Sub
         PrikaziKalk()
         PrikaziStavke()
     End Sub
@@ -290,7 +290,9 @@ Partial Public Class frmKalkulacijaTrg
     End Sub
 
     Public Sub New()
+        LoadForme = True
         InitializeComponent()
+        LoadForme = False
         Me.BackColor = postavi_boje(Me)
         ' Add any initialization after the InitializeComponent() call.
         Localizer.Active = New MsgBoxLocalizer

@@ -24,7 +24,7 @@ Public Class frmZapisnik
         cboMT.DataSource = SelectResult("Select mt.MT,NazivMT from MT inner join MTOper on mt.mt = mtoper.MT where MTOper.IDOper = " & gUserID & " or " & gUserID & " = 99999999 group by mt.mt, nazivmt order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
-        cboMT.SelectedValue = GetSetting("Bratenex", "OM", "DefMT", "0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
         nudGodina.Value = Year(Date.Now)
         If IsNumeric(cboMT.SelectedValue) Then nudBroj.Value = ZadnjiZapisnik(cboMT.SelectedValue, nudGodina.Value) + 1
         PrikaziZapisnik()
