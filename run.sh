@@ -32,8 +32,8 @@ done
 # The saved connection: SmartOffice.mdb is the ADODB stand-in's SQLite file.
 sqlite3 "$SMART_DIR/SmartOffice.mdb" < src/Baza/SmartOffice.mdb.sql
 sqlite3 "$SMART_DIR/SmartOffice.mdb" <<SQL
-INSERT OR REPLACE INTO Config (ID, Naziv, Server, Baza, "User", Password, KonekcijaAuth)
-  VALUES (1, 'SmartOffice', '127.0.0.1,$PORT', 'SmartOffice', 'sa', 'sa', 0);
+INSERT OR REPLACE INTO Config (ID, Naziv, Server, Baza, "User", Password, KonekcijaAuth, DefMT)
+  VALUES (1, 'SmartOffice', '127.0.0.1,$PORT', 'SmartOffice', 'sa', 'sa', 0, 1);
 SQL
 
 export MONO_IOMAP=all Temp=${Temp:-/tmp}  # the main window keeps its toolbar layout in %Temp%
