@@ -480,6 +480,10 @@ Public Class MainWindowJobsTests
         ' The test runner may run this on another thread than the start's.
         Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
         Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
+        ' Commands that close the day or run the upgrade may come before this one: the day the start opened stays open.
+        Using cmd As New SqlCommand("UPDATE Z SET Otvoreno=1 WHERE Z=1 AND MT=1", modSmartOffice.myConnection)
+            cmd.ExecuteNonQuery()
+        End Using
         Dim ishod As Ishod = Ishod.Prati(Sub() stavka.PerformClick(), 300, If(potvrdi, DialogResult.Yes, DialogResult.No))
         Try
             mIzlaz.WriteLine(ishod.ToString())

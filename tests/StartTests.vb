@@ -49,6 +49,9 @@ Public Class StartTests
         IO.Directory.CreateDirectory(mSmartOfficeTalvenor)
         Dim zatvori As EventHandler = Sub(dlg, e) CType(dlg, Form).Close()
         AddHandler DevExpress.XtraEditors.XtraMessageBox.DialogShown, zatvori
+        ' The first run: no connection of the program is open yet.
+        Dim prijasnja As SqlConnection = modSmartOffice.myConnection
+        modSmartOffice.myConnection = New SqlConnection
         Dim f As New frm_setup()
         Dim polje = Function(ime As String) GetType(frm_setup).GetField(ime, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
         Try
@@ -75,6 +78,7 @@ Public Class StartTests
             f.Dispose()
             RemoveHandler DevExpress.XtraEditors.XtraMessageBox.DialogShown, zatvori
             mSmartOfficeTalvenor = talvenor
+            modSmartOffice.myConnection = prijasnja
         End Try
     End Sub
 
