@@ -19,6 +19,7 @@ Public Class GlavniProzorFixture
     ''' <summary>The culture the login set for the chosen language; the program's one UI thread keeps it.</summary>
     Public ReadOnly Kultura As Globalization.CultureInfo
     Public ReadOnly KulturaSucelja As Globalization.CultureInfo
+    Public ReadOnly Baza As String
 
     Public Sub New()
         Dim dir As String = IO.Path.GetDirectoryName(New Uri(GetType(GlavniProzorFixture).Assembly.CodeBase).LocalPath)
@@ -26,6 +27,7 @@ Public Class GlavniProzorFixture
             dir = IO.Path.GetDirectoryName(dir)
         End While
         Dim baza As New SqlConnectionStringBuilder(TestDatabase.Start(IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql")))
+        Me.Baza = baza.ConnectionString
 
         ' The local folder (C:\Smart) with its list of connections, as frm_setup saves it.
         mSmartOfficeTalvenor = IO.Path.Combine(IO.Path.GetTempPath(), "smart-" & Guid.NewGuid().ToString("N"))
@@ -481,9 +483,11 @@ Public Class MainWindowJobsTests
         Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
         Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
         ' Commands that close the day or run the upgrade may come before this one: the day the start opened stays open.
-        Using cmd As New SqlCommand("UPDATE Z SET Otvoreno=1 WHERE Z=1 AND MT=1", modSmartOffice.myConnection)
+        Using cn As New SqlConnection(mStart.Baza), cmd As New SqlCommand("UPDATE Z SET Otvoreno=1 WHERE Z=1 AND MT=1", cn)
+            cn.Open()
             cmd.ExecuteNonQuery()
         End Using
+        SqlConnection.ClearAllPools()
         Dim ishod As Ishod = Ishod.Prati(Sub() stavka.PerformClick(), 300, If(potvrdi, DialogResult.Yes, DialogResult.No))
         Try
             mIzlaz.WriteLine(ishod.ToString())
