@@ -206,6 +206,16 @@ End Class
 ''' started: the screen it opens (an MDI child or a dialog of that type), or for a procedure the
 ''' message box it asks with, no exception that reaches the message loop and no error message of its own.
 ''' </summary>
+''' <summary>Runs the commands in the order they are listed, so that each run sees the same state.</summary>
+Public Class PoRedu
+    Implements Xunit.Sdk.ITestCaseOrderer
+
+    Public Function OrderTestCases(Of TTestCase As Xunit.Abstractions.ITestCase)(testCases As IEnumerable(Of TTestCase)) As IEnumerable(Of TTestCase) Implements Xunit.Sdk.ITestCaseOrderer.OrderTestCases
+        Return testCases.OrderBy(Function(t) t.DisplayName, StringComparer.Ordinal)
+    End Function
+End Class
+
+<TestCaseOrderer("SmartOffice.Tests.PoRedu", "SmartOffice.Tests")>
 Public Class MainWindowJobsTests
     Implements IClassFixture(Of GlavniProzorFixture)
 
