@@ -499,14 +499,6 @@ Public Class MainWindowJobsTests
         End Using
         SqlConnection.ClearAllPools()
         Dim ishod As Ishod = Ishod.Prati(Sub() stavka.PerformClick(), 300, If(potvrdi, DialogResult.Yes, DialogResult.No))
-        ' A screen's own second connection to the stand-in now and then fails when the machine is busy:
-        ' such a command is run once more, and only a failure that repeats counts.
-        If ishod.Greske.Count > 0 OrElse ishod.Poruke.Any(Function(p) p.ToUpper().Contains("GREŠK")) Then
-            mIzlaz.WriteLine("first try: " & ishod.ToString())
-            ishod.Zatvori()
-            SqlConnection.ClearAllPools()
-            ishod = Ishod.Prati(Sub() stavka.PerformClick(), 300, If(potvrdi, DialogResult.Yes, DialogResult.No))
-        End If
         Try
             mIzlaz.WriteLine(ishod.ToString())
             Assert.Empty(ishod.Greske)
