@@ -619,12 +619,10 @@ Partial Class frmGlavniForm
         '
         'BarButtonItem5
         '
-        Me.BarButtonItem5.Caption = "Međuskladišnica"
         Me.BarButtonItem5.Name = "BarButtonItem5"
         '
         'BarButtonItem6
         '
-        Me.BarButtonItem6.Caption = "Međuskladišnica izlaz"
         Me.BarButtonItem6.Name = "BarButtonItem6"
         '
         'bb_otpis_tg
@@ -1923,8 +1921,6 @@ Partial Class frmGlavniForm
         Me.rpg_trgovina_dokumenti.ItemLinks.Add(Me.bb_primka_trg)
         Me.rpg_trgovina_dokumenti.ItemLinks.Add(Me.bb_medjuskl_u_trg)
         Me.rpg_trgovina_dokumenti.ItemLinks.Add(Me.bb_medjuskl_i_trg)
-        Me.rpg_trgovina_dokumenti.ItemLinks.Add(Me.BarButtonItem5)
-        Me.rpg_trgovina_dokumenti.ItemLinks.Add(Me.BarButtonItem6)
         Me.rpg_trgovina_dokumenti.ItemLinks.Add(Me.bb_otpis_tg)
         Me.rpg_trgovina_dokumenti.ItemLinks.Add(Me.bb_povrat_trg)
         Me.rpg_trgovina_dokumenti.ItemLinks.Add(Me.bb_ponuda_trg)

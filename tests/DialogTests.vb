@@ -9,6 +9,7 @@ Imports Xunit
 ''' split. Each test runs on a fresh catalog of the SQL Server stand-in holding only the tables
 ''' the dialog reads and writes; a finder is answered from its Shown event as a user would.
 ''' </summary>
+<RestoresProgramGlobals>
 Public Class DialogTests
 
     Private Shared Function Baza(ParamArray ddl() As String) As SqlConnection

@@ -7,6 +7,7 @@ Imports Xunit
 ''' code on a new database of the SQL Server stand-in made from the schema script. The columns and
 ''' tables that UpdateBaze adds for a real customer are added here as it adds them.
 ''' </summary>
+<RestoresProgramGlobals>
 Public Class DocumentScreenTests
 
     Private Shared Function Skripta() As String

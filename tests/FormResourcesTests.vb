@@ -9,6 +9,7 @@ Imports Xunit
 ''' in InitializeComponent. Each one is constructed (not shown, so no Load runs against a database); a form fails
 ''' when its resources are missing or lack an entry that InitializeComponent reads with GetString/GetObject.
 ''' </summary>
+<RestoresProgramGlobals>
 Public Class FormResourcesTests
 
     Private Shared Function SourceFolder() As String

@@ -10,6 +10,7 @@ Imports Xunit
 ''' and raises one joined event as a user would: a click, the form's Load through Show, a key sent
 ''' into the control's own OnKeyDown, a control losing the focus.
 ''' </summary>
+<RestoresProgramGlobals>
 Public Class JoinedEventTests
     Implements IDisposable
 

@@ -7,6 +7,7 @@ Imports Xunit
 ''' list SmartOffice.mdb, as the setup form and the start-up upgrade write it), Excel (cells to a
 ''' file and back) and SQL Server Compact over SQLite.
 ''' </summary>
+<RestoresProgramGlobals>
 Public Class LibraryStandInTests
     Implements IDisposable
 

@@ -20,6 +20,8 @@ Public Class GlavniProzorFixture
     Public ReadOnly Kultura As Globalization.CultureInfo
     Public ReadOnly KulturaSucelja As Globalization.CultureInfo
     Public ReadOnly Baza As String
+    ''' <summary>The program's globals as the fixture found them; put back when it ends.</summary>
+    Private ReadOnly mFound As New ProgramGlobals()
 
     Public Sub New()
         Dim dir As String = IO.Path.GetDirectoryName(New Uri(GetType(GlavniProzorFixture).Assembly.CodeBase).LocalPath)
@@ -83,6 +85,7 @@ Public Class GlavniProzorFixture
             IO.Directory.Delete(mSmartOfficeTalvenor, True)
         Catch ex As IO.IOException
         End Try
+        mFound.PutBack()
     End Sub
 
 End Class
@@ -216,6 +219,7 @@ Public Class PoRedu
 End Class
 
 <TestCaseOrderer("SmartOffice.Tests.PoRedu", "SmartOffice.Tests")>
+<RestoresProgramGlobals>
 Public Class MainWindowJobsTests
     Implements IClassFixture(Of GlavniProzorFixture)
 
@@ -287,7 +291,7 @@ Public Class MainWindowJobsTests
     <InlineData("bb_dostava_po_dostavljacu", "frmPregledPoDostavljacima")>
     <InlineData("bb_dostavljaci", "frmDostavljaci")>
     <InlineData("bb_email_adrese", "frmMTEmailAdrese")>
-    <InlineData("bb_evidencija_plavog_dizela", "frmPregledPlavogDizela", Skip:="Passes when this class runs alone; after the other test classes the state they leave makes it fail (open issue)")>
+    <InlineData("bb_evidencija_plavog_dizela", "frmPregledPlavogDizela")>
     <InlineData("bb_evidencija_radnog_vremena", "frmPregledEvidencijeRadnogVremena")>
     <InlineData("bb_export_4dwand", "frmPrijenosPodatakaWand")>
     <InlineData("bb_export_boltano", "frmPrijenosPodatakaBoltano")>
@@ -309,11 +313,11 @@ Public Class MainWindowJobsTests
     <InlineData("bb_identifikatori", "frmArtikliIdentifikatori")>
     <InlineData("bb_info_poruke", "frmInfoPoruke")>
     <InlineData("bb_inventura_trg_lista", "frmInventuraPopis")>
-    <InlineData("bb_inventura_trg_priprema", "frmInventuraPriprema", Skip:="Passes when this class runs alone; after the other test classes the state they leave makes it fail (open issue)")>
+    <InlineData("bb_inventura_trg_priprema", "frmInventuraPriprema")>
     <InlineData("bb_inventura_trg_razlike", "frmInventuraRazlike")>
     <InlineData("bb_inventura_trg_unos", "frmInventuraUnos")>
     <InlineData("bb_inventura_ugo_lista", "frmInventuraPopis")>
-    <InlineData("bb_inventura_ugo_priprema", "frmInventuraPriprema", Skip:="Passes when this class runs alone; after the other test classes the state they leave makes it fail (open issue)")>
+    <InlineData("bb_inventura_ugo_priprema", "frmInventuraPriprema")>
     <InlineData("bb_inventura_ugo_razlike", "frmInventuraRazlikeUGO")>
     <InlineData("bb_inventura_ugo_unos", "frmInventuraUnosUGO")>
     <InlineData("bb_inventurna_lista_bez_pripreme", "frmInventura_ListaBezPripreme")>
@@ -442,7 +446,7 @@ Public Class MainWindowJobsTests
     <InlineData("bb_skladisna_kartica", "frmSkladisnaKartica")>
     <InlineData("bb_slijedivost_zaprimanja_robe", "frmSlijedivostZaprimanjaRobe")>
     <InlineData("bb_sortiranje", "frmSortiranjeOdjelaArtikala")>
-    <InlineData("bb_spajanje_artikala", "frm_spajanje_artikala", Skip:="Passes when this class runs alone; after the other test classes the state they leave makes it fail (open issue)")>
+    <InlineData("bb_spajanje_artikala", "frm_spajanje_artikala")>
     <InlineData("bb_specifikacija_izdanih_racuna", "frmSpecifikacijaRacuna")>
     <InlineData("bb_stanje_sankova", "frmStanjePodsankova")>
     <InlineData("bb_stanje_sankova_zbirno", "frmStanjeSankovaZbirno")>

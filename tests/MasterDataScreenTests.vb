@@ -10,6 +10,7 @@ Imports SmartOffice
 ''' made from src/Baza/SmartOffice.sql plus the UpdateBaze steps that create the tables the script
 ''' leaves to it.
 ''' </summary>
+<RestoresProgramGlobals>
 Public Class MasterDataScreenTests
     Implements IDisposable
 

@@ -6,6 +6,7 @@ Imports Xunit
 ''' The overviews, transfers and messages of the main window (issue 17), each through its own query
 ''' code on a new database of the SQL Server stand-in made from the schema script.
 ''' </summary>
+<RestoresProgramGlobals>
 Public Class OverviewScreenTests
 
     Private Shared Function Skripta() As String

@@ -9,6 +9,7 @@ Imports Xunit
 ''' by ReadAccess reaches a screen whose read asked another name before (frmArtikliTrg read the
 ''' scale kind under "Petar").
 ''' </summary>
+<RestoresProgramGlobals>
 Public Class SettingsTests
 
     Private Const Nema As String = "<nema>"

@@ -5,6 +5,7 @@ Imports Xunit
 ''' <summary>
 ''' The program's start: frmLogin checks the operator against Operateri on the open connection.
 ''' </summary>
+<RestoresProgramGlobals>
 Public Class StartTests
 
     <Fact>
