@@ -14,6 +14,8 @@ Imports Xunit
 Public Class JoinedEventTests
     Implements IDisposable
 
+    ''' <summary>The program's globals as this test found them, before the constructor set them.</summary>
+    Private ReadOnly mFound As New ProgramGlobals()
     Private Shared mConn As SqlConnection
     Private Shared mOvaBaza As clsOvaBaza
     Private Shared mLokalno As String
@@ -74,6 +76,7 @@ Public Class JoinedEventTests
             f.Close()
             f.Dispose()
         Next
+        mFound.PutBack()
     End Sub
 
     Private Function Otvori(Of T As Form)(f As T) As T

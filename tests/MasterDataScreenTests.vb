@@ -14,6 +14,8 @@ Imports SmartOffice
 Public Class MasterDataScreenTests
     Implements IDisposable
 
+    ''' <summary>The program's globals as this test found them, before the constructor set them.</summary>
+    Private ReadOnly mFound As New ProgramGlobals()
     Private Shared mConn As SqlConnection
     Private ReadOnly mForms As New List(Of Form)
     Private ReadOnly mDialogs As New List(Of String)
@@ -49,6 +51,7 @@ Public Class MasterDataScreenTests
             f.Close()
             f.Dispose()
         Next
+        mFound.PutBack()
     End Sub
 
     Private Function Otvori(Of T As Form)(f As T) As T

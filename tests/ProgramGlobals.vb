@@ -16,6 +16,7 @@ Public NotInheritable Class ProgramGlobals
         New String() {"Bratenex", "UpdateImeOperatera"}, New String() {"SmartOffice", "Param"}, New String() {"SmartOffice", "Temp"}}
 
     Private ReadOnly mConnection As SqlConnection = modSmartOffice.myConnection
+    Private ReadOnly mConnectionWasOpen As Boolean = mConnection IsNot Nothing AndAlso mConnection.State = ConnectionState.Open
     Private ReadOnly mTalvenor As String = mSmartOfficeTalvenor
     Private ReadOnly mUserID As Long = modSmartOffice.gUserID
     Private ReadOnly mSettings As New List(Of String(,))
@@ -28,6 +29,9 @@ Public NotInheritable Class ProgramGlobals
 
     Public Sub PutBack()
         modSmartOffice.myConnection = mConnection
+        ' One that was closed is closed again, as the program's code may have opened it on a test's
+        ' catalog: ConnectDB keeps an open connection.
+        If Not mConnectionWasOpen AndAlso mConnection IsNot Nothing Then mConnection.Close()
         mSmartOfficeTalvenor = mTalvenor
         modSmartOffice.gUserID = mUserID
         For i As Integer = 0 To Sections.Length - 1
@@ -46,7 +50,11 @@ Public NotInheritable Class ProgramGlobals
 
 End Class
 
-''' <summary>Puts back the program's globals (ProgramGlobals) after each test of the class.</summary>
+''' <summary>
+''' Puts back the program's globals (ProgramGlobals) after each test of the class. xunit runs the
+''' class's constructor first: a class that sets them in its constructor takes ProgramGlobals in a
+''' field and puts them back in its Dispose.
+''' </summary>
 <AttributeUsage(AttributeTargets.Class Or AttributeTargets.Method)>
 Public NotInheritable Class RestoresProgramGlobalsAttribute
     Inherits BeforeAfterTestAttribute
