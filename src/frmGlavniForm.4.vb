@@ -241,27 +241,27 @@ Partial Public Class frmGlavniForm
             ' Each upload file is deleted first because File.Copy without the overwrite flag
             ' throws if the target already exists. Files are named by the scale's IP address, so
             ' each scale has its own set.
-            If Dir("C:\Smart\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F52.DAT") <> "" Then
-                System.IO.File.Delete("C:\Smart\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F52.DAT")
+            If Dir(mSmartOfficeTalvenor & "\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F52.DAT") <> "" Then
+                System.IO.File.Delete(mSmartOfficeTalvenor & "\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F52.DAT")
             End If
 
-            If Dir("C:\Smart\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F56.DAT") <> "" Then
-                System.IO.File.Delete("C:\Smart\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F56.DAT")
+            If Dir(mSmartOfficeTalvenor & "\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F56.DAT") <> "" Then
+                System.IO.File.Delete(mSmartOfficeTalvenor & "\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F56.DAT")
             End If
 
-            If Dir("C:\Smart\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F61.DAT") <> "" Then
-                System.IO.File.Delete("C:\Smart\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F61.DAT")
+            If Dir(mSmartOfficeTalvenor & "\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F61.DAT") <> "" Then
+                System.IO.File.Delete(mSmartOfficeTalvenor & "\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F61.DAT")
             End If
 
-            If System.IO.File.Exists("C:\Smart\Vage\Formati.DAT") = True Then
-                System.IO.File.Copy("C:\Smart\Vage\Formati.DAT", "C:\Smart\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F52.DAT")
+            If System.IO.File.Exists(mSmartOfficeTalvenor & "\Vage\Formati.DAT") = True Then
+                System.IO.File.Copy(mSmartOfficeTalvenor & "\Vage\Formati.DAT", mSmartOfficeTalvenor & "\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F52.DAT")
             End If
 
-            If System.IO.File.Exists("C:\Smart\Vage\Tekstovi.DAT") = True Then
-                System.IO.File.Copy("C:\Smart\Vage\Tekstovi.DAT", "C:\Smart\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F56.DAT")
+            If System.IO.File.Exists(mSmartOfficeTalvenor & "\Vage\Tekstovi.DAT") = True Then
+                System.IO.File.Copy(mSmartOfficeTalvenor & "\Vage\Tekstovi.DAT", mSmartOfficeTalvenor & "\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F56.DAT")
             End If
-            If System.IO.File.Exists("C:\Smart\Vage\NazivTrgovine.DAT") = True Then
-                System.IO.File.Copy("C:\Smart\Vage\NazivTrgovine.DAT", "C:\Smart\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F61.DAT")
+            If System.IO.File.Exists(mSmartOfficeTalvenor & "\Vage\NazivTrgovine.DAT") = True Then
+                System.IO.File.Copy(mSmartOfficeTalvenor & "\Vage\NazivTrgovine.DAT", mSmartOfficeTalvenor & "\Vage\SM" & VagaPostavke.Rows(i).Item("IPAdresa") & "F61.DAT")
             End If
 
             Dim parametar As String = ""
@@ -287,7 +287,7 @@ Partial Public Class frmGlavniForm
                     .Arguments = parametar
                     .UseShellExecute = True
                     .WindowStyle = ProcessWindowStyle.Hidden
-                    .WorkingDirectory = "C:\Smart\Vage"
+                    .WorkingDirectory = mSmartOfficeTalvenor & "\Vage"
                 End With
                 ps = New Process
                 ps.StartInfo = psi
@@ -297,7 +297,7 @@ Partial Public Class frmGlavniForm
                 ps.WaitForExit()
 
 
-                Using sr As New StreamReader("C:\Smart\Vage\result")
+                Using sr As New StreamReader(mSmartOfficeTalvenor & "\Vage\result")
                     Podatak = sr.ReadLine()
 
                     ' Only the first line of the result file is checked. A line ending in "-5"

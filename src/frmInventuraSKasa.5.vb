@@ -232,7 +232,7 @@ Partial Public Class frmInventuraSKasa
 
         ' Export runs only if C:\Smart already exists. Otherwise nothing is written and no message
         ' is shown.
-        If Dir("C:\Smart", FileAttribute.Directory) = "" Then
+        If Dir(mSmartOfficeTalvenor, FileAttribute.Directory) = "" Then
             Exit Sub
         End If
 
@@ -333,9 +333,9 @@ Partial Public Class frmInventuraSKasa
         Dim iSource As Integer
 
         ' Creates the folder if needed, whereas ExportTable returns early when it is missing.
-        If Dir("C:\Smart", FileAttribute.Directory) = "" Then My.Computer.FileSystem.CreateDirectory("C:\Smart")
+        If Dir(mSmartOfficeTalvenor, FileAttribute.Directory) = "" Then My.Computer.FileSystem.CreateDirectory(mSmartOfficeTalvenor)
 
-        mPutanjaXML = "C:\Smart"
+        mPutanjaXML = mSmartOfficeTalvenor
         Try
 
             If Not mPutanjaXML = "" Then

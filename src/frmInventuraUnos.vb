@@ -863,7 +863,7 @@ Public Class frmInventuraUnos
                     Application.DoEvents()
                     ' remote holds the PC path and local the path on the terminal, matching
                     ' CopyFileFromDevice, which takes the desktop path first.
-                    Dim remote As String = "C:\Smart\PT-90\GET\Dok.txt"
+                    Dim remote As String = mSmartOfficeTalvenor & "\PT-90\GET\Dok.txt"
                     Dim local As String = "\SmartHandy\SYNC\SEND\Dok.txt"
                     Try
                         If rapi.DevicePresent Then

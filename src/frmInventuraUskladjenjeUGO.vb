@@ -964,7 +964,7 @@ Public Class frmInventuraUskladjenjeUGO
 
                     poruka_radim(False, ml_string(4119, "PRIČEKAJTE POVLAČIM PODATKE SA TERMINALA..."), "")
                     System.Windows.Forms.Application.DoEvents()
-                    Dim SourceFile As String = "C:\Smart\PT-90\GET\Dok.txt"
+                    Dim SourceFile As String = mSmartOfficeTalvenor & "\PT-90\GET\Dok.txt"
                     Dim DestinationFile As String = "\SmartHandy\SYNC\SEND\Dok.txt"
                     Try
 

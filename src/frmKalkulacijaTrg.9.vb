@@ -156,9 +156,9 @@ Partial Public Class frmKalkulacijaTrg
           ' converted with the current culture, and fewer than four values throw into the outer
           ' Catch, so no report is shown. An empty or missing first line keeps the report's own
           ' margins.
-          If IO.File.Exists("C:\Smart\deklaracijemargine\tip4.txt") Then
+          If IO.File.Exists(mSmartOfficeTalvenor & "\deklaracijemargine\tip4.txt") Then
             Dim reader As IO.StreamReader
-            reader = My.Computer.FileSystem.OpenTextFileReader("C:\Smart\deklaracijemargine\tip4.txt")
+            reader = My.Computer.FileSystem.OpenTextFileReader(mSmartOfficeTalvenor & "\deklaracijemargine\tip4.txt")
 
 
             Dim m As String = ""

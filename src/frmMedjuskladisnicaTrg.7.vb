@@ -271,7 +271,7 @@ Partial Public Class frmMedjuskladisnicaTrg
 
                 ' The file on the terminal is copied to the local path, overwriting any earlier
                 ' local copy.
-                Dim strRTFile As String = "C:\Smart\PT-90\GET\Dok.txt"
+                Dim strRTFile As String = mSmartOfficeTalvenor & "\PT-90\GET\Dok.txt"
                 Dim strFile As String = "\SmartHandy\SYNC\SEND\Dok.txt"
                 Try
                     If objRapi.DevicePresent = True Then

@@ -104,7 +104,7 @@ Partial Public Class frmOtpisTrg
             If GetSetting("Bratenex", "OM", "RTModel", "0") = "2" Then
                 poruka_radim(False, ml_string(4119, "PRIČEKAJTE POVLAČIM PODATKE SA TERMINALA..."))
                 Application.DoEvents()
-                Dim zIzvor As String = "C:\Smart\PT-90\GET\Dok.txt"
+                Dim zIzvor As String = mSmartOfficeTalvenor & "\PT-90\GET\Dok.txt"
                 Dim zOdrediste As String = "\SmartHandy\SYNC\SEND\Dok.txt"
                 Try
                     ' Model 2 pulls Dok.txt from the device over RAPI. The first argument is the

@@ -43,7 +43,7 @@ Partial Public Class frmPovratUGO
             modSmartOffice.poruka_radim(False, MLString.ml_string(4119, "PRIČEKAJTE POVLAČIM PODATKE SA TERMINALA..."), "")
             Application.DoEvents()
 
-            Dim nazivDat As String = "C:\Smart\PT-90\GET\Dok.txt"
+            Dim nazivDat As String = mSmartOfficeTalvenor & "\PT-90\GET\Dok.txt"
             Dim targetPath As String = "\SmartHandy\SYNC\SEND\Dok.txt"
             Try
                 If (rtRT.DevicePresent) Then

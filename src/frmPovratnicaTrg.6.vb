@@ -238,7 +238,7 @@ Partial Public Class frmPovratnicaTrg
         ElseIf GetSetting("Bratenex", "OM", "RTModel", "0") = "2" Then
             poruka_radim(False, ml_string(4119, "PRIČEKAJTE POVLAČIM PODATKE SA TERMINALA..."), "")
             Windows.Forms.Application.DoEvents()
-            Dim cfilename As String = "C:\Smart\PT-90\GET\Dok.txt" 'PC
+            Dim cfilename As String = mSmartOfficeTalvenor & "\PT-90\GET\Dok.txt" 'PC
             Dim pfilename As String = "\SmartHandy\SYNC\SEND\Dok.txt" 'Terminal
             Try
 

@@ -100,7 +100,7 @@ Public Class frmPregledBrojaIzdanihRacuna
             ' The chart image goes out through a fixed file path and is read back as bytes. Any
             ' exception from here down skips the rest and goes to the catch below, so no report
             ' window opens.
-            ChartControl1.ExportToImage("C:\Smart\Graf1.Jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+            ChartControl1.ExportToImage(mSmartOfficeTalvenor & "\Graf1.Jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
 
             Dim dt As New DataTable
             ' The subreport reads the image from a byte-array column. The column type must stay
@@ -112,8 +112,8 @@ Public Class frmPregledBrojaIzdanihRacuna
             dr = dt.NewRow()
             Dim stream As FileStream = Nothing
 
-            If File.Exists("C:\Smart\Graf1.Jpg") Then
-                stream = New FileStream("C:\Smart\Graf1.Jpg", FileMode.Open)
+            If File.Exists(mSmartOfficeTalvenor & "\Graf1.Jpg") Then
+                stream = New FileStream(mSmartOfficeTalvenor & "\Graf1.Jpg", FileMode.Open)
             End If
 
             Dim reader As New BinaryReader(stream)

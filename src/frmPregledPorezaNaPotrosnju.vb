@@ -326,18 +326,18 @@ Partial Public Class frmPregledPorezaNaPotrosnju
                 Exit Sub
             End If
 
-            If Not Directory.Exists("C:\Smart") Then
-                Directory.CreateDirectory("C:\Smart")
+            If Not Directory.Exists(mSmartOfficeTalvenor) Then
+                Directory.CreateDirectory(mSmartOfficeTalvenor)
             End If
 
-            If Not Directory.Exists("C:\Smart\_PP_obrasci") Then
-                Directory.CreateDirectory("C:\Smart\_PP_obrasci")
+            If Not Directory.Exists(mSmartOfficeTalvenor & "\_PP_obrasci") Then
+                Directory.CreateDirectory(mSmartOfficeTalvenor & "\_PP_obrasci")
             End If
 
             ' Produces C:\Smart\_PP_obrasci\MT_<mt>_<yyyy>_<dd-MM-yyyy>-<dd-MM-yyyy>_PPMIPO.xml.
             ' For -1 the prefix is UGOVORNA_MT_ instead. The same cost centre and period always
             ' give the same path.
-            sDir = "C:\Smart\_PP_obrasci\" & IIf(cboMT.SelectedValue = -1, "UGOVORNA_MT_", "MT_" & cboMT.SelectedValue & "_") & Year(dtpDatumOd.Value) & "_" & Format(dtpDatumOd.Value, "dd-MM-yyyy") & "-" & Format(dtpDatumDo.Value, "dd-MM-yyyy") & "_PPMIPO.xml"
+            sDir = mSmartOfficeTalvenor & "\_PP_obrasci\" & IIf(cboMT.SelectedValue = -1, "UGOVORNA_MT_", "MT_" & cboMT.SelectedValue & "_") & Year(dtpDatumOd.Value) & "_" & Format(dtpDatumOd.Value, "dd-MM-yyyy") & "-" & Format(dtpDatumDo.Value, "dd-MM-yyyy") & "_PPMIPO.xml"
 
             oPPMIPO = New PPMIPO
             ' Today's date, without the time, is passed together with the period dates, which also

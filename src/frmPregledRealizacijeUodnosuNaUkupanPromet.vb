@@ -679,15 +679,15 @@ Public Class frmPregledRealizacijeUodnosuNaUkupanPromet
             ' chart type was last chosen. The same fixed path is reused and overwritten on every
             ' print. The folder must already exist; otherwise SaveImage throws and the Catch skips
             ' the print.
-            Chart1.SaveImage("C:\Smart\Graf1.Jpg", DataVisualization.Charting.ChartImageFormat.Jpeg)
+            Chart1.SaveImage(mSmartOfficeTalvenor & "\Graf1.Jpg", DataVisualization.Charting.ChartImageFormat.Jpeg)
             Dim dt As New DataTable
             ' The chart goes to the report as a single byte[] value in a column named "Graf", one
             ' table per chart subreport.
             dt.Columns.Add("Graf", System.Type.GetType("System.Byte[]"))
             Dim dr As DataRow = dt.NewRow
             Dim fs As System.IO.FileStream = Nothing
-            If System.IO.File.Exists("C:\Smart\Graf1.Jpg") = True Then
-                fs = New System.IO.FileStream("C:\Smart\Graf1.Jpg", System.IO.FileMode.Open)
+            If System.IO.File.Exists(mSmartOfficeTalvenor & "\Graf1.Jpg") = True Then
+                fs = New System.IO.FileStream(mSmartOfficeTalvenor & "\Graf1.Jpg", System.IO.FileMode.Open)
             End If
             Dim br1 As System.IO.BinaryReader = New System.IO.BinaryReader(fs)
             Dim imgbyte1 As Byte() = New Byte(fs.Length) {}
@@ -697,13 +697,13 @@ Public Class frmPregledRealizacijeUodnosuNaUkupanPromet
             br1.Close()
             fs.Close()
 
-            Chart2.SaveImage("C:\Smart\Graf2.Jpg", DataVisualization.Charting.ChartImageFormat.Jpeg)
+            Chart2.SaveImage(mSmartOfficeTalvenor & "\Graf2.Jpg", DataVisualization.Charting.ChartImageFormat.Jpeg)
             Dim dt2 As New DataTable
             dt2.Columns.Add("Graf", System.Type.GetType("System.Byte[]"))
             Dim dr1 As DataRow = dt2.NewRow
             Dim fs1 As System.IO.FileStream = Nothing
-            If System.IO.File.Exists("C:\Smart\Graf2.Jpg") = True Then
-                fs1 = New System.IO.FileStream("C:\Smart\Graf2.Jpg", System.IO.FileMode.Open)
+            If System.IO.File.Exists(mSmartOfficeTalvenor & "\Graf2.Jpg") = True Then
+                fs1 = New System.IO.FileStream(mSmartOfficeTalvenor & "\Graf2.Jpg", System.IO.FileMode.Open)
             End If
             Dim br11 As System.IO.BinaryReader = New System.IO.BinaryReader(fs1)
             Dim imgbyte11 As Byte() = New Byte(fs1.Length) {}

@@ -236,10 +236,10 @@ Public Class frmPregled_jutrodannoc
 
             ' The file name carries the cost centre name and both dates. On failure, putanja is
             ' shown in the error message.
-            If Not ExportToExcel("C:\Smart\MT " & cboMT.Text & "_od_" & Format$(dtpOd.Value, "dd.MM.yyyy") & "_do_" & Format$(dtpDo.Value, "dd.MM.yyyy") & "_JutroDanNoc.xls", dt, "", putanja) Then
+            If Not ExportToExcel(mSmartOfficeTalvenor & "\MT " & cboMT.Text & "_od_" & Format$(dtpOd.Value, "dd.MM.yyyy") & "_do_" & Format$(dtpDo.Value, "dd.MM.yyyy") & "_JutroDanNoc.xls", dt, "", putanja) Then
                 XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbCrLf & vbCrLf & putanja, ml_string(4961, "FinPregled"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
-                XtraMessageBox.Show(ml_string(4962, "Kreirana je datoteka : ") & "C:\Smart\MT " & cboMT.Text & ml_string(4963, " od ") & Format$(dtpOd.Value, "dd.MM.yyyy") & ml_string(4964, " do ") & Format$(dtpDo.Value, "dd.MM.yyyy") & "JutroDanNoc.xls", ml_string(4965, "Kreiranje xls-a"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                XtraMessageBox.Show(ml_string(4962, "Kreirana je datoteka : ") & mSmartOfficeTalvenor & "\MT " & cboMT.Text & ml_string(4963, " od ") & Format$(dtpOd.Value, "dd.MM.yyyy") & ml_string(4964, " do ") & Format$(dtpDo.Value, "dd.MM.yyyy") & "JutroDanNoc.xls", ml_string(4965, "Kreiranje xls-a"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
         End If

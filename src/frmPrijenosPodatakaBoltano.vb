@@ -22,7 +22,7 @@ Public Class frmPrijenosPodatakaBoltano
         cboMT.ValueMember = "MT"
         dtpOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)
         dtpDo.Value = DateSerial(Date.Now.Year, Date.Now.Month, Date.DaysInMonth(Date.Now.Year, Date.Now.Month))
-        txtLokacija.Text = GetSetting("Bratenex", "OM", "ExportBoltanoLokacija", "C:\Smart\Boltano")
+        txtLokacija.Text = GetSetting("Bratenex", "OM", "ExportBoltanoLokacija", mSmartOfficeTalvenor & "\Boltano")
     End Sub
 
     ''' <summary>

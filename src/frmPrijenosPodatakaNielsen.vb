@@ -22,7 +22,7 @@ Public Class frmPrijenosPodatakaNielsen
         cboMT.ValueMember = "MT"
         dtpOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)
         dtpDo.Value = DateSerial(Date.Now.Year, Date.Now.Month, Date.DaysInMonth(Date.Now.Year, Date.Now.Month))
-        txtLokacija.Text = GetSetting("Bratenex", "OM", "ExportNielsenLokacija", "C:\Smart\Nielsen")
+        txtLokacija.Text = GetSetting("Bratenex", "OM", "ExportNielsenLokacija", mSmartOfficeTalvenor & "\Nielsen")
     End Sub
 
     ''' <summary>

@@ -35,7 +35,7 @@ Public Class frmPrijenosPodatakaQiQo
         'DEF. MJESEC
         dtpOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)
         'LOKACIJA
-        txtLokacija.Text = GetSetting("Bratenex", "OM", "ExportQiQoLokacija", "C:\Smart\" + m_VrstaPrijenosa)
+        txtLokacija.Text = GetSetting("Bratenex", "OM", "ExportQiQoLokacija", mSmartOfficeTalvenor & "\" + m_VrstaPrijenosa)
         'Button za prijenos podataka qiqo
         btnPrijenosPodatakaNew.Visible = True
     End Sub
@@ -105,15 +105,15 @@ Public Class frmPrijenosPodatakaQiQo
 
             ' The folder is read back from the setting saved above, so it matches the text box.
             ' Its name is the chosen date as eight digits, year then month then day.
-            If Not Directory.Exists(GetSetting("Bratenex", "OM", "ExportQiQoLokacija", "C:\Smart\Ritam") & "\" & Format(dtpOd.Value, "yyyy.MM.dd").Replace(".", "")) Then
-                Directory.CreateDirectory(GetSetting("Bratenex", "OM", "ExportQiQoLokacija", "C:\Smart\Ritam") & "\" & Format(dtpOd.Value, "yyyy.MM.dd").Replace(".", ""))
+            If Not Directory.Exists(GetSetting("Bratenex", "OM", "ExportQiQoLokacija", mSmartOfficeTalvenor & "\Ritam") & "\" & Format(dtpOd.Value, "yyyy.MM.dd").Replace(".", "")) Then
+                Directory.CreateDirectory(GetSetting("Bratenex", "OM", "ExportQiQoLokacija", mSmartOfficeTalvenor & "\Ritam") & "\" & Format(dtpOd.Value, "yyyy.MM.dd").Replace(".", ""))
             End If
 
             If dt.Rows.Count > 0 Then
                 Dim errorMsg As String = ""
 
                 ' Written as Z99_ plus that date with a .rep extension, in code page 1250.
-                If ExportToCSV(GetSetting("Bratenex", "OM", "ExportQiQoLokacija", "C:\Smart\Ritam") & "\" & Format(dtpOd.Value, "yyyy.MM.dd").Replace(".", "") + "\Z99_" + Format(dtpOd.Value, "yyyy.MM.dd").Replace(".", "") + ".rep", dt, "Z99_" + Format(dtpOd.Value, "yyyy.MM.dd").Replace(".", "") + ".rep", errorMsg, System.Text.Encoding.GetEncoding(1250)) = False Then
+                If ExportToCSV(GetSetting("Bratenex", "OM", "ExportQiQoLokacija", mSmartOfficeTalvenor & "\Ritam") & "\" & Format(dtpOd.Value, "yyyy.MM.dd").Replace(".", "") + "\Z99_" + Format(dtpOd.Value, "yyyy.MM.dd").Replace(".", "") + ".rep", dt, "Z99_" + Format(dtpOd.Value, "yyyy.MM.dd").Replace(".", "") + ".rep", errorMsg, System.Text.Encoding.GetEncoding(1250)) = False Then
                     XtraMessageBox.Show(ml_string(5342, "GREŠKA PRI EXPORTU U CSV") & vbNewLine & vbNewLine & errorMsg, ml_string(5343, "Prijenos prometa"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If

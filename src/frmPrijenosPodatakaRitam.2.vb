@@ -268,7 +268,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                         ' FinPregled.xls. cboMT.Text is the displayed text, not the selected
                         ' value, so whatever the list displays becomes part of the name. Running
                         ' the same MT and dates twice produces the same name.
-                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", "C:\Smart\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
+                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
                             Format(dtpDo.Value, "dd.MM.yyyy") + " FinPregled.xls", dtTemp, "FinPregled", sResx1) Then
                             ' After this box the method goes on with the next section, and the
                             ' final success message still appears at the end.
@@ -740,7 +740,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                     ' every line fails the zero test.
                     If dtTemp.Rows.Count > 0 Then
                         Dim sResx1 As String = ""
-                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", "C:\Smart\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
+                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
                             Format(dtpDo.Value, "dd.MM.yyyy") + " FinPregledPorezi.xls", dtTemp, "FinPregledPorezi", sResx1) Then
                             ' The box title here comes from ml_string 5347. Each section has its
                             ' own title source, so the section whose export failed can be told
@@ -919,7 +919,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                     ' No file and no message when every Z fails the zero test.
                     If dtTemp.Rows.Count > 0 Then
                         Dim sResx1 As String = ""
-                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", "C:\Smart\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
+                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
                             Format(dtpDo.Value, "dd.MM.yyyy") + " Trosak.xls", dtTemp, "Trosak", sResx1) Then
                             ' The box title here is the literal "Trosak", not an ml_string lookup,
                             ' so it does not follow the language setting.
@@ -1084,7 +1084,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                     ' No file and no message when every document fails the zero test.
                     If dtTemp.Rows.Count > 0 Then
                         Dim sResx1 As String = ""
-                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", "C:\Smart\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
+                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
                             Format(dtpDo.Value, "dd.MM.yyyy") + " MSI.xls", dtTemp, "MSI", sResx1) Then
                             ' The box title comes from ml_string 2062.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, ml_string(2062, "MSI"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1245,7 +1245,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                     ' No file and no message when every document fails the zero test.
                     If dtTemp.Rows.Count > 0 Then
                         Dim sResx1 As String = ""
-                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", "C:\Smart\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
+                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
                             Format(dtpDo.Value, "dd.MM.yyyy") + " MSU.xls", dtTemp, "MSU", sResx1) Then
                             ' The box title comes from ml_string 2061.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, ml_string(2061, "MSU"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1731,7 +1731,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                     ' No file and no message when every line fails the zero test.
                     If dtTemp.Rows.Count > 0 Then
                         Dim sResx1 As String = ""
-                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", "C:\Smart\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
+                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
                             Format(dtpDo.Value, "dd.MM.yyyy") + " Primke.xls", dtTemp, "Primke", sResx1) Then
                             ' The box title here is the literal "Primke", not an ml_string lookup.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, "Primke", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1881,7 +1881,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                     ' No file and no message when every document totals zero.
                     If dtTemp.Rows.Count > 0 Then
                         Dim sResx1 As String = ""
-                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", "C:\Smart\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
+                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
                             Format(dtpDo.Value, "dd.MM.yyyy") + " Povrat.xls", dtTemp, "Povrat", sResx1) Then
                             ' The box title comes from ml_string 1997.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, ml_string(1997, "Povrat"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -2026,7 +2026,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                     ' No file and no message when every document totals zero.
                     If dtTemp.Rows.Count > 0 Then
                         Dim sResx1 As String = ""
-                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", "C:\Smart\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
+                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
                             Format(dtpDo.Value, "dd.MM.yyyy") + " Otpis.xls", dtTemp, "Otpis", sResx1) Then
                             ' The box title comes from ml_string 580.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, ml_string(580, "Otpis"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -2199,7 +2199,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                     ' No file and no message when every invoice fails the zero test.
                     If dtTemp.Rows.Count > 0 Then
                         Dim sResx1 As String = ""
-                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", "C:\Smart\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
+                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
                             Format(dtpDo.Value, "dd.MM.yyyy") + " Fakturirano.xls", dtTemp, "Fakturirano", sResx1) Then
                             ' The box title uses the same ml_string 2420 text that selected this
                             ' section.

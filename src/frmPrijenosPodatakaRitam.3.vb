@@ -249,7 +249,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                                         ' only when no setting exists. NazivDatoteke follows the
                                         ' end date with no separator, giving "MT <MT> od
                                         ' dd.MM.yyyy do dd.MM.yyyyPRM.xls".
-                                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", "C:\Smart\Ritam") & "\MT " & cboMT.Text & " od " & Format(dtpOd.Value, "dd.MM.yyyy") & " do " & Format(dtpDo.Value, "dd.MM.yyyy") & NazivDatoteke & ".xls", l_MyDataTable, NazivDatoteke, l_Err) Then
+                                        If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") & "\MT " & cboMT.Text & " od " & Format(dtpOd.Value, "dd.MM.yyyy") & " do " & Format(dtpDo.Value, "dd.MM.yyyy") & NazivDatoteke & ".xls", l_MyDataTable, NazivDatoteke, l_Err) Then
                                             XtraMessageBox.Show("GREŠKA PRI EXPORTU U EXCEL" & vbNewLine & vbNewLine & l_Err, "FinPregled", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                         End If
                                     Else
@@ -257,7 +257,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                                         ' name. Other types are named just by file name, so a
                                         ' later run writes to the same file. Text is written in
                                         ' code page 1250.
-                                        If Not ExportToCSV(GetSetting("Bratenex", "OM", "ExportRitamLokacija", "C:\Smart\Ritam") & "\" & If(NazivDatoteke = "PRM", "\MT " & cboMT.Text & " od " & Format(dtpOd.Value, "dd.MM.yyyy") & " do " & Format(dtpDo.Value, "dd.MM.yyyy") & NazivDatoteke, NazivDatoteke) & ".csv", l_MyDataTable, NazivDatoteke, l_Err, Encoding.GetEncoding(1250)) Then
+                                        If Not ExportToCSV(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") & "\" & If(NazivDatoteke = "PRM", "\MT " & cboMT.Text & " od " & Format(dtpOd.Value, "dd.MM.yyyy") & " do " & Format(dtpDo.Value, "dd.MM.yyyy") & NazivDatoteke, NazivDatoteke) & ".csv", l_MyDataTable, NazivDatoteke, l_Err, Encoding.GetEncoding(1250)) Then
                                             XtraMessageBox.Show("GREŠKA PRI EXPORTU U CSV" & vbNewLine & vbNewLine & l_Err, "FinPregled", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                         End If
                                     End If

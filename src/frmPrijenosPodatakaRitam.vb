@@ -304,8 +304,8 @@ Partial Public Class frmPrijenosPodatakaRitam
         End With
 
         'default pathovi
-        If My.Computer.FileSystem.DirectoryExists("C:\Smart\" & m_VrstaPrijenosa) = False Then
-            My.Computer.FileSystem.CreateDirectory("C:\Smart\" & m_VrstaPrijenosa)
+        If My.Computer.FileSystem.DirectoryExists(mSmartOfficeTalvenor & "\" & m_VrstaPrijenosa) = False Then
+            My.Computer.FileSystem.CreateDirectory(mSmartOfficeTalvenor & "\" & m_VrstaPrijenosa)
         End If
 
 
@@ -315,7 +315,7 @@ Partial Public Class frmPrijenosPodatakaRitam
         If Dir(modSmartOffice.mSmartOfficeTalvenor_Def & "\SO_srv.talvenor") <> "" Then
             txtLokacija.Text = "\\tsclient\c\smart_export"
         Else
-            txtLokacija.Text = GetSetting("Bratenex", "OM", "ExportRitamLokacija", "C:\Smart\" & m_VrstaPrijenosa)
+            txtLokacija.Text = GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\" & m_VrstaPrijenosa)
         End If
 
         ' VB compares left to right, so this reads (type = "RITAM") = False. Any type other than

@@ -12,8 +12,8 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
     ' Every export file lives under C:\Smart\SYVEREL. If the folder cannot be created, the
     ' handler stops here, before any query runs or any file is touched.
     Try
-      If My.Computer.FileSystem.DirectoryExists("C:\Smart") = False Then My.Computer.FileSystem.CreateDirectory("C:\Smart")
-      If My.Computer.FileSystem.DirectoryExists("C:\Smart\SYVEREL") = False Then My.Computer.FileSystem.CreateDirectory("C:\Smart\SYVEREL")
+      If My.Computer.FileSystem.DirectoryExists(mSmartOfficeTalvenor) = False Then My.Computer.FileSystem.CreateDirectory(mSmartOfficeTalvenor)
+      If My.Computer.FileSystem.DirectoryExists(mSmartOfficeTalvenor & "\SYVEREL") = False Then My.Computer.FileSystem.CreateDirectory(mSmartOfficeTalvenor & "\SYVEREL")
     Catch ex As Exception
       XtraMessageBox.Show(MLString.ml_string(5300, "GREŠKA PRI KREIRANJU FOLDERA C:\Smart\SYVEREL !") & vbNewLine & vbNewLine & ex.Message, MLString.ml_string(5299, "PRIJENOS PODATAKA SYVEREL"), MessageBoxButtons.OK, MessageBoxIcon.Error)
       Exit Sub
@@ -88,14 +88,14 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
           ' The loop below appends, so each run has to start from an empty file. The file left by
           ' an earlier run for the same centre is removed and a new, empty one is created. This
           ' also means the file exists even when the query returns no rows.
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           ' File.Create returns an open stream. Closing it at once releases the handle so the
           ' StreamWriter below can open the same path.
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -121,7 +121,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             ' so no handle stays open between rows or across a DoEvents. StreamWriter(path, True)
             ' writes UTF-8 without a byte-order mark, and that encoding carries letters such as Đ
             ' and Š in the document names.
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor", True)
               ' Write, not WriteLine: no line break is ever written, and every field, the last
               ' included, ends in a tab. The file is therefore one continuous run of 23-field
               ' records, and a reader has to split on tabs and count 23 fields per document.
@@ -197,12 +197,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
         ' tables and the POVRAT / POVRAT-STORNO labels differ, and Napomena comes from
         ' PovratG.Napomena where receipts put Otpremnica.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -215,7 +215,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = MLString.ml_string(5303, "POVRAT ") & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("ID") & vbTab & _
                        dt.Rows(i)("NazivDokumenta") & vbTab & _
                        dt.Rows(i)("MT") & vbTab & _
@@ -279,12 +279,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
         ' which SQL requires, and that yields one row per document in each half. A column added to
         ' either SELECT has to be added to its GROUP BY as well.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -298,7 +298,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             Application.DoEvents()
 
             ' Eleven fields per record, each ending in a tab, with no line break between records.
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("ID") & vbTab & _
                        dt.Rows(i)("NazivDokumenta") & vbTab & _
                        dt.Rows(i)("DopremnoMT") & vbTab & _
@@ -348,12 +348,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
         ' transfer between two centres lands in the receiver's MSU file and in the sender's MSI
         ' file with the same amounts.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -366,7 +366,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = "MSI " & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("ID") & vbTab & _
                        dt.Rows(i)("NazivDokumenta") & vbTab & _
                        dt.Rows(i)("DopremnoMT") & vbTab & _
@@ -412,12 +412,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
         ' ID through Iznos. Cancelled write-offs again appear as a second row labelled
         ' OTPIS-STORNO.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -430,7 +430,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = "OTPIS " & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("ID") & vbTab & _
                        dt.Rows(i)("NazivDokumenta") & vbTab & _
                        dt.Rows(i)("MT") & vbTab & _
@@ -485,12 +485,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
         ' detail tables do. A query copied from another section will not join these tables. The
         ' output uses the same 23 fields and the same closed/cancelled halves as receipts.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -503,7 +503,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = "OTPREMNICA " & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("ID") & vbTab & _
                        dt.Rows(i)("NazivDokumenta") & vbTab & _
                        dt.Rows(i)("MT") & vbTab & _
@@ -563,12 +563,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
         ' Production documents are read from ProizvodnjaG and ProizvodnjaS, are written under the
         ' label SASTAVNICA, and use the 10-field layout of write-offs.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -581,7 +581,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = "SASTAVNICA " & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("ID") & vbTab & _
                        dt.Rows(i)("NazivDokumenta") & vbTab & _
                        dt.Rows(i)("MT") & vbTab & _
@@ -618,12 +618,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
         ' no -STORNO rows. The range is applied to MPRGlava.Datum, while the date written out is
         ' DatumRacuna.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -636,7 +636,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = MLString.ml_string(5310, "PROMET ") & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor", True)
               ' Seven fields per record, in the same tab-terminated format with no line break: MT,
               ' Datum, Stopa, Osnovica, IznosPorez, IznosAmbalaza, Iznos.
               sw.Write(dt.Rows(i)("MT") & vbTab & _
@@ -689,12 +689,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
         ' This is the receipt export with no MT filter. Every centre's receipts go into one file,
         ' and MT in the third field tells them apart.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -707,7 +707,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = MLString.ml_string(5301, "PRIMKE ") & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\PRIMKA_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("ID") & vbTab & _
                        dt.Rows(i)("NazivDokumenta") & vbTab & _
                        dt.Rows(i)("MT") & vbTab & _
@@ -769,12 +769,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
                                          " Order by PovratG.MT, PovratG.DatumZaklj", Nothing, True)
         ' Returns for all centres, in the same 23-field layout as PRIMKA_0.talvenor.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -787,7 +787,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = MLString.ml_string(5303, "POVRAT ") & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\POVRAT_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("ID") & vbTab & _
                        dt.Rows(i)("NazivDokumenta") & vbTab & _
                        dt.Rows(i)("MT") & vbTab & _
@@ -838,12 +838,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
         ' Every transfer in the range therefore appears in both MSU_0.talvenor and MSI_0.talvenor, once as
         ' ULAZ and once as IZLAZ, with both centre numbers in each record.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -856,7 +856,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = MLString.ml_string(5312, "MSU ") & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\MSU_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("ID") & vbTab & _
                        dt.Rows(i)("NazivDokumenta") & vbTab & _
                        dt.Rows(i)("DopremnoMT") & vbTab & _
@@ -894,12 +894,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
         ' Transfers out for all centres. The rows match those in MSU_0.talvenor and carry the IZLAZ
         ' labels.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -912,7 +912,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = MLString.ml_string(5313, "MSI ") & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\MSI_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("ID") & vbTab & _
                        dt.Rows(i)("NazivDokumenta") & vbTab & _
                        dt.Rows(i)("DopremnoMT") & vbTab & _
@@ -946,12 +946,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
                                          " Order by OtpisG.MT, OtpisG.DatumZaklj", Nothing, True)
         ' Write-offs for all centres, with MT in the third of the 10 fields.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -964,7 +964,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = MLString.ml_string(5314, "OTPIS ") & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\OTPIS_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("ID") & vbTab & _
                        dt.Rows(i)("NazivDokumenta") & vbTab & _
                        dt.Rows(i)("MT") & vbTab & _
@@ -1004,12 +1004,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
                                          " Order by OtpremnicaG.MT, OtpremnicaG.DatumZaklj", Nothing, True)
         ' Delivery notes for all centres. Detail lines are again joined on OtpremnicaS.ID.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -1022,7 +1022,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = MLString.ml_string(5315, "OTPREMNICA ") & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\OTPREMNICA_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("ID") & vbTab & _
                        dt.Rows(i)("NazivDokumenta") & vbTab & _
                        dt.Rows(i)("MT") & vbTab & _
@@ -1076,12 +1076,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
                                          " Order by ProizvodnjaG.MT, ProizvodnjaG.DatumZaklj", Nothing, True)
         ' Production documents for all centres, in the 10-field SASTAVNICA layout.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -1094,7 +1094,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = MLString.ml_string(5316, "SASTAVNICA ") & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\SASTAVNICA_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("ID") & vbTab & _
                        dt.Rows(i)("NazivDokumenta") & vbTab & _
                        dt.Rows(i)("MT") & vbTab & _
@@ -1127,12 +1127,12 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
         ' centre, so PROMET_0.talvenor holds one row per centre, receipt date and rate, with MT in the
         ' first field.
         Try
-          If My.Computer.FileSystem.FileExists("C:\Smart\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor") Then
-            My.Computer.FileSystem.DeleteFile("C:\Smart\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor")
+          If My.Computer.FileSystem.FileExists(mSmartOfficeTalvenor & "\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor") Then
+            My.Computer.FileSystem.DeleteFile(mSmartOfficeTalvenor & "\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor")
           End If
 
           Dim swExists As System.IO.FileStream
-          swExists = System.IO.File.Create("C:\Smart\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor")
+          swExists = System.IO.File.Create(mSmartOfficeTalvenor & "\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor")
           swExists.Flush()
           swExists.Close()
 
@@ -1145,7 +1145,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
             lblStatus.Text = MLString.ml_string(5310, "PROMET ") & i & "/" & dt.Rows.Count
             Application.DoEvents()
 
-            Using sw As New System.IO.StreamWriter("C:\Smart\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor", True)
+            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\SYVEREL\PROMET_" & cboMT.SelectedValue & ".talvenor", True)
               sw.Write(dt.Rows(i)("MT") & vbTab & _
                        dt.Rows(i)("Datum") & vbTab & _
                        dt.Rows(i)("Stopa") & vbTab & _

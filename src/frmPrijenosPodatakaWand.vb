@@ -23,17 +23,17 @@ Public Class frmPrijenosPodatakaWand
 
         ' The default export folder is created so the default setting points to an existing
         ' directory.
-        If Not My.Computer.FileSystem.DirectoryExists("C:\Smart") Then
-            My.Computer.FileSystem.CreateDirectory("C:\Smart")
+        If Not My.Computer.FileSystem.DirectoryExists(mSmartOfficeTalvenor) Then
+            My.Computer.FileSystem.CreateDirectory(mSmartOfficeTalvenor)
         End If
 
-        If Not My.Computer.FileSystem.DirectoryExists("C:\Smart\Wand") Then
-            My.Computer.FileSystem.CreateDirectory("C:\Smart\Wand")
+        If Not My.Computer.FileSystem.DirectoryExists(mSmartOfficeTalvenor & "\Wand") Then
+            My.Computer.FileSystem.CreateDirectory(mSmartOfficeTalvenor & "\Wand")
         End If
 
         ' The value comes from the per-user VB application settings store under "Bratenex"/"OM". It
         ' falls back to the folder created above.
-        txtLokacija.Text = GetSetting("Bratenex", "OM", "ExportWandLokacija", "C:\Smart\Wand")
+        txtLokacija.Text = GetSetting("Bratenex", "OM", "ExportWandLokacija", mSmartOfficeTalvenor & "\Wand")
 
     End Sub
 
@@ -329,7 +329,7 @@ Public Class frmPrijenosPodatakaWand
                                 ' dd.MM.yyyy" + file name + ".txt", with no separator before the
                                 ' file name. Document types that share a naziv_datoteke write to
                                 ' the same path, and the later one overwrites the earlier.
-                                strRitamSaveFileName = GetSetting("Bratenex", "OM", "ExportWandLokacija", "C:\Smart\Ritam") & "\MT " & cboMT.Text & " od " & Format(dtpOd.Value, "dd.MM.yyyy") & " do " & Format(dtpDo.Value, "dd.MM.yyyy") & strFileName & ".txt"
+                                strRitamSaveFileName = GetSetting("Bratenex", "OM", "ExportWandLokacija", mSmartOfficeTalvenor & "\Ritam") & "\MT " & cboMT.Text & " od " & Format(dtpOd.Value, "dd.MM.yyyy") & " do " & Format(dtpDo.Value, "dd.MM.yyyy") & strFileName & ".txt"
 
                                 Dim sbAppendTxt As New System.Text.StringBuilder
 
@@ -376,7 +376,7 @@ Public Class frmPrijenosPodatakaWand
                         Else
                             If dtRitam.Rows.Count > 0 Then
                                 Dim strRitamSaveFileName As String = ""
-                                strRitamSaveFileName = GetSetting("Bratenex", "OM", "ExportWandLokacija", "C:\Smart\Ritam") & "\MT " & cboMT.Text & " od " & Format(dtpOd.Value, "dd.MM.yyyy") & " do " & Format(dtpDo.Value, "dd.MM.yyyy") & strFileName & ".txt"
+                                strRitamSaveFileName = GetSetting("Bratenex", "OM", "ExportWandLokacija", mSmartOfficeTalvenor & "\Ritam") & "\MT " & cboMT.Text & " od " & Format(dtpOd.Value, "dd.MM.yyyy") & " do " & Format(dtpDo.Value, "dd.MM.yyyy") & strFileName & ".txt"
 
                                 Dim sbAppendTxt As New System.Text.StringBuilder
 

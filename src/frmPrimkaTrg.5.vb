@@ -292,7 +292,7 @@ Partial Public Class frmPrimkaTrg
                 Call poruka_radim(False, ml_string(4119, "PRIČEKAJTE POVLAČIM PODATKE SA TERMINALA..."), "")
                 Call Windows.Forms.Application.DoEvents()
 
-                Dim strRTFileSource As String = "C:\Smart\PT-90\GET\Dok.txt"
+                Dim strRTFileSource As String = mSmartOfficeTalvenor & "\PT-90\GET\Dok.txt"
                 Dim strRTFileTarget As String = "\SmartHandy\SYNC\SEND\Dok.txt"
 
                 Try

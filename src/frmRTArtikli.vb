@@ -204,12 +204,12 @@ Public Class frmRTArtikli
             Try
                 ' The writers below append, so old files must be removed first or the counts and
                 ' records would pile up.
-                If System.IO.File.Exists("C:\Smart\PT-90\SEND\MT.txt") Then
-                    System.IO.File.Delete("C:\Smart\PT-90\SEND\MT.txt")
+                If System.IO.File.Exists(mSmartOfficeTalvenor & "\PT-90\SEND\MT.txt") Then
+                    System.IO.File.Delete(mSmartOfficeTalvenor & "\PT-90\SEND\MT.txt")
                 End If
 
-                If System.IO.File.Exists("C:\Smart\PT-90\SEND\Artikli.txt") Then
-                    System.IO.File.Delete("C:\Smart\PT-90\SEND\Artikli.txt")
+                If System.IO.File.Exists(mSmartOfficeTalvenor & "\PT-90\SEND\Artikli.txt") Then
+                    System.IO.File.Delete(mSmartOfficeTalvenor & "\PT-90\SEND\Artikli.txt")
                 End If
 
             Catch ex As Exception
@@ -224,13 +224,13 @@ Public Class frmRTArtikli
                 ' nothing is written and the file is not created.
                 Dim dtMT As DataTable = modSmartOffice.SelectResult("Select MT, NazivMT from MT where Aktivan = 1 order by MT", Nothing, True)
                 If dtMT.Rows.Count > 0 Then
-                    Using sw As New System.IO.StreamWriter("C:\Smart\PT-90\SEND\MT.txt", True)
+                    Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\PT-90\SEND\MT.txt", True)
                         sw.Write(CStr(dtMT.Rows.Count) & vbCrLf)
                         sw.Close()
                     End Using
                 End If
                 For i As Integer = 0 To dtMT.Rows.Count - 1
-                    Using sw As New System.IO.StreamWriter("C:\Smart\PT-90\SEND\MT.txt", True)
+                    Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\PT-90\SEND\MT.txt", True)
                         sw.Write(dtMT.Rows(i)("MT") & vbTab & dtMT.Rows(i)("NazivMT") & vbCrLf)
                         sw.Close()
                     End Using
@@ -250,7 +250,7 @@ Public Class frmRTArtikli
                 If dgRTArtikli.RowCount > 0 Then
                     ' Only this count line is opened with code page 1252. The record writer below
                     ' uses the StreamWriter default encoding.
-                    Using sw As New System.IO.StreamWriter("C:\Smart\PT-90\SEND\Artikli.txt", True, System.Text.Encoding.GetEncoding(1252))
+                    Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\PT-90\SEND\Artikli.txt", True, System.Text.Encoding.GetEncoding(1252))
                         sw.Write(CStr(dgRTArtikli.RowCount) & vbCrLf)
                         sw.Close()
                     End Using
@@ -271,7 +271,7 @@ Public Class frmRTArtikli
                             IDArtikla = dgRTArtikli.Rows(i).Cells("IDArtikla").Value
                             DefJedMTR = "-"
 
-                            Using sw As New System.IO.StreamWriter("C:\Smart\PT-90\SEND\Artikli.txt", True)
+                            Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\PT-90\SEND\Artikli.txt", True)
                                 ' Concatenation formats Cijena with the current culture's decimal
                                 ' separator. mMT is the last column.
                                 sw.Write(BarcodeA & vbTab & NazivArtikla & vbTab & Cijena & vbTab & IDArtikla & vbTab & DefJedMTR & vbTab & mMT & vbCrLf)
@@ -325,8 +325,8 @@ Public Class frmRTArtikli
 
             ' Each copy overwrites the device file and runs only while Connected is still true.
             Dim ActiveSyncCEC As OpenNETCF.Desktop.Communication.RAPI = New OpenNETCF.Desktop.Communication.RAPI
-            Dim FileNameFromPreloadArtikli As String = "C:\Smart\PT-90\SEND\ARTIKLI.TXT"
-            Dim FileNameFromPreloadMT As String = "C:\Smart\PT-90\SEND\MT.TXT"
+            Dim FileNameFromPreloadArtikli As String = mSmartOfficeTalvenor & "\PT-90\SEND\ARTIKLI.TXT"
+            Dim FileNameFromPreloadMT As String = mSmartOfficeTalvenor & "\PT-90\SEND\MT.TXT"
             Dim FileNameToSmartHandyArtikli As String = "\SmartHandy\SYNC\GET\ARTIKLI.TXT"
             Dim FileNameToSmartHandyMT As String = "\SmartHandy\SYNC\GET\MT.TXT"
 

@@ -285,7 +285,7 @@ Partial Public Class frmRacun_Virman
             ' TaskName is the file on the desktop and TaskPath the file on the terminal.
             ' CopyFileFromDevice takes the local path first and, with True, overwrites an existing
             ' local copy.
-            TaskName = "C:\Smart\PT-90\GET\Dok.txt"
+            TaskName = mSmartOfficeTalvenor & "\PT-90\GET\Dok.txt"
             TaskPath = "\SmartHandy\SYNC\SEND\Dok.txt"
 
             Try

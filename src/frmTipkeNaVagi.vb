@@ -258,10 +258,10 @@ Tipka_postoji:
             Application.DoEvents()
             Dim strSQL As String
             ' The old file is removed first because each record below is appended to it.
-            If Dir("C:\Smart\Vage\SM" & Rs3.Rows(0).Item("IPAdresa") & "F65.DAT") <> "" Then Kill("C:\Smart\Vage\SM" & Rs3.Rows(0).Item("IPAdresa") & "F65.DAT")
+            If Dir(mSmartOfficeTalvenor & "\Vage\SM" & Rs3.Rows(0).Item("IPAdresa") & "F65.DAT") <> "" Then Kill(mSmartOfficeTalvenor & "\Vage\SM" & Rs3.Rows(0).Item("IPAdresa") & "F65.DAT")
             For I = 0 To Rs.Rows.Count - 1
                 ' The file is reopened in append mode for every record.
-                Using outputFile As New StreamWriter("C:\Smart\Vage\SM" & Rs3.Rows(0).Item("IPAdresa") & "F65.DAT", True)
+                Using outputFile As New StreamWriter(mSmartOfficeTalvenor & "\Vage\SM" & Rs3.Rows(0).Item("IPAdresa") & "F65.DAT", True)
                     Dim TipkaBroj As String = Rs.Rows(I).Item("Tipka").ToString.PadLeft(8, "0")      'tipka
                     Dim TipkaFunkcija As String = "002C"   'poziv artikla po sifri
                     Dim SifraArtikla As String = Rs.Rows(I).Item("SifraNaVagi").ToString.PadLeft(8, "0")      'sifra Artikla
@@ -282,7 +282,7 @@ Tipka_postoji:
                 .Arguments = args
                 .UseShellExecute = True
                 .WindowStyle = ProcessWindowStyle.Hidden
-                .WorkingDirectory = "C:\Smart\Vage"
+                .WorkingDirectory = mSmartOfficeTalvenor & "\Vage"
             End With
             Dim oPR As New Process
             oPR.StartInfo = oSI
@@ -293,7 +293,7 @@ Tipka_postoji:
             Application.DoEvents()
             ' If the result file is missing, the exception is caught below and the wait message is
             ' still closed.
-            Using inputfile As New StreamReader("C:\Smart\Vage\result")
+            Using inputfile As New StreamReader(mSmartOfficeTalvenor & "\Vage\result")
                 Dim strUlaz As String = inputfile.ReadLine
                 ' A line ending in "-5" means failure and one ending in "0" means success. Any
                 ' other ending shows no message.

@@ -485,7 +485,7 @@ Partial Module modPOSIspisi
                 myPrint = CreateObject("RawDataPrinter.Printer")
                 myPrint.Key = "YOUR_RAWDATAPRINTER_LICENSE_KEY"
             Catch ex As Exception
-                Using sw As New StreamWriter("C:\Smart\RAWError.talvenor", True)
+                Using sw As New StreamWriter(mSmartOfficeTalvenor & "\RAWError.talvenor", True)
                     sw.Write(DateTime.Now & vbTab & ml_string(5956, "GREŠKA PRI KREIRANJU OBJEKTA RAW DATA PRINTER") & vbTab & vbCrLf)
                 End Using
             End Try
@@ -493,7 +493,7 @@ Partial Module modPOSIspisi
             ' A failed send is only appended to RAWError.talvenor with the error and length. The caller
             ' gets "" either way.
             If Not myPrint.PrintRawData(TekstIspisa, vbNullString, mIzbaci, False, 0, 0, False, vbNullString, vbNullString, mError, mPrinjtlen) Then
-                Using sw As New StreamWriter("C:\Smart\RAWError.talvenor", True)
+                Using sw As New StreamWriter(mSmartOfficeTalvenor & "\RAWError.talvenor", True)
                     sw.Write(DateTime.Now & vbTab & mError & vbTab & mPrinjtlen & vbCrLf)
                 End Using
             End If

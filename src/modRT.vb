@@ -867,7 +867,7 @@ Module modRT
         godina = Date.Now.Year
         ' This path is fixed rather than read from RTIzlaz. After the rename the file no longer
         ' has this name, so it is not read twice.
-        direktorij = "C:\Smart\PT-90\GET\Dok.txt"
+        direktorij = mSmartOfficeTalvenor & "\PT-90\GET\Dok.txt"
 
         Try
             If IO.File.Exists(direktorij) Then

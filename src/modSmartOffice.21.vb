@@ -204,8 +204,8 @@ Partial Module modSmartOffice
 
                     ' Each scale gets its own file named after its IPAdresa, for example SM +
                     ' IPAdresa + F37.DAT.
-                    If Dir("C:\Smart\Vage\SM" & vgp.Rows(jj)("IPAdresa") & "F37.DAT") <> "" Then Kill("C:\Smart\Vage\SM" & vgp.Rows(jj)("IPAdresa") & "F37.DAT")
-                    Using OMS As New IO.StreamWriter("C:\Smart\Vage\SM" & vgp.Rows(jj)("IPAdresa") & "F37.DAT", True)
+                    If Dir(mSmartOfficeTalvenor & "\Vage\SM" & vgp.Rows(jj)("IPAdresa") & "F37.DAT") <> "" Then Kill(mSmartOfficeTalvenor & "\Vage\SM" & vgp.Rows(jj)("IPAdresa") & "F37.DAT")
+                    Using OMS As New IO.StreamWriter(mSmartOfficeTalvenor & "\Vage\SM" & vgp.Rows(jj)("IPAdresa") & "F37.DAT", True)
 
                         Dim ii As Integer
                         For ii = 0 To dt.Rows.Count - 1
@@ -256,7 +256,7 @@ Partial Module modSmartOffice
                         .Arguments = Komanda
                         .UseShellExecute = True
                         .WindowStyle = ProcessWindowStyle.Hidden
-                        .WorkingDirectory = "C:\Smart\Vage"
+                        .WorkingDirectory = mSmartOfficeTalvenor & "\Vage"
                     End With
 
                     Dim myProcess As New System.Diagnostics.Process()
@@ -270,7 +270,7 @@ Partial Module modSmartOffice
                     poruka_radim(True, "", "")
                     Application.DoEvents()
 
-                    Using Result As New System.IO.StreamReader("C:\Smart\Vage\result")
+                    Using Result As New System.IO.StreamReader(mSmartOfficeTalvenor & "\Vage\result")
 
                         Dim Rezultat As String
                         Rezultat = Result.ReadLine

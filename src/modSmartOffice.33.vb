@@ -276,13 +276,10 @@ Partial Module modSmartOffice
                 Dim path As String = .FileName
                 ' Jet 4.0 with Excel 8.0 reads the file through OLE DB, separately from the
                 ' Interop instance.
-                Dim conn As OleDb.OleDbConnection
-                Try
-                    conn = New OleDb.OleDbConnection("provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + path + ";Extended Properties=Excel 8.0;")
-                Catch ex As NotImplementedException When workbook IsNot Nothing
-                    ' Where OLE DB can't be had (Mono), the first worksheet is read through Excel.
-                    Return TablicaRadnogLista(CType(workbook.Worksheets(1), Excel.Worksheet))
-                End Try
+                ' Mono has no OLE DB (its OleDbConnection throws from the constructor and again from
+                ' the half-built object's finalizer): there the first worksheet is read through Excel.
+                If workbook IsNot Nothing AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then Return TablicaRadnogLista(CType(workbook.Worksheets(1), Excel.Worksheet))
+                Dim conn As New OleDb.OleDbConnection("provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + path + ";Extended Properties=Excel 8.0;")
                 Dim da As OleDb.OleDbDataAdapter
                 If _sheet = "" And MyList.Count > 0 Then
                     ' OLE DB addresses a worksheet as its name followed by $.

@@ -6,7 +6,7 @@ Module mod_sqlCompact
     Public Sub CreateCompactDatabase()
 
         Dim ConnectString As String = ""
-        Dim szName As String = "C:\Smart\SmartOffice.sdf"
+        Dim szName As String = mSmartOfficeTalvenor & "\SmartOffice.sdf"
         Dim szPassword As String = "<db-password>"
         ConnectString = String.Format _
             ("DataSource=""{0}""; Password='{1}'", szName, szPassword)

@@ -101,9 +101,10 @@ Public Class Ishod
     Public ReadOnly Forme As New List(Of Form)
 
     Private mOdgovor As DialogResult = DialogResult.No
+    Private mDatoteka As String
 
-    Public Shared Function Prati(radnja As Action, Optional pricekaj As Integer = 300, Optional odgovor As DialogResult = DialogResult.No) As Ishod
-        Dim ishod As New Ishod With {.mOdgovor = odgovor}
+    Public Shared Function Prati(radnja As Action, Optional pricekaj As Integer = 300, Optional odgovor As DialogResult = DialogResult.No, Optional datoteka As String = Nothing) As Ishod
+        Dim ishod As New Ishod With {.mOdgovor = odgovor, .mDatoteka = datoteka}
         Dim prije As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim zauzet As Boolean = False
         Dim sat As New Timer With {.Interval = 50}
@@ -167,6 +168,12 @@ Public Class Ishod
     End Sub
 
     Private Sub Odgovori(f As Form)
+        If mDatoteka IsNot Nothing AndAlso f.GetType().Name = "DialogForm" AndAlso f.Text = "Open" Then
+            ' Mono's file dialog: the file's path is typed as its name and Open is clicked.
+            Svi(f).OfType(Of ComboBox)().Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = mDatoteka
+            Svi(f).OfType(Of Button)().Single(Function(b) b.Text = "Open").PerformClick()
+            Return
+        End If
         ' The answer is set as the button would set it: a dialog shown again after it was hidden may
         ' still be disabled under Mono, and a disabled button does not click.
         Dim gumbi As List(Of Button) = Svi(f).OfType(Of Button)().ToList()

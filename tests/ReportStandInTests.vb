@@ -68,4 +68,40 @@ Public Class ReportStandInTests
             Assert.False(shown.Columns("sifra").Visible)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub SecondReportWhileTheGridHasTheFocusListsItsTableAndParameters()
+        Dim prvi As New DataTable("Prvi")
+        prvi.Columns.Add("jutro", GetType(Decimal))
+        prvi.Rows.Add(10D)
+        Dim drugi As New DataTable("Drugi")
+        drugi.Columns.Add("dan", GetType(Decimal))
+        drugi.Rows.Add(20D)
+        Using form As New Form(), viewer As New CrystalDecisions.Windows.Forms.CrystalReportViewer()
+            viewer.Dock = DockStyle.Fill
+            form.Controls.Add(viewer)
+            ' As frmPregled_jutrodannoc prints into the shared frmCR: ReportSource first, then the
+            ' parameters, then Show, which is nothing new once the window is open.
+            Dim ispis = Sub(t As DataTable, mt As String)
+                            Dim rpt As New ReportDocument()
+                            rpt.SetDataSource(t)
+                            viewer.ReportSource = rpt
+                            rpt.SetParameterValue("MT", mt)
+                            form.Show()
+                        End Sub
+            Dim prvo As Ishod = Ishod.Prati(Sub() ispis(prvi, "MT 1"))
+            Dim tabovi As TabControl = viewer.Controls.OfType(Of TabControl)().Single()
+            Dim tekst As TextBox = viewer.Controls.OfType(Of TextBox)().Single()
+            Dim grid As DataGridView = tabovi.TabPages(0).Controls.OfType(Of DataGridView)().Single()
+            grid.Focus()
+            Assert.True(grid.Focused)
+
+            Dim drugo As Ishod = Ishod.Prati(Sub() ispis(drugi, "MT 2"))
+
+            Assert.Empty(prvo.Greske)
+            Assert.Empty(drugo.Greske)
+            Assert.Equal("Drugi", tabovi.TabPages.Cast(Of TabPage)().Single().Text)
+            Assert.Contains("  MT: MT 2", tekst.Lines)
+        End Using
+    End Sub
 End Class

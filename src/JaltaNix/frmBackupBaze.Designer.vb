@@ -80,12 +80,12 @@ Partial Class frmBackupBaze
         '
         'SaveFileDialog1
         '
-        Me.SaveFileDialog1.InitialDirectory = "C:\Smart"
+        Me.SaveFileDialog1.InitialDirectory = mSmartOfficeTalvenor
         resources.ApplyResources(Me.SaveFileDialog1, "SaveFileDialog1")
         '
         'OpenFileDialog1
         '
-        Me.OpenFileDialog1.InitialDirectory = "C:\Smart"
+        Me.OpenFileDialog1.InitialDirectory = mSmartOfficeTalvenor
         resources.ApplyResources(Me.OpenFileDialog1, "OpenFileDialog1")
         '
         'btnRestore

@@ -307,7 +307,7 @@ Public Class frmPregledProdajeMTGodinaDan
 
         If moj_msgbox(MLString.ml_string(5101, "Želite li export u excel ? "), "Export2CSV", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = MsgBoxResult.Yes Then
 
-            Dim filename As String = "C:\Smart\PregledMT_god_mjesec.xls"
+            Dim filename As String = mSmartOfficeTalvenor & "\PregledMT_god_mjesec.xls"
 
             ' Exports the grid's current data source to a fixed file path.
             If ExportToExcel(filename, dgv.DataSource, "PregldMTGM", Nothing) = True Then

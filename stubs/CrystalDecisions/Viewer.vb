@@ -37,7 +37,8 @@ Namespace CrystalDecisions.Windows.Forms
                 Dim cached As CrystalDecisions.ReportSource.ICachedReport = TryCast(value, CrystalDecisions.ReportSource.ICachedReport)
                 If cached IsNot Nothing Then value = cached.CreateReport()
                 mReportSource = value
-                If Visible AndAlso IsHandleCreated Then ShowReport()
+                ' Parameters are set after ReportSource, so the report is shown once the caller is done.
+                If Visible AndAlso IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf ShowReport))
             End Set
         End Property
 
@@ -51,7 +52,7 @@ Namespace CrystalDecisions.Windows.Forms
             End Get
         End Property
 
-        ' Parameters are often set after ReportSource, so the report is shown again when the viewer appears.
+        ' The first report is shown when the viewer appears.
         Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
             MyBase.OnVisibleChanged(e)
             If Visible Then ShowReport()
@@ -63,6 +64,8 @@ Namespace CrystalDecisions.Windows.Forms
         End Sub
 
         Private Sub ShowReport()
+            ' Under Mono the pages can't be removed while one of their grids has the focus.
+            If mTabs.ContainsFocus Then mText.Focus()
             mTabs.TabPages.Clear()
             mText.Clear()
             Dim rpt As ReportDocument = Report

@@ -2,8 +2,9 @@
 ' CreateObject("Excel.Application")): an application, its workbooks, worksheets and cell ranges.
 ' Excel can't be had here, so a worksheet keeps its cells in memory, SaveAs writes them to the
 ' named file as comma-separated values (a file every spreadsheet opens) and Workbooks.Open reads
-' such a file back as one worksheet named after the file, as Excel does with a CSV file. Written
-' from the program's calls; only the members it uses are here.
+' such a file back as one worksheet named after the file, as Excel does with a CSV file, and an
+' Excel file (.xlsx, .xls) through the ExcelDataReader package. Written from the program's calls;
+' only the members it uses are here.
 Imports System.Globalization
 Imports System.IO
 Imports System.Runtime.InteropServices
@@ -42,19 +43,39 @@ Namespace Global.Microsoft.Office.Interop.Excel
             Return book
         End Function
 
-        ''' <summary>Reads a comma-separated file into one worksheet named after the file.</summary>
+        ''' <summary>
+        ''' Reads an Excel file (.xlsx, .xls) through ExcelDataReader, a worksheet for each of its
+        ''' sheets, or a comma-separated file into one worksheet named after the file.
+        ''' </summary>
         Public Function Open(ByVal Filename As String) As Workbook
-            Dim sheet As New Worksheet(Path.GetFileNameWithoutExtension(Filename))
-            Dim row As Integer = 0
-            For Each record As List(Of String) In CsvFile.Read(Filename)
-                row += 1
-                For col As Integer = 1 To record.Count
-                    If record(col - 1) <> "" Then sheet.SetCell(row, col, CsvFile.ToCellValue(record(col - 1)))
-                Next
-            Next
             Dim book As New Workbook(Me)
             book.FullName = Filename
-            book.Worksheets.Items.Add(sheet)
+            Try
+                Using stream As FileStream = File.OpenRead(Filename), reader As ExcelDataReader.IExcelDataReader = ExcelDataReader.ExcelReaderFactory.CreateReader(stream)
+                    Do
+                        Dim sheet As New Worksheet(reader.Name)
+                        Dim row As Integer = 0
+                        While reader.Read()
+                            row += 1
+                            For col As Integer = 1 To reader.FieldCount
+                                If reader.GetValue(col - 1) IsNot Nothing Then sheet.SetCell(row, col, reader.GetValue(col - 1))
+                            Next
+                        End While
+                        book.Worksheets.Items.Add(sheet)
+                    Loop While reader.NextResult()
+                End Using
+            Catch ex As ExcelDataReader.Exceptions.HeaderException
+                ' Not an Excel file: the comma-separated text that SaveAs writes.
+                Dim sheet As New Worksheet(Path.GetFileNameWithoutExtension(Filename))
+                Dim row As Integer = 0
+                For Each record As List(Of String) In CsvFile.Read(Filename)
+                    row += 1
+                    For col As Integer = 1 To record.Count
+                        If record(col - 1) <> "" Then sheet.SetCell(row, col, CsvFile.ToCellValue(record(col - 1)))
+                    Next
+                Next
+                book.Worksheets.Items.Add(sheet)
+            End Try
             Items.Add(book)
             Return book
         End Function

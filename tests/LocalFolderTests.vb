@@ -1,0 +1,78 @@
+Imports System.Data.SqlClient
+Imports SmartOffice
+Imports Xunit
+
+''' <summary>
+''' Jobs that write or read files of their own: an export into the local folder (mSmartOfficeTalvenor,
+''' which the code names C:\Smart) and the lines of a calculation read from an .xlsx file.
+''' </summary>
+Public Class LocalFolderTests
+
+    Private Shared Function Datoteka(ParamArray dijelovi() As String) As String
+        Dim dir As String = IO.Path.GetDirectoryName(New Uri(GetType(LocalFolderTests).Assembly.CodeBase).LocalPath)
+        While Not IO.File.Exists(IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql"))
+            dir = IO.Path.GetDirectoryName(dir)
+        End While
+        Return IO.Path.Combine({dir}.Concat(dijelovi).ToArray())
+    End Function
+
+    ''' <summary>A new catalog from the schema script with myConnection open on it; two articles with their EANs and a supplier.</summary>
+    Private Shared Sub NovaBaza()
+        modSmartOffice.myConnection = New SqlConnection(TestDatabase.Start(Datoteka("src", "Baza", "SmartOffice.sql")))
+        modSmartOffice.myConnection.Open()
+        For Each zapis As String In {"INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('SOK', 9, 1, 'S1', 1, 1, 0, 0)",
+                         "INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('VODA', 9, 1, 'S2', 1, 1, 0, 0)",
+                         "INSERT INTO EAN (EAN, IDArtikla, GlavniEAN) SELECT '3850001', ID, 1 FROM Artikli WHERE Sifra = 'S1'",
+                         "INSERT INTO EAN (EAN, IDArtikla, GlavniEAN) SELECT '3850002', ID, 1 FROM Artikli WHERE Sifra = 'S2'",
+                         "INSERT INTO Adresar (NazivTvrtke, Dobavljac) VALUES ('DOB A', 1)"}
+            Using cmd As New SqlCommand(zapis, modSmartOffice.myConnection)
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ProdajaMTGodinaMjesecExportWritesItsFileIntoTheLocalFolder()
+        NovaBaza()
+        Dim talvenor As String = mSmartOfficeTalvenor
+        mSmartOfficeTalvenor = IO.Path.Combine(IO.Path.GetTempPath(), "smart-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(mSmartOfficeTalvenor)
+        Dim frm As New frmPregledProdajeMTGodinaDan()
+        Try
+            frm.Show()
+            frm.btnPrikazi.PerformClick()
+            Dim izvoz As Ishod = Ishod.Prati(Sub() frm.btnExportExcel.PerformClick(), odgovor:=DialogResult.Yes)
+
+            Assert.Empty(izvoz.Greske)
+            Assert.True(IO.File.Exists(IO.Path.Combine(mSmartOfficeTalvenor, "PregledMT_god_mjesec.xls")), izvoz.ToString())
+            Assert.Contains(izvoz.Poruke, Function(p) p.Contains(mSmartOfficeTalvenor))
+        Finally
+            frm.Dispose()
+            mSmartOfficeTalvenor = talvenor
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UcitajKalkExcelReadsTheLinesOfAnXlsx()
+        NovaBaza()
+        Dim korisnik As Long = modSmartOffice.gUserID
+        modSmartOffice.gUserID = 99999999
+        Dim frm As New frmImportKalkulacijeXLS()
+        Try
+            frm.Show()
+            Dim ucitaj As Ishod = Ishod.Prati(Sub() frm.btnUcitaj.PerformClick(), datoteka:=Datoteka("tests", "kalkulacija.xlsx"))
+            ' OLE DB is not built under Mono, so no finalizer of a half-built connection ends the process.
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            Assert.True(ucitaj.Poruke.Count = 0 AndAlso ucitaj.Greske.Count = 0, ucitaj.ToString())
+            Dim stavke As DataTable = CType(frm.dgvStavke.DataSource, DataTable)
+            Assert.Equal({"SOK", "VODA"}, stavke.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Naziv"))).ToArray())
+            Assert.Equal({9D, 2D}, stavke.Rows.Cast(Of DataRow)().Select(Function(r) CDec(r("FC")) * (1 - CDec(r("Rabat")) / 100)).ToArray())
+            Assert.Equal({15D, 5D}, stavke.Rows.Cast(Of DataRow)().Select(Function(r) CDec(r("MPC"))).ToArray())
+        Finally
+            frm.Dispose()
+            modSmartOffice.gUserID = korisnik
+        End Try
+    End Sub
+
+End Class
