@@ -61,9 +61,6 @@ Public Class LocalFolderTests
         Try
             frm.Show()
             Dim ucitaj As Ishod = Ishod.Prati(Sub() frm.btnUcitaj.PerformClick(), datoteka:=Datoteka("tests", "kalkulacija.xlsx"))
-            ' OLE DB is not built under Mono, so no finalizer of a half-built connection ends the process.
-            GC.Collect()
-            GC.WaitForPendingFinalizers()
             Assert.True(ucitaj.Poruke.Count = 0 AndAlso ucitaj.Greske.Count = 0, ucitaj.ToString())
             Dim stavke As DataTable = CType(frm.dgvStavke.DataSource, DataTable)
             Assert.Equal({"SOK", "VODA"}, stavke.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Naziv"))).ToArray())

@@ -23,11 +23,12 @@ Namespace My
 
         ''' <summary>
         ''' The local settings folder (SmartOffice.mdb) is mSmartOfficeTalvenor, C:\Smart by default;
-        ''' a folder given as the first command-line argument takes its place.
+        ''' a folder given as the first command-line argument takes its place, as a full path (Mono
+        ''' reads the backslashes of the paths made from it only in a full path).
         ''' </summary>
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Global.Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
             If e.CommandLine.Count > 0 Then
-                mSmartOfficeTalvenor = e.CommandLine(0).TrimEnd("\"c, "/"c)
+                mSmartOfficeTalvenor = IO.Path.GetFullPath(e.CommandLine(0)).TrimEnd("\"c, "/"c)
             End If
         End Sub
 
