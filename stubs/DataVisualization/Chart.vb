@@ -90,7 +90,11 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Using g As Graphics = Graphics.FromImage(bmp)
                     Draw(g, New Rectangle(0, 0, bmp.Width, bmp.Height))
                 End Using
-                bmp.Save(imageFileName, ImageFormat.Jpeg)
+                ' Through a FileStream, which reads the backslashes of the path as Mono's other file
+                ' calls do (its GDI+ would take them literally).
+                Using file As New Global.System.IO.FileStream(imageFileName, Global.System.IO.FileMode.Create)
+                    bmp.Save(file, ImageFormat.Jpeg)
+                End Using
             End Using
         End Sub
 

@@ -85,8 +85,10 @@ Namespace DevExpress.XtraCharts
         End Function
 
         Public Sub ExportToImage(path As String, format As ImageFormat)
-            Using bmp As Bitmap = Render()
-                bmp.Save(path, format)
+            ' Through a FileStream, which reads the backslashes of the path as Mono's other file
+            ' calls do (its GDI+ would take them literally).
+            Using file As New System.IO.FileStream(path, System.IO.FileMode.Create)
+                ExportToImage(file, format)
             End Using
         End Sub
 
