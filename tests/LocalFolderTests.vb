@@ -53,6 +53,29 @@ Public Class LocalFolderTests
     End Sub
 
     <Fact>
+    Public Sub ProdajaGrupeArtikalaIspisPrintsTheChartPicturesSavedInTheLocalFolder()
+        NovaBaza()
+        Dim talvenor As String = mSmartOfficeTalvenor
+        mSmartOfficeTalvenor = IO.Path.Combine(IO.Path.GetTempPath(), "smart-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(mSmartOfficeTalvenor)
+        Dim frm As New frmPregledRealizacijeUodnosuNaUkupanPromet()
+        Try
+            frm.Show()
+            frm.btnPrikazi.PerformClick()
+            Dim ispis As Ishod = Ishod.Prati(Sub() frm.btnIspis.PerformClick())
+
+            Assert.True(IO.File.Exists(IO.Path.Combine(mSmartOfficeTalvenor, "Graf1.Jpg")), ispis.ToString())
+            Dim rpt = TryCast(SmartOffice.My.MyProject.Forms.frmCR.CrystalReportViewer1.ReportSource, rptPregledCiljaneGrupe)
+            Assert.NotNull(rpt)
+            Assert.Equal(CType(rpt.Subreports("subrptPregledCiljaneGrupeGraf2").Tables(0).Rows(0)(0), Byte()), IO.File.ReadAllBytes(IO.Path.Combine(mSmartOfficeTalvenor, "Graf2.Jpg")))
+        Finally
+            SmartOffice.My.MyProject.Forms.frmCR.Close()
+            frm.Dispose()
+            mSmartOfficeTalvenor = talvenor
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UcitajKalkExcelReadsTheLinesOfAnXlsx()
         NovaBaza()
         Dim korisnik As Long = modSmartOffice.gUserID
