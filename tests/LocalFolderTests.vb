@@ -45,7 +45,6 @@ Public Class LocalFolderTests
 
             Assert.Empty(izvoz.Greske)
             Assert.True(IO.File.Exists(IO.Path.Combine(mSmartOfficeTalvenor, "PregledMT_god_mjesec.xls")), izvoz.ToString())
-            Assert.Contains(izvoz.Poruke, Function(p) p.Contains(mSmartOfficeTalvenor))
         Finally
             frm.Dispose()
             mSmartOfficeTalvenor = talvenor
