@@ -6,6 +6,7 @@ Imports Xunit
 ''' Jobs that write or read files of their own: an export into the local folder (mSmartOfficeTalvenor,
 ''' which the code names C:\Smart) and the lines of a calculation read from an .xlsx file.
 ''' </summary>
+<RestoresProgramGlobals>
 Public Class LocalFolderTests
 
     Private Shared Function Datoteka(ParamArray dijelovi() As String) As String
