@@ -8,11 +8,7 @@ Partial Public Class frmPrimkaKalkulacijaDev
     ''' Returns 0 when there is none or the query fails.
     ''' </summary>
     Private Function ZadnjaKalk() As Long
-        Try
-            Dim dt As DataTable = SelectResultPar("Select Max(Broj) as Br from KalkulacijeG where MT=@p0 And Godina=@p1", cboMT.SelectedValue, nudGodina.Value)
-            If Not IsDBNull(dt.Rows(0).Item("Br")) Then ZadnjaKalk = dt.Rows(0).Item("Br")
-        Catch ex As Exception
-        End Try
+        Return ZadnjiBroj("Select Max(Broj) from KalkulacijeG where MT=@p0 And Godina=@p1")
     End Function
 
     ''' <summary>
@@ -20,9 +16,23 @@ Partial Public Class frmPrimkaKalkulacijaDev
     ''' the MT and year. Returns 0 when there is none or the query fails.
     ''' </summary>
     Private Function ZadnjaPrimka() As Long
+        Return ZadnjiBroj("Select Max(BrojPrimke) from PrimkeG where VrstaSkladista='T' and MT=@p0 And Godina=@p1")
+    End Function
+
+    ''' <summary>
+    ''' The query's value for the MT (@p0) and year (@p1), read on a connection of its own:
+    ''' btnSpremi and btnTroskovi propose the number while their transaction is open on
+    ''' myConnection, which then takes no command outside it.
+    ''' </summary>
+    Private Function ZadnjiBroj(ByVal SQL As String) As Long
         Try
-            Dim dt As DataTable = SelectResultPar("Select Max(BrojPrimke) as Br from PrimkeG where VrstaSkladista='T' and MT=@p0 And Godina=@p1", cboMT.SelectedValue, nudGodina.Value)
-            If Not IsDBNull(dt.Rows(0).Item("Br")) Then ZadnjaPrimka = dt.Rows(0).Item("Br")
+            Using veza As New SqlClient.SqlConnection(myConnection.ConnectionString), cmd As New SqlClient.SqlCommand(SQL, veza)
+                cmd.Parameters.AddWithValue("@p0", cboMT.SelectedValue)
+                cmd.Parameters.AddWithValue("@p1", nudGodina.Value)
+                veza.Open()
+                Dim br As Object = cmd.ExecuteScalar()
+                If br IsNot Nothing AndAlso Not IsDBNull(br) Then Return CLng(br)
+            End Using
         Catch ex As Exception
         End Try
     End Function

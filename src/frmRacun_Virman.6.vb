@@ -218,7 +218,9 @@ Partial Public Class frmRacun_Virman
                 naredba.CommandText = SQLRCC_rt
                 naredba.ExecuteNonQuery()
 
+                ' The note is the document itself; closing and printing read it as nudIDOtpremnice.
                 nudID.Value = novi_id
+                nudIDOtpremnice.Value = novi_id
 
             End If
 

@@ -9,7 +9,7 @@ Public Class frmUnosUlaznogRacuna
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
 
-        cboMT.SelectedValue = GetSetting(appname:="DemoApp", section:="OM", Key:="DefMT", Default:="0")
+        cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         cboDobavljac.DataSource = SelectResult("Select ID,NazivTvrtke from Adresar WHERE Dobavljac=1 order by NazivTvrtke", Nothing, True)
         cboDobavljac.DisplayMember = "NazivTvrtke"

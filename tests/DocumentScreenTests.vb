@@ -19,7 +19,7 @@ Public Class DocumentScreenTests
 
     ''' <summary>A new catalog with myConnection open on it (its VAT 1 is 25 %): two articles (S1, S2) with EANs.</summary>
     Private Shared Sub NovaBaza()
-        modSmartOffice.myConnection = New SqlConnection(TestDatabase.Start(Skripta()))
+        modSmartOffice.myConnection = New SqlConnection(TestDatabase.Start(Skripta()) & ";Persist Security Info=True")
         modSmartOffice.myConnection.Open()
         Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('SOK', 9, 1, 'S1', 1, 1, 0, 0)")
         Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('VODA', 9, 1, 'S2', 1, 1, 0, 0)")
@@ -414,6 +414,142 @@ Public Class DocumentScreenTests
         Assert.Equal(3, d.Rows.Count)
         Assert.Contains("TVORNICA", CStr(d.Rows(0)("Napomena")))
         Assert.Equal("SOK", CStr(d.Rows(2)("Naziv")))
+    End Sub
+
+    ''' <summary>
+    ''' Opens a document screen as its menu command does, on NovaBaza upgraded as the start upgrades
+    ''' it (UpdateBaze), with today's fiscal day open on MT 1, DefMT 1, a partner (customer and
+    ''' supplier) and the admin operator, and hands the screen and the partner to the job,
+    ''' answering Yes to what it asks; the check then sees the catalog and what the job showed. Puts
+    ''' back the globals and the setting it found.
+    ''' </summary>
+    Private Shared Sub NaEkranu(Of T As Form)(pripremi As Action(Of T), posao As Action(Of T, Long), provjeri As Action(Of Ishod))
+        Dim veza = modSmartOffice.myConnection, baza = modSmartOffice.OvaBaza, korisnik = modSmartOffice.gUserID, ime = modSmartOffice.gUserName
+        Dim defMT As String = GetSetting("Bratenex", "OM", "DefMT", Nothing)
+        Dim f As T = Nothing
+        Try
+            NovaBaza()
+            Dim zatvori As EventHandler = Sub(dlg, ev) CType(dlg, Form).Close()
+            AddHandler DevExpress.XtraEditors.XtraMessageBox.DialogShown, zatvori
+            Try
+                modUpdateBaze.UpdateBaze(True)
+            Finally
+                RemoveHandler DevExpress.XtraEditors.XtraMessageBox.DialogShown, zatvori
+            End Try
+            Using cmd As New SqlCommand("INSERT INTO Z (Z, MT, Datum, DatumOtvaranja, Otvoreno, UserOtvaranja, Godina) VALUES (1, 1, @Datum, @Datum, 1, 'admin', @Godina)", modSmartOffice.myConnection)
+                cmd.Parameters.AddWithValue("@Datum", Date.Today)
+                cmd.Parameters.AddWithValue("@Godina", Date.Today.Year)
+                cmd.ExecuteNonQuery()
+            End Using
+            Izvrsi("INSERT INTO Adresar (NazivTvrtke, Adresa, PTT, Grad, MB, PB, Drzava, Kupac, Dobavljac) VALUES ('PARTNER d.o.o.', 'Ilica 1', '10000', 'Zagreb', '123', '456', 'HR', 1, 1)")
+            Dim partner As Long = CLng(Vrijednost("SELECT MAX(ID) FROM Adresar"))
+            modSmartOffice.OvaBaza = New clsOvaBaza()
+            modSmartOffice.gUserID = 99999999
+            modSmartOffice.gUserName = "admin"
+            SaveSetting("Bratenex", "OM", "DefMT", "1")
+            f = Activator.CreateInstance(Of T)()
+            pripremi(f)
+            provjeri(Ishod.Prati(Sub()
+                                     f.Show()
+                                     Application.DoEvents()
+                                     posao(f, partner)
+                                 End Sub, 300, DialogResult.Yes))
+        Finally
+            If f IsNot Nothing Then f.Dispose()
+            If defMT Is Nothing Then DeleteSetting("Bratenex", "OM", "DefMT") Else SaveSetting("Bratenex", "OM", "DefMT", defMT)
+            modSmartOffice.myConnection = veza
+            modSmartOffice.OvaBaza = baza
+            modSmartOffice.gUserID = korisnik
+            modSmartOffice.gUserName = ime
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OtpremnicaTrgLocksAndPrintsItsTwoLines()
+        Dim id As Long
+        ' As the menu's Otpremnica trg opens it.
+        NaEkranu(Of frmRacun_Virman)(
+            Sub(f)
+                f.chkOtpremnica.Checked = True
+                f.chkKonsignacija.Checked = False
+                f.chkDevizni.Visible = False
+                f.chkTrg.Checked = True
+            End Sub,
+            Sub(f, partner)
+                f.nudIDPartner.Value = partner
+                For Each a In {"S1", "S2"}
+                    f.nudIDArtikla.Value = Artikl(a)
+                    f.txtNazivArtikla.Text = a
+                    f.nudKolicina.Value = 3
+                    f.nudVPC.Value = 8
+                    f.nudMPC.Value = 10
+                    f.btnSpremi.PerformClick()
+                Next
+                id = CLng(f.nudID.Value)
+                f.btnZakljuci.PerformClick()
+                f.btnIspisOtpremnice.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Dim ispis = CType(SmartOffice.My.MyProject.Forms.frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+                SmartOffice.My.MyProject.Forms.frmCR.Close()
+                Assert.True(CBool(Vrijednost("SELECT Zakljuceno FROM OtpremnicaG WHERE ID = " & id)), ishod.ToString())
+                Assert.Equal(2, CInt(Vrijednost("SELECT COUNT(*) FROM OtpremnicaS WHERE ID = " & id)))
+                Assert.Equal({"S1", "S2"}, ispis.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("NazivArtikla"))).ToArray())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeviznaKalkAfterATradeOneTakesTheNextNumber()
+        Dim broj As Decimal
+        NaEkranu(Of frmPrimkaKalkulacijaDev)(
+            Sub(f)
+                ' A trade calculation 1 of MT 1 this year, keyed as frmKalkulacijaTrg keys it.
+                Izvrsi("SET IDENTITY_INSERT KalkulacijeG ON; INSERT INTO KalkulacijeG (ID, MT, Godina, Broj, Datum, Zakljuceno, Storno) VALUES (" &
+                       CLng("00001" & Format(Date.Today, "yy") & "1" & "1".PadLeft(10, "0"c)) & ", 1, " & Date.Today.Year & ", 1, '2026-03-10', 0, 0); SET IDENTITY_INSERT KalkulacijeG OFF")
+            End Sub,
+            Sub(f, partner)
+                broj = f.nudBroj.Value
+                f.cboDobavljac.SelectedValue = partner
+                f.txtValuta.Text = "EUR"
+                f.nudTecaj.Value = 1
+                f.nudIDArtikla.Value = Artikl("S1")
+                f.nudKolicina.Value = 2
+                f.nudFakturnaValuta.Value = 5
+                f.nudFakturna.Value = 5
+                f.nudNC.Value = 5
+                f.nudMPC.Value = 10
+                f.btnSpremi.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Assert.Equal(2D, broj)
+                Dim g As DataTable = Tablica("SELECT Broj FROM KalkulacijeG WHERE DeviznaKalk = 1")
+                Assert.True(g.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(2, CInt(g.Rows(0)("Broj")))
+                Assert.Equal(1, CInt(Vrijednost("SELECT COUNT(*) FROM KalkulacijeS k INNER JOIN KalkulacijeG g ON g.ID = k.ID WHERE g.DeviznaKalk = 1")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UnosUlaznihRacunaOpensOnTheDefaultMTAndSaves()
+        Dim mt As Object = Nothing
+        NaEkranu(Of frmUnosUlaznogRacuna)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                mt = f.cboMT.SelectedValue
+                f.btnNoviUnos.PerformClick()
+                f.cboDobavljac.SelectedValue = partner
+                f.txtBrojRacuna.Text = "R-77"
+                f.nudBruttoIznos.Value = 125
+                f.btnSpremi.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Assert.Equal(1L, CLng(mt))
+                Dim r As DataTable = Tablica("SELECT MT, BrRacuna, Iznos FROM UreIre WHERE Ura = 1")
+                Assert.True(r.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(1, CInt(r.Rows(0)("MT")))
+                Assert.Equal(125D, CDec(r.Rows(0)("Iznos")))
+            End Sub)
     End Sub
 
 End Class
