@@ -48,6 +48,11 @@ Partial Public Class frmGlavniForm
 
 
         End Try
+        If zaglavlje1 Is Nothing OrElse zaglavlje1.Tables.Count < 3 OrElse zaglavlje1.Tables(0).Rows.Count = 0 Then
+            poruka_radim(True, "", "")
+            moj_msgbox("Nema podataka studentske prehrane za uvoz", "Uvoz podataka", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            Exit Sub
+        End If
 
         ' The procedure's result tables are read by position: 0 holds the receipt headers, 1 the
         ' items and 2 the menu components. Changing their order in the procedure breaks this

@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 ''' tables of this version. Each result set keeps the column order and types of the #temp tables
 ''' its callers fill from it.
 ''' </summary>
-Module mod_sql_procedures
+Partial Module mod_sql_procedures
 
     ''' <summary>
     ''' Drops and creates every procedure below on myConnection. With pokreni_sve False only the
@@ -15,6 +15,18 @@ Module mod_sql_procedures
     ''' </summary>
     Public Sub KreirajSQLProcedure(ByVal pokreni_sve As Boolean)
         Dim procedure As New Dictionary(Of String, String)
+        procedure.Add("vanjsko_knjizenje", VanjskoKnjizenje())
+        procedure.Add("get_za_VanjskaKnjizenja", GetZaVanjskaKnjizenja())
+        procedure.Add("get_VanjskaKnjizenja", GetVanjskaKnjizenja())
+        procedure.Add("RacuniExport", RacuniExport())
+        procedure.Add("AzurirajSmartComm", AzurirajSmartComm())
+        procedure.Add("get_VI_glave", GetVIGlave())
+        procedure.Add("get_VI_stavke", GetVIStavke())
+        procedure.Add("kreiraj_VI_dok", KreirajVIDok())
+        procedure.Add("odbaci_VI_dok", OdbaciVIDok())
+        procedure.Add("SmartSRV_LoyCard", SmartSRVLoyCard())
+        procedure.Add("DajProdajuMojih", DajProdajuMojih())
+        procedure.Add("daj_realizaciju_xica", DajRealizacijuXica())
         procedure.Add("StanjeNaDanNew", StanjeNaDanNew())
         procedure.Add("UlazIzlazProdano", UlazIzlazProdano())
         procedure.Add("Voditelj_StanjeSkl", Voditelj_StanjeSkl())

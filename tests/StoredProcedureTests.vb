@@ -6,7 +6,7 @@ Imports Xunit
 ''' The stored procedures that KreirajSQLProcedure creates, run on the SQL Server stand-in through
 ''' the program's own calls (SelectFromSP).
 ''' </summary>
-Public Class StoredProcedureTests
+Partial Public Class StoredProcedureTests
 
     ''' <summary>A new catalog made from the schema script with the procedures; myConnection opened on it.</summary>
     Private Shared Sub NovaBaza()

@@ -2226,3 +2226,54 @@ GO
 
 INSERT INTO Odjeli (ID, Naziv, Aktivan, UserORG, DatumOrg) VALUES (1, 'Odjel 1', 1, 'admin', GETDATE())
 GO
+
+-- Stand-ins for the data of outside systems that no table of this program holds (issue 21).
+-- SC_Racuni stands in for the student-card system's meal records, which daj_realizaciju_xica
+-- reads (Uvoz studentske prehrane) and the import marks imported: one row per article of a meal,
+-- idMenu the outside article number of the menu a component row belongs to (0 for an item).
+-- DokumentiGla and DokumentiDet stand in for the proxy database of the outside system that sends
+-- documents (VI, @proxy_baza), which get_VI_glave, get_VI_stavke, kreiraj_VI_dok and odbaci_VI_dok
+-- read: Preuzeto 0 new, 1 taken over, -1 rejected; Skladiste the store kind 'U', 'T' or 'UT'.
+CREATE TABLE [dbo].[SC_Racuni] (
+    [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [matBrUstanove] bigint NOT NULL DEFAULT 0,
+    [brRacunala] int NOT NULL DEFAULT 0,
+    [datumDnevnika] datetime NULL,
+    [vrijeme] datetime NULL,
+    [brArtikla] bigint NOT NULL DEFAULT 0,
+    [nazivArtikla] nvarchar(100) NOT NULL DEFAULT '',
+    [idMenu] bigint NOT NULL DEFAULT 0,
+    [kolicina] decimal(18,3) NOT NULL DEFAULT 0,
+    [cijena] decimal(18,2) NOT NULL DEFAULT 0,
+    [iznos] decimal(18,2) NOT NULL DEFAULT 0,
+    [iznosSubvencije] decimal(18,2) NOT NULL DEFAULT 0,
+    [imported] int NOT NULL DEFAULT 0
+)
+GO
+
+CREATE TABLE [dbo].[DokumentiGla] (
+    [DokumentiGlaId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [VrstaDok] nvarchar(10) NOT NULL DEFAULT '02',
+    [BrojDok] nvarchar(50) NOT NULL DEFAULT '',
+    [DatumDok] datetime NULL,
+    [OIB] nvarchar(50) NOT NULL DEFAULT '',
+    [TargetMT] bigint NOT NULL DEFAULT 0,
+    [Skladiste] nvarchar(10) NOT NULL DEFAULT 'U',
+    [Preuzeto] int NOT NULL DEFAULT 0
+)
+GO
+
+CREATE TABLE [dbo].[DokumentiDet] (
+    [DokumentiDetId] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [DokumentiGlaId] int NOT NULL DEFAULT 0,
+    [Robaid] nvarchar(50) NOT NULL DEFAULT '',
+    [SifraRobe] nvarchar(50) NOT NULL DEFAULT '',
+    [NazArtikla] nvarchar(255) NOT NULL DEFAULT '',
+    [JMJArtikla] nvarchar(10) NOT NULL DEFAULT '',
+    [faktorArtikla] decimal(18,5) NOT NULL DEFAULT 1,
+    [Kolicina] decimal(18,3) NOT NULL DEFAULT 0,
+    [FakCijena] decimal(18,5) NOT NULL DEFAULT 0,
+    [Rabat] decimal(18,2) NOT NULL DEFAULT 0,
+    [NabCijena] decimal(18,5) NOT NULL DEFAULT 0
+)
+GO

@@ -1,0 +1,320 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports SmartOffice
+Imports Xunit
+
+''' <summary>
+''' The procedures of issue 21 (bookkeeping exports, arrived documents, loyalty card, invoicing of
+''' VI sales, student meal import) through the screens and functions that call them, on a catalog
+''' made from the schema script and upgraded by UpdateBaze (which creates them with the tables
+''' they read). Each test keeps to its own MT.
+''' </summary>
+Partial Public Class StoredProcedureTests
+
+    Private Shared mPuna As SqlConnection
+
+    ''' <summary>Runs body on the upgraded catalog, with the globals it sets put back after.</summary>
+    Private Shared Sub NaPunojBazi(body As Action)
+        Dim staraVeza As SqlConnection = modSmartOffice.myConnection
+        Dim staraBaza As clsOvaBaza = modSmartOffice.OvaBaza
+        If mPuna Is Nothing Then
+            Dim dir As String = IO.Path.GetDirectoryName(New Uri(GetType(StoredProcedureTests).Assembly.CodeBase).LocalPath)
+            While Not IO.File.Exists(IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql"))
+                dir = IO.Path.GetDirectoryName(dir)
+            End While
+            mPuna = New SqlConnection(TestDatabase.Start(IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql")) & ";Persist Security Info=True")
+            mPuna.Open()
+            modSmartOffice.myConnection = mPuna
+            Ishod.Prati(Sub() modUpdateBaze.UpdateBaze(True), 0, DialogResult.Yes)
+        End If
+        Try
+            modSmartOffice.myConnection = mPuna
+            modSmartOffice.OvaBaza = New clsOvaBaza()
+            body()
+        Finally
+            modSmartOffice.myConnection = staraVeza
+            modSmartOffice.OvaBaza = staraBaza
+        End Try
+    End Sub
+
+    Private Shared Function Artikl(sifra As String, vrsta As Integer, hrana As Integer) As Long
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Hrana, Porez) VALUES ('" & sifra & "', " & vrsta & ", 1, '" & sifra & "', " & hrana & ", 1)")
+        Return CLng(modSmartOffice.SelectResult("SELECT ID FROM Artikli WHERE Sifra = '" & sifra & "'", Nothing, True).Rows(0)("ID"))
+    End Function
+
+    ''' <summary>A receipt of one line with its 25 % PDV row; returns its ID.</summary>
+    Private Shared Function Racun(mt As Integer, datum As String, id As Long, kol As Decimal, mpc As Decimal, nc As Decimal, Optional reprez As Integer = 0, Optional kupac As Long = 0) As Long
+        Izvrsi("INSERT INTO MPRGlava (Datum, MT, Godina, DatumRacuna, VrstaReprez, Kupac, BrRacuna) VALUES ('" & datum & "', " & mt & ", 2026, '" & datum & "', " & reprez & ", " & kupac & ", 'R" & mt & "')")
+        Dim g As Long = CLng(modSmartOffice.SelectResult("SELECT MAX(ID) AS ID FROM MPRGlava", Nothing, True).Rows(0)("ID"))
+        Dim iznos As Decimal = kol * mpc
+        Izvrsi("INSERT INTO MPRStavke (ID, BrStavke, IDArtikla, Kolicina, MPC, Iznos, NC) VALUES (" & g & ", 1, " & id & ", " & Str(kol) & ", " & Str(mpc) & ", " & Str(iznos) & ", " & Str(nc) & ")")
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, PorezID, Stopa, Osnovica, IznosPoreza) VALUES (" & g & ", 1, 0, 1, 25, " & Str(iznos * 0.8D) & ", " & Str(iznos * 0.2D) & ")")
+        Return g
+    End Function
+
+    Private Shared Function Tekst(d As Decimal) As String
+        Return Format(d, "#,##0.00")
+    End Function
+
+    ''' <summary>
+    ''' Vanjsko knjiženje: two receipts of catering food (one of them representation) and one of
+    ''' goods give their gross, net and purchase value per channel, and the PDV per rate leaves the
+    ''' representation out once its box is cleared.
+    ''' </summary>
+    <Fact>
+    Public Sub VanjskoKnjizenjeSumsTheReceiptsPerChannel()
+        NaPunojBazi(
+            Sub()
+                Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan) VALUES (21, 'MT 21', 1)")
+                Dim jelo As Long = Artikl("VK-JELO", 0, 1)
+                Dim roba As Long = Artikl("VK-ROBA", 9, 0)
+                Racun(21, "2026-03-02 12:00:00", jelo, 2, 10, 4)
+                Racun(21, "2026-03-02 13:00:00", roba, 1, 12.5D, 6)
+                Racun(21, "2026-03-03 12:00:00", jelo, 1, 10, 4, reprez:=1)
+                Dim f As New frm_vanjsko_knjizenje()
+                Try
+                    f.Show()
+                    f.cboMT.SelectedValue = 21L
+                    f.dtpDatumOd.Value = New Date(2026, 3, 1)
+                    f.dtpDatumDo.Value = New Date(2026, 3, 31)
+                    f.izracunaj()
+                    Assert.Equal(Tekst(30), f.lblUkBruttoUgo.Text)
+                    Assert.Equal(Tekst(20), f.lblBruttoUgo.Text)
+                    Assert.Equal(Tekst(12.5D), f.lblUkBruttoTrg.Text)
+                    Assert.Equal(Tekst(24), f.lblUkNettoUgo.Text)
+                    Assert.Equal(Tekst(12), f.lblNabProdUgo.Text)
+                    Assert.Equal(Tekst(8), f.lblNCHranaUgo.Text)
+                    Assert.Equal(Tekst(6), f.lblNCPiceUgo.Text)
+                    Assert.Equal(Tekst(4), f.lblNCRepUgo.Text)
+                    Dim pdv As DataTable = CType(f.dgvPDV.DataSource, DataTable)
+                    Assert.Equal(1, pdv.Rows.Count)
+                    Assert.Equal(24D, CDec(pdv.Rows(0)("o_ugo")))
+                    Assert.Equal(2.5D, CDec(pdv.Rows(0)("p_trg")))
+                    f.PDV_repka.Checked = False
+                    f.izracunaj()
+                    Assert.Equal(16D, CDec(CType(f.dgvPDV.DataSource, DataTable).Rows(0)("o_ugo")))
+                Finally
+                    f.Close()
+                    f.Dispose()
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A closed receipt of goods is listed on Pregled dokumenata VK with its purchase value and the
+    ''' supplier's invoice, and the Synesis export books it by the scheme of PRM: the purchase value
+    ''' on one account, the invoice total on the other. The eIRA file of Ritam lists the receipt to a
+    ''' customer with its PDV at 25 %.
+    ''' </summary>
+    <Fact>
+    Public Sub BookkeepingExportsListTheDocumentsByTheirScheme()
+        NaPunojBazi(
+            Sub()
+                Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan) VALUES (22, 'MT 22', 1)")
+                Izvrsi("INSERT INTO Adresar (NazivTvrtke, PB, Dobavljac, Kupac) VALUES ('Dobavljač VK', '11111111111', 1, 1)")
+                Dim partner As Long = CLng(modSmartOffice.SelectResult("SELECT ID FROM Adresar WHERE PB = '11111111111'", Nothing, True).Rows(0)("ID"))
+                Dim sok As Long = Artikl("VK-SOK", 0, 0)
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, PartnerID, Racun, Zakljuceno, Storno, VrstaSkladista, DatumZaklj) VALUES (22, 2026, 4, '2026-04-02 10:00:00', " & partner & ", 'UR-7', 1, 0, 'U', '2026-04-02 10:00:00')")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, NC, FakturnaCijena, PDVStopa, MPC) SELECT MAX(ID), 1, " & sok & ", 10, 5, 5, 25, 10 FROM PrimkeG")
+                Racun(22, "2026-04-03 12:00:00", sok, 4, 10, 5, kupac:=partner)
+                Izvrsi("INSERT INTO VanjskaKnjizenja (tip_vanjskog_knjizenja, vrsta_dok, konto, duguje, potrazuje, MT) VALUES ('SYNESIS', 'PRM', '6600', 'NBVVR', '', 0)")
+                Izvrsi("INSERT INTO VanjskaKnjizenja (tip_vanjskog_knjizenja, vrsta_dok, konto, duguje, potrazuje, MT) VALUES ('SYNESIS', 'PRM', '2200', '', 'DOBAVLJ', 0)")
+
+                Dim vk As New frmPregldVK()
+                Try
+                    vk.Show()
+                    vk.cboVRD.SelectedValue = "PRM"
+                    Dim mjesta As DataTable = CType(vk.cboMT.DataSource, DataTable)
+                    vk.cboMT.SelectedIndex = mjesta.Rows.IndexOf(mjesta.Select("mt = 22")(0))
+                    vk.dtpOd.Value = New Date(2026, 4, 1)
+                    vk.dtpDo.Value = New Date(2026, 4, 30)
+                    vk.btnPrijenosPodatakaNew.PerformClick()
+                    Dim dok As DataTable = CType(vk.grdPodatci.DataSource, DataTable)
+                    Assert.Equal(1, dok.Rows.Count)
+                    Assert.Equal(50D, CDec(dok.Rows(0)("nbvvr")))
+                    Assert.Equal(62.5D, CDec(dok.Rows(0)("dobavlj")))
+                    Assert.Equal(50D, CDec(dok.Rows(0)("osnovica25")))
+                    Assert.Equal("11111111111", CStr(dok.Rows(0)("OIB_PAR")))
+                    Assert.Equal("UR-7", CStr(dok.Rows(0)("BROJ_DOK")))
+                Finally
+                    vk.Close()
+                    vk.Dispose()
+                End Try
+
+                Dim mapa As String = IO.Path.Combine(IO.Path.GetTempPath(), "vk-" & Guid.NewGuid().ToString("N"))
+                IO.Directory.CreateDirectory(mapa)
+                Dim stara As String = GetSetting("Bratenex", "OM", "ExportRitamLokacija", "")
+                Dim syn As New frmPrijenosPodatakaRitam("SYNESIS")
+                Try
+                    syn.Show()
+                    syn.txtLokacija.Text = mapa
+                    syn.dtpOd.Value = New Date(2026, 4, 1)
+                    syn.dtpDo.Value = New Date(2026, 4, 30)
+                    Dim ishod As Ishod = Ishod.Prati(Sub() syn.btnPrijenosPodatakaNew.PerformClick(), 300, DialogResult.Yes)
+                    Dim redovi() As String = IO.File.ReadAllLines(IO.Path.Combine(mapa, "eFIN.txt"))
+                    Assert.True(redovi.Length = 2, ishod.ToString())
+                    Assert.StartsWith("6600", redovi(0))
+                    Assert.Contains("11111111111", redovi(0))
+                    Assert.Contains("50.00", redovi(0))
+                    Assert.StartsWith("2200", redovi(1))
+                    Assert.Contains("62.50", redovi(1))
+                    Assert.Contains("02042026", redovi(1))
+
+                    Ishod.Prati(Sub() syn.btn_prijenos_ufaifa.PerformClick(), 300, DialogResult.Yes)
+                    Dim eira() As String = IO.File.ReadAllLines(IO.Path.Combine(mapa, "eIRA.txt"))
+                    Assert.Single(eira)
+                    Assert.StartsWith("11111111111", eira(0))
+                    Assert.Contains("03042026", eira(0))
+                    Assert.EndsWith("32.00          8.00          0.00", eira(0))
+                Finally
+                    syn.Close()
+                    syn.Dispose()
+                    SaveSetting("Bratenex", "OM", "ExportRitamLokacija", stara)
+                    IO.Directory.Delete(mapa, True)
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Arrived documents (VI): a document with a mapped line is listed as complete with its purchase
+    ''' value; taking it over makes a receipt of ours in the supplier's units converted to ours and
+    ''' marks it taken over; another one rejected is marked so.
+    ''' </summary>
+    <Fact>
+    Public Sub ArrivedDocumentsAreListedTakenOverAndRejected()
+        Dim stari As Dictionary(Of String, clsVanjskiInterface) = modSmartOffice.mVIIMPORT
+        NaPunojBazi(
+            Sub()
+                Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan) VALUES (23, 'MT 23', 1)")
+                Izvrsi("INSERT INTO Adresar (NazivTvrtke, PB, Dobavljac) VALUES ('Dobavljač VI', '22222222222', 1)")
+                Dim partner As Long = CLng(modSmartOffice.SelectResult("SELECT ID FROM Adresar WHERE PB = '22222222222'", Nothing, True).Rows(0)("ID"))
+                Dim voda As Long = Artikl("VI-VODA", 0, 0)
+                Izvrsi("INSERT INTO Artikli_DobavljaciMAP (idartikla, iddobavljac, id_artikladob, naziv_artikladob, udio_jmj, jmj_artikla_dob) VALUES (" & voda & ", " & partner & ", 'R-1', 'Voda pak', 6, 'pak')")
+                Izvrsi("INSERT INTO DokumentiGla (VrstaDok, BrojDok, DatumDok, OIB, TargetMT, Skladiste, Preuzeto) VALUES ('02', 'VI-1', '2026-05-04', '22222222222', 23, 'U', 0)")
+                Izvrsi("INSERT INTO DokumentiGla (VrstaDok, BrojDok, DatumDok, OIB, TargetMT, Skladiste, Preuzeto) VALUES ('02', 'VI-2', '2026-05-05', '22222222222', 23, 'U', 0)")
+                Dim prvi As Integer = CInt(modSmartOffice.SelectResult("SELECT DokumentiGlaId FROM DokumentiGla WHERE BrojDok = 'VI-1'", Nothing, True).Rows(0)(0))
+                Dim drugi As Integer = CInt(modSmartOffice.SelectResult("SELECT DokumentiGlaId FROM DokumentiGla WHERE BrojDok = 'VI-2'", Nothing, True).Rows(0)(0))
+                Izvrsi("INSERT INTO DokumentiDet (DokumentiGlaId, Robaid, NazArtikla, JMJArtikla, Kolicina, FakCijena, NabCijena) VALUES (" & prvi & ", 'R-1', 'Voda pak', 'pak', 2, 12, 12)")
+                Izvrsi("INSERT INTO DokumentiDet (DokumentiGlaId, Robaid, NazArtikla, JMJArtikla, Kolicina, FakCijena, NabCijena) VALUES (" & drugi & ", 'R-9', 'Nepoznato', 'kom', 1, 3, 3)")
+                modSmartOffice.mVIIMPORT = New Dictionary(Of String, clsVanjskiInterface) From {{"JUPITER - UVOZ", New clsVanjskiInterface() With {.Baza = "proxy"}}}
+
+                Dim f As New frmPristigliPodaciVI()
+                Try
+                    f.Show()
+                    Dim glave As DataTable = CType(CType(GetType(frmPristigliPodaciVI).GetField("_grdPristigliVI", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Infragistics.Win.UltraWinGrid.UltraGrid).DataSource, DataTable)
+                    Dim r1 As DataRow = glave.Select("DokumentiGlaID = " & prvi)(0)
+                    Assert.Equal(1, CInt(r1("potpun_dok")))
+                    Assert.Equal(24D, CDec(r1("NBV_dok")))
+                    Assert.Equal("Dobavljač VI", CStr(r1("partner")))
+                    Assert.Equal(0, CInt(glave.Select("DokumentiGlaID = " & drugi)(0)("potpun_dok")))
+                    Dim stavke As DataTable = modVI_Postavke.NapuniPristigleVI_stavke(prvi, 23)
+                    Assert.Equal(12D, CDec(stavke.Rows(0)("kolicina")))
+                    Assert.Equal(voda, CLng(stavke.Rows(0)("id_artikla")))
+
+                    Dim tip As Type = GetType(frmPristigliPodaciVI)
+                    Dim poruka As String = Nothing
+                    Ishod.Prati(Sub() poruka = CStr(tip.GetMethod("KreirajVIDok", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {prvi, "02", 23L, "U"})), 100)
+                    Assert.Contains("KREIRAN", poruka)
+                    Dim primka As DataTable = modSmartOffice.SelectResult("SELECT g.PartnerID, g.Racun, s.Kolicina, s.NC, s.IDArtikla FROM PrimkeG g INNER JOIN PrimkeS s ON g.ID = s.IDGlave WHERE g.MT = 23", Nothing, True)
+                    Assert.Equal(1, primka.Rows.Count)
+                    Assert.Equal(partner, CLng(primka.Rows(0)("PartnerID")))
+                    Assert.Equal("VI-1", CStr(primka.Rows(0)("Racun")))
+                    Assert.Equal(12D, CDec(primka.Rows(0)("Kolicina")))
+                    Assert.Equal(2D, CDec(primka.Rows(0)("NC")))
+
+                    tip.GetMethod("OdbaciVIDok", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {CLng(drugi)})
+                    Dim stanje As DataTable = modSmartOffice.SelectResult("SELECT BrojDok, Preuzeto FROM DokumentiGla ORDER BY BrojDok", Nothing, True)
+                    Assert.Equal(1, CInt(stanje.Rows(0)("Preuzeto")))
+                    Assert.Equal(-1, CInt(stanje.Rows(1)("Preuzeto")))
+                    Assert.Equal(0, modVI_Postavke.NapuniPristigleVI_glave(0).Rows.Count)
+                Finally
+                    f.Close()
+                    f.Dispose()
+                    modSmartOffice.mVIIMPORT = stari
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The loyalty card goes to the loyalty server as XML of its row, and the invoicing of VI sales
+    ''' reads per day what the partner sold of the supplier's articles, mapped to the supplier's
+    ''' article or -1 where the mapping is missing.
+    ''' </summary>
+    <Fact>
+    Public Sub LoyaltyCardXmlAndSalesOfTheSuppliersArticles()
+        NaPunojBazi(
+            Sub()
+                Izvrsi("INSERT INTO LoyalityCard (Kartica, NazivKorisnika, OIBKorisnika, Aktivan, VrijediDo) VALUES ('K-77', 'Ana & Co', '33333333333', 1, '2027-01-31')")
+                Dim pars(1) As SqlParameter
+                pars(0) = New SqlParameter("@LoyKartica", SqlDbType.NVarChar, 100) With {.Value = "K-77"}
+                pars(1) = New SqlParameter("@LoyCardXML", SqlDbType.NVarChar, -1) With {.Direction = ParameterDirection.Output}
+                modSmartOffice.SelectFromSP("SmartSRV_LoyCard", pars, Nothing)
+                Dim xml As XElement = XElement.Parse(CStr(pars(1).Value))
+                Assert.Equal("Ana & Co", xml.Element("NazivKorisnika").Value)
+                Assert.Equal("2027-01-31", xml.Element("VrijediDo").Value)
+
+                Izvrsi("INSERT INTO Adresar (NazivTvrtke, PB, Dobavljac) VALUES ('Mi d.o.o.', '44444444444', 1)")
+                Dim mi As Long = CLng(modSmartOffice.SelectResult("SELECT ID FROM Adresar WHERE PB = '44444444444'", Nothing, True).Rows(0)("ID"))
+                Dim mapiran As Long = Artikl("FV-1", 0, 0)
+                Dim nemapiran As Long = Artikl("FV-2", 0, 0)
+                Dim tudji As Long = Artikl("FV-3", 0, 0)
+                Izvrsi("INSERT INTO Artikli_DobavljaciMAP (idartikla, iddobavljac, id_artikladob, naziv_artikladob, udio_jmj, jmj_artikla_dob) VALUES (" & mapiran & ", " & mi & ", '501', 'x', 1, 'kom')")
+                Izvrsi("INSERT INTO Artikli_Dobavljaci (IDArtikla, IDDobavljaca) VALUES (" & nemapiran & ", " & mi & ")")
+                Racun(24, "2026-06-01 09:00:00", mapiran, 2, 5, 1)
+                Racun(24, "2026-06-01 19:00:00", mapiran, 3, 5, 1)
+                Racun(24, "2026-06-01 19:30:00", nemapiran, 1, 5, 1)
+                Racun(24, "2026-06-01 20:00:00", tudji, 7, 5, 1)
+                Dim p(2) As SqlParameter
+                p(0) = New SqlParameter("@oib", SqlDbType.NVarChar) With {.Value = "44444444444"}
+                p(1) = New SqlParameter("@datum_od", SqlDbType.DateTime) With {.Value = "2026-06-01 00:00:00"}
+                p(2) = New SqlParameter("@datum_do", SqlDbType.DateTime) With {.Value = "2026-06-01 23:59:59"}
+                Dim prodaja As DataTable = modSmartOffice.SelectFromSP("DajProdajuMojih", p, modSmartOffice.myConnection)
+                Assert.Equal(2, prodaja.Rows.Count)
+                Dim r As DataRow = prodaja.Select("IDArtikla = 501")(0)
+                Assert.Equal(5D, CDec(r("Kolicina")))
+                Assert.Equal("2026-06-01", Format(r("Datum"), "yyyy-MM-dd"))
+                Assert.Equal("FV-2", CStr(prodaja.Select("IDArtikla = -1")(0)("naziv")))
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Uvoz studentske prehrane: with nothing to import it says so; two meals of one day at a
+    ''' register make one receipt with both items and the student's and the subsidy's payments, and
+    ''' the records are marked imported.
+    ''' </summary>
+    <Fact>
+    Public Sub StudentMealsAreImportedAsOneReceiptPerRegisterAndDay()
+        NaPunojBazi(
+            Sub()
+                Dim glavni As New frmGlavniForm()
+                Dim uvoz As MethodInfo = GetType(frmGlavniForm).GetMethod("bb_uvoz_studentske_prehrane_ItemClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Try
+                    Dim prazno As Ishod = Ishod.Prati(Sub() uvoz.Invoke(glavni, New Object() {Nothing, Nothing}), 100, DialogResult.Yes)
+                    Assert.True(prazno.Poruke.Any(Function(m) m.Contains("Nema podataka")), prazno.ToString())
+
+                    Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan, IDMTVanjski) VALUES (25, 'Menza', 1, 9001)")
+                    Dim juha As Long = Artikl("SC-JUHA", 0, 1)
+                    Dim kruh As Long = Artikl("SC-KRUH", 0, 1)
+                    Izvrsi("UPDATE Artikli SET IDArtiklaVanjski = 11 WHERE ID = " & juha)
+                    Izvrsi("UPDATE Artikli SET IDArtiklaVanjski = 12 WHERE ID = " & kruh)
+                    Izvrsi("INSERT INTO SC_Racuni (matBrUstanove, brRacunala, datumDnevnika, vrijeme, brArtikla, nazivArtikla, kolicina, cijena, iznos, iznosSubvencije) VALUES (9001, 3, '2026-07-01', '2026-07-01 12:10:00', 11, 'Juha', 2, 1.5, 3, 2)")
+                    Izvrsi("INSERT INTO SC_Racuni (matBrUstanove, brRacunala, datumDnevnika, vrijeme, brArtikla, nazivArtikla, kolicina, cijena, iznos, iznosSubvencije) VALUES (9001, 3, '2026-07-01', '2026-07-01 12:20:00', 12, 'Kruh', 1, 0.5, 0.5, 0.25)")
+                    Dim uvezeno As Ishod = Ishod.Prati(Sub() uvoz.Invoke(glavni, New Object() {Nothing, Nothing}), 100, DialogResult.Yes)
+                    Assert.True(uvezeno.Poruke.Any(Function(m) m.Contains("učitani")), uvezeno.ToString())
+
+                    Dim racuni As DataTable = modSmartOffice.SelectResult("SELECT ID, Kasa FROM MPRGlava WHERE MT = 25", Nothing, True)
+                    Assert.Equal(1, racuni.Rows.Count)
+                    Assert.Equal(3, CInt(racuni.Rows(0)("Kasa")))
+                    Dim id As Long = CLng(racuni.Rows(0)("ID"))
+                    Assert.Equal(3.5D, CDec(modSmartOffice.SelectResult("SELECT SUM(Iznos) AS s FROM MPRStavke WHERE ID = " & id, Nothing, True).Rows(0)("s")))
+                    Dim placanja As DataTable = modSmartOffice.SelectResult("SELECT IDPlacanja, Iznos FROM MPRPlacanja WHERE ID = " & id & " ORDER BY IDPlacanja", Nothing, True)
+                    Assert.Equal(1.25D, CDec(placanja.Rows(0)("Iznos")))
+                    Assert.Equal(2.25D, CDec(placanja.Rows(1)("Iznos")))
+                    Assert.Equal(0, CInt(modSmartOffice.SelectResult("SELECT COUNT(*) AS n FROM SC_Racuni WHERE imported = 0", Nothing, True).Rows(0)("n")))
+                Finally
+                    glavni.Dispose()
+                End Try
+            End Sub)
+    End Sub
+
+End Class
