@@ -468,7 +468,7 @@ Public Class MainWindowJobsTests
     <InlineData("bb_usporedba_i_sync", "frmSyncDB")>
     <InlineData("bb_usporedni_pregled_cijena_po_mt", "frmUsporedniPregledProdajnihCijena")>
     <InlineData("bb_usporedni_pregled_utroska_po_mt", "frmUsporedniPregledUtroskaSastojka")>
-    <InlineData("bb_uvoz_studentske_prehrane", "poruka:Uvoz podataka")> ' its procedure daj_realizaciju_xica reads the student card data: not in the code (README)
+    <InlineData("bb_uvoz_studentske_prehrane", "poruka:Uvoz podataka", True)> ' answered Yes, with no student card data it says there is nothing to import
     <InlineData("bb_vanjsko_knjizenje", "frm_vanjsko_knjizenje")>
     <InlineData("bb_vp_racun_trg", "frmRacun_Virman")>
     <InlineData("bb_vp_racun_ugo", "frmRacun_Virman")>

@@ -317,4 +317,23 @@ Partial Public Class StoredProcedureTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The SmartComm status update marks the closed documents of the MT and period to be sent
+    ''' again; an open one, or one of another day, keeps its status.
+    ''' </summary>
+    <Fact>
+    Public Sub SmartCommStatusMarksTheClosedDocumentsOfThePeriod()
+        NaPunojBazi(
+            Sub()
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, SmartCommStatus) VALUES (26, 2026, 1, '2026-08-03 10:00:00', 1, 2)")
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, SmartCommStatus) VALUES (26, 2026, 2, '2026-08-03 11:00:00', 0, 2)")
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, SmartCommStatus) VALUES (26, 2026, 3, '2026-08-04 10:00:00', 1, 2)")
+                modSmartOffice.AzurirajSmartCommStatus(26, New Date(2026, 8, 3), New Date(2026, 8, 3))
+                Dim dt As DataTable = modSmartOffice.SelectResult("SELECT BrojPrimke, SmartCommStatus FROM PrimkeG WHERE MT = 26 ORDER BY BrojPrimke", Nothing, True)
+                Assert.Equal(1, CInt(dt.Rows(0)("SmartCommStatus")))
+                Assert.Equal(2, CInt(dt.Rows(1)("SmartCommStatus")))
+                Assert.Equal(2, CInt(dt.Rows(2)("SmartCommStatus")))
+            End Sub)
+    End Sub
+
 End Class
