@@ -7,7 +7,7 @@ Imports Xunit
 ''' the program's own calls (SelectFromSP).
 ''' </summary>
 <RestoresProgramGlobals>
-Public Class StoredProcedureTests
+Partial Public Class StoredProcedureTests
 
     ''' <summary>A new catalog made from the schema script with the procedures; myConnection opened on it.</summary>
     Private Shared Sub NovaBaza()
