@@ -98,13 +98,90 @@ Module Ddl
         ElseIf TypeOf st Is CreateStatisticsStatement OrElse TypeOf st Is UpdateStatisticsStatement OrElse TypeOf st Is DbccStatement OrElse
                TypeOf st Is CheckpointStatement OrElse TypeOf st Is SetVariableStatement Then
             ' Maintenance statements: nothing to do over SQLite.
+        ElseIf TypeOf st Is BackupDatabaseStatement Then
+            Dim b = DirectCast(st, BackupDatabaseStatement)
+            BackupOrRestore(s, b.DatabaseName, b.Devices, False)
+        ElseIf TypeOf st Is RestoreStatement AndAlso DirectCast(st, RestoreStatement).Kind = RestoreStatementKind.Database Then
+            Dim r = DirectCast(st, RestoreStatement)
+            BackupOrRestore(s, r.DatabaseName, r.Devices, True)
         Else
             Throw New TSqlException(50000, "This statement is not supported by the SQL Server stand-in: " & st.GetType().Name.Replace("Statement", ""))
         End If
     End Sub
 
+    ''' <summary>
+    ''' BACKUP DATABASE .. TO DISK writes the catalog's file there (a full backup, the file made
+    ''' anew); RESTORE DATABASE .. FROM DISK brings back every table, index and view of the
+    ''' catalog as the backup holds them. A path without a folder is in the data folder.
+    ''' </summary>
+    Private Sub BackupOrRestore(s As Session, db As IdentifierOrValueExpression, devices As IList(Of DeviceInfo), restore As Boolean)
+        If s.InTransaction Then Throw New TSqlException(3021, "Cannot perform a backup or restore operation within a transaction.")
+        Dim name As String = If(db.ValueExpression IsNot Nothing, TextOf(s.EvalFor(db.ValueExpression)), db.Value)
+        Dim device = devices.FirstOrDefault(Function(d) d.PhysicalDevice IsNot Nothing)
+        If device Is Nothing Then Throw New TSqlException(50000, "This statement is not supported by the SQL Server stand-in: a backup device other than DISK")
+        Dim path As String = IO.Path.Combine(Program.DataFolder, TextOf(s.EvalFor(device.PhysicalDevice)))
+        If Not restore AndAlso Not IO.File.Exists(Catalogs.CatalogPath(name)) Then Throw New TSqlException(911, "Database '" & name & "' does not exist. Make sure that the name is entered correctly.")
+        If restore AndAlso Not IO.File.Exists(path) Then Throw New TSqlException(3201, "Cannot open backup device '" & path & "'. Operating system error 2(The system cannot find the file specified.).")
+        Dim own As Boolean = String.Equals(name, s.Catalog, StringComparison.OrdinalIgnoreCase)
+        Dim cn As SqliteConnection = If(own, s.Connection, Catalogs.Open(name))
+        Try
+            If Not restore Then
+                If IO.File.Exists(path) Then IO.File.Delete(path)
+                Run(cn, "VACUUM main INTO @p", "@p", path)
+                Return
+            End If
+            Run(cn, "ATTACH DATABASE @p AS bak", "@p", path)
+            Try
+                Run(cn, "BEGIN IMMEDIATE")
+                Try
+                    For Each o In Rows(cn, "SELECT type, name FROM main.sqlite_schema WHERE type IN ('view', 'table') AND name NOT LIKE 'sqlite%' ORDER BY type DESC")
+                        Run(cn, "DROP " & CStr(o(0)).ToUpperInvariant() & " main." & Translator.Quote(CStr(o(1))))
+                    Next
+                    Dim tables = Rows(cn, "SELECT name, sql FROM bak.sqlite_schema WHERE type = 'table' AND name NOT LIKE 'sqlite%'")
+                    For Each t In tables
+                        Run(cn, CStr(t(1)))
+                        Run(cn, "INSERT INTO main." & Translator.Quote(CStr(t(0))) & " SELECT * FROM bak." & Translator.Quote(CStr(t(0))))
+                    Next
+                    If Rows(cn, "SELECT name FROM main.sqlite_schema WHERE name = 'sqlite_sequence'").Count > 0 Then
+                        Run(cn, "DELETE FROM main.sqlite_sequence")
+                        If Rows(cn, "SELECT name FROM bak.sqlite_schema WHERE name = 'sqlite_sequence'").Count > 0 Then Run(cn, "INSERT INTO main.sqlite_sequence SELECT * FROM bak.sqlite_sequence")
+                    End If
+                    For Each o In Rows(cn, "SELECT sql FROM bak.sqlite_schema WHERE type IN ('index', 'view') AND sql IS NOT NULL ORDER BY type")
+                        Run(cn, CStr(o(0)))
+                    Next
+                    Run(cn, "COMMIT")
+                Catch
+                    Run(cn, "ROLLBACK")
+                    Throw
+                End Try
+            Finally
+                Run(cn, "DETACH DATABASE bak")
+            End Try
+        Finally
+            If Not own Then cn.Close()
+        End Try
+    End Sub
+
+    Private Function Rows(cn As SqliteConnection, sql As String) As List(Of Object())
+        Dim l As New List(Of Object())
+        Using cmd As New SqliteCommand(sql, cn)
+            Using rd = cmd.ExecuteReader()
+                While rd.Read()
+                    Dim r(rd.FieldCount - 1) As Object
+                    rd.GetValues(r)
+                    l.Add(r)
+                End While
+            End Using
+        End Using
+        Return l
+    End Function
+
     Private Sub Run(s As Session, sql As String, ParamArray nameValues As Object())
-        Using cmd As New SqliteCommand(sql, s.Connection)
+        Run(s.Connection, sql, nameValues)
+    End Sub
+
+    Private Sub Run(cn As SqliteConnection, sql As String, ParamArray nameValues As Object())
+        Using cmd As New SqliteCommand(sql, cn)
             For i As Integer = 0 To nameValues.Length - 1 Step 2
                 cmd.Parameters.Add(New SqliteParameter(CStr(nameValues(i)), nameValues(i + 1)))
             Next

@@ -30,7 +30,9 @@ Public Class Session
     Private mErrorMessage As String = ""
     Private mNoCount As Boolean
     Private mCapture As List(Of Object())
-    Private ReadOnly mTableVars As New HashSet(Of String)
+    ''' <summary>The table variables of the running batch or procedure: name to its temp table.</summary>
+    Private mTableVars As New Dictionary(Of String, String)
+    Private mDepth As Integer
     Public LastErrorMessage As String = ""
     Private ReadOnly mColumnTypes As New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
 
@@ -71,6 +73,7 @@ Public Class Session
         mDoneTok = doneTok
         Dim saved = mVars
         mVars = New Dictionary(Of String, Variable)
+        Dim scope = EnterScope()
         Try
             If params IsNot Nothing Then
                 For Each p In params
@@ -102,6 +105,8 @@ Public Class Session
             Return False
         Finally
             mVars = saved
+            ' sp_executesql runs its batch as a procedure does.
+            LeaveScope(scope, doneTok = TdsResponse.TokDoneInProc)
         End Try
     End Function
 
@@ -179,9 +184,42 @@ Public Class Session
         End Select
     End Function
 
-    Public Function IsTableVariable(name As String) As Boolean
-        Return mTableVars.Contains(name)
+    ''' <summary>The temp table that holds a table variable of the running scope; Nothing when there is none.</summary>
+    Public Function TableVariable(name As String) As String
+        Dim t As String = Nothing
+        mTableVars.TryGetValue(name, t)
+        Return t
     End Function
+
+    ''' <summary>What a batch or procedure call puts back when it ends.</summary>
+    Private Class Scope
+        Public TableVars As Dictionary(Of String, String)
+        Public NoCount As Boolean
+    End Class
+
+    ''' <summary>A batch, procedure call or EXEC of a string starts: it sees no table variable of its caller.</summary>
+    Private Function EnterScope() As Scope
+        Dim s As New Scope With {.TableVars = mTableVars, .NoCount = mNoCount}
+        mTableVars = New Dictionary(Of String, String)
+        mDepth += 1
+        Return s
+    End Function
+
+    ''' <summary>
+    ''' Ends a scope as SQL Server does: its table variables go, and a procedure or dynamic SQL
+    ''' (not a batch of the client) puts back the SET options it changed.
+    ''' </summary>
+    Private Sub LeaveScope(s As Scope, restoreOptions As Boolean)
+        For Each t In mTableVars.Values
+            Try
+                Catalogs.Exec(mDb, "DROP TABLE IF EXISTS temp." & Translator.Quote(t))
+            Catch
+            End Try
+        Next
+        mDepth -= 1
+        mTableVars = s.TableVars
+        If restoreOptions Then mNoCount = s.NoCount
+    End Sub
 
     Public Function VariableType(name As String) As String
         Dim v As Variable = Nothing
@@ -339,10 +377,12 @@ Public Class Session
         ElseIf TypeOf s Is DeclareTableVariableStatement Then
             Dim body = DirectCast(s, DeclareTableVariableStatement).Body
             Dim n As String = body.VariableName.Value.ToLowerInvariant()
-            Catalogs.Exec(mDb, "DROP TABLE IF EXISTS temp.[" & n & "]")
+            ' A procedure called from a scope with a table variable of the same name gets a table of its own.
+            Dim table As String = If(mDepth <= 1, n, n & "#" & mDepth)
+            Catalogs.Exec(mDb, "DROP TABLE IF EXISTS temp.[" & table & "]")
             Dim cols = body.Definition.ColumnDefinitions.Select(Function(c) Translator.Quote(c.ColumnIdentifier.Value) & " " & Translator.TypeText(c.DataType).Replace("(max)", "(-1)"))
-            Catalogs.Exec(mDb, "CREATE TEMP TABLE [" & n & "] (" & String.Join(", ", cols) & ")")
-            mTableVars.Add(n)
+            Catalogs.Exec(mDb, "CREATE TEMP TABLE [" & table & "] (" & String.Join(", ", cols) & ")")
+            mTableVars(n) = table
             mColumnTypes.Clear()
         ElseIf TypeOf s Is ProcedureStatementBody Then
             Dim pb = DirectCast(s, ProcedureStatementBody)
@@ -489,6 +529,7 @@ Public Class Session
             Next
             Dim saved = mVars
             Dim r = mResponse
+            Dim scope = EnterScope()
             Try
                 mVars = New Dictionary(Of String, Variable)
                 Dim parser As New TSql160Parser(True)
@@ -503,6 +544,7 @@ Public Class Session
             Catch ex As ReturnSignal
             Finally
                 mVars = saved
+                LeaveScope(scope, True)
             End Try
             Return
         End If
@@ -540,6 +582,7 @@ Public Class Session
         Dim scope As New Dictionary(Of String, Variable)
         Dim outputs As New Dictionary(Of Integer, RpcParam)
         Dim outNames As New Dictionary(Of String, Integer)
+        Dim outer = EnterScope()
         Try
             mVars = scope
             For i As Integer = 0 To body.Parameters.Count - 1
@@ -572,6 +615,7 @@ Public Class Session
             Next
         Finally
             mVars = saved
+            LeaveScope(outer, True)
         End Try
         Return outputs
     End Function

@@ -12,7 +12,7 @@ Module SqlFunctions
         "yyyy-MM-dd HH:mm:ss.FFFFFFF", "yyyy-MM-dd HH:mm:ss", "yyyy-MM-dd HH:mm", "yyyy-MM-dd",
         "yyyy-MM-ddTHH:mm:ss.FFFFFFF", "yyyy-MM-ddTHH:mm:ss", "yyyyMMdd", "yyyyMMdd HH:mm:ss",
         "d.M.yyyy", "d.M.yyyy H:mm:ss", "d.M.yyyy H:mm", "d.M.yyyy.", "d.M.yyyy. H:mm:ss",
-        "dd.MM.yyyy HH:mm:ss.FFF", "d/M/yyyy", "d/M/yyyy H:mm:ss", "yyyy.MM.dd", "yyyy/MM/dd",
+        "dd.MM.yyyy HH:mm:ss.FFF", "M/d/yyyy", "M/d/yyyy H:mm:ss", "yyyy.MM.dd", "yyyy/MM/dd",
         "d-M-yyyy", "HH:mm:ss", "HH:mm"}
 
     Private mRegistered As Boolean
@@ -27,7 +27,7 @@ Module SqlFunctions
         Next
     End Sub
 
-    ''' <summary>Reads a value as a date: ISO text, 'dd.MM.yyyy' text or a DateTime.</summary>
+    ''' <summary>Reads a value as a date: ISO text, 'dd.MM.yyyy' text, 'MM/dd/yyyy' text (month first, as SQL Server's default language reads it) or a DateTime.</summary>
     Public Function ToDate(v As Object, ByRef d As DateTime) As Boolean
         If v Is Nothing OrElse TypeOf v Is DBNull Then Return False
         If TypeOf v Is DateTime Then d = CDate(v) : Return True

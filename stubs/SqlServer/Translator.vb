@@ -19,8 +19,11 @@ Public Class Translator
     Public ReadOnly Variables As New HashSet(Of String)
     ''' <summary>Tables named in the statement: alias or name (lower case) to table name.</summary>
     Private ReadOnly mTables As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+    ''' <summary>Derived tables and common table expressions: alias or name to their query.</summary>
+    Private ReadOnly mDerived As New Dictionary(Of String, QueryExpression)(StringComparer.OrdinalIgnoreCase)
+    Private ReadOnly mResolving As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
 
-    Private Shared ReadOnly DateLiteral As New Regex("^(\d{1,2})\.(\d{1,2})\.(\d{4})\.?( +\d{1,2}:\d{2}(:\d{2}(\.\d{1,3})?)?)?$|^(\d{4})-(\d{2})-(\d{2})( +|T)?(\d{1,2}:\d{2}(:\d{2}(\.\d{1,7})?)?)?$", RegexOptions.Compiled)
+    Private Shared ReadOnly DateLiteral As New Regex("^(\d{1,2})\.(\d{1,2})\.(\d{4})\.?( +\d{1,2}:\d{2}(:\d{2}(\.\d{1,3})?)?)?$|^(\d{4})-(\d{2})-(\d{2})( +|T)?(\d{1,2}:\d{2}(:\d{2}(\.\d{1,7})?)?)?$|^\d{2}:\d{2}(:\d{2}(\.\d{1,3})?)?$", RegexOptions.Compiled)
 
     Private Class Collector
         Inherits TSqlFragmentVisitor
@@ -33,6 +36,10 @@ Public Class Translator
                 If nt.Alias IsNot Nothing Then Owner.mTables(nt.Alias.Value) = name
                 If Not Owner.mTables.ContainsKey(name) Then Owner.mTables(name) = name
             End If
+            If TypeOf node Is QueryDerivedTable AndAlso DirectCast(node, QueryDerivedTable).Alias IsNot Nothing Then
+                Owner.mDerived(DirectCast(node, QueryDerivedTable).Alias.Value) = DirectCast(node, QueryDerivedTable).QueryExpression
+            End If
+            If TypeOf node Is CommonTableExpression Then Owner.mDerived(DirectCast(node, CommonTableExpression).ExpressionName.Value) = DirectCast(node, CommonTableExpression).QueryExpression
             If TypeOf node Is QuerySpecification Then Owner.OrderByNames(DirectCast(node, QuerySpecification))
             If TypeOf node Is BinaryQueryExpression Then Owner.UnionOrderBy(DirectCast(node, BinaryQueryExpression))
             If TypeOf node Is BinaryQueryExpression Then
@@ -199,7 +206,8 @@ Public Class Translator
             Case TSqlTokenType.Variable
                 Dim n As String = t.Text.ToLowerInvariant()
                 ' A table variable is a temp table named like it.
-                If mSession.IsTableVariable(n) Then Return "[" & n & "]"
+                Dim table As String = mSession.TableVariable(n)
+                If table IsNot Nothing Then Return "[" & table & "]"
                 Variables.Add(n)
                 Return n
             Case TSqlTokenType.Identifier
@@ -212,9 +220,9 @@ Public Class Translator
         End Select
     End Function
 
-    ''' <summary>A string literal; 'dd.MM.yyyy' and ISO dates become 'yyyy-MM-dd HH:mm:ss.fff'.</summary>
+    ''' <summary>A string literal; 'dd.MM.yyyy' and ISO dates become 'yyyy-MM-dd HH:mm:ss.fff', and a time alone ('09:00:00') that time of 1900-01-01.</summary>
     Public Shared Function StringLiteral(value As String) As String
-        If value.Length >= 8 AndAlso value.Length <= 30 AndAlso DateLiteral.IsMatch(value) Then
+        If value.Length >= 5 AndAlso value.Length <= 30 AndAlso DateLiteral.IsMatch(value) Then
             Dim d As DateTime
             If ToDate(value, d) Then value = DateText(d)
         End If
@@ -461,23 +469,15 @@ Public Class Translator
         If TypeOf e Is ColumnReferenceExpression Then Return ColumnType(DirectCast(e, ColumnReferenceExpression))
         If TypeOf e Is SearchedCaseExpression Then
             Dim c = DirectCast(e, SearchedCaseExpression)
-            For Each w In c.WhenClauses
-                Dim t = TypeOfExpression(w.ThenExpression)
-                If t IsNot Nothing Then Return t
-            Next
-            Return TypeOfExpression(c.ElseExpression)
+            Return Wider(c.WhenClauses.Select(Function(w) TypeOfExpression(w.ThenExpression)).Concat({TypeOfExpression(c.ElseExpression)}).ToList())
         End If
         If TypeOf e Is SimpleCaseExpression Then
             Dim c = DirectCast(e, SimpleCaseExpression)
-            For Each w In c.WhenClauses
-                Dim t = TypeOfExpression(w.ThenExpression)
-                If t IsNot Nothing Then Return t
-            Next
-            Return TypeOfExpression(c.ElseExpression)
+            Return Wider(c.WhenClauses.Select(Function(w) TypeOfExpression(w.ThenExpression)).Concat({TypeOfExpression(c.ElseExpression)}).ToList())
         End If
         If TypeOf e Is IIfCall Then
             Dim c = DirectCast(e, IIfCall)
-            Return If(TypeOfExpression(c.ThenExpression), TypeOfExpression(c.ElseExpression))
+            Return Wider({TypeOfExpression(c.ThenExpression), TypeOfExpression(c.ElseExpression)})
         End If
         If TypeOf e Is CoalesceExpression Then
             For Each x In DirectCast(e, CoalesceExpression).Expressions
@@ -550,13 +550,70 @@ Public Class Translator
         If ids.Count >= 2 Then
             Dim table As String = Nothing
             If Not mTables.TryGetValue(ids(ids.Count - 2).Value, table) Then table = ids(ids.Count - 2).Value
+            If mDerived.ContainsKey(ids(ids.Count - 2).Value) Then table = ids(ids.Count - 2).Value
+            If mDerived.ContainsKey(table) Then Return DerivedColumnType(table, col)
             Return mSession.ColumnDeclType(table, col)
         End If
         For Each t In mTables.Values.Distinct(StringComparer.OrdinalIgnoreCase)
             Dim d = mSession.ColumnDeclType(t, col)
             If d IsNot Nothing Then Return d
         Next
+        For Each t In mDerived.Keys.ToList()
+            Dim d = DerivedColumnType(t, col)
+            If d IsNot Nothing Then Return d
+        Next
         Return Nothing
+    End Function
+
+    ''' <summary>The type of a column of a derived table or CTE: its expression's, over all the branches of a UNION.</summary>
+    Private Function DerivedColumnType(name As String, col As String) As String
+        Dim specs As New List(Of QuerySpecification)
+        Branches(mDerived(name), specs)
+        If specs.Count = 0 OrElse Not mResolving.Add(name) Then Return Nothing
+        Try
+            Dim first = specs(0).SelectElements
+            For i As Integer = 0 To first.Count - 1
+                Dim se = TryCast(first(i), SelectScalarExpression)
+                If se Is Nothing Then Continue For
+                Dim sc = TryCast(se.Expression, ColumnReferenceExpression)
+                Dim n As String = If(se.ColumnName IsNot Nothing, se.ColumnName.Value,
+                                     If(sc IsNot Nothing AndAlso sc.MultiPartIdentifier IsNot Nothing, sc.MultiPartIdentifier.Identifiers.Last().Value, Nothing))
+                If Not String.Equals(n, col, StringComparison.OrdinalIgnoreCase) Then Continue For
+                Dim k As Integer = i
+                Return Wider(specs.Where(Function(q) k < q.SelectElements.Count AndAlso TypeOf q.SelectElements(k) Is SelectScalarExpression).
+                                   Select(Function(q) TypeOfExpression(DirectCast(q.SelectElements(k), SelectScalarExpression).Expression)))
+            Next
+            Return Nothing
+        Finally
+            mResolving.Remove(name)
+        End Try
+    End Function
+
+    Private Shared Sub Branches(q As QueryExpression, specs As List(Of QuerySpecification))
+        If TypeOf q Is QuerySpecification Then specs.Add(DirectCast(q, QuerySpecification))
+        If TypeOf q Is QueryParenthesisExpression Then Branches(DirectCast(q, QueryParenthesisExpression).QueryExpression, specs)
+        If TypeOf q Is BinaryQueryExpression Then
+            Branches(DirectCast(q, BinaryQueryExpression).FirstQueryExpression, specs)
+            Branches(DirectCast(q, BinaryQueryExpression).SecondQueryExpression, specs)
+        End If
+    End Sub
+
+    ''' <summary>The type of values of several types together (CASE results, UNION columns): the number type of highest precedence.</summary>
+    Private Shared Function Wider(types As IEnumerable(Of String)) As String
+        Dim rank = Function(c As ResultColumn) If(c Is Nothing, 0, Array.IndexOf({"bit", "tinyint", "smallint", "int", "bigint", "decimal", "float"}, c.SqlType) + 1)
+        Dim result As String = Nothing
+        For Each t In types
+            If t Is Nothing Then Continue For
+            If result Is Nothing Then result = t : Continue For
+            Dim a = Session.MapDeclType(result), b = Session.MapDeclType(t)
+            If rank(a) = 0 OrElse rank(b) = 0 Then Continue For
+            If a.SqlType = "decimal" AndAlso b.SqlType = "decimal" Then
+                result = "decimal(38," & Math.Max(a.Scale, b.Scale) & ")"
+            ElseIf rank(b) > rank(a) Then
+                result = t
+            End If
+        Next
+        Return result
     End Function
 
     ' ---- statements ----
