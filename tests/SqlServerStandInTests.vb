@@ -170,4 +170,74 @@ Public Class SqlServerStandInTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ProcedureWithNoCountAndTableVariableLeavesNeitherToTheNextCommand()
+        Using cn = Open()
+            Run(cn, "CREATE TABLE InventuraS (IDArtikla int NOT NULL, Kolicina decimal(18,3) NULL, NC decimal(18,2) NULL)")
+            Run(cn, "INSERT INTO InventuraS VALUES (1, NULL, 2.5), (2, NULL, 4)")
+            Run(cn, "CREATE PROCEDURE StanjeNC AS BEGIN SET NOCOUNT ON; DECLARE @nc TABLE (IDArtikla int, NC decimal(18,2)); " &
+                    "INSERT INTO @nc SELECT IDArtikla, NC FROM InventuraS; SELECT COUNT(*) FROM @nc END")
+            Using cmd As New SqlCommand("StanjeNC", cn) With {.CommandType = CommandType.StoredProcedure}
+                Assert.Equal(2, CInt(cmd.ExecuteScalar()))
+            End Using
+            Using cmd As New SqlCommand("UPDATE InventuraS SET Kolicina = 3, NC = @NC WHERE IDArtikla = 1", cn)
+                cmd.Parameters.AddWithValue("@NC", 7.25D)
+                Assert.Equal(1, cmd.ExecuteNonQuery())
+            End Using
+            Assert.Equal(7.25D, CDec(Scalar(cn, "SELECT NC FROM InventuraS WHERE IDArtikla = 1")))
+            ' A table variable ends with its batch too.
+            Run(cn, "DECLARE @t TABLE (a int); INSERT INTO @t VALUES (1)")
+            Assert.Throws(Of SqlException)(Sub() Scalar(cn, "SELECT COUNT(*) FROM @t"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BackupWritesTheCatalogAndRestoreBringsBackItsRows()
+        Using cn = Open()
+            Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "standin-" & Guid.NewGuid().ToString("N") & ".bak")
+            Try
+                Run(cn, "CREATE TABLE Artikli (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, Naziv nvarchar(50) NULL)")
+                Run(cn, "INSERT INTO Artikli (Naziv) VALUES ('Kava'), ('Čaj')")
+                Run(cn, "backup database [" & cn.Database & "] to disk='" & file & "'")
+                Assert.True(IO.File.Exists(file))
+                Run(cn, "DELETE FROM Artikli WHERE Naziv = 'Kava'")
+                Run(cn, "CREATE TABLE Nova (a int)")
+                Run(cn, "RESTORE DATABASE [" & cn.Database & "] FROM disk='" & file & "'")
+                Assert.Equal(2, CInt(Scalar(cn, "SELECT COUNT(*) FROM Artikli")))
+                Assert.Equal(0, CInt(Scalar(cn, "SELECT COUNT(*) FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'Nova'")))
+                Assert.Equal(3D, Scalar(cn, "INSERT INTO Artikli (Naziv) VALUES ('Sok'); SELECT SCOPE_IDENTITY()"))
+            Finally
+                IO.File.Delete(file)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SlashedDatesAreMonthFirstAndTimesAloneAreOfDayZero()
+        Using cn = Open()
+            Run(cn, "CREATE TABLE MPRGlava (ID int NOT NULL, Datum datetime NULL, Sat datetime NULL)")
+            Run(cn, "INSERT INTO MPRGlava VALUES (1, '2026-12-14 09:30:00', '09:30:00'), (2, '2026-11-30 10:00:00', '10:00:00')")
+            Assert.Equal(New DateTime(2026, 12, 14), CDate(Scalar(cn, "SELECT cast(CONVERT(varchar, Datum, 101) as DateTime) FROM MPRGlava WHERE ID = 1")))
+            Assert.Equal(1, CInt(Scalar(cn, "SELECT COUNT(*) FROM MPRGlava WHERE Sat between '09:00:00' and '09:59:59'")))
+            Using cmd As New SqlCommand("SELECT ID FROM MPRGlava WHERE Datum between @Od and @Do", cn)
+                cmd.Parameters.Add("@Od", SqlDbType.DateTime).Value = New DateTime(2026, 12, 1)
+                cmd.Parameters.Add("@Do", SqlDbType.DateTime).Value = New DateTime(2026, 12, 31, 23, 59, 59)
+                Assert.Equal(1, CInt(cmd.ExecuteScalar()))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DivisionOfDerivedTableColumnsFollowsTheirTypes()
+        Using cn = Open()
+            Run(cn, "CREATE TABLE MPRStavke (ID int NOT NULL, Kolicina decimal(18,3) NULL, MPC decimal(18,2) NULL, Popust decimal(18,2) NULL)")
+            Run(cn, "INSERT INTO MPRStavke VALUES (1, 1, 9, 10)")
+            Dim dt = Table(cn, "SELECT SUM(x.Kolicina * x.MPC * x.PopustS / 100) AS PopustS, SUM(x.Kolicina * x.MPC * (1 - x.PopustS / 100)) AS Brutto, " &
+                               "SUM(x.Broj / 2) AS Pola FROM (SELECT Kolicina, MPC, Popust AS PopustS, ID AS Broj FROM MPRStavke) x")
+            Assert.Equal(0.9D, Math.Round(CDec(dt.Rows(0)("PopustS")), 2))
+            Assert.Equal(8.1D, Math.Round(CDec(dt.Rows(0)("Brutto")), 2))
+            Assert.Equal(0, CInt(dt.Rows(0)("Pola")))
+        End Using
+    End Sub
+
 End Class
