@@ -1,4 +1,5 @@
-' Stand-in for SQL Server: CREATE/ALTER/DROP of tables, indexes and views, written for SQLite.
+' Stand-in for SQL Server: CREATE/ALTER/DROP of tables, indexes and views, written for SQLite,
+' and BACKUP/RESTORE DATABASE of a catalog's file.
 ' IDENTITY columns become INTEGER PRIMARY KEY AUTOINCREMENT (their T-SQL type kept in
 ' __identity), text columns compare case-insensitively (collation TSQL_CI), and the ALTER TABLE
 ' forms SQLite lacks (ALTER COLUMN, DROP COLUMN, ADD DEFAULT) rebuild the table.
