@@ -104,6 +104,7 @@ Partial Module modUpdateBaze
                 "	[vk_vrste_dok] [nvarchar](50) NOT NULL, " & _
                 "	[vk_opis_vd] [nvarchar](50) NOT NULL, " & _
                 "	[naziv_datoteke] [nvarchar](50) NOT NULL, " & _
+                "	[tip_exporta] [nvarchar](3) NOT NULL DEFAULT (''), " & _
                 " CONSTRAINT [PK_vk_vrstedok] PRIMARY KEY CLUSTERED " & _
                 " ( " & _
                 "	[id] ASC )WITH (PAD_INDEX  = OFF, STATISTICS_NORECOMPUTE  = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS  = ON, ALLOW_PAGE_LOCKS  = ON) ON [PRIMARY] ) ON [PRIMARY]"

@@ -71,7 +71,7 @@ CREATE TABLE IF NOT EXISTS Config (
     [UvijekZapisnik] INTEGER DEFAULT 0,
     [VagaBroj] TEXT DEFAULT '',
     [VagaPort] TEXT DEFAULT '',
-    [VagaVrsta] TEXT DEFAULT '',
+    [VagaVrsta] TEXT DEFAULT '0',
     [VisinaMemoranduma] INTEGER DEFAULT 0,
     [VisinaMemorandumaFooter] INTEGER DEFAULT 0,
     [VrstaNC] INTEGER DEFAULT 0,

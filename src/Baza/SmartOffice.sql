@@ -25,7 +25,7 @@ CREATE TABLE [dbo].[Config] (
     [Fax] nvarchar(50) NOT NULL DEFAULT '',
     [Ziro] nvarchar(50) NOT NULL DEFAULT '',
     [MB] nvarchar(50) NOT NULL DEFAULT '',
-    [PB] nvarchar(50) NOT NULL DEFAULT '',
+    [PB] nvarchar(50) NOT NULL DEFAULT '0',
     [SusPDV] int NOT NULL DEFAULT 1,
     [R12] int NOT NULL DEFAULT 1,
     [Drzava] int NOT NULL DEFAULT 0,
@@ -56,7 +56,7 @@ CREATE TABLE [dbo].[Config] (
     [CommSRVUser] nvarchar(100) NOT NULL DEFAULT '',
     [CommSRVPwd] nvarchar(100) NOT NULL DEFAULT '',
     [upozori_na_promjenu_nc] int NOT NULL DEFAULT 0,
-    [msg_helpdesk] nvarchar(255) NOT NULL DEFAULT '',
+    [msg_helpdesk] nvarchar(255) NOT NULL DEFAULT 'HELPDESK: 01/555-0100',
     [IDDB] nvarchar(100) NOT NULL DEFAULT ''
 )
 GO
@@ -78,7 +78,7 @@ CREATE TABLE [dbo].[MT] (
     [Centrala] bit NOT NULL DEFAULT 0,
     [KreiranjeDok] bit NOT NULL DEFAULT 0,
     [MSUlazZaliha] bit NOT NULL DEFAULT 0,
-    [Aktivan] bit NOT NULL DEFAULT 0,
+    [Aktivan] bit NOT NULL DEFAULT 1,
     [LorrarenStatus] int NOT NULL DEFAULT 0,
     [VanjskiID] nvarchar(255) NOT NULL DEFAULT '',
     [FooterCjenik1] nvarchar(255) NOT NULL DEFAULT '',
@@ -103,7 +103,7 @@ CREATE TABLE [dbo].[Operateri] (
     [AD] bit NOT NULL DEFAULT 0,
     [ImeOperatera] nvarchar(255) NOT NULL DEFAULT '',
     [LorrarenStatus] int NOT NULL DEFAULT 0,
-    [Aktivno] bit NOT NULL DEFAULT 0,
+    [Aktivno] bit NOT NULL DEFAULT 1,
     [Sifra] nvarchar(255) NOT NULL DEFAULT '',
     [Pwd] nvarchar(255) NOT NULL DEFAULT '',
     [UserOrg] nvarchar(255) NOT NULL DEFAULT '',
@@ -171,7 +171,7 @@ CREATE TABLE [dbo].[JMJ] (
     [IDJMJ] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [NazivJMJ] nvarchar(255) NOT NULL DEFAULT '',
     [LorrarenStatus] int NOT NULL DEFAULT 0,
-    [Aktivan] bit NOT NULL DEFAULT 0
+    [Aktivan] bit NOT NULL DEFAULT 1
 )
 GO
 
@@ -179,7 +179,7 @@ CREATE TABLE [dbo].[Odjeli] (
     [ID] bigint NOT NULL DEFAULT 0,
     [Naziv] nvarchar(255) NOT NULL DEFAULT '',
     [LorrarenStatus] int NOT NULL DEFAULT 0,
-    [Aktivan] bit NOT NULL DEFAULT 0,
+    [Aktivan] bit NOT NULL DEFAULT 1,
     [StraniNaziv] nvarchar(50) NOT NULL DEFAULT '',
     [Sort] int NOT NULL DEFAULT 0,
     [UserORG] nvarchar(255) NOT NULL DEFAULT '',
@@ -231,14 +231,14 @@ CREATE TABLE [dbo].[Artikli] (
     [Uskladjenje] bit NOT NULL DEFAULT 0,
     [RokUpotrebe] int NOT NULL DEFAULT 0,
     [IDOdjelVanjski] int NOT NULL DEFAULT 0,
-    [Picture] varbinary(max) NULL,
+    [Picture] varbinary(max) NOT NULL DEFAULT '',
     [UserLast] nvarchar(255) NOT NULL DEFAULT '',
     [Skladistenje] int NOT NULL DEFAULT 0,
-    [ObvezneOpcije] bit NOT NULL DEFAULT 0,
-    [JMJDodatno] int NOT NULL DEFAULT 0,
-    [KoefJMJDodatno] decimal(18,6) NOT NULL DEFAULT 0,
+    [ObvezneOpcije] bit NOT NULL DEFAULT 1,
+    [JMJDodatno] int NOT NULL DEFAULT 1,
+    [KoefJMJDodatno] decimal(18,6) NOT NULL DEFAULT 1,
     [PredefPoruka] bit NOT NULL DEFAULT 0,
-    [DatumLast] datetime NULL
+    [DatumLast] datetime NOT NULL DEFAULT 0
 )
 GO
 
@@ -301,8 +301,8 @@ CREATE TABLE [dbo].[Artikli_Akcija] (
     [IDArtikla] bigint NOT NULL DEFAULT 0,
     [MPC1] decimal(18,2) NOT NULL DEFAULT 0,
     [Naziv] nvarchar(200) NOT NULL DEFAULT '',
-    [DatumOd] datetime NULL,
-    [DatumDo] datetime NULL,
+    [DatumOd] datetime NOT NULL DEFAULT 0,
+    [DatumDo] datetime NOT NULL DEFAULT 0,
     [MPC2] decimal(18,2) NOT NULL DEFAULT 0,
     [MPC3] decimal(18,2) NOT NULL DEFAULT 0,
     [MPC4] decimal(18,2) NOT NULL DEFAULT 0,
@@ -332,7 +332,7 @@ CREATE TABLE [dbo].[Artikli_Dodatno] (
     [Uvoznik] nvarchar(100) NOT NULL DEFAULT '',
     [DnevnaPonuda] bit NOT NULL DEFAULT 0,
     [UnosMase] bit NOT NULL DEFAULT 0,
-    [DozvoljenPopust] bit NOT NULL DEFAULT 0,
+    [DozvoljenPopust] bit NOT NULL DEFAULT 1,
     [PolaPola] int NOT NULL DEFAULT 0
 )
 GO
@@ -349,6 +349,7 @@ CREATE TABLE [dbo].[Brivovik] (
     [NazivBrivovik] nvarchar(255) NOT NULL DEFAULT '',
     [MT] bigint NOT NULL DEFAULT 0,
     [LorrarenStatus] int NOT NULL DEFAULT 0,
+    [VanjskiID] nvarchar(255) NOT NULL DEFAULT '',
     [Aktivno] bit NOT NULL DEFAULT 0,
     [Kasa] int NOT NULL DEFAULT 0,
     [UserOrg] nvarchar(255) NOT NULL DEFAULT '',
@@ -395,7 +396,7 @@ CREATE TABLE [dbo].[Cjenik] (
     [UserAktiviranja] nvarchar(255) NOT NULL DEFAULT '',
     [DatumAktiviranja] datetime NULL,
     [BrBrivovik] int NOT NULL DEFAULT 0,
-    [Aktivan] bit NOT NULL DEFAULT 0
+    [Aktivan] bit NOT NULL DEFAULT 1
 )
 GO
 
@@ -468,17 +469,17 @@ CREATE TABLE [dbo].[Dostavljaci] (
     [Tel1] nvarchar(50) NOT NULL DEFAULT '',
     [Tel2] nvarchar(50) NOT NULL DEFAULT '',
     [Email] nvarchar(50) NOT NULL DEFAULT '',
-    [DatumRodjenja] datetime NULL,
+    [DatumRodjenja] datetime NOT NULL DEFAULT 0,
     [OIB] nvarchar(50) NOT NULL DEFAULT '',
     [JMBG] nvarchar(50) NOT NULL DEFAULT '',
     [NacinDostave] int NOT NULL DEFAULT 0,
     [NacinIsplate] int NOT NULL DEFAULT 0,
     [Isplata] decimal(18,2) NOT NULL DEFAULT 0,
     [UserOrg] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumOrg] datetime NULL,
+    [DatumOrg] datetime NOT NULL DEFAULT 0,
     [UserLast] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumLast] datetime NULL,
-    [Aktivan] bit NOT NULL DEFAULT 0
+    [DatumLast] datetime NOT NULL DEFAULT 0,
+    [Aktivan] bit NOT NULL DEFAULT 1
 )
 GO
 
@@ -511,6 +512,8 @@ CREATE TABLE [dbo].[Favoriti] (
     [Pozicija] int NOT NULL DEFAULT 0,
     [IDArtikla] bigint NOT NULL DEFAULT 0,
     [Boja] int NOT NULL DEFAULT 0,
+    [SlikaDA] bit NOT NULL DEFAULT 0,
+    [Slika] varbinary(max) NOT NULL DEFAULT '',
     [Tekst] nvarchar(220) NOT NULL DEFAULT ''
 )
 GO
@@ -608,30 +611,30 @@ CREATE TABLE [dbo].[HH] (
     [Kasa] int NOT NULL DEFAULT 0,
     [Automatski] bit NOT NULL DEFAULT 0,
     [Aktivan] bit NOT NULL DEFAULT 0,
-    [DatumOd] datetime NULL,
-    [DatumDo] datetime NULL,
+    [DatumOd] datetime NOT NULL DEFAULT 0,
+    [DatumDo] datetime NOT NULL DEFAULT 0,
     [DaniUTjednu] int NOT NULL DEFAULT 0,
-    [PonSatOd] datetime NULL,
-    [UtoSatOd] datetime NULL,
-    [SriSatOd] datetime NULL,
-    [CetSatOd] datetime NULL,
-    [PetSatOd] datetime NULL,
-    [SubSatOd] datetime NULL,
-    [NedSatOd] datetime NULL,
-    [PonSatDo] datetime NULL,
-    [UtoSatDo] datetime NULL,
-    [SriSatDo] datetime NULL,
-    [CetSatDo] datetime NULL,
-    [PetSatDo] datetime NULL,
-    [SubSatDo] datetime NULL,
-    [NedSatDo] datetime NULL,
-    [PrikaziOstaleArtikle] bit NOT NULL DEFAULT 0,
+    [PonSatOd] datetime NOT NULL DEFAULT 0,
+    [UtoSatOd] datetime NOT NULL DEFAULT 0,
+    [SriSatOd] datetime NOT NULL DEFAULT 0,
+    [CetSatOd] datetime NOT NULL DEFAULT 0,
+    [PetSatOd] datetime NOT NULL DEFAULT 0,
+    [SubSatOd] datetime NOT NULL DEFAULT 0,
+    [NedSatOd] datetime NOT NULL DEFAULT 0,
+    [PonSatDo] datetime NOT NULL DEFAULT 0,
+    [UtoSatDo] datetime NOT NULL DEFAULT 0,
+    [SriSatDo] datetime NOT NULL DEFAULT 0,
+    [CetSatDo] datetime NOT NULL DEFAULT 0,
+    [PetSatDo] datetime NOT NULL DEFAULT 0,
+    [SubSatDo] datetime NOT NULL DEFAULT 0,
+    [NedSatDo] datetime NOT NULL DEFAULT 0,
+    [PrikaziOstaleArtikle] bit NOT NULL DEFAULT 1,
     [UserOrg] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumOrg] datetime NULL,
+    [DatumOrg] datetime NOT NULL DEFAULT 0,
     [UserLast] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumLast] datetime NULL,
-    [SatOd] datetime NULL,
-    [SatDo] datetime NULL
+    [DatumLast] datetime NOT NULL DEFAULT 0,
+    [SatOd] datetime NOT NULL DEFAULT 0,
+    [SatDo] datetime NOT NULL DEFAULT 0
 )
 GO
 
@@ -640,11 +643,11 @@ CREATE TABLE [dbo].[HHGlava] (
     [Naziv] nvarchar(100) NOT NULL DEFAULT '',
     [Vrsta] int NOT NULL DEFAULT 0,
     [Postotak] decimal(18,2) NOT NULL DEFAULT 0,
-    [VrstaCijene] int NOT NULL DEFAULT 0,
+    [VrstaCijene] int NOT NULL DEFAULT 3,
     [UserOrg] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumOrg] datetime NULL,
+    [DatumOrg] datetime NOT NULL DEFAULT 0,
     [UserLast] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumLast] datetime NULL
+    [DatumLast] datetime NOT NULL DEFAULT 0
 )
 GO
 
@@ -687,15 +690,15 @@ CREATE TABLE [dbo].[InventuraG] (
     [DatumOrg] datetime NULL,
     [DatumLast] datetime NULL,
     [UserZaklj] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZaklj] datetime NULL,
-    [DatumStorno] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [ExportZaklj] bit NOT NULL DEFAULT 0,
     [ExportStorno] bit NOT NULL DEFAULT 0,
     [Z] int NOT NULL DEFAULT 0,
-    [RealDatumZaklj] datetime NULL,
-    [RealDatumStorno] datetime NULL,
+    [RealDatumZaklj] datetime NOT NULL DEFAULT 0,
+    [RealDatumStorno] datetime NOT NULL DEFAULT 0,
     [LorrarenStatus] int NOT NULL DEFAULT 0,
-    [DatumOtklj] datetime NULL,
+    [DatumOtklj] datetime NOT NULL DEFAULT 0,
     [UserOtklj] nvarchar(255) NOT NULL DEFAULT ''
 )
 GO
@@ -723,7 +726,7 @@ GO
 
 CREATE TABLE [dbo].[InventuraSkladista] (
     [MT] bigint NOT NULL DEFAULT 0,
-    [DatumZaklj] datetime NULL
+    [DatumZaklj] datetime NOT NULL DEFAULT 0
 )
 GO
 
@@ -750,18 +753,18 @@ CREATE TABLE [dbo].[KalkulacijeG] (
     [DatumOrg] datetime NULL,
     [DatumLast] datetime NULL,
     [UserZaklj] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZaklj] datetime NULL,
-    [DatumStorno] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [ExportZaklj] bit NOT NULL DEFAULT 0,
     [ExportStorno] bit NOT NULL DEFAULT 0,
     [Aktivna] bit NOT NULL DEFAULT 0,
     [UserAktiviranja] nvarchar(255) NOT NULL DEFAULT '',
     [DatumAktiviranja] datetime NULL,
-    [VrijediDo] datetime NULL,
-    [RealDatumZaklj] datetime NULL,
-    [RealDatumStorno] datetime NULL,
+    [VrijediDo] datetime NOT NULL DEFAULT 0,
+    [RealDatumZaklj] datetime NOT NULL DEFAULT 0,
+    [RealDatumStorno] datetime NOT NULL DEFAULT 0,
     [Valuta] nvarchar(3) NOT NULL DEFAULT '',
-    [Tecaj] decimal(18,5) NOT NULL DEFAULT 0,
+    [Tecaj] decimal(18,5) NOT NULL DEFAULT 1,
     [IznosRn] decimal(18,5) NOT NULL DEFAULT 0,
     [IDPrimke] bigint NOT NULL DEFAULT 0,
     [DeviznaKalk] bit NOT NULL DEFAULT 0,
@@ -779,12 +782,12 @@ CREATE TABLE [dbo].[KalkulacijeProizvG] (
     [Zakljuceno] bit NOT NULL DEFAULT 0,
     [Storno] bit NOT NULL DEFAULT 0,
     [VrstaSkladista] nvarchar(10) NOT NULL DEFAULT '',
-    [DatumZaklj] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
     [UserZaklj] nvarchar(100) NOT NULL DEFAULT '',
-    [RealDatumZaklj] datetime NULL,
-    [DatumStorno] datetime NULL,
+    [RealDatumZaklj] datetime NOT NULL DEFAULT 0,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [UserStorno] nvarchar(100) NOT NULL DEFAULT '',
-    [RealDatumStorno] datetime NULL,
+    [RealDatumStorno] datetime NOT NULL DEFAULT 0,
     [Napomena] nvarchar(255) NOT NULL DEFAULT '',
     [UserOrg] nvarchar(100) NOT NULL DEFAULT '',
     [DatumOrg] datetime NULL,
@@ -914,12 +917,12 @@ CREATE TABLE [dbo].[LoyalityCard] (
     [KorisnikOd] datetime NULL,
     [UserOrg] nvarchar(255) NOT NULL DEFAULT '',
     [DatumOrg] datetime NULL,
-    [DopustenaPlacanja] nvarchar(200) NOT NULL DEFAULT '',
+    [DopustenaPlacanja] nvarchar(200) NOT NULL DEFAULT '0',
     [RazlogNeaktivnosti] nvarchar(255) NOT NULL DEFAULT '',
     [Popust] bit NOT NULL DEFAULT 0,
     [IznosPopusta] decimal(18,2) NOT NULL DEFAULT 0,
     [Cjenik] bit NOT NULL DEFAULT 0,
-    [BrojCjenika] int NOT NULL DEFAULT 0,
+    [BrojCjenika] int NOT NULL DEFAULT 2,
     [SviArtikli] bit NOT NULL DEFAULT 0,
     [UserLast] nvarchar(255) NOT NULL DEFAULT '',
     [DatumLast] datetime NULL
@@ -947,11 +950,11 @@ CREATE TABLE [dbo].[MedjusklG] (
     [UserStorno] nvarchar(255) NOT NULL DEFAULT '',
     [DatumLast] datetime NULL,
     [UserZaklj] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZaklj] datetime NULL,
-    [DatumStorno] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [IDOrg] bigint NOT NULL DEFAULT 0,
-    [RealDatumZaklj] datetime NULL,
-    [RealDatumStorno] datetime NULL
+    [RealDatumZaklj] datetime NOT NULL DEFAULT 0,
+    [RealDatumStorno] datetime NOT NULL DEFAULT 0
 )
 GO
 
@@ -983,6 +986,8 @@ GO
 CREATE TABLE [dbo].[MenuDesigner] (
     [IDArtikla] bigint NOT NULL DEFAULT 0,
     [IDMenu] bigint NOT NULL DEFAULT 0,
+    [Grupa] int NOT NULL DEFAULT 0,
+    [NazivGrupe] nvarchar(50) NOT NULL DEFAULT '',
     [Kolicina] decimal(18,4) NOT NULL DEFAULT 0
 )
 GO
@@ -1029,11 +1034,11 @@ CREATE TABLE [dbo].[MPRGlava] (
     [export] bit NOT NULL DEFAULT 0,
     [Tekst] nvarchar(220) NOT NULL DEFAULT '',
     [Dostava] bit NOT NULL DEFAULT 0,
-    [Tecaj] decimal(18,6) NOT NULL DEFAULT 0,
+    [Tecaj] decimal(18,6) NOT NULL DEFAULT 1,
     [Smjena] int NOT NULL DEFAULT 0,
     [KonobarZakljucen] bit NOT NULL DEFAULT 0,
     [Storno] decimal(18,2) NOT NULL DEFAULT 0,
-    [TipGosta] nvarchar(50) NOT NULL DEFAULT '',
+    [TipGosta] nvarchar(50) NOT NULL DEFAULT '1',
     [Sank] int NOT NULL DEFAULT 0,
     [DrugaValuta] nvarchar(25) NOT NULL DEFAULT ''
 )
@@ -1095,7 +1100,7 @@ CREATE TABLE [dbo].[MPRStavke] (
     [Ambalaza] decimal(18,2) NOT NULL DEFAULT 0,
     [IDArtikla] bigint NOT NULL DEFAULT 0,
     [NazivArtikla] nvarchar(50) NOT NULL DEFAULT '',
-    [VrstaCijene] int NOT NULL DEFAULT 0,
+    [VrstaCijene] int NOT NULL DEFAULT 1,
     [NazivAkcije] nvarchar(200) NOT NULL DEFAULT '',
     [NC] decimal(18,4) NOT NULL DEFAULT 0,
     [Napomena] nvarchar(255) NOT NULL DEFAULT '',
@@ -1126,17 +1131,17 @@ CREATE TABLE [dbo].[NarucivanjeG] (
     [LorrarenBroj] nvarchar(50) NOT NULL DEFAULT '',
     [Godina] int NOT NULL DEFAULT 0,
     [PartnerID] bigint NOT NULL DEFAULT 0,
-    [RealDatumZaklj] datetime NULL,
-    [RealDatumStorno] datetime NULL,
+    [RealDatumZaklj] datetime NOT NULL DEFAULT 0,
+    [RealDatumStorno] datetime NOT NULL DEFAULT 0,
     [Storno] bit NOT NULL DEFAULT 0,
     [UserOrg] nvarchar(255) NOT NULL DEFAULT '',
     [DatumOrg] datetime NULL,
     [UserLast] nvarchar(255) NOT NULL DEFAULT '',
     [DatumLast] datetime NULL,
     [UserZaklj] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZaklj] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
     [UserStorno] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumStorno] datetime NULL,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [ExportZaklj] bit NOT NULL DEFAULT 0,
     [ExportStorno] bit NOT NULL DEFAULT 0,
     [Z] bigint NOT NULL DEFAULT 0
@@ -1193,27 +1198,27 @@ CREATE TABLE [dbo].[Narudzbe] (
     [Ambalaza] decimal(18,2) NOT NULL DEFAULT 0,
     [Status] int NOT NULL DEFAULT 0,
     [Fax] varbinary(max) NULL,
-    [VrijemeKucanja] datetime NULL,
+    [VrijemeKucanja] datetime NOT NULL DEFAULT 0,
     [IDVeza] bigint NOT NULL DEFAULT 0,
     [ID_HH] int NOT NULL DEFAULT 0,
     [Popust] decimal(18,2) NOT NULL DEFAULT 0,
-    [VrstaCijene] int NOT NULL DEFAULT 0,
+    [VrstaCijene] int NOT NULL DEFAULT 1,
     [NazivAkcije] nvarchar(200) NOT NULL DEFAULT ''
 )
 GO
 
 CREATE TABLE [dbo].[NarudzbeCook] (
     [ID] bigint NOT NULL DEFAULT 0,
-    [VrijemePripreme] datetime NULL,
-    [VrijemeBrisanja] datetime NULL,
-    [VrijemeKucanja] datetime NULL,
+    [VrijemePripreme] datetime NOT NULL DEFAULT 0,
+    [VrijemeBrisanja] datetime NOT NULL DEFAULT 0,
+    [VrijemeKucanja] datetime NOT NULL DEFAULT 0,
     [IDVeza] bigint NOT NULL DEFAULT 0,
     [MT] int NOT NULL DEFAULT 0,
     [Kasa] int NOT NULL DEFAULT 0,
     [Stol] int NOT NULL DEFAULT 0,
     [BrojNarudzbe] int NOT NULL DEFAULT 0,
     [BrStavke] int NOT NULL DEFAULT 0,
-    [Vrijeme] datetime NULL,
+    [Vrijeme] datetime NOT NULL DEFAULT 0,
     [Operater] int NOT NULL DEFAULT 0,
     [Tanjur] int NOT NULL DEFAULT 0,
     [IDArtikla] bigint NOT NULL DEFAULT 0,
@@ -1290,9 +1295,9 @@ GO
 CREATE TABLE [dbo].[Orderman] (
     [ID] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [SerijskiBroj] bigint NULL,
-    [MT] bigint NULL,
+    [MT] bigint NOT NULL DEFAULT 0,
     [BrBrivovik] int NULL,
-    [PodBrBrivovik] int NULL,
+    [PodBrBrivovik] int NOT NULL DEFAULT 0,
     [HardInit] bit NOT NULL DEFAULT 1,
     [PotrebanInit] int NOT NULL DEFAULT 0,
     [POSRAW] bit NOT NULL DEFAULT 1
@@ -1323,13 +1328,13 @@ CREATE TABLE [dbo].[OtpisG] (
     [DatumOrg] datetime NULL,
     [DatumLast] datetime NULL,
     [UserZaklj] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZaklj] datetime NULL,
-    [DatumStorno] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [ExportZaklj] bit NOT NULL DEFAULT 0,
     [ExportStorno] bit NOT NULL DEFAULT 0,
     [Z] int NOT NULL DEFAULT 0,
-    [RealDatumZaklj] datetime NULL,
-    [RealDatumStorno] datetime NULL,
+    [RealDatumZaklj] datetime NOT NULL DEFAULT 0,
+    [RealDatumStorno] datetime NOT NULL DEFAULT 0,
     [Popust] decimal(18,2) NOT NULL DEFAULT 0
 )
 GO
@@ -1376,13 +1381,13 @@ CREATE TABLE [dbo].[OtpremnicaG] (
     [DatumOrg] datetime NULL,
     [DatumLast] datetime NULL,
     [UserZaklj] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZaklj] datetime NULL,
-    [DatumStorno] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [ExportZaklj] bit NOT NULL DEFAULT 0,
     [ExportStorno] bit NOT NULL DEFAULT 0,
     [Z] bigint NOT NULL DEFAULT 0,
-    [RealDatumZaklj] datetime NULL,
-    [RealDatumStorno] datetime NULL,
+    [RealDatumZaklj] datetime NOT NULL DEFAULT 0,
+    [RealDatumStorno] datetime NOT NULL DEFAULT 0,
     [VPRID] bigint NOT NULL DEFAULT 0,
     [BrojFakture] bigint NOT NULL DEFAULT 0,
     [Auto] bit NOT NULL DEFAULT 0,
@@ -1446,13 +1451,13 @@ CREATE TABLE [dbo].[PonudaG] (
     [DatumOrg] datetime NULL,
     [DatumLast] datetime NULL,
     [UserZaklj] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZaklj] datetime NULL,
-    [DatumStorno] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [ExportZaklj] bit NOT NULL DEFAULT 0,
     [ExportStorno] bit NOT NULL DEFAULT 0,
     [Z] bigint NOT NULL DEFAULT 0,
-    [RealDatumZaklj] datetime NULL,
-    [RealDatumStorno] datetime NULL,
+    [RealDatumZaklj] datetime NOT NULL DEFAULT 0,
+    [RealDatumStorno] datetime NOT NULL DEFAULT 0,
     [Napomena] nvarchar(255) NOT NULL DEFAULT '',
     [Valuta] int NOT NULL DEFAULT 0,
     [Tecaj] decimal(18,6) NOT NULL DEFAULT 0,
@@ -1461,9 +1466,9 @@ CREATE TABLE [dbo].[PonudaG] (
     [GodinaFakture] int NOT NULL DEFAULT 0,
     [UserFakture] nvarchar(255) NOT NULL DEFAULT '',
     [UserZakljFakture] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZakljFakture] datetime NULL,
+    [DatumZakljFakture] datetime NOT NULL DEFAULT 0,
     [UserStornoFakture] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumStornoFakture] datetime NULL,
+    [DatumStornoFakture] datetime NOT NULL DEFAULT 0,
     [Napomena2] nvarchar(255) NOT NULL DEFAULT ''
 )
 GO
@@ -1535,8 +1540,8 @@ CREATE TABLE [dbo].[POSPrinteri] (
     [ESCSlika] nvarchar(255) NOT NULL DEFAULT '',
     [ESCslip] nvarchar(50) NOT NULL DEFAULT '',
     [ESCkontrolna] nvarchar(50) NOT NULL DEFAULT '',
-    [printajheader] bit NOT NULL DEFAULT 0,
-    [PrintajFooter] bit NOT NULL DEFAULT 0,
+    [printajheader] bit NOT NULL DEFAULT 1,
+    [PrintajFooter] bit NOT NULL DEFAULT 1,
     [FeedSlipHeader] int NOT NULL DEFAULT 0,
     [ESCSlipKrajPapira] nvarchar(50) NOT NULL DEFAULT '',
     [SlipBrojRedova] int NOT NULL DEFAULT 0
@@ -1560,15 +1565,15 @@ CREATE TABLE [dbo].[PovratG] (
     [DatumOrg] datetime NULL,
     [DatumLast] datetime NULL,
     [UserZaklj] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZaklj] datetime NULL,
-    [DatumStorno] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [ExportZaklj] bit NOT NULL DEFAULT 0,
     [ExportStorno] bit NOT NULL DEFAULT 0,
     [Z] int NOT NULL DEFAULT 0,
-    [RealDatumZaklj] datetime NULL,
-    [RealDatumStorno] datetime NULL,
+    [RealDatumZaklj] datetime NOT NULL DEFAULT 0,
+    [RealDatumStorno] datetime NOT NULL DEFAULT 0,
     [LorrarenStatus] int NOT NULL DEFAULT 0,
-    [DatumOtklj] datetime NULL,
+    [DatumOtklj] datetime NOT NULL DEFAULT 0,
     [UserOtklj] nvarchar(255) NOT NULL DEFAULT '',
     [VanjskiID] nvarchar(255) NOT NULL DEFAULT ''
 )
@@ -1626,14 +1631,14 @@ CREATE TABLE [dbo].[PrimkeG] (
     [DatumOrg] datetime NULL,
     [DatumLast] datetime NULL,
     [UserZaklj] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZaklj] datetime NULL,
-    [DatumStorno] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [ExportZaklj] bit NOT NULL DEFAULT 0,
     [ExportStorno] bit NOT NULL DEFAULT 0,
     [Z] int NOT NULL DEFAULT 0,
-    [RealDatumZaklj] datetime NULL,
-    [RealDatumStorno] datetime NULL,
-    [DatumOtklj] datetime NULL,
+    [RealDatumZaklj] datetime NOT NULL DEFAULT 0,
+    [RealDatumStorno] datetime NOT NULL DEFAULT 0,
+    [DatumOtklj] datetime NOT NULL DEFAULT 0,
     [UserOtklj] nvarchar(255) NOT NULL DEFAULT '',
     [VanjskiID] nvarchar(255) NOT NULL DEFAULT '',
     [LorrarenStatus] int NOT NULL DEFAULT 0
@@ -1680,20 +1685,20 @@ CREATE TABLE [dbo].[ProizvodnjaG] (
     [Datum] datetime NULL,
     [MT] bigint NOT NULL DEFAULT 0,
     [Zakljuceno] bit NOT NULL DEFAULT 0,
-    [DatumZaklj] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
     [BrojProizvodnje] int NOT NULL DEFAULT 0,
     [VrstaSkladista] nvarchar(10) NOT NULL DEFAULT '',
     [Godina] int NOT NULL DEFAULT 0,
     [Storno] bit NOT NULL DEFAULT 0,
     [Napomena] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumStorno] datetime NULL,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [UserOrg] nvarchar(255) NOT NULL DEFAULT '',
     [DatumOrg] datetime NULL,
     [Z] int NOT NULL DEFAULT 0,
     [UserZaklj] nvarchar(255) NOT NULL DEFAULT '',
-    [RealDatumZaklj] datetime NULL,
+    [RealDatumZaklj] datetime NOT NULL DEFAULT 0,
     [UserStorno] nvarchar(255) NOT NULL DEFAULT '',
-    [RealDatumStorno] datetime NULL
+    [RealDatumStorno] datetime NOT NULL DEFAULT 0
 )
 GO
 
@@ -1757,6 +1762,7 @@ CREATE TABLE [dbo].[RacuniG] (
     [Operater] int NOT NULL DEFAULT 0,
     [Sat] datetime NULL,
     [Stol] int NOT NULL DEFAULT 0,
+    [Sank] int NOT NULL DEFAULT 0,
     [Loyalty] nvarchar(255) NOT NULL DEFAULT '',
     [Dostavljac] int NOT NULL DEFAULT 0,
     [Kupac] bigint NOT NULL DEFAULT 0,
@@ -1828,7 +1834,7 @@ CREATE TABLE [dbo].[RacuniS] (
     [NazivArtikla] nvarchar(50) NOT NULL DEFAULT '',
     [MPC] decimal(18,2) NOT NULL DEFAULT 0,
     [Popust] decimal(18,2) NOT NULL DEFAULT 0,
-    [VrstaCijene] int NOT NULL DEFAULT 0,
+    [VrstaCijene] int NOT NULL DEFAULT 1,
     [NazivAkcije] nvarchar(200) NOT NULL DEFAULT '',
     [Napomena] nvarchar(255) NOT NULL DEFAULT '',
     [Vrsta] int NOT NULL DEFAULT 0,
@@ -1838,16 +1844,34 @@ GO
 
 CREATE TABLE [dbo].[RepkaKartice] (
     [Ime] nvarchar(100) NOT NULL DEFAULT '',
-    [VrijediDo] datetime NULL,
-    [Sifra] nvarchar(100) NOT NULL DEFAULT '',
-    [VrijediOd] datetime NULL,
+    [VrijediDo] datetime NOT NULL DEFAULT 0,
+    [Sifra] nvarchar(100) NOT NULL DEFAULT '0',
+    [VrijediOd] datetime NOT NULL DEFAULT 0,
     [VrstaLimita] int NOT NULL DEFAULT 0,
     [Limit] decimal(18,2) NOT NULL DEFAULT 0,
     [NazivRepke] nvarchar(100) NOT NULL DEFAULT '',
     [UserLast] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumLast] datetime NULL,
+    [DatumLast] datetime NOT NULL DEFAULT 0,
     [UserOrg] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumOrg] datetime NULL
+    [DatumOrg] datetime NOT NULL DEFAULT 0
+)
+GO
+
+-- Reservations as Alati > Rezervacije (frmRezervacije) lists and writes them; the upgrade's
+-- RezervacijeFrizeri creates another shape only where no such table exists.
+CREATE TABLE [dbo].[Rezervacije] (
+    [MT] bigint NOT NULL DEFAULT 0,
+    [Kasa] int NOT NULL DEFAULT 0,
+    [RB] int NOT NULL DEFAULT 0,
+    [Ime] nvarchar(100) NOT NULL DEFAULT '',
+    [Email] nvarchar(100) NOT NULL DEFAULT '',
+    [Telefon] nvarchar(50) NOT NULL DEFAULT '',
+    [Datum] datetime NOT NULL DEFAULT 0,
+    [BrojOsoba] nvarchar(50) NOT NULL DEFAULT '',
+    [Stol] int NOT NULL DEFAULT 0,
+    [Napomena] nvarchar(255) NOT NULL DEFAULT '',
+    [Aktivna] bit NOT NULL DEFAULT 1,
+    [WebRezervacija] bit NOT NULL DEFAULT 0
 )
 GO
 
@@ -1876,8 +1900,8 @@ GO
 
 CREATE TABLE [dbo].[Tecaj] (
     [NazivValute] nvarchar(50) NOT NULL DEFAULT '',
-    [Tecaj] decimal(18,6) NOT NULL DEFAULT 0,
-    [DatumOrg] datetime NULL,
+    [Tecaj] decimal(18,6) NOT NULL DEFAULT 1,
+    [DatumOrg] datetime NOT NULL DEFAULT 0,
     [UserOrg] nvarchar(255) NOT NULL DEFAULT ''
 )
 GO
@@ -1895,14 +1919,14 @@ CREATE TABLE [dbo].[TMP_InventuraSBrivovik] (
     [KalkulacijaOK] bit NOT NULL DEFAULT 0,
     [EAN] nvarchar(80) NOT NULL DEFAULT '',
     [BrListe] int NOT NULL DEFAULT 0,
-    [Trg] int NOT NULL DEFAULT 0
+    [Trg] int NOT NULL DEFAULT 1
 )
 GO
 
 CREATE TABLE [dbo].[UlazniRacuni] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Datum] datetime NULL,
-    [DatumKnjizenja] datetime NULL,
+    [DatumKnjizenja] datetime NOT NULL DEFAULT 0,
     [BrojDok] nvarchar(50) NOT NULL DEFAULT '',
     [BrojUlRacuna] int NOT NULL DEFAULT 0,
     [IznosUlRacuna] decimal(18,4) NOT NULL DEFAULT 0,
@@ -1927,9 +1951,9 @@ CREATE TABLE [dbo].[UlazniRacuni] (
     [UserLast] nvarchar(255) NOT NULL DEFAULT '',
     [DatumLast] datetime NULL,
     [UserZaklj] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZaklj] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
     [UserStorno] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumStorno] datetime NULL,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [ExportZaklj] bit NOT NULL DEFAULT 0,
     [ExportStorno] bit NOT NULL DEFAULT 0,
     [BrojPrimke] int NOT NULL DEFAULT 0
@@ -1939,7 +1963,7 @@ GO
 CREATE TABLE [dbo].[UreIre] (
     [MT] int NOT NULL DEFAULT 0,
     [Godina] int NOT NULL DEFAULT 0,
-    [VrstaDokumenta] int NOT NULL DEFAULT 0,
+    [VrstaDokumenta] int NOT NULL DEFAULT 4,
     [Ura] bit NOT NULL DEFAULT 0,
     [Broj] bigint NOT NULL DEFAULT 0,
     [Partner] bigint NOT NULL DEFAULT 0,
@@ -1954,7 +1978,7 @@ CREATE TABLE [dbo].[UreIre] (
     [ZiroRn] nvarchar(50) NOT NULL DEFAULT '',
     [PNB2] nvarchar(50) NOT NULL DEFAULT '',
     [IDVanjski] nvarchar(100) NOT NULL DEFAULT '',
-    [DatumKnjizenja] datetime NULL,
+    [DatumKnjizenja] datetime NOT NULL DEFAULT 0,
     [Poslano] bit NOT NULL DEFAULT 0
 )
 GO
@@ -1978,11 +2002,11 @@ CREATE TABLE [dbo].[VagaPostavke] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Naziv] nvarchar(100) NOT NULL DEFAULT '',
     [MT] bigint NOT NULL DEFAULT 0,
-    [Aktivno] bit NOT NULL DEFAULT 0,
+    [Aktivno] bit NOT NULL DEFAULT 1,
     [BrojTipki] int NOT NULL DEFAULT 0,
     [IPAdresa] nvarchar(15) NOT NULL DEFAULT '',
     [ModelVage] int NOT NULL DEFAULT 0,
-    [VrstaKomunikacije] int NOT NULL DEFAULT 0
+    [VrstaKomunikacije] int NOT NULL DEFAULT 1
 )
 GO
 
@@ -2013,23 +2037,23 @@ CREATE TABLE [dbo].[VPRGlava] (
     [DatumOrg] datetime NULL,
     [DatumLast] datetime NULL,
     [UserZaklj] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZaklj] datetime NULL,
-    [DatumStorno] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [ExportZaklj] bit NOT NULL DEFAULT 0,
     [ExportStorno] bit NOT NULL DEFAULT 0,
     [Z] bigint NOT NULL DEFAULT 0,
-    [RealDatumZaklj] datetime NULL,
-    [RealDatumStorno] datetime NULL,
+    [RealDatumZaklj] datetime NOT NULL DEFAULT 0,
+    [RealDatumStorno] datetime NOT NULL DEFAULT 0,
     [Napomena] nvarchar(255) NOT NULL DEFAULT '',
-    [Dospijece] datetime NULL,
+    [Dospijece] datetime NOT NULL DEFAULT 0,
     [BrojFakture] bigint NOT NULL DEFAULT 0,
-    [DatumFakture] datetime NULL,
+    [DatumFakture] datetime NOT NULL DEFAULT 0,
     [GodinaFakture] int NOT NULL DEFAULT 0,
     [UserFakture] nvarchar(255) NOT NULL DEFAULT '',
     [UserZakljFakture] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZakljFakture] datetime NULL,
+    [DatumZakljFakture] datetime NOT NULL DEFAULT 0,
     [UserStornoFakture] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumStornoFakture] datetime NULL,
+    [DatumStornoFakture] datetime NOT NULL DEFAULT 0,
     [Valuta] int NOT NULL DEFAULT 0,
     [Tecaj] decimal(18,6) NOT NULL DEFAULT 0,
     [Napomena2] nvarchar(255) NOT NULL DEFAULT ''
@@ -2153,13 +2177,13 @@ CREATE TABLE [dbo].[ZapisnikG] (
     [DatumOrg] datetime NULL,
     [DatumLast] datetime NULL,
     [UserZaklj] nvarchar(255) NOT NULL DEFAULT '',
-    [DatumZaklj] datetime NULL,
-    [DatumStorno] datetime NULL,
+    [DatumZaklj] datetime NOT NULL DEFAULT 0,
+    [DatumStorno] datetime NOT NULL DEFAULT 0,
     [ExportZaklj] bit NOT NULL DEFAULT 0,
     [ExportStorno] bit NOT NULL DEFAULT 0,
     [Z] int NOT NULL DEFAULT 0,
-    [RealDatumZaklj] datetime NULL,
-    [RealDatumStorno] datetime NULL
+    [RealDatumZaklj] datetime NOT NULL DEFAULT 0,
+    [RealDatumStorno] datetime NOT NULL DEFAULT 0
 )
 GO
 
