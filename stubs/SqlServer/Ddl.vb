@@ -126,10 +126,21 @@ Module Ddl
                 def = "(" & tr.Emit(cd.DefaultConstraint.Expression) & ")"
             End If
         End If
+        def = DateDefault(type, def)
         If notNull AndAlso (def IsNot Nothing OrElse Not constantOnly OrElse Not hasRows) AndAlso Not (constantOnly AndAlso def Is Nothing) Then sb.Append(" NOT NULL")
         If def IsNot Nothing Then sb.Append(" DEFAULT ").Append(def)
         If IsText(type) Then sb.Append(" COLLATE TSQL_CI")
         Return sb.ToString()
+    End Function
+
+    ''' <summary>A number as the default of a date column is that many days after 1900-01-01, as SQL Server converts it.</summary>
+    Private Function DateDefault(type As String, def As String) As String
+        Dim n As Double
+        If def IsNot Nothing AndAlso type.ToLowerInvariant().Contains("date") AndAlso
+           Double.TryParse(def.Trim("("c, ")"c), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, n) Then
+            Return Translator.Literal(New DateTime(1900, 1, 1).AddDays(n))
+        End If
+        Return def
     End Function
 
     Private Function Unwrap(e As ScalarExpression) As ScalarExpression
@@ -220,7 +231,7 @@ Module Ddl
                 Dim def As String = "(" & tr.Emit(d.Expression) & ")"
                 Rebuild(s, table, Sub(cols)
                                       Dim c = cols.FirstOrDefault(Function(x) String.Equals(x.Name, col, StringComparison.OrdinalIgnoreCase))
-                                      If c IsNot Nothing Then c.DefaultSql = def
+                                      If c IsNot Nothing Then c.DefaultSql = DateDefault(c.Type, def)
                                   End Sub)
             End If
             ' Primary keys, foreign keys and checks added later are not kept by SQLite.
