@@ -304,6 +304,9 @@ Partial Module modUpdateBaze
                      " 	[NormativBrutto] [numeric](18, 5) NOT NULL," & _
                      " 	[NC] [numeric](18, 5) NOT NULL," & _
                      " 	[NazivSastojka] [nvarchar](100) NOT NULL," & _
+                     " 	[IDArtiklaProd] [bigint] NOT NULL DEFAULT (0)," & _
+                     " 	[NazivProd] [nvarchar](100) NOT NULL DEFAULT ('')," & _
+                     " 	[RucniUnos] [bit] NOT NULL DEFAULT (0)," & _
                      " ) ON [PRIMARY]"
 
 

@@ -233,8 +233,6 @@ Public Class DocumentScreenTests
     End Sub
 
     Private Shared Sub MenuTablice()
-        Izvrsi("ALTER TABLE MenuDesigner ADD Grupa int NOT NULL DEFAULT 0")
-        Izvrsi("ALTER TABLE MenuDesigner ADD NazivGrupe nvarchar(50) NOT NULL DEFAULT ''")
         Izvrsi("ALTER TABLE MenuDesigner ADD Min int NOT NULL DEFAULT 0")
         Izvrsi("ALTER TABLE MenuDesigner ADD Max int NOT NULL DEFAULT 1")
         Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP) VALUES ('MENU', 4, 1, 'M1', 1, 1, 0)")

@@ -593,6 +593,7 @@ GO
 
 CREATE TABLE [dbo].[H_Stavke] (
     [ID] bigint NOT NULL DEFAULT 0,
+    [BrStavke] int NOT NULL DEFAULT 0,
     [IDArtikla] bigint NOT NULL DEFAULT 0,
     [Kolicina] decimal(18,3) NOT NULL DEFAULT 0,
     [Ambalaza] decimal(18,2) NOT NULL DEFAULT 0,
