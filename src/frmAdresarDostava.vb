@@ -11,6 +11,7 @@ Public Class frmAdresarDostava
         cboMT.ValueMember = "MT"
         ' If no default has been stored, "0" is used.
         cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
 
     End Sub
 

@@ -136,7 +136,7 @@ Partial Public Class frmArtikliTrg
         cboProizvodjac.DataSource = SelectResult("SELECT ID,Naziv from Proizvodjac union select 0 as ID, '-' as Naziv from Config order by Naziv", , True)
         cboProizvodjac.DisplayMember = "Naziv"
         cboProizvodjac.ValueMember = "ID"
-        cboProizvodjac.SelectedValue = 0
+        cboProizvodjac.SelectedValue = 0L
     End Sub
 
     Sub PuniZemljaPodrijetla()
@@ -144,7 +144,7 @@ Partial Public Class frmArtikliTrg
         cboZemljaPodrijetla.DataSource = SelectResult("SELECT ID,Naziv from ZemljaPodrijetla union select 0 as ID, '-' as Naziv from Config order by Naziv", , True)
         cboZemljaPodrijetla.DisplayMember = "Naziv"
         cboZemljaPodrijetla.ValueMember = "ID"
-        cboZemljaPodrijetla.SelectedValue = 0
+        cboZemljaPodrijetla.SelectedValue = 0L
 
     End Sub
 
@@ -154,7 +154,7 @@ Partial Public Class frmArtikliTrg
         cboUvoznik.DataSource = SelectResult("SELECT ID,Naziv from Uvoznik union select 0 as ID, '-' as Naziv from Config order by Naziv", , True)
         cboUvoznik.DisplayMember = "Naziv"
         cboUvoznik.ValueMember = "ID"
-        cboUvoznik.SelectedValue = 0
+        cboUvoznik.SelectedValue = 0L
 
     End Sub
 
@@ -166,7 +166,7 @@ Partial Public Class frmArtikliTrg
         cboSastav.DataSource = SelectResult("SELECT ID,convert(nvarchar,ID) + ' - ' + Naziv as Naziv from Sastav where IDDrzave=" & mDrzava & " union select 0 as ID, '-' as Naziv from Config order by ID", , True)
         cboSastav.DisplayMember = "Naziv"
         cboSastav.ValueMember = "ID"
-        cboSastav.SelectedValue = 0
+        cboSastav.SelectedValue = 0L
 
     End Sub
 
@@ -176,7 +176,7 @@ Partial Public Class frmArtikliTrg
         cboTemplate.DataSource = SelectResult("SELECT ID,Naziv from Artikli_naziv_templ", , True)
         cboTemplate.DisplayMember = "Naziv"
         cboTemplate.ValueMember = "ID"
-        cboProizvodjac.SelectedValue = 0
+        cboProizvodjac.SelectedValue = 0L
 
     End Sub
 

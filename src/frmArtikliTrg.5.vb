@@ -269,9 +269,9 @@ Partial Public Class frmArtikliTrg
                 Else
                     ' No Artikli_Dodatno row: every extra field goes to its default, keeping the
                     ' same kind-1 rule for free price entry.
-                    cboProizvodjac.SelectedValue = 0
-                    cboZemljaPodrijetla.SelectedValue = 0
-                    cboUvoznik.SelectedValue = 0
+                    cboProizvodjac.SelectedValue = 0L
+                    cboZemljaPodrijetla.SelectedValue = 0L
+                    cboUvoznik.SelectedValue = 0L
                     cboFinTroskovi.SelectedValue = 0
                     rbNaVaguNE.Checked = True
                     nudSifraNaVagi.Enabled = False
@@ -285,7 +285,7 @@ Partial Public Class frmArtikliTrg
                         chkDozvoljenUnosCijeneUsluga.Checked = False
                         chkDozvoljenUnosCijeneUsluga.Enabled = True
                     End If
-                    cboSastav.SelectedValue = 0
+                    cboSastav.SelectedValue = 0L
                     txtNapomenaPlacanje.Clear()
                     txtNapomenaPlacanje2.Clear()
                     chkPlaviDizel.Checked = False

@@ -93,21 +93,21 @@ Partial Public Class frmArtikliUgo
         cboProizvodjac.DataSource = SelectResult("SELECT ID,Naziv from Proizvodjac union select 0 as ID, '-' as Naziv from Config order by Naziv", Nothing, True)
         cboProizvodjac.DisplayMember = "Naziv"
         cboProizvodjac.ValueMember = "ID"
-        cboProizvodjac.SelectedValue = 0
+        cboProizvodjac.SelectedValue = 0L
     End Sub
     Public Sub PuniZemljaPodrijetla()
 
         cboZemljaPodrijetla.DataSource = SelectResult("SELECT ID,Naziv from ZemljaPodrijetla union select 0 as ID, '-' as Naziv from Config order by Naziv", Nothing, True)
         cboZemljaPodrijetla.DisplayMember = "Naziv"
         cboZemljaPodrijetla.ValueMember = "ID"
-        cboZemljaPodrijetla.SelectedValue = 0
+        cboZemljaPodrijetla.SelectedValue = 0L
     End Sub
     Public Sub PuniUvoznik()
 
         cboUvoznik.DataSource = SelectResult("SELECT ID,Naziv from Uvoznik union select 0 as ID, '-' as Naziv from Config order by Naziv", Nothing, True)
         cboUvoznik.DisplayMember = "Naziv"
         cboUvoznik.ValueMember = "ID"
-        cboUvoznik.SelectedValue = 0
+        cboUvoznik.SelectedValue = 0L
     End Sub
 
 

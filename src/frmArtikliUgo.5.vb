@@ -198,9 +198,9 @@ Partial Public Class frmArtikliUgo
                 End If
 
             Else
-                cboProizvodjac.SelectedValue = 0
-                cboUvoznik.SelectedValue = 0
-                cboZemljaPodrijetla.SelectedValue = 0
+                cboProizvodjac.SelectedValue = 0L
+                cboUvoznik.SelectedValue = 0L
+                cboZemljaPodrijetla.SelectedValue = 0L
                 cboFinTroskovi.SelectedValue = 0
                 chkHotel.Checked = False
                 chkDozvoljenUnosMase.Checked = False

@@ -323,6 +323,7 @@ IcnDalje:
         ' The default location comes from the stored setting. Setting it fires
         ' SelectedIndexChanged, which fills the register list.
         Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+        cboMT_SelectedIndexChanged(cboMT, EventArgs.Empty)
     End Sub
 
     Private Sub cboMT_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboMT.SelectedIndexChanged

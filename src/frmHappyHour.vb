@@ -26,6 +26,7 @@ Public Class frmHappyHour
     cboMT.ValueMember = "MT"
     ' This uses the default MT stored in the settings, or "0" when none is stored.
     cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+    PostaviKasu()
 
     'Punjenje trenutne vrijednosti s stanjem na dan
     PostaviDefault()

@@ -30,6 +30,7 @@ Public Class frmIspisCjenikaUGO
         ' The default location is read from the user's VB settings under DefMT. Changing it
         ' triggers cboMT_SelectedValueChanged, which fills the till list.
         cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
     End Sub
 
 

@@ -13,7 +13,8 @@ Public Class frmIspravakInventure
     ' The default MT comes from the "DefMT" setting ("0" if unset). Setting SelectedValue fires
     ' cboMT_SelectedIndexChanged, which fills cboInventure.
     Dim Sf As String = GetSetting("Bratenex", "OM", "DefMT", "0")
-    cboMT.SelectedValue = Sf
+    cboMT.SelectedValue = CLng(Val(Sf))
+    cboMT_SelectedIndexChanged(cboMT, EventArgs.Empty)
   End Sub
 
   ''' <summary>

@@ -562,10 +562,12 @@ Public Class frmKopiranjeCjenikaUgo
         ' SelectedValue raises the change events, which load the registers and the price grid
         ' before the target list is filled below.
         cboMTSa.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+        cboMTSa_SelectedValueChanged(cboMTSa, EventArgs.Empty)
         cboMTNa.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
         cboMTNa.DisplayMember = "NazivMT"
         cboMTNa.ValueMember = "MT"
         cboMTNa.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+        cboMTNa_SelectedValueChanged(cboMTNa, EventArgs.Empty)
         ' Loads the grid once more after both combos are set, because the event-driven loads above
         ' may run before cboKasaSa has items.
         Postavi()

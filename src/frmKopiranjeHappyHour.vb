@@ -14,11 +14,13 @@ Public Class frmKopiranjeHappyHour
         ' The default cost center comes from the user's saved settings, with "0" when none is
         ' stored.
         cboMTSa.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+        cboMTSa_SelectedValueChanged(cboMTSa, EventArgs.Empty)
 
         cboMTNa.DataSource = modSmartOffice.SelectResult("Select MT,NazivMT from MT order by NazivMT", , True)
         cboMTNa.DisplayMember = "NazivMT"
         cboMTNa.ValueMember = "MT"
         cboMTNa.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+        cboMTNa_SelectedValueChanged(cboMTNa, EventArgs.Empty)
 
         lblPricekajte.Visible = False
         lblProgArtikli.Visible = False

@@ -444,6 +444,7 @@ Public Class frmLayout
                 cboMT.ValueMember = "MT"
                 ' Falls back to "0" when no default location is stored.
                 cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+                cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
 
             Catch ex As Exception
 

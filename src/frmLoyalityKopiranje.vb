@@ -18,7 +18,7 @@ Public Class frmLoyalityKopiranje
         cboMTNa.DataSource = SelectResult("Select MT, NazivMT from MT where Aktivan=1 Union Select -1 as MT, '*SVA MJESTA TROŠKA' as NazivMT from MT order by NazivMT", Nothing, True)
         cboMTNa.DisplayMember = "NazivMT"
         cboMTNa.ValueMember = "MT"
-        cboMTNa.SelectedValue = -1
+        cboMTNa.SelectedValue = -1L
 
         ' Only the source grid is filled on load. dgvna stays empty until a source row is clicked.
         Me.PostaviKarticeSa()

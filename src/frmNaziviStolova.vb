@@ -19,6 +19,7 @@ Public Class frmNaziviStolova
         cboMT.DataSource = dM
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
 
     End Sub
 

@@ -354,7 +354,7 @@ Public Class frmPregledArtikalaNormativa
         cboMT.ValueMember = "MT"
         ' -1 is selected by default. The value change calls Prikaz, which exits at once because
         ' the product list is still empty.
-        cboMT.SelectedValue = -1
+        cboMT.SelectedValue = -1L
     End Sub
 
     ''' <summary>

@@ -19,6 +19,7 @@ Public Class frmPregledObracunaBlagajne
         cboMT.DataSource = mtcbo
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
 
         ''''''''''''''''''''''''''''''''''''''''
         'Postavi datume

@@ -395,6 +395,7 @@ Public Class frmPregledObracunaBlagajne_BIH
         cboMT.DataSource = dt
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
 
         ' Defaults to the current month. DaysInMonth handles leap years, so February 2024 gives
         ' the 1st to the 29th.

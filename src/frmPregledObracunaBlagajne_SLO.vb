@@ -398,6 +398,7 @@ Public Class frmPregledObracunaBlagajne_SLO
         cboMT.DataSource = RS
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
 
         ' The range defaults to the current month, for example 1 to 30 in a 30-day month.
         dtpDatumOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)

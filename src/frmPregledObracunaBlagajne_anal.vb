@@ -58,6 +58,7 @@ Public Class frmPregledObracunaBlagajne_anal
         cboMT.DataSource = mt
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
 
         ' The range defaults to the current month, both ends at midnight. For a 30-day month it
         ' runs from day 1 to day 30.

@@ -34,6 +34,7 @@ Public Class frmPregledObracunaBlagajniPoVrstamaPlacanja
         cboMT.DataSource = tbl
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
         ' The default range starts on the first day of the current month at midnight.
         dtpDatumOd.Value = DateSerial(Now.Year, Now.Month, 1)
         ' Last day of the current month. Date.DaysInMonth gives 30 for a 30-day month and 28 or 29

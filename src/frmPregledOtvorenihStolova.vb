@@ -47,6 +47,7 @@ Public Class frmPregledOtvorenihStolova
         cboMT.DataSource = REZ
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
     End Sub
 
     Private Sub cboMT_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMT.SelectedValueChanged

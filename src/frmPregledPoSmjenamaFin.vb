@@ -17,6 +17,7 @@ Public Class frmPregledPoSmjenamaFin
         cboMT.DataSource = dtPomocnaMT
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
         ' Defaults to the current month, from day 1 to DaysInMonth, for example 29 for a leap-year
         ' February.
         dtpDatumOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)

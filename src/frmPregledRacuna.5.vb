@@ -286,7 +286,7 @@ Partial Public Class frmPregledRacuna
                 ' Quotes in PB are doubled so the value stays inside the SQL literal.
                 Dt = SelectResult("Select ID from Adresar where PB='" & Replace(PoreznBroj, "'", "''") & "'", Nothing, True)
                 If Dt.Rows.Count = 0 Then
-                    Me.cboFilterKupac.SelectedValue = 0
+                    Me.cboFilterKupac.SelectedValue = 0L
                 Else
                     Me.cboFilterKupac.SelectedValue = Dt.Rows(0)("ID")
                 End If
@@ -302,7 +302,7 @@ Partial Public Class frmPregledRacuna
             If PoreznBroj <> "" Then
                 Dt = SelectResult("Select ID from AdresarEvidencijski where PB='" & Replace(PoreznBroj, "'", "''") & "'", Nothing, True)
                 If Dt.Rows.Count = 0 Then
-                    Me.cboFilterKupac.SelectedValue = 0
+                    Me.cboFilterKupac.SelectedValue = 0L
                 Else
                     Me.cboFilterKupac.SelectedValue = Dt.Rows(0)("ID")
                 End If

@@ -15,6 +15,7 @@ Partial Public Class frmPregledRacuna
         ' the register list for the selected location. The stored default is "0" when no setting
         ' exists.
         Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
 
         Me.cboFilterOperater.DataSource = modSmartOffice.SelectResult("Select ID,ImeOperatera from Operateri order by ImeOperatera", Nothing, True)
         Me.cboFilterOperater.DisplayMember = "ImeOperatera"

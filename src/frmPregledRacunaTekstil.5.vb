@@ -87,6 +87,7 @@ Partial Public Class frmPregledRacunaTekstil
         ' The default cost centre comes from the saved setting and falls back to "0" when none has
         ' been stored.
         cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
 
         cboFilterOperater.DataSource = SelectResult("Select ID,ImeOperatera from Operateri order by ImeOperatera", , True)
         cboFilterOperater.DisplayMember = "ImeOperatera"

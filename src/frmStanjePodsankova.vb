@@ -314,6 +314,7 @@ Public Class frmStanjePodsankova
         cboSank.DataSource = SelectResult("SELECT ID,Naziv from Podsankovi where MT=" & cboMT.SelectedValue & " UNION SELECT 0 as ID, 'GLAVNO SKLADIŠTE' as Naziv from Config order by ID", Nothing, True)
         cboSank.DisplayMember = "Naziv"
         cboSank.ValueMember = "ID"
+        PostaviStareInventure()
     End Sub
 
     ''' <summary>
@@ -744,7 +745,7 @@ Public Class frmStanjePodsankova
         cboStareInventure.DisplayMember = "DatumZaklj"
         cboStareInventure.ValueMember = "ID"
         ' Selects the new-count row.
-        cboStareInventure.SelectedValue = -1
+        cboStareInventure.SelectedValue = -1L
     End Sub
 
     Private Sub cboMT_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMT.SelectedIndexChanged

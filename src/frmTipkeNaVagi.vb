@@ -20,6 +20,7 @@ Public Class frmTipkeNaVagi
         cboMT.ValueMember = "MT"
         ' Preselects the location saved under Bratenex/OM/DefMT; "0" is used when nothing is saved.
         cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
     End Sub
 
     Private Sub cboMT_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.SelectedIndexChanged

@@ -625,6 +625,7 @@ Public Class frmUdaljeneKonekcije
             cboMT.DisplayMember = "NazivMT"
             cboMT.ValueMember = "MT"
             cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+            cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
             cboMT.Visible = True
             cboKasa.Visible = True
 

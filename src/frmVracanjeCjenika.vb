@@ -21,6 +21,7 @@ Public Class frmVracanjeCjenika
         ' Setting this raises SelectedValueChanged, which fills the register list; "0" is used
         ' when no default is saved.
         cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
     End Sub
 
     Private Sub cboMT_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboMT.SelectedIndexChanged

@@ -68,8 +68,8 @@ Public Class frmZaduzenjeSankova
             Dim dt As DataTable = SelectResult("Select * from ZaduzenjeSankaG where MT=" & cboMT.SelectedValue & " and Godina=" & nudGodina.Value & " and Broj=" & nudBroj.Value, Nothing, True)
             If dt.Rows.Count > 0 Then
                 nudIDZad.Value = dt.Rows(0)("ID")
-                cboOtpremno.SelectedValue = dt.Rows(0)("Otpremno")
-                cboDopremno.SelectedValue = dt.Rows(0)("Dopremno")
+                cboOtpremno.SelectedValue = CLng(dt.Rows(0)("Otpremno"))
+                cboDopremno.SelectedValue = CLng(dt.Rows(0)("Dopremno"))
                 dtpDatum.Value = dt.Rows(0)("Datum")
                 txtNapomena.Text = dt.Rows(0)("Napomena")
                 LockPeriod = PostojiLock(dt.Rows(0)("Datum"), CLng(cboMT.SelectedValue))

@@ -112,6 +112,7 @@ Public Class frm_financijski_index_na_proslu_godinu
         Me.cboMT.DataSource = dtNum
         Me.cboMT.DisplayMember = "NazivMT"
         Me.cboMT.ValueMember = "MT"
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
 
         ' The default range is the current month, from day 1 to the last day given by DaysInMonth,
         ' for example 1 to 30 in a 30-day month.

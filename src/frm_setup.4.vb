@@ -22,7 +22,7 @@ Partial Public Class frm_setup
         ' Language and external program are read under the executable's assembly name, not under
         ' "RetailSuite". So these two settings are kept per executable. cboJezik is bound before
         ' SelectedValue is set, so the value can match ValueMember.
-        cboJezik.SelectedValue = GetSetting(My.Application.Info.AssemblyName, "Param", "Jezik", "0")
+        cboJezik.SelectedValue = CInt(Val(GetSetting(My.Application.Info.AssemblyName, "Param", "Jezik", "0")))
         tx_vanjskiEXE.Text = GetSetting(My.Application.Info.AssemblyName, "Param", "VanjskiEXE", "")
 
         ' App holds two checkboxes as a number: 0 = neither, 1 = chkOM only, 2 = chkGO only, 3 =

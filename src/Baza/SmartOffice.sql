@@ -131,7 +131,7 @@ CREATE TABLE [dbo].[MTOper] (
 GO
 
 CREATE TABLE [dbo].[PoreziPDV] (
-    [ID] bigint NOT NULL DEFAULT 0,
+    [ID] int NOT NULL DEFAULT 0,
     [Kategorija] nvarchar(255) NOT NULL DEFAULT '',
     [Stopa] decimal(18,2) NOT NULL DEFAULT 0,
     [PrerStopa] decimal(18,4) NOT NULL DEFAULT 0,
@@ -176,7 +176,7 @@ CREATE TABLE [dbo].[JMJ] (
 GO
 
 CREATE TABLE [dbo].[Odjeli] (
-    [ID] bigint NOT NULL DEFAULT 0,
+    [ID] int NOT NULL DEFAULT 0,
     [Naziv] nvarchar(255) NOT NULL DEFAULT '',
     [LorrarenStatus] int NOT NULL DEFAULT 0,
     [Aktivan] bit NOT NULL DEFAULT 0,
@@ -339,7 +339,7 @@ GO
 
 CREATE TABLE [dbo].[Artikli_Pretvorba] (
     [IDArtikla] bigint NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [IDArtiklaUlaz] bigint NOT NULL DEFAULT 0
 )
 GO
@@ -380,7 +380,7 @@ CREATE TABLE [dbo].[Brivovik] (
 GO
 
 CREATE TABLE [dbo].[Cjenik] (
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [IDArtikla] bigint NOT NULL DEFAULT 0,
     [Kasa] int NOT NULL DEFAULT 0,
     [MPC1] decimal(18,4) NOT NULL DEFAULT 0,
@@ -422,7 +422,7 @@ GO
 CREATE TABLE [dbo].[CjenikLoyality] (
     [IDArtikla] bigint NOT NULL DEFAULT 0,
     [Odjel] bit NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [LoyalityKartica] nvarchar(100) NOT NULL DEFAULT '',
     [Popust] bit NOT NULL DEFAULT 0,
     [IznosPopusta] decimal(18,2) NOT NULL DEFAULT 0,
@@ -773,7 +773,7 @@ GO
 CREATE TABLE [dbo].[KalkulacijeProizvG] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Datum] datetime NULL,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [Broj] bigint NOT NULL DEFAULT 0,
     [Godina] int NOT NULL DEFAULT 0,
     [Zakljuceno] bit NOT NULL DEFAULT 0,
@@ -885,7 +885,7 @@ GO
 CREATE TABLE [dbo].[Lock] (
     [RB] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [LockDatum] datetime NULL,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [DatumZakljucivanja] datetime NULL,
     [UserZakljucivanja] nvarchar(100) NOT NULL DEFAULT ''
 )
@@ -928,8 +928,8 @@ GO
 
 CREATE TABLE [dbo].[MedjusklG] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Otpremno] int NOT NULL DEFAULT 0,
-    [Dopremno] int NOT NULL DEFAULT 0,
+    [Otpremno] bigint NOT NULL DEFAULT 0,
+    [Dopremno] bigint NOT NULL DEFAULT 0,
     [Godina] int NOT NULL DEFAULT 0,
     [RBMedjuskl] int NOT NULL DEFAULT 0,
     [Datum] datetime NULL,
@@ -990,7 +990,7 @@ GO
 CREATE TABLE [dbo].[MPRFaktura_Tekst] (
     [Godina] int NOT NULL DEFAULT 0,
     [BrojFakture] bigint NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [Tekst] nvarchar(255) NOT NULL DEFAULT ''
 )
 GO
@@ -1158,7 +1158,7 @@ CREATE TABLE [dbo].[Narudzbe] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Stol] int NOT NULL DEFAULT 0,
     [Operater] int NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [Kasa] int NOT NULL DEFAULT 0,
     [IDArtikla] bigint NOT NULL DEFAULT 0,
     [Dostava] bit NOT NULL DEFAULT 0,
@@ -1208,7 +1208,7 @@ CREATE TABLE [dbo].[NarudzbeCook] (
     [VrijemeBrisanja] datetime NULL,
     [VrijemeKucanja] datetime NULL,
     [IDVeza] bigint NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [Kasa] int NOT NULL DEFAULT 0,
     [Stol] int NOT NULL DEFAULT 0,
     [BrojNarudzbe] int NOT NULL DEFAULT 0,
@@ -1420,7 +1420,7 @@ GO
 CREATE TABLE [dbo].[Placanja] (
     [Broj] int NOT NULL DEFAULT 0,
     [Iznos] decimal(18,2) NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [Godina] int NOT NULL DEFAULT 0,
     [Ura] bit NOT NULL DEFAULT 0,
     [Datum] datetime NULL,
@@ -1854,8 +1854,8 @@ GO
 CREATE TABLE [dbo].[SmartComm] (
     [RB] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Naredba] nvarchar(50) NOT NULL DEFAULT '',
-    [MTKreiranja] int NOT NULL DEFAULT 0,
-    [MTPrimanja] int NOT NULL DEFAULT 0,
+    [MTKreiranja] bigint NOT NULL DEFAULT 0,
+    [MTPrimanja] bigint NOT NULL DEFAULT 0,
     [IDDokumenta] bigint NOT NULL DEFAULT 0,
     [DatumKreiranja] datetime NULL,
     [UserKreiranja] nvarchar(100) NOT NULL DEFAULT '',
@@ -1864,7 +1864,7 @@ CREATE TABLE [dbo].[SmartComm] (
 GO
 
 CREATE TABLE [dbo].[Sortiranje] (
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [BrBrivovik] int NOT NULL DEFAULT 0,
     [PodBrBrivovik] int NOT NULL DEFAULT 0,
     [Vrsta] int NOT NULL DEFAULT 0,
@@ -1937,7 +1937,7 @@ CREATE TABLE [dbo].[UlazniRacuni] (
 GO
 
 CREATE TABLE [dbo].[UreIre] (
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [Godina] int NOT NULL DEFAULT 0,
     [VrstaDokumenta] int NOT NULL DEFAULT 0,
     [Ura] bit NOT NULL DEFAULT 0,
@@ -1991,7 +1991,7 @@ CREATE TABLE [dbo].[VagaTipke] (
     [MT] bigint NOT NULL DEFAULT 0,
     [Funkcija] int NOT NULL DEFAULT 0,
     [Tipka] int NOT NULL DEFAULT 0,
-    [IDArtikla] int NOT NULL DEFAULT 0
+    [IDArtikla] bigint NOT NULL DEFAULT 0
 )
 GO
 
@@ -2126,7 +2126,7 @@ GO
 
 CREATE TABLE [dbo].[ZalihaPopis] (
     [IDArtikla] bigint NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [PodSank] int NOT NULL DEFAULT 0,
     [Donos] decimal(18,5) NOT NULL DEFAULT 0,
     [Popis] decimal(18,5) NOT NULL DEFAULT 0,

@@ -32,6 +32,7 @@ Public Class frmOperateri
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
         NapuniOper()
         If GetSetting("Bratenex", "OM", "Lorraren", "0") = "1" Then
             btnPovuciIzStepa.Visible = True

@@ -24,7 +24,7 @@ Public Class frmPregledNormativa
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         ' Start on all cost centres, which matches the rbSviNormativi default.
-        cboMT.SelectedValue = -1
+        cboMT.SelectedValue = -1L
     End Sub
 
     Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOdustani.Click
@@ -203,7 +203,7 @@ Public Class frmPregledNormativa
     Private Sub rbSviNormativi_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbSviNormativi.CheckedChanged
         If rbSviNormativi.Checked = True Then
             ' Resetting to -1 raises SelectedValueChanged, which reloads the tills for -1.
-            cboMT.SelectedValue = -1
+            cboMT.SelectedValue = -1L
             cboMT.Enabled = False
             cboKasa.Enabled = False
         End If

@@ -646,6 +646,13 @@ Public Class Session
                 hints.Add(If(se Is Nothing, Nothing, tr.TypeOfExpression(se.Expression)))
                 names.Add(If(se IsNot Nothing AndAlso se.ColumnName Is Nothing AndAlso Not TypeOf se.Expression Is ColumnReferenceExpression, "", Nothing))
             Next
+            ' A union's column is bigint where any of its parts is, as on SQL Server.
+            For Each other In Specs(s.QueryExpression).Skip(1)
+                For i As Integer = 0 To Math.Min(hints.Count, other.SelectElements.Count) - 1
+                    Dim se = TryCast(other.SelectElements(i), SelectScalarExpression)
+                    If se IsNot Nothing AndAlso hints(i) = "int" AndAlso tr.TypeOfExpression(se.Expression) = "bigint" Then hints(i) = "bigint"
+                Next
+            Next
         End If
         Dim rows As New List(Of Object())
         Dim cols As New List(Of ResultColumn)
@@ -700,6 +707,12 @@ Public Class Session
         Next
         Done(rows.Count, True, &HC1)
     End Sub
+
+    Private Shared Function Specs(q As QueryExpression) As IEnumerable(Of QuerySpecification)
+        If TypeOf q Is BinaryQueryExpression Then Return Specs(DirectCast(q, BinaryQueryExpression).FirstQueryExpression).Concat(Specs(DirectCast(q, BinaryQueryExpression).SecondQueryExpression))
+        If TypeOf q Is QueryParenthesisExpression Then Return Specs(DirectCast(q, QueryParenthesisExpression).QueryExpression)
+        Return If(TypeOf q Is QuerySpecification, {DirectCast(q, QuerySpecification)}, {})
+    End Function
 
     Private Shared Function FirstSpec(q As QueryExpression) As QuerySpecification
         If TypeOf q Is QuerySpecification Then Return DirectCast(q, QuerySpecification)
