@@ -70,11 +70,11 @@ Partial Public Class frmPregledVirmanskihRacuna
                 ' query, the result depends on what cboKupac holds when the location changes.
                 dt = modSmartOffice.SelectResult((" Select mtvi.MT,mtvi.idpartner,mtvi.server,mtvi.baza,mtvi.korisnik,mtvi.port, mt_dobmap.KasaFaktura,mt_dobmap.KasaCjenika,mt_dobmap.Stol,mt_dobmap.Porez,mt_dobmap.Operater from MT_VanjskiInterface mtvi" _
                                 & " inner join VanjskiInterface_Templ vitmp on vitmp.id_vi_templ=mtvi.id_vi_templ" _
-                                & " inner join MT_DobavljacMAP mt_dobmap on mt_dobmap.MT=" & cboMT.SelectedValue & " and mt_dobmap.iddobavljac=" & cboKupac.SelectedValue _
-                              & " where mtvi.MT=" & cboMT.SelectedValue & " and vitmp.naziv_vi_templ='GI' and vitmp.smjer=1 and mtvi.idpartner=" & cboKupac.SelectedValue), Nothing, True)
+                                & " inner join MT_DobavljacMAP mt_dobmap on mt_dobmap.MT=" & cboMT.SelectedValue & " and mt_dobmap.iddobavljac=" & CInt(cboKupac.SelectedValue) _
+                              & " where mtvi.MT=" & cboMT.SelectedValue & " and vitmp.naziv_vi_templ='GI' and vitmp.smjer=1 and mtvi.idpartner=" & CInt(cboKupac.SelectedValue)), Nothing, True)
 
-                ' Any exception, including an empty customer value, ends in the empty Catch, so
-                ' the button keeps whatever visibility it had before.
+                ' An empty customer value counts as 0, which no interface row has, so the button
+                ' is hidden until a customer is chosen; other exceptions end in the empty Catch.
                 If dt.Rows.Count > 0 Then
                     btnFakturirajVI.Visible = True
                 Else

@@ -70,7 +70,7 @@ Partial Public Class frmPregledVirmanskihRacuna
         dgGlava.Columns.Item(1).Visible = False
         dgGlava.Columns.Item(12).Visible = False
         'Width
-        dgGlava.Columns.Item(1).Width = 0
+        dgGlava.Columns.Item(1).Width = dgGlava.Columns.Item(1).MinimumWidth
         dgGlava.Columns.Item(2).Width = 300
         dgGlava.Columns.Item(3).Width = 120
         dgGlava.Columns.Item(4).Width = 50

@@ -1,0 +1,162 @@
+Imports System.Data.SqlClient
+Imports DevExpress.XtraEditors
+Imports SmartOffice
+Imports Xunit
+
+''' <summary>
+''' The lists of issue 25 under Mono, where a ComboBox selects only an item of the value's own type
+''' and a list filled in SelectedValueChanged is not filled again when ValueMember is set: one
+''' screen for each way a value reaches a list (a literal, a row of another table, a setting
+''' string, a list filled from another list), on a catalog of the schema script plus UpdateBaze.
+''' MT 1 is the first of two in the lists and has till 1.
+''' </summary>
+Public Class ListScreenTests
+    Implements IDisposable
+
+    Private Shared mConn As SqlConnection
+    Private Shared mOvaBaza As clsOvaBaza
+    Private ReadOnly mForms As New List(Of Form)
+    Private ReadOnly mPoruke As New List(Of String)
+
+    Public Sub New()
+        If mConn Is Nothing Then
+            Dim dir As String = IO.Path.GetDirectoryName(New Uri(GetType(ListScreenTests).Assembly.CodeBase).LocalPath)
+            While Not IO.File.Exists(IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql"))
+                dir = IO.Path.GetDirectoryName(dir)
+            End While
+            mConn = New SqlConnection(TestDatabase.Start(IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql")) & ";Persist Security Info=True")
+            mConn.Open()
+            modSmartOffice.myConnection = mConn
+            AddHandler XtraMessageBox.DialogShown, AddressOf Odgovori
+            Try
+                modUpdateBaze.UpdateBaze(True)
+            Finally
+                RemoveHandler XtraMessageBox.DialogShown, AddressOf Odgovori
+            End Try
+            Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan, Vrsta) VALUES (2, 'ZZ MT 2', 1, 3)")
+            Izvrsi("INSERT INTO Brivovik (BrBrivovik, MT, NazivBrivovik, Aktivno) VALUES (1, 1, 'Kasa 1', 1)")
+            Izvrsi("INSERT INTO Odjeli (ID, Naziv, Aktivan) VALUES (2, 'Odjel 2', 1)")
+            mOvaBaza = New clsOvaBaza()
+            mOvaBaza.IsGlavna = True
+        End If
+        modSmartOffice.myConnection = mConn
+        modSmartOffice.OvaBaza = mOvaBaza
+        modSmartOffice.gUserID = 99999999
+        modSmartOffice.gUserName = "test"
+        AddHandler XtraMessageBox.DialogShown, AddressOf Odgovori
+    End Sub
+
+    ''' <summary>Every message box is noted and answered Yes (the screens ask to confirm a save).</summary>
+    Private Sub Odgovori(sender As Object, e As EventArgs)
+        Dim dlg = CType(sender, Form)
+        mPoruke.Add(dlg.Text & ": " & String.Join(" ", dlg.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control)).Select(Function(c) c.Text)))
+        dlg.DialogResult = DialogResult.Yes
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        RemoveHandler XtraMessageBox.DialogShown, AddressOf Odgovori
+        For Each f In mForms
+            f.Close()
+            f.Dispose()
+        Next
+        For Each p In Application.OpenForms.OfType(Of frmPoruka)().ToList()
+            p.Dispose()
+        Next
+    End Sub
+
+    Private Function Otvori(Of T As Form)(f As T) As T
+        mForms.Add(f)
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Sub Izvrsi(sql As String)
+        Using cmd As New SqlCommand(sql, mConn)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Tablica(sql As String) As DataTable
+        Return modSmartOffice.SelectResult(sql, Nothing, True)
+    End Function
+
+    ''' <summary>The program's own notices (frmPoruka) and the message boxes shown so far.</summary>
+    Private Function Obavijesti() As String
+        Return String.Join(" | ", mPoruke.Concat(Application.OpenForms.OfType(Of frmPoruka)().Select(Function(p) p.lblPoruka.Text)))
+    End Function
+
+    ''' <summary>A literal: the "-" manufacturer, country and importer (ID 0 of bigint lists) are selected for a new article and saved with it.</summary>
+    <Fact>
+    Public Sub ArtikliUgo_NewArticleIsSavedWithTheDefaultManufacturerCountryAndImporter()
+        Dim f = Otvori(New frmArtikliUgo())
+        f.btnNoviUnos_Click(f.btnNoviUnos, EventArgs.Empty)
+        ' The code first: leaving its field looks it up, as the user goes on to the name.
+        f.txtSifraBarcode.Text = "C1"
+        f.txtNazivArtikla.Focus()
+        Application.DoEvents()
+        f.txtNazivArtikla.Text = "ČAJ"
+        f.txtNazivKasa.Text = "ČAJ"
+        f.btnSpremi.PerformClick()
+        Application.DoEvents()
+
+        Dim dt = Tablica("SELECT d.ProizvodjacID, d.ZemljaPodrijetlaID, d.UvoznikID FROM Artikli a INNER JOIN Artikli_Dodatno d ON d.IDArtikla = a.ID WHERE a.Naziv = 'ČAJ'")
+        Assert.True(dt.Rows.Count = 1, Obavijesti())
+        Assert.Equal(0L, CLng(dt.Rows(0)("ProizvodjacID")))
+        Assert.Equal(0L, CLng(dt.Rows(0)("ZemljaPodrijetlaID")))
+        Assert.Equal(0L, CLng(dt.Rows(0)("UvoznikID")))
+    End Sub
+
+    ''' <summary>A row of another table: a saved article shows its department and tax (Artikli's int columns against the keys of Odjeli and PoreziPDV).</summary>
+    <Fact>
+    Public Sub ArtikliUgo_SavedArticleLoadsWithItsDepartmentAndTax()
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, JMJ, Ambalaza) VALUES ('KAVA', 0, 1, 'K1', 2, 2, 0, 1, 0)")
+        Dim id = CLng(Tablica("SELECT ID FROM Artikli WHERE Sifra = 'K1'").Rows(0)(0))
+        Dim f = Otvori(New frmArtikliUgo())
+        f.PrikaziArtikl(id)
+
+        Assert.Equal(2, CInt(f.cboOdjel.SelectedValue))
+        Assert.Equal(2, CInt(f.cboPorez.SelectedValue))
+        Assert.Equal(1, CInt(f.cboJMJ.SelectedValue))
+    End Sub
+
+    ''' <summary>A setting string: the stocktake correction opens on the default MT and lists its stocktakes.</summary>
+    <Fact>
+    Public Sub IspravakInventure_OpensOnTheDefaultMTWithItsStocktakes()
+        Izvrsi("INSERT INTO InventuraG (Godina, MT, BrInventure, VrstaInventure, Datum, VrstaSkladista) VALUES (2026, 2, 1, 1, '2026-03-10', 'U')")
+        Dim prije As String = GetSetting("Bratenex", "OM", "DefMT", Nothing)
+        SaveSetting("Bratenex", "OM", "DefMT", "2")
+        Try
+            Dim f = Otvori(New frmIspravakInventure())
+            Assert.Equal(2L, CLng(f.cboMT.SelectedValue))
+            Assert.Equal(1, f.cboInventure.Items.Count)
+        Finally
+            If String.IsNullOrEmpty(prije) Then DeleteSetting("Bratenex", "OM", "DefMT") Else SaveSetting("Bratenex", "OM", "DefMT", prije)
+        End Try
+    End Sub
+
+    ''' <summary>A list filled from another list: the delivery address book opens with the till of the default MT, and a new address is saved to it.</summary>
+    <Fact>
+    Public Sub AdresarDostava_OpensWithTheTillOfItsMTAndSavesANewAddress()
+        Dim prije As String = GetSetting("Bratenex", "OM", "DefMT", Nothing)
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
+        Try
+            Dim f = Otvori(New frmAdresarDostava())
+            Assert.Equal(1, f.cboKasa.Items.Count)
+            f.txtTelefon.Text = "091111222"
+            f.txtNaziv.Text = "Ivo Ivić"
+            f.txtAdresa.Text = "Ilica 1"
+            f.btnSpremi.PerformClick()
+            Application.DoEvents()
+
+            Dim dt = Tablica("SELECT d.MT, d.Kasa, a.Naziv FROM AdresarDostava d INNER JOIN AdresarDostavaDodatno a ON a.ID = d.ID WHERE d.BrojTelefona = '091111222'")
+            Assert.True(dt.Rows.Count = 1, Obavijesti())
+            Assert.Equal(1L, CLng(dt.Rows(0)("MT")))
+            Assert.Equal(1, CInt(dt.Rows(0)("Kasa")))
+            Assert.Equal("Ivo Ivić", dt.Rows(0)("Naziv"))
+        Finally
+            If String.IsNullOrEmpty(prije) Then DeleteSetting("Bratenex", "OM", "DefMT") Else SaveSetting("Bratenex", "OM", "DefMT", prije)
+        End Try
+    End Sub
+
+End Class
