@@ -178,6 +178,7 @@ Public Class frmAdresarEvidencijski
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
         cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+        Ucitaj()
 
         btnNoviUnos.Enabled = True
         btnSpremi.Enabled = False

@@ -25,7 +25,7 @@ Partial Public Class frmKonekcija2
         cboJezik.ValueMember = "ID"
         ' These two values are read under the assembly name, not under the Bratenex key used by the
         ' rest of the method.
-        cboJezik.SelectedValue = GetSetting(My.Application.Info.AssemblyName, "Param", "Jezik", "0")
+        cboJezik.SelectedValue = CInt(Val(GetSetting(My.Application.Info.AssemblyName, "Param", "Jezik", "0")))
         tx_vanjskiEXE.Text = GetSetting(My.Application.Info.AssemblyName, "Param", "VanjskiEXE", "")
 
         ' The App key packs two checkboxes: 0 = neither, 1 = chkOM only, 2 = chkGO only, 3 = both.

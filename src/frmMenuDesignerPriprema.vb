@@ -51,6 +51,7 @@ Public Class frmMenuDesignerPriprema
         ' Selecting the default cost centre reloads the start-date list using the picker's
         ' designer date, because the picker is only set to now on the following line.
         cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
+        cboMT_SelectedValueChanged(cboMT, EventArgs.Empty)
 
 
         ' Changing the picker does not reload the start-date list; btnPrikaz does that.

@@ -42,6 +42,7 @@ Public Class frmPodsankovi
         cboMT.DataSource = SelectResult("Select MT,NazivMT from MT order by NazivMT", Nothing, True)
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
+        Ucitaj()
         ' Bars cannot exist without a cost centre, so an empty list closes the form.
         If cboMT.Items.Count = 0 Then
             XtraMessageBox.Show(ml_string(4799, "NEMA UNESENIH MJESTA TROŠKA !"), ml_string(4800, "ŠANKOVI"), MessageBoxButtons.OK, MessageBoxIcon.Information)
