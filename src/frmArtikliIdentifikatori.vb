@@ -55,6 +55,7 @@ Public Class frmArtikliIdentifikatori
         ' An empty list means no departments exist, so no article load is triggered.
         If cboOdjeli.Items.Count > 0 Then
             cboOdjeli.SelectedIndex = 0
+            cboOdjeli_SelectedValueChanged(cboOdjeli, EventArgs.Empty)
         Else
             ' Shown when Odjeli has no rows, since the -1 row is then missing too.
             XtraMessageBox.Show(ml_string(3399, "UNESITE ODJELE!"), ml_string(3400, "DEFINIRANJE ARTIKALA I IDENTIFIKATORA"), MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -17,6 +17,11 @@ Public Class ListScreenTests
     Private Shared mOvaBaza As clsOvaBaza
     Private ReadOnly mForms As New List(Of Form)
     Private ReadOnly mPoruke As New List(Of String)
+    ' The program's globals as the test found them, put back in Dispose.
+    Private ReadOnly mBiloConn As SqlConnection = modSmartOffice.myConnection
+    Private ReadOnly mBiloOvaBaza As clsOvaBaza = modSmartOffice.OvaBaza
+    Private ReadOnly mBiloUserID As Long = modSmartOffice.gUserID
+    Private ReadOnly mBiloUserName As String = modSmartOffice.gUserName
 
     Public Sub New()
         If mConn Is Nothing Then
@@ -62,6 +67,10 @@ Public Class ListScreenTests
         For Each p In Application.OpenForms.OfType(Of frmPoruka)().ToList()
             p.Dispose()
         Next
+        modSmartOffice.myConnection = mBiloConn
+        modSmartOffice.OvaBaza = mBiloOvaBaza
+        modSmartOffice.gUserID = mBiloUserID
+        modSmartOffice.gUserName = mBiloUserName
     End Sub
 
     Private Function Otvori(Of T As Form)(f As T) As T
