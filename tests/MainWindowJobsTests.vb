@@ -62,6 +62,8 @@ Public Class GlavniProzorFixture
         ' The language was chosen on an earlier start.
         SaveSetting(SmartOffice.My.MyProject.Application.Info.AssemblyName, "Param", "Jezik", "1")
 
+        ' The program starts with a closed connection; one another test class left open would be kept by the login (ConnectDB).
+        modSmartOffice.myConnection = New SqlConnection()
         Dim login As frmLogin = SmartOffice.My.MyProject.Forms.frmLogin
         Start = Ishod.Prati(Sub()
                                 login.Show()
