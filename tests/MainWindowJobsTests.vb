@@ -289,7 +289,7 @@ Public Class MainWindowJobsTests
     <InlineData("bb_dostava_po_dostavljacu", "frmPregledPoDostavljacima")>
     <InlineData("bb_dostavljaci", "frmDostavljaci")>
     <InlineData("bb_email_adrese", "frmMTEmailAdrese")>
-    <InlineData("bb_evidencija_plavog_dizela", "frmPregledPlavogDizela", Skip:="Passes when this class runs alone; after the other test classes the state they leave makes it fail (open issue)")>
+    <InlineData("bb_evidencija_plavog_dizela", "frmPregledPlavogDizela")>
     <InlineData("bb_evidencija_radnog_vremena", "frmPregledEvidencijeRadnogVremena")>
     <InlineData("bb_export_4dwand", "frmPrijenosPodatakaWand")>
     <InlineData("bb_export_boltano", "frmPrijenosPodatakaBoltano")>
@@ -311,11 +311,11 @@ Public Class MainWindowJobsTests
     <InlineData("bb_identifikatori", "frmArtikliIdentifikatori")>
     <InlineData("bb_info_poruke", "frmInfoPoruke")>
     <InlineData("bb_inventura_trg_lista", "frmInventuraPopis")>
-    <InlineData("bb_inventura_trg_priprema", "frmInventuraPriprema", Skip:="Passes when this class runs alone; after the other test classes the state they leave makes it fail (open issue)")>
+    <InlineData("bb_inventura_trg_priprema", "frmInventuraPriprema")>
     <InlineData("bb_inventura_trg_razlike", "frmInventuraRazlike")>
     <InlineData("bb_inventura_trg_unos", "frmInventuraUnos")>
     <InlineData("bb_inventura_ugo_lista", "frmInventuraPopis")>
-    <InlineData("bb_inventura_ugo_priprema", "frmInventuraPriprema", Skip:="Passes when this class runs alone; after the other test classes the state they leave makes it fail (open issue)")>
+    <InlineData("bb_inventura_ugo_priprema", "frmInventuraPriprema")>
     <InlineData("bb_inventura_ugo_razlike", "frmInventuraRazlikeUGO")>
     <InlineData("bb_inventura_ugo_unos", "frmInventuraUnosUGO")>
     <InlineData("bb_inventurna_lista_bez_pripreme", "frmInventura_ListaBezPripreme")>
@@ -444,7 +444,7 @@ Public Class MainWindowJobsTests
     <InlineData("bb_skladisna_kartica", "frmSkladisnaKartica")>
     <InlineData("bb_slijedivost_zaprimanja_robe", "frmSlijedivostZaprimanjaRobe")>
     <InlineData("bb_sortiranje", "frmSortiranjeOdjelaArtikala")>
-    <InlineData("bb_spajanje_artikala", "frm_spajanje_artikala", Skip:="Passes when this class runs alone; after the other test classes the state they leave makes it fail (open issue)")>
+    <InlineData("bb_spajanje_artikala", "frm_spajanje_artikala")>
     <InlineData("bb_specifikacija_izdanih_racuna", "frmSpecifikacijaRacuna")>
     <InlineData("bb_stanje_sankova", "frmStanjePodsankova")>
     <InlineData("bb_stanje_sankova_zbirno", "frmStanjeSankovaZbirno")>
