@@ -131,7 +131,7 @@ CREATE TABLE [dbo].[MTOper] (
 GO
 
 CREATE TABLE [dbo].[PoreziPDV] (
-    [ID] bigint NOT NULL DEFAULT 0,
+    [ID] int NOT NULL DEFAULT 0,
     [Kategorija] nvarchar(255) NOT NULL DEFAULT '',
     [Stopa] decimal(18,2) NOT NULL DEFAULT 0,
     [PrerStopa] decimal(18,4) NOT NULL DEFAULT 0,
@@ -176,7 +176,7 @@ CREATE TABLE [dbo].[JMJ] (
 GO
 
 CREATE TABLE [dbo].[Odjeli] (
-    [ID] bigint NOT NULL DEFAULT 0,
+    [ID] int NOT NULL DEFAULT 0,
     [Naziv] nvarchar(255) NOT NULL DEFAULT '',
     [LorrarenStatus] int NOT NULL DEFAULT 0,
     [Aktivan] bit NOT NULL DEFAULT 1,
@@ -339,7 +339,7 @@ GO
 
 CREATE TABLE [dbo].[Artikli_Pretvorba] (
     [IDArtikla] bigint NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [IDArtiklaUlaz] bigint NOT NULL DEFAULT 0
 )
 GO
@@ -381,7 +381,7 @@ CREATE TABLE [dbo].[Brivovik] (
 GO
 
 CREATE TABLE [dbo].[Cjenik] (
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [IDArtikla] bigint NOT NULL DEFAULT 0,
     [Kasa] int NOT NULL DEFAULT 0,
     [MPC1] decimal(18,4) NOT NULL DEFAULT 0,
@@ -423,7 +423,7 @@ GO
 CREATE TABLE [dbo].[CjenikLoyality] (
     [IDArtikla] bigint NOT NULL DEFAULT 0,
     [Odjel] bit NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [LoyalityKartica] nvarchar(100) NOT NULL DEFAULT '',
     [Popust] bit NOT NULL DEFAULT 0,
     [IznosPopusta] decimal(18,2) NOT NULL DEFAULT 0,
@@ -777,7 +777,7 @@ GO
 CREATE TABLE [dbo].[KalkulacijeProizvG] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Datum] datetime NULL,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [Broj] bigint NOT NULL DEFAULT 0,
     [Godina] int NOT NULL DEFAULT 0,
     [Zakljuceno] bit NOT NULL DEFAULT 0,
@@ -889,7 +889,7 @@ GO
 CREATE TABLE [dbo].[Lock] (
     [RB] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [LockDatum] datetime NULL,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [DatumZakljucivanja] datetime NULL,
     [UserZakljucivanja] nvarchar(100) NOT NULL DEFAULT ''
 )
@@ -932,8 +932,8 @@ GO
 
 CREATE TABLE [dbo].[MedjusklG] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Otpremno] int NOT NULL DEFAULT 0,
-    [Dopremno] int NOT NULL DEFAULT 0,
+    [Otpremno] bigint NOT NULL DEFAULT 0,
+    [Dopremno] bigint NOT NULL DEFAULT 0,
     [Godina] int NOT NULL DEFAULT 0,
     [RBMedjuskl] int NOT NULL DEFAULT 0,
     [Datum] datetime NULL,
@@ -996,7 +996,7 @@ GO
 CREATE TABLE [dbo].[MPRFaktura_Tekst] (
     [Godina] int NOT NULL DEFAULT 0,
     [BrojFakture] bigint NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [Tekst] nvarchar(255) NOT NULL DEFAULT ''
 )
 GO
@@ -1164,7 +1164,7 @@ CREATE TABLE [dbo].[Narudzbe] (
     [ID] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Stol] int NOT NULL DEFAULT 0,
     [Operater] int NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [Kasa] int NOT NULL DEFAULT 0,
     [IDArtikla] bigint NOT NULL DEFAULT 0,
     [Dostava] bit NOT NULL DEFAULT 0,
@@ -1214,7 +1214,7 @@ CREATE TABLE [dbo].[NarudzbeCook] (
     [VrijemeBrisanja] datetime NOT NULL DEFAULT 0,
     [VrijemeKucanja] datetime NOT NULL DEFAULT 0,
     [IDVeza] bigint NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [Kasa] int NOT NULL DEFAULT 0,
     [Stol] int NOT NULL DEFAULT 0,
     [BrojNarudzbe] int NOT NULL DEFAULT 0,
@@ -1426,7 +1426,7 @@ GO
 CREATE TABLE [dbo].[Placanja] (
     [Broj] int NOT NULL DEFAULT 0,
     [Iznos] decimal(18,2) NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [Godina] int NOT NULL DEFAULT 0,
     [Ura] bit NOT NULL DEFAULT 0,
     [Datum] datetime NULL,
@@ -1879,8 +1879,8 @@ GO
 CREATE TABLE [dbo].[SmartComm] (
     [RB] bigint IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Naredba] nvarchar(50) NOT NULL DEFAULT '',
-    [MTKreiranja] int NOT NULL DEFAULT 0,
-    [MTPrimanja] int NOT NULL DEFAULT 0,
+    [MTKreiranja] bigint NOT NULL DEFAULT 0,
+    [MTPrimanja] bigint NOT NULL DEFAULT 0,
     [IDDokumenta] bigint NOT NULL DEFAULT 0,
     [DatumKreiranja] datetime NULL,
     [UserKreiranja] nvarchar(100) NOT NULL DEFAULT '',
@@ -1889,7 +1889,7 @@ CREATE TABLE [dbo].[SmartComm] (
 GO
 
 CREATE TABLE [dbo].[Sortiranje] (
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [BrBrivovik] int NOT NULL DEFAULT 0,
     [PodBrBrivovik] int NOT NULL DEFAULT 0,
     [Vrsta] int NOT NULL DEFAULT 0,
@@ -1962,7 +1962,7 @@ CREATE TABLE [dbo].[UlazniRacuni] (
 GO
 
 CREATE TABLE [dbo].[UreIre] (
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [Godina] int NOT NULL DEFAULT 0,
     [VrstaDokumenta] int NOT NULL DEFAULT 4,
     [Ura] bit NOT NULL DEFAULT 0,
@@ -2016,7 +2016,7 @@ CREATE TABLE [dbo].[VagaTipke] (
     [MT] bigint NOT NULL DEFAULT 0,
     [Funkcija] int NOT NULL DEFAULT 0,
     [Tipka] int NOT NULL DEFAULT 0,
-    [IDArtikla] int NOT NULL DEFAULT 0
+    [IDArtikla] bigint NOT NULL DEFAULT 0
 )
 GO
 
@@ -2151,7 +2151,7 @@ GO
 
 CREATE TABLE [dbo].[ZalihaPopis] (
     [IDArtikla] bigint NOT NULL DEFAULT 0,
-    [MT] int NOT NULL DEFAULT 0,
+    [MT] bigint NOT NULL DEFAULT 0,
     [PodSank] int NOT NULL DEFAULT 0,
     [Donos] decimal(18,5) NOT NULL DEFAULT 0,
     [Popis] decimal(18,5) NOT NULL DEFAULT 0,
