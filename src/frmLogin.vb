@@ -20,7 +20,7 @@ Public Class frmLogin
     Private mPrijavljen As Boolean = False
 
     Private Sub frmLogin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        BrojcanaPolja.Ukljuci()
+        MonoKontrole.Ukljuci()
         ' The language is chosen once and kept under Param\Jezik; frmOdabirJezika saves it.
         Dim jezik As String = GetSetting(My.Application.Info.AssemblyName, "Param", "Jezik", "")
         If jezik = "" Then

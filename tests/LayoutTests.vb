@@ -57,4 +57,38 @@ Public Class LayoutTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Pregledi > Prodaja > Prodaja po danima: the grid's rows (RowTemplate.Height 17 in its
+    ''' designer) hold their cells' text line between the cell borders, which Mono needs to draw it.
+    ''' </summary>
+    <Fact>
+    Public Sub TheSalesByDayGridsRowsHoldTheirText()
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_prodaja_po_danima.PerformClick())
+        Try
+            Dim mreza As DataGridView = ishod.Forme.OfType(Of frmPregledProdajePoDanima)().Single().dg1
+            Dim redak As Integer = TextRenderer.MeasureText("Ag", mreza.DefaultCellStyle.Font).Height
+            Assert.True(mreza.RowTemplate.Height - 3 > redak, "row " & mreza.RowTemplate.Height & ", text line " & redak)
+        Finally
+            ishod.Zatvori()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Matični podaci > Loyalty > Loyalty postavke bodovanja: a number aligned right in its field
+    ''' ends where the field's buttons begin, not under them.
+    ''' </summary>
+    <Fact>
+    Public Sub ARightAlignedNumberEndsBeforeTheFieldsButtons()
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_loyalty_postavke_bodovanja.PerformClick())
+        Try
+            Dim polje As NumericUpDown = ishod.Forme.OfType(Of frmPostavkeLoyalityBodovanja)().Single().nudBodUlaz
+            Dim tekst As TextBox = polje.Controls.OfType(Of TextBox)().Single()
+            Dim gumbi As Control = polje.Controls.Cast(Of Control)().Single(Function(c) c IsNot tekst)
+            Assert.Equal(HorizontalAlignment.Right, polje.TextAlign)
+            Assert.True(tekst.Right <= gumbi.Left, "text box ends at " & tekst.Right & ", buttons begin at " & gumbi.Left)
+        Finally
+            ishod.Zatvori()
+        End Try
+    End Sub
+
 End Class

@@ -1,0 +1,57 @@
+''' <summary>
+''' What Mono's Windows Forms does otherwise than Windows with the screens' number fields and grids,
+''' mended for every screen by one message filter that the startup form installs:
+''' - A NumericUpDown marks typed text as the user's (UpDownBase.UserEdit), so that reading Value
+'''   parses it as on Windows, only when its text box's TextChanged finds ChangingText off;
+'''   UpdateEditText turns ChangingText on and leaves it on when the text it writes is the one
+'''   already there, so the next typed change is not marked and a KeyDown or Leave handler reads
+'''   the old Value. A key pressed in a number field turns ChangingText off first.
+''' - A NumericUpDown's text box is docked before its buttons, so it lies under them and a number
+'''   aligned right is hidden. At its first paint it is docked after them.
+''' - A grid cell draws its text only when the whole line fits between its borders, so rows of the
+'''   height that the layouts give for Tahoma 8.25 (16, 17) show no text in the font that stands in
+'''   for Tahoma here. At a grid's first paint its rows get the height of its cells' text line.
+''' </summary>
+Friend Class MonoKontrole
+    Implements IMessageFilter
+
+    Private Const WM_KEYDOWN As Integer = &H100
+    Private Const WM_PAINT As Integer = &HF
+    Private Shared ReadOnly mChangingText As Reflection.PropertyInfo = GetType(UpDownBase).GetProperty("ChangingText", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+    Private Shared mUkljuceno As Boolean = False
+
+    Public Shared Sub Ukljuci()
+        If mUkljuceno Then Exit Sub
+        mUkljuceno = True
+        Application.AddMessageFilter(New MonoKontrole)
+    End Sub
+
+    ''' <summary>The height of a grid row that shows its cells' text: the line, the cell's padding and its borders.</summary>
+    Public Shared Function VisinaRetka(mreza As DataGridView) As Integer
+        Return TextRenderer.MeasureText("Ag", If(mreza.DefaultCellStyle.Font, mreza.Font)).Height + mreza.DefaultCellStyle.Padding.Vertical + 4
+    End Function
+
+    Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+        If m.Msg <> WM_KEYDOWN AndAlso m.Msg <> WM_PAINT Then Return False
+        Dim kontrola As Control = Control.FromHandle(m.HWnd)
+        If kontrola Is Nothing Then Return False
+        If TypeOf kontrola.Parent Is NumericUpDown AndAlso TypeOf kontrola Is TextBox Then
+            If m.Msg = WM_KEYDOWN Then
+                mChangingText.SetValue(kontrola.Parent, False)
+            ElseIf kontrola.Parent.Controls.GetChildIndex(kontrola) > 0 Then
+                kontrola.BringToFront()
+            End If
+        ElseIf m.Msg = WM_PAINT AndAlso TypeOf kontrola Is DataGridView Then
+            Dim mreza As DataGridView = CType(kontrola, DataGridView)
+            Dim visina As Integer = VisinaRetka(mreza)
+            If mreza.RowTemplate.Height < visina Then
+                mreza.RowTemplate.Height = visina
+                For Each redak As DataGridViewRow In mreza.Rows
+                    If redak.Height < visina Then redak.Height = visina
+                Next
+            End If
+        End If
+        Return False
+    End Function
+
+End Class
