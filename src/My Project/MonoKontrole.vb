@@ -11,6 +11,8 @@
 ''' - A grid cell draws its text only when the whole line fits between its borders, so rows of the
 '''   height that the layouts give for Tahoma 8.25 (16, 17) show no text in the font that stands in
 '''   for Tahoma here. At a grid's first paint its rows get the height of its cells' text line.
+''' - A TabControl whose selected page is taken out and put back (a screen ordering its pages)
+'''   keeps that page selected but hidden, so its grid is not seen. At its next paint it is shown.
 ''' </summary>
 Friend Class MonoKontrole
     Implements IMessageFilter
@@ -41,6 +43,9 @@ Friend Class MonoKontrole
             ElseIf kontrola.Parent.Controls.GetChildIndex(kontrola) > 0 Then
                 kontrola.BringToFront()
             End If
+        ElseIf m.Msg = WM_PAINT AndAlso TypeOf kontrola Is TabControl Then
+            Dim kartica As TabPage = CType(kontrola, TabControl).SelectedTab
+            If kartica IsNot Nothing AndAlso Not kartica.Visible Then kartica.Visible = True
         ElseIf m.Msg = WM_PAINT AndAlso TypeOf kontrola Is DataGridView Then
             Dim mreza As DataGridView = CType(kontrola, DataGridView)
             Dim visina As Integer = VisinaRetka(mreza)
