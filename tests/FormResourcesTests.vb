@@ -7,7 +7,8 @@ Imports Xunit
 ''' <summary>
 ''' The localizable forms take their layout, texts and list items from SmartOffice.frmX.resources (src/frmX.resx)
 ''' in InitializeComponent. Each one is constructed (not shown, so no Load runs against a database); a form fails
-''' when its resources are missing or lack an entry that InitializeComponent reads with GetString/GetObject.
+''' when its resources are missing or lack an entry that InitializeComponent reads with GetString/GetObject,
+''' or when a caption of its layout is a control's own name.
 ''' </summary>
 Public Class FormResourcesTests
 
@@ -49,6 +50,21 @@ Public Class FormResourcesTests
         Return False
     End Function
 
+    Private Shared Function Svi(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(d) {d}.Concat(Svi(d)))
+    End Function
+
+    ''' <summary>
+    ''' A caption of the layout that is the control's own name (its type and number, or its name
+    ''' with the prefix of its kind: "Button1", "TabPage2", "Lblmail") instead of a word.
+    ''' </summary>
+    Private Shared Function ZoveSeSvojimImenom(c As Control) As Boolean
+        Dim bezRazmaka As Func(Of String, String) = Function(x) x.Replace(" ", "").Replace("_", "").ToLowerInvariant()
+        If c.Text = "" OrElse bezRazmaka(c.Text) <> bezRazmaka(c.Name) Then Return False
+        Return Regex.IsMatch(c.Name, "^(Button|Label|TabPage|CheckBox|RadioButton|GroupBox|TextBox|ComboBox|Panel|SimpleButton)\d+$") OrElse
+               Regex.IsMatch(c.Name, "^(lbl|btn|cbo|cb|chb|chk|ch|txt|nud|dgv|gbox|grb|gb|rbnt|rb|ce|ts|pnl|dtp)([A-Z_]|[a-z]+$)")
+    End Function
+
     <Fact>
     Public Sub EveryLocalizableFormConstructsWithItsResources()
         Dim src = SourceFolder()
@@ -75,6 +91,7 @@ Public Class FormResourcesTests
             End If
             Try
                 Using f = CType(Activator.CreateInstance(t), Form)
+                    failed.AddRange(Svi(f).Where(AddressOf ZoveSeSvojimImenom).Select(Function(c) name & ": " & c.Name & " shows its own name """ & c.Text & """"))
                 End Using
             Catch ex As Exception
                 Dim inner = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException, ex)
