@@ -12,7 +12,8 @@
 '''   height that the layouts give for Tahoma 8.25 (16, 17) show no text in the font that stands in
 '''   for Tahoma here. At a grid's first paint its rows get the height of its cells' text line.
 ''' - A TabControl whose selected page is taken out and put back (a screen ordering its pages)
-'''   keeps that page selected but hidden, so its grid is not seen. At its next paint it is shown.
+'''   keeps that page selected but hidden (TabPage.Visible does not change it: the TabControl shows
+'''   its pages with TabPage.SetVisible), so its grid is not seen. At its next paint it is shown.
 ''' </summary>
 Friend Class MonoKontrole
     Implements IMessageFilter
@@ -20,6 +21,7 @@ Friend Class MonoKontrole
     Private Const WM_KEYDOWN As Integer = &H100
     Private Const WM_PAINT As Integer = &HF
     Private Shared ReadOnly mChangingText As Reflection.PropertyInfo = GetType(UpDownBase).GetProperty("ChangingText", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+    Private Shared ReadOnly mPrikaziKarticu As Reflection.MethodInfo = GetType(TabPage).GetMethod("SetVisible", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
     Private Shared mUkljuceno As Boolean = False
 
     Public Shared Sub Ukljuci()
@@ -45,7 +47,7 @@ Friend Class MonoKontrole
             End If
         ElseIf m.Msg = WM_PAINT AndAlso TypeOf kontrola Is TabControl Then
             Dim kartica As TabPage = CType(kontrola, TabControl).SelectedTab
-            If kartica IsNot Nothing AndAlso Not kartica.Visible Then kartica.Visible = True
+            If kartica IsNot Nothing AndAlso Not kartica.Visible Then mPrikaziKarticu.Invoke(kartica, {True})
         ElseIf m.Msg = WM_PAINT AndAlso TypeOf kontrola Is DataGridView Then
             Dim mreza As DataGridView = CType(kontrola, DataGridView)
             Dim visina As Integer = VisinaRetka(mreza)
