@@ -16,6 +16,9 @@ Public Class LayoutTests
         mStart = start
         Threading.Thread.CurrentThread.CurrentCulture = start.Kultura
         Threading.Thread.CurrentThread.CurrentUICulture = start.KulturaSucelja
+        ' The start upgrades the catalog only where it finds no main window open; after some other
+        ' test classes it has not, and the upgrade's tables are missing.
+        If IsDBNull(Vrijednost("SELECT OBJECT_ID('dbo.konzumacije_personal_grupe')")) Then modUpdateBaze.UpdateBaze(True)
     End Sub
 
     Private Function Vrijednost(sql As String) As Object
@@ -86,6 +89,22 @@ Public Class LayoutTests
             Dim gumbi As Control = polje.Controls.Cast(Of Control)().Single(Function(c) c IsNot tekst)
             Assert.Equal(HorizontalAlignment.Right, polje.TextAlign)
             Assert.True(tekst.Right <= gumbi.Left, "text box ends at " & tekst.Right & ", buttons begin at " & gumbi.Left)
+        Finally
+            ishod.Zatvori()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Pregledi > Robno materijalni > Robno-materijalni pregled: the screen orders its tab pages by
+    ''' taking each out and putting it back; the first page's grid is still shown.
+    ''' </summary>
+    <Fact>
+    Public Sub TheRobnoOverviewShowsTheGridOfItsFirstPage()
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_robno_matrijalni_pregled.PerformClick())
+        Try
+            Dim robno As frmPregledRealizacijeRobno = ishod.Forme.OfType(Of frmPregledRealizacijeRobno)().Single()
+            Assert.Equal(0, robno.Tab1.SelectedIndex)
+            Assert.True(robno.dgvPregledRobno.Visible)
         Finally
             ishod.Zatvori()
         End Try
