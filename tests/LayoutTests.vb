@@ -16,9 +16,6 @@ Public Class LayoutTests
         mStart = start
         Threading.Thread.CurrentThread.CurrentCulture = start.Kultura
         Threading.Thread.CurrentThread.CurrentUICulture = start.KulturaSucelja
-        ' The start upgrades the catalog only where it finds no main window open; after some other
-        ' test classes it has not, and the upgrade's tables are missing.
-        If IsDBNull(Vrijednost("SELECT OBJECT_ID('dbo.konzumacije_personal_grupe')")) Then modUpdateBaze.UpdateBaze(True)
     End Sub
 
     Private Function Vrijednost(sql As String) As Object

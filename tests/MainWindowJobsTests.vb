@@ -62,6 +62,9 @@ Public Class GlavniProzorFixture
         ' The language was chosen on an earlier start.
         SaveSetting(SmartOffice.My.MyProject.Application.Info.AssemblyName, "Param", "Jezik", "1")
 
+        ' As at a fresh start: the login's ConnectDB keeps a connection that is already open, and an
+        ' earlier test class may have left one open on its own catalog.
+        If modSmartOffice.myConnection IsNot Nothing Then modSmartOffice.myConnection.Close()
         Dim login As frmLogin = SmartOffice.My.MyProject.Forms.frmLogin
         Start = Ishod.Prati(Sub()
                                 login.Show()

@@ -44,6 +44,11 @@ Friend Class MonoKontrole
                 mChangingText.SetValue(kontrola.Parent, False)
             ElseIf kontrola.Parent.Controls.GetChildIndex(kontrola) > 0 Then
                 kontrola.BringToFront()
+                ' The text box places a number aligned right by the width it had when the text was set.
+                Dim polje As NumericUpDown = CType(kontrola.Parent, NumericUpDown)
+                Dim poravnanje As HorizontalAlignment = polje.TextAlign
+                polje.TextAlign = HorizontalAlignment.Left
+                polje.TextAlign = poravnanje
             End If
         ElseIf m.Msg = WM_PAINT AndAlso TypeOf kontrola Is TabControl Then
             Dim kartica As TabPage = CType(kontrola, TabControl).SelectedTab
