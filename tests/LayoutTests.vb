@@ -1,0 +1,110 @@
+Imports System.Data.SqlClient
+Imports SmartOffice
+Imports Xunit
+
+''' <summary>
+''' How the screens take input and show their data under Mono's Windows Forms: a number typed into
+''' a number field is its Value when the screen reads it, and the grids' rows are high enough for
+''' their cells' text.
+''' </summary>
+Public Class LayoutTests
+    Implements IClassFixture(Of GlavniProzorFixture)
+
+    Private ReadOnly mStart As GlavniProzorFixture
+
+    Public Sub New(start As GlavniProzorFixture)
+        mStart = start
+        Threading.Thread.CurrentThread.CurrentCulture = start.Kultura
+        Threading.Thread.CurrentThread.CurrentUICulture = start.KulturaSucelja
+    End Sub
+
+    Private Function Vrijednost(sql As String) As Object
+        Using cn As New SqlConnection(mStart.Baza), cmd As New SqlCommand(sql, cn)
+            cn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Keys typed over the field's text as a user types them: posted to the field's window (as
+    ''' SendKeys posts them to the active window's control) and taken through the message loop.
+    ''' </summary>
+    Private Shared Sub Utipkaj(polje As NumericUpDown, tipke As String)
+        polje.Focus()
+        polje.Select(0, polje.Text.Length)
+        Dim privatni As Reflection.BindingFlags = Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic
+        GetType(SendKeys).GetMethod("Parse", privatni).Invoke(Nothing, {tipke})
+        Dim red As Collections.Queue = CType(GetType(SendKeys).GetField("keys", privatni).GetValue(Nothing), Collections.Queue)
+        GetType(SendKeys).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("SendInput", privatni Or Reflection.BindingFlags.Public).Invoke(Nothing, {polje.Controls.OfType(Of TextBox)().Single().Handle, red})
+        red.Clear()
+        Ishod.Cekaj(Function() False, 200)
+    End Sub
+
+    ''' <summary>Pregledi > Prodaja > Konzumacija osoblja: a group's daily quantity typed and left with Tab.</summary>
+    <Fact>
+    Public Sub AQuantityTypedAndLeftWithTabIsTheSavedQuantity()
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_konzumcija_osoblja.PerformClick())
+        Try
+            Dim konzumacija As frm_konzumacija_personal = ishod.Forme.OfType(Of frm_konzumacija_personal)().Single()
+            konzumacija.btn_add_grupa.PerformClick()
+            konzumacija.txt_naziv_grupe.Text = "KUHINJA"
+            Utipkaj(konzumacija.nud_kolicina_grupe, "3{TAB}")
+            Dim spremanje As Ishod = Ishod.Prati(Sub() konzumacija.btn_ok_grupa.PerformClick(), 300, DialogResult.Yes)
+            Assert.Empty(spremanje.Greske)
+            Assert.Equal(3D, CDec(Vrijednost("SELECT kolicina FROM konzumacije_personal_grupe WHERE naziv_grupe = 'KUHINJA'")))
+        Finally
+            ishod.Zatvori()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Pregledi > Prodaja > Prodaja po danima: the grid's rows (RowTemplate.Height 17 in its
+    ''' designer) hold their cells' text line between the cell borders, which Mono needs to draw it.
+    ''' </summary>
+    <Fact>
+    Public Sub TheSalesByDayGridsRowsHoldTheirText()
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_prodaja_po_danima.PerformClick())
+        Try
+            Dim mreza As DataGridView = ishod.Forme.OfType(Of frmPregledProdajePoDanima)().Single().dg1
+            Dim redak As Integer = TextRenderer.MeasureText("Ag", mreza.DefaultCellStyle.Font).Height
+            Assert.True(mreza.RowTemplate.Height - 3 > redak, "row " & mreza.RowTemplate.Height & ", text line " & redak)
+        Finally
+            ishod.Zatvori()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Matični podaci > Loyalty > Loyalty postavke bodovanja: a number aligned right in its field
+    ''' ends where the field's buttons begin, not under them.
+    ''' </summary>
+    <Fact>
+    Public Sub ARightAlignedNumberEndsBeforeTheFieldsButtons()
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_loyalty_postavke_bodovanja.PerformClick())
+        Try
+            Dim polje As NumericUpDown = ishod.Forme.OfType(Of frmPostavkeLoyalityBodovanja)().Single().nudBodUlaz
+            Dim tekst As TextBox = polje.Controls.OfType(Of TextBox)().Single()
+            Dim gumbi As Control = polje.Controls.Cast(Of Control)().Single(Function(c) c IsNot tekst)
+            Assert.Equal(HorizontalAlignment.Right, polje.TextAlign)
+            Assert.True(tekst.Right <= gumbi.Left, "text box ends at " & tekst.Right & ", buttons begin at " & gumbi.Left)
+        Finally
+            ishod.Zatvori()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Pregledi > Robno materijalni > Robno-materijalni pregled: the screen orders its tab pages by
+    ''' taking each out and putting it back; the first page's grid is still shown.
+    ''' </summary>
+    <Fact>
+    Public Sub TheRobnoOverviewShowsTheGridOfItsFirstPage()
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_robno_matrijalni_pregled.PerformClick())
+        Try
+            Dim robno As frmPregledRealizacijeRobno = ishod.Forme.OfType(Of frmPregledRealizacijeRobno)().Single()
+            Assert.Equal(0, robno.Tab1.SelectedIndex)
+            Assert.True(robno.dgvPregledRobno.Visible)
+        Finally
+            ishod.Zatvori()
+        End Try
+    End Sub
+
+End Class
