@@ -377,7 +377,8 @@ Partial Module mod_sql_procedures
     ''' reads it. The normative is the active NormG of the article for that MT, else the general one
     ''' (MT -1), the sales kind ('U') before production ('P'). Per ingredient (NormS): idsastojka,
     ''' its purchase price nc_sastojka, the net (normativ) and gross (normativ_bto) quantities, and in
-    ''' every row nc_artikla, the sum of the ingredients' price times net quantity.
+    ''' every row nc_artikla, the sum of the ingredients' price times net quantity; and the ingredient's
+    ''' own name (NazivSas), VAT (PDVID), packaging and KEUB group, which Sastavnica writes per line.
     ''' </summary>
     Private Function DajNCArtikla() As String
         Return "CREATE PROCEDURE dbo.DajNCArtikla @MT int, @IDArtikla bigint, @dateEnd datetime, @tip_nc int " & vbLf & _
@@ -391,8 +392,10 @@ Partial Module mod_sql_procedures
             "DECLARE @s TABLE (idsastojka bigint, nc_sastojka decimal(18,5), normativ decimal(18,5), normativ_bto decimal(18,5)) " & vbLf & _
             "INSERT INTO @s (idsastojka, nc_sastojka, normativ, normativ_bto) " & vbLf & _
             "SELECT m.idsastojka, ISNULL(n.NC, 0), ISNULL(m.NormativNeto, 0), ISNULL(m.NormativBruto, 0) FROM NormS m LEFT JOIN @nc n ON n.IDArtikla = m.idsastojka AND n.Krug = @n WHERE m.idNorm = @idNorm " & vbLf & _
-            "SELECT @IDArtikla AS idartikla, idsastojka, CAST(nc_sastojka AS decimal(18,5)) AS nc_sastojka, normativ, normativ_bto, " & vbLf & _
-            "CAST((SELECT SUM(nc_sastojka * normativ) FROM @s) AS decimal(18,5)) AS nc_artikla FROM @s ORDER BY idsastojka " & vbLf & _
+            "SELECT @IDArtikla AS idartikla, s.idsastojka, CAST(s.nc_sastojka AS decimal(18,5)) AS nc_sastojka, s.normativ, s.normativ_bto, " & vbLf & _
+            "CAST((SELECT SUM(nc_sastojka * normativ) FROM @s) AS decimal(18,5)) AS nc_artikla, " & vbLf & _
+            "ISNULL(a.Naziv, '') AS NazivSas, ISNULL(a.Porez, 0) AS PDVID, ISNULL(a.Ambalaza, 0) AS Ambalaza, ISNULL(d.Keub, 0) AS Keub, ISNULL(d.GrupaKeub, 0) AS GrupaKeub, ISNULL(d.PodgrupaKeub, 0) AS PodgrupaKeub " & vbLf & _
+            "FROM @s s LEFT JOIN Artikli a ON a.ID = s.idsastojka LEFT JOIN Artikli_Dodatno d ON d.IDArtikla = s.idsastojka ORDER BY s.idsastojka " & vbLf & _
             "END"
     End Function
 

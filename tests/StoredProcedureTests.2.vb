@@ -336,4 +336,26 @@ Partial Public Class StoredProcedureTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The cost of a product from its normative (NCPLU_Sas, DajNCArtikla), which Sastavnica writes as
+    ''' one line per ingredient: each row carries the ingredient's own name, VAT and packaging.
+    ''' </summary>
+    <Fact>
+    Public Sub CostFromTheNormativeCarriesEachIngredientsNameAndVat()
+        NaPunojBazi(Sub()
+                        Dim koktel As Long = Artikl("KOKTEL7", 3, 0)
+                        Dim sok As Long = Artikl("SOK7", 2, 0)
+                        Izvrsi("UPDATE Artikli SET Porez = 2, Ambalaza = 0.5 WHERE ID = " & sok)
+                        Izvrsi("INSERT INTO NormG (idartikla, MT, vrsta, aktivan) VALUES (" & koktel & ", 7, 'U', 1)")
+                        Izvrsi("INSERT INTO NormS (idNorm, idsastojka, NormativNeto, NormativBruto) SELECT MAX(idNorm), " & sok & ", 0.2, 0.25 FROM NormG")
+                        Dim dt As DataTable = modSmartOffice.NCPLU_Sas(7, New Date(2026, 3, 31), koktel)
+                        Assert.Equal(1, dt.Rows.Count)
+                        Assert.Equal(sok, CLng(dt.Rows(0)("idsastojka")))
+                        Assert.Equal("SOK7", dt.Rows(0)("NazivSas"))
+                        Assert.Equal(2, CInt(dt.Rows(0)("PDVID")))
+                        Assert.Equal(0.5D, CDec(dt.Rows(0)("Ambalaza")))
+                        Assert.Equal(0.25D, CDec(dt.Rows(0)("normativ_bto")))
+                    End Sub)
+    End Sub
+
 End Class
