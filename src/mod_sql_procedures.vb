@@ -37,6 +37,18 @@ Module mod_sql_procedures
         procedure.Add("PregledProizvodnje_MSI_VPR", PregledProizvodnje())
         procedure.Add("obracun_kala", ObracunKala())
         procedure.Add("DajPregled_JutroDanNoc", PregledJutroDanNoc())
+        procedure.Add("DajNorm", DajNormProc())
+        procedure.Add("log_normativa", LogNormativa())
+        procedure.Add("promet_po_grupama", PrometPoGrupama())
+        procedure.Add("promet_po_mjesecima_grupama", PrometPoMjesecimaGrupama())
+        procedure.Add("promet_artikli_all_po_id", PrometArtikliAllPoId())
+        procedure.Add("financijski_indexi", FinancijskiIndexi())
+        procedure.Add("nabava_prodaja", NabavaProdaja())
+        procedure.Add("promet_artikli_indexi", PrometArtikliIndexi())
+        procedure.Add("pregled_subvencija", PregledSubvencija())
+        procedure.Add("pregled_obracuna_s_kasa", PregledObracunaSKasa(False))
+        procedure.Add("pregled_obracuna_s_kasa_hrana_pice", PregledObracunaSKasa(True))
+        procedure.Add("knjiga_prometa", KnjigaPrometa())
 
         Dim greska As Exception = Nothing
         Dim com As New SqlCommand("", myConnection, mTransaction)
@@ -719,7 +731,8 @@ Module mod_sql_procedures
     ''' @tip_nc 1 the moving average (stock before the inflow at the old price plus the inflow at
     ''' its own, 0 where the two make no stock), 2 the plain average of the stocktake and all
     ''' inflows. MPC, Porez (its PDV ID), PDV_P and Ambalaza are the calculation's in force (the
-    ''' article's tax and packaging where there is none); @bez_ambalaze 1 takes Ambalaza off MPC.
+    ''' article's tax and packaging where there is none, MPC 0); @bez_ambalaze 1 takes Ambalaza off
+    ''' MPC. ProsUlNC is the average purchase price of the inflows counted in UkUlaz.
     ''' @hrana_pice 1 food, 2 drink, 3 both.
     ''' </summary>
     Private Function StanjeSaNC(ByVal saNC As Boolean) As String
@@ -745,10 +758,11 @@ Module mod_sql_procedures
         s &= "SELECT a.ID AS IDArtikla, LEFT(a.Sifra, 80) AS Sifra, ISNULL(e.EAN, '') AS EAN, LEFT(a.Naziv, 200) AS NazivArtikla, a.Vrsta, a.Odjel, LEFT(ISNULL(o.Naziv, ''), 50) AS OdjelNaziv, @MT AS MT, " & vbLf & _
             "CAST(ISNULL(n.Kol, 0) + ISNULL(u.Ulaz, 0) - ISNULL(u.Izlaz, 0) AS decimal(18,3)) AS Saldo, " & vbLf
         If saNC Then
-            s &= "CAST(ISNULL(n.NC, 0) AS decimal(18,5)) AS NC, CAST(z.MPC - CASE WHEN @bez_ambalaze = 1 THEN ISNULL(z.Ambalaza, 0) ELSE 0 END AS decimal(18,2)) AS MPC, " & vbLf & _
+            s &= "CAST(ISNULL(n.NC, 0) AS decimal(18,5)) AS NC, CAST(ISNULL(z.MPC - CASE WHEN @bez_ambalaze = 1 THEN ISNULL(z.Ambalaza, 0) ELSE 0 END, 0) AS decimal(18,2)) AS MPC, " & vbLf & _
                 "CAST((ISNULL(n.Kol, 0) + ISNULL(u.Ulaz, 0) - ISNULL(u.Izlaz, 0)) * ISNULL(n.NC, 0) AS decimal(18,2)) AS Iznos, " & vbLf & _
                 "CAST(ISNULL(u.UkUlaz, 0) AS decimal(18,3)) AS UkUlaz, CAST(ISNULL(u.UkIzlaz, 0) AS decimal(18,3)) AS UkIzlaz, CAST(ISNULL(u.UlazFin, 0) AS decimal(18,2)) AS uk_ulaz_fin, CAST(ISNULL(u.IzlazFin, 0) AS decimal(18,2)) AS uk_izlaz_fin, " & vbLf & _
-                "ISNULL(z.PDVID, a.Porez) AS Porez, ISNULL(pdv.Stopa, 0) AS PDV_P, ISNULL(z.Ambalaza, a.Ambalaza) AS Ambalaza, " & vbLf
+                "ISNULL(z.PDVID, a.Porez) AS Porez, ISNULL(pdv.Stopa, 0) AS PDV_P, ISNULL(z.Ambalaza, a.Ambalaza) AS Ambalaza, " & vbLf & _
+                "CAST(CASE WHEN ISNULL(u.UkUlaz, 0) <> 0 THEN 1.0 * u.UlazFin / u.UkUlaz ELSE 0 END AS decimal(18,5)) AS ProsUlNC, " & vbLf
         Else
             s &= "CAST(ISNULL(u.UkUlaz, 0) AS decimal(18,3)) AS UkUlaz, CAST(ISNULL(u.UkIzlaz, 0) AS decimal(18,3)) AS UkIzlaz, " & vbLf
         End If
@@ -772,6 +786,421 @@ Module mod_sql_procedures
             "ORDER BY a.ID " & vbLf & _
             "END"
         Return s
+    End Function
+
+    ''' <summary>
+    ''' The sale lines that the sales overviews below add up, into the table variable @p: closed
+    ''' receipts (MPRGlava/MPRStavke) or, where nezakljuceni holds, the open ones (RacuniG/RacuniS,
+    ''' which keep no bar: Sank 0), those that fit uvjet (over x, the columns of @p). Brutto is the
+    ''' line's amount less the receipt's discount, Ambalaza its packaging; Netto, PDV and PP are the
+    ''' line's tax rows (MprPorezi/RacuniPorezi, VrstaPoreza 0 PDV, 1 PP) or, for a line without
+    ''' them, worked out from the article's PDV and its MT's PP rate as mIzracunajFinParametre does
+    ''' (none on a receipt BezPoreza). NC is the purchase value: the line's and its normative's.
+    ''' Hrana 1 food, 0 drink; Virman 1 for a receipt paid by bank transfer (payment Vrsta 3).
+    ''' </summary>
+    Private Function Prodaja(ByVal uvjet As String, Optional ByVal nezakljuceni As String = "1 = 0") As String
+        Dim osnovica As String = "(x.Brutto - x.Ambalaza) / (1 + (x.StopaPDV + x.StopaPP) / 100.0)"
+        Dim s As String = "DECLARE @p TABLE (ID bigint, MT bigint, Kasa int, Sank int, Z int, Datum datetime, VrstaReprez int, Operater int, Loyalty nvarchar(255), BrRacuna nvarchar(50), " & vbLf & _
+            "  IDArtikla bigint, Hrana int, Kolicina decimal(18,3), Brutto decimal(18,4), Ambalaza decimal(18,4), StopaPDV decimal(18,2), StopaPP decimal(18,2), Netto decimal(18,4), PDV decimal(18,4), PP decimal(18,4), NC decimal(18,4), Virman int) " & vbLf & _
+            "INSERT INTO @p (ID, MT, Kasa, Sank, Z, Datum, VrstaReprez, Operater, Loyalty, BrRacuna, IDArtikla, Hrana, Kolicina, Brutto, Ambalaza, StopaPDV, StopaPP, Netto, PDV, PP, NC, Virman) " & vbLf & _
+            "SELECT x.ID, x.MT, x.Kasa, x.Sank, x.Z, x.Datum, x.VrstaReprez, x.Operater, x.Loyalty, x.BrRacuna, x.IDArtikla, x.Hrana, x.Kolicina, x.Brutto, x.Ambalaza, x.StopaPDV, x.StopaPP, " & vbLf & _
+            "  ISNULL(x.Netto, " & osnovica & "), ISNULL(x.PDV, " & osnovica & " * x.StopaPDV / 100.0), ISNULL(x.PP, " & osnovica & " * x.StopaPP / 100.0), x.NC, x.Virman FROM ( "
+        ' Header, lines, tax rows, normative and payments of closed and of open receipts.
+        Dim t As String()() = { _
+            New String() {"MPRGlava", "MPRStavke", "MprPorezi", "MPRNorm", "MPRPlacanja", "g.Sank", "NOT (" & nezakljuceni & ")"}, _
+            New String() {"RacuniG", "RacuniS", "RacuniPorezi", "RacuniN", "RacuniP", "0", nezakljuceni}}
+        For i As Integer = 0 To 1
+            If i = 1 Then s &= "UNION ALL "
+            s &= "SELECT g.ID, g.MT, g.Kasa, " & t(i)(5) & " AS Sank, g.Z, g.Datum, g.VrstaReprez, g.Operater, g.Loyalty, g.BrRacuna, s.IDArtikla, CASE WHEN a.Hrana = 1 THEN 1 ELSE 0 END AS Hrana, s.Kolicina, " & vbLf & _
+                "  s.Iznos * (1 - g.Popust / 100.0) AS Brutto, s.Kolicina * s.Ambalaza AS Ambalaza, " & vbLf & _
+                "  CASE WHEN r.ID IS NOT NULL THEN ISNULL(r.StopaPDV, 0) WHEN g.BezPoreza = 1 THEN 0 ELSE ISNULL(pdv.Stopa, 0) END AS StopaPDV, " & vbLf & _
+                "  CASE WHEN r.ID IS NOT NULL THEN ISNULL(r.StopaPP, 0) WHEN g.BezPoreza = 1 THEN 0 ELSE ISNULL((SELECT MAX(m.Stopa) FROM MTPP m WHERE m.PPID = a.PP AND m.MT = g.MT), 0) END AS StopaPP, " & vbLf & _
+                "  r.Osnovica AS Netto, r.PDV, r.PP, s.Kolicina * s.NC + ISNULL(n.NC, 0) AS NC, " & vbLf & _
+                "  CASE WHEN EXISTS (SELECT 1 FROM " & t(i)(4) & " pl INNER JOIN VrstePlacanja vp ON vp.ID = pl.IDPlacanja WHERE pl.ID = g.ID AND vp.Vrsta = 3) THEN 1 ELSE 0 END AS Virman " & vbLf & _
+                "FROM " & t(i)(0) & " g INNER JOIN " & t(i)(1) & " s ON s.ID = g.ID " & vbLf & _
+                "LEFT JOIN Artikli a ON a.ID = s.IDArtikla " & vbLf & _
+                "LEFT JOIN PoreziPDV pdv ON pdv.ID = a.Porez " & vbLf & _
+                "LEFT JOIN (SELECT ID, BrStavke, MAX(CASE WHEN VrstaPoreza = 0 THEN Stopa END) AS StopaPDV, MAX(CASE WHEN VrstaPoreza = 1 THEN Stopa END) AS StopaPP, MAX(Osnovica) AS Osnovica, " & vbLf & _
+                "  SUM(CASE WHEN VrstaPoreza = 0 THEN IznosPoreza ELSE 0 END) AS PDV, SUM(CASE WHEN VrstaPoreza = 1 THEN IznosPoreza ELSE 0 END) AS PP FROM " & t(i)(2) & " GROUP BY ID, BrStavke) r ON r.ID = s.ID AND r.BrStavke = s.BrStavke " & vbLf & _
+                "LEFT JOIN (SELECT ID, BrStavke, SUM(Kolicina * Normativ * NC) AS NC FROM " & t(i)(3) & " GROUP BY ID, BrStavke) n ON n.ID = s.ID AND n.BrStavke = s.BrStavke " & vbLf & _
+                "WHERE " & t(i)(6) & " " & vbLf
+        Next
+        Return s & ") x WHERE " & uvjet & " " & vbLf
+    End Function
+
+    ''' <summary>The filter of the sales overviews' usual parameters over x: @mt, @kasa, @sank (-1 all), the period and @bez_repke (1 leaves out representation bills).</summary>
+    Private Function ProdajaUvjet(Optional ByVal od As String = "@datum_od", Optional ByVal [do] As String = "@datum_do") As String
+        Return "(@mt = -1 OR x.MT = @mt) AND (@kasa = -1 OR x.Kasa = @kasa) AND (@sank = -1 OR x.Sank = @sank) AND x.Datum >= " & od & " AND x.Datum <= " & [do] & " AND (@bez_repke = 0 OR x.VrstaReprez = 0)"
+    End Function
+
+    ''' <summary>
+    ''' DajNorm (modSmartOffice.DajNorm): the normative of an article for one MT, as DajNCArtikla
+    ''' chooses it: the active NormG of that MT, else the general one (MT -1), the sales kind ('U')
+    ''' before production ('P'). One row per ingredient (NormS) with the columns the normative
+    ''' screens, Info artikla and the sales imports read.
+    ''' </summary>
+    Private Function DajNormProc() As String
+        Return "CREATE PROCEDURE dbo.DajNorm @MT bigint, @idartikla bigint " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            "DECLARE @idNorm int " & vbLf & _
+            "SET @idNorm = (SELECT TOP 1 idNorm FROM NormG WHERE idartikla = @idartikla AND aktivan = 1 AND MT IN (@MT, -1) " & vbLf & _
+            "  ORDER BY CASE WHEN MT = @MT THEN 0 ELSE 1 END, CASE WHEN vrsta = 'U' THEN 0 ELSE 1 END, idNorm DESC) " & vbLf & _
+            "SELECT s.idNorm AS IdNorm, s.idNormS AS IdNormS, s.idsastojka AS IDSastojka, LEFT(ISNULL(a.Naziv, ''), 200) AS Naziv, " & vbLf & _
+            "CAST(ISNULL(s.NormativNeto, 0) AS decimal(18,5)) AS NormativNeto, CAST(ISNULL(s.NormativBruto, 0) AS decimal(18,5)) AS NormativBruto, " & vbLf & _
+            "g.idartikla AS idartikla, g.MT AS mt, g.vrsta AS VrstaNorm, LEFT(ISNULL(p.Naziv, ''), 200) AS NazivArtikla " & vbLf & _
+            "FROM NormS s INNER JOIN NormG g ON g.idNorm = s.idNorm " & vbLf & _
+            "LEFT JOIN Artikli a ON a.ID = s.idsastojka " & vbLf & _
+            "LEFT JOIN Artikli p ON p.ID = g.idartikla " & vbLf & _
+            "WHERE s.idNorm = @idNorm " & vbLf & _
+            "ORDER BY s.idNormS " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' log_normativa (Povijest normativa): the normatives that the sales of an article used, as
+    ''' MPRNorm keeps them with each sold line, in one MT (@mt -1 all) from @od_datuma to
+    ''' @do_datuma. kon_norm is a line's normative, "ingredient*quantity" pairs by ingredient ID
+    ''' joined with commas; one row per period (minDat to maxDat) in which the sales kept the same
+    ''' normative, oldest first.
+    ''' </summary>
+    Private Function LogNormativa() As String
+        Return "CREATE PROCEDURE dbo.log_normativa @mt int, @idArtikla int, @od_datuma datetime, @do_datuma datetime " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            "IF OBJECT_ID('tempdb..#log_n') IS NOT NULL DROP TABLE #log_n " & vbLf & _
+            "IF OBJECT_ID('tempdb..#log_r') IS NOT NULL DROP TABLE #log_r " & vbLf & _
+            "CREATE TABLE #log_n (ID bigint, BrStavke int, Datum datetime, IDSastojka bigint, Normativ decimal(18,4), rb int) " & vbLf & _
+            "INSERT INTO #log_n (ID, BrStavke, Datum, IDSastojka, Normativ, rb) " & vbLf & _
+            "SELECT n.ID, n.BrStavke, g.Datum, n.IDSastojka, n.Normativ, ROW_NUMBER() OVER (PARTITION BY n.ID, n.BrStavke ORDER BY n.IDSastojka) " & vbLf & _
+            "FROM MPRNorm n INNER JOIN MPRGlava g ON g.ID = n.ID " & vbLf & _
+            "WHERE n.IDArtikla = @idArtikla AND (@mt = -1 OR g.MT = @mt) AND g.Datum >= @od_datuma AND g.Datum <= @do_datuma " & vbLf & _
+            "CREATE TABLE #log_r (ID bigint, BrStavke int, Datum datetime, kon_norm nvarchar(4000)) " & vbLf & _
+            "INSERT INTO #log_r (ID, BrStavke, Datum, kon_norm) SELECT ID, BrStavke, Datum, CAST(IDSastojka AS nvarchar(20)) + '*' + CAST(Normativ AS nvarchar(30)) FROM #log_n WHERE rb = 1 " & vbLf & _
+            "DECLARE @i int, @k int " & vbLf & _
+            "SET @i = 2 " & vbLf & _
+            "SET @k = ISNULL((SELECT MAX(rb) FROM #log_n), 0) " & vbLf & _
+            "WHILE @i <= @k " & vbLf & _
+            "BEGIN " & vbLf & _
+            "  UPDATE #log_r SET kon_norm = kon_norm + ',' + (SELECT CAST(n.IDSastojka AS nvarchar(20)) + '*' + CAST(n.Normativ AS nvarchar(30)) FROM #log_n n " & vbLf & _
+            "    WHERE n.ID = #log_r.ID AND n.BrStavke = #log_r.BrStavke AND n.rb = @i) " & vbLf & _
+            "  WHERE EXISTS (SELECT 1 FROM #log_n n WHERE n.ID = #log_r.ID AND n.BrStavke = #log_r.BrStavke AND n.rb = @i) " & vbLf & _
+            "  SET @i = @i + 1 " & vbLf & _
+            "END " & vbLf & _
+            "SELECT MIN(y.Datum) AS minDat, MAX(y.Datum) AS maxDat, y.kon_norm FROM ( " & vbLf & _
+            "  SELECT Datum, kon_norm, ROW_NUMBER() OVER (ORDER BY Datum, ID, BrStavke) - ROW_NUMBER() OVER (PARTITION BY kon_norm ORDER BY Datum, ID, BrStavke) AS grupa FROM #log_r) y " & vbLf & _
+            "GROUP BY y.kon_norm, y.grupa " & vbLf & _
+            "ORDER BY MIN(y.Datum) " & vbLf & _
+            "DROP TABLE #log_n " & vbLf & _
+            "DROP TABLE #log_r " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' promet_po_grupama (Prodaja po grupama): the sales of the MTs in @mt and departments in
+    ''' @odjeli (each '-1' for all, else IDs with commas) in a period per department (Odjeli), and
+    ''' per article within it with @po_artiklima 1: kolicina, brutto, netto (the tax base), pdv, pp,
+    ''' ambalaza, nc (the purchase value) and ruc (netto less nc). @kasa, @sank and @bez_repke as in
+    ''' ProdajaUvjet.
+    ''' </summary>
+    Private Function PrometPoGrupama() As String
+        Return "CREATE PROCEDURE dbo.promet_po_grupama @mt nvarchar(4000), @datum_od datetime, @datum_do datetime, @kasa int, @sank int, @bez_repke int, @odjeli nvarchar(4000), @po_artiklima int " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            Prodaja("(@mt = '-1' OR ',' + REPLACE(@mt, ' ', '') + ',' LIKE '%,' + CAST(x.MT AS nvarchar(20)) + ',%') AND (@kasa = -1 OR x.Kasa = @kasa) AND (@sank = -1 OR x.Sank = @sank) " & _
+                "AND x.Datum >= @datum_od AND x.Datum <= @datum_do AND (@bez_repke = 0 OR x.VrstaReprez = 0)") & _
+            "SELECT y.idartikla, y.odjel, LEFT(ISNULL(o.Naziv, ''), 100) AS naziv_odjela, LEFT(y.naziv, 200) AS naziv, " & vbLf & _
+            "CAST(SUM(y.Kolicina) AS decimal(18,3)) AS kolicina, CAST(SUM(y.Brutto) AS decimal(18,2)) AS brutto, CAST(SUM(y.Netto) AS decimal(18,2)) AS netto, " & vbLf & _
+            "CAST(SUM(y.PDV) AS decimal(18,2)) AS pdv, CAST(SUM(y.PP) AS decimal(18,2)) AS pp, CAST(SUM(y.Ambalaza) AS decimal(18,2)) AS ambalaza, " & vbLf & _
+            "CAST(SUM(y.NC) AS decimal(18,2)) AS nc, CAST(SUM(y.Netto - y.NC) AS decimal(18,2)) AS ruc " & vbLf & _
+            "FROM (SELECT CASE WHEN @po_artiklima = 1 THEN p.IDArtikla ELSE 0 END AS idartikla, ISNULL(a.Odjel, 0) AS odjel, " & vbLf & _
+            "  CASE WHEN @po_artiklima = 1 THEN ISNULL(a.Naziv, '') ELSE '' END AS naziv, p.Kolicina, p.Brutto, p.Netto, p.PDV, p.PP, p.Ambalaza, p.NC " & vbLf & _
+            "  FROM @p p LEFT JOIN Artikli a ON a.ID = p.IDArtikla " & vbLf & _
+            "  WHERE @odjeli = '-1' OR ',' + REPLACE(@odjeli, ' ', '') + ',' LIKE '%,' + CAST(ISNULL(a.Odjel, 0) AS nvarchar(20)) + ',%') y " & vbLf & _
+            "LEFT JOIN Odjeli o ON o.ID = y.odjel " & vbLf & _
+            "GROUP BY y.odjel, o.Naziv, y.idartikla, y.naziv " & vbLf & _
+            "ORDER BY y.odjel, y.naziv " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>The Croatian name of the month of d.</summary>
+    Private Function NazivMjeseca(ByVal d As String) As String
+        Return "CASE MONTH(" & d & ") WHEN 1 THEN 'Siječanj' WHEN 2 THEN 'Veljača' WHEN 3 THEN 'Ožujak' WHEN 4 THEN 'Travanj' WHEN 5 THEN 'Svibanj' WHEN 6 THEN 'Lipanj' " & _
+            "WHEN 7 THEN 'Srpanj' WHEN 8 THEN 'Kolovoz' WHEN 9 THEN 'Rujan' WHEN 10 THEN 'Listopad' WHEN 11 THEN 'Studeni' ELSE 'Prosinac' END"
+    End Function
+
+    ''' <summary>
+    ''' promet_po_mjesecima_grupama (the Excel export of Robno-materijalni pregled): the sales per
+    ''' year, month, MT and article: pcode its ID, naziv its name, artikl its department (group),
+    ''' kolicina, brutto, porez (PDV and PP), marza (the tax base less the purchase value) and
+    ''' nabava (the purchase value); nazivMT and lokacija (its town) name the MT.
+    ''' </summary>
+    Private Function PrometPoMjesecimaGrupama() As String
+        Return "CREATE PROCEDURE dbo.promet_po_mjesecima_grupama @mt int, @kasa int, @datum_od datetime, @datum_do datetime, @sank int, @bez_repke int " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            Prodaja(ProdajaUvjet()) & _
+            "SELECT y.godina, y.mjesec, y.mt, LEFT(ISNULL(t.NazivMT, ''), 100) AS nazivMT, y.IDArtikla AS pcode, LEFT(ISNULL(a.Naziv, ''), 200) AS naziv, " & vbLf & _
+            "CAST(SUM(y.Kolicina) AS decimal(18,3)) AS kolicina, CAST(SUM(y.Brutto) AS decimal(18,2)) AS brutto, CAST(SUM(y.PDV + y.PP) AS decimal(18,2)) AS porez, " & vbLf & _
+            "CAST(SUM(y.Netto - y.NC) AS decimal(18,2)) AS marza, CAST(SUM(y.NC) AS decimal(18,2)) AS nabava, " & vbLf & _
+            "MAX(" & NazivMjeseca("y.Datum") & ") AS naziv_mjeseca, LEFT(ISNULL(t.Grad, ''), 100) AS lokacija, LEFT(ISNULL(o.Naziv, ''), 100) AS artikl " & vbLf & _
+            "FROM (SELECT YEAR(Datum) AS godina, MONTH(Datum) AS mjesec, MT AS mt, Datum, IDArtikla, Kolicina, Brutto, Netto, PDV, PP, NC FROM @p) y " & vbLf & _
+            "LEFT JOIN MT t ON t.MT = y.mt " & vbLf & _
+            "LEFT JOIN Artikli a ON a.ID = y.IDArtikla " & vbLf & _
+            "LEFT JOIN Odjeli o ON o.ID = a.Odjel " & vbLf & _
+            "GROUP BY y.godina, y.mjesec, y.mt, t.NazivMT, t.Grad, y.IDArtikla, a.Naziv, o.Naziv " & vbLf & _
+            "ORDER BY y.godina, y.mjesec, y.mt, a.Naziv " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' promet_artikli_all_po_id (Pregled prometa po šankovima, the goods print of Pregled
+    ''' virmanskih računa): the sales of the receipts whose IDs @idovi_racuna lists with commas,
+    ''' closed ones (MPRGlava) or with @nezakljuceni 1 open ones (RacuniG). First result set per
+    ''' article and tax rate (stopapdv, stopapp): kolicina, mpv (the amount), osnovica, pdv, pp,
+    ''' ambalaza and hrana (1 food, 0 drink). The goods print, which passes no @nezakljuceni, gets a
+    ''' second ("porezi"): the same amounts per tax rate; the bar overview reads one table only.
+    ''' </summary>
+    Private Function PrometArtikliAllPoId() As String
+        Return "CREATE PROCEDURE dbo.promet_artikli_all_po_id @idovi_racuna nvarchar(max), @nezakljuceni int = NULL " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            Prodaja("',' + REPLACE(@idovi_racuna, ' ', '') + ',' LIKE '%,' + CAST(x.ID AS nvarchar(20)) + ',%'", "ISNULL(@nezakljuceni, 0) = 1") & _
+            "SELECT p.IDArtikla, LEFT(ISNULL(a.Naziv, ''), 200) AS NazivArtikla, CAST(SUM(p.Kolicina) AS decimal(18,3)) AS kolicina, CAST(SUM(p.Brutto) AS decimal(18,2)) AS mpv, " & vbLf & _
+            "p.StopaPDV AS stopapdv, p.StopaPP AS stopapp, CAST(SUM(p.Netto) AS decimal(18,2)) AS osnovica, CAST(SUM(p.PDV) AS decimal(18,2)) AS pdv, CAST(SUM(p.PP) AS decimal(18,2)) AS pp, " & vbLf & _
+            "p.Hrana AS hrana, CAST(SUM(p.Ambalaza) AS decimal(18,2)) AS ambalaza " & vbLf & _
+            "FROM @p p LEFT JOIN Artikli a ON a.ID = p.IDArtikla " & vbLf & _
+            "GROUP BY p.IDArtikla, a.Naziv, p.StopaPDV, p.StopaPP, p.Hrana " & vbLf & _
+            "ORDER BY p.Hrana, a.Naziv " & vbLf & _
+            "IF @nezakljuceni IS NULL " & vbLf & _
+            "SELECT StopaPDV AS stopapdv, StopaPP AS stopapp, CAST(SUM(Netto) AS decimal(18,2)) AS osnovica, CAST(SUM(PDV) AS decimal(18,2)) AS pdv, CAST(SUM(PP) AS decimal(18,2)) AS pp, " & vbLf & _
+            "CAST(SUM(Ambalaza) AS decimal(18,2)) AS ambalaza, CAST(SUM(Brutto) AS decimal(18,2)) AS mpv " & vbLf & _
+            "FROM @p GROUP BY StopaPDV, StopaPP ORDER BY StopaPDV, StopaPP " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' The head of the three Financijski indeksi procedures: the sales of the period (Tekuca 1)
+    ''' and of the same period a year before (Tekuca 0) in @p, with @od_pg and @do_pg that period.
+    ''' </summary>
+    Private Function IndeksiProdaja() As String
+        Return "SET NOCOUNT ON " & vbLf & _
+            "DECLARE @od_pg datetime, @do_pg datetime " & vbLf & _
+            "SET @od_pg = DATEADD(year, -1, @datum_od) " & vbLf & _
+            "SET @do_pg = DATEADD(year, -1, @datum_do) " & vbLf & _
+            Prodaja("(" & ProdajaUvjet() & ") OR (" & ProdajaUvjet("@od_pg", "@do_pg") & ")")
+    End Function
+
+    ''' <summary>The index of a figure to the same figure a year before (100 the same, 0 where there was none).</summary>
+    Private Function Indeks(ByVal sada As String, ByVal prije As String) As String
+        Return "CAST(CASE WHEN " & prije & " <> 0 THEN 100.0 * " & sada & " / " & prije & " ELSE 0 END AS decimal(18,2))"
+    End Function
+
+    ''' <summary>
+    ''' financijski_indexi (Financijski indeksi, Indeksi poslovanja): per MT the number of receipts,
+    ''' the amount (brutto), the tax base (netto) and the average receipt in the period and in the
+    ''' same period a year before (the columns ending in _pg), with their indices.
+    ''' </summary>
+    Private Function FinancijskiIndexi() As String
+        Dim sada As String = "CASE WHEN p.Datum >= @datum_od THEN "
+        Dim prije As String = "CASE WHEN p.Datum < @datum_od THEN "
+        Return "CREATE PROCEDURE dbo.financijski_indexi @mt int, @datum_od datetime, @datum_do datetime, @kasa int, @sank int, @bez_repke int " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            IndeksiProdaja() & _
+            "SELECT y.mt, LEFT(ISNULL(t.NazivMT, ''), 100) AS naziv_mt, y.broj_racuna, CAST(y.brutto AS decimal(18,2)) AS brutto, CAST(y.netto AS decimal(18,2)) AS netto, " & vbLf & _
+            "CAST(CASE WHEN y.broj_racuna <> 0 THEN 1.0 * y.brutto / y.broj_racuna ELSE 0 END AS decimal(18,2)) AS prosjecni_racun, " & vbLf & _
+            "y.broj_racuna_pg, CAST(y.brutto_pg AS decimal(18,2)) AS brutto_pg, CAST(y.netto_pg AS decimal(18,2)) AS netto_pg, " & vbLf & _
+            "CAST(CASE WHEN y.broj_racuna_pg <> 0 THEN 1.0 * y.brutto_pg / y.broj_racuna_pg ELSE 0 END AS decimal(18,2)) AS prosjecni_racun_pg, " & vbLf & _
+            Indeks("y.broj_racuna", "y.broj_racuna_pg") & " AS index_broj_racuna, " & Indeks("y.brutto", "y.brutto_pg") & " AS index_brutto, " & Indeks("y.netto", "y.netto_pg") & " AS index_netto " & vbLf & _
+            "FROM (SELECT p.MT AS mt, COUNT(DISTINCT " & sada & "p.ID END) AS broj_racuna, SUM(" & sada & "p.Brutto ELSE 0 END) AS brutto, SUM(" & sada & "p.Netto ELSE 0 END) AS netto, " & vbLf & _
+            "  COUNT(DISTINCT " & prije & "p.ID END) AS broj_racuna_pg, SUM(" & prije & "p.Brutto ELSE 0 END) AS brutto_pg, SUM(" & prije & "p.Netto ELSE 0 END) AS netto_pg " & vbLf & _
+            "  FROM @p p GROUP BY p.MT) y " & vbLf & _
+            "LEFT JOIN MT t ON t.MT = y.mt " & vbLf & _
+            "ORDER BY y.mt " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' promet_artikli_indexi (Financijski indeksi, Robni pregled s udjelima u prodaji): per article
+    ''' the quantity and amount sold in the period, their shares of the period's totals in percent,
+    ''' the same a year before (_pg) and the indices.
+    ''' </summary>
+    Private Function PrometArtikliIndexi() As String
+        Return "CREATE PROCEDURE dbo.promet_artikli_indexi @mt int, @datum_od datetime, @datum_do datetime, @kasa int, @sank int, @bez_repke int " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            IndeksiProdaja() & _
+            "DECLARE @uk_kol decimal(18,3), @uk_brutto decimal(18,4) " & vbLf & _
+            "SET @uk_kol = ISNULL((SELECT SUM(Kolicina) FROM @p WHERE Datum >= @datum_od), 0) " & vbLf & _
+            "SET @uk_brutto = ISNULL((SELECT SUM(Brutto) FROM @p WHERE Datum >= @datum_od), 0) " & vbLf & _
+            "SELECT y.idartikla, LEFT(ISNULL(a.Naziv, ''), 200) AS naziv, ISNULL(a.Odjel, 0) AS odjel, LEFT(ISNULL(o.Naziv, ''), 100) AS naziv_odjela, " & vbLf & _
+            "CAST(y.kolicina AS decimal(18,3)) AS kolicina, CAST(y.brutto AS decimal(18,2)) AS brutto, CAST(y.netto AS decimal(18,2)) AS netto, " & vbLf & _
+            Indeks("y.kolicina", "@uk_kol") & " AS udio_kolicine, " & Indeks("y.brutto", "@uk_brutto") & " AS udio_brutto, " & vbLf & _
+            "CAST(y.kolicina_pg AS decimal(18,3)) AS kolicina_pg, CAST(y.brutto_pg AS decimal(18,2)) AS brutto_pg, " & vbLf & _
+            Indeks("y.kolicina", "y.kolicina_pg") & " AS index_kolicine, " & Indeks("y.brutto", "y.brutto_pg") & " AS index_brutto " & vbLf & _
+            "FROM (SELECT p.IDArtikla AS idartikla, SUM(CASE WHEN p.Datum >= @datum_od THEN p.Kolicina ELSE 0 END) AS kolicina, SUM(CASE WHEN p.Datum >= @datum_od THEN p.Brutto ELSE 0 END) AS brutto, " & vbLf & _
+            "  SUM(CASE WHEN p.Datum >= @datum_od THEN p.Netto ELSE 0 END) AS netto, SUM(CASE WHEN p.Datum < @datum_od THEN p.Kolicina ELSE 0 END) AS kolicina_pg, " & vbLf & _
+            "  SUM(CASE WHEN p.Datum < @datum_od THEN p.Brutto ELSE 0 END) AS brutto_pg FROM @p p GROUP BY p.IDArtikla) y " & vbLf & _
+            "LEFT JOIN Artikli a ON a.ID = y.idartikla " & vbLf & _
+            "LEFT JOIN Odjeli o ON o.ID = a.Odjel " & vbLf & _
+            "ORDER BY y.brutto DESC, a.Naziv " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' nabava_prodaja (Financijski indeksi, Nabava i prodaja po lokacijama): per MT the purchase
+    ''' value of its closed, not cancelled receipts of goods (PrimkeG, by date) in the period
+    ''' (nabava), its sales (prodaja_brutto, prodaja_netto), their purchase value (nc_prodaje),
+    ''' ruc (netto less that) and udio_nabave, the purchases in percent of the tax base of the sales.
+    ''' </summary>
+    Private Function NabavaProdaja() As String
+        Return "CREATE PROCEDURE dbo.nabava_prodaja @mt int, @datum_od datetime, @datum_do datetime, @kasa int, @sank int, @bez_repke int " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            Prodaja(ProdajaUvjet()) & _
+            "SELECT t.MT AS mt, LEFT(t.NazivMT, 100) AS naziv_mt, CAST(ISNULL(n.nabava, 0) AS decimal(18,2)) AS nabava, " & vbLf & _
+            "CAST(ISNULL(p.brutto, 0) AS decimal(18,2)) AS prodaja_brutto, CAST(ISNULL(p.netto, 0) AS decimal(18,2)) AS prodaja_netto, CAST(ISNULL(p.nc, 0) AS decimal(18,2)) AS nc_prodaje, " & vbLf & _
+            "CAST(ISNULL(p.netto, 0) - ISNULL(p.nc, 0) AS decimal(18,2)) AS ruc, " & Indeks("ISNULL(n.nabava, 0)", "ISNULL(p.netto, 0)") & " AS udio_nabave " & vbLf & _
+            "FROM MT t " & vbLf & _
+            "LEFT JOIN (SELECT g.MT, SUM(s.Kolicina * s.NC) AS nabava FROM PrimkeG g INNER JOIN PrimkeS s ON s.IDGlave = g.ID " & vbLf & _
+            "  WHERE g.Zakljuceno = 1 AND g.Storno = 0 AND g.Datum >= @datum_od AND g.Datum <= @datum_do GROUP BY g.MT) n ON n.MT = t.MT " & vbLf & _
+            "LEFT JOIN (SELECT MT, SUM(Brutto) AS brutto, SUM(Netto) AS netto, SUM(NC) AS nc FROM @p GROUP BY MT) p ON p.MT = t.MT " & vbLf & _
+            "WHERE (@mt = -1 OR t.MT = @mt) AND (n.MT IS NOT NULL OR p.MT IS NOT NULL) " & vbLf & _
+            "ORDER BY t.MT " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' pregled_subvencija (Subvencionirana prehrana): the receipts of one MT (@mt -1 all), issued
+    ''' by one operator (@djelatnik -1 all), from @datum_od to @datum_do, closed or with
+    ''' @nezakljuceni 1 open, that were paid in part with the subsidy (payment 10, as the
+    ''' student-meal import writes it): the loyalty card on the receipt (loycardid) and its holder,
+    ''' else the operator (NazivKorisnika), the MT, Datum, BrRacuna, the receipt's amount
+    ''' (izn_racuna) and the subsidy (izn_subv).
+    ''' </summary>
+    Private Function PregledSubvencija() As String
+        Dim s As String = "CREATE PROCEDURE dbo.pregled_subvencija @datum_od datetime, @datum_do datetime, @mt int, @djelatnik int, @nezakljuceni int " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            "SELECT x.Loyalty AS loycardid, LEFT(ISNULL(k.NazivKorisnika, ISNULL(o.ImeOper + ' ' + o.PrezimeOper, '')), 100) AS NazivKorisnika, LEFT(ISNULL(t.NazivMT, ''), 100) AS naziv_mt, " & vbLf & _
+            "x.Datum, x.BrRacuna, CAST(x.izn_racuna AS decimal(18,2)) AS izn_racuna, CAST(x.izn_subv AS decimal(18,2)) AS izn_subv FROM ( "
+        Dim t As String()() = {New String() {"MPRGlava", "MPRStavke", "MPRPlacanja", "0"}, New String() {"RacuniG", "RacuniS", "RacuniP", "1"}}
+        For i As Integer = 0 To 1
+            If i = 1 Then s &= "UNION ALL "
+            s &= "SELECT g.ID, g.MT, g.Operater, g.Loyalty, g.Datum, g.BrRacuna, " & vbLf & _
+                "  (SELECT SUM(st.Iznos) FROM " & t(i)(1) & " st WHERE st.ID = g.ID) * (1 - g.Popust / 100.0) AS izn_racuna, " & vbLf & _
+                "  (SELECT SUM(pl.Iznos) FROM " & t(i)(2) & " pl WHERE pl.ID = g.ID AND pl.IDPlacanja = 10) AS izn_subv " & vbLf & _
+                "FROM " & t(i)(0) & " g WHERE @nezakljuceni = " & t(i)(3) & " AND (@mt = -1 OR g.MT = @mt) AND (@djelatnik = -1 OR g.Operater = @djelatnik) AND g.Datum >= @datum_od AND g.Datum <= @datum_do " & vbLf
+        Next
+        Return s & ") x " & vbLf & _
+            "LEFT JOIN (SELECT Kartica, MAX(NazivKorisnika) AS NazivKorisnika FROM LoyalityCard GROUP BY Kartica) k ON k.Kartica = x.Loyalty AND x.Loyalty <> '' " & vbLf & _
+            "LEFT JOIN Operateri o ON o.ID = x.Operater " & vbLf & _
+            "LEFT JOIN MT t ON t.MT = x.MT " & vbLf & _
+            "WHERE ISNULL(x.izn_subv, 0) <> 0 " & vbLf & _
+            "ORDER BY x.Datum, x.ID " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' pregled_obracuna_s_kasa (Obračun blagajne, One click) and its _hrana_pice form: the closed
+    ''' sales of one MT (@mt 0 or -1 all) and till (@kasa -1 all) from @datum_od to @datum_do per
+    ''' day (dat) and, for one till, per its Z (z, else 0). The amounts that follow: per PDV rate
+    ''' its base and tax (OsnPDV25, PDV25, ...) and per PP rate (OsnPP3, PP3, ...), or with
+    ''' hranaPice the base, taxes and amount of food and of drink; then Ambalaza, virmani (what was
+    ''' paid by bank transfer, payment Vrsta 3) and brutto. @bez_repke 1 leaves out
+    ''' representation bills. The rate columns are as many as the rates sold, so that form makes its
+    ''' select as text (EXEC) over the lines in #obracun.
+    ''' </summary>
+    Private Function PregledObracunaSKasa(ByVal hranaPice As Boolean) As String
+        Dim s As String = "CREATE PROCEDURE dbo.pregled_obracuna_s_kasa" & If(hranaPice, "_hrana_pice", "") & " @mt int, @datum_od datetime, @datum_do datetime, @kasa int, @bez_repke int " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            "DECLARE @sank int " & vbLf & _
+            "SET @sank = -1 " & vbLf & _
+            "IF @mt = 0 SET @mt = -1 " & vbLf & _
+            Prodaja(ProdajaUvjet()) & _
+            "DECLARE @v TABLE (z int, dat datetime, Iznos decimal(18,4)) " & vbLf & _
+            "INSERT INTO @v (z, dat, Iznos) SELECT CASE WHEN @kasa = -1 THEN 0 ELSE g.Z END, CAST(g.Datum AS date), pl.Iznos " & vbLf & _
+            "FROM MPRGlava g INNER JOIN MPRPlacanja pl ON pl.ID = g.ID INNER JOIN VrstePlacanja vp ON vp.ID = pl.IDPlacanja " & vbLf & _
+            "WHERE vp.Vrsta = 3 AND g.ID IN (SELECT ID FROM @p) " & vbLf
+        If hranaPice Then
+            Dim h As String = "SUM(CASE WHEN p.Hrana = 1 THEN "
+            Dim d As String = "SUM(CASE WHEN p.Hrana = 0 THEN "
+            Return s & "SELECT y.z, CAST(y.dat AS datetime) AS dat, " & vbLf & _
+                "CAST(" & h & "p.Netto ELSE 0 END) AS decimal(18,2)) AS OsnHrana, CAST(" & h & "p.PDV ELSE 0 END) AS decimal(18,2)) AS PDVHrana, CAST(" & h & "p.PP ELSE 0 END) AS decimal(18,2)) AS PPHrana, CAST(" & h & "p.Brutto ELSE 0 END) AS decimal(18,2)) AS BruttoHrana, " & vbLf & _
+                "CAST(" & d & "p.Netto ELSE 0 END) AS decimal(18,2)) AS OsnPice, CAST(" & d & "p.PDV ELSE 0 END) AS decimal(18,2)) AS PDVPice, CAST(" & d & "p.PP ELSE 0 END) AS decimal(18,2)) AS PPPice, CAST(" & d & "p.Brutto ELSE 0 END) AS decimal(18,2)) AS BruttoPice, " & vbLf & _
+                "CAST(SUM(p.Ambalaza) AS decimal(18,2)) AS Ambalaza, CAST(ISNULL((SELECT SUM(v.Iznos) FROM @v v WHERE v.z = y.z AND v.dat = y.dat), 0) AS decimal(18,2)) AS virmani, CAST(SUM(p.Brutto) AS decimal(18,2)) AS brutto " & vbLf & _
+                "FROM (SELECT DISTINCT CASE WHEN @kasa = -1 THEN 0 ELSE Z END AS z, CAST(Datum AS date) AS dat FROM @p) y " & vbLf & _
+                "INNER JOIN @p p ON CASE WHEN @kasa = -1 THEN 0 ELSE p.Z END = y.z AND CAST(p.Datum AS date) = y.dat " & vbLf & _
+                "GROUP BY y.z, y.dat " & vbLf & _
+                "ORDER BY y.dat, y.z " & vbLf & _
+                "END"
+        End If
+        Return s & "IF OBJECT_ID('tempdb..#obracun') IS NOT NULL DROP TABLE #obracun " & vbLf & _
+            "IF OBJECT_ID('tempdb..#obracun_v') IS NOT NULL DROP TABLE #obracun_v " & vbLf & _
+            "SELECT CASE WHEN @kasa = -1 THEN 0 ELSE Z END AS z, CAST(Datum AS date) AS dat, StopaPDV, StopaPP, Netto, PDV, PP, Ambalaza, Brutto INTO #obracun FROM @p " & vbLf & _
+            "SELECT z, dat, Iznos INTO #obracun_v FROM @v " & vbLf & _
+            "DECLARE @sql nvarchar(max), @st decimal(18,2), @ime nvarchar(20) " & vbLf & _
+            "SET @sql = 'SELECT x.z, CAST(x.dat AS datetime) AS dat' " & vbLf & _
+            "SET @st = (SELECT MIN(StopaPDV) FROM #obracun) " & vbLf & _
+            "WHILE @st IS NOT NULL " & vbLf & _
+            "BEGIN " & vbLf & _
+            "  SET @ime = REPLACE(CAST(@st AS nvarchar(20)), '.00', '') " & vbLf & _
+            "  SET @sql = @sql + ', CAST(SUM(CASE WHEN x.StopaPDV = ' + CAST(@st AS nvarchar(20)) + ' THEN x.Netto ELSE 0 END) AS decimal(18,2)) AS [OsnPDV' + @ime + ']' " & vbLf & _
+            "    + ', CAST(SUM(CASE WHEN x.StopaPDV = ' + CAST(@st AS nvarchar(20)) + ' THEN x.PDV ELSE 0 END) AS decimal(18,2)) AS [PDV' + @ime + ']' " & vbLf & _
+            "  SET @st = (SELECT MIN(StopaPDV) FROM #obracun WHERE StopaPDV > @st) " & vbLf & _
+            "END " & vbLf & _
+            "SET @st = (SELECT MIN(StopaPP) FROM #obracun WHERE StopaPP <> 0) " & vbLf & _
+            "WHILE @st IS NOT NULL " & vbLf & _
+            "BEGIN " & vbLf & _
+            "  SET @ime = REPLACE(CAST(@st AS nvarchar(20)), '.00', '') " & vbLf & _
+            "  SET @sql = @sql + ', CAST(SUM(CASE WHEN x.StopaPP = ' + CAST(@st AS nvarchar(20)) + ' THEN x.Netto ELSE 0 END) AS decimal(18,2)) AS [OsnPP' + @ime + ']' " & vbLf & _
+            "    + ', CAST(SUM(CASE WHEN x.StopaPP = ' + CAST(@st AS nvarchar(20)) + ' THEN x.PP ELSE 0 END) AS decimal(18,2)) AS [PP' + @ime + ']' " & vbLf & _
+            "  SET @st = (SELECT MIN(StopaPP) FROM #obracun WHERE StopaPP > @st) " & vbLf & _
+            "END " & vbLf & _
+            "SET @sql = @sql + ', CAST(SUM(x.Ambalaza) AS decimal(18,2)) AS Ambalaza, CAST(ISNULL((SELECT SUM(v.Iznos) FROM #obracun_v v WHERE v.z = x.z AND v.dat = x.dat), 0) AS decimal(18,2)) AS virmani, ' " & vbLf & _
+            "  + 'CAST(SUM(x.Brutto) AS decimal(18,2)) AS brutto FROM #obracun x GROUP BY x.z, x.dat ORDER BY x.dat, x.z' " & vbLf & _
+            "EXEC (@sql) " & vbLf & _
+            "DROP TABLE #obracun " & vbLf & _
+            "DROP TABLE #obracun_v " & vbLf & _
+            "END"
+    End Function
+
+    ''' <summary>
+    ''' knjiga_prometa (Knjiga prometa ugostiteljstvo): the closed sales of one MT from @period_od
+    ''' to @period_do. First result set one row a day (rb, datum, opis) with what was paid in cash
+    ''' (payment Vrsta 0), by card (1), by bank transfer (3) and otherwise, and ukupno; the second
+    ''' the taxes (vrsta_poreza PDV or PP, stopa, osnovica, iznos_poreza), with @bez_virmana 1
+    ''' without the receipts paid by bank transfer.
+    ''' </summary>
+    Private Function KnjigaPrometa() As String
+        Dim v As String = "SUM(CASE WHEN ISNULL(vp.Vrsta, 0) "
+        Return "CREATE PROCEDURE dbo.knjiga_prometa @MT bigint, @period_od datetime, @period_do datetime, @bez_virmana int " & vbLf & _
+            "AS " & vbLf & _
+            "BEGIN " & vbLf & _
+            "SET NOCOUNT ON " & vbLf & _
+            Prodaja("x.MT = @MT AND x.Datum >= @period_od AND x.Datum <= @period_do") & _
+            "SELECT ROW_NUMBER() OVER (ORDER BY y.datum) AS rb, CAST(y.datum AS datetime) AS datum, 'Dnevni utržak' AS opis, " & vbLf & _
+            "CAST(y.gotovina AS decimal(18,2)) AS gotovina, CAST(y.kartice AS decimal(18,2)) AS kartice, CAST(y.virman AS decimal(18,2)) AS virman, CAST(y.ostalo AS decimal(18,2)) AS ostalo, " & vbLf & _
+            "CAST(y.gotovina + y.kartice + y.virman + y.ostalo AS decimal(18,2)) AS ukupno " & vbLf & _
+            "FROM (SELECT CAST(g.Datum AS date) AS datum, " & v & "= 0 THEN pl.Iznos ELSE 0 END) AS gotovina, " & v & "= 1 THEN pl.Iznos ELSE 0 END) AS kartice, " & vbLf & _
+            "  " & v & "= 3 THEN pl.Iznos ELSE 0 END) AS virman, " & v & "NOT IN (0, 1, 3) THEN pl.Iznos ELSE 0 END) AS ostalo " & vbLf & _
+            "  FROM MPRGlava g INNER JOIN MPRPlacanja pl ON pl.ID = g.ID LEFT JOIN VrstePlacanja vp ON vp.ID = pl.IDPlacanja " & vbLf & _
+            "  WHERE g.MT = @MT AND g.Datum >= @period_od AND g.Datum <= @period_do GROUP BY CAST(g.Datum AS date)) y " & vbLf & _
+            "ORDER BY y.datum " & vbLf & _
+            "SELECT 'PDV' AS vrsta_poreza, StopaPDV AS stopa, CAST(SUM(Netto) AS decimal(18,2)) AS osnovica, CAST(SUM(PDV) AS decimal(18,2)) AS iznos_poreza FROM @p WHERE @bez_virmana = 0 OR Virman = 0 GROUP BY StopaPDV " & vbLf & _
+            "UNION ALL SELECT 'PP', StopaPP, CAST(SUM(Netto) AS decimal(18,2)), CAST(SUM(PP) AS decimal(18,2)) FROM @p WHERE (@bez_virmana = 0 OR Virman = 0) AND StopaPP <> 0 GROUP BY StopaPP " & vbLf & _
+            "ORDER BY 1, 2 " & vbLf & _
+            "END"
     End Function
 
 End Module
