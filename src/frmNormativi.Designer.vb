@@ -643,6 +643,17 @@ Partial Class frmNormativi
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "frmNormativi"
+        ' The entry order that Enter follows: the product's EAN, then the ingredient's EAN, its net
+        ' and its gross quantity.
+        Me.GroupBox1.TabIndex = 0
+        Me.GroupBox2.TabIndex = 1
+        Me.GroupBox3.TabIndex = 2
+        Me.GroupBox4.TabIndex = 3
+        Me.txtEANSast.TabIndex = 0
+        Me.nudNetto.TabIndex = 1
+        Me.nudBrutto.TabIndex = 2
+        Me.Button1.TabIndex = 3
+        Me.dgvNorm.TabIndex = 4
         Me.GroupBox1.ResumeLayout(False)
         Me.GroupBox1.PerformLayout()
         CType(Me.nudIDArtiklaSa, System.ComponentModel.ISupportInitialize).EndInit()

@@ -585,7 +585,7 @@ Public Class frmNormativi
                 If DozvolaOK(26, gUserID, True) = False Then Exit Sub
             End If
 
-            AzurirajNormS(xIdNormG, xIdNormS, nudIDArtiklaSast.Value, nudNetto.Value, If(nudBrutto.Value = 0 And nudNetto.Value = 0, True, False))
+            AzurirajNormS(xIdNormG, xIdNormS, nudIDArtiklaSast.Value, nudNetto.Value, If(nudBrutto.Value = 0 And nudNetto.Value = 0, True, False), nudBrutto.Value)
             PostaviNormativ()
             txtEANSast.Select()
             ' Resetting the id makes the next Enter add a new line instead of overwriting the one

@@ -166,7 +166,7 @@ Public Class frmNormativiMT
                 If DozvolaOK(26, gUserID, True) = False Then Exit Sub
             End If
 
-            AzurirajNormS(xIdNormG, xIdNormS, xIdArtiklaSast, nudNetto.Value, If(nudBrutto.Value = 0 And nudNetto.Value = 0, 1, 0))
+            AzurirajNormS(xIdNormG, xIdNormS, xIdArtiklaSast, nudNetto.Value, If(nudBrutto.Value = 0 And nudNetto.Value = 0, 1, 0), nudBrutto.Value)
             PostaviNormativ()
             txtEANSast.Select()
             ' Resetting the line id makes the next entry a new line, unless a grid row is clicked

@@ -390,7 +390,7 @@ Partial Module modSmartOffice
     ''' <summary>
     ''' True only when every statement ran; any exception is swallowed and leaves False.
     ''' </summary>
-    Public Function AzurirajNormS(ByVal mIdNorm As Integer, ByVal mIdNormS As Integer, ByVal mIDSastojka As Long, ByVal mNormativ As Decimal, ByVal brisanje As Boolean) As Boolean
+    Public Function AzurirajNormS(ByVal mIdNorm As Integer, ByVal mIdNormS As Integer, ByVal mIDSastojka As Long, ByVal mNormativ As Decimal, ByVal brisanje As Boolean, ByVal mNormativBruto As Decimal) As Boolean
         Dim sqlCmd As SqlClient.SqlCommand
         Dim dt As DataTable
         AzurirajNormS = False
@@ -421,10 +421,10 @@ Partial Module modSmartOffice
                     End If
                 End If
 
-                ' The same value is written as both net and gross. The decimal's culture comma
-                ' becomes a dot for the SQL literal, e.g. "1,25" is written as 1.25.
+                ' The net and gross quantities as entered. The decimal's culture comma becomes a
+                ' dot for the SQL literal, e.g. "1,25" is written as 1.25.
                 sqlCmd.CommandText = " INSERT INTO dbo.NormS (idNorm ,idsastojka ,NormativNeto ,NormativBruto) " & _
-                                    "VALUES (" & CStr(mIdNorm) & "," & CStr(mIDSastojka) & "," & Replace(mNormativ.ToString, ",", ".") & "," & Replace(mNormativ.ToString, ",", ".") & " )"
+                                    "VALUES (" & CStr(mIdNorm) & "," & CStr(mIDSastojka) & "," & Replace(mNormativ.ToString, ",", ".") & "," & Replace(mNormativBruto.ToString, ",", ".") & " )"
                 sqlCmd.ExecuteNonQuery()
 
             End If
