@@ -889,7 +889,7 @@ Module mod_sql_procedures
             "  WHERE EXISTS (SELECT 1 FROM #log_n n WHERE n.ID = #log_r.ID AND n.BrStavke = #log_r.BrStavke AND n.rb = @i) " & vbLf & _
             "  SET @i = @i + 1 " & vbLf & _
             "END " & vbLf & _
-            "SELECT MIN(y.Datum) AS minDat, MAX(y.Datum) AS maxDat, y.kon_norm FROM ( " & vbLf & _
+            "SELECT CAST(MIN(y.Datum) AS datetime) AS minDat, CAST(MAX(y.Datum) AS datetime) AS maxDat, y.kon_norm FROM ( " & vbLf & _
             "  SELECT Datum, kon_norm, ROW_NUMBER() OVER (ORDER BY Datum, ID, BrStavke) - ROW_NUMBER() OVER (PARTITION BY kon_norm ORDER BY Datum, ID, BrStavke) AS grupa FROM #log_r) y " & vbLf & _
             "GROUP BY y.kon_norm, y.grupa " & vbLf & _
             "ORDER BY MIN(y.Datum) " & vbLf & _
