@@ -16,9 +16,9 @@ Public Class frmPregledObracunaBlagajne
         'Napuni cbo sa mt
         ''''''''''''''''''''''''''''''''''''''
         Dim mtcbo As DataTable = SelectResult("SELECT MT,NazivMT from MT where Aktivan=1 order by MT", Nothing, True)
-        cboMT.DataSource = mtcbo
         cboMT.DisplayMember = "NazivMT"
         cboMT.ValueMember = "MT"
+        cboMT.DataSource = mtcbo
 
         ''''''''''''''''''''''''''''''''''''''''
         'Postavi datume

@@ -109,9 +109,9 @@ Public Class frm_financijski_index_na_proslu_godinu
         Dim dtNum As DataTable = SelectResult("select -1 mt, ' SVA MJESTA TROŠKA' NazivMT union all SELECT MT,NazivMT from MT where Aktivan=1 order by MT", Nothing, True)
         ' Binding here raises cboMT.SelectedValueChanged, which fills the register list for the
         ' selected cost centre.
-        Me.cboMT.DataSource = dtNum
         Me.cboMT.DisplayMember = "NazivMT"
         Me.cboMT.ValueMember = "MT"
+        Me.cboMT.DataSource = dtNum
 
         ' The default range is the current month, from day 1 to the last day given by DaysInMonth,
         ' for example 1 to 30 in a 30-day month.

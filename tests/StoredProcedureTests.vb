@@ -314,7 +314,6 @@ Public Class StoredProcedureTests
         Dim f As New frm_financijski_index_na_proslu_godinu
         Try
             f.Show()
-            f.cboMT.SelectedIndex = 1
             f.dtpDatumOd.Value = New Date(2026, 3, 1)
             f.dtpDatumDo.Value = New Date(2026, 3, 31)
             f.btn_indexi_poslovanja.PerformClick()
@@ -355,8 +354,6 @@ Public Class StoredProcedureTests
         Dim f As New frmPregledObracunaBlagajne
         Try
             f.Show()
-            f.cboMT.SelectedIndex = -1
-            f.cboMT.SelectedIndex = 0
             f.dtpDatumOd.Value = New Date(2026, 3, 1)
             f.dtpDatumDo.Value = New Date(2026, 3, 31)
             f.btn_prikaz.PerformClick()
