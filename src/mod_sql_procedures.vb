@@ -732,7 +732,8 @@ Module mod_sql_procedures
     ''' its own, 0 where the two make no stock), 2 the plain average of the stocktake and all
     ''' inflows. MPC, Porez (its PDV ID), PDV_P and Ambalaza are the calculation's in force (the
     ''' article's tax and packaging where there is none, MPC 0); @bez_ambalaze 1 takes Ambalaza off
-    ''' MPC. ProsUlNC is the average purchase price of the inflows counted in UkUlaz.
+    ''' MPC. ProsUlNC is the average purchase price of the inflows counted in UkUlaz. Columns are
+    ''' spelt as the stock screens' grids name them (Mono finds a grid column only in its exact case).
     ''' @hrana_pice 1 food, 2 drink, 3 both.
     ''' </summary>
     Private Function StanjeSaNC(ByVal saNC As Boolean) As String
@@ -755,18 +756,18 @@ Module mod_sql_procedures
             "SET @n = 0 " & vbLf & _
             "INSERT INTO @nc (IDArtikla, Kol, NC, Krug, Od) SELECT IDArtikla, SUM(KolicinaPoslije), MAX(NC), 0, @datum_inv FROM InventuraS WHERE ID = @id_inv GROUP BY IDArtikla " & vbLf
         If saNC Then s &= NabavneCijene("@datum_inv")
-        s &= "SELECT a.ID AS IDArtikla, LEFT(a.Sifra, 80) AS Sifra, ISNULL(e.EAN, '') AS EAN, LEFT(a.Naziv, 200) AS NazivArtikla, a.Vrsta, a.Odjel, LEFT(ISNULL(o.Naziv, ''), 50) AS OdjelNaziv, @MT AS MT, " & vbLf & _
+        s &= "SELECT a.ID AS IDArtikla, LEFT(a.Sifra, 80) AS sifra, ISNULL(e.EAN, '') AS ean, LEFT(a.Naziv, 200) AS NazivArtikla, a.Vrsta, a.Odjel, LEFT(ISNULL(o.Naziv, ''), 50) AS OdjelNaziv, @MT AS MT, " & vbLf & _
             "CAST(ISNULL(n.Kol, 0) + ISNULL(u.Ulaz, 0) - ISNULL(u.Izlaz, 0) AS decimal(18,3)) AS Saldo, " & vbLf
         If saNC Then
             s &= "CAST(ISNULL(n.NC, 0) AS decimal(18,5)) AS NC, CAST(ISNULL(z.MPC - CASE WHEN @bez_ambalaze = 1 THEN ISNULL(z.Ambalaza, 0) ELSE 0 END, 0) AS decimal(18,2)) AS MPC, " & vbLf & _
                 "CAST((ISNULL(n.Kol, 0) + ISNULL(u.Ulaz, 0) - ISNULL(u.Izlaz, 0)) * ISNULL(n.NC, 0) AS decimal(18,2)) AS Iznos, " & vbLf & _
                 "CAST(ISNULL(u.UkUlaz, 0) AS decimal(18,3)) AS UkUlaz, CAST(ISNULL(u.UkIzlaz, 0) AS decimal(18,3)) AS UkIzlaz, CAST(ISNULL(u.UlazFin, 0) AS decimal(18,2)) AS uk_ulaz_fin, CAST(ISNULL(u.IzlazFin, 0) AS decimal(18,2)) AS uk_izlaz_fin, " & vbLf & _
-                "ISNULL(z.PDVID, a.Porez) AS Porez, ISNULL(pdv.Stopa, 0) AS PDV_P, ISNULL(z.Ambalaza, a.Ambalaza) AS Ambalaza, " & vbLf & _
-                "CAST(CASE WHEN ISNULL(u.UkUlaz, 0) <> 0 THEN 1.0 * u.UlazFin / u.UkUlaz ELSE 0 END AS decimal(18,5)) AS ProsUlNC, " & vbLf
+                "ISNULL(z.PDVID, a.Porez) AS porez, ISNULL(pdv.Stopa, 0) AS pdv_p, ISNULL(z.Ambalaza, a.Ambalaza) AS ambalaza, " & vbLf & _
+                "CAST(CASE WHEN ISNULL(u.UkUlaz, 0) <> 0 THEN 1.0 * u.UlazFin / u.UkUlaz ELSE 0 END AS decimal(18,5)) AS prosulnc, " & vbLf
         Else
             s &= "CAST(ISNULL(u.UkUlaz, 0) AS decimal(18,3)) AS UkUlaz, CAST(ISNULL(u.UkIzlaz, 0) AS decimal(18,3)) AS UkIzlaz, " & vbLf
         End If
-        s &= "@id_inv_U AS id_inv_U, @datum_inv_U AS datum_inv_U, @id_inv_T AS id_inv_T, @datum_inv_T AS datum_inv_T " & vbLf & _
+        s &= "@id_inv_U AS id_inv_u, @datum_inv_U AS datum_inv_u, @id_inv_T AS id_inv_T, @datum_inv_T AS datum_inv_T " & vbLf & _
             "FROM Artikli a " & vbLf & _
             "LEFT JOIN @nc n ON n.IDArtikla = a.ID AND n.Krug = @n " & vbLf & _
             "LEFT JOIN (SELECT IDArtikla, SUM(Ulaz) AS Ulaz, SUM(Izlaz + Prodano) AS Izlaz, " & vbLf & _

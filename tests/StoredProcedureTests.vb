@@ -428,4 +428,35 @@ Public Class StoredProcedureTests
         Assert.Equal(6.5D, Math.Round(CDec(dt.Rows(0)("ProsUlNC")), 3))
     End Sub
 
+    ''' <summary>
+    ''' Stanje zaliha (frmStanjeZalihaIzr) lists the stock with its purchase value through
+    ''' StanjeiNCnaDanNew: its grid finds every column it sets up (ProsUlNC among them) and the
+    ''' total is the stock at the moving average, 15 at 7.
+    ''' </summary>
+    <Fact>
+    Public Sub StanjeZalihaShowsTheStockWithItsPurchaseValue()
+        NovaBaza()
+        Dim id As Long = NoviArtikl("SOK")
+        Primka(id, "2026-03-01 10:00:00", 10, 5)
+        Prodaja(id, "2026-03-02 12:00:00", 5)
+        Primka(id, "2026-03-03 10:00:00", 10, 8)
+        Dim staro As Integer = modSmartOffice.mVrstaNC
+        Dim f As New frmStanjeZalihaIzr
+        Try
+            modSmartOffice.mVrstaNC = 1
+            Dim ishod As Ishod = Ishod.Prati(Sub()
+                                                 f.Show()
+                                                 f.rbUgo.Checked = True
+                                                 f.dtpDatumDo.Value = New Date(2026, 3, 5)
+                                                 f.btnPrikazi.PerformClick()
+                                             End Sub, 300, DialogResult.OK)
+            Assert.Empty(ishod.Poruke)
+            Assert.Equal(1, f.dgv.Rows.Count)
+            Assert.Equal(105D, f.nudUkupno.Value)
+        Finally
+            f.Dispose()
+            modSmartOffice.mVrstaNC = staro
+        End Try
+    End Sub
+
 End Class
