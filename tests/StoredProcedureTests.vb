@@ -337,6 +337,8 @@ Public Class StoredProcedureTests
             Assert.Equal(25D, CDec(dt.Rows(0)("ruc")))
         Finally
             f.Dispose()
+            ' The report viewer is the program's default instance: the main window's tests open it again.
+            SmartOffice.My.MyProject.Forms.frmCR = Nothing
         End Try
     End Sub
 
