@@ -444,6 +444,8 @@ Partial Public Class StoredProcedureTests
         Prodaja(id, "2026-03-02 12:00:00", 5)
         Primka(id, "2026-03-03 10:00:00", 10, 8)
         Dim staro As Integer = modSmartOffice.mVrstaNC
+        ' The default MT, as the start saves it from the local connection list (put back after the test).
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
         Dim f As New frmStanjeZalihaIzr
         Try
             modSmartOffice.mVrstaNC = 1
