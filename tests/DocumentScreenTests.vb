@@ -419,12 +419,10 @@ Public Class DocumentScreenTests
     ''' Opens a document screen as its menu command does, on NovaBaza upgraded as the start upgrades
     ''' it (UpdateBaze), with today's fiscal day open on MT 1, DefMT 1, a partner (customer and
     ''' supplier) and the admin operator, and hands the screen and the partner to the job,
-    ''' answering Yes to what it asks; the check then sees the catalog and what the job showed. Puts
-    ''' back the globals and the setting it found.
+    ''' answering Yes to what it asks; the check then sees the catalog and what the job showed. The
+    ''' class puts back the globals and the setting after the test.
     ''' </summary>
     Private Shared Sub NaEkranu(Of T As Form)(pripremi As Action(Of T), posao As Action(Of T, Long), provjeri As Action(Of Ishod))
-        Dim veza = modSmartOffice.myConnection, baza = modSmartOffice.OvaBaza, korisnik = modSmartOffice.gUserID, ime = modSmartOffice.gUserName
-        Dim defMT As String = GetSetting("Bratenex", "OM", "DefMT", Nothing)
         Dim f As T = Nothing
         Try
             NovaBaza()
@@ -455,11 +453,6 @@ Public Class DocumentScreenTests
                                  End Sub, 300, DialogResult.Yes))
         Finally
             If f IsNot Nothing Then f.Dispose()
-            If defMT Is Nothing Then DeleteSetting("Bratenex", "OM", "DefMT") Else SaveSetting("Bratenex", "OM", "DefMT", defMT)
-            modSmartOffice.myConnection = veza
-            modSmartOffice.OvaBaza = baza
-            modSmartOffice.gUserID = korisnik
-            modSmartOffice.gUserName = ime
         End Try
     End Sub
 

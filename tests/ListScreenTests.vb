@@ -17,11 +17,8 @@ Public Class ListScreenTests
     Private Shared mOvaBaza As clsOvaBaza
     Private ReadOnly mForms As New List(Of Form)
     Private ReadOnly mPoruke As New List(Of String)
-    ' The program's globals as the test found them, put back in Dispose.
-    Private ReadOnly mBiloConn As SqlConnection = modSmartOffice.myConnection
-    Private ReadOnly mBiloOvaBaza As clsOvaBaza = modSmartOffice.OvaBaza
-    Private ReadOnly mBiloUserID As Long = modSmartOffice.gUserID
-    Private ReadOnly mBiloUserName As String = modSmartOffice.gUserName
+    ''' <summary>The program's globals and settings as this test found them, before the constructor set them.</summary>
+    Private ReadOnly mFound As New ProgramGlobals()
 
     Public Sub New()
         If mConn Is Nothing Then
@@ -67,10 +64,7 @@ Public Class ListScreenTests
         For Each p In Application.OpenForms.OfType(Of frmPoruka)().ToList()
             p.Dispose()
         Next
-        modSmartOffice.myConnection = mBiloConn
-        modSmartOffice.OvaBaza = mBiloOvaBaza
-        modSmartOffice.gUserID = mBiloUserID
-        modSmartOffice.gUserName = mBiloUserName
+        mFound.PutBack()
     End Sub
 
     Private Function Otvori(Of T As Form)(f As T) As T
@@ -133,39 +127,29 @@ Public Class ListScreenTests
     <Fact>
     Public Sub IspravakInventure_OpensOnTheDefaultMTWithItsStocktakes()
         Izvrsi("INSERT INTO InventuraG (Godina, MT, BrInventure, VrstaInventure, Datum, VrstaSkladista) VALUES (2026, 2, 1, 1, '2026-03-10', 'U')")
-        Dim prije As String = GetSetting("Bratenex", "OM", "DefMT", Nothing)
         SaveSetting("Bratenex", "OM", "DefMT", "2")
-        Try
-            Dim f = Otvori(New frmIspravakInventure())
-            Assert.Equal(2L, CLng(f.cboMT.SelectedValue))
-            Assert.Equal(1, f.cboInventure.Items.Count)
-        Finally
-            If String.IsNullOrEmpty(prije) Then DeleteSetting("Bratenex", "OM", "DefMT") Else SaveSetting("Bratenex", "OM", "DefMT", prije)
-        End Try
+        Dim f = Otvori(New frmIspravakInventure())
+        Assert.Equal(2L, CLng(f.cboMT.SelectedValue))
+        Assert.Equal(1, f.cboInventure.Items.Count)
     End Sub
 
     ''' <summary>A list filled from another list: the delivery address book opens with the till of the default MT, and a new address is saved to it.</summary>
     <Fact>
     Public Sub AdresarDostava_OpensWithTheTillOfItsMTAndSavesANewAddress()
-        Dim prije As String = GetSetting("Bratenex", "OM", "DefMT", Nothing)
         SaveSetting("Bratenex", "OM", "DefMT", "1")
-        Try
-            Dim f = Otvori(New frmAdresarDostava())
-            Assert.Equal(1, f.cboKasa.Items.Count)
-            f.txtTelefon.Text = "091111222"
-            f.txtNaziv.Text = "Ivo Ivić"
-            f.txtAdresa.Text = "Ilica 1"
-            f.btnSpremi.PerformClick()
-            Application.DoEvents()
+        Dim f = Otvori(New frmAdresarDostava())
+        Assert.Equal(1, f.cboKasa.Items.Count)
+        f.txtTelefon.Text = "091111222"
+        f.txtNaziv.Text = "Ivo Ivić"
+        f.txtAdresa.Text = "Ilica 1"
+        f.btnSpremi.PerformClick()
+        Application.DoEvents()
 
-            Dim dt = Tablica("SELECT d.MT, d.Kasa, a.Naziv FROM AdresarDostava d INNER JOIN AdresarDostavaDodatno a ON a.ID = d.ID WHERE d.BrojTelefona = '091111222'")
-            Assert.True(dt.Rows.Count = 1, Obavijesti())
-            Assert.Equal(1L, CLng(dt.Rows(0)("MT")))
-            Assert.Equal(1, CInt(dt.Rows(0)("Kasa")))
-            Assert.Equal("Ivo Ivić", dt.Rows(0)("Naziv"))
-        Finally
-            If String.IsNullOrEmpty(prije) Then DeleteSetting("Bratenex", "OM", "DefMT") Else SaveSetting("Bratenex", "OM", "DefMT", prije)
-        End Try
+        Dim dt = Tablica("SELECT d.MT, d.Kasa, a.Naziv FROM AdresarDostava d INNER JOIN AdresarDostavaDodatno a ON a.ID = d.ID WHERE d.BrojTelefona = '091111222'")
+        Assert.True(dt.Rows.Count = 1, Obavijesti())
+        Assert.Equal(1L, CLng(dt.Rows(0)("MT")))
+        Assert.Equal(1, CInt(dt.Rows(0)("Kasa")))
+        Assert.Equal("Ivo Ivić", dt.Rows(0)("Naziv"))
     End Sub
 
 End Class

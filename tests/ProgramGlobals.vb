@@ -4,8 +4,9 @@ Imports SmartOffice
 Imports Xunit.Sdk
 
 ''' <summary>
-''' The program's globals that tests set: the connection (myConnection), the local folder
-''' (mSmartOfficeTalvenor), the operator (gUserID) and the saved settings of the sections the
+''' The program's globals that tests set: the connection (myConnection) and its database's flags
+''' (OvaBaza), the local folder (mSmartOfficeTalvenor), the operator (gUserID, gUserName) and the
+''' saved settings of the sections the
 ''' program writes. Taken when made and put back by PutBack, so that the order in which xunit runs
 ''' the test classes doesn't matter.
 ''' </summary>
@@ -18,7 +19,9 @@ Public NotInheritable Class ProgramGlobals
     Private ReadOnly mConnection As SqlConnection = modSmartOffice.myConnection
     Private ReadOnly mConnectionWasOpen As Boolean = mConnection IsNot Nothing AndAlso mConnection.State = ConnectionState.Open
     Private ReadOnly mTalvenor As String = mSmartOfficeTalvenor
+    Private ReadOnly mOvaBaza As clsOvaBaza = modSmartOffice.OvaBaza
     Private ReadOnly mUserID As Long = modSmartOffice.gUserID
+    Private ReadOnly mUserName As String = modSmartOffice.gUserName
     Private ReadOnly mSettings As New List(Of String(,))
 
     Public Sub New()
@@ -33,7 +36,9 @@ Public NotInheritable Class ProgramGlobals
         ' catalog: ConnectDB keeps an open connection.
         If Not mConnectionWasOpen AndAlso mConnection IsNot Nothing Then mConnection.Close()
         mSmartOfficeTalvenor = mTalvenor
+        modSmartOffice.OvaBaza = mOvaBaza
         modSmartOffice.gUserID = mUserID
+        modSmartOffice.gUserName = mUserName
         For i As Integer = 0 To Sections.Length - 1
             Try
                 DeleteSetting(Sections(i)(0), Sections(i)(1))

@@ -13,10 +13,8 @@ Partial Public Class StoredProcedureTests
 
     Private Shared mPuna As SqlConnection
 
-    ''' <summary>Runs body on the upgraded catalog, with the globals it sets put back after.</summary>
+    ''' <summary>Runs body on the upgraded catalog (the class puts the globals it sets back after the test).</summary>
     Private Shared Sub NaPunojBazi(body As Action)
-        Dim staraVeza As SqlConnection = modSmartOffice.myConnection
-        Dim staraBaza As clsOvaBaza = modSmartOffice.OvaBaza
         If mPuna Is Nothing Then
             Dim dir As String = IO.Path.GetDirectoryName(New Uri(GetType(StoredProcedureTests).Assembly.CodeBase).LocalPath)
             While Not IO.File.Exists(IO.Path.Combine(dir, "src", "Baza", "SmartOffice.sql"))
@@ -27,14 +25,9 @@ Partial Public Class StoredProcedureTests
             modSmartOffice.myConnection = mPuna
             Ishod.Prati(Sub() modUpdateBaze.UpdateBaze(True), 0, DialogResult.Yes)
         End If
-        Try
-            modSmartOffice.myConnection = mPuna
-            modSmartOffice.OvaBaza = New clsOvaBaza()
-            body()
-        Finally
-            modSmartOffice.myConnection = staraVeza
-            modSmartOffice.OvaBaza = staraBaza
-        End Try
+        modSmartOffice.myConnection = mPuna
+        modSmartOffice.OvaBaza = New clsOvaBaza()
+        body()
     End Sub
 
     Private Shared Function Artikl(sifra As String, vrsta As Integer, hrana As Integer) As Long
