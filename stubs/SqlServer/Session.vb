@@ -752,7 +752,8 @@ Public Class Session
         Done(rows.Count, True, &HC1)
     End Sub
 
-    Private Shared Function Specs(q As QueryExpression) As IEnumerable(Of QuerySpecification)
+    ''' <summary>The query specifications of a query: its branches, through UNIONs and parentheses.</summary>
+    Friend Shared Function Specs(q As QueryExpression) As IEnumerable(Of QuerySpecification)
         If TypeOf q Is BinaryQueryExpression Then Return Specs(DirectCast(q, BinaryQueryExpression).FirstQueryExpression).Concat(Specs(DirectCast(q, BinaryQueryExpression).SecondQueryExpression))
         If TypeOf q Is QueryParenthesisExpression Then Return Specs(DirectCast(q, QueryParenthesisExpression).QueryExpression)
         Return If(TypeOf q Is QuerySpecification, {DirectCast(q, QuerySpecification)}, {})

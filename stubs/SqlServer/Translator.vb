@@ -567,8 +567,7 @@ Public Class Translator
 
     ''' <summary>The type of a column of a derived table or CTE: its expression's, over all the branches of a UNION.</summary>
     Private Function DerivedColumnType(name As String, col As String) As String
-        Dim specs As New List(Of QuerySpecification)
-        Branches(mDerived(name), specs)
+        Dim specs As List(Of QuerySpecification) = Session.Specs(mDerived(name)).ToList()
         If specs.Count = 0 OrElse Not mResolving.Add(name) Then Return Nothing
         Try
             Dim first = specs(0).SelectElements
@@ -588,15 +587,6 @@ Public Class Translator
             mResolving.Remove(name)
         End Try
     End Function
-
-    Private Shared Sub Branches(q As QueryExpression, specs As List(Of QuerySpecification))
-        If TypeOf q Is QuerySpecification Then specs.Add(DirectCast(q, QuerySpecification))
-        If TypeOf q Is QueryParenthesisExpression Then Branches(DirectCast(q, QueryParenthesisExpression).QueryExpression, specs)
-        If TypeOf q Is BinaryQueryExpression Then
-            Branches(DirectCast(q, BinaryQueryExpression).FirstQueryExpression, specs)
-            Branches(DirectCast(q, BinaryQueryExpression).SecondQueryExpression, specs)
-        End If
-    End Sub
 
     ''' <summary>The type of values of several types together (CASE results, UNION columns): the number type of highest precedence.</summary>
     Private Shared Function Wider(types As IEnumerable(Of String)) As String
