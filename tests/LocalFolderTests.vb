@@ -35,7 +35,6 @@ Public Class LocalFolderTests
     <Fact>
     Public Sub ProdajaMTGodinaMjesecExportWritesItsFileIntoTheLocalFolder()
         NovaBaza()
-        Dim talvenor As String = mSmartOfficeTalvenor
         mSmartOfficeTalvenor = IO.Path.Combine(IO.Path.GetTempPath(), "smart-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(mSmartOfficeTalvenor)
         Dim frm As New frmPregledProdajeMTGodinaDan()
@@ -48,14 +47,12 @@ Public Class LocalFolderTests
             Assert.True(IO.File.Exists(IO.Path.Combine(mSmartOfficeTalvenor, "PregledMT_god_mjesec.xls")), izvoz.ToString())
         Finally
             frm.Dispose()
-            mSmartOfficeTalvenor = talvenor
         End Try
     End Sub
 
     <Fact>
     Public Sub ProdajaGrupeArtikalaIspisPrintsTheChartPicturesSavedInTheLocalFolder()
         NovaBaza()
-        Dim talvenor As String = mSmartOfficeTalvenor
         mSmartOfficeTalvenor = IO.Path.Combine(IO.Path.GetTempPath(), "smart-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(mSmartOfficeTalvenor)
         Dim frm As New frmPregledRealizacijeUodnosuNaUkupanPromet()
@@ -71,7 +68,6 @@ Public Class LocalFolderTests
         Finally
             SmartOffice.My.MyProject.Forms.frmCR.Close()
             frm.Dispose()
-            mSmartOfficeTalvenor = talvenor
         End Try
     End Sub
 
