@@ -123,8 +123,8 @@ Public Class frmArtikliIdentifikatori
 
 #Region "Rad sa tabelama identifikatora"
     ''' <summary>
-    ''' Column indexes 2 and 3 are positions in dgvIdent.Columns, which in designer order are
-    ''' IdentID and NazivIdent. Reordering the columns changes which cells assign and which delete.
+    ''' A click on the Odabir button cell assigns an identifier of the row's group, one on Brisanje
+    ''' removes it.
     ''' </summary>
     Private Sub dgvIdent_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvIdent.CellContentClick
         ' Master data may only be changed on the main database; elsewhere nothing is written.
@@ -140,7 +140,7 @@ Public Class frmArtikliIdentifikatori
         ' as "nothing chosen", so an identifier whose IdentID is 0 can never be assigned here.
         Dim myIdentID As Long = Nothing
         Dim myTable As DataTable = Nothing
-        If e.ColumnIndex = 2 Then 'Klik dugme
+        If e.ColumnIndex = Odabir.Index Then 'Klik dugme
             myIdentID = frmFindIdentArtikli.FindIdent(dgvIdent.SelectedRows(0).Cells("IDGrupe").Value)
             If myIdentID <> Nothing Then
                 ' Reading first, then inserting or updating, keeps at most one row per article and
@@ -173,7 +173,7 @@ Public Class frmArtikliIdentifikatori
                 UcitajIdentifikatore(dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value)
             End If
         Else 'za brisanje
-            If e.ColumnIndex = 3 Then
+            If e.ColumnIndex = Brisanje.Index Then
                 sSQL = " DELETE FROM Artikli_Identifikatori " & _
                               "where IDArtikla = " & dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value & _
                               " and IDGrupe = " & dgvIdent.SelectedRows(0).Cells("IDGrupe").Value

@@ -79,9 +79,9 @@ Public Class frmAzurirajMPRNorm
                               " where " & uvjet & " and a.Vrsta<>4 and ISNULL(nmt.idsastojka,ndf.idsastojka) is not null"
             Dim ukupno As Integer = cmd.ExecuteNonQuery()
             ' Menu items: the components sold in the menu (MprMenu), each with its own normative;
-            ' the quantity is the item's quantity times the component's.
+            ' MprMenu's quantity already is the item's quantity times the component's.
             cmd.CommandText = "Insert into MPRNorm ( ID, BrStavke, Kolicina, IDArtikla, IDSastojka, Normativ, NC ) " & _
-                              " select s.ID, s.BrStavke, s.Kolicina * abs(n.Kolicina), s.IDArtikla, ISNULL(ISNULL(nmt.idsastojka,ndf.idsastojka),0), ISNULL(ISNULL(nmt.NormativNeto,ndf.NormativNeto),0), 0 " & _
+                              " select s.ID, s.BrStavke, n.Kolicina, s.IDArtikla, ISNULL(ISNULL(nmt.idsastojka,ndf.idsastojka),0), ISNULL(ISNULL(nmt.NormativNeto,ndf.NormativNeto),0), 0 " & _
                               " from MprMenu n inner join MPRStavke s on s.ID = n.ID and s.BrStavke = n.BrStavke inner join MPRGlava rg on n.ID=rg.ID inner join Artikli a on a.ID = s.IDArtikla " & normativ & _
                               " where " & uvjet & " and a.Vrsta=4 and ISNULL(nmt.idsastojka,ndf.idsastojka) is not null"
             ukupno += cmd.ExecuteNonQuery()

@@ -257,4 +257,46 @@ Partial Public Class frmPrimkaKalkulacijaDev
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Locks the foreign-currency calculation and its receipt (KalkulacijeG and PrimkeG of the same
+    ''' ID) after the checks frmKalkulacijaTrg makes, then shows the document locked.
+    ''' </summary>
+    Private Sub btnZakljuci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnZakljuci.Click
+        If Not modVI_Postavke.SmijeDOK_NaBazi(cboMT.SelectedValue, "KALK_TRG") Then
+            Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
+            Exit Sub
+        End If
+        If Not DozvolaOK(56, gUserID, True) Then Exit Sub
+        If dgvPrimkaKalk.RowCount = 0 Then
+            XtraMessageBox.Show(ml_string(3356, "DOKUMENT KOJI NE SADRŽI STAVKE NIJE MOGUĆE ZAKLJUČITI."), ml_string(3999, "KALKULACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        If ZBO_Z(cboMT.SelectedValue) = vbNullString Then
+            Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
+            Exit Sub
+        End If
+        Dim dr As DataTable = SelectResultPar("select Datum from KalkulacijeG where ID=@p0", nudIDKalk.Value)
+        If dr.Rows.Count = 0 Then
+            XtraMessageBox.Show(ml_string(4301, "ID KALKULACIJE ") & nudIDKalk.Value & ml_string(3358, " NE POSTOJI U BAZI."), ml_string(3999, "KALKULACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        ' The closing date as ZakljuciKalkulaciju takes it: the open fiscal day, or the document's date.
+        Dim datum As Date = If(GetSetting("Bratenex", "OM", "FiskalniDan", "1") = "1", ZBO_Datum(cboMT.SelectedValue), CDate(dr.Rows(0).Item("Datum")).Date).Add(Date.Now.TimeOfDay)
+        If PostojiInventura(datum, cboMT.SelectedValue, "T") Then
+            XtraMessageBox.Show(ml_string(4167, "Datum zaključenja dokumenta ne može biti prije već zaključene inventure!"), ml_string(4168, "Provjera da li postoji zaključena inventura"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        If Not ProvjeraMinusaDokumenta(cboMT.SelectedValue, datum, "KAL", CLng(nudIDKalk.Value), nudBroj.Value, "T") Then Exit Sub
+        If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(3359, "ZAKLJUČENJE DOKUMENTA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+
+        poruka_radim(False, "", "")
+        Dim zakljuceno As Boolean = ZakljuciKalkulaciju(nudIDKalk.Value, True)
+        poruka_radim(True, "", "")
+        If zakljuceno Then
+            PrikaziPrimku()
+        Else
+            XtraMessageBox.Show(ml_string(3360, "GREŠKA PRI ZAKLJUČENJU DOKUMENTA !"), ml_string(3359, "ZAKLJUČENJE DOKUMENTA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+    End Sub
+
 End Class

@@ -224,13 +224,20 @@ Public Class DocumentScreenTests
         Izvrsi("INSERT INTO NormS (idNorm, IDSastojka, NormativNeto) VALUES (1, " & Artikl("Z1") & ", 0.2)")
         Dim id As Long = Racun("S1", 3)
         Izvrsi("INSERT INTO MPRNorm (ID, BrStavke, IDArtikla, IDSastojka, Kolicina, Normativ) VALUES (" & id & ", 1, 1, 99, 1, 1)")
+        ' A receipt of two menus with one SOK each: MPRMenu holds the quantity the menus sold (2).
+        MenuTablice()
+        Dim menu As Long = Racun("M1", 2)
+        Izvrsi("INSERT INTO MPRMenu (ID, BrStavke, RBMenu, IDMenu, IDArtikla, Kolicina) VALUES (" & menu & ", 1, 1, " & Artikl("M1") & ", " & Artikl("S1") & ", 2)")
 
-        Assert.Equal(1, frmAzurirajMPRNorm.AzurirajMPRNorm(1, -1, New Date(2026, 3, 1), New Date(2026, 3, 31)))
+        Assert.Equal(2, frmAzurirajMPRNorm.AzurirajMPRNorm(1, -1, New Date(2026, 3, 1), New Date(2026, 3, 31)))
 
         Dim n As DataRow = Tablica("SELECT * FROM MPRNorm WHERE ID = " & id).Rows(0)
         Assert.Equal(Artikl("Z1"), CLng(n("IDSastojka")))
         Assert.Equal(3D, CDec(n("Kolicina")))
         Assert.Equal(0.2D, CDec(n("Normativ")))
+        Dim m As DataRow = Tablica("SELECT * FROM MPRNorm WHERE ID = " & menu).Rows(0)
+        Assert.Equal(Artikl("Z1"), CLng(m("IDSastojka")))
+        Assert.Equal(2D, CDec(m("Kolicina")))
     End Sub
 
     Private Shared Sub MenuTablice()
@@ -518,6 +525,66 @@ Public Class DocumentScreenTests
                 Assert.True(g.Rows.Count = 1, ishod.ToString())
                 Assert.Equal(2, CInt(g.Rows(0)("Broj")))
                 Assert.Equal(1, CInt(Vrijednost("SELECT COUNT(*) FROM KalkulacijeS k INNER JOIN KalkulacijeG g ON g.ID = k.ID WHERE g.DeviznaKalk = 1")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeviznaKalkZakljuciLocksTheCalculationAndItsReceipt()
+        Dim status As String = Nothing
+        Dim spremi As Boolean = True
+        Dim id As Long
+        NaEkranu(Of frmPrimkaKalkulacijaDev)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                f.cboDobavljac.SelectedValue = partner
+                f.txtValuta.Text = "EUR"
+                f.nudTecaj.Value = 1
+                f.nudIDArtikla.Value = Artikl("S1")
+                f.nudKolicina.Value = 2
+                f.nudFakturnaValuta.Value = 5
+                f.nudFakturna.Value = 5
+                f.nudNC.Value = 5
+                f.nudMPC.Value = 10
+                f.btnSpremi.PerformClick()
+                id = CLng(f.nudIDKalk.Value)
+                f.btnZakljuci.PerformClick()
+                status = f.lblStatusDok.Text
+                spremi = f.btnSpremi.Enabled
+            End Sub,
+            Sub(ishod)
+                Assert.True(CBool(Vrijednost("SELECT Zakljuceno FROM KalkulacijeG WHERE ID = " & id)), ishod.ToString())
+                Assert.True(CBool(Vrijednost("SELECT Zakljuceno FROM PrimkeG WHERE ID = " & id)))
+                Assert.Equal("DOKUMENT ZAKLJUČEN !", status)
+                Assert.False(spremi)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AmbalazaNewDocumentTakesItsPartnerOnTheFirstSpremi()
+        Dim evidencijski As Long
+        NaEkranu(Of frmAmbalaza2)(
+            Sub(f)
+                Izvrsi("INSERT INTO AdresarEvidencijski (Naziv, Kupac, MT) VALUES ('KUPAC AMBALAŽE', 1, 1)")
+                evidencijski = CLng(Vrijednost("SELECT MAX(ID) FROM AdresarEvidencijski"))
+                ' The partner finder is answered as a user picks the row.
+                SmartOffice.My.MyProject.Forms.frmFindKupac = Nothing
+                Dim nadji = SmartOffice.My.MyProject.Forms.frmFindKupac
+                AddHandler nadji.Shown, Sub(s, e) nadji.btnOdaberi.PerformClick()
+            End Sub,
+            Sub(f, partner)
+                Dim enter = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                enter.Invoke(f.txtPartner, {New KeyEventArgs(Keys.Enter)})
+                f.txtEAN.Text = "3850001"
+                enter.Invoke(f.txtEAN, {New KeyEventArgs(Keys.Enter)})
+                f.nudKolicinaIzlaz.Value = 2
+                f.nudMPC.Value = 1
+                f.btnSpremi.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Dim g As DataTable = Tablica("SELECT IDPartnera FROM AmbalazaG")
+                Assert.True(g.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(evidencijski, CLng(g.Rows(0)("IDPartnera")))
             End Sub)
     End Sub
 

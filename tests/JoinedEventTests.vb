@@ -8,7 +8,8 @@ Imports Xunit
 ''' The events of issue 8 that were joined to their handlers: each test opens the screen on a
 ''' catalog of the SQL Server stand-in (schema script plus UpdateBaze, as a customer's database is)
 ''' and raises one joined event as a user would: a click, the form's Load through Show, a key sent
-''' into the control's own OnKeyDown, a control losing the focus.
+''' into the control's own OnKeyDown, a control losing the focus. The identifier screen's buttons
+''' (issue 32) are clicked the same way, through the grid's own OnCellContentClick.
 ''' </summary>
 <RestoresProgramGlobals>
 Public Class JoinedEventTests
@@ -215,6 +216,33 @@ Public Class JoinedEventTests
         Assert.Equal(15D, f.nudRbt.Value)
         Assert.Equal(60D, f.nudNC.Value)
         Assert.Equal(120D, f.nudUKNC.Value)
+    End Sub
+
+    <Fact>
+    Public Sub ArtikliIdentifikatori_OdabirAssignsTheIdentifierAndBrisanjeRemovesIt()
+        Izvrsi("INSERT INTO IdentifikatoriGrupe (IDGrupe, NazivGrupe) VALUES (71, 'BOJA')")
+        Izvrsi("INSERT INTO Identifikatori (IDGrupe, IdentID, NazivIdent) VALUES (71, 5, 'CRVENA')")
+        ' The identifier finder is answered as a user picks its row.
+        SmartOffice.My.MyProject.Forms.frmFindIdentArtikli = Nothing
+        Dim nadji = SmartOffice.My.MyProject.Forms.frmFindIdentArtikli
+        AddHandler nadji.Shown, Sub(s, e)
+                                    nadji.dgvIdent.Rows(0).Selected = True
+                                    nadji.btnOdaberi.PerformClick()
+                                End Sub
+        Dim f = Otvori(New frmArtikliIdentifikatori())
+        f.dgvArtikli.ClearSelection()
+        f.dgvArtikli.Rows.Cast(Of DataGridViewRow).Single(Function(r) CLng(r.Cells("IDArtikla").Value) = Artikl("S1")).Selected = True
+        Dim grupa = f.dgvIdent.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("IDGrupe").Value) = 71)
+        grupa.Selected = True
+        Dim klik = GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic)
+
+        klik.Invoke(f.dgvIdent, {New DataGridViewCellEventArgs(f.Odabir.Index, grupa.Index)})
+        Assert.Equal({"5"}, Tablica("SELECT IdentID FROM Artikli_Identifikatori WHERE IDGrupe = 71 AND IDArtikla = " & Artikl("S1")).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()).ToArray())
+        Assert.Equal("CRVENA", grupa.Cells("NazivIdent").Value)
+
+        klik.Invoke(f.dgvIdent, {New DataGridViewCellEventArgs(f.Brisanje.Index, grupa.Index)})
+        Assert.Equal(0, Tablica("SELECT * FROM Artikli_Identifikatori WHERE IDArtikla = " & Artikl("S1")).Rows.Count)
+        Assert.Empty(mPoruke)
     End Sub
 
     <Fact>
