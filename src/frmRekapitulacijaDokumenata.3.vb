@@ -4,17 +4,32 @@ Partial Public Class frmRekapitulacijaDokumenata
     ''' <summary>
     ''' The query of the chosen recapitulation, one row per document (MT, NazivMT, IDDok, Datum, Broj,
     ''' NC, Marza, PDV, Uk, NazivTvrtke), read by the detailed print and by btnPrikazi. A failure
-    ''' while building it gives an empty string.
+    ''' while building it gives an empty string. vrsta is the kind's radio button (the checked one
+    ''' when not given); with "Svi dokumenti" the kinds' queries are taken together.
     ''' </summary>
-    Private Function RekapitulacijaSQL() As String
+    Private Function RekapitulacijaSQL(Optional vrsta As RadioButton = Nothing) As String
         Dim stMT, strSQL As String
+        Dim vrste() As RadioButton = {rbPrimke, rbPovrati, rbOtpisi, rbMedjusklU, rbMedjusklI, rbSastavnice, rbVPRacuni, rbOtpremnice, rbInventure, rbZapisnik}
+
+        If vrsta Is Nothing AndAlso rbSviDokumenti.Checked Then
+            ' The documents of every kind in the columns above (the price-change records have
+            ' others); each kind's query ends with its own order, which a derived table may not have.
+            Dim upiti As New List(Of String)
+            For Each v As RadioButton In vrste.Where(Function(r) r IsNot rbZapisnik)
+                strSQL = RekapitulacijaSQL(v)
+                If strSQL <> "" Then upiti.Add("select MT, NazivMT, IDDok, Datum, Broj, NC, Marza, PDV, Uk, NazivTvrtke from (" & strSQL.Substring(0, strSQL.LastIndexOf(" order by ")) & ") d")
+            Next
+            If upiti.Count = 0 Then Return ""
+            Return String.Join(" UNION ALL ", upiti) & " order by MT, Datum, Broj"
+        End If
+        If vrsta Is Nothing Then vrsta = vrste.FirstOrDefault(Function(v) v.Checked)
 
         ' Transfer documents carry two cost centres, so the filter column follows the chosen
         ' direction. Incoming transfers are filtered on the receiving place Dopremno, outgoing
         ' ones on the sending place Otpremno, and every other document on MT. Each query below
         ' appends stMT to its inner WHERE clauses, so the column chosen here has to exist in every
         ' header table read under that radio button.
-        If rbMedjusklU.Checked = True Then
+        If vrsta Is rbMedjusklU Then
             ' A SelectedValue of 0 means no cost-centre restriction, so the fragment is left empty
             ' and the queries read every place.
             If cboMT.SelectedValue = 0 Then
@@ -26,7 +41,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                 ' value goes into the SQL text as it is, so it must be a numeric cost-centre code.
                 stMT = " and Dopremno=" & cboMT.SelectedValue & " "
             End If
-        ElseIf rbMedjusklI.Checked = True Then
+        ElseIf vrsta Is rbMedjusklI Then
             ' Same rule for outgoing transfers: 0 means every sending place.
             If cboMT.SelectedValue = 0 Then
                 stMT = ""
@@ -60,7 +75,7 @@ Partial Public Class frmRekapitulacijaDokumenata
             ' row. Rows are sorted by cost centre and then document number, so cancelled documents
             ' sit among the others by number.
             If rbTrgovina.Checked = True And cboDobavljac.SelectedValue = 0 Then
-                If rbPrimke.Checked = True Then
+                If vrsta Is rbPrimke Then
                     ' Receipts. Each amount is quantity times a unit value, summed per document.
                     ' NC is purchase cost, uk is retail value, PDV is the tax inside uk, and Marza
                     ' is what remains. Example: 10 × mpc 12.50 with PDVIznos 2.50 and NC 8.00
@@ -90,7 +105,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where PrimkeG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and PrimkeG.Zakljuceno=1 and PrimkeG.Storno=1 " & stMT & " and PrimkeG.VrstaSkladista='T' " & _
                         "Group by PrimkeG.ID,PrimkeG.MT,PrimkeG.BrojPrimke, Datum, NazivTvrtke )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbPovrati.Checked = True Then
+                ElseIf vrsta Is rbPovrati Then
                     ' Supplier returns, with the same columns, joins and Marza formula as
                     ' receipts, read from PovratG and PovratS.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -114,7 +129,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where PovratG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and PovratG.Zakljuceno=1 and PovratG.Storno=1 " & stMT & " and PovratG.VrstaSkladista = 'T' " & _
                         "Group by PovratG.ID,PovratG.MT, PovratG.BrojPovrata, Datum, NazivTvrtke  )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbOtpisi.Checked = True Then
+                ElseIf vrsta Is rbOtpisi Then
                     ' Write-offs have no partner join. The header's Napomena fills the NazivTvrtke
                     ' column so the result keeps the same column list as receipts. Headers with no
                     ' OtpisS lines are not listed.
@@ -139,7 +154,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where OtpisG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and OtpisG.Zakljuceno=1 and OtpisG.Storno=1 " & stMT & " and OtpisG.VrstaSkladista='T' " & _
                         "Group by OtpisG.ID,OtpisG.MT,OtpisG.BrojOtpisa, Datum, OtpisG.Napomena  )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbMedjusklU.Checked = True Then
+                ElseIf vrsta Is rbMedjusklU Then
                     ' Incoming transfers (Ulaz=1). The row is filed under the receiving place
                     ' Dopremno. The name column shows the sending place's NazivMT with the
                     ' header's Napomena in brackets, as 'NazivMT ( Napomena )'. The inner join on
@@ -166,7 +181,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=1 " & stMT & " and MedjusklG.Ulaz=1 and MedjusklG.VrstaSkladista='T' " & _
                         "Group by MedjusklG.ID,MedjusklG.Dopremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbMedjusklI.Checked = True Then
+                ElseIf vrsta Is rbMedjusklI Then
                     ' Outgoing transfers (Ulaz=0), the mirror of the incoming query. The row is
                     ' filed under the sending place Otpremno. The name column shows the receiving
                     ' place found through Dopremno, followed by Napomena in brackets. Transfers
@@ -192,7 +207,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=1 " & stMT & " and MedjusklG.Ulaz=0 and MedjusklG.VrstaSkladista='T' " & _
                         "Group by MedjusklG.ID,MedjusklG.Otpremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbSastavnice.Checked = True Then
+                ElseIf vrsta Is rbSastavnice Then
                     ' Production documents, valued like receipts with uk − PDV − NC as Marza.
                     ' Napomena fills the name column.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -216,7 +231,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where ProizvodnjaG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and ProizvodnjaG.Zakljuceno=1 and ProizvodnjaG.Storno=1 " & stMT & " And ProizvodnjaG.VrstaSkladista='T' " & _
                         "Group by ProizvodnjaG.ID,ProizvodnjaG.MT,ProizvodnjaG.BrojProizvodnje, Datum, ProizvodnjaG.Napomena )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbVPRacuni.Checked = True Then
+                ElseIf vrsta Is rbVPRacuni Then
                     ' Wholesale invoices put VPC, MPC and IznosSAmb after the usual columns, and
                     ' only the VPC layouts below receive these. uk is quantity times invoice price
                     ' plus tax, and IznosSAmb adds the packaging amount. Example: 4 ×
@@ -249,7 +264,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where VPRGlava.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and VPRGlava.Zakljuceno=1 and VPRGlava.Storno=1 " & stMT & " and VPRGlava.VrstaSkladista='T' " & _
                         "Group by VPRGlava.ID,VPRGlava.MT,VPRGlava.Broj, Datum, NazivTvrtke )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbOtpremnice.Checked = True Then
+                ElseIf vrsta Is rbOtpremnice Then
                     ' Delivery notes reuse the invoice column list but put a constant 0 in MPC.
                     ' That keeps both types to the same column count, so either result fits the
                     ' same VPC layout. Lines join on OtpremnicaS.ID. Lines for articles with
@@ -281,7 +296,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where OtpremnicaG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and OtpremnicaG.Zakljuceno=1 and OtpremnicaG.Storno=1 " & stMT & " and OtpremnicaG.VrstaSkladista='T' " & _
                         "Group by OtpremnicaG.ID,OtpremnicaG.MT,OtpremnicaG.Broj, Datum, NazivTvrtke )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbInventure.Checked = True Then
+                ElseIf vrsta Is rbInventure Then
                     ' Stocktakes are valued on kolicinaprije, the quantity column before the
                     ' count, rather than kolicina. NC, Marza, PDV and uk are each kolicinaprije
                     ' times the stored per-unit value. Example: kolicinaprije 5 with mpc 4.00
@@ -311,7 +326,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where InventuraG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and InventuraG.Zakljuceno=1 and InventuraG.Storno=1 " & stMT & " and InventuraG.VrstaSkladista='T' " & _
                         "Group by InventuraG.ID,InventuraG.MT,InventuraG.Brinventure, Datum, Napomena )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbZapisnik.Checked = True Then
+                ElseIf vrsta Is rbZapisnik Then
                     ' Price-change records are listed line by line, not summed. The GROUP BY
                     ' covers every selected header and line column, so identical lines within one
                     ' document collapse into a single row, much like DISTINCT. The outer select
@@ -353,7 +368,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                 ' Dopremno for outgoing. There, the combo value is matched against a place code.
                 ' Write-offs, production, stocktakes and price-change records get no partner test,
                 ' so they return the same rows as without a partner.
-                If rbPrimke.Checked = True Then
+                If vrsta Is rbPrimke Then
                     ' Same as the receipts query without a partner, with the PartnerID test at the
                     ' start of both WHERE clauses.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -377,7 +392,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where PrimkeG.PartnerID=" & cboDobavljac.SelectedValue & " and PrimkeG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and PrimkeG.Zakljuceno=1 and PrimkeG.Storno=1 " & stMT & " and PrimkeG.VrstaSkladista='T' " & _
                         "Group by PrimkeG.ID,PrimkeG.MT,PrimkeG.BrojPrimke, Datum, NazivTvrtke )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbPovrati.Checked = True Then
+                ElseIf vrsta Is rbPovrati Then
                     ' Same as the returns query without a partner, restricted to the chosen
                     ' PartnerID in both halves.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -401,7 +416,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where PovratG.PartnerID=" & cboDobavljac.SelectedValue & " and PovratG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and PovratG.Zakljuceno=1 and PovratG.Storno=1 " & stMT & " and PovratG.VrstaSkladista = 'T' " & _
                         "Group by PovratG.ID,PovratG.MT, PovratG.BrojPovrata, Datum, NazivTvrtke  )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbOtpisi.Checked = True Then
+                ElseIf vrsta Is rbOtpisi Then
                     ' No partner test: write-offs carry no PartnerID in this query, so the rows
                     ' match the no-partner version.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -425,7 +440,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where OtpisG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and OtpisG.Zakljuceno=1 and OtpisG.Storno=1 " & stMT & " and OtpisG.VrstaSkladista='T' " & _
                         "Group by OtpisG.ID,OtpisG.MT,OtpisG.BrojOtpisa, Datum, OtpisG.Napomena  )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbMedjusklU.Checked = True Then
+                ElseIf vrsta Is rbMedjusklU Then
                     ' Incoming transfers from the place whose code equals the selected value,
                     ' compared with Otpremno in both halves.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -449,7 +464,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=1 " & stMT & " and MedjusklG.Otpremno=" & cboDobavljac.SelectedValue & " and MedjusklG.Ulaz=1 and MedjusklG.VrstaSkladista='T' " & _
                         "Group by MedjusklG.ID,MedjusklG.Dopremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbMedjusklI.Checked = True Then
+                ElseIf vrsta Is rbMedjusklI Then
                     ' Outgoing transfers to the place whose code equals the selected value,
                     ' compared with Dopremno in both halves.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -473,7 +488,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=1 " & stMT & " and MedjusklG.Dopremno=" & cboDobavljac.SelectedValue & " and MedjusklG.Ulaz=0 and MedjusklG.VrstaSkladista='T' " & _
                         "Group by MedjusklG.ID,MedjusklG.Otpremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbSastavnice.Checked = True Then
+                ElseIf vrsta Is rbSastavnice Then
                     ' No partner test here, so the production rows are the same as without a
                     ' partner.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -497,7 +512,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where ProizvodnjaG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and ProizvodnjaG.Zakljuceno=1 and ProizvodnjaG.Storno=1 " & stMT & " And ProizvodnjaG.VrstaSkladista='T' " & _
                         "Group by ProizvodnjaG.ID,ProizvodnjaG.MT,ProizvodnjaG.BrojProizvodnje, Datum, ProizvodnjaG.Napomena )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbVPRacuni.Checked = True Then
+                ElseIf vrsta Is rbVPRacuni Then
                     ' The cancelled half names its packaging column IznosAmb, not IznosSAmb. With
                     ' UNION ALL the result column names come from the first half only, so the
                     ' outer x.IznosSAmb still finds the column. The position of the column is what
@@ -528,7 +543,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where VPRGlava.PartnerID=" & cboDobavljac.SelectedValue & " and VPRGlava.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and VPRGlava.Zakljuceno=1 and VPRGlava.Storno=1 " & stMT & " and VPRGlava.VrstaSkladista='T' " & _
                         "Group by VPRGlava.ID,VPRGlava.MT,VPRGlava.Broj, Datum, NazivTvrtke )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbOtpremnice.Checked = True Then
+                ElseIf vrsta Is rbOtpremnice Then
                     ' Delivery notes for the chosen PartnerID, with MPC fixed at 0 as in the
                     ' no-partner version.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -557,7 +572,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where OtpremnicaG.PartnerID=" & cboDobavljac.SelectedValue & " and OtpremnicaG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and OtpremnicaG.Zakljuceno=1 and OtpremnicaG.Storno=1 " & stMT & " and OtpremnicaG.VrstaSkladista='T' " & _
                         "Group by OtpremnicaG.ID,OtpremnicaG.MT,OtpremnicaG.Broj, Datum, NazivTvrtke )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbInventure.Checked = True Then
+                ElseIf vrsta Is rbInventure Then
                     ' Stocktakes have no partner test and are valued on kolicinaprije as above.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, X.Datum, X.Broj, " & _
                         "X.NC, " & _
@@ -584,7 +599,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where InventuraG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and InventuraG.Zakljuceno=1 and InventuraG.Storno=1 " & stMT & " and InventuraG.VrstaSkladista='T' " & _
                         "Group by InventuraG.ID,InventuraG.MT,InventuraG.Brinventure, Datum, Napomena )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbZapisnik.Checked = True Then
+                ElseIf vrsta Is rbZapisnik Then
                     ' Price-change records have no partner test; the GROUP BY collapses identical
                     ' lines as above.
                     strSQL = "select X.MT, MT.NazivMT, X.IDDok, X.Datum, X.Broj," & _
@@ -619,7 +634,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                 ' Consignment warehouse ('K') with no partner. Only receipts, returns, both
                 ' transfer directions and delivery notes have a query here; other choices leave
                 ' strSQL empty.
-                If rbPrimke.Checked = True Then
+                If vrsta Is rbPrimke Then
                     ' Consignment receipts: the trade receipts query with VrstaSkladista 'K' in
                     ' both halves.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -643,7 +658,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where PrimkeG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and PrimkeG.Zakljuceno=1 and PrimkeG.Storno=1 " & stMT & " and PrimkeG.VrstaSkladista='K' " & _
                         "Group by PrimkeG.ID,PrimkeG.MT,PrimkeG.BrojPrimke, Datum, NazivTvrtke )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbPovrati.Checked = True Then
+                ElseIf vrsta Is rbPovrati Then
                     ' Consignment returns: the trade returns query with VrstaSkladista 'K'.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
                         "X.Datum, X.Broj, X.NC, X.Marza, X.PDV , X.Uk, X.NazivTvrtke " & _
@@ -666,7 +681,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where PovratG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and PovratG.Zakljuceno=1 and PovratG.Storno=1 " & stMT & " and PovratG.VrstaSkladista = 'K' " & _
                         "Group by PovratG.ID,PovratG.MT, PovratG.BrojPovrata, Datum, NazivTvrtke  )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbMedjusklU.Checked = True Then
+                ElseIf vrsta Is rbMedjusklU Then
                     ' Consignment incoming transfers, filed under Dopremno and named after the
                     ' sending place.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -690,7 +705,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=1 " & stMT & " and MedjusklG.Ulaz=1 and MedjusklG.VrstaSkladista='K' " & _
                         "Group by MedjusklG.ID,MedjusklG.Dopremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbMedjusklI.Checked = True Then
+                ElseIf vrsta Is rbMedjusklI Then
                     ' Consignment outgoing transfers, filed under Otpremno and named after the
                     ' receiving place.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -714,7 +729,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=1 " & stMT & " and MedjusklG.Ulaz=0 and MedjusklG.VrstaSkladista='K' " & _
                         "Group by MedjusklG.ID,MedjusklG.Otpremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbOtpremnice.Checked = True Then
+                ElseIf vrsta Is rbOtpremnice Then
                     ' Consignment delivery notes, keeping the invoice-shaped column list with MPC
                     ' fixed at 0.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -749,7 +764,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                 ' Consignment with a partner chosen. Receipts, returns and delivery notes filter
                 ' on PartnerID. Transfers compare the selected value with the other place column,
                 ' as in the trade block.
-                If rbPrimke.Checked = True Then
+                If vrsta Is rbPrimke Then
                     ' Consignment receipts for the chosen PartnerID.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
                         "X.Datum, X.Broj, X.NC, X.Marza, X.PDV , X.Uk, X.NazivTvrtke " & _
@@ -772,7 +787,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where PrimkeG.PartnerID=" & cboDobavljac.SelectedValue & " and PrimkeG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and PrimkeG.Zakljuceno=1 and PrimkeG.Storno=1 " & stMT & " and PrimkeG.VrstaSkladista='K' " & _
                         "Group by PrimkeG.ID,PrimkeG.MT,PrimkeG.BrojPrimke, Datum, NazivTvrtke )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbPovrati.Checked = True Then
+                ElseIf vrsta Is rbPovrati Then
                     ' Consignment returns for the chosen PartnerID.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
                         "X.Datum, X.Broj, X.NC, X.Marza, X.PDV , X.Uk, X.NazivTvrtke " & _
@@ -795,7 +810,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where PovratG.PartnerID=" & cboDobavljac.SelectedValue & " and PovratG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and PovratG.Zakljuceno=1 and PovratG.Storno=1 " & stMT & " and PovratG.VrstaSkladista = 'K' " & _
                         "Group by PovratG.ID,PovratG.MT, PovratG.BrojPovrata, Datum, NazivTvrtke  )x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbMedjusklU.Checked = True Then
+                ElseIf vrsta Is rbMedjusklU Then
                     ' Consignment incoming transfers whose sending place Otpremno equals the
                     ' selected value.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -819,7 +834,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=1 " & stMT & " and MedjusklG.Otpremno=" & cboDobavljac.SelectedValue & " and MedjusklG.Ulaz=1 and MedjusklG.VrstaSkladista='K' " & _
                         "Group by MedjusklG.ID,MedjusklG.Dopremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbMedjusklI.Checked = True Then
+                ElseIf vrsta Is rbMedjusklI Then
                     ' Consignment outgoing transfers whose receiving place Dopremno equals the
                     ' selected value.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -843,7 +858,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=1 " & stMT & " and MedjusklG.Dopremno=" & cboDobavljac.SelectedValue & " and MedjusklG.Ulaz=0 and MedjusklG.VrstaSkladista='K' " & _
                         "Group by MedjusklG.ID,MedjusklG.Otpremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbOtpremnice.Checked = True Then
+                ElseIf vrsta Is rbOtpremnice Then
                     ' Consignment delivery notes for the chosen PartnerID.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
                         "X.Datum, X.Broj, X.NC, X.Marza, X.PDV , X.Uk, X.NazivTvrtke, X.VPC, X.MPC, x.IznosSAmb from " & _
@@ -879,7 +894,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                 ' Values use the internal wholesale price. uk is quantity × VPCInterna and Marza
                 ' is uk − NC, while PDV is still summed from PDVIznos. Example: 3 × VPCInterna
                 ' 20.00 with NC 12.00 gives uk 60, NC 36 and Marza 24.
-                If rbMedjusklI.Checked = True Then
+                If vrsta Is rbMedjusklI Then
                     ' Outgoing catering transfers, filed under Otpremno and named after the
                     ' receiving place in Dopremno.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -903,7 +918,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=1 " & stMT & " and MedjusklG.Ulaz=0 and MedjusklG.VrstaSkladista='U' " & _
                         "Group by MedjusklG.ID,MedjusklG.Otpremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbMedjusklU.Checked = True Then
+                ElseIf vrsta Is rbMedjusklU Then
                     ' Incoming catering transfers (Ulaz=1). In this warehouse type the MT column
                     ' is read from Otpremno and the name from the place in Dopremno. This is the
                     ' same pairing as the outgoing catering query, not the one the trade and
@@ -929,7 +944,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=1 " & stMT & " and MedjusklG.Ulaz=1 and MedjusklG.VrstaSkladista='U' " & _
                         "Group by MedjusklG.ID,MedjusklG.Otpremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbSastavnice.Checked = True Then
+                ElseIf vrsta Is rbSastavnice Then
                     ' Catering production, valued at VPCInterna with Marza = uk − NC.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
                         "X.Datum, X.Broj, X.NC, X.Marza, X.PDV , X.Uk, X.NazivTvrtke " & _
@@ -958,7 +973,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                 ' Catering with a partner chosen. Transfers compare the selected value with a
                 ' place column. Production has no partner test and returns the same rows as
                 ' without a partner.
-                If rbMedjusklI.Checked = True Then
+                If vrsta Is rbMedjusklI Then
                     ' Outgoing catering transfers for the chosen partner. Marza here is the stored
                     ' per-unit MarzaIznos times quantity, while uk is still quantity × VPCInterna.
                     ' The selected value is compared with Dopremno, the receiving place.
@@ -983,7 +998,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=1 " & stMT & " and MedjusklG.Dopremno=" & cboDobavljac.SelectedValue & " and MedjusklG.Ulaz=0 and MedjusklG.VrstaSkladista='U' " & _
                         "Group by MedjusklG.ID,MedjusklG.Otpremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbMedjusklU.Checked = True Then
+                ElseIf vrsta Is rbMedjusklU Then
                     ' Incoming catering transfers where Otpremno equals the selected value. Marza
                     ' is VPCInterna − NC here.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
@@ -1007,7 +1022,7 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=1 " & stMT & " and MedjusklG.Otpremno=" & cboDobavljac.SelectedValue & " and MedjusklG.Ulaz=1 and MedjusklG.VrstaSkladista='U' " & _
                         "Group by MedjusklG.ID,MedjusklG.Otpremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
-                ElseIf rbSastavnice.Checked = True Then
+                ElseIf vrsta Is rbSastavnice Then
                     ' Catering production with no partner test, the same query as without a
                     ' partner.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _

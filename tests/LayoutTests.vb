@@ -7,6 +7,7 @@ Imports Xunit
 ''' a number field is its Value when the screen reads it, and the grids' rows are high enough for
 ''' their cells' text.
 ''' </summary>
+<RestoresProgramGlobals>
 Public Class LayoutTests
     Implements IClassFixture(Of GlavniProzorFixture)
 
@@ -29,13 +30,13 @@ Public Class LayoutTests
     ''' Keys typed over the field's text as a user types them: posted to the field's window (as
     ''' SendKeys posts them to the active window's control) and taken through the message loop.
     ''' </summary>
-    Private Shared Sub Utipkaj(polje As NumericUpDown, tipke As String)
+    Private Shared Sub Utipkaj(polje As Control, tipke As String)
         polje.Focus()
-        polje.Select(0, polje.Text.Length)
+        If TypeOf polje Is NumericUpDown Then CType(polje, NumericUpDown).Select(0, polje.Text.Length)
         Dim privatni As Reflection.BindingFlags = Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic
         GetType(SendKeys).GetMethod("Parse", privatni).Invoke(Nothing, {tipke})
         Dim red As Collections.Queue = CType(GetType(SendKeys).GetField("keys", privatni).GetValue(Nothing), Collections.Queue)
-        GetType(SendKeys).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("SendInput", privatni Or Reflection.BindingFlags.Public).Invoke(Nothing, {polje.Controls.OfType(Of TextBox)().Single().Handle, red})
+        GetType(SendKeys).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("SendInput", privatni Or Reflection.BindingFlags.Public).Invoke(Nothing, {If(polje.Controls.OfType(Of TextBox)().SingleOrDefault(), polje).Handle, red})
         red.Clear()
         Ishod.Cekaj(Function() False, 200)
     End Sub
@@ -102,6 +103,51 @@ Public Class LayoutTests
             Dim robno As frmPregledRealizacijeRobno = ishod.Forme.OfType(Of frmPregledRealizacijeRobno)().Single()
             Assert.Equal(0, robno.Tab1.SelectedIndex)
             Assert.True(robno.dgvPregledRobno.Visible)
+        Finally
+            ishod.Zatvori()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Alati > Akcije > Happy hour > Happy hour aktiviranje: Monday's hours typed into its pickers
+    ''' (a custom format from the layout; the arrow key selects the hour) are the hours saved for
+    ''' the loaded row.
+    ''' </summary>
+    <Fact>
+    Public Sub HappyHourHoursAreSavedAsTyped()
+        Vrijednost("INSERT INTO Brivovik (MT, BrBrivovik, NazivBrivovik) VALUES (1, 1, 'KASA 1'); INSERT INTO HH (ID, MT, Kasa) VALUES (7, 1, 1)")
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_happy_hour_aktiviranje.PerformClick())
+        Try
+            Dim hh As frmHappyHour = ishod.Forme.OfType(Of frmHappyHour)().Single()
+            hh.cboMT.SelectedValue = 1L
+            hh.nudID.Value = 7
+            Utipkaj(hh.dtpOdPon, "{RIGHT}16")
+            Utipkaj(hh.dtpDoPon, "{RIGHT}18")
+            Dim spremanje As Ishod = Ishod.Prati(Sub() hh.btnSpremi.PerformClick())
+            Assert.Empty(spremanje.Greske)
+            Assert.Equal("16:00-18:00", Format(CDate(Vrijednost("SELECT PonSatOd FROM HH WHERE ID = 7")), "HH:mm") & "-" & Format(CDate(Vrijednost("SELECT PonSatDo FROM HH WHERE ID = 7")), "HH:mm"))
+        Finally
+            ishod.Zatvori()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Pregledi > Pregled artikala i normativa: after Prikazi the first article's normative is
+    ''' shown, as the grid enters its first cell.
+    ''' </summary>
+    <Fact>
+    Public Sub TheFirstArticlesNormativeIsShownAfterPrikazi()
+        Vrijednost("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel) VALUES ('PIZZA', 3, 1, 'N1', 1), ('SIR', 2, 1, 'N2', 1); " &
+                   "INSERT INTO NormG (idartikla, MT, vrsta, aktivan) SELECT ID, -1, 'U', 1 FROM Artikli WHERE Sifra = 'N1'; " &
+                   "INSERT INTO NormS (idNorm, idsastojka, NormativNeto) SELECT MAX(idNorm), (SELECT ID FROM Artikli WHERE Sifra = 'N2'), 0.2 FROM NormG")
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_pregled_artikala_i_normativa.PerformClick())
+        Try
+            Dim pregled As frmPregledArtikalaNormativa = ishod.Forme.OfType(Of frmPregledArtikalaNormativa)().Single()
+            pregled.rbProizvodniArtikli.Checked = True
+            pregled.btnPrikazi.PerformClick()
+            Ishod.Cekaj(Function() False, 200)
+            Assert.Equal("PIZZA", pregled.dgvLijevo.Rows(0).Cells("Naziv").Value)
+            Assert.Equal("SIR", pregled.dgvDesno.Rows(0).Cells("Naziv1").Value)
         Finally
             ishod.Zatvori()
         End Try

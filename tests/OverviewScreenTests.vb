@@ -279,6 +279,54 @@ Public Class OverviewScreenTests
         Assert.False(IO.Directory.Exists(dir))
     End Sub
 
+    ''' <summary>Pregledi > Dokumenti > Rekapitulacija dokumenata, "Svi dokumenti": a receipt and a write-off of the MT and period.</summary>
+    <Fact>
+    Public Sub RekapitulacijaSviDokumentiListsTheDocumentsOfEveryKind()
+        NovaBaza()
+        Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, PartnerID, Zakljuceno, Storno, VrstaSkladista) SELECT 1, 2026, 5, '2026-03-02 10:00:00', ID, 1, 0, 'T' FROM Adresar WHERE NazivTvrtke = 'DOB A'")
+        Izvrsi("INSERT INTO PrimkeS (IDGlave, Kolicina, IDArtikla, BrStavke, NC, MPC) SELECT MAX(ID), 2, " & Artikl("S1") & ", 1, 3, 5 FROM PrimkeG")
+        Izvrsi("INSERT INTO OtpisG (MT, Godina, BrojOtpisa, Datum, Napomena, Zakljuceno, Storno, VrstaSkladista) VALUES (1, 2026, 6, '2026-03-03 10:00:00', 'LOM', 1, 0, 'T')")
+        Izvrsi("INSERT INTO OtpisS (IDGlave, Kolicina, IDArtikla, BrStavke, NC, MPC) SELECT MAX(ID), 1, " & Artikl("S2") & ", 1, 1, 2 FROM OtpisG")
+        Izvrsi("INSERT INTO OtpisG (MT, Godina, BrojOtpisa, Datum, Napomena, Zakljuceno, Storno, VrstaSkladista) VALUES (1, 2026, 7, '2026-04-03 10:00:00', 'TRAVANJ', 1, 0, 'T')")
+
+        Using rekapitulacija As New frmRekapitulacijaDokumenata
+            rekapitulacija.Show()
+            rekapitulacija.rbTrgovina.Checked = True
+            rekapitulacija.rbSviDokumenti.Checked = True
+            rekapitulacija.cboMT.SelectedValue = 1L
+            rekapitulacija.dtpDatumOd.Value = Ozujak
+            rekapitulacija.dtpDatumDo.Value = KrajOzujka
+            rekapitulacija.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(rekapitulacija.dgvRekapitulacija.DataSource, DataTable)
+            Assert.Equal({"5 DOB A 10", "6 LOM 2"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("Broj") & " " & r("NazivTvrtke") & " " & Format(r("Uk"), "0")).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>Pregledi > Prodaja > Korištenje konzumacije: the hotel's rooms are listed, and one room filters the consumption.</summary>
+    <Fact>
+    Public Sub KoristenjeKonzumacijeListsTheRoomsAndFiltersByOne()
+        NovaBaza()
+        ' The column UpdateBaze adds.
+        Izvrsi("ALTER TABLE H_Glava ADD HotelRezervacijaID bigint NOT NULL DEFAULT (0)")
+        Izvrsi("INSERT INTO Hotel_Smjestaj (ID, Oznaka) VALUES (1, '101'), (2, '102')")
+        Izvrsi("INSERT INTO H_Glava (ID, MT, Kasa, Datum, IDSobe, NazivSobe) VALUES (1, 1, 1, '2026-03-02 12:00:00', 1, '101'), (2, 1, 1, '2026-03-03 12:00:00', 2, '102')")
+        Izvrsi("INSERT INTO H_Stavke (ID, BrStavke, NazivArtikla, Kolicina, MPC, Iznos) VALUES (1, 1, 'SOK', 1, 5, 5), (2, 1, 'VODA', 2, 3, 6)")
+
+        Using konzumacija As New frmPregledKonzumacija
+            konzumacija.Show()
+            Dim sobe As DataTable = CType(konzumacija.cboSobe.DataSource, DataTable)
+            Assert.Equal({"101", "102"}, sobe.Rows.Cast(Of DataRow).Where(Function(r) CInt(r("IDSobe")) <> 0).Select(Function(r) CStr(r("NazivSobe"))).ToArray())
+            konzumacija.cboMT.SelectedValue = 0L
+            konzumacija.cboSobe.SelectedValue = 2
+            konzumacija.rbNeNaplaceno.Checked = True
+            konzumacija.dtpDatumOd.Value = Ozujak
+            konzumacija.dtpDatumDo.Value = KrajOzujka
+            konzumacija.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(konzumacija.dgvPregledKonzumacija.DataSource, DataTable)
+            Assert.Equal({"VODA"}, dt.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("NazivArtikla"))).ToArray())
+        End Using
+    End Sub
+
     <Fact>
     Public Sub B2BPodaciFailsWhenTheB2BServiceCannotBeReached()
         Assert.ThrowsAny(Of Exception)(Function() frm_b2b_podaci.Dokumenti("12345678901", 0))

@@ -2302,3 +2302,11 @@ CREATE TABLE [dbo].[DokumentiDet] (
     [NabCijena] decimal(18,5) NOT NULL DEFAULT 0
 )
 GO
+
+-- Hotel_Smjestaj stands for the hotel system's rooms, which Korištenje konzumacije
+-- (frmPregledKonzumacija) lists to filter the consumption by room (H_Glava.IDSobe).
+CREATE TABLE [dbo].[Hotel_Smjestaj] (
+    [ID] int NOT NULL PRIMARY KEY,
+    [Oznaka] nvarchar(50) NOT NULL DEFAULT ''
+)
+GO

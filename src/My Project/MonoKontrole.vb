@@ -8,6 +8,10 @@
 '''   the old Value. A key pressed in a number field turns ChangingText off first.
 ''' - A NumericUpDown's text box is docked before its buttons, so it lies under them and a number
 '''   aligned right is hidden. At its first paint it is docked after them.
+''' - A grid raises CellEnter for the cell it makes current (when bound, when clicked) before it
+'''   selects that cell's row, so a CellEnter handler that reads SelectedRows finds none, where
+'''   Windows has selected it. At a grid's paint a handler that selects the row of a grid that
+'''   selects whole rows and has none selected is put before the screen's CellEnter handlers.
 ''' - A grid cell draws its text only when the whole line fits between its borders, so rows of the
 '''   height that the layouts give for Tahoma 8.25 (16, 17) show no text in the font that stands in
 '''   for Tahoma here. At a grid's first paint its rows get the height of its cells' text line.
@@ -23,6 +27,9 @@ Friend Class MonoKontrole
     Private Shared ReadOnly mChangingText As Reflection.PropertyInfo = GetType(UpDownBase).GetProperty("ChangingText", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
     Private Shared ReadOnly mPrikaziKarticu As Reflection.MethodInfo = GetType(TabPage).GetMethod("SetVisible", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
     Private Shared mUkljuceno As Boolean = False
+    Private Shared ReadOnly mDogadaji As Reflection.PropertyInfo = GetType(ComponentModel.Component).GetProperty("Events", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+    Private Shared ReadOnly mUlazUCeliju As Object = GetType(DataGridView).GetField("CellEnterEvent", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+    Private Shared ReadOnly mOdaberiRedak As New DataGridViewCellEventHandler(AddressOf OdaberiRedak)
 
     Public Shared Sub Ukljuci()
         If mUkljuceno Then Exit Sub
@@ -62,8 +69,16 @@ Friend Class MonoKontrole
                     If redak.Height < visina Then redak.Height = visina
                 Next
             End If
+            Dim dogadaji As ComponentModel.EventHandlerList = CType(mDogadaji.GetValue(mreza), ComponentModel.EventHandlerList)
+            Dim rukovatelji As [Delegate] = dogadaji(mUlazUCeliju)
+            If rukovatelji IsNot Nothing AndAlso Not rukovatelji.GetInvocationList()(0).Equals(mOdaberiRedak) Then dogadaji(mUlazUCeliju) = [Delegate].Combine(mOdaberiRedak, [Delegate].RemoveAll(rukovatelji, mOdaberiRedak))
         End If
         Return False
     End Function
+
+    Private Shared Sub OdaberiRedak(sender As Object, e As DataGridViewCellEventArgs)
+        Dim mreza As DataGridView = CType(sender, DataGridView)
+        If mreza.SelectionMode = DataGridViewSelectionMode.FullRowSelect AndAlso mreza.SelectedRows.Count = 0 Then mreza.Rows(e.RowIndex).Selected = True
+    End Sub
 
 End Class
