@@ -87,7 +87,7 @@ Public Class clsPostavkeRadaMT
           mIDDB_glavnedb = ""
         End If
 
-        mBrkase = dt.Rows(0).Item("Brkase")
+        mBrkase = dt.Rows(0).Item("BrBrivovik")
 
         If vBrOveBaze > 1 Then
           If dtIDDB_MT.Rows.Count > 0 Then

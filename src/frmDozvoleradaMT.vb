@@ -4,7 +4,8 @@ Public Class frmDozvoleradaMT
 
 #Region "VARIJABLE"
     ''' <summary>
-    ''' Nothing on a Long is 0, so 0 means no fixed MT and the form lists all of them.
+    ''' An MT above 0 is the one fixed MT; -1 (the main window's, as DajMTDozvole reads it) lists
+    ''' all of them.
     ''' </summary>
     Public KojeMT As Long = Nothing
 #End Region
@@ -48,9 +49,8 @@ Public Class frmDozvoleradaMT
         Prazno()
 
 
-        ' Compares with 0: a nonzero MT opens single-MT mode with the grid and new-entry button
-        ' hidden.
-        If KojeMT <> Nothing Then
+        ' A fixed MT opens single-MT mode with the grid and new-entry button hidden.
+        If KojeMT > 0 Then
             dgvDozvoleRada.Visible = False
             btnNoviUnos.Visible = False
             cboMT.SelectedValue = KojeMT
@@ -236,7 +236,7 @@ Public Class frmDozvoleradaMT
                 btnNoviUnos.Enabled = True
                 ' With a fixed MT the grid is hidden, so nothing else would re-enable saving; in
                 ' list mode a grid click or new entry must do it.
-                If KojeMT <> Nothing Then
+                If KojeMT > 0 Then
                     btnSpremi.Enabled = True
                 Else
                     btnSpremi.Enabled = False

@@ -147,6 +147,8 @@ Partial Public Class frmGlavniForm
     End Sub
 
     Private Sub bb_tipke_placanja_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bb_tipke_placanja.ItemClick
+        frmTipkePlacanja.MdiParent = Me
+        frmTipkePlacanja.Show()
     End Sub
 
     Private Sub bb_otvaranje_stolova_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bb_otvaranje_stolova.ItemClick
@@ -214,7 +216,7 @@ Partial Public Class frmGlavniForm
 
     End Sub
 
-    Private Sub bb_info_poruke_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bb_info_poruke.ItemClick
+    Private Sub bb_info_poruke_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bb_info_poruke.ItemClick, btnPoruke.ItemClick
         frmInfoPoruke.MdiParent = Me
         frmInfoPoruke.Show()
     End Sub

@@ -214,7 +214,7 @@ Partial Public Class frmGlavniForm
         frmPregledPlavogDizela.Show()
     End Sub
 
-    Private Sub btnPodaciLorraren1_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPodaciLorraren1.ItemClick
+    Private Sub btnPodaciLorraren1_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPodaciLorraren1.ItemClick, btnPodaciLorraren.ItemClick
         Try
             Dim dt As DataTable
             ' Each check below looks for rows whose LorrarenStatus is 0. Master data shows both a

@@ -4,9 +4,10 @@ Imports Xunit
 
 ''' <summary>
 ''' How the screens take input and show their data under Mono's Windows Forms: a number typed into
-''' a number field is its Value when the screen reads it, and the grids' rows are high enough for
-''' their cells' text.
+''' a number field or a grid's cell is its value when the screen reads it, and the grids' rows are
+''' high enough for their cells' text.
 ''' </summary>
+<RestoresProgramGlobals>
 Public Class LayoutTests
     Implements IClassFixture(Of GlavniProzorFixture)
 
@@ -29,13 +30,14 @@ Public Class LayoutTests
     ''' Keys typed over the field's text as a user types them: posted to the field's window (as
     ''' SendKeys posts them to the active window's control) and taken through the message loop.
     ''' </summary>
-    Private Shared Sub Utipkaj(polje As NumericUpDown, tipke As String)
+    Private Shared Sub Utipkaj(polje As Control, tipke As String)
         polje.Focus()
-        polje.Select(0, polje.Text.Length)
+        Dim tekst As TextBox = If(TryCast(polje, TextBox), polje.Controls.OfType(Of TextBox)().Single())
+        tekst.SelectAll()
         Dim privatni As Reflection.BindingFlags = Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic
         GetType(SendKeys).GetMethod("Parse", privatni).Invoke(Nothing, {tipke})
         Dim red As Collections.Queue = CType(GetType(SendKeys).GetField("keys", privatni).GetValue(Nothing), Collections.Queue)
-        GetType(SendKeys).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("SendInput", privatni Or Reflection.BindingFlags.Public).Invoke(Nothing, {polje.Controls.OfType(Of TextBox)().Single().Handle, red})
+        GetType(SendKeys).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("SendInput", privatni Or Reflection.BindingFlags.Public).Invoke(Nothing, {tekst.Handle, red})
         red.Clear()
         Ishod.Cekaj(Function() False, 200)
     End Sub
@@ -52,6 +54,43 @@ Public Class LayoutTests
             Dim spremanje As Ishod = Ishod.Prati(Sub() konzumacija.btn_ok_grupa.PerformClick(), 300, DialogResult.Yes)
             Assert.Empty(spremanje.Greske)
             Assert.Equal(3D, CDec(Vrijednost("SELECT kolicina FROM konzumacije_personal_grupe WHERE naziv_grupe = 'KUHINJA'")))
+        Finally
+            ishod.Zatvori()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Brzi unos: an ingredient's normative typed into the grid's cell (over the 0 it was added
+    ''' with) is saved as typed, and the screen stays open to show the saved article.
+    ''' </summary>
+    <Fact>
+    Public Sub BrziUnosSavesTheNormativeTypedIntoTheGridAndStaysOpen()
+        Using cn As New SqlConnection(mStart.Baza), cmd As New SqlCommand("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Odjel, Porez) VALUES ('MLIJEKO', 2, 1, 1, 1)", cn)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim ishod As Ishod = Ishod.Prati(Sub()
+                                             Dim f As New frmArtikli_BrziUnos With {.MdiParent = mStart.Glavni}
+                                             f.Show()
+                                         End Sub)
+        Try
+            Dim brzi As frmArtikli_BrziUnos = ishod.Forme.OfType(Of frmArtikli_BrziUnos)().Single()
+            brzi.txtNazivArtikla.Text = "Cappuccino"
+            ' As the ingredient's button adds the one picked.
+            brzi.dgvNormativ.Rows.Add(Vrijednost("SELECT ID FROM Artikli WHERE Naziv = 'MLIJEKO'"), "MLIJEKO", 0, 0, 0)
+            brzi.dgvNormativ.Focus()
+            brzi.dgvNormativ.CurrentCell = brzi.dgvNormativ.Rows(0).Cells("Normativ")
+            brzi.dgvNormativ.BeginEdit(True)
+            Utipkaj(brzi.dgvNormativ.EditingControl, "0,15")
+            ' The click takes the focus to the button first.
+            Dim spremanje As Ishod = Ishod.Prati(Sub()
+                                                     brzi.btnSpremi.Focus()
+                                                     brzi.btnSpremi.PerformClick()
+                                                 End Sub)
+            Assert.Empty(spremanje.Greske)
+            Assert.Equal(0.15D, CDec(Vrijednost("SELECT NormS.NormativNeto FROM NormS INNER JOIN NormG ON NormG.idNorm = NormS.idNorm INNER JOIN Artikli ON Artikli.ID = NormG.idartikla WHERE Artikli.Naziv = 'Cappuccino'")))
+            Assert.False(brzi.IsDisposed)
+            Assert.Equal(0.15D, CDec(brzi.dgvNormativ.Rows(0).Cells("Normativ").Value))
         Finally
             ishod.Zatvori()
         End Try

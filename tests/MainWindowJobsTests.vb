@@ -255,6 +255,7 @@ Public Class MainWindowJobsTests
     ''' the scales' transfer stops at its question (this shop has no scale).
     ''' "skriveno": the command is hidden for this shop: the Lorraren import is a customer's option,
     ''' arrived data (btnPodaci1) come only from remote locations, quick entry only with Aplikacija 2.
+    ''' cekaju: the item is shown as the main window shows it when messages or data wait.
     ''' </summary>
     <Theory>
     <InlineData("bb_B2B", "frm_b2b_podaci")>
@@ -467,6 +468,7 @@ Public Class MainWindowJobsTests
     <InlineData("bb_subvencionirana_prehrana", "frm_pregled_subvencija")>
     <InlineData("bb_tecaj", "frmTecaj")>
     <InlineData("bb_test_fiscalphone", "frmFiscalPhone")>
+    <InlineData("bb_tipke_placanja", "frmTipkePlacanja")>
     <InlineData("bb_transformacija_artikla", "frmArtikli_pretvorba")>
     <InlineData("bb_ucitaj_deviznu_kalk_excel", "frmImportDevKalkulacijeXLS")>
     <InlineData("bb_ucitaj_kalk_excel", "frmImportKalkulacijeXLS")>
@@ -494,8 +496,11 @@ Public Class MainWindowJobsTests
     <InlineData("bb_zatvaranje_dana", "frmZatvaranjeDana")>
     <InlineData("btnPodaci1", "skriveno")>
     <InlineData("btnPodaciLorraren1", "skriveno")>
-    Public Sub CommandOpensItsScreen(komanda As String, ocekivano As String, Optional potvrdi As Boolean = False)
+    <InlineData("btnPodaciLorraren", "frmPristigliPodaciLorraren", False, True)>
+    <InlineData("btnPoruke", "frmInfoPoruke", False, True)>
+    Public Sub CommandOpensItsScreen(komanda As String, ocekivano As String, Optional potvrdi As Boolean = False, Optional cekaju As Boolean = False)
         Dim stavka As BarItem = CType(GetType(frmGlavniForm).GetProperty(komanda, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(mStart.Glavni), BarItem)
+        If cekaju Then stavka.Visibility = BarItemVisibility.Always
         If ocekivano = "skriveno" Then
             Assert.Equal(BarItemVisibility.Never, stavka.Visibility)
             Return
@@ -526,6 +531,42 @@ Public Class MainWindowJobsTests
         Finally
             ishod.Zatvori()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Definiranje dozvola rada po MT, opened by the main window for all MTs: a new permit for MT 1
+    ''' (an MT with a remote connection) is saved and listed.
+    ''' </summary>
+    <Fact>
+    Public Sub PermitsPerMT_ANewPermitForMT1IsSavedAndListed()
+        Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
+        Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
+        Izvrsi("INSERT INTO UdaljeneKonekcije (Naziv, Server, Baza, KorisnickoIme, Lozinka, Port, AzurirajMaticnePodatke, CitajZalihu, MT) VALUES ('MT 1', '127.0.0.1', 'SmartOffice', 'sa', 'sa', 1433, 0, 0, 1)")
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_definirqanje_dozvola_rada_po_mt.PerformClick())
+        Try
+            Dim dozvole As frmDozvoleradaMT = ishod.Forme.OfType(Of frmDozvoleradaMT)().Single()
+            dozvole.btnNoviUnos.PerformClick()
+            dozvole.cboMT.SelectedValue = 1L
+            dozvole.cb_uldok.Checked = True
+            Dim spremanje As Ishod = Ishod.Prati(Sub() dozvole.btnSpremi.PerformClick(), 300, DialogResult.Yes)
+            Assert.Empty(spremanje.Greske)
+            Using cn As New SqlConnection(mStart.Baza), cmd As New SqlCommand("SELECT UlDok FROM Dozvole_dok_MT WHERE MT = 1", cn)
+                cn.Open()
+                Assert.Equal(True, cmd.ExecuteScalar())
+            End Using
+            Assert.True(dozvole.dgvDozvoleRada.Visible)
+            Assert.Equal(1L, CLng(dozvole.dgvDozvoleRada.Rows.Cast(Of DataGridViewRow)().Single().Cells("MT").Value))
+        Finally
+            ishod.Zatvori()
+            Izvrsi("DELETE FROM UdaljeneKonekcije; DELETE FROM Dozvole_dok_MT")
+        End Try
+    End Sub
+
+    Private Sub Izvrsi(sql As String)
+        Using cn As New SqlConnection(mStart.Baza), cmd As New SqlCommand(sql, cn)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
 End Class

@@ -14,6 +14,10 @@
 ''' - A TabControl whose selected page is taken out and put back (a screen ordering its pages)
 '''   keeps that page selected but hidden (TabPage.Visible does not change it: the TabControl shows
 '''   its pages with TabPage.SetVisible), so its grid is not seen. At its next paint it is shown.
+''' - A grid cell of no declared type (ValueType Object) keeps the text typed into it as a string on
+'''   Windows; Mono parses it with the converter of the value the cell holds, so "0,15" typed over
+'''   an Integer 0 is refused, the cell stays in edit with its old value, and clearing the grid's
+'''   rows then fails. While its text box is shown or typed in, such a cell holds its value as text.
 ''' </summary>
 Friend Class MonoKontrole
     Implements IMessageFilter
@@ -49,6 +53,12 @@ Friend Class MonoKontrole
                 Dim poravnanje As HorizontalAlignment = polje.TextAlign
                 polje.TextAlign = HorizontalAlignment.Left
                 polje.TextAlign = poravnanje
+            End If
+        ElseIf TypeOf kontrola Is DataGridViewTextBoxEditingControl Then
+            Dim mreza As DataGridView = CType(kontrola, DataGridViewTextBoxEditingControl).EditingControlDataGridView
+            If mreza IsNot Nothing AndAlso mreza.IsCurrentCellInEditMode AndAlso mreza.CurrentCell.ValueType Is GetType(Object) Then
+                Dim vrijednost As Object = mreza.CurrentCell.Value
+                If vrijednost IsNot Nothing AndAlso TypeOf vrijednost IsNot String Then mreza.CurrentCell.Value = vrijednost.ToString()
             End If
         ElseIf m.Msg = WM_PAINT AndAlso TypeOf kontrola Is TabControl Then
             Dim kartica As TabPage = CType(kontrola, TabControl).SelectedTab
