@@ -255,7 +255,6 @@ Public Class MainWindowJobsTests
     ''' the scales' transfer stops at its question (this shop has no scale).
     ''' "skriveno": the command is hidden for this shop: the Lorraren import is a customer's option,
     ''' arrived data (btnPodaci1) come only from remote locations, quick entry only with Aplikacija 2.
-    ''' cekaju: the item is shown as the main window shows it when messages or data wait.
     ''' </summary>
     <Theory>
     <InlineData("bb_B2B", "frm_b2b_podaci")>
@@ -496,11 +495,10 @@ Public Class MainWindowJobsTests
     <InlineData("bb_zatvaranje_dana", "frmZatvaranjeDana")>
     <InlineData("btnPodaci1", "skriveno")>
     <InlineData("btnPodaciLorraren1", "skriveno")>
-    <InlineData("btnPodaciLorraren", "frmPristigliPodaciLorraren", False, True)>
-    <InlineData("btnPoruke", "frmInfoPoruke", False, True)>
-    Public Sub CommandOpensItsScreen(komanda As String, ocekivano As String, Optional potvrdi As Boolean = False, Optional cekaju As Boolean = False)
+    <InlineData("btnPodaciLorraren", "frmPristigliPodaciLorraren")>
+    <InlineData("btnPoruke", "frmInfoPoruke")>
+    Public Sub CommandOpensItsScreen(komanda As String, ocekivano As String, Optional potvrdi As Boolean = False)
         Dim stavka As BarItem = CType(GetType(frmGlavniForm).GetProperty(komanda, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(mStart.Glavni), BarItem)
-        If cekaju Then stavka.Visibility = BarItemVisibility.Always
         If ocekivano = "skriveno" Then
             Assert.Equal(BarItemVisibility.Never, stavka.Visibility)
             Return
