@@ -491,6 +491,43 @@ Public Class DocumentScreenTests
     End Sub
 
     <Fact>
+    Public Sub VpRacunTrgLocksAtOnceAndStandsInTheInvoiceBook()
+        Dim id As Long
+        Dim sat As New Stopwatch()
+        ' As the menu's Vp račun trg opens it.
+        NaEkranu(Of frmRacun_Virman)(
+            Sub(f)
+                f.chkOtpremnica.Checked = False
+                f.chkKonsignacija.Checked = False
+                f.chkDevizni.Visible = True
+                f.chkTrg.Checked = True
+            End Sub,
+            Sub(f, partner)
+                f.nudIDPartner.Value = partner
+                For Each a In {"S1", "S2"}
+                    f.nudIDArtikla.Value = Artikl(a)
+                    f.txtNazivArtikla.Text = a
+                    f.nudKolicina.Value = 3
+                    f.nudVPC.Value = 8
+                    f.nudMPC.Value = 10
+                    f.btnSpremi.PerformClick()
+                Next
+                id = CLng(f.nudID.Value)
+                sat.Start()
+                f.btnZakljuci.PerformClick()
+                sat.Stop()
+            End Sub,
+            Sub(ishod)
+                Assert.True(CBool(Vrijednost("SELECT Zakljuceno FROM VPRGlava WHERE ID = " & id)), ishod.ToString())
+                Assert.True(sat.Elapsed.TotalSeconds < 20, sat.Elapsed.ToString())
+                ' SrediUREIRE writes the invoice on its own connection inside the lock's transaction.
+                Dim r As DataTable = Tablica("SELECT Partner, Iznos FROM UreIre WHERE Ura = 0 AND VrstaDokumenta = 1")
+                Assert.Equal(1, r.Rows.Count)
+                Assert.True(CDec(r.Rows(0)("Iznos")) > 0)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DeviznaKalkAfterATradeOneTakesTheNextNumber()
         Dim broj As Decimal
         NaEkranu(Of frmPrimkaKalkulacijaDev)(

@@ -5,6 +5,7 @@ Imports Xunit
 ''' The SQL Server stand-in through System.Data.SqlClient: one test for each rule of T-SQL and
 ''' TDS that the program leans on.
 ''' </summary>
+<RestoresProgramGlobals>
 Public Class SqlServerStandInTests
 
     Private Shared Function Open() As SqlConnection
@@ -112,6 +113,50 @@ Public Class SqlServerStandInTests
             Run(cn, "INSERT INTO Operateri (Ime) VALUES ('Ana')")
             Assert.Equal(2D, Scalar(cn, "INSERT INTO Operateri (Ime) VALUES ('Ivo'); SELECT SCOPE_IDENTITY()"))
             Assert.Equal(2L, Scalar(cn, "SELECT IDOper FROM Operateri WHERE Ime = 'ivo'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IdentCurrentIsTheTablesLastIdentityOfAnySession()
+        Using cn = Open(), drugi As New SqlConnection(cn.ConnectionString)
+            drugi.Open()
+            Run(cn, "CREATE TABLE Artikli (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, Naziv nvarchar(50) NULL)")
+            Run(cn, "CREATE TABLE Dnevnik (ID int IDENTITY(1,1) NOT NULL PRIMARY KEY, Opis nvarchar(50) NULL)")
+            Assert.Equal(1D, Scalar(cn, "SELECT IDENT_CURRENT('artikli')"))
+            Run(drugi, "INSERT INTO Artikli (Naziv) VALUES ('a'), ('b')")
+            Run(cn, "INSERT INTO Dnevnik (Opis) VALUES ('x')")
+            Assert.Equal(3D, Scalar(cn, "SELECT isnull(IDENT_CURRENT('artikli'),0)+1 as ID"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WriteOfASecondConnectionGoesOnBesideAnOpenTransactionAndStays()
+        Using cn = Open(), drugi As New SqlConnection(cn.ConnectionString)
+            drugi.Open()
+            Run(cn, "CREATE TABLE Racuni (ID int NOT NULL, Zakljuceno bit NOT NULL)")
+            Run(cn, "CREATE TABLE UreIre (Broj int NOT NULL)")
+            Run(cn, "INSERT INTO Racuni VALUES (1, 0), (2, 0)")
+            Using t = cn.BeginTransaction()
+                Run(cn, "UPDATE Racuni SET Zakljuceno = 1 WHERE ID = 1; DELETE FROM Racuni WHERE ID = 2; INSERT INTO Racuni VALUES (3, 1)", t)
+                Dim sat = Stopwatch.StartNew()
+                Using cmd As New SqlCommand("INSERT INTO UreIre VALUES (1)", drugi) With {.CommandTimeout = 5}
+                    cmd.ExecuteNonQuery()
+                End Using
+                Assert.True(sat.Elapsed.TotalSeconds < 3, sat.Elapsed.ToString())
+                t.Rollback()
+            End Using
+            Assert.Equal(1, CInt(Scalar(drugi, "SELECT COUNT(*) FROM UreIre")))
+            Assert.Equal("1:False 2:False", String.Join(" ", Table(cn, "SELECT ID, Zakljuceno FROM Racuni ORDER BY ID").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1))))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CastOfADecimalQuotientRoundsAsSqlServer()
+        Using cn = Open()
+            ' Their sum in floating point is 2549.9999999999995, and 100.0 * 2550.00 / 1600 is 159.375.
+            Run(cn, "CREATE TABLE Prodaja (Brutto decimal(18,2) NOT NULL)")
+            Run(cn, "INSERT INTO Prodaja VALUES (868.06), (1201.01), (480.93)")
+            Assert.Equal(159.38D, Scalar(cn, "SELECT CAST(100.0 * SUM(Brutto) / 1600 AS decimal(18,2)) FROM Prodaja"))
         End Using
     End Sub
 

@@ -43,7 +43,7 @@ Public Class Session
 
     Public Sub Close()
         Try
-            If mTranDepth > 0 Then Catalogs.Exec(mDb, "ROLLBACK")
+            If mTranDepth > 0 Then EndUndo(True)
         Catch
         End Try
         mDb.Close()
@@ -52,7 +52,7 @@ Public Class Session
     Public Sub ResetConnection(rollback As Boolean)
         If rollback AndAlso mTranDepth > 0 Then
             Try
-                Catalogs.Exec(mDb, "ROLLBACK")
+                EndUndo(True)
             Catch
             End Try
             mTranDepth = 0
@@ -473,7 +473,7 @@ Public Class Session
             ExecExecute(DirectCast(s, ExecuteStatement))
         ElseIf TypeOf s Is SelectStatement Then
             ExecSelect(DirectCast(s, SelectStatement))
-        ElseIf TypeOf s Is InsertStatement AndAlso TypeOf DirectCast(s, InsertStatement).InsertSpecification.InsertSource Is ExecuteInsertSource Then
+        ElseIf TypeOf s Is InsertStatement AndAlso KeepUndo(s) AndAlso TypeOf DirectCast(s, InsertStatement).InsertSpecification.InsertSource Is ExecuteInsertSource Then
             InsertExec(DirectCast(s, InsertStatement).InsertSpecification)
         ElseIf TypeOf s Is InsertStatement Then
             Dim ins = DirectCast(s, InsertStatement)
@@ -484,13 +484,13 @@ Public Class Session
                 If target IsNot Nothing AndAlso IdentityColumn(target.SchemaObject.BaseIdentifier.Value) IsNot Nothing Then mLastIdentity = Scalar("SELECT last_insert_rowid()")
             End If
             Done(n, True, &HC3)
-        ElseIf TypeOf s Is UpdateStatement Then
+        ElseIf TypeOf s Is UpdateStatement AndAlso KeepUndo(s) Then
             Dim tr As New Translator(s, Me)
             Done(NonQuery(tr.Update(DirectCast(s, UpdateStatement).UpdateSpecification), tr), True, &HC5)
-        ElseIf TypeOf s Is DeleteStatement Then
+        ElseIf TypeOf s Is DeleteStatement AndAlso KeepUndo(s) Then
             Dim tr As New Translator(s, Me)
             Done(NonQuery(tr.Delete(DirectCast(s, DeleteStatement).DeleteSpecification), tr), True, &HC4)
-        ElseIf TypeOf s Is TruncateTableStatement Then
+        ElseIf TypeOf s Is TruncateTableStatement AndAlso KeepUndo(s) Then
             NonQuery("DELETE FROM " & Translator.TableName(DirectCast(s, TruncateTableStatement).TableName), Nothing)
             Done(0, False)
         Else
@@ -923,10 +923,85 @@ Public Class Session
     End Function
 
     ' ---- transactions ----
+    ' A transaction holds no SQLite lock between its statements, so that another session's write to
+    ' rows it does not touch goes through and commits at once, as on SQL Server. Each statement of
+    ' the transaction commits in SQLite by itself; the rows it changes are kept first, by temp
+    ' triggers, in undo tables of the session (its attached database __undo), and a ROLLBACK puts
+    ' them back.
+
+    Private ReadOnly mUndo As New List(Of String)
+
+    Private Class TableNames : Inherits TSqlFragmentVisitor
+        Public ReadOnly Names As New List(Of String)
+        Public Overrides Sub Visit(node As SchemaObjectName)
+            Names.Add(node.BaseIdentifier.Value)
+        End Sub
+    End Class
+
+    ''' <summary>In a transaction, keeps the rows of the tables a statement names before it changes them; always True.</summary>
+    Private Function KeepUndo(s As TSqlStatement) As Boolean
+        If mTranDepth = 0 Then Return True
+        Dim v As New TableNames()
+        s.Accept(v)
+        For Each n In v.Names
+            Dim t = Scalar("SELECT name FROM main.sqlite_schema WHERE type = 'table' AND name = @t COLLATE NOCASE AND name NOT LIKE '\_\_%' ESCAPE '\'", "@t", n)
+            If IsNull(t) OrElse mUndo.Contains(CStr(t)) Then Continue For
+            If IsNull(Scalar("SELECT name FROM pragma_database_list WHERE name = '__undo'")) Then Catalogs.Exec(mDb, "ATTACH DATABASE ':memory:' AS [__undo]")
+            Dim table As String = "main." & Translator.Quote(CStr(t)), undo As String = Translator.Quote("__undo_" & CStr(t))
+            Dim old As String = " SELECT 1, old.rowid, " & String.Join(", ", Columns(CStr(t)).Select(Function(c) "old." & c)) & "; END"
+            Catalogs.Exec(mDb, "CREATE TABLE [__undo]." & undo & " AS SELECT 0 AS [__old], rowid AS [__rid], * FROM " & table & " WHERE 0")
+            Catalogs.Exec(mDb, "CREATE TEMP TRIGGER " & Translator.Quote("__undo_i_" & CStr(t)) & " AFTER INSERT ON " & table & " BEGIN INSERT INTO " & undo & " ([__old], [__rid]) VALUES (0, new.rowid); END")
+            Catalogs.Exec(mDb, "CREATE TEMP TRIGGER " & Translator.Quote("__undo_u_" & CStr(t)) & " BEFORE UPDATE ON " & table & " BEGIN INSERT INTO " & undo & old)
+            Catalogs.Exec(mDb, "CREATE TEMP TRIGGER " & Translator.Quote("__undo_d_" & CStr(t)) & " BEFORE DELETE ON " & table & " BEGIN INSERT INTO " & undo & old)
+            mUndo.Add(CStr(t))
+        Next
+        Return True
+    End Function
+
+    Private Function Columns(table As String) As List(Of String)
+        Dim cols = New List(Of String)
+        Using cmd As New SqliteCommand("SELECT name FROM pragma_table_info(@t)", mDb)
+            cmd.Parameters.Add(New SqliteParameter("@t", table))
+            Using rd = cmd.ExecuteReader()
+                While rd.Read()
+                    cols.Add(Translator.Quote(CStr(rd.GetValue(0))))
+                End While
+            End Using
+        End Using
+        Return cols
+    End Function
+
+    ''' <summary>Ends the transaction's undo; on a rollback each row it changed goes back as it was before the transaction first changed it.</summary>
+    Private Sub EndUndo(rollback As Boolean)
+        For Each t In mUndo
+            For Each k In {"i", "u", "d"}
+                Catalogs.Exec(mDb, "DROP TRIGGER IF EXISTS temp." & Translator.Quote("__undo_" & k & "_" & t))
+            Next
+        Next
+        If rollback AndAlso mUndo.Count > 0 Then
+            Catalogs.Exec(mDb, "BEGIN IMMEDIATE")
+            Try
+                For Each t In mUndo
+                    Dim table As String = "main." & Translator.Quote(t), undo As String = "[__undo]." & Translator.Quote("__undo_" & t)
+                    Dim cols As String = String.Join(", ", Columns(t))
+                    Catalogs.Exec(mDb, "DELETE FROM " & table & " WHERE rowid IN (SELECT [__rid] FROM " & undo & ")")
+                    Catalogs.Exec(mDb, "INSERT INTO " & table & " (rowid, " & cols & ") SELECT [__rid], " & cols & " FROM " & undo &
+                                  " WHERE [__old] = 1 AND rowid IN (SELECT min(rowid) FROM " & undo & " GROUP BY [__rid])")
+                Next
+                Catalogs.Exec(mDb, "COMMIT")
+            Catch
+                Catalogs.Exec(mDb, "ROLLBACK")
+                Throw
+            End Try
+        End If
+        For Each t In mUndo
+            Catalogs.Exec(mDb, "DROP TABLE IF EXISTS [__undo]." & Translator.Quote("__undo_" & t))
+        Next
+        mUndo.Clear()
+    End Sub
 
     Public Sub BeginTransaction(r As TdsResponse)
         If mTranDepth = 0 Then
-            Catalogs.Exec(mDb, "BEGIN IMMEDIATE")
             mTranId += 1
             r.WriteEnvTransaction(8, mTranId)
         End If
@@ -937,7 +1012,7 @@ Public Class Session
         If mTranDepth = 0 Then Throw New TSqlException(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.")
         mTranDepth -= 1
         If mTranDepth = 0 Then
-            Catalogs.Exec(mDb, "COMMIT")
+            EndUndo(False)
             r.WriteEnvTransaction(9, mTranId)
         End If
     End Sub
@@ -945,7 +1020,7 @@ Public Class Session
     Public Sub RollbackTransaction(r As TdsResponse)
         If mTranDepth = 0 Then Throw New TSqlException(3903, "The ROLLBACK TRANSACTION request has no corresponding BEGIN TRANSACTION.")
         mTranDepth = 0
-        Catalogs.Exec(mDb, "ROLLBACK")
+        EndUndo(True)
         r.WriteEnvTransaction(10, mTranId)
     End Sub
 

@@ -63,6 +63,12 @@ Module SqlFunctions
         Return d
     End Function
 
+    ''' <summary>A value rounded to a decimal scale as SQL Server's decimal is: over the value's 15 significant digits, not its binary fraction.</summary>
+    Public Function DecimalRound(n As Double, scale As Integer) As Double
+        If Math.Abs(n) > 7.9E+27 OrElse scale > 28 Then Return n
+        Return CDbl(Math.Round(CDec(n), scale, MidpointRounding.AwayFromZero))
+    End Function
+
     Public Function TextOf(v As Object) As String
         If TypeOf v Is Double Then Return CDbl(v).ToString("0.############", Inv)
         If TypeOf v Is Byte() Then Return Text.Encoding.UTF8.GetString(CType(v, Byte()))
@@ -174,7 +180,7 @@ Module SqlFunctions
                 If Not ToNumber(v, n) Then Throw New TSqlException(8114, "Error converting data type nvarchar to numeric.")
                 Dim scale As Integer = If(baseType.EndsWith("money"), 4, 0)
                 If args.Length > 1 Then scale = CInt(args(1).Trim())
-                Return NumberResult(Math.Round(n, scale, MidpointRounding.AwayFromZero))
+                Return NumberResult(DecimalRound(n, scale))
             Case "float", "real"
                 If Not ToNumber(v, n) Then Throw New TSqlException(8114, "Error converting data type nvarchar to float.")
                 Return n
@@ -393,7 +399,7 @@ Public Class FnRound : Inherits SqliteFunction
         ToNumber(args(1), n)
         ToNumber(args(2), trunc)
         Dim f As Double = Math.Pow(10, n)
-        Dim r As Double = If(trunc <> 0, Math.Truncate(x * f) / f, Math.Round(x * f, MidpointRounding.AwayFromZero) / f)
+        Dim r As Double = If(trunc <> 0, Math.Truncate(x * f) / f, If(n >= 0, DecimalRound(x, CInt(n)), Math.Round(x * f, MidpointRounding.AwayFromZero) / f))
         If TypeOf args(0) Is Long Then Return CLng(r)
         Return r
     End Function

@@ -416,7 +416,8 @@ Public Class Translator
             Case "NCHAR" : Return "char(" & a(0) & ")"
             Case "OBJECT_ID" : Return "(SELECT id FROM [__sys_objects_all] WHERE name = tsql_objname(" & a(0) & "))"
             Case "DB_NAME" : Return Literal(mSession.Catalog)
-            Case "SCOPE_IDENTITY", "IDENT_CURRENT" : Return Literal(mSession.GlobalVariable("@@IDENTITY"))
+            Case "SCOPE_IDENTITY" : Return Literal(mSession.GlobalVariable("@@IDENTITY"))
+            Case "IDENT_CURRENT" : Return "(SELECT ifnull((SELECT q.seq FROM main.sqlite_sequence q WHERE i.tbl = q.name), 1) FROM main.[__identity] i WHERE i.tbl = tsql_objname(" & a(0) & "))"
             Case "ERROR_MESSAGE" : Return Literal(mSession.GlobalVariable("ERROR_MESSAGE"))
             Case "ERROR_NUMBER" : Return Literal(mSession.GlobalVariable("@@ERROR"))
             Case "ERROR_SEVERITY" : Return "16"
