@@ -978,26 +978,31 @@ Public Class Session
                 Catalogs.Exec(mDb, "DROP TRIGGER IF EXISTS temp." & Translator.Quote("__undo_" & k & "_" & t))
             Next
         Next
-        If rollback AndAlso mUndo.Count > 0 Then
-            Catalogs.Exec(mDb, "BEGIN IMMEDIATE")
-            Try
-                For Each t In mUndo
-                    Dim table As String = "main." & Translator.Quote(t), undo As String = "[__undo]." & Translator.Quote("__undo_" & t)
-                    Dim cols As String = String.Join(", ", Columns(t))
-                    Catalogs.Exec(mDb, "DELETE FROM " & table & " WHERE rowid IN (SELECT [__rid] FROM " & undo & ")")
-                    Catalogs.Exec(mDb, "INSERT INTO " & table & " (rowid, " & cols & ") SELECT [__rid], " & cols & " FROM " & undo &
-                                  " WHERE [__old] = 1 AND rowid IN (SELECT min(rowid) FROM " & undo & " GROUP BY [__rid])")
-                Next
-                Catalogs.Exec(mDb, "COMMIT")
-            Catch
-                Catalogs.Exec(mDb, "ROLLBACK")
-                Throw
-            End Try
-        End If
-        For Each t In mUndo
-            Catalogs.Exec(mDb, "DROP TABLE IF EXISTS [__undo]." & Translator.Quote("__undo_" & t))
-        Next
-        mUndo.Clear()
+        Try
+            If rollback AndAlso mUndo.Count > 0 Then
+                Catalogs.Exec(mDb, "BEGIN IMMEDIATE")
+                Try
+                    For Each t In mUndo
+                        Dim table As String = "main." & Translator.Quote(t), undo As String = "[__undo]." & Translator.Quote("__undo_" & t)
+                        Dim cols As String = String.Join(", ", Columns(t))
+                        ' A table dropped in the transaction stays dropped.
+                        If cols = "" Then Continue For
+                        Catalogs.Exec(mDb, "DELETE FROM " & table & " WHERE rowid IN (SELECT [__rid] FROM " & undo & ")")
+                        Catalogs.Exec(mDb, "INSERT INTO " & table & " (rowid, " & cols & ") SELECT [__rid], " & cols & " FROM " & undo &
+                                      " WHERE [__old] = 1 AND rowid IN (SELECT min(rowid) FROM " & undo & " GROUP BY [__rid])")
+                    Next
+                    Catalogs.Exec(mDb, "COMMIT")
+                Catch
+                    Catalogs.Exec(mDb, "ROLLBACK")
+                    Throw
+                End Try
+            End If
+        Finally
+            For Each t In mUndo
+                Catalogs.Exec(mDb, "DROP TABLE IF EXISTS [__undo]." & Translator.Quote("__undo_" & t))
+            Next
+            mUndo.Clear()
+        End Try
     End Sub
 
     Public Sub BeginTransaction(r As TdsResponse)
