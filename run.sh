@@ -16,6 +16,7 @@ mkdir -p "$SMART_DIR/sql"
 
 dotnet build stubs/SqlServer/SqlServer.vbproj -v q -nologo
 dotnet build src/SmartOffice.vbproj -v q -nologo
+dotnet build stubs/Vage/Vage.vbproj -v q -nologo
 
 SQL_ARGS=("$PORT" --data "$SMART_DIR/sql")
 if [ ! -f "$SMART_DIR/sql/SmartOffice.db" ]; then
@@ -35,6 +36,14 @@ sqlite3 "$SMART_DIR/SmartOffice.mdb" <<SQL
 INSERT OR REPLACE INTO Config (ID, Naziv, Server, Baza, "User", Password, KonekcijaAuth, DefMT)
   VALUES (1, 'SmartOffice', '127.0.0.1,$PORT', 'SmartOffice', 'sa', 'sa', 0, 1);
 SQL
+
+# The scales' transfer programs (stubs/Vage): Mono finds the bare names the program starts (cmd,
+# DIGIWTCP) on PATH. Their folders: the vendors' (c:\GWWIN, c:\Vaga, c:\Program Files\DibalCOM)
+# below the working folder, where Mono puts a relative c:\ path, C: the same folder as c:, and
+# DIGIWTCP's Vage in the local folder.
+export PATH="$PWD/stubs/Vage/bin/Debug/net48:$PATH"
+mkdir -p c:/GWWIN/PODATCI c:/Vaga "c:/Program Files/DibalCOM" "$SMART_DIR/Vage"
+[ -e C: ] || ln -s c: C:
 
 export MONO_IOMAP=all Temp=${Temp:-/tmp}  # the main window keeps its toolbar layout in %Temp%
 if [ -n "$DISPLAY" ]; then
