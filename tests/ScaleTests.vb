@@ -39,14 +39,20 @@ Public Class ScaleTests
         End Using
     End Sub
 
-    Private Function Klikni(komanda As String, Optional odgovor As DialogResult = DialogResult.No) As Ishod
+    ''' <summary>Clicks the command; gives the program's notice (frmPoruka) it left, if any.</summary>
+    Private Function Klikni(komanda As String, Optional odgovor As DialogResult = DialogResult.No) As String
+        ' A notice another test left open would be taken for this one's.
+        For Each p In Application.OpenForms.OfType(Of frmPoruka)().ToList()
+            p.Dispose()
+        Next
         Dim stavka As BarItem = CType(GetType(frmGlavniForm).GetProperty(komanda, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(mStart.Glavni), BarItem)
         Dim ishod As Ishod = Ishod.Prati(Sub() stavka.PerformClick(), 300, odgovor)
+        Dim poruka As String = String.Join(" | ", Application.OpenForms.OfType(Of frmPoruka)().Select(Function(p) p.lblPoruka.Text))
         ishod.Zatvori()
         Assert.Empty(ishod.Greske)
         Assert.DoesNotContain(ishod.Poruke, Function(p) p.ToUpper().Contains("GREŠK"))
         Assert.True(mStart.Glavni.Visible)
-        Return ishod
+        Return poruka
     End Function
 
     <Fact>
@@ -57,12 +63,13 @@ Public Class ScaleTests
             IO.File.WriteAllText(IO.Path.Combine(vage, f & ".DAT"), f)
         Next
 
-        Dim ishod As Ishod = Klikni("bb_prijenos_etiketa")
+        Dim poruka As String = Klikni("bb_prijenos_etiketa")
 
         Assert.Equal("Formati", IO.File.ReadAllText(IO.Path.Combine(vage, "SM127.0.0.1F52.DAT")))
         Assert.Equal("Tekstovi", IO.File.ReadAllText(IO.Path.Combine(vage, "SM127.0.0.1F56.DAT")))
         Assert.Equal("NazivTrgovine", IO.File.ReadAllText(IO.Path.Combine(vage, "SM127.0.0.1F61.DAT")))
-        Assert.Contains(ishod.Poruke, Function(p) p.Contains("127.0.0.1") AndAlso p.Contains("KOMUNIKACIJA NIJE USPJELA"))
+        Assert.Contains("IP ADRESA: 127.0.0.1", poruka)
+        Assert.Contains("KOMUNIKACIJA NIJE USPJELA", poruka)
     End Sub
 
     ''' <summary>
@@ -80,13 +87,13 @@ Public Class ScaleTests
                "INSERT INTO Artikli_Dodatno (IDArtikla, SifraNaVagi, IdeNaVagu) SELECT ID, 7, 1 FROM Artikli WHERE Sifra = 'V1'; " &
                "INSERT INTO KalkulacijeG (MT, Godina, Broj, Datum, Zakljuceno, Storno) VALUES (1, 2026, 9, '2026-01-10', 1, 0); " &
                "INSERT INTO KalkulacijeS (ID, RB, IDArtikla, MPC) SELECT (SELECT MAX(ID) FROM KalkulacijeG), 1, ID, 12.5 FROM Artikli WHERE Sifra = 'V1'")
-        ' As the settings screen saves the chosen type.
+        ' The type as the settings screen saves it and the start takes it into the settings.
         SaveSetting("Bratenex", "OM", "VagaVrsta", CStr(vrsta))
         Try
-            Dim ishod As Ishod = Klikni("bb_prijenos_u_vage", DialogResult.Yes)
+            Dim poruka As String = Klikni("bb_prijenos_u_vage", DialogResult.Yes)
 
             Assert.Contains("1250", IO.File.ReadAllText(datoteka))
-            Assert.Equal(odgovor, ishod.Poruke.Any(Function(p) p.Contains("KOMUNIKACIJA NIJE USPJELA")))
+            Assert.Equal(odgovor, poruka.Contains("KOMUNIKACIJA NIJE USPJELA"))
         Finally
             Izvrsi("DELETE FROM KalkulacijeS; DELETE FROM KalkulacijeG; DELETE FROM Artikli_Dodatno; DELETE FROM Artikli WHERE Sifra = 'V1'")
         End Try
