@@ -5,6 +5,7 @@ Imports Infragistics.Win.UltraWinGrid
 Imports Xunit
 
 ''' <summary>The Crystal Reports and Infragistics stand-ins: a report's export and the grid's layout event.</summary>
+<RestoresProgramGlobals>
 Public Class ReportStandInTests
 
     <Fact>
@@ -102,6 +103,36 @@ Public Class ReportStandInTests
             Assert.Empty(drugo.Greske)
             Assert.Equal("Drugi", tabovi.TabPages.Cast(Of TabPage)().Single().Text)
             Assert.Contains("  MT: MT 2", tekst.Lines)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SecondReportIntoTheShownViewerWithTheStartsMessageFilter()
+        SmartOffice.MonoKontrole.Ukljuci()
+        Dim ispis = Function(naziv As String)
+                        Dim t As New DataTable(naziv)
+                        t.Columns.Add("kolicina", GetType(Decimal))
+                        t.Rows.Add(1D)
+                        Dim rpt As New ReportDocument()
+                        rpt.SetDataSource(t)
+                        Return rpt
+                    End Function
+        Using form As New Form(), viewer As New CrystalDecisions.Windows.Forms.CrystalReportViewer()
+            viewer.Dock = DockStyle.Fill
+            form.Controls.Add(viewer)
+            viewer.ReportSource = ispis("Stanje")
+            form.Show()
+            Dim tabovi As TabControl = viewer.Controls.OfType(Of TabControl)().Single()
+            ' The tabs paint while the viewer takes their pages out, as they may when the window is busy.
+            AddHandler tabovi.ControlRemoved, Sub()
+                                                  tabovi.Invalidate()
+                                                  Application.DoEvents()
+                                              End Sub
+
+            Dim drugo As Ishod = Ishod.Prati(Sub() viewer.ReportSource = ispis("Vage"))
+
+            Assert.Empty(drugo.Greske)
+            Assert.Equal("Vage", tabovi.SelectedTab.Text)
         End Using
     End Sub
 End Class

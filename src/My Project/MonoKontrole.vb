@@ -14,6 +14,8 @@
 ''' - A TabControl whose selected page is taken out and put back (a screen ordering its pages)
 '''   keeps that page selected but hidden (TabPage.Visible does not change it: the TabControl shows
 '''   its pages with TabPage.SetVisible), so its grid is not seen. At its next paint it is shown.
+'''   A TabControl whose pages are being taken out may paint with its selected index past its last
+'''   page (SelectedTab throws): such a paint is let through untouched.
 ''' </summary>
 Friend Class MonoKontrole
     Implements IMessageFilter
@@ -51,8 +53,12 @@ Friend Class MonoKontrole
                 polje.TextAlign = poravnanje
             End If
         ElseIf m.Msg = WM_PAINT AndAlso TypeOf kontrola Is TabControl Then
-            Dim kartica As TabPage = CType(kontrola, TabControl).SelectedTab
-            If kartica IsNot Nothing AndAlso Not kartica.Visible Then mPrikaziKarticu.Invoke(kartica, {True})
+            ' While its pages are taken out (a report viewer rebuilding them) the selected index may
+            ' lie past the last page, where SelectedTab throws: that paint is left alone.
+            Dim kartice As TabControl = CType(kontrola, TabControl)
+            If kartice.SelectedIndex < 0 OrElse kartice.SelectedIndex >= kartice.TabCount Then Return False
+            Dim kartica As TabPage = kartice.SelectedTab
+            If Not kartica.Visible Then mPrikaziKarticu.Invoke(kartica, {True})
         ElseIf m.Msg = WM_PAINT AndAlso TypeOf kontrola Is DataGridView Then
             Dim mreza As DataGridView = CType(kontrola, DataGridView)
             Dim visina As Integer = VisinaRetka(mreza)
