@@ -93,6 +93,39 @@ Partial Public Class StoredProcedureTests
             End Sub)
     End Sub
 
+    ''' <summary>Def sheme knjiž: a row typed into the grid's new line of a new type is saved when the user leaves it.</summary>
+    <Fact>
+    Public Sub BookingSchemeRowEnteredInTheGridIsSaved()
+        NaPunojBazi(
+            Sub()
+                Dim f As New frmVKDefinicija()
+                Try
+                    f.Show()
+                    f.Button1.PerformClick()
+                    f.txtNoviTip.Text = "Knjizenje MP"
+                    f.btn_spremi.PerformClick()
+                    Dim g As DataGridView = f.gridShema
+                    g.Focus()
+                    ' Into the new-row line, a value a cell, then Down.
+                    g.CurrentCell = g.Rows(g.NewRowIndex).Cells("konto")
+                    Dim redak As DataGridViewRow = g.CurrentRow
+                    For Each upis In {New String() {"konto", "1200"}, New String() {"duguje", "1"}, New String() {"potrazuje", "0"}}
+                        g.CurrentCell = redak.Cells(upis(0))
+                        g.CurrentCell.Value = upis(1)
+                    Next
+                    g.CurrentCell = g.Rows(g.NewRowIndex).Cells("konto")
+                    Dim dt As DataTable = modSmartOffice.SelectResult("SELECT konto, duguje, vrsta_dok, MT FROM VanjskaKnjizenja WHERE tip_vanjskog_knjizenja = 'Knjizenje MP'", Nothing, True)
+                    Assert.Equal(1, dt.Rows.Count)
+                    Assert.Equal("1200", dt.Rows(0)("konto"))
+                    Assert.Equal("1", dt.Rows(0)("duguje"))
+                    Assert.Equal(f.cboVRD.SelectedValue, dt.Rows(0)("vrsta_dok"))
+                Finally
+                    f.Close()
+                    f.Dispose()
+                End Try
+            End Sub)
+    End Sub
+
     ''' <summary>
     ''' A closed receipt of goods is listed on Pregled dokumenata VK with its purchase value and the
     ''' supplier's invoice, and the Synesis export books it by the scheme of PRM: the purchase value

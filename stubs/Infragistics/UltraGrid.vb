@@ -11,6 +11,8 @@ Namespace Infragistics.Win.UltraWinGrid
         Inherits DataGridView
 
         Private mLayoutPending As Boolean
+        Private mRowChanged As Boolean
+        Private mDefaults As Boolean
 
         Public Event InitializeLayout As EventHandler(Of InitializeLayoutEventArgs)
         Public Event InitializeRow As EventHandler(Of InitializeRowEventArgs)
@@ -73,6 +75,7 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
             mLayoutPending = True
+            mRowChanged = False
             MyBase.OnDataSourceChanged(e)
             CompleteBinding()
         End Sub
@@ -149,13 +152,28 @@ Namespace Infragistics.Win.UltraWinGrid
             If Not r.IsNewRow Then RaiseEvent DoubleClickRow(Me, New DoubleClickRowEventArgs(New UltraGridRow(Me, r)))
         End Sub
 
-        Protected Overrides Sub OnRowValidating(ByVal e As DataGridViewCellCancelEventArgs)
-            MyBase.OnRowValidating(e)
-            If e.Cancel OrElse Not IsCurrentRowDirty OrElse e.RowIndex < 0 Then Return
-            Dim args As New CancelableRowEventArgs(New UltraGridRow(Me, MyBase.Rows(e.RowIndex)))
-            RaiseEvent BeforeRowUpdate(Me, args)
-            e.Cancel = args.Cancel
+        ' Mono's DataGridView raises no RowValidating and keeps no dirty state past the cell's edit: a
+        ' row whose values changed is handed on before the current cell leaves it, while it is still the
+        ' active row. A handler that binds the grid again leaves the move to the same place, or the last.
+        Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
+            MyBase.OnCellValueChanged(e)
+            If Not mDefaults AndAlso e.RowIndex >= 0 AndAlso e.RowIndex = CurrentCellAddress.Y Then mRowChanged = True
         End Sub
+
+        Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            If rowIndex >= 0 AndAlso CurrentCell IsNot Nothing AndAlso rowIndex <> CurrentCellAddress.Y Then
+                If Not EndEdit() Then Return False
+                If mRowChanged Then
+                    mRowChanged = False
+                    Dim source As Object = DataSource
+                    Dim args As New CancelableRowEventArgs(ActiveRow)
+                    RaiseEvent BeforeRowUpdate(Me, args)
+                    If args.Cancel Then Return False
+                    If DataSource IsNot source Then rowIndex = Math.Min(rowIndex, MyBase.Rows.Count - 1)
+                End If
+            End If
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        End Function
 
         Protected Overrides Sub OnUserDeletingRow(ByVal e As DataGridViewRowCancelEventArgs)
             MyBase.OnUserDeletingRow(e)
@@ -165,9 +183,17 @@ Namespace Infragistics.Win.UltraWinGrid
             e.Cancel = args.Cancel
         End Sub
 
-        Protected Overrides Sub OnDefaultValuesNeeded(ByVal e As DataGridViewRowEventArgs)
-            MyBase.OnDefaultValuesNeeded(e)
-            RaiseEvent AfterRowInsert(Me, New RowEventArgs(New UltraGridRow(Me, e.Row)))
+        ' Mono raises no DefaultValuesNeeded: it adds a row to the data as the user enters the new-row
+        ' line, and that row, the current one, takes the defaults.
+        Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
+            MyBase.OnUserAddedRow(e)
+            If CurrentRow Is Nothing Then Return
+            mDefaults = True
+            Try
+                RaiseEvent AfterRowInsert(Me, New RowEventArgs(New UltraGridRow(Me, CurrentRow)))
+            Finally
+                mDefaults = False
+            End Try
         End Sub
     End Class
 
