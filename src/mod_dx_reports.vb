@@ -21,11 +21,14 @@ Module mod_dx_reports
         Try
             Dim rpt_dx As DevExpress.XtraReports.UI.XtraReport = Nothing
 
-            ' Only "xrpt_cjenik" is known; any other name throws and ends as the message below,
-            ' with no preview.
+            ' An unknown name throws and ends as the message below, with no preview.
             Select Case rpt
                 Case "xrpt_cjenik"
                     rpt_dx = New dx_rpt_cjenik
+                Case "xrpt_kalo"
+                    rpt_dx = New xrpt_kalo
+                Case "xrptAkcijeArtikala"
+                    rpt_dx = New xrptAkcijeArtikala
                 Case Else
                     Throw New Exception("Pogrešan report !")
 

@@ -104,6 +104,8 @@ Public Class Ishod
     Public ReadOnly Poruke As New List(Of String)
     Public ReadOnly Greske As New List(Of Exception)
     Public ReadOnly Forme As New List(Of Form)
+    ''' <summary>The descriptions of the controls of the forms that came up (a report preview's pages give their texts).</summary>
+    Public ReadOnly Opisi As New List(Of String)
 
     Private mOdgovor As DialogResult = DialogResult.No
     Private mDatoteka As String
@@ -156,6 +158,7 @@ Public Class Ishod
             If prije.Contains(f) AndAlso Not (f.Modal AndAlso f.Visible) Then Continue For
             If Not Forme.Contains(f) Then
                 Forme.Add(f)
+                Opisi.AddRange(Svi(f).Select(Function(c) c.AccessibleDescription).Where(Function(o) Not String.IsNullOrEmpty(o)))
                 Dim naziv As String = f.GetType().Name
                 If naziv = "MessageDialog" OrElse naziv = "MessageBoxForm" Then
                     Poruke.Add(f.Text & ": " & String.Join(" ", Svi(f).OfType(Of Label)().Select(Function(l) l.Text)))
