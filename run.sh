@@ -39,9 +39,10 @@ SQL
 
 # The scales' transfer programs (stubs/Vage): Mono finds the bare names the program starts (cmd,
 # DIGIWTCP) on PATH. Their folders: the vendors' (c:\GWWIN, c:\Vaga, c:\Program Files\DibalCOM)
-# below the working folder, where Mono puts a relative c:\ path, C: the same folder as c:, and
-# DIGIWTCP's Vage in the local folder.
+# below the working folder, where Mono puts a relative c:\ path, C: the same folder as c: (Mono
+# would take either for the other), and DIGIWTCP's Vage in the local folder.
 export PATH="$PWD/stubs/Vage/bin/Debug/net48:$PATH"
+[ -e C: ] && [ ! -e c: ] && ln -s C: c:
 mkdir -p c:/GWWIN/PODATCI c:/Vaga "c:/Program Files/DibalCOM" "$SMART_DIR/Vage"
 [ -e C: ] || ln -s c: C:
 

@@ -25,10 +25,9 @@ Public Class ScaleTests
         End While
         Dim vage As String = IO.Path.Combine(dir, "stubs", "Vage", "bin", "Debug", "net48")
         If Not Environment.GetEnvironmentVariable("PATH").StartsWith(vage & ":") Then Environment.SetEnvironmentVariable("PATH", vage & ":" & Environment.GetEnvironmentVariable("PATH"))
-        For Each d In {"c:/GWWIN/PODATCI", "c:/Vaga", "c:/Program Files/DibalCOM", mSmartOfficeTalvenor & "/Vage"}
-            IO.Directory.CreateDirectory(d)
-        Next
-        If Not IO.Directory.Exists("C:") Then Process.Start("ln", "-s c: C:").WaitForExit()
+        ' As run.sh makes them: C: and c: one folder (a program's C:\Smart\... may have made C: first).
+        Process.Start("sh", "-c ""[ -e C: ] && [ ! -e c: ] && ln -s C: c:; mkdir -p c:/GWWIN/PODATCI c:/Vaga 'c:/Program Files/DibalCOM'; [ -e C: ] || ln -s c: C:""").WaitForExit()
+        IO.Directory.CreateDirectory(mSmartOfficeTalvenor & "/Vage")
         Izvrsi("DELETE FROM VagaPostavke; INSERT INTO VagaPostavke (Naziv, MT, Aktivno, IPAdresa) VALUES ('VAGA 1', 1, 1, '127.0.0.1')")
     End Sub
 
