@@ -264,21 +264,27 @@ Partial Module mod_sql_procedures
 
     ''' <summary>
     ''' Every price of one MT up to @dateEnd, newest first per article (rb 1 is the one in force):
-    ''' closed, not cancelled calculations (from VrijediOd) and price change records (from Datum).
+    ''' closed, not cancelled trade and production calculations (VrstaDok 'Kalk', from VrijediOd
+    ''' and Datum), price change records ('Zapi', from Datum) and opening stocks of the trade store
+    ''' ('PS', InventuraG of VrstaInventure 1). Of the documents of one day the one closed last
+    ''' (RealDatumZaklj) is in force.
     ''' </summary>
     Private Function CijeneMT() As String
-        Return "(SELECT d.*, ROW_NUMBER() OVER (PARTITION BY d.IDArtikla ORDER BY d.Datum DESC, d.Broj DESC) AS rb FROM ( " & vbLf & _
-            "  SELECT s.IDArtikla, s.NC, s.MPC, s.PDV_ID AS PDVID, s.Ambalaza, g.Broj, g.Godina, 'Kalk' AS VrstaDok, ISNULL(g.VrijediOd, g.Datum) AS Datum " & vbLf & _
+        Return "(SELECT d.*, ROW_NUMBER() OVER (PARTITION BY d.IDArtikla ORDER BY CAST(d.Datum AS date) DESC, d.Zaklj DESC, d.Datum DESC, d.Broj DESC) AS rb FROM ( " & vbLf & _
+            "  SELECT s.IDArtikla, s.NC, s.MPC, s.PDV_ID AS PDVID, s.Ambalaza, g.Broj, g.Godina, 'Kalk' AS VrstaDok, ISNULL(g.VrijediOd, g.Datum) AS Datum, g.RealDatumZaklj AS Zaklj " & vbLf & _
             "  FROM KalkulacijeG g INNER JOIN KalkulacijeS s ON g.ID = s.ID WHERE g.MT = @MT AND g.Zakljuceno = 1 AND g.Storno = 0 AND ISNULL(g.VrijediOd, g.Datum) <= @dateEnd " & vbLf & _
-            "  UNION ALL SELECT s.IDArtikla, s.NC, s.NovaMPC, s.PDVID, s.Ambalaza, g.BrojZapisnika, g.Godina, 'Zap', g.Datum " & vbLf & _
+            "  UNION ALL SELECT s.IDArtikla, s.NC, s.MPC, s.PDVID, s.Ambalaza, g.Broj, g.Godina, 'Kalk', g.Datum, g.RealDatumZaklj " & vbLf & _
+            "  FROM KalkulacijeProizvG g INNER JOIN KalkulacijeProizvS s ON g.ID = s.ID WHERE g.MT = @MT AND g.Zakljuceno = 1 AND g.Storno = 0 AND g.Datum <= @dateEnd " & vbLf & _
+            "  UNION ALL SELECT s.IDArtikla, s.NC, s.NovaMPC, s.PDVID, s.Ambalaza, g.BrojZapisnika, g.Godina, 'Zapi', g.Datum, g.RealDatumZaklj " & vbLf & _
             "  FROM ZapisnikG g INNER JOIN ZapisnikS s ON g.ID = s.IDZapisnika WHERE g.MT = @MT AND g.Zakljuceno = 1 AND g.Storno = 0 AND g.Datum <= @dateEnd " & vbLf & _
+            "  UNION ALL SELECT s.IDArtikla, s.NC, s.MPC, s.PDVID, s.Ambalaza, g.BrInventure, g.Godina, 'PS', g.Datum, g.RealDatumZaklj " & vbLf & _
+            "  FROM InventuraG g INNER JOIN InventuraS s ON g.ID = s.ID WHERE g.MT = @MT AND g.VrstaInventure = 1 AND g.VrstaSkladista = 'T' AND g.Zakljuceno = 1 AND g.Storno = 0 AND g.Datum <= @dateEnd " & vbLf & _
             "  ) d) z " & vbLf
     End Function
 
     ''' <summary>
-    ''' The retail price in force per article of one MT at @dateEnd: the newest closed, not
-    ''' cancelled calculation (VrstaDok 'Kalk', from its VrijediOd) or price change record
-    ''' (ZapisnikG, VrstaDok 'Zap', from its Datum). The one-article form adds PDVID, Ambalaza and
+    ''' The retail price in force per article of one MT at @dateEnd, from the newest price
+    ''' document of CijeneMT. The one-article form adds PDVID, Ambalaza and
     ''' the document's Broj, Godina and VrstaDok, as ZadnjaMpcTRG reads them.
     ''' </summary>
     Private Function ZadnjeKalkulacijeTRG(ByVal jedanArtikl As Boolean) As String

@@ -124,7 +124,6 @@ Public Class DocumentScreenTests
     <Fact>
     Public Sub KalkulacijaProizvodnaPricesTheLineFromNcMarginAndCost()
         NovaBaza()
-        Izvrsi("ALTER TABLE KalkulacijeProizvS ADD MPC decimal(18,2) NOT NULL DEFAULT 0")
         Izvrsi("INSERT INTO KalkulacijeProizvG (MT, Broj, Godina, VrstaSkladista, Datum) VALUES (1, 2, 2026, 'U', '2026-03-01')")
         Izvrsi("INSERT INTO KalkulacijeProizvG (MT, Broj, Godina, VrstaSkladista, Datum) VALUES (1, 7, 2026, 'T', '2026-03-01')")
 
@@ -140,6 +139,61 @@ Public Class DocumentScreenTests
         Assert.Equal(16.25D, CDec(s.Rows(0)("MPC")))
         Assert.Equal(7D, CDec(s.Rows(1)("VPCInterna")))
         Assert.Equal("U", CStr(Vrijednost("SELECT VrstaSkladista FROM KalkulacijeProizvG WHERE ID = " & id)))
+    End Sub
+
+    ''' <summary>
+    ''' Sastavnica (Prerada UGO) takes the prices of an article from its locked production
+    ''' calculation, which ZadnjaMpcTRG finds as the newest price document.
+    ''' </summary>
+    <Fact>
+    Public Sub PreradaUGOTakesTheArticleOfALockedProductionCalculation()
+        Dim id As Long
+        Dim cijene As Decimal() = Nothing
+        NaEkranu(Of frmPreradaUGO)(
+            Sub(f)
+                Dim broj As Long = 0
+                id = frmKalkulacijaProizvodna.SpremiStavku(0, 1, Date.Today.Year, broj, "U", Date.Today, "", 1, 1, Artikl("S1"), "3850001", 10, 20, 1, 0)
+                Izvrsi("INSERT INTO Artikli_Dodatno (IDArtikla) VALUES (" & Artikl("S1") & ")")
+            End Sub,
+            Sub(f, partner)
+                ZakljuciProizvodnuKalkulaciju(id, False, 1)
+                f.txtEAN.Text = "3850001"
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.txtEAN, New Object() {New KeyEventArgs(Keys.Enter)})
+                cijene = {f.nudVPC.Value, f.nudNC.Value}
+            End Sub,
+            Sub(ishod)
+                Assert.True(CBool(Vrijednost("SELECT Zakljuceno FROM KalkulacijeProizvG WHERE ID = " & id)), ishod.ToString())
+                Assert.DoesNotContain(ishod.Poruke, Function(p) p.Contains("NEMA DEFINIRANU PROIZVODNU KALKULACIJU"))
+                Assert.Equal({13D, 10D}, cijene)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A price change record locked on the day of a calculation, after it, is the price in force:
+    ''' a new record takes its price as the old one.
+    ''' </summary>
+    <Fact>
+    Public Sub ZapisnikLockedOnTheDayOfACalculationIsThePriceInForce()
+        NaEkranu(Of frmZapisnik)(
+            Sub(f)
+                Using cmd As New SqlCommand("INSERT INTO KalkulacijeG (MT, Godina, Broj, Datum, VrijediOd, Zakljuceno, Storno, RealDatumZaklj) VALUES (1, @G, 2, @D, @D, 1, 0, @D)", modSmartOffice.myConnection)
+                    cmd.Parameters.AddWithValue("@G", Date.Today.Year)
+                    cmd.Parameters.AddWithValue("@D", Date.Today)
+                    cmd.ExecuteNonQuery()
+                End Using
+                Izvrsi("INSERT INTO KalkulacijeS (ID, IDArtikla, NC, MPC, PDV_ID) SELECT MAX(ID), " & Artikl("S1") & ", 10, 16.25, 1 FROM KalkulacijeG")
+            End Sub,
+            Sub(f, partner)
+                Dim broj As Long = 0
+                f.nudIDZapisnika.Value = frmZapisnik.SpremiStavku(0, 1, Date.Today.Year, broj, Date.Today, 1, 1, Artikl("S1"), "3850001", 1, 10, 16.25D, 18D)
+                f.nudBroj.Value = broj
+                f.PrikaziZapisnik()
+                f.btnZakljuci.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Assert.True(CBool(Vrijednost("SELECT Zakljuceno FROM ZapisnikG")), ishod.ToString())
+                Assert.Equal(18D, frmZapisnik.ZadnjaCijena(1, Date.Today, Artikl("S1"))(1))
+            End Sub)
     End Sub
 
     Private Shared Sub TabliceSankova()

@@ -178,6 +178,28 @@ Public Class JoinedEventTests
     End Sub
 
     <Fact>
+    Public Sub MTBrivovikPPOper_ChangeOfAnMTIsSaved()
+        ' Aplikacija 1 (back office) keeps the MT screen read-only; a standalone one edits it.
+        SaveSetting("Bratenex", "OM", "Aplikacija", "2")
+        Dim f = Otvori(New frmMTBrivovikPPOper())
+        ' frmMT opens modal from the grid's row: the change is typed and saved once it shows.
+        Dim mt = SmartOffice.My.MyProject.Forms.frmMT
+        AddHandler mt.Shown, Sub()
+                                 mt.txtAdresa.Text = "Ilica 5"
+                                 mt.txtTel1.Text = "01 555 1234"
+                                 mt.btnSpremi.PerformClick()
+                                 mt.Close()
+                             End Sub
+        f.dgvMT.ClearSelection()
+        f.dgvMT.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("MT").Value) = 1).Selected = True
+        mOdgovor = DialogResult.Yes
+        f.btnNoviUnos.PerformClick()
+        Dim red = Tablica("SELECT Adresa, Tel1 FROM MT WHERE MT = 1").Rows(0)
+        Assert.True("Ilica 5" = CStr(red("Adresa")), String.Join(" | ", mPoruke))
+        Assert.Equal("01 555 1234", CStr(red("Tel1")))
+    End Sub
+
+    <Fact>
     Public Sub PovratUGO_LoadListsTheSuppliers()
         Dim f = Otvori(New frmPovratUGO())
         Assert.Equal({"Dobavljač d.o.o."}, CType(f.cboDobavljac.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("NazivTvrtke"))).ToArray())

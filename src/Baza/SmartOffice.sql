@@ -67,6 +67,7 @@ CREATE TABLE [dbo].[MT] (
     [IDMTVanjski] bigint NOT NULL DEFAULT 0,
     [UserOrg] nvarchar(255) NOT NULL DEFAULT '',
     [DatumOrg] datetime NULL,
+    [UserLast] nvarchar(255) NOT NULL DEFAULT '',
     [Adresa] nvarchar(255) NOT NULL DEFAULT '',
     [PTT] int NOT NULL DEFAULT 0,
     [Grad] nvarchar(255) NOT NULL DEFAULT '',
@@ -548,7 +549,9 @@ CREATE TABLE [dbo].[H_Glava] (
     [IDSobe] int NOT NULL DEFAULT 0,
     [Godina] int NOT NULL DEFAULT 0,
     [BrRacuna] nvarchar(50) NOT NULL DEFAULT '',
-    [DatumRacuna] datetime NULL
+    [DatumRacuna] datetime NULL,
+    [IDOrg] bigint NOT NULL DEFAULT 0,
+    [Z] int NOT NULL DEFAULT 0
 )
 GO
 
@@ -814,7 +817,8 @@ CREATE TABLE [dbo].[KalkulacijeProizvS] (
     [Trosak] decimal(18,2) NOT NULL DEFAULT 0,
     [IDArtikla] bigint NOT NULL DEFAULT 0,
     [EAN] nvarchar(80) NOT NULL DEFAULT '',
-    [BrStavke] int NOT NULL DEFAULT 0
+    [BrStavke] int NOT NULL DEFAULT 0,
+    [MPC] decimal(18,2) NOT NULL DEFAULT 0
 )
 GO
 
