@@ -30,12 +30,17 @@ until (exec 3<>"/dev/tcp/127.0.0.1/$PORT") 2>/dev/null; do
   sleep 0.5
 done
 
-# The saved connection: SmartOffice.mdb is the ADODB stand-in's SQLite file.
-sqlite3 "$SMART_DIR/SmartOffice.mdb" < src/Baza/SmartOffice.mdb.sql
-sqlite3 "$SMART_DIR/SmartOffice.mdb" <<SQL
-INSERT OR REPLACE INTO Config (ID, Naziv, Server, Baza, "User", Password, KonekcijaAuth, DefMT)
+# The saved connection: SmartOffice.mdb is the ADODB stand-in's SQLite file. Its row is written on
+# the first start; later starts only point it at this start's port, so what the settings screen
+# saved in it stays (and a deleted row stays deleted: the first-run wizard opens).
+if [ ! -f "$SMART_DIR/SmartOffice.mdb" ]; then
+  sqlite3 "$SMART_DIR/SmartOffice.mdb" < src/Baza/SmartOffice.mdb.sql
+  sqlite3 "$SMART_DIR/SmartOffice.mdb" <<SQL
+INSERT INTO Config (ID, Naziv, Server, Baza, "User", Password, KonekcijaAuth, DefMT)
   VALUES (1, 'SmartOffice', '127.0.0.1,$PORT', 'SmartOffice', 'sa', 'sa', 0, 1);
 SQL
+fi
+sqlite3 "$SMART_DIR/SmartOffice.mdb" "UPDATE Config SET Server = '127.0.0.1,$PORT' WHERE ID = 1"
 
 # The scales' transfer programs (stubs/Vage): Mono finds the bare names the program starts (cmd,
 # DIGIWTCP) on PATH. Their folders: the vendors' (c:\GWWIN, c:\Vaga, c:\Program Files\DibalCOM)
