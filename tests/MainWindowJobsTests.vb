@@ -79,6 +79,14 @@ Public Class GlavniProzorFixture
         KulturaSucelja = Threading.Thread.CurrentThread.CurrentUICulture
     End Sub
 
+    ''' <summary>Runs a statement on the catalog the program was started on.</summary>
+    Public Sub Izvrsi(sql As String)
+        Using cn As New SqlConnection(Baza), cmd As New SqlCommand(sql, cn)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             f.Dispose()
@@ -542,7 +550,7 @@ Public Class MainWindowJobsTests
     Public Sub PermitsPerMT_ANewPermitForMT1IsSavedAndListed()
         Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
         Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
-        Izvrsi("INSERT INTO UdaljeneKonekcije (Naziv, Server, Baza, KorisnickoIme, Lozinka, Port, AzurirajMaticnePodatke, CitajZalihu, MT) VALUES ('MT 1', '127.0.0.1', 'SmartOffice', 'sa', 'sa', 1433, 0, 0, 1)")
+        mStart.Izvrsi("INSERT INTO UdaljeneKonekcije (Naziv, Server, Baza, KorisnickoIme, Lozinka, Port, AzurirajMaticnePodatke, CitajZalihu, MT) VALUES ('MT 1', '127.0.0.1', 'SmartOffice', 'sa', 'sa', 1433, 0, 0, 1)")
         Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_definirqanje_dozvola_rada_po_mt.PerformClick())
         Try
             Dim dozvole As frmDozvoleradaMT = ishod.Forme.OfType(Of frmDozvoleradaMT)().Single()
@@ -559,15 +567,8 @@ Public Class MainWindowJobsTests
             Assert.Equal(1L, CLng(dozvole.dgvDozvoleRada.Rows.Cast(Of DataGridViewRow)().Single().Cells("MT").Value))
         Finally
             ishod.Zatvori()
-            Izvrsi("DELETE FROM UdaljeneKonekcije; DELETE FROM Dozvole_dok_MT")
+            mStart.Izvrsi("DELETE FROM UdaljeneKonekcije; DELETE FROM Dozvole_dok_MT")
         End Try
-    End Sub
-
-    Private Sub Izvrsi(sql As String)
-        Using cn As New SqlConnection(mStart.Baza), cmd As New SqlCommand(sql, cn)
-            cn.Open()
-            cmd.ExecuteNonQuery()
-        End Using
     End Sub
 
 End Class

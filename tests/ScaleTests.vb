@@ -28,14 +28,7 @@ Public Class ScaleTests
         ' As run.sh makes them: C: and c: one folder (a program's C:\Smart\... may have made C: first).
         Process.Start("sh", "-c ""[ -e C: ] && [ ! -e c: ] && ln -s C: c:; mkdir -p c:/GWWIN/PODATCI c:/Vaga 'c:/Program Files/DibalCOM'; [ -e C: ] || ln -s c: C:""").WaitForExit()
         IO.Directory.CreateDirectory(mSmartOfficeTalvenor & "/Vage")
-        Izvrsi("DELETE FROM VagaPostavke; INSERT INTO VagaPostavke (Naziv, MT, Aktivno, IPAdresa) VALUES ('VAGA 1', 1, 1, '127.0.0.1')")
-    End Sub
-
-    Private Sub Izvrsi(sql As String)
-        Using cn As New SqlConnection(mStart.Baza), cmd As New SqlCommand(sql, cn)
-            cn.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        mStart.Izvrsi("DELETE FROM VagaPostavke; INSERT INTO VagaPostavke (Naziv, MT, Aktivno, IPAdresa) VALUES ('VAGA 1', 1, 1, '127.0.0.1')")
     End Sub
 
     ''' <summary>Clicks the command; gives the program's notice (frmPoruka) it left, if any.</summary>
@@ -81,7 +74,7 @@ Public Class ScaleTests
     Public Sub PrijenosUVageWritesTheTypesFile(vrsta As Integer, datoteka As String, odgovor As Boolean)
         datoteka = String.Format(datoteka, mSmartOfficeTalvenor)
         If IO.File.Exists(datoteka) Then IO.File.Delete(datoteka)
-        Izvrsi("DELETE FROM Vaga; INSERT INTO Vaga (Flag, ZnamSifre) VALUES (0, 0); " &
+        mStart.Izvrsi("DELETE FROM Vaga; INSERT INTO Vaga (Flag, ZnamSifre) VALUES (0, 0); " &
                "INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez) VALUES ('SIR GAUDA', 9, 1, 'V1', 1, 1); " &
                "INSERT INTO Artikli_Dodatno (IDArtikla, SifraNaVagi, IdeNaVagu) SELECT ID, 7, 1 FROM Artikli WHERE Sifra = 'V1'; " &
                "INSERT INTO KalkulacijeG (MT, Godina, Broj, Datum, Zakljuceno, Storno) VALUES (1, 2026, 9, '2026-01-10', 1, 0); " &
@@ -94,7 +87,7 @@ Public Class ScaleTests
             Assert.Contains("1250", IO.File.ReadAllText(datoteka))
             Assert.Equal(odgovor, poruka.Contains("KOMUNIKACIJA NIJE USPJELA"))
         Finally
-            Izvrsi("DELETE FROM KalkulacijeS; DELETE FROM KalkulacijeG; DELETE FROM Artikli_Dodatno; DELETE FROM Artikli WHERE Sifra = 'V1'")
+            mStart.Izvrsi("DELETE FROM KalkulacijeS; DELETE FROM KalkulacijeG; DELETE FROM Artikli_Dodatno; DELETE FROM Artikli WHERE Sifra = 'V1'")
         End Try
     End Sub
 
