@@ -344,6 +344,7 @@ Public Class Session
     End Sub
 
     Private Sub Exec(s As TSqlStatement)
+        If TypeOf s Is InsertStatement OrElse TypeOf s Is UpdateStatement OrElse TypeOf s Is DeleteStatement OrElse TypeOf s Is TruncateTableStatement Then KeepUndo(s)
         If TypeOf s Is BeginEndBlockStatement Then
             For Each x In DirectCast(s, BeginEndBlockStatement).StatementList.Statements
                 Exec(x)
@@ -473,7 +474,7 @@ Public Class Session
             ExecExecute(DirectCast(s, ExecuteStatement))
         ElseIf TypeOf s Is SelectStatement Then
             ExecSelect(DirectCast(s, SelectStatement))
-        ElseIf TypeOf s Is InsertStatement AndAlso KeepUndo(s) AndAlso TypeOf DirectCast(s, InsertStatement).InsertSpecification.InsertSource Is ExecuteInsertSource Then
+        ElseIf TypeOf s Is InsertStatement AndAlso TypeOf DirectCast(s, InsertStatement).InsertSpecification.InsertSource Is ExecuteInsertSource Then
             InsertExec(DirectCast(s, InsertStatement).InsertSpecification)
         ElseIf TypeOf s Is InsertStatement Then
             Dim ins = DirectCast(s, InsertStatement)
@@ -484,13 +485,13 @@ Public Class Session
                 If target IsNot Nothing AndAlso IdentityColumn(target.SchemaObject.BaseIdentifier.Value) IsNot Nothing Then mLastIdentity = Scalar("SELECT last_insert_rowid()")
             End If
             Done(n, True, &HC3)
-        ElseIf TypeOf s Is UpdateStatement AndAlso KeepUndo(s) Then
+        ElseIf TypeOf s Is UpdateStatement Then
             Dim tr As New Translator(s, Me)
             Done(NonQuery(tr.Update(DirectCast(s, UpdateStatement).UpdateSpecification), tr), True, &HC5)
-        ElseIf TypeOf s Is DeleteStatement AndAlso KeepUndo(s) Then
+        ElseIf TypeOf s Is DeleteStatement Then
             Dim tr As New Translator(s, Me)
             Done(NonQuery(tr.Delete(DirectCast(s, DeleteStatement).DeleteSpecification), tr), True, &HC4)
-        ElseIf TypeOf s Is TruncateTableStatement AndAlso KeepUndo(s) Then
+        ElseIf TypeOf s Is TruncateTableStatement Then
             NonQuery("DELETE FROM " & Translator.TableName(DirectCast(s, TruncateTableStatement).TableName), Nothing)
             Done(0, False)
         Else
@@ -938,9 +939,9 @@ Public Class Session
         End Sub
     End Class
 
-    ''' <summary>In a transaction, keeps the rows of the tables a statement names before it changes them; always True.</summary>
-    Private Function KeepUndo(s As TSqlStatement) As Boolean
-        If mTranDepth = 0 Then Return True
+    ''' <summary>In a transaction, keeps the rows of the tables a statement names before it changes them.</summary>
+    Private Sub KeepUndo(s As TSqlStatement)
+        If mTranDepth = 0 Then Return
         Dim v As New TableNames()
         s.Accept(v)
         For Each n In v.Names
@@ -955,8 +956,7 @@ Public Class Session
             Catalogs.Exec(mDb, "CREATE TEMP TRIGGER " & Translator.Quote("__undo_d_" & CStr(t)) & " BEFORE DELETE ON " & table & " BEGIN INSERT INTO " & undo & old)
             mUndo.Add(CStr(t))
         Next
-        Return True
-    End Function
+    End Sub
 
     Private Function Columns(table As String) As List(Of String)
         Dim cols = New List(Of String)
