@@ -451,6 +451,7 @@ Partial Public Class frmArtikli_BrziUnos
         Dim PP As Integer = 0
         If cboPP.Visible AndAlso cboPP.SelectedValue IsNot Nothing Then PP = CInt(cboPP.SelectedValue)
 
+        Dim IDArtikla As Long = nudIDArtikla.Value
         Dim tr As SqlClient.SqlTransaction = myConnection.BeginTransaction
         Dim cmd As New SqlClient.SqlCommand("", myConnection, tr)
         Try
@@ -461,7 +462,7 @@ Partial Public Class frmArtikli_BrziUnos
             cmd.Parameters.AddWithValue("@Porez", CInt(cboPorez.SelectedValue))
             cmd.Parameters.AddWithValue("@PPDa", PP <> 0)
             cmd.Parameters.AddWithValue("@PP", PP)
-            cmd.Parameters.AddWithValue("@Vrsta", Math.Max(cboVrsta.SelectedIndex, 0))
+            cmd.Parameters.AddWithValue("@Vrsta", If(cboVrsta.SelectedIndex < 0, CLng(cboVrsta.Tag), cboVrsta.SelectedIndex))
             cmd.Parameters.AddWithValue("@JMJ", CInt(cboJMJ.SelectedValue))
             cmd.Parameters.AddWithValue("@Printer", CInt(nudPrinter.Value))
             For i As Integer = 0 To 4
@@ -476,7 +477,6 @@ Partial Public Class frmArtikli_BrziUnos
             cmd.Parameters.AddWithValue("@User", "" & gUserName)
             cmd.Parameters.AddWithValue("@Datum", Date.Now)
 
-            Dim IDArtikla As Long = nudIDArtikla.Value
             If IDArtikla = 0 Then
                 cmd.CommandText = "INSERT INTO Artikli (Naziv, NazivKasa, StraniNaziv, Odjel, Porez, PPDa, PP, Vrsta, Promjena, Opis, Printer, Opcija1, Opcija2, Opcija3, Opcija4, Opcija5, Aktivan, Hrana, Orderman, Slika, ObvezneOpcije, PredefPoruka, JMJ, UserOrg, DatumOrg) " &
                                   "VALUES (@Naziv, @NazivKasa, @StraniNaziv, @Odjel, @Porez, @PPDa, @PP, @Vrsta, 1, '', @Printer, @Opcija1, @Opcija2, @Opcija3, @Opcija4, @Opcija5, @Aktivan, @Hrana, @Orderman, @Slika, @ObvezneOpcije, @PredefPoruka, @JMJ, @User, @Datum); SELECT SCOPE_IDENTITY()"
@@ -547,6 +547,6 @@ Partial Public Class frmArtikli_BrziUnos
         End Try
 
         PuniArtikle(txtInput.Text)
-        PrikažiArtikl(nudIDArtikla.Value)
+        PrikažiArtikl(IDArtikla)
     End Sub
 End Class

@@ -142,6 +142,7 @@ Partial Public Class frmArtikli_BrziUnos
             cboVrsta.SelectedIndex = red("Vrsta")
         Catch ex As Exception
             cboVrsta.SelectedIndex = -1
+            cboVrsta.Tag = red("Vrsta")
         End Try
         nudPrinter.Value = red("Printer")
         If red("Hrana") = True Then rbHrana.Checked = True Else rbPice.Checked = True

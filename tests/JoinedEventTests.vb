@@ -122,6 +122,29 @@ Public Class JoinedEventTests
         Assert.Equal(CLng(art.Rows(0)("ID")), CLng(Tablica("SELECT IDArtikla FROM EAN WHERE EAN = '2000123' AND GlavniEAN = 1").Rows(0)(0)))
     End Sub
 
+    ''' <summary>The list rebound by Spremi selects its first row, an article listed before the saved one.</summary>
+    <Fact>
+    Public Sub ArtikliBrziUnos_SpremiKeepsTheSavedArticleShown()
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Odjel, Porez) VALUES ('Boca povratna', 96, 1, 1, 1)")
+        Dim f = Otvori(New frmArtikli_BrziUnos())
+        f.txtNazivArtikla.Text = "Cappuccino"
+        f.btnSpremi.PerformClick()
+        Assert.Equal("Cappuccino", f.txtNazivArtikla.Text)
+        Assert.Equal(CLng(Tablica("SELECT ID FROM Artikli WHERE Naziv = 'Cappuccino'").Rows(0)(0)), CLng(f.nudIDArtikla.Value))
+    End Sub
+
+    ''' <summary>An article picked in the list, of a kind (96) that the kind list doesn't offer, keeps it when saved.</summary>
+    <Fact>
+    Public Sub ArtikliBrziUnos_SpremiKeepsAKindTheListLacks()
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Odjel, Porez, JMJ) VALUES ('Gajba povratna', 96, 1, 1, 1, 1)")
+        Dim f = Otvori(New frmArtikli_BrziUnos())
+        f.txtInput.Text = "Gajba povratna"
+        f.dgvArtikli.Rows(0).Selected = True
+        f.txtNazivKasa.Text = "GAJBA"
+        f.btnSpremi.PerformClick()
+        Assert.Equal(96L, CLng(Tablica("SELECT Vrsta FROM Artikli WHERE NazivKasa = 'GAJBA'").Rows.Cast(Of DataRow).Single()(0)))
+    End Sub
+
     <Fact>
     Public Sub SkladisnaKartica_PrikaziGivesTheBalanceAndTotalsOfTheYear()
         ' An article of its own: the other tests' documents stay off its card.
