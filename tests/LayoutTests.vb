@@ -42,6 +42,14 @@ Public Class LayoutTests
         Ishod.Cekaj(Function() False, 200)
     End Sub
 
+    ''' <summary>A message to a window through the message loop, as the display's events come.</summary>
+    Private Shared Sub Posalji(prozor As Control, poruka As Integer, w As Integer, l As Integer)
+        Dim xplat As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
+        Dim vrsta As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.Msg")
+        xplat.GetMethod("PostMessage", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(IntPtr), vrsta, GetType(IntPtr), GetType(IntPtr)}, Nothing).
+            Invoke(Nothing, {prozor.Handle, [Enum].ToObject(vrsta, poruka), New IntPtr(w), New IntPtr(l)})
+    End Sub
+
     ''' <summary>Pregledi > Prodaja > Konzumacija osoblja: a group's daily quantity typed and left with Tab.</summary>
     <Fact>
     Public Sub AQuantityTypedAndLeftWithTabIsTheSavedQuantity()
@@ -186,6 +194,32 @@ Public Class LayoutTests
             Ishod.Cekaj(Function() False, 200)
             Assert.Equal("PIZZA", pregled.dgvLijevo.Rows(0).Cells("Naziv").Value)
             Assert.Equal("SIR", pregled.dgvDesno.Rows(0).Cells("Naziv1").Value)
+        Finally
+            ishod.Zatvori()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Pregledi > Voditelj > Aktualni podaci > Stanje skladista: after Prikazi (its wait form) a
+    ''' click on a row gives the grid the focus, and Enter there asks for the row's count.
+    ''' </summary>
+    <Fact>
+    Public Sub EnterOnAClickedRowOfStanjeSkladistaAsksForTheCount()
+        Vrijednost("INSERT INTO Z (Z, MT, Datum, DatumOtvaranja, DatumZatvaranja, Godina) VALUES (9, 1, '2026-03-01', '2026-03-01', '2026-03-01 22:00:00', 2026); " &
+                   "INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel) VALUES ('KAVA', 2, 1, 'K1', 1)")
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_stanje_skladista.PerformClick())
+        Try
+            Dim stanje As frmStanjeSkladista = ishod.Forme.OfType(Of frmStanjeSkladista)().Single()
+            Ishod.Prati(Sub() stanje.btnPrikazi.PerformClick())
+            Dim celija As Rectangle = stanje.DataGridView2.GetCellDisplayRectangle(1, 0, False)
+            Dim tocka As Integer = (celija.Y + celija.Height \ 2) << 16 Or (celija.X + 5)
+            Posalji(stanje.DataGridView2, &H201, 1, tocka)
+            Posalji(stanje.DataGridView2, &H202, 0, tocka)
+            Ishod.Cekaj(Function() False, 200)
+            ' The keyboard's keys go to the window that has the focus.
+            Assert.True(stanje.DataGridView2.Focused)
+            Dim unos As Ishod = Ishod.Prati(Sub() Posalji(stanje.DataGridView2, &H100, Keys.Enter, 0))
+            Assert.Contains(unos.Forme, Function(f) f.Text = "Novo stanje")
         Finally
             ishod.Zatvori()
         End Try

@@ -24,12 +24,17 @@
 '''   Windows; Mono parses it with the converter of the value the cell holds, so "0,15" typed over
 '''   an Integer 0 is refused, the cell stays in edit with its old value, and clearing the grid's
 '''   rows then fails. While its text box is shown or typed in, such a cell holds its value as text.
+''' - A click makes a control its form's active control but gives it the focus only while the
+'''   form's top-level window holds the focus, which none does once the window that held it has
+'''   closed (a wait form), so typed keys go nowhere; Windows gives a clicked control the focus. A
+'''   control of a form clicked while that form holds no focus is given it.
 ''' </summary>
 Friend Class MonoKontrole
     Implements IMessageFilter
 
     Private Const WM_KEYDOWN As Integer = &H100
     Private Const WM_PAINT As Integer = &HF
+    Private Const WM_LBUTTONDOWN As Integer = &H201
     Private Shared ReadOnly mChangingText As Reflection.PropertyInfo = GetType(UpDownBase).GetProperty("ChangingText", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
     Private Shared ReadOnly mPrikaziKarticu As Reflection.MethodInfo = GetType(TabPage).GetMethod("SetVisible", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
     Private Shared mUkljuceno As Boolean = False
@@ -49,9 +54,14 @@ Friend Class MonoKontrole
     End Function
 
     Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
-        If m.Msg <> WM_KEYDOWN AndAlso m.Msg <> WM_PAINT Then Return False
+        If m.Msg <> WM_KEYDOWN AndAlso m.Msg <> WM_PAINT AndAlso m.Msg <> WM_LBUTTONDOWN Then Return False
         Dim kontrola As Control = Control.FromHandle(m.HWnd)
         If kontrola Is Nothing Then Return False
+        If m.Msg = WM_LBUTTONDOWN Then
+            Dim forma As Form = kontrola.FindForm()
+            If forma IsNot Nothing AndAlso kontrola.CanSelect AndAlso Not forma.ContainsFocus Then kontrola.Focus()
+            Return False
+        End If
         If TypeOf kontrola.Parent Is NumericUpDown AndAlso TypeOf kontrola Is TextBox Then
             If m.Msg = WM_KEYDOWN Then
                 mChangingText.SetValue(kontrola.Parent, False)
