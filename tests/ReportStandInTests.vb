@@ -107,32 +107,35 @@ Public Class ReportStandInTests
     End Sub
 
     <Fact>
-    Public Sub SecondReportIntoTheShownViewerWithTheStartsMessageFilter()
+    Public Sub ShorterReportIntoTheShownViewerWithALaterPageSelectedAndTheStartsMessageFilter()
         SmartOffice.MonoKontrole.Ukljuci()
-        Dim ispis = Function(naziv As String)
-                        Dim t As New DataTable(naziv)
-                        t.Columns.Add("kolicina", GetType(Decimal))
-                        t.Rows.Add(1D)
+        Dim ispis = Function(nazivi As String())
+                        Dim podaci As New DataSet()
+                        For Each naziv As String In nazivi
+                            podaci.Tables.Add(naziv).Columns.Add("kolicina", GetType(Decimal))
+                        Next
                         Dim rpt As New ReportDocument()
-                        rpt.SetDataSource(t)
+                        rpt.SetDataSource(podaci)
                         Return rpt
                     End Function
         Using form As New Form(), viewer As New CrystalDecisions.Windows.Forms.CrystalReportViewer()
             viewer.Dock = DockStyle.Fill
             form.Controls.Add(viewer)
-            viewer.ReportSource = ispis("Stanje")
+            viewer.ReportSource = ispis({"Stanje", "Ulaz", "Izlaz"})
             form.Show()
             Dim tabovi As TabControl = viewer.Controls.OfType(Of TabControl)().Single()
+            tabovi.SelectedIndex = 2
             ' The tabs paint while the viewer takes their pages out, as they may when the window is busy.
             AddHandler tabovi.ControlRemoved, Sub()
                                                   tabovi.Invalidate()
                                                   Application.DoEvents()
                                               End Sub
 
-            ' An error out of the message filter leaves the message loop (here: Prati) and ends the
-            ' program; one of the half-emptied control's own paint goes to Application.ThreadException.
-            Ishod.Prati(Sub() viewer.ReportSource = ispis("Vage"))
+            ' An error of the control's own paint goes to Application.ThreadException (here: Prati's
+            ' list); in the program it ends the program.
+            Dim drugo As Ishod = Ishod.Prati(Sub() viewer.ReportSource = ispis({"Vage"}))
 
+            Assert.Empty(drugo.Greske)
             Assert.Equal("Vage", tabovi.SelectedTab.Text)
         End Using
     End Sub

@@ -18,8 +18,8 @@
 ''' - A TabControl whose selected page is taken out and put back (a screen ordering its pages)
 '''   keeps that page selected but hidden (TabPage.Visible does not change it: the TabControl shows
 '''   its pages with TabPage.SetVisible), so its grid is not seen. At its next paint it is shown.
-'''   A TabControl whose pages are being taken out may paint with its selected index past its last
-'''   page (SelectedTab throws): such a paint is let through untouched.
+'''   A TabControl with no page selected (the report viewer taking its pages out) or with its
+'''   selected index past its pages (its selected page being taken out) has none to show.
 ''' - A grid cell of no declared type (ValueType Object) keeps the text typed into it as a string on
 '''   Windows; Mono parses it with the converter of the value the cell holds, so "0,15" typed over
 '''   an Integer 0 is refused, the cell stays in edit with its old value, and clearing the grid's
@@ -70,8 +70,7 @@ Friend Class MonoKontrole
                 If vrijednost IsNot Nothing AndAlso TypeOf vrijednost IsNot String Then mreza.CurrentCell.Value = vrijednost.ToString()
             End If
         ElseIf m.Msg = WM_PAINT AndAlso TypeOf kontrola Is TabControl Then
-            ' While its pages are taken out (a report viewer rebuilding them) the selected index may
-            ' lie past the last page, where SelectedTab throws: that paint is left alone.
+            ' No page selected (a report viewer taking its pages out), or the selected one being taken out.
             Dim kartice As TabControl = CType(kontrola, TabControl)
             If kartice.SelectedIndex < 0 OrElse kartice.SelectedIndex >= kartice.TabCount Then Return False
             Dim kartica As TabPage = kartice.SelectedTab

@@ -64,6 +64,9 @@ Namespace CrystalDecisions.Windows.Forms
         End Sub
 
         Private Sub ShowReport()
+            ' Under Mono a page taken out while selected leaves the index past the pages until it is
+            ' moved, and a paint then fails: they are taken out with none selected.
+            mTabs.SelectedIndex = -1
             ' Under Mono the pages can't be removed while one of their grids has the focus.
             If mTabs.ContainsFocus Then mText.Focus()
             mTabs.TabPages.Clear()
