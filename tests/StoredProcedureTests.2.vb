@@ -93,9 +93,12 @@ Partial Public Class StoredProcedureTests
             End Sub)
     End Sub
 
-    ''' <summary>Def sheme knjiž: a row typed into the grid's new line of a new type is saved when the user leaves it.</summary>
+    ''' <summary>
+    ''' Def sheme knjiž: rows typed one after the other into the grid's new line of a new type are
+    ''' each saved when the user leaves them, and the grid then lists those rows and no other.
+    ''' </summary>
     <Fact>
-    Public Sub BookingSchemeRowEnteredInTheGridIsSaved()
+    Public Sub BookingSchemeRowsEnteredInTheGridAreSaved()
         NaPunojBazi(
             Sub()
                 Dim f As New frmVKDefinicija()
@@ -106,19 +109,21 @@ Partial Public Class StoredProcedureTests
                     f.btn_spremi.PerformClick()
                     Dim g As DataGridView = f.gridShema
                     g.Focus()
-                    ' Into the new-row line, a value a cell, then Down.
-                    g.CurrentCell = g.Rows(g.NewRowIndex).Cells("konto")
-                    Dim redak As DataGridViewRow = g.CurrentRow
-                    For Each upis In {New String() {"konto", "1200"}, New String() {"duguje", "1"}, New String() {"potrazuje", "0"}}
-                        g.CurrentCell = redak.Cells(upis(0))
-                        g.CurrentCell.Value = upis(1)
+                    ' Into the new-row line, a value a cell, then Down; twice.
+                    For Each konto In {"1200", "2400"}
+                        g.CurrentCell = g.Rows(g.NewRowIndex).Cells("konto")
+                        Dim redak As DataGridViewRow = g.CurrentRow
+                        For Each upis In {New String() {"konto", konto}, New String() {"duguje", "1"}, New String() {"potrazuje", "0"}}
+                            g.CurrentCell = redak.Cells(upis(0))
+                            g.CurrentCell.Value = upis(1)
+                        Next
+                        g.CurrentCell = g.Rows(redak.Index + 1).Cells("konto")
                     Next
-                    g.CurrentCell = g.Rows(g.NewRowIndex).Cells("konto")
-                    Dim dt As DataTable = modSmartOffice.SelectResult("SELECT konto, duguje, vrsta_dok, MT FROM VanjskaKnjizenja WHERE tip_vanjskog_knjizenja = 'Knjizenje MP'", Nothing, True)
-                    Assert.Equal(1, dt.Rows.Count)
-                    Assert.Equal("1200", dt.Rows(0)("konto"))
-                    Assert.Equal("1", dt.Rows(0)("duguje"))
-                    Assert.Equal(f.cboVRD.SelectedValue, dt.Rows(0)("vrsta_dok"))
+                    Dim dt As DataTable = modSmartOffice.SelectResult("SELECT konto, duguje, vrsta_dok, MT FROM VanjskaKnjizenja WHERE tip_vanjskog_knjizenja = 'Knjizenje MP' ORDER BY konto", Nothing, True)
+                    Assert.Equal({"1200", "2400"}, dt.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("konto"))))
+                    Assert.Equal("1", dt.Rows(1)("duguje"))
+                    Assert.Equal(f.cboVRD.SelectedValue, dt.Rows(1)("vrsta_dok"))
+                    Assert.Equal({"1200", "2400"}, f.gridShema.Rows.Select(Function(r) CStr(r.Cells("konto").Value)))
                 Finally
                     f.Close()
                     f.Dispose()

@@ -13,6 +13,8 @@ Namespace Infragistics.Win.UltraWinGrid
         Private mLayoutPending As Boolean
         Private mRowChanged As Boolean
         Private mDefaults As Boolean
+        Private mAdding As Boolean
+        Private mReentered As Boolean
 
         Public Event InitializeLayout As EventHandler(Of InitializeLayoutEventArgs)
         Public Event InitializeRow As EventHandler(Of InitializeRowEventArgs)
@@ -154,7 +156,9 @@ Namespace Infragistics.Win.UltraWinGrid
 
         ' Mono's DataGridView raises no RowValidating and keeps no dirty state past the cell's edit: a
         ' row whose values changed is handed on before the current cell leaves it, while it is still the
-        ' active row. A handler that binds the grid again leaves the move to the same place, or the last.
+        ' active row. A handler that binds the grid again leaves the move to the same place, or the last
+        ' row (not the new-row line, which would add one). An add row left unchanged is dropped, as the
+        ' grid drops it, where Mono would commit it empty.
         Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnCellValueChanged(e)
             If Not mDefaults AndAlso e.RowIndex >= 0 AndAlso e.RowIndex = CurrentCellAddress.Y Then mRowChanged = True
@@ -169,7 +173,12 @@ Namespace Infragistics.Win.UltraWinGrid
                     Dim args As New CancelableRowEventArgs(ActiveRow)
                     RaiseEvent BeforeRowUpdate(Me, args)
                     If args.Cancel Then Return False
-                    If DataSource IsNot source Then rowIndex = Math.Min(rowIndex, MyBase.Rows.Count - 1)
+                    If DataSource IsNot source Then rowIndex = Math.Max(0, Math.Min(rowIndex, Rows.Count - 1))
+                ElseIf TypeOf CurrentRow.DataBoundItem Is DataRowView AndAlso DirectCast(CurrentRow.DataBoundItem, DataRowView).IsNew Then
+                    Dim drv As DataRowView = DirectCast(CurrentRow.DataBoundItem, DataRowView)
+                    If rowIndex > CurrentCellAddress.Y Then rowIndex -= 1
+                    MyBase.SetCurrentCellAddressCore(-1, -1, setAnchorCellAddress, validateCurrentCell, False)
+                    drv.CancelEdit()
                 End If
             End If
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
@@ -184,9 +193,25 @@ Namespace Infragistics.Win.UltraWinGrid
         End Sub
 
         ' Mono raises no DefaultValuesNeeded: it adds a row to the data as the user enters the new-row
-        ' line, and that row, the current one, takes the defaults.
+        ' line, and that row, the current one, takes the defaults. Its move to the row it added enters
+        ' the line again, which would commit that row empty and add another: the new-row line is put
+        ' back under the first instead.
         Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
-            MyBase.OnUserAddedRow(e)
+            If mAdding Then
+                mReentered = True
+                Return
+            End If
+            mAdding = True
+            mReentered = False
+            Try
+                MyBase.OnUserAddedRow(e)
+            Finally
+                mAdding = False
+            End Try
+            If mReentered Then
+                AllowUserToAddRows = False
+                AllowUserToAddRows = True
+            End If
             If CurrentRow Is Nothing Then Return
             mDefaults = True
             Try
@@ -265,11 +290,11 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
         End Property
 
-        ''' <summary>True for the new-row line and for a new row not yet saved to its table.</summary>
+        ''' <summary>True for the new-row line and for a row added and not yet saved (new, or Added in its table).</summary>
         Public ReadOnly Property IsAddRow As Boolean
             Get
                 Dim drv As DataRowView = TryCast(mRow.DataBoundItem, DataRowView)
-                Return mRow.IsNewRow OrElse (drv IsNot Nothing AndAlso drv.IsNew)
+                Return mRow.IsNewRow OrElse (drv IsNot Nothing AndAlso (drv.IsNew OrElse drv.Row.RowState = DataRowState.Added))
             End Get
         End Property
 
