@@ -156,9 +156,10 @@ Namespace Infragistics.Win.UltraWinGrid
 
         ' Mono's DataGridView raises no RowValidating and keeps no dirty state past the cell's edit: a
         ' row whose values changed is handed on before the current cell leaves it, while it is still the
-        ' active row. A handler that binds the grid again leaves the move to the same place, or the last
-        ' row (not the new-row line, which would add one). An add row left unchanged is dropped, as the
-        ' grid drops it, where Mono would commit it empty.
+        ' active row. A handler that binds the grid again ends the move at the same place, or the last
+        ' row (not the new-row line, which would add one), and the move asked for is refused so that
+        ' no other cell is selected. An add row left unchanged is dropped, as the grid drops it, where
+        ' Mono would commit it empty.
         Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnCellValueChanged(e)
             If Not mDefaults AndAlso e.RowIndex >= 0 AndAlso e.RowIndex = CurrentCellAddress.Y Then mRowChanged = True
@@ -173,7 +174,10 @@ Namespace Infragistics.Win.UltraWinGrid
                     Dim args As New CancelableRowEventArgs(ActiveRow)
                     RaiseEvent BeforeRowUpdate(Me, args)
                     If args.Cancel Then Return False
-                    If DataSource IsNot source Then rowIndex = Math.Max(0, Math.Min(rowIndex, Rows.Count - 1))
+                    If DataSource IsNot source Then
+                        MyBase.SetCurrentCellAddressCore(columnIndex, Math.Max(0, Math.Min(rowIndex, Rows.Count - 1)), setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+                        Return False
+                    End If
                 ElseIf TypeOf CurrentRow.DataBoundItem Is DataRowView AndAlso DirectCast(CurrentRow.DataBoundItem, DataRowView).IsNew Then
                     Dim drv As DataRowView = DirectCast(CurrentRow.DataBoundItem, DataRowView)
                     If rowIndex > CurrentCellAddress.Y Then rowIndex -= 1
