@@ -131,6 +131,40 @@ Public Class LayoutTests
     End Sub
 
     ''' <summary>
+    ''' Dokumenti > Trgovina > Otpremnica trg scrolled down to its line: the quantity the code
+    ''' sets in Kolicina is on the screen as the field paints it.
+    ''' </summary>
+    <Fact>
+    Public Sub ANumberSetInAScrolledFormIsPainted()
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_otpremnica_trg.PerformClick())
+        Try
+            Dim otpremnica As frmRacun_Virman = ishod.Forme.OfType(Of frmRacun_Virman)().Single()
+            otpremnica.AutoScrollPosition = New Point(0, otpremnica.GroupBox3.Top)
+            Ishod.Cekaj(Function() False, 300)
+            otpremnica.nudKolicina.Value = 12.5D
+            Ishod.Cekaj(Function() False, 200)
+            Dim tekst As TextBox = otpremnica.nudKolicina.Controls.OfType(Of TextBox)().Single()
+            Using naEkranu As New Bitmap(tekst.Width, tekst.Height), svoja As New Bitmap(tekst.Width, tekst.Height)
+                Graphics.FromImage(naEkranu).CopyFromScreen(tekst.PointToScreen(Point.Empty), Point.Empty, tekst.Size)
+                tekst.DrawToBitmap(svoja, New Rectangle(Point.Empty, tekst.Size))
+                Assert.Equal("12,500", tekst.Text)
+                Assert.Equal(0, Razlika(svoja, naEkranu))
+            End Using
+        Finally
+            ishod.Zatvori()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The pixels of two pictures of one size whose lightness differs by more than half (text drawn
+    ''' on the screen and into a bitmap differs only in its smoothing).
+    ''' </summary>
+    Private Shared Function Razlika(a As Bitmap, b As Bitmap) As Integer
+        Return (From x In Enumerable.Range(0, a.Width) From y In Enumerable.Range(0, a.Height)
+                Where Math.Abs(a.GetPixel(x, y).GetBrightness() - b.GetPixel(x, y).GetBrightness()) > 0.5).Count()
+    End Function
+
+    ''' <summary>
     ''' Pregledi > Robno materijalni > Robno-materijalni pregled: the screen orders its tab pages by
     ''' taking each out and putting it back; the first page's grid is still shown.
     ''' </summary>

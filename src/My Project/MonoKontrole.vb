@@ -7,7 +7,9 @@
 '''   already there, so the next typed change is not marked and a KeyDown or Leave handler reads
 '''   the old Value. A key pressed in a number field turns ChangingText off first.
 ''' - A NumericUpDown's text box is docked before its buttons, so it lies under them and a number
-'''   aligned right is hidden. At its first paint it is docked after them.
+'''   aligned right is hidden. At the field's first paint it is docked after them; not at the text
+'''   box's own paint, for a window resized while its paint is handled is never painted again (it
+'''   kept its first text, and after a scroll the pixels of what stood there before).
 ''' - A grid raises CellEnter for the cell it makes current (when bound, when clicked) before it
 '''   selects that cell's row, so a CellEnter handler that reads SelectedRows finds none, where
 '''   Windows has selected it. At a grid's paint a handler that selects the row of a grid that
@@ -53,16 +55,16 @@ Friend Class MonoKontrole
         Dim kontrola As Control = Control.FromHandle(m.HWnd)
         If kontrola Is Nothing Then Return False
         If TypeOf kontrola.Parent Is NumericUpDown AndAlso TypeOf kontrola Is TextBox Then
-            If m.Msg = WM_KEYDOWN Then
-                mChangingText.SetValue(kontrola.Parent, False)
-            ElseIf kontrola.Parent.Controls.GetChildIndex(kontrola) > 0 Then
-                kontrola.BringToFront()
-                ' The text box places a number aligned right by the width it had when the text was set.
-                Dim polje As NumericUpDown = CType(kontrola.Parent, NumericUpDown)
-                Dim poravnanje As HorizontalAlignment = polje.TextAlign
-                polje.TextAlign = HorizontalAlignment.Left
-                polje.TextAlign = poravnanje
-            End If
+            If m.Msg = WM_KEYDOWN Then mChangingText.SetValue(kontrola.Parent, False)
+        ElseIf m.Msg = WM_PAINT AndAlso TypeOf kontrola Is NumericUpDown AndAlso TypeOf kontrola.Controls(1) Is TextBox Then
+            ' At the field's paint, not its text box's: a window resized while its own paint is handled
+            ' stays marked as waiting for a paint that is never queued, so it is never painted again.
+            kontrola.Controls(1).BringToFront()
+            ' The text box places a number aligned right by the width it had when the text was set.
+            Dim polje As NumericUpDown = CType(kontrola, NumericUpDown)
+            Dim poravnanje As HorizontalAlignment = polje.TextAlign
+            polje.TextAlign = HorizontalAlignment.Left
+            polje.TextAlign = poravnanje
         ElseIf TypeOf kontrola Is DataGridViewTextBoxEditingControl Then
             Dim mreza As DataGridView = CType(kontrola, DataGridViewTextBoxEditingControl).EditingControlDataGridView
             If mreza IsNot Nothing AndAlso mreza.IsCurrentCellInEditMode AndAlso mreza.CurrentCell.ValueType Is GetType(Object) Then
