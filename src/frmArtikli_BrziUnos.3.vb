@@ -394,7 +394,7 @@ Partial Public Class frmArtikli_BrziUnos
         lblSlika.Text = ""
         chkSlike.Checked = False
         If nudIDArtikla.Value = 0 Then Exit Sub
-        Dim cmdSlika As New SqlClient.SqlCommand("Update Artikli set Slika=0, Picture=NULL where ID=@ID", myConnection)
+        Dim cmdSlika As New SqlClient.SqlCommand("Update Artikli set Slika=0, Picture='' where ID=@ID", myConnection)
         cmdSlika.Parameters.AddWithValue("@ID", CLng(nudIDArtikla.Value))
         cmdSlika.ExecuteNonQuery()
     End Sub

@@ -145,6 +145,19 @@ Public Class JoinedEventTests
         Assert.Equal(96L, CLng(Tablica("SELECT Vrsta FROM Artikli WHERE NazivKasa = 'GAJBA'").Rows.Cast(Of DataRow).Single()(0)))
     End Sub
 
+    ''' <summary>Briši sliku on a saved article with a picture empties Picture, a NOT NULL column.</summary>
+    <Fact>
+    Public Sub ArtikliBrziUnos_BrisiSlikuClearsTheSavedPicture()
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Odjel, Porez, JMJ, Slika, Picture) VALUES ('Kolač sa slikom', 1, 1, 1, 1, 1, 1, 0x424D00)")
+        Dim f = Otvori(New frmArtikli_BrziUnos())
+        f.txtInput.Text = "Kolač sa slikom"
+        f.dgvArtikli.Rows(0).Selected = True
+        f.btnBrisiSliku.PerformClick()
+        Dim art = Tablica("SELECT Slika, DATALENGTH(Picture) FROM Artikli WHERE Naziv = 'Kolač sa slikom'").Rows(0)
+        Assert.False(CBool(art(0)))
+        Assert.Equal(0L, CLng(art(1)))
+    End Sub
+
     <Fact>
     Public Sub SkladisnaKartica_PrikaziGivesTheBalanceAndTotalsOfTheYear()
         ' An article of its own: the other tests' documents stay off its card.
