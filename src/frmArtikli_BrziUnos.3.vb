@@ -495,10 +495,11 @@ Partial Public Class frmArtikli_BrziUnos
             End If
             If cmd.Parameters.Contains("@ID") = False Then cmd.Parameters.AddWithValue("@ID", IDArtikla)
 
-            ' The general normative: one NormG row per article with MT -1, its lines in NormS.
-            If dgvNormativ.Rows.Count > 0 Then
-                cmd.CommandText = "Select idNorm from NormG where idartikla=@ID and MT=-1"
-                Dim oIDNorm As Object = cmd.ExecuteScalar()
+            ' The general normative: one NormG row per article with MT -1, its lines in NormS; an
+            ' existing one gets the grid's lines, none where all were removed.
+            cmd.CommandText = "Select idNorm from NormG where idartikla=@ID and MT=-1"
+            Dim oIDNorm As Object = cmd.ExecuteScalar()
+            If dgvNormativ.Rows.Count > 0 OrElse oIDNorm IsNot Nothing Then
                 If oIDNorm Is Nothing Then
                     cmd.CommandText = "INSERT INTO NormG (idartikla, MT, vrsta, aktivan, UserOrg, DatumOrg) VALUES (@ID, -1, 'U', 1, @User, @Datum); SELECT SCOPE_IDENTITY()"
                     oIDNorm = cmd.ExecuteScalar()

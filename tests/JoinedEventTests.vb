@@ -145,6 +145,24 @@ Public Class JoinedEventTests
         Assert.Equal(96L, CLng(Tablica("SELECT Vrsta FROM Artikli WHERE NazivKasa = 'GAJBA'").Rows.Cast(Of DataRow).Single()(0)))
     End Sub
 
+    ''' <summary>An article whose normative lines are all taken out with Delete keeps none when saved.</summary>
+    <Fact>
+    Public Sub ArtikliBrziUnos_SpremiDropsTheLastNormativeLines()
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Odjel, Porez, JMJ) VALUES ('Caj s limunom', 0, 1, 1, 1, 1), ('Limun', 0, 1, 1, 1, 1)")
+        Izvrsi("INSERT INTO NormG (idartikla, MT, vrsta, aktivan) SELECT ID, -1, 'U', 1 FROM Artikli WHERE Naziv = 'Caj s limunom'")
+        Izvrsi("INSERT INTO NormS (idNorm, IDSastojka, NormativNeto, NormativBruto) SELECT (SELECT MAX(idNorm) FROM NormG), ID, 0.1, 0.1 FROM Artikli WHERE Naziv IN ('SOK', 'Limun')")
+        Dim f = Otvori(New frmArtikli_BrziUnos())
+        f.txtInput.Text = "Caj s limunom"
+        f.dgvArtikli.Rows(0).Selected = True
+        Assert.Equal(2, f.dgvNormativ.Rows.Count)
+        Podigni(f.dgvNormativ, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        Podigni(f.dgvNormativ, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        f.btnSpremi.PerformClick()
+        Assert.Empty(mPoruke)
+        Assert.Empty(Tablica("SELECT NormS.idNormS FROM NormS INNER JOIN NormG ON NormG.idNorm = NormS.idNorm INNER JOIN Artikli ON Artikli.ID = NormG.idartikla WHERE Artikli.Naziv = 'Caj s limunom'").Rows)
+        Assert.Equal(0, f.dgvNormativ.Rows.Count)
+    End Sub
+
     <Fact>
     Public Sub SkladisnaKartica_PrikaziGivesTheBalanceAndTotalsOfTheYear()
         ' An article of its own: the other tests' documents stay off its card.
