@@ -132,6 +132,30 @@ Partial Public Class StoredProcedureTests
     End Sub
 
     ''' <summary>
+    ''' A scheme row saved as Def sheme knjiž inserts it, the int columns given the empty cells'
+    ''' text, books the day's turnover: SQL Server makes '' 0 in an int column.
+    ''' </summary>
+    <Fact>
+    Public Sub SchemeRowInsertedAsTheScreenInsertsItIsExported()
+        NaPunojBazi(
+            Sub()
+                Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan) VALUES (26, 'MT 26', 1)")
+                Racun(26, "2026-07-10 12:00:00", Artikl("VK-SHEMA", 0, 0), 1, 10, 5)
+                Using cmd As New SqlCommand("INSERT INTO dbo.VanjskaKnjizenja (tip_vanjskog_knjizenja, vrsta_dok, konto, duguje, potrazuje, vrsta_poreza, porez_id, vrsta_obveznika, MT) " &
+                                            "VALUES ('SHEMA26', 'PROMET', '2400', '', 'PORIZN', @vrsta_poreza, -1, @vrsta_obveznika, 0)", modSmartOffice.myConnection)
+                    cmd.Parameters.AddWithValue("@vrsta_poreza", "")
+                    cmd.Parameters.AddWithValue("@vrsta_obveznika", "")
+                    cmd.ExecuteNonQuery()
+                End Using
+                Dim dt As DataTable = modSmartOffice.SelectFromSP("get_VanjskaKnjizenja", {New SqlParameter("@MT", 26L), New SqlParameter("@od", New Date(2026, 7, 1)),
+                    New SqlParameter("@do", New Date(2026, 7, 31)), New SqlParameter("@vrdok", "PROMET"), New SqlParameter("@tipknjizenja", "SHEMA26")})
+                Assert.Equal(1, dt.Rows.Count)
+                Assert.Equal("2400", CStr(dt.Rows(0)("KONTO")))
+                Assert.Equal(2D, CDec(dt.Rows(0)("POTRAZUJE")))
+            End Sub)
+    End Sub
+
+    ''' <summary>
     ''' A closed receipt of goods is listed on Pregled dokumenata VK with its purchase value and the
     ''' supplier's invoice, and the Synesis export books it by the scheme of PRM: the purchase value
     ''' on one account, the invoice total on the other. The eIRA file of Ritam lists the receipt to a

@@ -166,8 +166,11 @@ Module SqlFunctions
         End If
         Dim n As Double
         Dim d As DateTime
+        ' An empty text is 0 as an integer, bit or float (not as a decimal).
+        If TypeOf v Is String AndAlso CStr(v).Trim() = "" AndAlso {"int", "bigint", "smallint", "tinyint", "bit", "float", "real"}.Contains(baseType) Then Return 0L
         Select Case baseType
             Case "int", "bigint", "smallint", "tinyint"
+                If TypeOf v Is Long Then Return v
                 If TypeOf v Is String AndAlso ToDate(v, d) AndAlso CStr(v).Contains("-") Then Return CLng(Math.Floor((d - New DateTime(1900, 1, 1)).TotalDays))
                 If Not ToNumber(v, n) Then Throw New TSqlException(245, "Conversion failed when converting the value '" & TextOf(v) & "' to data type " & baseType & ".")
                 Return CLng(Math.Truncate(n))

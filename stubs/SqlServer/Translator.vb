@@ -64,6 +64,8 @@ Public Class Translator
     End Class
 
     Private ReadOnly mReplace As New Dictionary(Of TSqlFragment, String)
+    ''' <summary>Values written into a number column: the column's type, which they take as SQL Server converts them.</summary>
+    Private ReadOnly mTyped As New Dictionary(Of TSqlFragment, String)
 
     ''' <summary>
     ''' ORDER BY Naziv after SELECT t.Naziv: SQL Server takes the select list's column, SQLite
@@ -133,7 +135,7 @@ Public Class Translator
     End Sub
 
     Private Function NeedsRewrite(node As TSqlFragment) As Boolean
-        If mReplace.ContainsKey(node) Then Return True
+        If mReplace.ContainsKey(node) OrElse mTyped.ContainsKey(node) Then Return True
         If TypeOf node Is FunctionCall OrElse TypeOf node Is ConvertCall OrElse TypeOf node Is CastCall OrElse
            TypeOf node Is TryConvertCall OrElse TypeOf node Is TryCastCall OrElse
            TypeOf node Is LeftFunctionCall OrElse TypeOf node Is RightFunctionCall OrElse
@@ -243,6 +245,8 @@ Public Class Translator
         mBusy.Add(f)
         Try
             If mReplace.ContainsKey(f) Then Return mReplace(f)
+            Dim typed As String = Nothing
+            If mTyped.TryGetValue(f, typed) AndAlso mTyped.Remove(f) AndAlso mBusy.Remove(f) Then Return "tsql_convert('" & typed & "', " & Emit(f) & ", 0)"
             If TypeOf f Is FunctionCall Then Return HandleFunction(DirectCast(f, FunctionCall))
             If TypeOf f Is ConvertCall Then
                 Dim c = DirectCast(f, ConvertCall)
@@ -684,6 +688,15 @@ Public Class Translator
         Return sb.ToString()
     End Function
 
+    ''' <summary>A value written into a column of table: into a number column it takes the column's type as SQL Server converts it ('' into an int column is 0).</summary>
+    Private Sub Typed(table As String, column As String, e As ScalarExpression)
+        Dim t As String = If(table Is Nothing, Nothing, mSession.ColumnDeclType(table, column))
+        Dim c = Session.MapDeclType(t)
+        If c Is Nothing OrElse TypeOf e Is DefaultLiteral OrElse Not {"int", "bigint", "smallint", "tinyint", "bit", "decimal", "float"}.Contains(c.SqlType) Then Return
+        mTyped(e) = t
+        Register(e.FirstTokenIndex, e)
+    End Sub
+
     Public Function Update(u As UpdateSpecification) As String
         Dim target As String = DirectCast(u.Target, NamedTableReference).SchemaObject.BaseIdentifier.Value
         Dim table As String = target
@@ -701,6 +714,7 @@ Public Class Translator
                 If a.Column Is Nothing Then Throw New TSqlException(0, "SET @variable in UPDATE is not supported by this server.")
                 Dim ids = a.Column.MultiPartIdentifier.Identifiers
                 Dim col As String = Quote(ids(ids.Count - 1).Value)
+                Typed(table, ids(ids.Count - 1).Value, a.NewValue)
                 Dim v As String = Emit(a.NewValue)
                 Select Case a.AssignmentKind
                     Case AssignmentKind.AddEquals : v = "tsql_add(" & col & ", " & v & ")"
@@ -749,6 +763,15 @@ Public Class Translator
         sb.Append(" ")
         Dim rows As New List(Of QuerySpecification)
         Dim src = TryCast(ins.InsertSource, SelectInsertSource)
+        Dim vt = TryCast(ins.Target, VariableTableReference), nt = TryCast(ins.Target, NamedTableReference)
+        Dim table As String = If(vt IsNot Nothing, mSession.TableVariable(vt.Variable.Name.ToLowerInvariant()), If(nt Is Nothing, Nothing, nt.SchemaObject.BaseIdentifier.Value))
+        Dim values = If(src IsNot Nothing, Session.Specs(src.Select).Where(Function(q) q.SelectElements.All(Function(e) TypeOf e Is SelectScalarExpression)).Select(Function(q) q.SelectElements.Select(Function(e) DirectCast(e, SelectScalarExpression).Expression)),
+                        If(TypeOf ins.InsertSource Is ValuesInsertSource, DirectCast(ins.InsertSource, ValuesInsertSource).RowValues.Select(Function(r) r.ColumnValues.AsEnumerable()), {}))
+        For Each r In values
+            For i As Integer = 0 To Math.Min(ins.Columns.Count, r.Count) - 1
+                Typed(table, ins.Columns(i).MultiPartIdentifier.Identifiers.Last().Value, r(i))
+            Next
+        Next
         If src IsNot Nothing AndAlso TypeOf src.Select Is BinaryQueryExpression AndAlso ConstantUnion(src.Select, rows) Then
             ' SELECT 1, 'a' UNION ALL SELECT 2, 'b' ...: as VALUES, which has no limit on its rows in SQLite.
             sb.Append("VALUES ")
