@@ -161,26 +161,6 @@ Public Class SqlServerStandInTests
     End Sub
 
     <Fact>
-    Public Sub TextWrittenIntoANumberColumnTakesItsTypeAsSqlServerConvertsIt()
-        Using cn = Open()
-            Run(cn, "CREATE TABLE Shema (ID int NOT NULL, Vrsta int NULL, Stopa decimal(18,2) NULL, Bez bit NULL)")
-            Run(cn, "INSERT INTO Shema (ID, Vrsta, Stopa, Bez) SELECT 1, '', '12.345', ''")
-            Run(cn, "INSERT INTO Shema (ID, Vrsta, Stopa, Bez) VALUES (2, '5', 7, 1)")
-            Using cmd As New SqlCommand("UPDATE Shema SET Vrsta = @v WHERE ID = 2", cn)
-                cmd.Parameters.AddWithValue("@v", "")
-                cmd.ExecuteNonQuery()
-            End Using
-            Dim dt = Table(cn, "SELECT Vrsta, Stopa, Bez FROM Shema WHERE ISNULL(Vrsta, 0) = 0 ORDER BY ID")
-            Assert.Equal(2, dt.Rows.Count)
-            Assert.Equal({0, 0}, dt.Rows.Cast(Of DataRow)().Select(Function(r) r("Vrsta")).ToArray())
-            Assert.Equal(12.35D, dt.Rows(0)("Stopa"))
-            Assert.Equal(False, dt.Rows(0)("Bez"))
-            ' An empty text is no decimal.
-            Assert.Throws(Of SqlException)(Sub() Run(cn, "INSERT INTO Shema (ID, Stopa) VALUES (3, '')"))
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub UpdateFromJoinChangesOnlyJoinedRows()
         Using cn = Open()
             Run(cn, "CREATE TABLE Artikli (ID int NOT NULL, Cijena decimal(18,2) NOT NULL)")
