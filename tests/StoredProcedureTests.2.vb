@@ -132,6 +132,61 @@ Partial Public Class StoredProcedureTests
     End Sub
 
     ''' <summary>
+    ''' Def sheme knjiž: Delete on a row picked by its row selector asks first. A row typed and not yet
+    ''' saved leaves the grid on Yes; of a saved row No keeps it in the grid and the table, Yes deletes
+    ''' it from the table. The screen then takes the focus back and closes.
+    ''' </summary>
+    <Fact>
+    Public Sub BookingSchemeRowDeletedInTheGridAsksFirst()
+        NaPunojBazi(
+            Sub()
+                Dim f As New frmVKDefinicija()
+                Try
+                    f.Show()
+                    f.Button1.PerformClick()
+                    f.txtNoviTip.Text = "Brisanje VK"
+                    f.btn_spremi.PerformClick()
+                    Dim g As DataGridView = f.gridShema
+                    g.Focus()
+                    For Each konto In {"1200", "2400", "3600"}
+                        g.CurrentCell = g.Rows(g.NewRowIndex).Cells("konto")
+                        g.CurrentCell.Value = konto
+                        If konto <> "3600" Then g.CurrentCell = g.Rows(g.CurrentRow.Index + 1).Cells("konto")
+                    Next
+                    Dim pozovi = Sub(metoda As String, e As EventArgs) GetType(DataGridView).GetMethod(metoda, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {e})
+                    ' 3600 stays unsaved: Tab moves on in its row (and the form shows its focus cues).
+                    pozovi("OnKeyDown", New KeyEventArgs(Keys.Tab))
+                    ' A click on a row's selector, then the Delete key, answered as asked.
+                    Dim obrisi = Function(redak As Integer, odgovor As DialogResult) Ishod.Prati(
+                        Sub()
+                            Dim selektor As Rectangle = g.GetCellDisplayRectangle(-1, redak, False)
+                            Dim klik As New MouseEventArgs(MouseButtons.Left, 1, selektor.X + 5, selektor.Y + 5, 0)
+                            pozovi("OnMouseDown", klik)
+                            pozovi("OnMouseUp", klik)
+                            pozovi("OnKeyDown", New KeyEventArgs(Keys.Delete))
+                        End Sub, 300, odgovor)
+                    Dim konta = Function() modSmartOffice.SelectResult("SELECT konto FROM VanjskaKnjizenja WHERE tip_vanjskog_knjizenja = 'Brisanje VK' ORDER BY konto", Nothing, True).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("konto"))).ToArray()
+                    Dim mreza = Function() f.gridShema.Rows.Select(Function(r) CStr(r.Cells("konto").Value)).ToArray()
+                    Assert.Equal({"poruka:Usluge"}, obrisi(2, DialogResult.Yes).Otvoreno)
+                    Assert.Equal({"1200", "2400"}, mreza())
+                    Assert.Empty(obrisi(0, DialogResult.No).Greske)
+                    Assert.Equal({"1200", "2400"}, mreza())
+                    Assert.Equal({"1200", "2400"}, konta())
+                    Assert.Empty(obrisi(0, DialogResult.Yes).Greske)
+                    Assert.Equal({"2400"}, konta())
+                    Assert.Equal({"2400"}, mreza())
+                    ' The window gets the focus back as the question closes.
+                    g.Focus()
+                    Dim zatvori As Ishod = Ishod.Prati(Sub() f.btnOdustani.PerformClick())
+                    Assert.Empty(zatvori.Greske)
+                    Assert.True(f.IsDisposed)
+                Finally
+                    f.Dispose()
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>
     ''' A closed receipt of goods is listed on Pregled dokumenata VK with its purchase value and the
     ''' supplier's invoice, and the Synesis export books it by the scheme of PRM: the purchase value
     ''' on one account, the invoice total on the other. The eIRA file of Ritam lists the receipt to a

@@ -45,7 +45,7 @@ Namespace Infragistics.Win.UltraWinGrid
                     Return
                 End If
                 Dim r As DataGridViewRow = value.GridRow
-                Dim col As DataGridViewColumn = If(CurrentCell IsNot Nothing AndAlso CurrentCell.OwningColumn.Visible, CurrentCell.OwningColumn, Columns.GetFirstColumn(DataGridViewElementStates.Visible))
+                Dim col As DataGridViewColumn = If(CurrentCell IsNot Nothing AndAlso CurrentCell.OwningColumn.Visible, CurrentCell.OwningColumn, Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).FirstOrDefault())
                 If col IsNot Nothing Then CurrentCell = r.Cells(col.Index)
             End Set
         End Property
@@ -188,13 +188,32 @@ Namespace Infragistics.Win.UltraWinGrid
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
         End Function
 
-        Protected Overrides Sub OnUserDeletingRow(ByVal e As DataGridViewRowCancelEventArgs)
-            MyBase.OnUserDeletingRow(e)
-            If e.Cancel Then Return
-            Dim args As New BeforeRowsDeletedEventArgs(New UltraGridRow() {New UltraGridRow(Me, e.Row)})
-            RaiseEvent BeforeRowsDeleted(Me, args)
-            e.Cancel = args.Cancel
+        ' Mono makes no row current on a click on its row selector, where the grid makes it the active
+        ' row (which a BeforeRowsDeleted handler reads), and its Delete key removes the selected rows
+        ' without UserDeletingRow. So the selected rows go to BeforeRowsDeleted first: cancelled they
+        ' stay, and after a handler has bound the grid again (its delete done) nothing more is removed.
+        ' Otherwise the current cell leaves them first: Mono would move it from a removed last row into
+        ' the new-row line, which adds a row amid the removal and leaves the current cell on a row the
+        ' grid no longer has (the grid then fails as it loses the focus).
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            Dim hit As HitTestInfo = HitTest(e.X, e.Y)
+            If hit.Type = DataGridViewHitTestType.RowHeader Then ActiveRow = New UltraGridRow(Me, MyBase.Rows(hit.RowIndex))
+            MyBase.OnMouseDown(e)
         End Sub
+
+        Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+            Dim selected() As UltraGridRow = SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) New UltraGridRow(Me, r)).ToArray()
+            If e.KeyCode <> Keys.Delete OrElse Not AllowUserToDeleteRows OrElse selected.Length = 0 Then Return MyBase.ProcessDataGridViewKey(e)
+            Dim source As Object = DataSource
+            Dim args As New BeforeRowsDeletedEventArgs(selected)
+            RaiseEvent BeforeRowsDeleted(Me, args)
+            If args.Cancel OrElse DataSource IsNot source Then Return True
+            If CurrentRow IsNot Nothing AndAlso CurrentRow.Selected Then
+                mRowChanged = False
+                SetCurrentCellAddressCore(-1, -1, False, False, False)
+            End If
+            Return MyBase.ProcessDataGridViewKey(e)
+        End Function
 
         ' Mono raises no DefaultValuesNeeded: it adds a row to the data as the user enters the new-row
         ' line, and that row, the current one, takes the defaults. Its move to the row it added enters
