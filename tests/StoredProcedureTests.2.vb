@@ -101,14 +101,9 @@ Partial Public Class StoredProcedureTests
     Public Sub BookingSchemeRowsEnteredInTheGridAreSaved()
         NaPunojBazi(
             Sub()
-                Dim f As New frmVKDefinicija()
+                Dim f As frmVKDefinicija = NoviTipSheme("Knjizenje MP")
                 Try
-                    f.Show()
-                    f.Button1.PerformClick()
-                    f.txtNoviTip.Text = "Knjizenje MP"
-                    f.btn_spremi.PerformClick()
                     Dim g As DataGridView = f.gridShema
-                    g.Focus()
                     ' Into the new-row line, a value a cell, then Down; twice.
                     For Each konto In {"1200", "2400"}
                         g.CurrentCell = g.Rows(g.NewRowIndex).Cells("konto")
@@ -155,6 +150,17 @@ Partial Public Class StoredProcedureTests
             End Sub)
     End Sub
 
+    ''' <summary>Def sheme knjiž shown with a new scheme type saved (Novi tip, Spremi), its grid focused.</summary>
+    Private Shared Function NoviTipSheme(tip As String) As frmVKDefinicija
+        Dim f As New frmVKDefinicija()
+        f.Show()
+        f.Button1.PerformClick()
+        f.txtNoviTip.Text = tip
+        f.btn_spremi.PerformClick()
+        f.gridShema.Focus()
+        Return f
+    End Function
+
     ''' <summary>
     ''' Def sheme knjiž: Delete on a row picked by its row selector asks first. A row typed and not yet
     ''' saved leaves the grid on Yes; of a saved row No keeps it in the grid and the table, Yes deletes
@@ -164,14 +170,9 @@ Partial Public Class StoredProcedureTests
     Public Sub BookingSchemeRowDeletedInTheGridAsksFirst()
         NaPunojBazi(
             Sub()
-                Dim f As New frmVKDefinicija()
+                Dim f As frmVKDefinicija = NoviTipSheme("Brisanje VK")
                 Try
-                    f.Show()
-                    f.Button1.PerformClick()
-                    f.txtNoviTip.Text = "Brisanje VK"
-                    f.btn_spremi.PerformClick()
                     Dim g As DataGridView = f.gridShema
-                    g.Focus()
                     For Each konto In {"1200", "2400", "3600"}
                         g.CurrentCell = g.Rows(g.NewRowIndex).Cells("konto")
                         g.CurrentCell.Value = konto
