@@ -202,8 +202,9 @@ Namespace Infragistics.Win.UltraWinGrid
         End Sub
 
         Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+            If e.KeyCode <> Keys.Delete OrElse Not AllowUserToDeleteRows Then Return MyBase.ProcessDataGridViewKey(e)
             Dim selected() As UltraGridRow = SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) New UltraGridRow(Me, r)).ToArray()
-            If e.KeyCode <> Keys.Delete OrElse Not AllowUserToDeleteRows OrElse selected.Length = 0 Then Return MyBase.ProcessDataGridViewKey(e)
+            If selected.Length = 0 Then Return MyBase.ProcessDataGridViewKey(e)
             Dim source As Object = DataSource
             Dim args As New BeforeRowsDeletedEventArgs(selected)
             RaiseEvent BeforeRowsDeleted(Me, args)

@@ -246,7 +246,12 @@ Public Class Translator
         Try
             If mReplace.ContainsKey(f) Then Return mReplace(f)
             Dim typed As String = Nothing
-            If mTyped.TryGetValue(f, typed) AndAlso mTyped.Remove(f) AndAlso mBusy.Remove(f) Then Return "tsql_convert('" & typed & "', " & Emit(f) & ", 0)"
+            If mTyped.TryGetValue(f, typed) Then
+                ' The value itself, emitted again inside the conversion to its column's type.
+                mTyped.Remove(f)
+                mBusy.Remove(f)
+                Return "tsql_convert('" & typed & "', " & Emit(f) & ", 0)"
+            End If
             If TypeOf f Is FunctionCall Then Return HandleFunction(DirectCast(f, FunctionCall))
             If TypeOf f Is ConvertCall Then
                 Dim c = DirectCast(f, ConvertCall)
@@ -593,9 +598,12 @@ Public Class Translator
         End Try
     End Function
 
+    ''' <summary>The number types as result columns carry them, from the lowest precedence to the highest.</summary>
+    Private Shared ReadOnly NumberTypes As String() = {"bit", "tinyint", "smallint", "int", "bigint", "decimal", "float"}
+
     ''' <summary>The type of values of several types together (CASE results, UNION columns): the number type of highest precedence.</summary>
     Private Shared Function Wider(types As IEnumerable(Of String)) As String
-        Dim rank = Function(c As ResultColumn) If(c Is Nothing, 0, Array.IndexOf({"bit", "tinyint", "smallint", "int", "bigint", "decimal", "float"}, c.SqlType) + 1)
+        Dim rank = Function(c As ResultColumn) If(c Is Nothing, 0, Array.IndexOf(NumberTypes, c.SqlType) + 1)
         Dim result As String = Nothing
         For Each t In types
             If t Is Nothing Then Continue For
@@ -692,7 +700,7 @@ Public Class Translator
     Private Sub Typed(table As String, column As String, e As ScalarExpression)
         Dim t As String = If(table Is Nothing, Nothing, mSession.ColumnDeclType(table, column))
         Dim c = Session.MapDeclType(t)
-        If c Is Nothing OrElse TypeOf e Is DefaultLiteral OrElse Not {"int", "bigint", "smallint", "tinyint", "bit", "decimal", "float"}.Contains(c.SqlType) Then Return
+        If c Is Nothing OrElse TypeOf e Is DefaultLiteral OrElse Not NumberTypes.Contains(c.SqlType) Then Return
         mTyped(e) = t
         Register(e.FirstTokenIndex, e)
     End Sub
