@@ -349,7 +349,7 @@ Partial Public Class frmArtikli_BrziUnos
     ''' picked in the article lookup. It is stored with the article on btnSpremi.
     ''' </summary>
     Private Sub btnKopirajNormativ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnKopirajNormativ.Click
-        Dim IDIzvora As Long = frmFindPLU.FindPLU(2, 5, 999, 0, 999, 999, 999, 0L, False, 999, Nothing)
+        Dim IDIzvora As Long = frmFindPLU.FindPLU(0, 9, 96, 0, 999, 999, 999, 0L, False, 999, Nothing)
         If IDIzvora = 0 Then Exit Sub
         Dim dtNorm As DataTable = SelectResult("Select NormS.IDSastojka, Artikli.Naziv, NormS.NormativNeto from NormG inner join NormS on NormG.idNorm=NormS.idNorm inner join Artikli on Artikli.ID=NormS.IDSastojka where NormG.idartikla=" & IDIzvora & " and NormG.MT=-1", Nothing, True)
         dgvNormativ.Rows.Clear()
