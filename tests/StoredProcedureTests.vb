@@ -109,6 +109,23 @@ Partial Public Class StoredProcedureTests
         Assert.Equal(7, CInt(dt.Rows(0)("brojdok")))
     End Sub
 
+    ''' <summary>
+    ''' A closed catering receipt (VrstaSkladista 'U') as Primka ugo writes it, RabatIznos the line's
+    ''' discount: 2.5 × 18.40 at 5 % (2.30 off) and 12.75 × 0.89 give the input tax base 55.05 at 25 %.
+    ''' </summary>
+    <Fact>
+    Public Sub DiscountedCateringReceiptsInputTaxIsOnItsDiscountedValue()
+        NovaBaza()
+        Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista) VALUES (1, 2026, 5, '2026-03-04 10:00:00', 1, 0, 'U')")
+        Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, NC, FakturnaCijena, Rabat, RabatIznos, PDVStopa) SELECT MAX(ID), 1, 1, 2.5, 17.48, 18.40, 5, 2.30, 25 FROM PrimkeG")
+        Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, NC, FakturnaCijena, Rabat, RabatIznos, PDVStopa) SELECT MAX(ID), 2, 2, 12.75, 0.89, 0.89, 0, 0, 25 FROM PrimkeG")
+        Dim dt As DataTable = modSmartOffice.SelectFromSP("get_za_VanjskaKnjizenja", {New SqlParameter("@MT", 1L), New SqlParameter("@od", New Date(2026, 3, 1)),
+            New SqlParameter("@do", New Date(2026, 3, 31)), New SqlParameter("@vrdok", "PRM"), New SqlParameter("@tipknjizenja", "")})
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(55.05D, CDec(dt.Rows(0)("pretposn")))
+        Assert.Equal(13.76D, CDec(dt.Rows(0)("pretpizn")))
+    End Sub
+
     ' ---- The sales overviews, normatives and their procedures (issue 21) ----
 
     ''' <summary>
