@@ -288,8 +288,9 @@ Partial Public Class StoredProcedureTests
 
     ''' <summary>
     ''' Arrived documents (VI): a document with a mapped line is listed as complete with its purchase
-    ''' value; taking it over makes a receipt of ours in the supplier's units converted to ours and
-    ''' marks it taken over; another one rejected is marked so.
+    ''' value; taking it over makes a catering receipt of ours in the supplier's units converted to
+    ''' ours, its discount the line's as Primka ugo writes it, and marks it taken over; another one
+    ''' rejected is marked so.
     ''' </summary>
     <Fact>
     Public Sub ArrivedDocumentsAreListedTakenOverAndRejected()
@@ -305,7 +306,7 @@ Partial Public Class StoredProcedureTests
                 Izvrsi("INSERT INTO DokumentiGla (VrstaDok, BrojDok, DatumDok, OIB, TargetMT, Skladiste, Preuzeto) VALUES ('02', 'VI-2', '2026-05-05', '22222222222', 23, 'U', 0)")
                 Dim prvi As Integer = CInt(modSmartOffice.SelectResult("SELECT DokumentiGlaId FROM DokumentiGla WHERE BrojDok = 'VI-1'", Nothing, True).Rows(0)(0))
                 Dim drugi As Integer = CInt(modSmartOffice.SelectResult("SELECT DokumentiGlaId FROM DokumentiGla WHERE BrojDok = 'VI-2'", Nothing, True).Rows(0)(0))
-                Izvrsi("INSERT INTO DokumentiDet (DokumentiGlaId, Robaid, NazArtikla, JMJArtikla, Kolicina, FakCijena, NabCijena) VALUES (" & prvi & ", 'R-1', 'Voda pak', 'pak', 2, 12, 12)")
+                Izvrsi("INSERT INTO DokumentiDet (DokumentiGlaId, Robaid, NazArtikla, JMJArtikla, Kolicina, FakCijena, NabCijena, Rabat) VALUES (" & prvi & ", 'R-1', 'Voda pak', 'pak', 2, 12, 12, 10)")
                 Izvrsi("INSERT INTO DokumentiDet (DokumentiGlaId, Robaid, NazArtikla, JMJArtikla, Kolicina, FakCijena, NabCijena) VALUES (" & drugi & ", 'R-9', 'Nepoznato', 'kom', 1, 3, 3)")
                 modSmartOffice.mVIIMPORT = New Dictionary(Of String, clsVanjskiInterface) From {{"JUPITER - UVOZ", New clsVanjskiInterface() With {.Baza = "proxy"}}}
 
@@ -326,12 +327,13 @@ Partial Public Class StoredProcedureTests
                     Dim poruka As String = Nothing
                     Ishod.Prati(Sub() poruka = CStr(tip.GetMethod("KreirajVIDok", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {prvi, "02", 23L, "U"})), 100)
                     Assert.Contains("KREIRAN", poruka)
-                    Dim primka As DataTable = modSmartOffice.SelectResult("SELECT g.PartnerID, g.Racun, s.Kolicina, s.NC, s.IDArtikla FROM PrimkeG g INNER JOIN PrimkeS s ON g.ID = s.IDGlave WHERE g.MT = 23", Nothing, True)
+                    Dim primka As DataTable = modSmartOffice.SelectResult("SELECT g.PartnerID, g.Racun, s.Kolicina, s.NC, s.IDArtikla, s.RabatIznos FROM PrimkeG g INNER JOIN PrimkeS s ON g.ID = s.IDGlave WHERE g.MT = 23", Nothing, True)
                     Assert.Equal(1, primka.Rows.Count)
                     Assert.Equal(partner, CLng(primka.Rows(0)("PartnerID")))
                     Assert.Equal("VI-1", CStr(primka.Rows(0)("Racun")))
                     Assert.Equal(12D, CDec(primka.Rows(0)("Kolicina")))
                     Assert.Equal(2D, CDec(primka.Rows(0)("NC")))
+                    Assert.Equal(2.4D, CDec(primka.Rows(0)("RabatIznos")))
 
                     tip.GetMethod("OdbaciVIDok", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {CLng(drugi)})
                     Dim stanje As DataTable = modSmartOffice.SelectResult("SELECT BrojDok, Preuzeto FROM DokumentiGla ORDER BY BrojDok", Nothing, True)
