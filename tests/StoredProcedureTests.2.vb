@@ -150,6 +150,32 @@ Partial Public Class StoredProcedureTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A locked receipt from a supplier with an OIB is booked by both lines of its scheme: the one
+    ''' with bez_kupca ticked (the screen's default) without the partner's data, the other with it.
+    ''' </summary>
+    <Fact>
+    Public Sub SchemeLineWithoutThePartnerBooksAReceiptWithAPartner()
+        NaPunojBazi(
+            Sub()
+                Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan) VALUES (27, 'MT 27', 1)")
+                Izvrsi("INSERT INTO Adresar (NazivTvrtke, PB, MB, Dobavljac) VALUES ('Dobavljač 27', '27272727272', '2727', 1)")
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, PartnerID, Zakljuceno, Storno, VrstaSkladista, DatumZaklj) SELECT 27, 2026, 1, '2026-12-02 10:00:00', ID, 1, 0, 'U', '2026-12-02 10:00:00' FROM Adresar WHERE PB = '27272727272'")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, NC, FakturnaCijena, PDVStopa, MPC) SELECT MAX(ID), 1, " & Artikl("VK-27", 0, 0) & ", 3, 10, 10, 25, 15 FROM PrimkeG")
+                Izvrsi("INSERT INTO VanjskaKnjizenja (tip_vanjskog_knjizenja, vrsta_dok, konto, duguje, potrazuje, bez_kupca, MT) VALUES ('SHEMA27', 'PRM', '6600', 'NBVVR', '', 1, 0), ('SHEMA27', 'PRM', '2200', '', 'DOBAVLJ', 0, 0)")
+                Dim dt As DataTable = modSmartOffice.SelectFromSP("get_VanjskaKnjizenja", {New SqlParameter("@MT", 27L), New SqlParameter("@od", New Date(2026, 12, 1)),
+                    New SqlParameter("@do", New Date(2026, 12, 31)), New SqlParameter("@vrdok", "PRM"), New SqlParameter("@tipknjizenja", "SHEMA27")})
+                Assert.Equal({"6600", "2200"}, dt.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("KONTO"))).ToArray())
+                Assert.Equal(30D, CDec(dt.Rows(0)("DUGUJE")))
+                For Each stupac In {"OIB_PAR", "MB_PAR", "NAZIV_PAR", "ADRESA_PAR", "MJESTO_PAR"}
+                    Assert.Equal("", dt.Rows(0)(stupac))
+                Next
+                Assert.Equal(37.5D, CDec(dt.Rows(1)("POTRAZUJE")))
+                Assert.Equal("27272727272", dt.Rows(1)("OIB_PAR"))
+                Assert.Equal("Dobavljač 27", dt.Rows(1)("NAZIV_PAR"))
+            End Sub)
+    End Sub
+
     ''' <summary>Def sheme knjiž shown with a new scheme type saved (Novi tip, Spremi), its grid focused.</summary>
     Private Shared Function NoviTipSheme(tip As String) As frmVKDefinicija
         Dim f As New frmVKDefinicija()
