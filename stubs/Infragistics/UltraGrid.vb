@@ -15,6 +15,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Private mDefaults As Boolean
         Private mAdding As Boolean
         Private mReentered As Boolean
+        Private mEnding As Boolean
 
         Public Event InitializeLayout As EventHandler(Of InitializeLayoutEventArgs)
         Public Event InitializeRow As EventHandler(Of InitializeRowEventArgs)
@@ -159,15 +160,23 @@ Namespace Infragistics.Win.UltraWinGrid
         ' active row. A handler that binds the grid again ends the move at the same place, or the last
         ' row (not the new-row line, which would add one), and the move asked for is refused so that
         ' no other cell is selected. An add row left unchanged is dropped, as the grid drops it, where
-        ' Mono would commit it empty.
+        ' Mono would commit it empty. The edit is ended first, refusing the moves asked for meanwhile:
+        ' Mono's EndEdit in a row added in the new-row line moves into the new-row line below it, even
+        ' amid a move within the row, which would hand the row on half typed.
         Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnCellValueChanged(e)
             If Not mDefaults AndAlso e.RowIndex >= 0 AndAlso e.RowIndex = CurrentCellAddress.Y Then mRowChanged = True
         End Sub
 
         Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            If mEnding Then Return False
+            If rowIndex >= 0 AndAlso CurrentCell IsNot Nothing AndAlso (rowIndex <> CurrentCellAddress.Y OrElse columnIndex <> CurrentCellAddress.X) Then
+                mEnding = True
+                Dim ended As Boolean = EndEdit()
+                mEnding = False
+                If Not ended Then Return False
+            End If
             If rowIndex >= 0 AndAlso CurrentCell IsNot Nothing AndAlso rowIndex <> CurrentCellAddress.Y Then
-                If Not EndEdit() Then Return False
                 If mRowChanged Then
                     mRowChanged = False
                     Dim source As Object = DataSource
