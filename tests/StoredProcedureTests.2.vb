@@ -162,6 +162,64 @@ Partial Public Class StoredProcedureTests
     End Function
 
     ''' <summary>
+    ''' Keys typed in a grid as the message loop takes them (the tests wait in Application.DoEvents,
+    ''' which skips its first step): the focused control, the grid or its cell's editor, pre-processes
+    ''' a key such as {TAB} (the grid moves on there) and is sent the keys it leaves.
+    ''' </summary>
+    Private Shared Sub Utipkaj(g As DataGridView, tipke As String)
+        Dim polje As Control = If(g.EditingControl, g)
+        Dim tipka As Keys
+        If tipke.StartsWith("{") AndAlso [Enum].TryParse(tipke.Trim("{"c, "}"c), True, tipka) AndAlso polje.PreProcessMessage(Message.Create(polje.Handle, &H100, New IntPtr(tipka), IntPtr.Zero)) Then Return
+        Dim privatni As BindingFlags = BindingFlags.Static Or BindingFlags.NonPublic
+        GetType(SendKeys).GetMethod("Parse", privatni).Invoke(Nothing, {tipke})
+        Dim red As Collections.Queue = CType(GetType(SendKeys).GetField("keys", privatni).GetValue(Nothing), Collections.Queue)
+        GetType(SendKeys).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("SendInput", privatni Or BindingFlags.Public).Invoke(Nothing, {polje.Handle, red})
+        red.Clear()
+        Ishod.Cekaj(Function() False, 200)
+    End Sub
+
+    ''' <summary>
+    ''' Def sheme knjiž reopened on a type with three saved rows: a row typed into the grid's new-row
+    ''' line as the user types it (a click on its Konto cell, Konto, Tab, Duguje, Down), the first
+    ''' after the grid is bound and a second after it, is saved once, whole, as the current cell
+    ''' leaves it; the grid lists the rows and its new-row line, no empty row.
+    ''' </summary>
+    <Fact>
+    Public Sub BookingSchemeRowTypedIntoTheGridIsSavedWhole()
+        NaPunojBazi(
+            Sub()
+                For Each konto In {"1200", "2400", "7500"}
+                    Izvrsi("INSERT INTO VanjskaKnjizenja (tip_vanjskog_knjizenja, vrsta_dok, konto, duguje, potrazuje, porez_id, vrsta_placanja, bez_kupca, predznak, MT) VALUES ('Upis VK', 'PROMET', '" & konto & "', 'PRDVR', '', -1, -1, 1, '+', 0)")
+                Next
+                Dim f As New frmVKDefinicija()
+                Try
+                    f.Show()
+                    f.cboTipVK.SelectedValue = "Upis VK"
+                    f.cboVRD.SelectedValue = "PROMET"
+                    Dim g As DataGridView = f.gridShema
+                    Dim poruka As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.Msg")
+                    Dim posalji As MethodInfo = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", BindingFlags.Static Or BindingFlags.NonPublic, Nothing, {GetType(IntPtr), poruka, GetType(IntPtr), GetType(IntPtr)}, Nothing)
+                    For Each konto In {"9999", "9998"}
+                        ' A click on the Konto cell of the new-row line, posted as the display sends it.
+                        Dim celija As Rectangle = g.GetCellDisplayRectangle(g.Columns("konto").Index, g.NewRowIndex, False)
+                        For Each m In {&H201, &H202}
+                            posalji.Invoke(Nothing, {g.Handle, [Enum].ToObject(poruka, m), New IntPtr(If(m = &H201, 1, 0)), New IntPtr((celija.Y + 5) << 16 Or (celija.X + 5))})
+                        Next
+                        For Each tipke In {konto, "{TAB}", "NBVVR", "{DOWN}"}
+                            Utipkaj(g, tipke)
+                        Next
+                    Next
+                    Dim dt As DataTable = modSmartOffice.SelectResult("SELECT konto, duguje FROM VanjskaKnjizenja WHERE tip_vanjskog_knjizenja = 'Upis VK' ORDER BY id_knjizenje", Nothing, True)
+                    Assert.Equal({"1200 PRDVR", "2400 PRDVR", "7500 PRDVR", "9999 NBVVR", "9998 NBVVR"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("konto") & " " & r("duguje")))
+                    Assert.Equal({"1200", "2400", "7500", "9999", "9998"}, f.gridShema.Rows.Select(Function(r) CStr(r.Cells("konto").Value)))
+                Finally
+                    f.Close()
+                    f.Dispose()
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Def sheme knjiž: Delete on a row picked by its row selector asks first. A row typed and not yet
     ''' saved leaves the grid on Yes; of a saved row No keeps it in the grid and the table, Yes deletes
     ''' it from the table. The screen then takes the focus back and closes.
