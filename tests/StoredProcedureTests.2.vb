@@ -188,6 +188,31 @@ Partial Public Class StoredProcedureTests
     End Function
 
     ''' <summary>
+    ''' Def sheme knjiž: the grid's horizontal scroll bar dragged to its end shows the last columns,
+    ''' Bez kupca whole among them, so it can be unticked with the mouse.
+    ''' </summary>
+    <Fact>
+    Public Sub BookingSchemeGridScrollsToBezKupca()
+        NaPunojBazi(
+            Sub()
+                Dim f As frmVKDefinicija = NoviTipSheme("Klizanje VK")
+                Try
+                    Dim g As DataGridView = f.gridShema
+                    Dim klizac = DirectCast(GetType(DataGridView).GetProperty("HorizontalScrollBar", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(g, Nothing), ScrollBar)
+                    Dim kraj As Integer = klizac.Maximum - klizac.LargeChange + 1
+                    klizac.Value = kraj
+                    GetType(ScrollBar).GetMethod("OnScroll", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(klizac, {New ScrollEventArgs(ScrollEventType.ThumbPosition, 0, kraj, ScrollOrientation.HorizontalScroll)})
+                    Dim mjesto As Rectangle = g.GetColumnDisplayRectangle(g.Columns("bez_kupca").Index, False)
+                    Assert.Equal(g.Columns("bez_kupca").Width, mjesto.Width)
+                    Assert.InRange(mjesto.Right, 0, g.ClientSize.Width)
+                Finally
+                    f.Close()
+                    f.Dispose()
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Def sheme knjiž: Delete on a row picked by its row selector asks first. A row typed and not yet
     ''' saved leaves the grid on Yes; of a saved row No keeps it in the grid and the table, Yes deletes
     ''' it from the table. The screen then takes the focus back and closes.

@@ -118,6 +118,7 @@ Namespace Infragistics.Win.UltraWinGrid
                 Dim lc As UltraGridColumn = LayoutColumn(c)
                 If Not String.IsNullOrEmpty(lc.Header.Caption) Then c.HeaderText = lc.Header.Caption
                 c.Visible = Not lc.Hidden
+                If lc.Hidden Then c.DisplayIndex = Columns.Count - 1
                 If lc.Width > 0 Then c.Width = lc.Width
                 If Not String.IsNullOrEmpty(lc.Format) Then c.DefaultCellStyle.Format = lc.Format
                 If lc.CellActivation <> Activation.AllowEdit Then c.ReadOnly = True
