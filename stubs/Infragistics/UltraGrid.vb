@@ -1,7 +1,8 @@
 ' Stand-in for the Infragistics grid (Infragistics.Win.UltraWinGrid.UltraGrid and UltraCombo). UltraGrid
 ' is a DataGridView that shows its data source: each time a data source is bound it lists the data's
 ' columns in band 0, raises InitializeLayout, puts the layout on its columns and raises InitializeRow for
-' each row. Its rows, cells and events are wrappers over the DataGridView's. UltraCombo is a ComboBox.
+' each row. Its rows, cells and events are wrappers over the DataGridView's; the sums its layout adds are a
+' line of labels under it. UltraCombo is a ComboBox.
 ' Written for this project from the program's calls; not the maker's code.
 Imports Infragistics.Win
 
@@ -16,6 +17,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Private mAdding As Boolean
         Private mReentered As Boolean
         Private mEnding As Boolean
+        Private mFooter As Panel
 
         Public Event InitializeLayout As EventHandler(Of InitializeLayoutEventArgs)
         Public Event InitializeRow As EventHandler(Of InitializeRowEventArgs)
@@ -99,6 +101,7 @@ Namespace Infragistics.Win.UltraWinGrid
             For Each r As DataGridViewRow In MyBase.Rows
                 If Not r.IsNewRow Then RaiseInitializeRow(r)
             Next
+            ShowSums()
         End Sub
 
         Private Sub ApplyLayout()
@@ -131,6 +134,79 @@ Namespace Infragistics.Win.UltraWinGrid
                 Dim last As DataGridViewColumn = Columns.GetLastColumn(DataGridViewElementStates.Visible, DataGridViewElementStates.None)
                 If last IsNot Nothing Then last.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
             End If
+        End Sub
+
+        ' The sums of band 0 (Summaries) stand in a footer, one Label a sum, under the column each names.
+        ' Mono's DataGridView counts the rows it shows, and how far it scrolls, by its own height
+        ' (ClientSize), so a line laid over its rows would hide the last ones: the footer stands in
+        ' the grid's parent below it, and the grid gives up the footer's height (docked, it is done by
+        ' docking the footer under it). The sums are worked out at binding and again at each paint,
+        ' which Mono asks for whenever rows are added, removed or changed.
+        Private Sub ShowSums()
+            Dim sums As SummarySettingsCollection = DisplayLayout.Bands(0).Summaries
+            If sums.Count = 0 OrElse Parent Is Nothing Then Return
+            If mFooter Is Nothing Then
+                mFooter = New Panel With {.Bounds = New Rectangle(Left, Bottom, Width, Font.Height + 8)}
+                Parent.Controls.Add(mFooter)
+                Parent.Controls.SetChildIndex(mFooter, Parent.Controls.GetChildIndex(Me) + 1)
+                If Dock = DockStyle.None Then
+                    Height -= mFooter.Height
+                    mFooter.Top = Bottom
+                    mFooter.Anchor = If((Anchor And AnchorStyles.Bottom) <> 0, Anchor And Not AnchorStyles.Top, Anchor)
+                Else
+                    mFooter.Dock = DockStyle.Bottom
+                End If
+            End If
+            If mFooter.Controls.Count <> sums.Count Then
+                mFooter.Controls.Clear()
+                For Each s As SummarySettings In sums
+                    Dim l As New Label With {.Tag = s, .AutoSize = False, .ForeColor = ForeColor, .Visible = False}
+                    l.Font = If(s.Appearance.FontData.Bold = DefaultableBoolean.True, New Font(Font, FontStyle.Bold), Font)
+                    l.TextAlign = If(s.Appearance.TextHAlign = HAlign.Left, ContentAlignment.MiddleLeft, If(s.Appearance.TextHAlign = HAlign.Center, ContentAlignment.MiddleCenter, ContentAlignment.MiddleRight))
+                    s.Appearance.ApplyTo(l)
+                    mFooter.Controls.Add(l)
+                Next
+            End If
+            For Each l As Label In mFooter.Controls
+                Dim s As SummarySettings = CType(l.Tag, SummarySettings)
+                Dim c As DataGridViewColumn = GridColumn(s.SourceColumn.Key)
+                Dim sum As Decimal = 0D
+                For Each r As DataGridViewRow In MyBase.Rows
+                    Dim v As Object = If(c Is Nothing OrElse r.IsNewRow, Nothing, r.Cells(c.Index).Value)
+                    If v IsNot Nothing AndAlso v IsNot DBNull.Value Then sum += Convert.ToDecimal(v)
+                Next
+                l.Text = String.Format(If(s.DisplayFormat, "{0}"), sum)
+            Next
+            PlaceSums()
+        End Sub
+
+        ''' <summary>Puts each sum under its column as the grid shows it (SummaryPositionColumn, else the summed one).</summary>
+        Private Sub PlaceSums()
+            If mFooter Is Nothing Then Return
+            ' A column cut by the grid's right edge shows its sum in the part that is seen.
+            Dim right As Integer = ClientSize.Width - If(VerticalScrollBar.Visible, VerticalScrollBar.Width, 0)
+            For Each l As Label In mFooter.Controls
+                Dim s As SummarySettings = CType(l.Tag, SummarySettings)
+                Dim c As DataGridViewColumn = GridColumn(If(s.SummaryPositionColumn, s.SourceColumn).Key)
+                Dim r As Rectangle = If(c Is Nothing OrElse Not c.Visible, Rectangle.Empty, GetColumnDisplayRectangle(c.Index, False))
+                l.Visible = r.Width > 0 AndAlso r.X < right
+                If l.Visible Then l.SetBounds(r.X, 0, Math.Min(r.Right, right) - r.X, mFooter.Height)
+            Next
+        End Sub
+
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If mFooter IsNot Nothing Then ShowSums()
+        End Sub
+
+        Protected Overrides Sub OnScroll(ByVal e As ScrollEventArgs)
+            MyBase.OnScroll(e)
+            PlaceSums()
+        End Sub
+
+        Protected Overrides Sub OnColumnWidthChanged(ByVal e As DataGridViewColumnEventArgs)
+            MyBase.OnColumnWidthChanged(e)
+            PlaceSums()
         End Sub
 
         Private Sub RaiseInitializeRow(ByVal r As DataGridViewRow)
