@@ -1,5 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Reflection
+Imports Infragistics.Win.UltraWinGrid
 Imports SmartOffice
 Imports Xunit
 
@@ -391,6 +392,69 @@ Partial Public Class StoredProcedureTests
                     syn.Dispose()
                     SaveSetting("Bratenex", "OM", "ExportRitamLokacija", stara)
                     IO.Directory.Delete(mapa, True)
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Pregled dokumenata VK, Gotovinski promet of two days: each summed column shows the sum of its
+    ''' rows under it, in the summary's format, also once the grid is scrolled to its last columns,
+    ''' and the sums of the new rows for another period; the line of sums is no row of the grid.
+    ''' </summary>
+    <Fact>
+    Public Sub DocumentOverviewShowsTheColumnSumsUnderTheirColumns()
+        NaPunojBazi(
+            Sub()
+                Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan) VALUES (28, 'MT 28', 1)")
+                Dim jelo As Long = Artikl("VK-ZBROJ", 0, 1)
+                Racun(28, "2026-12-03 12:00:00", jelo, 1, 48.8D, 20)
+                Racun(28, "2026-12-10 12:00:00", jelo, 1, 75, 29)
+                Dim vk As New frmPregldVK()
+                Try
+                    vk.Show()
+                    vk.cboVRD.SelectedValue = CType(vk.cboVRD.DataSource, DataTable).Select("vk_opis_vd LIKE 'Gotovinski promet*'")(0)("vk_vrste_dok")
+                    Dim mjesta As DataTable = CType(vk.cboMT.DataSource, DataTable)
+                    vk.cboMT.SelectedIndex = mjesta.Rows.IndexOf(mjesta.Select("mt = 28")(0))
+                    Dim g As UltraGrid = vk.grdPodatci
+                    ' The label that shows the sum of a column; it lies within the column on screen.
+                    Dim zbroj = Function(kolona As String) As Label
+                        Dim redom As New Queue(Of Control)({vk})
+                        While redom.Count > 0
+                            Dim c As Control = redom.Dequeue()
+                            Dim s As SummarySettings = TryCast(c.Tag, SummarySettings)
+                            If TypeOf c Is Label AndAlso s IsNot Nothing AndAlso s.SourceColumn.Key.Equals(kolona, StringComparison.OrdinalIgnoreCase) Then
+                                Dim stupac As Rectangle = g.RectangleToScreen(g.GetColumnDisplayRectangle(g.Columns.Cast(Of DataGridViewColumn).First(Function(k) k.DataPropertyName.Equals(s.SummaryPositionColumn.Key, StringComparison.OrdinalIgnoreCase)).Index, False))
+                                Dim mjesto As Rectangle = c.Parent.RectangleToScreen(c.Bounds)
+                                Assert.True(c.Visible AndAlso stupac.Left <= mjesto.Left AndAlso mjesto.Right <= stupac.Right, kolona & ": " & mjesto.ToString() & " outside " & stupac.ToString())
+                                Return CType(c, Label)
+                            End If
+                            For Each d As Control In c.Controls
+                                redom.Enqueue(d)
+                            Next
+                        End While
+                        Throw New Xunit.Sdk.XunitException("No label shows the sum of " & kolona)
+                    End Function
+                    For Each r In {New With {.Od = New Date(2026, 12, 1), .Do = New Date(2026, 12, 31), .Redova = 2, .Prd = 123.8D}, New With {.Od = New Date(2026, 12, 10), .Do = New Date(2026, 12, 10), .Redova = 1, .Prd = 75D}}
+                        vk.dtpOd.Value = r.Od
+                        vk.dtpDo.Value = r.Do
+                        vk.btnPrijenosPodatakaNew.PerformClick()
+                        Dim dok As DataTable = CType(g.DataSource, DataTable)
+                        Assert.Equal(r.Redova, dok.Rows.Count)
+                        Assert.Equal(r.Redova, g.Rows.Count)
+                        Assert.Equal(String.Format("{0:n2}", r.Prd), zbroj("prdvr").Text)
+                        For Each kolona In {"nbvvr", "porezosn", "porizn"}
+                            Assert.Equal(String.Format("{0:n2}", dok.Rows.Cast(Of DataRow).Sum(Function(d) CDec(d(kolona)))), zbroj(kolona).Text)
+                        Next
+                    Next
+                    ' The last shown column made current scrolls the grid sideways to it (Mono scrolls on a move of
+                    ' the current cell or the scroll bar, not on FirstDisplayedScrollingColumnIndex); the sum of the
+                    ' last summed column stays under it.
+                    g.CurrentCell = g.Item(g.Columns.Cast(Of DataGridViewColumn).Where(Function(k) k.Visible).OrderBy(Function(k) k.DisplayIndex).Last().Index, 0)
+                    Application.DoEvents()
+                    zbroj("NEPRIZN_TROSAK")
+                Finally
+                    vk.Close()
+                    vk.Dispose()
                 End Try
             End Sub)
     End Sub
