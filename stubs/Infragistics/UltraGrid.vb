@@ -160,9 +160,11 @@ Namespace Infragistics.Win.UltraWinGrid
             If mFooter.Controls.Count <> sums.Count Then
                 mFooter.Controls.Clear()
                 For Each s As SummarySettings In sums
-                    Dim l As New Label With {.Tag = s, .AutoSize = False, .ForeColor = ForeColor, .Visible = False}
-                    l.Font = If(s.Appearance.FontData.Bold = DefaultableBoolean.True, New Font(Font, FontStyle.Bold), Font)
-                    l.TextAlign = If(s.Appearance.TextHAlign = HAlign.Left, ContentAlignment.MiddleLeft, If(s.Appearance.TextHAlign = HAlign.Center, ContentAlignment.MiddleCenter, ContentAlignment.MiddleRight))
+                    ' The font and alignment as a cell takes them (right where none is set); the two
+                    ' alignment enums share their values.
+                    Dim style As New DataGridViewCellStyle With {.Font = Font, .Alignment = DataGridViewContentAlignment.MiddleRight}
+                    s.Appearance.ApplyTo(style, Font)
+                    Dim l As New Label With {.Tag = s, .AutoSize = False, .ForeColor = ForeColor, .Visible = False, .Font = style.Font, .TextAlign = CType(style.Alignment, ContentAlignment)}
                     s.Appearance.ApplyTo(l)
                     mFooter.Controls.Add(l)
                 Next
