@@ -335,7 +335,8 @@ Partial Public Class frmKonekcija2
             End If
 
         Catch ex As Exception
-
+            If cnAcc.State <> ADODB.ObjectStateEnum.adStateClosed Then cnAcc.Close()
+            CMessageBox.Show(ex.Message, MLString.ml_string(4386, "BRISANJE KONEKCIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
