@@ -288,9 +288,12 @@ Partial Public Class frmPregledRacunaTekstil
                 dtVelo_NewRow("popust") = dtStavke.Rows(i)("popust")
                 dtVelo_NewRow("idartikla") = dtStavke.Rows(i)("idartikla")
                 ' Net price is taken back out of the gross price, e.g. mpc 125 at stopa 25 gives
-                ' 125 / 1.25 = 100. Stopa takes part in the arithmetic, so it has to be present
-                ' for every line.
-                dtVelo_NewRow("vpc") = dtStavke.Rows(i)("mpc") / (1 + (dtStavke.Rows(i)("stopa") / 100))
+                ' 125 / 1.25 = 100. A line without a stopa keeps its mpc as the net price.
+                If IsDBNull(dtStavke.Rows(i)("stopa")) Then
+                    dtVelo_NewRow("vpc") = dtStavke.Rows(i)("mpc")
+                Else
+                    dtVelo_NewRow("vpc") = dtStavke.Rows(i)("mpc") / (1 + (dtStavke.Rows(i)("stopa") / 100))
+                End If
 
                 ' One lookup per line for the article's main EAN (glavniean=1). Only the first
                 ' match is used, and an empty string is used when there is none.
@@ -425,10 +428,13 @@ Partial Public Class frmPregledRacunaTekstil
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            Return True
 
         Catch ex As Exception
             ' Any failure while loading or filling shows the message, and no report is displayed.
             modSmartOffice.poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, MLString.ml_string(5125, "PREGLED RAČUNA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
 
 
         End Try
