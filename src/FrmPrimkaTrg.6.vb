@@ -185,8 +185,8 @@ Partial Public Class frmPrimkaTrg
                     Poruka(ml_string(5396, "PRIMKA USPJEŠNO OBRISANA"))
 
                 Catch ex As Exception
-                    ' Roll back the transaction. 
-                    .Transaction.Rollback()
+                    ' Roll back the transaction if it was started and is still pending.
+                    If _myTrans IsNot Nothing AndAlso _myTrans.Connection IsNot Nothing Then _myTrans.Rollback()
 
                     XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !"), ml_string(5397, "BRISANJE PRIMKE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
