@@ -22,6 +22,7 @@ Public Class frmBackupBaze
             ' Lets the status label and the bar paint before the blocking command call.
             Application.DoEvents()
             cmd = New SqlClient.SqlCommand(que, myConnection)
+            cmd.CommandTimeout = 0
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             Timer1.Enabled = False
@@ -73,7 +74,12 @@ Public Class frmBackupBaze
             OpenFileDialog1.FilterIndex = 2
             OpenFileDialog1.RestoreDirectory = True
             If (OpenFileDialog1.ShowDialog() = DialogResult.OK) Then
-                query("RESTORE DATABASE [" & lblBaza.Text.Replace("]", "]]") & "] FROM disk='" & OpenFileDialog1.FileName.Replace("'", "''") & "'")
+                myConnection.ChangeDatabase("master")
+                Try
+                    query("RESTORE DATABASE [" & lblBaza.Text.Replace("]", "]]") & "] FROM disk='" & OpenFileDialog1.FileName.Replace("'", "''") & "'")
+                Finally
+                    myConnection.ChangeDatabase(lblBaza.Text)
+                End Try
             End If
             Exit Sub
         End If
