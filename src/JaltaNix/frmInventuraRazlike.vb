@@ -85,7 +85,12 @@ Public Class frmInventuraRazlike
             ' The subreport takes the VAT summary and the main report takes the item rows.
             rpt.Subreports(0).SetDataSource(dt1)
             rpt.SetDataSource(dt)
+            Dim stariIzvjestaj As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             frmCR.CrystalReportViewer1.ReportSource = rpt
+            If stariIzvjestaj IsNot Nothing AndAlso stariIzvjestaj IsNot rpt Then
+                stariIzvjestaj.Close()
+                stariIzvjestaj.Dispose()
+            End If
             rpt.SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
             rpt.SetParameterValue("mBrojInventure", ml_string(6385, "Broj inventure:"))
             rpt.SetParameterValue("mDatumInventure", ml_string(935, "Datum inventure:"))
@@ -131,9 +136,11 @@ Public Class frmInventuraRazlike
             rpt.SetParameterValue("vrsta_ispisa", LM)
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            MsgBox(ex.Message)
 
         End Try
     End Sub

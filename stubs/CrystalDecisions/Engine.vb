@@ -126,6 +126,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
             mDataDefinition.ParameterFields.GetOrAdd(name).CurrentValue = value
         End Sub
 
+        ''' <summary>Lets go of the report's data; the document can be filled again.</summary>
+        Public Sub Close()
+            mTables.Clear()
+        End Sub
+
         ''' <summary>Nothing is cached from a database here, so there is nothing to reload.</summary>
         Public Sub Refresh()
         End Sub
