@@ -258,6 +258,7 @@ Partial Public Class frmKalkulacijaTrg
         If Not Me.nudIDKalk.Value = 0 Then
             Dim f As New frmPrimkaKalkulacijaDev_Tecaj(Me.nudIDKalk.Value)
             f.ShowDialog()
+            f.Dispose()
         End If
     End Sub
     Private Sub PostaviValutu()
@@ -279,6 +280,7 @@ Partial Public Class frmKalkulacijaTrg
                 Me.nudMPC2.Value = 0
             End If
         Catch ex As Exception
+            Me.nudMPC2.Value = 0
         End Try
     End Sub
     Private Sub frmKalkulacijaTrg_Shown(sender As System.Object, e As System.EventArgs) Handles Me.Shown
