@@ -119,8 +119,11 @@ Public Class frmOperateri
                     Dim myString As String
                     Dim myLong As Long
                     myString = txtSifra.Text
-                    myLong = CLng("&H" & myString.ToString)
-                    txtSifra.Text = myLong
+                    Try
+                        myLong = CLng("&H" & myString.ToString)
+                        txtSifra.Text = myLong
+                    Catch ex As Exception
+                    End Try
                 ElseIf GetSetting("Bratenex", "OM", "RFIDCitac", "0") = "4" Then
                     Dim myHEX As String
                     Dim myString As String
@@ -142,7 +145,11 @@ Public Class frmOperateri
 
     End Sub
     Private Sub txtIme_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtIme.GotFocus, txtBrojDozvole.GotFocus
-        txtIme.Select(0, Len(txtIme.Text))
+        If sender Is txtBrojDozvole Then
+            txtBrojDozvole.Select(0, Len(txtBrojDozvole.Text))
+        Else
+            txtIme.Select(0, Len(txtIme.Text))
+        End If
     End Sub
     Private Sub txtIme_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtIme.KeyDown, txtBrojDozvole.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
@@ -283,7 +290,7 @@ Public Class frmOperateri
                 If Not DozvolaOK(12, gUserID, True) Then Exit Sub
             End If
             'MODIFIKACIJA B-IH
-            If GetSetting("Bratenex", "OM", "Drzava", "0") = "0" Then
+            If GetSetting("Bratenex", "OM", "Drzava", "0") = "0" And chk_oib_ctrl.Checked Then
                 If Not cls_oib_validator.OIB_Validacija(txtOIBOper.Text) Then
                     Poruka("OIB NIJE ISPRAVAN !!!")
                     Exit Sub
@@ -357,7 +364,7 @@ Public Class frmOperateri
                             txtOIBOper.Clear()
                             txtOIBOper.Focus()
                             Exit Sub
-                        ElseIf Not IsNumeric(txtOIBOper.Text) And Len(txtOIBOper.Text) > 0 And Len(txtOIBOper.Text) < 8 Then
+                        ElseIf Not IsNumeric(txtOIBOper.Text) Then
                             Poruka(MLString.ml_string(4728, "OIB JE ISKLJUČIVO BROJ"))
                             Application.DoEvents()
                             Threading.Thread.Sleep(1000)
@@ -417,8 +424,7 @@ Public Class frmOperateri
                             JmbgOperi &= tblDT.Rows(myRow).Item("ImeOper") & " "
                             JmbgOperi &= tblDT.Rows(myRow).Item("PrezimeOper") & vbCrLf
                         Next
-                        XtraMessageBox.Show(MLString.ml_string(4737, "ZAPORKA VEĆ POSTOJI !") & _
-                            vbCrLf & vbCrLf & MLString.ml_string(4738, "Djelatnici s istom zaporkom:") & vbCrLf & vbCrLf & JmbgOperi, MLString.ml_string(4732, "DJELATNICI"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        XtraMessageBox.Show(MLString.ml_string(4737, "ZAPORKA VEĆ POSTOJI !"), MLString.ml_string(4732, "DJELATNICI"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                         txtPwd.Focus()
                         Exit Sub
                     End If
@@ -642,7 +648,7 @@ Public Class frmOperateri
     End Sub
     Private Sub btnProcitajRFID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProcitajRFID.Click
         ProcitajRFIDKarticu()
-        Poruka(MLString.ml_string(4503, "PROVUCITE KARTICU"))
+        If COMPort.IsOpen Then Poruka(MLString.ml_string(4503, "PROVUCITE KARTICU"))
         Application.DoEvents()
     End Sub
     Private Sub ProcitajRFIDKarticu()
@@ -686,7 +692,7 @@ Public Class frmOperateri
             System.Threading.Thread.Sleep(CInt(11000 / COMPort.BaudRate + 2))
             COMPort.BreakState = False
         End If
-        If GetSetting("Bratenex", "OM", "RFIDCitac", "0") <> "5" Then COMPort.WriteLine("CMD_OC_ON") 'Ugate ne šalje komande i šalje buffer odmah.
+        If COMPort.IsOpen AndAlso GetSetting("Bratenex", "OM", "RFIDCitac", "0") <> "5" Then COMPort.WriteLine("CMD_OC_ON") 'Ugate ne šalje komande i šalje buffer odmah.
     End Sub
     Public Sub CloseMySerialPort()
         Try
@@ -809,6 +815,7 @@ Public Class frmOperateri
         Dim cmdSQL As SqlCommand
         Dim strSQL As String
         Dim tblDT As DataTable
+        Dim trSQL As SqlTransaction = Nothing
         If Not OvaBaza.IsGlavna Then
             Poruka(MLString.ml_string(3287, "MATIČNI PODACI SE DEFINIRAJU NA GLAVNOJ BAZI PODATAKA!"))
             Application.DoEvents()
@@ -827,6 +834,8 @@ Public Class frmOperateri
             tblDT = Nothing
             tblDT = SelectResultORA("Select Sifra,Ime,Prezime,Oib from KADAR order by sifra")
             If tblDT.Rows.Count > 0 Then
+                trSQL = myConnection.BeginTransaction()
+                cmdSQL.Transaction = trSQL
                 For x As Integer = 0 To tblDT.Rows.Count - 1
                     strSQL = "DELETE from Operateri where ID = " & tblDT.Rows(x).Item("Sifra")
                     cmdSQL.CommandText = strSQL
@@ -839,10 +848,12 @@ Public Class frmOperateri
                     cmdSQL.CommandText = strSQL
                     cmdSQL.ExecuteNonQuery()
                 Next
+                trSQL.Commit()
                 NapuniOper()
             End If
             If mORAConnection.State = ConnectionState.Open Then mORAConnection.Close()
         Catch ex As Exception
+            If trSQL IsNot Nothing AndAlso trSQL.Connection IsNot Nothing Then trSQL.Rollback()
             If mORAConnection.State = ConnectionState.Open Then mORAConnection.Close()
             XtraMessageBox.Show(MLString.ml_string(4750, "GREŠKA PRI UČITAVANJU OPERATERA IZ STEP-a !") & vbCrLf & vbCrLf & ex.Message, MLString.ml_string(4747, "OPERATERI"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
