@@ -182,6 +182,7 @@ Public Class frmPregledNormativa
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, MLString.ml_string(5035, "PREGLED NORMATIVA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
