@@ -182,13 +182,13 @@ Public Class frmPregledRealizacije_Detaljno
         For i As Integer = 0 To tabMT.Rows.Count - 1 Step 1
             prog.Value = i
             ' Control break over rows sorted by MT then PPID, so each cost centre's rows are
-            ' contiguous. A result row is written for the cost centre held in MT when row i starts
-            ' a different one, or when row i is the last row. The MT and rate variables are then
-            ' reseeded from row i.
-            If tabMT.Rows(i).Item("MT") <> MT Or i = tabMT.Rows.Count - 1 Then
+            ' contiguous. A result row is written for the cost centre held in MT when row i + 1
+            ' starts a different one, or when row i is the last row. The MT and rate variables are
+            ' then reseeded from row i + 1.
+            If i = tabMT.Rows.Count - 1 OrElse tabMT.Rows(i + 1).Item("MT") <> MT Then
 
-                ' These rate assignments run before the row is written, so on the last row its own
-                ' PPID rate is included in the cost centre being written.
+                ' These rate assignments run before the row is written, so row i's own PPID rate
+                ' is included in the cost centre being written.
                 If tabMT.Rows(i).Item("PPID") = 1 Then StopaPP1 = CDec(tabMT.Rows(i).Item("Stopa"))
                 If tabMT.Rows(i).Item("PPID") = 2 Then StopaPP2 = CDec(tabMT.Rows(i).Item("Stopa"))
                 If tabMT.Rows(i).Item("PPID") = 3 Then StopaPP3 = CDec(tabMT.Rows(i).Item("Stopa"))
@@ -257,12 +257,11 @@ Public Class frmPregledRealizacije_Detaljno
                 ' sources into one row per Stopa, so each rate below is assigned once.
                 Dim SQL2 As DataTable = SelectResult("Select x.Stopa, SUM(x.Netto) as Netto from (" & _
                                                              "Select Stopa,sum(MprPorezi.Osnovica) as Netto from MprGlava " & _
-                                                             "inner join MPRPlacanja on MPRGlava.ID=MPRPlacanja.ID  " & _
-                                                             "inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID  " & _
                                                              "inner join MprPorezi on MprGlava.ID=MprPorezi.ID  " & _
                                                              "where MprGlava.MT=" & MT & " and " & _
                                                              "MprPorezi.VrstaPoreza=0  " & _
-                                                             "and VrstePlacanja.Vrsta<>2  " & _
+                                                             "and exists (select 1 from MPRPlacanja inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID " & _
+                                                             "where MPRPlacanja.ID=MprGlava.ID and VrstePlacanja.Vrsta<>2)  " & _
                                                              "and MprGlava.Datum Between '" & _
                                                              Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & _
                                                              Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' group by Stopa " & _
@@ -419,7 +418,7 @@ Public Class frmPregledRealizacije_Detaljno
                 End If
 
                 ' Hospitality cost is NC*Kolicina over the receipt lines.
-                Dim SQL6 As DataTable = SelectResult("Select sum(MprStavke.NC*MprStavke.Kolicina) as ReprNC from MprGlava  inner join MprStavke on MprGlava.ID=MprStavke.ID  inner join MPRPlacanja on MPRGlava.ID=MPRPlacanja.ID  inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID  where MprGlava.MT=" & MT & " and VrstePlacanja.Vrsta=2  and MprGlava.Datum Between '" & _
+                Dim SQL6 As DataTable = SelectResult("Select sum(MprStavke.NC*MprStavke.Kolicina) as ReprNC from MprGlava  inner join MprStavke on MprGlava.ID=MprStavke.ID  where MprGlava.MT=" & MT & " and exists (select 1 from MPRPlacanja inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID where MPRPlacanja.ID=MprGlava.ID and VrstePlacanja.Vrsta=2)  and MprGlava.Datum Between '" & _
                                                       Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & _
                                                       Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'", Nothing, True)
                 If IsDBNull(SQL6.Rows(0).Item("ReprNC")) Then
@@ -430,13 +429,19 @@ Public Class frmPregledRealizacije_Detaljno
 
                 tabPregledRealizacije.Rows.Add(DataRow)
 
-                ' Start collecting the cost centre that begins at row i.
-                MT = CInt(tabMT.Rows(i).Item("MT"))
-                NazivMT = CStr(tabMT.Rows(i).Item("NazivMT"))
-                If tabMT.Rows(i).Item("PPID") = 1 Then StopaPP1 = CDec(tabMT.Rows(i).Item("Stopa"))
-                If tabMT.Rows(i).Item("PPID") = 2 Then StopaPP2 = CDec(tabMT.Rows(i).Item("Stopa"))
-                If tabMT.Rows(i).Item("PPID") = 3 Then StopaPP3 = CDec(tabMT.Rows(i).Item("Stopa"))
-                If tabMT.Rows(i).Item("PPID") = 4 Then StopaPP4 = CDec(tabMT.Rows(i).Item("Stopa"))
+                ' Start collecting the cost centre that begins at row i + 1.
+                If i < tabMT.Rows.Count - 1 Then
+                    MT = CInt(tabMT.Rows(i + 1).Item("MT"))
+                    NazivMT = CStr(tabMT.Rows(i + 1).Item("NazivMT"))
+                    StopaPP1 = 0.0
+                    StopaPP2 = 0.0
+                    StopaPP3 = 0.0
+                    StopaPP4 = 0.0
+                    If tabMT.Rows(i + 1).Item("PPID") = 1 Then StopaPP1 = CDec(tabMT.Rows(i + 1).Item("Stopa"))
+                    If tabMT.Rows(i + 1).Item("PPID") = 2 Then StopaPP2 = CDec(tabMT.Rows(i + 1).Item("Stopa"))
+                    If tabMT.Rows(i + 1).Item("PPID") = 3 Then StopaPP3 = CDec(tabMT.Rows(i + 1).Item("Stopa"))
+                    If tabMT.Rows(i + 1).Item("PPID") = 4 Then StopaPP4 = CDec(tabMT.Rows(i + 1).Item("Stopa"))
+                End If
 
             Else
                 ' Same cost centre; record the rate for this row's PPID slot.
@@ -562,6 +567,7 @@ Public Class frmPregledRealizacije_Detaljno
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             ' Closes the busy message opened above before showing the error.
