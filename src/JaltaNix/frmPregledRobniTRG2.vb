@@ -223,7 +223,7 @@ Public Class frmPregledRobniTRG2
                 ' INSERT INTO #Temp has no column list, so columns map by position. This list must
                 ' keep the same order as the SELECT columns above, from IDArtikla through Stanje.
                 ' Amounts are rounded to 2 decimals and quantities to 3 on insert.
-                sSelect = "CREATE TABLE #Temp ( " & _
+                sSelect = "IF OBJECT_ID('tempdb..#Temp') IS NOT NULL DROP TABLE #Temp CREATE TABLE #Temp ( " & _
              "IDArtikla bigint, " & _
               " Sifra nvarchar(255), " & _
              "EAN nvarchar(255), " & _
@@ -249,7 +249,7 @@ Public Class frmPregledRobniTRG2
                 ' INSERT ... EXEC maps the procedure's result set by position. The column list
                 ' must match its count and order. The stock date takes dtpDatumDo with its own
                 ' time, not the forced 23:59:59 used for sales.
-                sSelect = "CREATE TABLE #Temp1 ( " & _
+                sSelect = "IF OBJECT_ID('tempdb..#Temp1') IS NOT NULL DROP TABLE #Temp1 CREATE TABLE #Temp1 ( " & _
               "IDArtikla bigint, " & _
              " Saldo decimal(18,3), " & _
              "NC decimal(18,5), " & _
@@ -268,7 +268,7 @@ Public Class frmPregledRobniTRG2
                 ' #Temp and #Temp1 exist only in the SQL Server session that created them, so this
                 ' select must run in that same session. The right join keeps every sold item;
                 ' those with no stock row get a null Stanje.
-                sSelect = "SELECT #Temp1.IDArtikla, #Temp.Sifra, #Temp.EAN, #Temp.NazivArtikla, #Temp.UkKol, #Temp.UkNC, #Temp.MarzaKn, #Temp.MarzaP, #Temp.Netto, #Temp.Brutto, #Temp.PopustP, #Temp.UkPopust, #Temp.MPV, #Temp.Popust1, #Temp.Popust2, #Temp.UkAmb, #Temp1.Saldo as Stanje " & _
+                sSelect = "SELECT #Temp.IDArtikla, #Temp.Sifra, #Temp.EAN, #Temp.NazivArtikla, #Temp.UkKol, #Temp.UkNC, #Temp.MarzaKn, #Temp.MarzaP, #Temp.Netto, #Temp.Brutto, #Temp.PopustP, #Temp.UkPopust, #Temp.MPV, #Temp.Popust1, #Temp.Popust2, #Temp.UkAmb, #Temp1.Saldo as Stanje " & _
                       "FROM #Temp1 right join #Temp on #Temp1.IDArtikla=#Temp.IDArtikla " + tempUvjetVPR + tempSE0
                 Dim aaa As DataTable = Nothing
                 aaa = SelectResult(sSelect, Nothing, True)
@@ -580,8 +580,10 @@ Public Class frmPregledRobniTRG2
                         Nasao = False
                     End If
                 Next
-                If Nasao = False Then txtEAN.Text = dtEAN.Rows(0)("EAN")
-                SendKeys.Send(vbTab)
+                If Nasao = False Then
+                    txtEAN.Text = dtEAN.Rows(0)("EAN")
+                    SendKeys.Send(vbTab)
+                End If
             End If
             dtEAN = Nothing
 
@@ -600,8 +602,8 @@ Public Class frmPregledRobniTRG2
 
     ''' <summary>
     ''' Prints whatever the grid is bound to, so the report reflects the last Prikazi run, not the
-    ''' current filters. Any error here, including a parameter name the report lacks, ends in an
-    ''' empty Catch that only closes the busy indicator.
+    ''' current filters. Any error here, including a parameter name the report lacks, ends in the
+    ''' Catch, which closes the busy indicator and shows the error.
     ''' </summary>
     Private Sub btnIspis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIspis.Click
         Try
@@ -688,6 +690,7 @@ Public Class frmPregledRobniTRG2
             poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") + ex.Message)
         End Try
     End Sub
 
