@@ -224,6 +224,7 @@ Partial Public Class frmRacun_Virman
             txtEAN.Select()
         Catch ex As Exception
             Call poruka_radim(True)
+            XtraMessageBox.Show(ex.Message, MLString.ml_string(4839, "UNOS STAVKE"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
         Call poruka_radim(True)
