@@ -79,10 +79,11 @@ Partial Public Class frmRekapitulacijaDokumenata
             ' A fresh table replaces the previous data source each time, so earlier rows are never
             ' carried over.
             frmMedjuskladisniceMap.dgvGlavaUlaz.DataSource = DTulaz
-            ' Any exception while copying the rows or showing the window is caught and dropped, so
-            ' the window may simply not open.
+            ' Any exception while copying the rows or showing the window is caught and its message
+            ' is shown to the user.
             frmMedjuskladisniceMap.ShowDialog()
         Catch ex As Exception
+            XtraMessageBox.Show(ex.Message)
         End Try
 
     End Sub
