@@ -60,7 +60,7 @@ Public Class clsPostavkeRadaMT
                             ",ISNULL(ukmt.MTGlavnaDB,0) " & _
                     "FROM dbo.Dozvole_dok_MT dmt " & _
                     " LEFT JOIN (SELECT TOP 1 * FROM dbo.UdaljeneKonekcije WHERE Centrala=1) ukc on 1=1" & _
-                    " LEFT JOIN (SELECT TOP 1 * FROM dbo.UdaljeneKonekcije WHERE MTGlavnaDB=1) ukmt ON dmt.mt=ukmt.mt " & _
+                    " LEFT JOIN (SELECT * FROM dbo.UdaljeneKonekcije WHERE MTGlavnaDB=1) ukmt ON dmt.mt=ukmt.mt " & _
                     "WHERE dmt.MT = " & pMT, Nothing, True)
 
     dtGlavnaDB = SelectResult("SELECT ISNULL(IDDB_GLAVNA,'') IDDB_GLAVNA FROM dbo.DBGLAVNA", Nothing, True)
