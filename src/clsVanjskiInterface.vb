@@ -28,7 +28,7 @@ Public Class clsVanjskiInterface
                     m_id_config_vi = ldt.Rows(0)("id_config_vi")
                     mMT = ldt.Rows(0)("MT")
                     mIDPartner = ldt.Rows(0)("idpartner")
-                    mvanjskiID = ldt.Rows(0)("VanjskiID")
+                    mvanjskiID = If(IsDBNull(ldt.Rows(0)("VanjskiID")), 0, ldt.Rows(0)("VanjskiID"))
                     midVItempl = ldt.Rows(0)("id_vi_templ")
                     mServer = ldt.Rows(0)("server")
                     mkorisnik = ldt.Rows(0)("korisnik")
@@ -42,7 +42,7 @@ Public Class clsVanjskiInterface
                     mvrstaVI = ldt.Rows(0)("vrsta")
                     mSmjerVI = ldt.Rows(0)("smjer")
                     mFileTipVI = ldt.Rows(0)("file_tip")
-                    mNazivPartner = ldt.Rows(0)("NazivPartnera")
+                    mNazivPartner = If(IsDBNull(ldt.Rows(0)("NazivPartnera")), "", ldt.Rows(0)("NazivPartnera"))
                     mOznakaKodPartnera = ldt.Rows(0)("OznakaKodPartnera")
                     mOIBPartner = ldt.Rows(0)("OIBPartner")
                     ' A connection is built only for vrsta 1 with server, user, password and
