@@ -63,13 +63,6 @@ Public Class frmAdresar
             poruka_radim(False, "", "")
         End If
 
-        If chkKupac.Checked = True Then
-            If GetSetting("Bratenex", "OM", "Orderman", "0") = "1" Then
-                strSQL = "UPDATE Orderman SET PotrebanInit=1"
-                objCmd.CommandText = strSQL
-                objCmd.ExecuteNonQuery()
-            End If
-        End If
         If GetSetting("Bratenex", "OM", "ObavezanIDPartneraVanjski", "0") = "1" Then
             If nudVanjskiID.Value = 0 Then
                 poruka_radim(True, "", "")
@@ -80,9 +73,17 @@ Public Class frmAdresar
         End If
 
         Dim trans As SqlTransaction
+        Dim decNoviID As Decimal = 0
         trans = myConnection.BeginTransaction
         objCmd.Transaction = trans
         Try
+            If chkKupac.Checked = True Then
+                If GetSetting("Bratenex", "OM", "Orderman", "0") = "1" Then
+                    strSQL = "UPDATE Orderman SET PotrebanInit=1"
+                    objCmd.CommandText = strSQL
+                    objCmd.ExecuteNonQuery()
+                End If
+            End If
 
             If rbNijePDV.Checked = True Then
                 bytVrstaObveznika = 0
@@ -141,7 +142,7 @@ Public Class frmAdresar
                       "SELECT ID FROM Adresar WHERE (ID = SCOPE_IDENTITY())"
 
                 objCmd.CommandText = strSQL
-                nudID.Value = CDec(objCmd.ExecuteScalar)
+                decNoviID = CDec(objCmd.ExecuteScalar)
                 If Dir(mSmartOfficeTalvenor_Def & "\SO_srv.talvenor", vbNormal) = "" Then
                     dt2 = SelectResultThread("Select ID from AdresarEvidencijski where MT=" & GetSetting("Bratenex", "OM", "DefMT", "0") & " and PB='" & Replace(Trim(txtPB.Text), "'", "''") & "'")
                     If dt2.Rows.Count > 0 Then
@@ -163,9 +164,8 @@ Public Class frmAdresar
                             objCmd.ExecuteNonQuery()
                         Next
                     Else
-                        Dim dtbr As DataTable
-                        dtbr = SelectResultThread("Select Count(ID) as Br from AdresarEvidencijski where MT=" & GetSetting("Bratenex", "OM", "DefMT", "0"))
-                        Dim lngNoviID As Long = CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "000" & (dtbr.Rows(0).Item("Br") + 1).ToString.PadLeft(8, "0")
+                        objCmd.CommandText = "Select ISNULL(MAX(ID) % 100000000, 0) from AdresarEvidencijski WITH (UPDLOCK, HOLDLOCK) where ID BETWEEN " & CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "00000000000 AND " & CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "00099999999"
+                        Dim lngNoviID As Long = CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "000" & (CLng(objCmd.ExecuteScalar) + 1).ToString.PadLeft(8, "0")
                         strSQL = "SET IDENTITY_INSERT AdresarEvidencijski ON; " &
                                     "INSERT INTO AdresarEvidencijski (ID,MB,PB,Naziv,Adresa,PTT,Grad,MT,VanjskiID,PTT2,Drzava,id_drzave,Aktivno) " & _
                             "VALUES(" & lngNoviID & ",'" & _
@@ -253,9 +253,8 @@ Public Class frmAdresar
                             objCmd.ExecuteNonQuery()
                         Next
                     Else
-                        Dim dtbr As DataTable
-                        dtbr = SelectResultThread("Select Count(ID) as Br from AdresarEvidencijski where MT=" & GetSetting("Bratenex", "OM", "DefMT", "0"))
-                        Dim lngNoviID As Long = CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "000" & (dtbr.Rows(0).Item("Br") + 1).ToString.PadLeft(8, "0")
+                        objCmd.CommandText = "Select ISNULL(MAX(ID) % 100000000, 0) from AdresarEvidencijski WITH (UPDLOCK, HOLDLOCK) where ID BETWEEN " & CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "00000000000 AND " & CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "00099999999"
+                        Dim lngNoviID As Long = CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "000" & (CLng(objCmd.ExecuteScalar) + 1).ToString.PadLeft(8, "0")
                         strSQL = "SET IDENTITY_INSERT AdresarEvidencijski ON; " & _
                                  "INSERT INTO AdresarEvidencijski (ID,MB,PB,Naziv,Adresa,PTT,Grad,MT,VanjskiID,PTT2,Drzava,id_drzave,Aktivno) " & _
                             "VALUES(" & lngNoviID & ",'" & _
@@ -279,6 +278,7 @@ Public Class frmAdresar
             End If
 
             trans.Commit()
+            If decNoviID <> 0 Then nudID.Value = decNoviID
 
             dt = Nothing
 
