@@ -236,6 +236,7 @@ Public Class frmAdresarDostava
                            "SELECT ID from AdresarDostava WHERE (ID = SCOPE_IDENTITY())"
                 myCommand.CommandText = Sintaksa
                 NoviBroj = myCommand.ExecuteScalar()
+                Try
 
                 ' ID2 is numbered per ID. It is one above the highest ID2 already stored for this
                 ' MT, Kasa and ID, or 1 if there is none. For a header row inserted a moment ago
@@ -250,6 +251,12 @@ Public Class frmAdresarDostava
                            "Values (" & NoviBroj & "," & Broj2 & "," & cboMT.SelectedValue & "," & cboKasa.SelectedValue & ",'" & Replace(txtNaziv.Text, "'", "''") & "','" & Replace(txtAdresa.Text, "'", "''") & "','" & Replace(txtGrad.Text, "'", "''") & "','" & Replace(txtKontaktOsoba.Text, "'", "''") & "','" & Replace(txtOIB.Text, "'", "''") & "','" & Replace(txtEmail.Text, "'", "''") & "','" & Replace(txtOdjel.Text, "'", "''") & "','" & Replace(txtKat.Text, "'", "''") & "','" & Replace(txtNapomena1.Text, "'", "''") & "','" & Replace(txtNapomena2.Text, "'", "''") & "')"
                 myCommand.CommandText = Sintaksa
                 myCommand.ExecuteNonQuery()
+                Catch exDetalj As Exception
+                    ' The header row without its first address is removed again.
+                    myCommand.CommandText = "DELETE FROM AdresarDostava WHERE ID=" & NoviBroj
+                    myCommand.ExecuteNonQuery()
+                    Throw
+                End Try
             ElseIf nudID.Value <> 0 And nudID2.Value = 0 Then
 
                 ' This is the same numbering for an existing number. If ID2 values 1 and 2 already
@@ -333,6 +340,7 @@ Public Class frmAdresarDostava
             txtNapomena1.Clear()
             txtNapomena2.Clear()
 
+            txtTelefon.Enabled = True
             txtTelefon.Focus()
             poruka_radim(True, "", "")
             Poruka(ml_string(3316, "PODACI USPJEŠNO SPREMLJENI"))
