@@ -240,7 +240,7 @@ Public Class frmAdresarEvidencijski
             btnSpremi.Enabled = True
 
         Catch ex As Exception
-            'Do Nothing
+            Prazni()
         End Try
     End Sub
 
@@ -312,7 +312,7 @@ Public Class frmAdresarEvidencijski
 
             '**************************NOVI ZAPIS******************************
             If (nudID.Value = 0) Then
-                Dim dtID As DataTable = SelectResultThread("Select Count(ID) as Br from AdresarEvidencijski where MT=" & cboMT.SelectedValue)
+                Dim dtID As DataTable = SelectResultThread("Select IsNull(Max(ID) % 100000000, 0) as Br from AdresarEvidencijski where MT=" & cboMT.SelectedValue)
                 ID = CLng(99 & (cboMT.SelectedValue.ToString.PadLeft(5, "0"c) & "000" & (dtID.Rows(0)("Br") + 1).ToString.PadLeft(8, "0"c)))
 
                 sql = "SET IDENTITY_INSERT AdresarEvidencijski ON" &
@@ -324,7 +324,7 @@ Public Class frmAdresarEvidencijski
                     Replace(txtAdresa.Text, "'", "''") & "','" &
                     Replace(txtPTT.Text, "'", "''") & "','" &
                     Replace(txtGrad.Text, "'", "''") & "','" &
-                    My.User.Name & "','" &
+                    Replace(My.User.Name, "'", "''") & "','" &
                       Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "','" &
                     Replace(txtVanjskiID.Text, "'", "''") & "','" &
                     Replace(txtTel.Text, "'", "''") & "','" &
