@@ -246,8 +246,8 @@ Public Class frmAmbalaza2
     Private Function ZadnjaAmb() As Long
         Try
             ' The highest number is taken per MT and year. It is DBNull when none exists, so the
-            ' first document of a year gets 1. On any error the function returns the Long default
-            ' of 0.
+            ' first document of a year gets 1. On any error the error is passed on to the
+            ' caller, so no number is proposed.
             Dim DT As System.Data.DataTable = SelectResult("Select Max(Broj) as Br from AmbalazaG where MT=" & cboMT.SelectedValue & " And Godina = " & nudGodina.Value, Nothing, True)
             If IsDBNull(DT.Rows(0)("Br")) Then
                 ZadnjaAmb = 0
@@ -256,7 +256,7 @@ Public Class frmAmbalaza2
             End If
             DT = Nothing
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
@@ -362,7 +362,12 @@ Public Class frmAmbalaza2
             End If
             DT = Nothing
         Catch ex As Exception
-
+            nudID.Value = 0
+            btnSpremi.Enabled = False
+            btnZakljuci.Enabled = False
+            btnBriši.Enabled = False
+            btnUpdateGlave.Enabled = False
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
     End Sub
 
@@ -431,9 +436,11 @@ Public Class frmAmbalaza2
             rpt.SetParameterValue("Operater", gUserName)
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
     End Sub
 
@@ -493,7 +500,15 @@ Public Class frmAmbalaza2
             If nudID.Value = 0 Then
                 ' The number is recomputed as max + 1 just before inserting, so it reflects
                 ' documents saved since the form last showed a number.
+                Dim mIDPartnera As Decimal = nudIDPartnera.Value
+                Dim mPartner As String = txtPartner.Text
+                Dim mNapomena As String = txtNapomena.Text
+                Dim mDatum As Date = dtpDatum.Value
                 PrikaziBrojDok()
+                nudIDPartnera.Value = mIDPartnera
+                txtPartner.Text = mPartner
+                txtNapomena.Text = mNapomena
+                dtpDatum.Value = mDatum
                 Dim A As String = cboMT.SelectedValue.ToString().PadLeft(5, "0")
                 Dim B As String = Mid(nudGodina.Value, 3, 2).PadLeft(2, "0")
                 Dim C As String = "0"
@@ -561,7 +576,8 @@ Public Class frmAmbalaza2
             NovaStavka()
             txtEAN.Select()
         Catch ex As Exception
-            cmd.Transaction.Rollback()
+            If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
+            If ID <> 0 Then nudID.Value = 0
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3344, "GREŠKA PRI SPREMANJU !") & vbNewLine & ex.Message, ml_string(3345, "SPREMANJE AMBALAŽE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -871,6 +887,15 @@ Public Class frmAmbalaza2
             Exit Sub
         End If
 
+        If (DozvolaOK(354, gUserID, True) = False) Then Exit Sub
+
+        If GetSetting("Bratenex", "OM", "Lorraren", "0") = "0" Then
+            If ZBO_Z(cboMT.SelectedValue) = Nothing Then
+                Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
+                Exit Sub
+            End If
+        End If
+
         Try
             If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(3363, "AŽURIRANJE ZAGLAVLJA"), MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
                 Exit Sub
@@ -882,7 +907,10 @@ Public Class frmAmbalaza2
             ' current clock time, the same as on insert.
             cmdText = "Update AmbalazaG SET IDPartnera=" & nudIDPartnera.Value & " , Datum='" & Format(dtpDatum.Value, "yyyy-MM-dd ") & Format(Date.Now, "HH:mm:ss") & "' , Napomena='" & Replace(txtNapomena.Text, "'", "''") & "' where ID=" & nudID.Value
             cmd.CommandText = cmdText
-            cmd.ExecuteNonQuery()
+            If cmd.ExecuteNonQuery() = 0 Then
+                DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3366, "DOKUMENT AMBALAŽE NE POSTOJI"), ml_string(3363, "AŽURIRANJE ZAGLAVLJA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
 
             nudBroj.Focus()
             Poruka(ml_string(3364, "ZAGLAVLJE DOKUMENTA USPJEŠNO AŽURIRANO"))
