@@ -43,7 +43,10 @@ Public Class frmArtikliBezNormativa
     Private Sub btnIspis_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnIspis.Click
         poruka_radim(False, "", "")
         Dim rptSql As New rpt_artikli_bez_normativa
-        ' The report reuses the table last loaded by btnPrikazi rather than querying again.
+        ' The report reuses the table last loaded by btnPrikazi, loading it first when none is shown.
+        If DataGridView1.DataSource Is Nothing Then
+            btnPrikazi_Click(sender, e)
+        End If
         rptSql.SetDataSource(DataGridView1.DataSource)
         frmCR.CrystalReportViewer1.ReportSource = rptSql
         rptSql.SetParameterValue("NazivKorisnika", mNazivKorisnika)
