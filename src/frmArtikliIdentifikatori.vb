@@ -79,7 +79,10 @@ Public Class frmArtikliIdentifikatori
             dgvArtikli.CurrentCell = Nothing
             poruka_radim(True, "", "")
         Catch ex As Exception
-
+            poruka_radim(True, "", "")
+            If mSviArtikli OrElse IsNumeric(cboOdjeli.SelectedValue) Then
+                XtraMessageBox.Show(ml_string(3406, "GREŠKA PRI UČITAVANJU PODATAKA !") & vbCrLf & vbCrLf & ex.Message, ml_string(3400, "DEFINIRANJE ARTIKALA I IDENTIFIKATORA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
         End Try
     End Sub
 #End Region
@@ -265,8 +268,8 @@ Public Class frmArtikliIdentifikatori
     End Sub
 
     ''' <summary>
-    ''' Keyboard counterpart of the click handler: Enter assigns and Delete removes. This path does
-    ''' not call KopirajMaticnePodatkeUDrugeBaze.
+    ''' Keyboard counterpart of the click handler: Enter assigns and Delete removes. Like the click
+    ''' handler, it calls KopirajMaticnePodatkeUDrugeBaze when copying is enabled.
     ''' </summary>
     Private Sub dgvIdent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvIdent.KeyDown
         ' The database check runs before the key is inspected. On a non-main database any key
@@ -299,6 +302,16 @@ Public Class frmArtikliIdentifikatori
                                   " and IDGrupe = " & dgvIdent.SelectedRows(0).Cells("IDGrupe").Value
                     myCommand.CommandText = sSQL : myCommand.ExecuteNonQuery()
                 End If
+                If GetSetting("Bratenex", "OM", "KopirajMaticnePodatke", "0") = "1" Then
+                    poruka_radim(True, "", "")
+                    poruka_radim(False, ml_string(3297, "AŽURIRAM UDALJENU LOKACIJU !"), "")
+                    If Not KopirajMaticnePodatkeUDrugeBaze(CBMaticni.IdentArtikli, dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value) Then
+                        Poruka(ml_string(3298, "GREŠKA PRI SPREMANJU PODATAKA !"))
+                    Else
+                        Poruka(ml_string(3299, "PODACI USPJEŠNO KOPIRANI NA UDALJENE LOKACIJE !"))
+                    End If
+                    poruka_radim(True, "", "")
+                End If
                 UcitajIdentifikatore(dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value)
             End If
         Else
@@ -307,6 +320,16 @@ Public Class frmArtikliIdentifikatori
                               "where IDArtikla = " & dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value & _
                               " and IDGrupe = " & dgvIdent.SelectedRows(0).Cells("IDGrupe").Value
                 myCommand.CommandText = sSQL : myCommand.ExecuteNonQuery()
+                If GetSetting("Bratenex", "OM", "KopirajMaticnePodatke", "0") = "1" Then
+                    poruka_radim(True, "", "")
+                    poruka_radim(False, ml_string(3297, "AŽURIRAM UDALJENU LOKACIJU !"), "")
+                    If Not KopirajMaticnePodatkeUDrugeBaze(CBMaticni.IdentArtikli, dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value) Then
+                        Poruka(ml_string(3298, "GREŠKA PRI SPREMANJU PODATAKA !"))
+                    Else
+                        Poruka(ml_string(3299, "PODACI USPJEŠNO KOPIRANI NA UDALJENE LOKACIJE !"))
+                    End If
+                    poruka_radim(True, "", "")
+                End If
                 UcitajIdentifikatore(dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value)
             End If
         End If
@@ -346,6 +369,7 @@ Public Class frmArtikliIdentifikatori
                                        " order by Artikli.ID, IdentifikatoriGrupe.idgrupe, identifikatori.IdentID", Nothing, True)
             End If
         Catch ex As Exception
+            poruka_radim(True, "", "")
             XtraMessageBox.Show(ml_string(3406, "GREŠKA PRI UČITAVANJU PODATAKA !") & vbCrLf & vbCrLf & ex.Message, ml_string(3407, "ISPIS ARTIKALA I IDENTIFIKATORA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
@@ -353,6 +377,10 @@ Public Class frmArtikliIdentifikatori
         Try
             ' Each parameter name below must exist in rptArtikliIdent, or SetParameterValue
             ' throws.
+            If TypeOf frmCR.CrystalReportViewer1.ReportSource Is ReportDocument Then
+                DirectCast(frmCR.CrystalReportViewer1.ReportSource, ReportDocument).Close()
+                DirectCast(frmCR.CrystalReportViewer1.ReportSource, ReportDocument).Dispose()
+            End If
             Dim rpt As New rptArtikliIdent
             rpt.SetDataSource(myTable)
             frmCR.CrystalReportViewer1.ReportSource = rpt
@@ -372,9 +400,11 @@ Public Class frmArtikliIdentifikatori
             ' 24-hour clock.
             rpt.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
             frmCR.WindowState = FormWindowState.Maximized
+            poruka_radim(True, "", "")
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, ml_string(3407, "ISPIS ARTIKALA I IDENTIFIKATORA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
        
     End Sub
