@@ -32,6 +32,8 @@ Public Class frmArtikliIstiEan
             dtNazivIstiIDArtikla.Columns.Add(cc2)
 
 
+            btnPokreni.Enabled = False
+            btnOdustani.Enabled = False
             dtEan = modSmartOffice.SelectResult("Select * from Ean order by IDartikla", Nothing, True)
             prog1.Visible = True
             prog1.Maximum = dtEan.Rows.Count
@@ -51,15 +53,15 @@ Public Class frmArtikliIstiEan
                 If dtIDArtikla.Rows.Count <> 0 Then
 
                     Dim dt As DataTable
-                    ' If Artikli has no row for the ID, Rows(0) throws and the catch ends the
-                    ' whole scan.
+                    ' If Artikli has no row for the ID, the name is left empty and the scan
+                    ' continues.
                     dt = modSmartOffice.SelectResult("Select Naziv from Artikli where ID=" & dtEan.Rows(i)("IDArtikla"), Nothing, True)
 
                     'EAN
                     Dim rowIstiEan As DataRow = dtNazivIstiEan.NewRow()
                     rowIstiEan("IDArtikla") = dtEan.Rows(i)("IDArtikla")
                     rowIstiEan("EAN") = dtEan.Rows(i)("EAN")
-                    rowIstiEan("Naziv") = dt.Rows(0)("Naziv")
+                    If dt.Rows.Count <> 0 Then rowIstiEan("Naziv") = dt.Rows(0)("Naziv")
                     ' Rows are added to both tables together, so row N in dgv always lines up with
                     ' row N in dgv1.
                     dtNazivIstiEan.Rows.Add(rowIstiEan)
@@ -70,7 +72,7 @@ Public Class frmArtikliIstiEan
                     Dim rowistiIDArtikla As DataRow = dtNazivIstiIDArtikla.NewRow()
                     rowistiIDArtikla("IDArtikla1") = dtIDArtikla.Rows(0)("IDArtikla")
                     rowistiIDArtikla("EAN1") = dtIDArtikla.Rows(0)("EAN")
-                    rowistiIDArtikla("Naziv1") = dt.Rows(0)("Naziv")
+                    If dt.Rows.Count <> 0 Then rowistiIDArtikla("Naziv1") = dt.Rows(0)("Naziv")
                     dtNazivIstiIDArtikla.Rows.Add(rowistiIDArtikla)
                 End If
 
@@ -86,6 +88,9 @@ Public Class frmArtikliIstiEan
             prog1.Visible = False
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message)
 
+        Finally
+            btnPokreni.Enabled = True
+            btnOdustani.Enabled = True
         End Try
     End Sub
 End Class
