@@ -420,7 +420,7 @@ Partial Class frmArtikliLoyality
         '
         Me.IznosPopusta.DataPropertyName = "IznosPopusta"
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        DataGridViewCellStyle2.NullValue = "N2"
+        DataGridViewCellStyle2.Format = "N2"
         Me.IznosPopusta.DefaultCellStyle = DataGridViewCellStyle2
         resources.ApplyResources(Me.IznosPopusta, "IznosPopusta")
         Me.IznosPopusta.Name = "IznosPopusta"
