@@ -50,8 +50,7 @@ Public Class frmArtikliLoyality
     Public Sub Grid()
         Try
             ' Rows(0) requires the card to exist. If there is no card or no selection, this
-            ' throws, and the empty Catch leaves the grid and grupa as they were for the previous
-            ' card.
+            ' throws, and the Catch clears the grid and resets grupa.
             Dim dtaNeaktivan As DataTable = SelectResult("Select Aktivan, RazlogNeaktivnosti,IsGrupa from LoyalityCard where Kartica = '" & KarticaSql() & "'", Nothing, True)
             If dtaNeaktivan.Rows(0)("Aktivan") = True Then
                 picAktivan.Visible = True
@@ -89,7 +88,8 @@ Public Class frmArtikliLoyality
             ' This scrolls to the last row.
             If dgLoyality.RowCount > 1 Then dgLoyality.FirstDisplayedScrollingRowIndex = dgLoyality.RowCount - 1
         Catch ex As Exception
-
+            dgLoyality.DataSource = Nothing
+            grupa = False
         End Try
 
 
@@ -121,7 +121,7 @@ Public Class frmArtikliLoyality
                 ' becomes 12.50, so the comma is not read as a column separator. BrojCjenika
                 ' stores the price-list index plus one, so the third item (index 2) is saved as 3,
                 ' and 0 means no price list.
-                commandString = "Insert into CjenikLoyality (MT,LoyalityKartica, IDArtikla,Popust,IznosPopusta,Cjenik,BrojCjenika, Odjel,Gratis,nGratis) values (" & cboMT.SelectedValue & ",@Kartica," & nudIDArtikla.Value & "," & IIf(rbPopust.Checked, 1, 0) & "," & IIf(rbPopust.Checked, Replace(nudPopust.Value, ",", "."), 0) & "," & IIf(rbCijena.Checked, 1, 0) & "," & IIf(rbCijena.Checked, cboCijena.SelectedIndex + 1, 0) & ",0," & IIf(nudOdjel.Value = 1, IIf(chkGratis.Checked, 1, 0), 0) & "," & IIf(nudOdjel.Value = 1, nudnGratis.Value, 0) & ")"
+                commandString = "Insert into CjenikLoyality (MT,LoyalityKartica, IDArtikla,Popust,IznosPopusta,Cjenik,BrojCjenika, Odjel,Gratis,nGratis) values (" & cboMT.SelectedValue & ",@Kartica," & nudIDArtikla.Value & "," & IIf(rbPopust.Checked, 1, 0) & "," & IIf(rbPopust.Checked, Replace(nudPopust.Value, ",", "."), 0) & "," & IIf(rbCijena.Checked, 1, 0) & "," & IIf(rbCijena.Checked, cboCijena.SelectedIndex + 1, 0) & "," & If(nudOdjel.Value = 0, 0, 1) & "," & IIf(nudOdjel.Value = 1, IIf(chkGratis.Checked, 1, 0), 0) & "," & IIf(nudOdjel.Value = 1, nudnGratis.Value, 0) & ")"
 
             Else
                 commandString = "UPDATE CjenikLoyality " & _
@@ -154,7 +154,7 @@ Public Class frmArtikliLoyality
                 ' The rule is inserted once per group member, with the same values as the selected
                 ' card's rule.
                 commandString = "Insert into CjenikLoyality (MT,LoyalityKartica, IDArtikla,Popust,IznosPopusta,Cjenik,BrojCjenika,Odjel,Gratis,nGratis) " & _
-                                "Select " & cboMT.SelectedValue & ",lc.Kartica," & nudIDArtikla.Value & "," & IIf(rbPopust.Checked, 1, 0) & "," & IIf(rbPopust.Checked, Replace(nudPopust.Value, ",", "."), 0) & "," & IIf(rbCijena.Checked, 1, 0) & "," & IIf(rbCijena.Checked, cboCijena.SelectedIndex + 1, 0) & ",0," & IIf(nudOdjel.Value = 1, IIf(chkGratis.Checked, 1, 0), 0) & "," & IIf(nudOdjel.Value = 1, nudnGratis.Value, 0) & _
+                                "Select " & cboMT.SelectedValue & ",lc.Kartica," & nudIDArtikla.Value & "," & IIf(rbPopust.Checked, 1, 0) & "," & IIf(rbPopust.Checked, Replace(nudPopust.Value, ",", "."), 0) & "," & IIf(rbCijena.Checked, 1, 0) & "," & IIf(rbCijena.Checked, cboCijena.SelectedIndex + 1, 0) & "," & If(nudOdjel.Value = 0, 0, 1) & "," & IIf(nudOdjel.Value = 1, IIf(chkGratis.Checked, 1, 0), 0) & "," & IIf(nudOdjel.Value = 1, nudnGratis.Value, 0) & _
                                 "from LoyalityCard lc inner join (select LoyCardID from LoyalityCard where Kartica =@Kartica) lg on lc.GrupaID=lg.LoyCardID"
 
                 cmd.CommandText = commandString
@@ -165,7 +165,7 @@ Public Class frmArtikliLoyality
             Brisi()
             Grid()
         Catch ex As Exception
-
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -309,6 +309,7 @@ Public Class frmArtikliLoyality
             poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
     End Sub
@@ -514,9 +515,9 @@ Public Class frmArtikliLoyality
         If e.KeyCode = Keys.Delete Then
             If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(3412, "BRISANJE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
             Try
-                ' Unlike btnBrisi, there is no Odjel filter here. An article rule and a department
-                ' rule sharing this ID are both deleted.
-                Dim commandString As String = "Delete from CjenikLoyality where IDArtikla=" & nudIDArtikla.Value & " and MT=" & cboMT.SelectedValue & " and LoyalityKartica =@Kartica"
+                ' As in btnBrisi, the Odjel filter keeps an article rule and a department rule
+                ' sharing this ID apart.
+                Dim commandString As String = "Delete from CjenikLoyality where IDArtikla=" & nudIDArtikla.Value & " and MT=" & cboMT.SelectedValue & " and LoyalityKartica =@Kartica and Odjel = " & nudOdjel.Value
                 Dim cmd As SqlClient.SqlCommand = New SqlClient.SqlCommand(commandString, myConnection)
                 cmd.Parameters.AddWithValue("@Kartica", "" & cboKartice.SelectedValue)
                 cmd.ExecuteNonQuery()
@@ -524,7 +525,7 @@ Public Class frmArtikliLoyality
                 If grupa = True Then
 
 
-                    commandString = "Delete from CjenikLoyality where IDArtikla=" & nudIDArtikla.Value & " and MT=" & cboMT.SelectedValue & " and LoyalityKartica in (select Kartica from LoyalityCard lc inner join (select LoyCardID from LoyalityCard where Kartica =@Kartica) lg on lc.GrupaID=lg.LoyCardID) "
+                    commandString = "Delete from CjenikLoyality where IDArtikla=" & nudIDArtikla.Value & " and MT=" & cboMT.SelectedValue & " and Odjel = " & nudOdjel.Value & " and LoyalityKartica in (select Kartica from LoyalityCard lc inner join (select LoyCardID from LoyalityCard where Kartica =@Kartica) lg on lc.GrupaID=lg.LoyCardID) "
                     cmd.CommandText = commandString
                     cmd.ExecuteNonQuery()
                 End If
