@@ -255,6 +255,7 @@ Public Class frmArtikliStatistika
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
     End Sub
 End Class
