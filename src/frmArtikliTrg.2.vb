@@ -176,7 +176,7 @@ Partial Public Class frmArtikliTrg
         cboTemplate.DataSource = SelectResult("SELECT ID,Naziv from Artikli_naziv_templ", , True)
         cboTemplate.DisplayMember = "Naziv"
         cboTemplate.ValueMember = "ID"
-        cboProizvodjac.SelectedValue = 0L
+        cboTemplate.SelectedValue = 0L
 
     End Sub
 
