@@ -90,6 +90,7 @@ Partial Public Class frmArtikliTrg
         Dim sSQL As String = ""
         Dim myTransaction As SqlTransaction = Nothing
         Dim tblRezultat As New DataTable
+        Dim bNoviArtikl As Boolean = (nudIDArtikla.Value = 0)
         ' One command on the shared myConnection serves every check and statement. The connection
         ' must already be open, since the duplicate checks read through it before any transaction
         ' exists.
@@ -333,14 +334,14 @@ Partial Public Class frmArtikliTrg
 
                 'ako imamo odabran templejt i da, artiklu sa IDem artikla postavi pdvid iz templejta
                 If modSmartOffice.mAzurirajMaticneDrugeDrzave = True Then
-                    ' For a new article the Artikli_Dodatno row is written only later, so the left
-                    ' join finds nothing and SastavID is 0. One row is added per country in the
+                    ' For a new article the Artikli_Dodatno row is written only later, so SastavID
+                    ' is taken from cboSastav. One row is added per country in the
                     ' name template whose Naziv equals the article name exactly. Template rows
                     ' without a country are skipped. pdvid stays NULL when the tax rate has no
                     ' mapping for that country. nazivkasa is the template name cut to 30
                     ' characters.
                     sSQL = "INSERT INTO Artikli_drzave(idartikla,iddrzave,pdvid,naziv,nazivkasa,vanjskiid,sastavid) " & _
-                    "select a.id,atd.iddrzave,pdvm.pdvid,isnull(atd.naziv,''),left(isnull(atd.naziv,''),30),a.VanjskiID ,isnull(ad.SastavID,0) " & _
+                    "select a.id,atd.iddrzave,pdvm.pdvid,isnull(atd.naziv,''),left(isnull(atd.naziv,''),30),a.VanjskiID ," & IIf(IsNothing(cboSastav.SelectedValue) = True, 0, cboSastav.SelectedValue) & " " & _
                              "from artikli a " & _
                              "left join Artikli_Dodatno ad on a.id=ad.IDArtikla " & _
                              "left join Artikli_naziv_templ at on a.naziv=at.naziv " & _
@@ -503,10 +504,9 @@ Partial Public Class frmArtikliTrg
 
 
                     ' The old Artikli_Dodatno row still exists here, because it is deleted and
-                    ' rewritten only after this block, so SastavID comes from the previously saved
-                    ' value, not from cboSastav.
+                    ' rewritten only after this block, so SastavID is taken from cboSastav.
                     sSQL = "INSERT INTO Artikli_drzave(idartikla,iddrzave,pdvid,naziv,nazivkasa,vanjskiid,sastavid) " & _
-                    "select a.id,atd.iddrzave,pdvm.pdvid,isnull(atd.naziv,''),left(isnull(atd.naziv,''),30),a.VanjskiID ,isnull(ad.SastavID,0) " & _
+                    "select a.id,atd.iddrzave,pdvm.pdvid,isnull(atd.naziv,''),left(isnull(atd.naziv,''),30),a.VanjskiID ," & IIf(IsNothing(cboSastav.SelectedValue) = True, 0, cboSastav.SelectedValue) & " " & _
                              "from artikli a " & _
                              "left join Artikli_Dodatno ad on a.id=ad.IDArtikla " & _
                              "left join Artikli_naziv_templ at on a.naziv=at.naziv " & _
@@ -641,6 +641,7 @@ Partial Public Class frmArtikliTrg
                 ' myTransaction is Nothing when the failure happens before BeginTransaction. The
                 ' exception from Rollback is then caught by the inner handler.
                 myTransaction.Rollback()
+                If bNoviArtikl Then nudIDArtikla.Value = 0
                 poruka_radim(True)
             Catch exEx As Exception
                 poruka_radim(True)
