@@ -303,7 +303,7 @@ Partial Public Class frmArtikliTrg
             If dgArtikli.Rows.Count > 0 Then
                 ' Only when the list selection differs from the shown article, the matching row is
                 ' selected and scrolled into view, so the list follows searches by barcode.
-                If dgArtikli.SelectedRows(0).Cells("ID").Value <> IDArtikla Then
+                If dgArtikli.SelectedRows.Count = 0 OrElse dgArtikli.SelectedRows(0).Cells("ID").Value <> IDArtikla Then
                     For i As Integer = 0 To dgArtikli.RowCount - 1
                         If dgArtikli.Rows(i).Cells("ID").Value = IDArtikla Then
                             dgArtikli.Rows(i).Selected = True
@@ -360,6 +360,11 @@ Partial Public Class frmArtikliTrg
         txtVanjskiID.Clear()
         chkMiniBar.Checked = False
         chkAmbalaza.Checked = False
+        chkPrepaid.Checked = False
+        chkBON.Checked = False
+        chkPOVRAT.Checked = False
+        rbAktivanDA.Checked = True
+        rbRoba.Checked = True
     End Sub
 
     Public Sub PuniJMJ()
