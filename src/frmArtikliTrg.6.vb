@@ -145,6 +145,7 @@ Partial Public Class frmArtikliTrg
             btnSpremi.Enabled = True
             btnBrisi.Enabled = True
         Catch ex As Exception
+            If dgArtikli.SelectedRows.Count > 0 Then XtraMessageBox.Show(ml_string(3435, "Greška !!!") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -483,12 +484,12 @@ Partial Public Class frmArtikliTrg
 
     Private Sub btnSviArtikli_Click(sender As System.Object, e As System.EventArgs) Handles btnSviArtikli.Click
         Try
-            ' If loading the article list fails, the catch also skips the second load, and no
+            ' If loading the article list fails, the catch also skips the second load, and the
             ' error is shown.
             UcitajArtikle()
             UcitajArtikleDrzave()
         Catch ex As Exception
-
+            XtraMessageBox.Show(ml_string(3435, "Greška !!!") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
