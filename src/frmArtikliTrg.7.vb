@@ -225,7 +225,11 @@ Partial Public Class frmArtikliTrg
                 ' SpremanjeSlike reads the bytes again from this label's path, so the label must
                 ' hold the file name before the save call.
                 lblSlika.Text = OpenFileDialog1.FileName
-                picKasa.Image = New Bitmap(lblSlika.Text)
+                Dim staraSlika As Image = picKasa.Image
+                Using bmpDatoteka As New Bitmap(lblSlika.Text)
+                    picKasa.Image = New Bitmap(bmpDatoteka)
+                End Using
+                If staraSlika IsNot Nothing Then staraSlika.Dispose()
                 ' CInt throws OverflowException for an article ID above 2,147,483,647.
                 ' BrisanjeSlike takes a Long.
                 SpremanjeSlike(CInt(nudIDArtikla.Value), False)
@@ -421,8 +425,11 @@ Partial Public Class frmArtikliTrg
 
         Dim mySql As String = ""
         Dim NewCommand As SqlClient.SqlCommand = New SqlClient.SqlCommand("", myConnection)
+        Dim tr As SqlClient.SqlTransaction = Nothing
 
         Try
+            tr = myConnection.BeginTransaction()
+            NewCommand.Transaction = tr
 
             ''BRIŠEMO ŠTO POSTOJI
             mySql = "DELETE FROM Artikli_Drzave where IDArtikla=" & nudIDArtikla.Value & " and IDDrzave=" & cboDrzavaPovezivanja.SelectedValue
@@ -434,6 +441,7 @@ Partial Public Class frmArtikliTrg
             " Values (" & cboDrzavaPovezivanja.SelectedValue & "," & nudIDArtikla.Value & "," & cboPDV2.SelectedValue & ",'" & Replace(txtNaziv2.Text, "'", "''") & "','" & Replace(txtNazivKasa2.Text, "'", "''") & "','" & Replace(txtVanjskiID2.Text, "'", "''") & "'," & 0 & ")"
             NewCommand.CommandText = mySql
             NewCommand.ExecuteNonQuery()
+            tr.Commit()
 
             ''UČITAJ PONOVO MAPIRANJE
             UcitajArtikleDrzave()
@@ -444,6 +452,7 @@ Partial Public Class frmArtikliTrg
             Poruka(ml_string(3316, "PODACI USPJEŠNO SPREMLJENI"))
 
         Catch ex As Exception
+            If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
             XtraMessageBox.Show(ml_string(3460, "GREŠKA PRI SPREMANJU ARTIKLA DRUGE DRŽAVE") & vbNewLine & vbNewLine & ex.Message, ml_string(3461, "ARTIKLI DRUGE DRŽAVE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
