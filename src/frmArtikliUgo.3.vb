@@ -336,8 +336,8 @@ Partial Public Class frmArtikliUgo
         Dim sUslov, sUslovOdjel As String
         sUslovOdjel = ""
         ' -1 is the 'SVI ODJELI' row added in PuniOdjele and means no department filter. Any other
-        ' value is appended as a numeric Odjel condition.
-        If Me.cboSortOdjeli.SelectedValue <> -1 Then
+        ' value, when one is set, is appended as a numeric Odjel condition.
+        If Me.cboSortOdjeli.SelectedValue IsNot Nothing AndAlso Me.cboSortOdjeli.SelectedValue <> -1 Then
             sUslovOdjel = " and Odjel=" & Me.cboSortOdjeli.SelectedValue
         End If
         ' Combo index 0 means every listed article type: vrsta below 9, or 11, or 22. Any other
