@@ -57,12 +57,14 @@ Partial Public Class frmArtikliUgo
         End If
 
         '******************************************************************************
-        Dim dtX As DataTable = SelectResult("select Aktivno from PoreziPDV where id=" & cboPorez.SelectedValue, Nothing, True)
-        ' The selected tax rate must be active in PoreziPDV. This runs before the required-field
-        ' checks below.
-        If dtX.Rows(0).Item("Aktivno") = False Then
-            XtraMessageBox.Show("STOPA POREZA NIJE AKTIVNA !!!", ml_string(3332, "NAPOMENA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Sub
+        If cboPorez.SelectedValue IsNot Nothing AndAlso Not IsDBNull(cboPorez.SelectedValue) Then
+            Dim dtX As DataTable = SelectResult("select Aktivno from PoreziPDV where id=" & cboPorez.SelectedValue, Nothing, True)
+            ' The selected tax rate must be active in PoreziPDV. This runs before the required-field
+            ' checks below.
+            If dtX IsNot Nothing AndAlso dtX.Rows.Count > 0 AndAlso dtX.Rows(0).Item("Aktivno") = False Then
+                XtraMessageBox.Show("STOPA POREZA NIJE AKTIVNA !!!", ml_string(3332, "NAPOMENA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
         End If
 
 
