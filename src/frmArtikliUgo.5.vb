@@ -291,8 +291,9 @@ Partial Public Class frmArtikliUgo
 
         Dim command As SqlCommand
 
-        ' The images row for this item (place 3) is deleted and inserted again on every save,
-        ' inside mTransaction. This keeps one row per item.
+        ' The images row for this item (place 3) is deleted and inserted again on every save of
+        ' the second-display picture, inside mTransaction. This keeps one row per item.
+        If m2ndDisplay Then
         Dim cmdDeleteImageArticle = New SqlCommand("delete from images where mjesto_primjene=3 and id_primjene=" & IDArtikla, myConnection, mTransaction)
         cmdDeleteImageArticle.ExecuteNonQuery()
         Dim idNewSlika As Integer
@@ -303,13 +304,15 @@ Partial Public Class frmArtikliUgo
         idNewSlika = cmdDeleteImageArticle.ExecuteScalar()
 
         cmdText = "update images set image = @ImageData where id_slike=" & idNewSlika
+        End If
+        If cmdText = "" Then Exit Sub
         command = New SqlCommand(cmdText, myConnection, mTransaction)
         parameterImageData.Value = ImgBuffer
         command.Parameters.Add(parameterImageData)
         command.CommandText = cmdText
-        Dim binaryKomenda As New SqlCommand(cmdText, myConnection)
+        Dim binaryKomenda As New SqlCommand(cmdText, myConnection, mTransaction)
         parameterImageData.Value = ImgBuffer
-        binaryKomenda.Parameters.Add(parameterImageData)
+        binaryKomenda.Parameters.Add("@ImageData", SqlDbType.Image).Value = ImgBuffer
 
         Try
             ' A failure is only shown in a message box and is not rethrown, so the caller carries
