@@ -145,8 +145,12 @@ Partial Public Class frmArtikliUgo
             ' Open the file if the file exists.
             If OpenFileDialog1.CheckFileExists And OpenFileDialog1.CheckPathExists Then
                 lblSlika.Text = OpenFileDialog1.FileName
-                ' A Bitmap built from a file keeps that file open while the image is in use.
-                picKasa.Image = New Drawing.Bitmap(lblSlika.Text)
+                ' The picture is copied from the file, so the file is not kept open while the image is in use.
+                Dim staraSlika As Drawing.Image = picKasa.Image
+                Using izvorSlika As New Drawing.Bitmap(lblSlika.Text)
+                    picKasa.Image = New Drawing.Bitmap(izvorSlika)
+                End Using
+                If staraSlika IsNot Nothing Then staraSlika.Dispose()
                 SpremanjeSlike(Convert.ToInt32(nudIDArtikla.Value), False)
             End If
         End If
@@ -456,7 +460,7 @@ Partial Public Class frmArtikliUgo
             cboSortOdjeli.SelectedValue = -1
             NapuniGrid(-1, "", -1)
         Catch ex As Exception
-
+            XtraMessageBox.Show(MLString.ml_string(3478, "Greška kod učitavanja artikala iz baze.") & vbCrLf & ex.Message, MLString.ml_string(544, "Artikli"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -500,7 +504,7 @@ Partial Public Class frmArtikliUgo
                 ' must be set before the subgroup, because a group change rebuilds the subgroup
                 ' list.
                 DT = SelectResult("Select * from Artikli_Dodatno where IDArtikla=" & nudIDArtikla.Value & " and Keub=1", Nothing, True)
-                If DT.Rows.Count > 0 Then
+                If DT.Rows.Count > 0 AndAlso cboGrupaKeub.Items.Count > 0 Then
                     chkKeub.Checked = True
                     cboGrupaKeub.SelectedIndex = DT.Rows(0)("GrupaKeub") - 1
                     cboPodgrupaKeub.SelectedIndex = DT.Rows(0)("PodgrupaKeub") - 1
