@@ -129,7 +129,9 @@ Partial Public Class frmArtikliUgo
             If OpenFileDialog1.CheckFileExists And OpenFileDialog1.CheckPathExists Then
                 lblSlika2ndDisplay.Text = OpenFileDialog1.FileName
                 ' A Bitmap built from a file keeps that file open while the image is in use.
+                Dim staraSlika As Image = pic2ndDisplay.Image
                 pic2ndDisplay.Image = New Bitmap(lblSlika2ndDisplay.Text)
+                If staraSlika IsNot Nothing Then staraSlika.Dispose()
                 SpremanjeSlike(Convert.ToInt32(nudIDArtikla.Value), True)
             End If
         End If
