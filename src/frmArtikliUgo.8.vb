@@ -235,6 +235,12 @@ Partial Public Class frmArtikliUgo
     Private Sub btnGlavniEan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGlavniEan.Click
         If OvaBaza.IsGlavna = False Then Poruka(MLString.ml_string(3287, "MATIČNI PODACI SE DEFINIRAJU NA GLAVNOJ BAZI PODATAKA!")) : Exit Sub
 
+        If nudIDArtikla.Value = 0 Then
+            If Not DozvolaOK(20, gUserID, True) Then Exit Sub
+        Else
+            If Not DozvolaOK(21, gUserID, True) Then Exit Sub
+        End If
+
         'Provjera da je odabran neki EAN
         Dim OdabraniEAN As Boolean = False
 
