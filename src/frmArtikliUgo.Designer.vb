@@ -1942,7 +1942,7 @@ Partial Class frmArtikliUgo
         'Postotak
         '
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        DataGridViewCellStyle10.Format = "#,##0,00"
+        DataGridViewCellStyle10.Format = "#,##0.00"
         DataGridViewCellStyle10.NullValue = Nothing
         Me.Postotak.DefaultCellStyle = DataGridViewCellStyle10
         resources.ApplyResources(Me.Postotak, "Postotak")
