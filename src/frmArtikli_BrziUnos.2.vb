@@ -161,7 +161,7 @@ Partial Public Class frmArtikli_BrziUnos
                 myStr = "Opcija" & i
                 ' Each of the five slots holds an option group ID, and 0 means the slot is empty.
                 ' A missing item row or an empty group throws, and the handler keeps only the rows
-                ' added so far.
+                ' added so far and shows the error.
                 If dtbArtikl.Rows(0)(myStr) <> 0 Then
                     dtbCombo = SelectResult("Select * from OpcijeArtiklaGastro where IDGrupe=" & dtbArtikl.Rows(0)(myStr))
                     args(0) = dtbCombo.Rows(0).Item("IDGrupe")
@@ -175,6 +175,8 @@ Partial Public Class frmArtikli_BrziUnos
                 End If
             Next
         Catch ex As Exception
+            ' The form opens with no item (ID -1 or 0), which finds no row; that stays silent.
+            If IDArtikla > 0 Then XtraMessageBox.Show(ex.Message)
         End Try
     End Sub
 
