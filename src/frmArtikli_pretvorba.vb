@@ -300,6 +300,7 @@ Public Class frmArtikli_pretvorba
         If e.KeyCode = Windows.Forms.Keys.Enter Then
             lblNazivArtiklaUlaz.Text = ""
             nudIDArtiklaUlaz.Value = 0
+            lblPLU.Text = "0"
 
             If txtEANArtiklaUlaz.Text <> "" Then
                 Try
@@ -560,6 +561,7 @@ Public Class frmArtikli_pretvorba
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
     End Sub
