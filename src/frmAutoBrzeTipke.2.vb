@@ -28,7 +28,7 @@ Partial Public Class frmAutoBrzeTipke
 
             For i = 0 To dt.Rows.Count - 1
                 ' Pozicija indexes mButton directly, so it must lie in 0..134; a value outside
-                ' that range throws, and the empty Catch leaves the remaining rows unpainted.
+                ' that range throws, and the Catch reports it and leaves the remaining rows unpainted.
                 mButton(dt.Rows(i)("Pozicija")).Tag = dt.Rows(i)("IDArtikla")
                 ' Prefixing "" makes a DBNull Tekst show as an empty caption.
                 mButton(dt.Rows(i)("Pozicija")).Text = "" & dt.Rows(i)("Tekst")
@@ -38,7 +38,7 @@ Partial Public Class frmAutoBrzeTipke
             Next
 
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message, ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -179,6 +179,7 @@ Partial Public Class frmAutoBrzeTipke
             PrikaziOdjele()
             rbLayer1.Focus()
         Catch ex As Exception
+            XtraMessageBox.Show(ex.Message, ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
