@@ -17,8 +17,8 @@ Partial Public Class frmAutoBrzeTipke
     Friend WithEvents chkMPC0 As System.Windows.Forms.CheckBox
 
     ''' <summary>
-    ''' Lists active departments by name for ticking and colouring. Any error is swallowed and
-    ''' leaves the grid empty, so saving then does nothing.
+    ''' Lists active departments by name for ticking and colouring. Any error is shown to the
+    ''' user and leaves the grid empty, so saving then does nothing.
     ''' </summary>
     Private Sub PrikaziOdjele()
         Try
@@ -26,6 +26,7 @@ Partial Public Class frmAutoBrzeTipke
             iTable = SelectResult(" Select ID,Naziv from Odjeli where Aktivan=1 order by Naziv", Nothing, True)
             dgv.DataSource = iTable
         Catch ex As Exception
+            XtraMessageBox.Show(ml_string(3516, "GREŠKA!") & vbNewLine & vbNewLine & ex.Message, ml_string(3509, "Brze tipke"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -222,14 +223,6 @@ Partial Public Class frmAutoBrzeTipke
         Dim sSql As String = ""
         Dim p_Artikli As DataTable = Nothing
         Try
-            ' Only rows with Mali=1 for this cost centre and till are removed, matching what is
-            ' inserted below.
-            sSql = "DELETE from Favoriti where MT=@MT and Kasa=@Kasa and Mali=1"
-            myCmd.CommandText = sSql
-            myCmd.Parameters.Clear()
-            myCmd.Parameters.AddWithValue("@MT", cboMT.SelectedValue)
-            myCmd.Parameters.AddWithValue("@Kasa", cboKasa.SelectedValue)
-            myCmd.ExecuteNonQuery()
 
             Dim sOdabraniOdjeli As String = ""
 
@@ -261,41 +254,57 @@ Partial Public Class frmAutoBrzeTipke
                     ' hold up to twice the number of buttons, and rows past iMax*4 are dropped in
                     ' the loop below.
                     p_Artikli = SelectResult(" Select x.ID,x.Odjel,x.NazivKasa,x.Naziv" & _
-                                             " FROM (Select TOP " & iMax * 4 & " Artikli.ID,Artikli.Odjel,Artikli.NazivKasa,Artikli.Naziv from Artikli " & _
+                                             " FROM (Select * from (Select TOP " & iMax * 4 & " Artikli.ID,Artikli.Odjel,Artikli.NazivKasa,Artikli.Naziv from Artikli " & _
                                              " inner join Cjenik on Artikli.ID=Cjenik.IDArtikla " & _
                                              " where Artikli.Vrsta in (0,4,9,96) and Artikli.Odjel in (" & sOdabraniOdjeli & ") and Artikli.Aktivan=1" & _
                                              " and Cjenik.MT = " & cboMT.SelectedValue & " and Cjenik.Kasa = " & cboKasa.SelectedValue & _
+                                             " order by Artikli.Odjel,Artikli.Naziv)a" & _
                                              " UNION ALL" & _
-                                             " Select TOP " & iMax * 4 & " Artikli.ID,Artikli.Odjel,Artikli.NazivKasa,Artikli.Naziv from Artikli " & _
+                                             " Select * from (Select TOP " & iMax * 4 & " Artikli.ID,Artikli.Odjel,Artikli.NazivKasa,Artikli.Naziv from Artikli " & _
                                              " inner join CjenikPriprema on Artikli.ID=CjenikPriprema.IDArtikla " & _
                                              " where Artikli.Vrsta in (0,4,9,96) and Artikli.Odjel in (" & sOdabraniOdjeli & ") and Artikli.Aktivan=1" & _
-                                             " and CjenikPriprema.MT = " & cboMT.SelectedValue & " and CjenikPriprema.Kasa = " & cboKasa.SelectedValue & ")x" & _
+                                             " and CjenikPriprema.MT = " & cboMT.SelectedValue & " and CjenikPriprema.Kasa = " & cboKasa.SelectedValue & _
+                                             " order by Artikli.Odjel,Artikli.Naziv)b)x" & _
                                              " group by x.ID,x.Odjel,x.NazivKasa,x.Naziv" & _
                                              " order by x.Odjel,x.Naziv", Nothing, True)
                 Else
                     ' Same as above, except that articles whose MPC1 is 0 in either price list are
                     ' left out.
                     p_Artikli = SelectResult(" Select x.ID,x.Odjel,x.NazivKasa,x.Naziv" & _
-                                             " FROM (Select TOP " & iMax * 4 & " Artikli.ID,Artikli.Odjel,Artikli.NazivKasa,Artikli.Naziv from Artikli " & _
+                                             " FROM (Select * from (Select TOP " & iMax * 4 & " Artikli.ID,Artikli.Odjel,Artikli.NazivKasa,Artikli.Naziv from Artikli " & _
                                              " inner join Cjenik on Artikli.ID=Cjenik.IDArtikla " & _
                                              " where Artikli.Vrsta in (0,4,9,96) and Artikli.Odjel in (" & sOdabraniOdjeli & ") and Artikli.Aktivan=1" & _
                                              " and Cjenik.MT = " & cboMT.SelectedValue & " and Cjenik.Kasa = " & cboKasa.SelectedValue & " and Cjenik.MPC1 <> 0" & _
+                                             " order by Artikli.Odjel,Artikli.Naziv)a" & _
                                              " UNION ALL" & _
-                                             " Select TOP " & iMax * 4 & " Artikli.ID,Artikli.Odjel,Artikli.NazivKasa,Artikli.Naziv from Artikli " & _
+                                             " Select * from (Select TOP " & iMax * 4 & " Artikli.ID,Artikli.Odjel,Artikli.NazivKasa,Artikli.Naziv from Artikli " & _
                                              " inner join CjenikPriprema on Artikli.ID=CjenikPriprema.IDArtikla " & _
                                              " where Artikli.Vrsta in (0,4,9,96) and Artikli.Odjel in (" & sOdabraniOdjeli & ") and Artikli.Aktivan=1" & _
-                                             " and CjenikPriprema.MT = " & cboMT.SelectedValue & " and CjenikPriprema.Kasa = " & cboKasa.SelectedValue & " and CjenikPriprema.MPC1 <> 0)x" & _
+                                             " and CjenikPriprema.MT = " & cboMT.SelectedValue & " and CjenikPriprema.Kasa = " & cboKasa.SelectedValue & " and CjenikPriprema.MPC1 <> 0" & _
+                                             " order by Artikli.Odjel,Artikli.Naziv)b)x" & _
                                              " group by x.ID,x.Odjel,x.NazivKasa,x.Naziv" & _
                                              " order by x.Odjel,x.Naziv", Nothing, True)
                 End If
             End If
 
-            ' The delete above has already run, so leaving here means this till has no small
+            ' Nothing has been deleted yet, so leaving here keeps this till's existing small
             ' buttons.
             If p_Artikli.Rows.Count = 0 Then
                 XtraMessageBox.Show(ml_string(3514, "NEMA PODATAKA ZA KREIRANJE BRZIH TIPKI"), "SmartOffice", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
+
+            myTran = myConnection.BeginTransaction()
+            myCmd.Transaction = myTran
+
+            ' Only rows with Mali=1 for this cost centre and till are removed, matching what is
+            ' inserted below.
+            sSql = "DELETE from Favoriti where MT=@MT and Kasa=@Kasa and Mali=1"
+            myCmd.CommandText = sSql
+            myCmd.Parameters.Clear()
+            myCmd.Parameters.AddWithValue("@MT", cboMT.SelectedValue)
+            myCmd.Parameters.AddWithValue("@Kasa", cboKasa.SelectedValue)
+            myCmd.ExecuteNonQuery()
 
             'populacija rasporeda
             For iRowA As Integer = 0 To p_Artikli.Rows.Count - 1
@@ -358,10 +367,14 @@ Partial Public Class frmAutoBrzeTipke
 
             Next
 
+            myTran.Commit()
+            myTran = Nothing
+
             Postavi(1)
             Poruka(ml_string(3515, "BRZE TIPKE USPJEŠNO KREIRANE !"))
 
         Catch ex As Exception
+            If myTran IsNot Nothing AndAlso myTran.Connection IsNot Nothing Then myTran.Rollback()
             XtraMessageBox.Show(ml_string(3516, "GREŠKA!") & vbNewLine & vbNewLine & ex.Message, ml_string(3513, "AUTO KREIRANJE BRZIH TIPKI"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
