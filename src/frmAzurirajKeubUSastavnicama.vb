@@ -21,9 +21,9 @@ Public Class frmAzurirajKeubUSastavnicama
             btnAzuriraj.Enabled = False
             btnOdustani.Enabled = False
             ' Grouping leaves one row per article, so each article is updated once however many
-            ' recipe lines use it. Articles whose setting flag is not 1 are not read, so their
-            ' recipe rows keep their old values.
-            dt = SelectResult("select ProizvodnjaS.IDArtikla,Artikli_Dodatno.Keub,Artikli_Dodatno.GrupaKeub,Artikli_Dodatno.PodgrupaKeub from ProizvodnjaS inner join Artikli_dodatno on ProizvodnjaS.IDArtikla=Artikli_dodatno.IDArtikla where Artikli_Dodatno.Keub = 1 group by ProizvodnjaS.IDArtikla,Artikli_Dodatno.Keub,Artikli_Dodatno.GrupaKeub,Artikli_Dodatno.PodgrupaKeub order by ProizvodnjaS.IDArtikla", Nothing, True)
+            ' recipe lines use it. Articles read are those whose setting flag is 1 or whose
+            ' recipe rows still carry the flag, so switched-off articles are cleared too.
+            dt = SelectResult("select ProizvodnjaS.IDArtikla,Artikli_Dodatno.Keub,Artikli_Dodatno.GrupaKeub,Artikli_Dodatno.PodgrupaKeub from ProizvodnjaS inner join Artikli_dodatno on ProizvodnjaS.IDArtikla=Artikli_dodatno.IDArtikla where Artikli_Dodatno.Keub = 1 or ProizvodnjaS.Keub = 1 group by ProizvodnjaS.IDArtikla,Artikli_Dodatno.Keub,Artikli_Dodatno.GrupaKeub,Artikli_Dodatno.PodgrupaKeub order by ProizvodnjaS.IDArtikla", Nothing, True)
             pbAzuriranje.Maximum = dt.Rows.Count
             pbAzuriranje.Value = 0
             For i As Integer = 0 To dt.Rows.Count - 1
@@ -34,7 +34,7 @@ Public Class frmAzurirajKeubUSastavnicama
                 ' the names would be added twice.
                 command.Parameters.Clear()
                 command.CommandText = "UPDATE ProizvodnjaS SET Keub=@Keub, GrupaKeub = @GrupaKeub, PodgrupaKeub = @PodgrupaKeub where IDArtikla=@IDArtikla"
-                ' Given the query filter, this always writes 1.
+                ' Writes 0 for articles whose setting flag is off.
                 command.Parameters.AddWithValue("@Keub", IIf(CBool(dt.Rows(i).Item("Keub")), 1, 0))
                 command.Parameters.AddWithValue("@GrupaKeub", dt.Rows(i).Item("GrupaKeub"))
                 command.Parameters.AddWithValue("@PodgrupaKeub", dt.Rows(i).Item("PodgrupaKeub"))
@@ -44,7 +44,7 @@ Public Class frmAzurirajKeubUSastavnicama
                 command.ExecuteNonQuery()
             Next
 
-            dt = SelectResult("select ProizvodnjaN.IDSastojka,Artikli_Dodatno.Keub,Artikli_Dodatno.GrupaKeub,Artikli_Dodatno.PodgrupaKeub from ProizvodnjaN inner join Artikli_dodatno on ProizvodnjaN.IDSastojka=Artikli_dodatno.IDArtikla where Artikli_Dodatno.Keub = 1 group by ProizvodnjaN.IDSastojka,Artikli_Dodatno.Keub,Artikli_Dodatno.GrupaKeub,Artikli_Dodatno.PodgrupaKeub order by ProizvodnjaN.IDSastojka", Nothing, True)
+            dt = SelectResult("select ProizvodnjaN.IDSastojka,Artikli_Dodatno.Keub,Artikli_Dodatno.GrupaKeub,Artikli_Dodatno.PodgrupaKeub from ProizvodnjaN inner join Artikli_dodatno on ProizvodnjaN.IDSastojka=Artikli_dodatno.IDArtikla where Artikli_Dodatno.Keub = 1 or ProizvodnjaN.Keub = 1 group by ProizvodnjaN.IDSastojka,Artikli_Dodatno.Keub,Artikli_Dodatno.GrupaKeub,Artikli_Dodatno.PodgrupaKeub order by ProizvodnjaN.IDSastojka", Nothing, True)
             pbAzuriranje.Maximum = dt.Rows.Count
             pbAzuriranje.Value = 0
             For i As Integer = 0 To dt.Rows.Count - 1
