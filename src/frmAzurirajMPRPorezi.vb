@@ -9,6 +9,8 @@ Imports DevExpress.XtraEditors
 ''' </summary>
 Public Class frmAzurirajMPRPorezi
 
+    Private mAzuriranjeUTijeku As Boolean
+
     Private Sub frmAzurirajMPRPorezi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The saved default location is read with VB's GetSetting. When the key is missing, "0" is
         ' used, and the selection only takes effect if an MT with that value is in the list.
@@ -56,7 +58,9 @@ Public Class frmAzurirajMPRPorezi
         Dim cmd As SqlCommand
         Dim i As Long
         ' Only an explicit No cancels; with YesNo buttons, every other result means Yes.
+        If mAzuriranjeUTijeku Then Exit Sub
         If XtraMessageBox.Show(MLString.ml_string(3349, "Jeste li sigurni ?"), MLString.ml_string(3535, "Ažuriranje MPRPorezi"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+        mAzuriranjeUTijeku = True
         upit = ""
         cmd = New SqlCommand("", myConnection)
         ' A timeout of 0 makes SqlCommand wait without limit, so the bulk delete over a long date
@@ -209,6 +213,7 @@ Public Class frmAzurirajMPRPorezi
             pbAzuriranje.Visible = False
             XtraMessageBox.Show(ex.Message, MLString.ml_string(3542, "Greška pri ažuriranju MPRPorezi"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
+        mAzuriranjeUTijeku = False
     End Sub
     ''' <summary>
     ''' Same rebuild as AzurirajPorez1, but for unclosed invoices in RacuniG/RacuniS, writing to
@@ -222,7 +227,9 @@ Public Class frmAzurirajMPRPorezi
         Dim upit As String
         Dim cmd As SqlCommand
         Dim i As Long
+        If mAzuriranjeUTijeku Then Exit Sub
         If XtraMessageBox.Show(MLString.ml_string(3349, "Jeste li sigurni ?"), MLString.ml_string(3543, "Ažuriranje nezaključenih računa - RacuniPorezi"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+        mAzuriranjeUTijeku = True
         upit = ""
         cmd = New SqlCommand("", myConnection)
         cmd.CommandTimeout = 0
@@ -328,6 +335,7 @@ Public Class frmAzurirajMPRPorezi
             pbAzuriranje.Visible = False
             XtraMessageBox.Show(ex.Message, MLString.ml_string(3544, "Greška pri ažuriranju RacuniPorezi"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
+        mAzuriranjeUTijeku = False
     End Sub
     ''' <summary>
     ''' Same rebuild of MprPorezi as AzurirajPorez1, but the VAT ID comes from Artikli.Porez2 and
@@ -342,7 +350,9 @@ Public Class frmAzurirajMPRPorezi
         Dim upit As String
         Dim cmd As SqlCommand
         Dim i As Long
+        If mAzuriranjeUTijeku Then Exit Sub
         If XtraMessageBox.Show(MLString.ml_string(3349, "Jeste li sigurni ?"), MLString.ml_string(3545, "Ažuriranje MPRPorezi PDV2"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+        mAzuriranjeUTijeku = True
         upit = ""
         cmd = New SqlCommand("", myConnection)
         cmd.CommandTimeout = 0
@@ -454,6 +464,7 @@ Public Class frmAzurirajMPRPorezi
             pbAzuriranje.Visible = False
             XtraMessageBox.Show(ex.Message, MLString.ml_string(3542, "Greška pri ažuriranju MPRPorezi"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
+        mAzuriranjeUTijeku = False
     End Sub
 
     ''' <summary>
