@@ -258,6 +258,8 @@ Public Class frmAzurirajNC
             XtraMessageBox.Show(ml_string(3577, "Ažuriranje NC je završeno !"), ml_string(3556, "AŽURIRANJE NC"), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Catch ex As Exception
+            Call poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, ml_string(3556, "AŽURIRANJE NC"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -676,9 +678,9 @@ Public Class frmAzurirajNC
     End Sub
 
     ''' <summary>
-    ''' Recalculates the single article in nudIDArtikla, then runs the ProizvodnjaS, MPRNorm,
-    ''' MPRStavke, RacuniN and RacuniS rollups. No lines are zeroed first, so lines whose norm rows
-    ''' no longer match keep their old NC.
+    ''' Recalculates the single article in nudIDArtikla, then, unless its Vrsta is 9, 96 or 93, runs
+    ''' the ProizvodnjaS, MPRNorm, MPRStavke, RacuniN and RacuniS rollups. No lines are zeroed first,
+    ''' so lines whose norm rows no longer match keep their old NC.
     ''' </summary>
     Private Sub AzurirajJedanArtikl()
         Dim myCommand As New SqlCommand("", myConnection)
@@ -746,7 +748,7 @@ Public Class frmAzurirajNC
             tArtikli = AzurirajNC(cboMT.SelectedValue, Convert.ToInt64(nudIDArtikla.Value), mDatumZaUpdate, CDate(Format(dtpDo.Value, "yyyy-MM-dd 23:59:59")), chkGledajLock.Checked)
             Application.DoEvents()
 
-            If Not mVrstaArtikla = 9 Or Not mVrstaArtikla = 96 Or Not mVrstaArtikla = 93 Then
+            If Not mVrstaArtikla = 9 And Not mVrstaArtikla = 96 And Not mVrstaArtikla = 93 Then
                 myCommand.CommandText = "update C SET C.NC = isnull(A.SumOfAmount,0) from ProizvodnjaS C Inner Join ( " _
                     & "Select round(Sum(NormativNetto*NC),5) As SumOfAmount,id, BrStavke From ProizvodnjaN where Id in (Select ID from ProizvodnjaG where MT=" & cboMT.SelectedValue _
                     & " and ProizvodnjaG.DatumZaklj between '" & Format(mDatumZaUpdate, "yyyy-MM-dd HH:mm:ss") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "') " _
@@ -917,7 +919,7 @@ Public Class frmAzurirajNC
                         & Replace(tPROIZVSTAVKE.Rows(0)("PDVID"), ",", ".") & ", PDVStopa=" _
                         & Replace(tPROIZVSTAVKE.Rows(0)("PDVStopa"), ",", ".") & ", PDVIznos=" _
                         & Replace(tPROIZVSTAVKE.Rows(0)("PDVKn"), ",", ".") _
-                        & " where idglave= " & tPROIZVSTAVKE.Rows(0)("ID") _
+                        & " where idglave= " & tPROIZV.Rows(CInt(i))("IDGlave") _
                         & " and IDArtikla=" & tPROIZV.Rows(CInt(i))("IDArtikla")
                     cmd.ExecuteNonQuery()
                 End If
