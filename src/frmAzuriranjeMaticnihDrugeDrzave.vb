@@ -132,6 +132,9 @@ Public Class frmAzuriranjeMaticnihDrugeDrzave
         Dim l_syncConn_rezerva As SqlConnection
 
         Dim l_Ser As Integer = 1
+
+        Dim l_connection_syncC As SqlConnection = Nothing
+        Dim l_connection_syncC2 As SqlConnection = Nothing
 #End Region
 
         Try
@@ -140,8 +143,8 @@ Public Class frmAzuriranjeMaticnihDrugeDrzave
                     mProsao = True
                     l_Connected_syncC = False
 #Region "Spajanje na udaljenu bazu"
-                    Dim l_connection_syncC As New SqlConnection
-                    Dim l_connection_syncC2 As New SqlConnection
+                    l_connection_syncC = New SqlConnection
+                    l_connection_syncC2 = New SqlConnection
 
                     l_connString = ""
                     l_connString2 = ""
@@ -219,7 +222,6 @@ Public Class frmAzuriranjeMaticnihDrugeDrzave
                         l_akcija_syncc = frmDirektnaKomunikacija.Slanje_JMJ(If(l_Ser = 1, l_connection_syncC, l_connection_syncC2), -1, True, True)
 
                         If l_akcija_syncc Then
-                            mProsao = True
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " OK.")
                         Else
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " NOK.")
@@ -231,7 +233,6 @@ Public Class frmAzuriranjeMaticnihDrugeDrzave
                         l_akcija_syncc = frmDirektnaKomunikacija.Slanje_Odjeli(If(l_Ser = 1, l_connection_syncC, l_connection_syncC2), -1, True, 0L, 0L, True)
 
                         If l_akcija_syncc Then
-                            mProsao = True
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " OK.")
                         Else
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " NOK.")
@@ -244,7 +245,6 @@ Public Class frmAzuriranjeMaticnihDrugeDrzave
                         l_akcija_syncc = frmDirektnaKomunikacija.Slanje_Identifikatora(If(l_Ser = 1, l_connection_syncC, l_connection_syncC2), -1, True, True)
 
                         If l_akcija_syncc Then
-                            mProsao = True
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " OK.")
                         Else
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " NOK.")
@@ -258,7 +258,6 @@ Public Class frmAzuriranjeMaticnihDrugeDrzave
                         l_akcija_syncc = frmDirektnaKomunikacija.Slanje_POSPrinteri(If(l_Ser = 1, l_connection_syncC, l_connection_syncC2), -1, True, True)
 
                         If l_akcija_syncc Then
-                            mProsao = True
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " OK.")
                         Else
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " NOK.")
@@ -271,7 +270,6 @@ Public Class frmAzuriranjeMaticnihDrugeDrzave
                         l_akcija_syncc = frmDirektnaKomunikacija.Slanje_Pregledi(If(l_Ser = 1, l_connection_syncC, l_connection_syncC2), -1, True, True)
 
                         If l_akcija_syncc Then
-                            mProsao = True
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " OK.")
                         Else
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " NOK.")
@@ -286,7 +284,6 @@ Public Class frmAzuriranjeMaticnihDrugeDrzave
                         l_akcija_syncc = frmDirektnaKomunikacija.Slanje_Porezi(If(l_Ser = 1, l_connection_syncC, l_connection_syncC2), -1, True, True, CInt(l_dataReader.Rows(0).Item("drzava")))
 
                         If l_akcija_syncc Then
-                            mProsao = True
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " OK.")
                         Else
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " NOK.")
@@ -299,7 +296,6 @@ Public Class frmAzuriranjeMaticnihDrugeDrzave
 
                         If l_akcija_syncc Then
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " OK.")
-                            mProsao = True
                         Else
                             AzurirajStatus(i, dgv.Rows(i).Cells("Status").Value & " NOK.")
                             mProsao = False
@@ -333,6 +329,12 @@ Public Class frmAzuriranjeMaticnihDrugeDrzave
                 End If
             Next
         Catch mEx As Exception
+            If l_connection_syncC IsNot Nothing AndAlso l_connection_syncC.State <> ConnectionState.Closed Then
+                l_connection_syncC.Close()
+            End If
+            If l_connection_syncC2 IsNot Nothing AndAlso l_connection_syncC2.State <> ConnectionState.Closed Then
+                l_connection_syncC2.Close()
+            End If
             XtraMessageBox.Show(MLString.ml_string(3595, "GREŠKA PRI AŽURIRANJU MATIČNIH PODATAKA U DRUGE DRŽAVE") & vbNewLine & vbNewLine & mEx.Message, MLString.ml_string(3332, "NAPOMENA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
