@@ -315,13 +315,13 @@ Public Class frmAzuriranjeNormativa
                                            "where n.ID=" & DataGridView1.Rows(r).Cells("ID").Value & " and n.BrStavke=" & DataGridView1.Rows(r).Cells("BrStavke").Value
                             Naredba.CommandText = Upit : Naredba.ExecuteNonQuery()
                         End If
-                    ElseIf DataGridView1.Rows(r).Cells("Vrsta").Value = "OTP" Then
+                    ElseIf DataGridView1.Rows(r).Cells("Vrsta").Value = "OTP" OrElse DataGridView1.Rows(r).Cells("Vrsta").Value = "OTPR" Then
                         Naredba.CommandText = "Delete from OtpremnicaN where ID=" & DataGridView1.Rows(r).Cells("ID").Value & " and BrStavke=" & DataGridView1.Rows(r).Cells("BrStavke").Value
                         Naredba.ExecuteNonQuery()
                         ' Shipment lines have no menu branch; every line uses the single-statement
                         ' recipe insert.
                         Naredba.CommandText = "Insert into OtpremnicaN ( ID, BrStavke, Kolicina, IDArtikla, IDSastojka, NormativNetto,NormativBrutto, NC ) " & _
-                                       "select n.id,n.BrStavke,n.kolicina,n.IDArtikla,ISNULL(ISNULL(nmt.idsastojka,ndf.idsastojka),0) idSastojka,ISNULL(ISNULL(nmt.NormativNeto,ndf.NormativNeto),0) NormativNeto,ISNULL(ISNULL(nmt.NormativNeto,ndf.NormativNeto),0) NormativBruto,0 " & _
+                                       "select n.id,n.BrStavke,n.kolicina,n.IDArtikla,ISNULL(ISNULL(nmt.idsastojka,ndf.idsastojka),0) idSastojka,ISNULL(ISNULL(nmt.NormativNeto,ndf.NormativNeto),0) NormativNeto,ISNULL(ISNULL(nmt.NormativBruto,ndf.NormativBruto),0) NormativBruto,0 " & _
                                        "from OtpremnicaS n inner join OtpremnicaG rg on n.ID=rg.id " & _
                                        "left join (select ng.idartikla,ng.mt,ns.* from NormS ns inner join NormG ng on ns.idNorm=ng.idNorm where ng.MT<>-1) nmt on n.IDArtikla=nmt.idartikla and nmt.mt=rg.mt " & _
                                        "left join (select ng.idartikla,ng.mt,ns.* from NormS ns inner join NormG ng on ns.idNorm=ng.idNorm where ng.MT=-1) ndf on n.IDArtikla=ndf.idartikla and not exists (select * from NormG where MT=rg.mt and idartikla=n.idartikla) " & _
@@ -344,7 +344,7 @@ Public Class frmAzuriranjeNormativa
     End Sub
     ''' <summary>
     ''' Recalculates ProizvodnjaN ingredient rows for the checked grid lines. btnPokreni calls it
-    ''' for every mode other than sales, shipment mode included.
+    ''' for production mode.
     ''' </summary>
     Private Sub AzurirajProizvodnju()
         If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(3603, "AŽURIRANJE NORMATIVA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
@@ -424,8 +424,8 @@ Public Class frmAzuriranjeNormativa
 
         ' An empty grid stops here, before the confirmation prompt.
         If DataGridView1.RowCount = 0 Then Poruka(ml_string(3609, "NEMA PODATAKA ZA AŽURIRANJE !")) : Exit Sub
-        ' Every mode other than sales goes through AzurirajProizvodnju.
-        If rbProdaja.Checked Then
+        ' Sales and shipment modes go through AzurirajProdaju, production through AzurirajProizvodnju.
+        If rbProdaja.Checked OrElse rbOtpremnice.Checked Then
             AzurirajProdaju()
         Else
             AzurirajProizvodnju()
