@@ -112,13 +112,16 @@ Public Class frmBH_KalkulacijaHrane
             rpt.SetParameterValue("DatumOd", dtpDatumOd.Value)
             rpt.SetParameterValue("DatumDo", dtpDatumDo.Value)
 
+            poruka_radim(True, "", "")
+
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
 
         Catch ex As Exception
 
-            ' A failure here only clears the busy indicator; no message is shown.
+            ' A failure here clears the busy indicator and shows the error message.
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3615, "GREŠKA PRI PRIKAZU") + vbNewLine + vbNewLine + ex.Message, ml_string(3382, "GREŠKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)   'GREŠKA PRI PRIKAZU
             Return
 
         End Try
