@@ -79,11 +79,12 @@ Public Class frmBH_KnjigaSanka
                 param(3).Value = mStanjeArtikala
                 param(4) = New SqlParameter("@Sort", SqlDbType.Int)
                 param(4).Value = Sort
-                ' If the procedure fails, dt stays Nothing and the grid is emptied without a
-                ' message.
+                ' If the procedure fails, SelectFromSP returns Nothing, and the check below
+                ' passes the error to the outer Catch, which shows it.
                 dt = SelectFromSP("BH_KnjigaSanka", param, Nothing)
             Catch ex As Exception
             End Try
+            If dt Is Nothing Then Throw New Exception(MLString.ml_string(3406, "GREŠKA PRI UČITAVANJU PODATAKA !"))
 
             dgvKnjigaPrometa.DataSource = dt
             dgvKnjigaPrometa.ClearSelection()
@@ -130,9 +131,11 @@ Public Class frmBH_KnjigaSanka
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
-        Catch ex As Exception
-            ' On failure only the busy indicator is reset; no message is shown.
             poruka_radim(True, "", "")
+        Catch ex As Exception
+            ' On failure the busy indicator is reset and the error is shown.
+            poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, MLString.ml_string(3617, "GREŠKA PRI PRIKAZU KNJIGE PROMETA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
