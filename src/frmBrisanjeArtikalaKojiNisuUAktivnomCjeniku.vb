@@ -150,7 +150,7 @@ IcnDalje:
                     Dim dtKalk As New DataTable
                     ' Read before any delete, so the document rows of this item are still known
                     ' when KalkulacijeS is cleaned up at the end.
-                    dtKalk = SelectResult("Select ID, RB from KalkulacijeS where IDArtikla=" & dtArtikli.Rows(n)("IDArtikla") & " group by ID")
+                    dtKalk = SelectResult("Select ID, RB from KalkulacijeS where IDArtikla=" & dtArtikli.Rows(n)("IDArtikla") & " group by ID, RB")
 
                     ' @MT and @Kasa limit only the deletes that name them. The other tables lose
                     ' the item's rows for every location.
