@@ -47,6 +47,19 @@ Public Class frmBrziOdjeliZaTouchKasu
 
     End Sub
 
+    Private Sub cboMT_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.SelectionChangeCommitted
+        ' The till list follows the cost centre chosen in the combo.
+        If PostojiKasa(cboMT.SelectedValue) = True Then
+            cboKasa.DataSource = SelectResult("Select BrBrivovik,NazivBrivovik from brivovik where mt=" & cboMT.SelectedValue & " order by BrBrivovik", Nothing, True)
+            cboKasa.DisplayMember = "NazivBrivovik"
+            cboKasa.ValueMember = "BrBrivovik"
+            NapuniOdjele()
+        Else
+            cboKasa.DataSource = Nothing
+            XtraMessageBox.Show(ml_string(3637, "ZA ODABRANO MJESTO TROŠKA NE POSTOJE DEFINIRANA NAPLATNA MJESTA - BRIVOVIK."), ml_string(3636, "BRZE TIPKE"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+        End If
+    End Sub
+
     Private Sub NapuniOdjele()
         dgOdjeli.DataSource = SelectResult(" Select ID as 'OdjelID',Naziv from Odjeli where Aktivan=1 order by ID", Nothing, True)
         Grid()
