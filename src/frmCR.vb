@@ -54,8 +54,9 @@ Public Class frmCR
 
             cryRpt.Export()
 
-            Dim f As New frmOdabirEmailAdrese(pdfFile, MLString.ml_string(3686, "Slanje pregleda mail-om "), mNazivKorisnika & " " & Date.Now.ToString, "")
-            f.ShowDialog()
+            Using f As New frmOdabirEmailAdrese(pdfFile, MLString.ml_string(3686, "Slanje pregleda mail-om "), mNazivKorisnika & " " & Date.Now.ToString, "")
+                f.ShowDialog()
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.ToString())
