@@ -121,9 +121,10 @@ Partial Public Class frmCjenikUgo
 
 
         Catch ex As Exception
-            ' After an error the code still runs the refresh below, so values the user typed are
-            ' cleared even though nothing was saved.
-            XtraMessageBox.Show(ml_string(3650, "Greška pri ažuriranju cjenika !"), ml_string(231, "Cjenik"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ' After an error the refresh below is skipped, so values the user typed stay on
+            ' screen.
+            XtraMessageBox.Show(ml_string(3650, "Greška pri ažuriranju cjenika !") & vbNewLine & ex.Message, ml_string(231, "Cjenik"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
         Call Postavi()
@@ -251,8 +252,8 @@ Partial Public Class frmCjenikUgo
                 DT_Kasa = Nothing
 
             Else
-                ' Prices are locked for these types, but saving stays enabled. btnSpremi_Click
-                ' checks types 9 and 96 again; type 22 is not checked there.
+                ' Prices are locked for these types. Saving stays enabled for types 9 and 96,
+                ' which btnSpremi_Click checks again; type 22 is enabled once a price is found.
                 nudCijena1.Enabled = False
                 nudCijena2.Enabled = False
                 nudCijena3.Enabled = False
@@ -260,8 +261,10 @@ Partial Public Class frmCjenikUgo
                 nudCijena5.Enabled = False
                 chkOtvorenaCijena.Enabled = False
                 dtpVrijediOd.Enabled = False
+                nudCijena2.Value = 0 : nudCijena3.Value = 0 : nudCijena4.Value = 0 : nudCijena5.Value = 0
+                chkOtvorenaCijena.Checked = False
 
-                btnSpremi.Enabled = True
+                btnSpremi.Enabled = (Vrsta <> 22)
 
 
                 If Vrsta = 22 Then
@@ -316,6 +319,7 @@ Partial Public Class frmCjenikUgo
                     If DT_VrijediOd.Rows.Count > 0 Then dtpVrijediOd.Value = Format(DT_VrijediOd.Rows(0)("VrijediOd"), "dd.MM.yyyy")
                     ' Ovo je stavljeno tako da na kalkulaciji bude cijena usluge sa PDV-om...
                     nudCijena1.Value = DT_Kalkulacija.Rows(0)("MPC") * DT_NormativArtikla.Rows(0)("NormativNeto")
+                    btnSpremi.Enabled = True
 
                     btnSpremi.Focus()
                 Else
