@@ -80,8 +80,9 @@ Partial Public Class frmCjenikUgo
   End Sub
 
   ''' <summary>
-  ''' Loads the registers for the selected cost centre and always clears the grid. Any exception is
-  ''' swallowed without a message.
+  ''' Loads the registers for the selected cost centre and always clears the grid. Any exception
+  ''' clears the register list and the grid; it is not shown, because the load's first call, made
+  ''' before the cost-centre list has its ValueMember, always fails.
   ''' </summary>
   Sub PostaviKasu()
     Try
@@ -96,6 +97,8 @@ Partial Public Class frmCjenikUgo
 
       dgvCjenik.DataSource = Nothing
     Catch ex As Exception
+      cboKasa.DataSource = Nothing
+      dgvCjenik.DataSource = Nothing
     End Try
   End Sub
 
