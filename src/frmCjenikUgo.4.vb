@@ -10,6 +10,9 @@ Partial Public Class frmCjenikUgo
         Dim cmd As New SqlClient.SqlCommand("", myConnection), tr As SqlClient.SqlTransaction, sSQL As String, BrOdabranih As Integer
         cmd.Parameters.AddWithValue("@UserName", "" & My.User.Name)
         cmd.Parameters.AddWithValue("@UserKreiranja", "")
+        cmd.Parameters.AddWithValue("@UserAktiviranja", DBNull.Value)
+        cmd.Parameters.AddWithValue("@DatumAktiviranja", DBNull.Value)
+        cmd.Parameters.AddWithValue("@OtvorenaCijena", DBNull.Value)
 
         If dgvCjenik.RowCount > 0 Then
             BrOdabranih = 0
@@ -67,7 +70,7 @@ Partial Public Class frmCjenikUgo
 
                     End If
                 Next
-                tr.Commit() : Postavi()
+                tr.Commit() : tr = Nothing : Postavi()
 
                 ProvjeraVrsteAplikacije()
                 If GetSetting("Bratenex", "OM", "Orderman", "0") = "1" Then
@@ -77,7 +80,7 @@ Partial Public Class frmCjenikUgo
 
                 modSmartOffice.Poruka(ml_string(3659, "AKTIVIRANJE USPJEŠNO !"))
             Catch ex As Exception
-                tr.Rollback()
+                If tr IsNot Nothing Then tr.Rollback()
                 XtraMessageBox.Show(ml_string(3660, "Greška kod aktiviranja cjenika.") & vbNewLine & ex.Message, ml_string(231, "Cjenik"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
@@ -97,8 +100,11 @@ Partial Public Class frmCjenikUgo
 
                             If dt.Rows.Count > 0 Then
                                 cmd.Parameters("@UserKreiranja").Value = "" & dt.Rows(0)("UserKreiranja")
-                                sSQL = "INSERT INTO CjenikArhiva (MT, Kasa, IDArtikla, MPC1, MPC2, MPC3, MPC4, MPC5, NC, Rabat, UserKreiranja, DatumKreiranja, UserAktiviranja, DatumAktiviranja, OtvorenaCijena) VALUES (" & cboMT.SelectedValue & "," & cboKasa.SelectedValue & "," & _
-                                        dgvCjenik.Rows(i).Cells("IDArtikla").Value & "," & Replace(dt.Rows(0)("MPC1"), ",", ".") & "," & Replace(dt.Rows(0)("MPC2"), ",", ".") & "," & Replace(dt.Rows(0)("MPC3"), ",", ".") & "," & Replace(dt.Rows(0)("MPC4"), ",", ".") & "," & Replace(dt.Rows(0)("MPC5"), ",", ".") & "," & Replace(dt.Rows(0)("NC"), ",", ".") & "," & Replace(dt.Rows(0)("Rabat"), ",", ".") & ",@UserKreiranja,'" & Format(dt.Rows(0)("DatumKreiranja"), "yyyy-MM-dd HH:mm:ss") & "',@UserName,'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "'," & IIf(chkOtvorenaCijena.Checked, 1, 0) & ")"
+                                cmd.Parameters("@UserAktiviranja").Value = dt.Rows(0)("UserAktiviranja")
+                                cmd.Parameters("@DatumAktiviranja").Value = dt.Rows(0)("DatumAktiviranja")
+                                cmd.Parameters("@OtvorenaCijena").Value = dt.Rows(0)("OtvorenaCijena")
+                                sSQL = "INSERT INTO CjenikArhiva (MT, Kasa, IDArtikla, MPC1, MPC2, MPC3, MPC4, MPC5, NC, Rabat, UserKreiranja, DatumKreiranja, UserAktiviranja, DatumAktiviranja, UserDeaktiviranja, DatumDeaktiviranja, OtvorenaCijena) VALUES (" & cboMT.SelectedValue & "," & cboKasa.SelectedValue & "," & _
+                                        dgvCjenik.Rows(i).Cells("IDArtikla").Value & "," & Replace(dt.Rows(0)("MPC1"), ",", ".") & "," & Replace(dt.Rows(0)("MPC2"), ",", ".") & "," & Replace(dt.Rows(0)("MPC3"), ",", ".") & "," & Replace(dt.Rows(0)("MPC4"), ",", ".") & "," & Replace(dt.Rows(0)("MPC5"), ",", ".") & "," & Replace(dt.Rows(0)("NC"), ",", ".") & "," & Replace(dt.Rows(0)("Rabat"), ",", ".") & ",@UserKreiranja,'" & Format(dt.Rows(0)("DatumKreiranja"), "yyyy-MM-dd HH:mm:ss") & "',@UserAktiviranja,@DatumAktiviranja,@UserName,'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "',@OtvorenaCijena)"
 
                                 cmd.CommandText = sSQL : cmd.ExecuteNonQuery()
 
@@ -117,7 +123,7 @@ Partial Public Class frmCjenikUgo
                             'Briše iz tablice CjenikPriprema
                             sSQL = "DELETE FROM CjenikPriprema WHERE MT = " & cboMT.SelectedValue & " AND Kasa = " & cboKasa.SelectedValue & " AND IDArtikla = " & dgvCjenik.Rows(i).Cells("IDArtikla").Value
                             cmd.CommandText = sSQL : cmd.ExecuteNonQuery()
-                            tr.Commit()
+                            tr.Commit() : tr = Nothing
                         End If
                     End If
                 Next
@@ -132,7 +138,7 @@ Partial Public Class frmCjenikUgo
 
                 modSmartOffice.Poruka(ml_string(3659, "AKTIVIRANJE USPJEŠNO !"))
             Catch ex As Exception
-                tr.Rollback()
+                If tr IsNot Nothing Then tr.Rollback()
                 XtraMessageBox.Show(ml_string(3660, "Greška kod aktiviranja cjenika.") & vbNewLine & ex.Message, ml_string(231, "Cjenik"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
