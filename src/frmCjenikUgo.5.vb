@@ -106,11 +106,13 @@ Partial Public Class frmCjenikUgo
                             If Not Dektiviraj_Cjenik(sqlconnection, cboMT.SelectedValue, cboKasa.SelectedValue, dgvCjenik.Rows(lastRow).Cells("IDArtikla").Value) Then
 
                                 poruka_radim(True, "", "")
+                                sqlconnection.Close()
                                 XtraMessageBox.Show(MLString.ml_string(3671, "GREŠKA PRI DEAKTIVIRANJU CJENIKA") & vbCrLf & vbCrLf & MLString.ml_string(3667, "MT: ") & cboMT.Text & vbCrLf & MLString.ml_string(3669, "KASA: ") & cboKasa.Text & vbCrLf & MLString.ml_string(3672, "ARTIKL: ") & dgvCjenik.Rows(lastRow).Cells("Naziv").Value, MLString.ml_string(3665, "DEAKTIVIRANJE"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                 Exit Sub
                             End If
                         End If
                     Next
+                    sqlconnection.Close()
                 End If
             End If
         End If
@@ -179,6 +181,8 @@ Partial Public Class frmCjenikUgo
             Next
             ' The grid reload and the optional Orderman flag run only after the commit succeeds.
             tr.Commit()
+            tr = Nothing
+            cmd.Transaction = Nothing
 
             Postavi()
             ProvjeraVrsteAplikacije()
@@ -193,8 +197,12 @@ Partial Public Class frmCjenikUgo
 
             Poruka(MLString.ml_string(3673, "DEAKTIVIRANJE USPJEŠNO !"))
         Catch ex As Exception
-            tr.Rollback()
-            XtraMessageBox.Show(MLString.ml_string(3674, "Greška kod deaktiviranja cjenika.") & vbCrLf & ex.Message, MLString.ml_string(231, "Cjenik"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If tr IsNot Nothing Then
+                tr.Rollback()
+                XtraMessageBox.Show(MLString.ml_string(3674, "Greška kod deaktiviranja cjenika.") & vbCrLf & ex.Message, MLString.ml_string(231, "Cjenik"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Else
+                XtraMessageBox.Show(MLString.ml_string(3673, "DEAKTIVIRANJE USPJEŠNO !") & vbCrLf & ex.Message, MLString.ml_string(231, "Cjenik"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            End If
         End Try
     End Sub
 
@@ -290,14 +298,15 @@ Partial Public Class frmCjenikUgo
                     cmd.ExecuteNonQuery()
                 End If
             Next
+            i = -1
 
             Postavi()
             ProvjeraVrsteAplikacije()
             Poruka(MLString.ml_string(3676, "BRISANJE USPJEŠNO !"))
         Catch ex As Exception
-            ' i still holds the row being processed when the error occurred, so the message names
-            ' that article.
-            XtraMessageBox.Show(MLString.ml_string(3677, "Greška kod brisanja artikla ") & dgvCjenik.Rows(i).Cells("Naziv").Value, MLString.ml_string(231, "Cjenik"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ' i still holds the row being processed when a delete failed, so the message names
+            ' that article. After the loop i is -1 and no article is named.
+            XtraMessageBox.Show(MLString.ml_string(3677, "Greška kod brisanja artikla ") & If(i >= 0, dgvCjenik.Rows(i).Cells("Naziv").Value, ""), MLString.ml_string(231, "Cjenik"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
