@@ -71,8 +71,9 @@ Partial Public Class frmCjenikUgo
 
                         ' Each of these assignments throws if the cell holds DBNull or, for the
                         ' NumericUpDowns, a value outside the control's Minimum and Maximum. The
-                        ' catch below then stops here, so the later fields keep the previous row's
-                        ' values.
+                        ' catch below then stops here and shows the error; the later fields keep the
+                        ' previous row's values. The active list has no DatumOd, so its empty cell
+                        ' leaves the date as it is.
                         lblNazivArtikla.Text = dgvCjenik.Rows(i).Cells("Naziv").Value
                         nudIDArtikla.Value = dgvCjenik.Rows(i).Cells("IDArtikla").Value
                         nudCijena1.Value = dgvCjenik.Rows(i).Cells("MPC1").Value
@@ -81,7 +82,7 @@ Partial Public Class frmCjenikUgo
                         nudCijena4.Value = dgvCjenik.Rows(i).Cells("MPC4").Value
                         nudCijena5.Value = dgvCjenik.Rows(i).Cells("MPC5").Value
                         chkOtvorenaCijena.Checked = dgvCjenik.Rows(i).Cells("OtvorenaCijena").Value
-                        dtpVrijediOd.Value = dgvCjenik.Rows(i).Cells("DatumOd").Value
+                        If dgvCjenik.Rows(i).Cells("DatumOd").Value IsNot Nothing Then dtpVrijediOd.Value = dgvCjenik.Rows(i).Cells("DatumOd").Value
 
                         ' Stops after the first matching row, so with a multi-row selection the
                         ' topmost selected row wins.
@@ -90,7 +91,7 @@ Partial Public Class frmCjenikUgo
                 Next
             End If
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -273,6 +274,7 @@ Partial Public Class frmCjenikUgo
             dx_ispis("dx_rpt_cjenik", dt, Nothing, Nothing, IIf(rbCjenikPriprema.Checked = True, MLString.ml_string(3684, "CJENIK U PRIPREMI"), MLString.ml_string(3685, "AKTIVNI CJENIK")), cboMT.Text, cboKasa.Text, "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
