@@ -166,7 +166,7 @@ Public Class frmDozvoleradaMT
                 btnBrisi.Enabled = False
 
             Catch ex As Exception
-                MsgBox(ex)
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
@@ -245,7 +245,7 @@ Public Class frmDozvoleradaMT
                 btnBrisi.Enabled = False
 
             Catch ex As Exception
-                MsgBox(ex)
+                MsgBox(ex.Message)
             End Try
         End If
 
