@@ -61,6 +61,8 @@ Public Class frmFakturirajVI
             btnKreirajRacune.Visible = True
 
         Catch ex As Exception
+            btnKreirajRacune.Visible = False
+            XtraMessageBox.Show(ex.Message, MLString.ml_string(3382, "GREŠKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
 
         End Try
@@ -377,7 +379,7 @@ IdiNaSljedeciDan:
         Dim zadnji As Long
 
         Try
-            sql = "SELECT MAX(Z) AS Max FROM MprGlava WHERE MT = " & myTable.Rows(0)("mt") & " AND Kasa = " & myTable.Rows(0)("KasaFaktura") & " and godina=" & Year(ZBO_Datum(myTable.Rows(0)("mt")))
+            sql = "SELECT MAX(Z) AS Max FROM MprGlava WHERE MT = " & myTable.Rows(0)("mt") & " AND Kasa = " & cboKasaZaFakturu.SelectedValue & " and godina=" & Godina
             tabela = modSmartOffice.SelectResultThread(sql)
 
             If IsDBNull(tabela.Rows(0)("Max")) Then
@@ -471,7 +473,8 @@ IdiNaSljedeciDan:
             sqlsql = ""
             cmdcmd = New SqlCommand("")
             cmdcmd.Connection = myConnection
-            sqlsql = "CREATE TABLE #RacuniZaFakturu ( MT bigint,  Datum datetime, IDArtikla bigint, Kolicina numeric (18,3), " &
+            sqlsql = "IF OBJECT_ID('tempdb..#RacuniZaFakturu') IS NOT NULL DROP TABLE #RacuniZaFakturu; " &
+                        "CREATE TABLE #RacuniZaFakturu ( MT bigint,  Datum datetime, IDArtikla bigint, Kolicina numeric (18,3), " &
                         "naziv nvarchar (100) ) "
             cmdcmd.CommandText = sqlsql
             cmdcmd.ExecuteNonQuery()
@@ -512,6 +515,9 @@ IdiNaSljedeciDan:
             PofarbajNemapirane()
             poruka_radim(True, "", "")
         Catch ex As Exception
+            If myConnectionKaEldedorju1.State <> ConnectionState.Closed Then
+                myConnectionKaEldedorju1.Close()
+            End If
             poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3811, "GREŠKA !"), MLString.ml_string(3812, "sp DajProdajuMojih"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -524,6 +530,7 @@ IdiNaSljedeciDan:
         Dim IMaNeArtikla As Boolean
         Dim Jedna, Dva As Integer
         IMaNeArtikla = False
+        btnKreirajRacune.Enabled = True
 
         For Jedna = 0 To dgv.RowCount - 1
             If dgv.Rows(Jedna).Cells("IDArtikla").Value = -1 Then
@@ -555,6 +562,7 @@ IdiNaSljedeciDan:
             mTSopa = Nothing
         Catch ex As Exception
             PDVStopa = 0.0
+            Throw
         End Try
 
     End Function
