@@ -120,6 +120,10 @@ Public Class frmFinTroskovi
             Exit Sub
         End If
 
+        If nudID.Value = 0 Then
+            Exit Sub
+        End If
+
         If DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(3310, "JESTE LI SIGURNI ?"), MLString.ml_string(3412, "BRISANJE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
@@ -175,8 +179,8 @@ Public Class frmFinTroskovi
         Try
             ' Filling nudID here switches Save to update mode and gives Delete its target row.
             nudID.Value = dgv.SelectedRows(0).Cells("id").Value
-            txtNaziv.Text = dgv.SelectedRows(0).Cells("naziv").Value
-            txtKonto.Text = dgv.SelectedRows(0).Cells("konto").Value
+            txtNaziv.Text = Convert.ToString(dgv.SelectedRows(0).Cells("naziv").Value)
+            txtKonto.Text = Convert.ToString(dgv.SelectedRows(0).Cells("konto").Value)
         Catch ex As Exception
 
         End Try
