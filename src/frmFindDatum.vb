@@ -26,10 +26,11 @@ Public Class frmFindDatum
             Me.ShowDialog()
 
         Catch ex As Exception
+            mbCancel = True
         End Try
 
-        ' Cancel returns 1 January 1900 as a no-date marker; any other outcome, including an error
-        ' swallowed above, returns the picker value.
+        ' Cancel, or an error swallowed above, returns 1 January 1900 as a no-date marker; any other
+        ' outcome returns the picker value.
         If mbCancel = False Then
             FindDatum = dtpDatumOd.Value
         Else
