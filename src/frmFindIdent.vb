@@ -88,8 +88,8 @@ Public Class frmFindIdent
                 dgv.DataSource = SelectResult("Select IdentID, NazivIdent from Identifikatori where " & queryPartIdent & " and IDGrupe = " & IDGrupe & " ORDER BY NazivIdent", Nothing, True)
                 Grid()
                 Try
-                    ' mbCancel is not reset before showing, so the result depends on which close
-                    ' handler ran last.
+                    ' mbCancel starts as True, so only the confirming handlers mark a selection.
+                    mbCancel = True
                     Me.ShowDialog()
                 Catch ex As Exception
                 End Try
