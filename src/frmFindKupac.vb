@@ -103,7 +103,11 @@ Public Class frmFindKupac
         ElseIf e.KeyCode = 222 Then
             txtInput.Text &= "Ć"
 
-        Else : txtInput.Text &= Chr(e.KeyCode)
+        ElseIf e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Then
+            txtInput.Text &= Chr(CInt(e.KeyCode) - CInt(Keys.NumPad0) + 48)
+
+        ElseIf (e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z) Or (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) Or e.KeyCode = Keys.Space Then
+            txtInput.Text &= Chr(e.KeyCode)
         End If
     End Sub
 
@@ -155,11 +159,11 @@ Public Class frmFindKupac
         ' this dialog and not the caller.
         SendKeys.Send("{DOWN}")
         Grid()
-        ' An exception from the dialog is discarded, and the result then depends on mbCancel as it
-        ' stands.
+        ' An exception from the dialog is treated as a cancel, so 0 is returned.
         Try
             Me.ShowDialog()
         Catch ex As Exception
+            mbCancel = True
         End Try
 
         If mbCancel = False Then
@@ -226,13 +230,13 @@ Public Class frmFindKupac
         If dgvKupci.RowCount > 0 Then
             frmNoviKupac.nudIDKupca.Value = dgvKupci.SelectedRows(0).Cells("ID").Value
             Dim tblKupac As DataTable = SelectResult("Select * from AdresarEvidencijski where id=" & dgvKupci.SelectedRows(0).Cells("ID").Value, Nothing, True)
-            frmNoviKupac.txtMB.Text = tblKupac.Rows(0).Item("MB")
-            frmNoviKupac.txtOIB.Text = tblKupac.Rows(0).Item("PB")
-            frmNoviKupac.txtNaziv.Text = tblKupac.Rows(0).Item("Naziv")
-            frmNoviKupac.txtAdresa.Text = tblKupac.Rows(0).Item("Adresa")
-            frmNoviKupac.txtPTT.Text = tblKupac.Rows(0).Item("PTT")
-            frmNoviKupac.txtGrad.Text = tblKupac.Rows(0).Item("Grad")
-            frmNoviKupac.txtDrzava.Text = tblKupac.Rows(0).Item("Drzava")
+            frmNoviKupac.txtMB.Text = tblKupac.Rows(0).Item("MB").ToString()
+            frmNoviKupac.txtOIB.Text = tblKupac.Rows(0).Item("PB").ToString()
+            frmNoviKupac.txtNaziv.Text = tblKupac.Rows(0).Item("Naziv").ToString()
+            frmNoviKupac.txtAdresa.Text = tblKupac.Rows(0).Item("Adresa").ToString()
+            frmNoviKupac.txtPTT.Text = tblKupac.Rows(0).Item("PTT").ToString()
+            frmNoviKupac.txtGrad.Text = tblKupac.Rows(0).Item("Grad").ToString()
+            frmNoviKupac.txtDrzava.Text = tblKupac.Rows(0).Item("Drzava").ToString()
             frmNoviKupac.nudIDDrzave.Value = tblKupac.Rows(0).Item("id_drzave")
             frmNoviKupac.nudMT.Value = tblKupac.Rows(0).Item("MT")
             frmNoviKupac.txtMB.Focus()
