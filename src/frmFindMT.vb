@@ -70,7 +70,7 @@ Public Class frmFindMT
             sSQL = "Select MT, NazivMT from MT where Aktivan=1 order by MT"
         ElseIf VrstaMT = 4 Then
             sSQL = "Select case when isnull(x.Mtmp,0)=0 then 0 else 1  end as OdabirMT, MT.MT, MT.NazivMT from MT " & _
-                            " Left Join (Select MTMP from MtVPMtMP where MtVP=101) x on MT.MT=x.MTMP" & _
+                            " Left Join (Select MTMP from MtVPMtMP where MtVP=" & mMtVP & ") x on MT.MT=x.MTMP" & _
                            " where MT.Vrsta <> 4 "
         End If
 
