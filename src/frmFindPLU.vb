@@ -161,7 +161,7 @@ Public Class frmFindPLU
             mbCancel = True
             Me.Close()
         ElseIf e.KeyCode = Keys.F10 Then
-            ' F10 rebuilds the type filter from nud0 through nud5, where 999 marks an unused box.
+            ' F10 rebuilds the type filter from nud0 through nud6, where 999 marks an unused box.
             ' It also drops the supplier restriction. For example, nud0 = 1 and nud1 = 3 with the
             ' rest at 999 gives "(Vrsta = 1 OR VRSTA = 3)".
             AskDobavljac = False
@@ -181,6 +181,9 @@ Public Class frmFindPLU
             If nud5.Value <> 999 Then
                 gFilt = gFilt & " OR VRSTA = " & nud5.Value
             End If
+            If nud6.Value <> 999 Then
+                gFilt = gFilt & " OR VRSTA = " & nud6.Value
+            End If
             gFilt = gFilt & ")"
 
             If GetSetting("Bratenex", "OM", "DefApp", "0") = "0" Or GetSetting("Bratenex", "OM", "DefApp", "0") = "2" Then
@@ -192,6 +195,7 @@ Public Class frmFindPLU
             SelectResult("Select ID,Naziv from Artikli where (Naziv like '%" & EscapeSql(txtInput.Text) & "%') and Aktivan = 1 and " & gFilt & " ORDER BY Naziv", myRemConn, True)
 
             End If
+            Grid()
         ElseIf e.KeyCode = Keys.F5 Then
             txtInput.Select()
         ElseIf e.KeyCode = Keys.F6 Then
@@ -305,6 +309,7 @@ Public Class frmFindPLU
         Try
             ' ShowDialog blocks until Close is called. Closing a modal form hides it without
             ' disposing it, so the grid and its selection can still be read afterwards.
+            mbCancel = True
             Me.ShowDialog()
         Catch ex As Exception
 
