@@ -58,7 +58,7 @@ Public Class frmFindPLU1
 
     Private Sub Artikli1DataGridView_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Artikli1DataGridView.Click
         'odznaciti ako je već označeno
-        If Artikli1DataGridView.RowCount > 0 Then
+        If Artikli1DataGridView.RowCount > 0 AndAlso Artikli1DataGridView.HitTest(Artikli1DataGridView.PointToClient(Control.MousePosition).X, Artikli1DataGridView.PointToClient(Control.MousePosition).Y).RowIndex >= 0 Then
             ' The check column is ReadOnly, so ticks change only through this toggle, the
             ' Enter-free click on a row, and chkOznaciSve. With FullRowSelect, SelectedRows(0) is
             ' the clicked row.
@@ -90,7 +90,7 @@ Public Class frmFindPLU1
         ElseIf e.KeyCode = Keys.F7 Then
             txtSifra.Select()
 
-        ElseIf e.KeyCode = Keys.Left Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Right Or e.KeyCode = Keys.Down Or e.KeyCode = Keys.F10 Or e.KeyCode = Keys.Capital Or e.KeyCode = Keys.Tab Then
+        ElseIf e.KeyCode = Keys.Left Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Right Or e.KeyCode = Keys.Down Or e.KeyCode = Keys.F10 Or e.KeyCode = Keys.Capital Or e.KeyCode = Keys.Tab Or e.KeyCode = Keys.ShiftKey Or e.KeyCode = Keys.ControlKey Then
             Exit Sub
 
         ElseIf e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
@@ -112,6 +112,9 @@ Public Class frmFindPLU1
 
         ElseIf e.KeyCode = Keys.OemQuotes Then
             txtInput.Text = txtInput.Text & "Ć"
+
+        ElseIf e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Then
+            txtInput.Text = txtInput.Text & Chr(CInt(e.KeyCode) - CInt(Keys.NumPad0) + Asc("0"))
 
         Else
             ' Other keys add their key code as a character, e.g. Keys.A (65) gives "A", always
