@@ -43,7 +43,7 @@ Public Class frmFindPLU2
     Private Sub txtInput_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInput.TextChanged
         Dim MyDB As String
         ' Single quotes are doubled so the typed text stays inside the SQL string literal.
-        MyDB = "Select ID,Naziv from Artikli where (Naziv like '%" & Replace(txtInput.Text, "'", "''") & "%') and Aktivan = 1 "
+        MyDB = "Select ID,Naziv from Artikli inner join Artikli_Dodatno on Artikli.ID = Artikli_Dodatno.IDArtikla where (Naziv like '%" & Replace(txtInput.Text, "'", "''") & "%') and Artikli.Aktivan = 1 and Artikli_Dodatno.DnevnaPonuda = 1 "
         ' Rebinding rebuilds the rows, so ticks in the unbound OdabirPLU column are lost whenever
         ' the filter text changes.
         Artikli1DataGridView.DataSource = SelectResult(MyDB, Nothing, True)
@@ -88,6 +88,14 @@ Public Class frmFindPLU2
         e.KeyCode = Keys.Down Or _
         e.KeyCode = Keys.F10 Or _
         e.KeyCode = Keys.CapsLock Or _
+        e.KeyCode = Keys.ShiftKey Or _
+        e.KeyCode = Keys.ControlKey Or _
+        e.KeyCode = Keys.Home Or _
+        e.KeyCode = Keys.End Or _
+        e.KeyCode = Keys.F1 Or _
+        e.KeyCode = Keys.F2 Or _
+        e.KeyCode = Keys.F3 Or _
+        e.KeyCode = Keys.F4 Or _
         e.KeyCode = Keys.Tab Then Exit Sub
 
         If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
@@ -107,6 +115,8 @@ Public Class frmFindPLU2
             txtInput.Text = txtInput.Text & "Ž"
         ElseIf e.KeyCode = Keys.OemQuotes Then
             txtInput.Text = txtInput.Text & "Ć"
+        ElseIf e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Then
+            txtInput.Text = txtInput.Text & Chr(CInt(e.KeyCode) - CInt(Keys.NumPad0) + 48)
         Else
             ' Letter keys arrive uppercase because Keys values match the uppercase ASCII codes.
             txtInput.Text = txtInput.Text & Chr(e.KeyCode)
