@@ -129,6 +129,7 @@ Public Class frmFindPLUOtvaranjeStola
             dgv.DataSource() = SelectResult("Select ID,Naziv from Artikli where (Naziv like '%" & txtInput.Text.Replace("'", "''") & "%') and Aktivan = 1 and (Vrsta=9 or Vrsta=93 or Vrsta=0 or Vrsta=1) ORDER BY Naziv", Nothing, True)
         End If
 
+        mbCancel = True
         Try
             Me.ShowDialog()
         Catch ex As Exception
