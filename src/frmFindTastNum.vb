@@ -86,7 +86,7 @@ Public Class frmFindTastNum
 
         If mbCancel = False Then
 
-            If Not IsNumeric(txtBroj.Text) Then
+            If Len(txtBroj.Text) > 0 AndAlso Not IsNumeric(txtBroj.Text) Then
                 Poruka(ml_string(3821, "KRIVI UNOS"))
                 Application.DoEvents()
                 txtBroj.SelectAll()
@@ -95,8 +95,8 @@ Public Class frmFindTastNum
                 FindTastNum = 0
             Else
                 ' A typed point becomes a comma to match the comma button, e.g. "12.5" becomes
-                ' "12,5". The parse follows the current culture.
-                FindTastNum = Convert.ToDecimal(Replace(txtBroj.Text, ".", ","))
+                ' "12,5". The parse reads the comma as the decimal separator.
+                FindTastNum = Convert.ToDecimal(Replace(txtBroj.Text, ".", ","), New System.Globalization.NumberFormatInfo With {.NumberDecimalSeparator = ",", .NumberGroupSeparator = "."})
             End If
         Else
             FindTastNum = 0
