@@ -17,9 +17,9 @@ Public Class frmFiskalPhoneArtBezKalk
 
         report.SetParameterValue("NazivDokumenta", ml_string(6378, "FiskalPhone - ARTIKLI BEZ KALKULACIJE"))
         report.SetParameterValue("NazivKorisnika", mNazivKorisnika)
-        ' Here the parameter name itself goes through ml_string, so the text for 3826 must still
-        ' match the report's parameter name.
-        report.SetParameterValue(ml_string(3826, "AdresaKorisnika"), mAdresaKorisnika)
+        ' The parameter name is passed as a literal, so it always matches the report's parameter
+        ' name.
+        report.SetParameterValue("AdresaKorisnika", mAdresaKorisnika)
         report.SetParameterValue("Tel", mTelefon)
         report.SetParameterValue("Fax", mFax)
         report.SetParameterValue("Ziro", mZiro)
