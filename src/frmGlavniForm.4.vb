@@ -295,6 +295,7 @@ Partial Public Class frmGlavniForm
                 ' The result file is read only after DIGIWTCP exits, so the status read belongs to
                 ' this transfer and not to the previous one.
                 ps.WaitForExit()
+                ps.Dispose()
 
 
                 Using sr As New StreamReader(mSmartOfficeTalvenor & "\Vage\result")
@@ -303,7 +304,7 @@ Partial Public Class frmGlavniForm
                     ' Only the first line of the result file is checked. A line ending in "-5"
                     ' reports a failed transfer. A line ending in "0" reports success. Any other
                     ' ending shows no message, and the loop moves on.
-                    If Mid(Podatak, Len(Podatak) - 1, 2) = "-5" Then
+                    If Microsoft.VisualBasic.Strings.Right(Podatak, 2) = "-5" Then
                         If imp2 = 1 Then
                             Poruka(MLString.ml_string(5912, "FORMATI ETIKETA") + vbNewLine + _
                                    MLString.ml_string(5913, "VAGA: ") & VagaPostavke.Rows(i).Item("Naziv") & vbNewLine & MLString.ml_string(5914, "IP ADRESA: ") & VagaPostavke.Rows(i).Item("IPAdresa") & vbNewLine & MLString.ml_string(5915, "STATUS: KOMUNIKACIJA NIJE USPJELA"))
@@ -315,7 +316,7 @@ Partial Public Class frmGlavniForm
                                    MLString.ml_string(5913, "VAGA: ") & VagaPostavke.Rows(i).Item("Naziv") & vbNewLine & MLString.ml_string(5914, "IP ADRESA: ") & VagaPostavke.Rows(i).Item("IPAdresa") & vbNewLine & MLString.ml_string(5915, "STATUS: KOMUNIKACIJA NIJE USPJELA"))
                         End If
                         System.Windows.Forms.Application.DoEvents()
-                    ElseIf Mid(Podatak, Len(Podatak), 1) = "0" Then
+                    ElseIf Microsoft.VisualBasic.Strings.Right(Podatak, 1) = "0" Then
                         If imp2 = 1 Then
                             Poruka(MLString.ml_string(5912, "FORMATI ETIKETA") + vbNewLine + _
                                    MLString.ml_string(5913, "VAGA: ") & VagaPostavke.Rows(i).Item("Naziv") & vbNewLine & MLString.ml_string(5914, "IP ADRESA: ") & VagaPostavke.Rows(i).Item("IPAdresa") & vbNewLine & MLString.ml_string(5918, "STATUS: KOMUNIKACIJA JE USPJELA"))
