@@ -306,7 +306,7 @@ Partial Public Class frmGlavniForm
     Private Sub bb_update_baze_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bb_update_baze.ItemClick
         ' Only an explicit No leaves before any work starts. The update itself runs inside the Try
         ' below.
-        If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5936, "AŽURIRANJE BAZE PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = Windows.Forms.DialogResult.No Then
+        If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5936, "AŽURIRANJE BAZE PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
 
