@@ -52,9 +52,9 @@ Partial Public Class frmGlavniForm
                         ' One command object is reused for every MT, so the parameters are cleared
                         ' to leave only this MT's values.
                         cmd.Parameters.Clear()
-                        ' minlock is sent as a yyyy-MM-dd HH:mm:ss string, which SQL Server
-                        ' converts when comparing it with DatumZaklj.
-                        cmd.Parameters.AddWithValue("@minlock", Format(minlock, "yyyy-MM-dd HH:mm:ss"))
+                        ' minlock is sent as a date value, which SQL Server compares directly
+                        ' with DatumZaklj.
+                        cmd.Parameters.AddWithValue("@minlock", minlock)
                         cmd.Parameters.AddWithValue("@MT", dt_MT_all.Rows(i)("MT"))
                         ' Each MT runs as its own batch. If one throws, the loop stops and the
                         ' batches already run for earlier MTs stay applied.
@@ -186,6 +186,7 @@ Partial Public Class frmGlavniForm
             ' and the caption keeps its old text.
             bb_helpdesk.Caption = bei_helpdesk.EditValue
         Catch ex As Exception
+            Call XtraMessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -195,6 +196,7 @@ Partial Public Class frmGlavniForm
     Private Sub bb_helpdesk_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bb_helpdesk.ItemClick
         ' Process.Start hands the link text to the shell, which opens a URL in the default
         ' browser.
+        If String.IsNullOrWhiteSpace("" & bei_helpdesk_link.EditValue) Then Exit Sub
         Process.Start(bei_helpdesk_link.EditValue)
     End Sub
 
@@ -367,7 +369,7 @@ Partial Public Class frmGlavniForm
 
             ' Orders in this group have neither "100" nor "101" in Napomena, so this group never
             ' overlaps the two above.
-            dt = SelectResult("Select ID from NarucivanjeG where LorrarenStatus = 0 and Zakljuceno=1 and CHARINDEX('100',Napomena) = 0 and CHARINDEX('101',Napomena) = 0", Nothing, True)
+            dt = SelectResult("Select ID from NarucivanjeG where LorrarenStatus = 0 and Zakljuceno=1 and CHARINDEX('100',ISNULL(Napomena,'')) = 0 and CHARINDEX('101',ISNULL(Napomena,'')) = 0", Nothing, True)
             If dt.Rows.Count > 0 Then
                 frmPristigliPodaciLorraren.btnNarudzbeOstalo.Visible = True
             Else
@@ -382,7 +384,7 @@ Partial Public Class frmGlavniForm
             frmPristigliPodaciLorraren.Show()
 
         Catch ex As Exception
-
+            Call XtraMessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
