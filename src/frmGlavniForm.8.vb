@@ -45,8 +45,9 @@ Partial Public Class frmGlavniForm
         Try
             zaglavlje1 = SmartOffice.modSmartOffice.SelectDSFromSP("daj_realizaciju_xica", spArray, tablice, Nothing)
         Catch ex As Exception
-
-
+            poruka_radim(True, "", "")
+            moj_msgbox("Podaci studentske prehrane NISU učitani" & vbLf & ex.Message, "Uvoz podataka", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
+            Exit Sub
         End Try
         If zaglavlje1 Is Nothing OrElse zaglavlje1.Tables.Count < 3 OrElse zaglavlje1.Tables(0).Rows.Count = 0 Then
             poruka_radim(True, "", "")
@@ -84,6 +85,7 @@ Partial Public Class frmGlavniForm
                     stringOdabraniArtikli += vbLf & rw("naziv_artikla") & "  (" & rw("brartikla") & "), MT=" & rw("mt").ToString & ", Kasa=" & rw("kasa").ToString
                 End If
             Next
+            poruka_radim(True, "", "")
             moj_msgbox("Nemapirani artikli :" & vbLf & stringOdabraniArtikli, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
         Else
             Try
@@ -194,6 +196,7 @@ Partial Public Class frmGlavniForm
                 poruka_radim(True, "", "")
                 moj_msgbox("Podaci studentske prehrane učitani", "Uvoz podataka", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
             Catch ex As Exception
+                poruka_radim(True, "", "")
                 moj_msgbox("Podaci studentske prehrane NISU učitani" & vbLf & ex.Message, "Uvoz podataka", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
             End Try
 
