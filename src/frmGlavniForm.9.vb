@@ -55,6 +55,7 @@ Partial Public Class frmGlavniForm
 
 pok:
         moj_msgbox("Ne možete spajati artikle na bazi u kojoj je bilo prometa !", "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        Exit Sub
 
         frm_spajanje_artikala.MdiParent = Me
         frm_spajanje_artikala.Show()
@@ -136,7 +137,7 @@ pok:
         Dim myCommand As SqlClient.SqlCommand = New SqlClient.SqlCommand("", myConnection)
 
         ' Every card update uses this one transaction and is committed once, after both tables. An
-        ' error outside the per-row handlers rolls back the work done so far.
+        ' error, including a failed row update, rolls back the work done so far.
         mTransaction = myConnection.BeginTransaction()
         myCommand.Transaction = mTransaction
 
@@ -146,8 +147,8 @@ pok:
 
             For i As Integer = 0 To tmpPom.Rows.Count - 1
 
-                ' If one row's update fails, that row keeps its old code and the loop goes on to
-                ' the next row. Rows already updated are not undone.
+                ' If one row's update fails, the error is passed on and the whole conversion
+                ' is rolled back.
                 Try
 
                     ' Matching on the old value updates every row that holds it, so duplicate
@@ -159,7 +160,7 @@ pok:
                     myCommand.ExecuteNonQuery()
 
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
             Next
@@ -178,7 +179,7 @@ pok:
                     myCommand.ExecuteNonQuery()
 
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
             Next
