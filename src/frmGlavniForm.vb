@@ -24,9 +24,8 @@ Partial Public Class frmGlavniForm
             tblConfig = Config()
             If tblConfig.Rows.Count > 0 Then
 
-                ' The "" & prefix turns a DBNull column into an empty string. Fields assigned
-                ' without it throw on DBNull, and the empty Catch then leaves every later field
-                ' with its previous value.
+                ' The "" & prefix turns a DBNull column into an empty string. The other fields
+                ' take the value used when no config row exists if their column is DBNull.
                 mNazivKorisnika = "" & tblConfig.Rows(0).Item("NazivKorisnika")
                 mAdresaKorisnika = "" & tblConfig.Rows(0).Item("Adresa")
                 mTelefon = "" & tblConfig.Rows(0).Item("Tel1") & "   " & "" & tblConfig.Rows(0).Item("Tel2")
@@ -34,31 +33,31 @@ Partial Public Class frmGlavniForm
                 mZiro = "" & tblConfig.Rows(0).Item("Ziro")
                 mMB = "" & tblConfig.Rows(0).Item("MB")
                 mOIB = "" & tblConfig.Rows(0).Item("PB")
-                mSUSPDV = tblConfig.Rows(0).Item("SusPDV")
-                mR12 = tblConfig.Rows(0).Item("R12")
-                mDrzava = tblConfig.Rows(0).Item("Drzava")
-                mIban = tblConfig.Rows(0).Item("Iban")
-                mSwift = tblConfig.Rows(0).Item("Swift")
-                mIban2 = tblConfig.Rows(0).Item("Iban2")
-                mSwift2 = tblConfig.Rows(0).Item("Swift2")
-                mIban3 = tblConfig.Rows(0).Item("Iban3")
-                mSwift3 = tblConfig.Rows(0).Item("Swift3")
-                mVrstaNC = tblConfig.Rows(0).Item("VrstaNC")
-                mStanjeArtikala = tblConfig.Rows(0).Item("StanjeArtikala")
-                mPovezivanjePoduzeca = tblConfig.Rows(0).Item("PovezivanjePoduzeca")
-                mAzurirajMaticneDrugeDrzave = tblConfig.Rows(0).Item("AzurirajMaticneDrugeDrzave")
-                mDevizniRac_Devize = tblConfig.Rows(0).Item("DevizniRacDevize")
-                mEori = tblConfig.Rows(0).Item("Eori")
-                mEmailAdresa = tblConfig.Rows(0).Item("EmailAdresa")
-                mSMTPServerPORT = tblConfig.Rows(0).Item("SMTPServerPORT")
+                mSUSPDV = CfgVrijednost(tblConfig.Rows(0).Item("SusPDV"), 1)
+                mR12 = CfgVrijednost(tblConfig.Rows(0).Item("R12"), 1)
+                mDrzava = CfgVrijednost(tblConfig.Rows(0).Item("Drzava"), 0)
+                mIban = CfgVrijednost(tblConfig.Rows(0).Item("Iban"), "")
+                mSwift = CfgVrijednost(tblConfig.Rows(0).Item("Swift"), "")
+                mIban2 = CfgVrijednost(tblConfig.Rows(0).Item("Iban2"), "")
+                mSwift2 = CfgVrijednost(tblConfig.Rows(0).Item("Swift2"), "")
+                mIban3 = CfgVrijednost(tblConfig.Rows(0).Item("Iban3"), "")
+                mSwift3 = CfgVrijednost(tblConfig.Rows(0).Item("Swift3"), "")
+                mVrstaNC = CfgVrijednost(tblConfig.Rows(0).Item("VrstaNC"), 1)
+                mStanjeArtikala = CfgVrijednost(tblConfig.Rows(0).Item("StanjeArtikala"), 1)
+                mPovezivanjePoduzeca = CfgVrijednost(tblConfig.Rows(0).Item("PovezivanjePoduzeca"), False)
+                mAzurirajMaticneDrugeDrzave = CfgVrijednost(tblConfig.Rows(0).Item("AzurirajMaticneDrugeDrzave"), False)
+                mDevizniRac_Devize = CfgVrijednost(tblConfig.Rows(0).Item("DevizniRacDevize"), False)
+                mEori = CfgVrijednost(tblConfig.Rows(0).Item("Eori"), "")
+                mEmailAdresa = CfgVrijednost(tblConfig.Rows(0).Item("EmailAdresa"), "")
+                mSMTPServerPORT = CfgVrijednost(tblConfig.Rows(0).Item("SMTPServerPORT"), 0)
 
-                mMjestoKorisnika = tblConfig.Rows(0).Item("Mjesto")
-                mKucniBrojKorisnika = tblConfig.Rows(0).Item("KucniBroj")
-                mUdioJMJTRGPrimka = tblConfig.Rows(0).Item("UdioJMJTRGPrimka")
-                mSmartLoySRV = tblConfig.Rows(0).Item("SmartLoySRV")
+                mMjestoKorisnika = CfgVrijednost(tblConfig.Rows(0).Item("Mjesto"), "")
+                mKucniBrojKorisnika = CfgVrijednost(tblConfig.Rows(0).Item("KucniBroj"), "")
+                mUdioJMJTRGPrimka = CfgVrijednost(tblConfig.Rows(0).Item("UdioJMJTRGPrimka"), 0)
+                mSmartLoySRV = CfgVrijednost(tblConfig.Rows(0).Item("SmartLoySRV"), 0)
 
 
-                mSmartCommSRV = tblConfig.Rows(0).Item("SmartCommSRV")
+                mSmartCommSRV = CfgVrijednost(tblConfig.Rows(0).Item("SmartCommSRV"), 0)
             Else
                 mNazivKorisnika = ""
                 mAdresaKorisnika = ""
@@ -254,6 +253,11 @@ Partial Public Class frmGlavniForm
         End Try
 
     End Sub
+
+    Private Function CfgVrijednost(ByVal vrijednost As Object, ByVal zadano As Object) As Object
+        If IsDBNull(vrijednost) Then Return zadano
+        Return vrijednost
+    End Function
 
     Private Sub SaveXmlToDatabase(ByVal xmlToSave As Xml.XmlDocument)
         Try
