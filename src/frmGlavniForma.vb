@@ -13,7 +13,7 @@ Partial Public Class frmGlavniForm
             ' the timer is disabled and nothing here turns it back on.
             If Not ProvjeriVI() Then
                 Timer2.Enabled = False
-                btnPodaciLorraren.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
+                btnPodaciLorraren1.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
                 Exit Sub
             End If
 
