@@ -394,6 +394,10 @@ Public Class frmHH
             btnNoviUnos.Enabled = False
 
         Catch ex As Exception
+            XtraMessageBox.Show(MLString.ml_string(3891, "GREŠKA PRI UČITAVANJU HAPPY HOUR PODATAKA") & vbNewLine & ex.Message, MLString.ml_string(676, "HAPPY HOUR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Prazni()
+            btnSpremi.Enabled = False
+            btnNoviUnos.Enabled = True
         End Try
 
     End Sub
@@ -416,7 +420,7 @@ Public Class frmHH
                 Dim s As String = ""
                 Dim cmd As New SqlClient.SqlCommand("", myConnection)
 
-                s = " DELETE FROM HHGlava where ID=" & nudID.Value & ";  DELETE FROM HH where ID=" & nudID.Value
+                s = " DELETE FROM HHGlava where ID=" & dgvHHGlave.SelectedRows(0).Cells("ID").Value & ";  DELETE FROM HH where ID=" & dgvHHGlave.SelectedRows(0).Cells("ID").Value & ";  DELETE FROM HHStavke where ID=" & dgvHHGlave.SelectedRows(0).Cells("ID").Value
                 cmd.CommandText = s
                 cmd.ExecuteNonQuery()
 
@@ -472,6 +476,7 @@ Public Class frmHH
         End If
 
         If dgvArtikli.RowCount = 0 Then Exit Sub
+        If nudID.Value = 0 Then Exit Sub
 
         Dim z As Integer
         Dim s As String = ""
