@@ -537,10 +537,12 @@ Public Class frmHappyHour
 
       Next
 
-      ' Any failure before this line leaves the previous grid contents in place.
+      ' Any failure before this line clears the grid and shows a message.
       dgvHHGlave.DataSource = dt1
       SrediGridGlave()
     Catch ex As Exception
+      dgvHHGlave.DataSource = Nothing
+      XtraMessageBox.Show(MLString.ml_string(3888, "GREŠKA PRI UČITAVANJU HAPPY HOUR POSTAVKI") & vbCrLf & ex.Message, MLString.ml_string(676, "HAPPY HOUR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
 
   End Sub
@@ -627,13 +629,14 @@ Public Class frmHappyHour
                 "@UserName,'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "',@UserName,'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "')"
 
             myCommand.CommandText = SQLstring
-            ' A failing insert skips the remaining IDs without any message. The grid is reloaded
+            ' A failing insert skips the remaining IDs and shows a message. The grid is reloaded
             ' afterwards either way, so the rows inserted before the failure show up.
             myCommand.ExecuteNonQuery()
           End If
         Next
       End If
     Catch ex As Exception
+      XtraMessageBox.Show(MLString.ml_string(3822, "GREŠKA PRI SPREMANJU PODATAKA") & vbCrLf & ex.Message, MLString.ml_string(676, "HAPPY HOUR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
 
     UcitajGlave()
@@ -729,9 +732,9 @@ Public Class frmHappyHour
         Dim SQLstring As String = ""
         Dim myCommand As New SqlCommand("", myConnection)
 
-        ' The delete uses nudID, which only a click on a row sets. Moving the highlight with the
-        ' keyboard does not change which row is deleted.
-        SQLstring = " DELETE FROM HH where ID=" & nudID.Value & " and MT=" & cboMT.SelectedValue & " and Kasa=" & cboKasa.SelectedValue
+        ' The delete uses the ID of the highlighted row. With no row highlighted, SelectedRows(0)
+        ' throws and the Catch shows the error.
+        SQLstring = " DELETE FROM HH where ID=" & dgvHHGlave.SelectedRows(0).Cells("ID").Value & " and MT=" & cboMT.SelectedValue & " and Kasa=" & cboKasa.SelectedValue
 
         myCommand.CommandText = SQLstring
         myCommand.ExecuteNonQuery()
