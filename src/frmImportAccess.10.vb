@@ -81,7 +81,7 @@ Partial Public Class frmImportAccess
                         End If
                         cmd.CommandText = "INSERT INTO OtpisS (IDGlave,BrStavke,IDArtikla,UnesenaKolicina,UnesenaCijena,UdioJMJ,Kolicina,NC,PDVID,PDVStopa,PDVIznos,EAN,IDProdArtikla,NazivProdArt,KolProdArtikla) VALUES (" & rsStavke.Fields("ID").Value & "," & rsStavke.Fields("BrStavke").Value & "," & rsStavke.Fields("BrojArtikla").Value & "," & _
                             Replace(rsStavke.Fields("Kolicina").Value, ",", ".") & "," & Replace(rsStavke.Fields("NC").Value, ",", ".") & ",1," & Replace(rsStavke.Fields("Kolicina").Value, ",", ".") & "," & Replace(rsStavke.Fields("NC").Value, ",", ".") & "," & intCjenovnik & "," & Stope(intCjenovnik) & "," & _
-                            Replace((rsStavke.Fields("NC").Value * Stope(intCjenovnik)) / 100, ",", ".") & ",'" & "" & Replace(rsArtikli.Fields("Sifra").Value & "", "'", "''") & "'," & rsStavke.Fields("ProdArtikal").Value & ",'" & "" & Replace(rsStavke.Fields("ProdArtikalTXT").Value & "", "'", "''") & "'," & Replace(rsStavke.Fields("ProdArtKol").Value, ",", ".") & _
+                            Replace((rsStavke.Fields("NC").Value * Stope(intCjenovnik)) / 100, ",", ".") & ",'" & "" & Replace(If(rsArtikli.EOF, "", rsArtikli.Fields("Sifra").Value) & "", "'", "''") & "'," & rsStavke.Fields("ProdArtikal").Value & ",'" & "" & Replace(rsStavke.Fields("ProdArtikalTXT").Value & "", "'", "''") & "'," & Replace(rsStavke.Fields("ProdArtKol").Value, ",", ".") & _
                             ")"
                         cmd.ExecuteNonQuery()
                         rsArtikli.Close()
@@ -93,8 +93,8 @@ Partial Public Class frmImportAccess
                             intCjenovnik = rsArtikli.Fields("Porez").Value
                         End If
                         cmd.CommandText = "INSERT INTO OtpisS (IDGlave,BrStavke,IDArtikla,Kolicina,NC,Marza,MarzaIznos,PDVID,PDVStopa,PDVIznos,Ambalaza,MPC,EAN) VALUES (" & rsStavke.Fields("ID").Value & "," & rsStavke.Fields("BrStavke").Value & "," & rsStavke.Fields("BrojArtikla").Value & "," & _
-                            Replace(rsStavke.Fields("Kolicina").Value, ",", ".") & "," & Replace(rsStavke.Fields("NC").Value, ",", ".") & "," & Replace(((rsStavke.Fields("VPC").Value / rsStavke.Fields("Marza").Value) - 1) * 100, ",", ".") & "," & Replace(rsStavke.Fields("Marza").Value, ",", ".") & "," & intCjenovnik & "," & Stope(intCjenovnik) & "," & Replace(rsStavke.Fields("PDV").Value, ",", ".") & _
-                            "," & Replace(rsStavke.Fields("Ambalaza").Value, ",", ".") & "," & Replace(rsStavke.Fields("MPC").Value, ",", ".") & ",'" & "" & Replace(rsArtikli.Fields("Sifra").Value & "", "'", "''") & "')"
+                            Replace(rsStavke.Fields("Kolicina").Value, ",", ".") & "," & Replace(rsStavke.Fields("NC").Value, ",", ".") & "," & If(rsStavke.Fields("NC").Value = 0, "0", Replace(((rsStavke.Fields("VPC").Value / rsStavke.Fields("NC").Value) - 1) * 100, ",", ".")) & "," & Replace(rsStavke.Fields("Marza").Value, ",", ".") & "," & intCjenovnik & "," & Stope(intCjenovnik) & "," & Replace(rsStavke.Fields("PDV").Value, ",", ".") & _
+                            "," & Replace(rsStavke.Fields("Ambalaza").Value, ",", ".") & "," & Replace(rsStavke.Fields("MPC").Value, ",", ".") & ",'" & "" & Replace(If(rsArtikli.EOF, "", rsArtikli.Fields("Sifra").Value) & "", "'", "''") & "')"
                         cmd.ExecuteNonQuery()
                         rsArtikli.Close()
                     End If
@@ -108,7 +108,7 @@ Partial Public Class frmImportAccess
             Next
 
             ' Copies the dates once all headers exist.
-            cmd.CommandText = "Update OtpisG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno"
+            cmd.CommandText = "Update OtpisG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno where UserOrg='Prijenos access'"
             cmd.ExecuteNonQuery()
 
             ProgressBar11.Value = ProgressBar11.Maximum
