@@ -134,7 +134,7 @@ Partial Public Class frmImportAccess
                         rsStavkeAccess.Fields("BrojArtikla").Value & "," & _
                        Replace(rsStavkeAccess.Fields("Kolicina").Value, ",", ".") & "," & _
                        Replace(rsStavkeAccess.Fields("NC").Value, ",", ".") & "," & _
-                          IIf(rsStavkeAccess.Fields("Marza").Value = 0, 0, Replace((((rsStavkeAccess.Fields("VPC").Value / rsStavkeAccess.Fields("Marza").Value) - 1) * 100), ",", ".")) & "," & _
+                          If(rsStavkeAccess.Fields("Marza").Value = 0, "0", Replace((((rsStavkeAccess.Fields("VPC").Value / rsStavkeAccess.Fields("Marza").Value) - 1) * 100), ",", ".")) & "," & _
                        Replace(rsStavkeAccess.Fields("Marza").Value, ",", ".") & "," & _
                        PDV & "," & _
                        PDVs(PDV) & "," & _
@@ -171,6 +171,9 @@ Partial Public Class frmImportAccess
             ' No transaction wraps the inserts, so rows written before an error stay in SQL
             ' Server.
             CMessageBox.Show(ex.Message, "Povrat", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If rsArtiklAccess.State = ObjectStateEnum.adStateOpen Then rsArtiklAccess.Close()
+            If rsStavkeAccess.State = ObjectStateEnum.adStateOpen Then rsStavkeAccess.Close()
+            If rsAccess.State = ObjectStateEnum.adStateOpen Then rsAccess.Close()
             rsAccess = Nothing
             Return False
 
