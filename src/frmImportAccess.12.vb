@@ -39,7 +39,7 @@ Partial Public Class frmImportAccess
                 "INSERT INTO MedjusklG(ID,Otpremno,Dopremno,Datum,Godina,RBMedjuskl,VrstaSkladista,Ulaz,Zakljuceno,UserOrg,DatumOrg,UserZaklj,DatumZaklj,Z, " & _
                 "Storno,DatumStorno, UserStorno)" & _
                 " VALUES(" & rsAccess.Fields("ID").Value & "," & rsAccess.Fields("Otpremno").Value & "," & rsAccess.Fields("Dopremno").Value & ",'" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "'," & _
-                Now.Year & "," & rsAccess.Fields("Broj").Value & ",'" & Replace("" & rsAccess.Fields("VrstaSKL").Value, "'", "''") & "'," & IIf(rsAccess.Fields("Vrsta").Value = 1, 1, 0) & "," & IIf(rsAccess.Fields("Zakljuceno").Value = True, 1, 0) & ",'" & _
+                CDate(rsAccess.Fields("Datum").Value).Year & "," & rsAccess.Fields("Broj").Value & ",'" & Replace("" & rsAccess.Fields("VrstaSKL").Value, "'", "''") & "'," & IIf(rsAccess.Fields("Vrsta").Value = 1, 1, 0) & "," & IIf(rsAccess.Fields("Zakljuceno").Value = True, 1, 0) & ",'" & _
                 "Prijenos access','" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "','" & "Prijenos access','" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "'," & _
                 IIf(IsDBNull(rsAccess.Fields("Z").Value), 0, rsAccess.Fields("Z").Value) & "," & _
                 IIf(rsAccess.Fields("Storno").Value = True, 1, 0) & ",'" & Format(IIf(IsDBNull(rsAccess.Fields("DatumStorna").Value), DateSerial(1900, 1, 1), rsAccess.Fields("DatumStorna").Value), "yyyy-MM-dd HH:mm:ss") & "','" & _
