@@ -171,6 +171,9 @@ Partial Public Class frmImportAccess
         Catch ex As Exception
             ' No transaction is used, so rows written before the error stay in SQL Server.
             CMessageBox.Show(ex.Message, "Inventura", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            If rsAccess2.State <> ADODB.ObjectStateEnum.adStateClosed Then rsAccess2.Close()
+            If rsInventuraS.State <> ADODB.ObjectStateEnum.adStateClosed Then rsInventuraS.Close()
+            If rsAccess.State <> ADODB.ObjectStateEnum.adStateClosed Then rsAccess.Close()
             rsAccess = Nothing
             Inventure = False
         End Try
