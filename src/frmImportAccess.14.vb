@@ -113,8 +113,8 @@ Partial Public Class frmImportAccess
                     ' Tax amount is NovaCijena times the rate. For example, a price of 50 with
                     ' class 3 (23) gives 11.5.
                     cmd1.Parameters.AddWithValue("@PDVIznos", Replace(((RsAccessStavke.Fields("NovaCijena").Value * PorezIznos(Porez)) / 100), ",", "."))
-                    cmd1.Parameters.AddWithValue("@EAN", "" & Trim(RsAccessArtikli.Fields("Sifra").Value))
-                    cmd1.Parameters.AddWithValue("@Ambalaza", Replace(RsAccessArtikli.Fields("Ambalaza").Value, ",", "."))
+                    cmd1.Parameters.AddWithValue("@EAN", If(RsAccessArtikli.EOF, "", "" & Trim(RsAccessArtikli.Fields("Sifra").Value)))
+                    cmd1.Parameters.AddWithValue("@Ambalaza", If(RsAccessArtikli.EOF, "0", Replace(RsAccessArtikli.Fields("Ambalaza").Value, ",", ".")))
                     cmd1.Parameters.AddWithValue("@StaraMPC", Replace(RsAccessStavke.Fields("StaraCijena").Value, ",", "."))
                     cmd1.Parameters.AddWithValue("@NovaMPC", Replace(RsAccessStavke.Fields("NovaCijena").Value, ",", "."))
                     cmd1.ExecuteNonQuery()
@@ -133,6 +133,9 @@ Partial Public Class frmImportAccess
             Return True
         Catch ex As Exception
             CMessageBox.Show(ex.Message, MLString.ml_string(3941, "Zapisnik"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If (RsAccessArtikli.State And ObjectStateEnum.adStateOpen) <> 0 Then RsAccessArtikli.Close()
+            If (RsAccessStavke.State And ObjectStateEnum.adStateOpen) <> 0 Then RsAccessStavke.Close()
+            If (rsAccess.State And ObjectStateEnum.adStateOpen) <> 0 Then rsAccess.Close()
             rsAccess = Nothing
             Return False
         End Try
