@@ -84,7 +84,7 @@ Partial Public Class frmImportAccess
                                             ",Iden5,Orderman,Oman_ID,Kalo,Hrana,StraniNaziv,OpisJela" & _
                                             ",UserOrg,DatumOrg,IDArtiklaVanjski,Uskladjenje,RokUpotrebe,JMJ,IDOdjelVanjski) " & _
                                             "VALUES(" & rsAccess.Fields("Broj").Value & ",'" & "" & "','" & "" _
-                                            & stvrNaziv & "','" & "" & stNazivKasa & " '," _
+                                            & stvrNaziv & "','" & "" & stNazivKasa & "'," _
                                             & "0," & 0 + rsAccess.Fields("Odjel").Value & "," & 0 + rsAccess.Fields("Porez").Value & "," & IIf(0 + OdjelID = 0, 0, 1) & "," & 0 + OdjelID _
                                             & "," & rsAccess.Fields("Vrsta").Value & ",0,'" & "" & Replace("" & rsAccess.Fields("Opis").Value, "'", "''") _
                                             & "'," & rsAccess.Fields("Printer").Value & "," & rsAccess.Fields("Temp").Value & "," & rsAccess.Fields("Prilog").Value & "," & rsAccess.Fields("Priprema").Value & ",0,0," & _
@@ -96,7 +96,7 @@ Partial Public Class frmImportAccess
                                              rsAccess.Fields("Iden4").Value & "," & _
                                              rsAccess.Fields("Iden5").Value & "," & _
                                              IIf(rsAccess.Fields("Orderman").Value = True, 1, 0) & "," & OmanID & "," & _
-                                             0 + Replace("" & rsAccess.Fields("Kalo").Value, ",", ".") & "," & _
+                                             IIf(Trim("" & rsAccess.Fields("Kalo").Value) = "", "0", Replace(Trim("" & rsAccess.Fields("Kalo").Value), ",", ".")) & "," & _
                                              IIf(rsAccess.Fields("Hrana").Value = True, 1, 0) & ",'" & "" & Replace("" & rsAccess.Fields("StraniNaziv").Value, "'", "''") _
                                              & "','" & "" & Replace("" & rsAccess.Fields("OpisJela").Value, "'", "''") & "','" & "Prijenos access" & "','" & Format(Date.Now.Date, "yyyy-MM-dd HH:mm:ss") _
                                              & "'," & rsAccess.Fields("Broj").Value + 100000 & ",0,0,0," & _
@@ -164,6 +164,7 @@ Partial Public Class frmImportAccess
 
         Catch ex As Exception
             CMessageBox.Show(ex.Message, "Artikli", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If rsAccess IsNot Nothing AndAlso (rsAccess.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rsAccess.Close()
             rsAccess = Nothing
             Return False
         End Try
