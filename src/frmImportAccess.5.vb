@@ -76,13 +76,14 @@ Partial Public Class frmImportAccess
                 rsAccess.MoveNext()
             Next
             ProgressBar1.Value = ProgressBar1.Maximum
-            ' The recordset is closed only on success. The error path just drops the reference.
+            ' The recordset is closed here on success and in the error path on failure.
             rsAccess.Close()
             Return True
 
         Catch ex As Exception
             ' The failing SQL text is shown with the error to identify the statement.
             CMessageBox.Show(ex.Message & vbNewLine & myCommand.CommandText, "Adresar", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If rsAccess IsNot Nothing AndAlso rsAccess.State <> 0 Then rsAccess.Close()
             rsAccess = Nothing
             Return False
         End Try
@@ -135,6 +136,7 @@ Partial Public Class frmImportAccess
 
         Catch ex As Exception
             CMessageBox.Show(ex.Message, "Odjeli", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If rsAccess IsNot Nothing AndAlso rsAccess.State <> 0 Then rsAccess.Close()
             rsAccess = Nothing
             Return False
         End Try
@@ -178,13 +180,13 @@ Partial Public Class frmImportAccess
                     "SET IDENTITY_INSERT Operateri OFF"
                 myCommand.Parameters.Clear()
                 myCommand.Parameters.AddWithValue("@ID", rsAccess.Fields("ID").Value)
-                ' The trimmed Sifra also becomes the password. Unlike the other fields, no & ""
+                ' The trimmed Sifra also becomes the password. Like the other fields, a & ""
                 ' guard is appended here.
-                myCommand.Parameters.AddWithValue("@Sifra", Trim(rsAccess.Fields("Sifra").Value))
+                myCommand.Parameters.AddWithValue("@Sifra", Trim(rsAccess.Fields("Sifra").Value & ""))
                 myCommand.Parameters.AddWithValue("@ImeOperatera", rsAccess.Fields("Naziv").Value & "")
                 ' Naziv is used both as the operator name and as the username.
                 myCommand.Parameters.AddWithValue("@Username", rsAccess.Fields("Naziv").Value & "")
-                myCommand.Parameters.AddWithValue("@Pwd", Trim(rsAccess.Fields("Sifra").Value))
+                myCommand.Parameters.AddWithValue("@Pwd", Trim(rsAccess.Fields("Sifra").Value & ""))
                 myCommand.Parameters.AddWithValue("@DatumOrg", Format(Date.Now.Date, "yyyy-MM-dd HH:mm:ss"))
                 myCommand.ExecuteNonQuery()
 
@@ -269,6 +271,7 @@ Partial Public Class frmImportAccess
 
         Catch ex As Exception
             CMessageBox.Show(ex.Message, "Operateri", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If rsAccess IsNot Nothing AndAlso rsAccess.State <> 0 Then rsAccess.Close()
             rsAccess = Nothing
             Return False
         End Try
@@ -317,6 +320,7 @@ Partial Public Class frmImportAccess
 
         Catch ex As Exception
             CMessageBox.Show(ex.Message, "Normativi", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If rsAccess IsNot Nothing AndAlso rsAccess.State <> 0 Then rsAccess.Close()
             rsAccess = Nothing
             Return False
         End Try
