@@ -110,6 +110,7 @@ Partial Public Class frmImportAccess
             MT = True
         Catch ex As Exception
             CMessageBox.Show(ex.Message, "MT", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If rsAccess.State <> ObjectStateEnum.adStateClosed Then rsAccess.Close()
             rsAccess = Nothing
             MT = False
         End Try
@@ -167,6 +168,7 @@ Partial Public Class frmImportAccess
             Cjenik = True
         Catch ex As Exception
             CMessageBox.Show(ex.Message, "Cjenik", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If rsAccess.State <> ObjectStateEnum.adStateClosed Then rsAccess.Close()
             rsAccess = Nothing
             Cjenik = False
         End Try
@@ -218,6 +220,7 @@ Partial Public Class frmImportAccess
             MenuDesigner = True
         Catch ex As Exception
             CMessageBox.Show(ex.Message, "MenuDesigner", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If rsAccess.State <> ObjectStateEnum.adStateClosed Then rsAccess.Close()
             rsAccess = Nothing
             MenuDesigner = False
         End Try
@@ -294,6 +297,7 @@ Partial Public Class frmImportAccess
             rsAccess.Close()
         Catch ex As Exception
             CMessageBox.Show(ex.Message, "Z", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If rsAccess.State <> ObjectStateEnum.adStateClosed Then rsAccess.Close()
             rsAccess = Nothing
         End Try
     End Sub
