@@ -117,7 +117,7 @@ Partial Public Class frmImportAccess
                "'," & rsAccess.Fields("Prodavac").Value & _
                "," & rsAccess.Fields("Kupac").Value & _
                "," & IIf(IsDBNull(rsAccess.Fields("BrojR1").Value), 0, rsAccess.Fields("BrojR1").Value) & _
-               "," & rsAccess.Fields("Popust").Value & _
+               "," & Replace(rsAccess.Fields("Popust").Value, ",", ".") & _
                "," & IIf(IsDBNull(rsAccess.Fields("Stol").Value), 0, rsAccess.Fields("Stol").Value) & _
                "," & rsAccess.Fields("VrstaRep").Value & _
                ",@SifKart" & _
