@@ -35,6 +35,7 @@ Partial Public Class frmImportAccess
         Me.ProgressBar14.Value = 0
 
         rsAccess.Open("Select * from MprGlava ", cnAccess, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
+        Try
 
         If rsAccess.EOF = 0 Then
             rsAccess.MoveLast()
@@ -46,16 +47,6 @@ Partial Public Class frmImportAccess
             Me.ProgressBar14.Value = brojac
             My.Application.DoEvents()
 
-            cmdSql.CommandText = "DELETE FROM MPRPorezi where ID=" & rsAccess.Fields("ID").Value
-            cmdSql.ExecuteNonQuery()
-            cmdSql.CommandText = "DELETE FROM MPRPlacanja where ID=" & rsAccess.Fields("ID").Value
-            cmdSql.ExecuteNonQuery()
-            cmdSql.CommandText = "DELETE FROM MPRNorm where ID=" & rsAccess.Fields("ID").Value
-            cmdSql.ExecuteNonQuery()
-            cmdSql.CommandText = "DELETE FROM MPRStavke where ID=" & rsAccess.Fields("ID").Value
-            cmdSql.ExecuteNonQuery()
-            cmdSql.CommandText = "DELETE FROM MPRGlava where ID=" & rsAccess.Fields("ID").Value
-            cmdSql.ExecuteNonQuery()
             Dim DosjeRac(4) As String
 
             DosjeRac(0) = Strings.Right(rsAccess.Fields("OrgJed").Value, 3).ToString.PadLeft(3, "0")
@@ -67,6 +58,17 @@ Partial Public Class frmImportAccess
             Dim ID As Long
 
             ID = CLng(String.Concat(DosjeRac))
+
+            cmdSql.CommandText = "DELETE FROM MPRPorezi where ID=" & ID
+            cmdSql.ExecuteNonQuery()
+            cmdSql.CommandText = "DELETE FROM MPRPlacanja where ID=" & ID
+            cmdSql.ExecuteNonQuery()
+            cmdSql.CommandText = "DELETE FROM MPRNorm where ID=" & ID
+            cmdSql.ExecuteNonQuery()
+            cmdSql.CommandText = "DELETE FROM MPRStavke where ID=" & ID
+            cmdSql.ExecuteNonQuery()
+            cmdSql.CommandText = "DELETE FROM MPRGlava where ID=" & ID
+            cmdSql.ExecuteNonQuery()
 
             cmdSql.CommandText = "SET IDENTITY_INSERT MprGlava ON ; INSERT INTO MprGlava(ID,Godina,MT,Kasa,Z,BrRacuna,Datum,Sat,DatumRacuna,Operater,Kupac,BrojR1,Popust,Stol,VrstaReprez,Loyalty,ZBO) VALUES(" & ID & "," & Year(rsAccess.Fields("Datum").Value) & "," & rsAccess.Fields("OrgJed").Value & "," & rsAccess.Fields("Skladiste").Value & "," & rsAccess.Fields("Z").Value & "," & rsAccess.Fields("Broj").Value & ",'" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "','" & Format(rsAccess.Fields("Datum").Value, "HH:mm:ss") & "','" & Format(rsAccess.Fields("DatumRn").Value, "yyyy-MM-dd HH:mm:ss") & "'," & rsAccess.Fields("Prodavac").Value & "," & rsAccess.Fields("Kupac").Value & "," & IIf(IsDBNull(rsAccess.Fields("BrojR1").Value), 0, rsAccess.Fields("BrojR1").Value) & "," & rsAccess.Fields("Popust").Value & "," & IIf(IsDBNull(rsAccess.Fields("Stol").Value), 0, rsAccess.Fields("Stol").Value) & "," & rsAccess.Fields("VrstaRep").Value & ",@SifKart," & IIf(IsDBNull(rsAccess.Fields("ZBO").Value), 0, rsAccess.Fields("ZBO").Value) & ") ; " & "SET IDENTITY_INSERT MprGlava OFF"
             cmdSql.Parameters.Clear()
@@ -146,6 +148,10 @@ Partial Public Class frmImportAccess
         Me.ProgressBar14.Value = Me.ProgressBar14.Maximum
 
         rsAccess.Close()
+        Finally
+            If RecPP.State <> ADODB.ObjectStateEnum.adStateClosed Then RecPP.Close()
+            If rsAccess.State <> ADODB.ObjectStateEnum.adStateClosed Then rsAccess.Close()
+        End Try
 
         Return True
     End Function
