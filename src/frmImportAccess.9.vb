@@ -74,6 +74,7 @@ Partial Public Class frmImportAccess
 
         Catch ex As Exception
             CMessageBox.Show(ex.Message, MLString.ml_string(545, "Vrste plaćanja"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If (rsAccess.State And ObjectStateEnum.adStateOpen) <> 0 Then rsAccess.Close()
             rsAccess = Nothing
             Return False
         End Try
@@ -257,6 +258,9 @@ Partial Public Class frmImportAccess
 
         Catch ex As Exception
             CMessageBox.Show(ex.Message, "Primke", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If (rsArtAcc.State And ObjectStateEnum.adStateOpen) <> 0 Then rsArtAcc.Close()
+            If (rss.State And ObjectStateEnum.adStateOpen) <> 0 Then rss.Close()
+            If (rsAccess.State And ObjectStateEnum.adStateOpen) <> 0 Then rsAccess.Close()
             rsAccess = Nothing
             Return False
         End Try
