@@ -95,7 +95,7 @@ Public Class frmImportESC
     Label2.Text = ml_string(3963, "Učitavam artikle i kreiram kalkulaciju...")
     
     Application.DoEvents()
-    ProgressBar1.Maximum = ds.Rows.Count - 1
+    ProgressBar1.Maximum = Math.Max(0, ds.Rows.Count - 1)
     ProgressBar1.Value = 0
     Dim X As Integer
     Dim n As Integer
@@ -137,7 +137,7 @@ Public Class frmImportESC
       End If
 
       V1 = ds.Rows(n).Item("SDO_MPC") / IIf(ds.Rows(n).Item("TBR_OZN") = "PDV", 1.25, 1)
-      V1 = (V1 - 1) * 100
+      If DecimalnaVrijednost(ds.Rows(n).Item("NABC")) <> 0 Then V1 = (V1 / DecimalnaVrijednost(ds.Rows(n).Item("NABC")) - 1) * 100 Else V1 = 0
 
       cmd.CommandText = "INSERT INTO KalkulacijeS (id,rb,idartikla,zadnjacijena,fakturnacijena,nc,marza_p,marza_kn," _
       & "pdv_id,pdv_p,pdv_kn,ambalaza,mpc)" _
@@ -796,7 +796,7 @@ Public Class frmImportESC
 
         separators(0) = System.Environment.NewLine
 
-        splitLines = sTextFile.Split(separators, System.StringSplitOptions.RemoveEmptyEntries)
+        splitLines = sTextFile.Split(separators, System.StringSplitOptions.None)
 
         ProgressBar1.Maximum = splitLines.Length + 1
       End Using
@@ -813,9 +813,10 @@ Public Class frmImportESC
           Application.DoEvents()
 
           linija = sReader.ReadLine()
+          If linija Is Nothing Then Exit While
 
           objline = Split(linija, "|")
-          If UBound(objline) < 2 Then Exit While
+          If UBound(objline) < 2 Then Continue While
 
           If Not IsNothing(objline) Then
             If IsNumeric(objline(1)) Then
@@ -953,9 +954,11 @@ Public Class frmImportESC
                 ppp = drs.Rows(0)("ID")
               End If
 
-              cmd.CommandText = "INSERT INTO EAN (Idartikla, EAN) VALUES (" & ppp & ",'" & Trim(objline(1)) & "')"
+              If drs.Rows.Count = 0 Then
+                cmd.CommandText = "INSERT INTO EAN (Idartikla, EAN) VALUES (" & ppp & ",'" & Trim(objline(1)) & "')"
 
-              cmd.ExecuteNonQuery()
+                cmd.ExecuteNonQuery()
+              End If
 
 
             End If
@@ -1358,6 +1361,7 @@ Public Class frmImportESC
   
     Label2.Visible = False
     ProgressBar1.Visible = False
+    oleConnection.Close()
     CMessageBox.Show(ml_string(3965, "Podaci učitani !"), ml_string(3997, "ESC"), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
   End Sub
