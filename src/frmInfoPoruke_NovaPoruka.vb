@@ -440,7 +440,7 @@ Public Class frmInfoPoruke_NovaPoruka
     ''' click.
     ''' </summary>
     Private Sub dgv_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv.Click
-        If dgv.RowCount > 0 Then
+        If dgv.SelectedRows.Count > 0 Then
             If dgv.SelectedRows(0).Cells.Item("Odabir").Value = True Then
                 dgv.SelectedRows(0).Cells.Item("Odabir").Value = False
             Else
