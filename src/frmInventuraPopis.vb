@@ -19,7 +19,7 @@ Public Class frmInventuraPopis
     Private Sub cboMT_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.GotFocus
         ' SelectionChangeCommitted fires only on a user pick, so focusing the box also loads the
         ' counts for the cost centre set in code at load time.
-        cboMT_SelectionChangeCommitted(sender, e)
+        If cboPriprema.DataSource Is Nothing OrElse cboPriprema.Tag <> lblVrstaSkladista.Text Then cboMT_SelectionChangeCommitted(sender, e)
     End Sub
 
     Private Sub cboMT_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMT.SelectionChangeCommitted
@@ -33,6 +33,7 @@ Public Class frmInventuraPopis
                 cboPriprema.DataSource = SelectResult("Select ID, Datum from InventuraG WHERE MT=" & cboMT.SelectedValue & " and VrstaSkladista = '" & Replace(lblVrstaSkladista.Text, "'", "''") & "' and VrstaInventure = 1  ORDER BY ID DESC")
                 cboPriprema.DisplayMember = "Datum"
                 cboPriprema.ValueMember = "ID"
+                cboPriprema.Tag = lblVrstaSkladista.Text
 
                 ' Rebinding raises no commit event, so the header for the newly selected count is
                 ' filled here.
@@ -56,19 +57,19 @@ Public Class frmInventuraPopis
             dt = SelectResult("Select * from InventuraG where ID=" & cboPriprema.SelectedValue)
             If dt.Rows.Count > 0 Then
 
-                ' A null field, or a year outside nudGodina's 2007–2020 range, throws here. The
+                ' A year outside nudGodina's 2007–2020 range throws here. The
                 ' empty Catch then leaves the remaining fields and status from the previous count.
-                dtpDatum.Value = dt.Rows(0)("Datum")
-                nudGodina.Value = dt.Rows(0)("Godina")
-                nudBroj.Value = dt.Rows(0)("BrInventure")
-                txtNapomena.Text = dt.Rows(0)("Napomena")
+                If Not IsDBNull(dt.Rows(0)("Datum")) Then dtpDatum.Value = dt.Rows(0)("Datum")
+                If Not IsDBNull(dt.Rows(0)("Godina")) Then nudGodina.Value = dt.Rows(0)("Godina")
+                If Not IsDBNull(dt.Rows(0)("BrInventure")) Then nudBroj.Value = dt.Rows(0)("BrInventure")
+                txtNapomena.Text = "" & dt.Rows(0)("Napomena")
 
 
                 ' Storno is read only for closed counts, so an open count always shows as not
                 ' closed.
-                If dt.Rows(0)("Zakljuceno") = True Then
+                If Not IsDBNull(dt.Rows(0)("Zakljuceno")) AndAlso dt.Rows(0)("Zakljuceno") = True Then
 
-                    If dt.Rows(0)("Storno") = True Then
+                    If Not IsDBNull(dt.Rows(0)("Storno")) AndAlso dt.Rows(0)("Storno") = True Then
                         lblStatusDok.Text = "" & ml_string(3336, "DOKUMENT STORNIRAN !") & ""
                     Else
                         lblStatusDok.Text = "" & ml_string(3337, "DOKUMENT ZAKLJUČEN !") & ""
