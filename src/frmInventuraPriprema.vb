@@ -37,7 +37,7 @@ Public Class frmInventuraPriprema
             End If
         End If
 
-        Dim dtNezakljuceni As DataTable = NezakljuceniDokumenti(cboMT.SelectedValue, Format(dtpDatum.Value, "yyyy-MM-dd HH:mm:ss"), lblVrstaSkladista.Text, Year(Date.Now))
+        Dim dtNezakljuceni As DataTable = NezakljuceniDokumenti(cboMT.SelectedValue, Format(dtpDatum.Value, "yyyy-MM-dd HH:mm:ss"), lblVrstaSkladista.Text, Year(dtpDatum.Value))
         If Not IsNothing(dtNezakljuceni) Then
             If dtNezakljuceni.Rows.Count > 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4049, "POSTOJE NEZAKLJUČENI DOKUMENTI !"), MLString.ml_string(4050, "PRIPREMA INVENTURE"), MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -127,7 +127,7 @@ Public Class frmInventuraPriprema
             Application.DoEvents()
 
             ' Both buttons stay disabled while preparing, so the run cannot be started twice or
-            ' the form closed mid-way. They are re-enabled on success and in the Catch.
+            ' the form closed mid-way. They are re-enabled however the run ends.
             btnPripremi.Enabled = False
             btnOdustani.Enabled = False
 
@@ -200,6 +200,9 @@ Public Class frmInventuraPriprema
             'provjeri postoje li artikli
             If dt.Rows.Count = 0 Then
                 poruka_radim(True, "", "")
+                btnPripremi.Enabled = True
+                btnOdustani.Enabled = True
+                pbInventura.Visible = False
                 XtraMessageBox.Show(MLString.ml_string(4058, "NEMA ARTIKALA ZA PRIPREMU !"), MLString.ml_string(4050, "PRIPREMA INVENTURE"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
@@ -309,10 +312,13 @@ Public Class frmInventuraPriprema
 
             Dim dt As DataTable = Nothing
             dt = SelectFromSP("AzurirajNC", myParam, Nothing)
+            ' SelectFromSP gives Nothing when the procedure fails.
+            If dt Is Nothing Then Throw New Exception(MLString.ml_string(3556, "AŽURIRANJE NC"))
 
             poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(MLString.ml_string(4060, "GREŠKA PRI PRIPREMI INVENTURE !") & Chr(13) & Chr(10) & ex.Message, MLString.ml_string(4061, "PRIPREMA INVENTURE!"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
     End Sub
