@@ -84,6 +84,7 @@ Public Class frmInventuraRazlikeUGO
                 My.Application.Info.Version.Build & ", " & _
                 My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
 
+            PrikaziRazlike()
             Report.SetParameterValue("MT", cboMT.Text)
             Report.SetParameterValue("Datum", dtpDatum.Value)
             ' Shows the inventory number and year separated by " / ".
@@ -94,6 +95,7 @@ Public Class frmInventuraRazlikeUGO
             frmCR.WindowState = FormWindowState.Maximized
 
             frmCR.Show()
+            poruka_radim(True)
 
         Catch ex As Exception
             poruka_radim(True)
@@ -128,7 +130,7 @@ Public Class frmInventuraRazlikeUGO
                 dtpDatum.Value = dt.Rows(0).Item("Datum")
                 nudGodina.Value = dt.Rows(0).Item("Godina")
                 nudBroj.Value = dt.Rows(0).Item("BrInventure")
-                txtNapomena.Text = dt.Rows(0).Item("Napomena")
+                txtNapomena.Text = dt.Rows(0).Item("Napomena").ToString
                 ' Storno is read only when Zakljuceno is set; an unclosed document shows as not
                 ' closed whatever its Storno flag.
                 If dt.Rows(0).Item("Zakljuceno") = True Then
@@ -210,7 +212,7 @@ Public Class frmInventuraRazlikeUGO
     Private Sub cboMT_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.GotFocus
         ' Fills the inventory list on focus, so the cost centre preselected from settings works
         ' without the user changing it.
-        cboMT_SelectionChangeCommitted(sender, e)
+        If cboPriprema.DataSource Is Nothing Then cboMT_SelectionChangeCommitted(sender, e)
     End Sub
 
     Private Sub cboMT_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMT.SelectedIndexChanged
