@@ -64,7 +64,7 @@ Partial Public Class frmInventuraSKasa
 
             Catch ex As Exception
                 poruka_radim(True, "", "")
-                Tran.Rollback()
+                If Tran IsNot Nothing AndAlso Tran.Connection IsNot Nothing Then Tran.Rollback()
                 XtraMessageBox.Show(ml_string(4080, "Greška pri učitavanju !") & vbCrLf & ex.Message, ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End Try
             poruka_radim(True, "", "")
@@ -147,10 +147,10 @@ Partial Public Class frmInventuraSKasa
                             SqCmd.ExecuteNonQuery()
 
                         Next i
-                        Tran.Commit()
-                        Konekcija.Close()
-                        Konekcija = Nothing
                     End If
+                    Tran.Commit()
+                    Konekcija.Close()
+                    Konekcija = Nothing
                     frmPrimkaTrg.PrikaziPrimku()
                     frmPrimkaTrg.PrikaziStavke()
                     Grid(False)
@@ -204,10 +204,10 @@ Partial Public Class frmInventuraSKasa
                             SqCmd.CommandText = "DELETE from TMP_InventuraSBrivovik where MT=" & RTMT & " and IDArtikla=" & dtOrg.Rows(i).Item("IDArtikla") & " and Kasa=" & dtOrg.Rows(i).Item("Kasa") & " and BrListe=" & dtOrg.Rows(i).Item("BrListe")
                             SqCmd.ExecuteNonQuery()
                         Next i
-                        Tran.Commit()
-                        Konekcija.Close()
-                        Konekcija = Nothing
                     End If
+                    Tran.Commit()
+                    Konekcija.Close()
+                    Konekcija = Nothing
 
                     frmPrimkaTrg.PrikaziPrimku()
                     frmPrimkaTrg.PrikaziStavke()
@@ -216,8 +216,8 @@ Partial Public Class frmInventuraSKasa
 
             Catch ex As Exception
                 poruka_radim(True, "", "")
-                SqCmd.Transaction.Rollback()
-                Konekcija.Close()
+                If Tran IsNot Nothing AndAlso Tran.Connection IsNot Nothing Then Tran.Rollback()
+                If Konekcija IsNot Nothing Then Konekcija.Close()
                 Konekcija = Nothing
                 XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") + vbCrLf + ex.Message, ml_string(4082, "SPREMANJE PRIMKE"), MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End Try
@@ -312,10 +312,10 @@ Partial Public Class frmInventuraSKasa
                             SqCmd.CommandText = "DELETE from TMP_InventuraSBrivovik where MT=" & RTMT & " and IDArtikla=" & dtOrg.Rows(i).Item("IDArtikla") & " and Kasa=" & dtOrg.Rows(i).Item("Kasa") & " and BrListe=" & dtOrg.Rows(i).Item("BrListe")
                             SqCmd.ExecuteNonQuery()
                         Next i
-                        Tran.Commit()
-                        Konekcija.Close()
-                        Konekcija = Nothing
                     End If
+                    Tran.Commit()
+                    Konekcija.Close()
+                    Konekcija = Nothing
                     frmMedjuskladisnicaTrg.PrikaziMedjuSkl()
                     frmMedjuskladisnicaTrg.PrikaziStavke()
                     Grid(False)
@@ -370,10 +370,10 @@ Partial Public Class frmInventuraSKasa
                             SqCmd.CommandText = "DELETE from TMP_InventuraSBrivovik where MT=" & RTMT & " and IDArtikla=" & dtOrg.Rows(i).Item("IDArtikla") & " and Kasa=" & dtOrg.Rows(i).Item("Kasa") & " and BrListe=" & dtOrg.Rows(i).Item("BrListe")
                             SqCmd.ExecuteNonQuery()
                         Next i
-                        Tran.Commit()
-                        Konekcija.Close()
-                        Konekcija = Nothing
                     End If
+                    Tran.Commit()
+                    Konekcija.Close()
+                    Konekcija = Nothing
 
                     frmMedjuskladisnicaTrg.PrikaziMedjuSkl()
                     frmMedjuskladisnicaTrg.PrikaziStavke()
@@ -383,8 +383,8 @@ Partial Public Class frmInventuraSKasa
 
             Catch ex As Exception
                 poruka_radim(True, "", "")
-                SqCmd.Transaction.Rollback()
-                Konekcija.Close()
+                If Tran IsNot Nothing AndAlso Tran.Connection IsNot Nothing Then Tran.Rollback()
+                If Konekcija IsNot Nothing Then Konekcija.Close()
                 Konekcija = Nothing
                 XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") + vbCrLf + ex.Message, ml_string(4083, "SPREMANJE MEĐUSKLADIŠNICE IZLAZ"), MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End Try
@@ -509,7 +509,7 @@ Partial Public Class frmInventuraSKasa
 
             Catch ex As Exception
                 poruka_radim(True, "", "")
-                Tran.Rollback()
+                If Tran IsNot Nothing AndAlso Tran.Connection IsNot Nothing Then Tran.Rollback()
                 XtraMessageBox.Show(ml_string(4080, "Greška pri učitavanju !") & vbCrLf & ex.Message, ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End Try
 
@@ -633,10 +633,10 @@ Partial Public Class frmInventuraSKasa
                             SqCmd.ExecuteNonQuery()
 
                         Next i
-                        Tran.Commit()
-                        Konekcija.Close()
-                        Konekcija = Nothing
                     End If
+                    Tran.Commit()
+                    Konekcija.Close()
+                    Konekcija = Nothing
                     frmRacun_Virman.PostaviRacun()
                     frmRacun_Virman.PrikaziStavke()
                     Grid(False)
@@ -723,10 +723,10 @@ Partial Public Class frmInventuraSKasa
                             SqCmd.CommandText = "DELETE from TMP_InventuraSBrivovik where MT=" & RTMT & " and IDArtikla=" & dtOrg.Rows(i).Item("IDArtikla") & " and Kasa=" & dtOrg.Rows(i).Item("Kasa") & " and BrListe=" & dtOrg.Rows(i).Item("BrListe")
                             SqCmd.ExecuteNonQuery()
                         Next i
-                        Tran.Commit()
-                        Konekcija.Close()
-                        Konekcija = Nothing
                     End If
+                    Tran.Commit()
+                    Konekcija.Close()
+                    Konekcija = Nothing
                     frmRacun_Virman.PostaviRacun()
                     frmRacun_Virman.PrikaziStavke()
                     Grid(False)
@@ -735,8 +735,8 @@ Partial Public Class frmInventuraSKasa
 
             Catch ex As Exception
                 poruka_radim(True, "", "")
-                SqCmd.Transaction.Rollback()
-                Konekcija.Close()
+                If Tran IsNot Nothing AndAlso Tran.Connection IsNot Nothing Then Tran.Rollback()
+                If Konekcija IsNot Nothing Then Konekcija.Close()
                 Konekcija = Nothing
                 XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") + vbCrLf + ex.Message, ml_string(4084, "SPREMANJE OTPREMNICE"), MessageBoxButtons.OK, MessageBoxIcon.Stop)
             End Try
