@@ -377,7 +377,7 @@ Partial Public Class frmInventuraSKasa
                              "KalkulacijeS.FakturnaCijena, KalkulacijeS.Marza_P, KalkulacijeS.Marza_KN, KalkulacijeS.Ambalaza, " +
                              "KalkulacijeS.MPC, KalkulacijeG.Datum, KalkulacijeG.VrijediOd " +
                              "FROM KalkulacijeG INNER JOIN KalkulacijeS ON KalkulacijeG.ID = KalkulacijeS.ID " +
-                             "WHERE KalkulacijeG.Zakljuceno=1 AND KalkulacijeG.MT = " & mMT & " AND KalkulacijeG.Dobavljac = " & mDobavljac & " AND KalkulacijeS.IDArtikla = " & mIDArtikla & " AND KalkulacijeG.VrijediOd <= '" & Format(Now, "yyyy-MM-dd") & "' ORDER BY KalkulacijeG.Broj DESC"
+                             "WHERE KalkulacijeG.Zakljuceno=1 AND KalkulacijeG.Storno=0 AND KalkulacijeG.MT = " & mMT & " AND KalkulacijeG.Dobavljac = " & mDobavljac & " AND KalkulacijeS.IDArtikla = " & mIDArtikla & " AND KalkulacijeG.VrijediOd <= '" & Format(Now, "yyyy-MM-dd") & "' ORDER BY KalkulacijeG.Broj DESC"
 
         Dim mdt As DataTable = SelectResult(mSQL, Nothing, True)
         If mdt.Rows.Count > 0 Then
