@@ -82,7 +82,7 @@ Public Class frmInventuraUnos
                 dtpDatum.Value = CDate(DT1.Rows(0)("Datum"))
                 nudGodina.Value = DT1.Rows(0)("Godina")
                 nudBroj.Value = DT1.Rows(0)("BrInventure")
-                txtNapomena.Text = DT1.Rows(0)("Napomena")
+                txtNapomena.Text = DT1.Rows(0)("Napomena").ToString()
                 ' The lock state follows the stored stocktake date, not the picker.
                 LockPeriod = PostojiLock(DT1.Rows(0)("Datum"), cboMT.SelectedValue)
 
@@ -112,7 +112,7 @@ Public Class frmInventuraUnos
                     btnUcitaj.Enabled = True
                     lblStatusDok.Text = ml_string(92, "DOKUMENT NIJE ZAKLJUČEN !")
                     btnZakljuci.Enabled = True
-                    btnBriši.Text = "Briši"
+                    btnBriši.Text = ml_string(296, "Briši")
                     btnBriši.Enabled = True
                     btnUčitajSKasa.Enabled = True
                     btnIspraviKolicinuPrije.Visible = True
@@ -668,6 +668,7 @@ Public Class frmInventuraUnos
             Catch ex As Exception
                 poruka_radim(True, "", "")
                 DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbCrLf & ex.Message, ml_string(4111, "ZAKLJUČENJE INVENTURE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End Try
 
 
@@ -695,8 +696,7 @@ Public Class frmInventuraUnos
                 DT1 = Nothing
 
                 ' The counted value goes in as Saldo and the expected value is passed negated.
-                ' This block runs even if the closing update above failed, since that Catch only
-                ' reports the error.
+                ' This block runs only after the closing update above has succeeded.
                 SrediKP(cboMT.SelectedValue, nudGodina.Value, CDate(Format(dateEnd, "yyyy-MM-dd HH:mm:ss")), nudBroj.Value, 1, cboPriprema.SelectedValue, Saldo, -VPC)
             Catch ex As Exception
                 poruka_radim(True, "", "")
@@ -782,12 +782,14 @@ Public Class frmInventuraUnos
             rpt.SetParameterValue("Broj", nudBroj.Value.ToString & " / " & nudGodina.Value.ToString)
             rpt.SetParameterValue("Napomena", txtNapomena.Text)
             rpt.SetParameterValue("StatusDokumenta", lblStatusDok.Text)
+            poruka_radim(True, "", "")
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
 
         Catch ex As Exception
-            ' On error only the waiting message is closed and nothing is reported.
+            ' On error the waiting message is closed and the error is shown.
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3382, "GREŠKA") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -854,6 +856,7 @@ Public Class frmInventuraUnos
                     Shell(RTProgram, AppWinStyle.Hide, True)
                 Catch ex As Exception
                     DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3382, "GREŠKA") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    ZatvoriRapi(rapi)
                     Exit Sub
                 End Try
 
@@ -877,6 +880,7 @@ Public Class frmInventuraUnos
                             ' The message stays for two seconds before it is closed.
                             System.Threading.Thread.Sleep(2000)
                             poruka_radim(True, "", "")
+                            ZatvoriRapi(rapi)
                             Exit Sub
                         End If
                         poruka_radim(True, "", "")
@@ -892,12 +896,13 @@ Public Class frmInventuraUnos
                     Catch ex As Exception
                         poruka_radim(True, "", "")
                         DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4124, "GREŠKA - PODACI NISU POVUČENI !") & vbCrLf & ex.Message, ml_string(4125, "SLANJE PODATAKA NA RT"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        ZatvoriRapi(rapi)
                         Exit Sub
                     End Try
                 End If
             End If
 
-            If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4126, "ŽELITE LI UČITATI PODATKE?"), ml_string(4127, "UČITAVANJE SA RT-A"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+            If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4126, "ŽELITE LI UČITATI PODATKE?"), ml_string(4127, "UČITAVANJE SA RT-A"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then ZatvoriRapi(rapi) : Exit Sub
 
             Me.Cursor = Cursors.WaitCursor
             tmpError = False
@@ -934,7 +939,13 @@ Public Class frmInventuraUnos
                 DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4129, "Greška pri kreiranju inventure s podacima iz RT-a. "), ml_string(4130, "RT inventura"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
             Me.Cursor = Cursors.Default
+            ZatvoriRapi(rapi)
         End If
+    End Sub
+
+    Private Sub ZatvoriRapi(ByVal rapi As OpenNETCF.Desktop.Communication.RAPI)
+        If rapi.Connected Then rapi.Disconnect()
+        rapi.Dispose()
     End Sub
 
     Private Sub btnBriši_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBriši.Click
@@ -1102,6 +1113,7 @@ Public Class frmInventuraUnos
         If dgvUnosInv.RowCount = 0 Then Exit Sub
         ' F5 remembers the selected row and moves to the quantity box to edit it.
         If e.KeyCode = Keys.F5 Then
+            If Me.dgvUnosInv.SelectedRows.Count = 0 Then Exit Sub
             nudGridIndex.Value = Me.dgvUnosInv.SelectedRows(0).Index
             nudKolicina.Select(0, Len(nudKolicina.Value))
             nudKolicina.Focus()

@@ -25,6 +25,13 @@ Namespace Global.OpenNETCF.Desktop.Communication
         Public Sub Connect()
         End Sub
 
+        ''' <summary>The link never connected, so there is nothing to end.</summary>
+        Public Sub Disconnect()
+        End Sub
+
+        Public Sub Dispose()
+        End Sub
+
         Public Sub CopyFileFromDevice(ByVal LocalFileName As String, ByVal RemoteFileName As String, Optional ByVal Overwrite As Boolean = False)
             NoDevice()
         End Sub
