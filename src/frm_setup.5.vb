@@ -301,7 +301,8 @@ Partial Public Class frm_setup
                 ObrisiStavkeKonekcije()
             End If
         Catch ex As Exception
-
+            If cnAcc.State <> ADODB.ObjectStateEnum.adStateClosed Then cnAcc.Close()
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, MLString.ml_string(4386, "BRISANJE KONEKCIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
