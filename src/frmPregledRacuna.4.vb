@@ -304,7 +304,11 @@ Partial Public Class frmPregledRacuna
                 stavka("idartikla") = dtStavke.Rows(d)("idartikla")
                 ' The price is divided back out of the VAT rate: mpc 125 at stopa 25 gives vpc 125
                 ' / 1.25 = 100.
-                stavka("vpc") = dtStavke.Rows(d)("mpc") / (1 + (dtStavke.Rows(d)("stopa") / 100))
+                If IsDBNull(dtStavke.Rows(d)("stopa")) Then
+                    stavka("vpc") = dtStavke.Rows(d)("mpc")
+                Else
+                    stavka("vpc") = dtStavke.Rows(d)("mpc") / (1 + (dtStavke.Rows(d)("stopa") / 100))
+                End If
                 ' This runs one query per item, looking only at the EAN marked glavniean=1. The
                 ' first match is used, and an item with none gets an empty string.
                 dtEAN = SelectResult("Select ean from ean where idartikla=" & dtStavke.Rows(d)("idartikla") & " and glavniean=1", Nothing, True)
@@ -453,9 +457,12 @@ Partial Public Class frmPregledRacuna
             ' frmCR is shown modeless, so this method returns while the viewer is still open.
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            Return True
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, MLString.ml_string(5125, "PREGLED RAČUNA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
         End Try
     End Function
 End Class
