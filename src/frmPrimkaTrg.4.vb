@@ -183,7 +183,7 @@ Partial Public Class frmPrimkaTrg
 
         Catch ex As Exception
             txtEAN.Enabled = True
-            MyCommand.Transaction.Rollback()
+            If SqlTransakcija IsNot Nothing AndAlso SqlTransakcija.Connection IsNot Nothing Then SqlTransakcija.Rollback()
             XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, ml_string(4082, "SPREMANJE PRIMKE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
