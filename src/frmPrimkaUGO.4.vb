@@ -71,7 +71,7 @@ Partial Public Class frmPrimkaUGO
 
             Catch ex As Exception
 
-                Naredba2.Transaction.Rollback()
+                If Transakcija IsNot Nothing AndAlso Transakcija.Connection IsNot Nothing Then Transakcija.Rollback()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !"), ml_string(5397, "BRISANJE PRIMKE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
 
