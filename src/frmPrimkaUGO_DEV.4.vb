@@ -260,7 +260,7 @@ Partial Public Class frmPrimkaUGO_DEV
                 cboMT.Select()
                 Poruka(ml_string(5396, "PRIMKA USPJEŠNO OBRISANA"))
             Catch ex As Exception
-                sqlCMD.Transaction.Rollback()
+                If sqlCMD.Transaction IsNot Nothing AndAlso sqlCMD.Transaction.Connection IsNot Nothing Then sqlCMD.Transaction.Rollback()
                 XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !"), ml_string(5397, "BRISANJE PRIMKE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
