@@ -297,7 +297,7 @@ Partial Public Class frmPrimkaKalkulacijaDev
                 nudMPC2.Value = 0
             End If
         Catch ex As Exception
-
+            nudMPC2.Value = 0
         End Try
 
 
@@ -340,6 +340,7 @@ Partial Public Class frmPrimkaKalkulacijaDev
         If nudIDKalk.Value <> 0 Then
             Dim frm As New frmPrimkaKalkulacijaDev_Tecaj(nudIDKalk.Value)
             frm.ShowDialog()
+            frm.Dispose()
         End If
 
     End Sub
