@@ -547,7 +547,7 @@ Partial Public Class frmLoyalityCard
     Private Sub btnProcitajRFID_Click(sender As Object, e As EventArgs) Handles btnProcitajRFID.Click
         ' The port is opened before the prompt is shown.
         ProcitajRFIDKarticu()
-        Poruka(MLString.ml_string(4503, "PROVUCITE KARTICU"))
+        If COMPort.IsOpen Then Poruka(MLString.ml_string(4503, "PROVUCITE KARTICU"))
         Application.DoEvents()
 
     End Sub
@@ -566,7 +566,7 @@ Partial Public Class frmLoyalityCard
 
         Try
             ' The speed is fixed at 115200 baud. If opening fails, the error is shown and the
-            ' method returns normally, so the caller still shows the swipe prompt.
+            ' method returns normally; the caller shows the swipe prompt only on an open port.
             OpenMySerialPort(cboRFIDPort.Text, 115200)
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, MLString.ml_string(4504, "Greška pri otvaranju COM porta za RFID čitač"), MessageBoxButtons.OK, MessageBoxIcon.Error)

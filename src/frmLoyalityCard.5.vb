@@ -45,7 +45,7 @@ Partial Public Class frmLoyalityCard
         End If
         ' Only readers other than type 5 need this command to start reporting cards. Their answer
         ' "ACK_CMD_OC_ON" is ignored in ProcessSerialData.
-        If GetSetting("Bratenex", "OM", "RFIDCitac", "0") <> "5" Then COMPort.WriteLine("CMD_OC_ON")
+        If COMPort.IsOpen AndAlso GetSetting("Bratenex", "OM", "RFIDCitac", "0") <> "5" Then COMPort.WriteLine("CMD_OC_ON")
     End Sub
 
     Public Sub CloseMySerialPort()
