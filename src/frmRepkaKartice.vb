@@ -487,7 +487,7 @@ Public Class frmRepkaKartice
 
             COMPort.BreakState = False
         End If
-        COMPort.WriteLine("CMD_OC_ON")
+        If COMPort.IsOpen Then COMPort.WriteLine("CMD_OC_ON")
 
     End Sub
 
