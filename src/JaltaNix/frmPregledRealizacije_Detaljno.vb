@@ -334,12 +334,12 @@ Public Class frmPregledRealizacije_Detaljno
                 ' Consumption tax uses VrstaPoreza 1 and takes both base and amount as stored,
                 ' unlike VAT. Only retail receipts count here; delivery notes are not included.
                 Dim SQL3 As DataTable = SelectResult("Select PorezID, sum(MprPorezi.Osnovica) as Netto, Sum(IznosPoreza) as Porez " & _
-                                                             "from MprGlava  inner join MPRPlacanja on MPRGlava.ID=MPRPlacanja.ID  " & _
-                                                             "inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID  " & _
+                                                             "from MprGlava  " & _
                                                              "inner join MprPorezi on MprGlava.ID=MprPorezi.ID  " & _
                                                              "where MprGlava.MT=" & MT & " and " & _
                                                              "MprPorezi.VrstaPoreza=1  " & _
-                                                             "and VrstePlacanja.Vrsta<>2  " & _
+                                                             "and exists (select 1 from MPRPlacanja inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID " & _
+                                                             "where MPRPlacanja.ID=MprGlava.ID and VrstePlacanja.Vrsta<>2)  " & _
                                                              "and MprGlava.Datum Between '" & _
                                                              Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & _
                                                              Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' " & _
@@ -405,10 +405,9 @@ Public Class frmPregledRealizacije_Detaljno
 
 
                 ' Hospitality net is the VAT base only (VrstaPoreza 0) of Vrsta 2 receipts.
-                Dim SQL5 As DataTable = SelectResult("Select sum(MprPorezi.Osnovica) as ReprNetto from MprGlava  inner join MPRPlacanja on MPRGlava.ID=MPRPlacanja.ID " & _
-                                                     " inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID  " & _
+                Dim SQL5 As DataTable = SelectResult("Select sum(MprPorezi.Osnovica) as ReprNetto from MprGlava " & _
                                                      "inner join MprPorezi on MprGlava.ID=MprPorezi.ID  " & _
-                                                     "where MprGlava.MT=" & MT & " and MprPorezi.VrstaPoreza=0  and VrstePlacanja.Vrsta=2  and MprGlava.Datum Between '" & _
+                                                     "where MprGlava.MT=" & MT & " and MprPorezi.VrstaPoreza=0  and exists (select 1 from MPRPlacanja inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID where MPRPlacanja.ID=MprGlava.ID and VrstePlacanja.Vrsta=2)  and MprGlava.Datum Between '" & _
                                                     Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & _
                                                     Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'", Nothing, True)
                 If IsDBNull(SQL5.Rows(0).Item("ReprNetto")) Then
