@@ -307,7 +307,7 @@ Public Class frmStanjePoIdentifikatorima
                 ' values into the wrong columns. #Temp and #Temp1 are local temporary tables and
                 ' exist only in the SQL Server session that created them.
                 sql = "" & _
-                    "CREATE TABLE #Temp " & _
+                    "IF OBJECT_ID('tempdb..#Temp') IS NOT NULL DROP TABLE #Temp CREATE TABLE #Temp " & _
                     "( " & _
                     "IDArtikla bigint, " & _
                     " Sifra nvarchar(255), " & _
@@ -336,7 +336,7 @@ Public Class frmStanjePoIdentifikatorima
                 ' #Temp1 takes the result set of StanjeNaDanNew by position, so its twelve columns
                 ' must match that procedure's output in number and order. Stock is taken as at
                 ' dtpDatumDo including its time part, which Load sets to 23:59:59.
-                sql = "CREATE TABLE #Temp1 " & _
+                sql = "IF OBJECT_ID('tempdb..#Temp1') IS NOT NULL DROP TABLE #Temp1 CREATE TABLE #Temp1 " & _
                 "( " & _
                 "IDArtikla bigint, " & _
                 " Saldo decimal(18,3), " & _
@@ -360,7 +360,7 @@ Public Class frmStanjePoIdentifikatorima
                 ' null Saldo, which the Stanje column shows as "-". mCriterijMinusPorezaGlavni
                 ' starts with WHERE because this select has no other condition, and it must come
                 ' before mOrderBy.
-                sql = "SELECT #Temp1.IDArtikla, #Temp.Sifra, #Temp.EAN, #Temp.NazivArtikla, #Temp.UkKol, #Temp.UkNC, #Temp.MarzaKn, #Temp.MarzaP, #Temp.Netto, #Temp.Brutto, #Temp.PopustP, #Temp.UkPopust, #Temp.MPV, #Temp.Popust1, #Temp.Popust2, #Temp.UkAmb, #Temp1.Saldo as Stanje " & _
+                sql = "SELECT #Temp.IDArtikla, #Temp.Sifra, #Temp.EAN, #Temp.NazivArtikla, #Temp.UkKol, #Temp.UkNC, #Temp.MarzaKn, #Temp.MarzaP, #Temp.Netto, #Temp.Brutto, #Temp.PopustP, #Temp.UkPopust, #Temp.MPV, #Temp.Popust1, #Temp.Popust2, #Temp.UkAmb, #Temp1.Saldo as Stanje " & _
                 "FROM #Temp1 right join #Temp on #Temp1.IDArtikla=#Temp.IDArtikla " & _
                 mCriterijMinusPorezaGlavni & mOrderBy
 
