@@ -332,4 +332,26 @@ Public Class OverviewScreenTests
         Assert.ThrowsAny(Of Exception)(Function() frm_b2b_podaci.Dokumenti("12345678901", 0))
     End Sub
 
+    ''' <summary>Pregledi > Prodaja detaljno: every MT gets a row with its own rates, and a receipt paid in two ways counts its taxes once.</summary>
+    <Fact>
+    Public Sub PregledRealizacijeDetaljnoGivesEachMTItsRatesAndCountsTheTaxesOfAReceiptOnce()
+        NovaBaza()
+        Izvrsi("INSERT INTO MTPP (MT, PPID, Stopa) VALUES (1, 1, 3), (1, 2, 5), (2, 1, 4)")
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Izvrsi("UPDATE MPRPlacanja SET Iznos = 6")
+        Izvrsi("INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum) SELECT MAX(ID), 2, 4, '2026-03-02 12:00:00' FROM MPRGlava")
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, PorezID, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 1, 0, 1, 25, 8, 2 FROM MPRGlava")
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, PorezID, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 1, 1, 1, 3, 8, 0.24 FROM MPRGlava")
+
+        Using pregled As New frmPregledRealizacije_Detaljno
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 0L
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.DataGridView1.DataSource, DataTable)
+            Assert.Equal({"1 3 5 10 8 2 8", "2 4 0 0 0 0 0"}, dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", {r("MT"), r("StopaPP1"), r("StopaPP2"), r("Brutto"), r("OsnPDV25"), r("PDV25"), r("OsnovicaPP1")}.Select(Function(v) Format(v, "0.##")))).ToArray())
+        End Using
+    End Sub
+
 End Class
