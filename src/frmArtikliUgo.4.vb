@@ -77,6 +77,7 @@ Partial Public Class frmArtikliUgo
         ' the transaction opens.
         Dim cmdLocal As SqlCommand = New SqlCommand(query, myConnection)
         Dim dtLocal As DataTable = Nothing
+        Dim bNoviArtikl As Boolean = (nudIDArtikla.Value = 0)
         ' Shows the busy indicator. Every exit path from here on calls poruka_radim(True, ...) to
         ' hide it again, so a new Exit Sub must do the same.
         poruka_radim(False, "", "")
@@ -657,6 +658,7 @@ Partial Public Class frmArtikliUgo
                 ' before the transaction opened, when myTrans is still Nothing.
                 If myTrans IsNot Nothing AndAlso myTrans.Connection IsNot Nothing Then
                     myTrans.Rollback()
+                    If bNoviArtikl Then nudIDArtikla.Value = 0
                 End If
                 poruka_radim(True, "", "")
                 XtraMessageBox.Show(ml_string(3300, "GREŠKA - PROVJERITE PODATKE !!!") & vbNewLine & ex.Message, ml_string(3440, "Spremanje artikla"), MessageBoxButtons.OK, MessageBoxIcon.Error)
