@@ -73,6 +73,9 @@ Partial Public Class frmArtikliUgo
         txtVanjskiID.Clear()
         chkMiniBar.Checked = False
         nudMultiplikatorKolicine.Value = 0
+        chkPrepaid.Checked = False
+        chkBon.Checked = False
+        chkPovrat.Checked = False
 
     End Sub
 
