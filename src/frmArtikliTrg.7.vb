@@ -255,7 +255,9 @@ Partial Public Class frmArtikliTrg
         If Rez = Windows.Forms.DialogResult.OK Then
             If OpenFileDialog1.CheckFileExists = True And OpenFileDialog1.CheckPathExists = True Then
                 lblSlika2ndDisplay.Text = OpenFileDialog1.FileName
+                Dim staraSlika As Image = pic2ndDisplay.Image
                 pic2ndDisplay.Image = New Bitmap(lblSlika2ndDisplay.Text)
+                If staraSlika IsNot Nothing Then staraSlika.Dispose()
                 SpremanjeSlike(CInt(nudIDArtikla.Value), True)
             End If
         End If
