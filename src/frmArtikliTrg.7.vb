@@ -477,6 +477,11 @@ Partial Public Class frmArtikliTrg
             Exit Sub
         End If
 
+        If nudIDArtikla.Value = 0 Then
+            If Not DozvolaOK(20, gUserID, True) Then Exit Sub
+        Else
+            If Not DozvolaOK(21, gUserID, True) Then Exit Sub
+        End If
 
         ' A row must be selected before any flag is changed, otherwise the reset below would leave
         ' the article with no main EAN.
