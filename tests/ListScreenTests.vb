@@ -152,4 +152,24 @@ Public Class ListScreenTests
         Assert.Equal("Ivo Ivić", dt.Rows(0)("Naziv"))
     End Sub
 
+    ''' <summary>The till picture chosen for a catering article is stored in the article's row.</summary>
+    <Fact>
+    Public Sub ArtikliUgo_TheChosenTillPictureIsSavedWithTheArticle()
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, Porez2, PP, JMJ, Ambalaza) VALUES ('SOK', 0, 1, 'S1', 2, 2, 2, 0, 1, 0)")
+        Dim id = CInt(Tablica("SELECT ID FROM Artikli WHERE Sifra = 'S1'").Rows(0)(0))
+        Dim slika As String = IO.Path.Combine(IO.Path.GetTempPath(), "sok" & id & ".png")
+        Using bmp As New Drawing.Bitmap(4, 4)
+            bmp.Save(slika, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim f = Otvori(New frmArtikliUgo())
+        f.chkSlike.Checked = True
+        f.lblSlika.Text = slika
+        f.SpremanjeSlike(id, False)
+
+        Dim dt = Tablica("SELECT Slika, Picture FROM Artikli WHERE ID = " & id)
+        Assert.True(CBool(dt.Rows(0)("Slika")), Obavijesti())
+        Assert.Equal(IO.File.ReadAllBytes(slika), CType(dt.Rows(0)("Picture"), Byte()))
+        IO.File.Delete(slika)
+    End Sub
+
 End Class
