@@ -584,6 +584,7 @@ skip:
         If _front.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
         End If
+        _front.Dispose()
 
     End Sub
 
