@@ -702,4 +702,21 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AutoBrzeTipkeKeepsTheTillsKeysWhenNoDepartmentIsTicked()
+        NaEkranu(Of frmAutoBrzeTipke)(
+            Sub(f)
+                Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (1, 'KASA 1', 1)")
+                frmBrzeTipke.SpremiTipku(1, 1, 1, 1, 0, Artikl("S1"), -16776961, "SOK")
+            End Sub,
+            Sub(f, partner)
+                f.btnSpremi.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Dim t As DataTable = Tablica("SELECT Tekst FROM Favoriti WHERE MT = 1 AND Kasa = 1 AND Mali = 1")
+                Assert.True(t.Rows.Count = 1, ishod.ToString())
+                Assert.Equal("SOK", CStr(t.Rows(0)("Tekst")))
+            End Sub)
+    End Sub
+
 End Class
