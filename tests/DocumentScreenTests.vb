@@ -719,4 +719,35 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AzuriranjeNormativaRebuildsAShipmentLineWithTheGrossNormative()
+        Dim id As Long
+        NaEkranu(Of frmAzuriranjeNormativa)(
+            Sub(f)
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez) VALUES ('PALAČINKA', 0, 1, 'P1', 1, 1)")
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez) VALUES ('BRAŠNO', 2, 1, 'Z1', 1, 1)")
+                Izvrsi("INSERT INTO NormG (idartikla, MT, vrsta, aktivan) VALUES (" & Artikl("P1") & ", -1, 'U', 1)")
+                Izvrsi("INSERT INTO NormS (idNorm, IDSastojka, NormativNeto, NormativBruto) SELECT MAX(idNorm), " & Artikl("Z1") & ", 0.2, 0.25 FROM NormG")
+                Izvrsi("INSERT INTO OtpremnicaG (MT, Godina, Broj, Datum) VALUES (1, 2026, 1, '2026-03-10 12:00:00')")
+                id = CLng(Vrijednost("SELECT MAX(ID) FROM OtpremnicaG"))
+                Izvrsi("INSERT INTO OtpremnicaS (ID, BrStavke, IDArtikla, Kolicina, NazivArtikla) VALUES (" & id & ", 1, " & Artikl("P1") & ", 4, 'PALAČINKA')")
+            End Sub,
+            Sub(f, partner)
+                f.rbOtpremnice.Checked = True
+                f.chkSviArtikli.Checked = True
+                f.dtpDatumOd.Value = New Date(2026, 3, 1)
+                f.dtpDatumDo.Value = New Date(2026, 3, 31)
+                f.btnPrikazi.PerformClick()
+                f.btnOdaberiSve.PerformClick()
+                f.btnPokreni.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Dim n As DataTable = Tablica("SELECT IDSastojka, NormativNetto, NormativBrutto FROM OtpremnicaN WHERE ID = " & id)
+                Assert.True(n.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(Artikl("Z1"), CLng(n.Rows(0)("IDSastojka")))
+                Assert.Equal(0.2D, CDec(n.Rows(0)("NormativNetto")))
+                Assert.Equal(0.25D, CDec(n.Rows(0)("NormativBrutto")))
+            End Sub)
+    End Sub
+
 End Class
