@@ -106,6 +106,8 @@ Public Class frmUvoznik
             Poruka(ml_string(3287, "MATIČNI PODACI SE DEFINIRAJU NA GLAVNOJ BAZI PODATAKA!")) : Application.DoEvents() : Exit Sub
         End If
 
+        If nudID.Value = 0 Then Exit Sub
+
         If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(3412, "BRISANJE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
 
         Dim DT As DataTable = Nothing
