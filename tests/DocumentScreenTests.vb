@@ -750,4 +750,30 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub CjenikUgoTopUpArchivesTheReplacedPriceWithItsOwnActivation()
+        NaEkranu(Of frmCjenikUgo)(
+            Sub(f)
+                SaveSetting("Bratenex", "OM", "Aplikacija", "2")
+                Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (1, 'KASA 1', 1)")
+                Izvrsi("INSERT INTO Cjenik (MT, IDArtikla, Kasa, MPC1, UserKreiranja, DatumKreiranja, UserAktiviranja, DatumAktiviranja) SELECT 1, ID, 1, 10, 'ANA', '2026-01-04 08:00:00', 'ANA', '2026-01-05 08:00:00' FROM Artikli WHERE Sifra = 'S1'")
+                Izvrsi("INSERT INTO CjenikPriprema (MT, IDArtikla, Kasa, MPC1, UserKreiranja, DatumKreiranja, DatumOd) SELECT 1, ID, 1, 12, 'IVA', '2026-02-01 08:00:00', '2026-02-01' FROM Artikli WHERE Sifra = 'S1'")
+            End Sub,
+            Sub(f, partner)
+                f.rbCjenikPriprema.Checked = True
+                f.btnPrikaži.PerformClick()
+                f.dgvCjenik.Rows(0).Cells("Odabir").Value = True
+                f.btnAktiviraj.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Assert.Equal(12D, CDec(Vrijednost("SELECT MPC1 FROM Cjenik")))
+                Dim a As DataTable = Tablica("SELECT MPC1, UserAktiviranja, DatumAktiviranja, UserDeaktiviranja FROM CjenikArhiva")
+                Assert.True(a.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(10D, CDec(a.Rows(0)("MPC1")))
+                Assert.Equal("ANA", CStr(a.Rows(0)("UserAktiviranja")))
+                Assert.Equal(New Date(2026, 1, 5, 8, 0, 0), CDate(a.Rows(0)("DatumAktiviranja")))
+                Assert.NotEqual("", CStr(a.Rows(0)("UserDeaktiviranja")))
+            End Sub)
+    End Sub
+
 End Class
