@@ -186,12 +186,12 @@ pok:
 
             mTransaction.Commit()
 
-            poruka_radim(False, "", "")
+            poruka_radim(True, "", "")
 
             moj_msgbox("OK", "RFID convert", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
 
         Catch ex As Exception
-            poruka_radim(False, "", "")
+            poruka_radim(True, "", "")
             mTransaction.Rollback()
             moj_msgbox(ex.Message, "Uuuups", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
