@@ -51,7 +51,7 @@ Public Class frmFindPLU2
     End Sub
 
     Private Sub Artikli1DataGridView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Artikli1DataGridView.Click
-        If Artikli1DataGridView.RowCount > 0 Then
+        If Artikli1DataGridView.RowCount > 0 AndAlso Artikli1DataGridView.HitTest(Artikli1DataGridView.PointToClient(Control.MousePosition).X, Artikli1DataGridView.PointToClient(Control.MousePosition).Y).RowIndex >= 0 Then
             ' A tick cell that was never set holds Nothing, which does not compare equal to True,
             ' so the first click ticks the row.
             If Artikli1DataGridView.SelectedRows(0).Cells("OdabirPLU").Value = True Then
