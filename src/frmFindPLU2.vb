@@ -158,14 +158,15 @@ Public Class frmFindPLU2
         SendKeys.Send("{DOWN}")
         Call Grid()
 
+        mbCancel = True
         Try
             Me.ShowDialog()
         Catch ex As Exception
 
         End Try
 
-        ' mbCancel starts as False and only the Escape and cancel paths set it, so closing from
-        ' the title bar counts as confirming.
+        ' mbCancel is set True before the dialog opens and only the confirm paths clear it, so
+        ' closing from the title bar counts as cancelling.
         If Not mbCancel Then
             Dim i As Integer
 
