@@ -191,6 +191,7 @@ Public Class frmFindPLU1
         ' designer's OdabirPLU check column, and the bound columns follow it.
         Grid()
 
+        mbCancel = True
         Try
             ' ShowDialog blocks until a handler calls Close. A modal form is hidden, not disposed,
             ' on Close, so the grid still holds its rows and ticks below.
