@@ -97,6 +97,7 @@ Public Class frmFindPLU3
         Artikli1DataGridView.DataSource = dtb
 
 
+        mbCancel = True
         Try
             Me.ShowDialog()
         Catch ex As Exception
