@@ -278,12 +278,12 @@ Partial Module modSmartOffice
                         ' Only the first line of the result file is checked. An ending of "-5"
                         ' reports failure and an ending of "0" reports success. Any other ending
                         ' shows no message.
-                        If Mid(Rezultat, Len(Rezultat) - 1, 2) = "-5" Then
+                        If Microsoft.VisualBasic.Strings.Right(Rezultat, 2) = "-5" Then
 
                             Poruka(MLString.ml_string(476, "ARTIKLI") + vbNewLine + MLString.ml_string(5913, "VAGA: ") & vgp.Rows(jj)("Naziv") & vbNewLine & MLString.ml_string(5914, "IP ADRESA: ") & vgp.Rows(jj)("IPAdresa") & vbNewLine & MLString.ml_string(5915, "STATUS: KOMUNIKACIJA NIJE USPJELA"))
                             Application.DoEvents()
 
-                        ElseIf Mid(Rezultat, Len(Rezultat), 1) = "0" Then
+                        ElseIf Microsoft.VisualBasic.Strings.Right(Rezultat, 1) = "0" Then
 
                             Poruka(MLString.ml_string(476, "ARTIKLI") + vbNewLine + MLString.ml_string(5913, "VAGA: ") & vgp.Rows(jj)("Naziv") & vbNewLine & MLString.ml_string(5914, "IP ADRESA: ") & vgp.Rows(jj)("IPAdresa") & vbNewLine & MLString.ml_string(5918, "STATUS: KOMUNIKACIJA JE USPJELA"))
                             Application.DoEvents()
