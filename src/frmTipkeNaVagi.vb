@@ -298,10 +298,10 @@ Tipka_postoji:
                 Dim strUlaz As String = inputfile.ReadLine
                 ' A line ending in "-5" means failure and one ending in "0" means success. Any
                 ' other ending shows no message.
-                If Mid(strUlaz, Len(strUlaz) - 1, 2) = "-5" Then
+                If Microsoft.VisualBasic.Strings.Right(strUlaz, 2) = "-5" Then
                     Poruka(MLString.ml_string(5759, "KOMUNIKACIJA SA VAGOM ") & cboVaga.Text & " " & Rs3.Rows(0).Item("IPAdresa") & MLString.ml_string(5760, " NIJE USPJELA"))
                     Application.DoEvents()
-                ElseIf Mid(strUlaz, Len(strUlaz), 1) = "0" Then
+                ElseIf Microsoft.VisualBasic.Strings.Right(strUlaz, 1) = "0" Then
                     Poruka(MLString.ml_string(5759, "KOMUNIKACIJA SA VAGOM ") & cboVaga.Text & " " & Rs3.Rows(0).Item("IPAdresa") & MLString.ml_string(5761, " JE USPJELA"))
                     Application.DoEvents()
                 End If
