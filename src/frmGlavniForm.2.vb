@@ -418,7 +418,7 @@ Partial Public Class frmGlavniForm
                 End If
 
                 'Narudzbe koje nisu 100 i 101,narudzbe kupcima,hrvatskim trg
-                dt = SelectResult("Select ID from NarucivanjeG where LorrarenStatus = 0 and Zakljuceno=1 and CHARINDEX('100',Napomena) = 0 and CHARINDEX('101',Napomena) = 0", Nothing, True)
+                dt = SelectResult("Select ID from NarucivanjeG where LorrarenStatus = 0 and Zakljuceno=1 and CHARINDEX('100',ISNULL(Napomena,'')) = 0 and CHARINDEX('101',ISNULL(Napomena,'')) = 0", Nothing, True)
                 If dt.Rows.Count > 0 Then
                     btnPodaciLorraren.Visibility = BarItemVisibility.Always
                     Exit Sub
