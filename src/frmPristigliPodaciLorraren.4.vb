@@ -142,8 +142,7 @@ Partial Public Class frmPristigliPodaciLorraren
             ' Napomena is split into three order buckets by substring match, not by exact code, so
             ' a note like '1000' also counts as 100. A note holding both '100' and '101' (for
             ' example '100/101') shows both of the first two buttons and not the third. A NULL
-            ' Napomena makes CHARINDEX return NULL, so that order falls into none of the three
-            ' buckets.
+            ' Napomena counts as empty, so that order falls into the third bucket.
             dt = modSmartOffice.SelectResult("Select ID from NarucivanjeG where LorrarenStatus = 0 and Zakljuceno = 1 and CHARINDEX('100',Napomena) <> 0", Nothing, True)
             If dt.Rows.Count > 0 Then
                 btnNarudzbe.Visible = True
@@ -158,7 +157,7 @@ Partial Public Class frmPristigliPodaciLorraren
                 btnNarudzbe101.Visible = False
             End If
 
-            dt = modSmartOffice.SelectResult("Select ID from NarucivanjeG where LorrarenStatus = 0 and Zakljuceno = 1 and CHARINDEX('100',Napomena) = 0 and CHARINDEX('101',Napomena) = 0", Nothing, True)
+            dt = modSmartOffice.SelectResult("Select ID from NarucivanjeG where LorrarenStatus = 0 and Zakljuceno = 1 and CHARINDEX('100',ISNULL(Napomena,'')) = 0 and CHARINDEX('101',ISNULL(Napomena,'')) = 0", Nothing, True)
             If dt.Rows.Count > 0 Then
                 btnNarudzbeOstalo.Visible = True
             Else
