@@ -314,11 +314,11 @@ Partial Public Class frmPristigliPodaciLorraren
                                     " inner join MT on NarucivanjeG.MT = MT.MT " & _
                                     " where NarucivanjeG.LorrarenStatus = 0 and NarucivanjeG.Zakljuceno = 1 " & _
                                     " and NarucivanjeG.LorrarenBroj = '' " & _
-                                    " and CHARINDEX('100',NarucivanjeG.Napomena) = 0 and CHARINDEX('101',NarucivanjeG.Napomena) = 0 union all " & _
+                                    " and CHARINDEX('100',ISNULL(NarucivanjeG.Napomena,'')) = 0 and CHARINDEX('101',ISNULL(NarucivanjeG.Napomena,'')) = 0 union all " & _
                                     " select NarucivanjeG.ID, NarucivanjeG.Datum, MT.MT, MT.NazivMT + ' - ' + case when LEN(NarucivanjeG.Napomena)=0 then '???' else NarucivanjeG.Napomena end as 'Mjesto troška', NarucivanjeG.LorrarenBroj as Broj from NarucivanjeG " & _
                                     " inner join MT on NarucivanjeG.MT = MT.MT " & _
                                     " where NarucivanjeG.LorrarenStatus = 0 and NarucivanjeG.Zakljuceno = 1 " & _
-                                    " and NarucivanjeG.LorrarenBroj <> '' and CHARINDEX('100',NarucivanjeG.Napomena) = 0 and CHARINDEX('101',NarucivanjeG.Napomena) = 0 ORDER BY NarucivanjeG.Datum,MT.MT", Nothing, True)
+                                    " and NarucivanjeG.LorrarenBroj <> '' and CHARINDEX('100',ISNULL(NarucivanjeG.Napomena,'')) = 0 and CHARINDEX('101',ISNULL(NarucivanjeG.Napomena,'')) = 0 ORDER BY NarucivanjeG.Datum,MT.MT", Nothing, True)
 
             ' ne smiju se dodati dvije kolone "Odabir"
             Dim os As Boolean = False
