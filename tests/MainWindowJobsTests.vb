@@ -571,4 +571,39 @@ Public Class MainWindowJobsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Happy hour kreiranje: a scheme clicked, then the next one highlighted and deleted with
+    ''' Delete (answered Yes): the highlighted scheme goes with its items and activations, the
+    ''' clicked one stays.
+    ''' </summary>
+    <Fact>
+    Public Sub HappyHourSchemes_DeleteRemovesTheHighlightedSchemeWithItsItems()
+        Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
+        Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
+        mStart.Izvrsi("INSERT INTO HHGlava (Naziv, Vrsta, Postotak, VrstaCijene, UserOrg, DatumOrg) VALUES ('PRVA', 0, 10, 3, 'admin', '2026-03-01'), ('DRUGA', 0, 20, 3, 'admin', '2026-03-01'); " &
+                      "INSERT INTO HHStavke (ID, Brstavke, IDArtikla) SELECT ID, 1, 1 FROM HHGlava; INSERT INTO HH (ID, MT, Kasa) SELECT ID, 1, 1 FROM HHGlava")
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_happy_hour_kreiranje.PerformClick())
+        Try
+            Dim sheme As frmHH = ishod.Forme.OfType(Of frmHH)().Single()
+            sheme.btnPrikazi.PerformClick()
+            Dim zasticeni As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            sheme.dgvHHGlave.CurrentCell = sheme.dgvHHGlave.Rows(0).Cells("Naziv")
+            Ishod.Prati(Sub() GetType(Control).GetMethod("OnClick", zasticeni).Invoke(sheme.dgvHHGlave, {EventArgs.Empty}))
+            sheme.dgvHHGlave.CurrentCell = sheme.dgvHHGlave.Rows(1).Cells("Naziv")
+            Dim brisanje As Ishod = Ishod.Prati(Sub() GetType(Control).GetMethod("OnKeyDown", zasticeni).Invoke(sheme.dgvHHGlave, {New KeyEventArgs(Keys.Delete)}), 300, DialogResult.Yes)
+            mIzlaz.WriteLine(brisanje.ToString())
+            Assert.Empty(brisanje.Greske)
+            Using cn As New SqlConnection(mStart.Baza), cmd As New SqlCommand("SELECT (SELECT COUNT(*) FROM HHGlava WHERE Naziv = 'DRUGA'), (SELECT COUNT(*) FROM HHGlava WHERE Naziv = 'PRVA'), (SELECT COUNT(*) FROM HHStavke), (SELECT COUNT(*) FROM HH)", cn)
+                cn.Open()
+                Using red As SqlDataReader = cmd.ExecuteReader()
+                    red.Read()
+                    Assert.Equal({0, 1, 1, 1}, {red.GetInt32(0), red.GetInt32(1), red.GetInt32(2), red.GetInt32(3)})
+                End Using
+            End Using
+        Finally
+            ishod.Zatvori()
+            mStart.Izvrsi("DELETE FROM HHGlava; DELETE FROM HHStavke; DELETE FROM HH")
+        End Try
+    End Sub
+
 End Class
