@@ -882,7 +882,7 @@ Public Class frmImportESC
 
         separators(0) = System.Environment.NewLine
 
-        splitLines = sTextFile.Split(separators, System.StringSplitOptions.RemoveEmptyEntries)
+        splitLines = sTextFile.Split(separators, System.StringSplitOptions.None)
 
         ProgressBar1.Maximum = splitLines.Length + 1
       End Using
@@ -899,9 +899,10 @@ Public Class frmImportESC
           Application.DoEvents()
 
           linija = sReader.ReadLine()
+          If linija Is Nothing Then Exit While
 
           objline = Split(linija, "|")
-          If UBound(objline) < 2 Then Exit While
+          If UBound(objline) < 2 Then Continue While
 
           If Not IsNothing(objline) Then
             If IsNumeric(objline(1)) Then
@@ -984,7 +985,7 @@ Public Class frmImportESC
 
         separators(0) = System.Environment.NewLine
 
-        splitLines = sTextFile.Split(separators, System.StringSplitOptions.RemoveEmptyEntries)
+        splitLines = sTextFile.Split(separators, System.StringSplitOptions.None)
 
         ProgressBar1.Maximum = splitLines.Length + 1
       End Using
@@ -1000,10 +1001,11 @@ Public Class frmImportESC
           Application.DoEvents()
 
           linija = sReader.ReadLine()
+          If linija Is Nothing Then Exit While
 
           objline = Split(linija, "|")
 
-          If UBound(objline) < 2 Then Exit While
+          If UBound(objline) < 2 Then Continue While
 
           If Not IsNothing(objline) Then
             If IsNumeric(objline(1)) Then
@@ -1063,7 +1065,7 @@ Public Class frmImportESC
 
         separators(0) = System.Environment.NewLine
 
-        splitLines = sTextFile.Split(separators, System.StringSplitOptions.RemoveEmptyEntries)
+        splitLines = sTextFile.Split(separators, System.StringSplitOptions.None)
 
         ProgressBar1.Maximum = splitLines.Length + 1
       End Using
@@ -1088,10 +1090,11 @@ Public Class frmImportESC
           Application.DoEvents()
 
           linija = sReader.ReadLine()
+          If linija Is Nothing Then Exit While
 
           objline = Split(linija, "|")
 
-          If UBound(objline) < 2 Then Exit While
+          If UBound(objline) < 2 Then Continue While
 
           If Not IsNothing(objline) Then
             If IsNumeric(objline(1)) Then
@@ -1144,7 +1147,7 @@ Public Class frmImportESC
 
         separators(0) = System.Environment.NewLine
 
-        splitLines = sTextFile.Split(separators, System.StringSplitOptions.RemoveEmptyEntries)
+        splitLines = sTextFile.Split(separators, System.StringSplitOptions.None)
 
         ProgressBar1.Maximum = splitLines.Length + 1
       End Using
@@ -1161,10 +1164,11 @@ Public Class frmImportESC
           Application.DoEvents()
 
           linija = sReader.ReadLine()
+          If linija Is Nothing Then Exit While
 
           objline = Split(linija, "|")
 
-          If UBound(objline) < 2 Then Exit While
+          If UBound(objline) < 2 Then Continue While
 
           If Not IsNothing(objline) Then
             If IsNumeric(objline(3)) Then
@@ -1206,7 +1210,7 @@ Public Class frmImportESC
 
       separators(0) = System.Environment.NewLine
 
-      splitLines = sTextFile.Split(separators, System.StringSplitOptions.RemoveEmptyEntries)
+      splitLines = sTextFile.Split(separators, System.StringSplitOptions.None)
 
       ProgressBar1.Maximum = splitLines.Length + 1
     End Using
@@ -1223,10 +1227,11 @@ Public Class frmImportESC
         Application.DoEvents()
 
         linija = sReader.ReadLine()
+        If linija Is Nothing Then Exit While
 
         objline = Split(linija, "|")
 
-        If UBound(objline) < 2 Then Exit While
+        If UBound(objline) < 2 Then Continue While
 
         If Not IsNothing(objline) Then
           If Trim(objline(2)) = "D" And Trim(objline(21)) = "D" Then
@@ -1299,7 +1304,7 @@ Public Class frmImportESC
 
         separators(0) = System.Environment.NewLine
 
-        splitLines = sTextFile.Split(separators, System.StringSplitOptions.RemoveEmptyEntries)
+        splitLines = sTextFile.Split(separators, System.StringSplitOptions.None)
 
         ProgressBar1.Maximum = splitLines.Length + 1
       End Using
@@ -1316,10 +1321,11 @@ Public Class frmImportESC
           Application.DoEvents()
 
           linija = sReader.ReadLine()
+          If linija Is Nothing Then Exit While
 
           objline = Split(linija, "|")
 
-          If UBound(objline) < 2 Then Exit While
+          If UBound(objline) < 2 Then Continue While
 
           If Not IsNothing(objline) Then
             If IsNumeric(objline(1)) Then
