@@ -372,7 +372,7 @@ Public Class frmImportESC
       ProArt = New DataTable("proart")
       da99.Fill(ProArt)
 
-      ProgressBar1.Maximum = ProArt.Rows.Count - 1
+      ProgressBar1.Maximum = Math.Max(0, ProArt.Rows.Count - 1)
       ProgressBar1.Value = 0
 
 
@@ -443,7 +443,7 @@ Public Class frmImportESC
       da7 = New System.Data.OleDb.OleDbDataAdapter(selectCommand, oleConnection)
       OsArt = New DataTable("osart")
       da7.Fill(OsArt)
-      ProgressBar1.Maximum = OsArt.Rows.Count - 1
+      ProgressBar1.Maximum = Math.Max(0, OsArt.Rows.Count - 1)
       ProgressBar1.Value = 0
 
 
