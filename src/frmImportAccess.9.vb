@@ -248,8 +248,7 @@ Partial Public Class frmImportAccess
             Next
 
             cmd.Parameters.Clear()
-            ' This runs over every PrimkeG row, not only the imported ones.
-            cmd.CommandText = "Update PrimkeG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno"
+            cmd.CommandText = "Update PrimkeG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno where UserOrg='Prijenos access'"
             cmd.ExecuteNonQuery()
 
             ProgressBar9.Value = ProgressBar9.Maximum
