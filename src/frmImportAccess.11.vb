@@ -160,9 +160,7 @@ Partial Public Class frmImportAccess
             Next
 
             cmdMySQL.Parameters.Clear()
-            ' This runs over every PovratG row, including rows kept when the table was not
-            ' cleared.
-            cmdMySQL.CommandText = "Update PovratG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno"
+            cmdMySQL.CommandText = "Update PovratG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno where UserOrg='Prijenos access'"
             cmdMySQL.ExecuteNonQuery()
             ProgressBar10.Value = ProgressBar10.Maximum
             rsAccess.Close()
