@@ -96,7 +96,7 @@ Partial Public Class frmImportAccess
                 RSAccessAllTmp.Close()
                 rsAccess.MoveNext()
             Next
-            cmd.CommandText = "Update MedjusklG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno"
+            cmd.CommandText = "Update MedjusklG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno where UserOrg='Prijenos access'"
             cmd.ExecuteNonQuery()
             Me.ProgressBar12.Value = Me.ProgressBar12.Maximum
             rsAccess.Close()
