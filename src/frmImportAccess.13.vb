@@ -162,8 +162,7 @@ Partial Public Class frmImportAccess
                 rsInventuraS.Close()
                 rsAccess.MoveNext()
             Next i
-            ' Applies to every InventuraG row, including rows kept when the table was not cleared.
-            MyCom.CommandText = "Update InventuraG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno"
+            MyCom.CommandText = "Update InventuraG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno where UserOrg='Prijenos access'"
             MyCom.ExecuteNonQuery()
             ProgressBar13.Value = ProgressBar13.Maximum
             rsAccess.Close()
