@@ -55,11 +55,10 @@ Partial Public Class frmImportAccess
                 My.Application.DoEvents()
 
                 ' IDENTITY_INSERT keeps the Access header IDs, so the line items below, which
-                ' carry the same ID as IDGlave, stay linked to their header. Godina is the current
-                ' year, not the document's year.
+                ' carry the same ID as IDGlave, stay linked to their header.
                 cmd.CommandText = "SET IDENTITY_INSERT OtpisG ON " & _
                     "INSERT INTO OtpisG(ID,MT,Godina,BrojOtpisa,Datum,Zakljuceno,Storno,VrstaSkladista,UserOrg,DatumOrg,UserZaklj,DatumZaklj,Z, DatumStorno, UserStorno) VALUES(" & rsAccess.Fields("ID").Value & "," & rsAccess.Fields("Skladiste").Value & "," & _
-                    DateTime.Now.Year & "," & rsAccess.Fields("Broj").Value & ",'" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "'," & _
+                    Year(rsAccess.Fields("Datum").Value) & "," & rsAccess.Fields("Broj").Value & ",'" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "'," & _
                     "1," & IIf(rsAccess.Fields("Storno").Value = True, 1, 0) & ",'" & Replace(rsAccess.Fields("VrstaSKL").Value & "", "'", "''") & "','" & "Prijenos access" & "','" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "','" & "Prijenos access" & "','" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "'," & _
                     IIf(IsDBNull(rsAccess.Fields("Z").Value), 0, rsAccess.Fields("Z").Value) & ",'" & Format(IIf(IsDBNull(rsAccess.Fields("DatumStorna").Value), DateSerial(1900, 1, 1), rsAccess.Fields("DatumStorna").Value), "yyyy-MM-dd HH:mm:ss") & "','" & Replace(IIf(IsDBNull(rsAccess.Fields("UserStorna").Value), "", rsAccess.Fields("UserStorna").Value) & "", "'", "''") & "') " & _
                     "SET IDENTITY_INSERT OtpisG OFF "
