@@ -134,7 +134,7 @@ Partial Public Class frmImportAccess
                         rsStavkeAccess.Fields("BrojArtikla").Value & "," & _
                        Replace(rsStavkeAccess.Fields("Kolicina").Value, ",", ".") & "," & _
                        Replace(rsStavkeAccess.Fields("NC").Value, ",", ".") & "," & _
-                          If(rsStavkeAccess.Fields("Marza").Value = 0, "0", Replace((((rsStavkeAccess.Fields("VPC").Value / rsStavkeAccess.Fields("Marza").Value) - 1) * 100), ",", ".")) & "," & _
+                          If(rsStavkeAccess.Fields("NC").Value = 0, "0", Replace((((rsStavkeAccess.Fields("VPC").Value / rsStavkeAccess.Fields("NC").Value) - 1) * 100), ",", ".")) & "," & _
                        Replace(rsStavkeAccess.Fields("Marza").Value, ",", ".") & "," & _
                        PDV & "," & _
                        PDVs(PDV) & "," & _
