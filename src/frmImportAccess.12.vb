@@ -76,10 +76,10 @@ Partial Public Class frmImportAccess
                             PorezPC = RsAccessAllTmp2.Fields("Porez").Value
                         End If
                         Dim Marza As Decimal
-                        If RSAccessAllTmp.Fields("Marza").Value = 0 Then
+                        If RSAccessAllTmp.Fields("NC").Value = 0 Then
                             Marza = 0
                         Else
-                            Marza = (RSAccessAllTmp.Fields("VPC").Value / RSAccessAllTmp.Fields("Marza").Value - 1) * 100
+                            Marza = (RSAccessAllTmp.Fields("VPC").Value / RSAccessAllTmp.Fields("NC").Value - 1) * 100
                         End If
                         cmd.CommandText = "INSERT INTO MedjusklS (IDGlave,BrStavke,IDArtikla,Kolicina,NC,Marza,MarzaIznos,PDVID,PDVStopa,PDVIznos,Ambalaza,MPC,EAN)" & _
                         " VALUES (" & RSAccessAllTmp.Fields("ID").Value & "," & RSAccessAllTmp.Fields("BrStavke").Value & "," & RSAccessAllTmp.Fields("BrojArtikla").Value & "," & _
