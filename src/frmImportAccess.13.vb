@@ -128,14 +128,14 @@ Partial Public Class frmImportAccess
                             PDVStopaM = rsAccess2.Fields("Porez").Value
                             Sifra = rsAccess2.Fields("Sifra").Value
                         End If
-                        ' A zero Marza gives a margin of 0 instead of dividing by zero.
-                        If rsInventuraS.Fields("Marza").Value = 0 Then
+                        ' A zero NC gives a margin of 0 instead of dividing by zero.
+                        If rsInventuraS.Fields("NC").Value = 0 Then
                             cp = 0
                         Else
-                            ' Percentage of VPC over Marza, e.g. VPC 120 and Marza 100 give 20.
+                            ' Percentage of VPC over NC, e.g. VPC 120 and NC 100 give 20.
                             ' This goes into the Marza column, and the Access Marza goes into
                             ' MarzaIznos.
-                            cp = (((rsInventuraS.Fields("VPC").Value) / (rsInventuraS.Fields("Marza").Value)) - 1) * 100
+                            cp = (((rsInventuraS.Fields("VPC").Value) / (rsInventuraS.Fields("NC").Value)) - 1) * 100
                         End If
                         MyCom.CommandText = "INSERT INTO InventuraS " _
                             & "(ID,BrStavke,IDArtikla,KolicinaPrije,KolicinaPoslije,NC,PDVID,PDVStopa,PDVIznos,EAN,MPC,Marza,MarzaIznos) " _
