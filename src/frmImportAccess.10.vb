@@ -120,6 +120,9 @@ Partial Public Class frmImportAccess
 
             ' No transaction is used, so rows inserted before the error remain.
             CMessageBox.Show(ex.Message, "Otpis", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If rsArtikli.State <> ADODB.ObjectStateEnum.adStateClosed Then rsArtikli.Close()
+            If rsStavke.State <> ADODB.ObjectStateEnum.adStateClosed Then rsStavke.Close()
+            If rsAccess.State <> ADODB.ObjectStateEnum.adStateClosed Then rsAccess.Close()
             rsAccess = Nothing
             Otpisi = False
 
