@@ -103,6 +103,9 @@ Partial Public Class frmImportAccess
             Return True
         Catch ex As Exception
             CMessageBox.Show(ex.Message, "Međuskladišnice", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If RsAccessAllTmp2.State <> ADODB.ObjectStateEnum.adStateClosed Then RsAccessAllTmp2.Close()
+            If RSAccessAllTmp.State <> ADODB.ObjectStateEnum.adStateClosed Then RSAccessAllTmp.Close()
+            If rsAccess.State <> ADODB.ObjectStateEnum.adStateClosed Then rsAccess.Close()
             rsAccess = Nothing
             Return False
         End Try
