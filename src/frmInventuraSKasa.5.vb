@@ -399,7 +399,7 @@ Partial Public Class frmInventuraSKasa
                              "KalkulacijeS.FakturnaCijena, KalkulacijeS.Marza_P, KalkulacijeS.Marza_KN, KalkulacijeS.Ambalaza, " +
                              "KalkulacijeS.MPC, KalkulacijeG.Datum, KalkulacijeG.VrijediOd " +
                              "FROM KalkulacijeG INNER JOIN KalkulacijeS ON KalkulacijeG.ID = KalkulacijeS.ID " +
-                             "WHERE KalkulacijeG.Zakljuceno=1 AND KalkulacijeG.MT = " & mMT & " AND KalkulacijeS.IDArtikla = " & mIDArtikla & " AND KalkulacijeG.VrijediOd <= '" & Format(Now, "yyyy-MM-dd") & "' ORDER BY KalkulacijeG.Broj DESC"
+                             "WHERE KalkulacijeG.Zakljuceno=1 AND KalkulacijeG.Storno=0 AND KalkulacijeG.MT = " & mMT & " AND KalkulacijeS.IDArtikla = " & mIDArtikla & " AND KalkulacijeG.VrijediOd <= '" & Format(Now, "yyyy-MM-dd") & "' ORDER BY KalkulacijeG.Broj DESC"
 
         Dim mdt As DataTable = SelectResultThread(mSQL)
         If mdt.Rows.Count > 0 Then Return (mdt) Else Return Nothing
