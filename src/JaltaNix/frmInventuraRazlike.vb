@@ -124,8 +124,9 @@ Public Class frmInventuraRazlike
             ' HH:mm:ss.
             rpt.SetParameterValue("rptInfo", ml_string(3339, " JaltaNix Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build _
             & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
-            ' Header fields are read from the form controls as PrikaziRazlike last filled them,
-            ' not from the database.
+            ' Header fields are read from the form controls, which PrikaziRazlike fills from the
+            ' selected count.
+            PrikaziRazlike()
             rpt.SetParameterValue("MT", cboMT.Text)
             rpt.SetParameterValue("Datum", dtpDatum.Value)
 
@@ -165,7 +166,7 @@ Public Class frmInventuraRazlike
                 dtpDatum.Value = LM.Rows(0).Item("Datum")
                 nudGodina.Value = CDec(LM.Rows(0).Item("Godina"))
                 nudBroj.Value = CDec(LM.Rows(0).Item("BrInventure"))
-                txtNapomena.Text = LM.Rows(0).Item("Napomena")
+                txtNapomena.Text = LM.Rows(0).Item("Napomena").ToString
                 ' Storno is checked only for closed documents, so a row with both flags shows as
                 ' cancelled.
                 If LM.Rows(0).Item("Zakljuceno") = True Then
@@ -218,11 +219,10 @@ Public Class frmInventuraRazlike
 
     ''' <summary>
     ''' Setting SelectedValue in code does not raise SelectionChangeCommitted, so the count list for
-    ''' the default cost centre is filled only once the combo gets focus. It is reloaded on every
-    ''' focus.
+    ''' the default cost centre is filled only once the combo gets focus.
     ''' </summary>
     Private Sub cboMT_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.GotFocus
-        cboMT_SelectionChangeCommitted(sender, e)
+        If cboPriprema.DataSource Is Nothing Then cboMT_SelectionChangeCommitted(sender, e)
     End Sub
 
     Private Sub cboMT_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.SelectedIndexChanged
