@@ -49,7 +49,12 @@ Public Class frmInventuraRazlikeUGO
             Report = New rptInventuraRazlikeUGO
             Report.SetDataSource(ds)
 
+            Dim stariIzvjestaj As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             frmCR.CrystalReportViewer1.ReportSource = Report
+            If stariIzvjestaj IsNot Nothing AndAlso stariIzvjestaj IsNot Report Then
+                stariIzvjestaj.Close()
+                stariIzvjestaj.Dispose()
+            End If
 
             Report.SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
             Report.SetParameterValue("mBrojInventure", ml_string(6385, "Broj inventure:"))
@@ -99,6 +104,7 @@ Public Class frmInventuraRazlikeUGO
 
         Catch ex As Exception
             poruka_radim(True)
+            MsgBox(ex.Message)
         End Try
 
     End Sub
