@@ -86,7 +86,7 @@ Public Class frmInventuraUnosUGO
                 dtpDatum.Value = CDate(DT1.Rows(0)("Datum"))
                 nudGodina.Value = DT1.Rows(0)("Godina")
                 nudBroj.Value = DT1.Rows(0)("BrInventure")
-                txtNapomena.Text = DT1.Rows(0)("Napomena")
+                txtNapomena.Text = DT1.Rows(0)("Napomena").ToString()
                 LockPeriod = PostojiLock(DT1.Rows(0)("Datum"), cboMT.SelectedValue)
                 If DT1.Rows(0)("Zakljuceno") = True Then
                     btnSpremi.Enabled = False
