@@ -776,4 +776,28 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub InventuraPripremaAtYearEndStopsOnAnOpenReceiptOfThatYear()
+        Dim godina As Integer = Date.Today.Year - 1
+        Dim lista As DataTable = Nothing
+        ' As the menu's Priprema trgovačke inventure opens it; a receipt of last December is still open.
+        NaEkranu(Of frmInventuraPriprema)(
+            Sub(f)
+                f.lblVrstaSkladista.Text = "T"
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista) VALUES (1, " & godina & ", 1, '" & godina & "-12-20', 0, 0, 'T')")
+            End Sub,
+            Sub(f, partner)
+                ' Dated the end of last year, as a stocktake prepared in January is.
+                f.dtpDatum.Value = New Date(godina, 12, 31, 20, 0, 0)
+                f.btnPripremi.PerformClick()
+                lista = TryCast(SmartOffice.My.MyProject.Forms.frmNezakljuceniDokumenti.dgv.DataSource, DataTable)
+            End Sub,
+            Sub(ishod)
+                SmartOffice.My.MyProject.Forms.frmNezakljuceniDokumenti = Nothing
+                SmartOffice.My.MyProject.Forms.frmGlavniForm = Nothing
+                Assert.True(lista IsNot Nothing AndAlso lista.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(0, CInt(Vrijednost("SELECT COUNT(*) FROM InventuraG")))
+            End Sub)
+    End Sub
+
 End Class
