@@ -257,7 +257,7 @@ Module modVI_Postavke
                                        "FROM dbo.Dozvole_dok_MT dmt  LEFT JOIN (SELECT TOP 1 * FROM dbo.UdaljeneKonekcije WHERE Centrala=1) ukc on 1=1 " & _
                                        "LEFT JOIN (SELECT * FROM dbo.UdaljeneKonekcije WHERE MTGlavnaDB=1) ukmt ON dmt.mt=ukmt.mt WHERE dmt.MT = " & _MT)
         Else
-            dt_Dozvole = SelectResult("SELECT dmt.*,ISNULL(ukmt.IDDB,ISNULL(ukc.IDDB,'')) IDDB FROM dbo.Dozvole_dok_MT dmt  LEFT JOIN (SELECT TOP 1 * FROM dbo.UdaljeneKonekcije WHERE Centrala=1) ukc on 1=1 LEFT JOIN (SELECT TOP 1 * FROM dbo.UdaljeneKonekcije WHERE MTGlavnaDB=1) ukmt ON dmt.mt=ukmt.mt ")
+            dt_Dozvole = SelectResult("SELECT distinct dmt.*,ISNULL(ukmt.IDDB,ISNULL(ukc.IDDB,'')) IDDB FROM dbo.Dozvole_dok_MT dmt  LEFT JOIN (SELECT TOP 1 * FROM dbo.UdaljeneKonekcije WHERE Centrala=1) ukc on 1=1 LEFT JOIN (SELECT * FROM dbo.UdaljeneKonekcije WHERE MTGlavnaDB=1) ukmt ON dmt.mt=ukmt.mt ")
         End If
         Return dt_Dozvole
     End Function
