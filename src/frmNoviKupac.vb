@@ -32,7 +32,7 @@ Public Class frmNoviKupac
                 Try
                     If nudIDKupca.Value = 0 Then
                         Dim dt As DataTable
-                        dt = SelectResultThread("Select Count(ID) as Br from AdresarEvidencijski where MT=" & (nudMT.Value))
+                        dt = SelectResultThread("Select IsNull(Max(ID) % 100000000, 0) as Br from AdresarEvidencijski where MT=" & (nudMT.Value))
                         Dim NoviKorisnik As Long = 99 & nudMT.Value.ToString.PadLeft(5, "0"c) & "000" & (dt.Rows(0)("Br") + 1).ToString.PadLeft(8, "0"c)
                         sTXT = "SET IDENTITY_INSERT AdresarEvidencijski ON; INSERT INTO AdresarEvidencijski (ID,MT,MB,PB,Naziv,Adresa,PTT,Grad,UserOrg,DatumOrg,VanjskiID,Tel,Fax,Email,IzdavateljKnjiziceVozila,SerijskiBrojKnjiziceVozila,PTT2,Drzava,id_drzave) Values (" & NoviKorisnik & "," & nudMT.Value & ",'" & Replace(txtMB.Text, "'", "''") & "','" & Replace(txtOIB.Text, "'", "''") & "','" & Replace(txtNaziv.Text, "'", "''") & "','" + Replace(txtAdresa.Text, "'", "''") + "','" + Replace(txtPTT.Text, "'", "''") + "','" + Replace(txtGrad.Text, "'", "''") + "','" & My.User.Name & "','" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "','','','','','','','" + Replace(txtPTT.Text, "'", "''") + "','" + Replace(txtDrzava.Text, "'", "''") + "'," & nudIDDrzave.Value & "); SET IDENTITY_INSERT AdresarEvidencijski OFF"
                         sNC.CommandText = sTXT
