@@ -800,4 +800,33 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AmbalazaNewDocumentKeepsItsPartnerWhenItsNumberIsTakenBeforeSpremi()
+        Dim evidencijski As Long
+        NaEkranu(Of frmAmbalaza2)(
+            Sub(f)
+                Izvrsi("INSERT INTO AdresarEvidencijski (Naziv, Kupac, MT) VALUES ('KUPAC AMBALAŽE', 1, 1)")
+                evidencijski = CLng(Vrijednost("SELECT MAX(ID) FROM AdresarEvidencijski"))
+                SmartOffice.My.MyProject.Forms.frmFindKupac = Nothing
+                Dim nadji = SmartOffice.My.MyProject.Forms.frmFindKupac
+                AddHandler nadji.Shown, Sub(s, e) nadji.btnOdaberi.PerformClick()
+            End Sub,
+            Sub(f, partner)
+                Dim enter = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                enter.Invoke(f.txtPartner, {New KeyEventArgs(Keys.Enter)})
+                f.txtEAN.Text = "3850001"
+                enter.Invoke(f.txtEAN, {New KeyEventArgs(Keys.Enter)})
+                f.nudKolicinaIzlaz.Value = 2
+                f.nudMPC.Value = 1
+                ' Another user saves the proposed number first, so Spremi takes the next one.
+                Izvrsi("INSERT INTO AmbalazaG (ID, MT, Godina, Broj, Datum, IDPartnera, Napomena, Zakljuceno, Storno) VALUES (1, 1, " & f.nudGodina.Value & ", " & f.nudBroj.Value & ", '2026-01-02', 0, '', 0, 0)")
+                f.btnSpremi.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Dim g As DataTable = Tablica("SELECT IDPartnera FROM AmbalazaG WHERE ID <> 1")
+                Assert.True(g.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(evidencijski, CLng(g.Rows(0)("IDPartnera")))
+            End Sub)
+    End Sub
+
 End Class
