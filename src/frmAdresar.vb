@@ -129,7 +129,7 @@ Public Class frmAdresar
                                        IIf(chkKupac.Checked, 1, 0) & "," & _
                                        IIf(chkDobavljac.Checked, 1, 0) & "," & _
                                        bytVrstaObveznika & ",'" & _
-                                       My.User.Name & "','" & _
+                                       Replace(My.User.Name, "'", "''") & "','" & _
                                        Format(DateTime.Now, "yyyy-MM-dd HH:mm:ss") & "'," & _
                                        nudVanjskiID.Value & "," & _
                                        IIf(rbAktivanDA.Checked, 1, 0) & ",'" & _
@@ -217,7 +217,7 @@ Public Class frmAdresar
                     "Kupac = " & IIf(chkKupac.Checked, 1, 0) & ", " & _
                     "Dobavljac = " & IIf(chkDobavljac.Checked, 1, 0) & ", " & _
                     "VrstaObveznika = " & bytVrstaObveznika & ", " & _
-                    "UserLast = '" & My.User.Name & "', " & _
+                    "UserLast = '" & Replace(My.User.Name, "'", "''") & "', " & _
                     "DatumLast = '" & Format(DateTime.Now, "yyyy-MM-dd HH:mm:ss") & "', " & _
                     "IDPartneraVanjski = " & nudVanjskiID.Value & ", " & _
                     "Aktivan =" & IIf(rbAktivanDA.Checked, 1, 0) & ", " & _
