@@ -43,7 +43,7 @@ Public Class frmFindPLU2
     Private Sub txtInput_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInput.TextChanged
         Dim MyDB As String
         ' Single quotes are doubled so the typed text stays inside the SQL string literal.
-        MyDB = "Select ID,Naziv from Artikli where (Naziv like '%" & Replace(txtInput.Text, "'", "''") & "%') and Aktivan = 1 "
+        MyDB = "Select ID,Naziv from Artikli inner join Artikli_Dodatno on Artikli.ID = Artikli_Dodatno.IDArtikla where (Naziv like '%" & Replace(txtInput.Text, "'", "''") & "%') and Artikli.Aktivan = 1 and Artikli_Dodatno.DnevnaPonuda = 1 "
         ' Rebinding rebuilds the rows, so ticks in the unbound OdabirPLU column are lost whenever
         ' the filter text changes.
         Artikli1DataGridView.DataSource = SelectResult(MyDB, Nothing, True)
@@ -51,7 +51,7 @@ Public Class frmFindPLU2
     End Sub
 
     Private Sub Artikli1DataGridView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Artikli1DataGridView.Click
-        If Artikli1DataGridView.RowCount > 0 Then
+        If Artikli1DataGridView.RowCount > 0 AndAlso Artikli1DataGridView.HitTest(Artikli1DataGridView.PointToClient(Control.MousePosition).X, Artikli1DataGridView.PointToClient(Control.MousePosition).Y).RowIndex >= 0 Then
             ' A tick cell that was never set holds Nothing, which does not compare equal to True,
             ' so the first click ticks the row.
             If Artikli1DataGridView.SelectedRows(0).Cells("OdabirPLU").Value = True Then
@@ -88,6 +88,14 @@ Public Class frmFindPLU2
         e.KeyCode = Keys.Down Or _
         e.KeyCode = Keys.F10 Or _
         e.KeyCode = Keys.CapsLock Or _
+        e.KeyCode = Keys.ShiftKey Or _
+        e.KeyCode = Keys.ControlKey Or _
+        e.KeyCode = Keys.Home Or _
+        e.KeyCode = Keys.End Or _
+        e.KeyCode = Keys.F1 Or _
+        e.KeyCode = Keys.F2 Or _
+        e.KeyCode = Keys.F3 Or _
+        e.KeyCode = Keys.F4 Or _
         e.KeyCode = Keys.Tab Then Exit Sub
 
         If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
@@ -107,6 +115,8 @@ Public Class frmFindPLU2
             txtInput.Text = txtInput.Text & "Ž"
         ElseIf e.KeyCode = Keys.OemQuotes Then
             txtInput.Text = txtInput.Text & "Ć"
+        ElseIf e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9 Then
+            txtInput.Text = txtInput.Text & Chr(CInt(e.KeyCode) - CInt(Keys.NumPad0) + 48)
         Else
             ' Letter keys arrive uppercase because Keys values match the uppercase ASCII codes.
             txtInput.Text = txtInput.Text & Chr(e.KeyCode)
@@ -148,14 +158,15 @@ Public Class frmFindPLU2
         SendKeys.Send("{DOWN}")
         Call Grid()
 
+        mbCancel = True
         Try
             Me.ShowDialog()
         Catch ex As Exception
 
         End Try
 
-        ' mbCancel starts as False and only the Escape and cancel paths set it, so closing from
-        ' the title bar counts as confirming.
+        ' mbCancel is set True before the dialog opens and only the confirm paths clear it, so
+        ' closing from the title bar counts as cancelling.
         If Not mbCancel Then
             Dim i As Integer
 

@@ -55,11 +55,10 @@ Partial Public Class frmImportAccess
                 My.Application.DoEvents()
 
                 ' IDENTITY_INSERT keeps the Access header IDs, so the line items below, which
-                ' carry the same ID as IDGlave, stay linked to their header. Godina is the current
-                ' year, not the document's year.
+                ' carry the same ID as IDGlave, stay linked to their header.
                 cmd.CommandText = "SET IDENTITY_INSERT OtpisG ON " & _
                     "INSERT INTO OtpisG(ID,MT,Godina,BrojOtpisa,Datum,Zakljuceno,Storno,VrstaSkladista,UserOrg,DatumOrg,UserZaklj,DatumZaklj,Z, DatumStorno, UserStorno) VALUES(" & rsAccess.Fields("ID").Value & "," & rsAccess.Fields("Skladiste").Value & "," & _
-                    DateTime.Now.Year & "," & rsAccess.Fields("Broj").Value & ",'" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "'," & _
+                    Year(rsAccess.Fields("Datum").Value) & "," & rsAccess.Fields("Broj").Value & ",'" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "'," & _
                     "1," & IIf(rsAccess.Fields("Storno").Value = True, 1, 0) & ",'" & Replace(rsAccess.Fields("VrstaSKL").Value & "", "'", "''") & "','" & "Prijenos access" & "','" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "','" & "Prijenos access" & "','" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "'," & _
                     IIf(IsDBNull(rsAccess.Fields("Z").Value), 0, rsAccess.Fields("Z").Value) & ",'" & Format(IIf(IsDBNull(rsAccess.Fields("DatumStorna").Value), DateSerial(1900, 1, 1), rsAccess.Fields("DatumStorna").Value), "yyyy-MM-dd HH:mm:ss") & "','" & Replace(IIf(IsDBNull(rsAccess.Fields("UserStorna").Value), "", rsAccess.Fields("UserStorna").Value) & "", "'", "''") & "') " & _
                     "SET IDENTITY_INSERT OtpisG OFF "
@@ -81,7 +80,7 @@ Partial Public Class frmImportAccess
                         End If
                         cmd.CommandText = "INSERT INTO OtpisS (IDGlave,BrStavke,IDArtikla,UnesenaKolicina,UnesenaCijena,UdioJMJ,Kolicina,NC,PDVID,PDVStopa,PDVIznos,EAN,IDProdArtikla,NazivProdArt,KolProdArtikla) VALUES (" & rsStavke.Fields("ID").Value & "," & rsStavke.Fields("BrStavke").Value & "," & rsStavke.Fields("BrojArtikla").Value & "," & _
                             Replace(rsStavke.Fields("Kolicina").Value, ",", ".") & "," & Replace(rsStavke.Fields("NC").Value, ",", ".") & ",1," & Replace(rsStavke.Fields("Kolicina").Value, ",", ".") & "," & Replace(rsStavke.Fields("NC").Value, ",", ".") & "," & intCjenovnik & "," & Stope(intCjenovnik) & "," & _
-                            Replace((rsStavke.Fields("NC").Value * Stope(intCjenovnik)) / 100, ",", ".") & ",'" & "" & Replace(rsArtikli.Fields("Sifra").Value & "", "'", "''") & "'," & rsStavke.Fields("ProdArtikal").Value & ",'" & "" & Replace(rsStavke.Fields("ProdArtikalTXT").Value & "", "'", "''") & "'," & Replace(rsStavke.Fields("ProdArtKol").Value, ",", ".") & _
+                            Replace((rsStavke.Fields("NC").Value * Stope(intCjenovnik)) / 100, ",", ".") & ",'" & "" & Replace(If(rsArtikli.EOF, "", rsArtikli.Fields("Sifra").Value) & "", "'", "''") & "'," & rsStavke.Fields("ProdArtikal").Value & ",'" & "" & Replace(rsStavke.Fields("ProdArtikalTXT").Value & "", "'", "''") & "'," & Replace(rsStavke.Fields("ProdArtKol").Value, ",", ".") & _
                             ")"
                         cmd.ExecuteNonQuery()
                         rsArtikli.Close()
@@ -93,8 +92,8 @@ Partial Public Class frmImportAccess
                             intCjenovnik = rsArtikli.Fields("Porez").Value
                         End If
                         cmd.CommandText = "INSERT INTO OtpisS (IDGlave,BrStavke,IDArtikla,Kolicina,NC,Marza,MarzaIznos,PDVID,PDVStopa,PDVIznos,Ambalaza,MPC,EAN) VALUES (" & rsStavke.Fields("ID").Value & "," & rsStavke.Fields("BrStavke").Value & "," & rsStavke.Fields("BrojArtikla").Value & "," & _
-                            Replace(rsStavke.Fields("Kolicina").Value, ",", ".") & "," & Replace(rsStavke.Fields("NC").Value, ",", ".") & "," & Replace(((rsStavke.Fields("VPC").Value / rsStavke.Fields("Marza").Value) - 1) * 100, ",", ".") & "," & Replace(rsStavke.Fields("Marza").Value, ",", ".") & "," & intCjenovnik & "," & Stope(intCjenovnik) & "," & Replace(rsStavke.Fields("PDV").Value, ",", ".") & _
-                            "," & Replace(rsStavke.Fields("Ambalaza").Value, ",", ".") & "," & Replace(rsStavke.Fields("MPC").Value, ",", ".") & ",'" & "" & Replace(rsArtikli.Fields("Sifra").Value & "", "'", "''") & "')"
+                            Replace(rsStavke.Fields("Kolicina").Value, ",", ".") & "," & Replace(rsStavke.Fields("NC").Value, ",", ".") & "," & If(rsStavke.Fields("NC").Value = 0, "0", Replace(((rsStavke.Fields("VPC").Value / rsStavke.Fields("NC").Value) - 1) * 100, ",", ".")) & "," & Replace(rsStavke.Fields("Marza").Value, ",", ".") & "," & intCjenovnik & "," & Stope(intCjenovnik) & "," & Replace(rsStavke.Fields("PDV").Value, ",", ".") & _
+                            "," & Replace(rsStavke.Fields("Ambalaza").Value, ",", ".") & "," & Replace(rsStavke.Fields("MPC").Value, ",", ".") & ",'" & "" & Replace(If(rsArtikli.EOF, "", rsArtikli.Fields("Sifra").Value) & "", "'", "''") & "')"
                         cmd.ExecuteNonQuery()
                         rsArtikli.Close()
                     End If
@@ -108,7 +107,7 @@ Partial Public Class frmImportAccess
             Next
 
             ' Copies the dates once all headers exist.
-            cmd.CommandText = "Update OtpisG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno"
+            cmd.CommandText = "Update OtpisG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno where UserOrg='Prijenos access'"
             cmd.ExecuteNonQuery()
 
             ProgressBar11.Value = ProgressBar11.Maximum
@@ -121,6 +120,9 @@ Partial Public Class frmImportAccess
 
             ' No transaction is used, so rows inserted before the error remain.
             CMessageBox.Show(ex.Message, "Otpis", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If rsArtikli.State <> ADODB.ObjectStateEnum.adStateClosed Then rsArtikli.Close()
+            If rsStavke.State <> ADODB.ObjectStateEnum.adStateClosed Then rsStavke.Close()
+            If rsAccess.State <> ADODB.ObjectStateEnum.adStateClosed Then rsAccess.Close()
             rsAccess = Nothing
             Otpisi = False
 

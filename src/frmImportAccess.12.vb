@@ -39,7 +39,7 @@ Partial Public Class frmImportAccess
                 "INSERT INTO MedjusklG(ID,Otpremno,Dopremno,Datum,Godina,RBMedjuskl,VrstaSkladista,Ulaz,Zakljuceno,UserOrg,DatumOrg,UserZaklj,DatumZaklj,Z, " & _
                 "Storno,DatumStorno, UserStorno)" & _
                 " VALUES(" & rsAccess.Fields("ID").Value & "," & rsAccess.Fields("Otpremno").Value & "," & rsAccess.Fields("Dopremno").Value & ",'" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "'," & _
-                Now.Year & "," & rsAccess.Fields("Broj").Value & ",'" & Replace("" & rsAccess.Fields("VrstaSKL").Value, "'", "''") & "'," & IIf(rsAccess.Fields("Vrsta").Value = 1, 1, 0) & "," & IIf(rsAccess.Fields("Zakljuceno").Value = True, 1, 0) & ",'" & _
+                CDate(rsAccess.Fields("Datum").Value).Year & "," & rsAccess.Fields("Broj").Value & ",'" & Replace("" & rsAccess.Fields("VrstaSKL").Value, "'", "''") & "'," & IIf(rsAccess.Fields("Vrsta").Value = 1, 1, 0) & "," & IIf(rsAccess.Fields("Zakljuceno").Value = True, 1, 0) & ",'" & _
                 "Prijenos access','" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "','" & "Prijenos access','" & Format(rsAccess.Fields("Datum").Value, "yyyy-MM-dd HH:mm:ss") & "'," & _
                 IIf(IsDBNull(rsAccess.Fields("Z").Value), 0, rsAccess.Fields("Z").Value) & "," & _
                 IIf(rsAccess.Fields("Storno").Value = True, 1, 0) & ",'" & Format(IIf(IsDBNull(rsAccess.Fields("DatumStorna").Value), DateSerial(1900, 1, 1), rsAccess.Fields("DatumStorna").Value), "yyyy-MM-dd HH:mm:ss") & "','" & _
@@ -76,10 +76,10 @@ Partial Public Class frmImportAccess
                             PorezPC = RsAccessAllTmp2.Fields("Porez").Value
                         End If
                         Dim Marza As Decimal
-                        If RSAccessAllTmp.Fields("Marza").Value = 0 Then
+                        If RSAccessAllTmp.Fields("NC").Value = 0 Then
                             Marza = 0
                         Else
-                            Marza = (RSAccessAllTmp.Fields("VPC").Value / RSAccessAllTmp.Fields("Marza").Value - 1) * 100
+                            Marza = (RSAccessAllTmp.Fields("VPC").Value / RSAccessAllTmp.Fields("NC").Value - 1) * 100
                         End If
                         cmd.CommandText = "INSERT INTO MedjusklS (IDGlave,BrStavke,IDArtikla,Kolicina,NC,Marza,MarzaIznos,PDVID,PDVStopa,PDVIznos,Ambalaza,MPC,EAN)" & _
                         " VALUES (" & RSAccessAllTmp.Fields("ID").Value & "," & RSAccessAllTmp.Fields("BrStavke").Value & "," & RSAccessAllTmp.Fields("BrojArtikla").Value & "," & _
@@ -96,13 +96,16 @@ Partial Public Class frmImportAccess
                 RSAccessAllTmp.Close()
                 rsAccess.MoveNext()
             Next
-            cmd.CommandText = "Update MedjusklG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno"
+            cmd.CommandText = "Update MedjusklG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno where UserOrg='Prijenos access'"
             cmd.ExecuteNonQuery()
             Me.ProgressBar12.Value = Me.ProgressBar12.Maximum
             rsAccess.Close()
             Return True
         Catch ex As Exception
             CMessageBox.Show(ex.Message, "Međuskladišnice", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If RsAccessAllTmp2.State <> ADODB.ObjectStateEnum.adStateClosed Then RsAccessAllTmp2.Close()
+            If RSAccessAllTmp.State <> ADODB.ObjectStateEnum.adStateClosed Then RSAccessAllTmp.Close()
+            If rsAccess.State <> ADODB.ObjectStateEnum.adStateClosed Then rsAccess.Close()
             rsAccess = Nothing
             Return False
         End Try

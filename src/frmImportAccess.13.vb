@@ -128,14 +128,14 @@ Partial Public Class frmImportAccess
                             PDVStopaM = rsAccess2.Fields("Porez").Value
                             Sifra = rsAccess2.Fields("Sifra").Value
                         End If
-                        ' A zero Marza gives a margin of 0 instead of dividing by zero.
-                        If rsInventuraS.Fields("Marza").Value = 0 Then
+                        ' A zero NC gives a margin of 0 instead of dividing by zero.
+                        If rsInventuraS.Fields("NC").Value = 0 Then
                             cp = 0
                         Else
-                            ' Percentage of VPC over Marza, e.g. VPC 120 and Marza 100 give 20.
+                            ' Percentage of VPC over NC, e.g. VPC 120 and NC 100 give 20.
                             ' This goes into the Marza column, and the Access Marza goes into
                             ' MarzaIznos.
-                            cp = (((rsInventuraS.Fields("VPC").Value) / (rsInventuraS.Fields("Marza").Value)) - 1) * 100
+                            cp = (((rsInventuraS.Fields("VPC").Value) / (rsInventuraS.Fields("NC").Value)) - 1) * 100
                         End If
                         MyCom.CommandText = "INSERT INTO InventuraS " _
                             & "(ID,BrStavke,IDArtikla,KolicinaPrije,KolicinaPoslije,NC,PDVID,PDVStopa,PDVIznos,EAN,MPC,Marza,MarzaIznos) " _
@@ -162,8 +162,7 @@ Partial Public Class frmImportAccess
                 rsInventuraS.Close()
                 rsAccess.MoveNext()
             Next i
-            ' Applies to every InventuraG row, including rows kept when the table was not cleared.
-            MyCom.CommandText = "Update InventuraG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno"
+            MyCom.CommandText = "Update InventuraG set RealDatumZaklj=DatumZaklj, RealDatumStorno=DatumStorno where UserOrg='Prijenos access'"
             MyCom.ExecuteNonQuery()
             ProgressBar13.Value = ProgressBar13.Maximum
             rsAccess.Close()
@@ -171,6 +170,9 @@ Partial Public Class frmImportAccess
         Catch ex As Exception
             ' No transaction is used, so rows written before the error stay in SQL Server.
             CMessageBox.Show(ex.Message, "Inventura", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+            If rsAccess2.State <> ADODB.ObjectStateEnum.adStateClosed Then rsAccess2.Close()
+            If rsInventuraS.State <> ADODB.ObjectStateEnum.adStateClosed Then rsInventuraS.Close()
+            If rsAccess.State <> ADODB.ObjectStateEnum.adStateClosed Then rsAccess.Close()
             rsAccess = Nothing
             Inventure = False
         End Try

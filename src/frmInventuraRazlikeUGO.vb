@@ -49,7 +49,12 @@ Public Class frmInventuraRazlikeUGO
             Report = New rptInventuraRazlikeUGO
             Report.SetDataSource(ds)
 
+            Dim stariIzvjestaj As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             frmCR.CrystalReportViewer1.ReportSource = Report
+            If stariIzvjestaj IsNot Nothing AndAlso stariIzvjestaj IsNot Report Then
+                stariIzvjestaj.Close()
+                stariIzvjestaj.Dispose()
+            End If
 
             Report.SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
             Report.SetParameterValue("mBrojInventure", ml_string(6385, "Broj inventure:"))
@@ -84,6 +89,7 @@ Public Class frmInventuraRazlikeUGO
                 My.Application.Info.Version.Build & ", " & _
                 My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
 
+            PrikaziRazlike()
             Report.SetParameterValue("MT", cboMT.Text)
             Report.SetParameterValue("Datum", dtpDatum.Value)
             ' Shows the inventory number and year separated by " / ".
@@ -94,9 +100,11 @@ Public Class frmInventuraRazlikeUGO
             frmCR.WindowState = FormWindowState.Maximized
 
             frmCR.Show()
+            poruka_radim(True)
 
         Catch ex As Exception
             poruka_radim(True)
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -128,7 +136,7 @@ Public Class frmInventuraRazlikeUGO
                 dtpDatum.Value = dt.Rows(0).Item("Datum")
                 nudGodina.Value = dt.Rows(0).Item("Godina")
                 nudBroj.Value = dt.Rows(0).Item("BrInventure")
-                txtNapomena.Text = dt.Rows(0).Item("Napomena")
+                txtNapomena.Text = dt.Rows(0).Item("Napomena").ToString
                 ' Storno is read only when Zakljuceno is set; an unclosed document shows as not
                 ' closed whatever its Storno flag.
                 If dt.Rows(0).Item("Zakljuceno") = True Then
@@ -210,7 +218,7 @@ Public Class frmInventuraRazlikeUGO
     Private Sub cboMT_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.GotFocus
         ' Fills the inventory list on focus, so the cost centre preselected from settings works
         ' without the user changing it.
-        cboMT_SelectionChangeCommitted(sender, e)
+        If cboPriprema.DataSource Is Nothing Then cboMT_SelectionChangeCommitted(sender, e)
     End Sub
 
     Private Sub cboMT_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMT.SelectedIndexChanged

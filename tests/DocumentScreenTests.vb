@@ -702,4 +702,131 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AutoBrzeTipkeKeepsTheTillsKeysWhenNoDepartmentIsTicked()
+        NaEkranu(Of frmAutoBrzeTipke)(
+            Sub(f)
+                Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (1, 'KASA 1', 1)")
+                frmBrzeTipke.SpremiTipku(1, 1, 1, 1, 0, Artikl("S1"), -16776961, "SOK")
+            End Sub,
+            Sub(f, partner)
+                f.btnSpremi.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Dim t As DataTable = Tablica("SELECT Tekst FROM Favoriti WHERE MT = 1 AND Kasa = 1 AND Mali = 1")
+                Assert.True(t.Rows.Count = 1, ishod.ToString())
+                Assert.Equal("SOK", CStr(t.Rows(0)("Tekst")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AzuriranjeNormativaRebuildsAShipmentLineWithTheGrossNormative()
+        Dim id As Long
+        NaEkranu(Of frmAzuriranjeNormativa)(
+            Sub(f)
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez) VALUES ('PALAČINKA', 0, 1, 'P1', 1, 1)")
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez) VALUES ('BRAŠNO', 2, 1, 'Z1', 1, 1)")
+                Izvrsi("INSERT INTO NormG (idartikla, MT, vrsta, aktivan) VALUES (" & Artikl("P1") & ", -1, 'U', 1)")
+                Izvrsi("INSERT INTO NormS (idNorm, IDSastojka, NormativNeto, NormativBruto) SELECT MAX(idNorm), " & Artikl("Z1") & ", 0.2, 0.25 FROM NormG")
+                Izvrsi("INSERT INTO OtpremnicaG (MT, Godina, Broj, Datum) VALUES (1, 2026, 1, '2026-03-10 12:00:00')")
+                id = CLng(Vrijednost("SELECT MAX(ID) FROM OtpremnicaG"))
+                Izvrsi("INSERT INTO OtpremnicaS (ID, BrStavke, IDArtikla, Kolicina, NazivArtikla) VALUES (" & id & ", 1, " & Artikl("P1") & ", 4, 'PALAČINKA')")
+            End Sub,
+            Sub(f, partner)
+                f.rbOtpremnice.Checked = True
+                f.chkSviArtikli.Checked = True
+                f.dtpDatumOd.Value = New Date(2026, 3, 1)
+                f.dtpDatumDo.Value = New Date(2026, 3, 31)
+                f.btnPrikazi.PerformClick()
+                f.btnOdaberiSve.PerformClick()
+                f.btnPokreni.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Dim n As DataTable = Tablica("SELECT IDSastojka, NormativNetto, NormativBrutto FROM OtpremnicaN WHERE ID = " & id)
+                Assert.True(n.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(Artikl("Z1"), CLng(n.Rows(0)("IDSastojka")))
+                Assert.Equal(0.2D, CDec(n.Rows(0)("NormativNetto")))
+                Assert.Equal(0.25D, CDec(n.Rows(0)("NormativBrutto")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CjenikUgoTopUpArchivesTheReplacedPriceWithItsOwnActivation()
+        NaEkranu(Of frmCjenikUgo)(
+            Sub(f)
+                SaveSetting("Bratenex", "OM", "Aplikacija", "2")
+                Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (1, 'KASA 1', 1)")
+                Izvrsi("INSERT INTO Cjenik (MT, IDArtikla, Kasa, MPC1, UserKreiranja, DatumKreiranja, UserAktiviranja, DatumAktiviranja) SELECT 1, ID, 1, 10, 'ANA', '2026-01-04 08:00:00', 'ANA', '2026-01-05 08:00:00' FROM Artikli WHERE Sifra = 'S1'")
+                Izvrsi("INSERT INTO CjenikPriprema (MT, IDArtikla, Kasa, MPC1, UserKreiranja, DatumKreiranja, DatumOd) SELECT 1, ID, 1, 12, 'IVA', '2026-02-01 08:00:00', '2026-02-01' FROM Artikli WHERE Sifra = 'S1'")
+            End Sub,
+            Sub(f, partner)
+                f.rbCjenikPriprema.Checked = True
+                f.btnPrikaži.PerformClick()
+                f.dgvCjenik.Rows(0).Cells("Odabir").Value = True
+                f.btnAktiviraj.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Assert.Equal(12D, CDec(Vrijednost("SELECT MPC1 FROM Cjenik")))
+                Dim a As DataTable = Tablica("SELECT MPC1, UserAktiviranja, DatumAktiviranja, UserDeaktiviranja FROM CjenikArhiva")
+                Assert.True(a.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(10D, CDec(a.Rows(0)("MPC1")))
+                Assert.Equal("ANA", CStr(a.Rows(0)("UserAktiviranja")))
+                Assert.Equal(New Date(2026, 1, 5, 8, 0, 0), CDate(a.Rows(0)("DatumAktiviranja")))
+                Assert.NotEqual("", CStr(a.Rows(0)("UserDeaktiviranja")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InventuraPripremaAtYearEndStopsOnAnOpenReceiptOfThatYear()
+        Dim godina As Integer = Date.Today.Year - 1
+        Dim lista As DataTable = Nothing
+        ' As the menu's Priprema trgovačke inventure opens it; a receipt of last December is still open.
+        NaEkranu(Of frmInventuraPriprema)(
+            Sub(f)
+                f.lblVrstaSkladista.Text = "T"
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista) VALUES (1, " & godina & ", 1, '" & godina & "-12-20', 0, 0, 'T')")
+            End Sub,
+            Sub(f, partner)
+                ' Dated the end of last year, as a stocktake prepared in January is.
+                f.dtpDatum.Value = New Date(godina, 12, 31, 20, 0, 0)
+                f.btnPripremi.PerformClick()
+                lista = TryCast(SmartOffice.My.MyProject.Forms.frmNezakljuceniDokumenti.dgv.DataSource, DataTable)
+            End Sub,
+            Sub(ishod)
+                SmartOffice.My.MyProject.Forms.frmNezakljuceniDokumenti = Nothing
+                SmartOffice.My.MyProject.Forms.frmGlavniForm = Nothing
+                Assert.True(lista IsNot Nothing AndAlso lista.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(0, CInt(Vrijednost("SELECT COUNT(*) FROM InventuraG")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AmbalazaNewDocumentKeepsItsPartnerWhenItsNumberIsTakenBeforeSpremi()
+        Dim evidencijski As Long
+        NaEkranu(Of frmAmbalaza2)(
+            Sub(f)
+                Izvrsi("INSERT INTO AdresarEvidencijski (Naziv, Kupac, MT) VALUES ('KUPAC AMBALAŽE', 1, 1)")
+                evidencijski = CLng(Vrijednost("SELECT MAX(ID) FROM AdresarEvidencijski"))
+                SmartOffice.My.MyProject.Forms.frmFindKupac = Nothing
+                Dim nadji = SmartOffice.My.MyProject.Forms.frmFindKupac
+                AddHandler nadji.Shown, Sub(s, e) nadji.btnOdaberi.PerformClick()
+            End Sub,
+            Sub(f, partner)
+                Dim enter = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                enter.Invoke(f.txtPartner, {New KeyEventArgs(Keys.Enter)})
+                f.txtEAN.Text = "3850001"
+                enter.Invoke(f.txtEAN, {New KeyEventArgs(Keys.Enter)})
+                f.nudKolicinaIzlaz.Value = 2
+                f.nudMPC.Value = 1
+                ' Another user saves the proposed number first, so Spremi takes the next one.
+                Izvrsi("INSERT INTO AmbalazaG (ID, MT, Godina, Broj, Datum, IDPartnera, Napomena, Zakljuceno, Storno) VALUES (1, 1, " & f.nudGodina.Value & ", " & f.nudBroj.Value & ", '2026-01-02', 0, '', 0, 0)")
+                f.btnSpremi.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Dim g As DataTable = Tablica("SELECT IDPartnera FROM AmbalazaG WHERE ID <> 1")
+                Assert.True(g.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(evidencijski, CLng(g.Rows(0)("IDPartnera")))
+            End Sub)
+    End Sub
+
 End Class

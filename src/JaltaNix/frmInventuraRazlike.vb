@@ -85,7 +85,12 @@ Public Class frmInventuraRazlike
             ' The subreport takes the VAT summary and the main report takes the item rows.
             rpt.Subreports(0).SetDataSource(dt1)
             rpt.SetDataSource(dt)
+            Dim stariIzvjestaj As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             frmCR.CrystalReportViewer1.ReportSource = rpt
+            If stariIzvjestaj IsNot Nothing AndAlso stariIzvjestaj IsNot rpt Then
+                stariIzvjestaj.Close()
+                stariIzvjestaj.Dispose()
+            End If
             rpt.SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
             rpt.SetParameterValue("mBrojInventure", ml_string(6385, "Broj inventure:"))
             rpt.SetParameterValue("mDatumInventure", ml_string(935, "Datum inventure:"))
@@ -119,8 +124,9 @@ Public Class frmInventuraRazlike
             ' HH:mm:ss.
             rpt.SetParameterValue("rptInfo", ml_string(3339, " JaltaNix Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build _
             & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
-            ' Header fields are read from the form controls as PrikaziRazlike last filled them,
-            ' not from the database.
+            ' Header fields are read from the form controls, which PrikaziRazlike fills from the
+            ' selected count.
+            PrikaziRazlike()
             rpt.SetParameterValue("MT", cboMT.Text)
             rpt.SetParameterValue("Datum", dtpDatum.Value)
 
@@ -131,9 +137,11 @@ Public Class frmInventuraRazlike
             rpt.SetParameterValue("vrsta_ispisa", LM)
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -158,7 +166,7 @@ Public Class frmInventuraRazlike
                 dtpDatum.Value = LM.Rows(0).Item("Datum")
                 nudGodina.Value = CDec(LM.Rows(0).Item("Godina"))
                 nudBroj.Value = CDec(LM.Rows(0).Item("BrInventure"))
-                txtNapomena.Text = LM.Rows(0).Item("Napomena")
+                txtNapomena.Text = LM.Rows(0).Item("Napomena").ToString
                 ' Storno is checked only for closed documents, so a row with both flags shows as
                 ' cancelled.
                 If LM.Rows(0).Item("Zakljuceno") = True Then
@@ -211,11 +219,10 @@ Public Class frmInventuraRazlike
 
     ''' <summary>
     ''' Setting SelectedValue in code does not raise SelectionChangeCommitted, so the count list for
-    ''' the default cost centre is filled only once the combo gets focus. It is reloaded on every
-    ''' focus.
+    ''' the default cost centre is filled only once the combo gets focus.
     ''' </summary>
     Private Sub cboMT_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.GotFocus
-        cboMT_SelectionChangeCommitted(sender, e)
+        If cboPriprema.DataSource Is Nothing Then cboMT_SelectionChangeCommitted(sender, e)
     End Sub
 
     Private Sub cboMT_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.SelectedIndexChanged
