@@ -162,16 +162,7 @@ Public Class frmArtikliIdentifikatori
                 End If
                 ' Copying to other databases runs only when this setting is "1". It runs after the
                 ' local write, so a failed copy leaves the local change in place.
-                If GetSetting("Bratenex", "OM", "KopirajMaticnePodatke", "0") = "1" Then
-                    poruka_radim(True, "", "")
-                    poruka_radim(False, ml_string(3297, "AŽURIRAM UDALJENU LOKACIJU !"), "")
-                    If Not KopirajMaticnePodatkeUDrugeBaze(CBMaticni.IdentArtikli, dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value) Then
-                        Poruka(ml_string(3298, "GREŠKA PRI SPREMANJU PODATAKA !"))
-                    Else
-                        Poruka(ml_string(3299, "PODACI USPJEŠNO KOPIRANI NA UDALJENE LOKACIJE !"))
-                    End If
-                    poruka_radim(True, "", "")
-                End If
+                KopirajNaUdaljeneLokacije()
                 ' Rereads from the database so the grid shows what was actually stored.
                 UcitajIdentifikatore(dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value)
             End If
@@ -181,20 +172,25 @@ Public Class frmArtikliIdentifikatori
                               "where IDArtikla = " & dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value & _
                               " and IDGrupe = " & dgvIdent.SelectedRows(0).Cells("IDGrupe").Value
                 myCommand.CommandText = sSQL : myCommand.ExecuteNonQuery()
-                If GetSetting("Bratenex", "OM", "KopirajMaticnePodatke", "0") = "1" Then
-                    poruka_radim(True, "", "")
-                    poruka_radim(False, ml_string(3297, "AŽURIRAM UDALJENU LOKACIJU !"), "")
-                    If Not KopirajMaticnePodatkeUDrugeBaze(CBMaticni.IdentArtikli, dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value) Then
-                        Poruka(ml_string(3298, "GREŠKA PRI SPREMANJU PODATAKA !"))
-                    Else
-                        Poruka(ml_string(3299, "PODACI USPJEŠNO KOPIRANI NA UDALJENE LOKACIJE !"))
-                    End If
-                    poruka_radim(True, "", "")
-                End If
+                KopirajNaUdaljeneLokacije()
                 UcitajIdentifikatore(dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value)
             End If
         End If
         
+    End Sub
+
+    ''' <summary>Copies the selected article's identifiers to the other databases when the setting asks for it.</summary>
+    Private Sub KopirajNaUdaljeneLokacije()
+        If GetSetting("Bratenex", "OM", "KopirajMaticnePodatke", "0") = "1" Then
+            poruka_radim(True, "", "")
+            poruka_radim(False, ml_string(3297, "AŽURIRAM UDALJENU LOKACIJU !"), "")
+            If Not KopirajMaticnePodatkeUDrugeBaze(CBMaticni.IdentArtikli, dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value) Then
+                Poruka(ml_string(3298, "GREŠKA PRI SPREMANJU PODATAKA !"))
+            Else
+                Poruka(ml_string(3299, "PODACI USPJEŠNO KOPIRANI NA UDALJENE LOKACIJE !"))
+            End If
+            poruka_radim(True, "", "")
+        End If
     End Sub
 
     Private Sub UcitajIdentifikatore(ByVal mIDArtikla As Long)
@@ -302,16 +298,7 @@ Public Class frmArtikliIdentifikatori
                                   " and IDGrupe = " & dgvIdent.SelectedRows(0).Cells("IDGrupe").Value
                     myCommand.CommandText = sSQL : myCommand.ExecuteNonQuery()
                 End If
-                If GetSetting("Bratenex", "OM", "KopirajMaticnePodatke", "0") = "1" Then
-                    poruka_radim(True, "", "")
-                    poruka_radim(False, ml_string(3297, "AŽURIRAM UDALJENU LOKACIJU !"), "")
-                    If Not KopirajMaticnePodatkeUDrugeBaze(CBMaticni.IdentArtikli, dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value) Then
-                        Poruka(ml_string(3298, "GREŠKA PRI SPREMANJU PODATAKA !"))
-                    Else
-                        Poruka(ml_string(3299, "PODACI USPJEŠNO KOPIRANI NA UDALJENE LOKACIJE !"))
-                    End If
-                    poruka_radim(True, "", "")
-                End If
+                KopirajNaUdaljeneLokacije()
                 UcitajIdentifikatore(dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value)
             End If
         Else
@@ -320,16 +307,7 @@ Public Class frmArtikliIdentifikatori
                               "where IDArtikla = " & dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value & _
                               " and IDGrupe = " & dgvIdent.SelectedRows(0).Cells("IDGrupe").Value
                 myCommand.CommandText = sSQL : myCommand.ExecuteNonQuery()
-                If GetSetting("Bratenex", "OM", "KopirajMaticnePodatke", "0") = "1" Then
-                    poruka_radim(True, "", "")
-                    poruka_radim(False, ml_string(3297, "AŽURIRAM UDALJENU LOKACIJU !"), "")
-                    If Not KopirajMaticnePodatkeUDrugeBaze(CBMaticni.IdentArtikli, dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value) Then
-                        Poruka(ml_string(3298, "GREŠKA PRI SPREMANJU PODATAKA !"))
-                    Else
-                        Poruka(ml_string(3299, "PODACI USPJEŠNO KOPIRANI NA UDALJENE LOKACIJE !"))
-                    End If
-                    poruka_radim(True, "", "")
-                End If
+                KopirajNaUdaljeneLokacije()
                 UcitajIdentifikatore(dgvArtikli.SelectedRows(0).Cells("IDArtikla").Value)
             End If
         End If
