@@ -183,8 +183,8 @@ Public Class frmPregledRealizacije_Detaljno
             prog.Value = i
             ' Control break over rows sorted by MT then PPID, so each cost centre's rows are
             ' contiguous. A result row is written for the cost centre held in MT when row i + 1
-            ' starts a different one, or when row i is the last row. The MT and rate variables are
-            ' then reseeded from row i + 1.
+            ' starts a different one, or when row i is the last row. MT is then reseeded from row
+            ' i + 1 and the rates are cleared; each row records its own rate as the loop reaches it.
             If i = tabMT.Rows.Count - 1 OrElse tabMT.Rows(i + 1).Item("MT") <> MT Then
 
                 ' These rate assignments run before the row is written, so row i's own PPID rate
@@ -436,10 +436,6 @@ Public Class frmPregledRealizacije_Detaljno
                     StopaPP2 = 0.0
                     StopaPP3 = 0.0
                     StopaPP4 = 0.0
-                    If tabMT.Rows(i + 1).Item("PPID") = 1 Then StopaPP1 = CDec(tabMT.Rows(i + 1).Item("Stopa"))
-                    If tabMT.Rows(i + 1).Item("PPID") = 2 Then StopaPP2 = CDec(tabMT.Rows(i + 1).Item("Stopa"))
-                    If tabMT.Rows(i + 1).Item("PPID") = 3 Then StopaPP3 = CDec(tabMT.Rows(i + 1).Item("Stopa"))
-                    If tabMT.Rows(i + 1).Item("PPID") = 4 Then StopaPP4 = CDec(tabMT.Rows(i + 1).Item("Stopa"))
                 End If
 
             Else
