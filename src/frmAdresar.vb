@@ -164,8 +164,7 @@ Public Class frmAdresar
                             objCmd.ExecuteNonQuery()
                         Next
                     Else
-                        objCmd.CommandText = "Select ISNULL(MAX(ID) % 100000000, 0) from AdresarEvidencijski WITH (UPDLOCK, HOLDLOCK) where ID BETWEEN " & CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "00000000000 AND " & CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "00099999999"
-                        Dim lngNoviID As Long = CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "000" & (CLng(objCmd.ExecuteScalar) + 1).ToString.PadLeft(8, "0")
+                        Dim lngNoviID As Long = NoviIDEvidencijskog(objCmd)
                         strSQL = "SET IDENTITY_INSERT AdresarEvidencijski ON; " &
                                     "INSERT INTO AdresarEvidencijski (ID,MB,PB,Naziv,Adresa,PTT,Grad,MT,VanjskiID,PTT2,Drzava,id_drzave,Aktivno) " & _
                             "VALUES(" & lngNoviID & ",'" & _
@@ -253,8 +252,7 @@ Public Class frmAdresar
                             objCmd.ExecuteNonQuery()
                         Next
                     Else
-                        objCmd.CommandText = "Select ISNULL(MAX(ID) % 100000000, 0) from AdresarEvidencijski WITH (UPDLOCK, HOLDLOCK) where ID BETWEEN " & CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "00000000000 AND " & CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "00099999999"
-                        Dim lngNoviID As Long = CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0") & "000" & (CLng(objCmd.ExecuteScalar) + 1).ToString.PadLeft(8, "0")
+                        Dim lngNoviID As Long = NoviIDEvidencijskog(objCmd)
                         strSQL = "SET IDENTITY_INSERT AdresarEvidencijski ON; " & _
                                  "INSERT INTO AdresarEvidencijski (ID,MB,PB,Naziv,Adresa,PTT,Grad,MT,VanjskiID,PTT2,Drzava,id_drzave,Aktivno) " & _
                             "VALUES(" & lngNoviID & ",'" & _
@@ -327,6 +325,16 @@ Public Class frmAdresar
         End Try
 
     End Sub
+
+    ''' <summary>
+    ''' The next ID of the default MT's evidence records (99, the MT in five digits, 000, then a
+    ''' number one above the highest taken), read under a lock in the command's transaction.
+    ''' </summary>
+    Private Function NoviIDEvidencijskog(ByVal objCmd As SqlCommand) As Long
+        Dim sPrefiks As String = CStr(99) & GetSetting("Bratenex", "OM", "DefMT", "0").ToString.PadLeft(5, "0")
+        objCmd.CommandText = "Select ISNULL(MAX(ID) % 100000000, 0) from AdresarEvidencijski WITH (UPDLOCK, HOLDLOCK) where ID BETWEEN " & sPrefiks & "00000000000 AND " & sPrefiks & "00099999999"
+        Return CLng(sPrefiks & "000" & (CLng(objCmd.ExecuteScalar) + 1).ToString.PadLeft(8, "0"))
+    End Function
 
     Private Sub frmAdresar_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F5 Then
