@@ -33,22 +33,17 @@ Public Class frmBrziOdjeliZaTouchKasu
             Exit Sub
         End If
 
-        If PostojiKasa(cboMT.SelectedValue) = True Then
-            ' The till list is built only for the cost centre selected at this point.
-            cboKasa.DataSource = SelectResult("Select BrBrivovik,NazivBrivovik from brivovik where mt=" & cboMT.SelectedValue & " order by BrBrivovik", Nothing, True)
-            cboKasa.DisplayMember = "NazivBrivovik"
-            cboKasa.ValueMember = "BrBrivovik"
-        Else
-            XtraMessageBox.Show(ml_string(3637, "ZA ODABRANO MJESTO TROŠKA NE POSTOJE DEFINIRANA NAPLATNA MJESTA - BRIVOVIK."), ml_string(3636, "BRZE TIPKE"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-            Exit Sub
-        End If
-
-        NapuniOdjele()
+        ' The till list and the departments are built for the cost centre selected at this point,
+        ' as when the user picks one.
+        cboMT_SelectionChangeCommitted(cboMT, EventArgs.Empty)
 
     End Sub
 
+    ''' <summary>
+    ''' The till list follows the cost centre chosen in the combo; without tills the departments
+    ''' are not listed.
+    ''' </summary>
     Private Sub cboMT_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.SelectionChangeCommitted
-        ' The till list follows the cost centre chosen in the combo.
         If PostojiKasa(cboMT.SelectedValue) = True Then
             cboKasa.DataSource = SelectResult("Select BrBrivovik,NazivBrivovik from brivovik where mt=" & cboMT.SelectedValue & " order by BrBrivovik", Nothing, True)
             cboKasa.DisplayMember = "NazivBrivovik"
