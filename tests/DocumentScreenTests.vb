@@ -653,6 +653,14 @@ Public Class DocumentScreenTests
 
     <Fact>
     Public Sub AmbalazaNewDocumentTakesItsPartnerOnTheFirstSpremi()
+        AmbalazaSpremiSPartnerom(False)
+    End Sub
+
+    ''' <summary>
+    ''' A new packaging document: the partner picked with Enter, one line, then Spremi. With
+    ''' brojZauzet another user saves the proposed number first, so Spremi takes the next one.
+    ''' </summary>
+    Private Sub AmbalazaSpremiSPartnerom(brojZauzet As Boolean)
         Dim evidencijski As Long
         NaEkranu(Of frmAmbalaza2)(
             Sub(f)
@@ -670,10 +678,11 @@ Public Class DocumentScreenTests
                 enter.Invoke(f.txtEAN, {New KeyEventArgs(Keys.Enter)})
                 f.nudKolicinaIzlaz.Value = 2
                 f.nudMPC.Value = 1
+                If brojZauzet Then Izvrsi("INSERT INTO AmbalazaG (ID, MT, Godina, Broj, Datum, IDPartnera, Napomena, Zakljuceno, Storno) VALUES (1, 1, " & f.nudGodina.Value & ", " & f.nudBroj.Value & ", '2026-01-02', 0, '', 0, 0)")
                 f.btnSpremi.PerformClick()
             End Sub,
             Sub(ishod)
-                Dim g As DataTable = Tablica("SELECT IDPartnera FROM AmbalazaG")
+                Dim g As DataTable = Tablica("SELECT IDPartnera FROM AmbalazaG" & If(brojZauzet, " WHERE ID <> 1", ""))
                 Assert.True(g.Rows.Count = 1, ishod.ToString())
                 Assert.Equal(evidencijski, CLng(g.Rows(0)("IDPartnera")))
             End Sub)
@@ -802,31 +811,7 @@ Public Class DocumentScreenTests
 
     <Fact>
     Public Sub AmbalazaNewDocumentKeepsItsPartnerWhenItsNumberIsTakenBeforeSpremi()
-        Dim evidencijski As Long
-        NaEkranu(Of frmAmbalaza2)(
-            Sub(f)
-                Izvrsi("INSERT INTO AdresarEvidencijski (Naziv, Kupac, MT) VALUES ('KUPAC AMBALAŽE', 1, 1)")
-                evidencijski = CLng(Vrijednost("SELECT MAX(ID) FROM AdresarEvidencijski"))
-                SmartOffice.My.MyProject.Forms.frmFindKupac = Nothing
-                Dim nadji = SmartOffice.My.MyProject.Forms.frmFindKupac
-                AddHandler nadji.Shown, Sub(s, e) nadji.btnOdaberi.PerformClick()
-            End Sub,
-            Sub(f, partner)
-                Dim enter = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                enter.Invoke(f.txtPartner, {New KeyEventArgs(Keys.Enter)})
-                f.txtEAN.Text = "3850001"
-                enter.Invoke(f.txtEAN, {New KeyEventArgs(Keys.Enter)})
-                f.nudKolicinaIzlaz.Value = 2
-                f.nudMPC.Value = 1
-                ' Another user saves the proposed number first, so Spremi takes the next one.
-                Izvrsi("INSERT INTO AmbalazaG (ID, MT, Godina, Broj, Datum, IDPartnera, Napomena, Zakljuceno, Storno) VALUES (1, 1, " & f.nudGodina.Value & ", " & f.nudBroj.Value & ", '2026-01-02', 0, '', 0, 0)")
-                f.btnSpremi.PerformClick()
-            End Sub,
-            Sub(ishod)
-                Dim g As DataTable = Tablica("SELECT IDPartnera FROM AmbalazaG WHERE ID <> 1")
-                Assert.True(g.Rows.Count = 1, ishod.ToString())
-                Assert.Equal(evidencijski, CLng(g.Rows(0)("IDPartnera")))
-            End Sub)
+        AmbalazaSpremiSPartnerom(True)
     End Sub
 
 End Class
