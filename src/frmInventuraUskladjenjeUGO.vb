@@ -404,8 +404,8 @@ Public Class frmInventuraUskladjenjeUGO
         Dim dtInv As New DataTable
         Try
             ' A document is identified by MT, number and year, with VrstaInventure 0 and
-            ' VrstaSkladista 'U'. Any exception is swallowed and the form keeps its previous
-            ' state.
+            ' VrstaSkladista 'U'. Any exception is reported, the loaded ID is cleared and
+            ' editing is disabled.
             dtInv = SelectResult("Select * from InventuraG where MT=" & cboMT.SelectedValue & " and BrInventure=" & nudBroj.Value & " AND Godina = " & nudGodina.Value & " AND VrstaInventure = 0 and VrstaSkladista = 'U'", Nothing, True)
             If dtInv.Rows.Count > 0 Then
                 dtpDatum.Value = dtInv.Rows(0)("Datum")
@@ -468,6 +468,12 @@ Public Class frmInventuraUskladjenjeUGO
             ' With ID 0 the grid loads empty and line numbering starts at 1.
             Call PostaviStavke()
         Catch ex As Exception
+            nudIDUskladjenje.Value = 0
+            btnSpremi.Enabled = False
+            btnUcitaj.Enabled = False
+            btnZakljuci.Enabled = False
+            btnBriši.Enabled = False
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
     End Sub
@@ -642,7 +648,10 @@ Public Class frmInventuraUskladjenjeUGO
                 txtEAN.Select()
 
             Catch ex As Exception
-                rsCMD.Transaction.Rollback()
+                If rsCMD.Transaction IsNot Nothing Then
+                    rsCMD.Transaction.Rollback()
+                    If mID <> 0 Then nudIDUskladjenje.Value = 0
+                End If
                 XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbCrLf & ex.Message, ml_string(4161, "SPREMANJE STAVKE USKLAĐENJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
@@ -915,6 +924,7 @@ Public Class frmInventuraUskladjenjeUGO
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
 
         End Try
 
@@ -1005,6 +1015,7 @@ Public Class frmInventuraUskladjenjeUGO
                     Catch ex
                         poruka_radim(True, "", "")
                         XtraMessageBox.Show(ml_string(4124, "GREŠKA - PODACI NISU POVUČENI !") & vbCrLf & ex.Message, ml_string(4125, "SLANJE PODATAKA NA RT"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        If apepe.Connected Then apepe.Disconnect()
                         Return
 
                     End Try
@@ -1013,7 +1024,10 @@ Public Class frmInventuraUskladjenjeUGO
 
             End If
 
-            If XtraMessageBox.Show(ml_string(4126, "ŽELITE LI UČITATI PODATKE?"), ml_string(4127, "UČITAVANJE SA RT-A"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+            If XtraMessageBox.Show(ml_string(4126, "ŽELITE LI UČITATI PODATKE?"), ml_string(4127, "UČITAVANJE SA RT-A"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                If apepe.Connected Then apepe.Disconnect()
+                Exit Sub
+            End If
 
             Me.Cursor = Cursors.WaitCursor
 
@@ -1061,6 +1075,7 @@ Public Class frmInventuraUskladjenjeUGO
             End If
 
             Me.Cursor = Cursors.Default
+            If apepe.Connected Then apepe.Disconnect()
 
         End If
 
