@@ -929,6 +929,7 @@ SljedeciRedak:
             mrptD.SetParameterValue("MT", cboMT.Text)
 
             frmCR.CrystalReportViewer1.ReportSource = mrptD
+            poruka_radim(True, "", "")
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
         Catch ex As Exception
@@ -1034,7 +1035,7 @@ SljedeciRedak:
 
 
     Private Sub nudKolicina_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudKolicina.GotFocus
-        nudKolicina.Select(1, 20)
+        nudKolicina.Select(0, 20)
     End Sub
 
     Private Sub nudKolicina_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudKolicina.KeyDown
