@@ -123,10 +123,10 @@ Public Class frmIspisCjenikaUGO
                     ' grows the array by one. With nothing ticked, the array stays a single
                     ' Nothing and no department is printed.
                     If SelectedIDsOdjela(0) = Nothing Then
-                        SelectedIDsOdjela(0) = dgv.Rows(i).Cells("ID").Value
+                        SelectedIDsOdjela(0) = CLng(IIf(dgv.Rows(i).Cells("mID").Value = 0, dgv.Rows(i).Cells("ID").Value, dgv.Rows(i).Cells("mID").Value))
                     Else
                         ReDim Preserve SelectedIDsOdjela(UBound(SelectedIDsOdjela) + 1)
-                        SelectedIDsOdjela(UBound(SelectedIDsOdjela)) = dgv.Rows(i).Cells("ID").Value
+                        SelectedIDsOdjela(UBound(SelectedIDsOdjela)) = CLng(IIf(dgv.Rows(i).Cells("mID").Value = 0, dgv.Rows(i).Cells("ID").Value, dgv.Rows(i).Cells("mID").Value))
                     End If
                 End If
             Next
@@ -146,7 +146,7 @@ Public Class frmIspisCjenikaUGO
             ' This re-ticks the rows whose ID was captured above. It only sets True, because the
             ' loop at 688 reads only ticked rows.
             For j = 0 To dgv.RowCount - 1
-                If Array.IndexOf(SelectedIDsOdjela, dgv.Rows(j).Cells("ID").Value) >= 0 Then
+                If Array.IndexOf(SelectedIDsOdjela, CLng(dgv.Rows(j).Cells("ID").Value)) >= 0 Then
                     dgv.Rows(j).Cells("Odabir").Value = True
                 End If
             Next
@@ -368,6 +368,7 @@ Public Class frmIspisCjenikaUGO
             ' Any failure while building the data or the report ends up here, and no report is
             ' shown.
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(4189, "ISPIS CJENIKA UGO"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
 
         End Try
