@@ -100,6 +100,7 @@ Public Class frmIspisRezervacija
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, ml_string(6400, "PREGLED REZERVACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
