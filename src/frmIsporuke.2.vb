@@ -156,8 +156,9 @@ Partial Public Class frmIsporuke
     Private Sub cboDrzava_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDrzava.SelectedValueChanged
         Try
             If Not cboDrzava.SelectedValue Is Nothing Then 'ako nije overenutner (tj "Izaberite iz liste")
-                ' Any exception from the conversion or the query is swallowed by the Catch below,
-                ' and lbl_zavtr keeps whatever text it had before.
+                ' A failed query (Nothing) or any exception from the conversion or the query
+                ' resets lbl_zavtr so that it shows no currency. While DataSource is assigned in
+                ' Load, before ValueMember, SelectedValue is a row and CLng throws there too.
                 Dim temp As DataTable = SelectResult("Select moneta from drzave where id=" & CLng(cboDrzava.SelectedValue), Nothing, True)
                 If Not temp Is Nothing Then
                     ' If the country has no row, the label is left as it was rather than cleared.
@@ -166,10 +167,12 @@ Partial Public Class frmIsporuke
                         ' reads "Zavisni trošak u EUR :".
                         lbl_zavtr.Text = MLString.ml_string(4192, "Zavisni trošak u ") + temp.Rows(0)("moneta") + " :"
                     End If
+                Else
+                    lbl_zavtr.Text = MLString.ml_string(4192, "Zavisni trošak u ").TrimEnd() + " :"
                 End If
             End If
         Catch ex As Exception
-
+            lbl_zavtr.Text = MLString.ml_string(4192, "Zavisni trošak u ").TrimEnd() + " :"
         End Try
 
 
