@@ -41,6 +41,10 @@ Partial Public Class frmIsporuke
         txtOpis.Clear()
         nudID.Value = 0
 
+        lblStatusDok.Visible = False
+        lblStatusDok.Text = ""
+        btnSpremi.Enabled = True
+
         btnBrisi.Visible = False
         btnZakljuci.Visible = False
 
