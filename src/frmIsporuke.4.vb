@@ -261,10 +261,12 @@ Partial Public Class frmIsporuke
             ' The viewer form is shown only after every parameter is set.
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            Call poruka_radim(True)
 
         Catch ex As Exception
-            ' Any error ends the print without a message to the user.
+            ' Any error ends the print and shows its message to the user.
             Call poruka_radim(True)
+            MsgBox(ex.Message)
         End Try
     End Sub
 #End Region
