@@ -189,6 +189,8 @@ Partial Public Class frmIsporuke
             Catch ex As Exception
                 poruka_radim(True, "", "")
                 XtraMessageBox.Show(ml_string(4223, "GREŠKA PRI KONEKCIJI NA UDALJENU LOKACIJU") & vbCrLf & vbCrLf & ex.Message, ml_string(4216, "ZAKLJUČENJE ISPORUKE"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                If cnt1.State = ConnectionState.Open Then cnt1.Close()
+                If cnt2.State = ConnectionState.Open Then cnt2.Close()
                 Return False
             End Try
 
@@ -263,7 +265,7 @@ Partial Public Class frmIsporuke
 
                 poruka_radim(True, "", "")
                 ' ROLLBACK TRANSACTION
-                tran1.Rollback()
+                If tran1 IsNot Nothing Then tran1.Rollback()
                 If cnt1.State <> ConnectionState.Closed Then cnt1.Close()
                 If cnt2.State <> ConnectionState.Closed Then cnt2.Close()
                 XtraMessageBox.Show(ml_string(4225, "GREŠKA PRI SPREMANJU GLAVE DEVIZNE KALKULACIJE U DRUGU DRŽAVU") & vbCrLf & vbCrLf & ex.Message, ml_string(4216, "ZAKLJUČENJE ISPORUKE"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -386,13 +388,14 @@ Partial Public Class frmIsporuke
                 poruka_radim(True, "", "")
                 ' COMMIT TRANSACTION
                 tran1.Commit()
+                tran1 = Nothing
                 'azuriraj metapodatak
                 Spremi_Isporuke_Kreirani_Dokumenti(IDIsporuke, CentralnoMTIsporuke, "DKAL", IDDok)
 
             Catch ex As Exception
                 poruka_radim(True, "", "")
                 ' ROLLBACK TRANSACTION
-                tran1.Rollback()
+                If tran1 IsNot Nothing Then tran1.Rollback()
                 If cnt1.State <> ConnectionState.Closed Then cnt1.Close()
                 If cnt2.State <> ConnectionState.Closed Then cnt2.Close()
 
@@ -415,7 +418,7 @@ Partial Public Class frmIsporuke
                 If dtDrMT.Rows.Count > 0 Then
                     For i As Integer = 0 To dtDrMT.Rows.Count - 1
                         'dohvati dali postoji ista mt u centrali i subotici
-                        If KopirajKalkulacijuUDrugeDrzave(IDDok, DatumDok.Year, dtDrMT.Rows(i)("MT"), idkupac, cnt1, IDIsporuke) = False Then
+                        If KopirajKalkulacijuUDrugeDrzave(IDDok, DatumDok.Year, dtDrMT.Rows(i)("MT"), idkupac, If(SmartMoneyTip = 1, cnt1, cnt2), IDIsporuke) = False Then
                             poruka_radim(True, "", "")
                             If cnt1.State <> ConnectionState.Closed Then cnt1.Close()
                             If cnt2.State <> ConnectionState.Closed Then cnt2.Close()
