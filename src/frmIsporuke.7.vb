@@ -32,10 +32,11 @@ Partial Public Class frmIsporuke
             myTable = SelectResultPovezanoPoduzece(IDPovezanogPoduzeca, "Select Max(RBMedjuSkl) as Br from MedjuSklG where Ulaz=0 and VrstaSkladista='T'" _
                                  & " and Otpremno=" & mOtpremno & " And Godina = " & mGodina)
             ' Max over no rows is NULL, so the first number becomes 1. If the query fails, the
-            ' function also returns 0.
+            ' error is passed on to the caller.
             If IsDBNull(myTable.Rows(0)("Br")) Then Return 0
             Return myTable.Rows(0)("Br")
         Catch ex As Exception
+            Throw
         End Try
     End Function
 
