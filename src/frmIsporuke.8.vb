@@ -20,6 +20,7 @@ Partial Public Class frmIsporuke
         Dim cmdKalk As New SqlCommand("", mRemConn)
         Dim readerCmdKalk As System.Data.SqlClient.SqlDataReader
         Dim MyTrans As SqlTransaction = Nothing
+        Dim Potvrdjeno As Boolean = False
         Dim RBNovi As Integer
         Dim NoviKalkIDNovi As Long
         Dim CentralaMT As Boolean
@@ -40,6 +41,7 @@ Partial Public Class frmIsporuke
         ' Returns before any transaction is opened, so nothing is written for a missing header.
         If DTKalk.Rows.Count = 0 Then
             DTKalk = Nothing
+            Call poruka_radim(True, "", "")
             Return False
         End If
 
@@ -50,18 +52,8 @@ Partial Public Class frmIsporuke
         ' A calculation without item lines is not copied.
         If DTKalkS.Rows.Count = 0 Then
             DTKalkS = Nothing
+            Call poruka_radim(True, "", "")
             Return False
-        End If
-
-        ' Read before the transaction starts. With no calculation yet for this MT and year, Max
-        ' returns NULL and numbering starts at 1.
-        cmdKalk.CommandText = "Select Max(Broj) as Br from KalkulacijeG where Godina=" & Godina & " and MT=" & NovoMT
-        readerCmdKalk = cmdKalk.ExecuteReader
-        MaxBrojIsporuke.Load(readerCmdKalk)
-        If IsDBNull(MaxBrojIsporuke.Rows(0)("Br")) Then
-            NoviBroj = 0
-        Else
-            NoviBroj = MaxBrojIsporuke.Rows(0)("Br")
         End If
 
         CentralaMT = False
@@ -83,15 +75,28 @@ Partial Public Class frmIsporuke
         'pokreni transakciju
         Try
             Dim R As Integer = 1
-            ' The new ID is built as text and converted to Long: MT padded to five digits, two
-            ' year digits, the digit R, then the new number padded to ten. For MT 12, year 2024
-            ' and last number 41, "00012" & "24" & "1" & "0000000042" gives 122410000000042.
-            NoviKalkIDNovi = NovoMT.ToString.PadLeft(5, "0") & Mid(Godina, 3, 2).PadLeft(2, "0") & R & (NoviBroj + 1).ToString.PadLeft(10, "0")
 
             MyTrans = mRemConn.BeginTransaction()
             ' A command on a connection with an open transaction must be given that transaction,
             ' or it fails.
             cmdKalk.Transaction = MyTrans
+
+            ' Read inside the transaction with locks held until commit, so copies to the same MT
+            ' and year are numbered one after another. With no calculation yet for this MT and
+            ' year, Max returns NULL and numbering starts at 1.
+            cmdKalk.CommandText = "Select Max(Broj) as Br from KalkulacijeG WITH (UPDLOCK, HOLDLOCK) where Godina=" & Godina & " and MT=" & NovoMT
+            readerCmdKalk = cmdKalk.ExecuteReader
+            MaxBrojIsporuke.Load(readerCmdKalk)
+            If IsDBNull(MaxBrojIsporuke.Rows(0)("Br")) Then
+                NoviBroj = 0
+            Else
+                NoviBroj = MaxBrojIsporuke.Rows(0)("Br")
+            End If
+
+            ' The new ID is built as text and converted to Long: MT padded to five digits, two
+            ' year digits, the digit R, then the new number padded to ten. For MT 12, year 2024
+            ' and last number 41, "00012" & "24" & "1" & "0000000042" gives 122410000000042.
+            NoviKalkIDNovi = NovoMT.ToString.PadLeft(5, "0") & Mid(Godina, 3, 2).PadLeft(2, "0") & R & (NoviBroj + 1).ToString.PadLeft(10, "0")
 
             'insert KalkulacijeG
             mKalk = "SET IDENTITY_INSERT KalkulacijeG ON; " & _
@@ -141,6 +146,7 @@ Partial Public Class frmIsporuke
             ' Recording the document and the supplier links below runs after the commit, outside
             ' the transaction.
             MyTrans.Commit()
+            Potvrdjeno = True
 
             Call Spremi_Isporuke_Kreirani_Dokumenti(IDIsporuke, NovoMT, "KAL", NoviKalkIDNovi)
 
@@ -172,9 +178,9 @@ Partial Public Class frmIsporuke
             Return True
         Catch ex As Exception
             Call poruka_radim(True, "", "")
-            MyTrans.Rollback()
+            If Not Potvrdjeno AndAlso MyTrans IsNot Nothing AndAlso MyTrans.Connection IsNot Nothing Then MyTrans.Rollback()
             XtraMessageBox.Show(MLString.ml_string(4238, "GREŠKA PRI KOPIRANJU KALKULACIJE NA MT DRUGE DRŽAVE") & vbCrLf & vbCrLf & ex.Message, MLString.ml_string(4216, "ZAKLJUČENJE ISPORUKE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Return False
+            Return Potvrdjeno
         End Try
     End Function
 
