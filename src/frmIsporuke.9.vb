@@ -272,8 +272,10 @@ Partial Public Class frmIsporuke
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub GroupBox4_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox4.Enter
