@@ -229,11 +229,11 @@ Public Class frmIspravakInventure
           sqlCsp.CommandText = "Update InventuraS SET NC=@NC, MarzaIznos=Round(@MarzaIznos,2), Marza=@Marza , PDVIznos=@PDVIznos where ID=@ID and IDArtikla=@IDArtikla"
           sqlCsp.Parameters.Clear()
           sqlCsp.Parameters.AddWithValue("@NC", vNabavnaCijena)
-          ' The VAT share is MPC * rate / (100 + rate). For example, with MPC 125, Ambalaza 0,
+          ' The VAT share is (MPC - Ambalaza) * rate / (100 + rate). For example, with MPC 125, Ambalaza 0,
           ' rate 25 and NC 80: VAT is 25, MarzaIznos is 125 - 0 - 80 - 25 = 20, and Marza is 20 /
           ' 80 * 100 = 25. Only MarzaIznos is rounded to 2 decimals, in SQL.
-          sqlCsp.Parameters.AddWithValue("@MarzaIznos", dtResult1.Rows(i)("MPC") - dtResult1.Rows(i)("Ambalaza") - vNabavnaCijena - dtResult1.Rows(i)("MPC") * dtResult1.Rows(i)("PDVStopa") / (100 + dtResult1.Rows(i)("PDVStopa")))
-          sqlCsp.Parameters.AddWithValue("@Marza", (dtResult1.Rows(i)("MPC") - dtResult1.Rows(i)("Ambalaza") - vNabavnaCijena - dtResult1.Rows(i)("MPC") * dtResult1.Rows(i)("PDVStopa") / (100 + dtResult1.Rows(i)("PDVStopa"))) / vNabavnaCijena * 100)
+          sqlCsp.Parameters.AddWithValue("@MarzaIznos", dtResult1.Rows(i)("MPC") - dtResult1.Rows(i)("Ambalaza") - vNabavnaCijena - (dtResult1.Rows(i)("MPC") - dtResult1.Rows(i)("Ambalaza")) * dtResult1.Rows(i)("PDVStopa") / (100 + dtResult1.Rows(i)("PDVStopa")))
+          sqlCsp.Parameters.AddWithValue("@Marza", (dtResult1.Rows(i)("MPC") - dtResult1.Rows(i)("Ambalaza") - vNabavnaCijena - (dtResult1.Rows(i)("MPC") - dtResult1.Rows(i)("Ambalaza")) * dtResult1.Rows(i)("PDVStopa") / (100 + dtResult1.Rows(i)("PDVStopa"))) / vNabavnaCijena * 100)
           sqlCsp.Parameters.AddWithValue("@PDVIznos", (dtResult1.Rows(i)("MPC") - dtResult1.Rows(i)("Ambalaza")) * dtResult1.Rows(i)("PDVStopa") / (100 + dtResult1.Rows(i)("PDVStopa")))
           sqlCsp.Parameters.AddWithValue("@ID", cboInventure.SelectedValue)
           sqlCsp.Parameters.AddWithValue("@IDArtikla", dtResult1.Rows(i)("IDArtikla"))
