@@ -14,6 +14,8 @@ Partial Public Class frmKalkulacijaTrg
         Dim tablaPrimka As New DataTable
         Dim tablaPrimkaS As New DataTable
 
+        Dim staroIDPrimke As Decimal = nudIDPrimke.Value
+
         Try
             If nudIDPrimke.Value = 0 Then
                 ' IDENTITY_INSERT lets the caller's IDPrimke be written as the ID. It is switched
@@ -95,7 +97,8 @@ Partial Public Class frmKalkulacijaTrg
             ' This commits whichever branch ran.
             objCommand.Transaction.Commit()
         Catch ex As Exception
-            objCommand.Transaction.Rollback()
+            If objCommand.Transaction IsNot Nothing Then objCommand.Transaction.Rollback()
+            nudIDPrimke.Value = staroIDPrimke
             ' The error is only shown, not rethrown, so the caller continues as if the save had
             ' finished.
             DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, MLString.ml_string(4082, "SPREMANJE PRIMKE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -117,7 +120,7 @@ Partial Public Class frmKalkulacijaTrg
 
         Try
             If nudIDPrimke.Value = 0 Then
-                strSQL = MLString.ml_string(4268, "SET IDENTITY_INSERT PrimkeG ON ; INSERT INTO PrimkeG ") _
+                strSQL = "SET IDENTITY_INSERT PrimkeG ON ; INSERT INTO PrimkeG " _
                          & "(ID, MT, Godina, BrojPrimke, Datum, PartnerID, Otpremnica, Zakljuceno, Storno, " _
                          & "VrstaSkladista, UserOrg, DatumOrg, Z, ExportZaklj, ExportStorno) " _
                          & " VALUES (" & IDPrimke & "," & cboMT.SelectedValue & "," & nudGodina.Value & "," _
@@ -199,9 +202,12 @@ Partial Public Class frmKalkulacijaTrg
             nudPorez.Value = nudMPC.Value - nudAmbalaza.Value - (nudMPC.Value - nudAmbalaza.Value) / (1 + nudPDVPosto.Value / 100)
             nudMarza.Value = nudMPC.Value - nudAmbalaza.Value - nudPorez.Value - nudNC.Value
             ' With NC 80 the margin is 125 - 0 - 25 - 80 = 20, which gives 25%. When NC is 0 the
-            ' decimal division throws, the Catch swallows it, and MarzaPosto and UkupniIznos keep
-            ' their old values.
-            nudMarzaPosto.Value = nudMarza.Value / nudNC.Value * 100
+            ' percentage cannot be computed and MarzaPosto is set to 0.
+            If nudNC.Value <> 0 Then
+                nudMarzaPosto.Value = nudMarza.Value / nudNC.Value * 100
+            Else
+                nudMarzaPosto.Value = 0
+            End If
             nudUkupniIznos.Value = nudMPC.Value * nudKolicina.Value
 
         Catch ex As Exception
@@ -216,7 +222,11 @@ Partial Public Class frmKalkulacijaTrg
             ' Same steps and order as the LostFocus handler.
             nudPorez.Value = nudMPC.Value - nudAmbalaza.Value - (nudMPC.Value - nudAmbalaza.Value) / (1 + nudPDVPosto.Value / 100)
             nudMarza.Value = nudMPC.Value - nudAmbalaza.Value - nudPorez.Value - nudNC.Value
-            nudMarzaPosto.Value = nudMarza.Value / nudNC.Value * 100
+            If nudNC.Value <> 0 Then
+                nudMarzaPosto.Value = nudMarza.Value / nudNC.Value * 100
+            Else
+                nudMarzaPosto.Value = 0
+            End If
             nudUkupniIznos.Value = nudMPC.Value * nudKolicina.Value
 
         Catch ex As Exception
