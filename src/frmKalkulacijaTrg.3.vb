@@ -64,9 +64,9 @@ Partial Public Class frmKalkulacijaTrg
         End If
 
         Dim comm As New SqlCommand("", myConnection)
+        Dim s As SqlTransaction = Nothing
 
         Try
-            Dim s As SqlTransaction
             s = myConnection.BeginTransaction
             comm.Transaction = s
             ' With remote connections the mode comes from the per-location settings of the
@@ -145,7 +145,13 @@ Partial Public Class frmKalkulacijaTrg
                 End If
             End If
         Catch ex As Exception
-            comm.Transaction.Rollback()
+            ' A committed transaction has no connection (and the command no longer returns it):
+            ' the delete went through, only the refresh failed.
+            If s IsNot Nothing AndAlso s.Connection Is Nothing Then
+                Poruka("GREŠKA - " & ex.Message)
+                Exit Sub
+            End If
+            If s IsNot Nothing Then s.Rollback()
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4273, "GREŠKA PRI BRISANJU KALKULACIJE !"), ml_string(4274, "BRISANJE KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -425,6 +431,8 @@ Partial Public Class frmKalkulacijaTrg
                 DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3331, "UPISANI DATUM NE ODGOVARA UPISANOJ GODINI!"), ml_string(3332, "NAPOMENA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
+            ' While the form is built no cost centre is chosen yet and the lookup fails every time.
+            If cboMT.SelectedValue IsNot Nothing Then Poruka("GREŠKA - " & ex.Message)
         End Try
     End Sub
 
