@@ -507,7 +507,7 @@ Partial Public Class frmKalkulacijaTrg
         ' invoice amount of zero divides by 1 instead.
         TrosakK = ZavTr * (Me.nudFakturna.Value - Me.nudRbtUk.Value) / IIf(RabatK = 0, 1, RabatK)
         Me.nudTrosak.Value = TrosakK
-        NcKN = Me.nudFakturna.Value - Me.nudRabatOsnovni.Value - Me.nudRabatDodatni1.Value - Me.nudRabatDodatni2.Value - Me.nudRabatDodatni3.Value - Me.nudRabatDodatni4.Value - Me.nudRabatDodatni5.Value + (ZavTr * Me.nudNC.Value / IIf(RabatK = 0, 1, RabatK))
+        NcKN = Me.nudFakturna.Value - Me.nudRabatOsnovni.Value - Me.nudRabatDodatni1.Value - Me.nudRabatDodatni2.Value - Me.nudRabatDodatni3.Value - Me.nudRabatDodatni4.Value - Me.nudRabatDodatni5.Value + TrosakK
         Me.nudNC.Value = NcKN
         '---------------------------------------------------------------------
 
