@@ -54,8 +54,8 @@ Partial Public Class frmKalkulacijaTrg
                         rptPrimka = New rptKalkulacijaPrimka
                     End If
 
-                    ' Receipt lines are matched to calculation lines by article, under a receipt
-                    ' header ID equal to the calculation ID. This adds Kolicina and the receipt's
+                    ' Receipt lines are matched to calculation lines by article and line number
+                    ' (RB = BrStavke), under a receipt header ID equal to the calculation ID. This adds Kolicina and the receipt's
                     ' EAN to each row. PDV_KN is rounded to two decimals here, while the query
                     ' used under the local setting rounds NC instead.
                     TableKalk = SelectResult(" SELECT KalkulacijeS.ID, KalkulacijeS.RB, KalkulacijeS.IDArtikla, Artikli.Naziv, " & _
@@ -70,7 +70,7 @@ Partial Public Class frmKalkulacijaTrg
                         " KalkulacijeS.Ambalaza, KalkulacijeS.MPC, PrimkeS.Kolicina, PrimkeS.EAN, Artikli.Sifra,KalkulacijeS.ZavisniTrosak,JMJ.NazivJMJ " & _
                         " FROM Artikli INNER JOIN " & _
                         " KalkulacijeS ON Artikli.ID = KalkulacijeS.IDArtikla " & _
-                        " INNER JOIN Primkes on PrimkeS.IDArtikla= KalkulacijeS.IDArtikla " & _
+                        " INNER JOIN Primkes on PrimkeS.IDArtikla= KalkulacijeS.IDArtikla and PrimkeS.BrStavke = KalkulacijeS.RB " & _
                         " inner join JMJ on JMJ.IDJMJ=artikli.Jmj" & _
                         " WHERE KalkulacijeS.ID = " & nudIDKalk.Value & " and PrimkeS.IDGlave = " & nudIDKalk.Value & " ORDER BY KalkulacijeS.RB ", Nothing, True)
 
@@ -264,7 +264,7 @@ Partial Public Class frmKalkulacijaTrg
                         " FROM Artikli INNER JOIN " & _
                         " KalkulacijeS ON Artikli.ID = KalkulacijeS.IDArtikla " & _
                         " inner join JMJ on JMJ.IDJMJ=Artikli.jmj" & _
-                        " INNER JOIN Primkes on PrimkeS.IDArtikla = KalkulacijeS.IDArtikla " & _
+                        " INNER JOIN Primkes on PrimkeS.IDArtikla = KalkulacijeS.IDArtikla and PrimkeS.BrStavke = KalkulacijeS.RB " & _
                         " WHERE KalkulacijeS.ID = " & nudIDKalk.Value & " and PrimkeS.IDGlave = " & nudIDKalk.Value & " ORDER BY KalkulacijeS.RB ", Nothing, True)
 
 
@@ -420,6 +420,7 @@ Partial Public Class frmKalkulacijaTrg
             ' frmCR is not shown. The viewer may already hold a partly filled report, because
             ' ReportSource is set before the parameters.
             poruka_radim(True, "", "")
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
