@@ -23,23 +23,28 @@ Partial Public Class frmKalkulacijaTrg
                                                           MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
 
             Dim SQLC As New SqlClient.SqlCommand("Delete from KalkulacijeS where ID=" & Me.nudIDKalk.Value & " and RB=" & Me.nudRB.Value, myConnection)
-            Dim SQLT As SqlClient.SqlTransaction
+            Dim SQLT As SqlClient.SqlTransaction = Nothing
             Try
                 SQLT = myConnection.BeginTransaction
                 SQLC.Transaction = SQLT
                 SQLC.CommandText = "Delete from KalkulacijeS where ID=" & Me.nudIDKalk.Value & " and RB=" & Me.nudRB.Value
                 SQLC.ExecuteNonQuery()
 
-                ' PrimkeS lines are matched by IDGlave equal to the calculation ID and BrStavke
+                ' PrimkeS lines are matched by IDGlave equal to the linked receipt ID and BrStavke
                 ' equal to RB. The renumbering below relies on that pairing.
-                SQLC.CommandText = "Delete from PrimkeS where IDGlave=" & Me.nudIDKalk.Value & " and BrStavke=" & Me.nudRB.Value
-                SQLC.ExecuteNonQuery()
+                Dim imaPrimku As Boolean = If(OvaBaza.ImaUdaljeneKonekcije, CBool(DictPostavkeRadaMT.Item(cboMT.SelectedValue).MT_PRIMKAKALKULACIJA), GetSetting("Bratenex", "OM", "PrimkaKalkulacija", "0") = "1")
+                If imaPrimku Then
+                    SQLC.CommandText = "Delete from PrimkeS where IDGlave=" & Me.nudIDPrimke.Value & " and BrStavke=" & Me.nudRB.Value
+                    SQLC.ExecuteNonQuery()
+                End If
 
                 SQLC.CommandText = "Update KalkulacijeS SET RB=RB-1 where ID=" & Me.nudIDKalk.Value & " and RB>" & Me.nudRB.Value
                 SQLC.ExecuteNonQuery()
 
-                SQLC.CommandText = "Update PrimkeS SET BrStavke=BrStavke-1 where IDGlave=" & Me.nudIDKalk.Value & " and BrStavke>" & Me.nudRB.Value
-                SQLC.ExecuteNonQuery()
+                If imaPrimku Then
+                    SQLC.CommandText = "Update PrimkeS SET BrStavke=BrStavke-1 where IDGlave=" & Me.nudIDPrimke.Value & " and BrStavke>" & Me.nudRB.Value
+                    SQLC.ExecuteNonQuery()
+                End If
 
                 SQLC.Transaction.Commit()
 
@@ -71,7 +76,7 @@ Partial Public Class frmKalkulacijaTrg
 
 
             Catch ex As Exception
-                SQLC.Transaction.Rollback()
+                If SQLT IsNot Nothing Then SQLT.Rollback()
                 SQLC = Nothing
                 SQLT = Nothing
                 DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(3453, "GREŠKA !!!") & vbNewLine & ex.Message, MLString.ml_string(4183, "Brisanje stavke"),
