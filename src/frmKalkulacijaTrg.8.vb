@@ -71,6 +71,7 @@ Partial Public Class frmKalkulacijaTrg
             ' the string.
             If CN.State = ConnectionState.Open Then CN.Close()
             If CN2.State = ConnectionState.Open Then CN2.Close()
+            If Not podatakOK Then Continue For
             frmKopiranjeKalkulacije.lblUdaljenaKonekcija.Text = con
             frmKopiranjeKalkulacije.PrikaziMT(con)
 
