@@ -220,7 +220,7 @@ Partial Public Class frmKalkulacijaTrg
           For i = 0 To dt.Rows.Count - 1
 
             ' A null quantity prints one copy. CInt rounds half to even.
-            brojKopija = IIf(IsDBNull(dt(i)("Kolicina")), 1, dt(i)("Kolicina"))
+            brojKopija = IIf(IsDBNull(dt.Rows(i)("Kolicina")), 1, dt.Rows(i)("Kolicina"))
 
             For j = 1 To CInt(brojKopija)
 
@@ -518,6 +518,7 @@ end_this_loop:
 
     Catch ex As Exception
       poruka_radim(True, "", "")
+      XtraMessageBox.Show(ex.Message, ml_string(4187, "ISPIS DEKLARACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
   End Sub
 
