@@ -48,6 +48,7 @@ Partial Public Class frmKalkulacijaTrg
         Dim insert As New SqlCommand(sql, myConnection)
         Dim tblIDKalkS As DataTable
         tblIDKalkS = New DataTable
+        Dim blnNovaKalk As Boolean = (nudIDKalk.Value = 0)
 
         Try
 
@@ -283,8 +284,12 @@ Partial Public Class frmKalkulacijaTrg
 
         Catch ex As Exception
             ' Failures before BeginTransaction leave the command's Transaction as Nothing, so
-            ' there is nothing to roll back in that case.
-            If insert.Transaction IsNot Nothing Then insert.Transaction.Rollback()
+            ' there is nothing to roll back in that case; after the commit it is Nothing too, and
+            ' the new calculation keeps its ID.
+            If insert.Transaction IsNot Nothing Then
+                insert.Transaction.Rollback()
+                If blnNovaKalk Then nudIDKalk.Value = 0
+            End If
             XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbCrLf & ex.Message, ml_string(4267, "SPREMANJE KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
