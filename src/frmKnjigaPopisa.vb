@@ -36,6 +36,8 @@ Public Class frmKnjigaPopisa
                                                 " WHERE (MT = " & cboMT.SelectedValue & ") AND (Godina = " & nudGodina.Value & ") AND (Datum BETWEEN '" & _
                                                 Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' AND '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "') " & _
                                                 "ORDER BY Datum,RB ", Nothing, True)
+            ' SelectResult returns Nothing for a failed query instead of throwing.
+            If mAP Is Nothing Then Throw New Exception(MLString.ml_string(3453, "GREŠKA !!!"))
             dgvKnjigaPopisa.CurrentCell = Nothing
             dgvKnjigaPopisa.DataSource = mAP
             ' Scrolls to the last row so the latest balance is in view. With one row or none there
@@ -46,6 +48,7 @@ Public Class frmKnjigaPopisa
             poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -125,8 +128,10 @@ Public Class frmKnjigaPopisa
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex1 As Exception
             poruka_radim(True, "", "")
+            MsgBox(ex1.Message)
         End Try
     End Sub
 
