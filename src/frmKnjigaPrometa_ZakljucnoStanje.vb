@@ -171,9 +171,11 @@ Public Class frmKnjigaPrometa_ZakljucnoStanje
             mRepName.SetParameterValue("DatumDo", dtpDatum.Value)
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
-        Catch ex As Exception
-            ' A failure here only resets the busy indicator, with no message shown.
             poruka_radim(True, "", "")
+        Catch ex As Exception
+            ' A failure here resets the busy indicator and shows the error message.
+            poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, ml_string(3617, "GREŠKA PRI PRIKAZU KNJIGE PROMETA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
