@@ -141,6 +141,8 @@ Partial Public Class frmKonekcija2
             ' leaves it showing its earlier data.
             dgvKonekcije.DataSource = dt
         Catch ex As Exception
+            If rs.State <> 0 Then rs.Close()
+            If cnAcc.State <> 0 Then cnAcc.Close()
         End Try
     End Sub
 
