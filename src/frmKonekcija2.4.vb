@@ -249,7 +249,7 @@ Partial Public Class frmKonekcija2
                 strCmd = " Update Config SET Adresa='" & Replace(txtAdresa.Text, "'", "''") & "', Tel1='" & Replace(txtTel1.Text, "'", "''") & "', Tel2='" & Replace(txtTel2.Text, "'", "''") & "', Fax='" & Replace(txtFax.Text, "'", "''") & "', Ziro='" & Replace(txtZiroRn.Text, "'", "''") & "', MB='" & Replace(txtMB.Text, "'", "''") & "'," & _
                     " SusPDV=" & SUS_PDV & ", " & _
                     " R12=" & R12 & ", " & _
-                    " Drzava=" & cboDrzava.SelectedValue & "," & _
+                    IIf(cboDrzava.SelectedValue Is Nothing, "", " Drzava=" & CStr(cboDrzava.SelectedValue) & ",") & _
                     " Iban='" & Replace(txtIBAN.Text, "'", "''") & "'," & _
                     " Swift='" & Replace(txtSwift.Text, "'", "''") & "'," & _
                     " Iban2='" & Replace(txtIBAN2.Text, "'", "''") & "'," & _
@@ -328,6 +328,11 @@ Partial Public Class frmKonekcija2
 
             ' A fresh recordset replaces the old one so the next save does not reuse a recordset
             ' left open by the failure.
+            If rs.State <> ObjectStateEnum.adStateClosed Then
+                If rs.EditMode <> EditModeEnum.adEditNone Then rs.CancelUpdate()
+                rs.Close()
+            End If
+            If cnAcc.State <> ObjectStateEnum.adStateClosed Then cnAcc.Close()
             rs = Nothing
             rs = New ADODB.Recordset
 

@@ -28,6 +28,12 @@ Namespace Global.ADODB
         adSchemaColumns = 4
     End Enum
 
+    Public Enum EditModeEnum
+        adEditNone = 0
+        adEditInProgress = 1
+        adEditAdd = 2
+    End Enum
+
     Public Enum ObjectStateEnum
         adStateClosed = 0
         adStateOpen = 1
@@ -147,6 +153,8 @@ Namespace Global.ADODB
         Private _pos As Integer
         Private _adding As Boolean
         Private _changed As New HashSet(Of Integer)
+        Private _before() As Object
+        Private _posBeforeAdd As Integer
         Private _fields As Fields
 
         Public Sub New()
@@ -280,6 +288,7 @@ Namespace Global.ADODB
             Next
             _rows.Add(row)
             _rowIds.Add(-1)
+            _posBeforeAdd = _pos
             _pos = _rows.Count - 1
             _adding = True
             _changed.Clear()
@@ -315,6 +324,31 @@ Namespace Global.ADODB
             End Using
             _adding = False
             _changed.Clear()
+            _before = Nothing
+        End Sub
+
+        ''' <summary>Whether the current record holds a new or changed record that Update hasn't written.</summary>
+        Public ReadOnly Property EditMode As EditModeEnum
+            Get
+                RequireOpen()
+                If _adding Then Return EditModeEnum.adEditAdd
+                Return If(_changed.Count > 0, EditModeEnum.adEditInProgress, EditModeEnum.adEditNone)
+            End Get
+        End Property
+
+        ''' <summary>Drops the record that AddNew started, or puts back the values changed since the last Update.</summary>
+        Public Sub CancelUpdate()
+            RequireOpen()
+            If _adding Then
+                _rows.RemoveAt(_pos)
+                _rowIds.RemoveAt(_pos)
+                _pos = _posBeforeAdd
+            ElseIf _changed.Count > 0 Then
+                _rows(_pos) = _before
+            End If
+            _adding = False
+            _changed.Clear()
+            _before = Nothing
         End Sub
 
         Friend ReadOnly Property Names As List(Of String)
@@ -331,6 +365,7 @@ Namespace Global.ADODB
         Friend Sub SetValue(ByVal index As Integer, ByVal value As Object)
             RequireUpdatable()
             RequireRow()
+            If Not _adding AndAlso _changed.Count = 0 Then _before = CType(_rows(_pos).Clone(), Object())
             _rows(_pos)(index) = If(value Is Nothing, DBNull.Value, value)
             _changed.Add(index)
         End Sub
