@@ -465,7 +465,6 @@ Partial Public Class frmKonekcija2
                 ' The flag stops a repeated call from appending the installed printers to
                 ' cboPrinteri2 a second time.
                 If Not mPrinteriLoad Then
-                    mPrinteriLoad = True
                     For Each Printer In PrinterSettings.InstalledPrinters
                         cboPrinteri2.Items.Add(Printer)
                     Next
@@ -474,6 +473,7 @@ Partial Public Class frmKonekcija2
                     If cboPrinteri2.Items.Count > 0 Then
                         cboPrinteri2.SelectedIndex = 0
                     End If
+                    mPrinteriLoad = True
                 End If
 
                 rbRaw.Checked = DtP.Rows(0)("RAWPOSIspis")
@@ -488,7 +488,7 @@ Partial Public Class frmKonekcija2
                     cboPrinteri2.Text = DtP.Rows(0)("WINNazivPrintera")
                 End If
             Catch ex As Exception
-
+                CMessageBox.Show(ex.Message, "SmartOffice", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
             End Try
 
