@@ -132,7 +132,10 @@ Partial Public Class frmKonekcija2
             If Not (b Is Nothing) Then
                 Using ms As New MemoryStream(b, 0, b.Length)
                     ms.Write(b, 0, b.Length)
-                    image = Image.FromStream(ms, True)
+                    ms.Position = 0
+                    Using tmp As Image = Image.FromStream(ms, True)
+                        image = New Bitmap(tmp)
+                    End Using
                 End Using
                 picLogo.Image = image
             End If
