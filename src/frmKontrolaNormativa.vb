@@ -146,7 +146,7 @@ Public Class frmKontrolaNormativa
 
             ' One row per distinct product and norm pair from MprNorm and ProizvodnjaN in the
             ' range. A product whose norm changed within the range appears once per norm value.
-            ' btnPrikazi_Click loops over these rows.
+            ' btnPrikazi_Click takes each product of these rows once.
             dt = SelectResult("select IDArtikla as ID, Naziv, " & _
                               "Normativ from (select IDArtikla, Normativ from MprGlava inner join MPRNorm " & _
                               "On MprGlava.ID=MprNorm.ID where MprGlava.MT=" & cboMT.SelectedValue & " and MprGlava.Datum between '" & _
@@ -167,6 +167,7 @@ Public Class frmKontrolaNormativa
             DataGridView1.DataSource = dt
 
             DataGridView2.DataSource = Nothing
+            DataGridView2.Rows.Clear()
             Ms = 0
 
             ' Consumption by norms is quantity × norm summed over three sources. MprGlava is
@@ -364,8 +365,11 @@ Public Class frmKontrolaNormativa
                 ' Slots follow the DataGridView2 column order: Ispravi, ID, name, norm,
                 ' consumption, share %, new norm, new consumption.
                 Dim nRow(7)
+                Dim obradeni As New List(Of String)
 
                 For n As Integer = 0 To DataGridView1.RowCount - 1
+                    If obradeni.Contains(CStr(DataGridView1.Rows(n).Cells("IDArtikla").Value)) Then Continue For
+                    obradeni.Add(CStr(DataGridView1.Rows(n).Cells("IDArtikla").Value))
                     ' Uses the same three sources and filters as the total in PostaviArtikl, split
                     ' by product and norm. When the start dates match, the PostoProdaje shares add
                     ' up to about 100.
@@ -424,7 +428,7 @@ Public Class frmKontrolaNormativa
                             ' 60.
                             nRow(5) = nRow(4) / lblPotrosnjaNormativi.Text * 100
                             ' New norm = old norm × (1 + ratio). Example: 0.2 × 1.3 = 0.26.
-                            nRow(6) = DataGridView1.Rows(n).Cells("Normativ").Value + DataGridView1.Rows(n).Cells("Normativ").Value * Razlika
+                            nRow(6) = dt.Rows(n1).Item("Normativ") + dt.Rows(n1).Item("Normativ") * Razlika
                             nRow(7) = nRow(4) + nRow(4) * Razlika
 
                             DataGridView2.Rows.Add(nRow)
@@ -656,10 +660,11 @@ Public Class frmKontrolaNormativa
                 If DataGridView2.Rows(n).Cells("Ispravi").Value = 1 Then
 
                     ' The comma is replaced with a dot so the number forms a valid SQL literal
-                    ' under a culture that uses the decimal comma. MprGlava is filtered on Datum,
-                    ' as in the consumption total.
+                    ' under a culture that uses the decimal comma. Only the lines with this row's
+                    ' old norm change. MprGlava is filtered on Datum, as in the consumption total.
                     strSQL = "Update MprNorm SET Normativ = " & Replace(DataGridView2.Rows(n).Cells("NormativOK").Value, ",", ".") _
                             & " where IDArtikla=" & DataGridView2.Rows(n).Cells("IDArtiklaOK").Value _
+                            & " and Normativ=" & Replace(DataGridView2.Rows(n).Cells("ProdNormativ").Value, ",", ".") _
                             & " and  IDSastojka=" & nudIDSastojka.Value _
                             & " and ID IN (Select ID from MprGlava where MT=" & cboMT.SelectedValue & " and Datum between '" _
                                 & Format(DtDatum, "yyyy-MM-dd HH:mm:ss") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "')"
@@ -671,6 +676,7 @@ Public Class frmKontrolaNormativa
                     strSQL = "Update ProizvodnjaN SET NormativNetto = " & Replace(DataGridView2.Rows(n).Cells("NormativOK").Value, ",", ".") & _
                              ", NormativBrutto = " & Replace(DataGridView2.Rows(n).Cells("NormativOK").Value, ",", ".") & _
                             " where IDArtikla=" & DataGridView2.Rows(n).Cells("IDArtiklaOK").Value _
+                            & " and NormativNetto=" & Replace(DataGridView2.Rows(n).Cells("ProdNormativ").Value, ",", ".") _
                             & " and  IDSastojka=" & nudIDSastojka.Value _
                             & " and ID IN (Select ID from ProizvodnjaG where MT=" & cboMT.SelectedValue & " and Datum between '" _
                                 & Format(DtDatum, "yyyy-MM-dd HH:mm:ss") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "')"
