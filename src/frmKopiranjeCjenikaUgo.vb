@@ -21,8 +21,8 @@ Public Class frmKopiranjeCjenikaUgo
 
     ''' <summary>
     ''' Reloads the source registers for the new location, clears the "all registers" tick and
-    ''' reloads the price grid. A failed register query is swallowed, and Postavi still runs against
-    ''' whatever the register list now holds.
+    ''' reloads the price grid. A failed register query empties the register list, and Postavi then
+    ''' clears the price grid.
     ''' </summary>
     Private Sub cboMTSa_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMTSa.SelectedIndexChanged
 
@@ -32,6 +32,7 @@ Public Class frmKopiranjeCjenikaUgo
             cboKasaSa.ValueMember = "BrBrivovik"
             chkOznaciSveBrivovik.Checked = False
         Catch ex As Exception
+            cboKasaSa.DataSource = Nothing
 
         End Try
 
@@ -84,6 +85,7 @@ Public Class frmKopiranjeCjenikaUgo
 
             chkOznaciSveBrivovik.Checked = False
         Catch ex As Exception
+            dgvBrivovik.DataSource = Nothing
 
         End Try
 
@@ -106,8 +108,9 @@ Public Class frmKopiranjeCjenikaUgo
             Application.DoEvents()
             Exit Sub
         End If
-        ' The check only runs when the grid has rows. An empty article or register grid skips it,
-        ' and the copy then commits a transaction with no inserts and still reports success.
+        ' The check only runs when the grid has rows. An empty article grid skips it, and the copy
+        ' then commits a transaction with no inserts and still reports success. An empty register
+        ' grid stops the copy.
         If dgvCjenik.RowCount > 0 Then
             Dim CounterCjenik As Integer = 0
             For i = 0 To dgvCjenik.RowCount - 1
@@ -135,6 +138,9 @@ Public Class frmKopiranjeCjenikaUgo
                 DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(3626, "Odaberite brivovik na koje želite kopirati"), MLString.ml_string(1355, "Kopiranje cjenika"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 Exit Sub
             End If
+        Else
+            DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(3626, "Odaberite brivovik na koje želite kopirati"), MLString.ml_string(1355, "Kopiranje cjenika"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            Exit Sub
         End If
 
         If rbKopirajUCjenik.Checked Then
@@ -169,6 +175,7 @@ Public Class frmKopiranjeCjenikaUgo
         myCommand.Parameters.AddWithValue("@Korisnik", If(My.User.Name, ""))
         Dim myTrans As SqlClient.SqlTransaction = Nothing
         Dim Upit As String
+        Me.Enabled = False
         prog.Visible = True
         lblPricekajte.Visible = True
         lblProgArtikli.Visible = True
@@ -241,7 +248,7 @@ Public Class frmKopiranjeCjenikaUgo
                         lblPricekajte.Visible = False
                         lblProgArtikli.Visible = False
                         prog.Visible = False
-                        myTrans.Rollback()
+                        If myTrans.Connection IsNot Nothing Then myTrans.Rollback()
                         DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4433, "Greška kod kopiranja cjenika.") + vbCrLf + ex.Message, MLString.ml_string(1355, "Kopiranje cjenika"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 Else
@@ -284,7 +291,7 @@ Public Class frmKopiranjeCjenikaUgo
                         lblPricekajte.Visible = False
                         lblProgArtikli.Visible = False
                         prog.Visible = False
-                        myTrans.Rollback()
+                        If myTrans.Connection IsNot Nothing Then myTrans.Rollback()
                         DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4433, "Greška kod kopiranja cjenika.") + vbCrLf + ex.Message, MLString.ml_string(1355, "Kopiranje cjenika"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -329,7 +336,7 @@ Public Class frmKopiranjeCjenikaUgo
                         lblPricekajte.Visible = False
                         lblProgArtikli.Visible = False
                         prog.Visible = False
-                        myTrans.Rollback()
+                        If myTrans.Connection IsNot Nothing Then myTrans.Rollback()
                         DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4433, "Greška kod kopiranja cjenika.") + vbCrLf + ex.Message, MLString.ml_string(1355, "Kopiranje cjenika"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 Else
@@ -370,7 +377,7 @@ Public Class frmKopiranjeCjenikaUgo
                         lblPricekajte.Visible = False
                         lblProgArtikli.Visible = False
                         prog.Visible = False
-                        myTrans.Rollback()
+                        If myTrans.Connection IsNot Nothing Then myTrans.Rollback()
                         DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4433, "Greška kod kopiranja cjenika.") + vbCrLf + ex.Message, MLString.ml_string(1355, "Kopiranje cjenika"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -416,7 +423,7 @@ Public Class frmKopiranjeCjenikaUgo
                         lblPricekajte.Visible = False
                         lblProgArtikli.Visible = False
                         prog.Visible = False
-                        myTrans.Rollback()
+                        If myTrans.Connection IsNot Nothing Then myTrans.Rollback()
                         DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4433, "Greška kod kopiranja cjenika.") + vbCrLf + ex.Message, MLString.ml_string(1355, "Kopiranje cjenika"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 Else
@@ -456,7 +463,7 @@ Public Class frmKopiranjeCjenikaUgo
                         lblPricekajte.Visible = False
                         lblProgArtikli.Visible = False
                         prog.Visible = False
-                        myTrans.Rollback()
+                        If myTrans.Connection IsNot Nothing Then myTrans.Rollback()
                         DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4433, "Greška kod kopiranja cjenika.") + vbCrLf + ex.Message, MLString.ml_string(1355, "Kopiranje cjenika"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -497,7 +504,7 @@ Public Class frmKopiranjeCjenikaUgo
                         lblPricekajte.Visible = False
                         lblProgArtikli.Visible = False
                         prog.Visible = False
-                        myTrans.Rollback()
+                        If myTrans.Connection IsNot Nothing Then myTrans.Rollback()
                         DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4433, "Greška kod kopiranja cjenika.") + vbCrLf + ex.Message, MLString.ml_string(1355, "Kopiranje cjenika"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 Else
@@ -536,7 +543,7 @@ Public Class frmKopiranjeCjenikaUgo
                         lblPricekajte.Visible = False
                         lblProgArtikli.Visible = False
                         prog.Visible = False
-                        myTrans.Rollback()
+                        If myTrans.Connection IsNot Nothing Then myTrans.Rollback()
                         DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4433, "Greška kod kopiranja cjenika.") + vbCrLf + ex.Message, MLString.ml_string(1355, "Kopiranje cjenika"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
@@ -547,6 +554,7 @@ Public Class frmKopiranjeCjenikaUgo
         lblPricekajte.Visible = False
         lblProgArtikli.Visible = False
         prog.Visible = False
+        Me.Enabled = True
     End Sub
 
     Private Sub frmKopiranjeCjenikaUgo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -581,12 +589,17 @@ Public Class frmKopiranjeCjenikaUgo
     ''' the pending list. The Copy button is enabled only when rows come back.
     ''' </summary>
     Private Sub Postavi()
-        ' With no location or no register there is nothing to query. The grid and the Copy button
-        ' are left as they were.
+        ' With no location or no register there is nothing to query. With no location the grid and
+        ' the Copy button are left as they were; with no register the grid is emptied and copying
+        ' is disabled.
         If cboMTSa.Items.Count = 0 Then
             Exit Sub
         End If
-        If cboKasaSa.Items.Count = 0 Then Exit Sub
+        If cboKasaSa.Items.Count = 0 Then
+            dgvCjenik.DataSource = Nothing
+            btnKopiraj.Enabled = False
+            Exit Sub
+        End If
 
 
         ' Unticking raises chkOznaciSve_CheckedChanged, which clears the ticks on the grid before
