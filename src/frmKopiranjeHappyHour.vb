@@ -151,6 +151,7 @@ Public Class frmKopiranjeHappyHour
         lblPricekajte.Visible = True
         lblProgArtikli.Visible = True
         prog.Value = 0
+        Me.Enabled = False
 
         Try
 
@@ -235,6 +236,8 @@ Public Class frmKopiranjeHappyHour
             lblProgArtikli.Visible = False
             prog.Visible = False
             XtraMessageBox.Show(MLString.ml_string(4437, "GREŠKA KOD KOPIRANJA HAPPY HOUR OPCIJA.") & vbNewLine & ex.Message, MLString.ml_string(4435, "KOPIRANJE HAPPY HOUR OPCIJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Enabled = True
         End Try
 
         lblPricekajte.Visible = False
@@ -290,7 +293,7 @@ Public Class frmKopiranjeHappyHour
     ''' instead.
     ''' </summary>
     Private Sub dgvBrivovik_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvBrivovik.Click
-        If dgvBrivovik.RowCount > 0 Then
+        If dgvBrivovik.RowCount > 0 AndAlso dgvBrivovik.SelectedRows.Count > 0 Then
             If dgvBrivovik.SelectedRows(0).Cells("OdabirKasa").Value = True Then
                 dgvBrivovik.SelectedRows(0).Cells("OdabirKasa").Value = False
             Else
