@@ -70,6 +70,7 @@ Public Class frmKopiranjeKalkulacije
             poruka_radim(True, "", "")
             XtraMessageBox.Show(ml_string(4440, "GREŠKA KOD KOPIRANJA KALKULACIJE NA ŽELJENA MJESTA TROŠKA."))
         End Try
+        poruka_radim(True, "", "")
 
     End Sub
 
@@ -123,6 +124,7 @@ Public Class frmKopiranjeKalkulacije
             End If
         End If
 
+        Try
         Dim dr As SqlDataReader = sqlcmd.ExecuteReader
         dt.Load(dr)
         DataGridView1.DataSource = dt
@@ -150,9 +152,11 @@ Public Class frmKopiranjeKalkulacije
         DataGridView1.Columns(4).Width = 80
         DataGridView1.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
-        If sqlConn.State = ConnectionState.Open Then
-            sqlConn.Close()
-        End If
+        Finally
+            If sqlConn.State = ConnectionState.Open Then
+                sqlConn.Close()
+            End If
+        End Try
 
 
     End Sub
