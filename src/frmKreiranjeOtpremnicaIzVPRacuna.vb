@@ -91,10 +91,20 @@ Public Class frmKreiranjeOtpremnicaIzVPRacuna
                         cmd.CommandText = "INSERT INTO OtpremnicaS(ID,BrStavke,IDArtikla,UnesenaKolicina,UnesenaCijena,UdioJMJ,Kolicina,NC,FakturnaCijena,Rabat,RabatIznos,Marza,MarzaIznos,PDVID,PDVStopa,PDVIznos,AMbalaza,MPC,VPC,EAN,NazivArtikla,Napomena,JMJ) VALUES (" & LastDokID & "," & DT1.Rows(k)("BrStavke") & "," & DT1.Rows(k)("IDArtikla") & "," & Replace(DT1.Rows(k)("UnesenaKolicina"), ",", ".") & "," & Replace(DT1.Rows(k)("UnesenaCijena"), ",", ".") & "," & Replace(DT1.Rows(k)("UdioJMJ"), ",", ".") & "," & Replace(DT1.Rows(k)("Kolicina"), ",", ".") & "," & Replace(DT1.Rows(k)("NC"), ",", ".") & "," & Replace(DT1.Rows(k)("FakturnaCijena"), ",", ".") & "," & Replace(DT1.Rows(k)("Rabat"), ",", ".") & "," & Replace(DT1.Rows(k)("RabatIznos"), ",", ".") & "," & Replace(DT1.Rows(k)("Marza"), ",", ".") & "," & Replace(DT1.Rows(k)("MarzaIznos"), ",", ".") & "," & DT1.Rows(k)("PDVID") & "," & Replace(DT1.Rows(k)("PDVStopa"), ",", ".") & "," & Replace(DT1.Rows(k)("PDVIznos"), ",", ".") & "," & Replace(DT1.Rows(k)("Ambalaza"), ",", ".") & "," & Replace(MPC, ",", ".") & "," & Replace(DT1.Rows(k)("VPC"), ",", ".") & ",@EAN,@NazivArtikla,@Napomena,@JMJ)"
                         cmd.ExecuteNonQuery()
                     Next
+                    LastDokID = 0
                 End If
             Next
         Catch ex As Exception
-            ' Any error stops the remaining invoices. Rows already written stay in the database.
+            ' Any error stops the remaining invoices. Notes completed before the error stay in the database;
+            ' a note whose items were not all written is removed.
+            If LastDokID <> 0 Then
+                Try
+                    cmd.Parameters.Clear()
+                    cmd.CommandText = "DELETE FROM OtpremnicaS where ID=" & LastDokID & " DELETE FROM OtpremnicaG where ID=" & LastDokID
+                    cmd.ExecuteNonQuery()
+                Catch
+                End Try
+            End If
             XtraMessageBox.Show(ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         pb1.Visible = False
