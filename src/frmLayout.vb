@@ -72,7 +72,7 @@ Public Class frmLayout
         lcom.CommandTimeout = 0
 
         ' Delete removes the table from the database at once rather than on save, matched by the
-        ' selected layout and the table number in the button text, and then reloads the layout.
+        ' selected layout and the table number in the button text, and then hides the button.
         If e.KeyCode = Keys.Delete Then
             For Each ctrl In GroupBox2.Controls
                 If TypeOf ctrl Is Button Then
@@ -80,7 +80,6 @@ Public Class frmLayout
                         SQLQery = "Delete from PlanStolovaS where IDGlave=" & ComboBox1.SelectedValue & " and BrojStola=" & sender.text
                         lcom.CommandText = SQLQery
                         lcom.ExecuteNonQuery()
-                        Prikaz(ComboBox1.SelectedValue)
                         ctrl.visible = False
                     End If
                 End If
@@ -689,9 +688,11 @@ Public Class frmLayout
 
             ' The list always starts with an ID 0 'Novi prikaz' row, one per row of Config,
             ' followed by this location, register and sub-register's layouts.
+            RemoveHandler ComboBox1.SelectedValueChanged, AddressOf ComboBox1_SelectedValueChanged
             ComboBox1.DataSource = SelectResult("Select 0 as ID, 'Novi prikaz' as Naziv from Config UNION ALL select ID, Naziv from PlanStolovaG where MT=" & cboMT.SelectedValue & " and BrBrivovik=" & cbo_kasa.SelectedValue & " and PodBrBrivovik=" & nud_podbroj.Value & " order by ID", Nothing, True)
             ComboBox1.ValueMember = "ID"
             ComboBox1.DisplayMember = "Naziv"
+            AddHandler ComboBox1.SelectedValueChanged, AddressOf ComboBox1_SelectedValueChanged
 
         Else
             lNewID = ComboBox1.SelectedValue
