@@ -116,6 +116,7 @@ Public Class frmLoyalityKopiranje
     ''' MultiSelect is off so only one row changes per click.
     ''' </summary>
     Private Sub dgvna_Click(sender As Object, e As System.EventArgs) Handles dgvna.Click
+        If dgvna.HitTest(dgvna.PointToClient(Control.MousePosition).X, dgvna.PointToClient(Control.MousePosition).Y).Type <> DataGridViewHitTestType.Cell Then Exit Sub
         If dgvna.RowCount > 0 Then
             For i As Integer = 0 To dgvna.Rows.Count - 1
                 If dgvna.Rows(i).Cells.Item("Odabir1").Selected Then
@@ -407,7 +408,7 @@ Public Class frmLoyalityKopiranje
                                 mS &= " Values ( '" & SqlText(dgvna.Rows(i).Cells.Item("Kartica1").Value) & "'," _
                                     & dtLoyalityPostavkeBodovi.Rows(k).Item("BodUlaz") & "," _
                                     & dtLoyalityPostavkeBodovi.Rows(k).Item("BodIzlaz") & "," _
-                                    & dtLoyalityPostavkeBodovi.Rows(k).Item("MinPotrosnja") & ",'" _
+                                    & Replace(CStr(dtLoyalityPostavkeBodovi.Rows(k).Item("MinPotrosnja")), ",", ".") & ",'" _
                                     & Format(dtLoyalityPostavkeBodovi.Rows(k).Item("VrijediOd"), "yyyy-MM-dd") & "','" _
                                     & Format(dtLoyalityPostavkeBodovi.Rows(k).Item("VrijediDo"), "yyyy-MM-dd") & "')"
                                 sqlCom.CommandText = mS
