@@ -108,6 +108,8 @@ Partial Public Class frmMT
         chkOstaliTipovi.Checked = False
         txtOpisRadnoVrijeme.Clear()
         txtNazivMTCjenik.Clear()
+        txtPodrucniUred.Clear()
+        txtIspostava.Clear()
         txtSifraOpcinaGrad.Clear()
         chkUgovorPUPP.Checked = False
         txtFiskalnaOznaka.Clear()
