@@ -20,7 +20,7 @@ Partial Public Class frmMT
             Exit Sub
         End If
 
-        If nudID.Value = 0 Then 'new
+        If nudID.Enabled = True Then 'new
             If DozvolaOK(gUserDozvole.MjestaTroskaNovo, gUserID, True) = False Then Exit Sub
         Else 'edit
             If DozvolaOK(gUserDozvole.MjestaTroskaPromjeni, gUserID, True) = False Then Exit Sub
