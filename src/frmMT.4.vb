@@ -309,8 +309,9 @@ Partial Public Class frmMT
         If dgvPopust.RowCount = 0 Then Exit Sub
         Try
             ' The cell names must match the aliases in UcitajMTPopust (IDPopust, Min, Max). Each
-            ' NumericUpDown throws if the value is outside its Minimum and Maximum. Any exception
-            ' is swallowed here, and fields set before the failing one keep their new values.
+            ' NumericUpDown throws if the value is outside its Minimum and Maximum. Such an
+            ' exception clears the editor and hides the delete button, so no partly loaded row
+            ' remains; a click with no row selected leaves the editor as it is.
             nudIDPopust.Value = dgvPopust.SelectedRows(0).Cells("IDPopust").Value
             nudMin.Value = dgvPopust.SelectedRows(0).Cells("Min").Value
             nudMax.Value = dgvPopust.SelectedRows(0).Cells("Max").Value
@@ -320,6 +321,7 @@ Partial Public Class frmMT
             ' row has been copied. This ties deletion to a row that was loaded into the editor.
             btnBrisiMTPopust.Visible = True
         Catch ex As Exception
+            If dgvPopust.SelectedRows.Count > 0 Then btnBrisiMTPopust.Visible = False : PrazniPopust()
         End Try
     End Sub
     Private Sub btnSpremiMTPopust_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpremiMTPopust.Click
