@@ -44,8 +44,7 @@ Partial Public Class frmMT
 
             nudID.Value = dt.Rows(0).Item("MT")
             ' Assigning a DBNull column to Text or Value throws. The load then stops at that field
-            ' and the Catch shows the error. Fields set before it hold the new site, and fields
-            ' after it still hold the old one.
+            ' and the Catch shows the error, locks the fields and resets the form.
             txtNaziv.Text = dt.Rows(0).Item("NazivMT")
             nudIDMTVanjski.Value = dt.Rows(0).Item("IDMTVanjski")
             txtAdresa.Text = dt.Rows(0).Item("Adresa")
@@ -60,10 +59,11 @@ Partial Public Class frmMT
             cboVrsta.SelectedIndex = dt.Rows(0).Item("Vrsta") - 1
             chkCentralnoMT.Checked = dt.Rows(0).Item("Centrala")
 
-            ' Only a True value touches the radio buttons. When Aktivan is False, whichever option
-            ' was checked before stays checked.
+            ' A True value checks the active option, and a False value the inactive one.
             If dt.Rows.Item(0).Item("Aktivan") = True Then
                 rbAktivan.Checked = True
+            Else
+                rbNeaktivan.Checked = True
             End If
 
             txtKucniBroj.Text = dt.Rows(0).Item("KucniBroj")
@@ -114,6 +114,8 @@ Partial Public Class frmMT
         Catch ex As Exception
 
             Poruka(MLString.ml_string(4599, "GREŠKA PRI PRIKAZU MJESTA TROŠKA !"))
+            DisableKontrole()
+            PostaviNakonSpremanja()
 
         End Try
 
