@@ -108,7 +108,7 @@ Public Class frmMTBrivovikPPOper
                     ' OdabirMT has no DataPropertyName, so ticks live only in the grid. Every
                     ' reload rebuilds them from MTOper.
                     If dgvOperateri.Rows(j).Cells("ID").Value = tbl.Rows(i).Item("IDOper") Then
-                        dgvOperateri.Rows(j).Cells("OdabirMT").Value = 1
+                        dgvOperateri.Rows(j).Cells("OdabirMT").Value = True
                     End If
                 Next
             End If
@@ -139,7 +139,7 @@ Public Class frmMTBrivovikPPOper
                 .txtTel2.Text = "" & dgvMT.SelectedRows(0).Cells("Tel2").Value
                 .txtFax.Text = "" & dgvMT.SelectedRows(0).Cells("Fax").Value
                 ' Vrsta is 1-based and the combo index 0-based, so Vrsta 3 selects index 2.
-                .cboVrsta.SelectedIndex = dgvMT.SelectedRows(0).Cells("Vrsta").Value - 1
+                .cboVrsta.SelectedIndex = If(IsDBNull(dgvMT.SelectedRows(0).Cells("Vrsta").Value), 1, dgvMT.SelectedRows(0).Cells("Vrsta").Value) - 1
                 .chkCentralnoMT.Checked = dgvMT.SelectedRows(0).Cells("Centrala").Value
                 If dgvMT.SelectedRows(0).Cells("KreiranjeDok").Value = True Then
                     .rbKreiranjeDokDA.Checked = True
@@ -516,6 +516,7 @@ Public Class frmMTBrivovikPPOper
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, ml_string(552, "Operateri"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
@@ -540,6 +541,7 @@ Public Class frmMTBrivovikPPOper
         Dim sqlcmd As SqlCommand = New SqlCommand("", myConnection)
         ' Zero means no timeout, since the cross join grows with both tables.
         sqlcmd.CommandTimeout = 0
+        Dim tran As SqlTransaction = Nothing
         Try
             dtMT = SelectResult("Select MT from MT order by MT", Nothing, True)
             If dtMT.Rows.Count > 0 Then
@@ -547,17 +549,22 @@ Public Class frmMTBrivovikPPOper
                 ' With no operators, existing links are kept, but the success message below still
                 ' shows.
                 If dtOper.Rows.Count > 0 Then
+                    tran = myConnection.BeginTransaction()
+                    sqlcmd.Transaction = tran
                     sqlcmd.CommandText = "DELETE from MTOper"
                     sqlcmd.ExecuteNonQuery()
                     sqlcmd.CommandText = "insert into MTOper (mt,IDOper,Promjena) select mt.mt,Operateri.ID,0 from mt cross join Operateri"
                     sqlcmd.ExecuteNonQuery()
+                    tran.Commit()
+                    tran = Nothing
                 End If
 
                 XtraMessageBox.Show(ml_string(4650, "Uspješno uneseno"), ml_string(552, "Operateri"), MessageBoxButtons.OK)
             End If
 
         Catch ex As Exception
-
+            If tran IsNot Nothing Then tran.Rollback()
+            XtraMessageBox.Show(ex.Message, ml_string(552, "Operateri"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
