@@ -222,13 +222,15 @@ Partial Public Class frmMedjuskladisnicaTrg
     End Sub
     ''' <summary>
     ''' Next number = last number + 1, e.g. last 41 gives 42. If ZadnjaMeduskl fails or the result
-    ''' is outside nudBroj's range, the error is swallowed and the number stays as it was.
+    ''' is outside nudBroj's range, the number stays as it was; once the form is shown the error is
+    ''' reported (while it loads, the warehouse lists are not filled yet and the lookup fails).
     ''' </summary>
     Private Sub PrikaziBrojDok()
         Try
             'Uzimamo zadnji purani dokument i dodajemo mu jedinicu
             nudBroj.Value = ZadnjaMeduskl() + 1
         Catch ex As Exception
+            If mFormLoaded Then Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
     End Sub
     Private Sub nudGodina_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudGodina.ValueChanged
@@ -280,6 +282,7 @@ Partial Public Class frmMedjuskladisnicaTrg
             PrikaziMedjuSkl()
             PrikaziStavke()
         Catch ex As Exception
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
     End Sub
