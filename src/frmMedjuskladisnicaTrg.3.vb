@@ -42,8 +42,7 @@ Partial Public Class frmMedjuskladisnicaTrg
 
     ''' <summary>
     ''' Returns the highest document number for the current direction, warehouse type (K or T),
-    ''' warehouse and year. If the query throws, the error is swallowed and the function returns the
-    ''' default 0.
+    ''' warehouse and year. If the query throws, the error is passed on to the caller.
     ''' </summary>
     Function ZadnjaMeduskl() As Int64
         Dim DT As DataTable
@@ -64,6 +63,7 @@ Partial Public Class frmMedjuskladisnicaTrg
 
             DT = Nothing
         Catch ex As Exception
+            Throw
         End Try
 
 
@@ -132,12 +132,12 @@ Partial Public Class frmMedjuskladisnicaTrg
             If DT.Rows.Count > 0 Then
                 cboOtpremno.SelectedValue = DT.Rows(0).Item("Otpremno")
                 cboDopremno.SelectedValue = DT.Rows(0).Item("Dopremno")
-                dtpDatum.Value = CDate(DT.Rows(0).Item("Datum"))
-                dtpDatumZaklj.Value = CDate(DT.Rows(0).Item("DatumZaklj"))
+                dtpDatum.Value = IIf(IsDBNull(DT.Rows(0).Item("Datum")), Now, DT.Rows(0).Item("Datum"))
+                dtpDatumZaklj.Value = IIf(IsDBNull(DT.Rows(0).Item("DatumZaklj")), Convert.ToDateTime("1900-01-01 00:00:00.000"), DT.Rows(0).Item("DatumZaklj"))
                 nudGodina.Value = DT.Rows(0).Item("Godina")
-                txtNapomena.Text = DT.Rows(0).Item("Napomena")
+                txtNapomena.Text = DT.Rows(0).Item("Napomena").ToString()
                 nudIDMed.Value = DT.Rows(0).Item("ID")
-                LockPeriod = PostojiLock(CDate(DT.Rows(0).Item("Datum")), cboOtpremno.SelectedValue)
+                LockPeriod = PostojiLock(dtpDatum.Value, IIf(chkUlaz.Checked, cboDopremno.SelectedValue, cboOtpremno.SelectedValue))
                 If DT.Rows(0).Item("Zakljuceno") = True Then
                     btnUpdateGlave.Enabled = False
                     btnSpremi.Enabled = False
