@@ -122,6 +122,7 @@ Partial Public Class frmMedjuskladisnicaTrg
         Catch ex As Exception
             ' The busy indicator is cleared on both the success and the failure path.
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
