@@ -271,9 +271,15 @@ Partial Public Class frmMedjuskladisnicaTrg
             txtEAN.Select()
 
         Catch ex As Exception
+            ' PrikaziBrojDokUlaz may throw while nudSpremanje is set; it is cleared so that a
+            ' changed number loads its document again, here and on the other screens.
+            nudSpremanje = False
             ' Rolling back drops the header and its first line together, so a new document never
             ' stays without its line.
-            SQLCmd.Transaction.Rollback()
+            If SQLCmd.Transaction IsNot Nothing AndAlso SQLCmd.Transaction.Connection IsNot Nothing Then
+                SQLCmd.Transaction.Rollback()
+                If nIDMed <> 0 Then nudIDMed.Value = 0
+            End If
 
             XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, ml_string(4547, "SPREMANJE MEĐUSKLADIŠNICE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
