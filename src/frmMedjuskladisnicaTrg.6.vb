@@ -142,7 +142,7 @@ Partial Public Class frmMedjuskladisnicaTrg
             If XtraMessageBox.Show(ml_string(3349, "Jeste li sigurni ?"), ml_string(3350, "Brisanje dokumenta"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
             ' The initial query text is never executed; each CommandText below replaces it before
             ' ExecuteNonQuery.
-            Dim cmd As New SqlCommand("Select * from MedjuSklS", myConnection), trans As SqlTransaction
+            Dim cmd As New SqlCommand("Select * from MedjuSklS", myConnection), trans As SqlTransaction, Obrisano As Boolean = False
             Try
                 trans = myConnection.BeginTransaction : cmd.Transaction = trans
                 cmd.Parameters.AddWithValue("@ID", nudIDMed.Value)
@@ -150,11 +150,12 @@ Partial Public Class frmMedjuskladisnicaTrg
                 ' pointing at a deleted header and a failure removes neither.
                 cmd.CommandText = "Delete FROM MedjuSklS WHERE IDGlave=@ID" : cmd.ExecuteNonQuery()
                 cmd.CommandText = "Delete FROM MedjuSklG WHERE ID=@ID" : cmd.ExecuteNonQuery()
-                trans.Commit()
+                trans.Commit() : Obrisano = True
                 NovaStavka() : PrikaziMedjuSkl() : PrikaziStavke() : cboOtpremno.Select()
                 Poruka(ml_string(4549, "MEĐUSKLADIŠNICA USPJEŠNO OBRISANA"))
             Catch ex As Exception
-                cmd.Transaction.Rollback()
+                If Obrisano Then Poruka(ml_string(4549, "MEĐUSKLADIŠNICA USPJEŠNO OBRISANA")) : Exit Sub
+                If Not IsNothing(cmd.Transaction) Then cmd.Transaction.Rollback()
                 XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !"), ml_string(4550, "BRISANJE MEĐUSKLADIŠNICE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -178,7 +179,7 @@ Partial Public Class frmMedjuskladisnicaTrg
                 dtArtZaPrikaz = SelectResult(" Select MedjusklS.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(MedjusklS.Kolicina) as Kolicina,MedjusklS.IDArtikla from MedjusklS inner join Artikli on Artikli.ID = MedjusklS.IDArtikla where MedjusklS.IDGlave = " & nudIDMed.Value & " group by MedjusklS.EAN,Artikli.Naziv,MedjusklS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
                 For i As Integer = 0 To dtArtZaPrikaz.Rows.Count - 1
                     ' Stock is read as of the current moment, not the document date.
-                    ZalihaArt = ZalihaArtikla(cboOtpremno.SelectedValue, Format(DateTime.Now, "yyyy-MM-dd HH:mm:ss"), CLng(dtArtZaPrikaz.Rows(i)!IDArtikla))
+                    ZalihaArt = ZalihaArtikla(IIf(chkUlaz.Checked, cboDopremno.SelectedValue, cboOtpremno.SelectedValue), Format(DateTime.Now, "yyyy-MM-dd HH:mm:ss"), CLng(dtArtZaPrikaz.Rows(i)!IDArtikla))
                     If Not chkUlaz.Checked Then
                         ' Reversing an outgoing transfer puts the quantity back, so the check adds
                         ' it. Example: stock -7 plus 5 gives -2, so the item is listed.
