@@ -252,7 +252,7 @@ Partial Public Class frmMedjuskladisnicaTrg
             frmInventuraSKasa.MdiParent = frmGlavniForm
             frmInventuraSKasa.Show()
         Else
-            Dim objRapi As New RAPI
+            Using objRapi As New RAPI
             ' For every model except "2", the configured RTProgram is run hidden, and the form
             ' waits for it to exit.
             If Not GetSetting("Bratenex", "OM", "RTModel", "0") = "2" Then
@@ -278,6 +278,8 @@ Partial Public Class frmMedjuskladisnicaTrg
                         objRapi.Connect()
                         If objRapi.Connected Then
                             objRapi.CopyFileFromDevice(strRTFile, strFile, True)
+                        Else
+                            Throw New Exception(ml_string(4120, "TERMINAL NIJE PRIKLJUČEN NA RAČUNALO !"))
                         End If
                     Else
                         poruka_radim(False, ml_string(4120, "TERMINAL NIJE PRIKLJUČEN NA RAČUNALO !"), "")
@@ -359,6 +361,7 @@ Partial Public Class frmMedjuskladisnicaTrg
                 XtraMessageBox.Show(ml_string(4562, "Greška pri kreiranju međuskladišnice s podacima iz RT-a. "), ml_string(4563, "RT međuskladišnica"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
             Cursor = Cursors.Default
+            End Using
         End If
 
     End Sub

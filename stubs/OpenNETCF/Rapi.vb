@@ -7,6 +7,7 @@ Imports System.IO
 Namespace Global.OpenNETCF.Desktop.Communication
 
     Public Class RAPI
+        Implements IDisposable
 
         ''' <summary>No device is ever attached.</summary>
         Public ReadOnly Property DevicePresent As Boolean
@@ -29,7 +30,7 @@ Namespace Global.OpenNETCF.Desktop.Communication
         Public Sub Disconnect()
         End Sub
 
-        Public Sub Dispose()
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
 
         Public Sub CopyFileFromDevice(ByVal LocalFileName As String, ByVal RemoteFileName As String, Optional ByVal Overwrite As Boolean = False)
