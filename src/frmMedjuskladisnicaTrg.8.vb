@@ -92,7 +92,7 @@ Partial Public Class frmMedjuskladisnicaTrg
 
         ' Without a Z value for the warehouse, generation stops. The same Z value is written into
         ' the new header.
-        If ZBO_Z(IIf(chkUlaz.Checked, cboDopremno.SelectedValue, cboOtpremno.SelectedValue)) = CStr(Nothing) Then
+        If ZBO_Z(cboDopremno.SelectedValue) = CStr(Nothing) Then
             Poruka(ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
             Exit Sub
         End If
@@ -192,6 +192,7 @@ Partial Public Class frmMedjuskladisnicaTrg
             ZakljuciMedjuskladisnicu(LongBRDok, False, True, chkKonsignacija.Checked)
 
         Catch ex As Exception
+            nudSpremanje = False
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4575, "GREŠKA PRI KREIRANJU TRGOVAČKOG MEĐUSKLADIŠNOG ULAZA"), ml_string(4570, "TRGOVAČKA MEĐUSKLADIŠNICA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -200,10 +201,10 @@ Partial Public Class frmMedjuskladisnicaTrg
 
     Private Function PrikaziBrojDokUlaz() As Long
         Try
-            ' If the lookup throws, nothing is returned explicitly, so the function gives 0.
+            ' If the lookup throws, the exception is passed on to the caller.
             Return ZadnjaMedjuskladisnicaUlaz() + 1
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
@@ -223,7 +224,7 @@ Partial Public Class frmMedjuskladisnicaTrg
             UlazGod = Nothing
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
