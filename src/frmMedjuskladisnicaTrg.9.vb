@@ -175,6 +175,7 @@ Partial Public Class frmMedjuskladisnicaTrg
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            Poruka(ex.Message)
         End Try
     End Sub
 
@@ -307,19 +308,25 @@ Partial Public Class frmMedjuskladisnicaTrg
                 myCommand.ExecuteNonQuery()
             Next
             myCommand.Transaction.Commit()
+            novi_ID = 0
             poruka_radim(True, "", "")
             ' The red button shows that packaging has been recorded for this note.
             btn_ambalaza.BackColor = Color.Red
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            ' PrikaziBrojDokUlaz may throw while nudSpremanje is set; it is cleared so that a
+            ' changed number loads its document again, here and on the other screens.
+            nudSpremanje = False
             ' trans is still Nothing if the failure came before a transaction began, for example
-            ' during the price lookup. That is why the rollback is guarded. Errors here are not
-            ' reported.
+            ' during the price lookup. That is why the rollback is guarded. Errors from the
+            ' rollback itself are not reported.
             Try
                 trans.Rollback()
             Catch ex1 As Exception
             End Try
+            If novi_ID <> 0 Then nudIDMed.Value = 0
+            Poruka(ex.Message)
         End Try
     End Sub
 
