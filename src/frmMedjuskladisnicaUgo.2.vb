@@ -172,6 +172,7 @@ Partial Public Class frmMedjuskladisnicaUgo
                     ' The item code replaces the field text, so the EAN lookup that follows
                     ' searches for the code and not for the full label.
                     txtEAN.Text = Mid(txtEAN.Text, StartPosition + 1, ZnamSifreLength)
+                    Exit For
                 End If
             Next
         End If
