@@ -144,15 +144,17 @@ Partial Public Class frmMedjuskladisnicaUgo
                 DT = modSmartOffice.SelectResult("Select Max(RBMedjuskl) as Br from MedjusklG where VrstaSkladista = 'U' and Otpremno = " & cboOtpremno.SelectedValue & " And Godina = " & nudGodina.Value & " and Ulaz = 0 ")
             End If
 
-            ' Max returns one NULL row when no document exists yet, which gives 0. On any
-            ' exception the function also returns 0, the Long default.
+            ' Max returns one NULL row when no document exists yet, which gives 0. Any
+            ' exception is passed on to the caller.
             If IsDBNull(DT.Rows(0).Item("Br")) Then
                 Return 0
             Else
                 Return DT.Rows(0).Item("Br")
             End If
         Catch ex As Exception
-
+            ' A caller that set nudSpremanje around this call gets it cleared again.
+            nudSpremanje = False
+            Throw
         End Try
     End Function
 
@@ -172,7 +174,7 @@ Partial Public Class frmMedjuskladisnicaUgo
                 dtpDatum.Value = dt.Rows(0).Item("Datum")
                 nudGodina.Value = dt.Rows(0).Item("Godina")
                 nudIDMed.Value = dt.Rows(0).Item("ID")
-                txtNapomena.Text = dt.Rows(0).Item("Napomena")
+                txtNapomena.Text = dt.Rows(0).Item("Napomena").ToString()
                 ' The lock depends on the document date and the sending location.
                 LockPeriod = modSmartOffice.PostojiLock(dt.Rows(0).Item("Datum"), CLng(cboOtpremno.SelectedValue))
                 If dt.Rows(0).Item("Zakljuceno") = True Then
@@ -268,7 +270,7 @@ Partial Public Class frmMedjuskladisnicaUgo
             ' The items are reloaded after the header so that they use the nudIDMed just set.
             PrikaziStavke()
         Catch ex As Exception
-
+            Poruka(MLString.ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
     End Sub
 

@@ -99,8 +99,12 @@ Partial Public Class frmMedjuskladisnicaUgo
 
     Private Sub nudGodina_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudGodina.ValueChanged
         ' This runs on every year change, even during loading. Changing nudBroj reloads the
-        ' document through nudBroj_ValueChanged.
-        nudBroj.Value = ZadnjaMedjuskladisnica(False) + 1
+        ' document through nudBroj_ValueChanged. If ZadnjaMedjuskladisnica throws (the locations
+        ' are not bound yet while the form is built), the previous number is kept.
+        Try
+            nudBroj.Value = ZadnjaMedjuskladisnica(False) + 1
+        Catch ex As Exception
+        End Try
         ' The warnings below are shown only after the form has loaded.
         If mFormLoaded = False Then Exit Sub
         If nudGodina.Value <> Date.Now.Year Then
