@@ -42,6 +42,7 @@ Partial Public Class frmMedjuskladisnicaUgo
         Dim dt As New DataTable
         Dim lRezultat As Long = 0
         Dim iZ As Integer = 0
+        Dim bNovaGlava As Boolean = False
 
         Try
             If Me.nudIDMed.Value = 0 Then
@@ -98,6 +99,7 @@ Partial Public Class frmMedjuskladisnicaUgo
                 ' From here on, nudIDMed refers to the new header, so lines saved next are
                 ' attached to it.
                 Me.nudIDMed.Value = lRezultat
+                bNovaGlava = True
             End If
 
             ' Whether a row already exists for this header and line number decides between INSERT
@@ -202,6 +204,7 @@ Partial Public Class frmMedjuskladisnicaUgo
             ' Transaction is Nothing when the failure came before BeginTransaction, for example
             ' while reading the last number.
             If cmdMJ.Transaction IsNot Nothing Then cmdMJ.Transaction.Rollback()
+            If bNovaGlava Then Me.nudIDMed.Value = 0
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, ml_string(4547, "SPREMANJE MEĐUSKLADIŠNICE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
