@@ -177,7 +177,7 @@ Partial Public Class frmMedjuskladisnicaUgo
                 ' lines is checked once against its total.
                 dtArtikliUMinusu = SelectResult(" Select MedjusklS.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(MedjusklS.Kolicina) as Kolicina,MedjusklS.IDArtikla from MedjusklS inner join Artikli on Artikli.ID = MedjusklS.IDArtikla where MedjusklS.IDGlave = " & nudIDMed.Value & " group by MedjusklS.EAN,Artikli.Naziv,MedjusklS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
                 For i As Integer = 0 To dtArtikliUMinusu.Rows.Count - 1
-                    minus = ZalihaArtikla(cboOtpremno.SelectedValue, Format(DateTime.Now, "yyyy-MM-dd HH:mm:ss"), dtArtikliUMinusu.Rows(i).Item("IDArtikla"))
+                    minus = ZalihaArtikla(IIf(chkUlaz.Checked, cboDopremno.SelectedValue, cboOtpremno.SelectedValue), Format(DateTime.Now, "yyyy-MM-dd HH:mm:ss"), dtArtikliUMinusu.Rows(i).Item("IDArtikla"))
                     If Not chkUlaz.Checked Then
                         ' Reversing an issue adds the quantity back. Stock of -8 with 5 on the
                         ' document gives -3, which is listed.
@@ -322,9 +322,11 @@ Partial Public Class frmMedjuskladisnicaUgo
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, MLString.ml_string(4548, "MEĐUSKLADIŠNICA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
     End Sub
