@@ -13,9 +13,11 @@ Partial Public Class frmMedjuskladisnicaUgo
 
     Private Sub PrikaziStavku()
         Try
+            ' A click beside the rows (header, empty area) leaves no row selected: nothing to show.
+            If dgvMedjuskladisnaicaUGO.SelectedRows.Count = 0 Then Exit Sub
 
             ' Fields are filled one by one from the first selected row. If any assignment throws,
-            ' the remaining fields keep their previous values.
+            ' the error is shown and the remaining fields keep their previous values.
             nudRB.Value = dgvMedjuskladisnaicaUGO.SelectedRows(0).Cells("BrStavke").Value
             txtEAN.Text = dgvMedjuskladisnaicaUGO.SelectedRows(0).Cells("Sifra").Value
             lblNazivArtikla.Text = dgvMedjuskladisnaicaUGO.SelectedRows(0).Cells("NazivArtikla").Value
@@ -36,6 +38,7 @@ Partial Public Class frmMedjuskladisnicaUgo
             Izracunaj()
 
         Catch ex As Exception
+            Poruka(ex.Message)
         End Try
     End Sub
     Private Sub dgvMedjuskladisnaicaUGO_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvMedjuskladisnaicaUGO.Click
@@ -170,6 +173,7 @@ Partial Public Class frmMedjuskladisnicaUgo
         Dim MedjusklGDt As New DataTable
         Dim NoviIDGlave As Long = 0
         Dim BrMedjusklG As Long = 0
+        Dim GlavaUpisana As Boolean = False
 
         Try
             ' Only one generated incoming document is allowed per outgoing one. Any header whose
@@ -201,6 +205,7 @@ Partial Public Class frmMedjuskladisnicaUgo
             myUpdateCommand.Parameters.AddWithValue("@Napomena", txtNapomena.Text)
             myUpdateCommand.Parameters.AddWithValue("@UserOrg", My.User.Name)
             myUpdateCommand.ExecuteNonQuery()
+            GlavaUpisana = True
 
             '///////////////////////////////////////////////////UPIS STAVKI///////////////////////////////////////////////////////////////////////////////////////////////
             MedjusklSDt = modSmartOffice.SelectResult("Select * from MedjusklS where IDGlave=" & nudIDMed.Value, Nothing, True)
@@ -232,6 +237,15 @@ Partial Public Class frmMedjuskladisnicaUgo
             ZakljuciMedjuskladisnicu(NoviIDGlave, False, False, False)
 
         Catch ex As Exception
+            If GlavaUpisana = True Then
+                Try
+                    myUpdateCommand.Parameters.Clear()
+                    myUpdateCommand.CommandText = "DELETE FROM MedjusklS where IDGlave=@ID; DELETE FROM MedjusklG where ID=@ID"
+                    myUpdateCommand.Parameters.AddWithValue("@ID", NoviIDGlave)
+                    myUpdateCommand.ExecuteNonQuery()
+                Catch
+                End Try
+            End If
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4586, "GREŠKA PRI KREIRANJU UGOSTITELJSKOG MEĐUSKLADIŠNOG ULAZA"), ml_string(4584, "UGOSTITELJSKA MEĐUSKLADIŠNICA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
