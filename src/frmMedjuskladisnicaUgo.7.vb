@@ -178,8 +178,9 @@ Partial Public Class frmMedjuskladisnicaUgo
                 nudIDMed.Value = ID
                 InsertCommand.Transaction.Commit()
             Catch ex As Exception
-                InsertCommand.Transaction.Rollback()
+                If InsertCommand.Transaction IsNot Nothing Then InsertCommand.Transaction.Rollback()
                 XtraMessageBox.Show(MLString.ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, MLString.ml_string(4547, "SPREMANJE MEĐUSKLADIŠNICE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End Try
         End If  'end ako je id jednak nuli
 
@@ -306,6 +307,8 @@ Partial Public Class frmMedjuskladisnicaUgo
                 myTransaction.Rollback()
             Catch ex2 As Exception
             End Try
+            If ID <> 0 Then nudIDMed.Value = 0
+            XtraMessageBox.Show(MLString.ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, MLString.ml_string(4547, "SPREMANJE MEĐUSKLADIŠNICE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
