@@ -17,7 +17,7 @@ Public Class frmMedjuskladisniceMap
         tbReport.Columns.Add(col3)
         tbReport.Columns.Add(col4)
         ' Row i of the receipt grid is paired with row i of this table when colouring and
-        ' selecting, so one row is added per receipt that has a header found.
+        ' selecting, so one row is added per receipt.
         Try
             For i As Int32 = 0 To dgvGlavaUlaz.RowCount - 1
                 'tražimo odredišne ispše
@@ -82,6 +82,14 @@ Public Class frmMedjuskladisniceMap
                         row("IznosIzlaz") = 0
                         tbReport.Rows.Add(row)
                     End If
+                Else
+                    Dim row = tbReport.NewRow()
+                    row("IDIzlaz") = 0
+                    row("BrojIzlaz") = 0
+                    row("DatumIzlaz") = "1900-01-01"
+                    row("NazivIzlaz") = ""
+                    row("IznosIzlaz") = 0
+                    tbReport.Rows.Add(row)
                 End If
             Next
 
@@ -92,7 +100,7 @@ Public Class frmMedjuskladisniceMap
 
             PofarbajGrid()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -105,9 +113,9 @@ Public Class frmMedjuskladisniceMap
         Dim decICU As Decimal = 0 'ulazne vrijednost
         Dim decICI As Decimal = 0 'Izlazne vrijednost
         Try
-            For i As Integer = 0 To dgvGlavaUlaz.RowCount - 1
+            For i As Integer = 0 To Math.Min(dgvGlavaUlaz.RowCount, dgvGlavaIzlaz.RowCount) - 1
                 decICU = dgvGlavaUlaz.Rows(i).Cells("IznosUlaz").Value
-                decICI = dgvGlavaIzlaz.Rows(i).Cells("IznosIzlaz").Value
+                decICI = If(IsDBNull(dgvGlavaIzlaz.Rows(i).Cells("IznosIzlaz").Value), 0D, dgvGlavaIzlaz.Rows(i).Cells("IznosIzlaz").Value)
                 'Ako se ulazna vrijednost jednaka izlaznoj bojimo u zeleno
                 If decICU = decICI Then
                     dgvGlavaIzlaz.Rows(i).DefaultCellStyle.BackColor = Color.GreenYellow
@@ -145,7 +153,7 @@ Public Class frmMedjuskladisniceMap
     Private Sub dgvGlavaUlaz_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles dgvGlavaUlaz.Scroll
         ' Both grids need more than one row before the first shown row is copied across.
         If dgvGlavaUlaz.RowCount > 1 And dgvGlavaIzlaz.RowCount > 1 Then
-            dgvGlavaIzlaz.FirstDisplayedScrollingRowIndex = dgvGlavaUlaz.FirstDisplayedScrollingRowIndex
+            dgvGlavaIzlaz.FirstDisplayedScrollingRowIndex = Math.Min(dgvGlavaUlaz.FirstDisplayedScrollingRowIndex, dgvGlavaIzlaz.RowCount - 1)
         End If
     End Sub
 
