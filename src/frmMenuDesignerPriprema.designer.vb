@@ -546,7 +546,7 @@ Partial Class frmMenuDesignerPriprema
         '
         'cIDArtikla
         '
-        Me.cIDArtikla.DataPropertyName = "VrijediOd"
+        Me.cIDArtikla.DataPropertyName = "IDArtikla"
         resources.ApplyResources(Me.cIDArtikla, "cIDArtikla")
         Me.cIDArtikla.Name = "cIDArtikla"
         Me.cIDArtikla.ReadOnly = True
