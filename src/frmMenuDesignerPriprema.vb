@@ -81,12 +81,11 @@ Public Class frmMenuDesignerPriprema
         End Try
     End Sub
     ''' <summary>
-    ''' This relies on a row also being selected in dgvVrijediOd, because the component query uses
-    ''' its start date.
+    ''' The components are read for the picker's day, the day the menu list was filled for.
     ''' </summary>
     Private Sub dgvMenuArtikli_Click(sender As Object, e As System.EventArgs) Handles dgvMenuArtikli.Click
         If dgvMenuArtikli.RowCount > 0 Then
-            PuniMenuSastojke(cboMT.SelectedValue, 0, dgvVrijediOd.SelectedRows(0).Cells("VrijediOd").Value, dgvMenuArtikli.SelectedRows(0).Cells("cIDMenu").Value)
+            PuniMenuSastojke(cboMT.SelectedValue, 0, dtpVrijediOd.Value, dgvMenuArtikli.SelectedRows(0).Cells("cIDMenu").Value)
             xIdMenu = dgvMenuArtikli.SelectedRows(0).Cells("cIDMenu").Value
             txtEANMenu.Text = dgvMenuArtikli.SelectedRows(0).Cells("cEAN").Value
             lblNazivArtiklaMenu.Text = dgvMenuArtikli.SelectedRows(0).Cells("cNazivArtikla").Value
@@ -145,7 +144,7 @@ Public Class frmMenuDesignerPriprema
             Application.DoEvents()
 
             Dim dt As DataTable = frm_find_od_do.find_od_do(dtpVrijediOd.Value, dtpVrijediOd.Value)
-            If IsNothing(dt) Then Exit Sub
+            If IsNothing(dt) Then poruka_radim(True, "", "") : Exit Sub
 
             ' The upper bound ends at 23:59:59, so a range with the same start and end day still
             ' covers that whole day.
@@ -227,6 +226,9 @@ Public Class frmMenuDesignerPriprema
             lblNazivArtikla.Text = ""
             If txtEAN.Text <> "" Then
                 Try
+                    Dim cmdE As New SqlCommand("Select idartikla from ean where ean=@EAN", myConnection)
+                    cmdE.Parameters.AddWithValue("@EAN", txtEAN.Text)
+                    xIdArtikla = Val("" & cmdE.ExecuteScalar())
                     SendKeys.Send(vbTab)
                 Catch ex As Exception
                     Poruka("GREŠKA - " & ex.Message)
@@ -254,6 +256,9 @@ Public Class frmMenuDesignerPriprema
             lblNazivArtiklaMenu.Text = ""
             If txtEANMenu.Text <> "" Then
                 Try
+                    Dim cmdE As New SqlCommand("Select idartikla from ean where ean=@EAN", myConnection)
+                    cmdE.Parameters.AddWithValue("@EAN", txtEANMenu.Text)
+                    xIdMenu = Val("" & cmdE.ExecuteScalar())
                     SendKeys.Send(vbTab)
                 Catch ex As Exception
                     Poruka("GREŠKA - " & ex.Message)
@@ -561,7 +566,7 @@ Public Class frmMenuDesignerPriprema
         Dim dt As DataTable = frm_kopiranje_menu_priprema.find_mt_datum
         If IsNothing(dt) Then
             Exit Sub
-        ElseIf dt.Rows(0).Item("mt") = cboMT.SelectedValue And dt.Rows(0).Item("VrijediOd") = dtpVrijediOd.Value Then
+        ElseIf dt.Rows(0).Item("mt") = cboMT.SelectedValue And CDate(dt.Rows(0).Item("VrijediOd")).Date = dtpVrijediOd.Value.Date Then
             XtraMessageBox.Show("Ne možete kopirati menu na isti dan i isto mjesto troška !", ml_string(4592, "MENU DESIGNER"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         ElseIf dt.Rows(0).Item("VrijediOd") < Date.Now Then
@@ -623,7 +628,7 @@ Public Class frmMenuDesignerPriprema
         Dim dt As DataTable = frm_kopiranje_menu_priprema.find_mt_datum
         If IsNothing(dt) Then
             Exit Sub
-        ElseIf dt.Rows(0).Item("mt") = cboMT.SelectedValue And dt.Rows(0).Item("VrijediOd") = dtpVrijediOd.Value Then
+        ElseIf dt.Rows(0).Item("mt") = cboMT.SelectedValue And CDate(dt.Rows(0).Item("VrijediOd")).Date = dtpVrijediOd.Value.Date Then
             XtraMessageBox.Show("Ne možete kopirati menu na isti dan i isto mjesto troška !", ml_string(4592, "MENU DESIGNER"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         ElseIf dt.Rows(0).Item("VrijediOd") < Date.Now Then
