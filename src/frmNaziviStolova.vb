@@ -29,13 +29,14 @@ Public Class frmNaziviStolova
     Private Sub cboMT_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMT.SelectedValueChanged
         Try
             ' This also fires while cboMT is being bound in Load, before ValueMember is set. The
-            ' empty Catch absorbs that pass.
+            ' Catch absorbs that pass.
             cboKasa.DataSource = SelectResult("select BrBrivovik, NazivBrivovik from Brivovik where MT=" & cboMT.SelectedValue & " order by BrBrivovik", Nothing, True)
             cboKasa.DisplayMember = "NazivBrivovik"
             cboKasa.ValueMember = "BrBrivovik"
             cboKasa.Enabled = True
         Catch ex As Exception
-
+            cboKasa.DataSource = Nothing
+            cboKasa.Enabled = False
         End Try
     End Sub
     Private Sub cboKasa_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboKasa.SelectedIndexChanged
@@ -45,11 +46,13 @@ Public Class frmNaziviStolova
         Try
             DataGridView1.DataSource = SelectResult("Select Stol,Naziv from StoloviNaziv_Def where MT=" & cboMT.SelectedValue & " and Kasa=" & cboKasa.SelectedValue & " order by Naziv", Nothing, True)
         Catch ex As Exception
+            DataGridView1.DataSource = Nothing
         End Try
 
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If cboKasa.SelectedValue Is Nothing Then Exit Sub
         Dim myCommand As SqlCommand = New SqlCommand("", myConnection)
         myCommand.Parameters.AddWithValue("@MT", cboMT.SelectedValue)
         myCommand.Parameters.AddWithValue("@Kasa", cboKasa.SelectedValue)
@@ -58,16 +61,27 @@ Public Class frmNaziviStolova
 
         ' Deleting first makes the save replace any existing name for this MT, Kasa and Stol
         ' instead of adding a second row. The same parameters serve both statements.
-        myCommand.CommandText = "Delete from StoloviNaziv_Def where MT=@MT and Kasa =@Kasa and Stol = @Stol"
-        myCommand.ExecuteNonQuery()
+        Dim tr As SqlTransaction = myConnection.BeginTransaction()
+        myCommand.Transaction = tr
+        Try
+            myCommand.CommandText = "Delete from StoloviNaziv_Def where MT=@MT and Kasa =@Kasa and Stol = @Stol"
+            myCommand.ExecuteNonQuery()
 
-        myCommand.CommandText = "Insert into StoloviNaziv_Def (MT,Kasa,Stol,Naziv)  VALUES (@MT, @Kasa,@Stol,@Naziv)"
-        myCommand.ExecuteNonQuery()
+            myCommand.CommandText = "Insert into StoloviNaziv_Def (MT,Kasa,Stol,Naziv)  VALUES (@MT, @Kasa,@Stol,@Naziv)"
+            myCommand.ExecuteNonQuery()
+            tr.Commit()
+        Catch ex As Exception
+            tr.Rollback()
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
+
+        ' The reload enters the first row, whose RowEnter fills the editor, so the editor is
+        ' cleared after it.
+        DataGridView1.DataSource = SelectResult("Select Stol,Naziv from StoloviNaziv_Def where MT=" & cboMT.SelectedValue & " and Kasa=" & cboKasa.SelectedValue & " order by Naziv", Nothing, True)
 
         nudStol.Value = 0
         txtNazivStola.Text = ""
-
-        DataGridView1.DataSource = SelectResult("Select Stol,Naziv from StoloviNaziv_Def where MT=" & cboMT.SelectedValue & " and Kasa=" & cboKasa.SelectedValue & " order by Naziv", Nothing, True)
     End Sub
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
@@ -99,9 +113,9 @@ Public Class frmNaziviStolova
     Private Sub DataGridView1_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.RowEnter
         Try
             ' Copies the entered row into the editor so Button1 replaces that table's name. The
-            ' Try covers entering a row before any row is selected.
-            nudStol.Value = DataGridView1.SelectedRows(0).Cells("Stol").Value
-            txtNazivStola.Text = "" & DataGridView1.SelectedRows(0).Cells("NazivStola").Value
+            ' Try covers a row whose values cannot be read.
+            nudStol.Value = DataGridView1.Rows(e.RowIndex).Cells("Stol").Value
+            txtNazivStola.Text = "" & DataGridView1.Rows(e.RowIndex).Cells("NazivStola").Value
         Catch ex As Exception
         End Try
     End Sub
