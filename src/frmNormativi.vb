@@ -215,7 +215,7 @@ Public Class frmNormativi
                     Else
                         ' The header is inserted and its new id read back in one batch via
                         ' SCOPE_IDENTITY(), so xIdNormG holds the new header.
-                        xQuery = "INSERT INTO NormG (IDArtikla,MT,Vrsta,aktivan,userorg,datumorg)VALUES (" & nudIDArtiklaProizv.Value & ",-1,'U',1," & _
+                        xQuery = "INSERT INTO NormG (IDArtikla,MT,Vrsta,aktivan,userorg,datumorg)VALUES (" & nudIDArtiklaProizv.Value & ",-1,'" & If(chkProizvodniNorm.Checked = True, "P", "U") & "',1," & _
                         "@userorg,getdate() ); select IDNorm from NormG where (idNorm = SCOPE_IDENTITY())"
                         xCommand.CommandText = xQuery
                         xCommand.Parameters.AddWithValue("@userorg", "" & gUserName)
@@ -257,7 +257,10 @@ Public Class frmNormativi
         ' The default range runs from 1 January of the current year to today. Only the first
         ' returned row's od/do values are used.
         Dim ds As DataTable = frm_find_od_do.find_od_do(DateSerial(Date.Now.Year, 1, 1), Date.Now)
+        ' Nothing means the range dialog was cancelled.
+        If IsNothing(ds) Then Exit Sub
         poruka_radim(False, "", "")
+        Try
         Dim params(3) As SqlClient.SqlParameter
         params(0) = New SqlClient.SqlParameter("@mt", SqlDbType.Int)
         params(0).Value = -1
@@ -297,7 +300,7 @@ Public Class frmNormativi
             For x As Integer = 0 To S.Length - 1
                 Dim norm() As String = S(x).ToString.Split("*")
                 Dim dtrow As DataRow = data.NewRow
-                dtrow.Item("rb") = j
+                dtrow.Item("rb") = i
                 dtrow.Item("period") = Format(dt.Rows(j).Item("minDat"), "dd.MM.yyyy HH:mm:ss") & " - " & Format(dt.Rows(j).Item("maxDat"), "dd.MM.yyyy HH:mm:ss")
                 ' norm(0) is the ingredient id, turned into its name. norm(1) is printed as text,
                 ' exactly as stored.
@@ -331,6 +334,11 @@ Public Class frmNormativi
 
         frmCR.WindowState = FormWindowState.Maximized
         frmCR.Show()
+        poruka_radim(True, "", "")
+        Catch ex As Exception
+            poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, "Normativi", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
 
     End Sub
 
@@ -395,8 +403,10 @@ Public Class frmNormativi
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, "Normativi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
