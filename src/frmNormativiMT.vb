@@ -183,7 +183,8 @@ Public Class frmNormativiMT
                                                     " INNER JOIN dbo.NormG ng ON ns.idNorm = ng.idNorm " & _
                                                     " LEFT JOIN artikli asas ON ns.idsastojka=asas.id " & _
                                                     " LEFT JOIN artikli aart ON ns.idsastojka=aart.id " & _
-                                                    " WHERE ng.mt=" & cboMT.SelectedValue & " AND ng.idartikla=" & xIdArtikla, Nothing, True)
+                                                    " WHERE ng.mt=" & cboMT.SelectedValue & " AND ng.idartikla=" & xIdArtikla & _
+                                                    " AND ng.vrsta='" & If(xIsProizvodni = False, "U", "P") & "'", Nothing, True)
 
         ' The new table replaces the designer binding. Columns still match by DataPropertyName
         ' because they are not generated automatically.
@@ -545,9 +546,11 @@ Public Class frmNormativiMT
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
 
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, "Normativi", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -632,6 +635,7 @@ Public Class frmNormativiMT
     ''' </summary>
     Private Sub cboMT_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.SelectionChangeCommitted
 
+        xIdNormG = DajIdNormG(cboMT.SelectedValue, xIdArtikla, If(xIsProizvodni = False, "U", "P"))
         PostaviNormativ()
     End Sub
 
@@ -647,7 +651,8 @@ Public Class frmNormativiMT
 
         ' The default range runs from 1 January of the current year to now.
         Dim tbl_od_do As DataTable = frm_find_od_do.find_od_do(DateSerial(Now.Year, 1, 1), Now())
-
+        ' Nothing means the range dialog was cancelled.
+        If IsNothing(tbl_od_do) Then Exit Sub
 
         poruka_radim(False, "", "")
 
@@ -751,6 +756,7 @@ Public Class frmNormativiMT
 
         frmCR.WindowState = FormWindowState.Maximized
         frmCR.Show()
+        poruka_radim(True, "", "")
 
 
     End Sub
