@@ -90,8 +90,8 @@ Public Class frmOdabirEmailAdrese
     End Sub
 
     Private Sub gvPrimatelji_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles gvPrimatelji.KeyDown
-        ' This runs on every key pressed in the grid, before the Delete key is checked.
-        If OvaBaza.IsGlavna = False Then
+        ' The main-database check applies only to the Delete key.
+        If e.KeyCode = Keys.Delete AndAlso OvaBaza.IsGlavna = False Then
             Poruka(ml_string(3287, "MATIČNI PODACI SE DEFINIRAJU NA GLAVNOJ BAZI PODATAKA!"))
             Application.DoEvents()
             Exit Sub
@@ -112,9 +112,19 @@ Public Class frmOdabirEmailAdrese
                 cmd.Parameters.AddWithValue("@Email", Convert.ToString(gvPrimatelji.SelectedRows(0).Cells("EmailAdresa").Value))
                 cmd.ExecuteNonQuery()
 
-                ' Reloads the whole list, without the filter typed in txtPrimatelj.
-                Dim dt = SelectResult("Select EmailAdresa from MT_Email where MT=0 order by EmailAdresa", Nothing, True)
-                gvPrimatelji.DataSource = dt
+                ' Reloads the list with the filter typed in txtPrimatelj and keeps ticked rows.
+                Dim odabrani As New System.Collections.Generic.List(Of String)
+                For Each r As System.Windows.Forms.DataGridViewRow In gvPrimatelji.Rows
+                    If r.Cells("odabir").Value = True Then
+                        odabrani.Add(Convert.ToString(r.Cells("EmailAdresa").Value))
+                    End If
+                Next
+                txtPrimatelj_TextChanged(txtPrimatelj, EventArgs.Empty)
+                For Each r As System.Windows.Forms.DataGridViewRow In gvPrimatelji.Rows
+                    If odabrani.Contains(Convert.ToString(r.Cells("EmailAdresa").Value)) Then
+                        r.Cells("odabir").Value = True
+                    End If
+                Next
                 gvPrimatelji.Refresh()
 
 
