@@ -212,9 +212,9 @@ Public Class frmOdjeli
             Application.DoEvents()
             Exit Sub
         End If
-        ' Right 14 is checked while the ID is 0, right 15 otherwise. The confirmation and the zero
+        ' Right 14 is checked for a new department (ID field enabled), right 15 otherwise. The confirmation and the zero
         ' check come only after the right is granted.
-        If nudOdjelID.Value = 0 Then
+        If nudOdjelID.Enabled = True Then
             If Not DozvolaOK(14&, gUserID, True) Then
                 Exit Sub
             End If
