@@ -452,8 +452,11 @@ Public Class frmOpcijeGastroArtikala
                     Dim sSql As String = ""
 
                     Dim cmd As New SqlClient.SqlCommand(sSql, myConnection)
+                    Dim trans As SqlClient.SqlTransaction = Nothing
 
                     Try
+                        trans = myConnection.BeginTransaction()
+                        cmd.Transaction = trans
                         ' Saving an option always deletes the row with this IDOpcije and IDGrupe,
                         ' then inserts it again, so one button serves both new and edited options.
                         ' For example, saving option 3 of group 5 replaces row (5, 3), and
@@ -470,6 +473,8 @@ Public Class frmOpcijeGastroArtikala
                         ' The one @UserName parameter fills both UserOrg and UserLast.
                         cmd.Parameters.AddWithValue("@UserName", My.User.Name)
                         cmd.ExecuteNonQuery()
+                        trans.Commit()
+                        cmd.Transaction = Nothing
 
 
                         Dim dtOpcije As DataTable = SelectResult("Select IDGrupe,IDOpcije,NazivOpcije,Aktivno from OpcijeArtiklaGastro WHERE IDGrupe = " & mBrojGrupe & " order by IDGrupe, IDOpcije ", Nothing, True)
@@ -486,6 +491,7 @@ Public Class frmOpcijeGastroArtikala
                         End If
                         Poruka(ml_string(3901, "PODACI SNIMLJENI"))
                     Catch ex As Exception
+                        If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
 
                         DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4713, "GREŠKA PRI SNIMANJU OPCIJE !"), ml_string(1663, "Grupe i opcije gastro artikala"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
