@@ -68,7 +68,8 @@ Public Class frmOpcijeOdabir
         End Try
 
         Try
-            ' Blocks until a handler closes the form; each one sets mbCancel before Close.
+            ' Blocks until the form closes; only a choice clears mbCancel, any other close keeps it set.
+            mbCancel = True
             Me.ShowDialog()
 
         Catch ex As Exception
