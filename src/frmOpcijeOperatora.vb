@@ -113,13 +113,14 @@ Public Class frmOpcijeOperatora
         Dim xcmd As New SqlClient.SqlCommand(xstring, myConnection)
         Try
             ' All of the operator's rows are deleted and the checked options are then inserted
-            ' again. If the delete fails, a message is shown and the inserts still run.
+            ' again. If the delete fails, a message is shown and nothing is inserted.
             xstring = " Delete from OperateriOpcije where IDOper=" & nudIDOper.Value
             xcmd.CommandText = xstring
             xcmd.ExecuteNonQuery()
         Catch ex As Exception
             poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(4362, "GREŠKA PRI BRISANJU OPCIJA DJELATNIKA !"), MLString.ml_string(1611, "Djelatnici"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
         End Try
         Dim dbOpcije As DataTable = SelectResult("Select * from OpcijeSOSP order by IDOpcije", Nothing, True)
         Dim dbGrupe As DataTable = SelectResult("Select * from GrupeOpcija order by IDGrupe", Nothing, True)
@@ -158,12 +159,13 @@ Public Class frmOpcijeOperatora
                  "(IDOper, IDOpcijeOper) " & _
                  " VALUES ( " & IDOper & "," & IDOpcije & " )"
             xcmd.CommandText = xstring
-            ' A failed insert shows its own message and the loop goes on, so the final saved
-            ' message appears even after such failures.
+            ' A failed insert shows its own message and is passed on to the caller, which stops
+            ' the loop before the final saved message.
             xcmd.ExecuteNonQuery()
         Catch ex As Exception
             poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(4723, "GREŠKA PRI SNIMANJU OPCIJA DJELATNIKA !"), MLString.ml_string(1611, "Djelatnici"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Throw
         End Try
     End Sub
 
