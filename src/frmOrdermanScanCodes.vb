@@ -234,7 +234,7 @@ Public Class frmOrdermanScanCodes
     End Sub
 
     Private Sub cboStavka_GotFocus(sender As Object, e As System.EventArgs) Handles cboStavka.GotFocus
-        cboStavka.Select(0, Len(cboVrsta.Text))
+        cboStavka.Select(0, Len(cboStavka.Text))
     End Sub
     Private Sub cboStavka_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles cboStavka.KeyDown
         If e.KeyCode = Keys.Enter Then SendKeys.Send(vbTab)
