@@ -262,8 +262,14 @@ Partial Public Class frmOtpisTrg
             ' as they were. A non-empty Sifra is appended to the name, so Naziv "Mlijeko" with
             ' Sifra "123" shows as "Mlijeko( 123 )".
             dt = SelectResult("SELECT OtpisS.IDGlave, OtpisS.BrStavke, OtpisS.IDArtikla, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, OtpisS.Kolicina, OtpisS.NC, OtpisS.Marza, OtpisS.MarzaIznos, OtpisS.PDVID, OtpisS.PDVStopa, OtpisS.PDVIznos, OtpisS.Ambalaza, OtpisS.MPC, OtpisS.EAN FROM Artikli INNER JOIN OtpisS ON Artikli.ID = OtpisS.IDArtikla WHERE OtpisS.IDGlave = " & nudIDOtp.Value & " AND OtpisS.BrStavke=" & dgvOtpis.SelectedRows(0).Cells("BrStavke").Value & " and OtpisS.IDArtikla=" & dgvOtpis.SelectedRows(0).Cells("IDArtikla").Value & " ORDER BY OtpisS.BrStavke", Nothing, True)
+            For Each c As DataColumn In dt.Columns
+                If c.ColumnName <> "EAN" AndAlso IsDBNull(dt.Rows(0)(c)) Then
+                    Poruka(ml_string(3334, "GREŠKA - ") & c.ColumnName)
+                    Exit Sub
+                End If
+            Next
             nudRB.Value = dt.Rows(0)("BrStavke")
-            txtEAN.Text = dt.Rows(0)("EAN")
+            txtEAN.Text = dt.Rows(0)("EAN").ToString
             lblNazivArtikla.Text = dt.Rows(0)("Naziv")
             nudKolicina.Value = dt.Rows(0)("Kolicina")
             nudIDArtikla.Value = dt.Rows(0)("IDArtikla")
@@ -302,7 +308,7 @@ Partial Public Class frmOtpisTrg
                 nudGodina.Value = dt.Rows(0)("Godina")
                 nudIDOtp.Value = dt.Rows(0)("ID")
 
-                txtNapomena.Text = dt.Rows(0)("Napomena")
+                txtNapomena.Text = dt.Rows(0)("Napomena").ToString
                 chkDonacija.Checked = dt.Rows(0)("donacija")
 
                 ' Locking depends on the document's own date, not on the date currently shown.
@@ -375,6 +381,16 @@ Partial Public Class frmOtpisTrg
             End If
             dt = Nothing
         Catch ex As Exception
+            ' While the form is built there is no location yet and the query fails as a matter
+            ' of course; the buttons keep their start state until the form is shown.
+            If mFormLoaded Then
+                btnUpdateGlave.Enabled = False
+                btnSpremi.Enabled = False
+                btnUcitaj.Enabled = False
+                btnZakljuci.Enabled = False
+                btnBriši.Enabled = False
+                Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
+            End If
         End Try
 
     End Sub
