@@ -233,7 +233,10 @@ Partial Public Class frmOtpisTrg
             txtEAN.Select()
 
         Catch ex As Exception
-            mCommand.Transaction.Rollback()
+            If mCommand.Transaction IsNot Nothing Then
+                mCommand.Transaction.Rollback()
+                If kljuc <> 0 Then nudIDOtp.Value = 0
+            End If
 
             XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbCrLf & ex.Message, ml_string(4758, "SPREMANJE OTPISA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
