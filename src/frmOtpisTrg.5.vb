@@ -87,7 +87,7 @@ Partial Public Class frmOtpisTrg
         If XtraMessageBox.Show(ml_string(3349, "Jeste li sigurni ?"), ml_string(4115, "Povlačenje podataka s RT-a."), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then Exit Sub
 
 
-        Dim rapi As New OpenNETCF.Desktop.Communication.RAPI
+        Using rapi As New OpenNETCF.Desktop.Communication.RAPI
 
         ' Every model except 2 is read by the external program named in RTProgram. Shell waits for
         ' that program to exit, so the import below only starts once it has finished.
@@ -113,6 +113,8 @@ Partial Public Class frmOtpisTrg
                         rapi.Connect()
                         If rapi.Connected = True Then
                             rapi.CopyFileFromDevice(zIzvor, zOdrediste, True)
+                        Else
+                            Throw New Exception(ml_string(4120, "TERMINAL NIJE PRIKLJUČEN NA RAČUNALO !"))
                         End If
                     Else
                         poruka_radim(False, ml_string(4120, "TERMINAL NIJE PRIKLJUČEN NA RAČUNALO !"))
@@ -187,6 +189,7 @@ Partial Public Class frmOtpisTrg
         End If
 
         Me.Cursor = Cursors.Default
+        End Using
     End Sub
 
 
