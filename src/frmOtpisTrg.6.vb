@@ -16,6 +16,7 @@ Partial Public Class frmOtpisTrg
         Dim cmD As New SqlClient.SqlCommand("", myConnection)
         Dim SQL As String = ""
         Dim myTran As SqlClient.SqlTransaction = Nothing
+        Dim noviDokument As Boolean = False
         Dim dtAmbalazaIzFIFO As New DataTable
         Try
             Dim naljep_NC(0), naljep_MPC(0) As Decimal
@@ -61,6 +62,7 @@ Partial Public Class frmOtpisTrg
                 cmD.Parameters.Clear()
 
                 nudIDOtp.Value = ID
+                noviDokument = True
             Else
                 myTran = myConnection.BeginTransaction
                 cmD.Transaction = myTran
@@ -91,6 +93,8 @@ Partial Public Class frmOtpisTrg
                 myTran.Rollback()
             Catch
             End Try
+            If noviDokument Then nudIDOtp.Value = 0
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(4766, "Trgovački otpis"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
