@@ -144,6 +144,7 @@ Partial Public Class frmOtpisUGO
                     ' The box keeps only the item code, so the EAN lookup that follows searches by
                     ' code and not by the whole label.
                     txtEAN.Text = Mid(txtEAN.Text, UzmiLen + 1, Zn)   'ukloni flag
+                    Exit For
                 End If
             Next
         End If
@@ -241,7 +242,7 @@ Partial Public Class frmOtpisUGO
 
     Private Sub nudCijena_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudCijena.LostFocus
 
-        Izracunaj()
+        Izracunaj1()
 
     End Sub
 
@@ -394,8 +395,8 @@ Partial Public Class frmOtpisUGO
                 dtpDatum.Value = DataTable.Rows(0).Item("Datum")
                 nudGodina.Value = DataTable.Rows(0).Item("Godina")
                 nudIDOtp.Value = DataTable.Rows(0).Item("ID")
-                txtNapomena.Text = DataTable.Rows(0).Item("Napomena")
-                chkDonacija.Checked = DataTable.Rows(0).Item("donacija")
+                txtNapomena.Text = DataTable.Rows(0).Item("Napomena").ToString()
+                chkDonacija.Checked = Not IsDBNull(DataTable.Rows(0).Item("donacija")) AndAlso DataTable.Rows(0).Item("donacija")
 
 
                 'Provjera zaključanog perioda
