@@ -49,6 +49,7 @@ Partial Public Class frmOtpisUGO
         End If
 
         Dim IDGlave As Long
+        Dim Potvrdjeno As Boolean = False
         Dim RedSQL As String = ""
 
         Dim SPK As SqlClient.SqlCommand
@@ -145,12 +146,18 @@ Partial Public Class frmOtpisUGO
             ' One commit covers whichever branch ran. For a new document, the header and its first
             ' line are committed together.
             SPK.Transaction.Commit()
+            Potvrdjeno = True
             PrikaziOtpis()
             PrikaziStavke()
             NovaStavka()
             txtEAN.Select()
         Catch ex As Exception
-            SPK.Transaction.Rollback()
+            If SPK.Transaction IsNot Nothing AndAlso SPK.Transaction.Connection IsNot Nothing Then
+                SPK.Transaction.Rollback()
+            End If
+            If IDGlave <> 0 AndAlso Not Potvrdjeno Then
+                nudIDOtp.Value = 0
+            End If
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, ml_string(4758, "SPREMANJE OTPISA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
