@@ -158,6 +158,7 @@ Partial Public Class frmOtpisUGO
         Dim SSQL As String = ""
         Dim tr As SqlClient.SqlTransaction = Nothing
         Dim dt_art As New DataTable
+        Dim stari_id As Decimal = nudIDOtp.Value
         Try
             ' Prices are read before any transaction opens. Entry i of nc_art and mpc belongs to
             ' row i of dt.
@@ -235,12 +236,14 @@ Partial Public Class frmOtpisUGO
         Catch ex As Exception
             poruka_radim(True, "", "")
             ' tr is Nothing if the failure came before BeginTransaction, for example during the
-            ' price lookup. Rollback errors are ignored, and the user sees no error message.
+            ' price lookup. Rollback errors are ignored, and the user sees the error message.
             Try
                 'Greška pri snimanju ambalaže
                 tr.Rollback()
             Catch ex1 As Exception
             End Try
+            If nudIDOtp.Value <> stari_id Then nudIDOtp.Value = stari_id
+            XtraMessageBox.Show(ex.Message, MLString.ml_string(4786, "Ugostiteljski otpis"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
