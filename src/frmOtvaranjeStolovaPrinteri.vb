@@ -54,6 +54,7 @@ Public Class frmOtvaranjeStolovaPrinteri
         nudPrinter3.Value = pom_array(2)
         nudPrinter4.Value = pom_array(3)
         nudPrinter5.Value = pom_array(4)
+        mbCancel = True
         Try : Me.ShowDialog() : Catch ex As Exception : End Try
 
         If Not mbCancel Then
