@@ -7,7 +7,7 @@ Public Class frmPodsankovi
     ''' </summary>
     Private Sub frmPodsankovi_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
-            If nudID.Value = 0D Then
+            If Not btnSpremi.Enabled Then
                 Me.Close()
             Else
                 ' Cancelling clears and locks the inputs and returns to the idle state, with New
@@ -81,6 +81,7 @@ Public Class frmPodsankovi
     End Sub
 
     Private Sub cboMT_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.LostFocus
+        If Not nudID.Enabled Then Exit Sub
         Dim dt As DataTable = Nothing
         Try
             Dim IDPodsank As Long = 0
@@ -95,6 +96,7 @@ Public Class frmPodsankovi
             End If
             nudID.Value = IDPodsank
         Catch ex As Exception
+            XtraMessageBox.Show(ml_string(4823, "GREŠKA PRI UČITAVANJU ŠANKOVA.") & vbNewLine & vbNewLine & ex.Message, ml_string(4800, "ŠANKOVI"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -180,6 +182,8 @@ Public Class frmPodsankovi
             btnNoviUnos.Focus()
         Catch ExcGeneric As Exception
             XtraMessageBox.Show(ml_string(4822, "GREŠKA PRI UPISU ŠANKOVA.") & vbNewLine & vbNewLine & ExcGeneric.Message, ml_string(4800, "ŠANKOVI"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            cmd.Dispose()
         End Try
     End Sub
 
