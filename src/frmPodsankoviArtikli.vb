@@ -139,7 +139,7 @@ Public Class frmPodsankoviArtikli
     End Sub
     ''' <summary>
     ''' Clicking a store's Odabir1 cell assigns every ticked article to that store. Exceptions from
-    ''' Dodaj end up in the empty Catch below.
+    ''' Dodaj are shown to the user in the Catch below, and the grids are reloaded.
     ''' </summary>
     Private Sub dgvSank_Click(sender As Object, e As System.EventArgs) Handles dgvSank.Click
         Try
@@ -184,7 +184,8 @@ Public Class frmPodsankoviArtikli
             End If
 
         Catch ex As Exception
-
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, MLString.ml_string(4824, "PODŠANKOVI ARTIKLI"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            UcitajArtikle()
         End Try
     End Sub
 
@@ -316,6 +317,7 @@ Public Class frmPodsankoviArtikli
         Catch ex As Exception
 
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, MLString.ml_string(4824, "PODŠANKOVI ARTIKLI"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
