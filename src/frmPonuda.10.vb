@@ -89,10 +89,12 @@ Partial Public Class frmPonuda
     Private Sub PrikaziBrojDokRacun()
         Try
             ' The next number is the highest number for this location and year plus one. If the
-            ' lookup exits early or fails, ZadnjaPonuda returns 0, so the number shows as 1.
+            ' lookup exits early, ZadnjaPonuda returns 0, so the number shows as 1. If it fails,
+            ' the error is shown and the number is not changed.
             nudBroj.Value = ZadnjaPonuda() + 1
 
         Catch ex As Exception
+            XtraMessageBox.Show(ex.Message, ml_string(4833, "PONUDA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -117,7 +119,7 @@ Partial Public Class frmPonuda
 
             Zadnja = Nothing
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Function
