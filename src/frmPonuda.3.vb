@@ -11,7 +11,7 @@ Partial Public Class frmPonuda
 
     ''' <summary>
     ''' Fills the cost-centre list, checks that a fiscal day is open for the selected one, and sets
-    ''' the form's defaults. Any exception is caught with no message.
+    ''' the form's defaults. Any exception is caught and its message is shown.
     ''' </summary>
     Private Sub frmPonuda_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -75,7 +75,7 @@ Partial Public Class frmPonuda
             End If
 
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -326,6 +326,7 @@ Partial Public Class frmPonuda
                 Me.nudSumaBrutto.Value = 0
                 Me.nudSumaPopust.Value = 0
                 Me.nudSumaNettoIznos.Value = 0
+                Me.nudPovNaknada.Value = 0
 
             End If
 
