@@ -16,8 +16,8 @@ Partial Public Class frmPonuda
                 nudIDArtikla.Value = frmFindPLU.FindPLU(0, 2, 9, 0, 3, 1, 96, 0, False, 4, Nothing)
             Else
                 Try
-                    ' The type check reads the article already held in nudIDArtikla, before the
-                    ' typed code is resolved.
+                    ' The type check reads the article already held in nudIDArtikla; the typed
+                    ' code is looked up in EAN whatever that article's type is.
                     Dim aPrLista As DataTable = SelectResult("Select * from Artikli where ID=" & nudIDArtikla.Value, , True)
                     If aPrLista.Rows.Count > 0 Then
                         If aPrLista.Rows(0).Item("Vrsta") = 1 Then
@@ -25,6 +25,7 @@ Partial Public Class frmPonuda
                         End If
                     End If
                     Dim mP As DataTable = Nothing
+                    mPLU = False
                     If Not mPLU Then
                         mP = SelectResult("Select * from EAN where EAN='" & Replace(txtEAN.Text, "'", "''") & "'", , True)
                         If mP.Rows.Count = 0 Then
@@ -201,8 +202,13 @@ Partial Public Class frmPonuda
                 ElseIf dtStanje.Rows(0).Item("Vrsta") = 3 Then
 
                     Dim dtStanjeNew As DataTable = mStanjeINCNaDanNEW(cboMT.SelectedValue, nudIDArtikla.Value, Format(dtpDatum.Value, "yyyy-MM-dd 23:59:59"), mStanjeArtikala)
-                    nudNC.Value = dtStanjeNew.Rows(0).Item("NC")
-                    nudAmbalaza.Value = dtStanjeNew.Rows(0).Item("Ambalaza")
+                    If IsNothing(dtStanjeNew) OrElse dtStanjeNew.Rows.Count = 0 Then
+                        nudNC.Value = 0
+                        nudAmbalaza.Value = 0
+                    Else
+                        nudNC.Value = dtStanjeNew.Rows(0).Item("NC")
+                        nudAmbalaza.Value = dtStanjeNew.Rows(0).Item("Ambalaza")
+                    End If
 
                     'NC po proizvodnoj kalkulaciji
                     Dim dtKalk As DataTable = SelectResult("Select * from KalkulacijeProizvS where IDArtikla=" & nudIDArtikla.Value & " and ID IN (Select ID from KalkulacijeProizvG where MT=" & cboMT.SelectedValue & " and Zakljuceno=1 and Storno=0 ) order by id DESC", , True)
@@ -238,10 +244,10 @@ Partial Public Class frmPonuda
                         ' The divisor adds the VAT rate and the PP rate, e.g. 25 and 3 give 1.28,
                         ' so an MPC of 128 with no packaging gives a VPC of 100.
                         Dim UDijeljenika As Decimal = 1 + (PDVStopa(nudPDVID.Value) + PPStopa(PPID(nudIDArtikla.Value), cboMT.SelectedValue)) / 100
+                        nudAmbalaza.Value = dtStanje.Rows(0).Item("Ambalaza")
                         nudVPC.Value = (nudMPC.Value - nudAmbalaza.Value) / UDijeljenika
                         nudMarzaKn.Value = nudVPC.Value - nudNC.Value
                         If nudNC.Value = 0 Then nudMarzaP.Value = 0 Else nudMarzaP.Value = (nudMarzaKn.Value / nudNC.Value) * 100
-                        nudAmbalaza.Value = dtStanje.Rows(0).Item("Ambalaza")
                     Else
                         nudNC.Value = 0
                         nudVPC.Value = 0
@@ -254,7 +260,7 @@ Partial Public Class frmPonuda
                 ElseIf dtStanje.Rows(0).Item("Vrsta") = 2 Then
 
                     oLista = mStanjeINCNaDanNEW(cboMT.SelectedValue, nudIDArtikla.Value, Format(dtpDatum.Value, "yyyy-MM-dd 23:59:59"), mStanjeArtikala)
-                    If Not IsNothing(oLista) Then
+                    If Not IsNothing(oLista) AndAlso oLista.Rows.Count > 0 Then
 
                         '' uključiti PDV, jer se u prodaju izlazi sa PDV-om
 
