@@ -151,7 +151,8 @@ Partial Public Class frmPonuda
                 Command.Transaction.Commit()
             Catch ex As Exception
                 ' The header insert is undone, and the item is not attempted.
-                Command.Transaction.Rollback()
+                nudSpremanje = False
+                If Command.Transaction IsNot Nothing AndAlso Command.Transaction.Connection IsNot Nothing Then Command.Transaction.Rollback()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4836, "GREŠKA KOD SNIMANJA GLAVE DOKUMENTA !"), ml_string(4837, "UNOS GLAVE"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End Try
@@ -335,9 +336,11 @@ Partial Public Class frmPonuda
 
             Else
 
-                ' An update never creates a PonudaValuta row. If the item was first saved without
-                ' foreign currency, the second UPDATE matches no row and changes nothing. An item
-                ' switched back to domestic leaves its PonudaValuta row as it was.
+                ' An item first saved without foreign currency has no PonudaValuta row, so one is
+                ' added with its keys and the second UPDATE fills it. An item switched back to
+                ' domestic has its PonudaValuta row removed.
+                Command.Parameters.AddWithValue("@ID", CLng(nudID.Value))
+                Command.Parameters.AddWithValue("@BrStavke", CInt(nudRB.Value))
                 If chkDevizni.Checked And cboValuta.SelectedIndex <> 0 Then
                     sql = "Update PonudaS SET " _
                     & " IDArtikla=" & nudIDArtikla.Value & "," _
@@ -362,6 +365,11 @@ Partial Public Class frmPonuda
 
                     With Command
                         .CommandText = sql
+                        .ExecuteNonQuery()
+                    End With
+
+                    With Command
+                        .CommandText = "IF NOT EXISTS (Select * from PonudaValuta WHERE ID=@ID AND BrStavke=@BrStavke) Insert into PonudaValuta (ID,BrStavke) VALUES (@ID,@BrStavke)"
                         .ExecuteNonQuery()
                     End With
 
@@ -415,6 +423,8 @@ Partial Public Class frmPonuda
                     With Command
                         .CommandText = sql
                         .ExecuteNonQuery()
+                        .CommandText = "Delete from PonudaValuta WHERE ID=@ID AND BrStavke=@BrStavke"
+                        .ExecuteNonQuery()
                     End With
                 End If
 
@@ -434,7 +444,7 @@ Partial Public Class frmPonuda
             Me.txtEAN.Select()
 
         Catch ex As Exception
-            Command.Transaction.Rollback()
+            If Command.Transaction IsNot Nothing AndAlso Command.Transaction.Connection IsNot Nothing Then Command.Transaction.Rollback()
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4838, "GREŠKA KOD SNIMANJA STAVKE DOKUMENTA !"), ml_string(4839, "UNOS STAVKE"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End Try
