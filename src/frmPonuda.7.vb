@@ -44,7 +44,7 @@ Partial Public Class frmPonuda
                 cboMT.Select()
                 Poruka(ml_string(4840, "PONUDA USPJEŠNO OBRISANA"))
             Catch ex As Exception
-                mCommand.Transaction.Rollback()
+                If mCommand.Transaction IsNot Nothing Then mCommand.Transaction.Rollback()
                 XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !"), ml_string(4841, "BRISANJE PONUDE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -76,7 +76,7 @@ Partial Public Class frmPonuda
                 mCommand.Transaction.Commit()
                 Poruka(ml_string(4843, "PONUDA USPJEŠNO STORNIRANA"))
             Catch ex As Exception
-                mCommand.Transaction.Rollback()
+                If mCommand.Transaction IsNot Nothing Then mCommand.Transaction.Rollback()
                 XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !"), ml_string(4844, "STORNIRANJE PONUDE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             ' The refresh runs after both a successful and a failed cancel, so the form reloads
