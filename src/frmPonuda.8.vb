@@ -40,8 +40,8 @@ Partial Public Class frmPonuda
                 Application.DoEvents()
                 Exit Sub
             End If
-            ' Rows(0) throws if the quotation row is missing. The outer Catch then only clears the
-            ' busy indicator and exits without a message.
+            ' Rows(0) throws if the quotation row is missing. The outer Catch then clears the
+            ' busy indicator and shows the error message.
             Dim dt As DataTable = SelectResult("Select * from PonudaG where ID=" & nudID.Value)
             Broj = dt.Rows(0)("Broj")
             Dim dtStavke As DataTable 'stavke ili iz PonudaValuta ili iz stavki
@@ -103,7 +103,7 @@ Partial Public Class frmPonuda
                 informativna = True
             End If
             ' A DBNull in any of these partner fields fails the String conversion, which ends in
-            ' the silent exit of the outer Catch.
+            ' the error message of the outer Catch.
             Dim NazivKupca As String = dtPartner.Rows(0)("NazivTvrtke")
             Dim AdresaKupca As String = dtPartner.Rows(0)("Adresa")
             Dim GradKupca As String = dtPartner.Rows(0)("PTT") & " " & dtPartner.Rows(0)("Grad")
@@ -118,7 +118,7 @@ Partial Public Class frmPonuda
                 R1 = ml_string(4852, "PONUDBA U DEVIZAMA")
             End If
 
-            ' The selected MT must have a matching row, or Rows(0) throws and the silent exit
+            ' The selected MT must have a matching row, or Rows(0) throws and the error message
             ' follows.
             Dim dtMT As DataTable = SelectResult("Select * from MT where MT=" & cboMT.SelectedValue)
             NazivMTRacuna = dtMT.Rows(0)("Grad")
@@ -273,7 +273,7 @@ Partial Public Class frmPonuda
                 rpt.PageHeaderSection1.SectionFormat.EnableSuppress = True
                 ' The setting is in centimetres, and 566.929133858 is twips per cm (1440 / 2.54).
                 ' For example, 2 cm gives 1133 twips. A non-integer setting such as "2.5" makes
-                ' Convert.ToInt32 throw, which ends in the silent exit.
+                ' Convert.ToInt32 throw, which ends in the error message.
                 rpt.Section2.Height = CInt(Convert.ToInt32(GetSetting("Bratenex", "OM", "VisinaMemoranduma", "2")) * 566.929133858)
                 rpt.PageFooterSection2.Height = CInt(Convert.ToInt32(GetSetting("Bratenex", "OM", "VisinaMemorandumaFooter", "0")) * 566.929133858)
             Else
@@ -337,9 +337,10 @@ Partial Public Class frmPonuda
             frmCR.Show()
 
         Catch ex As Exception
-            ' Any failure above only clears the busy indicator. No message is shown and no report
+            ' Any failure above clears the busy indicator and shows the error message. No report
             ' opens.
             poruka_radim(True)
+            Poruka(ex.Message)
             Exit Sub
         End Try
 
