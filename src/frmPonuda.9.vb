@@ -242,13 +242,13 @@ Partial Public Class frmPonuda
             End If
 
 
-            ' CStr fails on a NULL field, which ends the print through the outer Catch.
-            Dim lv_nazivkupca As String = CStr(ds.Rows(0).Item("NazivTvrtke"))
-            Dim lv_adresakupca As String = CStr(ds.Rows(0).Item("Adresa"))
+            ' A NULL field prints as empty text.
+            Dim lv_nazivkupca As String = CStr(ds.Rows(0).Item("NazivTvrtke").ToString)
+            Dim lv_adresakupca As String = CStr(ds.Rows(0).Item("Adresa").ToString)
             Dim lv_gradkupca As String = CStr(ds.Rows(0).Item("PTT") & " " & ds.Rows(0).Item("Grad"))
-            Dim lv_mbkupca As String = CStr(ds.Rows(0).Item("MB"))
-            Dim lv_oibkupca As String = CStr(ds.Rows(0).Item("PB"))
-            Dim lv_drzavakupca As String = CStr(ds.Rows(0).Item("Drzava"))
+            Dim lv_mbkupca As String = CStr(ds.Rows(0).Item("MB").ToString)
+            Dim lv_oibkupca As String = CStr(ds.Rows(0).Item("PB").ToString)
+            Dim lv_drzavakupca As String = CStr(ds.Rows(0).Item("Drzava").ToString)
 
             Dim lv_r1 As String = ""
             ' The title follows the line table: PonudaS prints as informative, PonudaValuta as the
@@ -358,7 +358,7 @@ Partial Public Class frmPonuda
                     cr.SetParameterValue("mOIB", "OIB:")
                 End If
 
-            ElseIf GetSetting("Bratenex", "OM", "IspisiNazivFirmeNaA4", "1") = "0" And GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "1" Then
+            ElseIf GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "1" Then
                 cr.PageHeaderSection5.SectionFormat.EnableSuppress = True
                 cr.Section2.SectionFormat.EnableSuppress = True
                 cr.PageHeaderSection4.SectionFormat.EnableSuppress = False
