@@ -105,6 +105,13 @@ Public Class frmPoreziPDV
                 txtKategorija.Text = oDT.Rows(0).Item("Kategorija")
                 txtNazivRacun.Text = oDT.Rows(0).Item("NazivRacun")
                 txtVanjskiID.Text = oDT.Rows(0).Item("VanjskiID")
+                chkNeoporezivo.Checked = CBool(oDT.Rows(0).Item("Neoporezivo"))
+                txtNeoporNapomena.Text = oDT.Rows(0).Item("NeoporNapomena")
+                If oDT.Rows(0).Item("Aktivno") = True Then
+                    rb_da.Checked = True
+                Else
+                    rb_ne.Checked = True
+                End If
                 nudID.Enabled = False
 
 
@@ -219,7 +226,7 @@ Public Class frmPoreziPDV
         txtVanjskiID.Clear()
         btnBrisi.Enabled = False
         btnSpremi.Enabled = False
-        btnNoviUnos.Enabled = True
+        btnNoviUnos.Enabled = GetSetting("Bratenex", "OM", "Aplikacija", "1") <> "1"
         btnOdustani.Enabled = True
 
     End Sub
@@ -374,8 +381,9 @@ Public Class frmPoreziPDV
 
         End If
 
-        ' ID 0 is checked against permission 8 and any other ID against permission 9.
-        If Me.nudID.Value = 0.0 Then
+        ' A new entry, with the ID field still enabled, is checked against permission 8 and an
+        ' edit against permission 9.
+        If Me.nudID.Enabled Then
             If Not DozvolaOK(8, gUserID, True) Then Exit Sub
 
         Else
@@ -433,6 +441,7 @@ Public Class frmPoreziPDV
 
                 XtraMessageBox.Show(MLString.ml_string(4654, "GREŠKA PRI SNIMANJU POREZA !"), MLString.ml_string(4866, "Porezi PDV"), _
                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
 
 
             End Try
@@ -472,7 +481,8 @@ Public Class frmPoreziPDV
             End Try
         End If
 
-        ' Runs even when the save failed. The typed values then stay on screen but are locked.
+        ' Runs even when an update failed. The typed values then stay on screen but are locked.
+        ' A failed insert leaves the fields editable.
         Call DisableKontrole()
 
     End Sub
@@ -480,7 +490,7 @@ Public Class frmPoreziPDV
     Private Sub NapuniPorez()
         ' Column names match the DataPropertyName of the dgvPorezPDV columns. The exemption fields
         ' are read on row click instead.
-        Me.dgvPorezPDV.DataSource = SelectResult("Select id,stopa,prerstopa,naziv,kategorija, nazivracun, aktivno from PoreziPDV order by ID", Nothing, True)
+        Me.dgvPorezPDV.DataSource = SelectResult("Select id,stopa,prerstopa,naziv,kategorija, nazivracun, vanjskiid, aktivno from PoreziPDV order by ID", Nothing, True)
     End Sub
 
     Private Sub NapuniPorez2()
