@@ -243,6 +243,12 @@ Public Class frmPovezivanjePoduzeca
                     command.ExecuteNonQuery()
                 Catch ex As Exception
                     poruka_radim(True, "", "")
+                    Try
+                        trn.Rollback()
+                    Catch exr As Exception
+                    End Try
+                    If c.State = ConnectionState.Open Then c.Close()
+                    If c1.State = ConnectionState.Open Then c1.Close()
                     XtraMessageBox.Show(MLString.ml_string(4912, "GREŠKA PRI AŽURIRANJU IDDB NA UDALJENOJ LOKACIJI") & vbNewLine & MLString.ml_string(4913, "NISTE U MOGUĆNOSTI DEFINIRATI UDALJENU KONEKCIJU") & vbNewLine & vbNewLine & ex.Message, MLString.ml_string(3117, "UDALJENE KONEKCIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Function
                 End Try
@@ -271,6 +277,8 @@ Public Class frmPovezivanjePoduzeca
                 Catch ex As Exception
                     poruka_radim(True, "", "")
                     trn.Rollback()
+                    If c.State = ConnectionState.Open Then c.Close()
+                    If c1.State = ConnectionState.Open Then c1.Close()
                     XtraMessageBox.Show(MLString.ml_string(4914, "GREŠKA PRI SPREMANJU KUPCA I DOBAVLJAČA") & vbNewLine & MLString.ml_string(4913, "NISTE U MOGUĆNOSTI DEFINIRATI UDALJENU KONEKCIJU") & vbNewLine & vbNewLine & ex.Message, MLString.ml_string(3117, "UDALJENE KONEKCIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Function
                 End Try
@@ -322,6 +330,7 @@ End Sub
 
 Private Sub dgvPovezivanja_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPovezivanja.CellClick
     Try
+        If dgvPovezivanja.SelectedRows.Count = 0 Then Exit Sub
         Dim dt As DataTable = SelectResult("select pp.*,kup.NazivTvrtke  NazivKupca,dob.NazivTvrtke NazivDobavljaca,d.Drzava DrzavaPovez from PovezanaPoduzeca pp inner join adresar kup on pp.idKupac=kup.ID inner join adresar dob on pp.idDobavljac =dob.id inner join drzave d on pp.drzava =d.ID where pp.id =" & dgvPovezivanja.SelectedRows(0).Cells.Item("IDPovez").Value, Nothing, True)
         If dt.Rows.Count > 0 Then
             nudIDPovezivanje.Value = dt.Rows(0).Item("ID")
@@ -495,8 +504,16 @@ Private Sub btnTest_Click(ByVal sender As System.Object, ByVal e As System.Event
 
             cmd.CommandText = "Select MT from MT where Centrala=1"
             Dim dt As New DataTable()
-            Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader()
-            dt.Load(dr)
+            Dim dr As SqlClient.SqlDataReader = Nothing
+            Try
+                dr = cmd.ExecuteReader()
+                dt.Load(dr)
+            Catch
+                If dr IsNot Nothing Then dr.Close()
+                If c.State = ConnectionState.Open Then c.Close()
+                If c1.State = ConnectionState.Open Then c1.Close()
+                Throw
+            End Try
             dr.Close()
             dr = Nothing
 
