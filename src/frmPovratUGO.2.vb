@@ -285,7 +285,8 @@ Partial Public Class frmPovratUGO
                 ' Closing removes the summed quantity from stock, so an article is listed when
                 ' stock minus that quantity is below zero. For example, stock 2 and quantity 5
                 ' gives -3, which is listed.
-                If Zaliha - dtArtikli.Rows(i).Item("Kolicina") < 0 Then
+                Dim UkupnaKolicina As Decimal = CDec(dtArtikli.Compute("SUM(Kolicina)", "IDArtikla = " & dtArtikli.Rows(i).Item("IDArtikla")))
+                If Zaliha - UkupnaKolicina < 0 Then
                     Dim drNew As DataRow = dt.NewRow
                     drNew("EAN") = dtArtikli.Rows(i).Item("EAN")
                     drNew("Naziv") = dtArtikli.Rows(i).Item("Naziv")
