@@ -37,6 +37,7 @@ Partial Public Class frmPovratUGO
                 Shell(myFileRT, AppWinStyle.Hide, True, -1)
             Catch ex As Exception
                 XtraMessageBox.Show(MLString.ml_string(3382, "GREŠKA") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                rtRT.Dispose()
                 Exit Sub
             End Try
         ElseIf GetSetting("Bratenex", "OM", "RTModel", "0") = "2" Then
@@ -52,6 +53,8 @@ Partial Public Class frmPovratUGO
                         ' The overwrite argument True replaces an existing local Dok.txt from an
                         ' earlier pull.
                         rtRT.CopyFileFromDevice(nazivDat, targetPath, True)
+                    Else
+                        Throw New InvalidOperationException()
                     End If
                 Else
                     modSmartOffice.poruka_radim(False, MLString.ml_string(4120, "TERMINAL NIJE PRIKLJUČEN NA RAČUNALO !"), "")
@@ -60,6 +63,7 @@ Partial Public Class frmPovratUGO
                     ' it is closed.
                     System.Threading.Thread.Sleep(2000)
                     modSmartOffice.poruka_radim(True, "", "")
+                    rtRT.Dispose()
                     Exit Sub
                 End If
                 modSmartOffice.poruka_radim(True, "", "")
@@ -73,6 +77,7 @@ Partial Public Class frmPovratUGO
             Catch ex As Exception
                 modSmartOffice.poruka_radim(True, "", "")
                 XtraMessageBox.Show(MLString.ml_string(4124, "GREŠKA - PODACI NISU POVUČENI !") & vbCrLf & ex.Message, MLString.ml_string(4125, "SLANJE PODATAKA NA RT"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                rtRT.Dispose()
                 Exit Sub
             End Try
 
@@ -80,7 +85,7 @@ Partial Public Class frmPovratUGO
 
         ' All models reach this second confirmation: the external-program ones after Shell
         ' returns, and model "2" after the pull and delete.
-        If XtraMessageBox.Show(MLString.ml_string(4126, "ŽELITE LI UČITATI PODATKE?"), MLString.ml_string(4127, "UČITAVANJE SA RT-A"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
+        If XtraMessageBox.Show(MLString.ml_string(4126, "ŽELITE LI UČITATI PODATKE?"), MLString.ml_string(4127, "UČITAVANJE SA RT-A"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then rtRT.Dispose() : Exit Sub
 
         Me.Cursor = Cursors.WaitCursor
         Dim Uspjesno As Boolean
@@ -111,6 +116,7 @@ Partial Public Class frmPovratUGO
         ElseIf GetSetting("Bratenex", "OM", "RTModel", "0") = "3" Then
             Uspjesno = Cipherlab8200(cboMT.SelectedValue)
         End If
+        rtRT.Dispose()
 
 
         If Uspjesno = True Then
