@@ -13,6 +13,7 @@ Partial Public Class frmPovratUGO
         Dim sSQL As String = ""
         Dim myTrans As SqlTransaction = Nothing
         Dim ds As New DataTable
+        Dim staroID As Decimal = nudIDPov.Value
         Try
             Dim nc(0) As Decimal
             Dim mpc(0) As Decimal
@@ -92,6 +93,8 @@ Partial Public Class frmPovratUGO
                 myTrans.Rollback()
             Catch ex2 As Exception
             End Try
+            nudIDPov.Value = staroID
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 End Class
