@@ -51,8 +51,8 @@ Partial Public Class frmPovratnicaTrg
                                                " ORDER BY PovratS.BrStavke", Nothing, True)
 
             nudRB.Value = temp.Rows(0).Item("BrStavke")
-            txtEAN.Text = temp.Rows(0).Item("EAN")
-            lblNazivArtikla.Text = temp.Rows(0).Item("Naziv")
+            txtEAN.Text = temp.Rows(0).Item("EAN").ToString
+            lblNazivArtikla.Text = temp.Rows(0).Item("Naziv").ToString
             nudKolicina.Value = temp.Rows(0).Item("Kolicina")
             nudIDArtikla.Value = temp.Rows(0).Item("IDArtikla")
             nudNC.Value = temp.Rows(0).Item("NC")
@@ -77,7 +77,7 @@ Partial Public Class frmPovratnicaTrg
             End If
 
         Catch ex As Exception
-
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -91,10 +91,14 @@ Partial Public Class frmPovratnicaTrg
             If temp.Rows.Count > 0 Then
                 cboDobavljac.SelectedValue = temp.Rows(0).Item("PartnerID")
                 dtpDatum.Value = temp.Rows(0).Item("Datum")
-                dtpDatumZaklj.Value = temp.Rows(0).Item("DatumZaklj")
+                If IsDBNull(temp.Rows(0).Item("DatumZaklj")) = True Then
+                    dtpDatumZaklj.Value = Format(Convert.ToDateTime("1900-01-01 00:00:00.000"), "dd.MM.yyyy")
+                Else
+                    dtpDatumZaklj.Value = temp.Rows(0).Item("DatumZaklj")
+                End If
                 nudGodina.Value = temp.Rows(0).Item("Godina")
                 nudIDPov.Value = temp.Rows(0).Item("ID")
-                txtNapomena.Text = temp.Rows(0).Item("Napomena")
+                txtNapomena.Text = temp.Rows(0).Item("Napomena").ToString
                 ' The lock is checked against the stored document date, not the date currently in
                 ' the picker.
                 LockPeriod = modSmartOffice.PostojiLock(temp.Rows(0).Item("Datum"), cboMT.SelectedValue)
