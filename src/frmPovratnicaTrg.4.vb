@@ -48,6 +48,7 @@ Partial Public Class frmPovratnicaTrg
                 Dim CmdText As String = ""
                 Dim _Command As New SqlCommand(CmdText, myConnection)
                 Dim rsTemp As New DataTable
+                Dim staroIDPov As Decimal = nudIDPov.Value
                 Try
 
                     If nudIDPov.Value = 0 Then
@@ -129,7 +130,10 @@ Partial Public Class frmPovratnicaTrg
                     NovaStavka()
                     txtEAN.Select()
                 Catch ex As Exception
-                    _Command.Transaction.Rollback()
+                    If _Command.Transaction IsNot Nothing Then
+                        _Command.Transaction.Rollback()
+                        nudIDPov.Value = staroIDPov
+                    End If
                     DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbCrLf & ex.Message, ml_string(4929, "SPREMANJE POVRATNICE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
