@@ -24,9 +24,9 @@ Partial Public Class frmPovratnicaTrg
                 dt_Artikl = SelectResult("Select * From Artikli where ID=" & nudIDArtikla.Value, Nothing, True)
                 lblNazivArtikla.Text = dt_Artikl.Rows(0).Item("Naziv") & IIf(Len(dt_Artikl.Rows(0).Item("Sifra")) > 0, " ( " & dt_Artikl.Rows(0).Item("Sifra") & " )", "")
 
-                ' This looks up the tax ID already in nudPDVID, which is only replaced by the
-                ' article's tax further down. The message does not stop the method.
-                dt_Porez = SelectResult("Select * from PoreziPDV where ID=" & nudPDVID.Value, Nothing, True)
+                ' This looks up the article's own tax, which replaces nudPDVID further down. The
+                ' message does not stop the method.
+                dt_Porez = SelectResult("Select * from PoreziPDV where ID=" & dt_Artikl.Rows(0).Item("Porez"), Nothing, True)
                 If dt_Porez.Rows.Count = 0 Then
                     DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4147, "PDV nije definiran !!!"), MLString.ml_string(4148, "Pretraga poreza"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     txtEAN.Select(0, Len(txtEAN.Text))
@@ -68,10 +68,10 @@ Partial Public Class frmPovratnicaTrg
                     MPC = dt_zadnji_mpc.Rows(0).Item("MPC")
 
                     nudNC.Value = NC
-                    ' In this branch margin is always 0, and margin percent keeps whatever it held
-                    ' before. Tax comes from the article's own tax, and that tax then replaces
-                    ' nudPDVID.
+                    ' In this branch margin and margin percent are always 0. Tax comes from the
+                    ' article's own tax, and that tax then replaces nudPDVID.
                     nudMarza.Value = 0
+                    nudMarzaP.Value = 0
                     nudPDV.Value = IznosPoreza(modSmartOffice.PDVStopa(dt_Artikl.Rows(0).Item("Porez")), MPC)
                     nudPDVID.Value = dt_Artikl.Rows(0).Item("Porez")
                     nudPDVP.Value = modSmartOffice.PDVStopa(dt_Artikl.Rows(0).Item("Porez"))
@@ -293,12 +293,12 @@ Partial Public Class frmPovratnicaTrg
                 dtArtikliUminusu.Columns.Add(col3)
                 dtArtikliUminusu.Columns.Add(col4)
 
-                ' Quantities are summed per EAN and article, so repeated lines of one item count
-                ' once together. An article carrying two EANs yields two rows, each checked on its
-                ' own against the article's whole stock.
-                dt = SelectResult(" Select PovratS.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, " & _
+                ' Quantities are summed per article, so repeated lines of one item count once
+                ' together whatever EAN they carry, and the sum is checked against the article's
+                ' whole stock.
+                dt = SelectResult(" Select MIN(PovratS.EAN) as EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, " & _
                                   "SUM(PovratS.Kolicina) as Kolicina,PovratS.IDArtikla from PovratS inner join Artikli on Artikli.ID = PovratS.IDArtikla " & _
-                                  "where PovratS.IDGlave = " & nudIDPov.Value & " group by PovratS.EAN,Artikli.Naziv,PovratS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
+                                  "where PovratS.IDGlave = " & nudIDPov.Value & " group by Artikli.Naziv,PovratS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
 
                 Dim dRow As DataRow
 
