@@ -63,9 +63,9 @@ Partial Public Class frmPovratnicaTrg
             dtt.Columns.Add(dc3)
 
 
-            ' Lines are summed per EAN and article. An article scanned on several lines is
+            ' Lines are summed per article. An article scanned on several lines is
             ' therefore checked once against stock, with its total quantity.
-            dttr = SelectResult(" Select PovratS.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(PovratS.Kolicina) as Kolicina,PovratS.IDArtikla from PovratS inner join Artikli on Artikli.ID = PovratS.IDArtikla where PovratS.IDGlave = " & nudIDPov.Value & " group by PovratS.EAN,Artikli.Naziv,PovratS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
+            dttr = SelectResult(" Select MIN(PovratS.EAN) as EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(PovratS.Kolicina) as Kolicina,PovratS.IDArtikla from PovratS inner join Artikli on Artikli.ID = PovratS.IDArtikla where PovratS.IDGlave = " & nudIDPov.Value & " group by Artikli.Naziv,PovratS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
 
 
             For i As Integer = 0 To dttr.Rows.Count - 1
@@ -220,6 +220,7 @@ Partial Public Class frmPovratnicaTrg
 
         ' The RAPI object is created for every terminal model, but only model "2" uses it.
         Dim myRapi As New OpenNETCF.Desktop.Communication.RAPI
+        Try
 
         ' Every model other than "2" runs the configured external program first.
         If GetSetting("Bratenex", "OM", "RTModel", "0") <> "2" Then
@@ -318,6 +319,10 @@ Partial Public Class frmPovratnicaTrg
             XtraMessageBox.Show(ml_string(4938, "Greška pri kreiranju povrata s podacima iz RT-a. "), ml_string(4939, "RT povrat"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
         Me.Cursor = Cursors.Default
+        Finally
+            If myRapi.Connected Then myRapi.Disconnect()
+            myRapi.Dispose()
+        End Try
 
     End Sub
 
