@@ -173,6 +173,7 @@ Partial Public Class frmPovratnicaTrg
         Dim sql_dodaj As String = ""
         Dim tran As SqlClient.SqlTransaction = Nothing
         Dim cijene As New DataTable
+        Dim novi_povrat As Boolean = (nudIDPov.Value = 0)
         Try
             Dim cijena_NC(0) As Decimal
             Dim cijena_MPC(0) As Decimal
@@ -255,6 +256,8 @@ Partial Public Class frmPovratnicaTrg
                 tran.Rollback()
             Catch ex2 As Exception
             End Try
+            If novi_povrat Then nudIDPov.Value = 0
+            XtraMessageBox.Show(ex.Message, ml_string(4949, "DOKUMENT POVRATA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     'Kraj ambalaže
