@@ -60,6 +60,8 @@ Public Class frmPregledAktivnihNeaktivnihArtikala
     ''' </summary>
     Private Sub dgv1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgv1.Click
         Dim mSQLCmd As String
+        Dim mPoruka As String = ""
+        Dim mNoviAktivan As Boolean
 
         ' Changes are allowed only on the main database; on any other database this returns before
         ' touching the grid or Artikli.
@@ -85,16 +87,14 @@ Public Class frmPregledAktivnihNeaktivnihArtikala
                             ' leaves both the grid and the database unchanged.
                             If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(4967, "AKTIVIRANJE ARTIKLA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
 
-                            dgv1.Rows(i).Cells("Aktivan").Value = True
+                            mNoviAktivan = True
                             mSQLCmd = "Update Artikli SET Aktivan=1 where ID=@ID"
-                            Poruka(ml_string(4968, "Artikl ") & dgv1.Rows(i).Cells("Naziv").Value & ml_string(4969, " USPJEŠNO AKTIVIRAN!"))
-                            Application.DoEvents()
+                            mPoruka = ml_string(4968, "Artikl ") & dgv1.Rows(i).Cells("Naziv").Value & ml_string(4969, " USPJEŠNO AKTIVIRAN!")
                         Else
                             If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(4970, "DEAKTIVIRANJE ARTIKLA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
-                            dgv1.Rows(i).Cells("Aktivan").Value = False
+                            mNoviAktivan = False
                             mSQLCmd = "Update Artikli SET Aktivan=0 where ID=@ID"
-                            Poruka(ml_string(4968, "Artikl ") & dgv1.Rows(i).Cells("Naziv").Value & ml_string(4971, " USPJEŠNO DEAKTIVIRAN!"))
-                            Application.DoEvents()
+                            mPoruka = ml_string(4968, "Artikl ") & dgv1.Rows(i).Cells("Naziv").Value & ml_string(4971, " USPJEŠNO DEAKTIVIRAN!")
                         End If
 
                         ' The ID goes in as a parameter. Every grid row with that IDArtikla, one
@@ -103,6 +103,9 @@ Public Class frmPregledAktivnihNeaktivnihArtikala
                         Myupd.Parameters.Clear()
                         Myupd.Parameters.AddWithValue("@ID", dgv1.Rows(i).Cells("IDArtikla").Value)
                         Myupd.ExecuteNonQuery()
+                        dgv1.Rows(i).Cells("Aktivan").Value = mNoviAktivan
+                        Poruka(mPoruka)
+                        Application.DoEvents()
                         ' This always reloads the full list, even if the grid was showing only
                         ' active or only inactive products.
                         btnPrikazi_Click(sender, e)
