@@ -112,6 +112,7 @@ Public Class frmPregledAmbalaze
                     r = SelectResult("Select * from EAN where EAN='" & Replace(Me.txtEAN.Text, "'", "''") & "'", Nothing, True)
                     If r.Rows.Count = 0 Then
                         r = Nothing
+                        Me.nudIDArtikla.Value = 0
                         Poruka(ml_string(3333, "NEPOSTOJEĆI ARTIKL !!!"))
                         Exit Sub
                     Else
@@ -545,13 +546,17 @@ Public Class frmPregledAmbalaze
         End Try
 
 
+        Dim rpt As rptPregledAmbalazeUlazIzlaz = Nothing
         Try
             ' Every parameter set below must also be defined in the report with the same name, or
             ' SetParameterValue throws.
-            Dim rpt As New rptPregledAmbalazeUlazIzlaz
+            rpt = New rptPregledAmbalazeUlazIzlaz
             rpt.SetDataSource(r)
-            ' frmCR is a shared default instance, so each print replaces the report that it shows.
+            ' frmCR is a shared default instance, so each print replaces the report that it shows,
+            ' and the replaced report is disposed.
+            Dim stari As IDisposable = TryCast(frmCR.CrystalReportViewer1.ReportSource, IDisposable)
             frmCR.CrystalReportViewer1.ReportSource = rpt
+            If stari IsNot Nothing AndAlso stari IsNot rpt Then stari.Dispose()
             ' MLW Translation before message
             rpt.SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
             rpt.SetParameterValue("mPartner", ml_string(95, "Partner:"))
@@ -595,6 +600,8 @@ Public Class frmPregledAmbalaze
             poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            If rpt IsNot Nothing AndAlso frmCR.CrystalReportViewer1.ReportSource IsNot rpt Then rpt.Dispose()
+            DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4978, "GREŠKA PRI ISPISU") & vbCrLf & vbCrLf & ex.Message, ml_string(4979, "PREGLED AMBALAŽE ULAZ - IZLAZ"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
