@@ -118,6 +118,11 @@ Public Class frmPregledArtikalaNormativa
 
         Try
             If dgvLijevo.RowCount = 0 Then Exit Sub
+            If dgvLijevo.SelectedRows.Count = 0 Then
+                dgvDesno.DataSource = Nothing
+                dgvDesnoP.DataSource = Nothing
+                Exit Sub
+            End If
             If rbProdajniArtikli.Checked = True Or rbProizvodniArtikli.Checked = True Then
                 ' Sales and production items list the ingredient lines of their own norm. If the
                 ' chosen cost centre has no such lines, the query falls back to the norm stored
@@ -243,13 +248,14 @@ Public Class frmPregledArtikalaNormativa
     End Sub
 
     ''' <summary>
-    ''' Changing the product type clears the first norm grid, so it does not show lines for a
+    ''' Changing the product type clears both norm grids, so they do not show lines for a
     ''' product from the previous list.
     ''' </summary>
     Private Sub rbProdajniArtikli_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbProdajniArtikli.CheckedChanged
         Try
             btnPrikazi_Click(sender, e)
             dgvDesno.DataSource = Nothing
+            dgvDesnoP.DataSource = Nothing
         Catch ex As Exception
 
         End Try
@@ -259,6 +265,7 @@ Public Class frmPregledArtikalaNormativa
         Try
             btnPrikazi_Click(sender, e)
             dgvDesno.DataSource = Nothing
+            dgvDesnoP.DataSource = Nothing
         Catch ex As Exception
 
         End Try
@@ -292,6 +299,7 @@ Public Class frmPregledArtikalaNormativa
         Try
             btnPrikazi_Click(sender, e)
             dgvDesno.DataSource = Nothing
+            dgvDesnoP.DataSource = Nothing
         Catch ex As Exception
 
         End Try
@@ -305,6 +313,7 @@ Public Class frmPregledArtikalaNormativa
         Try
             btnPrikazi_Click(sender, e)
             dgvDesno.DataSource = Nothing
+            dgvDesnoP.DataSource = Nothing
         Catch ex As Exception
 
         End Try
@@ -318,6 +327,7 @@ Public Class frmPregledArtikalaNormativa
         Try
             btnPrikazi_Click(sender, e)
             dgvDesno.DataSource = Nothing
+            dgvDesnoP.DataSource = Nothing
         Catch ex As Exception
 
         End Try
@@ -331,6 +341,7 @@ Public Class frmPregledArtikalaNormativa
         Try
             btnPrikazi_Click(sender, e)
             dgvDesno.DataSource = Nothing
+            dgvDesnoP.DataSource = Nothing
         Catch ex As Exception
 
         End Try
