@@ -221,6 +221,7 @@ Public Class frmPregledBrojaIzdanihRacuna
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, MLString.ml_string(4986, "Pregled realizacije"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             
         End Try
 
