@@ -130,11 +130,12 @@ Public Class frmPregledEvidencijeRadnogVremena
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
-            ' The wait message is closed on both paths. On failure nothing else is shown to the
+            ' The wait message is closed on both paths. On failure the error is shown to the
             ' user.
             poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(3382, "GREŠKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
