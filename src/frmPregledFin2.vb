@@ -4,6 +4,9 @@
 ''' </summary>
 Public Class frmPregledFin2
     Inherits DevExpress.XtraEditors.XtraForm
+    Private mIspisMT As String = ""
+    Private mIspisOd As Date
+    Private mIspisDo As Date
     Public Sub New()
 
         ' This call is required by the Windows Form Designer.
@@ -30,6 +33,9 @@ Public Class frmPregledFin2
         ' February in a leap year.
         dtpOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)
         dtpDo.Value = DateSerial(Date.Now.Year, Date.Now.Month, Date.DaysInMonth(Date.Now.Year, Date.Now.Month))
+        mIspisMT = cboMT.Text
+        mIspisOd = dtpOd.Value
+        mIspisDo = dtpDo.Value
     End Sub
 
     Private Sub cboMT_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMT.GotFocus
@@ -56,11 +62,13 @@ Public Class frmPregledFin2
         Try
             Dim rpt As New rptPregledFin2
             ' Both grids are filled only by btnPrikazi_Click. The data printed is from the last
-            ' Show, while MT, DatumOd and DatumDo below are read from the controls at print time.
-            rpt.SetDataSource(dgvFinPregled2.DataSource)
-            rpt.Subreports("subrptFinPoDanima").SetDataSource(dgvFinPregled.DataSource)
+            ' Show, and MT, DatumOd and DatumDo below are the values that Show used.
+            rpt.SetDataSource(dgvFinPregled.DataSource)
+            rpt.Subreports("subrptFinPoDanima").SetDataSource(dgvFinPregled2.DataSource)
 
+            Dim stariRpt As IDisposable = TryCast(frmCR.CrystalReportViewer1.ReportSource, IDisposable)
             frmCR.CrystalReportViewer1.ReportSource = rpt
+            If stariRpt IsNot Nothing Then stariRpt.Dispose()
 
             rpt.SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
             rpt.SetParameterValue("mPeriod", ml_string(417, "Period:"))
@@ -88,15 +96,17 @@ Public Class frmPregledFin2
             rpt.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now(), "dd.MM.yyyy HH:mm:ss"))
 
             ' Text passes the shown cost centre name, not its code.
-            rpt.SetParameterValue("MT", cboMT.Text)
-            rpt.SetParameterValue("DatumOd", dtpOd.Value)
-            rpt.SetParameterValue("DatumDo", dtpDo.Value)
+            rpt.SetParameterValue("MT", mIspisMT)
+            rpt.SetParameterValue("DatumOd", mIspisOd)
+            rpt.SetParameterValue("DatumDo", mIspisDo)
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(4989, "Financijski pregled realizacije"), MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End Try
     End Sub
 
@@ -259,6 +269,9 @@ Public Class frmPregledFin2
             End If
 
             dgvFinPregled2.DataSource = dt
+            mIspisMT = cboMT.Text
+            mIspisOd = dtpOd.Value
+            mIspisDo = dtpDo.Value
 
             poruka_radim(True, "", "")
 
