@@ -11,6 +11,8 @@ Public Class frmPregledFinDokumenti
     Dim mTableOtpis As DataTable = Nothing
     Dim mTablePovrat As DataTable = Nothing
     Dim mTableMPR As DataTable = Nothing
+    Dim mPrikazOd As Date
+    Dim mPrikazDo As Date
 
     ''' <summary>
     ''' Fills the cost-centre list and defaults the period to the whole current month.
@@ -31,12 +33,16 @@ Public Class frmPregledFinDokumenti
         dtpOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)
         ' Last day of the month comes from DaysInMonth, so February and 30-day months are handled.
         dtpDo.Value = DateSerial(Date.Now.Year, Date.Now.Month, DateTime.DaysInMonth(Date.Now.Year, Date.Now.Month))
+        mPrikazOd = dtpOd.Value
+        mPrikazDo = dtpDo.Value
 
     End Sub
 
     Private Sub btnPrikazi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrikazi.Click
 
         Dim sqlText As String = ""
+        mPrikazOd = dtpOd.Value
+        mPrikazDo = dtpDo.Value
         ' MT 0 means "all cost centres": the five queries below then have no cost-centre filter.
         ' Both branches repeat the same formulas, so any change to a formula must be made in both.
         If cboMT.SelectedValue = 0 Then
@@ -249,12 +255,10 @@ Public Class frmPregledFinDokumenti
         My.Application.Info.Version.Minor & "." & _
         My.Application.Info.Version.Build & _
         ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
-        ' The header takes the current combo text and picker dates, not the values the totals were
-        ' queried with. Changing the dates without re-running Prikazi prints totals under a
-        ' different period.
+        ' The header takes the current combo text and the dates the totals were last queried with.
         objRpt.SetParameterValue("MT", cboMT.Text)
-        objRpt.SetParameterValue("DatumOd", dtpOd.Value)
-        objRpt.SetParameterValue("DatumDo", dtpDo.Value)
+        objRpt.SetParameterValue("DatumOd", mPrikazOd)
+        objRpt.SetParameterValue("DatumDo", mPrikazDo)
         frmCR.WindowState = FormWindowState.Maximized
         frmCR.Show()
 
