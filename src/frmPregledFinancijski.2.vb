@@ -418,12 +418,18 @@ Partial Public Class frmPregledFinancijski
             End If
 
 
-            ' The indicator is cleared here and in the Catch, so it never stays on. An exception
-            ' is swallowed, and grids and labels keep whatever was assigned before the failing
-            ' query.
+            ' The indicator is cleared here and in the Catch, so it never stays on. On an
+            ' exception the grids and labels are cleared and the error message is shown.
             poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            dgvFinPregled.DataSource = Nothing
+            dgvFinPregledVirman.DataSource = Nothing
+            dgvPregledFinMPRZakljuceno.DataSource = Nothing
+            dgvPregledFinMPRZakljucenoVirman.DataSource = Nothing
+            lblPN.Text = "0,00"
+            lblPN_Virman.Text = "0,00"
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
