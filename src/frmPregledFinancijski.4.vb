@@ -57,6 +57,7 @@ Partial Public Class frmPregledFinancijski
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
