@@ -122,6 +122,7 @@ Partial Public Class frmKalkulacijaTrg
 
         Dim dtDrzave As DataTable = SelectResultPar("SELECT IDDRZAVE, tecaj FROM KalkulacijeG_Tecaj WHERE id=@p0", nudIDKalk.Value)
         Dim cmd As New SqlCommand("", myConnection)
+        Dim blnNovaKalk As Boolean = (nudIDKalk.Value = 0)
 
         Try
             cmd.Transaction = myConnection.BeginTransaction()
@@ -194,6 +195,7 @@ Partial Public Class frmKalkulacijaTrg
             cmd.Transaction.Commit()
         Catch ex As Exception
             If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
+            If blnNovaKalk Then nudIDKalk.Value = 0
             XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbCrLf & ex.Message, ml_string(4267, "SPREMANJE KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
