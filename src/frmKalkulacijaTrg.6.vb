@@ -415,6 +415,7 @@ Partial Public Class frmKalkulacijaTrg
                     frmCR.Show()
                 End If
             End If
+            poruka_radim(True, "", "")
         Catch ex As Exception
             ' Any failure in a query, the dictionary lookup or a report parameter lands here, and
             ' frmCR is not shown. The viewer may already hold a partly filled report, because
