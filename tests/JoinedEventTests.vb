@@ -358,4 +358,56 @@ Public Class JoinedEventTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub KalkulacijaTrg_ChangingADiscountTakesTheCostShareFromTheNetPrice()
+        Dim f = Otvori(New frmKalkulacijaTrg())
+        f.nudIznosRacuna.Value = 1000
+        f.nudZavisniTroskovi.Value = 50
+        f.nudFakturna.Value = 100
+        f.nudRbtPosto.Value = 10
+        ' Net 90 of an invoice of 1000 bears 90 / 1000 of the costs of 50.
+        Assert.Equal(4.5D, f.nudTrosak.Value)
+        Assert.Equal(94.5D, f.nudNC.Value)
+    End Sub
+
+    <Fact>
+    Public Sub KalkulacijaTrg_DeletingALineLeavesTheReceiptOfTheSameNumber()
+        ' Calculation 907 and trade receipt 907 of MT 1 take the same key (MT, year, 1, number).
+        Dim id As Long = CLng("00001" & Format(Date.Today, "yy") & "1" & "907".PadLeft(10, "0"c))
+        Izvrsi("SET IDENTITY_INSERT KalkulacijeG ON; INSERT INTO KalkulacijeG (ID, MT, Godina, Broj, Datum, Zakljuceno, Storno) VALUES (" & id & ", 1, " & Date.Today.Year & ", 907, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0); SET IDENTITY_INSERT KalkulacijeG OFF")
+        Izvrsi("SET IDENTITY_INSERT PrimkeG ON; INSERT INTO PrimkeG (ID, MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista) VALUES (" & id & ", 1, " & Date.Today.Year & ", 907, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'T'); SET IDENTITY_INSERT PrimkeG OFF")
+        For rb = 1 To 3
+            Izvrsi("INSERT INTO KalkulacijeS (ID, RB, IDArtikla, FakturnaCijena, NC, MPC) VALUES (" & id & ", " & rb & ", " & Artikl("S1") & ", 8, 8, 10)")
+            Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, NC, MPC) VALUES (" & id & ", " & rb & ", " & Artikl("S1") & ", " & rb & ", 8, 10)")
+        Next
+        Dim f = Otvori(New frmKalkulacijaTrg())
+        f.nudIDKalk.Value = id
+        f.nudRB.Value = 2
+        mOdgovor = DialogResult.Yes
+        Podigni(f.dgvKalkulacija, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        Assert.Equal({1L, 2L}, Tablica("SELECT RB FROM KalkulacijeS WHERE ID = " & id & " ORDER BY RB").Rows.Cast(Of DataRow).Select(Function(r) CLng(r(0))).ToArray())
+        ' The receipt, made on its own screen, keeps its three lines.
+        Assert.Equal({"1:1", "2:2", "3:3"}, Tablica("SELECT BrStavke, Kolicina FROM PrimkeS WHERE IDGlave = " & id & " ORDER BY BrStavke").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub KalkulacijaTrg_ReceiptAndCalculationPrintsEachLineOnce()
+        SaveSetting("Bratenex", "OM", "PrimkaKalkulacija", "1")
+        ' Calculation 909 and its receipt, with the same article on two lines.
+        Dim id As Long = CLng("00001" & Format(Date.Today, "yy") & "1" & "909".PadLeft(10, "0"c))
+        Izvrsi("SET IDENTITY_INSERT KalkulacijeG ON; INSERT INTO KalkulacijeG (ID, MT, Godina, Broj, Datum, Zakljuceno, Storno) VALUES (" & id & ", 1, " & Date.Today.Year & ", 909, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0); SET IDENTITY_INSERT KalkulacijeG OFF")
+        Izvrsi("SET IDENTITY_INSERT PrimkeG ON; INSERT INTO PrimkeG (ID, MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista) VALUES (" & id & ", 1, " & Date.Today.Year & ", 909, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'T'); SET IDENTITY_INSERT PrimkeG OFF")
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza, JMJ) VALUES ('VODA', 9, 1, 'S909', 1, 1, 0, 0, 1)")
+        For rb = 1 To 2
+            Izvrsi("INSERT INTO KalkulacijeS (ID, RB, IDArtikla, FakturnaCijena, NC, MPC) VALUES (" & id & ", " & rb & ", " & Artikl("S909") & ", 8, 8, 10)")
+            Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, NC, MPC) VALUES (" & id & ", " & rb & ", " & Artikl("S909") & ", " & rb + 1 & ", 8, 10)")
+        Next
+        Dim f = Otvori(New frmKalkulacijaTrg())
+        f.nudIDKalk.Value = id
+        f.btnIspis.PerformClick()
+        Dim ispis = CType(SmartOffice.My.MyProject.Forms.frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        SmartOffice.My.MyProject.Forms.frmCR.Close()
+        Assert.Equal({"1:2", "2:3"}, ispis.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("RB")) & ":" & CInt(r("Kolicina"))).ToArray())
+    End Sub
+
 End Class
