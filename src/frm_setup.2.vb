@@ -156,7 +156,8 @@ Partial Public Class frm_setup
             dgvKonekcije.DataSource = dtKonekcije
 
         Catch ex As Exception
-
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+            If cnAcc.State <> ADODB.ObjectStateEnum.adStateClosed Then cnAcc.Close()
         End Try
     End Sub
 
