@@ -216,7 +216,7 @@ Partial Public Class frm_setup
                          " MB='" & Replace(txtMB.Text, "'", "''") & "'," &
                          " SusPDV=" & izn & ", " &
                          " R12=" & PDV_R1_R2 & ", " &
-                        " Drzava=" & cboDrzava.SelectedValue & "," &
+                        IIf(cboDrzava.SelectedValue Is Nothing, "", " Drzava=" & CStr(cboDrzava.SelectedValue) & ",") &
                          " Iban='" & Replace(txtIBAN.Text, "'", "''") & "'," &
                          " Swift='" & Replace(txtSwift.Text, "'", "''") & "'," &
                           " Iban2='" & Replace(txtIBAN2.Text, "'", "''") & "'," &
@@ -280,6 +280,11 @@ Partial Public Class frm_setup
         Catch ex As Exception
             ' The shared recordset is replaced so that the next save starts from a new, unopened
             ' one.
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then
+                If rs.EditMode <> ADODB.EditModeEnum.adEditNone Then rs.CancelUpdate()
+                rs.Close()
+            End If
+            If cnAcc.State <> ADODB.ObjectStateEnum.adStateClosed Then cnAcc.Close()
             rs = Nothing
             rs = New ADODB.Recordset
             XtraMessageBox.Show(ex.Message, ml_string(4359, "Greška pri snimanju konekcije"), MessageBoxButtons.OK, MessageBoxIcon.Error)
