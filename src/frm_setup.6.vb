@@ -190,7 +190,10 @@ Partial Public Class frm_setup
                 Dim ms As New MemoryStream(adphoto, 0, adphoto.Length)
                 Using ms
                     ms.Write(adphoto, 0, adphoto.Length)
-                    oimage = System.Drawing.Image.FromStream(ms, True)
+                    ms.Position = 0
+                    Using tmp As Image = System.Drawing.Image.FromStream(ms, True)
+                        oimage = New Bitmap(tmp)
+                    End Using
                 End Using
                 picLogo.Image = oimage
             End If
