@@ -487,17 +487,17 @@ Partial Public Class frm_setup
 
 
             ' Any exception from the printer list or from these Config columns ends this block
-            ' silently. Controls not yet reached keep their earlier state.
+            ' with its message. Controls not yet reached keep their earlier state.
             Try
                 ' mPrinteriLoad lets the installed printers be added only once per form instance.
                 ' Without it, each further call of this method would append the whole list again.
                 ' The first printer is preselected.
                 If Not mPrinteriLoad Then
-                    mPrinteriLoad = True
                     For Each p In Printing.PrinterSettings.InstalledPrinters
                         cboPrinteri2.Items.Add(p)
                     Next
                     If cboPrinteri2.Items.Count > 0 Then cboPrinteri2.SelectedIndex = 0
+                    mPrinteriLoad = True
                 End If
 
                 rbRaw.Checked = dt.Rows(0)("RAWPOSIspis")
@@ -511,6 +511,7 @@ Partial Public Class frm_setup
                     cboPrinteri2.Text = dt.Rows(0)("WINNazivPrintera")
                 End If
             Catch ex As Exception
+                XtraMessageBox.Show(ex.Message, "SmartOffice", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
             dt = Nothing
         End If
