@@ -11,7 +11,7 @@ Partial Public Class frm_setup
 
             Dim myReader As SqlDataReader
             Dim DT1 As DataTable = Nothing
-            Dim myConnection As New SqlConnection(mConnString)
+            Using myConnection As New SqlConnection(mConnString)
             Dim myCommand As New SqlCommand
             DT1 = New DataTable("mTable")
 
@@ -20,9 +20,14 @@ Partial Public Class frm_setup
             myCommand.CommandText = SQL_Query
             myCommand.CommandTimeout = 0
             myReader = myCommand.ExecuteReader()
-            DT1.Load(myReader)
+            Try
+                DT1.Load(myReader)
+            Finally
+                myReader.Close()
+            End Try
             myReader = Nothing
             myConnection.Close()
+            End Using
 
             Return DT1
         Catch ex As Exception
@@ -124,7 +129,7 @@ Partial Public Class frm_setup
             NapuniOpcije()
             TabControl1.SelectedIndex = 2
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message, ml_string(4354, "POSTAVKE SMARTOFFICE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
