@@ -293,6 +293,7 @@ Public Class frmKopiranjeHappyHour
     ''' instead.
     ''' </summary>
     Private Sub dgvBrivovik_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvBrivovik.Click
+        If dgvBrivovik.HitTest(dgvBrivovik.PointToClient(Control.MousePosition).X, dgvBrivovik.PointToClient(Control.MousePosition).Y).Type <> DataGridViewHitTestType.Cell Then Exit Sub
         If dgvBrivovik.RowCount > 0 AndAlso dgvBrivovik.SelectedRows.Count > 0 Then
             If dgvBrivovik.SelectedRows(0).Cells("OdabirKasa").Value = True Then
                 dgvBrivovik.SelectedRows(0).Cells("OdabirKasa").Value = False
