@@ -736,6 +736,7 @@ Public Class frmKopiranjeCjenikaUgo
     ''' can be selected, and clicks on other columns change nothing.
     ''' </summary>
     Private Sub dgvCjenik_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvCjenik.Click
+        If dgvCjenik.HitTest(dgvCjenik.PointToClient(Control.MousePosition).X, dgvCjenik.PointToClient(Control.MousePosition).Y).Type <> DataGridViewHitTestType.Cell Then Exit Sub
         If dgvCjenik.RowCount > 0 Then
             For i As Integer = 0 To dgvCjenik.Rows.Count - 1
                 If dgvCjenik.Rows(i).Cells("Odabir").Selected = True Then
@@ -758,6 +759,7 @@ Public Class frmKopiranjeCjenikaUgo
     ''' read-only, so this is the only way to tick a single register.
     ''' </summary>
     Private Sub dgvBrivovik_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvBrivovik.Click
+        If dgvBrivovik.HitTest(dgvBrivovik.PointToClient(Control.MousePosition).X, dgvBrivovik.PointToClient(Control.MousePosition).Y).Type <> DataGridViewHitTestType.Cell Then Exit Sub
         If dgvBrivovik.RowCount > 0 AndAlso dgvBrivovik.SelectedRows.Count > 0 Then
             If dgvBrivovik.SelectedRows(0).Cells("OdabirKasa").Value = True Then
                 dgvBrivovik.SelectedRows(0).Cells("OdabirKasa").Value = False
