@@ -162,6 +162,7 @@ Public Class frmKopiranjeKalkulacije
     End Sub
 
     Private Sub DataGridView1_Click1(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.Click
+        If DataGridView1.HitTest(DataGridView1.PointToClient(Control.MousePosition).X, DataGridView1.PointToClient(Control.MousePosition).Y).Type <> DataGridViewHitTestType.Cell Then Exit Sub
 
         If DataGridView1.SelectedRows.Count = 0 Then
             Exit Sub
