@@ -40,6 +40,7 @@ Public Class frmKopiranjeOpcijaOperatera
     End Sub
 
     Private Sub dgvOperateri_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvOperateri.Click
+        If dgvOperateri.HitTest(dgvOperateri.PointToClient(Control.MousePosition).X, dgvOperateri.PointToClient(Control.MousePosition).Y).Type <> DataGridViewHitTestType.Cell Then Exit Sub
         ' The grid is read-only, so a click toggles the tick of the selected row.
         If dgvOperateri.RowCount > 0 AndAlso dgvOperateri.SelectedRows.Count > 0 Then
             dgvOperateri.SelectedRows(0).Cells("Odabir").Value = Not (dgvOperateri.SelectedRows(0).Cells("Odabir").Value = True)
