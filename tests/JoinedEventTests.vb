@@ -232,6 +232,36 @@ Public Class JoinedEventTests
         Assert.DoesNotContain(f.TabPage2, f.TabControl1.TabPages.Cast(Of TabPage)())
     End Sub
 
+    ''' <summary>A new layout saved with two tables placed on it keeps both tables.</summary>
+    <Fact>
+    Public Sub Layout_ANewLayoutIsSavedWithItsTables()
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
+        Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (41, 'KASA 41', 1)")
+        Dim f = Otvori(New frmLayout())
+        f.cbo_kasa.SelectedValue = 41
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.cbo_kasa, New Object() {EventArgs.Empty})
+        f.DodajStol(10, 10, 80, 80, 0, 1)
+        f.DodajStol(120, 10, 80, 80, 0, 2)
+        ' The name of the new layout is typed into the program's InputBox and confirmed.
+        Dim sat As New Timer With {.Interval = 20}
+        AddHandler sat.Tick, Sub()
+                                 For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                     Dim polje = d.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                     If polje Is Nothing Then Continue For
+                                     sat.Stop()
+                                     polje.Text = "Terasa"
+                                     d.Controls.OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK OrElse b.Text = "OK").PerformClick()
+                                 Next
+                             End Sub
+        sat.Start()
+        Try
+            f.btnSpremiPrikaz.PerformClick()
+        Finally
+            sat.Dispose()
+        End Try
+        Assert.Equal({1, 2}, Tablica("SELECT PlanStolovaS.BrojStola FROM PlanStolovaS INNER JOIN PlanStolovaG ON PlanStolovaG.ID = PlanStolovaS.IDGlave WHERE PlanStolovaG.Naziv = 'Terasa' ORDER BY PlanStolovaS.BrojStola").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
+    End Sub
+
     <Fact>
     Public Sub MTBrivovikPPOper_ChangeOfAnMTIsSaved()
         ' Aplikacija 1 (back office) keeps the MT screen read-only; a standalone one edits it.
