@@ -262,6 +262,35 @@ Public Class JoinedEventTests
         Assert.Equal({1, 2}, Tablica("SELECT PlanStolovaS.BrojStola FROM PlanStolovaS INNER JOIN PlanStolovaG ON PlanStolovaG.ID = PlanStolovaS.IDGlave WHERE PlanStolovaG.Naziv = 'Terasa' ORDER BY PlanStolovaS.BrojStola").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
     End Sub
 
+    ''' <summary>
+    ''' A product made this month with two norms of the ingredient (0.2 and 0.3, 5 in all), 10 of it
+    ''' received and 4 counted: 6 used, so each line's own norm is corrected by 20 %.
+    ''' </summary>
+    <Fact>
+    Public Sub KontrolaNormativa_SpremiKeepsEachNormOfAProduct()
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza, DatumOrg) VALUES ('Brašno T1', 0, 1, 'KN1', 1, 1, 0, 0, '2026-01-02'), ('Kruh T1', 0, 1, 'KN2', 1, 1, 0, 0, '2026-01-02')")
+        Izvrsi("INSERT INTO EAN (EAN, IDArtikla, GlavniEAN) SELECT '3850091', ID, 1 FROM Artikli WHERE Sifra = 'KN1'")
+        For Each normativ In {"0.2", "0.3"}
+            Using cmd As New SqlCommand("INSERT INTO MPRGlava (Datum, MT, Godina) VALUES (@Datum, 1, @Godina)", mConn)
+                cmd.Parameters.AddWithValue("@Datum", Date.Today.AddHours(8))
+                cmd.Parameters.AddWithValue("@Godina", Date.Today.Year)
+                cmd.ExecuteNonQuery()
+            End Using
+            Izvrsi("INSERT INTO MPRNorm (ID, IDSastojka, Kolicina, Normativ, IDArtikla) VALUES ((SELECT MAX(ID) FROM MPRGlava), " & Artikl("KN1") & ", 10, " & normativ & ", " & Artikl("KN2") & ")")
+        Next
+        Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, DatumZaklj) VALUES (1, " & Date.Today.Year & ", 72, '" & Format(Date.Today, "yyyy-MM-dd") & "', 1, 0, 'U', '" & Format(Date.Today, "yyyy-MM-dd") & " 07:00:00')")
+        Izvrsi("INSERT INTO PrimkeS (IDGlave, Kolicina, IDArtikla, BrStavke, NC, MPC) SELECT MAX(ID), 10, " & Artikl("KN1") & ", 1, 1, 0 FROM PrimkeG")
+        Dim f = Otvori(New frmKontrolaNormativa())
+        f.txtSastojak.Text = "3850091"
+        Podigni(f.txtSastojak, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        f.nudStvarnoStanje.Value = 4
+        mOdgovor = DialogResult.Yes
+        f.btnPrikazi.PerformClick()
+        f.btnSpremi.PerformClick()
+        Assert.Equal({0.24D, 0.36D}, Tablica("SELECT Normativ FROM MPRNorm WHERE IDArtikla = " & Artikl("KN2") & " ORDER BY Normativ").Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0))).ToArray())
+    End Sub
+
     <Fact>
     Public Sub MTBrivovikPPOper_ChangeOfAnMTIsSaved()
         ' Aplikacija 1 (back office) keeps the MT screen read-only; a standalone one edits it.
