@@ -272,6 +272,7 @@ Partial Public Class frmPrimkaTrg
         End If
 
         RT = New RAPI
+        Using RT
 
         ' For every model except "2", the configured program runs hidden. Shell waits until it
         ' exits, so its output is ready for the import below.
@@ -303,6 +304,8 @@ Partial Public Class frmPrimkaTrg
                             ' This copies Dok.txt from the terminal path to the desktop path and
                             ' overwrites any earlier copy.
                             Call RT.CopyFileFromDevice(strRTFileSource, strRTFileTarget, True)
+                        Else
+                            Throw New Exception(ml_string(4120, "TERMINAL NIJE PRIKLJUČEN NA RAČUNALO !"))
                         End If
                     Else
 
@@ -399,6 +402,7 @@ Partial Public Class frmPrimkaTrg
         End If
 
         Me.Cursor = Cursors.Default
+        End Using
 
     End Sub
 
