@@ -314,6 +314,38 @@ Public Class JoinedEventTests
     End Sub
 
     <Fact>
+    Public Sub MTBrivovikPPOper_OneClickUnticksALinkedOperatorAndTheSaveDropsTheLink()
+        SaveSetting("Bratenex", "OM", "Aplikacija", "2")
+        Dim f = Otvori(New frmMTBrivovikPPOper())
+        Try
+            f.dgvMT.ClearSelection()
+            f.dgvMT.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("MT").Value) = 1).Selected = True
+            ' The seeded operator is linked to MT 1 (MTOper): its row comes ticked.
+            f.NapuniOper("")
+            f.dgvOperateri.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("ID").Value) = 1).Selected = True
+            Podigni(f.dgvOperateri, "OnClick", EventArgs.Empty)
+            mOdgovor = DialogResult.Yes
+            f.btnSpremi.PerformClick()
+            Assert.Equal(0, CInt(Tablica("SELECT COUNT(*) FROM MTOper WHERE MT = 1 AND IDOper = 1").Rows(0)(0)))
+        Finally
+            Izvrsi("DELETE FROM MTOper WHERE MT = 1 AND IDOper = 1; INSERT INTO MTOper (MT, IDOper) VALUES (1, 1)")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MT_AnInactiveSiteLoadedAfterAnActiveOneShowsInactive()
+        Izvrsi("INSERT INTO MT (MT, NazivMT, Adresa, Aktivan, Vrsta) VALUES (31, 'ZATVORENO', 'Ilica 9', 0, 3)")
+        Dim f = Otvori(New frmMT())
+        f.EnableKontrole()
+        f.nudID.Value = 1
+        Podigni(f.nudID, "OnLostFocus", EventArgs.Empty)
+        f.nudID.Value = 31
+        Podigni(f.nudID, "OnLostFocus", EventArgs.Empty)
+        Assert.Equal("ZATVORENO", f.txtNaziv.Text)
+        Assert.True(f.rbNeaktivan.Checked AndAlso Not f.rbAktivan.Checked)
+    End Sub
+
+    <Fact>
     Public Sub PovratUGO_LoadListsTheSuppliers()
         Dim f = Otvori(New frmPovratUGO())
         Assert.Equal({"Dobavljač d.o.o."}, CType(f.cboDobavljac.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("NazivTvrtke"))).ToArray())
