@@ -814,4 +814,29 @@ Public Class DocumentScreenTests
         AmbalazaSpremiSPartnerom(True)
     End Sub
 
+    <Fact>
+    Public Sub MedjuskladisnicaTrgMakesNoIncomingWhileTheReceivingMTHasNoOpenDay()
+        Dim izlaz As Long = CLng("00001" & Format(Date.Today, "yy") & "01" & "1".PadLeft(9, "0"c))
+        ' As the menu's Međuskladišni izlaz opens it, in the standalone program that generates the incoming one by hand.
+        NaEkranu(Of frmMedjuskladisnicaTrg)(
+            Sub(f)
+                SaveSetting("Bratenex", "OM", "Aplikacija", "2")
+                SaveSetting("Bratenex", "OM", "AutoGeneriranjeMedjuskladisniceTRG", "1")
+                Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan, Vrsta) VALUES (2, 'MT 2', 1, 3)")
+                ' A closed transfer of 3 S1 from MT 1, whose day is open, to MT 2, whose day is not.
+                Izvrsi("SET IDENTITY_INSERT MedjusklG ON; INSERT INTO MedjusklG (ID, Otpremno, Dopremno, Godina, RBMedjuskl, Datum, Ulaz, Zakljuceno, Storno, VrstaSkladista, Z) VALUES (" &
+                       izlaz & ", 1, 2, " & Date.Today.Year & ", 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 1, 0, 'T', 1); SET IDENTITY_INSERT MedjusklG OFF")
+                Izvrsi("INSERT INTO MedjusklS (IDGlave, BrStavke, IDArtikla, Kolicina, NC, MPC, PDVID, PDVStopa, EAN) VALUES (" & izlaz & ", 1, " & Artikl("S1") & ", 3, 8, 10, 1, 25, '3850001')")
+                f.chkUlaz.Checked = False
+                f.chkKonsignacija.Checked = False
+            End Sub,
+            Sub(f, partner)
+                f.nudBroj.Value = 1
+                f.btnGenerirajUlaz.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Assert.True(CInt(Vrijednost("SELECT COUNT(*) FROM MedjusklG WHERE Ulaz = 1")) = 0, ishod.ToString())
+            End Sub)
+    End Sub
+
 End Class
