@@ -95,8 +95,7 @@ Partial Public Class frmRacun_Virman
         If dt.Rows.Count > 0 Then
             Dim Start As Integer, l As Integer, zs As Integer : Start = 0 : l = 0 : zs = 0
             Dim I As Integer
-            ' The loop does not stop at a match. Rows after a match are compared against the
-            ' already shortened txtEAN text.
+            ' The loop stops at the first match, so the shortened txtEAN text is not compared again.
             For I = Start To dt.Rows.Count - 1
                 If dt.Rows(I)("Flag") = Mid(txtEAN.Text, 1, Len(dt.Rows(I)("Flag"))) Then
                     l = Len(dt.Rows(I)("Flag"))
@@ -109,6 +108,7 @@ Partial Public Class frmRacun_Virman
                     ' This must stay after the quantity line, because the quantity is cut from the
                     ' full barcode before the text is shortened to the item code.
                     txtEAN.Text = Mid(txtEAN.Text, l + 1, zs)
+                    Exit For
                 End If
             Next
         End If
