@@ -711,9 +711,9 @@ Public Class frmNormativiMT
                 niz_norm = niz_normativa(k).ToString.Split("*")
 
                 rdr = tbl.NewRow()
-                ' rb is the index of the source log row, so all entries split from one row share
-                ' the same number.
-                rdr("rb") = j
+                ' rb is the period counter RB, so all entries split from one row share the same
+                ' number.
+                rdr("rb") = RB
                 rdr("period") = Format(dt.Rows(j).Item("minDat"), "dd.MM.yyyy HH:mm:ss") & " - " & Format(dt.Rows(j).Item("maxDat"), "dd.MM.yyyy HH:mm:ss")
                 rdr("artikl") = mNazivArtikla(niz_norm(0))
                 rdr("normativ") = niz_norm(1)
