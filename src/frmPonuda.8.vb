@@ -102,14 +102,13 @@ Partial Public Class frmPonuda
                 ' informational title and a tax summary from PonudaS.
                 informativna = True
             End If
-            ' A DBNull in any of these partner fields fails the String conversion, which ends in
-            ' the error message of the outer Catch.
-            Dim NazivKupca As String = dtPartner.Rows(0)("NazivTvrtke")
-            Dim AdresaKupca As String = dtPartner.Rows(0)("Adresa")
+            ' A NULL field prints as empty text.
+            Dim NazivKupca As String = dtPartner.Rows(0)("NazivTvrtke").ToString
+            Dim AdresaKupca As String = dtPartner.Rows(0)("Adresa").ToString
             Dim GradKupca As String = dtPartner.Rows(0)("PTT") & " " & dtPartner.Rows(0)("Grad")
-            Dim MBKupca As String = dtPartner.Rows(0)("MB")
-            Dim OIBKupca As String = dtPartner.Rows(0)("PB")
-            Dim DrzavaKupca As String = dtPartner.Rows(0)("Drzava")
+            Dim MBKupca As String = dtPartner.Rows(0)("MB").ToString
+            Dim OIBKupca As String = dtPartner.Rows(0)("PB").ToString
+            Dim DrzavaKupca As String = dtPartner.Rows(0)("Drzava").ToString
 
             Dim R1 As String = ""
             If informativna Then
@@ -161,8 +160,8 @@ Partial Public Class frmPonuda
             rpt.SetDataSource(dtStavke)
 
             frmCR.CrystalReportViewer1.ReportSource = rpt
-            ' Only the exact combinations of these two settings reach the first two branches. Both
-            ' on or both off fall to the Else, which blanks all company fields.
+            ' Company text without logo-plus-text takes the first branch and logo-plus-text the
+            ' second. Both off fall to the Else, which blanks all company fields.
             If GetSetting("Bratenex", "OM", "IspisiNazivFirmeNaA4", "1") = "1" And GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "0" Then
                 rpt.PageHeaderSection5.SectionFormat.EnableSuppress = True
                 rpt.Section2.SectionFormat.EnableSuppress = True
@@ -202,7 +201,7 @@ Partial Public Class frmPonuda
                 rpt.SetParameterValue("Iban", mIban & IIf(Len(mIban2) > 0, "," & mIban2, "") & IIf(Len(mIban3) > 0, "," & mIban3, ""))
                 rpt.SetParameterValue("Swift", mSwift & IIf(Len(mSwift2) > 0, "," & mSwift2, "") & IIf(Len(mSwift3) > 0, "," & mSwift3, ""))
 
-            ElseIf GetSetting("Bratenex", "OM", "IspisiNazivFirmeNaA4", "1") = "0" And GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "1" Then
+            ElseIf GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "1" Then
                 rpt.PageHeaderSection5.SectionFormat.EnableSuppress = True
                 rpt.Section2.SectionFormat.EnableSuppress = True
                 rpt.PageHeaderSection4.SectionFormat.EnableSuppress = False
