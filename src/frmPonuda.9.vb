@@ -14,7 +14,7 @@ Partial Public Class frmPonuda
 
     ''' <summary>
     ''' Builds and shows the offer report for the record in nudID. Any exception after the customer
-    ''' check ends the method through the final Catch, which shows no message.
+    ''' check ends the method through the final Catch, which shows its message.
     ''' </summary>
     Private Sub IspisPonuda()
         Dim ds As DataTable = Nothing
@@ -52,8 +52,8 @@ Partial Public Class frmPonuda
                 Exit Sub
             End If
 
-            ' If no PonudaG row exists, Rows(0) throws and the outer Catch ends the print
-            ' silently.
+            ' If no PonudaG row exists, Rows(0) throws and the outer Catch ends the print with
+            ' the error message.
             dtRN = SelectResult("Select * from PonudaG where ID=" & nudID.Value, Nothing, True)
 
             ll_broj = CLng(dtRN.Rows(0).Item("Broj"))
@@ -260,7 +260,7 @@ Partial Public Class frmPonuda
             End If
 
 
-            ' A missing MT row makes Rows(0) throw and ends the print silently.
+            ' A missing MT row makes Rows(0) throw and ends the print with the error message.
             dtMT = SelectResult("Select * from MT where MT=" & cboMT.SelectedValue, Nothing, True)
 
             ls_nazivmt = CStr(dtMT.Rows(0).Item("Grad"))
@@ -530,9 +530,10 @@ Partial Public Class frmPonuda
             frmCR.Show()
 
         Catch ex As Exception
-            ' Every failure after the customer check lands here and ends without a message to the
+            ' Every failure after the customer check lands here and ends with its message to the
             ' user.
             poruka_radim(True, "", "")
+            Poruka(ex.Message)
             Exit Sub
         End Try
 
