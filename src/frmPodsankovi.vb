@@ -200,7 +200,7 @@ Public Class frmPodsankovi
             Exit Sub
         End If
         Try
-            cboMT.SelectedValue = dgv.SelectedRows(0).Cells("MT").Value
+            cboMT.SelectedValue = CLng(dgv.SelectedRows(0).Cells("MT").Value)
             nudID.Value = dgv.SelectedRows(0).Cells("ID").Value
             txtNaziv.Text = dgv.SelectedRows(0).Cells("Naziv").Value
             Enable_kontrole()
