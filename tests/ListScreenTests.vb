@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports System.Reflection
 Imports DevExpress.XtraEditors
 Imports SmartOffice
 Imports Xunit
@@ -19,6 +20,7 @@ Public Class ListScreenTests
     Private ReadOnly mPoruke As New List(Of String)
     ''' <summary>The program's globals and settings as this test found them, before the constructor set them.</summary>
     Private ReadOnly mFound As New ProgramGlobals()
+    Private Shared ReadOnly Zasticeni As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
     Public Sub New()
         If mConn Is Nothing Then
@@ -170,6 +172,92 @@ Public Class ListScreenTests
         Assert.True(CBool(dt.Rows(0)("Slika")), Obavijesti())
         Assert.Equal(IO.File.ReadAllBytes(slika), CType(dt.Rows(0)("Picture"), Byte()))
         IO.File.Delete(slika)
+    End Sub
+
+    ''' <summary>Selects the grid's row whose cell in column stupac holds vrijednost and clicks the grid, as the user picks a row.</summary>
+    Private Shared Sub KlikniRed(g As DataGridView, stupac As String, vrijednost As Object)
+        Dim red = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells(stupac).Value.ToString() = vrijednost.ToString())
+        g.ClearSelection()
+        red.Selected = True
+        GetType(Control).GetMethod("OnClick", Zasticeni).Invoke(g, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A rate picked in the grid and saved keeps its external ID, which the grid itself doesn't show.</summary>
+    <Fact>
+    Public Sub PoreziPDV_RatePickedInTheGridAndSavedKeepsItsExternalID()
+        SaveSetting("Bratenex", "OM", "Aplikacija", "2")
+        Izvrsi("INSERT INTO PoreziPDV (ID, Naziv, Stopa, PrerStopa, Kategorija, NazivRacun, VanjskiID, UserOrg, DatumOrg) VALUES (30, 'PDV 9,5%', 9.5, 8.6758, 'E', 'PDV9,5%', 'EXT-30', 'admin', GETDATE())")
+        Dim f = Otvori(New frmPoreziPDV())
+        KlikniRed(f.dgvPorezPDV, "broj", 30)
+        f.txtNaziv.Text = "PDV 9,5 %"
+        f.btnSpremi.PerformClick()
+        Application.DoEvents()
+
+        Dim dt = Tablica("SELECT Naziv, VanjskiID FROM PoreziPDV WHERE ID = 30")
+        Assert.True("PDV 9,5 %" = dt.Rows(0)("Naziv").ToString(), Obavijesti())
+        Assert.Equal("EXT-30", dt.Rows(0)("VanjskiID").ToString())
+    End Sub
+
+    ''' <summary>A bar picked in the grid keeps its number when the user passes through the cost-centre list, so saving renames it.</summary>
+    <Fact>
+    Public Sub Podsankovi_BarPickedInTheGridIsRenamedNotAdded()
+        Izvrsi("INSERT INTO Podsankovi (MT, ID, Naziv) VALUES (1, 1, 'ŠANK A')")
+        Izvrsi("INSERT INTO Podsankovi (MT, ID, Naziv) VALUES (1, 2, 'ŠANK B')")
+        Dim f = Otvori(New frmPodsankovi())
+        KlikniRed(f.dgv, "ID", 1)
+        GetType(Control).GetMethod("OnLostFocus", Zasticeni).Invoke(f.cboMT, {EventArgs.Empty})
+        f.txtNaziv.Text = "ŠANK GORE"
+        f.btnSpremi.PerformClick()
+        Application.DoEvents()
+
+        Dim dt = Tablica("SELECT ID, Naziv FROM Podsankovi WHERE MT = 1 ORDER BY ID")
+        Assert.True(dt.Rows.Count = 2, Obavijesti() & " | " & String.Join(", ", dt.Rows.Cast(Of DataRow)().Select(Function(r) r("ID").ToString() & " " & r("Naziv").ToString())))
+        Assert.Equal("ŠANK GORE", dt.Rows(0)("Naziv").ToString())
+    End Sub
+
+    ''' <summary>An item first saved in the home currency and saved again in a foreign one gets its row of original amounts.</summary>
+    <Fact>
+    Public Sub Ponuda_ItemSavedAgainInForeignCurrencyGetsItsOriginalAmounts()
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
+        Izvrsi("INSERT INTO Z (Z, MT, Datum, DatumOtvaranja, Otvoreno, Godina) VALUES (7, 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', GETDATE(), 1, " & Date.Today.Year & ")")
+        Izvrsi("INSERT INTO Adresar (NazivTvrtke) VALUES ('KUPAC PONUDE')")
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Porez, JMJ) VALUES ('ARTIKL PONUDE', 2, 1, 'P52', 1, 1)")
+        Dim partner = CLng(Tablica("SELECT ID FROM Adresar WHERE NazivTvrtke = 'KUPAC PONUDE'").Rows(0)(0))
+        Dim artikl = CLng(Tablica("SELECT ID FROM Artikli WHERE Sifra = 'P52'").Rows(0)(0))
+        Dim f = Otvori(New frmPonuda())
+        Dim stavka = Sub()
+                         f.nudIDArtikla.Value = artikl
+                         f.txtNazivArtikla.Text = "ARTIKL PONUDE"
+                         f.nudKolicina.Value = 2
+                         f.nudVPC.Value = 10
+                         f.btnSpremi.PerformClick()
+                         Application.DoEvents()
+                     End Sub
+        f.txtPartnerID.Text = partner.ToString()
+        stavka()
+        Dim id = CLng(f.nudID.Value)
+        Assert.True(Tablica("SELECT * FROM PonudaS WHERE ID = " & id).Rows.Count = 1, Obavijesti())
+
+        f.nudRB.Value = 1
+        f.chkDevizni.Checked = True
+        f.cboValuta.SelectedIndex = 1
+        f.nudTecaj.Value = 2
+        stavka()
+
+        Dim valuta = Tablica("SELECT VPC FROM PonudaValuta WHERE ID = " & id & " AND BrStavke = 1")
+        Assert.True(valuta.Rows.Count = 1, Obavijesti())
+        Assert.Equal(10D, CDec(valuta.Rows(0)("VPC")))
+        Assert.Equal(20D, CDec(Tablica("SELECT VPC FROM PonudaS WHERE ID = " & id & " AND BrStavke = 1").Rows(0)("VPC")))
+    End Sub
+
+    ''' <summary>The printer choice closed with the window's close box is a cancel: no printer list comes back to be saved.</summary>
+    <Fact>
+    Public Sub OtvaranjeStolovaPrinteri_ClosedWithoutChoosingReturnsNothing()
+        Dim f As New frmOtvaranjeStolovaPrinteri()
+        mForms.Add(f)
+        AddHandler f.Shown, Sub() f.Close()
+        Assert.Equal("", f.FindPrinteri("1,0,3,0,0"))
     End Sub
 
 End Class
