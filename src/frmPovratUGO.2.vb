@@ -92,15 +92,16 @@ Partial Public Class frmPovratUGO
 
 
                 ' Rows are grouped by EAN as well as article, so an article entered under two EANs
-                ' gives two rows. Each row is compared against the article's whole stock on its
-                ' own.
+                ' gives two rows. Each row is checked with the article's quantity summed over all
+                ' its rows.
                 For i As Integer = 0 To dtArtikli.Rows.Count - 1
                     Zaliha = ZalihaArtikla(cboMT.SelectedValue, Format(Date.Now, "yyyy-MM-dd HH:mm:ss"), dtArtikli.Rows(i).Item("IDArtikla"))
                     ' Reversal puts the quantity back, so this test adds it instead of
                     ' subtracting. It flags a row only when stock plus the summed quantity is
                     ' below zero, and it measures stock at the current time, not at a document
                     ' date.
-                    If Zaliha + dtArtikli.Rows(i).Item("Kolicina") < 0 Then
+                    Dim UkupnaKolicina As Decimal = CDec(dtArtikli.Compute("SUM(Kolicina)", "IDArtikla = " & dtArtikli.Rows(i).Item("IDArtikla")))
+                    If Zaliha + UkupnaKolicina < 0 Then
                         Dim drNew As DataRow = dt.NewRow
                         drNew("EAN") = dtArtikli.Rows(i).Item("EAN")
                         drNew("Naziv") = dtArtikli.Rows(i).Item("Naziv")
