@@ -283,6 +283,7 @@ Partial Public Class frmPovratUGO
 
         Izracunaj()
         Dim cmd As New SqlClient.SqlCommand("", myConnection)
+        Dim staroID As Decimal = nudIDPov.Value
         Try
             cmd.Transaction = myConnection.BeginTransaction()
             If nudIDPov.Value = 0 Then
@@ -337,7 +338,10 @@ Partial Public Class frmPovratUGO
             NovaStavka()
             txtEAN.Select()
         Catch ex As Exception
-            If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
+            If cmd.Transaction IsNot Nothing Then
+                cmd.Transaction.Rollback()
+                nudIDPov.Value = staroID
+            End If
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, ml_string(4933, "POVRATNICA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
