@@ -32,7 +32,7 @@ Partial Public Class frmPovratUGO
                 dtpDatum.Value = temp.Rows(0).Item("Datum")
                 nudGodina.Value = temp.Rows(0).Item("Godina")
                 nudIDPov.Value = temp.Rows(0).Item("ID")
-                txtNapomena.Text = temp.Rows(0).Item("Napomena")
+                txtNapomena.Text = temp.Rows(0).Item("Napomena").ToString
 
                 LockPeriod = PostojiLock(temp.Rows(0).Item("Datum"), cboMT.SelectedValue)
 
