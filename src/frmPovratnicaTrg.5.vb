@@ -99,7 +99,7 @@ Partial Public Class frmPovratnicaTrg
                 dt_Artikl = SelectResult("Select * From Artikli where ID=" & nudIDArtikla.Value, Nothing, True)
                 lblNazivArtikla.Text = dt_Artikl.Rows(0).Item("Naziv") & IIf(Len(dt_Artikl.Rows(0).Item("Sifra")) > 0, " ( " & dt_Artikl.Rows(0).Item("Sifra") & " )", "")
 
-                dt_Porez = SelectResult("Select * from PoreziPDV where ID=" & nudPDVID.Value, Nothing, True)
+                dt_Porez = SelectResult("Select * from PoreziPDV where ID=" & dt_Artikl.Rows(0).Item("Porez"), Nothing, True)
                 If dt_Porez.Rows.Count = 0 Then
                     DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4147, "PDV nije definiran !!!"), MLString.ml_string(4148, "Pretraga poreza"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     txtEAN.Select(0, Len(txtEAN.Text))
