@@ -249,6 +249,8 @@ Partial Public Class frmPovratnicaTrg
                     myRapi.Connect()
                     If myRapi.Connected Then ' if we have reached this point a partnership has been created
                         myRapi.CopyFileFromDevice(cfilename, pfilename, True) 'True' overwrites the existing PC file
+                    Else
+                        Throw New InvalidOperationException()
                     End If
                 Else
                     poruka_radim(False, ml_string(4120, "TERMINAL NIJE PRIKLJUČEN NA RAČUNALO !"), "")
