@@ -218,6 +218,7 @@ Public Class frmPregledBrojaIzdanihRacuna
             ' open.
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
