@@ -55,6 +55,7 @@ Partial Public Class frmPregledFinancijski
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
             MsgBox(ex.Message, MsgBoxStyle.Critical)
