@@ -225,7 +225,10 @@ Public Class frmPregledFinancijskiTMP
 
         Catch ex As Exception
             modSmartOffice.poruka_radim(True, "", "")
-
+            dgvFinPregled.DataSource = Nothing
+            lblPN.Text = 0
+            lblPN_Virman.Text = 0
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -299,10 +302,10 @@ Public Class frmPregledFinancijskiTMP
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
-
+            modSmartOffice.poruka_radim(True, "", "")
         Catch ex As Exception
             modSmartOffice.poruka_radim(True, "", "")
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
