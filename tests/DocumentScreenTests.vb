@@ -869,4 +869,23 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A new trade return: the first article scanned has a defined tax (VAT 1), so no "tax not
+    ''' defined" message comes up for it.
+    ''' </summary>
+    <Fact>
+    Public Sub PovratnicaTrgFirstArticleIsCheckedForItsOwnTax()
+        NaEkranu(Of frmPovratnicaTrg)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                f.txtEAN.Text = "3850001"
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.txtEAN, {New KeyEventArgs(Keys.Enter)})
+            End Sub,
+            Sub(ishod)
+                Assert.Equal(Artikl("S1"), CLng(ishod.Forme.OfType(Of frmPovratnicaTrg)().Single().nudIDArtikla.Value))
+                Assert.DoesNotContain(ishod.Poruke, Function(p) p.Contains("PDV nije definiran"))
+            End Sub)
+    End Sub
+
 End Class
