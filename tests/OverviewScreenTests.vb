@@ -354,4 +354,25 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Pregledi > Promet po vrstama plaćanja, printed after Prikaži: the report lists the totals per payment type and its per-day subreport the days.</summary>
+    <Fact>
+    Public Sub PregledFin2PrintsTheTotalsWithTheDaysInTheirSubreport()
+        NovaBaza()
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Racun(1, "2026-03-03 12:00:00", "S2", 1, 3, 1)
+
+        Using pregled As New frmPregledFin2
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 0L
+            pregled.dtpOd.Value = Ozujak
+            pregled.dtpDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim ishod As Ishod = Ishod.Prati(Sub() pregled.btnIspis.PerformClick())
+            Dim ispis = CType(SmartOffice.My.MyProject.Forms.frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+            SmartOffice.My.MyProject.Forms.frmCR.Close()
+            Assert.False(ispis.Tables(0).Columns.Contains("Datum"), ishod.ToString())
+            Assert.True(ispis.Subreports("subrptFinPoDanima").Tables(0).Columns.Contains("Datum"))
+        End Using
+    End Sub
+
 End Class
