@@ -2,6 +2,8 @@ Imports DevExpress.XtraReports.UI
 
 Partial Public Class frmPregledFinancijski
     Inherits DevExpress.XtraEditors.XtraForm
+    Dim mPrikazOd As Date
+    Dim mPrikazDo As Date
 
     ''' <summary>
     ''' Fills three sets of figures for the chosen dates and either a location or hotel stays:
@@ -11,6 +13,8 @@ Partial Public Class frmPregledFinancijski
     ''' and two labels.
     ''' </summary>
     Private Sub FinPregled()
+        mPrikazOd = dtpOd.Value
+        mPrikazDo = dtpDo.Value
         ' Shows the busy indicator; DoEvents lets it paint before the queries block the UI thread.
         ' Errors here are ignored so they cannot stop the report.
         Try

@@ -44,8 +44,8 @@ Partial Public Class frmPregledFinancijski
             mReport.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
 
             mReport.SetParameterValue("MT", cboMT.Text)
-            mReport.SetParameterValue("DatumOd", dtpOd.Value)
-            mReport.SetParameterValue("DatumDo", dtpDo.Value)
+            mReport.SetParameterValue("DatumOd", mPrikazOd)
+            mReport.SetParameterValue("DatumDo", mPrikazDo)
             mReport.SetParameterValue("VrstaRacuna", ml_string(675, "ZAKLJUČENI RAČUNI"))
             ' Adding the label text to 0.0 makes VB convert it to a Double using the current
             ' culture. Under a culture with a decimal comma, "12,50" reads as 12.5. Text that

@@ -20,6 +20,8 @@ Partial Public Class frmPregledFinancijski
         ' DaysInMonth gives the real last day, for example 29 for February in a leap year and 30
         ' for April.
         dtpDo.Value = DateSerial(Date.Now.Year, Date.Now.Month, Date.DaysInMonth(Date.Now.Year, Date.Now.Month))
+        mPrikazOd = dtpOd.Value
+        mPrikazDo = dtpDo.Value
 
         ' The hotel option starts unchecked on every load and appears only when the
         ' HotelTuristSoft setting is exactly "1". A missing setting reads as "0" and keeps it
