@@ -13,6 +13,8 @@ Public Class frmPregledFinancijskiTMP
     Dim mTable2 As DataTable = Nothing
     Dim mTable3 As DataTable = Nothing
     Dim mTableAmb As DataTable = Nothing
+    Dim mPrikazOd As Date
+    Dim mPrikazDo As Date
 
     Public Sub New()
         InitializeComponent()
@@ -41,6 +43,8 @@ Public Class frmPregledFinancijskiTMP
         ' The range starts as the whole current month. The day count comes from DaysInMonth, so
         ' February and 30-day months end correctly.
         dtpDo.Value = DateSerial(Date.Now.Year, Date.Now.Month, Date.DaysInMonth(Date.Now.Year, Date.Now.Month))
+        mPrikazOd = dtpOd.Value
+        mPrikazDo = dtpDo.Value
 
     End Sub
 
@@ -49,6 +53,8 @@ Public Class frmPregledFinancijskiTMP
     End Sub
 
     Private Sub btnPrikazi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrikazi.Click
+        mPrikazOd = dtpOd.Value
+        mPrikazDo = dtpDo.Value
         Try
             ' A failure in the busy-message call is ignored so the queries still run. DoEvents
             ' lets the form repaint before the blocking queries start.
@@ -289,8 +295,8 @@ Public Class frmPregledFinancijskiTMP
             report.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
 
             report.SetParameterValue("MT", cboMT.Text)
-            report.SetParameterValue("DatumOd", dtpOd.Value)
-            report.SetParameterValue("DatumDo", dtpDo.Value)
+            report.SetParameterValue("DatumOd", mPrikazOd)
+            report.SetParameterValue("DatumDo", mPrikazDo)
 
             report.SetParameterValue("VrstaRacuna", ml_string(4990, "NEZAKLJUČENI RAČUNI"))
 
