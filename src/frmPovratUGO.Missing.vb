@@ -106,8 +106,8 @@ Partial Public Class frmPovratUGO
     Private Sub PrikaziStavku()
         Try
             nudRB.Value = dgvPovratUGO.SelectedRows(0).Cells("BrStavke").Value
-            txtEAN.Text = dgvPovratUGO.SelectedRows(0).Cells("Sifra").Value
-            lblNazivArtikla.Text = dgvPovratUGO.SelectedRows(0).Cells("NazivArtikla").Value
+            txtEAN.Text = dgvPovratUGO.SelectedRows(0).Cells("Sifra").Value.ToString
+            lblNazivArtikla.Text = dgvPovratUGO.SelectedRows(0).Cells("NazivArtikla").Value.ToString
             nudKolicina.Value = dgvPovratUGO.SelectedRows(0).Cells("Kolicina").Value
             nudKolicinaJMJ.Value = dgvPovratUGO.SelectedRows(0).Cells("KolicinaJMJ").Value
             nudIDArtikla.Value = dgvPovratUGO.SelectedRows(0).Cells("IDArtikla").Value
