@@ -550,8 +550,7 @@ Public Class frmOpcijeGastroArtikala
 
     ''' <summary>
     ''' Shows the form modally with btnOdabir visible. Returns the group number in nudBrGrupe, or 0
-    ''' when the form was closed with btnOdustani. Only btnOdustani sets mbCancel, so any other way
-    ''' of closing also returns the group number.
+    ''' unless the form was closed with btnOdabir.
     ''' </summary>
     Public Function OdabirGrupeOpcija() As Integer
         Dim zaBrzi As String
@@ -559,7 +558,8 @@ Public Class frmOpcijeGastroArtikala
         Me.Tag = zaBrzi
         btnOdabir.Visible = True
         Try
-
+            ' Only btnOdabir clears mbCancel; any other close returns no group.
+            mbCancel = True
             Me.ShowDialog()
         Catch ex As Exception
 
