@@ -476,7 +476,17 @@ Partial Public Class frmOtpisUGO
 
 
         Catch ex As Exception
-
+            ' While the form is built there is no location yet and the query fails as a matter
+            ' of course; the buttons keep their start state until the form is shown.
+            If mFormLoaded Then
+                btnUpdateGlave.Enabled = False
+                btnSpremi.Enabled = False
+                btnUcitaj.Enabled = False
+                btnZakljuci.Enabled = False
+                btnBrisi.Enabled = False
+                btnProdArtikli.Enabled = False
+                Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
+            End If
         End Try
     End Sub
 
