@@ -309,7 +309,7 @@ Partial Public Class frmOtpisTrg
                 nudIDOtp.Value = dt.Rows(0)("ID")
 
                 txtNapomena.Text = dt.Rows(0)("Napomena").ToString
-                chkDonacija.Checked = dt.Rows(0)("donacija")
+                chkDonacija.Checked = Not IsDBNull(dt.Rows(0)("donacija")) AndAlso dt.Rows(0)("donacija")
 
                 ' Locking depends on the document's own date, not on the date currently shown.
                 LockPeriod = PostojiLock(dt.Rows(0)("Datum"), cboMT.SelectedValue)
