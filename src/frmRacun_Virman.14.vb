@@ -254,7 +254,7 @@ Partial Public Class frmRacun_Virman
             Exit Sub
         End If
 
-        Dim rapi1 As New OpenNETCF.Desktop.Communication.RAPI
+        Using rapi1 As New OpenNETCF.Desktop.Communication.RAPI
 
         Dim TaskName As String
 
@@ -298,6 +298,8 @@ Partial Public Class frmRacun_Virman
                     If rapi1.Connected = True Then
 
                         rapi1.CopyFileFromDevice(TaskName, TaskPath, True)
+                    Else
+                        Throw New Exception(ml_string(4120, "TERMINAL NIJE PRIKLJUČEN NA RAČUNALO !"))
                     End If
                 Else
                     poruka_radim(False, ml_string(4120, "TERMINAL NIJE PRIKLJUČEN NA RAČUNALO !"), "")
@@ -379,6 +381,7 @@ Partial Public Class frmRacun_Virman
         End If
 
         Me.Cursor = Cursors.Default
+        End Using
 
     End Sub
 
