@@ -324,7 +324,7 @@ Public Class frmRTArtikli
             Application.DoEvents()
 
             ' Each copy overwrites the device file and runs only while Connected is still true.
-            Dim ActiveSyncCEC As OpenNETCF.Desktop.Communication.RAPI = New OpenNETCF.Desktop.Communication.RAPI
+            Using ActiveSyncCEC As OpenNETCF.Desktop.Communication.RAPI = New OpenNETCF.Desktop.Communication.RAPI
             Dim FileNameFromPreloadArtikli As String = mSmartOfficeTalvenor & "\PT-90\SEND\ARTIKLI.TXT"
             Dim FileNameFromPreloadMT As String = mSmartOfficeTalvenor & "\PT-90\SEND\MT.TXT"
             Dim FileNameToSmartHandyArtikli As String = "\SmartHandy\SYNC\GET\ARTIKLI.TXT"
@@ -333,6 +333,7 @@ Public Class frmRTArtikli
             Try
                 If ActiveSyncCEC.DevicePresent Then
                     ActiveSyncCEC.Connect()
+                    If Not ActiveSyncCEC.Connected Then Throw New Exception(ml_string(4120, "TERMINAL NIJE PRIKLJUČEN NA RAČUNALO !"))
                     If ActiveSyncCEC.Connected Then
                         ActiveSyncCEC.CopyFileToDevice(FileNameFromPreloadArtikli, FileNameToSmartHandyArtikli, True)
                     End If
@@ -356,6 +357,7 @@ Public Class frmRTArtikli
                 XtraMessageBox.Show(ml_string(5661, "GREŠKA - PODACI NISU POSLANI !") & vbCrLf & ex.Message, ml_string(4125, "SLANJE PODATAKA NA RT"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End Try
+            End Using
         End If
 
     End Sub
