@@ -501,4 +501,29 @@ Public Class JoinedEventTests
         Assert.Equal({"1:2", "2:3"}, ispis.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("RB")) & ":" & CInt(r("Kolicina"))).ToArray())
     End Sub
 
+    ''' <summary>Ugostiteljski otpis: a pack price typed by the user stays and gives the unit price.</summary>
+    <Fact>
+    Public Sub OtpisUGO_ATypedPackPriceStaysAndGivesTheUnitPrice()
+        Dim f = Otvori(New frmOtpisUGO())
+        f.nudUdioJMJ.Value = 6
+        f.nudCijenaJMJ.Value = 2
+        f.nudCijena.Value = 18
+        Podigni(f.nudCijena, "OnLostFocus", EventArgs.Empty)
+        Assert.Equal(18D, f.nudCijena.Value)
+        Assert.Equal(3D, f.nudCijenaJMJ.Value)
+    End Sub
+
+    ''' <summary>Odjeli: an operator with the right to add departments (14) but not to change them (15) saves a new one.</summary>
+    <Fact>
+    Public Sub Odjeli_TheRightToAddSavesANewDepartment()
+        Izvrsi("INSERT INTO OperateriOpcije (IDOper, IDOpcijeOper) VALUES (7, 14)")
+        modSmartOffice.gUserID = 7
+        Dim f = Otvori(New frmOdjeli())
+        f.btnNoviUnos.PerformClick()
+        f.txtOdjelNaziv.Text = "SLASTICE"
+        mOdgovor = DialogResult.Yes
+        Podigni(f.btnSpremi, "OnClick", EventArgs.Empty)
+        Assert.Equal(1, CInt(Tablica("SELECT COUNT(*) FROM Odjeli WHERE Naziv = 'SLASTICE'").Rows(0)(0)))
+    End Sub
+
 End Class
