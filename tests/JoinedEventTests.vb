@@ -526,4 +526,26 @@ Public Class JoinedEventTests
         Assert.Equal(1, CInt(Tablica("SELECT COUNT(*) FROM Odjeli WHERE Naziv = 'SLASTICE'").Rows(0)(0)))
     End Sub
 
+    ''' <summary>Odabir opcija gastro artikala closed by its window's close box: no group is chosen.</summary>
+    <Fact>
+    Public Sub OpcijeOdabir_ClosingTheWindowChoosesNoGroup()
+        Izvrsi("INSERT INTO GrupeGastroArtikala (IDGrupe, NazivGrupe) VALUES (5, 'PRILOZI')")
+        Dim f As New frmOpcijeOdabir()
+        mForms.Add(f)
+        Dim sat As New Timer With {.Interval = 100}
+        AddHandler sat.Tick, Sub()
+                                 If f.Visible Then
+                                     sat.Stop()
+                                     f.Close()
+                                 End If
+                             End Sub
+        sat.Start()
+        Try
+            Assert.Equal(0, f.OpcijeGastroArtikala())
+        Finally
+            sat.Dispose()
+            Izvrsi("DELETE FROM GrupeGastroArtikala WHERE IDGrupe = 5")
+        End Try
+    End Sub
+
 End Class
