@@ -268,9 +268,8 @@ Public Class frmArtikliIdentifikatori
     ''' handler, it calls KopirajMaticnePodatkeUDrugeBaze when copying is enabled.
     ''' </summary>
     Private Sub dgvIdent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvIdent.KeyDown
-        ' The database check runs before the key is inspected. On a non-main database any key
-        ' pressed in this grid shows the message.
-        If OvaBaza.IsGlavna = False Then
+        ' On a non-main database Enter and Delete, the keys that change identifiers, show the message.
+        If (e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.Delete) AndAlso OvaBaza.IsGlavna = False Then
             Poruka(ml_string(3287, "MATIČNI PODACI SE DEFINIRAJU NA GLAVNOJ BAZI PODATAKA!"))
             Exit Sub
         End If
