@@ -716,9 +716,8 @@ Public Class frmHappyHour
   End Sub
 
   Private Sub dgvHHGlave_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles dgvHHGlave.KeyDown
-    ' This check runs before the key is looked at. On a database that is not the main one, any key
-    ' pressed in the grid shows the message.
-    If OvaBaza.IsGlavna = False Then
+    ' On a database that is not the main one, Delete shows the message.
+    If e.KeyCode = Keys.Delete AndAlso OvaBaza.IsGlavna = False Then
       Poruka(MLString.ml_string(3287, "MATIČNI PODACI SE DEFINIRAJU NA GLAVNOJ BAZI PODATAKA!"))
       Application.DoEvents()
       Exit Sub
