@@ -174,6 +174,30 @@ Public Class ListScreenTests
         IO.File.Delete(slika)
     End Sub
 
+    ''' <summary>The UGO price list: B is moved above A and A, now in B's old place, is ticked: A is printed, not B.</summary>
+    <Fact>
+    Public Sub IspisCjenikaUGO_AMovedAndTickedDepartmentIsTheOnePrinted()
+        Izvrsi("INSERT INTO Odjeli (ID, Naziv, Aktivan) VALUES (30, '0 ODJEL A', 1), (31, '0 ODJEL B', 1)")
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, JMJ, Ambalaza) VALUES ('ARTIKL A', 0, 1, 'OA', 30, 2, 0, 1, 0), ('ARTIKL B', 0, 1, 'OB', 31, 2, 0, 1, 0)")
+        Izvrsi("INSERT INTO Cjenik (MT, IDArtikla, Kasa, MPC1) SELECT 1, ID, 1, 10 FROM Artikli WHERE Sifra IN ('OA', 'OB')")
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
+        Dim f = Otvori(New frmIspisCjenikaUGO())
+        Dim redovi = f.dgv.Rows.Cast(Of DataGridViewRow)().ToList()
+        Dim b = redovi.FindIndex(Function(r) CInt(r.Cells("ID").Value) = 31)
+        Assert.Equal(30, CInt(f.dgv.Rows(b - 1).Cells("ID").Value))
+        f.dgv.CurrentCell = f.dgv.Rows(b).Cells("Naziv")
+        f.dgv.Rows(b).Selected = True
+        f.btnGore.PerformClick()
+        Assert.Equal("0 ODJEL A", f.dgv.Rows(b).Cells("Naziv").Value)
+        f.dgv.Rows(b).Cells("Odabir").Value = True
+        f.btnIspis.PerformClick()
+        Application.DoEvents()
+        Dim ispis = CType(SmartOffice.My.MyProject.Forms.frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        SmartOffice.My.MyProject.Forms.frmCR.Close()
+        Assert.True(ispis IsNot Nothing, Obavijesti())
+        Assert.Equal({CLng(Tablica("SELECT ID FROM Artikli WHERE Sifra = 'OA'").Rows(0)(0))}, ispis.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CLng(r("IDArtikla"))).ToArray())
+    End Sub
+
     ''' <summary>Selects the grid's row whose cell in column stupac holds vrijednost and clicks the grid, as the user picks a row.</summary>
     Private Shared Sub KlikniRed(g As DataGridView, stupac As String, vrijednost As Object)
         Dim red = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells(stupac).Value.ToString() = vrijednost.ToString())
