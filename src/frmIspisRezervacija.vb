@@ -96,6 +96,7 @@ Public Class frmIspisRezervacija
                 sReport.SetParameterValue("VrstaDokumenta", "")
             End If
 
+            poruka_radim(True, "", "")
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
         Catch ex As Exception
