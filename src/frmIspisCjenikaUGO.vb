@@ -362,6 +362,7 @@ Public Class frmIspisCjenikaUGO
             End If
 
             ' The report form is shown only after every query and parameter step has succeeded.
+            poruka_radim(True, "", "")
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
         Catch ex As Exception
