@@ -7,7 +7,7 @@ Partial Public Class frmIsporuke
 
     ''' <summary>
     ''' Builds the goods shipment overview for the date range and shows it in frmCR. An empty result
-    ''' or any error ends the method without a report or an error message.
+    ''' ends the method without a report; an error shows its message.
     ''' </summary>
     Private Sub IspisSve(ByVal DatumOd As Date, ByVal DatumDo As Date)
         Try
@@ -212,8 +212,10 @@ Partial Public Class frmIsporuke
             rp.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            Call poruka_radim(True, "", "")
         Catch ex As Exception
             Call poruka_radim(True, "", "")
+            MsgBox(ex.Message)
         End Try
 
     End Sub
