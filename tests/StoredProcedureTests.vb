@@ -481,4 +481,39 @@ Partial Public Class StoredProcedureTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Ispravak inventure, Ažuriranje NC: a line of MPC 125 with 5 of packaging at 25 % PDV and an NC of
+    ''' 80 keeps PDV 24 on 120 and its margin 120 - 80 - 24 = 16, 20 %.
+    ''' </summary>
+    <Fact>
+    Public Sub IspravakInventure_TheUpdatedMarginLeavesThePackagingOutOfThePDV()
+        NovaBaza()
+        Dim id As Long = NoviArtikl("SOK")
+        Primka(id, "2026-03-01 10:00:00", 10, 80)
+        Izvrsi("INSERT INTO InventuraG (Godina, MT, BrInventure, VrstaInventure, Datum, VrstaSkladista) VALUES (2026, 1, 1, 1, '2026-03-10', 'U')")
+        Izvrsi("INSERT INTO InventuraS (ID, BrStavke, IDArtikla, KolicinaPrije, KolicinaPoslije, NC, MPC, Ambalaza, PDVStopa) SELECT MAX(ID), 1, " & id & ", 10, 10, 0, 125, 5, 25 FROM InventuraG")
+        Dim staro As Integer = modSmartOffice.mVrstaNC
+        Dim staraBaza As clsOvaBaza = modSmartOffice.OvaBaza
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
+        Dim f As New frmIspravakInventure
+        Try
+            modSmartOffice.mVrstaNC = 1
+            modSmartOffice.OvaBaza = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(clsOvaBaza)), clsOvaBaza)
+            modSmartOffice.OvaBaza.IsGlavna = True
+            Dim ishod As Ishod = Ishod.Prati(Sub()
+                                                 f.Show()
+                                                 f.btnAzurirajNC.PerformClick()
+                                             End Sub, 300, DialogResult.Yes)
+            Dim red As DataRow = modSmartOffice.SelectResult("SELECT NC, MarzaIznos, Marza, PDVIznos FROM InventuraS WHERE IDArtikla = " & id, Nothing, True).Rows(0)
+            Assert.True(80D = CDec(red("NC")), ishod.ToString())
+            Assert.Equal(24D, Math.Round(CDec(red("PDVIznos")), 2))
+            Assert.Equal(16D, Math.Round(CDec(red("MarzaIznos")), 2))
+            Assert.Equal(20D, Math.Round(CDec(red("Marza")), 2))
+        Finally
+            f.Dispose()
+            modSmartOffice.mVrstaNC = staro
+            modSmartOffice.OvaBaza = staraBaza
+        End Try
+    End Sub
+
 End Class
