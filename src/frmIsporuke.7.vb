@@ -213,7 +213,7 @@ NemaPodataka:
 
         Catch ex As Exception
             Call poruka_radim(True, "", "")
-            T.Rollback()
+            If T IsNot Nothing AndAlso T.Connection IsNot Nothing Then T.Rollback()
             XtraMessageBox.Show(ml_string(4235, "GREŠKA PRI KREIRANJU MSI ZA DRUGE DRŽAVE") & vbCrLf & vbCrLf & ex.Message, ml_string(4206, "ISPORUKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
