@@ -70,6 +70,7 @@ Public Class frmFindBrivovik
         SendKeys.Send("{DOWN}")
 
         Try
+            mbCancel = True
             Me.ShowDialog()
         Catch ex As Exception
 
