@@ -23,6 +23,7 @@ Public Class frmFindDatum
         Try
 
             dtpDatumOd.Value = Datum
+            mbCancel = True
             Me.ShowDialog()
 
         Catch ex As Exception
