@@ -41,12 +41,13 @@ Public Class frmFindDatumOdDo
 
     Public Function FindPeriod() As String
         Try
+            mbCancel = True
             Me.ShowDialog()
         Catch ex As Exception
             Exit Try
         End Try
-        ' mbCancel starts False and only the cancel button sets it, so any other way of closing
-        ' the dialog still returns the dates.
+        ' mbCancel is set before the dialog opens and only the choose button clears it, so any
+        ' other way of closing the dialog returns "".
         If mbCancel <> True Then
             ' The two dates are converted to text in the current culture's format and joined by
             ' ";", so callers must split on ";" and parse the same way.
