@@ -92,13 +92,15 @@ Public Class frmFindHH
         SendKeys.Send("{DOWN}")
 
         Try
+            mbCancel = True
             Me.ShowDialog()
         Catch ex As Exception
 
         End Try
 
 
-        ' Only the cancel button and Escape set mbCancel. Any other close returns the ticked rows.
+        ' mbCancel is set before the dialog opens and only a choice clears it, so any other close
+        ' returns "".
         If Not mbCancel Then
             If dgvHH.Rows.Count = 0 Then Return sID
             Dim i As Integer
