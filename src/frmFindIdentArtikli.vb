@@ -51,6 +51,7 @@ Public Class frmFindIdentArtikli
         ' and KeyPreview sends it to the form, which focuses the grid.
         SendKeys.Send("{DOWN}")
         Try
+            mbCancel = True
             Me.ShowDialog()
         Catch ex As Exception
         End Try
