@@ -71,6 +71,7 @@ Public Class frmFindIdentGrupe
         'set first row...
         SendKeys.Send("{DOWN}")
         Try
+            mbCancel = True
             ' Blocks until a handler calls Close. mbCancel is read only after this returns.
             Me.ShowDialog()
         Catch ex As Exception
