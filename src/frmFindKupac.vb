@@ -161,6 +161,7 @@ Public Class frmFindKupac
         Grid()
         ' An exception from the dialog is treated as a cancel, so 0 is returned.
         Try
+            mbCancel = True
             Me.ShowDialog()
         Catch ex As Exception
             mbCancel = True
