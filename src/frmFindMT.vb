@@ -83,6 +83,7 @@ Public Class frmFindMT
         ' and moves the selection one row down.
         SendKeys.Send("{DOWN}")
         Try
+            mbCancel = True
             Me.ShowDialog()
         Catch ex As Exception
 
