@@ -62,6 +62,7 @@ Public Class frmFindOdjeli
         ' Queued before ShowDialog, because ShowDialog blocks until the form closes.
         SendKeys.Send("{DOWN}")
         Try
+            mbCancel = True
             Me.ShowDialog()
         Catch ex As Exception
 
