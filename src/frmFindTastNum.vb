@@ -77,6 +77,7 @@ Public Class frmFindTastNum
 
         Try
             lblNatpis.Text = Natpis
+            mbCancel = True
             ' Errors from showing the dialog are swallowed, so the result then depends only on
             ' mbCancel and the text.
             Me.ShowDialog()
