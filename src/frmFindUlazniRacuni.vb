@@ -1,6 +1,6 @@
 Public Class frmFindUlazniRacuni
     ''' <summary>
-    ''' Read by FindUlazniRacun after ShowDialog, and every close path sets it first.
+    ''' Set by FindUlazniRacun before ShowDialog and cleared only by a choice, then read after it.
     ''' </summary>
     Private mbCancel As Boolean
     Private gMT As Integer = 0
@@ -98,6 +98,7 @@ Public Class frmFindUlazniRacuni
         Grid()
 
         Try
+            mbCancel = True
             Me.ShowDialog()
         Catch ex As Exception
         End Try
