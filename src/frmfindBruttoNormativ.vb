@@ -21,6 +21,7 @@ Public Class frmfindBruttoNormativ
                                                       "from Kalo_Artikli where KAlo_Artikli.IDArtikla=" & CLng(IDArtikla) & ") Art " & _
                                                       "on kalo_vrste.idKala=Art.IDKala ", , True)
 
+            mbCancel = True
             Me.ShowDialog()
 
         Catch ex As Exception
