@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class frmVrstaDeklaracije
     ''' <summary>
-    ''' Starts False, so a dialog that ends without Escape or Odustani counts as confirmed.
+    ''' Set before the dialog opens and cleared only by Enter or Ispis; any other close cancels.
     ''' </summary>
     Dim mbCancel As Boolean
 
@@ -96,6 +96,7 @@ Public Class frmVrstaDeklaracije
             End If
             ' An exception from ShowDialog is swallowed. The result then depends on mbCancel and
             ' the radio state at that moment.
+            mbCancel = True
             Me.ShowDialog()
         Catch ex As Exception
 
