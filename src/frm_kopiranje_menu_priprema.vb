@@ -28,6 +28,7 @@ Public Class frm_kopiranje_menu_priprema
         ' The default is tomorrow at the current time of day, not midnight. Run at 14:30, it shows
         ' tomorrow 14:30.
         dtpVrijediOd.EditValue = DateAdd(DateInterval.Day, 1, DateTime.Now)
+        mbCancel = True
         Me.ShowDialog()
         Dim dtNew As New DataTable
         'Create DataColumn objects.
