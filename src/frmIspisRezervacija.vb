@@ -96,10 +96,12 @@ Public Class frmIspisRezervacija
                 sReport.SetParameterValue("VrstaDokumenta", "")
             End If
 
+            poruka_radim(True, "", "")
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, ml_string(6400, "PREGLED REZERVACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

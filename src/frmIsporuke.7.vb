@@ -32,10 +32,11 @@ Partial Public Class frmIsporuke
             myTable = SelectResultPovezanoPoduzece(IDPovezanogPoduzeca, "Select Max(RBMedjuSkl) as Br from MedjuSklG where Ulaz=0 and VrstaSkladista='T'" _
                                  & " and Otpremno=" & mOtpremno & " And Godina = " & mGodina)
             ' Max over no rows is NULL, so the first number becomes 1. If the query fails, the
-            ' function also returns 0.
+            ' error is passed on to the caller.
             If IsDBNull(myTable.Rows(0)("Br")) Then Return 0
             Return myTable.Rows(0)("Br")
         Catch ex As Exception
+            Throw
         End Try
     End Function
 
@@ -212,7 +213,7 @@ NemaPodataka:
 
         Catch ex As Exception
             Call poruka_radim(True, "", "")
-            T.Rollback()
+            If T IsNot Nothing AndAlso T.Connection IsNot Nothing Then T.Rollback()
             XtraMessageBox.Show(ml_string(4235, "GREŠKA PRI KREIRANJU MSI ZA DRUGE DRŽAVE") & vbCrLf & vbCrLf & ex.Message, ml_string(4206, "ISPORUKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try

@@ -13,10 +13,10 @@ Partial Public Class frmKalkulacijaTrg
 
     Private Sub PrikaziStavke2()
         Try
-            ' The INNER JOIN to PrimkeS matches by article and by receipt head equal to this
-            ' calculation's ID. A line whose article has no receipt row under that head is not
-            ' listed, and an article with several receipt rows there appears once per row.
-            Dim dt As DataTable = SelectResult(" SELECT KalkulacijeS.ID, KalkulacijeS.RB, KalkulacijeS.IDArtikla, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, KalkulacijeS.ZadnjaCijena, KalkulacijeS.FakturnaCijena, KalkulacijeS.RbtZbroj,  KalkulacijeS.RbtOsnovni_P, KalkulacijeS.RbtOsnovni_KN, KalkulacijeS.RbtDodatni1_P,  KalkulacijeS.RbtDodatni1_KN, KalkulacijeS.RbtDodatni2_P,  KalkulacijeS.RbtDodatni2_KN, KalkulacijeS.RbtDodatni3_P, KalkulacijeS.RbtDodatni3_KN,  KalkulacijeS.RbtDodatni4_P, KalkulacijeS.RbtDodatni4_KN,  KalkulacijeS.RbtDodatni5_P, KalkulacijeS.RbtDodatni5_KN, KalkulacijeS.UkupniRabat_P,  KalkulacijeS.UkupniRabat_KN, KalkulacijeS.NC,  KalkulacijeS.Marza_P, KalkulacijeS.Marza_KN, KalkulacijeS.PDV_P, KalkulacijeS.PDV_KN,  KalkulacijeS.Ambalaza, KalkulacijeS.MPC, PrimkeS.Kolicina, PrimkeS.EAN,KalkulacijeS.ZavisniTrosak  FROM Artikli INNER JOIN  KalkulacijeS ON Artikli.ID = KalkulacijeS.IDArtikla  INNER JOIN Primkes on PrimkeS.IDArtikla = KalkulacijeS.IDArtikla  WHERE KalkulacijeS.ID = " & nudIDKalk.Value & " and PrimkeS.IDGlave = " & nudIDKalk.Value & " ORDER BY KalkulacijeS.RB ", Nothing, True)
+            ' The INNER JOIN to PrimkeS matches by article, line number (RB = BrStavke) and by
+            ' receipt head equal to this calculation's ID. A line that has no receipt row under
+            ' that head is not listed.
+            Dim dt As DataTable = SelectResult(" SELECT KalkulacijeS.ID, KalkulacijeS.RB, KalkulacijeS.IDArtikla, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, KalkulacijeS.ZadnjaCijena, KalkulacijeS.FakturnaCijena, KalkulacijeS.RbtZbroj,  KalkulacijeS.RbtOsnovni_P, KalkulacijeS.RbtOsnovni_KN, KalkulacijeS.RbtDodatni1_P,  KalkulacijeS.RbtDodatni1_KN, KalkulacijeS.RbtDodatni2_P,  KalkulacijeS.RbtDodatni2_KN, KalkulacijeS.RbtDodatni3_P, KalkulacijeS.RbtDodatni3_KN,  KalkulacijeS.RbtDodatni4_P, KalkulacijeS.RbtDodatni4_KN,  KalkulacijeS.RbtDodatni5_P, KalkulacijeS.RbtDodatni5_KN, KalkulacijeS.UkupniRabat_P,  KalkulacijeS.UkupniRabat_KN, KalkulacijeS.NC,  KalkulacijeS.Marza_P, KalkulacijeS.Marza_KN, KalkulacijeS.PDV_P, KalkulacijeS.PDV_KN,  KalkulacijeS.Ambalaza, KalkulacijeS.MPC, PrimkeS.Kolicina, PrimkeS.EAN,KalkulacijeS.ZavisniTrosak  FROM Artikli INNER JOIN  KalkulacijeS ON Artikli.ID = KalkulacijeS.IDArtikla  INNER JOIN Primkes on PrimkeS.IDArtikla = KalkulacijeS.IDArtikla and PrimkeS.BrStavke = KalkulacijeS.RB  WHERE KalkulacijeS.ID = " & nudIDKalk.Value & " and PrimkeS.IDGlave = " & nudIDKalk.Value & " ORDER BY KalkulacijeS.RB ", Nothing, True)
 
             dgvKalkulacija.DataSource = dt
 
@@ -64,9 +64,9 @@ Partial Public Class frmKalkulacijaTrg
         End If
 
         Dim comm As New SqlCommand("", myConnection)
+        Dim s As SqlTransaction = Nothing
 
         Try
-            Dim s As SqlTransaction
             s = myConnection.BeginTransaction
             comm.Transaction = s
             ' With remote connections the mode comes from the per-location settings of the
@@ -145,7 +145,13 @@ Partial Public Class frmKalkulacijaTrg
                 End If
             End If
         Catch ex As Exception
-            comm.Transaction.Rollback()
+            ' A committed transaction has no connection (and the command no longer returns it):
+            ' the delete went through, only the refresh failed.
+            If s IsNot Nothing AndAlso s.Connection Is Nothing Then
+                Poruka("GREŠKA - " & ex.Message)
+                Exit Sub
+            End If
+            If s IsNot Nothing Then s.Rollback()
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4273, "GREŠKA PRI BRISANJU KALKULACIJE !"), ml_string(4274, "BRISANJE KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -425,6 +431,8 @@ Partial Public Class frmKalkulacijaTrg
                 DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3331, "UPISANI DATUM NE ODGOVARA UPISANOJ GODINI!"), ml_string(3332, "NAPOMENA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
+            ' While the form is built no cost centre is chosen yet and the lookup fails every time.
+            If cboMT.SelectedValue IsNot Nothing Then Poruka("GREŠKA - " & ex.Message)
         End Try
     End Sub
 

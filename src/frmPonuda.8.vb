@@ -40,8 +40,8 @@ Partial Public Class frmPonuda
                 Application.DoEvents()
                 Exit Sub
             End If
-            ' Rows(0) throws if the quotation row is missing. The outer Catch then only clears the
-            ' busy indicator and exits without a message.
+            ' Rows(0) throws if the quotation row is missing. The outer Catch then clears the
+            ' busy indicator and shows the error message.
             Dim dt As DataTable = SelectResult("Select * from PonudaG where ID=" & nudID.Value)
             Broj = dt.Rows(0)("Broj")
             Dim dtStavke As DataTable 'stavke ili iz PonudaValuta ili iz stavki
@@ -102,14 +102,13 @@ Partial Public Class frmPonuda
                 ' informational title and a tax summary from PonudaS.
                 informativna = True
             End If
-            ' A DBNull in any of these partner fields fails the String conversion, which ends in
-            ' the silent exit of the outer Catch.
-            Dim NazivKupca As String = dtPartner.Rows(0)("NazivTvrtke")
-            Dim AdresaKupca As String = dtPartner.Rows(0)("Adresa")
+            ' A NULL field prints as empty text.
+            Dim NazivKupca As String = dtPartner.Rows(0)("NazivTvrtke").ToString
+            Dim AdresaKupca As String = dtPartner.Rows(0)("Adresa").ToString
             Dim GradKupca As String = dtPartner.Rows(0)("PTT") & " " & dtPartner.Rows(0)("Grad")
-            Dim MBKupca As String = dtPartner.Rows(0)("MB")
-            Dim OIBKupca As String = dtPartner.Rows(0)("PB")
-            Dim DrzavaKupca As String = dtPartner.Rows(0)("Drzava")
+            Dim MBKupca As String = dtPartner.Rows(0)("MB").ToString
+            Dim OIBKupca As String = dtPartner.Rows(0)("PB").ToString
+            Dim DrzavaKupca As String = dtPartner.Rows(0)("Drzava").ToString
 
             Dim R1 As String = ""
             If informativna Then
@@ -118,7 +117,7 @@ Partial Public Class frmPonuda
                 R1 = ml_string(4852, "PONUDBA U DEVIZAMA")
             End If
 
-            ' The selected MT must have a matching row, or Rows(0) throws and the silent exit
+            ' The selected MT must have a matching row, or Rows(0) throws and the error message
             ' follows.
             Dim dtMT As DataTable = SelectResult("Select * from MT where MT=" & cboMT.SelectedValue)
             NazivMTRacuna = dtMT.Rows(0)("Grad")
@@ -161,8 +160,8 @@ Partial Public Class frmPonuda
             rpt.SetDataSource(dtStavke)
 
             frmCR.CrystalReportViewer1.ReportSource = rpt
-            ' Only the exact combinations of these two settings reach the first two branches. Both
-            ' on or both off fall to the Else, which blanks all company fields.
+            ' Company text without logo-plus-text takes the first branch and logo-plus-text the
+            ' second. Both off fall to the Else, which blanks all company fields.
             If GetSetting("Bratenex", "OM", "IspisiNazivFirmeNaA4", "1") = "1" And GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "0" Then
                 rpt.PageHeaderSection5.SectionFormat.EnableSuppress = True
                 rpt.Section2.SectionFormat.EnableSuppress = True
@@ -202,7 +201,7 @@ Partial Public Class frmPonuda
                 rpt.SetParameterValue("Iban", mIban & IIf(Len(mIban2) > 0, "," & mIban2, "") & IIf(Len(mIban3) > 0, "," & mIban3, ""))
                 rpt.SetParameterValue("Swift", mSwift & IIf(Len(mSwift2) > 0, "," & mSwift2, "") & IIf(Len(mSwift3) > 0, "," & mSwift3, ""))
 
-            ElseIf GetSetting("Bratenex", "OM", "IspisiNazivFirmeNaA4", "1") = "0" And GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "1" Then
+            ElseIf GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "1" Then
                 rpt.PageHeaderSection5.SectionFormat.EnableSuppress = True
                 rpt.Section2.SectionFormat.EnableSuppress = True
                 rpt.PageHeaderSection4.SectionFormat.EnableSuppress = False
@@ -273,7 +272,7 @@ Partial Public Class frmPonuda
                 rpt.PageHeaderSection1.SectionFormat.EnableSuppress = True
                 ' The setting is in centimetres, and 566.929133858 is twips per cm (1440 / 2.54).
                 ' For example, 2 cm gives 1133 twips. A non-integer setting such as "2.5" makes
-                ' Convert.ToInt32 throw, which ends in the silent exit.
+                ' Convert.ToInt32 throw, which ends in the error message.
                 rpt.Section2.Height = CInt(Convert.ToInt32(GetSetting("Bratenex", "OM", "VisinaMemoranduma", "2")) * 566.929133858)
                 rpt.PageFooterSection2.Height = CInt(Convert.ToInt32(GetSetting("Bratenex", "OM", "VisinaMemorandumaFooter", "0")) * 566.929133858)
             Else
@@ -337,9 +336,10 @@ Partial Public Class frmPonuda
             frmCR.Show()
 
         Catch ex As Exception
-            ' Any failure above only clears the busy indicator. No message is shown and no report
+            ' Any failure above clears the busy indicator and shows the error message. No report
             ' opens.
             poruka_radim(True)
+            Poruka(ex.Message)
             Exit Sub
         End Try
 

@@ -32,7 +32,7 @@ Partial Public Class frmPovratUGO
                 dtpDatum.Value = temp.Rows(0).Item("Datum")
                 nudGodina.Value = temp.Rows(0).Item("Godina")
                 nudIDPov.Value = temp.Rows(0).Item("ID")
-                txtNapomena.Text = temp.Rows(0).Item("Napomena")
+                txtNapomena.Text = temp.Rows(0).Item("Napomena").ToString
 
                 LockPeriod = PostojiLock(temp.Rows(0).Item("Datum"), cboMT.SelectedValue)
 
@@ -106,8 +106,8 @@ Partial Public Class frmPovratUGO
     Private Sub PrikaziStavku()
         Try
             nudRB.Value = dgvPovratUGO.SelectedRows(0).Cells("BrStavke").Value
-            txtEAN.Text = dgvPovratUGO.SelectedRows(0).Cells("Sifra").Value
-            lblNazivArtikla.Text = dgvPovratUGO.SelectedRows(0).Cells("NazivArtikla").Value
+            txtEAN.Text = dgvPovratUGO.SelectedRows(0).Cells("Sifra").Value.ToString
+            lblNazivArtikla.Text = dgvPovratUGO.SelectedRows(0).Cells("NazivArtikla").Value.ToString
             nudKolicina.Value = dgvPovratUGO.SelectedRows(0).Cells("Kolicina").Value
             nudKolicinaJMJ.Value = dgvPovratUGO.SelectedRows(0).Cells("KolicinaJMJ").Value
             nudIDArtikla.Value = dgvPovratUGO.SelectedRows(0).Cells("IDArtikla").Value
@@ -283,6 +283,7 @@ Partial Public Class frmPovratUGO
 
         Izracunaj()
         Dim cmd As New SqlClient.SqlCommand("", myConnection)
+        Dim staroID As Decimal = nudIDPov.Value
         Try
             cmd.Transaction = myConnection.BeginTransaction()
             If nudIDPov.Value = 0 Then
@@ -337,7 +338,10 @@ Partial Public Class frmPovratUGO
             NovaStavka()
             txtEAN.Select()
         Catch ex As Exception
-            If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
+            If cmd.Transaction IsNot Nothing Then
+                cmd.Transaction.Rollback()
+                nudIDPov.Value = staroID
+            End If
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, ml_string(4933, "POVRATNICA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

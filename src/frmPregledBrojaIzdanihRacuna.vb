@@ -218,9 +218,11 @@ Public Class frmPregledBrojaIzdanihRacuna
             ' open.
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, MLString.ml_string(4986, "Pregled realizacije"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             
         End Try
 

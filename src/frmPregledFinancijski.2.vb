@@ -2,6 +2,8 @@ Imports DevExpress.XtraReports.UI
 
 Partial Public Class frmPregledFinancijski
     Inherits DevExpress.XtraEditors.XtraForm
+    Dim mPrikazOd As Date
+    Dim mPrikazDo As Date
 
     ''' <summary>
     ''' Fills three sets of figures for the chosen dates and either a location or hotel stays:
@@ -11,6 +13,8 @@ Partial Public Class frmPregledFinancijski
     ''' and two labels.
     ''' </summary>
     Private Sub FinPregled()
+        mPrikazOd = dtpOd.Value
+        mPrikazDo = dtpDo.Value
         ' Shows the busy indicator; DoEvents lets it paint before the queries block the UI thread.
         ' Errors here are ignored so they cannot stop the report.
         Try
@@ -418,12 +422,18 @@ Partial Public Class frmPregledFinancijski
             End If
 
 
-            ' The indicator is cleared here and in the Catch, so it never stays on. An exception
-            ' is swallowed, and grids and labels keep whatever was assigned before the failing
-            ' query.
+            ' The indicator is cleared here and in the Catch, so it never stays on. On an
+            ' exception the grids and labels are cleared and the error message is shown.
             poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            dgvFinPregled.DataSource = Nothing
+            dgvFinPregledVirman.DataSource = Nothing
+            dgvPregledFinMPRZakljuceno.DataSource = Nothing
+            dgvPregledFinMPRZakljucenoVirman.DataSource = Nothing
+            lblPN.Text = "0,00"
+            lblPN_Virman.Text = "0,00"
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

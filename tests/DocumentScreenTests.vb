@@ -814,4 +814,78 @@ Public Class DocumentScreenTests
         AmbalazaSpremiSPartnerom(True)
     End Sub
 
+    <Fact>
+    Public Sub MedjuskladisnicaTrgMakesNoIncomingWhileTheReceivingMTHasNoOpenDay()
+        Dim izlaz As Long = CLng("00001" & Format(Date.Today, "yy") & "01" & "1".PadLeft(9, "0"c))
+        ' As the menu's Međuskladišni izlaz opens it, in the standalone program that generates the incoming one by hand.
+        NaEkranu(Of frmMedjuskladisnicaTrg)(
+            Sub(f)
+                SaveSetting("Bratenex", "OM", "Aplikacija", "2")
+                SaveSetting("Bratenex", "OM", "AutoGeneriranjeMedjuskladisniceTRG", "1")
+                Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan, Vrsta) VALUES (2, 'MT 2', 1, 3)")
+                ' A closed transfer of 3 S1 from MT 1, whose day is open, to MT 2, whose day is not.
+                Izvrsi("SET IDENTITY_INSERT MedjusklG ON; INSERT INTO MedjusklG (ID, Otpremno, Dopremno, Godina, RBMedjuskl, Datum, Ulaz, Zakljuceno, Storno, VrstaSkladista, Z) VALUES (" &
+                       izlaz & ", 1, 2, " & Date.Today.Year & ", 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 1, 0, 'T', 1); SET IDENTITY_INSERT MedjusklG OFF")
+                Izvrsi("INSERT INTO MedjusklS (IDGlave, BrStavke, IDArtikla, Kolicina, NC, MPC, PDVID, PDVStopa, EAN) VALUES (" & izlaz & ", 1, " & Artikl("S1") & ", 3, 8, 10, 1, 25, '3850001')")
+                f.chkUlaz.Checked = False
+                f.chkKonsignacija.Checked = False
+            End Sub,
+            Sub(f, partner)
+                f.nudBroj.Value = 1
+                f.btnGenerirajUlaz.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Assert.True(CInt(Vrijednost("SELECT COUNT(*) FROM MedjusklG WHERE Ulaz = 1")) = 0, ishod.ToString())
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A catering return with one article on two lines under two EANs (2 + 2) while the stock is 3,
+    ''' closed with negative stock not allowed: the article would go to -1, so it is listed and the
+    ''' return stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub PovratUGOCloseCountsAnArticlesLinesUnderAllItsEANs()
+        NaEkranu(Of frmPovratUGO)(
+            Sub(f)
+                SaveSetting("Bratenex", "OM", "NedozvoljenOdlazakUminus", "1")
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('KAVA', 2, 1, 'K1', 1, 1, 0, 0)")
+                Dim kava As Long = Artikl("K1")
+                Dim juce As String = Format(Date.Today.AddDays(-1), "yyyy-MM-dd")
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, DatumZaklj) VALUES (1, " & Date.Today.Year & ", 1, '" & juce & "', 1, 0, 'U', '" & juce & " 10:00:00')")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, Kolicina, IDArtikla, BrStavke, NC) SELECT MAX(ID), 3, " & kava & ", 1, 2 FROM PrimkeG")
+                Izvrsi("INSERT INTO PovratG (MT, Godina, BrojPovrata, Datum, PartnerID, Zakljuceno, Storno, VrstaSkladista, Z) VALUES (1, " & Date.Today.Year & ", 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 0, 'U', 1)")
+                Izvrsi("INSERT INTO PovratS (IDGlave, BrStavke, IDArtikla, UnesenaKolicina, Kolicina, UdioJMJ, NC, EAN) SELECT MAX(ID), 1, " & kava & ", 2, 2, 1, 2, '3850101' FROM PovratG")
+                Izvrsi("INSERT INTO PovratS (IDGlave, BrStavke, IDArtikla, UnesenaKolicina, Kolicina, UdioJMJ, NC, EAN) SELECT MAX(ID), 2, " & kava & ", 2, 2, 1, 2, '3850102' FROM PovratG")
+            End Sub,
+            Sub(f, partner)
+                f.nudBroj.Value = 1
+                f.btnZakljuci.PerformClick()
+            End Sub,
+            Sub(ishod)
+                SmartOffice.My.MyProject.Forms.frmArtikliUMinusu = Nothing
+                Assert.False(CBool(Vrijednost("SELECT Zakljuceno FROM PovratG")), ishod.ToString())
+                Assert.Contains("frmArtikliUMinusu", ishod.Otvoreno)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A new trade return: the first article scanned has a defined tax (VAT 1), so no "tax not
+    ''' defined" message comes up for it.
+    ''' </summary>
+    <Fact>
+    Public Sub PovratnicaTrgFirstArticleIsCheckedForItsOwnTax()
+        NaEkranu(Of frmPovratnicaTrg)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                f.txtEAN.Text = "3850001"
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.txtEAN, {New KeyEventArgs(Keys.Enter)})
+            End Sub,
+            Sub(ishod)
+                Assert.Equal(Artikl("S1"), CLng(ishod.Forme.OfType(Of frmPovratnicaTrg)().Single().nudIDArtikla.Value))
+                Assert.DoesNotContain(ishod.Poruke, Function(p) p.Contains("PDV nije definiran"))
+            End Sub)
+    End Sub
+
 End Class

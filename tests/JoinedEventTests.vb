@@ -232,6 +232,65 @@ Public Class JoinedEventTests
         Assert.DoesNotContain(f.TabPage2, f.TabControl1.TabPages.Cast(Of TabPage)())
     End Sub
 
+    ''' <summary>A new layout saved with two tables placed on it keeps both tables.</summary>
+    <Fact>
+    Public Sub Layout_ANewLayoutIsSavedWithItsTables()
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
+        Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (41, 'KASA 41', 1)")
+        Dim f = Otvori(New frmLayout())
+        f.cbo_kasa.SelectedValue = 41
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.cbo_kasa, New Object() {EventArgs.Empty})
+        f.DodajStol(10, 10, 80, 80, 0, 1)
+        f.DodajStol(120, 10, 80, 80, 0, 2)
+        ' The name of the new layout is typed into the program's InputBox and confirmed.
+        Dim sat As New Timer With {.Interval = 20}
+        AddHandler sat.Tick, Sub()
+                                 For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                     Dim polje = d.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                     If polje Is Nothing Then Continue For
+                                     sat.Stop()
+                                     polje.Text = "Terasa"
+                                     d.Controls.OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK OrElse b.Text = "OK").PerformClick()
+                                 Next
+                             End Sub
+        sat.Start()
+        Try
+            f.btnSpremiPrikaz.PerformClick()
+        Finally
+            sat.Dispose()
+        End Try
+        Assert.Equal({1, 2}, Tablica("SELECT PlanStolovaS.BrojStola FROM PlanStolovaS INNER JOIN PlanStolovaG ON PlanStolovaG.ID = PlanStolovaS.IDGlave WHERE PlanStolovaG.Naziv = 'Terasa' ORDER BY PlanStolovaS.BrojStola").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' A product made this month with two norms of the ingredient (0.2 and 0.3, 5 in all), 10 of it
+    ''' received and 4 counted: 6 used, so each line's own norm is corrected by 20 %.
+    ''' </summary>
+    <Fact>
+    Public Sub KontrolaNormativa_SpremiKeepsEachNormOfAProduct()
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza, DatumOrg) VALUES ('Brašno T1', 0, 1, 'KN1', 1, 1, 0, 0, '2026-01-02'), ('Kruh T1', 0, 1, 'KN2', 1, 1, 0, 0, '2026-01-02')")
+        Izvrsi("INSERT INTO EAN (EAN, IDArtikla, GlavniEAN) SELECT '3850091', ID, 1 FROM Artikli WHERE Sifra = 'KN1'")
+        For Each normativ In {"0.2", "0.3"}
+            Using cmd As New SqlCommand("INSERT INTO MPRGlava (Datum, MT, Godina) VALUES (@Datum, 1, @Godina)", mConn)
+                cmd.Parameters.AddWithValue("@Datum", Date.Today.AddHours(8))
+                cmd.Parameters.AddWithValue("@Godina", Date.Today.Year)
+                cmd.ExecuteNonQuery()
+            End Using
+            Izvrsi("INSERT INTO MPRNorm (ID, IDSastojka, Kolicina, Normativ, IDArtikla) VALUES ((SELECT MAX(ID) FROM MPRGlava), " & Artikl("KN1") & ", 10, " & normativ & ", " & Artikl("KN2") & ")")
+        Next
+        Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, DatumZaklj) VALUES (1, " & Date.Today.Year & ", 72, '" & Format(Date.Today, "yyyy-MM-dd") & "', 1, 0, 'U', '" & Format(Date.Today, "yyyy-MM-dd") & " 07:00:00')")
+        Izvrsi("INSERT INTO PrimkeS (IDGlave, Kolicina, IDArtikla, BrStavke, NC, MPC) SELECT MAX(ID), 10, " & Artikl("KN1") & ", 1, 1, 0 FROM PrimkeG")
+        Dim f = Otvori(New frmKontrolaNormativa())
+        f.txtSastojak.Text = "3850091"
+        Podigni(f.txtSastojak, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        f.nudStvarnoStanje.Value = 4
+        mOdgovor = DialogResult.Yes
+        f.btnPrikazi.PerformClick()
+        f.btnSpremi.PerformClick()
+        Assert.Equal({0.24D, 0.36D}, Tablica("SELECT Normativ FROM MPRNorm WHERE IDArtikla = " & Artikl("KN2") & " ORDER BY Normativ").Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0))).ToArray())
+    End Sub
+
     <Fact>
     Public Sub MTBrivovikPPOper_ChangeOfAnMTIsSaved()
         ' Aplikacija 1 (back office) keeps the MT screen read-only; a standalone one edits it.
@@ -252,6 +311,38 @@ Public Class JoinedEventTests
         Dim red = Tablica("SELECT Adresa, Tel1 FROM MT WHERE MT = 1").Rows(0)
         Assert.True("Ilica 5" = CStr(red("Adresa")), String.Join(" | ", mPoruke))
         Assert.Equal("01 555 1234", CStr(red("Tel1")))
+    End Sub
+
+    <Fact>
+    Public Sub MTBrivovikPPOper_OneClickUnticksALinkedOperatorAndTheSaveDropsTheLink()
+        SaveSetting("Bratenex", "OM", "Aplikacija", "2")
+        Dim f = Otvori(New frmMTBrivovikPPOper())
+        Try
+            f.dgvMT.ClearSelection()
+            f.dgvMT.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("MT").Value) = 1).Selected = True
+            ' The seeded operator is linked to MT 1 (MTOper): its row comes ticked.
+            f.NapuniOper("")
+            f.dgvOperateri.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("ID").Value) = 1).Selected = True
+            Podigni(f.dgvOperateri, "OnClick", EventArgs.Empty)
+            mOdgovor = DialogResult.Yes
+            f.btnSpremi.PerformClick()
+            Assert.Equal(0, CInt(Tablica("SELECT COUNT(*) FROM MTOper WHERE MT = 1 AND IDOper = 1").Rows(0)(0)))
+        Finally
+            Izvrsi("DELETE FROM MTOper WHERE MT = 1 AND IDOper = 1; INSERT INTO MTOper (MT, IDOper) VALUES (1, 1)")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MT_AnInactiveSiteLoadedAfterAnActiveOneShowsInactive()
+        Izvrsi("INSERT INTO MT (MT, NazivMT, Adresa, Aktivan, Vrsta) VALUES (31, 'ZATVORENO', 'Ilica 9', 0, 3)")
+        Dim f = Otvori(New frmMT())
+        f.EnableKontrole()
+        f.nudID.Value = 1
+        Podigni(f.nudID, "OnLostFocus", EventArgs.Empty)
+        f.nudID.Value = 31
+        Podigni(f.nudID, "OnLostFocus", EventArgs.Empty)
+        Assert.Equal("ZATVORENO", f.txtNaziv.Text)
+        Assert.True(f.rbNeaktivan.Checked AndAlso Not f.rbAktivan.Checked)
     End Sub
 
     <Fact>
@@ -355,6 +446,105 @@ Public Class JoinedEventTests
             Assert.False(f.btnSync.Enabled)
         Finally
             f.Timer2.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub KalkulacijaTrg_ChangingADiscountTakesTheCostShareFromTheNetPrice()
+        Dim f = Otvori(New frmKalkulacijaTrg())
+        f.nudIznosRacuna.Value = 1000
+        f.nudZavisniTroskovi.Value = 50
+        f.nudFakturna.Value = 100
+        f.nudRbtPosto.Value = 10
+        ' Net 90 of an invoice of 1000 bears 90 / 1000 of the costs of 50.
+        Assert.Equal(4.5D, f.nudTrosak.Value)
+        Assert.Equal(94.5D, f.nudNC.Value)
+    End Sub
+
+    <Fact>
+    Public Sub KalkulacijaTrg_DeletingALineLeavesTheReceiptOfTheSameNumber()
+        ' Calculation 907 and trade receipt 907 of MT 1 take the same key (MT, year, 1, number).
+        Dim id As Long = CLng("00001" & Format(Date.Today, "yy") & "1" & "907".PadLeft(10, "0"c))
+        Izvrsi("SET IDENTITY_INSERT KalkulacijeG ON; INSERT INTO KalkulacijeG (ID, MT, Godina, Broj, Datum, Zakljuceno, Storno) VALUES (" & id & ", 1, " & Date.Today.Year & ", 907, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0); SET IDENTITY_INSERT KalkulacijeG OFF")
+        Izvrsi("SET IDENTITY_INSERT PrimkeG ON; INSERT INTO PrimkeG (ID, MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista) VALUES (" & id & ", 1, " & Date.Today.Year & ", 907, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'T'); SET IDENTITY_INSERT PrimkeG OFF")
+        For rb = 1 To 3
+            Izvrsi("INSERT INTO KalkulacijeS (ID, RB, IDArtikla, FakturnaCijena, NC, MPC) VALUES (" & id & ", " & rb & ", " & Artikl("S1") & ", 8, 8, 10)")
+            Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, NC, MPC) VALUES (" & id & ", " & rb & ", " & Artikl("S1") & ", " & rb & ", 8, 10)")
+        Next
+        Dim f = Otvori(New frmKalkulacijaTrg())
+        f.nudIDKalk.Value = id
+        f.nudRB.Value = 2
+        mOdgovor = DialogResult.Yes
+        Podigni(f.dgvKalkulacija, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        Assert.Equal({1L, 2L}, Tablica("SELECT RB FROM KalkulacijeS WHERE ID = " & id & " ORDER BY RB").Rows.Cast(Of DataRow).Select(Function(r) CLng(r(0))).ToArray())
+        ' The receipt, made on its own screen, keeps its three lines.
+        Assert.Equal({"1:1", "2:2", "3:3"}, Tablica("SELECT BrStavke, Kolicina FROM PrimkeS WHERE IDGlave = " & id & " ORDER BY BrStavke").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub KalkulacijaTrg_ReceiptAndCalculationPrintsEachLineOnce()
+        SaveSetting("Bratenex", "OM", "PrimkaKalkulacija", "1")
+        ' Calculation 909 and its receipt, with the same article on two lines.
+        Dim id As Long = CLng("00001" & Format(Date.Today, "yy") & "1" & "909".PadLeft(10, "0"c))
+        Izvrsi("SET IDENTITY_INSERT KalkulacijeG ON; INSERT INTO KalkulacijeG (ID, MT, Godina, Broj, Datum, Zakljuceno, Storno) VALUES (" & id & ", 1, " & Date.Today.Year & ", 909, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0); SET IDENTITY_INSERT KalkulacijeG OFF")
+        Izvrsi("SET IDENTITY_INSERT PrimkeG ON; INSERT INTO PrimkeG (ID, MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista) VALUES (" & id & ", 1, " & Date.Today.Year & ", 909, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'T'); SET IDENTITY_INSERT PrimkeG OFF")
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza, JMJ) VALUES ('VODA', 9, 1, 'S909', 1, 1, 0, 0, 1)")
+        For rb = 1 To 2
+            Izvrsi("INSERT INTO KalkulacijeS (ID, RB, IDArtikla, FakturnaCijena, NC, MPC) VALUES (" & id & ", " & rb & ", " & Artikl("S909") & ", 8, 8, 10)")
+            Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, NC, MPC) VALUES (" & id & ", " & rb & ", " & Artikl("S909") & ", " & rb + 1 & ", 8, 10)")
+        Next
+        Dim f = Otvori(New frmKalkulacijaTrg())
+        f.nudIDKalk.Value = id
+        f.btnIspis.PerformClick()
+        Dim ispis = CType(SmartOffice.My.MyProject.Forms.frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        SmartOffice.My.MyProject.Forms.frmCR.Close()
+        Assert.Equal({"1:2", "2:3"}, ispis.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("RB")) & ":" & CInt(r("Kolicina"))).ToArray())
+    End Sub
+
+    ''' <summary>Ugostiteljski otpis: a pack price typed by the user stays and gives the unit price.</summary>
+    <Fact>
+    Public Sub OtpisUGO_ATypedPackPriceStaysAndGivesTheUnitPrice()
+        Dim f = Otvori(New frmOtpisUGO())
+        f.nudUdioJMJ.Value = 6
+        f.nudCijenaJMJ.Value = 2
+        f.nudCijena.Value = 18
+        Podigni(f.nudCijena, "OnLostFocus", EventArgs.Empty)
+        Assert.Equal(18D, f.nudCijena.Value)
+        Assert.Equal(3D, f.nudCijenaJMJ.Value)
+    End Sub
+
+    ''' <summary>Odjeli: an operator with the right to add departments (14) but not to change them (15) saves a new one.</summary>
+    <Fact>
+    Public Sub Odjeli_TheRightToAddSavesANewDepartment()
+        Izvrsi("INSERT INTO OperateriOpcije (IDOper, IDOpcijeOper) VALUES (7, 14)")
+        modSmartOffice.gUserID = 7
+        Dim f = Otvori(New frmOdjeli())
+        f.btnNoviUnos.PerformClick()
+        f.txtOdjelNaziv.Text = "SLASTICE"
+        mOdgovor = DialogResult.Yes
+        Podigni(f.btnSpremi, "OnClick", EventArgs.Empty)
+        Assert.Equal(1, CInt(Tablica("SELECT COUNT(*) FROM Odjeli WHERE Naziv = 'SLASTICE'").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Odabir opcija gastro artikala closed by its window's close box: no group is chosen.</summary>
+    <Fact>
+    Public Sub OpcijeOdabir_ClosingTheWindowChoosesNoGroup()
+        Izvrsi("INSERT INTO GrupeGastroArtikala (IDGrupe, NazivGrupe) VALUES (5, 'PRILOZI')")
+        Dim f As New frmOpcijeOdabir()
+        mForms.Add(f)
+        Dim sat As New Timer With {.Interval = 100}
+        AddHandler sat.Tick, Sub()
+                                 If f.Visible Then
+                                     sat.Stop()
+                                     f.Close()
+                                 End If
+                             End Sub
+        sat.Start()
+        Try
+            Assert.Equal(0, f.OpcijeGastroArtikala())
+        Finally
+            sat.Dispose()
+            Izvrsi("DELETE FROM GrupeGastroArtikala WHERE IDGrupe = 5")
         End Try
     End Sub
 
