@@ -662,9 +662,11 @@ Public Class frmKontrolaNormativa
                     ' The comma is replaced with a dot so the number forms a valid SQL literal
                     ' under a culture that uses the decimal comma. Only the lines with this row's
                     ' old norm change. MprGlava is filtered on Datum, as in the consumption total.
+                    cmd.Parameters.Clear()
+                    cmd.Parameters.AddWithValue("@StariNormativ", DataGridView2.Rows(n).Cells("ProdNormativ").Value)
                     strSQL = "Update MprNorm SET Normativ = " & Replace(DataGridView2.Rows(n).Cells("NormativOK").Value, ",", ".") _
                             & " where IDArtikla=" & DataGridView2.Rows(n).Cells("IDArtiklaOK").Value _
-                            & " and Normativ=" & Replace(DataGridView2.Rows(n).Cells("ProdNormativ").Value, ",", ".") _
+                            & " and Normativ=@StariNormativ" _
                             & " and  IDSastojka=" & nudIDSastojka.Value _
                             & " and ID IN (Select ID from MprGlava where MT=" & cboMT.SelectedValue & " and Datum between '" _
                                 & Format(DtDatum, "yyyy-MM-dd HH:mm:ss") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "')"
@@ -676,7 +678,7 @@ Public Class frmKontrolaNormativa
                     strSQL = "Update ProizvodnjaN SET NormativNetto = " & Replace(DataGridView2.Rows(n).Cells("NormativOK").Value, ",", ".") & _
                              ", NormativBrutto = " & Replace(DataGridView2.Rows(n).Cells("NormativOK").Value, ",", ".") & _
                             " where IDArtikla=" & DataGridView2.Rows(n).Cells("IDArtiklaOK").Value _
-                            & " and NormativNetto=" & Replace(DataGridView2.Rows(n).Cells("ProdNormativ").Value, ",", ".") _
+                            & " and NormativNetto=@StariNormativ" _
                             & " and  IDSastojka=" & nudIDSastojka.Value _
                             & " and ID IN (Select ID from ProizvodnjaG where MT=" & cboMT.SelectedValue & " and Datum between '" _
                                 & Format(DtDatum, "yyyy-MM-dd HH:mm:ss") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "')"
