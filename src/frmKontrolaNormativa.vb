@@ -365,11 +365,10 @@ Public Class frmKontrolaNormativa
                 ' Slots follow the DataGridView2 column order: Ispravi, ID, name, norm,
                 ' consumption, share %, new norm, new consumption.
                 Dim nRow(7)
-                Dim obradeni As New List(Of String)
+                Dim obradeni As New HashSet(Of String)
 
                 For n As Integer = 0 To DataGridView1.RowCount - 1
-                    If obradeni.Contains(CStr(DataGridView1.Rows(n).Cells("IDArtikla").Value)) Then Continue For
-                    obradeni.Add(CStr(DataGridView1.Rows(n).Cells("IDArtikla").Value))
+                    If Not obradeni.Add(CStr(DataGridView1.Rows(n).Cells("IDArtikla").Value)) Then Continue For
                     ' Uses the same three sources and filters as the total in PostaviArtikl, split
                     ' by product and norm. When the start dates match, the PostoProdaje shares add
                     ' up to about 100.
