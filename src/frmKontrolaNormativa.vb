@@ -427,7 +427,7 @@ Public Class frmKontrolaNormativa
                             ' 60.
                             nRow(5) = nRow(4) / lblPotrosnjaNormativi.Text * 100
                             ' New norm = old norm × (1 + ratio). Example: 0.2 × 1.3 = 0.26.
-                            nRow(6) = dt.Rows(n1).Item("Normativ") + dt.Rows(n1).Item("Normativ") * Razlika
+                            nRow(6) = nRow(3) + nRow(3) * Razlika
                             nRow(7) = nRow(4) + nRow(4) * Razlika
 
                             DataGridView2.Rows.Add(nRow)
