@@ -122,11 +122,12 @@ Public Class frmIspisCjenikaUGO
                     ' Slot 0 starts as Nothing and takes the first ticked ID. Each later tick
                     ' grows the array by one. With nothing ticked, the array stays a single
                     ' Nothing and no department is printed.
+                    Dim idOdjela As Long = CLng(IIf(dgv.Rows(i).Cells("mID").Value = 0, dgv.Rows(i).Cells("ID").Value, dgv.Rows(i).Cells("mID").Value))
                     If SelectedIDsOdjela(0) = Nothing Then
-                        SelectedIDsOdjela(0) = CLng(IIf(dgv.Rows(i).Cells("mID").Value = 0, dgv.Rows(i).Cells("ID").Value, dgv.Rows(i).Cells("mID").Value))
+                        SelectedIDsOdjela(0) = idOdjela
                     Else
                         ReDim Preserve SelectedIDsOdjela(UBound(SelectedIDsOdjela) + 1)
-                        SelectedIDsOdjela(UBound(SelectedIDsOdjela)) = CLng(IIf(dgv.Rows(i).Cells("mID").Value = 0, dgv.Rows(i).Cells("ID").Value, dgv.Rows(i).Cells("mID").Value))
+                        SelectedIDsOdjela(UBound(SelectedIDsOdjela)) = idOdjela
                     End If
                 End If
             Next
