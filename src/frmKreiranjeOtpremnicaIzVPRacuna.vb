@@ -100,7 +100,8 @@ Public Class frmKreiranjeOtpremnicaIzVPRacuna
             If LastDokID <> 0 Then
                 Try
                     cmd.Parameters.Clear()
-                    cmd.CommandText = "DELETE FROM OtpremnicaS where ID=" & LastDokID & " DELETE FROM OtpremnicaG where ID=" & LastDokID
+                    cmd.CommandText = "DELETE FROM OtpremnicaS where ID=@ID DELETE FROM OtpremnicaG where ID=@ID"
+                    cmd.Parameters.AddWithValue("@ID", LastDokID)
                     cmd.ExecuteNonQuery()
                 Catch
                 End Try
