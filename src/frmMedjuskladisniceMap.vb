@@ -100,7 +100,7 @@ Public Class frmMedjuskladisniceMap
 
             PofarbajGrid()
         Catch ex As Exception
-            MessageBox.Show(ex.Message)
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message)
         End Try
     End Sub
 
