@@ -16,16 +16,9 @@ Partial Public Class frmPonuda
                 nudIDArtikla.Value = frmFindPLU.FindPLU(0, 2, 9, 0, 3, 1, 96, 0, False, 4, Nothing)
             Else
                 Try
-                    ' The type check reads the article already held in nudIDArtikla; the typed
-                    ' code is looked up in EAN whatever that article's type is.
-                    Dim aPrLista As DataTable = SelectResult("Select * from Artikli where ID=" & nudIDArtikla.Value, , True)
-                    If aPrLista.Rows.Count > 0 Then
-                        If aPrLista.Rows(0).Item("Vrsta") = 1 Then
-                            mPLU = True
-                        End If
-                    End If
+                    ' The typed code is looked up in EAN whatever the type of the article
+                    ' already held in nudIDArtikla; mPLU is still False here.
                     Dim mP As DataTable = Nothing
-                    mPLU = False
                     If Not mPLU Then
                         mP = SelectResult("Select * from EAN where EAN='" & Replace(txtEAN.Text, "'", "''") & "'", , True)
                         If mP.Rows.Count = 0 Then
