@@ -159,12 +159,10 @@ Public Class frmOpcijeOperatora
                  "(IDOper, IDOpcijeOper) " & _
                  " VALUES ( " & IDOper & "," & IDOpcije & " )"
             xcmd.CommandText = xstring
-            ' A failed insert shows its own message and is passed on to the caller, which stops
-            ' the loop before the final saved message.
+            ' A failed insert is passed on to the caller, which shows the one error message and
+            ' stops the loop before the final saved message.
             xcmd.ExecuteNonQuery()
         Catch ex As Exception
-            poruka_radim(True, "", "")
-            XtraMessageBox.Show(MLString.ml_string(4723, "GREŠKA PRI SNIMANJU OPCIJA DJELATNIKA !"), MLString.ml_string(1611, "Djelatnici"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Throw
         End Try
     End Sub
