@@ -27,7 +27,7 @@ Partial Public Class frmPovratUGO
 
         If XtraMessageBox.Show(MLString.ml_string(3349, "Jeste li sigurni ?"), MLString.ml_string(4115, "Povlačenje podataka s RT-a."), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
         ' The RAPI instance is created for every model but only used in the RTModel "2" branches.
-        Dim rtRT As New OpenNETCF.Desktop.Communication.RAPI
+        Using rtRT As New OpenNETCF.Desktop.Communication.RAPI
         If GetSetting("Bratenex", "OM", "RTModel", "0") <> "2" Then
             Dim myFileRT As String = GetSetting("Bratenex", "OM", "RTProgram", "C:\")
             Try
@@ -37,7 +37,6 @@ Partial Public Class frmPovratUGO
                 Shell(myFileRT, AppWinStyle.Hide, True, -1)
             Catch ex As Exception
                 XtraMessageBox.Show(MLString.ml_string(3382, "GREŠKA") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                rtRT.Dispose()
                 Exit Sub
             End Try
         ElseIf GetSetting("Bratenex", "OM", "RTModel", "0") = "2" Then
@@ -63,7 +62,6 @@ Partial Public Class frmPovratUGO
                     ' it is closed.
                     System.Threading.Thread.Sleep(2000)
                     modSmartOffice.poruka_radim(True, "", "")
-                    rtRT.Dispose()
                     Exit Sub
                 End If
                 modSmartOffice.poruka_radim(True, "", "")
@@ -77,7 +75,6 @@ Partial Public Class frmPovratUGO
             Catch ex As Exception
                 modSmartOffice.poruka_radim(True, "", "")
                 XtraMessageBox.Show(MLString.ml_string(4124, "GREŠKA - PODACI NISU POVUČENI !") & vbCrLf & ex.Message, MLString.ml_string(4125, "SLANJE PODATAKA NA RT"), MessageBoxButtons.OK, MessageBoxIcon.Error)
-                rtRT.Dispose()
                 Exit Sub
             End Try
 
@@ -85,7 +82,7 @@ Partial Public Class frmPovratUGO
 
         ' All models reach this second confirmation: the external-program ones after Shell
         ' returns, and model "2" after the pull and delete.
-        If XtraMessageBox.Show(MLString.ml_string(4126, "ŽELITE LI UČITATI PODATKE?"), MLString.ml_string(4127, "UČITAVANJE SA RT-A"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then rtRT.Dispose() : Exit Sub
+        If XtraMessageBox.Show(MLString.ml_string(4126, "ŽELITE LI UČITATI PODATKE?"), MLString.ml_string(4127, "UČITAVANJE SA RT-A"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
 
         Me.Cursor = Cursors.WaitCursor
         Dim Uspjesno As Boolean
@@ -116,7 +113,6 @@ Partial Public Class frmPovratUGO
         ElseIf GetSetting("Bratenex", "OM", "RTModel", "0") = "3" Then
             Uspjesno = Cipherlab8200(cboMT.SelectedValue)
         End If
-        rtRT.Dispose()
 
 
         If Uspjesno = True Then
@@ -131,6 +127,7 @@ Partial Public Class frmPovratUGO
             XtraMessageBox.Show(MLString.ml_string(4938, "Greška pri kreiranju povrata s podacima iz RT-a. "), MLString.ml_string(4939, "RT povrat"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
         Me.Cursor = Cursors.Default
+        End Using
     End Sub
 
 #Region "PRVI TAB"
