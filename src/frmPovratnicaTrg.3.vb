@@ -39,6 +39,8 @@ Partial Public Class frmPovratnicaTrg
     ''' </summary>
     Private Sub PrikaziStavku()
         Try
+            ' A click beside the rows (header, empty area) leaves no row selected: nothing to show.
+            If dgvPovrat.SelectedRows.Count = 0 Then Exit Sub
             Dim temp As DataTable = Nothing
 
             temp = modSmartOffice.SelectResult("SELECT PovratS.IDGlave, PovratS.BrStavke, PovratS.IDArtikla, " & _
