@@ -556,7 +556,7 @@ Public Class frmPregledAmbalaze
             ' and the replaced report is disposed.
             Dim stari As IDisposable = TryCast(frmCR.CrystalReportViewer1.ReportSource, IDisposable)
             frmCR.CrystalReportViewer1.ReportSource = rpt
-            If stari IsNot Nothing AndAlso stari IsNot rpt Then stari.Dispose()
+            If stari IsNot Nothing Then stari.Dispose()
             ' MLW Translation before message
             rpt.SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
             rpt.SetParameterValue("mPartner", ml_string(95, "Partner:"))
