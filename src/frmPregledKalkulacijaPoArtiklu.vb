@@ -162,7 +162,7 @@ Public Class frmPregledKalkulacijaPoArtiklu
             " KalkulacijeS.NC, KalkulacijeS.Marza_P as Marza, KalkulacijeS.PDV_P as PDV,  KalkulacijeS.Ambalaza, KalkulacijeS.MPC " & _
             " FROM KalkulacijeS INNER JOIN  KalkulacijeG ON KalkulacijeS.ID = KalkulacijeG.ID LEFT JOIN  Adresar ON KalkulacijeG.Dobavljac = Adresar.ID " & _
             " WHERE KalkulacijeG.Godina=" & Me.nudGodina.Value & " and KalkulacijeS.IDArtikla = " & Me.nudIDArtikla.Value & _
-            " and KalkulacijeG.MT=" & Me.cboMT.SelectedValue & " and KalkulacijeG.Zakljuceno=1 and KalkulacijeG.Storno=0" & _
+            " and (" & Me.cboMT.SelectedValue & "=0 or KalkulacijeG.MT=" & Me.cboMT.SelectedValue & ") and KalkulacijeG.Zakljuceno=1 and KalkulacijeG.Storno=0" & _
             " UNION ALL " & _
             " SELECT KalkulacijeG.Godina, KalkulacijeG.Broj, KalkulacijeG.DatumZaklj as Datum, isnull(Adresar.NazivTvrtke,'???') + ' - STORNO' as Dobavljač ," & _
             " KalkulacijeG.VrijediOd, KalkulacijeS.ZadnjaCijena, KalkulacijeS.FakturnaCijena, " & _
@@ -172,7 +172,7 @@ Public Class frmPregledKalkulacijaPoArtiklu
             " KalkulacijeG ON KalkulacijeS.ID = KalkulacijeG.ID LEFT JOIN " & _
             " Adresar ON KalkulacijeG.Dobavljac = Adresar.ID " & _
             " WHERE KalkulacijeG.Godina=" & Me.nudGodina.Value & " and KalkulacijeS.IDArtikla = " & Me.nudIDArtikla.Value & _
-            " and KalkulacijeG.MT=" & Me.cboMT.SelectedValue & " and KalkulacijeG.Zakljuceno=1 and KalkulacijeG.Storno=1" & _
+            " and (" & Me.cboMT.SelectedValue & "=0 or KalkulacijeG.MT=" & Me.cboMT.SelectedValue & ") and KalkulacijeG.Zakljuceno=1 and KalkulacijeG.Storno=1" & _
             " ORDER BY KalkulacijeG.Godina, KalkulacijeG.DatumZaklj", Nothing, True)
             Me.dgvPregled.DataSource = Rst
             ' Scrolls to the last row, the latest closing date under the ORDER BY. This is skipped
@@ -244,6 +244,7 @@ Public Class frmPregledKalkulacijaPoArtiklu
         Catch ex As Exception
 
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(5008, "Greška ! (") & ex.Message & ")", MLString.ml_string(5010, "Kalkulacije po artiklu"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         
     End Sub
