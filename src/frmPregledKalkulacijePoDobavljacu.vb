@@ -29,10 +29,10 @@ Public Class frmPregledKalkulacijePoDobavljacu
         Me.cboMT.SelectedValue = CLng(Val(GetSetting("Bratenex", "OM", "DefMT", "0")))
 
         ' The leading space in ' SVI DOBAVLJAČI' sorts it before names that start with a letter,
-        ' so ID 0 normally heads the list. The WHERE applies only to the second SELECT, so the ID
-        ' 0 row appears only if at least one Adresar row has Dobavljac=1. UNION also drops
+        ' so ID 0 normally heads the list. The WHERE applies only to the first SELECT, so only
+        ' suppliers are listed and the ID 0 row appears if Adresar holds any row. UNION also drops
         ' duplicate ID/name pairs.
-        Me.cboDobavljac.DataSource = SelectResult("SELECT ID,NazivTvrtke from Adresar UNION SELECT 0 as ID, ' SVI DOBAVLJAČI' as NazivTvrtke from Adresar WHERE Dobavljac=1 order by NazivTvrtke", Nothing, True)
+        Me.cboDobavljac.DataSource = SelectResult("SELECT ID,NazivTvrtke from Adresar WHERE Dobavljac=1 UNION SELECT 0 as ID, ' SVI DOBAVLJAČI' as NazivTvrtke from Adresar order by NazivTvrtke", Nothing, True)
         Me.cboDobavljac.DisplayMember = "NazivTvrtke"
         Me.cboDobavljac.ValueMember = "ID"
 
@@ -248,6 +248,7 @@ Public Class frmPregledKalkulacijePoDobavljacu
     End Sub
 
     Private Sub btnIspis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIspis.Click
+        If Me.dgvKalkPoDobav.DataSource Is Nothing Then Exit Sub
         Dim rep As New rptPregledKalkPoDobav
         ' The report prints whatever the grid was last loaded with, not a fresh query for the
         ' current selections.
