@@ -231,9 +231,11 @@ Public Class frmPregledKonzumacija
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(5015, "PREGLED KONZUMACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
