@@ -268,7 +268,7 @@ Public Class frmPregledMinKolicina
             Dim i As Integer
             For i = 0 To Me.dgv.Rows.Count - 1
                 dr = dtIspis.NewRow()
-                dr("MT") = IIf(dgv.Rows(i).Cells("MT").Value, 1, 0)
+                dr("MT") = dgv.Rows(i).Cells("MT").Value
                 dr("NazivMT") = dgv.Rows(i).Cells("NazivMT").Value
                 dr("OdjelID") = dgv.Rows(i).Cells("OdjelID").Value
                 dr("OdjelNaziv") = dgv.Rows(i).Cells("OdjelNaziv").Value
@@ -314,9 +314,11 @@ Public Class frmPregledMinKolicina
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            Poruka(MLString.ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
     End Sub
@@ -340,6 +342,7 @@ Public Class frmPregledMinKolicina
         ' Index 6 is MinKolicina in the designer's column order; moving or inserting a column
         ' before it changes which cell triggers the save.
         If e.ColumnIndex = 6 Then
+            Dim mRazlika As Object = dgv.Rows(e.RowIndex).Cells("Razlika").Value
             Try
 
                 ' "0 +" forces a numeric conversion, so non-numeric input throws here and goes to
@@ -355,8 +358,8 @@ Public Class frmPregledMinKolicina
                 ' existed before.
                 cmm.CommandText = " DELETE FROM MinKolicine where MT=@MT and IDArtikla=@IDArtikla; " & _
                                   " INSERT INTO MinKolicine (MT,IDArtikla,MinKolicina) Values (@MT,@IDArtikla,@MinKolicina)"
-                ' The cost centre comes from the combo as it is now, not from the row's MT column.
-                cmm.Parameters.AddWithValue("@MT", cboMT.SelectedValue)
+                ' The cost centre comes from the row's MT column, not from the combo as it is now.
+                cmm.Parameters.AddWithValue("@MT", dgv.Rows(e.RowIndex).Cells("MT").Value)
                 cmm.Parameters.AddWithValue("@IDArtikla", dgv.Rows(e.RowIndex).Cells("IDArtikla").Value)
                 cmm.Parameters.AddWithValue("@MinKolicina", CDbl(dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value))
                 cmm.ExecuteNonQuery()
@@ -364,7 +367,8 @@ Public Class frmPregledMinKolicina
             Catch ex As Exception
                 ' Restores the text saved in CellBeginEdit when conversion or the database write
                 ' fails.
-                dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(0 + CDbl(mCellPodaci), "#,##0.000")
+                dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = If(mCellPodaci = "", mCellPodaci, Format(0 + CDbl(mCellPodaci), "#,##0.000"))
+                dgv.Rows(e.RowIndex).Cells("Razlika").Value = mRazlika
             End Try
         End If
 
