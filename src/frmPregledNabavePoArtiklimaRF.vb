@@ -322,8 +322,11 @@ Public Class frmPregledNabavePoArtiklimaRF
                 cmdMain.ExecuteNonQuery()
 
                 ' Exit Try skips both the grid update and the final poruka_radim call, so the grid
-                ' keeps the previous results.
+                ' is cleared here.
                 If dt.Rows.Count = 0 Then
+                    If dgv.DataSource IsNot Nothing Then
+                        CType(dgv.DataSource, DataTable).Rows.Clear()
+                    End If
                     poruka_radim(True, "", "")
                     Exit Try
                 End If
@@ -348,7 +351,7 @@ Public Class frmPregledNabavePoArtiklimaRF
                     tableTemp.Rows.Add(dr)
                 Next
 
-            ElseIf cboMT.SelectedValue = -1 Then
+            ElseIf cboMT.SelectedValue = -1 OrElse lblMT.Text = "0" Then
 
                 ' Calls the procedure once per active MT and appends the rows in MT order. MTs
                 ' with no matching rows are skipped.
@@ -395,8 +398,8 @@ Public Class frmPregledNabavePoArtiklimaRF
                 Next
 
             ElseIf cboMT.SelectedValue = 0 Then
-                ' If the group picker returned nothing, lblMT is "0", no query runs and the grid
-                ' ends up empty.
+                ' If the group picker returned nothing, lblMT is "0" and the branch above has
+                ' already loaded every active MT.
                 mMTs = Strings.Split(lblMT.Text, ",")
                 If mMTs.Count > 0 And lblMT.Text <> "0" Then
                     For i As Integer = 0 To mMTs.Count - 1
@@ -465,6 +468,11 @@ Public Class frmPregledNabavePoArtiklimaRF
 
         Catch ex As Exception
 
+            Try
+                cmdMain.CommandText = "IF OBJECT_ID('tempdb..#TempUlaz') IS NOT NULL DROP TABLE #TempUlaz"
+                cmdMain.ExecuteNonQuery()
+            Catch
+            End Try
             poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3615, "GREŠKA PRI PRIKAZU") & ControlChars.NewLine & ControlChars.NewLine & ex.Message, MLString.ml_string(5022, "PREGLED NABAVE PO ARTIKLIMA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
@@ -521,7 +529,9 @@ Public Class frmPregledNabavePoArtiklimaRF
 
     Private Sub txtEAN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEAN.KeyDown
         If e.KeyCode = Keys.Enter Then
+            Dim mEAN As String = txtEAN.Text
             chkSviArtikli.Checked = False
+            txtEAN.Text = mEAN
             lblPLU.Text = "0"
             lblNazivArtikla.Text = ""
             If txtEAN.Text <> "" Then
@@ -608,8 +618,8 @@ Public Class frmPregledNabavePoArtiklimaRF
                 Next
                 If pronadjen = False Then
                     txtEAN.Text = dt2.Rows(0)("EAN")
+                    SendKeys.Send("{TAB}")
                 End If
-                SendKeys.Send("{TAB}")
             End If
             dt2 = Nothing
         Catch ex As Exception
@@ -673,9 +683,12 @@ Public Class frmPregledNabavePoArtiklimaRF
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
 
+            poruka_radim(True, "", "")
+
         Catch ex As Exception
 
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(MLString.ml_string(3334, "GREŠKA - ") & ex.Message, MLString.ml_string(5022, "PREGLED NABAVE PO ARTIKLIMA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
