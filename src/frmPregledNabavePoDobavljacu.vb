@@ -219,7 +219,7 @@ Public Class frmPregledNabavePoDobavljacu
     ''' Loads the item rows of one document into dgStavke. PrimkaDA 1 reads PrimkeS and any other
     ''' value reads PovratS, because ID alone does not say which table it belongs to. Items are
     ''' filtered by the same food or drink rule as the header query. Any error is swallowed and the
-    ''' grid keeps its previous content.
+    ''' grid is emptied.
     ''' </summary>
     Public Sub Stavke(ByVal ID As Long, ByVal PrimkaDA As Integer)
         '================================================================
@@ -265,6 +265,7 @@ Public Class frmPregledNabavePoDobavljacu
             End If
             dgStavke.ClearSelection()
         Catch ex As Exception
+            dgStavke.DataSource = Nothing
         End Try
     End Sub
 
@@ -282,10 +283,10 @@ Public Class frmPregledNabavePoDobavljacu
 
     Private Sub dgGlave_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgGlave.RowEnter
         Try
-            ' RowEnter can fire before the entered row is selected, so SelectedRows(0) may still
-            ' be the previous row. The Click handler reloads from the row that is selected after
-            ' the click. With nothing selected the index throws and the exception is ignored.
-            Stavke(dgGlave.SelectedRows(0).Cells("ID").Value, dgGlave.SelectedRows(0).Cells("Primka").Value)
+            ' RowEnter can fire before the entered row is selected, so the entered row is read
+            ' from the event index. The Click handler reloads from the row that is selected after
+            ' the click.
+            Stavke(dgGlave.Rows(e.RowIndex).Cells("ID").Value, dgGlave.Rows(e.RowIndex).Cells("Primka").Value)
         Catch ex As Exception
         End Try
     End Sub
@@ -307,7 +308,7 @@ Public Class frmPregledNabavePoDobavljacu
             Try
                 Dim RPT As New rptPregledNabavePoDobavljacu
                 RPT.SetDataSource(dgGlave.DataSource)
-                frmCR.CrystalReportViewer1.ReportSource = RPT
+                PostaviIzvorIzvjestaja(RPT)
                 RPT.SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
                 RPT.SetParameterValue("mDobavljac", ml_string(520, "Dobavljač:"))
                 RPT.SetParameterValue("mPeriod", ml_string(417, "Period:"))
@@ -346,7 +347,7 @@ Public Class frmPregledNabavePoDobavljacu
                 ' The flat report is bound to the same header rows as the grouped one.
                 Dim RPT As New rptPregledNabavePoDobavljacu1
                 RPT.SetDataSource(dgGlave.DataSource)
-                frmCR.CrystalReportViewer1.ReportSource = RPT
+                PostaviIzvorIzvjestaja(RPT)
                 RPT.SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
                 RPT.SetParameterValue("mDobavljac", ml_string(520, "Dobavljač:"))
                 RPT.SetParameterValue("mPeriod", ml_string(417, "Period:"))
@@ -383,5 +384,11 @@ Public Class frmPregledNabavePoDobavljacu
         End If
         '-----------------------------
         modSmartOffice.poruka_radim(True)
+    End Sub
+
+    Private Sub PostaviIzvorIzvjestaja(ByVal RPT As Object)
+        Dim stari As IDisposable = TryCast(frmCR.CrystalReportViewer1.ReportSource, IDisposable)
+        frmCR.CrystalReportViewer1.ReportSource = RPT
+        If stari IsNot Nothing AndAlso stari IsNot RPT Then stari.Dispose()
     End Sub
 End Class
