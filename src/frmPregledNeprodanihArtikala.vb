@@ -29,7 +29,7 @@ Public Class frmPregledNeprodanihArtikala
 
     ''' <summary>
     ''' Lists items of kinds 0, 4 and 9 with no sale at the chosen location within the period.
-    ''' Subquery a holds every such item, priced from any price-list row. Subquery b holds the items
+    ''' Subquery a holds every such item, priced from the chosen location's price list. Subquery b holds the items
     ''' sold at the chosen location, plus a second set of sold items that also appear in MPRMenu.
     ''' Rows of a with no match in b (b.Naziv is null) are the result.
     ''' </summary>
@@ -48,7 +48,7 @@ Public Class frmPregledNeprodanihArtikala
                               " Cjenik.MPC1, Artikli.Aktivan as Aktivno, " & _
                               " Artikli.UserOrg, Artikli.DatumOrg " & _
                               " from Artikli left join Cjenik " & _
-                              " on Artikli.ID = Cjenik.IDArtikla " & _
+                              " on Artikli.ID = Cjenik.IDArtikla and Cjenik.MT = " & cboMT.SelectedValue & _
                               " where (Artikli.Vrsta = 0 Or Artikli.Vrsta = 4 Or Artikli.Vrsta = 9) " & _
                               " group by Artikli.ID, Artikli.Naziv, Artikli.NazivKasa, " & _
                               " Cjenik.MPC1, Artikli.Aktivan, Artikli.UserOrg, Artikli.DatumOrg)a " & _
@@ -100,12 +100,13 @@ Public Class frmPregledNeprodanihArtikala
     End Sub
     ''' <summary>
     ''' Colours rows and counts them. A row that is both inactive and missing from the price list
-    ''' ends up orange and is counted in both totals. With no rows, the labels keep the totals from
-    ''' the previous query.
+    ''' ends up orange and is counted in both totals. With no rows, the labels show zero totals.
     ''' </summary>
     Private Sub SrediGrid()
         If dgv.Rows.Count = 0 Then
-
+            lblUkupno.Text = ml_string(5030, "Ukupno neprodanih artikala: ") & 0
+            lblUkupnoNeaktivnih.Text = ml_string(5031, "Ukupno neaktivnih: ") & 0
+            lblUkupnoNijeUCjeniku.Text = ml_string(5032, "Ukupno koji nisu u cjeniku: ") & 0
         Else
             Dim mBrojNeaktivnih As Integer = 0
             Dim mBrojNijeUCjeniku As Integer = 0
@@ -214,8 +215,10 @@ Public Class frmPregledNeprodanihArtikala
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ml_string(3303, "GREŠKA PRI PRIKAZU !"), ml_string(5029, "PREGLED NEPRODANIH ARTIKALA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
