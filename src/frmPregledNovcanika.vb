@@ -38,7 +38,7 @@ Public Class frmPregledNovcanika
                     "from NovcanikG " & _
                     "left join Operateri on NovcanikG.Operater = Operateri.ID " & _
                     "inner join Brivovik on Brivovik.BrBrivovik = NovcanikG.Kasa " & _
-                    "where NovcanikG.MT = " & cboMT.SelectedValue & " and NovcanikG.DatumZaklj between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "'" & _
+                    "where NovcanikG.MT = " & cboMT.SelectedValue & " and NovcanikG.DatumZaklj >= '" & Format(dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "' and NovcanikG.DatumZaklj < '" & Format(dtpDatumDo.Value.Date.AddDays(1), "yyyy-MM-dd HH:mm:ss") & "'" & _
                     " group by NovcanikG.ID,NovcanikG.Operater,Operateri.ImeOperatera," & _
                     " NovcanikG.Kasa,Brivovik.NazivBrivovik,NovcanikG.RB,NovcanikG.DatumZaklj," & _
                     " NovcanikG.UserZaklj,NovcanikG.DatumOtklj,NovcanikG.UserOtklj" & _
