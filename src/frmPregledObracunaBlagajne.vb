@@ -109,6 +109,7 @@ Public Class frmPregledObracunaBlagajne
         ' print, because each print creates the same name again.
         cmd2.CommandText = "create table #ispis (" + polje + ")"
         cmd2.ExecuteNonQuery()
+        Try
 
         ' puni ispis
         upit = ""
@@ -149,8 +150,10 @@ Public Class frmPregledObracunaBlagajne
         ' The rows are read before the drop, because the table is gone afterwards.
         ispis = SelectResult("select * from #ispis", Nothing, True)
 
+        Finally
         cmd2.CommandText = "drop table #ispis"
         cmd2.ExecuteNonQuery()
+        End Try
 
         ' vrtim Crystal report 
         Try
@@ -203,6 +206,7 @@ Public Class frmPregledObracunaBlagajne
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -352,9 +356,14 @@ Public Class frmPregledObracunaBlagajne
         ' na promjenu red updatiraj
         Try
             DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(0 + DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, "#,##0.00")
-            ' The difference is recomputed from brutto and the just-entered amount, which was
+            ' The difference is recomputed from brutto less transfers and the just-entered amount, which was
             ' reformatted to "#,##0.00" on the line above.
-            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex + 1).Value = Format(0 + DataGridView1.Rows(e.RowIndex).Cells("brutto").Value - DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, "#,##0.00")
+            Dim z As Decimal = 0
+            Try
+                z = DataGridView1.Rows(e.RowIndex).Cells("virmani").Value
+            Catch
+            End Try
+            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex + 1).Value = Format(0 + DataGridView1.Rows(e.RowIndex).Cells("brutto").Value - z - DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, "#,##0.00")
             ' snimi uplatu
             Dim myinsertcmd As New SqlCommand("", myConnection)
             ' Earlier entries for the same centre and day are marked deleted before the new one is
@@ -370,7 +379,7 @@ Public Class frmPregledObracunaBlagajne
 
 
         Catch ex As Exception
-
+            If DataGridView1.Columns(e.ColumnIndex).Name = "uplaceno" Then DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
