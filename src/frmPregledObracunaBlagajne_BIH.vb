@@ -134,13 +134,13 @@ Public Class frmPregledObracunaBlagajne_BIH
                 If VrstaIspisa Then
                     ' For all registers, taxes are matched to the row's day (Dat is midnight, so
                     ' the range covers that whole day). For one register, they are matched by Z
-                    ' together with Godina, without a date bound.
+                    ' together with Godina and the row's day.
                     If Kasa = 0 Then
                         ' upit za podatke
                         dtPorezi = SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=0 and id in (Select ID From MprGlava where MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     Else
                         ' upit za podatke
-                        dtPorezi = SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=0 and id in (Select ID From MprGlava where MT=" & MT & " and Kasa=" & Kasa & " and Z=" & dtGlave.Rows(i).Item("Z") & " and Godina=" & dtGlave.Rows(i).Item("Godina") & ")", Nothing, True)
+                        dtPorezi = SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=0 and id in (Select ID From MprGlava where MT=" & MT & " and Kasa=" & Kasa & " and Z=" & dtGlave.Rows(i).Item("Z") & " and Godina=" & dtGlave.Rows(i).Item("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     End If
                 Else
                     ' The payment filter mirrors the heading query, so the tax figures cover the
@@ -150,7 +150,7 @@ Public Class frmPregledObracunaBlagajne_BIH
                         dtPorezi = SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=0 and id in (Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     Else
 
-                        dtPorezi = SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=0 and id in (Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & Kasa & " and Z=" & dtGlave.Rows(i).Item("Z") & " and Godina=" & dtGlave.Rows(i).Item("Godina") & ")", Nothing, True)
+                        dtPorezi = SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=0 and id in (Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & Kasa & " and Z=" & dtGlave.Rows(i).Item("Z") & " and Godina=" & dtGlave.Rows(i).Item("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
 
                     End If
                 End If
@@ -176,7 +176,7 @@ Public Class frmPregledObracunaBlagajne_BIH
                         dtPorezi = SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=17 and id in (Select ID From MprGlava where MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     Else
                         ' upit za podatke
-                        dtPorezi = SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=17 and id in (Select ID From MprGlava where MT=" & MT & " and Kasa=" & Kasa & " and Z=" & dtGlave.Rows(i).Item("Z") & " and Godina=" & dtGlave.Rows(i).Item("Godina") & ")", Nothing, True)
+                        dtPorezi = SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=17 and id in (Select ID From MprGlava where MT=" & MT & " and Kasa=" & Kasa & " and Z=" & dtGlave.Rows(i).Item("Z") & " and Godina=" & dtGlave.Rows(i).Item("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     End If
                 Else
                     If Kasa = 0 Then
@@ -184,7 +184,7 @@ Public Class frmPregledObracunaBlagajne_BIH
                         dtPorezi = SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=17 and id in (Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     Else
 
-                        dtPorezi = SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=17 and id in (Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & Kasa & " and Z=" & dtGlave.Rows(i).Item("Z") & " and Godina=" & dtGlave.Rows(i).Item("Godina") & ")", Nothing, True)
+                        dtPorezi = SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=17 and id in (Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & Kasa & " and Z=" & dtGlave.Rows(i).Item("Z") & " and Godina=" & dtGlave.Rows(i).Item("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtGlave.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
 
                     End If
                 End If
@@ -334,6 +334,7 @@ Public Class frmPregledObracunaBlagajne_BIH
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
