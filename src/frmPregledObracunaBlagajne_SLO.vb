@@ -149,19 +149,19 @@ Public Class frmPregledObracunaBlagajne_SLO
                 dRow.Item("Iznos") = RS.Rows(i).Item("Izn")
 
                 ' The tax queries must use the same receipt filter as the main query, or the bases
-                ' would not match Iznos. In register mode the lookup is by Z and Godina, not by
-                ' date.
+                ' would not match Iznos. In register mode the lookup is by Z, Godina and the
+                ' row's date.
                 If bSrepkom Then
                     If iKasa = 0 Then
                         RS_PDV95 = SmartOffice.SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=9.5 and id in (Select ID From MprGlava where MT=" & iMT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     Else
-                        RS_PDV95 = SmartOffice.SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=9.5 and id in (Select ID From MprGlava where MT=" & iMT & " and Kasa=" & iKasa & " and Z=" & RS.Rows(i).Item("Z") & " and Godina=" & RS.Rows(i).Item("Godina") & ")", Nothing, True)
+                        RS_PDV95 = SmartOffice.SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=9.5 and id in (Select ID From MprGlava where MT=" & iMT & " and Kasa=" & iKasa & " and Z=" & RS.Rows(i).Item("Z") & " and Godina=" & RS.Rows(i).Item("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     End If
                 Else
                     If iKasa = 0 Then
                         RS_PDV95 = SmartOffice.SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=9.5 and id in (Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & iMT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     Else
-                        RS_PDV95 = SmartOffice.SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=9.5 and id in (Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & iMT & " and Kasa=" & iKasa & " and Z=" & RS.Rows(i).Item("Z") & " and Godina=" & RS.Rows(i).Item("Godina") & ")", Nothing, True)
+                        RS_PDV95 = SmartOffice.SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=9.5 and id in (Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & iMT & " and Kasa=" & iKasa & " and Z=" & RS.Rows(i).Item("Z") & " and Godina=" & RS.Rows(i).Item("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     End If
                 End If
 
@@ -184,13 +184,13 @@ Public Class frmPregledObracunaBlagajne_SLO
                     If iKasa = 0 Then
                         RS_PDV21 = SmartOffice.SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=22 and id in (Select ID From MprGlava where MT=" & iMT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     Else
-                        RS_PDV21 = SmartOffice.SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=22 and id in (Select ID From MprGlava where MT=" & iMT & " and Kasa=" & iKasa & " and Z=" & RS.Rows(i).Item("Z") & " and Godina=" & RS.Rows(i).Item("Godina") & ")", Nothing, True)
+                        RS_PDV21 = SmartOffice.SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=22 and id in (Select ID From MprGlava where MT=" & iMT & " and Kasa=" & iKasa & " and Z=" & RS.Rows(i).Item("Z") & " and Godina=" & RS.Rows(i).Item("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     End If
                 Else
                     If iKasa = 0 Then
                         RS_PDV21 = SmartOffice.SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=22 and id in (Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & iMT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     Else
-                        RS_PDV21 = SmartOffice.SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=22 and id in (Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & iMT & " and Kasa=" & iKasa & " and Z=" & RS.Rows(i).Item("Z") & " and Godina=" & RS.Rows(i).Item("Godina") & ")", Nothing, True)
+                        RS_PDV21 = SmartOffice.SelectResult("Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=22 and id in (Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & iMT & " and Kasa=" & iKasa & " and Z=" & RS.Rows(i).Item("Z") & " and Godina=" & RS.Rows(i).Item("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(RS.Rows(i).Item("Dat")), "yyyy-MM-dd 23:59:59") & "')", Nothing, True)
                     End If
                 End If
 
@@ -255,7 +255,7 @@ Public Class frmPregledObracunaBlagajne_SLO
         ' 9.5 and 22 grid columns below, so these names must stay as the report expects them.
         Dim DT_Pregled As New DataTable
         Dim Col_Z As New DataColumn("Z", System.Type.GetType("System.Int64"))
-        Dim Col_Datum As New DataColumn(ml_string(445, "Datum"), System.Type.GetType("System.DateTime"))
+        Dim Col_Datum As New DataColumn("Datum", System.Type.GetType("System.DateTime"))
         Dim Col_OsnPDV0 As New DataColumn("OsnPDV0", System.Type.GetType("System.Decimal"))
         Dim Col_PDV0 As New DataColumn("PDV0", System.Type.GetType("System.Decimal"))
         Dim Col_OsnPDV17 As New DataColumn("OsnPDV17", System.Type.GetType("System.Decimal"))
@@ -273,8 +273,7 @@ Public Class frmPregledObracunaBlagajne_SLO
 
         Try
 
-            ' If copying fails partway, the empty Catch lets the report print with only the rows
-            ' copied so far.
+            ' If copying fails partway, the error is shown and nothing is printed.
             For i As Integer = 0 To dgvPregledObracunaBlagajne.Rows.Count - 1
 
                 Dim dRow As DataRow = DT_Pregled.NewRow
@@ -290,6 +289,10 @@ Public Class frmPregledObracunaBlagajne_SLO
             Next
 
         Catch ex As Exception
+
+            poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, ml_string(5040, "PREGLED OBRAČUNA BLAGAJNE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
 
         End Try
 
@@ -335,6 +338,8 @@ Public Class frmPregledObracunaBlagajne_SLO
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
 
