@@ -189,10 +189,9 @@ Public Class frmPregledObracunaBlagajne_anal
         Try
             For i As Integer = 0 To dgvPregledObracunaBlagajne.Rows.Count - 1
                 red = dtPZB.NewRow
-                ' Cells are read by name, so every name must be a column of the current binding. A
-                ' missing one throws, and the empty Catch stops the copy, so the report shows only
-                ' the rows added before it.
-                red("Z") = dgvPregledObracunaBlagajne.Rows(i).Cells("Z").Value
+                ' Cells are read by name, so every name except Z must be a column of the current
+                ' binding. A missing one throws, and the Catch reports it and stops the print.
+                If dgvPregledObracunaBlagajne.Columns.Contains("Z") Then red("Z") = dgvPregledObracunaBlagajne.Rows(i).Cells("Z").Value
                 red("Datum") = dgvPregledObracunaBlagajne.Rows(i).Cells("Datum").Value
 
                 red("OsnPDV0") = dgvPregledObracunaBlagajne.Rows(i).Cells("OsnPDV0").Value
@@ -221,7 +220,9 @@ Public Class frmPregledObracunaBlagajne_anal
                 dtPZB.Rows.Add(red)
             Next
         Catch ex As Exception
-
+            poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
 
