@@ -1247,12 +1247,12 @@ Public Class frmPregledObracunaBlagajniPoVrstamaPlacanja
             rpt.SetParameterValue("Kasa", cboKasa.Text)
 
             Dim tbl1 As DataTable = Nothing
-            ' Same list as in SrediGrid, ordered by ID. The row position in this table decides
-            ' which label slot each name gets.
+            ' Same list as in SrediGrid, ordered by ID. The ID of each row decides which label
+            ' slot its name gets.
             tbl1 = SelectResult("Select ID, Naziv from VrstePlacanja order by ID", Nothing, True)
 
             ' The report has 20 label slots, P0 to P19, while the grid has 31 columns. The message
-            ' only warns; the print still goes ahead and shows the first 20 names. The count
+            ' only warns; the print still goes ahead and shows the names with IDs 0 to 19. The count
             ' includes any payment types with IDs above 30, which have no grid column either.
             If tbl1.Rows.Count > 20 Then
                 XtraMessageBox.Show(ml_string(5044, "MAKSIMALAN VIDLJIV BROJ PLAĆANJA JE 20.") & vbNewLine & ml_string(5045, "VAŠ UKUPNI BROJ PLAĆANJA (") & tbl1.Rows.Count & ml_string(5046, ") NE STANE NA ISPIS."), ml_string(5047, "PREGLED OBRAČUNA S BLAGAJNE"), MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -1265,21 +1265,20 @@ Public Class frmPregledObracunaBlagajniPoVrstamaPlacanja
                 rpt.SetParameterValue("P" & z, "")
             Next
 
-            ' Parameter slots are filled by row position, while grid columns and data columns
-            ' follow the payment ID. Labels therefore line up with the P amounts only while
-            ' VrstePlacanja IDs run 0, 1, 2 and so on without gaps. With IDs 0, 1 and 3, the third
-            ' name goes to parameter P2 while its amounts sit in column P3. With more than 20
-            ' types, only the first 20 rows by ID get a label.
+            ' Parameter slots are filled by payment ID, the same as grid columns and data
+            ' columns, so labels line up with the P amounts even when IDs have gaps. With IDs
+            ' 0, 1 and 3, the third name goes to parameter P3. Only types with IDs 0 to 19 get
+            ' a label.
             If tbl1.Rows.Count > 20 Then
-                For z As Integer = 0 To 19
-                    rpt.SetParameterValue("P" & z, tbl1.Rows(z).Item("Naziv"))
+                For z As Integer = 0 To tbl1.Rows.Count - 1
+                    If CInt(tbl1.Rows(z).Item("ID")) >= 0 And CInt(tbl1.Rows(z).Item("ID")) <= 19 Then rpt.SetParameterValue("P" & CInt(tbl1.Rows(z).Item("ID")), tbl1.Rows(z).Item("Naziv"))
                 Next
             Else
                 ' Used when there are 20 types or fewer. With zero rows in VrstePlacanja the loop
-                ' does not run and every slot keeps its empty string. With exactly 20 rows it
-                ' fills P0 to P19, the same as the branch above.
+                ' does not run and every slot keeps its empty string. Slots are chosen by ID, the
+                ' same as the branch above.
                 For z As Integer = 0 To tbl1.Rows.Count - 1
-                    rpt.SetParameterValue("P" & z, tbl1.Rows(z).Item("Naziv"))
+                    If CInt(tbl1.Rows(z).Item("ID")) >= 0 And CInt(tbl1.Rows(z).Item("ID")) <= 19 Then rpt.SetParameterValue("P" & CInt(tbl1.Rows(z).Item("ID")), tbl1.Rows(z).Item("Naziv"))
                 Next
             End If
 
