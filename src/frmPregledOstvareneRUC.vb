@@ -176,7 +176,6 @@ Public Class frmPregledOstvareneRUC
                     If ea.Rows(g)("GlavniEAN") = True Then
                         txtEAN.Text = ea.Rows(g)("EAN")
                         ee = True
-                        SendKeys.Send(vbTab)
                         Exit For
                     Else
                         ee = False
@@ -299,7 +298,7 @@ Public Class frmPregledOstvareneRUC
             ' This follows the same rule as the cost centre list: "0" means every article,
             ' otherwise a comma list of article IDs. Example: "12,15" gives " and (
             ' MPRStavke.IDArtikla = 12 or MPRStavke.IDArtikla = 15 ) ".
-            If Artikl_NIZ.Count > 0 And Not lblPLU.Text = "0" Then
+            If Artikl_NIZ.Count > 0 And Not lblPLU.Text = "0" And Not lblPLU.Text = "" Then
                 uvjet_Artikl = " and ("
                 For I As Integer = 0 To Artikl_NIZ.Count - 1
                     uvjet_Artikl = uvjet_Artikl & " MPRStavke.IDArtikla = " & Artikl_NIZ(I)
@@ -601,17 +600,17 @@ Public Class frmPregledOstvareneRUC
                 row("NC") = RUC.Rows(i)("NC")
                 row("Netto") = RUC.Rows(i)("Netto")
                 ' RUC is net minus total purchase cost. Example: Netto 120 and NC 80 give RUC 40.
-                row("RUC") = RUC.Rows(i)("Netto") - RUC.Rows(i)("NC")
+                If Not IsDBNull(RUC.Rows(i)("Netto")) AndAlso Not IsDBNull(RUC.Rows(i)("NC")) Then row("RUC") = RUC.Rows(i)("Netto") - RUC.Rows(i)("NC")
                 ' Marza is the markup on purchase cost. With the same numbers, (120 / 80 - 1) *
                 ' 100 = 50. A zero Netto or NC gives 0 instead of a division by zero.
-                If IsDBNull(RUC.Rows(i)("Netto")) Or IsDBNull(RUC.Rows(i)("NC")) Or RUC.Rows(i)("Netto") = 0 Or RUC.Rows(i)("NC") = 0 Then
+                If IsDBNull(RUC.Rows(i)("Netto")) OrElse IsDBNull(RUC.Rows(i)("NC")) OrElse RUC.Rows(i)("Netto") = 0 OrElse RUC.Rows(i)("NC") = 0 Then
                     row("Marza") = 0
                 Else
                     row("Marza") = ((RUC.Rows(i)("Netto") / RUC.Rows(i)("NC")) - 1) * 100
                 End If
 
                 ' Marza1 is the margin on net: 100 - 80 / 120 * 100 = 33.33.
-                If IsDBNull(RUC.Rows(i)("NC")) Or IsDBNull(RUC.Rows(i)("Netto")) Or RUC.Rows(i)("NC") = 0 Or RUC.Rows(i)("Netto") = 0 Then
+                If IsDBNull(RUC.Rows(i)("NC")) OrElse IsDBNull(RUC.Rows(i)("Netto")) OrElse RUC.Rows(i)("NC") = 0 OrElse RUC.Rows(i)("Netto") = 0 Then
                     row("Marza1") = 0
                 Else
                     row("Marza1") = 100 - ((RUC.Rows(i)("NC") / RUC.Rows(i)("Netto")) * 100)
@@ -619,7 +618,7 @@ Public Class frmPregledOstvareneRUC
 
                 ' FoodCost is purchase cost as a share of net: 80 / 120 * 100 = 66.67. Whenever
                 ' both are non-zero, Marza1 plus FoodCost is 100.
-                If IsDBNull(RUC.Rows(i)("NC")) Or IsDBNull(RUC.Rows(i)("Netto")) Or RUC.Rows(i)("NC") = 0 Or RUC.Rows(i)("Netto") = 0 Then
+                If IsDBNull(RUC.Rows(i)("NC")) OrElse IsDBNull(RUC.Rows(i)("Netto")) OrElse RUC.Rows(i)("NC") = 0 OrElse RUC.Rows(i)("Netto") = 0 Then
                     row("FoodCost") = 0
                 Else
                     row("FoodCost") = (RUC.Rows(i)("NC") / RUC.Rows(i)("Netto")) * 100
@@ -715,10 +714,12 @@ Public Class frmPregledOstvareneRUC
 
                 frmCR.WindowState = FormWindowState.Maximized
                 frmCR.Show()
+                poruka_radim(True, "", "")
 
             Catch ex As Exception
-                ' On failure the indicator is hidden and no message is shown.
+                ' On failure the indicator is hidden and the error is shown.
                 poruka_radim(True, "", "")
+                XtraMessageBox.Show(ex.Message, MLString.ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
 
@@ -852,6 +853,7 @@ Public Class frmPregledOstvareneRUC
 
                 frmCR.WindowState = FormWindowState.Maximized
                 frmCR.Show()
+                poruka_radim(True, "", "")
 
             Catch ex As Exception
                 poruka_radim(True, "", "")
