@@ -92,13 +92,14 @@ Public Class frmPregledOtvorenihStolova
         If dgv1.RowCount = 0 Then Exit Sub
 
         Dim rezTable As DataTable
-        rezTable = SelectResult("Select BrojNarudzbe, BrStavke, Naziv, Kolicina, Cijena,Popust, Tanjur, Vrijeme" & _
+        rezTable = SelectResultPar("Select BrojNarudzbe, BrStavke, Naziv, Kolicina, Cijena,Popust, Tanjur, Vrijeme" & _
                                 " from Narudzbe where MT = " & cboMT.SelectedValue & " and Kasa = " & cboKasa.SelectedValue & _
-                                " and Stol = " & dgv1.SelectedRows(0).Cells("Stol").Value & " order by BrojNarudzbe,BrStavke", Nothing, True)
+                                " and Stol = " & dgv1.SelectedRows(0).Cells("Stol").Value & KonobarUvjet(dgv1.SelectedRows(0).Cells("Konobar").Value) & _
+                                " order by BrojNarudzbe,BrStavke", dgv1.SelectedRows(0).Cells("Konobar").Value)
         ' A table with no item rows opens no window.
         If rezTable.Rows.Count > 0 Then
             frmPregledOtvorenihStolovaStavke.lblStol.Text = dgv1.SelectedRows(0).Cells("Stol").Value & " " & dgv1.SelectedRows(0).Cells("NazivStola").Value
-            frmPregledOtvorenihStolovaStavke.lblKonobar.Text = CStr(dgv1.SelectedRows(0).Cells("Konobar").Value)
+            frmPregledOtvorenihStolovaStavke.lblKonobar.Text = Convert.ToString(dgv1.SelectedRows(0).Cells("Konobar").Value)
             frmPregledOtvorenihStolovaStavke.lblSaldo.Text = Format((dgv1.SelectedRows(0).Cells("Saldo").Value), "#,##0.00")
             frmPregledOtvorenihStolovaStavke.dgv1.DataSource = rezTable
             ' The default form instance is reused, so every field is set again before each
@@ -107,6 +108,14 @@ Public Class frmPregledOtvorenihStolova
         End If
     End Sub
 
+
+    ' Limits the item query to the waiter of the selected row, matching the grouping by waiter name.
+    Private Function KonobarUvjet(ByVal konobar As Object) As String
+        If IsDBNull(konobar) Then
+            Return " and not exists (select 1 from Operateri where Operateri.ID = Narudzbe.Operater and Operateri.ImeOperatera is not null)"
+        End If
+        Return " and exists (select 1 from Operateri where Operateri.ID = Narudzbe.Operater and Operateri.ImeOperatera = @p0)"
+    End Function
 
     Private Sub dgv1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv1.CellContentClick
 
