@@ -71,6 +71,7 @@ Public Class frmPregledOtvorenihStolovaStavke
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
