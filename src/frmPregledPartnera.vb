@@ -199,6 +199,7 @@ Public Class frmPregledPartnera
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ml_string(3303, "GREŠKA PRI PRIKAZU !") & vbNewLine & ex.Message, ml_string(6563, "PREGLED PROMETA PARTNERA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
