@@ -84,9 +84,11 @@ Public Class frmPregledPlavogDizela
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True)
 
         Catch ex As Exception
             poruka_radim(True)
+            XtraMessageBox.Show(ex.Message, ml_string(5056, "PREGLED PRODAJE GORIVA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
