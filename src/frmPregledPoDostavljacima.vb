@@ -70,6 +70,7 @@ Public Class frmPregledPoDostavljacima
                            & "From MPRStavke inner join MPRGlava on MPRStavke.ID=MPRGlava.ID " _
                            & "left join Dostavljaci on MPRGlava.Dostavljac=Dostavljaci.ID " _
                            & "where MPRGlava.Dostavljac=" & dgvDostava.SelectedRows(0).Cells("ID").Value _
+                           & " and MPRGlava.MT = " & cboMT.SelectedValue _
                            & " and MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" _
                            & " group by MPRStavke.NazivArtikla" _
                            & " order by MPRStavke.NazivArtikla", Nothing, True)
@@ -141,8 +142,10 @@ Public Class frmPregledPoDostavljacima
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            Call poruka_radim(True, "", "")
         Catch ex As Exception
             Call poruka_radim(True, "", "")
+            MsgBox(ex.Message)
         End Try
     End Sub
 
