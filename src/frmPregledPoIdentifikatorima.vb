@@ -90,8 +90,8 @@ Public Class frmPregledPoIdentifikatorima
         Else
             'ISKLJUCNA REPREZETANCIJA
             If Me.cboMT.SelectedValue = 0 And Me.chkRazdvoji.Checked Then
-                ' Representation is left out by joining each receipt to its payments and dropping
-                ' payment types whose Vrsta is 2. The other two branches of this block use the
+                ' Representation is left out by keeping only receipts that have a payment whose
+                ' type's Vrsta is not 2. The other two branches of this block use the
                 ' same join and filter.
                 SqlTxt = "select Identifikatori.NazivIdent,x.Iden" & Me.cboIdentifikator.SelectedValue.ToString & " as IdentID,x.MT, x.IDArtikla, X.NazivArtikla, X.Kol, X.Uk from Identifikatori " _
                      & "right join (select " _
@@ -99,10 +99,10 @@ Public Class frmPregledPoIdentifikatorima
                      & " MprStavke.NazivArtikla, " _
                      & " sum(Kolicina) as Kol, sum(MprStavke.Kolicina*MPRStavke.MPC*(1-MPRStavke.Popust/100)*(1-MPRGlava.Popust/100)) as Uk " _
                      & "from mprglava inner join MPRStavke on MPRGlava.ID=MPRStavke.ID " _
-                     & "inner join MPRPlacanja on MPRPlacanja.ID=MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID " _
+                     & "inner join (select distinct MPRPlacanja.ID from MPRPlacanja inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2) P on P.ID=MPRGlava.ID " _
                      & "inner join Artikli on MPRStavke.IDArtikla=Artikli.ID " _
                      & " where MprGlava.Datum between '" & Format(Me.dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(Me.dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' " _
-                     & " and VrstePlacanja.Vrsta <> 2 group by MT,iden" & Me.cboIdentifikator.SelectedValue.ToString & ",IDArtikla,NazivArtikla ) X on Identifikatori.IdentID=x.Iden" & Me.cboIdentifikator.SelectedValue.ToString & " where Identifikatori.IDGrupe = " & Me.cboIdentifikator.SelectedValue.ToString & " order by MT,NazivIdent,NazivArtikla "
+                     & " group by MT,iden" & Me.cboIdentifikator.SelectedValue.ToString & ",IDArtikla,NazivArtikla ) X on Identifikatori.IdentID=x.Iden" & Me.cboIdentifikator.SelectedValue.ToString & " where Identifikatori.IDGrupe = " & Me.cboIdentifikator.SelectedValue.ToString & " order by MT,NazivIdent,NazivArtikla "
             ElseIf Me.cboMT.SelectedValue = 0 And Not Me.chkRazdvoji.Checked Then
                 SqlTxt = "select Identifikatori.NazivIdent,x.Iden" & Me.cboIdentifikator.SelectedValue.ToString & " as IdentID,x.MT, x.IDArtikla, X.NazivArtikla, X.Kol, X.Uk from Identifikatori " _
                      & "right join (select " _
@@ -110,10 +110,10 @@ Public Class frmPregledPoIdentifikatorima
                      & " MprStavke.NazivArtikla, " _
                      & " sum(Kolicina) as Kol, sum(MprStavke.Kolicina*MPRStavke.MPC*(1-MPRStavke.Popust/100)*(1-MPRGlava.Popust/100)) as Uk " _
                      & "from mprglava inner join MPRStavke on MPRGlava.ID=MPRStavke.ID " _
-                     & "inner join MPRPlacanja on MPRPlacanja.ID=MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID " _
+                     & "inner join (select distinct MPRPlacanja.ID from MPRPlacanja inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2) P on P.ID=MPRGlava.ID " _
                      & "inner join Artikli on MPRStavke.IDArtikla=Artikli.ID " _
                      & " where MprGlava.Datum between '" & Format(Me.dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(Me.dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' " _
-                     & " and VrstePlacanja.Vrsta <> 2 group by iden" & Me.cboIdentifikator.SelectedValue.ToString & ",IDArtikla,NazivArtikla ) X on Identifikatori.IdentID=x.Iden" & Me.cboIdentifikator.SelectedValue.ToString & " where Identifikatori.IDGrupe = " & Me.cboIdentifikator.SelectedValue.ToString & " order by NazivIdent,NazivArtikla,MT "
+                     & " group by iden" & Me.cboIdentifikator.SelectedValue.ToString & ",IDArtikla,NazivArtikla ) X on Identifikatori.IdentID=x.Iden" & Me.cboIdentifikator.SelectedValue.ToString & " where Identifikatori.IDGrupe = " & Me.cboIdentifikator.SelectedValue.ToString & " order by NazivIdent,NazivArtikla,MT "
             Else
                 SqlTxt = "select Identifikatori.NazivIdent,x.Iden" & Me.cboIdentifikator.SelectedValue.ToString & " as IdentID,x.MT, x.IDArtikla, X.NazivArtikla, X.Kol, X.Uk from Identifikatori " _
                     & "right join (select " _
@@ -121,10 +121,10 @@ Public Class frmPregledPoIdentifikatorima
                     & " MprStavke.NazivArtikla, " _
                     & " sum(Kolicina) as Kol, sum(MprStavke.Kolicina*MPRStavke.MPC*(1-MPRStavke.Popust/100)*(1-MPRGlava.Popust/100)) as Uk " _
                     & "from mprglava inner join MPRStavke on MPRGlava.ID=MPRStavke.ID " _
-                    & "inner join MPRPlacanja on MPRPlacanja.ID=MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID " _
+                    & "inner join (select distinct MPRPlacanja.ID from MPRPlacanja inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2) P on P.ID=MPRGlava.ID " _
                     & "inner join Artikli on MPRStavke.IDArtikla=Artikli.ID " _
                     & " where MprGlava.Datum between '" & Format(Me.dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(Me.dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' " _
-                    & " and VrstePlacanja.Vrsta <> 2 group by MT,iden" & Me.cboIdentifikator.SelectedValue.ToString & ",IDArtikla,NazivArtikla ) X on Identifikatori.IdentID=x.Iden" & Me.cboIdentifikator.SelectedValue.ToString _
+                    & " group by MT,iden" & Me.cboIdentifikator.SelectedValue.ToString & ",IDArtikla,NazivArtikla ) X on Identifikatori.IdentID=x.Iden" & Me.cboIdentifikator.SelectedValue.ToString _
                     & " where Identifikatori.IDGrupe = " & Me.cboIdentifikator.SelectedValue.ToString & "  and x.MT=" & Me.cboMT.SelectedValue.ToString & " order by NazivIdent,NazivArtikla,MT "
             End If
         End If
@@ -278,6 +278,7 @@ Public Class frmPregledPoIdentifikatorima
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            MsgBox(ex.Message)
         End Try
 
     End Sub
