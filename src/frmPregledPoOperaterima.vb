@@ -110,7 +110,7 @@ Public Class frmPregledPoOperaterima
             " INNER join VrstePlacanja on X.IDPlacanja=VrstePlacanja.ID order by IDPlacanja", Nothing, True)
             dgPlacanja.ClearSelection()
         Catch ex As Exception
-
+            dgPlacanja.DataSource = Nothing
         End Try
     End Sub
 
@@ -191,7 +191,11 @@ Public Class frmPregledPoOperaterima
             Dim CrystalR As New rptPregledPoOperaterima
             CrystalR.SetDataSource(crtable)
 
+            Dim prethodni As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             frmCR.CrystalReportViewer1.ReportSource = CrystalR
+            If prethodni IsNot Nothing AndAlso prethodni IsNot CrystalR Then prethodni.Dispose()
+            RemoveHandler frmCR.FormClosed, AddressOf frmCR_FormClosed
+            AddHandler frmCR.FormClosed, AddressOf frmCR_FormClosed
 
             CrystalR.SetParameterValue("mPeriod", ml_string(417, "Period:"))
             CrystalR.SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
@@ -224,7 +228,16 @@ Public Class frmPregledPoOperaterima
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
+    End Sub
+
+    Private Sub frmCR_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+        Dim prozor As frmCR = DirectCast(sender, frmCR)
+        RemoveHandler prozor.FormClosed, AddressOf frmCR_FormClosed
+        Dim izvjestaj As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(prozor.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        prozor.CrystalReportViewer1.ReportSource = Nothing
+        If izvjestaj IsNot Nothing Then izvjestaj.Dispose()
     End Sub
 End Class
