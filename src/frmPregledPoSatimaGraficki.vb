@@ -67,7 +67,7 @@ Public Class frmPregledPoSatimaGraficki
                 If dTemp.Rows.Count = 0 Then
                     red.Item("Iznos") = 0
                 Else
-                    red.Item("Iznos") = dTemp.Rows(0).Item("Uk")
+                    red.Item("Iznos") = dTemp.Compute("Sum(Uk)", "")
                 End If
 
                 dt.Rows.Add(red)
