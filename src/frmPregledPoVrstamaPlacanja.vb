@@ -151,10 +151,10 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " group by MPRGlava.MT, MPRGlava.Kasa, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select OtpremnicaG.MT, 1 as Kasa, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -888,6 +888,7 @@ Public Class frmPregledPoVrstamaPlacanja
             frmCR.WindowState = FormWindowState.Maximized
             ' Show is not modal, so this handler returns while the viewer stays open.
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             ' Undoes the poruka_radim(False, ...) call made at the start before showing the error.
             poruka_radim(True, "", "")
