@@ -2,6 +2,10 @@ Imports CrystalDecisions.CrystalReports.Engine
 
 Public Class frmPregledPopustaZaPeriod
 
+    Private mPrikazMT As String = ""
+    Private mPrikazOd As Date
+    Private mPrikazDo As Date
+
     Public Sub New()
         InitializeComponent()
         Me.BackColor = postavi_boje(Me)
@@ -44,7 +48,7 @@ Public Class frmPregledPopustaZaPeriod
 
             Dim f As New rptPregledPopustaZaPeriod
             ' The report reuses the table btnPrikazi last loaded instead of querying again. Centre
-            ' and dates below come from the controls as they are now.
+            ' and dates below are the ones that table was loaded for.
             f.SetDataSource(dgv.DataSource)
             frmCR.CrystalReportViewer1.ReportSource = f
 
@@ -72,17 +76,19 @@ Public Class frmPregledPopustaZaPeriod
             f.SetParameterValue("mMB", ml_string(3393, "MB:"))
             f.SetParameterValue("mOIB", ml_string(15, "OIB:"))
 
-            f.SetParameterValue("MT", cboMT.Text)
-            f.SetParameterValue("DatumOd", dtpOd.Value)
-            f.SetParameterValue("DatumDo", dtpDo.Value)
+            f.SetParameterValue("MT", mPrikazMT)
+            f.SetParameterValue("DatumOd", mPrikazOd)
+            f.SetParameterValue("DatumDo", mPrikazDo)
 
             ' The footer shows version major.minor.build, machine, user and the print time.
             f.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Now, "dd.MM.yyyy HH:mm:ss"))
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(6530, "PREGLED POPUSTA ZA PERIOD"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -113,6 +119,9 @@ Public Class frmPregledPopustaZaPeriod
             ' The grid columns bind by DataPropertyName, so the query aliases must stay MT,
             ' NazivMT, MPV, PopustS, PopustG, UkPopust and Brutto.
             dgv.DataSource = dt
+            mPrikazMT = cboMT.Text
+            mPrikazOd = dtpOd.Value
+            mPrikazDo = dtpDo.Value
             poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
