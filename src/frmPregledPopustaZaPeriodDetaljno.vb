@@ -114,6 +114,7 @@ Public Class frmPregledPopustaZaPeriodDetaljno
             poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(5064, "GREŠKA PRI PRIKAZU PREGLEDA POPUSTA !") & vbCrLf & ex.Message, ml_string(5065, "PREGLEDA POPUSTA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -242,7 +243,7 @@ Public Class frmPregledPopustaZaPeriodDetaljno
             frmPregledPopustaZaPeriodStavke.lblKasa.Text = dgv.SelectedRows(0).Cells("Kasa").Value
             frmPregledPopustaZaPeriodStavke.lblDatum.Text = dgv.SelectedRows(0).Cells("Datum").Value
             frmPregledPopustaZaPeriodStavke.lblBrRacuna.Text = dgv.SelectedRows(0).Cells("BrRacuna").Value
-            frmPregledPopustaZaPeriodStavke.lblOperater.Text = dgv.SelectedRows(0).Cells("ImeOperatera").Value
+            frmPregledPopustaZaPeriodStavke.lblOperater.Text = Convert.ToString(dgv.SelectedRows(0).Cells("ImeOperatera").Value)
             frmPregledPopustaZaPeriodStavke.lblIznos.Text = dgv.SelectedRows(0).Cells("IznosSPopustom").Value
 
             frmPregledPopustaZaPeriodStavke.dgv.DataSource = dt
