@@ -392,9 +392,9 @@ Partial Public Class frmPregledPorezaNaPotrosnju
             Dim PodrucniUred As String = ""
 
             ' Office and municipality data are read only for a single cost centre. For 0 they stay
-            ' blank. If no row matches, as with -1, Rows(0) throws and the Catch shows a print
-            ' error.
-            If cboMT.SelectedValue <> 0 Then
+            ' blank, as they do for -1. If no row matches, Rows(0) throws and the Catch shows a
+            ' print error.
+            If cboMT.SelectedValue <> 0 AndAlso cboMT.SelectedValue <> -1 Then
                 dt = SelectResult("Select Grad,PodrucniUred,Ispostava from MT where MT=" & CStr(CLng(cboMT.SelectedValue)), Nothing, True)
                 PodrucniUred = dt.Rows(0)("PodrucniUred")
                 Adresa = dt.Rows(0)("Ispostava")
