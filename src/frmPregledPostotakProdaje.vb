@@ -49,11 +49,14 @@ Public Class frmPregledPostotakProdaje
         Catch ex As Exception
         End Try
         Try
+            btnPrikazi_Click(sender, e)
             Dim rptREP As New rptOmjerNabaveProdaje
-            ' This prints the rows last loaded by btnPrikazi, while the period parameters below
-            ' are read from the pickers at print time.
+            ' This reloads the rows for the period in the pickers, which the period parameters
+            ' below also read at print time.
             rptREP.SetDataSource(DataGridView1.DataSource)
+            Dim prethodniREP = TryCast(frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
             frmCR.CrystalReportViewer1.ReportSource = rptREP
+            If prethodniREP IsNot Nothing AndAlso prethodniREP IsNot rptREP Then prethodniREP.Dispose()
             rptREP.SetParameterValue("mPeriod", ml_string(417, "Period:"))
             rptREP.SetParameterValue("mMT", ml_string(236, "Mjesto troška"))
             rptREP.SetParameterValue("mKolicinaNabava", ml_string(6596, "Količina (nabava)"))
@@ -80,6 +83,7 @@ Public Class frmPregledPostotakProdaje
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            MsgBox(ex.Message)
         End Try
 
     End Sub
