@@ -216,11 +216,13 @@ Public Class frmPregledPrimkeUlazniRacuni
             '
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
             '
         Catch ex
 
             ' maknuti pasicu poruka
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, "Primke pregledano/nepregledano", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
