@@ -38,7 +38,7 @@ Public Class frmPregledProdajeArtikliVrstePlacanjaSC
         "from MPRStavke rs  left join MPRPorezi rpor on rs.id=rpor.id and rs.BrStavke=rpor.BrStavke " & _
         "left join MPRGlava rg on rs.id=rg.id  left join artikli a on rs.IDArtikla=a.id   left join PoreziPDV pdv on rpor.PorezID=pdv.ID and rpor.VrstaPoreza=0 " & _
         "left join PoreziPP pp on rpor.PorezID=pp.ID and rpor.VrstaPoreza=1 " & _
-        "inner join MPRPlacanja rp on rg.ID=rp.ID and IDPlacanja=0  " & _
+        "inner join MPRPlacanja rp on rg.ID=rp.ID and IDPlacanja=" & CLng(cboVrstaPlacanja.SelectedValue) & "  " & _
         "where (rg.mt=" & CLng(cboMT.SelectedValue) & " or 0=" & CLng(cboMT.SelectedValue) & " ) " & _
         "and rg.Datum between  '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and a.Hrana=1 " & _
         "group by rpor.VrstaPoreza, rpor.PorezID ", Nothing, True)
@@ -46,7 +46,7 @@ Public Class frmPregledProdajeArtikliVrstePlacanjaSC
         "from MPRStavke rs  left join MPRPorezi rpor on rs.id=rpor.id and rs.BrStavke=rpor.BrStavke " & _
         "left join MPRGlava rg on rs.id=rg.id  left join artikli a on rs.IDArtikla=a.id   left join PoreziPDV pdv on rpor.PorezID=pdv.ID and rpor.VrstaPoreza=0 " & _
         "left join PoreziPP pp on rpor.PorezID=pp.ID and rpor.VrstaPoreza=1 " & _
-        "inner join MPRPlacanja rp on rg.ID=rp.ID and IDPlacanja=0  " & _
+        "inner join MPRPlacanja rp on rg.ID=rp.ID and IDPlacanja=" & CLng(cboVrstaPlacanja.SelectedValue) & "  " & _
         "where (rg.mt=" & CLng(cboMT.SelectedValue) & " or 0=" & CLng(cboMT.SelectedValue) & " ) " & _
         "and rg.Datum between  '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and a.Hrana=0 " & _
         "group by rpor.VrstaPoreza, rpor.PorezID ", Nothing, True)
@@ -97,7 +97,7 @@ Public Class frmPregledProdajeArtikliVrstePlacanjaSC
                 ' the header discount, divided back by quantity. For example, 10.00 with a 10%
                 ' line and 5% header discount gives 8.55. Grouping by article and this price
                 ' splits one article sold at different net prices into separate rows. A zero
-                ' quantity makes the division fail; the Catch then leaves both grids as they were.
+                ' quantity makes the division fail; the Catch then clears both grids and shows the error.
                 dgvHrana.DataSource = SelectResult("select max(a.sifra) sifra,max(a.Naziv) NazivArtikla,sum(rs.kolicina) kolicina," & _
                 "cast(((rs.Kolicina*rs.mpc*(1-(rs.Popust/100)))*(1-(rg.popust/100)))/rs.Kolicina as decimal(12,2)) cijena," & _
                 "cast(sum((rs.Kolicina*rs.mpc*(1-(rs.Popust/100)))*(1-(rg.popust/100))) as decimal(12,2)) iznos " & _
@@ -116,8 +116,12 @@ Public Class frmPregledProdajeArtikliVrstePlacanjaSC
                 "and rg.Datum between  '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and a.Hrana=0 " & _
                 "group by rs.IDArtikla,((rs.Kolicina*rs.mpc*(1-(rs.Popust/100)))*(1-(rg.popust/100)))/rs.Kolicina " & _
                 "order by " & If(rbSortPoSifri.Checked, "max(a.sifra)", "max(a.Naziv)"), Nothing, True)
+                If IsNothing(dgvHrana.DataSource) Or IsNothing(dgvPice.DataSource) Then Throw New Exception(ml_string(3615, "GREŠKA PRI PRIKAZU"))
             End If
         Catch ex As Exception
+            dgvHrana.DataSource = Nothing
+            dgvPice.DataSource = Nothing
+            MsgBox(ex.Message)
         End Try
 
     End Sub
