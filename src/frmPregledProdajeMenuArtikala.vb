@@ -120,6 +120,7 @@ Public Class frmPregledProdajeMenuArtikala
             If DTT.Rows(0)("Vrsta") <> 4 Then
                 Call XtraMessageBox.Show(ml_string(5096, "ODABRANI ARTIKL NIJE MENU ARTIKAL !"), ml_string(5097, "PREGLED PRODAJE MENU ARTIKALA "), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 lblNazivArtikla.Text = ""
+                nudIDArtikla.Value = 0
                 txtEAN.Select(0, 20)
                 txtEAN.Focus()
                 Exit Sub
@@ -265,6 +266,7 @@ Public Class frmPregledProdajeMenuArtikala
             frmCR.Show()
         Catch ex As Exception
             Call poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
 
