@@ -229,8 +229,10 @@ Public Class frmPregledProdajePoDanima
                                         My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
