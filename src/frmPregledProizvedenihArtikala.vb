@@ -321,6 +321,8 @@ Public Class frmPregledProizvedenihArtikala
         DT_PROIZVEDENO = Nothing
         DT_POTROSENO = Nothing
 
+        btnPrikazi_Click(sender, e)
+
         ' This is a separate Try, so a failure while showing the busy notice does not stop the
         ' report from being built.
         Try
@@ -426,10 +428,8 @@ Public Class frmPregledProizvedenihArtikala
             End If
 
             Dim obj As New rptPregledProizvodnje
-            ' The subreports take whatever the two grids were last bound to by the show button,
-            ' not the filters now on screen. Only the main report data below is read again, so the
-            ' printout can mix old grid data with new header data. If the show button was never
-            ' pressed, both grid sources are Nothing.
+            ' The subreports take what the two grids are bound to. The show handler runs again at
+            ' the start of printing, so the grids reflect the filters now on screen.
             obj.Subreports("subrptProizvedeno").SetDataSource(dgvProizvedeno.DataSource)
             ' The subreport names must match the names inside rptPregledProizvodnje exactly,
             ' including "surptPotroseno" as spelled.
@@ -469,10 +469,12 @@ Public Class frmPregledProizvedenihArtikala
             ' frmCR is shared, so each print replaces the report source of the same viewer window.
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
-        Catch ex As Exception
-            ' Any failure here only closes the busy notice. No message is shown and the report
-            ' window is not opened.
             poruka_radim(True, "", "")
+        Catch ex As Exception
+            ' Any failure here closes the busy notice and shows the error. The report window is
+            ' not opened.
+            poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
     End Sub
