@@ -57,6 +57,7 @@ Public Class frmPregledProizvedenihArtikalaSStanjem
 
                     If dt.Rows.Count = 0 Then
                         dt = Nothing
+                        nudIDArtikla.Value = 0
                         Poruka(ml_string(3333, "NEPOSTOJEĆI ARTIKL !!!"))
                         Exit Sub
                     Else
@@ -102,6 +103,7 @@ Public Class frmPregledProizvedenihArtikalaSStanjem
             If dt.Rows(0).Item("Vrsta") <> 3 Then
                 XtraMessageBox.Show(ml_string(5105, "ODABRANI ARTIKL NIJE PROIZVODNI ARTIKL !"), ml_string(5106, "PREGLED PROIZVEDENIH ARTIKALA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 lblNazivArtikla.Text = ""
+                nudIDArtikla.Value = 0
                 txtEAN.SelectAll()
                 txtEAN.Focus()
                 Exit Sub
@@ -272,6 +274,7 @@ Public Class frmPregledProizvedenihArtikalaSStanjem
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") + ex.Message)
         End Try
     End Sub
 
