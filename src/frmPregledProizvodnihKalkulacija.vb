@@ -82,6 +82,7 @@ Public Class frmPregledProizvodnihKalkulacija
 
                     If aTable.Rows.Count = 0 Then
                         aTable = Nothing
+                        Me.nudIDArtikla.Value = 0
                         Poruka(ml_string(3333, "NEPOSTOJEĆI ARTIKL !!!")) : Exit Sub
                     End If
 
@@ -252,6 +253,7 @@ Public Class frmPregledProizvodnihKalkulacija
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ml_string(3615, "GREŠKA PRI PRIKAZU") & vbCrLf & vbCrLf & ex.Message, ml_string(5112, "PREGLED PROIZVODNIH KALKULACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Error) 'Greška pri prikazu
         End Try
     End Sub
 
