@@ -90,8 +90,8 @@ Public Class frmPregledPrometaLoyality
             If cboMT.SelectedValue <> 0 Then vOdabir += 1
 
             ' The 'SVI' pseudo-row is added in Load with the literal value 'SVI'. This test treats
-            ' it as "all cards" only while ml_string(5114) returns that same text.
-            If cboKartica.SelectedValue <> ml_string(5114, "SVI") Then vOdabir += 2
+            ' it as "all cards" by comparing against that same literal.
+            If cboKartica.SelectedValue <> "SVI" Then vOdabir += 2
 
             ' The code is kept in lblOdabir so the double-click drill-down repeats the filter of
             ' the last query. The print buttons overwrite it too, so the drill-down follows
@@ -234,7 +234,7 @@ Public Class frmPregledPrometaLoyality
             'UKUPNO SAKUPLJENI BODOVI
             dt = SelectResult("Select UkupnoBodova from LoyalityBodovi where MT = " & cboMT.SelectedValue & " and Kartica='" & Convert.ToString(dgv1.SelectedRows(0).Cells("Loyalty").Value).Replace("'", "''") & "'", Nothing, True)
 
-            If IsNothing(dt.Rows(0).Item("UkupnoBodova")) Then
+            If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0).Item("UkupnoBodova")) Then
                 lblSakupljeniBodovi.Text = "0"
             Else
                 lblSakupljeniBodovi.Text = dt.Rows(0).Item("UkupnoBodova")
@@ -445,11 +445,15 @@ Public Class frmPregledPrometaLoyality
             ' so only the latest report stays visible.
             frmCR.Show()
 
+            Call poruka_radim(True, "", "")
+
         Catch ex As System.Exception
 
-            ' Errors here are swallowed after closing the busy message. The user gets no message
-            ' box, unlike the two other print buttons.
+            ' Errors here close the busy message and are then shown to the user in a message
+            ' box, as on the two other print buttons.
             Call poruka_radim(True, "", "")
+
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(5120, "LOYALITY PROMET"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -475,7 +479,7 @@ Public Class frmPregledPrometaLoyality
                 'UKUPNO SAKUPLJENI BODOVI
                 dt = SelectResult("Select UkupnoBodova from LoyalityBodovi where MT = " & cboMT.SelectedValue & " and Kartica='" & Convert.ToString(cboKartica.SelectedValue).Replace("'", "''") & "'", Nothing, True)
 
-                If IsNothing(dt.Rows(0).Item("UkupnoBodova")) Then
+                If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0).Item("UkupnoBodova")) Then
                     lblSakupljeniBodovi.Text = "0"
                 Else
                     lblSakupljeniBodovi.Text = dt.Rows(0).Item("UkupnoBodova")
@@ -634,6 +638,8 @@ Public Class frmPregledPrometaLoyality
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
 
+            Call poruka_radim(True, "", "")
+
         Catch ex As System.Exception
 
             ' On error the busy message is closed before the message box, so the box is not hidden
@@ -775,9 +781,13 @@ Public Class frmPregledPrometaLoyality
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
 
+            Call poruka_radim(True, "", "")
+
         Catch ex As System.Exception
 
             Call poruka_radim(True, "", "")
+
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(5120, "LOYALITY PROMET"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
