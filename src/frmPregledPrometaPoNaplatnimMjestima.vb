@@ -58,6 +58,9 @@ Public Class frmPregledPrometaPoNaplatnimMjestima
             ' The fixed MT 0 and register 99999999 must match the H_Glava filter in the hotel
             ' queries below.
             dt1 = SelectResult("Select 0 as MT, MT.NazivMT, 99999999 as BrBrivovik, 'Recepcija' as NazivBrivovik from MT", Nothing, True)
+            Do While dt1.Rows.Count > 1
+                dt1.Rows.RemoveAt(dt1.Rows.Count - 1)
+            Loop
 
 
         Else
@@ -234,9 +237,11 @@ Public Class frmPregledPrometaPoNaplatnimMjestima
             repRepSaldaKonti.SetParameterValue("Do", dtpDo.Value)
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            Call poruka_radim(True, "", "")
 
         Catch ex As Exception
             Call poruka_radim(True, "", "")
+            MsgBox(ex.Message)
         End Try
     End Sub
 
