@@ -62,13 +62,13 @@ Public Class frmPregledPrometaPoSatima1
             dt = SelectResult(sSQL, Nothing, True)
             If dt.Rows.Count > 0 Then
                 For i = 0 To dt.Rows.Count - 1
-                    ' BETWEEN includes both ends, so with equal start and end times a sale stamped
-                    ' exactly on the shared boundary is counted in two neighbouring days.
+                    ' The range includes its start and excludes its end, so with equal start and end
+                    ' times a sale stamped exactly on the shared boundary is counted in one day only.
                     sSQL = " SELECT SUM(MPRPlacanja.Iznos) AS Iznos FROM MPRGlava INNER JOIN " & _
                         " MPRPlacanja ON MPRGlava.ID = MPRPlacanja.ID " & _
                         " WHERE MPRGlava.MT = " & cboMT.SelectedValue & _
-                        " and MPRGlava.Datum BETWEEN '" & Format(dt.Rows(i).Item("Datum"), "yyyy-MM-dd " & Format(dtpDatumOdSat1.Value, "HH:mm:ss")) & _
-                        "' AND '" & Format(DateAdd(DateInterval.Day, 1, CDate(dt.Rows(i).Item("Datum"))), "yyyy-MM-dd " & Format(dtpDatumOdSat2.Value, "HH:mm:ss")) & "'"
+                        " and MPRGlava.Datum >= '" & Format(dt.Rows(i).Item("Datum"), "yyyy-MM-dd " & Format(dtpDatumOdSat1.Value, "HH:mm:ss")) & _
+                        "' AND MPRGlava.Datum < '" & Format(DateAdd(DateInterval.Day, 1, CDate(dt.Rows(i).Item("Datum"))), "yyyy-MM-dd " & Format(dtpDatumOdSat2.Value, "HH:mm:ss")) & "'"
                     dt1 = SelectResult(sSQL, Nothing, True)
                     drRow = dtTmp.NewRow
                     ' The picker's time is built into the format pattern, so each bound takes its
@@ -135,8 +135,10 @@ Public Class frmPregledPrometaPoSatima1
             rpt.SetParameterValue("DatumDo", dtpDatumDo.Value)
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class
