@@ -168,7 +168,7 @@ Public Class frmPregledPrometaR1
             Application.DoEvents()
             Report = New rptPregledPrometaR1
             ' The report prints whatever the grid currently holds, not a fresh query. Any failure
-            ' here only resets the busy indicator and shows no message.
+            ' here resets the busy indicator and shows the error message.
             Report.SetDataSource(dgv.DataSource)
             frmCR.CrystalReportViewer1.ReportSource = Report
             Report.SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
@@ -206,8 +206,10 @@ Public Class frmPregledPrometaR1
             Report.SetParameterValue("DatumDo", dtpDatumDo.Value)
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ml_string(5122, "GREŠKA PRI PRIKAZU PREGLEDA") & vbCrLf & vbCrLf & ex.Message, ml_string(5123, "PREGLED PROMETA R1 RAČUNA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
     End Sub
