@@ -65,6 +65,8 @@ Partial Public Class frmPregledPrvogMinusa
 
         ' The report prints the rows from the last Prikaži. The MT and date parameters below are
         ' read from the controls as they are now.
+        If Me.dg.DataSource Is Nothing Then btnPrikazi_Click(sender, e)
+        If Me.dg.DataSource Is Nothing Then Exit Sub
         Rpt.SetDataSource(Me.dg.DataSource)
 
         frmCR.CrystalReportViewer1.ReportSource = Rpt
