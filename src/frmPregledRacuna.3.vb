@@ -187,9 +187,9 @@ Partial Public Class frmPregledRacuna
             End If
 
             ' Prints "???" when the operator ID has no row in operateri.
+            If dtG.Rows.Count = 0 Then poruka_radim(True, "", "") : Exit Sub
             dtP = SelectResult("Select * from operateri where ID=" & dtG.Rows(0)("Operater"), , True)
             If dtP.Rows.Count = 0 Then m_Operater = "???" Else m_Operater = dtP.Rows(0)("ImeOperatera")
-            If dtG.Rows.Count = 0 Then Exit Sub
             m_BezPoreza = dtG.Rows(0)("BezPoreza")
             m_Popust = dtG.Rows(0)("Popust")
             m_IDPlacanja = dtG.Rows(0)("IDPlacanja")
@@ -563,6 +563,9 @@ Partial Public Class frmPregledRacuna
                 frmCR.WindowState = FormWindowState.Maximized
                 ' ShowDialog blocks until the viewer is closed.
                 frmCR.ShowDialog()
+                frmCR.CrystalReportViewer1.ReportSource = Nothing
+                rpts.Close()
+                rpts.Dispose()
             ElseIf jeKupac Then
                 Dim rpts As New rptRacuniKopija
                 rpts.Subreports("subrptplacanjenaracunu").SetDataSource(dtP)
@@ -761,10 +764,14 @@ Partial Public Class frmPregledRacuna
 
                 frmCR.WindowState = FormWindowState.Maximized
                 frmCR.ShowDialog()
+                frmCR.CrystalReportViewer1.ReportSource = Nothing
+                rpts.Close()
+                rpts.Dispose()
             End If
         Catch ex As Exception
             ' Any failure above lands here and is not rethrown.
             poruka_radim(True, "", "")
+            Poruka(ex.Message)
         End Try
     End Sub
 
