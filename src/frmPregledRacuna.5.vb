@@ -130,7 +130,7 @@ Partial Public Class frmPregledRacuna
     Private Sub dgvGlave_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles dgvGlave.RowEnter
         Try
             ' Same load as on Click, so keyboard moves between receipts also refresh the details.
-            PrikaziStavke(dgvGlave.SelectedRows(0).Cells("ID").Value)
+            PrikaziStavke(dgvGlave.Rows(e.RowIndex).Cells("ID").Value)
         Catch ex As Exception
 
         End Try
