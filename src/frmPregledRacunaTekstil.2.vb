@@ -191,6 +191,9 @@ Partial Public Class frmPregledRacunaTekstil
             Call modSmartOffice.poruka_radim(True, "", "")
         Catch ex As Exception
             Call modSmartOffice.poruka_radim(True, "", "")
+            dgvGlave.DataSource = Nothing
+            nudUkupanIznos.Value = 0
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, MLString.ml_string(5125, "PREGLED RAČUNA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -237,8 +240,8 @@ Partial Public Class frmPregledRacunaTekstil
 
         If rbZakljuceni.Checked = True Then
 
-            ' GlavniEAN=1 is tested in WHERE, so only items whose article has a main EAN row are
-            ' listed. An article with more than one main EAN shows the item once per EAN.
+            ' GlavniEAN=1 is tested in the join, so items whose article has no main EAN row are
+            ' listed with an empty EAN. An article with more than one main EAN shows the item once per EAN.
             SQLupit = " select mprstavke.ID as IDStavke,mprstavke.BrStavke,Artikli.Sifra, Ean.EAN,mprstavke.nazivartikla,mprstavke.kolicina, " _
                     & " mprstavke.popust, mprstavke.ambalaza, mprstavke.MPC, mprstavke.Iznos as IznosStavke, porezi.pdvid as PorezID,porezi.pdvosn as Osnovica,porezi.pdvstopa as Stopa, " _
                     & " porezi.pdviznosporeza as IznosPoreza, porezi.ppid,porezi.pposn,porezi.ppstopa, porezi.ppiznosporeza " _
@@ -258,9 +261,8 @@ Partial Public Class frmPregledRacunaTekstil
                     & " LEFT JOIN " _
                     & " Artikli on MprStavke.IDArtikla=Artikli.ID " _
                     & " LEFT JOIN " _
-                    & " EAN on MprStavke.IDArtikla =  EAN.IDArtikla" _
-                    & " where EAN.GlavniEAN=1 " _
-                    & " AND mprstavke.ID = " & IDRacuna & " ORDER BY MprStavke.BrStavke "
+                    & " EAN on MprStavke.IDArtikla =  EAN.IDArtikla and EAN.GlavniEAN=1 " _
+                    & " where mprstavke.ID = " & IDRacuna & " ORDER BY MprStavke.BrStavke "
 
             dt = SelectResult(SQLupit, Nothing, True)
             dgvStavke.DataSource = dt
@@ -289,9 +291,8 @@ Partial Public Class frmPregledRacunaTekstil
                     & " LEFT JOIN " _
                     & " Artikli on RacuniS.IDArtikla=Artikli.ID " _
                     & " LEFT JOIN " _
-                    & " EAN on RacuniS.IDArtikla =  EAN.IDArtikla" _
-                    & " where EAN.GlavniEAN=1 " _
-                    & " AND racunis.ID = " & IDRacuna & " ORDER BY racunis.BrStavke "
+                    & " (select IDArtikla, MIN(EAN) as EAN from EAN where GlavniEAN=1 group by IDArtikla) EAN on RacuniS.IDArtikla =  EAN.IDArtikla" _
+                    & " where racunis.ID = " & IDRacuna & " ORDER BY racunis.BrStavke "
 
             dt = SelectResult(SQLupit, Nothing, True)
             dgvStavke.DataSource = dt
