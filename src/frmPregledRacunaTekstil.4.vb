@@ -46,10 +46,11 @@ Partial Public Class frmPregledRacunaTekstil
         Dim mPopust As Decimal = 0
 
 
-        ' These reads run before any Try block, so a missing grid selection raises an exception
-        ' that this method does not catch.
+        ' These reads run before any Try block. Without a grid selection the method returns
+        ' before reading the row.
         Dim mMT As Integer = cboMT.SelectedValue
         Dim mKasa As Integer = cboKasa.SelectedValue
+        If dgvGlave.SelectedRows.Count = 0 Then Exit Sub
         Dim mReceiptID As Long = dgvGlave.SelectedRows.Item(0).Cells("ID").Value
         Dim mPorezID As Integer = 0
 
@@ -178,13 +179,13 @@ Partial Public Class frmPregledRacunaTekstil
                                              " WHERE MPRGlava.ID=" & mReceiptID, Nothing, True)
 
 
+            If dtGlava.Rows.Count = 0 Then poruka_radim(True, "", "") : Exit Sub
+
             Dim dtOper As DataTable
             ' The cashier's name is looked up from the first payment row's Operater. An unknown
             ' operator prints "???".
             dtOper = SelectResult("Select * from operateri where ID=" & dtGlava.Rows(0).Item("Operater"), Nothing, True)
             If dtOper.Rows.Count = 0 Then mBlagajnik = "???" Else mBlagajnik = dtOper.Rows(0).Item("ImeOperatera")
-
-            If dtGlava.Rows.Count = 0 Then Exit Sub
 
             ' When BezPoreza is True, the exemption text is looked up from PDVOslobodjenja using
             ' the header's PDVOslID. A missing row prints an empty exemption text.
@@ -543,6 +544,9 @@ Partial Public Class frmPregledRacunaTekstil
                 DirectCast(rd0, ReportDocument).SetParameterValue("Napomena", mNapomena)
                 frmCR.WindowState = FormWindowState.Maximized
                 frmCR.ShowDialog()
+                frmCR.CrystalReportViewer1.ReportSource = Nothing
+                rd0.Close()
+                rd0.Dispose()
             ElseIf mImaKupca Then
                 Dim rd0 As New rptRacuniKopija
                 DirectCast(rd0, ReportDocument).Subreports("subrptplacanjenaracunu").SetDataSource(dtPlacanja)
@@ -717,12 +721,16 @@ Partial Public Class frmPregledRacunaTekstil
                 DirectCast(rd0, ReportDocument).SetParameterValue("Napomena", mNapomena)
                 frmCR.WindowState = FormWindowState.Maximized
                 frmCR.ShowDialog()
+                frmCR.CrystalReportViewer1.ReportSource = Nothing
+                rd0.Close()
+                rd0.Dispose()
             End If
 
         Catch ex As Exception
-            ' Any failure in the lookups or report filling ends here. The exception itself is not
-            ' passed on.
+            ' Any failure in the lookups or report filling ends here, and its message is shown
+            ' to the user.
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, MLString.ml_string(5125, "PREGLED RAČUNA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
