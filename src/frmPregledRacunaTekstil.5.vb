@@ -123,7 +123,7 @@ Partial Public Class frmPregledRacunaTekstil
     ''' </summary>
     Private Sub dgvGlave_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvGlave.RowEnter
         Try
-            PrikaziStavke(CLng(dgvGlave.SelectedRows(0).Cells("ID").Value))
+            PrikaziStavke(CLng(dgvGlave.Rows(e.RowIndex).Cells("ID").Value))
         Catch ex As Exception
         End Try
         dgvStavke.ClearSelection()
