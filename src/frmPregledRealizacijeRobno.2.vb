@@ -128,8 +128,8 @@ Partial Public Class frmPregledRealizacijeRobno
     End Sub
 
     Private Sub cboMT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMT.Click
-        ' Only a click clears the results. A selection changed with the keyboard leaves the grid
-        ' as it is.
+        ' A click clears the results. A selection changed with the keyboard clears them in
+        ' cboMT_SelectedIndexChanged.
         dgvPregledRobno.DataSource = Nothing
     End Sub
 
@@ -150,6 +150,7 @@ Partial Public Class frmPregledRealizacijeRobno
     End Sub
 
     Private Sub cboMT_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMT.SelectedIndexChanged
+        dgvPregledRobno.DataSource = Nothing
         Try
             If cboMT.SelectedValue = -1 Or cboMT.SelectedValue = 0 Then
                 ' This 'all registers' row uses BrBrivovik -1, and no groups row is added.
@@ -174,6 +175,7 @@ Partial Public Class frmPregledRealizacijeRobno
                 ' An empty result from FindMT falls back to "0", the same value used for all cost
                 ' centres.
                 If lblMT.Text = "" Then lblMT.Text = "0"
+                If lblMT.Text = "0" Then lblMTNaziv.Text = MLString.ml_string(2458, "SVA MJESTA TROŠKA") Else lblMTNaziv.Text = cboMT.Text
             Else
                 lblMT.Text = cboMT.SelectedValue
                 lblMTNaziv.Text = cboMT.Text
