@@ -82,7 +82,7 @@ Partial Class frmPregledRealizacijeRobno
                     If chkAmbSTAKLO.Checked = True Then
                         NewVrste98 = 98
                     End If
-                    lblPLU.Text = frmFindPLU1.FindPLU(NewVrste1, NewVrste2, NewVrste3, 0, NewVrste4, NewVrste5, NewVrste6, NewVrste97, 96, NewVrste98, 999)
+                    lblPLU.Text = frmFindPLU1.FindPLU(NewVrste1, NewVrste2, NewVrste3, 0, NewVrste4, NewVrste5, NewVrste6, NewVrste97, 96, NewVrste98, NewVrste99)
                 End If
                 Dim NizPLU(0) As String
                 NizPLU = Split(lblPLU.Text, ",")
@@ -141,7 +141,6 @@ Partial Class frmPregledRealizacijeRobno
                     If dtTableEAN.Rows(i)("GlavniEAN") = True Then
                         txtEAN.Text = dtTableEAN.Rows(i)("EAN")
                         NasaoGlavni = True
-                        SendKeys.Send(vbTab)
                         Exit For
                     Else
                         NasaoGlavni = False
