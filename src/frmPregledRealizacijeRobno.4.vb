@@ -92,8 +92,8 @@ Partial Public Class frmPregledRealizacijeRobno
         If lblMT.Text <> "0" Then
             kolikoFiltera = kolikoFiltera + 1
         End If
-        ' Bit 2 is set by either the till combo or lblKasa, but pBrivovik below is built from lblKasa
-        ' only.
+        ' Bit 2 is set by either the till combo or lblKasa; pBrivovik below is built from lblKasa,
+        ' or from the combo when lblKasa is "0".
         If (cboKasa.SelectedValue > 0 And cboKasa.SelectedValue <> Nothing) Or lblKasa.Text <> "0" Then
             kolikoFiltera = kolikoFiltera + 2
         End If
@@ -243,6 +243,9 @@ Partial Public Class frmPregledRealizacijeRobno
                     pKasaGr = pKasaGr & DTVrstePrometa.Rows(0).Item("NazivBrivovik") & ","
                 End If
             Next
+        ElseIf cboKasa.SelectedValue > 0 And cboKasa.SelectedValue <> Nothing Then
+            pBrivovik = " and ( MPRGlava.Kasa = " & Val(cboKasa.SelectedValue) & " ) "
+            pKasaGr = cboKasa.Text
         Else
             pBrivovik = ""
             pKasaGr = ml_string(5173, "SVA NAPLATNA MJESTA - BRIVOVIK")
@@ -433,12 +436,12 @@ Partial Public Class frmPregledRealizacijeRobno
         Dim pSqlPlacanja As String = ""
         Dim KljucPlacanje As String = ""
         If rbBezRep.Checked = True Then
-            ' With rbBezRep, the receipt's payment rows are joined and rows whose
-            ' VrstePlacanja.Vrsta is 2 are left out. The join gives one row per payment row of a
-            ' receipt, and the sums in the main query are taken over those joined rows. Only the
+            ' With rbBezRep, only receipts with at least one payment row whose
+            ' VrstePlacanja.Vrsta is not 2 are kept. The joined derived table holds each receipt
+            ' id once, so receipt lines are not repeated in the sums. Only the
             ' article queries use pSqlPlacanja and KljucPlacanje; the ingredient queries do not.
-            pSqlPlacanja = "INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID "
-            KljucPlacanje = " and VrstePlacanja.Vrsta <> 2 "
+            pSqlPlacanja = "INNER JOIN (Select distinct MprPlacanja.ID from MprPlacanja INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2) Placanja on MprGlava.ID=Placanja.ID "
+            KljucPlacanje = ""
         End If
 
 
@@ -501,9 +504,10 @@ Partial Public Class frmPregledRealizacijeRobno
             ' The rate test passes a row whose PorezID equals the chosen rate. It passes every row
             ' when the combo value is -1, because "-1=-1" is then true; with value 3 the clause
             ' reads "(PorezID=3 or -1=3)". The subquery is grouped by id and BrStavke, so it
-            ' returns at most one row per receipt line. The LEFT JOIN therefore cannot repeat a
-            ' line and multiply its quantity in the sums.
-            pPDVGlava = " LEFT JOIN (Select id,BrStavke from MPRPorezi where VrstaPoreza=0 and (PorezID=" & Val(cboPDV.SelectedValue) & " or -1=" & Val(cboPDV.SelectedValue) & ") GROUP BY id,BrStavke) Porezi on MPRStavke.ID=Porezi.ID and MPRStavke.BrStavke=Porezi.BrStavke "
+            ' returns at most one row per receipt line. The join therefore cannot repeat a
+            ' line and multiply its quantity in the sums. With a chosen rate it is an INNER JOIN,
+            ' so lines without that rate drop out.
+            pPDVGlava = If(Val(cboPDV.SelectedValue) = -1, " LEFT", " INNER") & " JOIN (Select id,BrStavke from MPRPorezi where VrstaPoreza=0 and (PorezID=" & Val(cboPDV.SelectedValue) & " or -1=" & Val(cboPDV.SelectedValue) & ") GROUP BY id,BrStavke) Porezi on MPRStavke.ID=Porezi.ID and MPRStavke.BrStavke=Porezi.BrStavke "
             ' The filtered derived table keeps the alias VPRStavke, and the two below keep
             ' OtpremnicaS and OtpisS. This lets the select list, WHERE and GROUP BY of the later
             ' queries work unchanged whether the rate filter is on or off. Each string starts with
@@ -882,7 +886,7 @@ Partial Public Class frmPregledRealizacijeRobno
             dgvPregledRobno.DataSource = SelectResult(Sql)
 
             Dim pUkupnoPromet As Decimal = 0
-            ' With no rows, nudUkupno is not assigned and keeps the value of the previous run.
+            ' With no rows, nudUkupno is set to 0.
             If dgvPregledRobno.RowCount > 0 Then
 
                 For i As Integer = 0 To dgvPregledRobno.RowCount - 1
@@ -896,8 +900,8 @@ Partial Public Class frmPregledRealizacijeRobno
                         pUkupnoPromet = pUkupnoPromet + dgvPregledRobno.Rows(i).Cells("NC").Value
                     End If
                 Next
-                nudUkupno.Value = pUkupnoPromet
             End If
+            nudUkupno.Value = pUkupnoPromet
             ' When chkPDV2 is checked, only the receipt grid is filled. Invoices, delivery notes
             ' and write-offs stay empty from the clearing at the top, and nudUkupnoVPR,
             ' nudUkupnoOtp and nudUkupnoOtpis are not assigned on this path.
@@ -951,7 +955,7 @@ Partial Public Class frmPregledRealizacijeRobno
                 dgvOtpisi.DataSource = DTOStalo
 
                 Dim pUkupnoPromVPR As Decimal = 0
-                ' With no invoice rows the total is not assigned and keeps its previous value; the
+                ' With no invoice rows the total is set to 0; the
                 ' same holds for the two totals below.
                 If dgvVPR.RowCount > 0 Then
 
@@ -964,8 +968,8 @@ Partial Public Class frmPregledRealizacijeRobno
                             pUkupnoPromVPR = pUkupnoPromVPR + dgvVPR.Rows(j).Cells("NC1").Value
                         End If
                     Next
-                    nudUkupnoVPR.Value = pUkupnoPromVPR
                 End If
+                nudUkupnoVPR.Value = pUkupnoPromVPR
 
                 Dim pUkupnoPromOtp As Decimal = 0
                 If dgvOtpremnica.RowCount > 0 Then
@@ -977,8 +981,8 @@ Partial Public Class frmPregledRealizacijeRobno
                             pUkupnoPromOtp = pUkupnoPromOtp + dgvOtpremnica.Rows(k).Cells("NC3").Value
                         End If
                     Next
-                    nudUkupnoOtp.Value = pUkupnoPromOtp
                 End If
+                nudUkupnoOtp.Value = pUkupnoPromOtp
 
                 Dim pUkupnoPromOtpis As Decimal = 0
                 If dgvOtpisi.RowCount > 0 Then
@@ -990,8 +994,8 @@ Partial Public Class frmPregledRealizacijeRobno
                             pUkupnoPromOtpis = pUkupnoPromOtpis + dgvOtpisi.Rows(g).Cells("NC2").Value
                         End If
                     Next
-                    nudUkupnoOtpis.Value = pUkupnoPromOtpis
                 End If
+                nudUkupnoOtpis.Value = pUkupnoPromOtpis
 
             End If
 
