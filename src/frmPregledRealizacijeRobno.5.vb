@@ -42,7 +42,8 @@ Partial Public Class frmPregledRealizacijeRobno
             End If
         End If
         ' Cell values are Objects added to Decimal by late-bound conversion. A value that cannot
-        ' convert throws, and the empty Catch then ends the method with the labels still at zero.
+        ' convert throws, and the Catch then shows the error and ends the method with the labels
+        ' still at zero.
         ' The labels are set only after a whole loop finishes, so partial sums are never shown.
         Try
             If mVrstaDok = 1 Then
@@ -82,12 +83,12 @@ Partial Public Class frmPregledRealizacijeRobno
                 lblUkPopust.Text = Format(mPopust, "#,##0.00")
             ElseIf mVrstaDok = 4 Then
                 For i As Integer = 0 To dgvOtpremnica.RowCount - 1
-                    ' Cells are looked up by column name, so this grid must have columns named
-                    ' NC1, MPC1, Kolicina1 and PopustUK1.
-                    mNV = mNV + dgvOtpremnica.Rows(i).Cells("NC1").Value
-                    mMPV = mMPV + dgvOtpremnica.Rows(i).Cells("MPC1").Value
-                    mKolicina = mKolicina + dgvOtpremnica.Rows(i).Cells("Kolicina1").Value
-                    mPopust = mPopust + dgvOtpremnica.Rows(i).Cells("PopustUK1").Value
+                    ' Cells are looked up by column name: this grid's columns are NC3, MPC3,
+                    ' Kolicina3 and PopustUK3.
+                    mNV = mNV + dgvOtpremnica.Rows(i).Cells("NC3").Value
+                    mMPV = mMPV + dgvOtpremnica.Rows(i).Cells("MPC3").Value
+                    mKolicina = mKolicina + dgvOtpremnica.Rows(i).Cells("Kolicina3").Value
+                    mPopust = mPopust + dgvOtpremnica.Rows(i).Cells("PopustUK3").Value
                 Next
                 lblUkNV.Text = Format(mNV, "#,##0.00")
                 lblUkMPV.Text = Format(mMPV, "#,##0.00")
@@ -95,7 +96,7 @@ Partial Public Class frmPregledRealizacijeRobno
                 lblUkPopust.Text = Format(mPopust, "#,##0.00")
             End If
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message)
         End Try
 
     End Sub
