@@ -372,12 +372,12 @@ Partial Public Class frmPregledRealizacijeRobno
             Dim strJoinRep As String = ""
             Dim strVPnaGotovom As String = ""
             If rbBezRep.Checked = True Then
-                ' Added only for rbBezRep. Each receipt line is paired with every RacuniP row of
-                ' its receipt whose VrstePlacanja.Vrsta is not 2. A receipt with no RacuniP row
+                ' Added only for rbBezRep. Each receipt is kept once if it has at least one
+                ' RacuniP row whose VrstePlacanja.Vrsta is not 2. A receipt with no such row
                 ' drops out of the inner join. Only the goods-mode sales queries use these two
                 ' strings.
-                strJoinRep = "INNER JOIN RacuniP on RacuniG.ID=RacuniP.ID INNER JOIN VrstePlacanja on RacuniP.IDPlacanja=VrstePlacanja.ID "
-                strVPnaGotovom = " and VrstePlacanja.Vrsta <> 2 "
+                strJoinRep = "INNER JOIN (SELECT RacuniP.ID FROM RacuniP INNER JOIN VrstePlacanja on RacuniP.IDPlacanja=VrstePlacanja.ID WHERE VrstePlacanja.Vrsta <> 2 GROUP BY RacuniP.ID) RacuniPRep on RacuniG.ID=RacuniPRep.ID "
+                strVPnaGotovom = ""
             End If
 
             Dim strOrderBy As String = ""
@@ -485,7 +485,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' cancelled by an equal return, into NULL instead of a division error.
                             strSql = "SELECT  Odjeli.Naziv AS NazivOdjela,Artikli.Odjel, RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                                     "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                                    "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                                    "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                                     "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                                     "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                                     "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID INNER JOIN MT on RacuniG.MT=MT.MT " + strPoreziJoinProdaja +
@@ -497,7 +497,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' Bit 1: cost centre list only. No MT join.
                             strSql = "SELECT  Odjeli.Naziv AS NazivOdjela,Artikli.Odjel, RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                          "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                         "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                          "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                          "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                          "FROM RacuniG  INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + strPoreziJoinProdaja +
@@ -512,7 +512,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' 3 = 1 + 2: cost centres and tills.
                             strSql = "SELECT  Odjeli.Naziv AS NazivOdjela,Artikli.Odjel, RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                        "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                         "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                         "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                         "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + strPoreziJoinProdaja +
@@ -525,7 +525,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' join.
                             strSql = "SELECT  Odjeli.Naziv AS NazivOdjela,Artikli.Odjel, RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                        "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                         "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                         "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                         "FROM RacuniG  INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID INNER JOIN MT on RacuniG.MT=MT.MT " + strPoreziJoinProdaja +
@@ -537,7 +537,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' 5 = 1 + 4: cost centres and operators.
                             strSql = "SELECT  Odjeli.Naziv AS NazivOdjela,Artikli.Odjel, RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                        "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                         "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                         "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                         "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + strPoreziJoinProdaja +
@@ -552,7 +552,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' 7 = 1 + 2 + 4: cost centres, tills and operators.
                             strSql = "SELECT Odjeli.Naziv AS NazivOdjela,Artikli.Odjel,  RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                        "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                         "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                         "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                         "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + strPoreziJoinProdaja +
@@ -564,7 +564,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' Bit 8: departments only, active cost centres.
                             strSql = "SELECT Odjeli.Naziv AS NazivOdjela,Artikli.Odjel,  RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                        "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                         "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                         "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                         "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID INNER JOIN MT on RacuniG.MT=MT.MT " + strPoreziJoinProdaja +
@@ -576,7 +576,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' 9 = 1 + 8: cost centres and departments.
                             strSql = "SELECT Odjeli.Naziv AS NazivOdjela,Artikli.Odjel,  RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                        "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                         "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                         "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                         "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + strPoreziJoinProdaja +
@@ -590,7 +590,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' 11 = 1 + 2 + 8: cost centres, tills and departments.
                             strSql = "SELECT Odjeli.Naziv AS NazivOdjela,Artikli.Odjel,  RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                       "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                       "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                        "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                        "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                        "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + strPoreziJoinProdaja +
@@ -602,7 +602,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' 12 = 4 + 8: operators and departments, active cost centres.
                             strSql = "SELECT Odjeli.Naziv AS NazivOdjela,Artikli.Odjel,  RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                        "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                         "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                         "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                         "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID INNER JOIN MT on RacuniG.MT=MT.MT " + strPoreziJoinProdaja +
@@ -614,7 +614,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' 13 = 1 + 4 + 8: departments, operators and cost centres.
                             strSql = "SELECT  Odjeli.Naziv AS NazivOdjela,Artikli.Odjel, RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                        "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                         "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                         "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                         "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + strPoreziJoinProdaja +
@@ -629,7 +629,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' 15 = 1 + 2 + 4 + 8: every list filter except identifiers.
                             strSql = "SELECT  Odjeli.Naziv AS NazivOdjela,Artikli.Odjel, RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                        "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                         "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                         "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                         "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + strPoreziJoinProdaja +
@@ -644,7 +644,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' when 5 is selected. Active cost centres only.
                             strSql = "SELECT  Odjeli.Naziv AS NazivOdjela,Artikli.Odjel, RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                        "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                         "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                         "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                         "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + "INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID " + "INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + "INNER JOIN MT on RacuniG.MT=MT.MT " + strPoreziJoinProdaja +
@@ -657,7 +657,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' 17 = 16 + 1: identifier and cost centres.
                             strSql = "SELECT  Odjeli.Naziv AS NazivOdjela,Artikli.Odjel, RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                       "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                       "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                        "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                        "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                        "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " " + "INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID " + "INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + strPoreziJoinProdaja +
@@ -673,7 +673,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' 19 = 16 + 1 + 2: identifier, cost centres and tills.
                             strSql = "SELECT Odjeli.Naziv AS NazivOdjela,Artikli.Odjel,  RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                        "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                         "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                         "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                         "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " " + "INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID " + "INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + strPoreziJoinProdaja +
@@ -686,7 +686,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' 20 = 16 + 4: identifier and operators, active cost centres.
                             strSql = "SELECT  Odjeli.Naziv AS NazivOdjela,Artikli.Odjel, RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                       "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                       "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                        "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                        "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                        "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " " + "INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID " + "INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + "INNER JOIN MT on RacuniG.MT=MT.MT " + strPoreziJoinProdaja +
@@ -699,7 +699,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' 21 = 16 + 1 + 4: identifier, cost centres and operators.
                             strSql = "SELECT  Odjeli.Naziv AS NazivOdjela,Artikli.Odjel, RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                        "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                         "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                         "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                         "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " " + "INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID " + "INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + strPoreziJoinProdaja +
@@ -714,7 +714,7 @@ Partial Public Class frmPregledRealizacijeRobno
                             ' 23 = 16 + 1 + 2 + 4: identifier, cost centres, tills and operators.
                             strSql = "SELECT  Odjeli.Naziv AS NazivOdjela,Artikli.Odjel, RacuniS.IDArtikla, RacuniS.NazivArtikla + '  ' + Artikli.Sifra as NazivArtikla, sum(RacuniS.Kolicina) as Kolicina, sum(RacuniS.Kolicina*RacuniS.NC) as NC, " +
                         "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as MPC, " +
-                        "((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
+                        "(((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100))/nullif(sum(RacuniS.Kolicina),0)) as ProsProdaja, " +
                         "(sum(RacuniS.Kolicina*RacuniS.NC)/nullif(sum(RacuniS.Kolicina),0)) as ProsNabava , " +
                         "sum(RacuniS.Kolicina*RacuniS.MPC)-((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))- ((sum(RacuniS.Kolicina*RacuniS.MPC)-SUM(RacuniS.Kolicina * RacuniS.MPC * RacuniS.Popust/100))* RacuniG.Popust/100)) as PopustUk " +
                         "FROM RacuniG INNER JOIN RacuniS ON RacuniG.ID = RacuniS.ID " + strJoinRep + " " + "INNER JOIN Artikli ON RacuniS.IDArtikla=Artikli.ID " + "INNER JOIN Odjeli on Artikli.Odjel=Odjeli.ID " + strPoreziJoinProdaja +
@@ -1035,8 +1035,7 @@ Partial Public Class frmPregledRealizacijeRobno
                 dgvPregledRobno.DataSource = SelectResult(strSql, Nothing, True)
                 Dim dec1 As Decimal
                 dec1 = 0
-                ' With no rows, nudUkupno is not assigned and keeps the value from the previous
-                ' run.
+                ' With no rows, nudUkupno is set to 0.
                 If dgvPregledRobno.RowCount > 0 Then
                     For j As Integer = 0 To dgvPregledRobno.RowCount - 1
                         If rbTrgoArtikli.Checked = True Then
@@ -1047,8 +1046,8 @@ Partial Public Class frmPregledRealizacijeRobno
                             dec1 = dec1 + dgvPregledRobno.Rows(j).Cells("NC").Value
                         End If
                     Next
-                    nudUkupno.Value = dec1
                 End If
+                nudUkupno.Value = dec1
 
 
                 ' With chkPDV2 set, the VPR, delivery note and write-off grids stay unbound from
