@@ -202,7 +202,8 @@ Partial Public Class frmPregledRealizacijeRobno
 
                 ' The rate column is decimal(18,2), so rates are stored to two decimals, and that
                 ' stored value is the grouping key.
-                sSql = "CREATE TABLE #TempRekPorezaPopust ( Stopa decimal(18,2),  Osnovica decimal(18,5), " & _
+                sSql = "IF OBJECT_ID('tempdb..#TempRekPorezaPopust') IS NOT NULL DROP TABLE #TempRekPorezaPopust; " & _
+                       "CREATE TABLE #TempRekPorezaPopust ( Stopa decimal(18,2),  Osnovica decimal(18,5), " & _
                        "IznosPoreza decimal(18,5)" & _
                        ")"
 
@@ -407,6 +408,7 @@ Partial Public Class frmPregledRealizacijeRobno
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, MLString.ml_string(5176, "PREGLED REALIZACIJE ROBNO"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
