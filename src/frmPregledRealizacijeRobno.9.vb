@@ -24,6 +24,8 @@ Partial Public Class frmPregledRealizacijeRobno
         ' @bez_repke is the inverse of rbSaRep: checked sends 0, unchecked sends 1.
         prm(5).Value = IIf(rbSaRep.Checked, 0, 1)
         Dim dt As DataTable = Nothing
+        Dim CI As CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
+        Dim porukaPrikazana As Boolean = False
         Try
             dt = modSmartOffice.SelectFromSP("promet_po_mjesecima_grupama", prm, Nothing)
             ' With no rows, the method returns before the save dialog, without a message.
@@ -42,10 +44,10 @@ Partial Public Class frmPregledRealizacijeRobno
                 Exit Sub
             End If
             modSmartOffice.poruka_radim(False, "Molim pričekajte...", "Kreiram Excel datoteku")
+            porukaPrikazana = True
             Dim excelApp As New Microsoft.Office.Interop.Excel.Application()
             excelApp.Visible = False
             excelApp.UserControl = False
-            Dim CI As CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
             ' Excel is driven under en-US culture for the whole export; the caller's culture is
             ' kept in CI and put back after the workbook is saved.
             System.Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
@@ -124,6 +126,8 @@ Partial Public Class frmPregledRealizacijeRobno
                                                        MessageBoxButtons.OK, _
                                                        MessageBoxIcon.Information)
         Catch ex As Exception
+            System.Threading.Thread.CurrentThread.CurrentCulture = CI
+            If porukaPrikazana Then modSmartOffice.poruka_radim(True, "", "")
             ' A failure from the query through SaveAs is shown with the exception message.
             DevExpress.XtraEditors.XtraMessageBox.Show("Excel datoteka NIJE kreirana !" & vbLf & ex.Message, _
                                                        "Export - Excel", _
