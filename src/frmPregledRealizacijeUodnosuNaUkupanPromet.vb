@@ -404,6 +404,7 @@ Public Class frmPregledRealizacijeUodnosuNaUkupanPromet
             ' On any failure, poruka_radim is still called with True, as on the success path.
             ' Whatever was bound before the failure stays on screen.
             Call poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(4986, "Pregled realizacije"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -479,8 +480,8 @@ Public Class frmPregledRealizacijeUodnosuNaUkupanPromet
                 Artikl = SelectResult("Select -1 as ID, 'OSTALO' as Naziv, SUM(MPRStavke.Kolicina) as Kolicina, SUM(MPRStavke.Kolicina*MPRStavke.MPC *(1-MPRStavke.Popust/100) * (1-MPRGlava.Popust/100)) as Iznos FROM MPRStavke inner join MPRGlava on MPRGlava.ID = MPRStavke.ID Where MPRGlava.Datum between '" & Format(Me.dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "' and '" & Format(Me.dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "'", Nothing, True)
                 OdjelCiljana = SelectResult("Select Odjeli.ID, Odjeli.Naziv, SUM(MPRStavke.Kolicina) as Kolicina, SUM(MPRStavke.Kolicina*MPRStavke.MPC *(1-MPRStavke.Popust/100) * (1-MPRGlava.Popust/100)) as Iznos FROM MPRStavke inner join MPRGlava on MPRGlava.ID = MPRStavke.ID inner join Artikli on Artikli.ID = MPRStavke.IDArtikla inner join Odjeli on Odjeli.ID = Artikli.Odjel where Odjeli.ID = " & Me.cboOdjeli.SelectedValue & " and MPRGlava.Datum between '" & Format(Me.dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " and '" & Format(Me.dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " Group by Odjeli.ID, Odjeli.Naziv" & " Order by Odjeli.ID", Nothing, True)
                 OdjelOstali = SelectResult("Select Odjeli.ID, Odjeli.Naziv, SUM(MPRStavke.Kolicina) as Kolicina, SUM(MPRStavke.Kolicina*MPRStavke.MPC *(1-MPRStavke.Popust/100) * (1-MPRGlava.Popust/100)) as Iznos FROM MPRStavke inner join MPRGlava on MPRGlava.ID = MPRStavke.ID inner join Artikli on Artikli.ID = MPRStavke.IDArtikla inner join Odjeli on Odjeli.ID = Artikli.Odjel where Odjeli.ID <> " & Me.cboOdjeli.SelectedValue & " and MPRGlava.Datum between '" & Format(Me.dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " and '" & Format(Me.dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " Group by Odjeli.ID, Odjeli.Naziv" & " Order by Odjeli.ID", Nothing, True)
-                ' Chart data for this view has exactly two bars: the target group and a single row
-                ' with ID -1 named 'Ostalo'. That row sums every other group. Its figures equal
+                ' Chart data for this view has at most two bars: the target group and, where other
+                ' groups sold, a row with ID -1 named 'Ostalo'. That row sums them. Its figures equal
                 ' the sum of the rows in OdjelOstali, so the chart and the lower grid agree.
                 Artikl1 = SelectResult("Select Odjeli.ID, Odjeli.Naziv, SUM(MPRStavke.Kolicina) as Kolicina, SUM(MPRStavke.Kolicina*MPRStavke.MPC *(1-MPRStavke.Popust/100) * (1-MPRGlava.Popust/100)) as Iznos FROM MPRStavke inner join MPRGlava on MPRGlava.ID = MPRStavke.ID inner join Artikli on Artikli.ID = MPRStavke.IDArtikla inner join Odjeli on Odjeli.ID = Artikli.Odjel where Odjeli.ID = " & Me.cboOdjeli.SelectedValue & " and MPRGlava.Datum between '" & Format(Me.dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " and '" & Format(Me.dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " Group by Odjeli.ID, Odjeli.Naziv" & _
                                         " UNION ALL" & _
@@ -491,7 +492,7 @@ Public Class frmPregledRealizacijeUodnosuNaUkupanPromet
                                         " FROM MPRStavke inner join MPRGlava on MPRGlava.ID = MPRStavke.ID" & _
                                         " inner join Artikli on Artikli.ID = MPRStavke.IDArtikla" & _
                                         " inner join Odjeli on Odjeli.ID = Artikli.Odjel" & _
-                                        " where Odjeli.ID <> " & Me.cboOdjeli.SelectedValue & " and MPRGlava.Datum between '" & Format(Me.dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " and '" & Format(Me.dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " Group by Odjeli.ID, Odjeli.Naziv)x", Nothing, True)
+                                        " where Odjeli.ID <> " & Me.cboOdjeli.SelectedValue & " and MPRGlava.Datum between '" & Format(Me.dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " and '" & Format(Me.dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " Group by Odjeli.ID, Odjeli.Naziv)x HAVING COUNT(*) > 0", Nothing, True)
                 Dim pp As Integer
                 For pp = 0 To OdjelOstali.Rows.Count - 1
                     Dim dr11 As DataRow
@@ -559,7 +560,7 @@ Public Class frmPregledRealizacijeUodnosuNaUkupanPromet
                                         " FROM MPRStavke inner join MPRGlava on MPRGlava.ID = MPRStavke.ID" & _
                                         " inner join Artikli on Artikli.ID = MPRStavke.IDArtikla" & _
                                         " inner join Odjeli on Odjeli.ID = Artikli.Odjel" & _
-                                        " where Odjeli.ID <> " & Me.cboOdjeli.SelectedValue & " and MPRGlava.Datum between '" & Format(Me.dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " and '" & Format(Me.dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " and MPRGlava.MT = " & Me.cboMT.SelectedValue & " Group by Odjeli.ID, Odjeli.Naziv)x", Nothing, True)
+                                        " where Odjeli.ID <> " & Me.cboOdjeli.SelectedValue & " and MPRGlava.Datum between '" & Format(Me.dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " and '" & Format(Me.dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "'" & " and MPRGlava.MT = " & Me.cboMT.SelectedValue & " Group by Odjeli.ID, Odjeli.Naziv)x HAVING COUNT(*) > 0", Nothing, True)
                 Dim pp As Integer
                 For pp = 0 To OdjelOstali.Rows.Count - 1
                     Dim dr11 As DataRow
@@ -635,6 +636,7 @@ Public Class frmPregledRealizacijeUodnosuNaUkupanPromet
             ' As in the co-sold view, poruka_radim gets True on both the success and the failure
             ' paths.
             Call poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(4986, "Pregled realizacije"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -753,9 +755,11 @@ Public Class frmPregledRealizacijeUodnosuNaUkupanPromet
                                                                 ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            Call poruka_radim(True, "", "")
 
         Catch ex As Exception
             Call poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(4986, "Pregled realizacije"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
