@@ -140,7 +140,7 @@ Public Class frmPregledRepke
     Private Sub btnPrikazi_Click(sender As Object, e As EventArgs) Handles btnPrikazi.Click
         Dim dt As DataTable
 
-        dt = SelectResult(" select '' as 'Naziv artikla', 0 as Količina, 0 as NC, 0 as MPC from MPRStavke where ID=-1", Nothing, True)
+        dt = SelectResult(" select '' as 'Naziv artikla', 0 as Količina,0 as NC_KOM, 0 as NC, 0 as MPC from MPRStavke where ID=-1", Nothing, True)
         dgvRepkaStavke.DataSource = dt
         dgvRepkaStavke.ClearSelection()
 
@@ -151,10 +151,10 @@ Public Class frmPregledRepke
                 ' Card holders with no RepkaKartice match are grouped under Sifra '-1' with an
                 ' empty name, and the detail queries rely on that marker. In this branch, where
                 ' the cost centre value is 0, no MT filter is applied. The representation type
-                ' filter is always applied here.
+                ' filter is applied unless all types (ID -1) are chosen.
                 dt = SelectResult(" select case when ISNULL(RepkaKartice.Sifra,'')='' then '-1' else RepkaKartice.Sifra end as Sifra, case when ISNULL(RepkaKartice.Ime,'')='' then '' else RepkaKartice.Ime end as Ime, Sum(MPRPlacanja.Iznos) as Iznos " & _
                          " from MPRPlacanja left join RepkaKartice on RepkaKartice.Sifra = MPRPlacanja.Sifra inner join MPRGlava on MPRPlacanja.ID = MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
-                         " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and VrstePlacanja.Vrsta = 2 and MPRPlacanja.IDPlacanja=" & cboVrstaRepke.SelectedValue & _
+                         " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and VrstePlacanja.Vrsta = 2" & If(cboVrstaRepke.SelectedValue <> -1, " and MPRPlacanja.IDPlacanja=" & cboVrstaRepke.SelectedValue, "") & _
                          " group by RepkaKartice.Sifra, RepkaKartice.Ime", Nothing, True)
             ElseIf cboVrstaRepke.SelectedValue <> -1 Then
                 ' This is a specific representation type within the chosen cost centre.
@@ -172,6 +172,7 @@ Public Class frmPregledRepke
 
 
             dgvRepka.DataSource = dt
+            SrediGrid()
             dgvRepka.ClearSelection()
 
             ' The grid is already bound to the empty result when this message appears, so the
@@ -213,25 +214,25 @@ Public Class frmPregledRepke
 
 
             ' "-1" is the code the summary query gives to payments with no matching card row. For
-            ' that row the detail query looks for payments whose card code is empty.
+            ' that row the detail query looks for payments whose card code is empty or unmatched.
             If dgvRepka.SelectedRows.Item(0).Cells("Sifra").Value <> "-1" Then
                 If cboVrstaRepke.SelectedValue <> -1 Then
-                    ' Items are joined to payments by receipt ID only, so each item row is summed
-                    ' once for every matching payment row of its receipt. NC_KOM is total cost
+                    ' Items are joined to the distinct payment codes and types of their receipt, so
+                    ' each item row is summed once for its receipt. NC_KOM is total cost
                     ' divided by total quantity, with a divisor of 1 when the quantities sum to
                     ' zero. For example, 2 pieces at NC 1.50 and 3 at 2.00 give NC 9.00, Količina
                     ' 5 and NC_KOM 1.80. MPC applies the line discount and then the receipt
                     ' discount: 2 × 10.00 with 10% and 5% gives 20 × 0.90 × 0.95 = 17.10.
                     DOhv = SelectResult(" select MPRStavke.NazivArtikla as 'Naziv artikla', sum(MPRStavke.Kolicina) as Količina,sum(MPRStavke.Kolicina*MPRStavke.NC)/case when sum(MPRStavke.Kolicina)=0 then 1 else sum(MPRStavke.Kolicina) end NC_KOM, sum(MPRStavke.Kolicina*MPRStavke.NC) as NC, sum(MPRStavke.Kolicina*MPRStavke.MPC*(1-(MPRStavke.Popust/100))*(1-(MPRGlava.Popust/100))) as MPC" & _
-                               " from MPRStavke inner join MPRGlava on MPRStavke.ID = MPRGlava.ID inner join MPRPlacanja on MPRPlacanja.ID = MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
-                               " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = '" & Replace(Convert.ToString(dgvRepka.SelectedRows.Item(0).Cells("Sifra").Value), "'", "''") & "'" & " and MPRGlava.MT = " & cboMT.SelectedValue & _
+                               " from MPRStavke inner join MPRGlava on MPRStavke.ID = MPRGlava.ID inner join (select distinct ID, Sifra, IDPlacanja from MPRPlacanja) MPRPlacanja on MPRPlacanja.ID = MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
+                               " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = '" & Replace(Convert.ToString(dgvRepka.SelectedRows.Item(0).Cells("Sifra").Value), "'", "''") & "'" & If(cboMT.SelectedValue = 0, "", " and MPRGlava.MT = " & cboMT.SelectedValue) & _
                                " and VrstePlacanja.Vrsta = 2 and MPRPlacanja.IDPlacanja=" & cboVrstaRepke.SelectedValue & _
                                " group by MPRStavke.NazivArtikla order by MPRStavke.NazivArtikla", Nothing, True)
 
                 Else
                     DOhv = SelectResult(" select MPRStavke.NazivArtikla as 'Naziv artikla', sum(MPRStavke.Kolicina) as Količina,sum(MPRStavke.Kolicina*MPRStavke.NC)/case when sum(MPRStavke.Kolicina)=0 then 1 else sum(MPRStavke.Kolicina) end NC_KOM, sum(MPRStavke.Kolicina*MPRStavke.NC) as NC, sum(MPRStavke.Kolicina*MPRStavke.MPC*(1-(MPRStavke.Popust/100))*(1-(MPRGlava.Popust/100))) as MPC" & _
                                " from MPRStavke inner join MPRGlava on MPRStavke.ID = MPRGlava.ID inner join MPRPlacanja on MPRPlacanja.ID = MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
-                               " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = '" & Replace(Convert.ToString(dgvRepka.SelectedRows.Item(0).Cells("Sifra").Value), "'", "''") & "'" & " and MPRGlava.MT = " & cboMT.SelectedValue & _
+                               " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = '" & Replace(Convert.ToString(dgvRepka.SelectedRows.Item(0).Cells("Sifra").Value), "'", "''") & "'" & If(cboMT.SelectedValue = 0, "", " and MPRGlava.MT = " & cboMT.SelectedValue) & _
                                " and VrstePlacanja.Vrsta = 2" & _
                                " group by MPRStavke.NazivArtikla order by MPRStavke.NazivArtikla", Nothing, True)
                 End If
@@ -239,16 +240,16 @@ Public Class frmPregledRepke
                 If cboVrstaRepke.SelectedValue <> -1 Then
                     DOhv = SelectResult(" select MPRStavke.NazivArtikla as 'Naziv artikla', sum(MPRStavke.Kolicina) as Količina,sum(MPRStavke.Kolicina*MPRStavke.NC)/case when sum(MPRStavke.Kolicina)=0 then 1 else sum(MPRStavke.Kolicina) end NC_KOM, sum(MPRStavke.Kolicina*MPRStavke.NC) as NC, sum(MPRStavke.Kolicina*MPRStavke.MPC*(1-(MPRStavke.Popust/100))*(1-(MPRGlava.Popust/100))) as MPC" & _
                            " from MPRStavke inner join MPRGlava on MPRStavke.ID = MPRGlava.ID inner join MPRPlacanja on MPRPlacanja.ID = MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
-                           " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = ''" & _
+                           " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and (ISNULL(MPRPlacanja.Sifra,'')='' or not exists (select 1 from RepkaKartice where RepkaKartice.Sifra = MPRPlacanja.Sifra))" & _
                            " and VrstePlacanja.Vrsta = 2 and MPRPlacanja.IDPlacanja=" & cboVrstaRepke.SelectedValue & _
-                           " and MPRGlava.MT = " & cboMT.SelectedValue & _
+                           If(cboMT.SelectedValue = 0, "", " and MPRGlava.MT = " & cboMT.SelectedValue) & _
                            " group by MPRStavke.NazivArtikla order by MPRStavke.NazivArtikla", Nothing, True)
                 Else
                     DOhv = SelectResult(" select MPRStavke.NazivArtikla as 'Naziv artikla', sum(MPRStavke.Kolicina) as Količina,sum(MPRStavke.Kolicina*MPRStavke.NC)/case when sum(MPRStavke.Kolicina)=0 then 1 else sum(MPRStavke.Kolicina) end NC_KOM, sum(MPRStavke.Kolicina*MPRStavke.NC) as NC, sum(MPRStavke.Kolicina*MPRStavke.MPC*(1-(MPRStavke.Popust/100))*(1-(MPRGlava.Popust/100))) as MPC" & _
                            " from MPRStavke inner join MPRGlava on MPRStavke.ID = MPRGlava.ID inner join MPRPlacanja on MPRPlacanja.ID = MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
-                           " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = ''" & _
+                           " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and (ISNULL(MPRPlacanja.Sifra,'')='' or not exists (select 1 from RepkaKartice where RepkaKartice.Sifra = MPRPlacanja.Sifra))" & _
                            " and VrstePlacanja.Vrsta = 2" & _
-                           " and MPRGlava.MT = " & cboMT.SelectedValue & _
+                           If(cboMT.SelectedValue = 0, "", " and MPRGlava.MT = " & cboMT.SelectedValue) & _
                            " group by MPRStavke.NazivArtikla order by MPRStavke.NazivArtikla", Nothing, True)
                 End If
             End If
@@ -371,13 +372,13 @@ Public Class frmPregledRepke
                     If cboVrstaRepke.SelectedValue <> -1 Then
                         DOhv = SelectResult(" select MPRStavke.NazivArtikla, sum(MPRStavke.Kolicina) as Kolicina,sum(MPRStavke.Kolicina*MPRStavke.NC)/case when sum(MPRStavke.Kolicina)=0 then 1 else sum(MPRStavke.Kolicina) end  NC_KOM, sum(MPRStavke.Kolicina*MPRStavke.NC) as NC, sum(MPRStavke.Kolicina*MPRStavke.MPC*(1-(MPRStavke.Popust/100))*(1-(MPRGlava.Popust/100))) as MPC" & _
                                        " from MPRStavke inner join MPRGlava on MPRStavke.ID = MPRGlava.ID inner join MPRPlacanja on MPRPlacanja.ID = MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
-                                       " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = '" & Replace(Convert.ToString(dgvRepka.Rows(x).Cells("Sifra").Value), "'", "''") & "'" & " and MPRGlava.MT = " & cboMT.SelectedValue & _
+                                       " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = '" & Replace(Convert.ToString(dgvRepka.Rows(x).Cells("Sifra").Value), "'", "''") & "'" & If(cboMT.SelectedValue = 0, "", " and MPRGlava.MT = " & cboMT.SelectedValue) & _
                                        " and VrstePlacanja.Vrsta = 2 and MPRPlacanja.IDPlacanja=" & cboVrstaRepke.SelectedValue & _
                                        " group by MPRStavke.NazivArtikla order by MPRStavke.NazivArtikla", Nothing, True)
                     Else
                         DOhv = SelectResult(" select MPRStavke.NazivArtikla, sum(MPRStavke.Kolicina) as Kolicina,sum(MPRStavke.Kolicina*MPRStavke.NC)/case when sum(MPRStavke.Kolicina)=0 then 1 else sum(MPRStavke.Kolicina) end NC_KOM, sum(MPRStavke.Kolicina*MPRStavke.NC) as NC, sum(MPRStavke.Kolicina*MPRStavke.MPC*(1-(MPRStavke.Popust/100))*(1-(MPRGlava.Popust/100))) as MPC" & _
                                        " from MPRStavke inner join MPRGlava on MPRStavke.ID = MPRGlava.ID inner join MPRPlacanja on MPRPlacanja.ID = MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
-                                       " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = '" & Replace(Convert.ToString(dgvRepka.Rows(x).Cells("Sifra").Value), "'", "''") & "'" & " and MPRGlava.MT = " & cboMT.SelectedValue & _
+                                       " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = '" & Replace(Convert.ToString(dgvRepka.Rows(x).Cells("Sifra").Value), "'", "''") & "'" & If(cboMT.SelectedValue = 0, "", " and MPRGlava.MT = " & cboMT.SelectedValue) & _
                                        " and VrstePlacanja.Vrsta = 2" & _
                                        " group by MPRStavke.NazivArtikla order by MPRStavke.NazivArtikla", Nothing, True)
                     End If
@@ -403,14 +404,14 @@ Public Class frmPregledRepke
                                            " from MPRStavke inner join MPRGlava on MPRStavke.ID = MPRGlava.ID inner join MPRPlacanja on MPRPlacanja.ID = MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
                                            " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = ''" & _
                                            " and VrstePlacanja.Vrsta = 2 and MPRPlacanja.IDPlacanja=" & cboVrstaRepke.SelectedValue & _
-                                           " and MPRGlava.MT = " & cboMT.SelectedValue & _
+                                           If(cboMT.SelectedValue = 0, "", " and MPRGlava.MT = " & cboMT.SelectedValue) & _
                                            " group by MPRStavke.NazivArtikla order by MPRStavke.NazivArtikla", Nothing, True)
                     Else
                         DOhv = SelectResult(" select MPRStavke.NazivArtikla, sum(MPRStavke.Kolicina) as Kolicina,sum(MPRStavke.Kolicina*MPRStavke.NC)/case when sum(MPRStavke.Kolicina)=0 then 1 else sum(MPRStavke.Kolicina) end NC_KOM, sum(MPRStavke.Kolicina*MPRStavke.NC) as NC, sum(MPRStavke.Kolicina*MPRStavke.MPC*(1-(MPRStavke.Popust/100))*(1-(MPRGlava.Popust/100))) as MPC" & _
                                            " from MPRStavke inner join MPRGlava on MPRStavke.ID = MPRGlava.ID inner join MPRPlacanja on MPRPlacanja.ID = MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
                                            " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = ''" & _
                                            " and VrstePlacanja.Vrsta = 2" & _
-                                           " and MPRGlava.MT = " & cboMT.SelectedValue & _
+                                           If(cboMT.SelectedValue = 0, "", " and MPRGlava.MT = " & cboMT.SelectedValue) & _
                                            " group by MPRStavke.NazivArtikla order by MPRStavke.NazivArtikla", Nothing, True)
                     End If
 
@@ -473,11 +474,13 @@ Public Class frmPregledRepke
             rpt.SetParameterValue("rptInfo", MLString.ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
 
         Catch ex As Exception
             ' Any failure here closes the busy message, and no report is shown.
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, MLString.ml_string(5185, "REPKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
