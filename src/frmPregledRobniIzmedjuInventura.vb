@@ -101,6 +101,9 @@ Public Class frmPregledRobniIzmedjuInventura
 
             dtDatuminventura = modSmartOffice.SelectResult("Select Datum from InventuraG where ID=" & CLng(cboDoInventure.SelectedValue), Nothing, True)
             ZavrsniDatum = dtDatuminventura.Rows(0).Item("Datum")
+            If PocetniDatum > ZavrsniDatum Then
+                Throw New Exception("Početna inventura je kasnija od završne.")
+            End If
 
             'pokaži poruku čekanja
             modSmartOffice.poruka_radim(False, "", "")
@@ -270,8 +273,8 @@ Public Class frmPregledRobniIzmedjuInventura
                 '6. SEGMENT - Kalo           
                 '----------------------------------------------------------------------------
                 NovaVrijednost(0) = dtDatuminventura.Rows(A).Item("ID")
-                ' RB is the zero-based loop index.
-                NovaVrijednost(1) = A
+                ' RB is the one-based loop index.
+                NovaVrijednost(1) = A + 1
                 NovaVrijednost(2) = dtDatuminventura.Rows(A).Item("Naziv")
 
                 ' Kalo procent  
@@ -421,10 +424,12 @@ Public Class frmPregledRobniIzmedjuInventura
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            modSmartOffice.poruka_radim(True, "", "")
 
         Catch ex As Exception
-            ' Hides the wait message on failure; no error text is shown here.
+            ' Hides the wait message on failure and shows the error text.
             modSmartOffice.poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, ml_string(3382, "GREŠKA"), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
         End Try
     End Sub
 
