@@ -605,10 +605,11 @@ Public Class frmPregledRobniOmjerNabaveIProdaje
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True)
 
         Catch ex As Exception
             poruka_radim(True)
-
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
     End Sub
