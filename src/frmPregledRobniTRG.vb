@@ -185,6 +185,7 @@ Public Class frmPregledRobniTRG
 
             poruka_radim(True, "", "")
         Catch ex As Exception
+            poruka_radim(True, "", "")
             XtraMessageBox.Show(ml_string(5190, "GREŠKA PRI PRIKAZU REALIZACIJE") & vbCrLf & vbCrLf & ex.Message, ml_string(5191, "ROBNI PREGLED REALIZACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -439,7 +440,6 @@ Public Class frmPregledRobniTRG
                     If tableEAN.Rows(i)("GlavniEAN") = True Then
                         txtEAN.Text = tableEAN.Rows(i)("EAN")
                         Postavljen = True
-                        SendKeys.Send(vbTab)
                         Exit For
                     Else
                         Postavljen = False
@@ -469,8 +469,8 @@ Public Class frmPregledRobniTRG
             Application.DoEvents()
         Catch ex As Exception
         End Try
-        ' Any error while building or showing the report is swallowed, and only the wait message
-        ' is cleared.
+        ' Any error while building or showing the report clears the wait message and is shown to
+        ' the user.
         Try
             Dim myPregledRealizacijeRobnoTRG As New rptPregledRealizacijeRobnoTRG()
             ' The report shows the same DataTable as the grid, so the list must be displayed
@@ -540,6 +540,7 @@ Public Class frmPregledRobniTRG
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") + ex.Message)
         End Try
     End Sub
 
@@ -554,9 +555,9 @@ Public Class frmPregledRobniTRG
         Dim Partner As Long
         Dim OdjavaKonsPostoji As Boolean = False
         Dim dt As DataTable
-        ' A period counts as already returned when an existing return for this cost centre starts
-        ' inside the chosen dates.
-        dt = SelectResult(" Select * from PovratG where MT =" & cboMT.SelectedValue & " and PeriodOdjaveProdajeOd between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd") & "'", Nothing, True)
+        ' A period counts as already returned when an existing return for this cost centre overlaps
+        ' the chosen dates.
+        dt = SelectResult(" Select * from PovratG where MT =" & cboMT.SelectedValue & " and PeriodOdjaveProdajeOd <= '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and PeriodOdjaveProdajeDo >= '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "'", Nothing, True)
         If dt.Rows.Count > 0 Then
             XtraMessageBox.Show(ml_string(5192, "ZA ODABRANI PERIOD VEĆ JE KREIRANA ODJAVA KONSIGNACIJSKE PRODAJE."), ml_string(5193, "ODJAVA KONSIGNACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
@@ -591,6 +592,9 @@ Public Class frmPregledRobniTRG
         cboIden5.SelectedValue = -1
         cboIden6.SelectedValue = -1
         cboIden7.SelectedValue = -1
+        cboIden8.SelectedValue = -1
+        cboIden9.SelectedValue = -1
+        cboIden10.SelectedValue = -1
         txtEAN.Clear()
         nudIDArtikla.Value = 0
         lblNazivArtikla.Text = ml_string(420, "SVI ARTIKLI")
@@ -730,6 +734,13 @@ Public Class frmPregledRobniTRG
                 tr.Rollback()
             End If
             Return False
+        Finally
+            Try
+                myCommand.Transaction = Nothing
+                myCommand.CommandText = "IF OBJECT_ID('tempdb..#TempOdjava') IS NOT NULL DROP TABLE #TempOdjava; IF OBJECT_ID('tempdb..#TempOdjava1') IS NOT NULL DROP TABLE #TempOdjava1"
+                myCommand.ExecuteNonQuery()
+            Catch
+            End Try
         End Try
 
 
