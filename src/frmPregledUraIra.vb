@@ -249,7 +249,7 @@ Public Class frmPregledUraIra
     End Sub
 
     Private Sub dgvPlacanja_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvPlacanja.Click
-        If dgvPlacanja.RowCount = 0 Then Exit Sub
+        If dgvPlacanja.RowCount = 0 OrElse dgvPlacanja.SelectedRows.Count = 0 Then Exit Sub
 
         ' nudRBPlacanja holds the RB that save and delete use to find the payment.
         nudRBPlacanja.Value = dgvPlacanja.SelectedRows(0).Cells("Placanje_RB").Value
@@ -341,6 +341,7 @@ Public Class frmPregledUraIra
             PrikazPlacanja(cboMT.SelectedValue, lblGodinaSel.Text, lblBrojSel.Text, rbUlazni.Checked, lblVrstaDok.Text)
 
         Catch ex As Exception
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -351,6 +352,7 @@ Public Class frmPregledUraIra
     ''' throws, and the amount is left as it was.
     ''' </summary>
     Private Sub nudIznosPlacanja_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudIznosPlacanja.GotFocus
+        If btnSpremiPlacanje.Enabled Then Exit Sub
         Try
             Dim iznos As Decimal = 0
             Dim dt As System.Data.DataTable
@@ -406,8 +408,14 @@ Public Class frmPregledUraIra
             command.ExecuteNonQuery()
 
             ' Prikaži podatke ..
+            Dim godinaSel As String = lblGodinaSel.Text
+            Dim brojSel As String = lblBrojSel.Text
+            Dim vrstaSel As String = lblVrstaDok.Text
             BrisiPrikaz()
             Prikaz()
+            lblGodinaSel.Text = godinaSel
+            lblBrojSel.Text = brojSel
+            lblVrstaDok.Text = vrstaSel
             PrikazPlacanja(cboMT.SelectedValue, lblGodinaSel.Text, lblBrojSel.Text, rbUlazni.Checked, lblVrstaDok.Text)
         Catch ex As Exception
         End Try
