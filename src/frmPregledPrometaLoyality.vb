@@ -542,7 +542,7 @@ Public Class frmPregledPrometaLoyality
 
             If cboMT.SelectedValue <> 0 Then vOdabir += 1
 
-            If cboKartica.SelectedValue <> ml_string(5114, "SVI") Then vOdabir += 2
+            If cboKartica.SelectedValue <> "SVI" Then vOdabir += 2
 
             lblOdabir.Text = vOdabir
 
@@ -671,7 +671,7 @@ Public Class frmPregledPrometaLoyality
 
             If cboMT.SelectedValue <> 0 Then vOdabir += 1
 
-            If cboKartica.SelectedValue <> ml_string(5114, "SVI") Then vOdabir += 2
+            If cboKartica.SelectedValue <> "SVI" Then vOdabir += 2
 
             lblOdabir.Text = vOdabir
 
