@@ -70,6 +70,7 @@ Public Class frmPregledProizvedenihArtikala
                     _dt = SelectResult("Select * from EAN where EAN='" & txtEAN.Text.Replace("'", "''") & "'", Nothing, True)
                     If _dt.Rows.Count = 0 Then
                         _dt = Nothing
+                        nudIDArtikla.Value = 0
                         Poruka(ml_string(3333, "NEPOSTOJEĆI ARTIKL !!!"))
                         Exit Sub
                     Else
@@ -114,11 +115,12 @@ Public Class frmPregledProizvedenihArtikala
             _dt = SelectResult("Select * From Artikli where ID=" & nudIDArtikla.Value, Nothing, True)
             ' If no article has this ID, Rows(0) throws, and the catch below shows the error.
             lblNazivArtikla.Text = _dt.Rows(0)("Naziv")
-            ' Only articles with Vrsta 3 pass, per the message below. On rejection only the name
-            ' is cleared, and nudIDArtikla still holds the rejected ID.
+            ' Only articles with Vrsta 3 pass, per the message below. On rejection the name and
+            ' nudIDArtikla are cleared.
             If _dt.Rows(0)("Vrsta") <> 3 Then
                 XtraMessageBox.Show(ml_string(5105, "ODABRANI ARTIKL NIJE PROIZVODNI ARTIKL !"), ml_string(5106, "PREGLED PROIZVEDENIH ARTIKALA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 lblNazivArtikla.Text = ""
+                nudIDArtikla.Value = 0
                 txtEAN.SelectAll()
                 txtEAN.Focus()
                 Exit Sub
