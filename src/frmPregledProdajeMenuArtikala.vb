@@ -79,6 +79,7 @@ Public Class frmPregledProdajeMenuArtikala
                     DTT = SelectResult("Select * from EAN where EAN='" & Replace(txtEAN.Text, "'", "''") & "'", Nothing, True)
                     If DTT.Rows.Count = 0 Then
                         DTT = Nothing
+                        nudIDArtikla.Value = 0
                         Poruka(ml_string(3333, "NEPOSTOJEĆI ARTIKL !!!"))
                         Exit Sub
                     End If
