@@ -127,6 +127,7 @@ Public Class frmPregledProizvodnihKalkulacija
             If aTable.Rows(0)("Vrsta") <> 93 And aTable.Rows(0)("Vrsta") <> 3 Then
                 XtraMessageBox.Show(ml_string(5111, "ODABRANI ARTIKL NIJE PROIZVODNI !"), ml_string(5112, "PREGLED PROIZVODNIH KALKULACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 lblNazivArtikla.Text = ""
+                Me.nudIDArtikla.Value = 0
                 txtEAN.Select(0, 20)
                 txtEAN.Focus()
                 Exit Sub
