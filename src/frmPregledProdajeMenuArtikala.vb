@@ -265,6 +265,7 @@ Public Class frmPregledProdajeMenuArtikala
             rpt.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(DateTime.Now, "dd.MM.yyyy HH:mm:ss"))
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            Call poruka_radim(True, "", "")
         Catch ex As Exception
             Call poruka_radim(True, "", "")
             Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
