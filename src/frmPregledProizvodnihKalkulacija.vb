@@ -252,6 +252,7 @@ Public Class frmPregledProizvodnihKalkulacija
             frmCR.WindowState = FormWindowState.Maximized
 
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
             XtraMessageBox.Show(ml_string(3615, "GREŠKA PRI PRIKAZU") & vbCrLf & vbCrLf & ex.Message, ml_string(5112, "PREGLED PROIZVODNIH KALKULACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Error) 'Greška pri prikazu
