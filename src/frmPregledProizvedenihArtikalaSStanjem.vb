@@ -272,6 +272,7 @@ Public Class frmPregledProizvedenihArtikalaSStanjem
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
             Poruka(ml_string(3334, "GREŠKA - ") + ex.Message)
