@@ -375,4 +375,23 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Pregledi > Prodaja po satima, both hours 08:00: a sale at 08:00 counts in the day it opens, not also in the day before.</summary>
+    <Fact>
+    Public Sub PregledPrometaPoSatimaCountsASaleOnTheDaysBoundaryOnce()
+        NovaBaza()
+        Racun(1, "2026-03-02 08:00:00", "S1", 2, 5, 1)
+
+        Using pregled As New frmPregledPrometaPoSatima1
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 1L
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = New Date(2026, 3, 2)
+            pregled.dtpDatumOdSat1.Value = New Date(2026, 3, 1, 8, 0, 0)
+            pregled.dtpDatumOdSat2.Value = New Date(2026, 3, 1, 8, 0, 0)
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dgvPregledPoSatima1.DataSource, DataTable)
+            Assert.Equal({"0", "10"}, dt.Rows.Cast(Of DataRow).Select(Function(r) Format(r("Iznos"), "0")).ToArray())
+        End Using
+    End Sub
+
 End Class
