@@ -394,4 +394,24 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Pregledi > Promet po naplatnim mjestima, hotel: the reception's payments stand in one row, whatever the number of MTs.</summary>
+    <Fact>
+    Public Sub PregledPrometaPoNaplatnimMjestimaGivesTheReceptionOneRow()
+        NovaBaza()
+        ' The column UpdateBaze adds.
+        Izvrsi("ALTER TABLE H_Glava ADD HotelRezervacijaID bigint NOT NULL DEFAULT (0)")
+        Izvrsi("INSERT INTO H_Glava (ID, MT, Kasa, Datum, HotelRezervacijaID) VALUES (1, 0, 99999999, '2026-03-02 12:00:00', 7)")
+        Izvrsi("INSERT INTO H_Placanja (ID, IDPlacanja, Iznos) VALUES (1, 1, 50)")
+
+        Using pregled As New frmPregledPrometaPoNaplatnimMjestima
+            pregled.Show()
+            pregled.chkHotel.Checked = True
+            pregled.dtpOd.Value = Ozujak
+            pregled.dtpDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dg1.DataSource, DataTable)
+            Assert.Equal({"Recepcija 50"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("NazivBrivovik") & " " & Format(r("Ukupno"), "0")).ToArray())
+        End Using
+    End Sub
+
 End Class
