@@ -414,4 +414,25 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Pregledi > Robno-materijalni pregled of open receipts without representation: a receipt paid in two ways counts its line once, at its price per piece.</summary>
+    <Fact>
+    Public Sub PregledRealizacijeRobnoCountsAnOpenReceiptPaidInTwoWaysOnce()
+        NovaBaza()
+        Izvrsi("INSERT INTO RacuniG (Datum, MT, Kasa) VALUES ('2026-03-02 12:00:00', 1, 1)")
+        Izvrsi("INSERT INTO RacuniS (ID, Kolicina, IDArtikla, BrStavke, MPC, NazivArtikla) SELECT MAX(ID), 2, " & Artikl("S1") & ", 1, 10, 'S1' FROM RacuniG")
+        Izvrsi("INSERT INTO RacuniPorezi (ID, BrStavke, VrstaPoreza, PorezID, Stopa) SELECT MAX(ID), 1, 0, 1, 25 FROM RacuniG")
+        Izvrsi("INSERT INTO RacuniP (ID, IDPlacanja, Iznos) SELECT MAX(ID), 1, 12 FROM RacuniG UNION ALL SELECT MAX(ID), 2, 8 FROM RacuniG")
+
+        Using pregled As New frmPregledRealizacijeRobno
+            pregled.Show()
+            pregled.rbNezakljuceni.Checked = True
+            pregled.rbBezRep.Checked = True
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dgvPregledRobno.DataSource, DataTable)
+            Assert.Equal({"2 20 10"}, dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", {r("Kolicina"), r("MPC"), r("ProsProdaja")}.Select(Function(v) Format(v, "0.##")))).ToArray())
+        End Using
+    End Sub
+
 End Class
