@@ -1116,7 +1116,7 @@ Partial Public Class frmPregledRealizacijeRobno
                     dec2 = 0
                     ' Cells are read by grid column name (MPC1/NC1, MPC3/NC3, MPC2/NC2), not by
                     ' SQL alias, so these names must match the columns defined on each grid. With
-                    ' no rows, the total is not assigned and keeps its previous value.
+                    ' no rows, the total is set to 0.
                     If dgvVPR.RowCount > 0 Then
                         For j As Integer = 0 To dgvVPR.RowCount - 1
                             If rbTrgoArtikli.Checked = True Then
@@ -1125,8 +1125,8 @@ Partial Public Class frmPregledRealizacijeRobno
                                 dec2 = dec2 + dgvVPR.Rows(j).Cells("NC1").Value
                             End If
                         Next
-                        nudUkupnoVPR.Value = dec2
                     End If
+                    nudUkupnoVPR.Value = dec2
 
                     dec3 = 0
                     If dgvOtpremnica.RowCount > 0 Then
@@ -1137,8 +1137,8 @@ Partial Public Class frmPregledRealizacijeRobno
                                 dec3 = dec3 + dgvOtpremnica.Rows(j).Cells("NC3").Value
                             End If
                         Next
-                        nudUkupnoOtp.Value = dec3
                     End If
+                    nudUkupnoOtp.Value = dec3
 
 
                     dec4 = 0
@@ -1150,8 +1150,8 @@ Partial Public Class frmPregledRealizacijeRobno
                                 dec4 = dec4 + dgvOtpisi.Rows(j).Cells("NC2").Value
                             End If
                         Next
-                        nudUkupnoOtpis.Value = dec4
                     End If
+                    nudUkupnoOtpis.Value = dec4
                 End If
 
                 ' This runs after all four totals are set, so PrikaziUkupno sees this run's
