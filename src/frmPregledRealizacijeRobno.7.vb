@@ -159,8 +159,8 @@ Partial Public Class frmPregledRealizacijeRobno
 
         Try
 
-            ' The busy indicator is called with False at the start of printing. It is called with
-            ' True only if building the report fails.
+            ' The busy indicator is called with False at the start of printing and with True
+            ' once the report is shown or building it fails.
             modSmartOffice.poruka_radim(False, "", "")
         Catch ex As Exception
 
@@ -406,6 +406,7 @@ Partial Public Class frmPregledRealizacijeRobno
             End If
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
             XtraMessageBox.Show(ex.Message, MLString.ml_string(5176, "PREGLED REALIZACIJE ROBNO"), MessageBoxButtons.OK, MessageBoxIcon.Error)
