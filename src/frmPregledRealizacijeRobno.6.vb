@@ -32,7 +32,8 @@ Partial Public Class frmPregledRealizacijeRobno
             Dim mj As Boolean = Not (lblMT.Text = "0")
             If mj Then i += 1
             ' The till bit is set when cboKasa has a positive value or lblKasa holds a list. The
-            ' till SQL fragment further down is built from lblKasa only.
+            ' till SQL fragment further down is built from lblKasa, or from the combo when
+            ' lblKasa is "0".
             Dim kas As Boolean = ((cboKasa.SelectedValue > 0) And cboKasa.SelectedValue <> Nothing) Or Not (lblKasa.Text = "0")
             If kas Then i += 2
             Dim ope As Boolean = Not (lblOper.Text = "0")
@@ -186,6 +187,9 @@ Partial Public Class frmPregledRealizacijeRobno
                         strNaziviKasa2 = strNaziviKasa2 & dtNezaklj.Rows(0).Item("NazivBrivovik") & ","
                     End If
                 Next
+            ElseIf kas Then
+                strNaziviKasa = " and ( RacuniG.Kasa = " & CLng(cboKasa.SelectedValue) & " ) "
+                strNaziviKasa2 = cboKasa.Text
             Else
                 strNaziviKasa = ""
                 strNaziviKasa2 = MLString.ml_string(5173, "SVA NAPLATNA MJESTA - BRIVOVIK")
