@@ -96,20 +96,20 @@ Public Class frmPregledFinancijskiTMP
 
                 query = " SELECT RacuniPorezi.Stopa, sum(RacuniPorezi.Osnovica) AS Osnovica , sum(RacuniPorezi.IznosPoreza)  AS IznosPoreza " & _
                    " FROM RacuniG INNER JOIN " & _
-                   " RacuniPorezi ON RacuniG.ID = RacuniPorezi.ID INNER JOIN  RacuniP ON RacuniG.ID = RacuniP.ID INNER JOIN  VrstePlacanja ON RacuniP.IDPlacanja = VrstePlacanja.ID " & _
+                   " RacuniPorezi ON RacuniG.ID = RacuniPorezi.ID " & _
                 " Inner join MT on RacuniG.MT = MT.MT " & _
                    " WHERE RacuniG.Datum BETWEEN '" & Format(dtpOd.Value, "yyyy-MM-dd") & " ' AND '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'  AND MT.Aktivan=1 " & _
-                   " AND VrstePlacanja.Vrsta <> 3 " & _
+                   " AND EXISTS (SELECT 1 FROM RacuniP INNER JOIN VrstePlacanja ON RacuniP.IDPlacanja = VrstePlacanja.ID WHERE RacuniP.ID = RacuniG.ID AND VrstePlacanja.Vrsta <> 3) " & _
                    " GROUP BY RacuniPorezi.Stopa "
                 mTable1 = modSmartOffice.SelectResult(query, Nothing, True)
 
 
                 query = " SELECT RacuniPorezi.Stopa, sum(RacuniPorezi.Osnovica) AS Osnovica , sum(RacuniPorezi.IznosPoreza)  AS IznosPoreza " & _
                    " FROM RacuniG INNER JOIN " & _
-                   " RacuniPorezi ON RacuniG.ID = RacuniPorezi.ID INNER JOIN  RacuniP ON RacuniG.ID = RacuniP.ID INNER JOIN  VrstePlacanja ON RacuniP.IDPlacanja = VrstePlacanja.ID " & _
+                   " RacuniPorezi ON RacuniG.ID = RacuniPorezi.ID " & _
                 " Inner join MT on RacuniG.MT = MT.MT " & _
                    " WHERE RacuniG.Datum BETWEEN '" & Format(dtpOd.Value, "yyyy-MM-dd") & " ' AND '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'  AND MT.Aktivan=1 " & _
-                   " AND VrstePlacanja.Vrsta = 3 " & _
+                   " AND EXISTS (SELECT 1 FROM RacuniP INNER JOIN VrstePlacanja ON RacuniP.IDPlacanja = VrstePlacanja.ID WHERE RacuniP.ID = RacuniG.ID AND VrstePlacanja.Vrsta = 3) " & _
                    " GROUP BY RacuniPorezi.Stopa "
                 mTable2 = modSmartOffice.SelectResult(query, Nothing, True)
 
@@ -117,7 +117,8 @@ Public Class frmPregledFinancijskiTMP
                   " FROM RacuniS INNER JOIN " & _
                   " (select RacuniG.id from RacuniG inner join RacuniP on RacuniG.ID=RacuniP.ID " & _
                   " inner join VrstePlacanja on RacuniP.IDPlacanja=VrstePlacanja.ID " & _
-                  " where(VrstePlacanja.Vrsta <> 3) " & _
+                  " inner join MT on RacuniG.MT = MT.MT " & _
+                  " where(VrstePlacanja.Vrsta <> 3) and MT.Aktivan=1 " & _
                   " and RacuniG.Datum BETWEEN '" & Format(dtpOd.Value, "yyyy-MM-dd") & " ' AND '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "' " & _
                   " group by RacuniG.ID ) X " & _
                   " on RacuniS.ID=X.ID "
@@ -138,7 +139,8 @@ Public Class frmPregledFinancijskiTMP
                 " FROM RacuniS INNER JOIN" & _
                 " (select RacuniG.id from RacuniG inner join RacuniP on RacuniG.ID=RacuniP.ID" & _
                 " inner join VrstePlacanja on RacuniP.IDPlacanja=VrstePlacanja.ID" & _
-                " where(VrstePlacanja.Vrsta = 3)" & _
+                " inner join MT on RacuniG.MT = MT.MT" & _
+                " where(VrstePlacanja.Vrsta = 3) and MT.Aktivan=1" & _
                 " and RacuniG.Datum BETWEEN '" & Format(dtpOd.Value, "yyyy-MM-dd") & " ' AND '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "' " & _
                 " group by RacuniG.ID ) X" & _
                 " on RacuniS.ID=X.ID)X"
@@ -175,18 +177,18 @@ Public Class frmPregledFinancijskiTMP
 
                 query = " SELECT RacuniPorezi.Stopa, sum(RacuniPorezi.Osnovica) AS Osnovica , sum(RacuniPorezi.IznosPoreza)  AS IznosPoreza " & _
                 " FROM RacuniG INNER JOIN " & _
-                " RacuniPorezi ON RacuniG.ID = RacuniPorezi.ID INNER JOIN  RacuniP ON RacuniG.ID = RacuniP.ID INNER JOIN  VrstePlacanja ON RacuniP.IDPlacanja = VrstePlacanja.ID " & _
+                " RacuniPorezi ON RacuniG.ID = RacuniPorezi.ID " & _
                 " WHERE RacuniG.MT=" & cboMT.SelectedValue & " AND RacuniG.Datum BETWEEN '" & Format(dtpOd.Value, "yyyy-MM-dd") & " ' AND '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "' " & _
-                " AND VrstePlacanja.Vrsta <> 3 " & _
+                " AND EXISTS (SELECT 1 FROM RacuniP INNER JOIN VrstePlacanja ON RacuniP.IDPlacanja = VrstePlacanja.ID WHERE RacuniP.ID = RacuniG.ID AND VrstePlacanja.Vrsta <> 3) " & _
                 " GROUP BY RacuniPorezi.Stopa "
                 mTable1 = modSmartOffice.SelectResult(query, Nothing, True)
 
 
                 query = " SELECT RacuniPorezi.Stopa, sum(RacuniPorezi.Osnovica) AS Osnovica , sum(RacuniPorezi.IznosPoreza)  AS IznosPoreza " & _
                 " FROM RacuniG INNER JOIN " & _
-                " RacuniPorezi ON RacuniG.ID = RacuniPorezi.ID INNER JOIN  RacuniP ON RacuniG.ID = RacuniP.ID INNER JOIN  VrstePlacanja ON RacuniP.IDPlacanja = VrstePlacanja.ID " & _
+                " RacuniPorezi ON RacuniG.ID = RacuniPorezi.ID " & _
                 " WHERE RacuniG.MT=" & cboMT.SelectedValue & " AND RacuniG.Datum BETWEEN '" & Format(dtpOd.Value, "yyyy-MM-dd") & " ' AND '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "' " & _
-                " AND VrstePlacanja.Vrsta = 3 " & _
+                " AND EXISTS (SELECT 1 FROM RacuniP INNER JOIN VrstePlacanja ON RacuniP.IDPlacanja = VrstePlacanja.ID WHERE RacuniP.ID = RacuniG.ID AND VrstePlacanja.Vrsta = 3) " & _
                 " GROUP BY RacuniPorezi.Stopa "
                 mTable2 = modSmartOffice.SelectResult(query, Nothing, True)
 
@@ -319,14 +321,19 @@ Public Class frmPregledFinancijskiTMP
     ''' <summary>
     ''' This clears the grid rows when the cost centre changes, so totals of the previous selection
     ''' are not shown under the new one. It also fires while the DataSource is set on load, when
-    ''' mTable is still Nothing. The subreport tables and deposit labels keep their values until the
-    ''' next btnPrikazi.
+    ''' mTable is still Nothing. The subreport tables are cleared and the deposit labels reset to 0 as
+    ''' well.
     ''' </summary>
     Private Sub cboMT_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMT.SelectedIndexChanged
 
         If Not IsNothing(mTable) Then
             mTable.Clear()
         End If
+        If Not IsNothing(mTable1) Then mTable1.Clear()
+        If Not IsNothing(mTable2) Then mTable2.Clear()
+        If Not IsNothing(mTable3) Then mTable3.Clear()
+        lblPN.Text = 0
+        lblPN_Virman.Text = 0
 
         dgvFinPregled.DataSource = mTable
 
