@@ -241,6 +241,7 @@ Public Class frmPregledKalkulacijaPoArtiklu
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
 
             poruka_radim(True, "", "")
