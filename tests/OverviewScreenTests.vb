@@ -435,4 +435,27 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Pregledi > Prodaja nezaključena, printed after Prikaži: a bill paid in two ways counts its taxes once.</summary>
+    <Fact>
+    Public Sub PregledFinancijskiTMPCountsTheTaxesOfABillPaidInTwoWaysOnce()
+        NovaBaza()
+        Izvrsi("INSERT INTO RacuniG (MT, Kasa, Datum) VALUES (1, 1, '2026-03-02 12:00:00')")
+        Izvrsi("INSERT INTO RacuniP (ID, IDPlacanja, Iznos) SELECT MAX(ID), 1, 6 FROM RacuniG")
+        Izvrsi("INSERT INTO RacuniP (ID, IDPlacanja, Iznos) SELECT MAX(ID), 2, 4 FROM RacuniG")
+        Izvrsi("INSERT INTO RacuniPorezi (ID, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 25, 8, 2 FROM RacuniG")
+
+        Using pregled As New frmPregledFinancijskiTMP
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 0L
+            pregled.dtpOd.Value = Ozujak
+            pregled.dtpDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Ishod.Prati(Sub() pregled.btnIspis.PerformClick())
+            Dim ispis = CType(SmartOffice.My.MyProject.Forms.frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+            SmartOffice.My.MyProject.Forms.frmCR.Close()
+            Dim porezi As DataTable = ispis.Subreports("rptFinMPRZakljuceno").Tables(0)
+            Assert.Equal({"25 8 2"}, porezi.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", {r("Stopa"), r("Osnovica"), r("IznosPoreza")}.Select(Function(v) Format(v, "0.##")))).ToArray())
+        End Using
+    End Sub
+
 End Class
