@@ -458,4 +458,21 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Pregledi > Kalkulacije po artiklu: all cost centres list the calculations of every cost centre.</summary>
+    <Fact>
+    Public Sub KalkulacijePoArtikluForAllCostCentresListsEachCostCentresCalculations()
+        NovaBaza()
+        Izvrsi("INSERT INTO KalkulacijeG (MT, Godina, Broj, Datum, Zakljuceno, Storno, DatumZaklj) VALUES (2, 2026, 4, '2026-03-02', 1, 0, '2026-03-02')")
+        Izvrsi("INSERT INTO KalkulacijeS (ID, IDArtikla) SELECT MAX(ID), " & Artikl("S1") & " FROM KalkulacijeG")
+
+        Using pregled As New frmPregledKalkulacijaPoArtiklu
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 0L
+            pregled.nudGodina.Value = 2026
+            pregled.nudIDArtikla.Value = Artikl("S1")
+            pregled.btnPrikazi.PerformClick()
+            Assert.Equal(1, pregled.dgvPregled.RowCount)
+        End Using
+    End Sub
+
 End Class
