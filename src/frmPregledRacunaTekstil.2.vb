@@ -241,7 +241,7 @@ Partial Public Class frmPregledRacunaTekstil
         If rbZakljuceni.Checked = True Then
 
             ' GlavniEAN=1 is tested in the join, so items whose article has no main EAN row are
-            ' listed with an empty EAN. An article with more than one main EAN shows the item once per EAN.
+            ' listed with an empty EAN. An article with more than one main EAN shows the item once.
             SQLupit = " select mprstavke.ID as IDStavke,mprstavke.BrStavke,Artikli.Sifra, Ean.EAN,mprstavke.nazivartikla,mprstavke.kolicina, " _
                     & " mprstavke.popust, mprstavke.ambalaza, mprstavke.MPC, mprstavke.Iznos as IznosStavke, porezi.pdvid as PorezID,porezi.pdvosn as Osnovica,porezi.pdvstopa as Stopa, " _
                     & " porezi.pdviznosporeza as IznosPoreza, porezi.ppid,porezi.pposn,porezi.ppstopa, porezi.ppiznosporeza " _
@@ -261,7 +261,7 @@ Partial Public Class frmPregledRacunaTekstil
                     & " LEFT JOIN " _
                     & " Artikli on MprStavke.IDArtikla=Artikli.ID " _
                     & " LEFT JOIN " _
-                    & " EAN on MprStavke.IDArtikla =  EAN.IDArtikla and EAN.GlavniEAN=1 " _
+                    & " (select IDArtikla, MIN(EAN) as EAN from EAN where GlavniEAN=1 group by IDArtikla) EAN on MprStavke.IDArtikla =  EAN.IDArtikla" _
                     & " where mprstavke.ID = " & IDRacuna & " ORDER BY MprStavke.BrStavke "
 
             dt = SelectResult(SQLupit, Nothing, True)
