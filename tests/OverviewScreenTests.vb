@@ -475,4 +475,28 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Pregledi > Robno materijalni pregled without representation, at one VAT rate: a receipt paid in two ways counts its lines once, and only its lines of that rate.</summary>
+    <Fact>
+    Public Sub RobnoMaterijalniPregledCountsALineOnceAndOnlyAtTheChosenRate()
+        NovaBaza()
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Izvrsi("INSERT INTO MPRStavke (ID, Kolicina, IDArtikla, BrStavke, MPC, Iznos, NazivArtikla) SELECT MAX(ID), 1, " & Artikl("S2") & ", 2, 3, 3, 'S2' FROM MPRGlava")
+        Izvrsi("UPDATE MPRPlacanja SET Iznos = 6")
+        Izvrsi("INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum) SELECT MAX(ID), 2, 7, '2026-03-02 12:00:00' FROM MPRGlava")
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, PorezID, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 1, 0, 1, 25, 8, 2 FROM MPRGlava")
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, PorezID, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 2, 0, 2, 13, 2.65, 0.35 FROM MPRGlava")
+
+        Using pregled As New frmPregledRealizacijeRobno
+            pregled.Show()
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = KrajOzujka
+            pregled.rbBezRep.Checked = True
+            pregled.cboPDV.SelectedValue = CType(pregled.cboPDV.DataSource, DataTable).Select("ID = 1")(0)("ID")
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dgvPregledRobno.DataSource, DataTable)
+            Assert.Equal({"2 10"}, dt.Rows.Cast(Of DataRow).Select(Function(r) Format(r("Kolicina"), "0.##") & " " & Format(r("MPC"), "0.##")).ToArray())
+            Assert.Equal(10D, pregled.nudUkupno.Value)
+        End Using
+    End Sub
+
 End Class
