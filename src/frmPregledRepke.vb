@@ -402,14 +402,14 @@ Public Class frmPregledRepke
                     If cboVrstaRepke.SelectedValue <> -1 Then
                         DOhv = SelectResult(" select MPRStavke.NazivArtikla, sum(MPRStavke.Kolicina) as Kolicina,sum(MPRStavke.Kolicina*MPRStavke.NC)/case when sum(MPRStavke.Kolicina)=0 then 1 else sum(MPRStavke.Kolicina) end NC_KOM, sum(MPRStavke.Kolicina*MPRStavke.NC) as NC, sum(MPRStavke.Kolicina*MPRStavke.MPC*(1-(MPRStavke.Popust/100))*(1-(MPRGlava.Popust/100))) as MPC" & _
                                            " from MPRStavke inner join MPRGlava on MPRStavke.ID = MPRGlava.ID inner join (select distinct ID, Sifra, IDPlacanja from MPRPlacanja) MPRPlacanja on MPRPlacanja.ID = MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
-                                           " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = ''" & _
+                                           " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and (ISNULL(MPRPlacanja.Sifra,'')='' or not exists (select 1 from RepkaKartice where RepkaKartice.Sifra = MPRPlacanja.Sifra))" & _
                                            " and VrstePlacanja.Vrsta = 2 and MPRPlacanja.IDPlacanja=" & cboVrstaRepke.SelectedValue & _
                                            If(cboMT.SelectedValue = 0, "", " and MPRGlava.MT = " & cboMT.SelectedValue) & _
                                            " group by MPRStavke.NazivArtikla order by MPRStavke.NazivArtikla", Nothing, True)
                     Else
                         DOhv = SelectResult(" select MPRStavke.NazivArtikla, sum(MPRStavke.Kolicina) as Kolicina,sum(MPRStavke.Kolicina*MPRStavke.NC)/case when sum(MPRStavke.Kolicina)=0 then 1 else sum(MPRStavke.Kolicina) end NC_KOM, sum(MPRStavke.Kolicina*MPRStavke.NC) as NC, sum(MPRStavke.Kolicina*MPRStavke.MPC*(1-(MPRStavke.Popust/100))*(1-(MPRGlava.Popust/100))) as MPC" & _
                                            " from MPRStavke inner join MPRGlava on MPRStavke.ID = MPRGlava.ID inner join (select distinct ID, Sifra, IDPlacanja from MPRPlacanja) MPRPlacanja on MPRPlacanja.ID = MPRGlava.ID inner join VrstePlacanja on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
-                                           " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and MPRPlacanja.Sifra = ''" & _
+                                           " where MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" & " and (ISNULL(MPRPlacanja.Sifra,'')='' or not exists (select 1 from RepkaKartice where RepkaKartice.Sifra = MPRPlacanja.Sifra))" & _
                                            " and VrstePlacanja.Vrsta = 2" & _
                                            If(cboMT.SelectedValue = 0, "", " and MPRGlava.MT = " & cboMT.SelectedValue) & _
                                            " group by MPRStavke.NazivArtikla order by MPRStavke.NazivArtikla", Nothing, True)
