@@ -142,6 +142,7 @@ Public Class frmPregledRepke
 
         dt = SelectResult(" select '' as 'Naziv artikla', 0 as Količina,0 as NC_KOM, 0 as NC, 0 as MPC from MPRStavke where ID=-1", Nothing, True)
         dgvRepkaStavke.DataSource = dt
+        SrediGridStavke()
         dgvRepkaStavke.ClearSelection()
 
         Try
@@ -257,6 +258,7 @@ Public Class frmPregledRepke
             ' The detail grid replaces its data source on each click, showing only the articles of
             ' the selected card holder.
             dgvRepkaStavke.DataSource = DOhv
+            SrediGridStavke()
 
             dgvRepkaStavke.ClearSelection()
             poruka_radim(True, "", "")
