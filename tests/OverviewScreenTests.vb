@@ -499,4 +499,28 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Pregledi > Korištenje reprezentacije: a receipt paid with two representation rows of one card counts its articles once.</summary>
+    <Fact>
+    Public Sub KoristenjeReprezentacijeCountsTheArticlesOfAReceiptPaidInTwoRowsOnce()
+        NovaBaza()
+        Izvrsi("INSERT INTO VrstePlacanja (ID, Naziv, Vrsta, Aktivno) VALUES (3, 'REPKA', 2, 1)")
+        Izvrsi("INSERT INTO RepkaKartice (Sifra, Ime) VALUES ('K1', 'IVO')")
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 3)
+        Izvrsi("UPDATE MPRPlacanja SET Iznos = 6, Sifra = 'K1'")
+        Izvrsi("INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum, Sifra) SELECT MAX(ID), 3, 4, '2026-03-02 12:00:00', 'K1' FROM MPRGlava")
+
+        Using repka As New frmPregledRepke
+            repka.Show()
+            repka.cboMT.SelectedValue = 1L
+            repka.cboVrstaRepke.SelectedValue = 3
+            repka.dtpDatumOd.Value = Ozujak
+            repka.dtpDatumDo.Value = KrajOzujka
+            repka.btnPrikazi.PerformClick()
+            repka.dgvRepka.Rows(0).Selected = True
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(repka.dgvRepka, {EventArgs.Empty})
+            Dim dt As DataTable = CType(repka.dgvRepkaStavke.DataSource, DataTable)
+            Assert.Equal({"S1 2 10"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("Naziv artikla") & " " & Format(r("Količina"), "0.##") & " " & Format(r("MPC"), "0.##")).ToArray())
+        End Using
+    End Sub
+
 End Class
