@@ -13,6 +13,10 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class frmPregledPopustaZaPeriodDetaljno
 
+    Private mPrikazMT As String = ""
+    Private mPrikazOd As Date
+    Private mPrikazDo As Date
+
     Public Sub New()
 
         ' This call is required by the Windows Form Designer.
@@ -100,11 +104,10 @@ Public Class frmPregledPopustaZaPeriodDetaljno
             rpt.SetParameterValue("mMB", ml_string(3393, "MB:"))
             rpt.SetParameterValue("mOIB", ml_string(15, "OIB:"))
 
-            ' Header values come from the current combo and pickers, not from the query that
-            ' filled the grid.
-            rpt.SetParameterValue("MT", cboMT.Text)
-            rpt.SetParameterValue("DatumOd", dtpOd.Value)
-            rpt.SetParameterValue("DatumDo", dtpDo.Value)
+            ' Header values are the ones the grid was loaded for.
+            rpt.SetParameterValue("MT", mPrikazMT)
+            rpt.SetParameterValue("DatumOd", mPrikazOd)
+            rpt.SetParameterValue("DatumDo", mPrikazDo)
             ' Footer: version as Major.Minor.Build, machine, user and print time.
             rpt.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
 
@@ -179,6 +182,9 @@ Public Class frmPregledPopustaZaPeriodDetaljno
             ' Rebinding creates new rows, so the earlier red colouring and selection are gone
             ' until SrediGrid runs again.
             dgv.DataSource = dt
+            mPrikazMT = cboMT.Text
+            mPrikazOd = dtpOd.Value
+            mPrikazDo = dtpDo.Value
 
             SrediGrid()
 
