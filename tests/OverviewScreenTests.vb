@@ -523,4 +523,24 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Grafički pregled prodaje po satima for all cost centres: an hour adds up the sales of every MT.</summary>
+    <Fact>
+    Public Sub PregledPoSatimaGrafickiAddsUpAllMTsInAnHour()
+        NovaBaza()
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Racun(2, "2026-03-03 12:00:00", "S2", 4, 3, 1)
+        Izvrsi("UPDATE MPRGlava SET Sat = '12:15:00'")
+
+        Using pregled As New frmPregledPoSatimaGraficki
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 0L
+            pregled.rbPromet.Checked = True
+            pregled.dtpOd.Value = Ozujak
+            pregled.dtpDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.Chart1.DataSource, DataTable)
+            Assert.Equal(22D, CDec(dt.Rows(12)("Iznos")))
+        End Using
+    End Sub
+
 End Class
