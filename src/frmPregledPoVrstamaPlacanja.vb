@@ -174,11 +174,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
-                                      " and VrstePlacanja.Vrsta = 0 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 0 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -190,11 +190,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
-                                      " and ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select OtpremnicaG.MT, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -214,11 +214,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
-                                      " and VrstePlacanja.Vrsta = 2 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 2 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -239,11 +239,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " group by MPRGlava.MT, MPRGlava.Kasa, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select OtpremnicaG.MT, 1 as Kasa, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -262,12 +262,12 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
-                                      " and VrstePlacanja.Vrsta = 0 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 0 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -276,12 +276,12 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
-                                      " and ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select OtpremnicaG.MT, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -300,12 +300,12 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
-                                      " and VrstePlacanja.Vrsta = 2 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 2 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -332,10 +332,10 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " group by MPRGlava.MT, MPRGlava.Kasa, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select OtpremnicaG.MT, 0 as Kasa, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -355,11 +355,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
-                                      " and VrstePlacanja.Vrsta = 0 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 0 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -368,11 +368,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
-                                      " and ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select OtpremnicaG.MT, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -390,11 +390,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
-                                      " and VrstePlacanja.Vrsta = 2 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 2 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -413,11 +413,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " group by MPRGlava.MT, MPRGlava.Kasa, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select OtpremnicaG.MT, 0 as Kasa, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -436,12 +436,12 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
-                                      " and VrstePlacanja.Vrsta = 0 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 0 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -450,12 +450,12 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
-                                      " and ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select OtpremnicaG.MT, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -474,12 +474,12 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
-                                      " and VrstePlacanja.Vrsta = 2 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 2 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -506,10 +506,10 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " group by MPRGlava.MT, MPRGlava.Kasa, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select 0 as MT, 1 as Kasa, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -529,11 +529,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
-                                      " and VrstePlacanja.Vrsta = 0 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 0 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -542,11 +542,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
-                                      " and ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select 0 as MT, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -564,11 +564,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
-                                      " and VrstePlacanja.Vrsta = 2 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 2 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -588,11 +588,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " group by MPRGlava.MT, MPRGlava.Kasa, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select 0 as MT, 1 as Kasa, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -611,12 +611,12 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
-                                      " and VrstePlacanja.Vrsta = 0 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 0 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -625,12 +625,12 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
-                                      " and ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select 0 as MT, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -649,12 +649,12 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
-                                      " and VrstePlacanja.Vrsta = 2 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 2 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -679,10 +679,10 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " group by MPRGlava.MT, MPRGlava.Kasa, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select 0 as MT, 0 as Kasa, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -700,11 +700,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
-                                      " and VrstePlacanja.Vrsta = 0 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 0 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -713,11 +713,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
-                                      " and ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select 0 as MT, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -735,11 +735,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
-                                      " and VrstePlacanja.Vrsta = 2 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 2 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -758,11 +758,11 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " group by MPRGlava.MT, MPRGlava.Kasa, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select 0 as MT, 0 as Kasa, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -781,12 +781,12 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
-                                      " and VrstePlacanja.Vrsta = 0 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 0 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
@@ -795,12 +795,12 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
-                                      " and ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where ( VrstePlacanja.Vrsta = 1 or VrstePlacanja.Vrsta = 3 ) " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " UNION ALL" & _
                                       " Select 0 as MT, 9999 as ID, 'PRIJENOS VELEPRODAJA' as Naziv," & _
@@ -819,12 +819,12 @@ Public Class frmPregledPoVrstamaPlacanja
                                       " VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " from MPRGlava " & _
                                       " inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID " & _
-                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
                                       " Inner join MT on MPRGlava.MT = MT.MT " & _
-                                      " where MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
+                                      " and MPRGlava.Datum between '" & Format(dtpOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDo.Value, "yyyy-MM-dd 23:59:59") & "'" & _
                                       " AND MT.Aktivan=1 " & _
                                       " AND MT.MT = " & cboMT.SelectedValue & _
-                                      " and VrstePlacanja.Vrsta = 2 " & _
+                                      IIf(chkSvaPlacanja.Checked, " RIGHT ", " INNER ") & " join VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID " & _
+                                      " where VrstePlacanja.Vrsta = 2 " & _
                                       " group by MPRGlava.MT, VrstePlacanja.Naziv, VrstePlacanja.ID, MT.NazivMT, VrstePlacanja.Grupa, VrstePlacanja.Vrsta " & _
                                       " order by MPRGlava.MT, VrstePlacanja.Vrsta, VrstePlacanja.Grupa", Nothing, True)
 
