@@ -69,6 +69,7 @@ Public Class frmPregledOtvorenihStolovaStavke
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
             MsgBox(ex.Message, MsgBoxStyle.Critical)
