@@ -195,6 +195,7 @@ Public Class frmPregledPartnera
             frmCR.WindowState = FormWindowState.Maximized
 
             frmCR.Show()
+            poruka_radim(True, "", "")
 
 
         Catch ex As Exception
