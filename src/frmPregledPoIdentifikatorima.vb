@@ -275,6 +275,7 @@ Public Class frmPregledPoIdentifikatorima
             Report.SetParameterValue("DatumDo", Me.dtpDatumDo.Value)
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
