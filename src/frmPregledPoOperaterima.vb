@@ -226,6 +226,7 @@ Public Class frmPregledPoOperaterima
             frmCR.WindowState = FormWindowState.Maximized
             ' The viewer is shown only after the data source and every parameter have been set.
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
             XtraMessageBox.Show(ex.Message, ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
