@@ -111,6 +111,7 @@ Partial Public Class frmPregledPorezaNaPotrosnju
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True)
         Catch ex As Exception
             poruka_radim(True)
             XtraMessageBox.Show(ml_string(4978, "GREŠKA PRI ISPISU") & vbNewLine & vbNewLine & ex.Message, ml_string(5068, "PREGLED PP-a"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -459,6 +460,7 @@ Partial Public Class frmPregledPorezaNaPotrosnju
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True)
         Catch ex As Exception
             poruka_radim(True)
             XtraMessageBox.Show(ml_string(4978, "GREŠKA PRI ISPISU") & vbNewLine & vbNewLine & ex.Message, ml_string(5068, "PREGLED PP-a"), MessageBoxButtons.OK, MessageBoxIcon.Error)
