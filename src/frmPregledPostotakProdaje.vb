@@ -81,6 +81,7 @@ Public Class frmPregledPostotakProdaje
             rptREP.SetParameterValue("DatumDo", dtpDatumDo.Value)
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
             MsgBox(ex.Message)
