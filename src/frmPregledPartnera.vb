@@ -4,6 +4,10 @@ Imports DevExpress.XtraPrinting.ViewInfo
 
 Public Class frmPregledPartnera
 
+    Private mPrikazMT As String = ""
+    Private mPrikazOd As Date
+    Private mPrikazDo As Date
+
     Sub New()
         InitializeComponent()
         Me.BackColor = postavi_boje(Me)
@@ -129,6 +133,9 @@ Public Class frmPregledPartnera
             ' Grid columns bind by DataPropertyName (mt, NazivTvrtke, NazivMT, ukupno), so
             ' renaming query columns breaks the grid and the report.
             dgv.DataSource = dt
+            mPrikazMT = cboMT.Text
+            mPrikazOd = dtpDatumOd.Value
+            mPrikazDo = dtpDatumDo.Value
 
             dgv.ClearSelection()
         Catch ex As Exception
@@ -157,8 +164,7 @@ Public Class frmPregledPartnera
             ' initialize the crystal report object
             Dim rpt As New rptPregledPrometaPartnera
             ' Prints the rows last loaded by btnPrikazi, not a fresh query. The MT and date
-            ' parameters below come from the current controls, so changing filters without
-            ' reloading gives a header that doesn't match the data.
+            ' parameters below are the ones those rows were loaded for.
             rpt.SetDataSource(dgv.DataSource)
 
             ' assign it to viewer report source
@@ -185,9 +191,9 @@ Public Class frmPregledPartnera
             rpt.SetParameterValue("mZiro", ml_string(1298, "Žiro račun:"))
             rpt.SetParameterValue("mMB", ml_string(3393, "MB:"))
             rpt.SetParameterValue("mOIB", ml_string(15, "OIB:"))
-            rpt.SetParameterValue("MT", cboMT.Text)
-            rpt.SetParameterValue("DatumOd", dtpDatumOd.Value)
-            rpt.SetParameterValue("DatumDo", dtpDatumDo.Value)
+            rpt.SetParameterValue("MT", mPrikazMT)
+            rpt.SetParameterValue("DatumOd", mPrikazOd)
+            rpt.SetParameterValue("DatumDo", mPrikazDo)
 
             rpt.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & _
                                 ", " & My.Computer.Name + ", " & My.User.Name + ", " + Format$(Date.Now, "dd.MM.yyyy HH:mm:ss"))
