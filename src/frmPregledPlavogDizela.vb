@@ -6,6 +6,10 @@ Imports DevExpress.XtraEditors
 ''' </summary>
 Public Class frmPregledPlavogDizela
 
+    Private mPrikazMT As String = ""
+    Private mPrikazOd As Date
+    Private mPrikazDo As Date
+
     Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOdustani.Click
         Me.Close()
     End Sub
@@ -38,8 +42,8 @@ Public Class frmPregledPlavogDizela
             End If
 
 
-            ' The report prints the rows last loaded by the show button. The cost centre, dates
-            ' and title below are read from the controls at print time.
+            ' The report prints the rows last loaded by the show button. The cost centre and dates
+            ' below are the ones those rows were loaded for; the title is read at print time.
             frm.SetDataSource(dgv.DataSource)
             frmCR.CrystalReportViewer1.ReportSource() = frm
 
@@ -70,7 +74,7 @@ Public Class frmPregledPlavogDizela
             frm.SetParameterValue("mZiro", ml_string(1298, "Žiro račun:"))
             frm.SetParameterValue("mMB", ml_string(15, "OIB:"))
 
-            frm.SetParameterValue("MT", cboMT.Text)
+            frm.SetParameterValue("MT", mPrikazMT)
 
             ' The footer records the program version, computer, user and print time.
             frm.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & _
@@ -78,8 +82,8 @@ Public Class frmPregledPlavogDizela
               My.Application.Info.Version.Build & _
               ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now(), "dd.MM.yyyy HH:mm:ss"))
 
-            frm.SetParameterValue("DatumOd", dtpDatumOd.Value)
-            frm.SetParameterValue("DatumDo", dtpDatumDo.Value)
+            frm.SetParameterValue("DatumOd", mPrikazOd)
+            frm.SetParameterValue("DatumDo", mPrikazDo)
             frm.SetParameterValue("StatusDokumenta", Status_Dokumenta)
 
             frmCR.WindowState = FormWindowState.Maximized
@@ -141,6 +145,9 @@ Public Class frmPregledPlavogDizela
         ' SerijskiBrojKnjiziceVozila and Kolicina.
         Dim dt As DataTable = SelectResult(mSQL)
         dgv.DataSource = dt
+        mPrikazMT = cboMT.Text
+        mPrikazOd = dtpDatumOd.Value
+        mPrikazDo = dtpDatumDo.Value
 
         ' The grand total is summed from the rows now bound to the grid. It shows with 3 decimals,
         ' matching the N3 format of the Kolicina column. For example, rows of 12.500 and 7.250
