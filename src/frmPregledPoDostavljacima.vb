@@ -1,6 +1,10 @@
 Imports DevExpress.XtraEditors.Controls
 
 Public Class frmPregledPoDostavljacima
+    Private mPrikazMT As String = ""
+    Private mPrikazOd As Date
+    Private mPrikazDo As Date
+
     Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOdustani.Click
         Me.Close()
     End Sub
@@ -76,6 +80,9 @@ Public Class frmPregledPoDostavljacima
                            & " order by MPRStavke.NazivArtikla", Nothing, True)
 
             dgvStavke.DataSource = dt
+            mPrikazMT = cboMT.Text
+            mPrikazOd = dtpDatumOd.Value
+            mPrikazDo = dtpDatumDo.Value
             dgvStavke.ClearSelection()
 
             dt = Nothing
@@ -133,9 +140,9 @@ Public Class frmPregledPoDostavljacima
             ' HH:mm:ss".
             rptDokument.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
 
-            rptDokument.SetParameterValue("MT", cboMT.Text)
-            rptDokument.SetParameterValue("DatumOd", dtpDatumOd.Value)
-            rptDokument.SetParameterValue("DatumDo", dtpDatumDo.Value)
+            rptDokument.SetParameterValue("MT", mPrikazMT)
+            rptDokument.SetParameterValue("DatumOd", mPrikazOd)
+            rptDokument.SetParameterValue("DatumDo", mPrikazDo)
             rptDokument.SetParameterValue("Ime", dgvDostava.SelectedRows(0).Cells("Ime").Value)
             rptDokument.SetParameterValue("BrojDostava", dgvDostava.SelectedRows(0).Cells("BrojDostava").Value)
             rptDokument.SetParameterValue("Iznos", dgvDostava.SelectedRows(0).Cells("Iznos").Value)
