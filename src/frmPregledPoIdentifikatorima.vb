@@ -1,5 +1,9 @@
 Public Class frmPregledPoIdentifikatorima
 
+    Private mPrikazMT As String = ""
+    Private mPrikazOd As Date
+    Private mPrikazDo As Date
+
     Public Sub New()
         InitializeComponent()
         Me.BackColor = mod_style.postavi_boje(Me)
@@ -159,6 +163,9 @@ Public Class frmPregledPoIdentifikatorima
             mRed(7) = rDT.Rows(i)("Uk")
             Me.dgvPregled.Rows.Add(mRed)
         Next
+        mPrikazMT = Me.cboMT.Text
+        mPrikazOd = Me.dtpDatumOd.Value
+        mPrikazDo = Me.dtpDatumDo.Value
 
     End Sub
 
@@ -258,13 +265,13 @@ Public Class frmPregledPoIdentifikatorima
             Report.SetParameterValue("mZiro", ml_string(1298, "Žiro račun:"))
             Report.SetParameterValue("mMB", ml_string(15, "OIB:"))
 
-            Report.SetParameterValue("MT", Me.cboMT.Text)
+            Report.SetParameterValue("MT", mPrikazMT)
             Report.SetParameterValue("Identifikator", Me.cboIdentifikator.Text)
 
 
             Report.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
 
-            Report.SetParameterValue("DatumOd", Me.dtpDatumOd.Value)
+            Report.SetParameterValue("DatumOd", mPrikazOd)
             ' The report header states whether representation payments were included, matching the
             ' option used for the query.
             If Me.rbSreprezentacijom.Checked = True Then
@@ -272,7 +279,7 @@ Public Class frmPregledPoIdentifikatorima
             Else
                 Report.SetParameterValue("Reprezentacija", ml_string(5058, "REPREZENTACIJA NIJE UKLJUČENA"))
             End If
-            Report.SetParameterValue("DatumDo", Me.dtpDatumDo.Value)
+            Report.SetParameterValue("DatumDo", mPrikazDo)
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
             poruka_radim(True, "", "")
