@@ -308,11 +308,11 @@ Public Class frmPregledObracunaBlagajne_anal
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
-
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             ' On failure, the same poruka_radim(True, ...) call used after loading the grid is
-            ' made here. On success it is not made.
+            ' made here as well.
             poruka_radim(True, "", "")
         End Try
 
