@@ -312,8 +312,9 @@ Public Class frmPregledObracunaBlagajne_anal
 
         Catch ex As Exception
             ' On failure, the same poruka_radim(True, ...) call used after loading the grid is
-            ' made here as well.
+            ' made here as well, and the error is shown.
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
