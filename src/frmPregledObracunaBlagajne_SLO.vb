@@ -344,6 +344,7 @@ Public Class frmPregledObracunaBlagajne_SLO
         Catch ex As Exception
 
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, ml_string(5040, "PREGLED OBRAČUNA BLAGAJNE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
