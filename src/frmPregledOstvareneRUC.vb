@@ -857,6 +857,7 @@ Public Class frmPregledOstvareneRUC
 
             Catch ex As Exception
                 poruka_radim(True, "", "")
+                XtraMessageBox.Show(ex.Message, MLString.ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
 
