@@ -185,6 +185,7 @@ Module SqlFunctions
                 If args.Length > 1 Then scale = CInt(args(1).Trim())
                 Return NumberResult(DecimalRound(n, scale))
             Case "float", "real"
+                If TypeOf v Is String AndAlso ToDate(v, d) AndAlso CStr(v).Contains("-") Then Return (d - New DateTime(1900, 1, 1)).TotalDays
                 If Not ToNumber(v, n) Then Throw New TSqlException(8114, "Error converting data type nvarchar to float.")
                 Return n
             Case "datetime", "smalldatetime", "datetime2", "date"
