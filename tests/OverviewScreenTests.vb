@@ -543,4 +543,27 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Obračun blagajne (BiH) for one register: a Z closed after midnight gives each of its days the taxes of that day's receipts only.</summary>
+    <Fact>
+    Public Sub ObracunBlagajneBIHGivesEachDayOfAZItsOwnTaxes()
+        NovaBaza()
+        Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (1, 'KASA 1', 1)")
+        Racun(1, "2026-03-02 23:00:00", "S1", 2, 5, 1)
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 1, 0, 17, 8, 2 FROM MPRGlava")
+        Racun(1, "2026-03-03 01:00:00", "S2", 1, 3, 1)
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 1, 0, 17, 2, 1 FROM MPRGlava")
+        Izvrsi("UPDATE MPRGlava SET Z = 7")
+
+        Using pregled As New frmPregledObracunaBlagajne_BIH
+            pregled.Show()
+            pregled.rbSrepkom.Checked = True
+            pregled.cboKasa.SelectedValue = 1
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dgvPregledObracunaBlagajne.DataSource, DataTable)
+            Assert.Equal({"10 8 2", "3 2 1"}, dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", {r("Iznos"), r("OsnPDV17"), r("PDV17")}.Select(Function(v) Format(v, "0.##")))).ToArray())
+        End Using
+    End Sub
+
 End Class
