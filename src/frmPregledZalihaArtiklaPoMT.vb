@@ -106,7 +106,6 @@ Public Class frmPregledZalihaArtiklaPoMT
                     If R.Rows(i).Item("GlavniEAN") = True Then
                         txtEAN.Text = R.Rows(i).Item("EAN")
                         naso = True
-                        SendKeys.Send(vbTab)
                         Exit For
                     Else
                         naso = False
