@@ -712,7 +712,6 @@ Public Class frmStanjePoIdentifikatorima
                     If dtTemp.Rows(i).Item("GlavniEAN") = True Then
                         txtEAN.Text = dtTemp.Rows(i).Item("EAN")
                         ima = True
-                        SendKeys.Send(vbTab)
                         Exit For
                     Else
                         ima = False
