@@ -379,9 +379,6 @@ Public Class frmArtikli_pretvorba
                         End If
 
                         mIskljuci = True
-                        ' When a main EAN is found, Tab is sent here and again after the loop, so
-                        ' focus moves on by two controls.
-                        SendKeys.Send(vbTab)
                         Exit For
                     Else
                         mIskljuci = False
