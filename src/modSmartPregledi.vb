@@ -755,7 +755,7 @@ Module modSmartPregledi
                         stkomanda = " SELECT sum(MPRStavke.Iznos) as Iznos " & _
                        " FROM MprStavke INNER JOIN  MPRGlava on MPRGlava.ID = MPRStavke.ID where " & _
                        " MPRGlava.BezPoreza=1 " & _
-                       " and MPRGlava.MT=" & MT & " and MprGlava.Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina")
+                       " and MPRGlava.MT=" & MT & " and MprGlava.Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "'"
                     End If
                     dtporezi_bez = SelectResult(stkomanda, Nothing, True)
                 Else
@@ -774,7 +774,7 @@ Module modSmartPregledi
                     " INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID " & _
                     " where VrstePlacanja.Vrsta <> 2 " & _
                     " and MPRGlava.BezPoreza=1 " & _
-                    " and MPRGlava.MT=" & MT & " and MprGlava.Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina")
+                    " and MPRGlava.MT=" & MT & " and MprGlava.Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "'"
                     End If
                     dtporezi_bez = SelectResult(stkomanda, Nothing, True)
                 End If
@@ -800,7 +800,7 @@ Module modSmartPregledi
                         stkomanda = " SELECT sum(MPRPorezi.IznosPoreza) as IznPor" & _
                               " FROM MprPorezi INNER JOIN MPRGlava on " & _
                               " MPRGlava.ID = MprPorezi.ID inner join mprstavke on mprstavke.id = MprPorezi.id and mprstavke.brstavke = mprporezi.brstavke " & _
-                              " where mprglava.MT =" & MT & " and MprGlava.Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " And MPRGlava.BezPoreza = 1"
+                              " where mprglava.MT =" & MT & " and MprGlava.Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "' And MPRGlava.BezPoreza = 1"
                     End If
                     dtporezi_bez = SelectResult(stkomanda, Nothing, True)
                 Else
@@ -820,7 +820,7 @@ Module modSmartPregledi
                               " INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID" & _
                               " INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID " & _
                               " where VrstePlacanja.Vrsta <> 2 " & _
-                              " and mprglava.MT =" & MT & " and MprGlava.Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " And MPRGlava.BezPoreza = 1"
+                              " and mprglava.MT =" & MT & " and MprGlava.Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "' And MPRGlava.BezPoreza = 1"
                     End If
                     dtporezi_bez = SelectResult(stkomanda, Nothing, True)
 
@@ -842,7 +842,7 @@ Module modSmartPregledi
                                     " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=0 and id in " & _
-                        "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                        "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 Else
@@ -852,7 +852,7 @@ Module modSmartPregledi
                         " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=0 and id in " & _
-                        "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                        "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
 
                     dtporezi = SelectResult(stkomanda, Nothing, True)
@@ -876,7 +876,7 @@ Module modSmartPregledi
                                     "(Select ID From MprGlava where MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=22 and id in " & _
-                         "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                         "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 Else
@@ -886,7 +886,7 @@ Module modSmartPregledi
                                     " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=22 and id in " & _
-                                    "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                                    "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 End If
@@ -911,7 +911,7 @@ Module modSmartPregledi
                             "(Select ID From MprGlava where MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=23 and id in " & _
-                            "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                            "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 Else
@@ -921,7 +921,7 @@ Module modSmartPregledi
                                     " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=23 and id in " & _
-                                    "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                                    "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 End If
@@ -945,7 +945,7 @@ Module modSmartPregledi
                             "(Select ID From MprGlava where MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=25 and id in " & _
-                        "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                        "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 Else
@@ -955,7 +955,7 @@ Module modSmartPregledi
                                     " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=25 and id in " & _
-                        "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                        "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 End If
@@ -979,7 +979,7 @@ Module modSmartPregledi
                         "(Select ID From MprGlava where MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=10 and id in " & _
-                        "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                        "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 Else
@@ -988,7 +988,7 @@ Module modSmartPregledi
                     "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=10 and id in " & _
-                        "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                        "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 End If
@@ -1010,7 +1010,7 @@ Module modSmartPregledi
                         "(Select ID From MprGlava where MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=5 and id in " & _
-                        "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                        "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 Else
@@ -1019,7 +1019,7 @@ Module modSmartPregledi
                         "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=5 and id in " & _
-                        "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                        "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 End If
@@ -1042,7 +1042,7 @@ Module modSmartPregledi
                         "(Select ID From MprGlava where MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=13 and id in " & _
-                        "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                        "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 Else
@@ -1051,7 +1051,7 @@ Module modSmartPregledi
                         "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=0 and Stopa=13 and id in " & _
-                        "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                        "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 End If
@@ -1075,7 +1075,7 @@ Module modSmartPregledi
                         "(Select ID From MprGlava where MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=1 and id in " & _
-                        "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                        "(Select ID From MprGlava where MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
                     dtporezi = SelectResult(stkomanda, Nothing, True)
                 Else
@@ -1084,7 +1084,7 @@ Module modSmartPregledi
                         "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     Else
                         stkomanda = "Select sum(Osnovica) as Osn, Sum(IznosPoreza) as Por from MprPorezi where VrstaPoreza=1 and id in " & _
-                        "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & ")"
+                        "(Select MprGlava.ID From MprGlava INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID where VrstePlacanja.Vrsta <> 2 and MT=" & MT & " and Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "')"
                     End If
 
                     dtporezi = SelectResult(stkomanda, Nothing, True)
@@ -1121,7 +1121,7 @@ Module modSmartPregledi
              " INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID " & _
              " where VrstePlacanja.Vrsta = 3 " & _
              " and MPRGlava.BrojR1 <> 0 and MPRGlava.Kupac <> 0 " & _
-             " and MPRGlava.MT=" & MT & " and MprGlava.Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina")
+             " and MPRGlava.MT=" & MT & " and MprGlava.Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "'"
                 End If
                 virmani = SelectResult(stkomanda, Nothing, True)
                 Virm = 0
