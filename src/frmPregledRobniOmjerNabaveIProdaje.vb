@@ -104,9 +104,6 @@ Public Class frmPregledRobniOmjerNabaveIProdaje
                     If EANtable.Rows(br).Item("GlavniEAN") = True Then
                         txtEAN.Text = EANtable.Rows(br).Item("EAN")
                         found = True
-                        ' When a main EAN is found, Tab is sent here and again after the loop, so
-                        ' two Tab keystrokes are queued.
-                        SendKeys.Send(vbTab)
                         Exit For
                     Else
                         found = False
