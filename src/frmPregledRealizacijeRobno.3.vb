@@ -12,7 +12,9 @@ Partial Class frmPregledRealizacijeRobno
         If e.KeyCode = 13 Then
             ' Any Enter first drops the all-articles flag and the previous article before the new
             ' lookup.
+            Dim mEAN As String = txtEAN.Text
             chkSviArtikli.Checked = False
+            txtEAN.Text = mEAN
             lblPLU.Text = "0"
             lblNazivArtikla.Text = ""
             If txtEAN.Text <> "" Then
