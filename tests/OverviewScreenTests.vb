@@ -566,4 +566,30 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Obračun blagajne analitika for one register without representation: each day of a Z closed after midnight gets its own figures, and a receipt paid in two rows counts its tax-exempt lines once.</summary>
+    <Fact>
+    Public Sub ObracunBlagajneAnalGivesEachDayOfAZItsOwnFigures()
+        NovaBaza()
+        Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (1, 'KASA 1', 1)")
+        Racun(1, "2026-03-02 23:00:00", "S1", 2, 5, 1)
+        Izvrsi("UPDATE MPRGlava SET BezPoreza = 1")
+        Izvrsi("INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum) SELECT MAX(ID), 2, 0, '2026-03-02 23:00:00' FROM MPRGlava")
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 1, 0, 25, 8, 2 FROM MPRGlava")
+        Racun(1, "2026-03-03 01:00:00", "S2", 1, 3, 1)
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 1, 0, 25, 2, 1 FROM MPRGlava")
+        Izvrsi("UPDATE MPRGlava SET Z = 7")
+
+        Using pregled As New frmPregledObracunaBlagajne_anal
+            pregled.Show()
+            pregled.rbBezRepke.Checked = True
+            pregled.cboMT.SelectedValue = 1L
+            pregled.cboKasa.SelectedValue = 1
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dgvPregledObracunaBlagajne.DataSource, DataTable)
+            Assert.Equal({"10 8 2 8", "3 2 1 0"}, dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", {r("Iznos"), r("OsnPDV25"), r("PDV25"), r("BezPoreza")}.Select(Function(v) Format(v, "0.##")))).ToArray())
+        End Using
+    End Sub
+
 End Class
