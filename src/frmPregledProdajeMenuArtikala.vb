@@ -79,6 +79,7 @@ Public Class frmPregledProdajeMenuArtikala
                     DTT = SelectResult("Select * from EAN where EAN='" & Replace(txtEAN.Text, "'", "''") & "'", Nothing, True)
                     If DTT.Rows.Count = 0 Then
                         DTT = Nothing
+                        nudIDArtikla.Value = 0
                         Poruka(ml_string(3333, "NEPOSTOJEĆI ARTIKL !!!"))
                         Exit Sub
                     End If
@@ -120,6 +121,7 @@ Public Class frmPregledProdajeMenuArtikala
             If DTT.Rows(0)("Vrsta") <> 4 Then
                 Call XtraMessageBox.Show(ml_string(5096, "ODABRANI ARTIKL NIJE MENU ARTIKAL !"), ml_string(5097, "PREGLED PRODAJE MENU ARTIKALA "), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 lblNazivArtikla.Text = ""
+                nudIDArtikla.Value = 0
                 txtEAN.Select(0, 20)
                 txtEAN.Focus()
                 Exit Sub
@@ -263,8 +265,10 @@ Public Class frmPregledProdajeMenuArtikala
             rpt.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(DateTime.Now, "dd.MM.yyyy HH:mm:ss"))
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            Call poruka_radim(True, "", "")
         Catch ex As Exception
             Call poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
 

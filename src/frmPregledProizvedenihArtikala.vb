@@ -70,6 +70,7 @@ Public Class frmPregledProizvedenihArtikala
                     _dt = SelectResult("Select * from EAN where EAN='" & txtEAN.Text.Replace("'", "''") & "'", Nothing, True)
                     If _dt.Rows.Count = 0 Then
                         _dt = Nothing
+                        nudIDArtikla.Value = 0
                         Poruka(ml_string(3333, "NEPOSTOJEĆI ARTIKL !!!"))
                         Exit Sub
                     Else
@@ -114,11 +115,12 @@ Public Class frmPregledProizvedenihArtikala
             _dt = SelectResult("Select * From Artikli where ID=" & nudIDArtikla.Value, Nothing, True)
             ' If no article has this ID, Rows(0) throws, and the catch below shows the error.
             lblNazivArtikla.Text = _dt.Rows(0)("Naziv")
-            ' Only articles with Vrsta 3 pass, per the message below. On rejection only the name
-            ' is cleared, and nudIDArtikla still holds the rejected ID.
+            ' Only articles with Vrsta 3 pass, per the message below. On rejection the name and
+            ' nudIDArtikla are cleared.
             If _dt.Rows(0)("Vrsta") <> 3 Then
                 XtraMessageBox.Show(ml_string(5105, "ODABRANI ARTIKL NIJE PROIZVODNI ARTIKL !"), ml_string(5106, "PREGLED PROIZVEDENIH ARTIKALA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 lblNazivArtikla.Text = ""
+                nudIDArtikla.Value = 0
                 txtEAN.SelectAll()
                 txtEAN.Focus()
                 Exit Sub
@@ -321,6 +323,8 @@ Public Class frmPregledProizvedenihArtikala
         DT_PROIZVEDENO = Nothing
         DT_POTROSENO = Nothing
 
+        btnPrikazi_Click(sender, e)
+
         ' This is a separate Try, so a failure while showing the busy notice does not stop the
         ' report from being built.
         Try
@@ -426,10 +430,8 @@ Public Class frmPregledProizvedenihArtikala
             End If
 
             Dim obj As New rptPregledProizvodnje
-            ' The subreports take whatever the two grids were last bound to by the show button,
-            ' not the filters now on screen. Only the main report data below is read again, so the
-            ' printout can mix old grid data with new header data. If the show button was never
-            ' pressed, both grid sources are Nothing.
+            ' The subreports take what the two grids are bound to. The show handler runs again at
+            ' the start of printing, so the grids reflect the filters now on screen.
             obj.Subreports("subrptProizvedeno").SetDataSource(dgvProizvedeno.DataSource)
             ' The subreport names must match the names inside rptPregledProizvodnje exactly,
             ' including "surptPotroseno" as spelled.
@@ -469,10 +471,12 @@ Public Class frmPregledProizvedenihArtikala
             ' frmCR is shared, so each print replaces the report source of the same viewer window.
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
-        Catch ex As Exception
-            ' Any failure here only closes the busy notice. No message is shown and the report
-            ' window is not opened.
             poruka_radim(True, "", "")
+        Catch ex As Exception
+            ' Any failure here closes the busy notice and shows the error. The report window is
+            ' not opened.
+            poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
     End Sub

@@ -82,6 +82,7 @@ Public Class frmPregledProizvodnihKalkulacija
 
                     If aTable.Rows.Count = 0 Then
                         aTable = Nothing
+                        Me.nudIDArtikla.Value = 0
                         Poruka(ml_string(3333, "NEPOSTOJEĆI ARTIKL !!!")) : Exit Sub
                     End If
 
@@ -126,6 +127,7 @@ Public Class frmPregledProizvodnihKalkulacija
             If aTable.Rows(0)("Vrsta") <> 93 And aTable.Rows(0)("Vrsta") <> 3 Then
                 XtraMessageBox.Show(ml_string(5111, "ODABRANI ARTIKL NIJE PROIZVODNI !"), ml_string(5112, "PREGLED PROIZVODNIH KALKULACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 lblNazivArtikla.Text = ""
+                Me.nudIDArtikla.Value = 0
                 txtEAN.Select(0, 20)
                 txtEAN.Focus()
                 Exit Sub
@@ -250,8 +252,10 @@ Public Class frmPregledProizvodnihKalkulacija
             frmCR.WindowState = FormWindowState.Maximized
 
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ml_string(3615, "GREŠKA PRI PRIKAZU") & vbCrLf & vbCrLf & ex.Message, ml_string(5112, "PREGLED PROIZVODNIH KALKULACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Error) 'Greška pri prikazu
         End Try
     End Sub
 

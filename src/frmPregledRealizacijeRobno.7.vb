@@ -159,8 +159,8 @@ Partial Public Class frmPregledRealizacijeRobno
 
         Try
 
-            ' The busy indicator is called with False at the start of printing. It is called with
-            ' True only if building the report fails.
+            ' The busy indicator is called with False at the start of printing and with True
+            ' once the report is shown or building it fails.
             modSmartOffice.poruka_radim(False, "", "")
         Catch ex As Exception
 
@@ -202,7 +202,8 @@ Partial Public Class frmPregledRealizacijeRobno
 
                 ' The rate column is decimal(18,2), so rates are stored to two decimals, and that
                 ' stored value is the grouping key.
-                sSql = "CREATE TABLE #TempRekPorezaPopust ( Stopa decimal(18,2),  Osnovica decimal(18,5), " & _
+                sSql = "IF OBJECT_ID('tempdb..#TempRekPorezaPopust') IS NOT NULL DROP TABLE #TempRekPorezaPopust; " & _
+                       "CREATE TABLE #TempRekPorezaPopust ( Stopa decimal(18,2),  Osnovica decimal(18,5), " & _
                        "IznosPoreza decimal(18,5)" & _
                        ")"
 
@@ -405,8 +406,10 @@ Partial Public Class frmPregledRealizacijeRobno
             End If
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, MLString.ml_string(5176, "PREGLED REALIZACIJE ROBNO"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

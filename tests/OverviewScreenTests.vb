@@ -375,4 +375,221 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Pregledi > Prodaja po satima, both hours 08:00: a sale at 08:00 counts in the day it opens, not also in the day before.</summary>
+    <Fact>
+    Public Sub PregledPrometaPoSatimaCountsASaleOnTheDaysBoundaryOnce()
+        NovaBaza()
+        Racun(1, "2026-03-02 08:00:00", "S1", 2, 5, 1)
+
+        Using pregled As New frmPregledPrometaPoSatima1
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 1L
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = New Date(2026, 3, 2)
+            pregled.dtpDatumOdSat1.Value = New Date(2026, 3, 1, 8, 0, 0)
+            pregled.dtpDatumOdSat2.Value = New Date(2026, 3, 1, 8, 0, 0)
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dgvPregledPoSatima1.DataSource, DataTable)
+            Assert.Equal({"0", "10"}, dt.Rows.Cast(Of DataRow).Select(Function(r) Format(r("Iznos"), "0")).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>Pregledi > Promet po naplatnim mjestima, hotel: the reception's payments stand in one row, whatever the number of MTs.</summary>
+    <Fact>
+    Public Sub PregledPrometaPoNaplatnimMjestimaGivesTheReceptionOneRow()
+        NovaBaza()
+        ' The column UpdateBaze adds.
+        Izvrsi("ALTER TABLE H_Glava ADD HotelRezervacijaID bigint NOT NULL DEFAULT (0)")
+        Izvrsi("INSERT INTO H_Glava (ID, MT, Kasa, Datum, HotelRezervacijaID) VALUES (1, 0, 99999999, '2026-03-02 12:00:00', 7)")
+        Izvrsi("INSERT INTO H_Placanja (ID, IDPlacanja, Iznos) VALUES (1, 1, 50)")
+
+        Using pregled As New frmPregledPrometaPoNaplatnimMjestima
+            pregled.Show()
+            pregled.chkHotel.Checked = True
+            pregled.dtpOd.Value = Ozujak
+            pregled.dtpDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dg1.DataSource, DataTable)
+            Assert.Equal({"Recepcija 50"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("NazivBrivovik") & " " & Format(r("Ukupno"), "0")).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>Pregledi > Robno-materijalni pregled of open receipts without representation: a receipt paid in two ways counts its line once, at its price per piece.</summary>
+    <Fact>
+    Public Sub PregledRealizacijeRobnoCountsAnOpenReceiptPaidInTwoWaysOnce()
+        NovaBaza()
+        Izvrsi("INSERT INTO RacuniG (Datum, MT, Kasa) VALUES ('2026-03-02 12:00:00', 1, 1)")
+        Izvrsi("INSERT INTO RacuniS (ID, Kolicina, IDArtikla, BrStavke, MPC, NazivArtikla) SELECT MAX(ID), 2, " & Artikl("S1") & ", 1, 10, 'S1' FROM RacuniG")
+        Izvrsi("INSERT INTO RacuniPorezi (ID, BrStavke, VrstaPoreza, PorezID, Stopa) SELECT MAX(ID), 1, 0, 1, 25 FROM RacuniG")
+        Izvrsi("INSERT INTO RacuniP (ID, IDPlacanja, Iznos) SELECT MAX(ID), 1, 12 FROM RacuniG UNION ALL SELECT MAX(ID), 2, 8 FROM RacuniG")
+
+        Using pregled As New frmPregledRealizacijeRobno
+            pregled.Show()
+            pregled.rbNezakljuceni.Checked = True
+            pregled.rbBezRep.Checked = True
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dgvPregledRobno.DataSource, DataTable)
+            Assert.Equal({"2 20 10"}, dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", {r("Kolicina"), r("MPC"), r("ProsProdaja")}.Select(Function(v) Format(v, "0.##")))).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>Pregledi > Prodaja nezaključena, printed after Prikaži: a bill paid in two ways counts its taxes once.</summary>
+    <Fact>
+    Public Sub PregledFinancijskiTMPCountsTheTaxesOfABillPaidInTwoWaysOnce()
+        NovaBaza()
+        Izvrsi("INSERT INTO RacuniG (MT, Kasa, Datum) VALUES (1, 1, '2026-03-02 12:00:00')")
+        Izvrsi("INSERT INTO RacuniP (ID, IDPlacanja, Iznos) SELECT MAX(ID), 1, 6 FROM RacuniG")
+        Izvrsi("INSERT INTO RacuniP (ID, IDPlacanja, Iznos) SELECT MAX(ID), 2, 4 FROM RacuniG")
+        Izvrsi("INSERT INTO RacuniPorezi (ID, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 25, 8, 2 FROM RacuniG")
+
+        Using pregled As New frmPregledFinancijskiTMP
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 0L
+            pregled.dtpOd.Value = Ozujak
+            pregled.dtpDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Ishod.Prati(Sub() pregled.btnIspis.PerformClick())
+            Dim ispis = CType(SmartOffice.My.MyProject.Forms.frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+            SmartOffice.My.MyProject.Forms.frmCR.Close()
+            Dim porezi As DataTable = ispis.Subreports("rptFinMPRZakljuceno").Tables(0)
+            Assert.Equal({"25 8 2"}, porezi.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", {r("Stopa"), r("Osnovica"), r("IznosPoreza")}.Select(Function(v) Format(v, "0.##")))).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>Pregledi > Kalkulacije po artiklu: all cost centres list the calculations of every cost centre.</summary>
+    <Fact>
+    Public Sub KalkulacijePoArtikluForAllCostCentresListsEachCostCentresCalculations()
+        NovaBaza()
+        Izvrsi("INSERT INTO KalkulacijeG (MT, Godina, Broj, Datum, Zakljuceno, Storno, DatumZaklj) VALUES (2, 2026, 4, '2026-03-02', 1, 0, '2026-03-02')")
+        Izvrsi("INSERT INTO KalkulacijeS (ID, IDArtikla) SELECT MAX(ID), " & Artikl("S1") & " FROM KalkulacijeG")
+
+        Using pregled As New frmPregledKalkulacijaPoArtiklu
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 0L
+            pregled.nudGodina.Value = 2026
+            pregled.nudIDArtikla.Value = Artikl("S1")
+            pregled.btnPrikazi.PerformClick()
+            Assert.Equal(1, pregled.dgvPregled.RowCount)
+        End Using
+    End Sub
+
+    ''' <summary>Pregledi > Robno materijalni pregled without representation, at one VAT rate: a receipt paid in two ways counts its lines once, and only its lines of that rate.</summary>
+    <Fact>
+    Public Sub RobnoMaterijalniPregledCountsALineOnceAndOnlyAtTheChosenRate()
+        NovaBaza()
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Izvrsi("INSERT INTO MPRStavke (ID, Kolicina, IDArtikla, BrStavke, MPC, Iznos, NazivArtikla) SELECT MAX(ID), 1, " & Artikl("S2") & ", 2, 3, 3, 'S2' FROM MPRGlava")
+        Izvrsi("UPDATE MPRPlacanja SET Iznos = 6")
+        Izvrsi("INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum) SELECT MAX(ID), 2, 7, '2026-03-02 12:00:00' FROM MPRGlava")
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, PorezID, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 1, 0, 1, 25, 8, 2 FROM MPRGlava")
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, PorezID, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 2, 0, 2, 13, 2.65, 0.35 FROM MPRGlava")
+
+        Using pregled As New frmPregledRealizacijeRobno
+            pregled.Show()
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = KrajOzujka
+            pregled.rbBezRep.Checked = True
+            pregled.cboPDV.SelectedValue = CType(pregled.cboPDV.DataSource, DataTable).Select("ID = 1")(0)("ID")
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dgvPregledRobno.DataSource, DataTable)
+            Assert.Equal({"2 10"}, dt.Rows.Cast(Of DataRow).Select(Function(r) Format(r("Kolicina"), "0.##") & " " & Format(r("MPC"), "0.##")).ToArray())
+            Assert.Equal(10D, pregled.nudUkupno.Value)
+        End Using
+    End Sub
+
+    ''' <summary>Pregledi > Korištenje reprezentacije: a receipt paid with two representation rows of one card counts its articles once.</summary>
+    <Fact>
+    Public Sub KoristenjeReprezentacijeCountsTheArticlesOfAReceiptPaidInTwoRowsOnce()
+        NovaBaza()
+        Izvrsi("INSERT INTO VrstePlacanja (ID, Naziv, Vrsta, Aktivno) VALUES (3, 'REPKA', 2, 1)")
+        Izvrsi("INSERT INTO RepkaKartice (Sifra, Ime) VALUES ('K1', 'IVO')")
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 3)
+        Izvrsi("UPDATE MPRPlacanja SET Iznos = 6, Sifra = 'K1'")
+        Izvrsi("INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum, Sifra) SELECT MAX(ID), 3, 4, '2026-03-02 12:00:00', 'K1' FROM MPRGlava")
+
+        Using repka As New frmPregledRepke
+            repka.Show()
+            repka.cboMT.SelectedValue = 1L
+            repka.cboVrstaRepke.SelectedValue = 3
+            repka.dtpDatumOd.Value = Ozujak
+            repka.dtpDatumDo.Value = KrajOzujka
+            repka.btnPrikazi.PerformClick()
+            repka.dgvRepka.Rows(0).Selected = True
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(repka.dgvRepka, {EventArgs.Empty})
+            Dim dt As DataTable = CType(repka.dgvRepkaStavke.DataSource, DataTable)
+            Assert.Equal({"S1 2 10"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("Naziv artikla") & " " & Format(r("Količina"), "0.##") & " " & Format(r("MPC"), "0.##")).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>Grafički pregled prodaje po satima for all cost centres: an hour adds up the sales of every MT.</summary>
+    <Fact>
+    Public Sub PregledPoSatimaGrafickiAddsUpAllMTsInAnHour()
+        NovaBaza()
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Racun(2, "2026-03-03 12:00:00", "S2", 4, 3, 1)
+        Izvrsi("UPDATE MPRGlava SET Sat = '12:15:00'")
+
+        Using pregled As New frmPregledPoSatimaGraficki
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 0L
+            pregled.rbPromet.Checked = True
+            pregled.dtpOd.Value = Ozujak
+            pregled.dtpDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.Chart1.DataSource, DataTable)
+            Assert.Equal(22D, CDec(dt.Rows(12)("Iznos")))
+        End Using
+    End Sub
+
+    ''' <summary>Obračun blagajne (BiH) for one register: a Z closed after midnight gives each of its days the taxes of that day's receipts only.</summary>
+    <Fact>
+    Public Sub ObracunBlagajneBIHGivesEachDayOfAZItsOwnTaxes()
+        NovaBaza()
+        Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (1, 'KASA 1', 1)")
+        Racun(1, "2026-03-02 23:00:00", "S1", 2, 5, 1)
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 1, 0, 17, 8, 2 FROM MPRGlava")
+        Racun(1, "2026-03-03 01:00:00", "S2", 1, 3, 1)
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 1, 0, 17, 2, 1 FROM MPRGlava")
+        Izvrsi("UPDATE MPRGlava SET Z = 7")
+
+        Using pregled As New frmPregledObracunaBlagajne_BIH
+            pregled.Show()
+            pregled.rbSrepkom.Checked = True
+            pregled.cboKasa.SelectedValue = 1
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dgvPregledObracunaBlagajne.DataSource, DataTable)
+            Assert.Equal({"10 8 2", "3 2 1"}, dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", {r("Iznos"), r("OsnPDV17"), r("PDV17")}.Select(Function(v) Format(v, "0.##")))).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>Obračun blagajne analitika for one register without representation: each day of a Z closed after midnight gets its own figures, and a receipt paid in two rows counts its tax-exempt lines once.</summary>
+    <Fact>
+    Public Sub ObracunBlagajneAnalGivesEachDayOfAZItsOwnFigures()
+        NovaBaza()
+        Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (1, 'KASA 1', 1)")
+        Racun(1, "2026-03-02 23:00:00", "S1", 2, 5, 1)
+        Izvrsi("UPDATE MPRGlava SET BezPoreza = 1")
+        Izvrsi("INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum) SELECT MAX(ID), 2, 0, '2026-03-02 23:00:00' FROM MPRGlava")
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 1, 0, 25, 8, 2 FROM MPRGlava")
+        Racun(1, "2026-03-03 01:00:00", "S2", 1, 3, 1)
+        Izvrsi("INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, Stopa, Osnovica, IznosPoreza) SELECT MAX(ID), 1, 0, 25, 2, 1 FROM MPRGlava")
+        Izvrsi("UPDATE MPRGlava SET Z = 7")
+
+        Using pregled As New frmPregledObracunaBlagajne_anal
+            pregled.Show()
+            pregled.rbBezRepke.Checked = True
+            pregled.cboMT.SelectedValue = 1L
+            pregled.cboKasa.SelectedValue = 1
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dgvPregledObracunaBlagajne.DataSource, DataTable)
+            Assert.Equal({"10 8 2 8", "3 2 1 0"}, dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", {r("Iznos"), r("OsnPDV25"), r("PDV25"), r("BezPoreza")}.Select(Function(v) Format(v, "0.##")))).ToArray())
+        End Using
+    End Sub
+
 End Class
