@@ -302,7 +302,7 @@ Partial Class frmPregledUskladjenjaSastojaka
         '
         Me.KolicinaPoslije.DataPropertyName = "KolicinaPoslije"
         DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        DataGridViewCellStyle7.Format = "C3"
+        DataGridViewCellStyle7.Format = "N3"
         DataGridViewCellStyle7.NullValue = "0"
         Me.KolicinaPoslije.DefaultCellStyle = DataGridViewCellStyle7
         resources.ApplyResources(Me.KolicinaPoslije, "KolicinaPoslije")
