@@ -140,8 +140,12 @@ Public Class frmPregledUskladjenjaSastojaka
             ' The report in btnIspis_Click prints this same data source, so it shows whatever was
             ' loaded here last.
             dgvPregledUskladjenja.DataSource = SelectResult(upit, Nothing, True)
+            ' SelectResult returns Nothing when the query fails.
+            If dgvPregledUskladjenja.DataSource Is Nothing And cboSastojci.ValueMember <> "" Then XtraMessageBox.Show(MLString.ml_string(3406, "GREŠKA PRI UČITAVANJU PODATAKA !"))
 
         Catch ex As Exception
+            ' Errors raised while the combos are still being bound in Load are expected and skipped.
+            If cboSastojci.ValueMember <> "" Then XtraMessageBox.Show(ex.Message)
         End Try
 
 
