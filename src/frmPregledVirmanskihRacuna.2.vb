@@ -146,6 +146,7 @@ Partial Public Class frmPregledVirmanskihRacuna
 
         Dim ds As DataTable = Nothing
 
+        Try
         ds = SelectResult("select brojfakture from MPRGlava where Fakturirano=1 and MT=" & cboMT.SelectedValue & " and GodinaFakture=" & _
                  dtpDatumFakture.Value.Year & " group by BrojFakture" & " order by BrojFakture", Nothing, True)
 
@@ -187,6 +188,12 @@ Partial Public Class frmPregledVirmanskihRacuna
         Else
             BrojRacunaTekst = cmdPDV.ExecuteScalar
         End If
+        Catch ex As Exception
+            MyTransaction.Rollback()
+            cnPDV.Close()
+            poruka_radim(True, "", "")
+            Throw
+        End Try
 
         ' The next number must be above the highest one in both MPRGlava and MPRFaktura_Tekst,
         ' because free-text invoices are numbered from the same sequence. For example, max 12 in
@@ -218,6 +225,8 @@ Partial Public Class frmPregledVirmanskihRacuna
 
                 Case Windows.Forms.DialogResult.No ' ima novog dok. broja 
                 Case Else
+                    MyTransaction.Rollback()
+                    cnPDV.Close()
                     poruka_radim(True, "", "")
                     Exit Sub
 
@@ -452,11 +461,18 @@ Partial Public Class frmPregledVirmanskihRacuna
         Catch ex As Exception
             ' IDZbirnoFakturiranje is set at the start of each iteration, so the message names the
             ' receipt that was being processed when the error happened.
+            ' After the commit the transaction no longer has a connection; the invoice is stored
+            ' and processing continues.
+            If MyTransaction.Connection Is Nothing Then
+                poruka_radim(True, "", "")
+                XtraMessageBox.Show(MLString.ml_string(5242, "Uspješno generirana faktura broj ") & IDMPR & "." & vbNewLine & ex.Message, MLString.ml_string(5244, "ZAKLJUČENJE FAKTURE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Else
             cmdPDV.Transaction.Rollback()
             cnPDV.Close()
             poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & MLString.ml_string(5243, "IDRacuna: ") & IDZbirnoFakturiranje & vbNewLine & ex.Message, MLString.ml_string(5244, "ZAKLJUČENJE FAKTURE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
+            End If
         End Try
 
         KupacIme = ""
