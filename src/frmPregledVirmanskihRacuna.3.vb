@@ -229,6 +229,7 @@ Partial Public Class frmPregledVirmanskihRacuna
             End If
             ' Checked receipts without any lines print nothing.
             If dtFakturaKupacGlava.Rows.Count = 0 Then
+                poruka_radim(True, "", "")
                 Exit Sub
             End If
             Dim SelectMT As DataTable
@@ -685,6 +686,7 @@ Partial Public Class frmPregledVirmanskihRacuna
 
         rpt.SetParameterValue("rptInfo", MLString.ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(DateTime.Now, "dd.MM.yyyy HH:mm:ss"))
 
+        poruka_radim(True, "", "")
         frmCR.WindowState = FormWindowState.Maximized
         frmCR.Show()
     End Sub
