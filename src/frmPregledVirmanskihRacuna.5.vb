@@ -192,7 +192,7 @@ Partial Public Class frmPregledVirmanskihRacuna
                         tekst = tempArray(0)
                         kolicina = tempArray(1)
 
-                        madbCommandNew.CommandText = "INSERT INTO MPRFaktura_Tekst (Godina,MT,BrojFakture,Tekst,Kolicina) VALUES(" & GodinaFakture & "," & cboMT.SelectedValue & "," & BrojFakture & ",@Tekst," & Replace(kolicina, ",", ".") & ")"
+                        madbCommandNew.CommandText = "INSERT INTO MPRFaktura_Tekst (Godina,MT,BrojFakture,Tekst,Kolicina) VALUES(" & GodinaFakture & "," & _MT & "," & BrojFakture & ",@Tekst," & Replace(kolicina, ",", ".") & ")"
                         ' The text goes in as a parameter, so quotes or other characters in it
                         ' cannot break the SQL.
                         madbCommandNew.Parameters.AddWithValue("@Tekst", tekst)
@@ -213,7 +213,7 @@ Partial Public Class frmPregledVirmanskihRacuna
                         tekst = tempArray(0)
                         kolicina = tempArray(1)
 
-                        str = "Update MPRFaktura_Tekst SET Tekst=@Tekst, Kolicina=" & kolicina & " where Godina=" & GodinaFakture & " and MT=" & cboMT.SelectedValue & " and BrojFakture=" & BrojFakture
+                        str = "Update MPRFaktura_Tekst SET Tekst=@Tekst, Kolicina=" & kolicina & " where Godina=" & GodinaFakture & " and MT=" & _MT & " and BrojFakture=" & BrojFakture
 
                         madbCommandNew.CommandText = str
                         madbCommandNew.Parameters.AddWithValue("@Tekst", tekst)
@@ -288,7 +288,7 @@ Partial Public Class frmPregledVirmanskihRacuna
 
                 ' dtBroj was read before the loop, so it still holds the invoice number from
                 ' before the reset to 0.
-                Call SrediUREIRE(cboMT.SelectedValue, dtpDatumFakture.Value.Year, dtBroj.Rows(0).Item("BrojFakture"), 4, 0, "2012-01-01", "2012-01-01", 0D, 0D, False, "", True)
+                Call SrediUREIRE(dtBroj.Rows(0).Item("MT"), dtBroj.Rows(0).Item("GodinaFakture"), dtBroj.Rows(0).Item("BrojFakture"), 4, 0, "2012-01-01", "2012-01-01", 0D, 0D, False, "", True)
                 PrikaziNew(1)
 
                 If bool_zbirna = False Then
