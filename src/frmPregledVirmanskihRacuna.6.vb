@@ -33,6 +33,7 @@ Partial Public Class frmPregledVirmanskihRacuna
         Dim DatumRacuna As Date
         Dim SatRacuna As Date
         Dim Sql_Stavke As String = ""
+        Dim PB As Object = ""
 
         poruka_radim(False, "", "")
 
@@ -173,6 +174,7 @@ Partial Public Class frmPregledVirmanskihRacuna
                     ' Produces "MB: <MB> OIB: <PB>" using the translated labels.
                     MB = MLString.ml_string(5127, "MB: ") & dt2.Rows(0)("MB") & MLString.ml_string(5142, " OIB: ") & dt2.Rows(0)("PB")
                     Odgoda = dt2.Rows(0)("Odgoda")
+                    PB = dt2.Rows(0)("PB")
                 End If
             End If
 
@@ -233,7 +235,10 @@ Partial Public Class frmPregledVirmanskihRacuna
 
             dt3 = SelectResult(Sql_Stavke, Nothing, True)
             ' With no item rows the function returns True but shows no report.
-            If dt3.Rows.Count = 0 Then Exit Function
+            If dt3.Rows.Count = 0 Then
+                poruka_radim(True, "", "")
+                Exit Function
+            End If
             Dim dr As DataRow
 
             Dim iznosporeza As Decimal = 0
@@ -382,7 +387,7 @@ Partial Public Class frmPregledVirmanskihRacuna
             cs.SetParameterValue("MBKupca", MB)
             ' PB is the customer column shown as OIB in MBKupca. The reference reads "PB - invoice
             ' number".
-            cs.SetParameterValue("PozivNaBroj", dt2.Rows(0)("PB") & " - " & BrVirmana)
+            cs.SetParameterValue("PozivNaBroj", PB & " - " & BrVirmana)
             cs.SetParameterValue("ImeOperatera", ImeOperatera)
 
             ' Invoices dated before the DateSerial cut-off put the title in R1 and leave
