@@ -84,13 +84,17 @@ Partial Public Class frmPregledVirmanskihRacuna
         myPar2(0) = New SqlClient.SqlParameter("@idovi_racuna", SqlDbType.NVarChar)
         myPar2(0).Value = idovi
 
-        ' If the procedure fails, myDSt2 stays Nothing, and the report step below fails into its
-        ' own catch.
+        ' SelectDSFromSP returns Nothing when the procedure fails; the error is then shown and no
+        ' report is built.
         Try
             myDSt2 = SelectDSFromSP("promet_artikli_all_po_id", myPar2, Labele2, Nothing)
         Catch ex As Exception
 
         End Try
+        If myDSt2 Is Nothing Then
+            DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(3406, "GREŠKA PRI UČITAVANJU PODATAKA !"), "Robni ispis", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         Dim rptRobno As rpt_robno_virmani
 
         Try
@@ -127,6 +131,7 @@ Partial Public Class frmPregledVirmanskihRacuna
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Robni ispis", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
