@@ -210,11 +210,11 @@ Partial Public Class frmPregledVirmanskihRacuna
 
     Private Sub dgGlava_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgGlava.Click
         If rbNefakturirano.Checked Then
-            ' Without grouped invoicing only one receipt may be ticked at a time, so all ticks are
-            ' cleared before toggling.
+            ' Without grouped invoicing only one receipt may be ticked at a time, so the ticks on
+            ' the other rows are cleared before toggling.
             If rbZbirnoNE.Checked Then
                 For i As Integer = 0 To dgGlava.RowCount - 1
-                    dgGlava.Rows(i).Cells("Odabir").Value = False
+                    If Not dgGlava.Rows(i).Selected Then dgGlava.Rows(i).Cells("Odabir").Value = False
                 Next
             End If
 
