@@ -255,13 +255,13 @@ Public Class frmPregledZalihaFinancijskiPoVrstamaDokumenata
                     End If
                     '***************************************************** M S - I Z L A Z *******************************************************
                     '***************************************************** R A C U N I *******************************************************
-                    DT = SelectResult(" select SUM(MprStavke.kolicina*MprStavke.mpc *(1-MprStavke.Popust/100) * (1-MprGlava.Popust/100)) as izn " & " from MPRGlava INNER JOIN MPRStavke on mprglava.id=mprstavke.id " & " where mprGlava.MT=" & DTmt.Rows(o).Item("MT") & " and (MPRStavke.Vrsta = 9 or MPRStavke.Vrsta = 96 or MPRStavke.Vrsta = 93) and MprGlava.datum >='" & Format(datOd, "yyyy-MM-dd HH:mm:ss") & "' and MprGlava.Datum <= '" & Format(Me.dtpDatum.Value, "yyyy-MM-dd HH:mm:ss") & "'", Nothing, True)
+                    DT = SelectResult(" select -SUM(MprStavke.kolicina*MprStavke.mpc *(1-MprStavke.Popust/100) * (1-MprGlava.Popust/100)) as izn " & " from MPRGlava INNER JOIN MPRStavke on mprglava.id=mprstavke.id " & " where mprGlava.MT=" & DTmt.Rows(o).Item("MT") & " and (MPRStavke.Vrsta = 9 or MPRStavke.Vrsta = 96 or MPRStavke.Vrsta = 93) and MprGlava.datum >='" & Format(datOd, "yyyy-MM-dd HH:mm:ss") & "' and MprGlava.Datum <= '" & Format(Me.dtpDatum.Value, "yyyy-MM-dd HH:mm:ss") & "'", Nothing, True)
                     If Not IsDBNull(DT.Rows(0).Item("Izn")) Then
                         MPC_Iznos = DT.Rows(0).Item("Izn")
                     Else
                         MPC_Iznos = Decimal.Zero
                     End If
-                    DT = SelectResult(" select SUM(RacuniS.kolicina*RacuniS.mpc *(1-RacuniS.Popust/100) * (1-RacuniG.Popust/100)) as izn " & " from RacuniG INNER JOIN RacuniS on RacuniG.id=RacuniS.id " & " where RacuniG.MT=" & DTmt.Rows(o).Item("MT") & " and (RacuniS.Vrsta = 9 or RacuniS.Vrsta = 96 or RacuniS.Vrsta = 93) and RacuniG.datum >='" & Format(datOd, "yyyy-MM-dd HH:mm:ss") & "' and RacuniG.Datum <= '" & Format(Me.dtpDatum.Value, "yyyy-MM-dd HH:mm:ss") & "'", Nothing, True)
+                    DT = SelectResult(" select -SUM(RacuniS.kolicina*RacuniS.mpc *(1-RacuniS.Popust/100) * (1-RacuniG.Popust/100)) as izn " & " from RacuniG INNER JOIN RacuniS on RacuniG.id=RacuniS.id " & " where RacuniG.MT=" & DTmt.Rows(o).Item("MT") & " and (RacuniS.Vrsta = 9 or RacuniS.Vrsta = 96 or RacuniS.Vrsta = 93) and RacuniG.datum >='" & Format(datOd, "yyyy-MM-dd HH:mm:ss") & "' and RacuniG.Datum <= '" & Format(Me.dtpDatum.Value, "yyyy-MM-dd HH:mm:ss") & "'", Nothing, True)
                     If Not IsDBNull(DT.Rows(0).Item("Izn")) Then
                         MPC_Rabat = DT.Rows(0).Item("Izn")
                     Else
@@ -582,6 +582,7 @@ Public Class frmPregledZalihaFinancijskiPoVrstamaDokumenata
         ' A timeout of 0 lets the updates run without limit. The shared myConnection is used as it
         ' is and is not opened or closed here.
         sqlComCT.CommandTimeout = 0
+        Dim trans As SqlClient.SqlTransaction = Nothing
         Try
             If XtraMessageBox.Show(ml_string(5268, "AŽURIRAT ĆE SE NC U RAČUNIMA ZA ODABRANI PERIOD !!!") & vbCrLf & vbCrLf & ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5269, "PREGLED ZALIHA PO DOKUMENTIMA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
             ' The factor is read even when nudPostoAzuriraj is hidden, so it still holds the value
@@ -595,9 +596,11 @@ Public Class frmPregledZalihaFinancijskiPoVrstamaDokumenata
             sqlstr = "update MPRNorm set NC=NC * @Posto where ID in ( select ID from MPRGlava where MT=@MT and Datum between @DatumOd and @DatumDo)"
             sqlComCT.CommandText = sqlstr
             ' MPRNorm must be scaled first, because the next statement rebuilds MPRStavke.NC from
-            ' MPRNorm.NC. The two statements run as separate commands with no transaction. If the
-            ' second one fails, the first stays applied. Every run multiplies NC again, so two
+            ' MPRNorm.NC. The two statements run in one transaction. If the
+            ' second one fails, the first is rolled back. Every run multiplies NC again, so two
             ' runs with 1.2 scale NC by 1.44.
+            trans = myConnection.BeginTransaction()
+            sqlComCT.Transaction = trans
             sqlComCT.ExecuteNonQuery()
             ' Each receipt line gets the sum of Normativ * NC over its norm rows. When the highest
             ' article kind in the group is 4, each norm row is also weighted by its kolicina, and
@@ -609,8 +612,10 @@ Public Class frmPregledZalihaFinancijskiPoVrstamaDokumenata
             sqlstr = " UPDATE dbo.MPRStavke SET NC = CASE WHEN mprstavke.Vrsta <> 4 then isnull(x.NormNC,0) else isnull(x.NormNC/mprstavke.kolicina,0) end from MPRStavke inner join (Select MPRNorm.ID,MPRNorm.BrStavke, CASE WHEN (MAX(artikli.vrsta)<>4 and MAX(artikli.vrsta)<>9 and MAX(artikli.vrsta)<>96 and MAX(artikli.vrsta)<>93) THEN Sum(ISNULL(Normativ,0)*ISNULL(NC,0)) WHEN MAX(artikli.vrsta)=4 then Sum(ISNULL(Normativ,0)*ISNULL(NC,0)*ISNULL(kolicina,0)) END as NormNC from MPRNorm LEFT JOIN Artikli ON MPRNorm.IDArtikla = Artikli.ID where MPRNorm.ID in (Select MPRGlava.ID from MPRGlava where MT= @MT and Datum between @DatumOd and @DatumDo" & " Group By MPRGlava.ID)" & " group by MPRNorm.ID,MPRNorm.BrStavke)x" & " on MPRStavke.ID = x.Id and MPRStavke.BrStavke = x.BrStavke"
             sqlComCT.CommandText = sqlstr
             sqlComCT.ExecuteNonQuery()
+            trans.Commit()
             XtraMessageBox.Show(ml_string(5270, "AŽURIRANJE USPJEŠNO ZAVRŠENO"), ml_string(5269, "PREGLED ZALIHA PO DOKUMENTIMA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
             XtraMessageBox.Show(ml_string(5271, "GREŠKA PRI AŽURIRANJU NC") & vbCrLf & vbCrLf & ex.Message, ml_string(5269, "PREGLED ZALIHA PO DOKUMENTIMA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
