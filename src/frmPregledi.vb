@@ -28,6 +28,8 @@ Public Class frmPregledi
             ' name.
             dtOper = SelectResult("Select ID as IDOper, ImeOper + ' ' + PrezimeOper as ImeOperatera from Operateri order by ImeOper", Nothing, True)
             dgvOper.DataSource = dtOper
+            ' SelectResult returns Nothing when its query fails, and the user is told.
+            If dtPregledi Is Nothing Or dtSviPregledi Is Nothing Or dtOper Is Nothing Then XtraMessageBox.Show(MLString.ml_string(3719, "GREŠKA PRI UČITAVANJU PREGLEDA !"), MLString.ml_string(4992, "DEFINIRANJE PREGLEDA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             ' With no row selected, the view and operator grids stay unticked until a group is
             ' clicked.
@@ -37,12 +39,12 @@ Public Class frmPregledi
 
 
         Catch ex As Exception
-
+            XtraMessageBox.Show(MLString.ml_string(3719, "GREŠKA PRI UČITAVANJU PREGLEDA !") & vbCrLf & vbCrLf & ex.Message, MLString.ml_string(4992, "DEFINIRANJE PREGLEDA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
     Private Sub dgvGrupePregleda_Click(sender As Object, e As System.EventArgs) Handles dgvGrupePregleda.Click
-        If dgvGrupePregleda.RowCount = 0 Then Exit Sub
+        If dgvGrupePregleda.RowCount = 0 OrElse dgvGrupePregleda.SelectedRows.Count = 0 Then Exit Sub
 
         ' MultiSelect is off and the whole row is selected, so SelectedRows(0) is the clicked
         ' group.
@@ -156,7 +158,7 @@ Public Class frmPregledi
             nudIDGrupe.Select(1, 10)
             nudIDGrupe.Focus()
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message, MLString.ml_string(4992, "DEFINIRANJE PREGLEDA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -302,6 +304,7 @@ Public Class frmPregledi
         Dim Command As String = ""
         Dim myCommand As SqlCommand = New SqlCommand(Command, myConnection)
         myCommand.CommandTimeout = 0
+        Dim myTransaction As SqlTransaction = Nothing
         Dim Pregledi As Boolean = False
         For i As Integer = 0 To dgvPregledi.RowCount - 1
             If dgvPregledi.Rows(i).Cells("OdabirPregledi").Value = True Then
@@ -320,8 +323,10 @@ Public Class frmPregledi
 
         Try
             ' The group's links are replaced by deleting them and inserting every ticked row
-            ' again. Each statement runs on its own on the shared connection, so a failure partway
-            ' keeps whatever already ran.
+            ' again. All statements run in one transaction on the shared connection, so a failure
+            ' partway keeps none of them.
+            myTransaction = myConnection.BeginTransaction()
+            myCommand.Transaction = myTransaction
             Command = "DELETE from PreglediGrupePregledi where IDGrupe=" & nudIDGrupe.Value
             myCommand.CommandText = Command
             myCommand.ExecuteNonQuery()
@@ -348,10 +353,12 @@ Public Class frmPregledi
                     End If
                 Next
             End If
+            myTransaction.Commit()
             Poruka(MLString.ml_string(4998, "PODACI PREGLEDA USPJEŠNO SPREMLJENI"))
             Application.DoEvents()
 
         Catch ex As Exception
+            If myTransaction IsNot Nothing AndAlso myTransaction.Connection IsNot Nothing Then myTransaction.Rollback()
             XtraMessageBox.Show(MLString.ml_string(4999, "GREŠKA PRI SPREMANJU PREGLEDA!") & vbCrLf & vbCrLf & ex.Message, MLString.ml_string(4992, "DEFINIRANJE PREGLEDA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
