@@ -476,6 +476,7 @@ Public Class frmPrerada
 
         Dim cmdMsSqlUp As New SqlClient.SqlCommand(SQL, myConnection)
         Dim tran As SqlTransaction = Nothing
+        Dim bioNovi As Boolean = (nudIDProizvodnje.Value = 0)
         Try
 
             If nudIDProizvodnje.Value = 0 Then
@@ -602,7 +603,10 @@ Public Class frmPrerada
             txtEAN.Select()
 
         Catch ex As Exception
-            tran.Rollback()
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then
+                tran.Rollback()
+                If bioNovi Then nudIDProizvodnje.Value = 0
+            End If
             XtraMessageBox.Show(ml_string(4098, "Greška !") + vbCrLf + ex.Message)
         End Try
 
@@ -665,7 +669,7 @@ Public Class frmPrerada
             ' The required quantity of each component is item quantity times net norm, summed over
             ' the document. For example, 3 pieces with a norm of 0.25 need 0.75. Rows are also
             ' grouped by EAN, so a component with several EANs is checked once for each EAN.
-            dt2 = SelectResult(" Select Artikli.ID as IDArtikla,EAN.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(ProizvodnjaN.Kolicina*ProizvodnjaN.NormativNetto) as Kolicina,ProizvodnjaN.IDSastojka from ProizvodnjaN inner join Artikli on Artikli.ID = ProizvodnjaN.IDSastojka right join EAN on EAN.IDArtikla = ProizvodnjaN.IDSastojka where ProizvodnjaN.ID = " & nudIDProizvodnje.Value & " group by Artikli.ID,EAN.EAN,Artikli.Naziv,ProizvodnjaN.IDSastojka,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
+            dt2 = SelectResult(" Select Artikli.ID as IDArtikla,EAN.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(ProizvodnjaN.Kolicina*ProizvodnjaN.NormativNetto) as Kolicina,ProizvodnjaN.IDSastojka from ProizvodnjaN inner join Artikli on Artikli.ID = ProizvodnjaN.IDSastojka left join EAN on EAN.IDArtikla = ProizvodnjaN.IDSastojka where ProizvodnjaN.ID = " & nudIDProizvodnje.Value & " group by Artikli.ID,EAN.EAN,Artikli.Naziv,ProizvodnjaN.IDSastojka,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
             Dim rw As Integer
 
             For rw = 0 To dt2.Rows.Count - 1
@@ -748,7 +752,7 @@ Public Class frmPrerada
                 cboMT.Select()
                 Poruka(ml_string(5278, "SASTAVNICA USPJEŠNO OBRISANA"))
             Catch ex As Exception
-                cmd.Transaction.Rollback()
+                If cmd.Transaction IsNot Nothing AndAlso cmd.Transaction.Connection IsNot Nothing Then cmd.Transaction.Rollback()
                 XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !"), ml_string(5279, "BRISANJE SASTAVNICE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -845,9 +849,11 @@ Public Class frmPrerada
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ml_string(4098, "Greška !") + vbCrLf + ex.Message)
         End Try
 
     End Sub
@@ -886,6 +892,7 @@ Public Class frmPrerada
                 nudMPC.Value = dt.Rows(0)("MPC")
             End If
         Catch ex As Exception
+            NovaStavka()
         End Try
     End Sub
     Private Sub PrikaziNormative()
@@ -935,6 +942,8 @@ Public Class frmPrerada
             Exit Sub
         End If
 
+        If Not DozvolaOK(115, gUserID, True) Then Exit Sub
+
         Dim SQL As String = Nothing
 
         Try
@@ -956,7 +965,7 @@ Public Class frmPrerada
 
     Private Sub dgvArtikli_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvArtikli.KeyDown
 
-        If Not SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then
+        If e.KeyCode = Keys.Delete AndAlso Not SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then
             Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Application.DoEvents()
             Exit Sub
@@ -966,11 +975,15 @@ Public Class frmPrerada
             ' A disabled close button means the document is closed, cancelled or in a locked
             ' period, so no item can be removed.
             If btnZakljuci.Enabled = False Or dgvArtikli.RowCount = 0 Then Exit Sub
+            If Not DozvolaOK(115, gUserID, True) Then Exit Sub
             If XtraMessageBox.Show(ml_string(3349, "Jeste li sigurni ?"), ml_string(4183, "Brisanje stavke"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
             Dim SQL As String = Nothing
+            Dim tran As SqlTransaction = Nothing
             Try
                 SQL = ""
                 Dim cmdMsSqlUp2 As New SqlClient.SqlCommand(SQL, myConnection)
+                tran = myConnection.BeginTransaction()
+                cmdMsSqlUp2.Transaction = tran
 
                 ' After an item is removed, every later item is renumbered down by one in both
                 ' tables, so item numbers stay 1..n with no gaps. PostaviGrid relies on this when
@@ -990,11 +1003,13 @@ Public Class frmPrerada
 
                 cmdMsSqlUp2.CommandText = SQL
                 cmdMsSqlUp2.ExecuteNonQuery()
+                tran.Commit()
 
                 PostaviGrid()
                 NovaStavka()
                 txtEAN.Focus()
             Catch ex As Exception
+                If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
                 Poruka(ml_string(3362, "GREŠKA PRI BRISANJU ! (") & ex.Message & ")")
             End Try
 
