@@ -279,6 +279,7 @@ Partial Public Class frmPreradaUGO
         nudPDVID.Value = 1.0
         nudPDVP.Value = 0.0
         nudAmbalaza.Value = 0
+        nudTrosak.Value = 0
         nudVPCInterna.Value = 0
         nudVPC.Value = 0
         chkKeub.Checked = False
@@ -339,8 +340,8 @@ Partial Public Class frmPreradaUGO
     End Sub
 
     ''' <summary>
-    ''' Loads the header for outlet, year and number, then sets the buttons from its state. Errors
-    ''' are swallowed, so a failed load leaves the previous state on screen.
+    ''' Loads the header for outlet, year and number, then sets the buttons from its state. On an
+    ''' error once the form is shown, every action is disabled and the item list is cleared.
     ''' </summary>
     Private Sub PostaviProizvodnju()
         Dim dt As DataTable
@@ -366,7 +367,7 @@ Partial Public Class frmPreradaUGO
             Else
                 nudIDProizvodnje.Value = dt.Rows(0)("ID")
                 dtpDatum.Value = dt.Rows(0)("Datum")
-                txtDokument.Text = dt.Rows(0)("Napomena")
+                txtDokument.Text = dt.Rows(0)("Napomena").ToString()
                 LockPeriod = PostojiLock(dt.Rows(0)("Datum"), cboMT.SelectedValue)
 
                 ' A closed document can no longer be edited. Delete becomes cancel, and it is
@@ -415,7 +416,16 @@ Partial Public Class frmPreradaUGO
             PostaviGrid()
 
         Catch ex As Exception
-
+            ' While the form opens (its fields are set before the outlet list is bound) there is no
+            ' previous document on screen, and the error stays silent.
+            If mFormLoaded Then
+                btnUpdateGlave.Enabled = False
+                btnSpremi.Enabled = False
+                btnZakljuci.Enabled = False
+                btnBrisi.Enabled = False
+                dgvArtikli.DataSource = Nothing
+                Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
+            End If
         End Try
 
     End Sub
