@@ -90,6 +90,7 @@ Partial Public Class frmPreradaUGO
                 txtEAN.Focus()
                 Exit Sub
             End If
+            Dim noviID As Long = 0
             Try
 
                 If nudIDProizvodnje.Value = 0 Then
@@ -125,6 +126,7 @@ Partial Public Class frmPreradaUGO
                     cmd.Parameters.AddWithValue("@Napomena", txtDokument.Text)
                     cmd.Parameters.AddWithValue("@UserOrg", My.User.Name)
                     cmd.ExecuteNonQuery()
+                    noviID = ID
 
                     'numericUP za proizvodnju
                     nudIDProizvodnje.Value = ID
@@ -166,6 +168,7 @@ Partial Public Class frmPreradaUGO
                             cmd.ExecuteNonQuery()
                         Next
                     End If
+                    noviID = 0
                 Else
                     'AKO AZURIRAS MORA EXISTIRT
                     dtArtDod = SelectResult("Select * from ProizvodnjaS where IDGlave=" & nudIDProizvodnje.Value & " and BrStavke=" & nudRB.Value)
@@ -234,7 +237,18 @@ Partial Public Class frmPreradaUGO
                 NovaStavka()
                 txtEAN.Focus()
             Catch ex As Exception
-                ' On an error the message is shown and the form keeps its values.
+                ' On an error the message is shown and the form keeps its values, except that a
+                ' new document left incomplete is removed and its ID cleared.
+                If noviID <> 0 Then
+                    Try
+                        cmd.Parameters.Clear()
+                        cmd.CommandText = "DELETE FROM ProizvodnjaN WHERE ID=@ID; DELETE FROM ProizvodnjaS WHERE IDGlave=@ID; DELETE FROM ProizvodnjaG WHERE ID=@ID"
+                        cmd.Parameters.AddWithValue("@ID", noviID)
+                        cmd.ExecuteNonQuery()
+                        nudIDProizvodnje.Value = 0
+                    Catch
+                    End Try
+                End If
                 XtraMessageBox.Show(ml_string(4098, "Greška !") & vbNewLine + ex.Message)
             End Try
 
