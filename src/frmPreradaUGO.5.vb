@@ -78,7 +78,7 @@ Partial Public Class frmPreradaUGO
                 cboMT.Select()
                 Poruka(ml_string(5278, "SASTAVNICA USPJEŠNO OBRISANA"))
             Catch iEx
-                iCmd.Transaction.Rollback()
+                If iCmd.Transaction IsNot Nothing AndAlso iCmd.Transaction.Connection IsNot Nothing Then iCmd.Transaction.Rollback()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !"), ml_string(5279, "BRISANJE SASTAVNICE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Else
@@ -186,6 +186,7 @@ Partial Public Class frmPreradaUGO
             poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            Poruka(ex.Message)
         End Try
     End Sub
 
@@ -310,11 +311,14 @@ Partial Public Class frmPreradaUGO
             ' Lines can be removed only while btnZakljuci is enabled and a grid row is selected.
             If Not btnZakljuci.Enabled Or dgvArtikli.RowCount = 0 Or dgvArtikli.SelectedRows.Count = 0 Then Exit Sub
             If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(3361, "BRISANJE STAVKE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = vbNo Then Exit Sub
+            Dim trans As SqlTransaction = Nothing
             Try
                 Dim cmd As SqlCommand
                 Dim sql As String
                 sql = ""
                 cmd = New SqlCommand(sql, myConnection)
+                trans = myConnection.BeginTransaction
+                cmd.Transaction = trans
                 'delete ProizvodnjaN
                 sql = "DELETE FROM ProizvodnjaN where ID=" & nudIDProizvodnje.Value & _
                     " and BrStavke=" & dgvArtikli.SelectedRows.Item(0).Cells("BrStavke").Value & ";" & _
@@ -330,12 +334,14 @@ Partial Public Class frmPreradaUGO
                     nudIDProizvodnje.Value & " and BrStavke >" & dgvArtikli.SelectedRows.Item(0).Cells("BrStavke").Value
                 cmd.CommandText = sql
                 cmd.ExecuteNonQuery()
+                trans.Commit()
 
                 ' The grid is reloaded, so it shows the new line numbers.
                 Call PostaviGrid()
                 txtEAN.Enabled = True
                 txtEAN.Focus()
             Catch ex As Exception
+                If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
                 Poruka(ml_string(3362, "GREŠKA PRI BRISANJU ! (") & ex.Message & ")")
             End Try
 
