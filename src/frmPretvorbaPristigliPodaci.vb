@@ -149,12 +149,13 @@ Public Class frmPretvorbaPristigliPodaci
                     cmd.Parameters.Clear()
 
                     'Brisanje pretvorenih artikala
-                    sSQL = "Delete from MedjusklS where IDGlave=" & nudIDDokumenta.Value & " and IDArtikla=@IDArtiklaTRG"
-                    ' This removes every line of the original document with this trade article ID,
-                    ' not only the matching grid row. It runs in the same transaction as the
-                    ' insert.
+                    sSQL = "Delete from MedjusklS where IDGlave=" & nudIDDokumenta.Value & " and IDArtikla=@IDArtiklaTRG and BrStavke=(SELECT TOP 1 BrStavke FROM MedjusklS where IDGlave=" & nudIDDokumenta.Value & " and IDArtikla=@IDArtiklaTRG ORDER BY CASE WHEN Kolicina=@KolicinaTRG THEN 0 ELSE 1 END, BrStavke)"
+                    ' This removes one line of the original document with this trade article ID,
+                    ' preferring a line with the same quantity as the grid row. It runs in the
+                    ' same transaction as the insert.
                     cmd.CommandText = sSQL
                     cmd.Parameters.AddWithValue("@IDArtiklaTRG", dgv1.Rows(i).Cells("IDArtiklaTRG").Value)
+                    cmd.Parameters.AddWithValue("@KolicinaTRG", CDec(dgv1.Rows(i).Cells("KolicinaTRG").Value))
                     cmd.ExecuteNonQuery()
                     cmd.Parameters.Clear()
 
