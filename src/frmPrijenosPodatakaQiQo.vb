@@ -114,12 +114,14 @@ Public Class frmPrijenosPodatakaQiQo
 
                 ' Written as Z99_ plus that date with a .rep extension, in code page 1250.
                 If ExportToCSV(GetSetting("Bratenex", "OM", "ExportQiQoLokacija", mSmartOfficeTalvenor & "\Ritam") & "\" & Format(dtpOd.Value, "yyyy.MM.dd").Replace(".", "") + "\Z99_" + Format(dtpOd.Value, "yyyy.MM.dd").Replace(".", "") + ".rep", dt, "Z99_" + Format(dtpOd.Value, "yyyy.MM.dd").Replace(".", "") + ".rep", errorMsg, System.Text.Encoding.GetEncoding(1250)) = False Then
+                    poruka_radim(True, "", "")
                     XtraMessageBox.Show(ml_string(5342, "GREŠKA PRI EXPORTU U CSV") & vbNewLine & vbNewLine & errorMsg, ml_string(5343, "Prijenos prometa"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
                 End If
             End If
 
             poruka_radim(True, "", "")
-            XtraMessageBox.Show(ml_string(5344, "Prijenos podataka je uspješno završen !"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            XtraMessageBox.Show(ml_string(5344, "Prijenos podataka je uspješno završen !"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Catch ex As Exception
             poruka_radim(True, "", "")
