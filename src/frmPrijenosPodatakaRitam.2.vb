@@ -16,7 +16,7 @@ Partial Public Class frmPrijenosPodatakaRitam
 
         ' Only an explicit No stops the run. Nothing has been stored and poruka_radim has not been
         ' called yet, so returning here leaves the saved folder and the screen as they were.
-        If (XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = System.Windows.Forms.DialogResult.No) Then Exit Sub
+        If (XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = System.Windows.Forms.DialogResult.No) Then Exit Sub
 
 
         ' poruka_radim is called with False here and with True on both the success path and the
@@ -608,7 +608,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                         "group by x.Konto,x.MT,x.Kasa,x.Z,x.Datum)y   " & _
                         "INNER JOIN dbo.MT  ON y.MT = mt.MT " & _
                         "where y.mt=" & CLng(cboMT.SelectedValue) & " or " & CLng(cboMT.SelectedValue) & " =-1 " & _
-                        "ORDER BY y.mt,y.Kasa,y.Datum,y.KONTO", Nothing, True)
+                        "ORDER BY y.mt,y.Kasa,convert(date,y.Datum,104),y.KONTO", Nothing, True)
                 'PREBACIVANJE PODATAKA U DATATABLE
                 If dtFinPregledPorezi.Rows.Count > 0 Then
 
@@ -1577,6 +1577,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                                         "INNER JOIN dbo.MT ON x.MT = mt.MT    " & _
                                         "where x.mt=" & CLng(cboMT.SelectedValue) & " or " & CLng(cboMT.SelectedValue) & " =-1 " & _
                                         "group by  x.KONTO,x.MT,convert(varchar,x.BrojPrimke),x.Datum,x.DatumDos,mt.VanjskiID,x.PB)y   " & _
+                                        " where y.mt=" & CLng(cboMT.SelectedValue) & " or " & CLng(cboMT.SelectedValue) & " =-1 " & _
                                         " ORDER BY y.MT,y.Datum1,y.BROJ_DOK,y.KONTO ", Nothing, True)
                 'PREBACIVANJE PODATAKA U DATATABLE
                 If dtPrimke.Rows.Count > 0 Then
