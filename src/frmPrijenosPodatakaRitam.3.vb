@@ -7,7 +7,8 @@ Partial Public Class frmPrijenosPodatakaRitam
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Lets the user pick the export folder; the dialog always opens with the desktop selected.
+    ''' Lets the user pick the export folder; the dialog opens with the desktop selected, or with the
+    ''' client's C: drive on a server install.
     ''' </summary>
     Private Sub btnLokacija_Click(sender As Object, e As EventArgs) Handles btnLokacija.Click
         Dim fbNewLokacija As New FolderBrowserDialog
@@ -16,12 +17,13 @@ Partial Public Class frmPrijenosPodatakaRitam
         ' SO_srv.talvenor in the default folder marks a server install, where the browser starts at the
         ' Remote Desktop client's C: drive.
         If Dir(mSmartOfficeTalvenor_Def & "\SO_srv.talvenor") <> "" Then
-            fbNewLokacija.RootFolder = "\\tsclient\c"
+            fbNewLokacija.RootFolder = Environment.SpecialFolder.Desktop
+            fbNewLokacija.SelectedPath = "\\tsclient\c"
         Else
             fbNewLokacija.RootFolder = Environment.SpecialFolder.Desktop
         End If
 
-        fbNewLokacija.SelectedPath = My.Computer.FileSystem.SpecialDirectories.Desktop
+        If fbNewLokacija.SelectedPath = "" Then fbNewLokacija.SelectedPath = My.Computer.FileSystem.SpecialDirectories.Desktop
         If fbNewLokacija.ShowDialog() = Windows.Forms.DialogResult.OK Then
             txtLokacija.Text = fbNewLokacija.SelectedPath
         End If
@@ -32,7 +34,7 @@ Partial Public Class frmPrijenosPodatakaRitam
     ''' stops the remaining types, and files already written stay on disk.
     ''' </summary>
     Private Sub btnPrijenosPodatakaNew_Click(sender As Object, e As EventArgs) Handles btnPrijenosPodatakaNew.Click
-        If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = Windows.Forms.DialogResult.No Then Exit Sub
+        If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then Exit Sub
         ' Shows the busy message; DoEvents lets it paint before the long work blocks the UI
         ' thread. Every exit path below hides it again.
         poruka_radim(False, "", "")
@@ -308,7 +310,7 @@ Partial Public Class frmPrijenosPodatakaRitam
 
             poruka_radim(True, "", "")
 
-            XtraMessageBox.Show(ml_string(5344, "Prijenos podataka je uspješno završen !"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            XtraMessageBox.Show(ml_string(5344, "Prijenos podataka je uspješno završen !"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Catch ex As Exception
             poruka_radim(True, "", "")
