@@ -84,7 +84,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                         sb.Append((Format(dt.Rows(i)("pdv_25"), "#0.00")).Replace(",", ".").PadLeft(14))
 
                         'ostali porezi
-                        sb.Append((Format(0, "#0.00")).PadLeft(14) & vbCrLf)
+                        sb.Append((Format(0, "#0.00")).Replace(",", ".").PadLeft(14) & vbCrLf)
 
                     Next
 
