@@ -32,6 +32,8 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
 
       lblStatus.Visible = True
       prog.Visible = True
+      btnPrijenosPodataka.Enabled = False
+      cboMT.Enabled = False
       ' The label and bar are made visible first, and DoEvents lets them paint before the first
       ' query blocks the UI thread.
       Application.DoEvents()
@@ -1182,6 +1184,9 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
       prog.Visible = False
 
       XtraMessageBox.Show(MLString.ml_string(5318, "GREŠKA PRI PRIJENOSU PODATAKA ZA SYVEREL !") & vbNewLine & vbNewLine & ex.Message, MLString.ml_string(5299, "PRIJENOS PODATAKA SYVEREL"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+    Finally
+      btnPrijenosPodataka.Enabled = True
+      cboMT.Enabled = True
     End Try
   End Sub
 
