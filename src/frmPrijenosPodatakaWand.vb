@@ -310,10 +310,10 @@ Public Class frmPrijenosPodatakaWand
                                     drvk("OPIS") = dt.Rows(i)("OPIS")
                                     drvk("DEVIZA") = "1"
                                     drvk("TECAJ") = "1"
-                                    drvk("DEV_DUGUJE") = String.Format("{0:n2}", dt.Rows(i)("DUGUJE").ToString).Replace(" ", "")
-                                    drvk("DEV_POTRAZUJE") = String.Format("{0:n2}", dt.Rows(i)("POTRAZUJE").ToString).Replace(" ", "")
-                                    drvk("DUGUJE") = String.Format("{0:n2}", dt.Rows(i)("DUGUJE").ToString).Replace(",", ".")
-                                    drvk("POTRAZUJE") = String.Format("{0:n2}", dt.Rows(i)("POTRAZUJE").ToString).Replace(" ", "")
+                                    drvk("DEV_DUGUJE") = String.Format("{0:f2}", dt.Rows(i)("DUGUJE")).Replace(" ", "")
+                                    drvk("DEV_POTRAZUJE") = String.Format("{0:f2}", dt.Rows(i)("POTRAZUJE")).Replace(" ", "")
+                                    drvk("DUGUJE") = String.Format("{0:f2}", dt.Rows(i)("DUGUJE")).Replace(",", ".")
+                                    drvk("POTRAZUJE") = String.Format("{0:f2}", dt.Rows(i)("POTRAZUJE")).Replace(" ", "")
                                     drvk("DATUM_PP") = dt.Rows(i)("DATUM_PP")
 
                                     dtRitam.Rows.Add(drvk)
@@ -385,21 +385,21 @@ Public Class frmPrijenosPodatakaWand
                                     ' dots. Commas inside OPIS or document numbers are changed
                                     ' too.
                                     sbAppendTxt.Append(dtRitam.Rows(i)("RB").Replace(",", ".") & ";")
-                                    sbAppendTxt.Append(dtRitam.Rows(i)("MT").Replace(",", ".") & ";")
+                                    sbAppendTxt.Append(dtRitam.Rows(i)("MT").ToString.Replace(",", ".") & ";")
                                     sbAppendTxt.Append(dtRitam.Rows(i)("DIM1").Replace(",", ".") & ";")
                                     sbAppendTxt.Append(dtRitam.Rows(i)("DIM2").Replace(",", ".") & ";")
                                     sbAppendTxt.Append(dtRitam.Rows(i)("DIM3").Replace(",", ".") & ";")
                                     sbAppendTxt.Append(dtRitam.Rows(i)("DATUM_KNJIZENJA") & ";")
-                                    sbAppendTxt.Append(dtRitam.Rows(i)("KONTO").Replace(",", ".") & ";")
-                                    sbAppendTxt.Append(dtRitam.Rows(i)("PARTNER_SIFRA").Replace(",", ".") & ";")
-                                    sbAppendTxt.Append(dtRitam.Rows(i)("KLASA").Replace(",", ".") & ";")
+                                    sbAppendTxt.Append(dtRitam.Rows(i)("KONTO").ToString.Replace(",", ".") & ";")
+                                    sbAppendTxt.Append(dtRitam.Rows(i)("PARTNER_SIFRA").ToString.Replace(",", ".") & ";")
+                                    sbAppendTxt.Append(dtRitam.Rows(i)("KLASA").ToString.Replace(",", ".") & ";")
 
                                     sbAppendTxt.Append(dtRitam.Rows(i)("LOKALNI_DOK").Replace(",", ".") & ";")
                                     sbAppendTxt.Append(dtRitam.Rows(i)("VEZNI_DOK").Replace(",", ".") & ";")
 
                                     sbAppendTxt.Append(dtRitam.Rows(i)("DATUM_DOK") & ";")
                                     sbAppendTxt.Append(dtRitam.Rows(i)("VALUTA") & ";")
-                                    sbAppendTxt.Append(dtRitam.Rows(i)("OPIS").Replace(",", ".") & ";")
+                                    sbAppendTxt.Append(dtRitam.Rows(i)("OPIS").ToString.Replace(",", ".") & ";")
                                     sbAppendTxt.Append(dtRitam.Rows(i)("DEVIZA").Replace(",", ".") & ";")
                                     sbAppendTxt.Append(dtRitam.Rows(i)("TECAJ").Replace(",", ".") & ";")
                                     ' Formatting a String with {0:n2} returns it unchanged. The
@@ -424,7 +424,7 @@ Public Class frmPrijenosPodatakaWand
             Next
 
             poruka_radim(True, "", "")
-            XtraMessageBox.Show(ml_string(5352, "Prijenos podataka za WAND je uspješno završen !"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            XtraMessageBox.Show(ml_string(5352, "Prijenos podataka za WAND je uspješno završen !"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Catch ex As Exception
             poruka_radim(True, "", "")
