@@ -13,12 +13,12 @@ Partial Public Class frmPrimkaKalkulacijaDev
     ''' </summary>
     Private Sub frmPrimkaKalkulacijaDev_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
-            ' Evaluating the next condition already calls cboMT.Focus, so the line under it runs
-            ' only when that call returned False.
+            ' The next condition checks whether cboMT already has focus, so the line under it runs
+            ' only when it does not.
             If txtEAN.Text <> Nothing Then
                 NovaStavka()
                 txtEAN.Focus()
-            ElseIf txtEAN.Text = Nothing And Not Me.cboMT.Focus Then
+            ElseIf txtEAN.Text = Nothing And Not Me.cboMT.Focused Then
                 Me.cboMT.Focus()
             Else
                 Me.Close()
@@ -81,7 +81,7 @@ Partial Public Class frmPrimkaKalkulacijaDev
 
             PostaviValutu()
         Catch ex As Exception
-
+            Poruka(ex.Message)
         End Try
     End Sub
 
