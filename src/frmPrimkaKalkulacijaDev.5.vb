@@ -59,6 +59,7 @@ Partial Public Class frmPrimkaKalkulacijaDev
         ' to the shared command once, and every statement below runs inside it.
         myTrans = myConnection.BeginTransaction()
         myCommand.Transaction = myTrans
+        Dim decIDKalkPrije As Decimal = nudIDKalk.Value
 
         Try
 
@@ -367,6 +368,7 @@ Partial Public Class frmPrimkaKalkulacijaDev
             ' Any failing statement rolls back everything in this save. On first save that
             ' includes both headers. The refresh calls after Commit are skipped.
             myCommand.Transaction.Rollback()
+            nudIDKalk.Value = decIDKalkPrije
             XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, ml_string(5354, "SPREMANJE PRIMKE I KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
