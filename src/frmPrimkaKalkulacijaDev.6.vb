@@ -75,7 +75,8 @@ Partial Public Class frmPrimkaKalkulacijaDev
             Poruka(MLString.ml_string(3364, "ZAGLAVLJE DOKUMENTA USPJEŠNO AŽURIRANO"))
 
         Catch ex As Exception
-            myCommand.Transaction.Rollback() : myCommand = Nothing : tr = Nothing
+            If tr IsNot Nothing Then tr.Rollback()
+            myCommand = Nothing : tr = Nothing
             XtraMessageBox.Show(MLString.ml_string(3365, "GREŠKA PRI AŽURIRANJU ZAGLAVLJA DOKUMENTA."), MLString.ml_string(5365, "DEVIZNA PRIMKA I KALKULACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -316,6 +317,7 @@ Partial Public Class frmPrimkaKalkulacijaDev
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, MLString.ml_string(5365, "DEVIZNA PRIMKA I KALKULACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
