@@ -245,7 +245,7 @@ Partial Public Class frmPrimkaKalkulacijaDev
             RS_Kalk = New DataTable
             ID = 0
 
-            ' All five statements share one transaction. A failure at any point, including a
+            ' All six statements share one transaction. A failure at any point, including a
             ' missing selected row, rolls back the whole delete and renumbering.
             MyTransaction = myConnection.BeginTransaction()
 
@@ -279,6 +279,10 @@ Partial Public Class frmPrimkaKalkulacijaDev
 
                 'drzavne mpc
                 MySql = "Delete from KalkulacijeS_Drzave where IDArtikla=@IDArtikla and RB=@RB and ID=@ID"
+                mc.CommandText = MySql
+                mc.ExecuteNonQuery()
+
+                MySql = "Update KalkulacijeS_Drzave set RB=RB-1 where ID=@ID and RB > @RB"
                 mc.CommandText = MySql
                 mc.ExecuteNonQuery()
 
