@@ -414,8 +414,9 @@ SljedeciArtikl:
           
         Catch ex As Exception
 
-            ' Errors from the other layouts close the wait message and show nothing to the user.
+            ' Errors from the other layouts close the wait message and are shown to the user.
             poruka_radim(True)
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
