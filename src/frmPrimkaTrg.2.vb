@@ -49,6 +49,7 @@ Partial Public Class frmPrimkaTrg
         'postavi datum primke na trenutni
         If ZBO_Z(cboMT.SelectedValue) = vbNullString Then
             modSmartOffice.Poruka(MLString.ml_string(2954, "FISKALNI DAN NIJE OTVOREN !"))
+            Me.Close()
             Exit Sub
         End If
 
