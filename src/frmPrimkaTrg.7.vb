@@ -169,7 +169,7 @@ Partial Public Class frmPrimkaTrg
 
                         ' The quantity sets how many identical labels this line gets. A quantity
                         ' of 3 adds three rows, and 0 adds none.
-                        kolicinaArtikla = dtArtikli(i).Item("Kolicina")
+                        kolicinaArtikla = dtArtikli.Rows(i).Item("Kolicina")
 
                         For l = 1 To kolicinaArtikla
 
@@ -242,6 +242,7 @@ SljedeciArtikl:
 
         Catch ex As Exception
             poruka_radim(True)
+            XtraMessageBox.Show(ex.Message, ml_string(5400, "Greška pri ispisu deklaracija"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -301,7 +302,7 @@ SljedeciArtikl:
         Catch ex As Exception
             ' The single update is rolled back on failure, and the header keeps its previous
             ' values.
-            dbCommand.Transaction.Rollback()
+            If dbCommand IsNot Nothing AndAlso dbCommand.Transaction IsNot Nothing Then dbCommand.Transaction.Rollback()
             dbCommand = Nothing
             sqlTrans = Nothing
             XtraMessageBox.Show(ml_string(4565, "Greška pri ažuriranju zaglavlja dokumenta."), ml_string(5401, "Trgovačka primka"), MessageBoxButtons.OK, MessageBoxIcon.Error)
