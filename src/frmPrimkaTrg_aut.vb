@@ -208,6 +208,7 @@ Partial Public Class frmPrimkaTrg
         Sql = ""
         trans = Nothing
         Dim tabela1 As New DataTable
+        Dim noviUlaz As Boolean = False
         Try
             ' Prices are read before the transaction opens. cijeneNC and cijeneMPC are indexed in
             ' step with the rows of t.
@@ -279,6 +280,7 @@ Partial Public Class frmPrimkaTrg
                 ' parameters are cleared first.
                 cmd.Parameters.Clear()
                 nudIDPrimke.Value = ulaz
+                noviUlaz = True
             Else
                 trans = myConnection.BeginTransaction()
                 cmd.Transaction = trans
@@ -306,6 +308,10 @@ Partial Public Class frmPrimkaTrg
                 trans.Rollback()
             Catch ex1 As Exception
             End Try
+            If noviUlaz Then
+                nudIDPrimke.Value = 0
+            End If
+            Poruka(ex.Message)
         End Try
     End Sub
 End Class
