@@ -57,12 +57,12 @@ Partial Public Class frmPrimkaUGO
         If (my_app.upozori_na_promjenu_nc_posto > 0) Then
             ' Looks only at the latest earlier receipt for the same article, MT and supplier.
             ' Without such a receipt there is no warning.
-            Dim postojeci_nc = SelectResult("select top 1 Datum, nc from primkeS inner join PrimkeG on primkeG.id=primkes.idGlave where idArtikla = " & nudIDArtikla.Value & " and mt=" & cboMT.SelectedValue & " and PartnerID = " & CInt(txt_dobavljac.Text) & " and Datum < '" & Format(dtpDatum.Value, "yyyy-MM-dd HH:mm:ss") & "' " & " order by Datum Desc", Nothing, True)
+            Dim postojeci_nc = SelectResult("select top 1 Datum, nc from primkeS inner join PrimkeG on primkeG.id=primkes.idGlave where idArtikla = " & nudIDArtikla.Value & " and mt=" & cboMT.SelectedValue & " and PartnerID = " & CInt(Val(txt_dobavljac.Text)) & " and Datum < '" & Format(dtpDatum.Value, "yyyy-MM-dd HH:mm:ss") & "' " & " order by Datum Desc", Nothing, True)
             If (postojeci_nc.Rows.Count > 0) Then
                 ' Warns when the change is larger than the configured share of the previous price.
                 ' For example, previous 10.00 at 20 % gives a limit of 2.00, so 12.50 warns and
                 ' 12.00 does not. A previous price of 0 makes any change warn.
-                If postojeci_nc.Rows(0)("nc") * my_app.upozori_na_promjenu_nc_posto / 100 < Abs(nudCijenaJMJ.Value - postojeci_nc.Rows(0)("nc")) Then
+                If postojeci_nc.Rows(0)("nc") * my_app.upozori_na_promjenu_nc_posto / 100 < Abs(nudCijenaJMJ.Value * (1 - nudRabat.Value / 100) - postojeci_nc.Rows(0)("nc")) Then
                     If moj_msgbox("Nova nabavna cijena različita je od prethodne za više od " & my_app.upozori_na_promjenu_nc_posto & " % !!!" & vbLf & "Želite li nastaviti ?", "Upozorenje", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1) = vbNo Then
                         Exit Sub
                     End If
@@ -77,6 +77,7 @@ Partial Public Class frmPrimkaUGO
         Dim dtGlava As New DataTable
         Dim dtGlavaT As New DataTable
         Dim myTransaction As SqlTransaction
+        Dim novaPrimka As Boolean = (nudIDPrimke.Value = 0)
 
 
         Try
@@ -216,7 +217,10 @@ Partial Public Class frmPrimkaUGO
         Catch ex As Exception
             ' A failure before BeginTransaction leaves no transaction, so there is nothing to roll
             ' back.
-            If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
+            If cmd.Transaction IsNot Nothing Then
+                cmd.Transaction.Rollback()
+                If novaPrimka Then nudIDPrimke.Value = 0
+            End If
 
             XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, ml_string(4082, "SPREMANJE PRIMKE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
