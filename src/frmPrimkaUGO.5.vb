@@ -40,6 +40,7 @@ Partial Public Class frmPrimkaUGO
                 lblZaliha.Text = Zaliha
             End If
         Catch ex As Exception
+            If dgvPrimkaUGO.SelectedRows.Count > 0 Then XtraMessageBox.Show(ex.Message, ml_string(5423, "UGOSTITELJSKA PRIMKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -353,7 +354,7 @@ Partial Public Class frmPrimkaUGO
             Porez = dtArtikl.Rows(0).Item("Porez")
             Stopa = dtArtikl.Rows(0).Item("Stopa")
 
-            SqlCMDText = "Update PrimkeS set IDArtikla=" & IDArtikla & ", PDVID=" & Porez & ", PDVStopa=" & Replace(Stopa, ",", ".") & ", PDVIznos = NC*" & Stopa & " where IDGlave=" & nudIDPrimke.Value & " and BrStavke=" & dgvPrimkaUGO.SelectedRows(0).Cells.Item("BrStavke").Value
+            SqlCMDText = "Update PrimkeS set IDArtikla=" & IDArtikla & ", PDVID=" & Porez & ", PDVStopa=" & Replace(Stopa, ",", ".") & ", PDVIznos = NC*" & Stopa & "/100.0 where IDGlave=" & nudIDPrimke.Value & " and BrStavke=" & dgvPrimkaUGO.SelectedRows(0).Cells.Item("BrStavke").Value
 
             cmdSQL = New SqlCommand(SqlCMDText, myConnection)
             cmdSQL.CommandText = SqlCMDText
