@@ -207,6 +207,7 @@ Partial Public Class frmPrimkaUGO
         sql = ""
         transaction = Nothing
         dt_temp = New DataTable
+        Dim stariID As Decimal = nudIDPrimke.Value
         Try
             ' NC_KAL and MPC_KAL stay index-aligned with the rows of dt. The insert loop reads
             ' them by the same index.
@@ -230,6 +231,7 @@ Partial Public Class frmPrimkaUGO
                     ' On a new receipt the supplier must be active before a header is created. An
                     ' empty supplier field skips this check.
                     If Not ProvjeriPartnera(CLng(0 + txt_dobavljac.Text), True) Then
+                        poruka_radim(True, "", "")
                         DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4279, "Odabrani dobavljač nije aktivan!"), ml_string(4280, "Provjera dobavljača"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                         txt_dobavljac.Focus()
                         Exit Sub
@@ -296,6 +298,8 @@ Partial Public Class frmPrimkaUGO
                 transaction.Rollback()
             Catch ex1 As Exception
             End Try
+            nudIDPrimke.Value = stariID
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
