@@ -184,7 +184,7 @@ Partial Public Class frmPrimkaUGO_DEV
             PrikaziStavke()
 
         Catch ex As Exception
-
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
     End Sub
@@ -300,12 +300,12 @@ Partial Public Class frmPrimkaUGO_DEV
             nudPDVID.Value = dt.Rows(0).Item("Porez")
             dt = SelectResult("Select * from PoreziPDV where ID=" & nudPDVID.Value, Nothing, True)
 
-            ' If the tax rate is missing, nudPDVP keeps the rate of the previously chosen article
-            ' and the method continues.
+            ' If the tax rate is missing, the method returns with focus left on the barcode.
             If dt.Rows.Count = 0 Then
                 XtraMessageBox.Show(ml_string(4147, "PDV nije definiran !!!"), ml_string(4148, "Pretraga poreza"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtEAN.Select(0, Len(txtEAN.Text))
                 txtEAN.Focus()
+                Exit Sub
             Else
                 nudPDVP.Value = dt.Rows(0).Item("Stopa")
             End If
@@ -387,7 +387,7 @@ Partial Public Class frmPrimkaUGO_DEV
             End If
 
         Catch ex As Exception
-
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
     End Sub
