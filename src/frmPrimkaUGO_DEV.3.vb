@@ -227,7 +227,10 @@ Partial Public Class frmPrimkaUGO_DEV
             txtEAN.Select()
         Catch ex As Exception
             ' Undoes the header and line written in this save as one unit.
-            cmd.Transaction.Rollback()
+            If cmd.Transaction IsNot Nothing AndAlso cmd.Transaction.Connection IsNot Nothing Then
+                cmd.Transaction.Rollback()
+                If iMGSZavisno <> 0 Then nudIDPrimke.Value = 0
+            End If
             XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbCrLf & ex.Message, ml_string(4082, "SPREMANJE PRIMKE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -337,6 +340,7 @@ Partial Public Class frmPrimkaUGO_DEV
 
             dttPrimka = Nothing
         Catch ex As Exception
+            Poruka(ex.Message)
         End Try
     End Sub
 
