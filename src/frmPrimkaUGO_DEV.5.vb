@@ -60,13 +60,12 @@ Partial Public Class frmPrimkaUGO_DEV
     Private Sub dgvPrimkaUGO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvPrimkaUGO.KeyDown
         ' The database check runs before the Delete confirmation, so nothing is asked when the
         ' document cannot be changed here.
-        If SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") = False Then
-            Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
-            System.Windows.Forms.Application.DoEvents()
-            Exit Sub
-        End If
-
         If e.KeyCode = Keys.Delete Then
+            If SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") = False Then
+                Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
+                System.Windows.Forms.Application.DoEvents()
+                Exit Sub
+            End If
             If XtraMessageBox.Show(ml_string(3349, "Jeste li sigurni ?"), ml_string(4183, "Brisanje stavke"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
             BrišiStavku()
         End If
@@ -427,7 +426,7 @@ Partial Public Class frmPrimkaUGO_DEV
             ' on the line.
             sSQL = "Update PrimkeS set IDArtikla=" & SelIDArtikla & _
                            ", PDVID=" & SelPDVID & ", PDVStopa=" & Replace(SelPDVStopa, ",", ".") & _
-                           ", PDVIznos = NC*" & SelPDVStopa & _
+                           ", PDVIznos = NC*" & SelPDVStopa & "/100.0" & _
                            " where IDGlave=" & nudIDPrimke.Value & " and BrStavke=" & dgvPrimkaUGO.SelectedRows(0).Cells("BrStavke").Value
 
             Dim SqlCmd As SqlCommand
