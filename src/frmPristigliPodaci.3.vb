@@ -67,8 +67,8 @@ Partial Public Class frmPristigliPodaci
                         End If
 
                         ' The LEFT JOIN keeps the header even without a matching MT row. NazivMT
-                        ' then comes back as DBNull, and the String assignment below throws into
-                        ' the Catch.
+                        ' then comes back as DBNull, and the assignment below reads it as an
+                        ' empty string.
                         dsMedjusklad = SelectResult("Select NazivMT,Napomena,Datum,RbMedjuskl from MedjusklG LEFT JOIN MT on MedjusklG.Otpremno=MT.MT WHERE MedjusklG.ID=" & CLng(dgvPristigliPodaci.SelectedRows(0).Cells("ID").Value), Nothing, True)
 
                         ' A missing header stops quietly, with no message.
@@ -79,8 +79,8 @@ Partial Public Class frmPristigliPodaci
                         ' Cleared before the modal dialog opens, since control returns here only
                         ' after it closes.
                         poruka_radim(True, "", "")
-                        NazivMT = dsMedjusklad.Rows(0)("NazivMT")
-                        NapomenaMedjusklad = dsMedjusklad.Rows(0)("Napomena")
+                        NazivMT = dsMedjusklad.Rows(0)("NazivMT").ToString()
+                        NapomenaMedjusklad = dsMedjusklad.Rows(0)("Napomena").ToString()
                         ' Formatted only for the dialog label. DatumMedjusklad and RbMedjusklad
                         ' are used nowhere else.
                         DatumMedjusklad = Format(dsMedjusklad.Rows(0)("Datum"), "dd.MM.yyyy")
@@ -110,7 +110,11 @@ Partial Public Class frmPristigliPodaci
                                 poruka_radim(True, "", "")
                                 Exit Sub
                             End If
-                            ZakljuciMedjuskladisnicu(dgvPristigliPodaci.SelectedRows(0).Cells("ID").Value, False, False, False)
+                            If dgvPristigliPodaci.SelectedRows(0).Cells("VrstaSkladista").Value = "K" Then
+                                ZakljuciMedjuskladisnicu(dgvPristigliPodaci.SelectedRows(0).Cells("ID").Value, False, True, True)
+                            Else
+                                ZakljuciMedjuskladisnicu(dgvPristigliPodaci.SelectedRows(0).Cells("ID").Value, False, False, False)
+                            End If
                             Prikaz()
                         End If
 
