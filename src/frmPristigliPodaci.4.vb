@@ -14,6 +14,7 @@ Partial Public Class frmPristigliPodaci
             Try
                 PrikazDokumenta(dgvPristigliPodaci.SelectedRows(0).Cells("Naziv").Value, dgvPristigliPodaci.SelectedRows(0).Cells("ID").Value, dgvPristigliPodaci.SelectedRows(0).Cells("VrstaSkladista").Value)
             Catch ex As Exception
+                XtraMessageBox.Show(ex.Message, ml_string(3143, "PRISTIGLI PODACI"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
         If e.ColumnIndex = 6 Then 'Za aktiviranje dokumenata
@@ -45,6 +46,7 @@ Partial Public Class frmPristigliPodaci
             ' register, and the loop goes on with the next one.
             For ii As Integer = 0 To dtBrivovik.Rows.Count - 1
                 mKasa = dtBrivovik.Rows(ii).Item("BrBrivovik")
+                CjenikUCentrali = False
                 Try
                     ' A failed central update is reported but does not stop the local activation.
                     If AzurirajCjenikUCentrali(mMT, mKasa, 0L, 0L) = False Then
@@ -53,6 +55,7 @@ Partial Public Class frmPristigliPodaci
                         CjenikUCentrali = True
                     End If
                 Catch ex As Exception
+                    XtraMessageBox.Show(ml_string(5431, "GREŠKA PRI AŽURIRANJU CJENIKA U CENTRALI") + vbNewLine + ex.Message, ml_string(3143, "PRISTIGLI PODACI"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
                 Try
                     'Primjeni promjene u Blagajnu
@@ -111,7 +114,7 @@ Partial Public Class frmPristigliPodaci
                     ' UI thread.
                     Application.DoEvents()
                 Catch ex As Exception
-                    myTrans.Rollback()
+                    If myTrans IsNot Nothing AndAlso myTrans.Connection IsNot Nothing Then myTrans.Rollback()
                     XtraMessageBox.Show(ml_string(3660, "Greška kod aktiviranja cjenika.") + vbNewLine + ex.Message, ml_string(231, "Cjenik"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Next
@@ -166,7 +169,7 @@ Partial Public Class frmPristigliPodaci
                 Call Poruka(ml_string(5432, "AKTIVIRANJE CJENIKA USPJEŠNO !"))
                 Application.DoEvents()
             Catch ex As Exception
-                myTrans.Rollback()
+                If myTrans IsNot Nothing AndAlso myTrans.Connection IsNot Nothing Then myTrans.Rollback()
                 XtraMessageBox.Show(ml_string(3660, "Greška kod aktiviranja cjenika.") + vbNewLine + ex.Message, ml_string(231, "Cjenik"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
