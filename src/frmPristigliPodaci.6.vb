@@ -19,7 +19,7 @@ Partial Public Class frmPristigliPodaci
         Try
             ' A non-empty NazivDatoteke on the selected grid row means the document is refused,
             ' and the message appends that value. At least one row must be selected. Otherwise
-            ' SelectedRows(0) throws and the outer Catch ends the call without any message.
+            ' SelectedRows(0) throws and the outer Catch ends the call with an error message.
             If Len(dgvPristigliPodaci.SelectedRows(0).Cells("NazivDatoteke").Value) > 0 Then
                 poruka_radim(True)
                 XtraMessageBox.Show(ml_string(5427, "DOKUMENT NIJE MOGUĆE AKTIVIRATI JER SADRŽI MATIČNE PODATKE KOJI NEDOSTAJU U OVOJ BAZI PODATAKA.") & vbCrLf & vbCrLf & dgvPristigliPodaci.SelectedRows(0).Cells("NazivDatoteke").Value, ml_string(3332, "NAPOMENA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -66,7 +66,7 @@ Partial Public Class frmPristigliPodaci
                     rpt.SetDataSource(dtPrimka)
                     ' frmCR is reused on every call, so each preview replaces the report the
                     ' viewer showed before.
-                    frmCR.CrystalReportViewer1.ReportSource = rpt
+                    PostaviIzvjestaj(rpt)
                     rpt.SetParameterValue("NaslovDokumenta", ml_string(6755, "PREGLED PRISTIGLOG DOKUMENTA"))
                     rpt.SetParameterValue("mRB", ml_string(57, "RB"))
                     rpt.SetParameterValue("mEAN", ml_string(6756, "EAN / Šifra"))
@@ -105,10 +105,8 @@ Partial Public Class frmPristigliPodaci
                     dt = SelectResult("Select Datum,Napomena from KalkulacijeProizvG where ID=" & IDDokumenta)
                     Dim mVrijediOd As Date
                     If dt.Rows.Count > 0 Then
-                        ' Unlike the KALK supplier name, Napomena is assigned straight to a
-                        ' String. A DBNull value throws and ends the preview through the outer
-                        ' Catch.
-                        mNaslovDokumenta = dt.Rows(0)("Napomena")
+                        ' Like the KALK supplier name, a DBNull Napomena becomes an empty string.
+                        mNaslovDokumenta = "" & dt.Rows(0)("Napomena")
                         mVrijediOd = dt.Rows(0)("Datum")
                     End If
                     ' Both queries fill a column named MPC so that the same report fields work.
@@ -128,7 +126,7 @@ Partial Public Class frmPristigliPodaci
                     Dim dtPrimka As DataTable = SelectResult(mSQLUpit)
                     Dim rpt As New rptPristigliDokument
                     rpt.SetDataSource(dtPrimka)
-                    frmCR.CrystalReportViewer1.ReportSource = rpt
+                    PostaviIzvjestaj(rpt)
                     rpt.SetParameterValue("NaslovDokumenta", ml_string(6755, "PREGLED PRISTIGLOG DOKUMENTA"))
                     rpt.SetParameterValue("mRB", ml_string(57, "RB"))
                     rpt.SetParameterValue("mEAN", ml_string(6756, "EAN / Šifra"))
@@ -174,7 +172,7 @@ Partial Public Class frmPristigliPodaci
                     dt = SelectResult(mSQLUpit)
                     Dim rpt As New rptPristigliDokument
                     rpt.SetDataSource(dt)
-                    frmCR.CrystalReportViewer1.ReportSource = rpt
+                    PostaviIzvjestaj(rpt)
                     rpt.SetParameterValue("NaslovDokumenta", ml_string(6755, "PREGLED PRISTIGLOG DOKUMENTA"))
                     rpt.SetParameterValue("mRB", ml_string(57, "RB"))
                     rpt.SetParameterValue("mEAN", ml_string(6756, "EAN / Šifra"))
@@ -207,9 +205,9 @@ Partial Public Class frmPristigliPodaci
                     dt = SelectResult("Select NazivMT,Napomena from MedjusklG LEFT JOIN MT on MedjusklG.Otpremno=MT.MT WHERE MedjusklG.ID=" & IDDokumenta)
                     If dt.Rows.Count = 0 Then Exit Sub
                     ' NazivMT comes through a LEFT JOIN. With no matching MT row it is DBNull, and
-                    ' this String assignment throws.
-                    Dim mNazivSklada As String = dt.Rows(0)("NazivMT")
-                    Dim mNapomena As String = dt.Rows(0)("Napomena")
+                    ' the concatenation turns it into an empty string.
+                    Dim mNazivSklada As String = "" & dt.Rows(0)("NazivMT")
+                    Dim mNapomena As String = "" & dt.Rows(0)("Napomena")
                     ' Only for MEĐU is Kolicina the real quantity. "T" and "K" get the retail
                     ' layout with MPC. Any other warehouse type gets NC and a separate report that
                     ' has no EAN column and no Tekst3 parameter.
@@ -237,7 +235,7 @@ Partial Public Class frmPristigliPodaci
                     If mVrstaSkladista = "T" Or mVrstaSkladista = "K" Then
                         Dim rpt As New rptPristigliDokument
                         rpt.SetDataSource(dt)
-                        frmCR.CrystalReportViewer1.ReportSource = rpt
+                        PostaviIzvjestaj(rpt)
                         rpt.SetParameterValue("NaslovDokumenta", ml_string(6755, "PREGLED PRISTIGLOG DOKUMENTA"))
                         rpt.SetParameterValue("mRB", ml_string(57, "RB"))
                         rpt.SetParameterValue("mEAN", ml_string(6756, "EAN / Šifra"))
@@ -266,7 +264,7 @@ Partial Public Class frmPristigliPodaci
                     Else
                         Dim rpt As New rptPristiglaMSUGO
                         rpt.SetDataSource(dt)
-                        frmCR.CrystalReportViewer1.ReportSource = rpt
+                        PostaviIzvjestaj(rpt)
 
                         rpt.SetParameterValue("NaslovDokumenta", ml_string(6755, "PREGLED PRISTIGLOG DOKUMENTA"))
                         rpt.SetParameterValue("mRB", ml_string(57, "RB"))
@@ -306,7 +304,7 @@ Partial Public Class frmPristigliPodaci
 
                     rpt.SetDataSource(dt)
 
-                    frmCR.CrystalReportViewer1.ReportSource = rpt
+                    PostaviIzvjestaj(rpt)
                     rpt.SetParameterValue("NaslovDokumenta", ml_string(6757, "PREGLED PRISTIGLOG CJENIKA"))
                     rpt.SetParameterValue("mNazivArtikla", ml_string(120, "Naziv artikla"))
                     rpt.SetParameterValue("mMPC1", ml_string(143, "MPC1"))
@@ -343,11 +341,21 @@ Partial Public Class frmPristigliPodaci
             End Select
             poruka_radim(True)
         Catch ex As Exception
-            ' Any failure in the steps above ends here without a message. The preview simply does
+            ' Any failure in the steps above ends here and the error is shown. The preview does
             ' not appear.
             poruka_radim(True)
+            XtraMessageBox.Show(ml_string(4098, "Greška !") & vbCrLf & ex.Message, ml_string(5449, "Prikaz dokumenta"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
+    End Sub
+
+    Private Sub PostaviIzvjestaj(ByVal rpt As ReportDocument)
+        Dim stari As ReportDocument = TryCast(frmCR.CrystalReportViewer1.ReportSource, ReportDocument)
+        frmCR.CrystalReportViewer1.ReportSource = rpt
+        If stari IsNot Nothing AndAlso stari IsNot rpt Then
+            stari.Close()
+            stari.Dispose()
+        End If
     End Sub
 
 
