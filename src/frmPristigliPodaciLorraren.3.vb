@@ -146,12 +146,12 @@ Partial Public Class frmPristigliPodaciLorraren
 
                         ' The inner join to MPRPlacanja means a receipt with no payment row is
                         ' never selected. A receipt with several payment rows comes back once per
-                        ' row, and each of those rows is processed as its own header. The MT and
+                        ' row, ordered by ID, and only the first of those rows is processed. The MT and
                         ' Blagajna grid values are concatenated straight into the SQL as numbers.
                         dtGlava = SelectResult("Select MPRGlava.ID, MPRGlava.MT, MPRGlava.Kasa, MPRGlava.Godina, MPRGlava.Z, MPRGlava.BrRacuna, MPRGlava.Datum, VrstePlacanja.VanjskiID, MPRGlava.ZKI, MPRGlava.JIR, MPRGlava.ParagonBrRacun" & _
                             " from MPRGlava inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID inner join VrstePlacanja" & _
                             " on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
-                            " where MPRGlava.BrojR1 = 0 and MPRGlava.Kupac = 0 And MPRGlava.MT = " & dgv1.Rows(j).Cells("MT").Value & " and MPRGlava.Kasa = " & dgv1.Rows(j).Cells("Blagajna").Value & " and MPRGlava.LorrarenStatus = 0" & " and PrepaidStatus=0", Nothing, True)
+                            " where MPRGlava.BrojR1 = 0 and MPRGlava.Kupac = 0 And MPRGlava.MT = " & dgv1.Rows(j).Cells("MT").Value & " and MPRGlava.Kasa = " & dgv1.Rows(j).Cells("Blagajna").Value & " and MPRGlava.LorrarenStatus = 0" & " and PrepaidStatus=0" & " order by MPRGlava.ID", Nothing, True)
 
                         If dtGlava.Rows.Count > 0 Then
                             For k As Integer = 0 To dtGlava.Rows.Count - 1
@@ -159,6 +159,8 @@ Partial Public Class frmPristigliPodaciLorraren
                                 pb1.Maximum = dtGlava.Rows.Count
                                 pb1.Value = k
                                 Application.DoEvents()
+
+                                If k > 0 AndAlso dtGlava.Rows(k)("ID").ToString = dtGlava.Rows(k - 1)("ID").ToString Then Continue For
 
                                 dtMT = SelectResult("Select VanjskiID from MT where MT = " & dtGlava.Rows(k)("MT"), Nothing, True)
                                 ' Every MT that appears on a receipt must have a row in the MT
@@ -258,6 +260,8 @@ Partial Public Class frmPristigliPodaciLorraren
                     pb1.Value = 0
                     pbTotal.Value = 0
                     XtraMessageBox.Show(ml_string(5455, "GREŠKA PRI PRIJENOSU PROMETA - RAČUNI KOJI NISU R1 NITI OTPREMNICA.") + vbNewLine + vbNewLine + ex.Message, ml_string(5456, "PRIJENOS"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    mORAConnection.Close()
+                    myOrsCmd18.Dispose()
                     Exit Sub
                 End Try
                 '***** RAČUNI R1 *********************
@@ -297,14 +301,17 @@ Partial Public Class frmPristigliPodaciLorraren
                                 pb1.Value = k
                                 Application.DoEvents()
 
-                                dtPartner = SelectResult(" Select Naziv,Adresa,PB from AdresarEvidencijski where MT = " & dtGlava.Rows(k)("MT") & " and ID = " & dgv1.Rows(j).Cells("Blagajna").Value, Nothing, True)
+                                dtPartner = SelectResult(" Select Naziv,Adresa,PB from AdresarEvidencijski where MT = " & dtGlava.Rows(k)("MT") & " and ID = " & If(IsDBNull(dtGlava.Rows(k)("Kupac")), "0", dtGlava.Rows(k)("Kupac").ToString), Nothing, True)
 
-                                ' When no row is found, the three partner variables keep whatever
-                                ' values they already hold.
+                                ' When no row is found, the three partner variables are cleared.
                                 If dtPartner.Rows.Count > 0 Then
                                     AdresarNaziv = dtPartner.Rows(0)("Naziv")
                                     AdresarAdresa = dtPartner.Rows(0)("Adresa")
                                     AdresarPosta = dtPartner.Rows(0)("PB")
+                                Else
+                                    AdresarNaziv = ""
+                                    AdresarAdresa = ""
+                                    AdresarPosta = ""
                                 End If
 
                                 dtMT = SelectResult("Select VanjskiID from MT where MT = " & dtGlava.Rows(k)("MT"), Nothing, True)
@@ -383,6 +390,8 @@ Partial Public Class frmPristigliPodaciLorraren
                     ' The message includes stringa and the last SQL text, which points to the
                     ' receipt or item that failed.
                     XtraMessageBox.Show(ml_string(5458, "GREŠKA PRI PRIJENOSU PROMETA - SAMO R1 RAČUNI - NE VIRMANSKI RAČUNI NITI OTPREMNICA.") + vbCrLf + stringa + vbLf + myOrsCmd18.CommandText + vbCrLf + ex.Message, ml_string(5456, "PRIJENOS"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    mORAConnection.Close()
+                    myOrsCmd18.Dispose()
                     Exit Sub
                 End Try
 
@@ -481,6 +490,8 @@ Partial Public Class frmPristigliPodaciLorraren
                     pb1.Value = 0
                     pbTotal.Value = 0
                     XtraMessageBox.Show(ml_string(5460, "GREŠKA PRI PRIJENOSU PROMETA - SAMO VIRMANSKI RAČUNI ODNOSNO OTPREMNICA.") + vbNewLine + vbNewLine + ex.Message, ml_string(5456, "PRIJENOS"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    mORAConnection.Close()
+                    myOrsCmd18.Dispose()
                     Exit Sub
                 End Try
 
@@ -571,6 +582,8 @@ Partial Public Class frmPristigliPodaciLorraren
                     pb1.Value = 0
                     pbTotal.Value = 0
                     XtraMessageBox.Show(ml_string(5462, "GREŠKA PRI PRIJENOSU PREPAID UPLATA.") + vbNewLine + vbNewLine + ex.Message, ml_string(5456, "PRIJENOS"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    mORAConnection.Close()
+                    myOrsCmd18.Dispose()
                     Exit Sub
                 End Try
 
@@ -666,6 +679,8 @@ Partial Public Class frmPristigliPodaciLorraren
                     pb1.Value = 0
                     pbTotal.Value = 0
                     XtraMessageBox.Show(ml_string(5464, "GREŠKA PRI PRIJENOSU PREPAID RAČUNA 207.") + vbNewLine + vbNewLine + ex.Message, ml_string(5456, "PRIJENOS"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    mORAConnection.Close()
+                    myOrsCmd18.Dispose()
                     Exit Sub
                 End Try
 
@@ -761,6 +776,8 @@ Partial Public Class frmPristigliPodaciLorraren
                     pb1.Value = 0
                     pbTotal.Value = 0
                     XtraMessageBox.Show(ml_string(5466, "GREŠKA PRI PRIJENOSU PREPAID RAČUNA 208.") + vbNewLine + vbNewLine + ex.Message, ml_string(5456, "PRIJENOS"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    mORAConnection.Close()
+                    myOrsCmd18.Dispose()
                     Exit Sub
                 End Try
 
@@ -773,7 +790,7 @@ Partial Public Class frmPristigliPodaciLorraren
                 lblpbNaziv.Text = ""
                 lblpbNaziv.Visible = False
 
-                ' The connection is closed only after all six passes have finished.
+                ' On success the connection is closed after all six passes have finished.
                 mORAConnection.Close()
                 myOrsCmd18.Dispose()
                 myOrsCmd18 = Nothing
@@ -1276,6 +1293,8 @@ Partial Public Class frmPristigliPodaciLorraren
                 pbTotal.Visible = True
                 Dim dtNar1 As DataTable = Nothing
                 Dim dtNar0 As DataTable = Nothing
+                Dim trNar As OracleTransaction = Nothing
+                Dim NarGreska As String = ""
 
                 For i As Integer = 0 To dgv1.RowCount - 1  'Potvrdi sve nezakljucene narudzbe
                     If dgv1.Rows(i).Cells("Odabir").Value = True Then
@@ -1291,6 +1310,9 @@ Partial Public Class frmPristigliPodaciLorraren
                         Application.DoEvents()
 
                         Try
+                            trNar = Nothing
+                            trNar = mORAConnection.BeginTransaction()
+                            myOrsCmd.Transaction = trNar
                             ' Only closed (Zakljuceno = 1) orders that were not yet sent are
                             ' transferred.
                             dtNar1 = SelectResult(" Select NarucivanjeG.ID,NarucivanjeG.MT,NarucivanjeG.Godina,NarucivanjeG.Broj, " & _
@@ -1302,7 +1324,7 @@ Partial Public Class frmPristigliPodaciLorraren
                                 dtMT = SelectResult("Select VanjskiID from MT where MT = " & dtNar1.Rows(0)("MT"), Nothing, True)
                                 VanjskiIDMTNar = dtMT.Rows(0)("VanjskiID")
 
-                                If dtNar1.Rows(0)("LorrarenBroj") <> "" Then 'Ako je narudzba veceras vec poslana u step a korisnik uradi naknadne promjene po narudzbi
+                                If dtNar1.Rows(0)("LorrarenBroj").ToString <> "" Then 'Ako je narudzba veceras vec poslana u step a korisnik uradi naknadne promjene po narudzbi
                                     'Da se obrisu stavke i glava narudzbe u pomocnim tabelama
                                     myOrsCmd.CommandText = " DELETE FROM Prijenos_zakljuc_stavka where  Dokument = '064' and Broj = :Broj"
                                     ' This removes the items previously stored under LorrarenBroj
@@ -1409,11 +1431,14 @@ Partial Public Class frmPristigliPodaciLorraren
 
                                 End If
                             End If
+                            trNar.Commit()
                         Catch ex As System.Exception
-                            ' Any exception for one order skips its LorrarenStatus update without a
-                            ' message, and the loop moves on to the next order. That order
-                            ' therefore stays unsent and is offered again on the next
-                            ' confirmation.
+                            ' Any exception for one order rolls back its Oracle rows and skips its
+                            ' LorrarenStatus update, and the loop moves on to the next order. That
+                            ' order therefore stays unsent and is offered again on the next
+                            ' confirmation. The error is shown after the loop.
+                            If trNar IsNot Nothing Then trNar.Rollback()
+                            NarGreska = ex.Message
                             Continue For
                         End Try
                         'konacno update na Lorraren Status
@@ -1441,7 +1466,11 @@ Partial Public Class frmPristigliPodaciLorraren
                 Postavi()
                 btnNarudzbe_Click(sender, e)
 
-                Poruka(ml_string(5484, "NARUDŽBE USPJEŠNO POTVRĐENE I POSLANE U STEP ONE"))
+                If NarGreska <> "" Then
+                    XtraMessageBox.Show(ml_string(5485, "GREŠKA PRI POTVRDI") & vbCrLf & NarGreska, ml_string(5456, "PRIJENOS"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Else
+                    Poruka(ml_string(5484, "NARUDŽBE USPJEŠNO POTVRĐENE I POSLANE U STEP ONE"))
+                End If
             End If
 
         Catch ex As Exception
