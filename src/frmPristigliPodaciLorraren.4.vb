@@ -116,6 +116,7 @@ Partial Public Class frmPristigliPodaciLorraren
 
 
             dt = modSmartOffice.SelectResult("Select ID from InventuraG where VrstaInventure = 1 and Zakljuceno = 1 and Storno = 0 and LorrarenStatus = 0", Nothing, True)
+            Dim imaInventura As Boolean = dt.Rows.Count > 0
             If dt.Rows.Count > 0 Then
                 btnInventure.Visible = True
             Else
@@ -168,7 +169,7 @@ Partial Public Class frmPristigliPodaciLorraren
             ' Rows in this table count as pending at LorrarenStatus = 2, unlike the 0 used for the
             ' other tables.
             dt = modSmartOffice.SelectResult("Select ID from TMP_InventuraSBrivovik where LorrarenStatus = 2", Nothing, True)
-            If dt.Rows.Count > 0 Then
+            If dt.Rows.Count > 0 OrElse imaInventura Then
                 btnInventure.Visible = True
             Else
                 btnInventure.Visible = False
