@@ -54,6 +54,7 @@ Partial Public Class frmPristigliPodaciLorraren
             poruka_radim(True, "", "")
 
         Catch ex As Exception
+            poruka_radim(True, "", "")
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3303, "GREŠKA PRI PRIKAZU !"), ml_string(4029, "INVENTURA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -67,7 +68,7 @@ Partial Public Class frmPristigliPodaciLorraren
         ' lblStatus.Text is the mode flag. Ticking, printing, select-all and delete only act when
         ' it is "Narudzbe".
         If lblStatus.Text = "Narudzbe" Then
-            If dgv1.RowCount > 0 Then
+            If dgv1.RowCount > 0 AndAlso dgv1.SelectedRows.Count > 0 Then
                 btnIspis.Visible = True
 
                 ' A click anywhere in the grid flips the tick of the selected row, so a second
