@@ -101,7 +101,11 @@ Public Class frmPristigliPodaciVI
             Else
                 ' The result text is shown only after the reload, so the grid already reflects the
                 ' new state.
-                mPoruka = KreirajVIDok(CInt(oRow.Cells.Item("DokumentiGlaID").Value), CStr(oRow.Cells.Item("VrstaDok").Value), CLng(oRow.Cells.Item("MT").Value), CStr(oRow.Cells.Item("vrsta_robe").Value))
+                Try
+                    mPoruka = KreirajVIDok(CInt(oRow.Cells.Item("DokumentiGlaID").Value), CStr(oRow.Cells.Item("VrstaDok").Value), CLng(oRow.Cells.Item("MT").Value), CStr(oRow.Cells.Item("vrsta_robe").Value))
+                Catch ex As Exception
+                    mPoruka = ml_string(5497, "DOKUMENT NIJE KREIRAN !!") & vbCrLf & ex.Message
+                End Try
                 Me.grdPristigliVI.DataSource = NapuniPristigleVI_glave(If(rbNovi.Checked = True, 0, If(rbOdbijeni.Checked = True, -1, 1)))
                 Poruka(mPoruka)
             End If
@@ -157,7 +161,7 @@ Public Class frmPristigliPodaciVI
             End If
         Next
         ' With no import database found, the rejection silently does nothing. Errors from the
-        ' stored procedure are swallowed as well.
+        ' stored procedure are shown to the user.
         If NazivVIbaze = "" Then
             Exit Sub
         End If
@@ -169,8 +173,9 @@ Public Class frmPristigliPodaciVI
             PostavkeParams(1) = New SqlParameter("@IDdok", SqlDbType.BigInt)
             PostavkeParams(1).Value = _id
 
-            SelectFromSP("odbaci_VI_dok", PostavkeParams, Nothing)
+            If SelectFromSP("odbaci_VI_dok", PostavkeParams, Nothing) Is Nothing Then Poruka(ml_string(3298, "GREŠKA PRI SPREMANJU PODATAKA !"))
         Catch ex As Exception
+            Poruka(ex.Message)
         End Try
     End Sub
 
@@ -194,7 +199,7 @@ Public Class frmPristigliPodaciVI
 
             If _vrstaRobe = "U" Then
                 ' The next number is the current year's maximum for this MT plus 1. If the lookup
-                ' throws, it returns 0, so numbering starts at 1.
+                ' throws, the error propagates and no document is created.
                 nNoviBrDok = ZadnjaUGOPrimka(_MT) + 1
                 ' The new document ID is built as text and converted to Long: MT padded to 5
                 ' digits, the last two digits of the current year, a literal "0", then the number
@@ -351,6 +356,7 @@ Public Class frmPristigliPodaciVI
                     My.Forms.frmRadim.Close()
                     My.Application.DoEvents()
                     CMessageBox.Show(ml_string(3360, "GREŠKA PRI ZAKLJUČENJU DOKUMENTA !"), ml_string(3359, "ZAKLJUČENJE DOKUMENTA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Function
                 End If
             ElseIf mVrstaDok = "PRM-T" Then
                 If ZakljuciPrimku(mIDNoviDok, False, True, False) = True Then
@@ -360,6 +366,7 @@ Public Class frmPristigliPodaciVI
                     My.Forms.frmRadim.Close()
                     My.Application.DoEvents()
                     CMessageBox.Show(ml_string(3360, "GREŠKA PRI ZAKLJUČENJU DOKUMENTA !"), ml_string(3359, "ZAKLJUČENJE DOKUMENTA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Function
                 End If
             ElseIf mVrstaDok = "KAL-PRM-T" Then
                 If ZakljuciKalkulaciju(mIDNoviDok, False, False) = True Then
@@ -369,6 +376,7 @@ Public Class frmPristigliPodaciVI
                     My.Forms.frmRadim.Close()
                     My.Application.DoEvents()
                     CMessageBox.Show(ml_string(3360, "GREŠKA PRI ZAKLJUČENJU DOKUMENTA !"), ml_string(3359, "ZAKLJUČENJE DOKUMENTA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Function
                 End If
             Else
                 If ZakljuciMedjuskladisnicu(mIDNoviDok, False, False, False) = True Then
@@ -378,9 +386,10 @@ Public Class frmPristigliPodaciVI
                     My.Forms.frmRadim.Close()
                     My.Application.DoEvents()
                     CMessageBox.Show(ml_string(3360, "GREŠKA PRI ZAKLJUČENJU DOKUMENTA !"), ml_string(3359, "ZAKLJUČENJE DOKUMENTA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Function
                 End If
             End If
-            ' This is appended whether the closing call returned True or False.
+            ' This is appended only when the closing call returned True.
             KreirajVIDokBaza &= ml_string(5499, ",ZAKLJUČEN")
 
         Catch ex As Exception
@@ -400,7 +409,7 @@ Public Class frmPristigliPodaciVI
             End If
             _broj = Nothing
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
@@ -414,7 +423,7 @@ Public Class frmPristigliPodaciVI
             End If
             _broj = Nothing
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
@@ -430,7 +439,7 @@ Public Class frmPristigliPodaciVI
             End If
             _broj = Nothing
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
@@ -444,7 +453,7 @@ Public Class frmPristigliPodaciVI
             End If
             _broj = Nothing
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
