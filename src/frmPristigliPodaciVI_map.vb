@@ -120,7 +120,12 @@ Public Class frmPristigliPodaciVI_map
                                 ml_string(5503, "sa artiklom :") & _
                                 Chr(13) & Chr(10) & selRow.Cells("naziv").Value, _
                 ml_string(5494, "Povezivanje artikala!"), MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
-                MapirajArtikal(idArtikla)
+                Try
+                    MapirajArtikal(idArtikla)
+                Catch ex As Exception
+                    modSmartOffice.Poruka(ex.Message)
+                    Exit Sub
+                End Try
                 ' Yes tells the caller a link was chosen and saved.
                 Me.DialogResult = Windows.Forms.DialogResult.Yes
                 Me.Close()
@@ -139,7 +144,10 @@ Public Class frmPristigliPodaciVI_map
     Private Sub MapirajArtikal(ByVal _id As Long)
         Dim comm As New SqlClient.SqlCommand("", myConnection)
         Dim sql As String = ""
+        Dim tran As SqlClient.SqlTransaction = Nothing
         Try
+            tran = myConnection.BeginTransaction()
+            comm.Transaction = tran
             '10.02.2015 - provjera prije insert-a da ako postoji taj artikal uradi delete
             sql = "Delete from Artikli_DobavljaciMAP where iddobavljac=@iddobavljac and id_artikladob=@id_artikladob"
             comm.CommandText = sql
@@ -162,7 +170,10 @@ Public Class frmPristigliPodaciVI_map
             ' Only the first three characters of the unit are kept, e.g. "komad" becomes "kom".
             comm.Parameters.AddWithValue("@jmj_artikla_dob", Microsoft.VisualBasic.Left(mJMJ, 3))
             comm.ExecuteNonQuery()
+            tran.Commit()
         Catch ex As Exception
+            If Not tran Is Nothing Then tran.Rollback()
+            Throw
         End Try
     End Sub
 
