@@ -45,6 +45,8 @@ Public Class frmProizvodjac
             Exit Sub
         End If
 
+        If nudID.Value = 0 And Len(Trim(txtNaziv.Text)) = 0 Then Exit Sub
+
         Dim Query As String = ""
         Dim vcmd As New SqlClient.SqlCommand("", myConnection)
 
@@ -104,6 +106,7 @@ Public Class frmProizvodjac
             Application.DoEvents()
             Exit Sub
         End If
+        If nudID.Value = 0 Then Exit Sub
         If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(3412, "BRISANJE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
         Dim dttable As DataTable = Nothing
         Dim vQuery As String = ""
