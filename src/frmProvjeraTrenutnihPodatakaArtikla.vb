@@ -101,6 +101,12 @@ Public Class frmProvjeraTrenutnihPodatakaArtikla
                 ' is selected so the next scan replaces it.
                 If IsDBNull(ODt.Rows(0).Item("MPC")) Then
                     lblKalkulacija.Text = MLString.ml_string(5506, "ZA ARTIKL NE POSTOJI KALKULACIJA")
+                    nudMPC.Value = 0
+                    nudStanje.Value = 0
+                    lblDobavljac.Text = ""
+                    lblVrijediOd.Text = ""
+                    picAktivan.Visible = False
+                    picNeaktivan.Visible = False
 
                     txtEAN.Select(0, Len(txtEAN.Text))
                     txtEAN.Focus()
