@@ -136,7 +136,7 @@ Partial Public Class frmProvjeraUlaznihRacuna
             Dim strSQL As String
             Try
                 ' Receipt-number mode ignores the date range. It loads receipts only, so the
-                ' returns grid and all totals keep whatever the last period load left.
+                ' returns grid is cleared and the totals are recalculated from the receipts.
                 strSQL = " SELECT PrimkeG.Datum, PrimkeG.ID, PrimkeG.BrojPrimke, PrimkeG.Otpremnica, PrimkeS.IDArtikla, Artikli.Naziv, " & _
                                 " PrimkeS.Kolicina, PrimkeS.NC, PrimkeS.FakturnaCijena, PrimkeS.Rabat, PrimkeS.RabatIznos, " & _
                                 " PrimkeS.Marza, PrimkeS.MarzaIznos, PrimkeS.PDVStopa, PrimkeS.MPC, PrimkeS.EAN, PrimkeS.BrStavke " & _
@@ -149,6 +149,7 @@ Partial Public Class frmProvjeraUlaznihRacuna
                              " ORDER BY PrimkeG.Datum, PrimkeG.BrojPrimke "
                 Dim dt As DataTable = SelectResult(strSQL, Nothing, True)
                 dgvPrimke.DataSource = dt
+                dgvPovrat.DataSource = Nothing
                 chkOznaciPrimka.Checked = True
                 chkOznaciPrimka_Click(sender, e)
             Catch ex As Exception
@@ -173,6 +174,7 @@ Partial Public Class frmProvjeraUlaznihRacuna
                              " ORDER BY PrimkeG.Datum, PrimkeG.BrojPrimke "
                 Dim dt As DataTable = SelectResult(strSQL, Nothing, True)
                 dgvPrimke.DataSource = dt
+                dgvPovrat.DataSource = Nothing
                 chkOznaciPrimka.Checked = True
                 chkOznaciPrimka_Click(sender, e)
             Catch ex As Exception
