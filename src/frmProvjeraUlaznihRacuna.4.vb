@@ -12,6 +12,7 @@ Partial Public Class frmProvjeraUlaznihRacuna
         End If
 
         Dim i As Integer ' index
+        Dim bNovi As Boolean = (nudID.Value = 0)
         Dim sSQL As String = ""
         Dim cmdSQL As New SqlClient.SqlCommand(sSQL, myConnection)
         Dim dt As DataTable = New DataTable()
@@ -169,6 +170,7 @@ Partial Public Class frmProvjeraUlaznihRacuna
             Poruka(ml_string(3296, "PODACI SPREMLJENI"))
         Catch ex As Exception
             ' Rolling back also undoes a header insert that has already run.
+            If bNovi Then Me.nudID.Value = 0
             cmdSQL.Transaction.Rollback()
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, ml_string(5513, "PROVJERA ULAZNIH RAČUNA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
