@@ -56,8 +56,8 @@ Partial Public Class frmProvjeraUlaznihRacuna
     End Function
 
     ''' <summary>
-    ''' An unknown supplier sets discount and delay to 0. Any error is swallowed, which leaves the
-    ''' previous values. If only Odgoda fails, Rabat has already been updated.
+    ''' An unknown supplier sets discount and delay to 0. An error for a chosen supplier is shown and leaves
+    ''' the previous values. If only Odgoda fails, Rabat has already been updated.
     ''' </summary>
     Private Sub DobavljacRabatOdgoda()
         Try
@@ -66,7 +66,7 @@ Partial Public Class frmProvjeraUlaznihRacuna
             dt6 = SelectResult("Select * from Adresar where ID = " & cboDobavljac.SelectedValue, Nothing, True)
             If dt6.Rows.Count > 0 Then
                 ' Assigning outside the control's Minimum/Maximum, or assigning DBNull, throws
-                ' here and is caught silently below.
+                ' here and is caught and shown below.
                 nudRabat.Value = dt6.Rows(0)("Rabat")
                 nudOdgoda.Value = dt6.Rows(0)("Odgoda")
             Else
@@ -74,6 +74,7 @@ Partial Public Class frmProvjeraUlaznihRacuna
                 nudOdgoda.Value = 0
             End If
         Catch ex As Exception
+            If Not IsNothing(cboDobavljac.SelectedValue) Then XtraMessageBox.Show(ex.Message, MLString.ml_string(2615, "Provjera ulaznih računa"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -93,17 +94,17 @@ Partial Public Class frmProvjeraUlaznihRacuna
                 dtpOdDatuma.Value = dt.Rows(0)("OdDatuma")
                 dtpDoDatuma.Value = dt.Rows(0)("DoDatuma")
                 nudID.Value = dt.Rows(0)("ID")
-                txtDokument.Text = dt.Rows(0)("BrojULRacuna")
-                nudIznosRacuna.Value = dt.Rows(0)("IznosULRacuna")
-                nudIznosOdabranihPrimki.Value = dt.Rows(0)("IznosPrimka")
-                nudIznosOdabranihPovrata.Value = dt.Rows(0)("IznosPovrat")
-                nudUkupnoPrimkePovrat.Value = dt.Rows(0)("UkupniIznosPrimkaPovrat")
-                nudIznosOdobrenja.Value = dt.Rows(0)("IznosOdobrenja")
-                txtOdobrenje.Text = dt.Rows(0)("Odobrenje")
-                txtNapomena.Text = dt.Rows(0)("Napomena")
-                nudRazlikaZaTemelj.Value = dt.Rows(0)("RazlikaZaTemelj")
+                txtDokument.Text = dt.Rows(0)("BrojULRacuna").ToString
+                nudIznosRacuna.Value = If(IsDBNull(dt.Rows(0)("IznosULRacuna")), 0D, dt.Rows(0)("IznosULRacuna"))
+                nudIznosOdabranihPrimki.Value = If(IsDBNull(dt.Rows(0)("IznosPrimka")), 0D, dt.Rows(0)("IznosPrimka"))
+                nudIznosOdabranihPovrata.Value = If(IsDBNull(dt.Rows(0)("IznosPovrat")), 0D, dt.Rows(0)("IznosPovrat"))
+                nudUkupnoPrimkePovrat.Value = If(IsDBNull(dt.Rows(0)("UkupniIznosPrimkaPovrat")), 0D, dt.Rows(0)("UkupniIznosPrimkaPovrat"))
+                nudIznosOdobrenja.Value = If(IsDBNull(dt.Rows(0)("IznosOdobrenja")), 0D, dt.Rows(0)("IznosOdobrenja"))
+                txtOdobrenje.Text = dt.Rows(0)("Odobrenje").ToString
+                txtNapomena.Text = dt.Rows(0)("Napomena").ToString
+                nudRazlikaZaTemelj.Value = If(IsDBNull(dt.Rows(0)("RazlikaZaTemelj")), 0D, dt.Rows(0)("RazlikaZaTemelj"))
                 nudBrojPrimke.Value = dt.Rows(0)("BrojPrimke")
-                nudPorez.Value = dt.Rows(0)("Porez")
+                nudPorez.Value = If(IsDBNull(dt.Rows(0)("Porez")), 0D, dt.Rows(0)("Porez"))
                 dtpDatumKnjzenja.Value = dt.Rows(0)("DatumKnjizenja")
                 ' A receipt number of 0 marks an invoice checked over a date period, so only the
                 ' date pickers are editable. Otherwise only the receipt number is editable.
@@ -114,7 +115,7 @@ Partial Public Class frmProvjeraUlaznihRacuna
                     nudBrojPrimke.Enabled = False
 
                 Else
-                    rbPeriod.Checked = False
+                    rbPrimka.Checked = True
                     dtpOdDatuma.Enabled = False
                     dtpDoDatuma.Enabled = False
                     nudBrojPrimke.Enabled = True
