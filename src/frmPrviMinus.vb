@@ -5,6 +5,10 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class frmPrviMinus
 
+    Private mUcitaniMT As String = ""
+    Private mUcitanDatumOd As Date
+    Private mUcitanDatumDo As Date
+
     Private Sub frmPrviMinus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dt As DataTable
 
@@ -18,6 +22,9 @@ Public Class frmPrviMinus
         dtpDatumOd.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)
         ' Defaults to the last day of the current month, e.g. day 30 in a 30-day month.
         dtpDatumDo.Value = DateSerial(Date.Now.Year, Date.Now.Month, (Date.DaysInMonth(Date.Now.Year, Date.Now.Month))) + " 23:59:59"
+        mUcitaniMT = cboMT.Text
+        mUcitanDatumOd = dtpDatumOd.Value
+        mUcitanDatumDo = dtpDatumDo.Value
 
     End Sub
 
@@ -68,8 +75,6 @@ Public Class frmPrviMinus
         TV.Columns.Add(C4)
 
         Try
-            Me.ProgressBar1.Visible = False
-
             Dim sqlPar(6) As SqlParameter
             Dim cmd As SqlCommand = New SqlCommand
 
@@ -102,6 +107,10 @@ Public Class frmPrviMinus
             ' Grid columns bind by name, so the result must carry IDArtikla, NazivArtikla,
             ' DatumMinusa, Dokument and MaXMinus.
             dgv.DataSource = dtArt
+            mUcitaniMT = cboMT.Text
+            mUcitanDatumOd = dtpDatumOd.Value
+            mUcitanDatumDo = dtpDatumDo.Value
+            Me.ProgressBar1.Visible = False
 
         Catch ex As Exception
             Me.ProgressBar1.Visible = False
@@ -115,8 +124,8 @@ Public Class frmPrviMinus
     Private Sub btnIspis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIspis.Click
         Dim rpt As New rptPregledPrvogMinusa
 
-        ' Rows come from the last loaded query, but the cost centre and dates below are read from
-        ' the controls now, so they can differ if the filters changed without reloading.
+        ' Rows come from the last loaded query, and the cost centre and dates below are the ones
+        ' that query used.
         rpt.SetDataSource(dgv.DataSource)
 
         frmCR.CrystalReportViewer1.ReportSource = rpt
@@ -137,15 +146,15 @@ Public Class frmPrviMinus
         rpt.SetParameterValue("mFax", ml_string(23, "Fax:"))
         rpt.SetParameterValue("mZiro", ml_string(1298, "Žiro račun:"))
         rpt.SetParameterValue("mMB", ml_string(15, "OIB:"))
-        rpt.SetParameterValue("MT", cboMT.Text)
+        rpt.SetParameterValue("MT", mUcitaniMT)
         rpt.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & _
                                 CStr(My.Application.Info.Version.Major) & "." & _
                                  CStr(My.Application.Info.Version.Minor) & "." & _
                                 CStr(My.Application.Info.Version.Build) & ", " & _
                                   My.Computer.Name & ", " & _
                                 My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
-        rpt.SetParameterValue("DatumOd", dtpDatumOd.Value)
-        rpt.SetParameterValue("DatumDo", dtpDatumDo.Value)
+        rpt.SetParameterValue("DatumOd", mUcitanDatumOd)
+        rpt.SetParameterValue("DatumDo", mUcitanDatumDo)
 
         frmCR.WindowState = FormWindowState.Maximized
         frmCR.Show()
