@@ -448,6 +448,7 @@ Partial Public Class frmRacun_Virman
             End With
         Catch ex As Exception
             poruka_radim(True)
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(5517, "VP RAČUNI"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
