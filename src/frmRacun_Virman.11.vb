@@ -7,7 +7,7 @@ Partial Public Class frmRacun_Virman
 #Region "ISPIS OTPREMNICA"
     ''' <summary>
     ''' Prints the delivery note for nudIDOtpremnice to partner nudIDPartner through frmCR. Any
-    ''' exception below is caught and only poruka_radim(True) runs, so no report is shown.
+    ''' exception below is caught, poruka_radim(True) runs and its message is shown, and no report is shown.
     ''' </summary>
     Private Sub IspisOtpremnica()
         Dim SaCijenom As Boolean = False
@@ -287,7 +287,7 @@ Partial Public Class frmRacun_Virman
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
 #End Region
-        Catch ex As Exception : poruka_radim(True) : End Try
+        Catch ex As Exception : poruka_radim(True) : XtraMessageBox.Show(ex.Message, ml_string(5555, "ISPIS OTPREMNICE"), MessageBoxButtons.OK, MessageBoxIcon.Error) : End Try
     End Sub
 #End Region
 
