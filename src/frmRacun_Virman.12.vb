@@ -22,7 +22,7 @@ Partial Public Class frmRacun_Virman
             Dim MB_Komitenta As String, OIB_Komitenta As String
             rsKupac = SelectResult("Select * from Adresar where ID=" & nudIDPartner.Value, Nothing, True)
             ' Without a partner row, no report is built.
-            If rsKupac.Rows.Count = 0 Then Exit Sub
+            If rsKupac.Rows.Count = 0 Then poruka_radim(True) : Exit Sub
             Naziv_Komitenta = rsKupac.Rows(0)!NazivTvrtke
             Adresa_Komitenta = rsKupac.Rows(0)!Adresa
             Grad_Komitenta = rsKupac.Rows(0)!PTT & " " & rsKupac.Rows(0)!Grad
