@@ -81,8 +81,8 @@ Partial Public Class frmRacun_Virman
                         cboIsporuka.DisplayMember = "Opis"
                         cboIsporuka.ValueMember = "ID"
 
-                        ' The flag is set before the remote call, so a failed connection is not
-                        ' retried until the partner changes.
+                        ' The flag is set before the remote call and cleared again if the
+                        ' connection fails.
                         mPostaviPartnera = True
                         Try
                             ' The wait message is shown and painted before the blocking call to
@@ -90,6 +90,9 @@ Partial Public Class frmRacun_Virman
                             poruka_radim(False, MLString.ml_string(5558, "SPAJAM SE NA UDALJENU LOKACIJU, PRIČEKAJTE..."), "")
                             Application.DoEvents()
                             dtDrugeDrzave = modSmartOffice.SelectResultPovezanoPoduzece(dtPovezanaPoduzeca.Rows(0).Item("ID"), "Select * from MT where Aktivan=1 and Centrala=0 order by MT")
+                            ' A failed connection is reported by SelectResultPovezanoPoduzece itself, which
+                            ' then returns Nothing, so the next call tries again.
+                            If dtDrugeDrzave Is Nothing Then mPostaviPartnera = False
                             cboMTDrugeDrzave.DataSource = dtDrugeDrzave
                             cboMTDrugeDrzave.DisplayMember = "NazivMT"
                             cboMTDrugeDrzave.ValueMember = "MT"
@@ -97,6 +100,9 @@ Partial Public Class frmRacun_Virman
                             poruka_radim(True, "", "")
                         Catch ex As Exception
                             poruka_radim(True, "", "")
+                            cboMTDrugeDrzave.DataSource = Nothing
+                            mPostaviPartnera = False
+                            XtraMessageBox.Show(ex.Message, MLString.ml_string(4855, "GREŠKA PRI UČITAVANJU PODATAKA PARTNERA"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         End Try
 
                         ' Without an affiliated-company row, the delivery and foreign-MT controls
