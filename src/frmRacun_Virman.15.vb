@@ -41,7 +41,7 @@ Partial Public Class frmRacun_Virman
                 ' Foreign-currency lines come from VPRStavkeValuta only when both Devizni and
                 ' mDevizniRac_Devize are set. Otherwise the domestic item table is read.
                 If Devizni = True And mDevizniRac_Devize = True Then
-                    dt = SelectResult(" Select VPRStavkeValuta.ID,VPRStavkeValuta.BrStavke,VPRStavkeValuta.IDArtikla,VPRStavkeValuta.Kolicina,VPRStavkeValuta.NC,VPRStavkeValuta.RabatIznos,VPRStavkeValuta.Marza,VPRStavkeValuta.MarzaIznos, VPRStavkeValuta.PDVID,VPRStavkeValuta.PDVStopa,VPRStavkeValuta.PDVIznos,VPRStavkeValuta.Ambalaza,VPRStavkeValuta.MPC,VPRStavkeValuta.VPC,VPRStavkeValuta.Rabat,VPRStavkeValuta.FakturnaCijena,VPRStavkeValuta.EAN,  case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as NazivArtikla, VPRStavkeValuta.Napomena,VPRStavkeValuta.JMJ, VPRStavkeValuta.Kolicina*VPRStavkeValuta.FakturnaCijena as Iznos,Artikli.Vrsta,VPRStavke.PPID,VPRStavke.PPStopa,VPRStavke.PPIznos from VPRStavkeValuta inner join Artikli on Artikli.ID = VPRStavkeValuta.IDArtikla where VPRStavkeValuta.ID=" & nudID.Value & " order by VPRStavkeValuta.BrStavke", Nothing, True)
+                    dt = SelectResult(" Select VPRStavkeValuta.ID,VPRStavkeValuta.BrStavke,VPRStavkeValuta.IDArtikla,VPRStavkeValuta.Kolicina,VPRStavkeValuta.NC,VPRStavkeValuta.RabatIznos,VPRStavkeValuta.Marza,VPRStavkeValuta.MarzaIznos, VPRStavkeValuta.PDVID,VPRStavkeValuta.PDVStopa,VPRStavkeValuta.PDVIznos,VPRStavkeValuta.Ambalaza,VPRStavkeValuta.MPC,VPRStavkeValuta.VPC,VPRStavkeValuta.Rabat,VPRStavkeValuta.FakturnaCijena,VPRStavkeValuta.EAN,  case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as NazivArtikla, VPRStavkeValuta.Napomena,VPRStavkeValuta.JMJ, VPRStavkeValuta.Kolicina*VPRStavkeValuta.FakturnaCijena as Iznos,Artikli.Vrsta,VPRStavkeValuta.PPID,VPRStavkeValuta.PPStopa,VPRStavkeValuta.PPIznos from VPRStavkeValuta inner join Artikli on Artikli.ID = VPRStavkeValuta.IDArtikla where VPRStavkeValuta.ID=" & nudID.Value & " order by VPRStavkeValuta.BrStavke", Nothing, True)
                 Else
                     dt = SelectResult(" Select VPRStavke.ID,VPRStavke.BrStavke,VPRStavke.IDArtikla,VPRStavke.Kolicina,VPRStavke.NC,VPRStavke.RabatIznos,VPRStavke.Marza,VPRStavke.MarzaIznos, VPRStavke.PDVID,VPRStavke.PDVStopa,VPRStavke.PDVIznos,VPRStavke.Ambalaza,VPRStavke.MPC,VPRStavke.VPC,VPRStavke.Rabat,VPRStavke.FakturnaCijena,VPRStavke.EAN,  case when VPRStavke.NazivArtikla<>Artikli.Naziv then VPRStavke.NazivArtikla else case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end end as NazivArtikla, VPRStavke.Napomena,VPRStavke.JMJ, VPRStavke.Kolicina*VPRStavke.FakturnaCijena as Iznos,Artikli.Vrsta,VPRStavke.PPID,VPRStavke.PPStopa,VPRStavke.PPIznos from VPRStavke inner join Artikli on Artikli.ID = VPRStavke.IDArtikla where VPRStavke.ID=" & nudID.Value & " order by VPRStavke.BrStavke", Nothing, True)
 
@@ -169,10 +169,12 @@ Partial Public Class frmRacun_Virman
     Private Sub chkPP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPP.Click
 
         If btnZakljuci.Enabled = False Then
+            chkPP.Checked = Not chkPP.Checked
             Exit Sub
         End If
 
         If XtraMessageBox.Show(MLString.ml_string(5587, "PROMJENA POREZA NA POTROŠNJU NA SVIM STAVKAMA - PP !") & vbCrLf & vbCrLf & MLString.ml_string(3310, "JESTE LI SIGURNI ?"), MLString.ml_string(3347, "PAŽNJA!"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+            chkPP.Checked = Not chkPP.Checked
             Exit Sub
         End If
 
