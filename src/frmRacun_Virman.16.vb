@@ -259,6 +259,7 @@ Partial Public Class frmRacun_Virman
             ' Any failure while loading data or setting parameters ends here. If it happens before
             ' Show, the viewer does not open.
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
