@@ -71,7 +71,7 @@ Partial Public Class frmRacun_Virman
                 For i = UBound(ponud) To 0 Step -1
                     Call dodaj_ponudu(ponud(i))
                 Next i
-                For i = UBound(ponud) To 0 Step -1
+                For i = 0 To UBound(ponud)
                     If i = 0 Then
                         If Not txtNapomena.Text = "" Then
                             txtNapomena.Text += vbLf
@@ -111,7 +111,7 @@ Partial Public Class frmRacun_Virman
         Dim dt_stavke, dt As DataTable
         Dim i As Integer
 
-        ' Any failure stops copying the rest of this quote without a message, and lines already
+        ' Any failure stops copying the rest of this quote with an error message, and lines already
         ' saved stay on the invoice.
         Try
 
@@ -126,7 +126,7 @@ Partial Public Class frmRacun_Virman
                               dt_stavke.Rows(i)("pdvid"), dt_stavke.Rows(i)("pdvstopa"), dt_stavke.Rows(i)("ambalaza"), dt_stavke.Rows(i)("ean"), dt_stavke.Rows(i)("nazivartikla"), "", dt_stavke.Rows(i)("jmj"), pp_id(dt_stavke.Rows(i)("idartikla")), pp_stopa(pp_id(dt_stavke.Rows(i)("idartikla"))), (dt_stavke.Rows(i)("vpc") * pp_stopa(pp_id(dt_stavke.Rows(i)("idartikla")))) / 100)
             Next
         Catch ex As Exception
-
+            poruka(ex.Message)
         End Try
     End Sub
     Private Function pp_id(ByVal idartikla As Long) As Integer
@@ -258,6 +258,7 @@ Partial Public Class frmRacun_Virman
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            poruka(ex.Message)
             ' myTran is still Nothing if the failure came before BeginTransaction. The inner Try
             ' absorbs that case.
             Try
