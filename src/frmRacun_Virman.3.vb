@@ -41,8 +41,12 @@ Partial Public Class frmRacun_Virman
         nudRabatIznos.Value = 0
         nudFakturna.Value = 0
         nudIznosPDV.Value = 0
-        ' Next item number is the row count plus one.
-        nudRB.Value = dgvRacuni.Rows.Count + 1
+        ' Next item number follows the last listed item, or is 1 for an empty grid.
+        If dgvRacuni.RowCount > 0 Then
+            nudRB.Value = dgvRacuni.Rows(dgvRacuni.RowCount - 1).Cells("BrStavke").Value + 1
+        Else
+            nudRB.Value = dgvRacuni.Rows.Count + 1
+        End If
         nudIDArtikla.Value = 0
         nudAmbalaza.Value = 0
         nudNC.Value = 0
@@ -186,8 +190,8 @@ Partial Public Class frmRacun_Virman
                 End If
 
                 nudIDPartner.Value = dt.Rows(0).Item("PartnerID")
-                txtNapomena.Text = dt.Rows(0).Item("Napomena")
-                txtNapomena2.Text = dt.Rows(0).Item("Napomena2")
+                txtNapomena.Text = dt.Rows(0).Item("Napomena").ToString()
+                txtNapomena2.Text = dt.Rows(0).Item("Napomena2").ToString()
                 lblKupac.Text = NazivPartnera(nudIDPartner.Value)
                 nudVrstaKupca.Text = VrstaPartnera(nudIDPartner.Value)
 
@@ -261,11 +265,10 @@ Partial Public Class frmRacun_Virman
             End If
 
             ' This always runs, even when no header was found and nudID is 0. Foreign-currency
-            ' invoices read VPRStavkeValuta here on Devizni alone, while PrikaziStavke also
-            ' requires mDevizniRac_Devize, so totals and listed items can come from different
-            ' tables.
+            ' invoices read VPRStavkeValuta here only when mDevizniRac_Devize is also set, as in
+            ' PrikaziStavke, so totals and listed items come from the same table.
             If Not chkOtpremnica.Checked Then
-                If Devizni Then
+                If Devizni And mDevizniRac_Devize Then
                     ' Bruto example: quantity 2, invoice price 90, VAT 22.5, PP 2.7 and packaging
                     ' 1 give 2 × 116.2 = 232.4.
                     dt = SelectResult("Select sum(FakturnaCijena*Kolicina) as Netto, sum(VPC*kolicina) as Osn, sum(RabatIznos*kolicina) as Pop, sum(Kolicina*(PPIznos+PDVIznos+FakturnaCijena+Ambalaza)) as Bruto, sum(Kolicina*Ambalaza) as Amb from VPRStavkeValuta where ID=" & nudID.Value, Nothing, True)
@@ -300,6 +303,17 @@ Partial Public Class frmRacun_Virman
             End If
 
         Catch ex As Exception
+
+            btnUpdateGlave.Enabled = False
+            btnSpremi.Enabled = False
+            btnZakljuci.Enabled = False
+            btnBriši.Enabled = False
+
+            If Not chkOtpremnica.Checked Then
+                XtraMessageBox.Show(ex.Message, ml_string(5517, "VP RAČUNI"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Else
+                XtraMessageBox.Show(ex.Message, ml_string(5518, "OTPREMNICA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
 
         End Try
 
@@ -392,7 +406,7 @@ Partial Public Class frmRacun_Virman
 
             If dgvRacuni.RowCount > 0 Then
                 ' The rows are ordered by BrStavke, so the next number follows the last one even
-                ' when numbers have gaps. NovaStavka instead uses the row count plus one.
+                ' when numbers have gaps. NovaStavka uses the same rule.
                 nudRB.Value = dgvRacuni.Rows(dgvRacuni.RowCount - 1).Cells("BrStavke").Value + 1
             Else
                 nudRB.Value = dgvRacuni.RowCount + 1
