@@ -206,17 +206,17 @@ Partial Public Class frmRacun_Virman
                                     cMPC_old = pltb.Rows(0).Item("MPC")
                                     If mDevizniRac_Devize = True Then
                                         ' Foreign-currency invoices divide prices by nudTecaj. In
-                                        ' the margin below, operator precedence divides only the
-                                        ' tax amount by nudTecaj.
+                                        ' the margin below, the whole amount is divided by
+                                        ' nudTecaj.
                                         nudMPC.Value = cMPC_old / nudTecaj.Value
                                         nudNC.Value = cNC_old / nudTecaj.Value
-                                        nudMarzaKn.Value = Math.Round(pltb.Rows(0).Item("MPC") - pltb.Rows(0).Item("NC") - pltb.Rows(0).Item("Ambalaza") - IznosPoreza(nudStopa.Value, cMPC_old) / nudTecaj.Value, 5)
+                                        nudMarzaKn.Value = Math.Round((pltb.Rows(0).Item("MPC") - pltb.Rows(0).Item("NC") - pltb.Rows(0).Item("Ambalaza") - IznosPoreza(nudStopa.Value, cMPC_old)) / nudTecaj.Value, 5)
                                         ' A zero cost gives a 0% margin rather than a division by
                                         ' zero.
                                         If cNC_old = 0 Then
                                             nudMarzaP.Value = 0
                                         Else
-                                            nudMarzaP.Value = Math.Round((nudMarzaKn.Value / pltb.Rows(0).Item("NC") * 100) / nudTecaj.Value, 5)
+                                            nudMarzaP.Value = Math.Round(nudMarzaKn.Value * nudTecaj.Value / pltb.Rows(0).Item("NC") * 100, 5)
                                         End If
                                     Else
                                         nudMPC.Value = cMPC_old
@@ -237,6 +237,7 @@ Partial Public Class frmRacun_Virman
                                         If tblMarzaPart.Rows.Count > 0 Then
                                             nudVPC.Value = cNC_old * (1 + tblMarzaPart.Rows(0).Item("marza") / 100)
                                             If mDevizniRac_Devize = True Then
+                                                nudVPC.Value = nudVPC.Value / nudTecaj.Value
                                                 nudAmbalaza.Value = pltb.Rows(0).Item("Ambalaza") / nudTecaj.Value
                                             Else
                                                 nudAmbalaza.Value = pltb.Rows(0).Item("Ambalaza")
@@ -259,7 +260,7 @@ Partial Public Class frmRacun_Virman
                                         ' Other invoices remove tax at the rate currently on the
                                         ' form (nudStopa).
                                         If mDevizniRac_Devize = True Then
-                                            nudVPC.Value = pltb.Rows(0).Item("MPC") - pltb.Rows(0).Item("Ambalaza") - IznosPoreza(nudStopa.Value, cMPC_old - pltb.Rows(0).Item("Ambalaza")) / nudTecaj.Value
+                                            nudVPC.Value = (pltb.Rows(0).Item("MPC") - pltb.Rows(0).Item("Ambalaza") - IznosPoreza(nudStopa.Value, cMPC_old - pltb.Rows(0).Item("Ambalaza"))) / nudTecaj.Value
                                             nudAmbalaza.Value = pltb.Rows(0).Item("Ambalaza") / nudTecaj.Value
                                         Else
                                             nudVPC.Value = pltb.Rows(0).Item("MPC") - pltb.Rows(0).Item("Ambalaza") - IznosPoreza(nudStopa.Value, cMPC_old - pltb.Rows(0).Item("Ambalaza"))
@@ -286,7 +287,7 @@ Partial Public Class frmRacun_Virman
                         ' Vrsta 3 takes cost and packaging from stock, then prices from the newest
                         ' closed, non-cancelled production costing for this site.
                         pltb = mStanjeINCNaDanNEW(cboMT.SelectedValue, nudIDArtikla.Value, CDate(Format(dtpDatum.Value, "yyyy-MM-dd 23:59:59")), mStanjeArtikala)
-                        If IsNothing(pltb) <> True Then
+                        If IsNothing(pltb) <> True AndAlso pltb.Rows.Count > 0 Then
                             nudNC.Value = pltb.Rows(0).Item("NC")
                             nudAmbalaza.Value = pltb.Rows(0).Item("Ambalaza")
                         Else
@@ -312,10 +313,10 @@ Partial Public Class frmRacun_Virman
                                 p2VPC = 1 + (PDVStopa(nudPDVID.Value) / 100)
                             End If
 
-                            ' Retail price = VPC + (VPC - VPC/p2VPC) + packaging + Trosak. For
-                            ' example, VPC 100 at p2VPC 1.25 gives 100 + 20, plus packaging and
+                            ' Retail price = VPC * p2VPC + packaging + Trosak. For
+                            ' example, VPC 100 at p2VPC 1.25 gives 125, plus packaging and
                             ' cost.
-                            nudMPC.Value = pltb.Rows(0).Item("VPC") + (pltb.Rows(0).Item("VPC") - (pltb.Rows(0).Item("VPC") / p2VPC)) + nudAmbalaza.Value + pltb.Rows(0).Item("Trosak")
+                            nudMPC.Value = pltb.Rows(0).Item("VPC") * p2VPC + nudAmbalaza.Value + pltb.Rows(0).Item("Trosak")
 
                             ' Margin uses the costing's VPC against the stock cost, so the two can
                             ' come from different sources.
@@ -335,8 +336,7 @@ Partial Public Class frmRacun_Virman
                             Dim tblNormativArtikla As DataTable = DajNorm(cboMT.SelectedValue, nudIDArtikla.Value)
                             If IsNothing(tblNormativArtikla) Then
                                 moj_msgbox(MLString.ml_string(4261, "ARTIKL NE SADRŽI NORMATIV"), MLString.ml_string(4835, "PROVJERA NORMATIVA"), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
-                            End If
-                            If tblNormativArtikla.Rows.Count = 0 Then
+                            ElseIf tblNormativArtikla.Rows.Count = 0 Then
                                 moj_msgbox(MLString.ml_string(4261, "ARTIKL NE SADRŽI NORMATIV"), MLString.ml_string(4835, "PROVJERA NORMATIVA"), MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
                             End If
                         End If
@@ -364,9 +364,8 @@ Partial Public Class frmRacun_Virman
                             End If
                             ' Wholesale price is retail less packaging, divided by the gross-up
                             ' factor. For example, (125 - 0) / 1.25 = 100. Packaging here is the
-                            ' value still in the box; it is set to the article's own value only
-                            ' afterwards.
-                            nudVPC.Value = (nudMPC.Value - nudAmbalaza.Value) / p2VPC
+                            ' article's own value.
+                            nudVPC.Value = (nudMPC.Value - myAmbalaza) / p2VPC
                             nudMarzaKn.Value = nudVPC.Value - nudNC.Value
                             If nudNC.Value = 0 Then
                                 nudMarzaP.Value = 0
