@@ -87,11 +87,10 @@ Partial Public Class frmRacun_Virman
 
             'Ažuriranje racuna
             If Not chkOtpremnica.Checked Then
-                ' The year comes from dtpDatum, not nudGodina. The two can differ if nudGodina is
-                ' set apart from the date.
+                ' The year comes from nudGodina, the same value stored in the Godina column.
                 SQLRCC_rt =
                     "Select max(BrojFakture) as ZadnjaFaktura from VPRGlava where MT=" & cboMT.SelectedValue &
-                    " and Godina = " & Year(dtpDatum.Value)
+                    " and Godina = " & nudGodina.Value
                 naredba.CommandText = SQLRCC_rt
 
                 ' No invoice yet for this cost centre and year gives NULL, so counting starts at 0
@@ -228,7 +227,10 @@ Partial Public Class frmRacun_Virman
 
             spremi_glavu = True
         Catch ex As Exception
-            naredba.Transaction.Rollback()
+            nudSpremanje = False
+            If naredba.Transaction IsNot Nothing Then
+                naredba.Transaction.Rollback()
+            End If
             XtraMessageBox.Show(
                 ml_string(4836, "GREŠKA KOD SNIMANJA GLAVE DOKUMENTA !") & vbLf & ex.Message, ml_string(4837, "UNOS GLAVE"),
                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
