@@ -220,8 +220,8 @@ Partial Public Class frmRacun_Virman
                                   & Replace(marza_kn * tecaj, ",", ".") & "," _
                                   & pdv_id & "," _
                                   & Replace(pdv_stopa, ",", ".") & "," _
-                                  & Replace(((vpc - rabat_iznos) * pdv_stopa / 100), ",", ".") & "," _
-                                  & Replace(ambalaza, ",", ".") & "," _
+                                  & Replace(((vpc - rabat_iznos) * pdv_stopa / 100) * tecaj, ",", ".") & "," _
+                                  & Replace(ambalaza * tecaj, ",", ".") & "," _
                                   & Replace(mpc * tecaj, ",", ".") & "," _
                                   & Replace(vpc * tecaj, ",", ".") & ",'" _
                                   & Replace(ean, "'", "''") & "','" _
@@ -652,18 +652,18 @@ Partial Public Class frmRacun_Virman
                             'update u OtpremnicaS
                             sSQL = "Update OtpremnicaS SET  IDArtikla=" & id_artikla _
                                                            & ",Kolicina=" & Replace(kolicina, ",", ".") _
-                                                           & ",NC=" & Replace(nc * tecaj, ",", ".") _
-                                                           & ",FakturnaCijena=" & Replace(fakturna * tecaj, ",", ".") _
+                                                           & ",NC=" & Replace(nc, ",", ".") _
+                                                           & ",FakturnaCijena=" & Replace(fakturna, ",", ".") _
                                                            & ",Rabat=" & Replace(rabat_posto, ",", ".") _
-                                                           & ",RabatIznos=" & Replace(rabat_iznos * tecaj, ",", ".") _
+                                                           & ",RabatIznos=" & Replace(rabat_iznos, ",", ".") _
                                                            & ",Marza=" & Replace(marza_p, ",", ".") _
-                                                           & ",MarzaIznos=" & Replace(marza_kn * tecaj, ",", ".") _
+                                                           & ",MarzaIznos=" & Replace(marza_kn, ",", ".") _
                                                            & ",PDVID=" & pdv_id _
                                                            & ",PDVStopa=" & Replace(pdv_stopa, ",", ".") _
-                                                           & ",PDVIznos=" & Replace((vpc - rabat_iznos) * pdv_stopa / 100 * tecaj, ",", ".") _
-                                                           & ",MPC=" & Replace(mpc * tecaj, ",", ".") _
-                                                           & ",Ambalaza=" & Replace(ambalaza * tecaj, ",", ".") _
-                                                           & ",VPC=" & Replace(vpc * tecaj, ",", ".") _
+                                                           & ",PDVIznos=" & Replace((vpc - rabat_iznos) * pdv_stopa / 100, ",", ".") _
+                                                           & ",MPC=" & Replace(mpc, ",", ".") _
+                                                           & ",Ambalaza=" & Replace(ambalaza, ",", ".") _
+                                                           & ",VPC=" & Replace(vpc, ",", ".") _
                                                            & ",EAN='" & Replace(ean, "'", "''") _
                                                            & "',NazivArtikla='" & Replace(Mid(naziv_artikla, 1, 50), "'", "''") _
                                                            & "',Napomena='" & Replace(opis_artikla, "'", "''") _
@@ -827,7 +827,7 @@ Partial Public Class frmRacun_Virman
 
             ' The rollback undoes every statement already run through cmdTmp in this call, so the
             ' item, its copies and its norms are never left half-saved.
-            sqlTran.Rollback()
+            If sqlTran IsNot Nothing Then sqlTran.Rollback()
             ' The database error text is appended to the translated message so the user can see
             ' why the save failed. The form stays open and its values are kept.
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(5527, "Greška kod snimanja stavke dokumenta !") & vbCrLf & vbCrLf & ex.Message, ml_string(5528, "Unos stavke"), Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Warning)
