@@ -135,7 +135,7 @@ Partial Public Class frmRacun_Virman
                 End If
 
             Catch ex As Exception
-                sqlCom.Transaction.Rollback()
+                If sqlCom.Transaction IsNot Nothing AndAlso sqlCom.Transaction.Connection IsNot Nothing Then sqlCom.Transaction.Rollback()
                 'Greska kod brisanja
                 If chkOtpremnica.Checked = False Then
                     DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !"), ml_string(5536, "BRISANJE RAČUNA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -172,7 +172,7 @@ Partial Public Class frmRacun_Virman
                 dta.Columns.Add(cZal)
                 dta.Columns.Add(cK)
 
-                dtz = SelectResult(" Select OtpremnicaS.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(OtpremnicaS.Kolicina) as Kolicina,OtpremnicaS.IDArtikla,Artikli.Vrsta from OtpremnicaS inner join Artikli on Artikli.ID = OtpremnicaS.IDArtikla where OtpremnicaS.ID = " & nudID.Value & " group by OtpremnicaS.EAN,Artikli.Naziv,OtpremnicaS.IDArtikla,Artikli.Sifra,Artikli.Vrsta order by Artikli.Naziv", Nothing, True)
+                dtz = SelectResult(" Select S.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(S.Kolicina) as Kolicina,S.IDArtikla,Artikli.Vrsta from " & If(chkOtpremnica.Checked, "OtpremnicaS", "VPRStavke") & " S inner join Artikli on Artikli.ID = S.IDArtikla where S.ID = " & nudID.Value & " group by S.EAN,Artikli.Naziv,S.IDArtikla,Artikli.Sifra,Artikli.Vrsta order by Artikli.Naziv", Nothing, True)
                 Dim zid As Integer = -1
                 For z As Integer = 0 To dtz.Rows.Count - 1
                     ArtikliUMinusu = ZalihaArtikla(cboMT.SelectedValue, Format(Date.Now, "yyyy-MM-dd HH:mm:ss"), dtz.Rows(z)("IDArtikla"))
@@ -327,6 +327,11 @@ Partial Public Class frmRacun_Virman
                     cmd1.ExecuteNonQuery()
                     cmd1.Parameters.Clear()
                     RID = newid
+                    sSQL = "Update OtpremnicaG SET VPRID=0, BrojFakture=0 WHERE VPRID=@VPRID"
+                    cmd1.CommandText = sSQL
+                    cmd1.Parameters.AddWithValue("@VPRID", CLng(nudID.Value))
+                    cmd1.ExecuteNonQuery()
+                    cmd1.Parameters.Clear()
                 End If
                 'napravi stavke nove, iste kao i stare samo negativne
                 sSQL = "INSERT INTO dbo.VPRStavke( ID ,BrStavke ,IDArtikla ,UnesenaKolicina ,UnesenaCijena ,UdioJMJ ,Kolicina ,NC ,FakturnaCijena , Rabat ,RabatIznos ,Marza ,MarzaIznos ,PDVID ,PDVStopa ,PDVIznos ,Ambalaza ,MPC ,VPC ,EAN ,NazivArtikla ,Napomena ,JMJ , DodanSas ,PPID ,PPStopa ,PPIznos) SELECT " & RID & "  ,BrStavke ,IDArtikla ,-UnesenaKolicina ,UnesenaCijena ,UdioJMJ ,-Kolicina ,NC ,FakturnaCijena , Rabat ,RabatIznos ,Marza ,-MarzaIznos ,PDVID ,PDVStopa ,PDVIznos ,Ambalaza ,MPC ,VPC ,EAN ,NazivArtikla ,Napomena ,JMJ , DodanSas ,PPID ,PPStopa ,PPIznos FROM dbo.VPRStavke WHERE id=" & nudID.Value
@@ -351,12 +356,16 @@ Partial Public Class frmRacun_Virman
                     PrikaziStavke()
                     NovaStavka()
 
+                Else
+                    poruka_radim(True, "", "")
+                    System.Windows.Forms.Application.DoEvents()
+                    DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3354, "GREŠKA PRI STORNIRANJU DOKUMENTA !"), ml_string(3353, "STORNO DOKUMENTA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
 
             Catch ex As Exception
-                ' Rollback here also covers failures after the commit above. The committed copy is
-                ' not undone, only the message is shown.
-                cmd1.Transaction.Rollback()
+                ' Rollback here applies only to failures before the commit above. After it the
+                ' committed copy is not undone, only the message is shown.
+                If cmd1.Transaction IsNot Nothing AndAlso cmd1.Transaction.Connection IsNot Nothing Then cmd1.Transaction.Rollback()
                 DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4836, "GREŠKA KOD SNIMANJA GLAVE DOKUMENTA !"), ml_string(4837, "UNOS GLAVE"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 poruka_radim(True, "", "")
                 System.Windows.Forms.Application.DoEvents()
