@@ -342,7 +342,7 @@ Public Class frmRacun_Virman_Norm
     End Sub
 
     Private Sub dgv_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgv.KeyDown
-        If dgv.RowCount = 0 Then Exit Sub
+        If dgv.RowCount = 0 OrElse dgv.SelectedRows.Count = 0 Then Exit Sub
         If e.KeyCode = Keys.Delete Then
             If XtraMessageBox.Show(ml_string(3639, "JESTE LI SIGURNI?"), ml_string(3361, "BRISANJE STAVKE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
             Dim cmd As New SqlCommand("", myConnection)
