@@ -464,8 +464,6 @@ Partial Public Class frmRegeneriranjeKP
                         Application.DoEvents()
                         pbKnjigaPopisa.Visible = False
                         pbKnjigaPopisa.Value = 0
-                        btnOdustani.Enabled = True
-                        btnKnjigaPopisa.Enabled = True
                     Else
                         lblStatus.Text = "SORTIRANJE PO DATUMU"
                         Application.DoEvents()
@@ -488,13 +486,13 @@ Partial Public Class frmRegeneriranjeKP
                         pKolSaldo = New DataColumn("Saldo", GetType(Decimal))
                         pKolVrstaDok = New DataColumn("VrstaDok", GetType(Int32))
                         pKolIDDok = New DataColumn("IDDok", GetType(Int64))
-                        ' Datum is the only sort key. Rows with the same Datum come back in no
-                        ' guaranteed order, so their RB and Saldo can differ from one run to the
-                        ' next. A same-day row that happens to be read after a type 1 or 11 row is
-                        ' added on top of the reset balance instead of being discarded by it.
+                        ' Rows are sorted by Datum. Among rows with the same Datum, type 1 and 11
+                        ' rows come last, and VrstaDok and IDDok fix the rest of the order, so RB
+                        ' and Saldo are the same on every run and a reset row discards the
+                        ' same-day movements read before it.
                         pPodaci = SelectResult("Select * from KnjigaPopisa where MT=" & cboMT.SelectedValue & " and Datum between'" & _
                                             Format(DateSerial(nudGodina.Value, 1, 1), "yyyy-MM-dd") & "' and '" & _
-                                            Format(DateSerial(nudGodina.Value, 12, 31), "yyyy-MM-dd 23:59:59") & "' Order by Datum", Nothing, True)
+                                            Format(DateSerial(nudGodina.Value, 12, 31), "yyyy-MM-dd 23:59:59") & "' Order by Datum, case when VrstaDok in (1,11) then 1 else 0 end, VrstaDok, IDDok", Nothing, True)
                         pPomocna.Columns.Add(pKolMT)
                         pPomocna.Columns.Add(pKolGodina)
                         pPomocna.Columns.Add(pKolRB)
@@ -587,10 +585,10 @@ Partial Public Class frmRegeneriranjeKP
                         pCmdI.Parameters.Clear()
                         pbKnjigaPopisa.Visible = False
                         lblStatus.Text = "REGENERIRANJE KNJIGE POPISA ZAVRŠENO !"
-                        btnOdustani.Enabled = True
-                        btnKnjigaPopisa.Enabled = True
                     End If
                 Next
+                btnOdustani.Enabled = True
+                btnKnjigaPopisa.Enabled = True
             Else
                 ' This is the single-location path. It runs the same stages as the loop above, but
                 ' without the article filter, and an empty result ends the method instead of
@@ -929,12 +927,12 @@ Partial Public Class frmRegeneriranjeKP
                 pKolSaldo = New DataColumn("Saldo", GetType(Decimal))
                 pKolVrstaDok = New DataColumn("VrstaDok", GetType(Int32))
                 pKolIDDok = New DataColumn("IDDok", GetType(Int64))
-                ' The read-back filters on Datum only and sorts on Datum only. Same-day rows
-                ' therefore have no fixed order, and a reset row among them decides which of their
-                ' amounts survive in Saldo.
+                ' The read-back filters on Datum only and sorts on Datum first. Among rows with the
+                ' same Datum, type 1 and 11 rows come last, and VrstaDok and IDDok fix the rest of
+                ' the order, so Saldo is the same on every run.
                 pPodaci = SelectResult("Select * from KnjigaPopisa where MT=" & cboMT.SelectedValue & " and Datum between '" & _
                                     Format(DateSerial(nudGodina.Value, 1, 1), "yyyy-MM-dd") & "' and '" & _
-                                    Format(DateSerial(nudGodina.Value, 12, 31), "yyyy-MM-dd 23:59:59") & "' Order by Datum", Nothing, True)
+                                    Format(DateSerial(nudGodina.Value, 12, 31), "yyyy-MM-dd 23:59:59") & "' Order by Datum, case when VrstaDok in (1,11) then 1 else 0 end, VrstaDok, IDDok", Nothing, True)
 
                 pPomocna.Columns.Add(pKolMT)
                 pPomocna.Columns.Add(pKolGodina)
