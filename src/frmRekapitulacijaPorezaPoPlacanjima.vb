@@ -134,6 +134,7 @@ Public Class frmRekapitulacijaPorezaPoPlacanjima
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
