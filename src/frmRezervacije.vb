@@ -136,18 +136,18 @@ Public Class frmRezervacije
         ' Fields are filled in order. If one assignment throws, the fields after it keep the
         ' previous row's values and the buttons keep their state.
         Try
-            nudRB.Value = dgvRezervacije.SelectedRows(0).Cells("RB").Value
-            txtIme.Text = dgvRezervacije.SelectedRows(0).Cells("Ime").Value
-            txtEmail.Text = dgvRezervacije.SelectedRows(0).Cells("Email").Value
-            txtTelefon.Text = dgvRezervacije.SelectedRows(0).Cells("Telefon").Value
-            dtpDatum.Value = dgvRezervacije.SelectedRows(0).Cells("Datum").Value
-            txtBrojOsoba.Text = dgvRezervacije.SelectedRows(0).Cells("BrojOsoba").Value
-            nudStol.Value = dgvRezervacije.SelectedRows(0).Cells("Stol").Value
-            txtNapomena.Text = dgvRezervacije.SelectedRows(0).Cells("Napomena").Value
+            nudRB.Value = dgvRezervacije.Rows(e.RowIndex).Cells("RB").Value
+            txtIme.Text = dgvRezervacije.Rows(e.RowIndex).Cells("Ime").Value
+            txtEmail.Text = Convert.ToString(dgvRezervacije.Rows(e.RowIndex).Cells("Email").Value)
+            txtTelefon.Text = Convert.ToString(dgvRezervacije.Rows(e.RowIndex).Cells("Telefon").Value)
+            dtpDatum.Value = dgvRezervacije.Rows(e.RowIndex).Cells("Datum").Value
+            txtBrojOsoba.Text = dgvRezervacije.Rows(e.RowIndex).Cells("BrojOsoba").Value
+            nudStol.Value = dgvRezervacije.Rows(e.RowIndex).Cells("Stol").Value
+            txtNapomena.Text = Convert.ToString(dgvRezervacije.Rows(e.RowIndex).Cells("Napomena").Value)
             ' Cells are looked up by grid column name, not data field. Aktivno is bound to Aktivna
             ' and WEB to WebRezervacija.
-            chkAktivna.Checked = dgvRezervacije.SelectedRows(0).Cells("Aktivno").Value
-            chkWeb.Checked = dgvRezervacije.SelectedRows(0).Cells("Web").Value
+            chkAktivna.Checked = dgvRezervacije.Rows(e.RowIndex).Cells("Aktivno").Value
+            chkWeb.Checked = dgvRezervacije.Rows(e.RowIndex).Cells("Web").Value
 
             btnPosaljiMail.Enabled = True
             btnIspisPotvrde.Enabled = True
