@@ -391,6 +391,7 @@ Partial Public Class frmSkladisnaKartica
         Catch exc As Exception
             ' The True form of the call is made only when building or showing the report fails.
             poruka_radim(True, "", "")
+            modSmartOffice.Poruka(ml_string(3334, "GREŠKA - ") & exc.Message)
         End Try
 
     End Sub
@@ -442,11 +443,12 @@ Partial Public Class frmSkladisnaKartica
             Exit Sub
         Else
             Dim vpcNovo As String = ""
+            Dim kolicinaPS As String = CDec(PS).ToString(System.Globalization.CultureInfo.InvariantCulture)
 
-            ' The comma is turned into a dot for the SQL literal, for example "12,5" becomes 12.5.
+            ' The value is written with a dot decimal for the SQL literal, for example "12,5" becomes 12.5.
             ' The before and after quantities both get the same value. Only the row with this
             ' fixed id and the current article is touched.
-            vpcNovo = ("update Inventuras set kolicinaprije=" & Replace(PS, ",", ".") & ", kolicinaposlije= " & Replace(PS, ",", ".") & " where id=11700000000000 and idartikla=" & nudIDArtikla.Value)
+            vpcNovo = ("update Inventuras set kolicinaprije=" & kolicinaPS & ", kolicinaposlije= " & kolicinaPS & " where id=11700000000000 and idartikla=" & nudIDArtikla.Value)
 
 
             ' The command runs on the shared myConnection, which must already be open.
