@@ -34,8 +34,9 @@ Public Class frmSlijedivostZaprimanjaRobe
         If (nudIDPartner.Value > 0) Then
             Dim tbl As DataTable
             tbl = modSmartOffice.SelectResult("Select NazivTvrtke from Adresar where ID=" & nudIDPartner.Value, Nothing, True)
-            ' For an ID not found, the label keeps its previous text.
+            ' For an ID not found, the label is cleared.
             If tbl.Rows.Count = 0 Then
+                lblPartner.Text = ""
                 Exit Sub
             Else
                 lblPartner.Text = tbl.Rows(0)!NazivTvrtke
@@ -264,6 +265,7 @@ Public Class frmSlijedivostZaprimanjaRobe
             frmCR.Show()
         Catch exFind As Exception
             modSmartOffice.poruka_radim(True, "", "")
+            XtraMessageBox.Show(exFind.Message, MLString.ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
 
