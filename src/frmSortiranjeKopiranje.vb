@@ -33,7 +33,9 @@ Public Class frmSortiranjeKopiranje
         End If
         Dim cmd As New SqlCommand("", myConnection)
         Dim sCopyFrom() As String = Split(lblCopyFrom.Text, ",")
+        Dim tr As SqlTransaction = Nothing
         Try
+            tr = myConnection.BeginTransaction() : cmd.Transaction = tr
             cmd.Parameters.AddWithValue("@MT", cboMT.SelectedValue)
             cmd.Parameters.AddWithValue("@BrBrivovik", cboKasa.SelectedValue)
             cmd.Parameters.AddWithValue("@PodBrBrivovik", nudPodBroj.Value)
@@ -47,8 +49,9 @@ Public Class frmSortiranjeKopiranje
             cmd.Parameters.AddWithValue("@PodBrBrivovikOd", sCopyFrom(2))
             ' RB is copied unchanged, so the target keeps the source order.
             cmd.CommandText = "Insert into Sortiranje (MT,BrBrivovik,PodBrBrivovik,Vrsta,IDOdjela,IDArtikla,RB) Select @MT,@BrBrivovik,@PodBrBrivovik,Vrsta,IDOdjela,IDArtikla,RB from Sortiranje where MT=@MTOd and BrBrivovik=@BrBrivovikOd and PodbrBrivovik = @PodBrBrivovikOd"
-            cmd.ExecuteNonQuery() : Poruka(MLString.ml_string(5676, "Podaci kopirani !"))
+            cmd.ExecuteNonQuery() : tr.Commit() : Poruka(MLString.ml_string(5676, "Podaci kopirani !"))
         Catch ex As Exception
+            If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
             XtraMessageBox.Show(ex.Message, MLString.ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
