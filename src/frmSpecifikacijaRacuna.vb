@@ -164,6 +164,7 @@ Public Class frmSpecifikacijaRacuna
 
         poruka_radim(False, "", "")
         Application.DoEvents()
+        Try
         Dim RepORafunF As New rptSpecifikacijaRacuna
         ' Rows come from the grid, but the MT and date parameters below are read from the controls
         ' as they are now. Those controls may have changed since the list was loaded.
@@ -201,6 +202,11 @@ Public Class frmSpecifikacijaRacuna
         RepORafunF.SetParameterValue("rptInfo", MLString.ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
         frmCR.WindowState = FormWindowState.Maximized
         frmCR.Show()
+        poruka_radim(True, "", "")
+        Catch ex As Exception
+            poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, MLString.ml_string(5681, "SPECIFIKACIJA RAČUNA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
 
 
     End Sub
@@ -273,6 +279,7 @@ Public Class frmSpecifikacijaRacuna
             r.SetParameterValue("rptInfo", MLString.ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
