@@ -295,6 +295,14 @@ Public Class frmStanjePodsankova
             DataGridView1.CurrentCell = Nothing
             poruka_radim(True, "", "")
         Catch ex As Exception
+            Try
+                command.CommandText = "IF OBJECT_ID('tempdb..#TempUIProd') IS NOT NULL DROP TABLE #TempUIProd " & _
+                                      "IF OBJECT_ID('tempdb..#TempInvSank') IS NOT NULL DROP TABLE #TempInvSank " & _
+                                      "IF OBJECT_ID('tempdb..#TempArt') IS NOT NULL DROP TABLE #TempArt " & _
+                                      "IF OBJECT_ID('tempdb..#TempStanjeSVIArtikli') IS NOT NULL DROP TABLE #TempStanjeSVIArtikli"
+                command.ExecuteNonQuery()
+            Catch
+            End Try
             poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(5684, "GREŠKA PRI PRIKAZU STANJA ŠANKOVA") + vbCrLf + vbCrLf + ex.Message, MLString.ml_string(5686, "STANJE ŠANKOVA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -350,10 +358,10 @@ Public Class frmStanjePodsankova
                     DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(0 + mCellPodaci, "#,##0.000")
                 End Try
             ElseIf e.ColumnIndex = 4 Then
-                DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Replace(mCellPodaci, "'", "''")
+                DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = mCellPodaci
             Else
                 ' Exit Sub skips the recalculation, since a restored cell changes nothing.
-                DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(0 + mCellPodaci, "#,##0.000")
+                DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = mCellPodaci
                 Exit Sub
             End If
 
@@ -372,9 +380,9 @@ Public Class frmStanjePodsankova
                     DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(0 + mCellPodaci, "#,##0.000")
                 End Try
             ElseIf e.ColumnIndex = 4 Then
-                DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Replace(mCellPodaci, "'", "''")
+                DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = mCellPodaci
             Else
-                DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(0 + mCellPodaci, "#,##0.000")
+                DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = mCellPodaci
             End If
         End If
     End Sub
@@ -614,6 +622,7 @@ Public Class frmStanjePodsankova
             End If
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(5696, "GREŠKA PRI ISPISU STANJA PODŠANKA") & vbCrLf & ex.Message, MLString.ml_string(5697, "STANJE PODŠANKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -703,6 +712,7 @@ Public Class frmStanjePodsankova
             End If
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(5696, "GREŠKA PRI ISPISU STANJA PODŠANKA") & vbCrLf & ex.Message, MLString.ml_string(5697, "STANJE PODŠANKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -736,12 +746,11 @@ Public Class frmStanjePodsankova
 
     ''' <summary>
     ''' Lists only counts of the current year from ZBO_Datum, plus the -1 row for a new count. The
-    ''' sort is on the dd.mm.yyyy text in descending order. "NOVA INVENTURA" therefore sorts above
-    ''' the digits, and stored counts order by day first, so "31.01" sorts above "01.02".
+    ''' "NOVA INVENTURA" row comes first, then stored counts from newest to oldest by DatumZaklj.
     ''' </summary>
     Private Sub PostaviStareInventure()
-        cboStareInventure.DataSource = SelectResult("SELECT ID, CONVERT(VARCHAR(10), DatumZaklj, 104) + ' ' + CONVERT(VARCHAR(8), DatumZaklj, 108) as DatumZaklj from InventuraSankG where MT=" & _
-                                                    cboMT.SelectedValue & " and Sank= " & cboSank.SelectedValue & " and Godina=" & Year(ZBO_Datum(cboMT.SelectedValue)) & " UNION SELECT -1 as ID, 'NOVA INVENTURA' as DatumZaklj from Config order by DatumZaklj desc", Nothing, True)
+        cboStareInventure.DataSource = SelectResult("SELECT ID, CONVERT(VARCHAR(10), DatumZaklj, 104) + ' ' + CONVERT(VARCHAR(8), DatumZaklj, 108) as DatumZaklj, 1 as Redoslijed, DatumZaklj as DatumSort from InventuraSankG where MT=" & _
+                                                    cboMT.SelectedValue & " and Sank= " & cboSank.SelectedValue & " and Godina=" & Year(ZBO_Datum(cboMT.SelectedValue)) & " UNION SELECT -1 as ID, 'NOVA INVENTURA' as DatumZaklj, 0 as Redoslijed, NULL as DatumSort from Config order by Redoslijed, DatumSort desc", Nothing, True)
         cboStareInventure.DisplayMember = "DatumZaklj"
         cboStareInventure.ValueMember = "ID"
         ' Selects the new-count row.
@@ -939,14 +948,14 @@ Public Class frmStanjePodsankova
                 If idArtikla <> 0 Then
                     For j As Integer = 0 To DataGridView1.Rows.Count - 1
                         If idArtikla = DataGridView1.Rows(j).Cells("IDArtikla").Value Then
-                            DataGridView1.Rows(j).Cells("Popis").Value = DataGridView1.Rows(j).Cells("Popis").Value + Format(Decimal.Add(0, ExcelTable.Rows(i)("izmjereno").ToString.Replace(".", ",")), "#,##0.000")
+                            DataGridView1.Rows(j).Cells("Popis").Value = Format((0 + DataGridView1.Rows(j).Cells("Popis").Value) + Decimal.Add(0, ExcelTable.Rows(i)("izmjereno").ToString.Replace(".", ",")), "#,##0.000")
                             DataGridView1.Rows(j).Cells("Razlika").Value = Format((0 + DataGridView1.Rows(j).Cells("Popis").Value) - DataGridView1.Rows(j).Cells("Stanje").Value, "#,##0.000")
                             DataGridView1.Rows(j).Cells("KnjigRazlika").Value = Format((0 + DataGridView1.Rows(j).Cells("Popis").Value) - DataGridView1.Rows(j).Cells("KnjigStanje").Value, "#,##0.000")
                         End If
                     Next
                 End If
-                Poruka(MLString.ml_string(4155, "INVENTURA ŠANKA IZ EXCEL-a USPJEŠNO UČITANA"))
             Next
+            Poruka(MLString.ml_string(4155, "INVENTURA ŠANKA IZ EXCEL-a USPJEŠNO UČITANA"))
         Else
             Poruka(MLString.ml_string(4156, "ODABRANI EXCEL NIJE ISPRAVNOG FORMATA !"))
         End If
