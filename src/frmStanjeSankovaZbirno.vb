@@ -13,7 +13,7 @@ Public Class frmStanjeSankovaZbirno
             ' filters on -1 for Sank or ID instead of being dropped, so the statement always has
             ' six branches. A hidden slot can still hold a ticked box and an old data source from
             ' an earlier load, and only its Sank = -1 filter keeps it out. The main-store branch
-            ' always uses Sank = 0 and depends on chk0 alone.
+            ' uses Sank = 0 only while lblStanje0 is visible, and -1 otherwise.
             dt = SelectResult(" Select x.IDOdjela,x.OdjelNaziv,x.IDArtikla,x.Naziv, " & _
      "sum(x.Stanje0) as Stanje0,sum(x.Stanje1) as Stanje1, " & _
      "sum(x.Stanje2) as Stanje2,sum(x.Stanje3) as Stanje3, " & _
@@ -25,7 +25,7 @@ Public Class frmStanjeSankovaZbirno
      "inner join InventuraSankG on InventuraSankG.ID = InventuraSankS.ID " & _
      "inner join Artikli on Artikli.ID = InventuraSankS.IDArtikla " & _
      "inner join Odjeli on Odjeli.ID = Artikli.Odjel " & _
-     "where InventuraSankG.MT=" & cboMT.SelectedValue & " and InventuraSankG.Sank=0" & _
+     "where InventuraSankG.MT=" & cboMT.SelectedValue & " and InventuraSankG.Sank=" & IIf(lblStanje0.Visible, 0, -1) & _
      " and InventuraSankG.ID=" & IIf(chk0.Checked, cboSank0.SelectedValue, -1) & _
      " union all" & _
      " Select Odjeli.ID as IDOdjela,Odjeli.Naziv as OdjelNaziv,InventuraSankS.IDArtikla,Artikli.Naziv,0 as Stanje0," & _
@@ -352,6 +352,7 @@ Public Class frmStanjeSankovaZbirno
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, ml_string(5699, "STANJE ŠANKOVA ZBIRNO"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
