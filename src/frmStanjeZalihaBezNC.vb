@@ -112,8 +112,7 @@ Public Class frmStanjeZalihaBezNC
                         ' Values are inlined as text. Replace swaps a comma decimal separator for
                         ' a dot so SQL reads the literal as a number, e.g. 12,5 becomes 12.5.
                         ' Dates are written as yyyy-MM-dd and single quotes in names are doubled.
-                        ' Commas in OdjelNaziv are also turned into dots.
-                        SQL = "INSERT INTO #TempZalihe (IDArtikla,Saldo,UkUlaz,UkIzlaz,id_inv_U,datum_inv_U,id_inv_T,datum_inv_T,NazivArtikla,Vrsta,Odjel,OdjelNaziv) VALUES (" & rst1.Rows(j).Item("IDArtikla") & "," & Replace(rst1.Rows(j).Item("Saldo"), ",", ".") & "," & Replace(rst1.Rows(j).Item("UkUlaz"), ",", ".") & "," & Replace(rst1.Rows(j).Item("UkIzlaz"), ",", ".") & "," & rst1.Rows(j).Item("id_inv_U") & ",'" & Format(rst1.Rows(j).Item("datum_inv_U"), "yyyy-MM-dd") & "'," & rst1.Rows(j).Item("id_inv_T") & ",'" & Format(rst1.Rows(j).Item("datum_inv_T"), "yyyy-MM-dd") & "','" & Replace(rst1.Rows(j).Item("NazivArtikla"), "'", "''") & "'," & rst1.Rows(j).Item("Vrsta") & "," & rst1.Rows(j).Item("Odjel") & ",'" & Replace(Replace(rst1.Rows(j).Item("OdjelNaziv"), ",", "."), "'", "''") & "')"
+                        SQL = "INSERT INTO #TempZalihe (IDArtikla,Saldo,UkUlaz,UkIzlaz,id_inv_U,datum_inv_U,id_inv_T,datum_inv_T,NazivArtikla,Vrsta,Odjel,OdjelNaziv) VALUES (" & rst1.Rows(j).Item("IDArtikla") & "," & Replace(rst1.Rows(j).Item("Saldo"), ",", ".") & "," & Replace(rst1.Rows(j).Item("UkUlaz"), ",", ".") & "," & Replace(rst1.Rows(j).Item("UkIzlaz"), ",", ".") & "," & rst1.Rows(j).Item("id_inv_U") & ",'" & Format(rst1.Rows(j).Item("datum_inv_U"), "yyyy-MM-dd") & "'," & rst1.Rows(j).Item("id_inv_T") & ",'" & Format(rst1.Rows(j).Item("datum_inv_T"), "yyyy-MM-dd") & "','" & Replace(rst1.Rows(j).Item("NazivArtikla"), "'", "''") & "'," & rst1.Rows(j).Item("Vrsta") & "," & rst1.Rows(j).Item("Odjel") & ",'" & Replace(rst1.Rows(j).Item("OdjelNaziv"), "'", "''") & "')"
                         rstT1.CommandText = SQL
                         rstT1.ExecuteNonQuery()
                     Next
@@ -191,7 +190,7 @@ Public Class frmStanjeZalihaBezNC
             Dim dt11 As New System.Data.DataTable
             Dim rpt As New rptIzracunZalihaRobni
             ' The report is bound to whatever the grid currently holds. Any error in this block
-            ' only closes the busy message, without showing an error.
+            ' closes the busy message and shows the error.
             rpt.SetDataSource(dgv.DataSource)
             frmCR.CrystalReportViewer1.ReportSource = rpt
 
@@ -227,8 +226,10 @@ Public Class frmStanjeZalihaBezNC
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            Poruka(MLString.ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
     End Sub
