@@ -250,10 +250,12 @@ Public Class frmStanjeZalihaFinancijski
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            Call poruka_radim(True, "", "")
 
         Catch ex As Exception
-            ' A report failure only closes the busy indicator, and no message is shown.
+            ' A report failure closes the busy indicator and shows the error message.
             Call poruka_radim(True, "", "")
+            Poruka(MLString.ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
     End Sub
 
@@ -456,7 +458,7 @@ Public Class frmStanjeZalihaFinancijski
     ''' changes.
     ''' </summary>
     Private Sub rbTrgovina_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbTrgovina.CheckedChanged
-        txtEAN.Enabled = True
+        txtEAN.Enabled = chkArtikl.Checked
         txtEAN.Clear()
         If chkArtikl.Checked = True Then
             lblNazivArtikla.Text = ""
@@ -545,7 +547,7 @@ Public Class frmStanjeZalihaFinancijski
     ''' also runs when Trgovina is picked, so the grid is cleared in both directions.
     ''' </summary>
     Private Sub rbUgo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbUgo.CheckedChanged
-        txtEAN.Enabled = True
+        txtEAN.Enabled = chkArtikl.Checked
         txtEAN.Clear()
         If chkArtikl.Checked = True Then
             lblNazivArtikla.Text = ""
