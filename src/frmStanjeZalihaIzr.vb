@@ -314,10 +314,12 @@ Public Class frmStanjeZalihaIzr
                 End If
 
                 frmCR.WindowState = FormWindowState.Maximized
+                poruka_radim(True, "", "")
                 frmCR.Show()
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
         End Try
 
     End Sub
