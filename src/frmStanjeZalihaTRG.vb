@@ -57,6 +57,7 @@ Public Class frmStanjeZalihaTRG
 
 slj:
         poruka_radim(False, "", "")
+        Try
 
         ' The literal 23:59:59 makes the whole chosen day count, whatever time the picker holds.
         ' #Temp lives only in this connection's session, and the SELECT below reads it there.
@@ -99,7 +100,11 @@ slj:
             nudMPV.Value += IIf(IsDBNull(DataGridView1.Rows(i).Cells("UkMPC").Value), 0, DataGridView1.Rows(i).Cells("UkMPC").Value)
         Next
 
-        poruka_radim(True, "", "")
+        Finally
+            poruka_radim(True, "", "")
+            myCommand.CommandText = "IF OBJECT_ID('tempdb..#Temp') IS NOT NULL DROP TABLE #Temp; IF OBJECT_ID('tempdb..#Temp1') IS NOT NULL DROP TABLE #Temp1"
+            myCommand.ExecuteNonQuery()
+        End Try
 
     End Sub
     Private Sub frmStanjeZalihaTRG_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -195,9 +200,11 @@ slj:
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -220,6 +227,7 @@ slj:
         Dim sSQL As String
 
         poruka_radim(False, "", "")
+        Try
 
 
         sSQL = "CREATE TABLE #Temp ( IDArtikla bigint,  Sifra nvarchar(80), EAN nvarchar(80), naziv nvarchar(50), odjel int, NC decimal (18,3) , MPC decimal (18,3), Vrsta int ) INSERT INTO #Temp EXEC dbo.ZadnjeKalkulacijeTRGNew " & cboMT.SelectedValue & ", '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'"
@@ -243,7 +251,11 @@ slj:
         myCommand.CommandText = "DROP TABLE #Temp1"
         myCommand.ExecuteNonQuery()
 
-        poruka_radim(True, "", "")
+        Finally
+            poruka_radim(True, "", "")
+            myCommand.CommandText = "IF OBJECT_ID('tempdb..#Temp') IS NOT NULL DROP TABLE #Temp; IF OBJECT_ID('tempdb..#Temp1') IS NOT NULL DROP TABLE #Temp1"
+            myCommand.ExecuteNonQuery()
+        End Try
 
         Dim Partner As Long = 0
 
@@ -341,7 +353,7 @@ slj:
             KonsignacijskiPovrat = True
 
         Catch ex As Exception
-            myTransaction.Rollback()
+            If myTransaction IsNot Nothing Then myTransaction.Rollback()
             KonsignacijskiPovrat = False
         End Try
     End Function
