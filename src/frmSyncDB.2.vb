@@ -15,7 +15,7 @@ Partial Public Class frmSyncDB
             If dtpDatumOd.Value > dtpDatumDo.Value Then
                 XtraMessageBox.Show(ml_string(5726, "DATUM OD MORA BITI MANJI OD DATUMA DO."), ml_string(5725, "USPOREDBA I SYNC"), MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
-                If XtraMessageBox.Show(ml_string(3583, "JESTE LI SIGURNI !"), ml_string(5727, "USPOREDBA PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = Windows.Forms.DialogResult.No Then Exit Sub
+                If XtraMessageBox.Show(ml_string(3583, "JESTE LI SIGURNI !"), ml_string(5727, "USPOREDBA PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then Exit Sub
                 DisableBtn()
 
                 ' If the sync status cannot be set, the buttons are restored from the current grid
@@ -117,9 +117,9 @@ Partial Public Class frmSyncDB
                                 ' types 1 to 10.
                                 Dim conn11 As SqlClient.SqlConnection = SpojiSeNaUdaljenuKonekciju(p.MTDBConn1.ConnectionString, p.MTDBConn2.ConnectionString, cboMT.SelectedValue, cboMT.Text, 0)
                                 ' If the location database cannot be reached, none of the
-                                ' remaining document types are compared.
+                                ' remaining document types are compared; the rows found so far are shown.
                                 If IsNothing(conn11) Then
-                                    Exit Sub
+                                    GoTo PrikaziRazlike
                                 End If
                                 ' BrBrivovik 0 is used for the location's own database.
                                 GET_Podaci(1, cboMT.SelectedValue, 0, conn11, myConnection, dtpDatumOd.Value, dtpDatumDo.Value)
@@ -218,6 +218,7 @@ Partial Public Class frmSyncDB
                         ' This runs for any database that is not the central one too. In that case
                         ' nothing was loaded after the Clear above, so the grid shows an empty
                         ' table.
+PrikaziRazlike:
                         dgvPodaci.DataSource = dtTmp
                         SrediGrid()
                     End If
