@@ -325,9 +325,9 @@ Partial Public Class frmPregledVirmanskihRacuna
         Dim TekstFakture As String = ""
         Dim Text As Boolean = False
         Dim dtText As DataTable
-        ' The free text is keyed by the year of the first line's receipt, the MT chosen in cboMT
-        ' and the invoice number.
-        dtText = SelectResult("Select * from MPRFaktura_Tekst where Godina=" & GodinaFakture & " and MT=" & cboMT.SelectedValue & " and BrojFakture=" & BrojFakture, Nothing, True)
+        ' The free text is keyed by the year of the first line's receipt, the receipts' MT and
+        ' the invoice number.
+        dtText = SelectResult("Select * from MPRFaktura_Tekst where Godina=" & GodinaFakture & " and MT=" & MT & " and BrojFakture=" & BrojFakture, Nothing, True)
         If dtText.Rows.Count > 0 Then
             ' No is the default button. Answering No replaces all lines with the single free-text
             ' line.
