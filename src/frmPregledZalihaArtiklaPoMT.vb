@@ -261,6 +261,7 @@ Public Class frmPregledZalihaArtiklaPoMT
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, MLString.ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
