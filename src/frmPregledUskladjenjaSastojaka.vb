@@ -222,6 +222,7 @@ Public Class frmPregledUskladjenjaSastojaka
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, MLString.ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
