@@ -68,9 +68,8 @@ Public Class frmPreglediKnjigovodstvo
         Dim rpt_pregled_nabave_file As String = ""
         Dim rpt_pregled_popusta_file As String = ""
 
-        ' Each report in turn replaces this object before export, so after the handler it holds
-        ' the last one built.
-        Dim rptReport As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        ' Each report in turn is held here for its export and is released right after it.
+        Dim rptReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
 
         ' With nothing selected, the handler returns before the busy message is shown, so there is
         ' nothing to close.
@@ -133,6 +132,8 @@ Public Class frmPreglediKnjigovodstvo
                     End With
 
                     rptReport.Export()
+                    rptReport.Close()
+                    rptReport.Dispose()
 
                 End If
 
@@ -142,6 +143,7 @@ Public Class frmPreglediKnjigovodstvo
 
             Catch ex As Exception
                 ce_pregled_obr_blag.ForeColor = Color.Red
+                rpt_out_s_blagajne_file = ""
             End Try
         End If
 
@@ -195,11 +197,14 @@ Public Class frmPreglediKnjigovodstvo
                     End With
 
                     rptReport.Export()
+                    rptReport.Close()
+                    rptReport.Dispose()
                 End If
 
                 ce_pregled_vk.ForeColor = Color.Green
             Catch ex As Exception
                 ce_pregled_vk.ForeColor = Color.Red
+                rpt_out_vanjsko_file = ""
             End Try
 
         End If
@@ -260,10 +265,13 @@ Public Class frmPreglediKnjigovodstvo
                 End With
 
                 rptReport.Export()
+                rptReport.Close()
+                rptReport.Dispose()
 
                 ce_pp_obrazac.ForeColor = Color.Green
             Catch ex As Exception
                 ce_pp_obrazac.ForeColor = Color.Red
+                rpt_pp_obrazac_file = ""
             End Try
 
         End If
@@ -359,10 +367,13 @@ skip:
                     End With
 
                     rptReport.Export()
+                    rptReport.Close()
+                    rptReport.Dispose()
 
                     ce_knjiga_popisa.ForeColor = Color.Green
                 Catch ex As Exception
                     ce_knjiga_popisa.ForeColor = Color.Red
+                    rpt_knjiga_popisa_file = ""
                 End Try
             End If
         End If
@@ -483,10 +494,13 @@ skip:
                 End With
 
                 rptReport.Export()
+                rptReport.Close()
+                rptReport.Dispose()
 
                 ce_nabava_dob.ForeColor = Color.Green
             Catch ex As Exception
                 ce_nabava_dob.ForeColor = Color.Red
+                rpt_pregled_nabave_file = ""
             End Try
         End If
 
@@ -559,20 +573,22 @@ skip:
                 End With
 
                 rptReport.Export()
+                rptReport.Close()
+                rptReport.Dispose()
 
                 ce_popust.ForeColor = Color.Green
             Catch ex As Exception
                 ce_popust.ForeColor = Color.Red
+                rpt_pregled_popusta_file = ""
             End Try
         End If
-        ' Each checked report adds its path plus ";", and the trailing ";" is dropped next. At
-        ' least one box is checked here, because the handler returned earlier otherwise, so the
-        ' string is never empty when it is cut. A checked report whose file name is still empty
-        ' adds a bare ";". Only one at the very start is removed below.
-        Dim attachment As String = IIf(ce_pregled_obr_blag.Checked, rpt_out_s_blagajne_file & ";", "") & IIf(ce_pp_obrazac.Checked, rpt_pp_obrazac_file & ";", "") & IIf(ce_pregled_vk.Checked, rpt_out_vanjsko_file & ";", "") & IIf(ce_knjiga_popisa.Checked, rpt_knjiga_popisa_file & ";", "") & _
-            IIf(ce_nabava_dob.Checked, rpt_pregled_nabave_file & ";", "") & IIf(ce_popust.Checked, rpt_pregled_popusta_file & ";", "")
+        ' Each report whose file was written adds its path plus ";", and the trailing ";" is
+        ' dropped next when the string is not empty. A report that was skipped or failed has an
+        ' empty file name and adds nothing.
+        Dim attachment As String = IIf(rpt_out_s_blagajne_file <> "", rpt_out_s_blagajne_file & ";", "") & IIf(rpt_pp_obrazac_file <> "", rpt_pp_obrazac_file & ";", "") & IIf(rpt_out_vanjsko_file <> "", rpt_out_vanjsko_file & ";", "") & IIf(rpt_knjiga_popisa_file <> "", rpt_knjiga_popisa_file & ";", "") & _
+            IIf(rpt_pregled_nabave_file <> "", rpt_pregled_nabave_file & ";", "") & IIf(rpt_pregled_popusta_file <> "", rpt_pregled_popusta_file & ";", "")
         'privitak za posalti po Emailu       
-        attachment = Strings.Left(attachment, attachment.Length - 1)
+        If attachment.Length > 0 Then attachment = Strings.Left(attachment, attachment.Length - 1)
         If attachment.Length > 0 AndAlso attachment.Substring(0, 1) = ";" Then
             attachment = Strings.Right(attachment, attachment.Length - 1)
         End If
