@@ -592,4 +592,29 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Pregled zaliha po vrstama dokumenata for retail goods: the sales of the period take stock away, so their column is negative like the other outgoing columns.</summary>
+    <Fact>
+    Public Sub PregledZalihaPoVrstamaDokumenataCountsRetailSalesAsOutgoing()
+        NovaBaza()
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Izvrsi("UPDATE MPRStavke SET Vrsta = 9")
+
+        Dim zatvori As EventHandler = Sub(dlg, ev) CType(dlg, Form).Close()
+        AddHandler DevExpress.XtraEditors.XtraMessageBox.DialogShown, zatvori
+        Try
+            Using pregled As New frmPregledZalihaFinancijskiPoVrstamaDokumenata
+                pregled.Show()
+                pregled.rbTrgovina.Checked = True
+                pregled.cboMT.SelectedValue = 1L
+                pregled.dtpDatumOd.Value = Ozujak
+                pregled.dtpDatum.Value = KrajOzujka
+                pregled.btnPrikazi.PerformClick()
+                Dim dt As DataTable = CType(pregled.dgvPregledZalihaFin.DataSource, DataTable)
+                Assert.Equal(-10D, CDec(dt.Rows(0)("Racuni")))
+            End Using
+        Finally
+            RemoveHandler DevExpress.XtraEditors.XtraMessageBox.DialogShown, zatvori
+        End Try
+    End Sub
+
 End Class
