@@ -548,4 +548,43 @@ Public Class JoinedEventTests
         End Try
     End Sub
 
+    ''' <summary>Definiranje pregleda: a click on the group grid while no group is selected (as after the load) leaves the form as it is.</summary>
+    <Fact>
+    Public Sub Pregledi_AClickOnTheGroupGridWithNoGroupSelectedChangesNothing()
+        Izvrsi("INSERT INTO PreglediGrupe (IDGrupe, NazivGrupe) VALUES (7, 'GRUPA 7')")
+        Try
+            Dim f = Otvori(New frmPregledi())
+            f.dgvGrupePregleda.ClearSelection()
+            Podigni(f.dgvGrupePregleda, "OnClick", EventArgs.Empty)
+            Assert.Equal("", f.txtNazivGrupe.Text)
+        Finally
+            Izvrsi("DELETE FROM PreglediGrupe WHERE IDGrupe = 7")
+        End Try
+    End Sub
+
+    ''' <summary>Pregled virmanskih računa, not invoiced and not grouped: a second click on the ticked receipt unticks it.</summary>
+    <Fact>
+    Public Sub PregledVirmanskihRacuna_ASecondClickUnticksTheReceipt()
+        Dim danas As String = Format(Date.Today, "yyyy-MM-dd") & " 10:00:00"
+        Izvrsi("INSERT INTO VrstePlacanja (ID, Naziv, Vrsta, Aktivno) VALUES (93, 'VIRMAN', 3, 1)")
+        Izvrsi("INSERT INTO Adresar (NazivTvrtke, Kupac) VALUES ('Kupac virman', 1)")
+        Izvrsi("INSERT INTO MPRGlava (Datum, MT, Kasa, Godina, BrRacuna, DatumRacuna, Kupac) SELECT '" & danas & "', 1, 1, " & Date.Today.Year & ", 1, '" & danas & "', MAX(ID) FROM Adresar")
+        Dim id = CLng(Tablica("SELECT MAX(ID) FROM MPRGlava").Rows(0)(0))
+        Izvrsi("INSERT INTO MPRStavke (ID, Kolicina, IDArtikla, BrStavke, MPC, Iznos, NazivArtikla) VALUES (" & id & ", 1, " & Artikl("S1") & ", 1, 10, 10, 'SOK')")
+        Izvrsi("INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum) VALUES (" & id & ", 93, 10, '" & danas & "')")
+        Try
+            Dim f = Otvori(New frmPregledVirmanskihRacuna())
+            f.PrikaziNew(0)
+            Dim red = f.dgGlava.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("ID").Value) = id)
+            f.dgGlava.ClearSelection()
+            red.Selected = True
+            Podigni(f.dgGlava, "OnClick", EventArgs.Empty)
+            Assert.True(CBool(red.Cells("Odabir").Value))
+            Podigni(f.dgGlava, "OnClick", EventArgs.Empty)
+            Assert.False(CBool(red.Cells("Odabir").Value))
+        Finally
+            Izvrsi("DELETE FROM MPRPlacanja WHERE ID = " & id & "; DELETE FROM MPRStavke WHERE ID = " & id & "; DELETE FROM MPRGlava WHERE ID = " & id & "; DELETE FROM VrstePlacanja WHERE ID = 93; DELETE FROM Adresar WHERE NazivTvrtke = 'Kupac virman'")
+        End Try
+    End Sub
+
 End Class
