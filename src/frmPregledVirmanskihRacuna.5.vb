@@ -93,6 +93,7 @@ Partial Public Class frmPregledVirmanskihRacuna
                 report.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
 
             End If
+            poruka_radim(True, "", "")
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
         Catch ex As Exception
