@@ -126,6 +126,7 @@ Partial Public Class frmPregledVirmanskihRacuna
             rptRobno.SetParameterValue("DatumOd", Format(dtpDatumOd.Value, "dd.MM.yyyy"))
             rptRobno.SetParameterValue("DatumDo", Format(dtpDatumDo.Value, "dd.MM.yyyy"))
             rptRobno.SetParameterValue("rptInfo", " SmartOffice Ver:" & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
+            poruka_radim(True, "", "")
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
 
