@@ -113,6 +113,7 @@ Partial Public Class frmPrimkaKalkulacijaDev
             Catch ex As Exception
                 ' This rollback also undoes the calculation row inserted before the failure.
                 myCMD.Transaction.Rollback()
+                nudIDKalk.Value = 0
                 XtraMessageBox.Show(MLString.ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, MLString.ml_string(5354, "SPREMANJE PRIMKE I KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End Try
