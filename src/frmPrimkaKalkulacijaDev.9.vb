@@ -298,6 +298,7 @@ Partial Public Class frmPrimkaKalkulacijaDev
             End If
         Catch ex As Exception
             nudMPC2.Value = 0
+            If mFormLoaded Then XtraMessageBox.Show(ml_string(4291, "GREŠKA PRI UČITAVANJU MPC-a DRUGIH DRŽAVA") & vbCrLf & vbCrLf & ex.Message, ml_string(4292, "DEVIZNA KALKULACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
