@@ -183,7 +183,10 @@ Partial Public Class frmPrimkaTrg
 
         Catch ex As Exception
             txtEAN.Enabled = True
-            If SqlTransakcija IsNot Nothing AndAlso SqlTransakcija.Connection IsNot Nothing Then SqlTransakcija.Rollback()
+            If SqlTransakcija IsNot Nothing AndAlso SqlTransakcija.Connection IsNot Nothing Then
+                SqlTransakcija.Rollback()
+                If nIDPrimke <> 0 Then nudIDPrimke.Value = 0
+            End If
             XtraMessageBox.Show(ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, ml_string(4082, "SPREMANJE PRIMKE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -285,8 +288,10 @@ Partial Public Class frmPrimkaTrg
             End If
 
         Catch ex As Exception
-            ' Any failure here, including no matching row, returns silently and skips
-            ' ZadnjaKalkulacija.
+            ' Any failure here, including no matching row, clears the line for a new one under
+            ' the next line number, returns silently and skips ZadnjaKalkulacija.
+            NovaStavka()
+            nudRB.Value = dgvPrimke.Rows(dgvPrimke.RowCount - 1).Cells("BrStavke").Value + 1
             Exit Sub
         End Try
         ZadnjaKalkulacija(nudIDArtikla.Value)
