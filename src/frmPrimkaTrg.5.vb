@@ -127,8 +127,8 @@ Partial Public Class frmPrimkaTrg
                 ' The lock is checked against the receipt's own date, not today's date.
                 LockPeriod = PostojiLock(DT.Rows(0)("Datum"), cboMT.SelectedValue)
 
-                ' Zakljuceno and Storno must not be DBNull. A DBNull throws here, and the empty
-                ' catch leaves the remaining controls as they were.
+                ' Zakljuceno and Storno must not be DBNull. A DBNull throws here, and the catch
+                ' disables the edit buttons and reports the error once the form is shown.
                 If DT.Rows(0)("Zakljuceno") = True Then
 
                     btnUpdateGlave.Enabled = False
@@ -167,6 +167,7 @@ Partial Public Class frmPrimkaTrg
                 If LockPeriod = True Then
                     btnUpdateGlave.Enabled = False
                     btnSpremi.Enabled = False
+                    btnUcitaj.Enabled = False
                     lblStatusDok.Text = lblStatusDok.Text + ml_string(3338, " PERIOD JE ZAKLJUČAN !")
                     btnZakljuci.Enabled = False
                     btnBriši.Text = ml_string(296, "Briši")
@@ -211,7 +212,16 @@ Partial Public Class frmPrimkaTrg
 
             Exit Sub
         Catch ex As Exception
-
+            ' While the form is built, the year and number change before the cost centres are
+            ' bound, so that load fails and is dropped.
+            If mFormLoaded Then
+                btnUpdateGlave.Enabled = False
+                btnSpremi.Enabled = False
+                btnUcitaj.Enabled = False
+                btnZakljuci.Enabled = False
+                btnBriši.Enabled = False
+                Call Poruka(ml_string(3382, "GREŠKA") & vbCrLf & ex.Message)
+            End If
         End Try
     End Sub
 
