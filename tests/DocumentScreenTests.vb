@@ -888,4 +888,75 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A foreign-currency calculation of two lines, each with a price for another country: Delete on
+    ''' the first line moves the second line's country price to line 1 with the line itself.
+    ''' </summary>
+    <Fact>
+    Public Sub DeviznaKalkDeletingALineMovesTheCountryPricesOfTheLaterLines()
+        Dim id As Long
+        NaEkranu(Of frmPrimkaKalkulacijaDev)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                f.cboDobavljac.SelectedValue = partner
+                f.txtValuta.Text = "EUR"
+                f.nudTecaj.Value = 1
+                For Each a In {"S1", "S2"}
+                    f.nudIDArtikla.Value = Artikl(a)
+                    f.nudKolicina.Value = 2
+                    f.nudFakturnaValuta.Value = 5
+                    f.nudFakturna.Value = 5
+                    f.nudNC.Value = 5
+                    f.nudMPC.Value = 10
+                    f.btnSpremi.PerformClick()
+                Next
+                id = CLng(f.nudIDKalk.Value)
+                Izvrsi("INSERT INTO KalkulacijeS_Drzave (ID, RB, IDArtikla, IDDrzave, MPC) VALUES (" & id & ", 1, " & Artikl("S1") & ", 2, 1)")
+                Izvrsi("INSERT INTO KalkulacijeS_Drzave (ID, RB, IDArtikla, IDDrzave, MPC) VALUES (" & id & ", 2, " & Artikl("S2") & ", 2, 2)")
+                f.dgvPrimkaKalk.ClearSelection()
+                f.dgvPrimkaKalk.Rows(0).Selected = True
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.dgvPrimkaKalk, {New KeyEventArgs(Keys.Delete)})
+            End Sub,
+            Sub(ishod)
+                Assert.Equal(1, CInt(Vrijednost("SELECT COUNT(*) FROM KalkulacijeS WHERE ID = " & id)))
+                Dim d As DataTable = Tablica("SELECT RB, IDArtikla FROM KalkulacijeS_Drzave WHERE ID = " & id)
+                Assert.True(d.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(1, CInt(d.Rows(0)("RB")))
+                Assert.Equal(Artikl("S2"), CLng(d.Rows(0)("IDArtikla")))
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A trade receipt whose second line's article no longer exists: clicking the first line, then
+    ''' the second, leaves no article or quantity of the first line on the second line's number.
+    ''' </summary>
+    <Fact>
+    Public Sub PrimkaTrgALineWithoutItsArticleDoesNotKeepThePreviousLine()
+        Dim idArtikla As Decimal = -1
+        Dim rb As Decimal
+        NaEkranu(Of frmPrimkaTrg)(
+            Sub(f)
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista) VALUES (1, " & Date.Today.Year & ", 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'T')")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, MPC, EAN, UdioJMJ) SELECT MAX(ID), 1, " & Artikl("S1") & ", 3, 10, '3850001', 1 FROM PrimkeG")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, MPC, EAN, UdioJMJ) SELECT MAX(ID), 2, 999999, 5, 10, '3859999', 1 FROM PrimkeG")
+            End Sub,
+            Sub(f, partner)
+                Dim metoda = Function(ime As String) GetType(Control).GetMethod(ime, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                f.nudBroj.Value = 1
+                metoda("OnLostFocus").Invoke(f.nudBroj, {EventArgs.Empty})
+                For Each i In {0, 1}
+                    f.dgvPrimke.ClearSelection()
+                    f.dgvPrimke.Rows(i).Selected = True
+                    metoda("OnClick").Invoke(f.dgvPrimke, {EventArgs.Empty})
+                Next
+                idArtikla = f.nudIDArtikla.Value
+                rb = f.nudRB.Value
+            End Sub,
+            Sub(ishod)
+                Assert.True(idArtikla = 0, ishod.ToString() & " IDArtikla " & idArtikla)
+                Assert.Equal(3D, rb)
+            End Sub)
+    End Sub
+
 End Class
