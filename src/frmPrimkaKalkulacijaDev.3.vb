@@ -112,7 +112,7 @@ Partial Public Class frmPrimkaKalkulacijaDev
                 myCMD.Transaction.Commit()
             Catch ex As Exception
                 ' This rollback also undoes the calculation row inserted before the failure.
-                myCMD.Transaction.Rollback()
+                If myCMD.Transaction IsNot Nothing Then myCMD.Transaction.Rollback()
                 nudIDKalk.Value = 0
                 XtraMessageBox.Show(MLString.ml_string(4081, "GREŠKA PRI SNIMANJU !") & vbNewLine & ex.Message, MLString.ml_string(5354, "SPREMANJE PRIMKE I KALKULACIJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
