@@ -45,13 +45,12 @@ Partial Public Class frmPrimkaUGO
     End Sub
 
     Private Sub dgvPrimkaUGO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvPrimkaUGO.KeyDown
-        If SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") = False Then
-            Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
-            Application.DoEvents()
-            Exit Sub
-        End If
-
         If e.KeyCode = Keys.Delete = True And btnBriši.Enabled = True Then
+            If SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") = False Then
+                Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
+                Application.DoEvents()
+                Exit Sub
+            End If
             If XtraMessageBox.Show(ml_string(3349, "Jeste li sigurni ?"), ml_string(4183, "Brisanje stavke"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then Exit Sub
             BrišiStavku()
         End If
