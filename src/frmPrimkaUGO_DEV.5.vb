@@ -13,8 +13,8 @@ Partial Public Class frmPrimkaUGO_DEV
 
     Private Sub PrikaziStavku()
 
-        ' Any failure is ignored, and the fields assigned before it keep their new values while
-        ' the rest stay as they were.
+        ' A failure on a selected row is shown; the fields assigned before it keep their new values
+        ' while the rest stay as they were.
         Try
 
             ' Every field comes from the first selected row, so this needs a selected row.
@@ -52,7 +52,7 @@ Partial Public Class frmPrimkaUGO_DEV
             End If
 
         Catch ex As Exception
-
+            If dgvPrimkaUGO.SelectedRows.Count > 0 Then XtraMessageBox.Show(ex.Message, ml_string(5423, "UGOSTITELJSKA PRIMKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
