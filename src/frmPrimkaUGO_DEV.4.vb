@@ -149,9 +149,9 @@ Partial Public Class frmPrimkaUGO_DEV
             dtMinus.Columns.Add(c2)
             dtMinus.Columns.Add(c3)
             dtMinus.Columns.Add(c4)
-            ' Quantities are summed per article and EAN together, so one article under two EANs is
-            ' checked as two separate groups.
-            dt2 = SelectResult(" Select PrimkeS.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(PrimkeS.Kolicina) as Kolicina,PrimkeS.IDArtikla from PrimkeS inner join Artikli on Artikli.ID = PrimkeS.IDArtikla where PrimkeS.IDGlave = " & nudIDPrimke.Value & " group by PrimkeS.EAN,Artikli.Naziv,PrimkeS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
+            ' Quantities are summed per article, so one article under several EANs is
+            ' checked as one group.
+            dt2 = SelectResult(" Select MIN(PrimkeS.EAN) as EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(PrimkeS.Kolicina) as Kolicina,PrimkeS.IDArtikla from PrimkeS inner join Artikli on Artikli.ID = PrimkeS.IDArtikla where PrimkeS.IDGlave = " & nudIDPrimke.Value & " group by Artikli.Naziv,PrimkeS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
             For i = 0 To dt2.Rows.Count - 1
                 Zaliha = ZalihaArtikla(cboMT.SelectedValue, Format(dtDateTimePrimke, "yyyy-MM-dd HH:mm:ss"), dt2.Rows(i)("IDArtikla"))
                 ' Only groups with a negative total quantity are listed, because receipts with
@@ -304,7 +304,7 @@ Partial Public Class frmPrimkaUGO_DEV
                 dtMinus.Columns.Add(c2)
                 dtMinus.Columns.Add(c3)
                 dtMinus.Columns.Add(c4)
-                dt3 = SelectResult(" Select PrimkeS.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(PrimkeS.Kolicina) as Kolicina,PrimkeS.IDArtikla from PrimkeS inner join Artikli on Artikli.ID = PrimkeS.IDArtikla where PrimkeS.IDGlave = " & nudIDPrimke.Value & " group by PrimkeS.EAN,Artikli.Naziv,PrimkeS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
+                dt3 = SelectResult(" Select MIN(PrimkeS.EAN) as EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(PrimkeS.Kolicina) as Kolicina,PrimkeS.IDArtikla from PrimkeS inner join Artikli on Artikli.ID = PrimkeS.IDArtikla where PrimkeS.IDGlave = " & nudIDPrimke.Value & " group by Artikli.Naziv,PrimkeS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
 
                 For i = 0 To dt3.Rows.Count - 1
                     ' Stock is checked at the current moment, not at the receipt date.
