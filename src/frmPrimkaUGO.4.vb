@@ -115,9 +115,9 @@ Partial Public Class frmPrimkaUGO
                 pdt.Columns.Add(dc3)
                 pdt.Columns.Add(dc4)
 
-                ' Quantities are summed per EAN and article, so an article entered on several
-                ' lines is checked once against its total.
-                pdtRB = SelectResult(" Select PrimkeS.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(PrimkeS.Kolicina) as Kolicina,PrimkeS.IDArtikla from PrimkeS inner join Artikli on Artikli.ID = PrimkeS.IDArtikla where PrimkeS.IDGlave = " & nudIDPrimke.Value & " group by PrimkeS.EAN,Artikli.Naziv,PrimkeS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
+                ' Quantities are summed per article, so an article entered on several lines, under
+                ' one EAN or several, is checked once against its total.
+                pdtRB = SelectResult(" Select MIN(PrimkeS.EAN) as EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(PrimkeS.Kolicina) as Kolicina,PrimkeS.IDArtikla from PrimkeS inner join Artikli on Artikli.ID = PrimkeS.IDArtikla where PrimkeS.IDGlave = " & nudIDPrimke.Value & " group by Artikli.Naziv,PrimkeS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
                 For i As Integer = 0 To pdtRB.Rows.Count - 1
                     ' Stock is read as of now, not as of the receipt date. Reversal takes the
                     ' received quantity back out, so stock 10 with 12 received gives -2 and the
