@@ -284,6 +284,7 @@ Partial Public Class frmPrimkaUGO
                 XtraMessageBox.Show(ml_string(4147, "PDV nije definiran !!!"), ml_string(4148, "Pretraga poreza"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtEAN.Select(0, Len(txtEAN.Text))
                 txtEAN.Focus()
+                Exit Sub
             Else
                 nudPDVP.Value = dt.Rows(0).Item("Stopa")
             End If
