@@ -276,6 +276,7 @@ Partial Public Class frmPrimkaUGO
             dt = Nothing
 
         Catch exc As Exception
+            Poruka(exc.Message)
         End Try
 
     End Sub
