@@ -125,6 +125,7 @@ Partial Public Class frmPristigliPodaci
                     CjenikUCentrali = True
                 End If
             Catch ex As Exception
+                XtraMessageBox.Show(ml_string(5431, "GREŠKA PRI AŽURIRANJU CJENIKA U CENTRALI") + vbNewLine + ex.Message, ml_string(3143, "PRISTIGLI PODACI"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             Try
                 src = SelectResult("Select * from CjenikPriprema WHERE MT = " & mMT & " and Kasa=" & mKasa, Nothing, True)
