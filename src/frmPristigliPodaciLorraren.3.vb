@@ -278,7 +278,8 @@ Partial Public Class frmPristigliPodaciLorraren
                         Application.DoEvents()
 
                         ' The GROUP BY merges identical joined rows, but a receipt with several
-                        ' payment types still appears once per VanjskiID. The left join keeps
+                        ' payment types still appears once per VanjskiID; ordered by ID, only its
+                        ' first row is processed, as in every pass. The left join keeps
                         ' receipts whose Kupac has no AdresarEvidencijski row.
                         dtGlava = SelectResult("Select MPRGlava.ID, MPRGlava.MT, MPRGlava.Kasa, MPRGlava.Godina, MPRGlava.Z, MPRGlava.BrRacuna, MPRGlava.Datum, VrstePlacanja.VanjskiID, AdresarEvidencijski.ID as Kupac, MPRGlava.ZKI, MPRGlava.JIR, MPRGlava.ParagonBrRacun" & _
                             " from MPRGlava inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID inner join VrstePlacanja" & _
@@ -287,7 +288,7 @@ Partial Public Class frmPristigliPodaciLorraren
                             " where MPRGlava.BrojR1 = 0 and MPRGlava.Kupac <> 0 And MPRGlava.MT = " & dgv1.Rows(j).Cells("MT").Value & " and MPRGlava.Kasa = " & dgv1.Rows(j).Cells("Blagajna").Value & " and MPRGlava.LorrarenStatus = 0" & " and PrepaidStatus=0" & _
                             " group by MPRGlava.ID, MPRGlava.MT, MPRGlava.Kasa, MPRGlava.Godina," & _
                             " MPRGlava.Z, MPRGlava.BrRacuna, MPRGlava.Datum," & _
-                            " VrstePlacanja.VanjskiID, AdresarEvidencijski.ID, MPRGlava.ZKI, MPRGlava.JIR, MPRGlava.ParagonBrRacun", Nothing, True)
+                            " VrstePlacanja.VanjskiID, AdresarEvidencijski.ID, MPRGlava.ZKI, MPRGlava.JIR, MPRGlava.ParagonBrRacun order by MPRGlava.ID", Nothing, True)
 
                         If dtGlava.Rows.Count > 0 Then
 
@@ -300,6 +301,8 @@ Partial Public Class frmPristigliPodaciLorraren
                                 pb1.Maximum = dtGlava.Rows.Count
                                 pb1.Value = k
                                 Application.DoEvents()
+
+                                If k > 0 AndAlso dtGlava.Rows(k)("ID").ToString = dtGlava.Rows(k - 1)("ID").ToString Then Continue For
 
                                 dtPartner = SelectResult(" Select Naziv,Adresa,PB from AdresarEvidencijski where MT = " & dtGlava.Rows(k)("MT") & " and ID = " & If(IsDBNull(dtGlava.Rows(k)("Kupac")), "0", dtGlava.Rows(k)("Kupac").ToString), Nothing, True)
 
@@ -413,7 +416,7 @@ Partial Public Class frmPristigliPodaciLorraren
                         dtGlava = SelectResult("Select MPRGlava.ID, MPRGlava.MT, MPRGlava.Kasa, MPRGlava.Godina, MPRGlava.Z, MPRGlava.BrRacuna, MPRGlava.Datum, VrstePlacanja.VanjskiID as VanjskiIDPlacanja , Adresar.VanjskiID as VanjskiIDKupac, MPRGlava.ZKI, MPRGlava.JIR, MPRGlava.ParagonBrRacun" & _
                             " from MPRGlava inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID inner join VrstePlacanja" & _
                             " on MPRPlacanja.IDPlacanja = VrstePlacanja.ID inner join Adresar on MPRGlava.Kupac = Adresar.ID " & _
-                            " where MPRGlava.BrojR1 <> 0 and MPRGlava.Kupac <> 0 And MPRGlava.MT = " & dgv1.Rows(j).Cells("MT").Value & " and MPRGlava.Kasa = " & dgv1.Rows(j).Cells("Blagajna").Value & " and MPRGlava.LorrarenStatus = 0" & " and PrepaidStatus=0", Nothing, True)
+                            " where MPRGlava.BrojR1 <> 0 and MPRGlava.Kupac <> 0 And MPRGlava.MT = " & dgv1.Rows(j).Cells("MT").Value & " and MPRGlava.Kasa = " & dgv1.Rows(j).Cells("Blagajna").Value & " and MPRGlava.LorrarenStatus = 0" & " and PrepaidStatus=0" & " order by MPRGlava.ID", Nothing, True)
 
                         If dtGlava.Rows.Count > 0 Then
                             For k As Integer = 0 To dtGlava.Rows.Count - 1
@@ -421,6 +424,8 @@ Partial Public Class frmPristigliPodaciLorraren
                                 pb1.Maximum = dtGlava.Rows.Count
                                 pb1.Value = k
                                 Application.DoEvents()
+
+                                If k > 0 AndAlso dtGlava.Rows(k)("ID").ToString = dtGlava.Rows(k - 1)("ID").ToString Then Continue For
 
                                 dtMT = SelectResult("Select VanjskiID from MT where MT = " & dtGlava.Rows(k)("MT"), Nothing, True)
                                 VanjskiIDMT = dtMT.Rows(0)("VanjskiID")
@@ -512,13 +517,15 @@ Partial Public Class frmPristigliPodaciLorraren
                         dtGlava = SelectResult("Select MPRGlava.ID, MPRGlava.MT, MPRGlava.Kasa, MPRGlava.Godina, MPRGlava.Z, MPRGlava.BrRacuna, MPRGlava.Datum, VrstePlacanja.VanjskiID as VanjskiIDPlacanja , MPRGlava.PrepaidIDPartnera as VanjskiIDKupac, MPRGlava.ZKI, MPRGlava.JIR, MPRGlava.ParagonBrRacun" & _
                                             " from MPRGlava inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID inner join VrstePlacanja" & _
                                             " on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
-                                            " where MPRGlava.PrepaidStatus = 1 And MPRGlava.MT = " & dgv1.Rows(j).Cells("MT").Value & " and MPRGlava.Kasa = " & dgv1.Rows(j).Cells("Blagajna").Value & " and MPRGlava.LorrarenStatus = 0", Nothing, True)
+                                            " where MPRGlava.PrepaidStatus = 1 And MPRGlava.MT = " & dgv1.Rows(j).Cells("MT").Value & " and MPRGlava.Kasa = " & dgv1.Rows(j).Cells("Blagajna").Value & " and MPRGlava.LorrarenStatus = 0" & " order by MPRGlava.ID", Nothing, True)
 
                         If dtGlava.Rows.Count > 0 Then
                             For k As Integer = 0 To dtGlava.Rows.Count - 1
                                 pb1.Maximum = dtGlava.Rows.Count
                                 pb1.Value = k
                                 Application.DoEvents()
+
+                                If k > 0 AndAlso dtGlava.Rows(k)("ID").ToString = dtGlava.Rows(k - 1)("ID").ToString Then Continue For
 
                                 dtMT = SelectResult("Select VanjskiID from MT where MT = " & dtGlava.Rows(k)("MT"), Nothing, True)
                                 VanjskiIDMT = dtMT.Rows(0)("VanjskiID")
@@ -604,13 +611,15 @@ Partial Public Class frmPristigliPodaciLorraren
                         dtGlava = SelectResult("Select MPRGlava.ID, MPRGlava.MT, MPRGlava.Kasa, MPRGlava.Godina, MPRGlava.Z, MPRGlava.BrRacuna, MPRGlava.Datum, VrstePlacanja.VanjskiID as VanjskiIDPlacanja , MPRGlava.PrepaidIDPartnera as VanjskiIDKupac, MPRGlava.ZKI, MPRGlava.JIR, MPRGlava.ParagonBrRacun" & _
                                             " from MPRGlava inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID inner join VrstePlacanja" & _
                                             " on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
-                                            " where MPRGlava.PrepaidStatus in (2,3) and PrepaidPravniSub=0 And MPRGlava.MT = " & dgv1.Rows(j).Cells("MT").Value & " and MPRGlava.Kasa = " & dgv1.Rows(j).Cells("Blagajna").Value & " and MPRGlava.LorrarenStatus = 0", Nothing, True)
+                                            " where MPRGlava.PrepaidStatus in (2,3) and PrepaidPravniSub=0 And MPRGlava.MT = " & dgv1.Rows(j).Cells("MT").Value & " and MPRGlava.Kasa = " & dgv1.Rows(j).Cells("Blagajna").Value & " and MPRGlava.LorrarenStatus = 0" & " order by MPRGlava.ID", Nothing, True)
 
                         If dtGlava.Rows.Count > 0 Then
                             For k As Integer = 0 To dtGlava.Rows.Count - 1
                                 pb1.Maximum = dtGlava.Rows.Count
                                 pb1.Value = k
                                 Application.DoEvents()
+
+                                If k > 0 AndAlso dtGlava.Rows(k)("ID").ToString = dtGlava.Rows(k - 1)("ID").ToString Then Continue For
 
                                 dtMT = SelectResult("Select VanjskiID from MT where MT = " & dtGlava.Rows(k)("MT"), Nothing, True)
                                 VanjskiIDMT = dtMT.Rows(0)("VanjskiID")
@@ -702,13 +711,15 @@ Partial Public Class frmPristigliPodaciLorraren
                         dtGlava = SelectResult("Select MPRGlava.ID, MPRGlava.MT, MPRGlava.Kasa, MPRGlava.Godina, MPRGlava.Z, MPRGlava.BrRacuna, MPRGlava.Datum, VrstePlacanja.VanjskiID as VanjskiIDPlacanja , MPRGlava.PrepaidIDPartnera as VanjskiIDKupac, MPRGlava.ZKI, MPRGlava.JIR, MPRGlava.ParagonBrRacun" & _
                             " from MPRGlava inner join MPRPlacanja on MPRGlava.ID = MPRPlacanja.ID inner join VrstePlacanja" & _
                             " on MPRPlacanja.IDPlacanja = VrstePlacanja.ID" & _
-                            " where MPRGlava.PrepaidStatus in (2,3) and PrepaidPravniSub=1 And MPRGlava.MT = " & dgv1.Rows(j).Cells("MT").Value & " and MPRGlava.Kasa = " & dgv1.Rows(j).Cells("Blagajna").Value & " and MPRGlava.LorrarenStatus = 0", Nothing, True)
+                            " where MPRGlava.PrepaidStatus in (2,3) and PrepaidPravniSub=1 And MPRGlava.MT = " & dgv1.Rows(j).Cells("MT").Value & " and MPRGlava.Kasa = " & dgv1.Rows(j).Cells("Blagajna").Value & " and MPRGlava.LorrarenStatus = 0" & " order by MPRGlava.ID", Nothing, True)
 
                         If dtGlava.Rows.Count > 0 Then
                             For k As Integer = 0 To dtGlava.Rows.Count - 1
                                 pb1.Maximum = dtGlava.Rows.Count
                                 pb1.Value = k
                                 Application.DoEvents()
+
+                                If k > 0 AndAlso dtGlava.Rows(k)("ID").ToString = dtGlava.Rows(k - 1)("ID").ToString Then Continue For
 
                                 dtMT = SelectResult("Select VanjskiID from MT where MT = " & dtGlava.Rows(k)("MT"), Nothing, True)
                                 VanjskiIDMT = dtMT.Rows(0)("VanjskiID")
