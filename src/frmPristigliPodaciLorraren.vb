@@ -77,6 +77,7 @@ Partial Public Class frmPristigliPodaciLorraren
 
             poruka_radim(True, "", "")
         Catch ex As Exception
+            poruka_radim(True, "", "")
             ' Every failure, including a missing column name, gets the same generic message, and
             ' the exception text is not shown.
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5450, "PROMJENE PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -128,6 +129,7 @@ Partial Public Class frmPristigliPodaciLorraren
 
             poruka_radim(True, "", "")
         Catch ex As Exception
+            poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5450, "PROMJENE PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -179,6 +181,7 @@ Partial Public Class frmPristigliPodaciLorraren
 
             poruka_radim(True, "", "")
         Catch ex As Exception
+            poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5450, "PROMJENE PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -232,6 +235,7 @@ Partial Public Class frmPristigliPodaciLorraren
 
             poruka_radim(True, "", "")
         Catch ex As Exception
+            poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5450, "PROMJENE PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
