@@ -52,6 +52,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             poruka_radim(True, "", "")
         Catch ex As Exception
+            poruka_radim(True, "", "")
             XtraMessageBox.Show(ml_string(3303, "GREŠKA PRI PRIKAZU !"), ml_string(5450, "PROMJENE PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -91,6 +92,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             poruka_radim(True, "", "")
         Catch ex As Exception
+            poruka_radim(True, "", "")
             XtraMessageBox.Show(ml_string(3303, "GREŠKA PRI PRIKAZU !"), ml_string(5450, "PROMJENE PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -137,6 +139,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             poruka_radim(True, "", "")
         Catch ex As Exception
+            poruka_radim(True, "", "")
             XtraMessageBox.Show(ml_string(3303, "GREŠKA PRI PRIKAZU !"), ml_string(5450, "PROMJENE PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -171,6 +174,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             poruka_radim(True, "", "")
         Catch ex As Exception
+            poruka_radim(True, "", "")
             XtraMessageBox.Show(ml_string(3303, "GREŠKA PRI PRIKAZU !"), ml_string(5450, "PROMJENE PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -206,6 +210,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             poruka_radim(True, "", "")
         Catch ex As Exception
+            poruka_radim(True, "", "")
             XtraMessageBox.Show(ml_string(3303, "GREŠKA PRI PRIKAZU !"), ml_string(5450, "PROMJENE PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
