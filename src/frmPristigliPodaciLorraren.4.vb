@@ -247,6 +247,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             modSmartOffice.poruka_radim(True, "", "")
         Catch ex As Exception
+            modSmartOffice.poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5486, "PRIMKE TRG"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -303,6 +304,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             modSmartOffice.poruka_radim(True, "", "")
         Catch ex As Exception
+            modSmartOffice.poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5487, "PRIMKE UGO"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -356,6 +358,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             modSmartOffice.poruka_radim(True, "", "")
         Catch ex As Exception
+            modSmartOffice.poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5488, "PROMET"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -419,6 +422,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             modSmartOffice.poruka_radim(True, "", "")
         Catch ex As Exception
+            modSmartOffice.poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(3348, "POVRAT"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -498,6 +502,7 @@ Partial Public Class frmPristigliPodaciLorraren
             modSmartOffice.poruka_radim(True, "", "")
 
         Catch ex As Exception
+            modSmartOffice.poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5489, "NARUDŽBE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -543,6 +548,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             modSmartOffice.poruka_radim(True, "", "")
         Catch ex As Exception
+            modSmartOffice.poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5450, "PROMJENE PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
