@@ -293,6 +293,7 @@ Partial Public Class frmPristigliPodaciLorraren
             poruka_radim(True, "", "")
 
         Catch ex As Exception
+            poruka_radim(True, "", "")
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3303, "GREŠKA PRI PRIKAZU !"), ml_string(5489, "NARUDŽBE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -374,6 +375,7 @@ Partial Public Class frmPristigliPodaciLorraren
             poruka_radim(True, "", "")
 
         Catch ex As Exception
+            poruka_radim(True, "", "")
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3303, "GREŠKA PRI PRIKAZU !"), ml_string(5489, "NARUDŽBE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
