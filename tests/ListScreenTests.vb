@@ -284,4 +284,15 @@ Public Class ListScreenTests
         Assert.Equal("", f.FindPrinteri("1,0,3,0,0"))
     End Sub
 
+    ''' <summary>Save on an empty Proizvođač screen (no name, no row picked) writes no blank manufacturer.</summary>
+    <Fact>
+    Public Sub Proizvodjac_SaveWithNoNameAndNoRowWritesNothing()
+        SaveSetting("Bratenex", "OM", "Aplikacija", "0")
+        Dim f = Otvori(New frmProizvodjac())
+        Dim prije = Tablica("SELECT * FROM Proizvodjac").Rows.Count
+        f.btnSpremi.PerformClick()
+        Application.DoEvents()
+        Assert.True(prije = Tablica("SELECT * FROM Proizvodjac").Rows.Count, Obavijesti())
+    End Sub
+
 End Class
