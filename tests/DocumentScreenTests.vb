@@ -1023,4 +1023,37 @@ Public Class DocumentScreenTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Provjera ulaznih računa: loaded by receipt number after a load over the period, the
+    ''' period's returns are gone, and the totals are the receipt's alone.
+    ''' </summary>
+    <Fact>
+    Public Sub ProvjeraUlaznihRacunaLoadByReceiptLeavesOutThePeriodsReturns()
+        Dim prije, povrat, ukupno As Decimal
+        Dim dan As String = Format(DateSerial(Date.Today.Year, Date.Today.Month, 1), "yyyy-MM-dd")
+        NaEkranu(Of frmProvjeraUlaznihRacuna)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, PartnerID, Zakljuceno, VrstaSkladista) VALUES (1, " & Date.Today.Year & ", 5, '" & dan & "', " & partner & ", 1, 'T')")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, NC) SELECT MAX(ID), 1, " & Artikl("S1") & ", 2, 10 FROM PrimkeG")
+                Izvrsi("INSERT INTO PovratG (MT, Godina, BrojPovrata, Datum, PartnerID, Zakljuceno, VrstaSkladista) VALUES (1, " & Date.Today.Year & ", 1, '" & dan & "', " & partner & ", 1, 'T')")
+                Izvrsi("INSERT INTO PovratS (IDGlave, BrStavke, IDArtikla, Kolicina, NC) SELECT MAX(ID), 1, " & Artikl("S2") & ", 1, 3 FROM PovratG")
+                f.cboDobavljac.SelectedValue = partner
+                f.rbPeriod.Checked = True
+                f.btnPrikaz.PerformClick()
+                prije = f.nudIznosOdabranihPovrata.Value
+                f.rbPrimka.Checked = True
+                f.nudBrojPrimke.Value = 5
+                f.btnPrikaz.PerformClick()
+                povrat = f.nudIznosOdabranihPovrata.Value
+                ukupno = f.nudUkupnoPrimkePovrat.Value
+            End Sub,
+            Sub(ishod)
+                Assert.True(prije = 3D, ishod.ToString())
+                Assert.Equal(0D, povrat)
+                Assert.Equal(20D, ukupno)
+            End Sub)
+    End Sub
+
 End Class
