@@ -248,7 +248,7 @@ Partial Public Class frmRacun_Virman
                                             ' Without a linked-company row, tax is taken out at
                                             ' the costing's own PDV_P rate, not the form's rate.
                                             If mDevizniRac_Devize = True Then
-                                                nudVPC.Value = pltb.Rows(0).Item("MPC") - pltb.Rows(0).Item("Ambalaza") - IznosPoreza(pltb.Rows(0).Item("PDV_P"), cMPC_old - pltb.Rows(0).Item("Ambalaza")) / nudTecaj.Value
+                                                nudVPC.Value = (pltb.Rows(0).Item("MPC") - pltb.Rows(0).Item("Ambalaza") - IznosPoreza(pltb.Rows(0).Item("PDV_P"), cMPC_old - pltb.Rows(0).Item("Ambalaza"))) / nudTecaj.Value
                                                 nudAmbalaza.Value = pltb.Rows(0).Item("Ambalaza") / nudTecaj.Value
                                             Else
                                                 nudVPC.Value = pltb.Rows(0).Item("MPC") - pltb.Rows(0).Item("Ambalaza") - IznosPoreza(pltb.Rows(0).Item("PDV_P"), cMPC_old - pltb.Rows(0).Item("Ambalaza"))
