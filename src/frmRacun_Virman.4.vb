@@ -8,15 +8,17 @@ Partial Public Class frmRacun_Virman
 #End Region 
 
     Private Sub PrikaziStavku()
-        ' Any assignment that throws ends the method in the empty Catch. This includes having no
-        ' selected row. The fields not yet reached keep the previous line's values.
+        ' Any assignment that throws ends the method in the Catch, which reports the error. With no
+        ' selected row the method returns at once. The fields not yet reached keep the previous
+        ' line's values.
         Try
             With dgvRacuni
+                If .SelectedRows.Count = 0 Then Exit Sub
                 nudRB.Value = .SelectedRows(0).Cells("BrStavke").Value
                 txtEAN.Text = .SelectedRows(0).Cells("EAN").Value
                 nudIDArtikla.Value = .SelectedRows(0).Cells("IDArtikla").Value
                 txtNazivArtikla.Text = .SelectedRows(0).Cells("NazivArtikla").Value
-                txtOpis.Text = .SelectedRows(0).Cells("Napomena").Value
+                txtOpis.Text = "" & .SelectedRows(0).Cells("Napomena").Value
                 nudKolicina.Value = .SelectedRows(0).Cells("Kolicina").Value
                 nudIznosPDV.Value = .SelectedRows(0).Cells("PDVIznos").Value
                 nudStopa.Value = .SelectedRows(0).Cells("PDV_P").Value
@@ -47,7 +49,7 @@ Partial Public Class frmRacun_Virman
                 End If
             End With
         Catch ex As Exception
-
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
     Private Sub nudKolicina_GotFocus(sender As Object, e As EventArgs) Handles nudKolicina.GotFocus
