@@ -587,4 +587,21 @@ Public Class JoinedEventTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub RacunVirman_ANewLineAfterAGapInTheNumbersTakesTheNumberAfterTheLast()
+        Izvrsi("INSERT INTO VPRGlava (MT, Godina, Broj, Datum) VALUES (1, 2026, 93, '2026-03-10')")
+        Dim id = CLng(Tablica("SELECT MAX(ID) FROM VPRGlava").Rows(0)(0))
+        ' Lines 1 and 3: line 2 was deleted.
+        For Each rb In {1, 3}
+            Izvrsi("INSERT INTO VPRStavke (ID, BrStavke, IDArtikla, Kolicina, NazivArtikla) VALUES (" & id & ", " & rb & ", " & Artikl("S1") & ", 1, 'SOK')")
+        Next
+        Dim f = Otvori(New frmRacun_Virman())
+        f.nudID.Value = id
+        f.PrikaziStavke()
+        ' The user starts a line, then presses Escape to start it again.
+        f.txtEAN.Text = "3850001"
+        Podigni(f, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Assert.Equal(4D, f.nudRB.Value)
+    End Sub
+
 End Class
