@@ -1056,4 +1056,45 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub DevizniVpRacunWritesItsDeliveryNoteLineAtTheSameRateAsTheInvoiceLine()
+        Dim id As Long
+        Dim devize As Boolean = modSmartOffice.mDevizniRac_Devize
+        ' As the menu's Veleprodajni račun opens it, with foreign-currency invoices in their currency.
+        modSmartOffice.mDevizniRac_Devize = True
+        Try
+            NaEkranu(Of frmRacun_Virman)(
+                Sub(f)
+                    f.chkOtpremnica.Checked = False
+                    f.chkKonsignacija.Checked = False
+                    f.chkDevizni.Visible = True
+                    f.chkTrg.Checked = False
+                End Sub,
+                Sub(f, partner)
+                    f.nudIDPartner.Value = partner
+                    f.chkDevizni.Checked = True
+                    f.cboValuta.SelectedIndex = 2
+                    f.nudTecaj.Value = 7.5D
+                    f.nudIDArtikla.Value = Artikl("S1")
+                    f.txtNazivArtikla.Text = "S1"
+                    f.nudKolicina.Value = 2
+                    f.nudVPC.Value = 10
+                    f.nudMPC.Value = 13.5D
+                    f.nudStopa.Value = 25
+                    f.nudAmbalaza.Value = 1
+                    f.btnSpremi.PerformClick()
+                    id = CLng(f.nudID.Value)
+                End Sub,
+                Sub(ishod)
+                    Dim racun As DataRow = Tablica("SELECT PDVIznos, Ambalaza FROM VPRStavke WHERE ID = " & id).Rows(0)
+                    Dim otpremnica As DataRow = Tablica("SELECT S.PDVIznos, S.Ambalaza FROM OtpremnicaS S INNER JOIN OtpremnicaG G ON G.ID = S.ID WHERE G.VPRID = " & id).Rows(0)
+                    Assert.Equal(18.75D, CDec(racun("PDVIznos")))
+                    Assert.Equal(CDec(racun("PDVIznos")), CDec(otpremnica("PDVIznos")))
+                    Assert.Equal(CDec(racun("Ambalaza")), CDec(otpremnica("Ambalaza")))
+                End Sub)
+        Finally
+            modSmartOffice.mDevizniRac_Devize = devize
+        End Try
+    End Sub
+
 End Class
