@@ -361,7 +361,7 @@ Public Class frmRacun_Virman_Norm
     End Sub
 
     Private Sub dgvProd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvProd.KeyDown
-        If dgvProd.RowCount = 0 Then Exit Sub
+        If dgvProd.RowCount = 0 OrElse dgvProd.SelectedRows.Count = 0 Then Exit Sub
         If e.KeyCode = Keys.Delete Then
             If XtraMessageBox.Show(ml_string(3639, "JESTE LI SIGURNI?"), ml_string(5597, "BRISANJE PROD ARTIKLA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
             Dim cmd As New SqlCommand("", myConnection)
