@@ -998,28 +998,29 @@ Partial Public Class frmRekapitulacijaDokumenata
                         "Group by MedjusklG.ID,MedjusklG.Otpremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
                 ElseIf vrsta Is rbMedjusklU Then
-                    ' Incoming catering transfers where Otpremno equals the selected value. Marza
-                    ' is VPCInterna − NC here.
+                    ' Incoming catering transfers where Otpremno equals the selected value, filed
+                    ' under the receiving place Dopremno and named after Otpremno, as in the trade
+                    ' and consignment versions. Marza is VPCInterna − NC here.
                     strSQL = "select X.MT,MT.NazivMT, X.IDDok, " & _
                         "X.Datum, X.Broj, X.NC, X.Marza, X.PDV , X.Uk, X.NazivTvrtke " & _
                         "from " & _
-                        "(select MedjusklG.Otpremno as MT, MedjusklG.ID as IDDok, MedjusklG.datum, MedjusklG.RBMedjuskl as Broj, " & _
+                        "(select MedjusklG.Dopremno as MT, MedjusklG.ID as IDDok, MedjusklG.datum, MedjusklG.RBMedjuskl as Broj, " & _
                         "sum(kolicina*NC) as [NC], " & _
                         "(sum(kolicina*VPCInterna)-sum(kolicina*NC)) as [Marza], " & _
                         "sum(kolicina*PDVIznos) as [PDV], " & _
                         "sum(kolicina*VPCInterna) as [uk], " & _
-                        "MT.NazivMT + ' ( ' + MedjusklG.Napomena + ' )' as NazivTvrtke from MedjusklG inner join MedjusklS on MedjusklG.ID=MedjusklS.IDGlave inner join MT on MedjusklG.Dopremno=MT.MT " & _
+                        "MT.NazivMT + ' ( ' + MedjusklG.Napomena + ' )' as NazivTvrtke from MedjusklG inner join MedjusklS on MedjusklG.ID=MedjusklS.IDGlave inner join MT on MedjusklG.Otpremno=MT.MT " & _
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=0 " & stMT & " and MedjusklG.Otpremno=" & cboDobavljac.SelectedValue & " and MedjusklG.Ulaz=1 and MedjusklG.VrstaSkladista='U' " & _
-                        "Group by MedjusklG.ID,MedjusklG.Otpremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena " & _
+                        "Group by MedjusklG.ID,MedjusklG.Dopremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena " & _
                         "UNION ALL " & _
-                        "select MedjusklG.Otpremno as MT, MedjusklG.ID as IDDok, MedjusklG.datum, MedjusklG.RBMedjuskl as Broj, " & _
+                        "select MedjusklG.Dopremno as MT, MedjusklG.ID as IDDok, MedjusklG.datum, MedjusklG.RBMedjuskl as Broj, " & _
                         "0 as NC, " & _
                         "0 as Marza, " & _
                         "0 as PDV, " & _
                         "0 as [uk], " & _
-                        "MT.NazivMT + ' ( ' + MedjusklG.Napomena + ' ) - STORNO' as NazivTvrtke from MedjusklG inner join MedjusklS on MedjusklG.ID=MedjusklS.IDGlave inner join MT on MedjusklG.Dopremno=MT.MT " & _
+                        "MT.NazivMT + ' ( ' + MedjusklG.Napomena + ' ) - STORNO' as NazivTvrtke from MedjusklG inner join MedjusklS on MedjusklG.ID=MedjusklS.IDGlave inner join MT on MedjusklG.Otpremno=MT.MT " & _
                         "where MedjusklG.Datum Between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "' and MedjusklG.Zakljuceno=1 and MedjusklG.Storno=1 " & stMT & " and MedjusklG.Otpremno=" & cboDobavljac.SelectedValue & " and MedjusklG.Ulaz=1 and MedjusklG.VrstaSkladista='U' " & _
-                        "Group by MedjusklG.ID,MedjusklG.Otpremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
+                        "Group by MedjusklG.ID,MedjusklG.Dopremno,MedjusklG.RBMedjuskl, MT.NazivMT, Datum, MedjusklG.Napomena) x " & _
                         "left join MT on X.MT=MT.MT where MT.Aktivan=1 order by MT, Broj"
                 ElseIf vrsta Is rbSastavnice Then
                     ' Catering production with no partner test, the same query as without a
