@@ -63,6 +63,15 @@ Public Class frmRTArtikli
         dtTable.DefaultView.Sort = String.Format(strSortClause, sortColumn, sortDirection)
         Return dtTable.DefaultView.Table
     End Function
+    Private Function BrojZapisaRT() As Integer
+        Dim n As Integer = 0
+        For i As Integer = 0 To dgRTArtikli.Rows.Count - 1
+            If dgRTArtikli.Rows(i).Cells("Barcode").Value <> "0000000000000" Then
+                n = n + 1
+            End If
+        Next i
+        Return n
+    End Function
     ''' <summary>
     ''' Builds the terminal files by RTModel. Model 0 writes fixed-width lines plus a trailer. Model
     ''' 1 writes a count header and two lines per article. Model 2 writes tab-separated MT.txt and
@@ -111,7 +120,7 @@ Public Class frmRTArtikli
 
                             ' The price is scaled by 100, and its text form is cut to six
                             ' characters and padded with spaces to six.
-                            StrCijena = dgRTArtikli.Rows(i).Cells("Cijena").Value * 100
+                            StrCijena = CLng(dgRTArtikli.Rows(i).Cells("Cijena").Value * 100).ToString
                             StrCijena = Trim(StrCijena)
                             StrCijena = Mid(StrCijena, 1, 6)
                             StrCijena = StrCijena.PadRight(6, " ")
@@ -154,9 +163,9 @@ Public Class frmRTArtikli
                 If dgRTArtikli.RowCount > 0 Then
                     Using sw As New System.IO.StreamWriter(lblPathRTUlaz.Text, True)
                         ' Example: 42 rows give "00042 2". PadLeft never truncates, so counts
-                        ' above 99999 widen the field. Zero-barcode rows are counted even though
-                        ' they are skipped.
-                        sw.Write(dgRTArtikli.RowCount.ToString.PadLeft(5, "0") & " " & "2" & vbCrLf)
+                        ' above 99999 widen the field. Zero-barcode rows are skipped and not
+                        ' counted.
+                        sw.Write(BrojZapisaRT().ToString.PadLeft(5, "0") & " " & "2" & vbCrLf)
                         sw.Close()
                     End Using
 
@@ -234,8 +243,8 @@ Public Class frmRTArtikli
                         sw.Write(dtMT.Rows(i)("MT") & vbTab & dtMT.Rows(i)("NazivMT") & vbCrLf)
                         sw.Close()
                     End Using
-                    ' This reuses the bar whose Maximum is the article row count, so i must stay
-                    ' below it.
+                    ' This reuses the bar whose Maximum is the article row count. ProgressChanged
+                    ' caps the value at that Maximum.
                     BackgroundWorker1.ReportProgress(i)
                     Application.DoEvents()
                 Next i
@@ -251,7 +260,7 @@ Public Class frmRTArtikli
                     ' Only this count line is opened with code page 1252. The record writer below
                     ' uses the StreamWriter default encoding.
                     Using sw As New System.IO.StreamWriter(mSmartOfficeTalvenor & "\PT-90\SEND\Artikli.txt", True, System.Text.Encoding.GetEncoding(1252))
-                        sw.Write(CStr(dgRTArtikli.RowCount) & vbCrLf)
+                        sw.Write(CStr(BrojZapisaRT()) & vbCrLf)
                         sw.Close()
                     End Using
 
@@ -261,7 +270,7 @@ Public Class frmRTArtikli
                     Dim IDArtikla As Long = 0
                     Dim DefJedMTR As String = ""
                     For i As Integer = 0 To dgRTArtikli.Rows.Count - 1
-                        ' Skipped rows are still included in the count line written above.
+                        ' Skipped rows are not included in the count line written above.
                         If dgRTArtikli.Rows(i).Cells("Barcode").Value = "0000000000000" Then
 
                         Else
@@ -294,7 +303,7 @@ Public Class frmRTArtikli
     End Sub
 
     Private Sub BackgroundWorker1_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
-        prog1.Value = e.ProgressPercentage
+        prog1.Value = Math.Min(e.ProgressPercentage, prog1.Maximum)
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
@@ -369,7 +378,7 @@ Public Class frmRTArtikli
     ''' row, and the total is then recounted.
     ''' </summary>
     Private Sub dgvOdjeli_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvOdjeli.Click
-        If dgvOdjeli.RowCount > 0 Then
+        If dgvOdjeli.RowCount > 0 AndAlso dgvOdjeli.SelectedRows.Count > 0 Then
             If dgvOdjeli.SelectedRows(0).Cells("OdabirOdjel").Value = True Then
                 dgvOdjeli.SelectedRows(0).Cells("OdabirOdjel").Value = False
             Else
@@ -479,11 +488,17 @@ Public Class frmRTArtikli
     End Sub
 
     Private Sub btnOdznaciSve_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOdznaciSve.Click
+        If BackgroundWorker1.IsBusy Then
+            Exit Sub
+        End If
         ObrisiOdjele()
         dgRTArtikli.DataSource = Nothing
     End Sub
 
     Private Sub btnRTArtikli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRTArtikli.Click
+        If BackgroundWorker1.IsBusy Then
+            Exit Sub
+        End If
         prog1.Visible = True
         prog1.Style = ProgressBarStyle.Marquee
         lblProg1.Visible = True
@@ -581,6 +596,11 @@ Public Class frmRTArtikli
             End If
             Application.DoEvents()
         Catch ex As Exception
+            Try
+                SQLcmdUdaljeniArtikli.CommandText = "IF OBJECT_ID('tempdb..#TempArtTRG1') IS NOT NULL DROP TABLE #TempArtTRG1"
+                SQLcmdUdaljeniArtikli.ExecuteNonQuery()
+            Catch
+            End Try
             Me.Cursor = Cursors.Default
             prog1.Visible = False
             lblProg1.Visible = False
@@ -591,6 +611,7 @@ Public Class frmRTArtikli
         ' This must be set before RunWorkerAsync, since ReportProgress values go up to Count - 1.
         prog1.Maximum = dgRTArtikli.Rows.Count
         prog1.Style = ProgressBarStyle.Blocks
+        mGreska = False
         BackgroundWorker1.RunWorkerAsync()
     End Sub
     Public Sub New()
