@@ -339,4 +339,21 @@ Public Class MasterDataScreenTests
         Assert.Equal(1.9608D, CDec(dt.Rows(0)("PrerStopa")))
     End Sub
 
+    ''' <summary>Rezervacije: a reload enters the first reservation while the selection is cleared, and the fields show that reservation, not the one shown before, so a save or delete acts on it.</summary>
+    <Fact>
+    Public Sub Rezervacije_AReloadShowsTheReservationItEnters()
+        Run("IF NOT EXISTS (SELECT * FROM Brivovik WHERE MT=1 AND BrBrivovik=3) INSERT INTO Brivovik (BrBrivovik, MT, NazivBrivovik, Aktivno) VALUES (3, 1, 'Terasa', 1)")
+        Run("INSERT INTO Rezervacije (MT, Kasa, RB, Ime, Datum, BrojOsoba, Stol) VALUES (1, 3, 1, 'ANA', '2026-03-02 19:00', '2', 4), (1, 3, 2, 'IVO', '2026-03-03 20:00', '6', 9)")
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
+        Dim f = Otvori(New frmRezervacije())
+        f.cboKasa.SelectedValue = 3
+        f.Prikaz()
+        f.dgvRezervacije.CurrentCell = f.dgvRezervacije.Rows(1).Cells("Ime")
+        Assert.Equal("IVO", f.txtIme.Text)
+        f.btnPrikazi.PerformClick()
+        Assert.Equal(0, f.dgvRezervacije.CurrentCell.RowIndex)
+        Assert.Equal("ANA", f.txtIme.Text)
+        Assert.Equal(1D, f.nudRB.Value)
+    End Sub
+
 End Class

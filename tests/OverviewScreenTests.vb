@@ -617,4 +617,24 @@ Public Class OverviewScreenTests
         End Try
     End Sub
 
+    ''' <summary>Rekapitulacija dokumenata, catering, incoming transfers of MT 1: a transfer from MT 2 is filed under MT 1, the receiving place, and named after MT 2.</summary>
+    <Fact>
+    Public Sub RekapitulacijaIncomingCateringTransferIsFiledUnderTheReceivingPlace()
+        NovaBaza()
+        Izvrsi("INSERT INTO MedjusklG (Otpremno, Dopremno, Godina, RBMedjuskl, Datum, Ulaz, Napomena, Zakljuceno, Storno, VrstaSkladista) VALUES (2, 1, 2026, 9, '2026-03-04 10:00:00', 1, 'ULAZ', 1, 0, 'U')")
+        Izvrsi("INSERT INTO MedjusklS (IDGlave, BrStavke, IDArtikla, Kolicina, NC, VPCInterna) SELECT MAX(ID), 1, " & Artikl("S1") & ", 2, 3, 5 FROM MedjusklG")
+
+        Using rekapitulacija As New frmRekapitulacijaDokumenata
+            rekapitulacija.Show()
+            rekapitulacija.rbUgostiteljstvo.Checked = True
+            rekapitulacija.cboMT.SelectedValue = 1L
+            rekapitulacija.rbMedjusklU.Checked = True
+            rekapitulacija.dtpDatumOd.Value = Ozujak
+            rekapitulacija.dtpDatumDo.Value = KrajOzujka
+            rekapitulacija.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(rekapitulacija.dgvRekapitulacija.DataSource, DataTable)
+            Assert.Equal({"1 9 MT 2 ( ULAZ ) 10"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("MT") & " " & r("Broj") & " " & r("NazivTvrtke") & " " & Format(r("Uk"), "0")).ToArray())
+        End Using
+    End Sub
+
 End Class
