@@ -27,6 +27,7 @@ Partial Public Class frmRacun_Virman
         Try
             DT = SelectResult("Select * from Adresar where ID=" & nudIDPartner.Value, Nothing, True)
             If DT.Rows.Count = 0 Then
+                poruka_radim(True, "", "")
                 Exit Sub
             End If
             ' Item returns Object. A DBNull in any of these columns fails the String conversion
