@@ -4,7 +4,7 @@ Partial Public Class frmRacun_Virman
     ''' <summary>
     ''' Builds the list of delivery notes attached to this invoice and shows it in frmCR. It uses
     ''' the issuer header, the logo or letterhead settings, the customer, the dates and the status.
-    ''' Any failure only clears the busy message; no error is shown.
+    ''' Any failure clears the busy message and shows the error.
     ''' </summary>
     Private Sub IspisListeOtpremnica()
         Dim rsKupac As DataTable = Nothing
@@ -254,6 +254,7 @@ Partial Public Class frmRacun_Virman
             frmCR.Show()
         Catch ex As Exception
             poruka_radim(True)
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
