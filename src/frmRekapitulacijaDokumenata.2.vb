@@ -212,6 +212,7 @@ Partial Public Class frmRekapitulacijaDokumenata
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

@@ -1401,9 +1401,10 @@ Partial Public Class frmRekapitulacijaDokumenata
 
         Catch ex As Exception
             ' Any failure while building the SQL, running it or filling the report ends here.
-            ' poruka_radim is called with True and the rest of the block, including showing the
-            ' viewer, is skipped.
+            ' poruka_radim is called with True, the error is shown, and the rest of the block,
+            ' including showing the viewer, is skipped.
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
