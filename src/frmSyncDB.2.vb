@@ -136,7 +136,7 @@ Partial Public Class frmSyncDB
                             Else
                                 Dim conn11 As SqlClient.SqlConnection = SpojiSeNaUdaljenuKonekciju(p.MTDBConn1.ConnectionString, p.MTDBConn2.ConnectionString, cboMT.SelectedValue, cboMT.Text, 0)
                                 If IsNothing(conn11) Then
-                                    Exit Sub
+                                    GoTo PrikaziRazlike
                                 End If
                                 GET_Podaci(1, cboMT.SelectedValue, 0, myConnection, conn11, dtpDatumOd.Value, dtpDatumDo.Value)
                                 GET_Podaci(2, cboMT.SelectedValue, 0, myConnection, conn11, dtpDatumOd.Value, dtpDatumDo.Value)
@@ -158,7 +158,7 @@ Partial Public Class frmSyncDB
                                 ' location database and closes it after that group.
                                 Dim conn12 As SqlClient.SqlConnection = SpojiSeNaUdaljenuKonekciju(p.MTDBConn1.ConnectionString, p.MTDBConn2.ConnectionString, cboMT.SelectedValue, cboMT.Text, 0)
                                 If IsNothing(conn12) Then
-                                    Exit Sub
+                                    GoTo PrikaziRazlike
                                 End If
                                 GET_Podaci(11, cboMT.SelectedValue, 0, conn12, myConnection, dtpDatumOd.Value, dtpDatumDo.Value)
                                 GET_Podaci(12, cboMT.SelectedValue, 0, conn12, myConnection, dtpDatumOd.Value, dtpDatumDo.Value)
@@ -169,7 +169,7 @@ Partial Public Class frmSyncDB
                             Else
                                 Dim conn12 As SqlClient.SqlConnection = SpojiSeNaUdaljenuKonekciju(p.MTDBConn1.ConnectionString, p.MTDBConn2.ConnectionString, cboMT.SelectedValue, cboMT.Text, 0)
                                 If IsNothing(conn12) Then
-                                    Exit Sub
+                                    GoTo PrikaziRazlike
                                 End If
                                 GET_Podaci(11, cboMT.SelectedValue, 0, myConnection, conn12, dtpDatumOd.Value, dtpDatumDo.Value)
                                 GET_Podaci(12, cboMT.SelectedValue, 0, myConnection, conn12, dtpDatumOd.Value, dtpDatumDo.Value)
@@ -183,14 +183,14 @@ Partial Public Class frmSyncDB
                             If p.MT_KALKTRG = True Then
                                 Dim conn13 As SqlClient.SqlConnection = SpojiSeNaUdaljenuKonekciju(p.MTDBConn1.ConnectionString, p.MTDBConn2.ConnectionString, cboMT.SelectedValue, cboMT.Text, 0)
                                 If IsNothing(conn13) Then
-                                    Exit Sub
+                                    GoTo PrikaziRazlike
                                 End If
                                 GET_Podaci(15, cboMT.SelectedValue, 0, conn13, myConnection, dtpDatumOd.Value, dtpDatumDo.Value)
                                 If conn13.State <> ConnectionState.Closed Then conn13.Close()
                             Else
                                 Dim conn13 As SqlClient.SqlConnection = SpojiSeNaUdaljenuKonekciju(p.MTDBConn1.ConnectionString, p.MTDBConn2.ConnectionString, cboMT.SelectedValue, cboMT.Text, 0)
                                 If IsNothing(conn13) Then
-                                    Exit Sub
+                                    GoTo PrikaziRazlike
                                 End If
                                 GET_Podaci(15, cboMT.SelectedValue, 0, myConnection, conn13, dtpDatumOd.Value, dtpDatumDo.Value)
                                 If conn13.State <> ConnectionState.Closed Then conn13.Close()
@@ -200,7 +200,7 @@ Partial Public Class frmSyncDB
                             If p.MT_KALKPRO = True Then
                                 Dim conn14 As SqlClient.SqlConnection = SpojiSeNaUdaljenuKonekciju(p.MTDBConn1.ConnectionString, p.MTDBConn2.ConnectionString, cboMT.SelectedValue, cboMT.Text, 0)
                                 If IsNothing(conn14) Then
-                                    Exit Sub
+                                    GoTo PrikaziRazlike
                                 End If
                                 GET_Podaci(16, cboMT.SelectedValue, 0, conn14, myConnection, dtpDatumOd.Value, dtpDatumDo.Value)
                                 GET_Podaci(17, cboMT.SelectedValue, 0, conn14, myConnection, dtpDatumOd.Value, dtpDatumDo.Value)
@@ -208,7 +208,7 @@ Partial Public Class frmSyncDB
                             Else
                                 Dim conn14 As SqlClient.SqlConnection = SpojiSeNaUdaljenuKonekciju(p.MTDBConn1.ConnectionString, p.MTDBConn2.ConnectionString, cboMT.SelectedValue, cboMT.Text, 0)
                                 If IsNothing(conn14) Then
-                                    Exit Sub
+                                    GoTo PrikaziRazlike
                                 End If
                                 GET_Podaci(16, cboMT.SelectedValue, 0, myConnection, conn14, dtpDatumOd.Value, dtpDatumDo.Value)
                                 GET_Podaci(17, cboMT.SelectedValue, 0, myConnection, conn14, dtpDatumOd.Value, dtpDatumDo.Value)
