@@ -821,11 +821,12 @@ Public Class frmStanjePoIdentifikatorima
             f.SetParameterValue("DatumDo", dtpDatumDo.Value)
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
 
         Catch ex As Exception
-            ' A failure while building the report only resets the wait message; nothing is shown
-            ' to the user.
+            ' A failure while building the report resets the wait message and shows the error.
             poruka_radim(True, "", "")
+            Poruka(ml_string(3334, "GREŠKA - ") & ex.Message)
 
         End Try
     End Sub
