@@ -388,8 +388,8 @@ Partial Public Class frmSkladisnaKartica
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch exc As Exception
-            ' The True form of the call is made only when building or showing the report fails.
             poruka_radim(True, "", "")
             modSmartOffice.Poruka(ml_string(3334, "GREŠKA - ") & exc.Message)
         End Try
