@@ -263,6 +263,7 @@ Public Class frmSlijedivostZaprimanjaRobe
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            modSmartOffice.poruka_radim(True, "", "")
         Catch exFind As Exception
             modSmartOffice.poruka_radim(True, "", "")
             XtraMessageBox.Show(exFind.Message, MLString.ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
