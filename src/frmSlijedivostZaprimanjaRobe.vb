@@ -112,6 +112,7 @@ Public Class frmSlijedivostZaprimanjaRobe
             Dim tbl As DataTable
             tbl = modSmartOffice.SelectResult("Select Naziv from Artikli where ID=" & nudIDArtikla.Value, Nothing, True)
             If tbl.Rows.Count = 0 Then
+                lblArtikl.Text = ""
                 Exit Sub
             Else
                 lblArtikl.Text = tbl.Rows(0)!Naziv
