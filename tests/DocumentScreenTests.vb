@@ -1097,4 +1097,55 @@ Public Class DocumentScreenTests
         End Try
     End Sub
 
+    ''' <summary>Stanje šankova of the main store: the year's stored counts are offered newest first, under NOVA INVENTURA.</summary>
+    <Fact>
+    Public Sub StanjePodsankovaOffersTheStoredCountsNewestFirst()
+        Dim godina As Integer = Date.Today.Year
+        Dim ponuda As String() = Nothing
+        NaEkranu(Of frmStanjePodsankova)(
+            Sub(f)
+                Izvrsi("INSERT INTO InventuraSankG (ID, MT, Sank, Broj, Godina, DatumZaklj) VALUES (1, 1, 0, 1, " & godina & ", '" & godina & "-01-31 20:00:00')")
+                Izvrsi("INSERT INTO InventuraSankG (ID, MT, Sank, Broj, Godina, DatumZaklj) VALUES (2, 1, 0, 2, " & godina & ", '" & godina & "-02-01 20:00:00')")
+            End Sub,
+            Sub(f, partner)
+                ponuda = f.cboStareInventure.Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("DatumZaklj"))).ToArray()
+            End Sub,
+            Sub(ishod)
+                Assert.True(ponuda IsNot Nothing, ishod.ToString())
+                Assert.Equal({"NOVA INVENTURA", "01.02." & godina & " 20:00:00", "31.01." & godina & " 20:00:00"}, ponuda)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Stanje šankova zbirno shown for last year (a main-store count) and then for this year, which
+    ''' has only a bar's count: the main store's count of last year is not added to this year's totals.
+    ''' </summary>
+    <Fact>
+    Public Sub StanjeSankovaZbirnoOfAYearWithoutAMainStoreCountLeavesOutLastYearsCount()
+        Dim godina As Integer = Date.Today.Year
+        Dim stanje As DataTable = Nothing
+        NaEkranu(Of frmStanjeSankovaZbirno)(
+            Sub(f)
+                Izvrsi("INSERT INTO Podsankovi (MT, ID, Naziv) VALUES (1, 1, 'ŠANK 1')")
+                Izvrsi("INSERT INTO InventuraSankG (ID, MT, Sank, Broj, Godina, DatumZaklj) VALUES (1, 1, 0, 1, " & godina - 1 & ", '" & godina - 1 & "-12-31 20:00:00')")
+                Izvrsi("INSERT INTO InventuraSankS (ID, BrStavke, IDArtikla, Popis) VALUES (1, 1, " & Artikl("S1") & ", 5)")
+                Izvrsi("INSERT INTO InventuraSankG (ID, MT, Sank, Broj, Godina, DatumZaklj) VALUES (2, 1, 1, 1, " & godina & ", '" & godina & "-01-31 20:00:00')")
+                Izvrsi("INSERT INTO InventuraSankS (ID, BrStavke, IDArtikla, Popis) VALUES (2, 1, " & Artikl("S1") & ", 2)")
+            End Sub,
+            Sub(f, partner)
+                f.cboMT.SelectedValue = 1L
+                f.nudGodina.Value = godina - 1
+                f.btnPrikaziSankove.PerformClick()
+                f.nudGodina.Value = godina
+                f.btnPrikaziSankove.PerformClick()
+                f.btnPrikazi.PerformClick()
+                stanje = TryCast(f.dgv.DataSource, DataTable)
+            End Sub,
+            Sub(ishod)
+                Assert.True(stanje IsNot Nothing AndAlso stanje.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(0D, CDec(stanje.Rows(0)("Stanje0")))
+                Assert.Equal(2D, CDec(stanje.Rows(0)("Uk")))
+            End Sub)
+    End Sub
+
 End Class
