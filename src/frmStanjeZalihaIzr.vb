@@ -517,7 +517,7 @@ Public Class frmStanjeZalihaIzr
     ''' warehouse type changes. The radio button that becomes unchecked fires this as well.
     ''' </summary>
     Private Sub rbTrgovina_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbTrgovina.CheckedChanged
-        txtEAN.Enabled = True
+        txtEAN.Enabled = chkArtikl.Checked
         txtEAN.Clear()
         If chkArtikl.Checked = True Then
             lblNazivArtikla.Text = ""
@@ -611,7 +611,7 @@ Public Class frmStanjeZalihaIzr
         dgv.ClearSelection()
     End Sub
     Private Sub rbUgo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbUgo.CheckedChanged
-        txtEAN.Enabled = True
+        txtEAN.Enabled = chkArtikl.Checked
         txtEAN.Clear()
         If chkArtikl.Checked = True Then
             lblNazivArtikla.Text = ""
