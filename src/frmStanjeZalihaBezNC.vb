@@ -416,7 +416,7 @@ Public Class frmStanjeZalihaBezNC
     ''' two types.
     ''' </summary>
     Private Sub rbTrgovina_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbTrgovina.CheckedChanged
-        txtEAN.Enabled = True
+        txtEAN.Enabled = chkArtikl.Checked
         txtEAN.Clear()
         If chkArtikl.Checked = True Then
             lblNazivArtikla.Text = ""
@@ -485,7 +485,7 @@ Public Class frmStanjeZalihaBezNC
     ''' the two buttons.
     ''' </summary>
     Private Sub rbUgo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbUgo.CheckedChanged
-        txtEAN.Enabled = True
+        txtEAN.Enabled = chkArtikl.Checked
         txtEAN.Clear()
         If chkArtikl.Checked = True Then
             lblNazivArtikla.Text = ""
