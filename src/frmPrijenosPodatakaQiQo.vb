@@ -56,7 +56,7 @@ Public Class frmPrijenosPodatakaQiQo
     End Sub
 
     Private Sub btnPrijenosPodatakaNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrijenosPodatakaNew.Click
-        If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = Windows.Forms.DialogResult.No Then Exit Sub
+        If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then Exit Sub
         ' Every exit below calls poruka_radim(True, ...) to match this call, and a new early exit
         ' must do the same.
         poruka_radim(False, "", "")
