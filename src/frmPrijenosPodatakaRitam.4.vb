@@ -7,7 +7,7 @@ Partial Public Class frmPrijenosPodatakaRitam
 #Region "SQL parameteri"
     Private Sub btn_prijenos_ufaifa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_prijenos_ufaifa.Click
 
-        If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5319, "PRIJENOS PODATAKA"), Windows.Forms.MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = Windows.Forms.DialogResult.No Then Exit Sub
+        If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5319, "PRIJENOS PODATAKA"), Windows.Forms.MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then Exit Sub
 
         poruka_radim(False, "", "")
         Application.DoEvents()
