@@ -5,7 +5,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
 
   Private Sub btnPrijenosPodataka_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrijenosPodataka.Click
     ' Only an explicit No cancels; any other result goes on to the export.
-    If XtraMessageBox.Show(MLString.ml_string(3310, "JESTE LI SIGURNI ?"), MLString.ml_string(5299, "PRIJENOS PODATAKA SYVEREL"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = Windows.Forms.DialogResult.No Then
+    If XtraMessageBox.Show(MLString.ml_string(3310, "JESTE LI SIGURNI ?"), MLString.ml_string(5299, "PRIJENOS PODATAKA SYVEREL"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then
       Exit Sub
     End If
 
