@@ -78,7 +78,7 @@ Public Class frmPrijenosPodatakaWand
     ''' </summary>
     Private Sub btnPrijenosPodatakaNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrijenosPodatakaNew.Click
 
-        If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = Windows.Forms.DialogResult.No Then
+        If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
 
