@@ -306,10 +306,11 @@ Partial Public Class frmPreradaUGO
     End Sub
 
     Private Sub dgvArtikli_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvArtikli.KeyDown
-        If Not SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!")) : Exit Sub
+        If e.KeyCode = Keys.Delete AndAlso Not SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!")) : Exit Sub
         If e.KeyCode = Keys.Delete Then
             ' Lines can be removed only while btnZakljuci is enabled and a grid row is selected.
             If Not btnZakljuci.Enabled Or dgvArtikli.RowCount = 0 Or dgvArtikli.SelectedRows.Count = 0 Then Exit Sub
+            If Not DozvolaOK(120, gUserID, True) Then Exit Sub
             If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(3361, "BRISANJE STAVKE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = vbNo Then Exit Sub
             Dim trans As SqlTransaction = Nothing
             Try
