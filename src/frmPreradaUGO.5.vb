@@ -281,6 +281,7 @@ Partial Public Class frmPreradaUGO
 
     Private Sub btnUpdateGlave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUpdateGlave.Click
         If Not SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!")) : Exit Sub
+        If Not DozvolaOK(120, gUserID, True) Then Exit Sub
         Try
             Dim cmd As SqlCommand
             Dim sql As String
