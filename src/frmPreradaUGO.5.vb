@@ -240,6 +240,7 @@ Partial Public Class frmPreradaUGO
             End If
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4258, "GREŠKA PRI PRIKAZU STAVKE"), ml_string(5273, "UGOSTITELJSKA SASTAVNICA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            NovaStavka()
         End Try
     End Sub
 
