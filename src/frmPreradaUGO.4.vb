@@ -91,6 +91,7 @@ Partial Public Class frmPreradaUGO
                 Exit Sub
             End If
             Dim noviID As Long = 0
+            Dim upisanaStavka As Boolean = False
             Try
 
                 If nudIDProizvodnje.Value = 0 Then
@@ -201,6 +202,7 @@ Partial Public Class frmPreradaUGO
                         cmd.Parameters.AddWithValue("@EAN", txtEAN.Text)
                         cmd.Parameters.AddWithValue("@NazivArtikla", lblNazivArtikla.Text)
                         cmd.ExecuteNonQuery()
+                        upisanaStavka = True
                         '' === unos redaka sastavnice == OK
                         If Not IsNothing(dtNC) Then
                             For j As Integer = 0 To dtNC.Rows.Count - 1
@@ -218,6 +220,7 @@ Partial Public Class frmPreradaUGO
                                 cmd.ExecuteNonQuery()
                             Next
                         End If
+                        upisanaStavka = False
                     Else
                         ' Decimals are inserted as literals, so the culture's comma is replaced by
                         ' a dot. For example, 1,5 becomes 1.5.
@@ -238,7 +241,7 @@ Partial Public Class frmPreradaUGO
                 txtEAN.Focus()
             Catch ex As Exception
                 ' On an error the message is shown and the form keeps its values, except that a
-                ' new document left incomplete is removed and its ID cleared.
+                ' new document or a new line left incomplete is removed and the new ID cleared.
                 If noviID <> 0 Then
                     Try
                         cmd.Parameters.Clear()
@@ -246,6 +249,15 @@ Partial Public Class frmPreradaUGO
                         cmd.Parameters.AddWithValue("@ID", noviID)
                         cmd.ExecuteNonQuery()
                         nudIDProizvodnje.Value = 0
+                    Catch
+                    End Try
+                ElseIf upisanaStavka Then
+                    Try
+                        cmd.Parameters.Clear()
+                        cmd.CommandText = "DELETE FROM ProizvodnjaN WHERE ID=@ID AND BrStavke=@RB; DELETE FROM ProizvodnjaS WHERE IDGlave=@ID AND BrStavke=@RB"
+                        cmd.Parameters.AddWithValue("@ID", CLng(nudIDProizvodnje.Value))
+                        cmd.Parameters.AddWithValue("@RB", CLng(nudRB.Value))
+                        cmd.ExecuteNonQuery()
                     Catch
                     End Try
                 End If
