@@ -40,6 +40,7 @@ Partial Public Class frmPrijenosPodatakaRitam
         ' already written stay where they are, and the Catch shows ex.Message. A False result from
         ' ExportToExcel is not an exception: it gets its own message box and the run carries on
         ' with the next section.
+        Dim greskaExporta As Boolean = False
         Try
 
             ' Each table stays Nothing unless its section is picked. dt1010 serves both FinPregled
@@ -271,8 +272,9 @@ Partial Public Class frmPrijenosPodatakaRitam
                         If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") + "\MT " + cboMT.Text + " od " + Format(dtpOd.Value, "dd.MM.yyyy") + " do " + _
                             Format(dtpDo.Value, "dd.MM.yyyy") + " FinPregled.xls", dtTemp, "FinPregled", sResx1) Then
                             ' After this box the method goes on with the next section, and the
-                            ' final success message still appears at the end.
+                            ' final success message is left out.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, ml_string(4961, "FinPregled"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            greskaExporta = True
                         End If
                     End If
 
@@ -746,6 +748,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                             ' own title source, so the section whose export failed can be told
                             ' from the box alone.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, ml_string(5347, "FinPregledPorezi"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            greskaExporta = True
                         End If
                     End If
 
@@ -924,6 +927,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                             ' The box title here is the literal "Trosak", not an ml_string lookup,
                             ' so it does not follow the language setting.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, "Trosak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            greskaExporta = True
                         End If
                     End If
 
@@ -1088,6 +1092,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                             Format(dtpDo.Value, "dd.MM.yyyy") + " MSI.xls", dtTemp, "MSI", sResx1) Then
                             ' The box title comes from ml_string 2062.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, ml_string(2062, "MSI"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            greskaExporta = True
                         End If
                     End If
 
@@ -1249,6 +1254,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                             Format(dtpDo.Value, "dd.MM.yyyy") + " MSU.xls", dtTemp, "MSU", sResx1) Then
                             ' The box title comes from ml_string 2061.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, ml_string(2061, "MSU"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            greskaExporta = True
                         End If
                     End If
 
@@ -1736,6 +1742,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                             Format(dtpDo.Value, "dd.MM.yyyy") + " Primke.xls", dtTemp, "Primke", sResx1) Then
                             ' The box title here is the literal "Primke", not an ml_string lookup.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, "Primke", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            greskaExporta = True
                         End If
                     End If
 
@@ -1886,6 +1893,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                             Format(dtpDo.Value, "dd.MM.yyyy") + " Povrat.xls", dtTemp, "Povrat", sResx1) Then
                             ' The box title comes from ml_string 1997.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, ml_string(1997, "Povrat"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            greskaExporta = True
                         End If
                     End If
 
@@ -2031,6 +2039,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                             Format(dtpDo.Value, "dd.MM.yyyy") + " Otpis.xls", dtTemp, "Otpis", sResx1) Then
                             ' The box title comes from ml_string 580.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, ml_string(580, "Otpis"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            greskaExporta = True
                         End If
                     End If
 
@@ -2205,6 +2214,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                             ' The box title uses the same ml_string 2420 text that selected this
                             ' section.
                             XtraMessageBox.Show(ml_string(4960, "GREŠKA PRI EXPORTU U EXCEL") & vbNewLine & vbNewLine & sResx1, ml_string(2420, "Fakturirano"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            greskaExporta = True
                         End If
                     End If
 
@@ -2214,9 +2224,9 @@ Partial Public Class frmPrijenosPodatakaRitam
             'KRAJ provjere i eksportiranja u Excel
 
             poruka_radim(True, "", "")
-            ' This message appears whenever no exception was thrown. That includes runs where an
-            ' export reported False or where no section wrote a file.
-            XtraMessageBox.Show(ml_string(5348, "PRIJENOS PODATAKA USPJEŠNO ZAVRŠEN."), ml_string(5349, "PRIJENOS PODATAKA RITAM"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ' This message appears when no exception was thrown and no export reported False, also
+            ' when no section wrote a file.
+            If Not greskaExporta Then XtraMessageBox.Show(ml_string(5348, "PRIJENOS PODATAKA USPJEŠNO ZAVRŠEN."), ml_string(5349, "PRIJENOS PODATAKA RITAM"), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Catch ex As Exception
             ' The True call is repeated here so the error path ends in the same state as the
