@@ -30,8 +30,8 @@ Partial Public Class frmPrijenosPodatakaRitam
     End Sub
 
     ''' <summary>
-    ''' Exports booked entries for each selected document type, then reports success. Any exception
-    ''' stops the remaining types, and files already written stay on disk.
+    ''' Exports booked entries for each selected document type, then reports success unless an export
+    ''' failed. Any exception stops the remaining types, and files already written stay on disk.
     ''' </summary>
     Private Sub btnPrijenosPodatakaNew_Click(sender As Object, e As EventArgs) Handles btnPrijenosPodatakaNew.Click
         If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then Exit Sub
@@ -47,6 +47,7 @@ Partial Public Class frmPrijenosPodatakaRitam
 
         ' Collects lines from every document type for the single SYNESIS file.
         Dim strBuilder As New StringBuilder
+        Dim greskaExporta As Boolean = False
 
         Try
             Dim MyVRD As DataTable, MyDataTable As DataTable
@@ -253,6 +254,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                                         ' dd.MM.yyyy do dd.MM.yyyyPRM.xls".
                                         If Not ExportToExcel(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") & "\MT " & cboMT.Text & " od " & Format(dtpOd.Value, "dd.MM.yyyy") & " do " & Format(dtpDo.Value, "dd.MM.yyyy") & NazivDatoteke & ".xls", l_MyDataTable, NazivDatoteke, l_Err) Then
                                             XtraMessageBox.Show("GREŠKA PRI EXPORTU U EXCEL" & vbNewLine & vbNewLine & l_Err, "FinPregled", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                            greskaExporta = True
                                         End If
                                     Else
                                         ' Only PRM gets the cost centre and date range in its
@@ -261,6 +263,7 @@ Partial Public Class frmPrijenosPodatakaRitam
                                         ' code page 1250.
                                         If Not ExportToCSV(GetSetting("Bratenex", "OM", "ExportRitamLokacija", mSmartOfficeTalvenor & "\Ritam") & "\" & If(NazivDatoteke = "PRM", "\MT " & cboMT.Text & " od " & Format(dtpOd.Value, "dd.MM.yyyy") & " do " & Format(dtpDo.Value, "dd.MM.yyyy") & NazivDatoteke, NazivDatoteke) & ".csv", l_MyDataTable, NazivDatoteke, l_Err, Encoding.GetEncoding(1250)) Then
                                             XtraMessageBox.Show("GREŠKA PRI EXPORTU U CSV" & vbNewLine & vbNewLine & l_Err, "FinPregled", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                            greskaExporta = True
                                         End If
                                     End If
 
@@ -310,7 +313,7 @@ Partial Public Class frmPrijenosPodatakaRitam
 
             poruka_radim(True, "", "")
 
-            XtraMessageBox.Show(ml_string(5344, "Prijenos podataka je uspješno završen !"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If Not greskaExporta Then XtraMessageBox.Show(ml_string(5344, "Prijenos podataka je uspješno završen !"), ml_string(5319, "PRIJENOS PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Catch ex As Exception
             poruka_radim(True, "", "")
