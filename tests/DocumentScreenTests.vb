@@ -1148,4 +1148,58 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Pretvorba pristiglih podataka turns one line of an arrived trade transfer into a catering
+    ''' article: only that line leaves the arrived document; its other line of the same article stays.
+    ''' </summary>
+    <Fact>
+    Public Sub PretvorbaPristiglihPodatakaTakesOnlyTheConvertedLine()
+        Dim id As Long
+        NaEkranu(Of frmPretvorbaPristigliPodaci)(
+            Sub(f)
+                Izvrsi("INSERT INTO MedjusklG (Otpremno, Dopremno, Godina, RBMedjuskl, Datum, Ulaz, VrstaSkladista, Z) VALUES (2, 1, 2026, 4, '2026-03-10', 1, 'T', 1)")
+                id = CLng(Vrijednost("SELECT MAX(ID) FROM MedjusklG"))
+                Izvrsi("INSERT INTO MedjusklS (IDGlave, BrStavke, IDArtikla, Kolicina) VALUES (" & id & ", 1, " & Artikl("S1") & ", 2)")
+                Izvrsi("INSERT INTO MedjusklS (IDGlave, BrStavke, IDArtikla, Kolicina) VALUES (" & id & ", 2, " & Artikl("S1") & ", 3)")
+                f.nudIDDokumenta.Value = id
+            End Sub,
+            Sub(f, partner)
+                f.dgv1.DataSource = Tablica("SELECT IDArtikla AS IDArtiklaTRG, Kolicina AS KolicinaTRG FROM MedjusklS WHERE IDGlave = " & id & " ORDER BY BrStavke")
+                f.dgv1.Rows(1).Cells("IDArtiklaUGO").Value = Artikl("S2")
+                f.dgv1.Rows(1).Cells("KolicinaUGO").Value = 3D
+                f.btnZakljuci.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Dim ostalo As DataTable = Tablica("SELECT Kolicina FROM MedjusklS WHERE IDGlave = " & id)
+                Assert.True(ostalo.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(2D, CDec(ostalo.Rows(0)(0)))
+                Assert.Equal(3D, CDec(Vrijednost("SELECT Kolicina FROM MedjusklS WHERE IDGlave <> " & id & " AND IDArtikla = " & Artikl("S2"))))
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A trade bill of materials (Prerada) whose component has no EAN, closed with negative stock
+    ''' not allowed and none of that component in stock: it is listed and the document stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub PreradaCloseChecksAComponentWithoutAnEAN()
+        NaEkranu(Of frmPrerada)(
+            Sub(f)
+                SaveSetting("Bratenex", "OM", "NedozvoljenOdlazakUminus", "1")
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('SOL', 9, 1, 'K2', 1, 1, 0, 0)")
+                Izvrsi("INSERT INTO ProizvodnjaG (MT, Godina, BrojProizvodnje, VrstaSkladista, Datum, Z) VALUES (1, " & Date.Today.Year & ", 1, 'T', '" & Format(Date.Today, "yyyy-MM-dd") & "', 1)")
+                Izvrsi("INSERT INTO ProizvodnjaS (IDGlave, BrStavke, IDArtikla, Kolicina, NazivArtikla) SELECT MAX(ID), 1, " & Artikl("S1") & ", 2, 'SOK' FROM ProizvodnjaG")
+                Izvrsi("INSERT INTO ProizvodnjaN (ID, BrStavke, Kolicina, IDArtikla, IDSastojka, NormativNetto, NormativBrutto, NazivSastojka) SELECT MAX(ID), 1, 2, " & Artikl("S1") & ", " & Artikl("K2") & ", 0.5, 0.5, 'SOL' FROM ProizvodnjaG")
+            End Sub,
+            Sub(f, partner)
+                f.nudBroj.Value = 1
+                f.btnZakljuci.PerformClick()
+            End Sub,
+            Sub(ishod)
+                SmartOffice.My.MyProject.Forms.frmArtikliUMinusu = Nothing
+                Assert.False(CBool(Vrijednost("SELECT Zakljuceno FROM ProizvodnjaG")), ishod.ToString())
+                Assert.Contains("frmArtikliUMinusu", ishod.Otvoreno)
+            End Sub)
+    End Sub
+
 End Class
