@@ -12,7 +12,7 @@ Partial Public Class frmRacun_Virman
     Private Sub IspisOtpremnica()
         Dim SaCijenom As Boolean = False
         ' Any answer other than Yes prints the note without prices.
-        If XtraMessageBox.Show(ml_string(5554, "ŽELITE LI ISPIS SA CIJENOM ?"), ml_string(5555, "ISPIS OTPREMNICE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = Windows.Forms.DialogResult.Yes Then
+        If XtraMessageBox.Show(ml_string(5554, "ŽELITE LI ISPIS SA CIJENOM ?"), ml_string(5555, "ISPIS OTPREMNICE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
             SaCijenom = True
         Else
             SaCijenom = False
