@@ -99,7 +99,7 @@ Public Class frmAzuriranjeMaticnihDrugeDrzave
         If Not l_checked Then
             XtraMessageBox.Show(MLString.ml_string(3581, "ODABERITE KONEKCIJU PODUZEĆA !"), MLString.ml_string(3582, "AŽURIRANJE PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
-            Dim mAzurirati = XtraMessageBox.Show(MLString.ml_string(3583, "JESTE LI SIGURNI !"), MLString.ml_string(3582, "AŽURIRANJE PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3)
+            Dim mAzurirati = XtraMessageBox.Show(MLString.ml_string(3583, "JESTE LI SIGURNI !"), MLString.ml_string(3582, "AŽURIRANJE PODATAKA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
             If mAzurirati = Windows.Forms.DialogResult.No Then
                 Exit Sub
             End If
