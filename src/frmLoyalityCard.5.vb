@@ -219,7 +219,7 @@ Partial Public Class frmLoyalityCard
         Dim sQuery As String = ""
 
         ' Only an explicit No cancels. Any other result goes on to the delete.
-        If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(3412, "BRISANJE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = DialogResult.No Then
+        If XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(3412, "BRISANJE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.No Then
             Exit Sub
         End If
 
