@@ -69,7 +69,7 @@ Public Class frmPocetnoStanje
         End If
 
         ' Only No cancels. Any other result goes on to creation.
-        If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4815, "OVA PROCEDURA ĆE KREIRATI TRGOVAČKU I/ILI UGOSTITELJSKU INVENTURU TE POČETNO STANJE ZA ") & nudGodina.Value & ml_string(4816, " GODINU.") & vbCrLf & vbCrLf & ml_string(4817, "JESTE LI SIGURNI DA ŽELITE KREIRATI POČETNO STANJE ZA ") & nudGodina.Value & ml_string(4818, " GODINU ?"), ml_string(4819, "KREIRANJE POČETNOG STANJA ZA ") & nudGodina.Value & ml_string(4820, " GODINU"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = DialogResult.No Then
+        If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4815, "OVA PROCEDURA ĆE KREIRATI TRGOVAČKU I/ILI UGOSTITELJSKU INVENTURU TE POČETNO STANJE ZA ") & nudGodina.Value & ml_string(4816, " GODINU.") & vbCrLf & vbCrLf & ml_string(4817, "JESTE LI SIGURNI DA ŽELITE KREIRATI POČETNO STANJE ZA ") & nudGodina.Value & ml_string(4818, " GODINU ?"), ml_string(4819, "KREIRANJE POČETNOG STANJA ZA ") & nudGodina.Value & ml_string(4820, " GODINU"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.No Then
             Exit Sub
         End If
 
