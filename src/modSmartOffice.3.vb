@@ -602,7 +602,7 @@ Partial Module modSmartOffice
                 Dim SaCijenom As Boolean = False
                 ' The price question is asked before the header is read, so it appears even when
                 ' the document row is missing. Any answer other than Yes prints without prices.
-                If DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(5554, "ŽELITE LI ISPIS SA CIJENOM ?"), MLString.ml_string(5555, "ISPIS OTPREMNICE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = DialogResult.Yes Then
+                If DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(5554, "ŽELITE LI ISPIS SA CIJENOM ?"), MLString.ml_string(5555, "ISPIS OTPREMNICE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
                     SaCijenom = True
                 Else
                     SaCijenom = False
