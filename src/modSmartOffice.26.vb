@@ -33,7 +33,7 @@ Partial Module modSmartOffice
         Dim odgovor As DialogResult
         ' ID 0 means the product was never saved, so nothing is queried or deleted.
         If mIDArtikla = 0 Then DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(6274, "BRISATI MOŽETE ARTIKL KOJI JE UNEŠEN U SUSTAV!"), ml_string(6275, "BRISANJE ARTIKLA"), MessageBoxButtons.OK, MessageBoxIcon.Information) : Return True : Exit Function
-        odgovor = DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3639, "JESTE LI SIGURNI?"), ml_string(6275, "BRISANJE ARTIKLA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3)
+        odgovor = DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3639, "JESTE LI SIGURNI?"), ml_string(6275, "BRISANJE ARTIKLA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
         ' Only an explicit No cancels; any other result continues into the checks.
         If odgovor <> Windows.Forms.DialogResult.No Then
             Dim query As String = ""
