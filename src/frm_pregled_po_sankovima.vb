@@ -118,6 +118,12 @@ Public Class frm_pregled_po_sankovima
         Catch ex As Exception
 
         End Try
+        ' SelectDSFromSP returns Nothing when the procedure fails; the error is then shown and the
+        ' grid is left as it was.
+        If dsPromet Is Nothing Then
+            XtraMessageBox.Show(ml_string(3406, "GREŠKA PRI UČITAVANJU PODATAKA !"), "PREGLED PROMETA PO ŠANKOVIMA", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         ' Grid columns bind by DataPropertyName, so the procedure's column names, such as stopapdv
         ' and stopapp, must match.
         DataGridView1.DataSource = dsPromet.Tables(0)
