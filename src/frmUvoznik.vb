@@ -49,6 +49,8 @@ Public Class frmUvoznik
             Poruka(ml_string(3287, "MATIČNI PODACI SE DEFINIRAJU NA GLAVNOJ BAZI PODATAKA!")) : Application.DoEvents() : Exit Sub
         End If
 
+        If nudID.Value = 0 And Len(Trim(txtNaziv.Text)) = 0 Then Exit Sub
+
         Dim sSql As String = ""
         Dim myCommand As New SqlClient.SqlCommand("", myConnection)
         Try
