@@ -43,6 +43,7 @@ Public Class frmZemljaPodrijetla
             Application.DoEvents()
             Exit Sub
         End If
+        If Me.nudID.Value = 0 And Len(Trim(Me.txtNaziv.Text)) = 0 Then Exit Sub
         Dim s As String
         s = ""
         Dim cm As New SqlClient.SqlCommand("", myConnection)
@@ -96,6 +97,7 @@ Public Class frmZemljaPodrijetla
             Application.DoEvents()
             Exit Sub
         End If
+        If Me.nudID.Value = 0 Then Exit Sub
         ' The dialog offers only Yes and No, so everything past this point runs only on Yes.
         If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3310, "JESTE LI SIGURNI ?"), ml_string(3412, "BRISANJE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
             Exit Sub
