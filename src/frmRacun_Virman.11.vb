@@ -25,8 +25,8 @@ Partial Public Class frmRacun_Virman
         End Try
         Try
             TabPartneri = SelectResult("Select * from Adresar where ID=" & nudIDPartner.Value)
-            ' With no matching partner row the method returns without showing a report.
-            If TabPartneri.Rows.Count = 0 Then Exit Sub
+            ' With no matching partner row the busy message is cleared and no report is shown.
+            If TabPartneri.Rows.Count = 0 Then poruka_radim(True) : Exit Sub
             ' CStr throws on a NULL column, which ends in the catch block with no report.
             Dim NazivKupca As String = CStr(TabPartneri.Rows(0)("NazivTvrtke"))
             Dim AdresaKupca As String = CStr(TabPartneri.Rows(0)("Adresa"))
