@@ -284,6 +284,7 @@ Partial Public Class frmRacun_Virman
                 CRrptOtpremnicaNew.Section3.ReportObjects("VPC1").Width = 0
             End If
             ' frmCR is shown modeless and maximized. This method returns at once.
+            poruka_radim(True)
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
 #End Region
