@@ -153,7 +153,7 @@ Partial Public Class frmRacun_Virman
                                     ' The early exit skips the final poruka_radim(True) call, so
                                     ' it is made here.
                                     Call poruka_radim(True)
-                                    cmdJoinBrojFakture.Transaction.Rollback()
+                                    If cmdJoinBrojFakture.Transaction IsNot Nothing Then cmdJoinBrojFakture.Transaction.Rollback()
                                     XtraMessageBox.Show(MLString.ml_string(4836, "GREŠKA KOD SNIMANJA GLAVE DOKUMENTA !"), MLString.ml_string(4837, "UNOS GLAVE"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                     Exit Sub
                                 End Try
@@ -203,7 +203,7 @@ Partial Public Class frmRacun_Virman
                                 cmdJoinBrojFakture.Transaction.Commit()
                             Catch ex As Exception
                                 Call poruka_radim(True)
-                                cmdJoinBrojFakture.Transaction.Rollback()
+                                If cmdJoinBrojFakture.Transaction IsNot Nothing Then cmdJoinBrojFakture.Transaction.Rollback()
                                 XtraMessageBox.Show(MLString.ml_string(4838, "GREŠKA KOD SNIMANJA STAVKE DOKUMENTA !"), MLString.ml_string(4839, "UNOS STAVKE"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                 Exit Sub
                             End Try
