@@ -295,4 +295,15 @@ Public Class ListScreenTests
         Assert.True(prije = Tablica("SELECT * FROM Proizvodjac").Rows.Count, Obavijesti())
     End Sub
 
+    ''' <summary>Save on an empty Zemlja podrijetla screen (no name, no row picked) writes no blank country of origin.</summary>
+    <Fact>
+    Public Sub ZemljaPodrijetla_SaveWithNoNameAndNoRowWritesNothing()
+        SaveSetting("Bratenex", "OM", "Aplikacija", "0")
+        Dim f = Otvori(New frmZemljaPodrijetla())
+        Dim prije = Tablica("SELECT * FROM ZemljaPodrijetla").Rows.Count
+        f.btnSpremi.PerformClick()
+        Application.DoEvents()
+        Assert.True(prije = Tablica("SELECT * FROM ZemljaPodrijetla").Rows.Count, Obavijesti())
+    End Sub
+
 End Class
