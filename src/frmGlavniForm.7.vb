@@ -82,7 +82,7 @@ Partial Public Class frmGlavniForm
                                                       MLString.ml_string(5926, "KREIRANJE EAN-A"), _
                                                       MessageBoxButtons.YesNo, _
                                                       MessageBoxIcon.Question, _
-                                                      MessageBoxDefaultButton.Button3) = Windows.Forms.DialogResult.No Then
+                                                      MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then
             Exit Sub
         Else
             Try
