@@ -217,13 +217,13 @@ Partial Public Class frmPrimkaTrg
                 _dtArtikliUMinusu.Columns.Add(_ZalihaMinus)
                 _dtArtikliUMinusu.Columns.Add(_Kolicina)
 
-                ' Quantities are summed per EAN and article, so repeated lines are checked as one
-                ' total.
-                _rsPrimke = SelectResult(" Select PrimkeS.EAN, case when " & _
+                ' Quantities are summed per article, so repeated lines, under one EAN or several,
+                ' are checked as one total.
+                _rsPrimke = SelectResult(" Select MIN(PrimkeS.EAN) as EAN, case when " & _
                                          "Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else " & _
                                          "Artikli.Naziv end as Naziv, SUM(PrimkeS.Kolicina) as Kolicina,PrimkeS.IDArtikla from PrimkeS inner join Artikli on " & _
                                          "Artikli.ID = PrimkeS.IDArtikla where PrimkeS.IDGlave = " & nudIDPrimke.Value & _
-                                         " group by PrimkeS.EAN,Artikli.Naziv,PrimkeS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
+                                         " group by Artikli.Naziv,PrimkeS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
 
                 For i As Integer = 0 To _rsPrimke.Rows.Count - 1
                     ' Stock is read as of the current time, not the receipt's date.
