@@ -89,29 +89,29 @@ Partial Module modSmartOffice
             Zaliha = SelectFromSP("StanjeBezNC", param, Nothing)
 
 
-            ' Document lines are summed per EAN and item, so one item with two EANs gives two
-            ' rows. Each row is compared against the item's whole balance on its own.
+            ' Document lines are summed per item, so one item under several EANs gives one row,
+            ' compared against the item's whole balance.
             If vrstadok = "PRM" Then
                 ' The name shows the code in brackets when Sifra is not empty, e.g. Naziv "X" and
                 ' Sifra "7" give "X( 7 )".
-                Primkes = SelectResult(" Select PrimkeS.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(PrimkeS.Kolicina) as Kolicina,PrimkeS.IDArtikla from PrimkeS inner " &
-                "join Artikli on Artikli.ID = PrimkeS.IDArtikla where PrimkeS.IDGlave = " & iddok & " group by PrimkeS.EAN,Artikli.Naziv,PrimkeS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
+                Primkes = SelectResult(" Select MIN(PrimkeS.EAN) as EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(PrimkeS.Kolicina) as Kolicina,PrimkeS.IDArtikla from PrimkeS inner " &
+                "join Artikli on Artikli.ID = PrimkeS.IDArtikla where PrimkeS.IDGlave = " & iddok & " group by Artikli.Naziv,PrimkeS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
             ElseIf vrstadok = "OTPIS" Then
-                Primkes = SelectResult(" Select OtpisS.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(OtpisS.Kolicina) as Kolicina,OtpisS.IDArtikla from OtpisS inner " &
-                "join Artikli on Artikli.ID = OtpisS.IDArtikla where OtpisS.IDGlave = " & iddok & " group by OtpisS.EAN,Artikli.Naziv,OtpisS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
+                Primkes = SelectResult(" Select MIN(OtpisS.EAN) as EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(OtpisS.Kolicina) as Kolicina,OtpisS.IDArtikla from OtpisS inner " &
+                "join Artikli on Artikli.ID = OtpisS.IDArtikla where OtpisS.IDGlave = " & iddok & " group by Artikli.Naziv,OtpisS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
             ElseIf vrstadok = "KAL" Then
-                Primkes = SelectResult(" Select PrimkeS.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(PrimkeS.Kolicina) as Kolicina,PrimkeS.IDArtikla from PrimkeS inner " &
-                "join Artikli on Artikli.ID = PrimkeS.IDArtikla where PrimkeS.IDGlave = " & iddok & " group by PrimkeS.EAN,Artikli.Naziv,PrimkeS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
+                Primkes = SelectResult(" Select MIN(PrimkeS.EAN) as EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(PrimkeS.Kolicina) as Kolicina,PrimkeS.IDArtikla from PrimkeS inner " &
+                "join Artikli on Artikli.ID = PrimkeS.IDArtikla where PrimkeS.IDGlave = " & iddok & " group by Artikli.Naziv,PrimkeS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
             ElseIf vrstadok = "OTP" Then
                 ' The delivery note combines OtpremnicaS lines with OtpremnicaN lines (which have
                 ' an empty EAN), only for Artikli.Vrsta 2, 9 or 96. The outer select exists so the
                 ' union can be ordered by Naziv.
                 Primkes = SelectResult(" SELECT * FROM ( " & _
-                                    "Select top 100 percent OtpremnicaS.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(OtpremnicaS.Kolicina) as Kolicina" & _
+                                    "Select top 100 percent MIN(OtpremnicaS.EAN) as EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(OtpremnicaS.Kolicina) as Kolicina" & _
                                     ",OtpremnicaS.IDArtikla,Artikli.Vrsta" & _
                                     " from OtpremnicaS inner" & _
                                     " join Artikli on Artikli.ID = OtpremnicaS.IDArtikla where OtpremnicaS.ID = " & iddok & "and Artikli.Vrsta in (2,9,96)" & _
-                                    " group by OtpremnicaS.EAN,Artikli.Naziv,OtpremnicaS.IDArtikla,Artikli.Sifra,Artikli.Vrsta" & _
+                                    " group by Artikli.Naziv,OtpremnicaS.IDArtikla,Artikli.Sifra,Artikli.Vrsta" & _
                                     " UNION ALL" & _
                                     " Select top 100 percent '' EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(OtpremnicaN.Kolicina) as Kolicina" & _
                                     ",OtpremnicaN.IDArtikla,Artikli.Vrsta" & _
@@ -119,8 +119,8 @@ Partial Module modSmartOffice
                                     " join Artikli on Artikli.ID = OtpremnicaN.IDArtikla where OtpremnicaN.ID = " & iddok & "and Artikli.Vrsta in (2,9,96)" & _
                                     " group by Artikli.Naziv,OtpremnicaN.IDArtikla,Artikli.Sifra,Artikli.Vrsta) x order by Naziv ", Nothing, True)
             ElseIf vrstadok = "MSU" Or vrstadok = "MSI" Then
-                Primkes = SelectResult(" Select MedjusklS.EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(MedjusklS.Kolicina) as Kolicina,MedjusklS.IDArtikla from MedjusklS inner " &
-                "join Artikli on Artikli.ID = MedjusklS.IDArtikla where MedjusklS.IDGlave = " & iddok & " group by MedjusklS.EAN,Artikli.Naziv,MedjusklS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
+                Primkes = SelectResult(" Select MIN(MedjusklS.EAN) as EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(MedjusklS.Kolicina) as Kolicina,MedjusklS.IDArtikla from MedjusklS inner " &
+                "join Artikli on Artikli.ID = MedjusklS.IDArtikla where MedjusklS.IDGlave = " & iddok & " group by Artikli.Naziv,MedjusklS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
             End If
 
 
