@@ -16,7 +16,7 @@ Partial Public Class frmOtpisTrg
     End Sub
 
     Private Sub dgvOtpis_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvOtpis.KeyDown
-        If SmijeDOK_NaBazi(cboMT.SelectedValue, "IZLAZ") = False Then
+        If e.KeyCode = Keys.Delete AndAlso SmijeDOK_NaBazi(cboMT.SelectedValue, "IZLAZ") = False Then
             Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Application.DoEvents()
             Exit Sub
