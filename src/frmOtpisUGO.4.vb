@@ -247,7 +247,7 @@ Partial Public Class frmOtpisUGO
 
     Private Sub dgvOtpisUGO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvOtpisUGO.KeyDown
 
-        If SmijeDOK_NaBazi(cboMT.SelectedValue, "IZLAZ") = False Then
+        If e.KeyCode = Keys.Delete AndAlso SmijeDOK_NaBazi(cboMT.SelectedValue, "IZLAZ") = False Then
             Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Application.DoEvents()
             Exit Sub
