@@ -1105,7 +1105,7 @@ Public Class frmInventuraUskladjenjeUGO
 
     Private Sub dgvInventura_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvInventura.KeyDown
 
-        If SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") = False Then
+        If e.KeyCode = 46 AndAlso SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") = False Then
             Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             System.Windows.Forms.Application.DoEvents()
         Else
