@@ -46,6 +46,15 @@ Partial Public Class frmKalkulacijaTrg
                     SQLC.ExecuteNonQuery()
                 End If
 
+                ' The line's country prices go with it, and those of the later lines follow their
+                ' renumbered lines.
+                SQLC.Parameters.AddWithValue("@ID", Me.nudIDKalk.Value)
+                SQLC.Parameters.AddWithValue("@RB", Me.nudRB.Value)
+                SQLC.CommandText = "Delete from KalkulacijeS_Drzave where ID=@ID and RB=@RB"
+                SQLC.ExecuteNonQuery()
+                SQLC.CommandText = "Update KalkulacijeS_Drzave SET RB=RB-1 where ID=@ID and RB>@RB"
+                SQLC.ExecuteNonQuery()
+
                 SQLC.Transaction.Commit()
 
                 SQLC = Nothing
