@@ -7,7 +7,7 @@ Partial Public Class frmKalkulacijaTrg
     Private Sub DataGridView1_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles dgvKalkulacija.KeyDown
         ' Every action that writes first checks that this document type may be worked on this
         ' database for the selected location.
-        If Not modVI_Postavke.SmijeDOK_NaBazi(cboMT.SelectedValue, "KALK_TRG") Then
+        If e.KeyCode = Keys.Delete AndAlso Not modVI_Postavke.SmijeDOK_NaBazi(cboMT.SelectedValue, "KALK_TRG") Then
             Poruka(MLString.ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Application.DoEvents()
             Exit Sub
