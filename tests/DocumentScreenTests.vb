@@ -1202,4 +1202,36 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A catering receipt with one article on two lines under two EANs (-2 and -2) while the stock is
+    ''' 3, closed with negative catering stock not allowed: the article would go to -1, so it is listed
+    ''' and the receipt stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub PrimkaUGOCloseCountsAnArticlesLinesUnderAllItsEANs()
+        NaEkranu(Of frmPrimkaUGO)(
+            Sub(f)
+                SaveSetting("Bratenex", "OM", "NedozvoljenOdlazakUminusUGO", "1")
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('KAVA', 2, 1, 'K1', 1, 1, 0, 0)")
+                Dim kava As Long = Artikl("K1")
+                Dim juce As String = Format(Date.Today.AddDays(-1), "yyyy-MM-dd")
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, DatumZaklj) VALUES (1, " & Date.Today.Year & ", 1, '" & juce & "', 1, 0, 'U', '" & juce & " 10:00:00')")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, Kolicina, IDArtikla, BrStavke, NC) SELECT MAX(ID), 3, " & kava & ", 1, 2 FROM PrimkeG")
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, Z) VALUES (1, " & Date.Today.Year & ", 2, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'U', 1)")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, UnesenaKolicina, Kolicina, UdioJMJ, NC, EAN) SELECT MAX(ID), 1, " & kava & ", -2, -2, 1, 2, '3850101' FROM PrimkeG")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, UnesenaKolicina, Kolicina, UdioJMJ, NC, EAN) SELECT MAX(ID), 2, " & kava & ", -2, -2, 1, 2, '3850102' FROM PrimkeG")
+            End Sub,
+            Sub(f, partner)
+                f.nudBroj.Value = 2
+                ' The receipt has no supplier.
+                f.txt_dobavljac.Text = ""
+                f.btnZakljuci.PerformClick()
+            End Sub,
+            Sub(ishod)
+                SmartOffice.My.MyProject.Forms.frmArtikliUMinusu = Nothing
+                Assert.False(CBool(Vrijednost("SELECT Zakljuceno FROM PrimkeG WHERE BrojPrimke = 2")), ishod.ToString())
+                Assert.Contains("frmArtikliUMinusu", ishod.Otvoreno)
+            End Sub)
+    End Sub
+
 End Class

@@ -604,4 +604,22 @@ Public Class JoinedEventTests
         Assert.Equal(4D, f.nudRB.Value)
     End Sub
 
+    <Fact>
+    Public Sub KalkulacijaTrg_DeletingALineMovesTheCountryPricesOfTheLaterLines()
+        ' Calculation 913 of MT 1 with three lines, each with a price for country 2.
+        Dim id As Long = CLng("00001" & Format(Date.Today, "yy") & "1" & "913".PadLeft(10, "0"c))
+        Izvrsi("SET IDENTITY_INSERT KalkulacijeG ON; INSERT INTO KalkulacijeG (ID, MT, Godina, Broj, Datum, Zakljuceno, Storno) VALUES (" & id & ", 1, " & Date.Today.Year & ", 913, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0); SET IDENTITY_INSERT KalkulacijeG OFF")
+        For rb = 1 To 3
+            Izvrsi("INSERT INTO KalkulacijeS (ID, RB, IDArtikla, FakturnaCijena, NC, MPC) VALUES (" & id & ", " & rb & ", " & Artikl("S1") & ", 8, 8, 10)")
+            Izvrsi("INSERT INTO KalkulacijeS_Drzave (ID, RB, IDArtikla, IDDrzave, MPC) VALUES (" & id & ", " & rb & ", " & Artikl("S1") & ", 2, " & rb & ")")
+        Next
+        Dim f = Otvori(New frmKalkulacijaTrg())
+        f.nudIDKalk.Value = id
+        f.nudRB.Value = 2
+        mOdgovor = DialogResult.Yes
+        Podigni(f.dgvKalkulacija, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        ' Line 2's price goes with it; line 3's price (3) follows it to number 2.
+        Assert.Equal({"1:1", "2:3"}, Tablica("SELECT RB, MPC FROM KalkulacijeS_Drzave WHERE ID = " & id & " ORDER BY RB").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
+    End Sub
+
 End Class
