@@ -139,7 +139,7 @@ Partial Public Class frmPovratnicaTrg
 
     Private Sub dgvPovrat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvPovrat.KeyDown
 
-        If Not SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then : Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!")) : Windows.Forms.Application.DoEvents() : Exit Sub : End If
+        If e.KeyCode = Keys.Delete AndAlso Not SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then : Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!")) : Windows.Forms.Application.DoEvents() : Exit Sub : End If
 
         If e.KeyCode = Keys.Delete Then
             ' Deleting is blocked whenever the close button is disabled or the grid is empty.
