@@ -24,7 +24,7 @@ Partial Public Class frmPrimkaTrg
     Private Sub dgvPrimke_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvPrimke.KeyDown
         Dim i As Integer
         Dim ok As Boolean
-        If SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") = False Then
+        If e.KeyCode = Keys.Delete AndAlso SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") = False Then
             Call Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Call System.Windows.Forms.Application.DoEvents()
             Exit Sub
