@@ -851,7 +851,7 @@ Public Class frmAmbalaza2
     End Sub
 
     Private Sub dgv_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgv.KeyDown
-        If (SmijeDOK_NaBazi(cboMT.SelectedValue, "IZLAZ") = False) Then
+        If e.KeyCode = Keys.Delete AndAlso (SmijeDOK_NaBazi(cboMT.SelectedValue, "IZLAZ") = False) Then
             Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Exit Sub
         End If
