@@ -362,7 +362,7 @@ Partial Public Class frmPonuda
     End Sub
 
     Private Sub dgvRacuni_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvRacuni.KeyDown
-        If Not SmijeDOK_NaBazi(cboMT.SelectedValue, "IZLAZ") Then
+        If e.KeyCode = Keys.Delete AndAlso Not SmijeDOK_NaBazi(cboMT.SelectedValue, "IZLAZ") Then
             Poruka(MLString.ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!")) : Application.DoEvents()
             Exit Sub
         Else
