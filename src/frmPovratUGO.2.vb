@@ -353,7 +353,7 @@ Partial Public Class frmPovratUGO
     End Sub
 
     Private Sub dgvPovratUGO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvPovratUGO.KeyDown
-        If Not SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then
+        If e.KeyCode = Keys.Delete AndAlso Not SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") Then
             Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Application.DoEvents()
             Exit Sub
