@@ -7,7 +7,7 @@ Partial Public Class frmKalkulacijaTrg
     Private Sub DataGridView1_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles dgvKalkulacija.KeyDown
         ' Every action that writes first checks that this document type may be worked on this
         ' database for the selected location.
-        If Not modVI_Postavke.SmijeDOK_NaBazi(cboMT.SelectedValue, "KALK_TRG") Then
+        If e.KeyCode = Keys.Delete AndAlso Not modVI_Postavke.SmijeDOK_NaBazi(cboMT.SelectedValue, "KALK_TRG") Then
             Poruka(MLString.ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
             Application.DoEvents()
             Exit Sub
@@ -45,6 +45,15 @@ Partial Public Class frmKalkulacijaTrg
                     SQLC.CommandText = "Update PrimkeS SET BrStavke=BrStavke-1 where IDGlave=" & Me.nudIDPrimke.Value & " and BrStavke>" & Me.nudRB.Value
                     SQLC.ExecuteNonQuery()
                 End If
+
+                ' The line's country prices go with it, and those of the later lines follow their
+                ' renumbered lines.
+                SQLC.Parameters.AddWithValue("@ID", Me.nudIDKalk.Value)
+                SQLC.Parameters.AddWithValue("@RB", Me.nudRB.Value)
+                SQLC.CommandText = "Delete from KalkulacijeS_Drzave where ID=@ID and RB=@RB"
+                SQLC.ExecuteNonQuery()
+                SQLC.CommandText = "Update KalkulacijeS_Drzave SET RB=RB-1 where ID=@ID and RB>@RB"
+                SQLC.ExecuteNonQuery()
 
                 SQLC.Transaction.Commit()
 

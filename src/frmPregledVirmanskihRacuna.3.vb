@@ -229,6 +229,7 @@ Partial Public Class frmPregledVirmanskihRacuna
             End If
             ' Checked receipts without any lines print nothing.
             If dtFakturaKupacGlava.Rows.Count = 0 Then
+                poruka_radim(True, "", "")
                 Exit Sub
             End If
             Dim SelectMT As DataTable
@@ -324,9 +325,9 @@ Partial Public Class frmPregledVirmanskihRacuna
         Dim TekstFakture As String = ""
         Dim Text As Boolean = False
         Dim dtText As DataTable
-        ' The free text is keyed by the year of the first line's receipt, the MT chosen in cboMT
-        ' and the invoice number.
-        dtText = SelectResult("Select * from MPRFaktura_Tekst where Godina=" & GodinaFakture & " and MT=" & cboMT.SelectedValue & " and BrojFakture=" & BrojFakture, Nothing, True)
+        ' The free text is keyed by the year of the first line's receipt, the receipts' MT and
+        ' the invoice number.
+        dtText = SelectResult("Select * from MPRFaktura_Tekst where Godina=" & GodinaFakture & " and MT=" & MT & " and BrojFakture=" & BrojFakture, Nothing, True)
         If dtText.Rows.Count > 0 Then
             ' No is the default button. Answering No replaces all lines with the single free-text
             ' line.
@@ -685,6 +686,7 @@ Partial Public Class frmPregledVirmanskihRacuna
 
         rpt.SetParameterValue("rptInfo", MLString.ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(DateTime.Now, "dd.MM.yyyy HH:mm:ss"))
 
+        poruka_radim(True, "", "")
         frmCR.WindowState = FormWindowState.Maximized
         frmCR.Show()
     End Sub

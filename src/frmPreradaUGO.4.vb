@@ -90,6 +90,8 @@ Partial Public Class frmPreradaUGO
                 txtEAN.Focus()
                 Exit Sub
             End If
+            Dim noviID As Long = 0
+            Dim upisanaStavka As Boolean = False
             Try
 
                 If nudIDProizvodnje.Value = 0 Then
@@ -125,6 +127,7 @@ Partial Public Class frmPreradaUGO
                     cmd.Parameters.AddWithValue("@Napomena", txtDokument.Text)
                     cmd.Parameters.AddWithValue("@UserOrg", My.User.Name)
                     cmd.ExecuteNonQuery()
+                    noviID = ID
 
                     'numericUP za proizvodnju
                     nudIDProizvodnje.Value = ID
@@ -166,6 +169,7 @@ Partial Public Class frmPreradaUGO
                             cmd.ExecuteNonQuery()
                         Next
                     End If
+                    noviID = 0
                 Else
                     'AKO AZURIRAS MORA EXISTIRT
                     dtArtDod = SelectResult("Select * from ProizvodnjaS where IDGlave=" & nudIDProizvodnje.Value & " and BrStavke=" & nudRB.Value)
@@ -198,6 +202,7 @@ Partial Public Class frmPreradaUGO
                         cmd.Parameters.AddWithValue("@EAN", txtEAN.Text)
                         cmd.Parameters.AddWithValue("@NazivArtikla", lblNazivArtikla.Text)
                         cmd.ExecuteNonQuery()
+                        upisanaStavka = True
                         '' === unos redaka sastavnice == OK
                         If Not IsNothing(dtNC) Then
                             For j As Integer = 0 To dtNC.Rows.Count - 1
@@ -215,6 +220,7 @@ Partial Public Class frmPreradaUGO
                                 cmd.ExecuteNonQuery()
                             Next
                         End If
+                        upisanaStavka = False
                     Else
                         ' Decimals are inserted as literals, so the culture's comma is replaced by
                         ' a dot. For example, 1,5 becomes 1.5.
@@ -234,7 +240,27 @@ Partial Public Class frmPreradaUGO
                 NovaStavka()
                 txtEAN.Focus()
             Catch ex As Exception
-                ' On an error the message is shown and the form keeps its values.
+                ' On an error the message is shown and the form keeps its values, except that a
+                ' new document or a new line left incomplete is removed and the new ID cleared.
+                If noviID <> 0 Then
+                    Try
+                        cmd.Parameters.Clear()
+                        cmd.CommandText = "DELETE FROM ProizvodnjaN WHERE ID=@ID; DELETE FROM ProizvodnjaS WHERE IDGlave=@ID; DELETE FROM ProizvodnjaG WHERE ID=@ID"
+                        cmd.Parameters.AddWithValue("@ID", noviID)
+                        cmd.ExecuteNonQuery()
+                        nudIDProizvodnje.Value = 0
+                    Catch
+                    End Try
+                ElseIf upisanaStavka Then
+                    Try
+                        cmd.Parameters.Clear()
+                        cmd.CommandText = "DELETE FROM ProizvodnjaN WHERE ID=@ID AND BrStavke=@RB; DELETE FROM ProizvodnjaS WHERE IDGlave=@ID AND BrStavke=@RB"
+                        cmd.Parameters.AddWithValue("@ID", CLng(nudIDProizvodnje.Value))
+                        cmd.Parameters.AddWithValue("@RB", CLng(nudRB.Value))
+                        cmd.ExecuteNonQuery()
+                    Catch
+                    End Try
+                End If
                 XtraMessageBox.Show(ml_string(4098, "Greška !") & vbNewLine + ex.Message)
             End Try
 

@@ -5,7 +5,7 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
 
   Private Sub btnPrijenosPodataka_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrijenosPodataka.Click
     ' Only an explicit No cancels; any other result goes on to the export.
-    If XtraMessageBox.Show(MLString.ml_string(3310, "JESTE LI SIGURNI ?"), MLString.ml_string(5299, "PRIJENOS PODATAKA SYVEREL"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = Windows.Forms.DialogResult.No Then
+    If XtraMessageBox.Show(MLString.ml_string(3310, "JESTE LI SIGURNI ?"), MLString.ml_string(5299, "PRIJENOS PODATAKA SYVEREL"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then
       Exit Sub
     End If
 
@@ -32,6 +32,8 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
 
       lblStatus.Visible = True
       prog.Visible = True
+      btnPrijenosPodataka.Enabled = False
+      cboMT.Enabled = False
       ' The label and bar are made visible first, and DoEvents lets them paint before the first
       ' query blocks the UI thread.
       Application.DoEvents()
@@ -1182,6 +1184,9 @@ Partial Public Class frmPrijenosPodatakaSYVEREL
       prog.Visible = False
 
       XtraMessageBox.Show(MLString.ml_string(5318, "GREŠKA PRI PRIJENOSU PODATAKA ZA SYVEREL !") & vbNewLine & vbNewLine & ex.Message, MLString.ml_string(5299, "PRIJENOS PODATAKA SYVEREL"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+    Finally
+      btnPrijenosPodataka.Enabled = True
+      cboMT.Enabled = True
     End Try
   End Sub
 

@@ -40,17 +40,17 @@ Partial Public Class frmPrimkaUGO
                 lblZaliha.Text = Zaliha
             End If
         Catch ex As Exception
+            If dgvPrimkaUGO.SelectedRows.Count > 0 Then XtraMessageBox.Show(ex.Message, ml_string(5423, "UGOSTITELJSKA PRIMKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     Private Sub dgvPrimkaUGO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvPrimkaUGO.KeyDown
-        If SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") = False Then
-            Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
-            Application.DoEvents()
-            Exit Sub
-        End If
-
         If e.KeyCode = Keys.Delete = True And btnBriši.Enabled = True Then
+            If SmijeDOK_NaBazi(cboMT.SelectedValue, "ULAZ") = False Then
+                Poruka(ml_string(3327, "DOKUMENT SE NE RADI NA OVOJ BAZI PODATAKA!"))
+                Application.DoEvents()
+                Exit Sub
+            End If
             If XtraMessageBox.Show(ml_string(3349, "Jeste li sigurni ?"), ml_string(4183, "Brisanje stavke"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then Exit Sub
             BrišiStavku()
         End If
@@ -353,7 +353,7 @@ Partial Public Class frmPrimkaUGO
             Porez = dtArtikl.Rows(0).Item("Porez")
             Stopa = dtArtikl.Rows(0).Item("Stopa")
 
-            SqlCMDText = "Update PrimkeS set IDArtikla=" & IDArtikla & ", PDVID=" & Porez & ", PDVStopa=" & Replace(Stopa, ",", ".") & ", PDVIznos = NC*" & Stopa & " where IDGlave=" & nudIDPrimke.Value & " and BrStavke=" & dgvPrimkaUGO.SelectedRows(0).Cells.Item("BrStavke").Value
+            SqlCMDText = "Update PrimkeS set IDArtikla=" & IDArtikla & ", PDVID=" & Porez & ", PDVStopa=" & Replace(Stopa, ",", ".") & ", PDVIznos = NC*" & Stopa & "/100.0 where IDGlave=" & nudIDPrimke.Value & " and BrStavke=" & dgvPrimkaUGO.SelectedRows(0).Cells.Item("BrStavke").Value
 
             cmdSQL = New SqlCommand(SqlCMDText, myConnection)
             cmdSQL.CommandText = SqlCMDText

@@ -116,6 +116,7 @@ Partial Public Class frmPristigliPodaciLorraren
 
 
             dt = modSmartOffice.SelectResult("Select ID from InventuraG where VrstaInventure = 1 and Zakljuceno = 1 and Storno = 0 and LorrarenStatus = 0", Nothing, True)
+            Dim imaInventura As Boolean = dt.Rows.Count > 0
             If dt.Rows.Count > 0 Then
                 btnInventure.Visible = True
             Else
@@ -168,7 +169,7 @@ Partial Public Class frmPristigliPodaciLorraren
             ' Rows in this table count as pending at LorrarenStatus = 2, unlike the 0 used for the
             ' other tables.
             dt = modSmartOffice.SelectResult("Select ID from TMP_InventuraSBrivovik where LorrarenStatus = 2", Nothing, True)
-            If dt.Rows.Count > 0 Then
+            If dt.Rows.Count > 0 OrElse imaInventura Then
                 btnInventure.Visible = True
             Else
                 btnInventure.Visible = False
@@ -246,6 +247,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             modSmartOffice.poruka_radim(True, "", "")
         Catch ex As Exception
+            modSmartOffice.poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5486, "PRIMKE TRG"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -302,6 +304,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             modSmartOffice.poruka_radim(True, "", "")
         Catch ex As Exception
+            modSmartOffice.poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5487, "PRIMKE UGO"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -355,6 +358,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             modSmartOffice.poruka_radim(True, "", "")
         Catch ex As Exception
+            modSmartOffice.poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5488, "PROMET"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -418,6 +422,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             modSmartOffice.poruka_radim(True, "", "")
         Catch ex As Exception
+            modSmartOffice.poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(3348, "POVRAT"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -497,6 +502,7 @@ Partial Public Class frmPristigliPodaciLorraren
             modSmartOffice.poruka_radim(True, "", "")
 
         Catch ex As Exception
+            modSmartOffice.poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5489, "NARUDŽBE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -542,6 +548,7 @@ Partial Public Class frmPristigliPodaciLorraren
             dt = Nothing
             modSmartOffice.poruka_radim(True, "", "")
         Catch ex As Exception
+            modSmartOffice.poruka_radim(True, "", "")
             XtraMessageBox.Show(MLString.ml_string(3303, "GREŠKA PRI PRIKAZU !"), MLString.ml_string(5450, "PROMJENE PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

@@ -7,12 +7,12 @@ Partial Public Class frmRacun_Virman
 #Region "ISPIS OTPREMNICA"
     ''' <summary>
     ''' Prints the delivery note for nudIDOtpremnice to partner nudIDPartner through frmCR. Any
-    ''' exception below is caught and only poruka_radim(True) runs, so no report is shown.
+    ''' exception below is caught, poruka_radim(True) runs and its message is shown, and no report is shown.
     ''' </summary>
     Private Sub IspisOtpremnica()
         Dim SaCijenom As Boolean = False
         ' Any answer other than Yes prints the note without prices.
-        If XtraMessageBox.Show(ml_string(5554, "ŽELITE LI ISPIS SA CIJENOM ?"), ml_string(5555, "ISPIS OTPREMNICE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3) = Windows.Forms.DialogResult.Yes Then
+        If XtraMessageBox.Show(ml_string(5554, "ŽELITE LI ISPIS SA CIJENOM ?"), ml_string(5555, "ISPIS OTPREMNICE"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
             SaCijenom = True
         Else
             SaCijenom = False
@@ -25,8 +25,8 @@ Partial Public Class frmRacun_Virman
         End Try
         Try
             TabPartneri = SelectResult("Select * from Adresar where ID=" & nudIDPartner.Value)
-            ' With no matching partner row the method returns without showing a report.
-            If TabPartneri.Rows.Count = 0 Then Exit Sub
+            ' With no matching partner row the busy message is cleared and no report is shown.
+            If TabPartneri.Rows.Count = 0 Then poruka_radim(True) : Exit Sub
             ' CStr throws on a NULL column, which ends in the catch block with no report.
             Dim NazivKupca As String = CStr(TabPartneri.Rows(0)("NazivTvrtke"))
             Dim AdresaKupca As String = CStr(TabPartneri.Rows(0)("Adresa"))
@@ -284,10 +284,11 @@ Partial Public Class frmRacun_Virman
                 CRrptOtpremnicaNew.Section3.ReportObjects("VPC1").Width = 0
             End If
             ' frmCR is shown modeless and maximized. This method returns at once.
+            poruka_radim(True)
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
 #End Region
-        Catch ex As Exception : poruka_radim(True) : End Try
+        Catch ex As Exception : poruka_radim(True) : XtraMessageBox.Show(ex.Message, ml_string(5555, "ISPIS OTPREMNICE"), MessageBoxButtons.OK, MessageBoxIcon.Error) : End Try
     End Sub
 #End Region
 

@@ -27,6 +27,7 @@ Partial Public Class frmRacun_Virman
         Try
             DT = SelectResult("Select * from Adresar where ID=" & nudIDPartner.Value, Nothing, True)
             If DT.Rows.Count = 0 Then
+                poruka_radim(True, "", "")
                 Exit Sub
             End If
             ' Item returns Object. A DBNull in any of these columns fails the String conversion
@@ -259,6 +260,7 @@ Partial Public Class frmRacun_Virman
             ' Any failure while loading data or setting parameters ends here. If it happens before
             ' Show, the viewer does not open.
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

@@ -34,8 +34,9 @@ Public Class frmSlijedivostZaprimanjaRobe
         If (nudIDPartner.Value > 0) Then
             Dim tbl As DataTable
             tbl = modSmartOffice.SelectResult("Select NazivTvrtke from Adresar where ID=" & nudIDPartner.Value, Nothing, True)
-            ' For an ID not found, the label keeps its previous text.
+            ' For an ID not found, the label is cleared.
             If tbl.Rows.Count = 0 Then
+                lblPartner.Text = ""
                 Exit Sub
             Else
                 lblPartner.Text = tbl.Rows(0)!NazivTvrtke
@@ -111,6 +112,7 @@ Public Class frmSlijedivostZaprimanjaRobe
             Dim tbl As DataTable
             tbl = modSmartOffice.SelectResult("Select Naziv from Artikli where ID=" & nudIDArtikla.Value, Nothing, True)
             If tbl.Rows.Count = 0 Then
+                lblArtikl.Text = ""
                 Exit Sub
             Else
                 lblArtikl.Text = tbl.Rows(0)!Naziv
@@ -262,8 +264,10 @@ Public Class frmSlijedivostZaprimanjaRobe
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            modSmartOffice.poruka_radim(True, "", "")
         Catch exFind As Exception
             modSmartOffice.poruka_radim(True, "", "")
+            XtraMessageBox.Show(exFind.Message, MLString.ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
 

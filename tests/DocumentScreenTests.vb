@@ -888,4 +888,350 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A foreign-currency calculation of two lines, each with a price for another country: Delete on
+    ''' the first line moves the second line's country price to line 1 with the line itself.
+    ''' </summary>
+    <Fact>
+    Public Sub DeviznaKalkDeletingALineMovesTheCountryPricesOfTheLaterLines()
+        Dim id As Long
+        NaEkranu(Of frmPrimkaKalkulacijaDev)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                f.cboDobavljac.SelectedValue = partner
+                f.txtValuta.Text = "EUR"
+                f.nudTecaj.Value = 1
+                For Each a In {"S1", "S2"}
+                    f.nudIDArtikla.Value = Artikl(a)
+                    f.nudKolicina.Value = 2
+                    f.nudFakturnaValuta.Value = 5
+                    f.nudFakturna.Value = 5
+                    f.nudNC.Value = 5
+                    f.nudMPC.Value = 10
+                    f.btnSpremi.PerformClick()
+                Next
+                id = CLng(f.nudIDKalk.Value)
+                Izvrsi("INSERT INTO KalkulacijeS_Drzave (ID, RB, IDArtikla, IDDrzave, MPC) VALUES (" & id & ", 1, " & Artikl("S1") & ", 2, 1)")
+                Izvrsi("INSERT INTO KalkulacijeS_Drzave (ID, RB, IDArtikla, IDDrzave, MPC) VALUES (" & id & ", 2, " & Artikl("S2") & ", 2, 2)")
+                f.dgvPrimkaKalk.ClearSelection()
+                f.dgvPrimkaKalk.Rows(0).Selected = True
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.dgvPrimkaKalk, {New KeyEventArgs(Keys.Delete)})
+            End Sub,
+            Sub(ishod)
+                Assert.Equal(1, CInt(Vrijednost("SELECT COUNT(*) FROM KalkulacijeS WHERE ID = " & id)))
+                Dim d As DataTable = Tablica("SELECT RB, IDArtikla FROM KalkulacijeS_Drzave WHERE ID = " & id)
+                Assert.True(d.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(1, CInt(d.Rows(0)("RB")))
+                Assert.Equal(Artikl("S2"), CLng(d.Rows(0)("IDArtikla")))
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A trade receipt whose second line's article no longer exists: clicking the first line, then
+    ''' the second, leaves no article or quantity of the first line on the second line's number.
+    ''' </summary>
+    <Fact>
+    Public Sub PrimkaTrgALineWithoutItsArticleDoesNotKeepThePreviousLine()
+        Dim idArtikla As Decimal = -1
+        Dim rb As Decimal
+        NaEkranu(Of frmPrimkaTrg)(
+            Sub(f)
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista) VALUES (1, " & Date.Today.Year & ", 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'T')")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, MPC, EAN, UdioJMJ) SELECT MAX(ID), 1, " & Artikl("S1") & ", 3, 10, '3850001', 1 FROM PrimkeG")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, MPC, EAN, UdioJMJ) SELECT MAX(ID), 2, 999999, 5, 10, '3859999', 1 FROM PrimkeG")
+            End Sub,
+            Sub(f, partner)
+                Dim metoda = Function(ime As String) GetType(Control).GetMethod(ime, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                f.nudBroj.Value = 1
+                metoda("OnLostFocus").Invoke(f.nudBroj, {EventArgs.Empty})
+                For Each i In {0, 1}
+                    f.dgvPrimke.ClearSelection()
+                    f.dgvPrimke.Rows(i).Selected = True
+                    metoda("OnClick").Invoke(f.dgvPrimke, {EventArgs.Empty})
+                Next
+                idArtikla = f.nudIDArtikla.Value
+                rb = f.nudRB.Value
+            End Sub,
+            Sub(ishod)
+                Assert.True(idArtikla = 0, ishod.ToString() & " IDArtikla " & idArtikla)
+                Assert.Equal(3D, rb)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A foreign-currency catering receipt with one article on two lines under two EANs (-2 and -2)
+    ''' while the stock is 3, closed with negative stock not allowed: the article would go to -1, so
+    ''' it is listed and the receipt stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub PrimkaUGODevCloseCountsAnArticlesLinesUnderAllItsEANs()
+        NaEkranu(Of frmPrimkaUGO_DEV)(
+            Sub(f)
+                SaveSetting("Bratenex", "OM", "NedozvoljenOdlazakUminus", "1")
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('KAVA', 2, 1, 'K1', 1, 1, 0, 0)")
+                Dim kava As Long = Artikl("K1")
+                Dim juce As String = Format(Date.Today.AddDays(-1), "yyyy-MM-dd")
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, DatumZaklj) VALUES (1, " & Date.Today.Year & ", 1, '" & juce & "', 1, 0, 'U', '" & juce & " 10:00:00')")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, Kolicina, IDArtikla, BrStavke, NC) SELECT MAX(ID), 3, " & kava & ", 1, 2 FROM PrimkeG")
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, Z) VALUES (1, " & Date.Today.Year & ", 2, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'U', 1)")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, UnesenaKolicina, Kolicina, UdioJMJ, NC, EAN) SELECT MAX(ID), 1, " & kava & ", -2, -2, 1, 2, '3850101' FROM PrimkeG")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, UnesenaKolicina, Kolicina, UdioJMJ, NC, EAN) SELECT MAX(ID), 2, " & kava & ", -2, -2, 1, 2, '3850102' FROM PrimkeG")
+            End Sub,
+            Sub(f, partner)
+                f.nudBroj.Value = 2
+                f.btnZakljuci.PerformClick()
+            End Sub,
+            Sub(ishod)
+                SmartOffice.My.MyProject.Forms.frmArtikliUMinusu = Nothing
+                Assert.False(CBool(Vrijednost("SELECT Zakljuceno FROM PrimkeG WHERE BrojPrimke = 2")), ishod.ToString())
+                Assert.Contains("frmArtikliUMinusu", ishod.Otvoreno)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Primka ugo with the purchase price change warning on (10 %): a line added to a saved receipt
+    ''' after the supplier field was cleared is saved, with no exception.
+    ''' </summary>
+    <Fact>
+    Public Sub PrimkaUGOSavesALineWithThePriceWarningOnAndNoSupplier()
+        Dim upozorenje As Integer = modVI_Postavke.my_app.upozori_na_promjenu_nc_posto
+        Try
+            NaEkranu(Of frmPrimkaUGO)(
+                Sub(f)
+                    Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, Z) VALUES (1, " & Date.Today.Year & ", 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'U', 1)")
+                End Sub,
+                Sub(f, partner)
+                    modVI_Postavke.my_app.upozori_na_promjenu_nc_posto = 10
+                    f.nudBroj.Value = 1
+                    f.txt_dobavljac.Text = ""
+                    f.nudIDArtikla.Value = Artikl("S1")
+                    f.txtEAN.Text = "3850001"
+                    f.nudKolicina.Value = 2
+                    f.nudKolicinaJMJ.Value = 2
+                    f.nudUdioJMJ.Value = 1
+                    f.nudCijena.Value = 5
+                    f.nudCijenaJMJ.Value = 5
+                    f.btnSpremi.PerformClick()
+                End Sub,
+                Sub(ishod)
+                    Assert.Empty(ishod.Greske)
+                    Assert.True(CInt(Vrijednost("SELECT COUNT(*) FROM PrimkeS WHERE IDArtikla = " & Artikl("S1"))) = 1, ishod.ToString())
+                End Sub)
+        Finally
+            modVI_Postavke.my_app.upozori_na_promjenu_nc_posto = upozorenje
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Provjera ulaznih računa: loaded by receipt number after a load over the period, the
+    ''' period's returns are gone, and the totals are the receipt's alone.
+    ''' </summary>
+    <Fact>
+    Public Sub ProvjeraUlaznihRacunaLoadByReceiptLeavesOutThePeriodsReturns()
+        Dim prije, povrat, ukupno As Decimal
+        Dim dan As String = Format(DateSerial(Date.Today.Year, Date.Today.Month, 1), "yyyy-MM-dd")
+        NaEkranu(Of frmProvjeraUlaznihRacuna)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, PartnerID, Zakljuceno, VrstaSkladista) VALUES (1, " & Date.Today.Year & ", 5, '" & dan & "', " & partner & ", 1, 'T')")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, Kolicina, NC) SELECT MAX(ID), 1, " & Artikl("S1") & ", 2, 10 FROM PrimkeG")
+                Izvrsi("INSERT INTO PovratG (MT, Godina, BrojPovrata, Datum, PartnerID, Zakljuceno, VrstaSkladista) VALUES (1, " & Date.Today.Year & ", 1, '" & dan & "', " & partner & ", 1, 'T')")
+                Izvrsi("INSERT INTO PovratS (IDGlave, BrStavke, IDArtikla, Kolicina, NC) SELECT MAX(ID), 1, " & Artikl("S2") & ", 1, 3 FROM PovratG")
+                f.cboDobavljac.SelectedValue = partner
+                f.rbPeriod.Checked = True
+                f.btnPrikaz.PerformClick()
+                prije = f.nudIznosOdabranihPovrata.Value
+                f.rbPrimka.Checked = True
+                f.nudBrojPrimke.Value = 5
+                f.btnPrikaz.PerformClick()
+                povrat = f.nudIznosOdabranihPovrata.Value
+                ukupno = f.nudUkupnoPrimkePovrat.Value
+            End Sub,
+            Sub(ishod)
+                Assert.True(prije = 3D, ishod.ToString())
+                Assert.Equal(0D, povrat)
+                Assert.Equal(20D, ukupno)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DevizniVpRacunWritesItsDeliveryNoteLineAtTheSameRateAsTheInvoiceLine()
+        Dim id As Long
+        Dim devize As Boolean = modSmartOffice.mDevizniRac_Devize
+        ' As the menu's Veleprodajni račun opens it, with foreign-currency invoices in their currency.
+        modSmartOffice.mDevizniRac_Devize = True
+        Try
+            NaEkranu(Of frmRacun_Virman)(
+                Sub(f)
+                    f.chkOtpremnica.Checked = False
+                    f.chkKonsignacija.Checked = False
+                    f.chkDevizni.Visible = True
+                    f.chkTrg.Checked = False
+                End Sub,
+                Sub(f, partner)
+                    f.nudIDPartner.Value = partner
+                    f.chkDevizni.Checked = True
+                    f.cboValuta.SelectedIndex = 2
+                    f.nudTecaj.Value = 7.5D
+                    f.nudIDArtikla.Value = Artikl("S1")
+                    f.txtNazivArtikla.Text = "S1"
+                    f.nudKolicina.Value = 2
+                    f.nudVPC.Value = 10
+                    f.nudMPC.Value = 13.5D
+                    f.nudStopa.Value = 25
+                    f.nudAmbalaza.Value = 1
+                    f.btnSpremi.PerformClick()
+                    id = CLng(f.nudID.Value)
+                End Sub,
+                Sub(ishod)
+                    Dim racun As DataRow = Tablica("SELECT PDVIznos, Ambalaza FROM VPRStavke WHERE ID = " & id).Rows(0)
+                    Dim otpremnica As DataRow = Tablica("SELECT S.PDVIznos, S.Ambalaza FROM OtpremnicaS S INNER JOIN OtpremnicaG G ON G.ID = S.ID WHERE G.VPRID = " & id).Rows(0)
+                    Assert.Equal(18.75D, CDec(racun("PDVIznos")))
+                    Assert.Equal(CDec(racun("PDVIznos")), CDec(otpremnica("PDVIznos")))
+                    Assert.Equal(CDec(racun("Ambalaza")), CDec(otpremnica("Ambalaza")))
+                End Sub)
+        Finally
+            modSmartOffice.mDevizniRac_Devize = devize
+        End Try
+    End Sub
+
+    ''' <summary>Stanje šankova of the main store: the year's stored counts are offered newest first, under NOVA INVENTURA.</summary>
+    <Fact>
+    Public Sub StanjePodsankovaOffersTheStoredCountsNewestFirst()
+        Dim godina As Integer = Date.Today.Year
+        Dim ponuda As String() = Nothing
+        NaEkranu(Of frmStanjePodsankova)(
+            Sub(f)
+                Izvrsi("INSERT INTO InventuraSankG (ID, MT, Sank, Broj, Godina, DatumZaklj) VALUES (1, 1, 0, 1, " & godina & ", '" & godina & "-01-31 20:00:00')")
+                Izvrsi("INSERT INTO InventuraSankG (ID, MT, Sank, Broj, Godina, DatumZaklj) VALUES (2, 1, 0, 2, " & godina & ", '" & godina & "-02-01 20:00:00')")
+            End Sub,
+            Sub(f, partner)
+                ponuda = f.cboStareInventure.Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("DatumZaklj"))).ToArray()
+            End Sub,
+            Sub(ishod)
+                Assert.True(ponuda IsNot Nothing, ishod.ToString())
+                Assert.Equal({"NOVA INVENTURA", "01.02." & godina & " 20:00:00", "31.01." & godina & " 20:00:00"}, ponuda)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Stanje šankova zbirno shown for last year (a main-store count) and then for this year, which
+    ''' has only a bar's count: the main store's count of last year is not added to this year's totals.
+    ''' </summary>
+    <Fact>
+    Public Sub StanjeSankovaZbirnoOfAYearWithoutAMainStoreCountLeavesOutLastYearsCount()
+        Dim godina As Integer = Date.Today.Year
+        Dim stanje As DataTable = Nothing
+        NaEkranu(Of frmStanjeSankovaZbirno)(
+            Sub(f)
+                Izvrsi("INSERT INTO Podsankovi (MT, ID, Naziv) VALUES (1, 1, 'ŠANK 1')")
+                Izvrsi("INSERT INTO InventuraSankG (ID, MT, Sank, Broj, Godina, DatumZaklj) VALUES (1, 1, 0, 1, " & godina - 1 & ", '" & godina - 1 & "-12-31 20:00:00')")
+                Izvrsi("INSERT INTO InventuraSankS (ID, BrStavke, IDArtikla, Popis) VALUES (1, 1, " & Artikl("S1") & ", 5)")
+                Izvrsi("INSERT INTO InventuraSankG (ID, MT, Sank, Broj, Godina, DatumZaklj) VALUES (2, 1, 1, 1, " & godina & ", '" & godina & "-01-31 20:00:00')")
+                Izvrsi("INSERT INTO InventuraSankS (ID, BrStavke, IDArtikla, Popis) VALUES (2, 1, " & Artikl("S1") & ", 2)")
+            End Sub,
+            Sub(f, partner)
+                f.cboMT.SelectedValue = 1L
+                f.nudGodina.Value = godina - 1
+                f.btnPrikaziSankove.PerformClick()
+                f.nudGodina.Value = godina
+                f.btnPrikaziSankove.PerformClick()
+                f.btnPrikazi.PerformClick()
+                stanje = TryCast(f.dgv.DataSource, DataTable)
+            End Sub,
+            Sub(ishod)
+                Assert.True(stanje IsNot Nothing AndAlso stanje.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(0D, CDec(stanje.Rows(0)("Stanje0")))
+                Assert.Equal(2D, CDec(stanje.Rows(0)("Uk")))
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Pretvorba pristiglih podataka turns one line of an arrived trade transfer into a catering
+    ''' article: only that line leaves the arrived document; its other line of the same article stays.
+    ''' </summary>
+    <Fact>
+    Public Sub PretvorbaPristiglihPodatakaTakesOnlyTheConvertedLine()
+        Dim id As Long
+        NaEkranu(Of frmPretvorbaPristigliPodaci)(
+            Sub(f)
+                Izvrsi("INSERT INTO MedjusklG (Otpremno, Dopremno, Godina, RBMedjuskl, Datum, Ulaz, VrstaSkladista, Z) VALUES (2, 1, 2026, 4, '2026-03-10', 1, 'T', 1)")
+                id = CLng(Vrijednost("SELECT MAX(ID) FROM MedjusklG"))
+                Izvrsi("INSERT INTO MedjusklS (IDGlave, BrStavke, IDArtikla, Kolicina) VALUES (" & id & ", 1, " & Artikl("S1") & ", 2)")
+                Izvrsi("INSERT INTO MedjusklS (IDGlave, BrStavke, IDArtikla, Kolicina) VALUES (" & id & ", 2, " & Artikl("S1") & ", 3)")
+                f.nudIDDokumenta.Value = id
+            End Sub,
+            Sub(f, partner)
+                f.dgv1.DataSource = Tablica("SELECT IDArtikla AS IDArtiklaTRG, Kolicina AS KolicinaTRG FROM MedjusklS WHERE IDGlave = " & id & " ORDER BY BrStavke")
+                f.dgv1.Rows(1).Cells("IDArtiklaUGO").Value = Artikl("S2")
+                f.dgv1.Rows(1).Cells("KolicinaUGO").Value = 3D
+                f.btnZakljuci.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Dim ostalo As DataTable = Tablica("SELECT Kolicina FROM MedjusklS WHERE IDGlave = " & id)
+                Assert.True(ostalo.Rows.Count = 1, ishod.ToString())
+                Assert.Equal(2D, CDec(ostalo.Rows(0)(0)))
+                Assert.Equal(3D, CDec(Vrijednost("SELECT Kolicina FROM MedjusklS WHERE IDGlave <> " & id & " AND IDArtikla = " & Artikl("S2"))))
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A trade bill of materials (Prerada) whose component has no EAN, closed with negative stock
+    ''' not allowed and none of that component in stock: it is listed and the document stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub PreradaCloseChecksAComponentWithoutAnEAN()
+        NaEkranu(Of frmPrerada)(
+            Sub(f)
+                SaveSetting("Bratenex", "OM", "NedozvoljenOdlazakUminus", "1")
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('SOL', 9, 1, 'K2', 1, 1, 0, 0)")
+                Izvrsi("INSERT INTO ProizvodnjaG (MT, Godina, BrojProizvodnje, VrstaSkladista, Datum, Z) VALUES (1, " & Date.Today.Year & ", 1, 'T', '" & Format(Date.Today, "yyyy-MM-dd") & "', 1)")
+                Izvrsi("INSERT INTO ProizvodnjaS (IDGlave, BrStavke, IDArtikla, Kolicina, NazivArtikla) SELECT MAX(ID), 1, " & Artikl("S1") & ", 2, 'SOK' FROM ProizvodnjaG")
+                Izvrsi("INSERT INTO ProizvodnjaN (ID, BrStavke, Kolicina, IDArtikla, IDSastojka, NormativNetto, NormativBrutto, NazivSastojka) SELECT MAX(ID), 1, 2, " & Artikl("S1") & ", " & Artikl("K2") & ", 0.5, 0.5, 'SOL' FROM ProizvodnjaG")
+            End Sub,
+            Sub(f, partner)
+                f.nudBroj.Value = 1
+                f.btnZakljuci.PerformClick()
+            End Sub,
+            Sub(ishod)
+                SmartOffice.My.MyProject.Forms.frmArtikliUMinusu = Nothing
+                Assert.False(CBool(Vrijednost("SELECT Zakljuceno FROM ProizvodnjaG")), ishod.ToString())
+                Assert.Contains("frmArtikliUMinusu", ishod.Otvoreno)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A catering receipt with one article on two lines under two EANs (-2 and -2) while the stock is
+    ''' 3, closed with negative catering stock not allowed: the article would go to -1, so it is listed
+    ''' and the receipt stays open.
+    ''' </summary>
+    <Fact>
+    Public Sub PrimkaUGOCloseCountsAnArticlesLinesUnderAllItsEANs()
+        NaEkranu(Of frmPrimkaUGO)(
+            Sub(f)
+                SaveSetting("Bratenex", "OM", "NedozvoljenOdlazakUminusUGO", "1")
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('KAVA', 2, 1, 'K1', 1, 1, 0, 0)")
+                Dim kava As Long = Artikl("K1")
+                Dim juce As String = Format(Date.Today.AddDays(-1), "yyyy-MM-dd")
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, DatumZaklj) VALUES (1, " & Date.Today.Year & ", 1, '" & juce & "', 1, 0, 'U', '" & juce & " 10:00:00')")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, Kolicina, IDArtikla, BrStavke, NC) SELECT MAX(ID), 3, " & kava & ", 1, 2 FROM PrimkeG")
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, Z) VALUES (1, " & Date.Today.Year & ", 2, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'U', 1)")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, UnesenaKolicina, Kolicina, UdioJMJ, NC, EAN) SELECT MAX(ID), 1, " & kava & ", -2, -2, 1, 2, '3850101' FROM PrimkeG")
+                Izvrsi("INSERT INTO PrimkeS (IDGlave, BrStavke, IDArtikla, UnesenaKolicina, Kolicina, UdioJMJ, NC, EAN) SELECT MAX(ID), 2, " & kava & ", -2, -2, 1, 2, '3850102' FROM PrimkeG")
+            End Sub,
+            Sub(f, partner)
+                f.nudBroj.Value = 2
+                ' The receipt has no supplier.
+                f.txt_dobavljac.Text = ""
+                f.btnZakljuci.PerformClick()
+            End Sub,
+            Sub(ishod)
+                SmartOffice.My.MyProject.Forms.frmArtikliUMinusu = Nothing
+                Assert.False(CBool(Vrijednost("SELECT Zakljuceno FROM PrimkeG WHERE BrojPrimke = 2")), ishod.ToString())
+                Assert.Contains("frmArtikliUMinusu", ishod.Otvoreno)
+            End Sub)
+    End Sub
+
 End Class

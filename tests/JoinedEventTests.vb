@@ -548,4 +548,78 @@ Public Class JoinedEventTests
         End Try
     End Sub
 
+    ''' <summary>Definiranje pregleda: a click on the group grid while no group is selected (as after the load) leaves the form as it is.</summary>
+    <Fact>
+    Public Sub Pregledi_AClickOnTheGroupGridWithNoGroupSelectedChangesNothing()
+        Izvrsi("INSERT INTO PreglediGrupe (IDGrupe, NazivGrupe) VALUES (7, 'GRUPA 7')")
+        Try
+            Dim f = Otvori(New frmPregledi())
+            f.dgvGrupePregleda.ClearSelection()
+            Podigni(f.dgvGrupePregleda, "OnClick", EventArgs.Empty)
+            Assert.Equal("", f.txtNazivGrupe.Text)
+        Finally
+            Izvrsi("DELETE FROM PreglediGrupe WHERE IDGrupe = 7")
+        End Try
+    End Sub
+
+    ''' <summary>Pregled virmanskih računa, not invoiced and not grouped: a second click on the ticked receipt unticks it.</summary>
+    <Fact>
+    Public Sub PregledVirmanskihRacuna_ASecondClickUnticksTheReceipt()
+        Dim danas As String = Format(Date.Today, "yyyy-MM-dd") & " 10:00:00"
+        Izvrsi("INSERT INTO VrstePlacanja (ID, Naziv, Vrsta, Aktivno) VALUES (93, 'VIRMAN', 3, 1)")
+        Izvrsi("INSERT INTO Adresar (NazivTvrtke, Kupac) VALUES ('Kupac virman', 1)")
+        Izvrsi("INSERT INTO MPRGlava (Datum, MT, Kasa, Godina, BrRacuna, DatumRacuna, Kupac) SELECT '" & danas & "', 1, 1, " & Date.Today.Year & ", 1, '" & danas & "', MAX(ID) FROM Adresar")
+        Dim id = CLng(Tablica("SELECT MAX(ID) FROM MPRGlava").Rows(0)(0))
+        Izvrsi("INSERT INTO MPRStavke (ID, Kolicina, IDArtikla, BrStavke, MPC, Iznos, NazivArtikla) VALUES (" & id & ", 1, " & Artikl("S1") & ", 1, 10, 10, 'SOK')")
+        Izvrsi("INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum) VALUES (" & id & ", 93, 10, '" & danas & "')")
+        Try
+            Dim f = Otvori(New frmPregledVirmanskihRacuna())
+            f.PrikaziNew(0)
+            Dim red = f.dgGlava.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("ID").Value) = id)
+            f.dgGlava.ClearSelection()
+            red.Selected = True
+            Podigni(f.dgGlava, "OnClick", EventArgs.Empty)
+            Assert.True(CBool(red.Cells("Odabir").Value))
+            Podigni(f.dgGlava, "OnClick", EventArgs.Empty)
+            Assert.False(CBool(red.Cells("Odabir").Value))
+        Finally
+            Izvrsi("DELETE FROM MPRPlacanja WHERE ID = " & id & "; DELETE FROM MPRStavke WHERE ID = " & id & "; DELETE FROM MPRGlava WHERE ID = " & id & "; DELETE FROM VrstePlacanja WHERE ID = 93; DELETE FROM Adresar WHERE NazivTvrtke = 'Kupac virman'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RacunVirman_ANewLineAfterAGapInTheNumbersTakesTheNumberAfterTheLast()
+        Izvrsi("INSERT INTO VPRGlava (MT, Godina, Broj, Datum) VALUES (1, 2026, 93, '2026-03-10')")
+        Dim id = CLng(Tablica("SELECT MAX(ID) FROM VPRGlava").Rows(0)(0))
+        ' Lines 1 and 3: line 2 was deleted.
+        For Each rb In {1, 3}
+            Izvrsi("INSERT INTO VPRStavke (ID, BrStavke, IDArtikla, Kolicina, NazivArtikla) VALUES (" & id & ", " & rb & ", " & Artikl("S1") & ", 1, 'SOK')")
+        Next
+        Dim f = Otvori(New frmRacun_Virman())
+        f.nudID.Value = id
+        f.PrikaziStavke()
+        ' The user starts a line, then presses Escape to start it again.
+        f.txtEAN.Text = "3850001"
+        Podigni(f, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Assert.Equal(4D, f.nudRB.Value)
+    End Sub
+
+    <Fact>
+    Public Sub KalkulacijaTrg_DeletingALineMovesTheCountryPricesOfTheLaterLines()
+        ' Calculation 913 of MT 1 with three lines, each with a price for country 2.
+        Dim id As Long = CLng("00001" & Format(Date.Today, "yy") & "1" & "913".PadLeft(10, "0"c))
+        Izvrsi("SET IDENTITY_INSERT KalkulacijeG ON; INSERT INTO KalkulacijeG (ID, MT, Godina, Broj, Datum, Zakljuceno, Storno) VALUES (" & id & ", 1, " & Date.Today.Year & ", 913, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0); SET IDENTITY_INSERT KalkulacijeG OFF")
+        For rb = 1 To 3
+            Izvrsi("INSERT INTO KalkulacijeS (ID, RB, IDArtikla, FakturnaCijena, NC, MPC) VALUES (" & id & ", " & rb & ", " & Artikl("S1") & ", 8, 8, 10)")
+            Izvrsi("INSERT INTO KalkulacijeS_Drzave (ID, RB, IDArtikla, IDDrzave, MPC) VALUES (" & id & ", " & rb & ", " & Artikl("S1") & ", 2, " & rb & ")")
+        Next
+        Dim f = Otvori(New frmKalkulacijaTrg())
+        f.nudIDKalk.Value = id
+        f.nudRB.Value = 2
+        mOdgovor = DialogResult.Yes
+        Podigni(f.dgvKalkulacija, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        ' Line 2's price goes with it; line 3's price (3) follows it to number 2.
+        Assert.Equal({"1:1", "2:3"}, Tablica("SELECT RB, MPC FROM KalkulacijeS_Drzave WHERE ID = " & id & " ORDER BY RB").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToArray())
+    End Sub
+
 End Class

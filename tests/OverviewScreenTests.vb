@@ -592,4 +592,49 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Pregled zaliha po vrstama dokumenata for retail goods: the sales of the period take stock away, so their column is negative like the other outgoing columns.</summary>
+    <Fact>
+    Public Sub PregledZalihaPoVrstamaDokumenataCountsRetailSalesAsOutgoing()
+        NovaBaza()
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Izvrsi("UPDATE MPRStavke SET Vrsta = 9")
+
+        Dim zatvori As EventHandler = Sub(dlg, ev) CType(dlg, Form).Close()
+        AddHandler DevExpress.XtraEditors.XtraMessageBox.DialogShown, zatvori
+        Try
+            Using pregled As New frmPregledZalihaFinancijskiPoVrstamaDokumenata
+                pregled.Show()
+                pregled.rbTrgovina.Checked = True
+                pregled.cboMT.SelectedValue = 1L
+                pregled.dtpDatumOd.Value = Ozujak
+                pregled.dtpDatum.Value = KrajOzujka
+                pregled.btnPrikazi.PerformClick()
+                Dim dt As DataTable = CType(pregled.dgvPregledZalihaFin.DataSource, DataTable)
+                Assert.Equal(-10D, CDec(dt.Rows(0)("Racuni")))
+            End Using
+        Finally
+            RemoveHandler DevExpress.XtraEditors.XtraMessageBox.DialogShown, zatvori
+        End Try
+    End Sub
+
+    ''' <summary>Rekapitulacija dokumenata, catering, incoming transfers of MT 1: a transfer from MT 2 is filed under MT 1, the receiving place, and named after MT 2.</summary>
+    <Fact>
+    Public Sub RekapitulacijaIncomingCateringTransferIsFiledUnderTheReceivingPlace()
+        NovaBaza()
+        Izvrsi("INSERT INTO MedjusklG (Otpremno, Dopremno, Godina, RBMedjuskl, Datum, Ulaz, Napomena, Zakljuceno, Storno, VrstaSkladista) VALUES (2, 1, 2026, 9, '2026-03-04 10:00:00', 1, 'ULAZ', 1, 0, 'U')")
+        Izvrsi("INSERT INTO MedjusklS (IDGlave, BrStavke, IDArtikla, Kolicina, NC, VPCInterna) SELECT MAX(ID), 1, " & Artikl("S1") & ", 2, 3, 5 FROM MedjusklG")
+
+        Using rekapitulacija As New frmRekapitulacijaDokumenata
+            rekapitulacija.Show()
+            rekapitulacija.rbUgostiteljstvo.Checked = True
+            rekapitulacija.cboMT.SelectedValue = 1L
+            rekapitulacija.rbMedjusklU.Checked = True
+            rekapitulacija.dtpDatumOd.Value = Ozujak
+            rekapitulacija.dtpDatumDo.Value = KrajOzujka
+            rekapitulacija.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(rekapitulacija.dgvRekapitulacija.DataSource, DataTable)
+            Assert.Equal({"1 9 MT 2 ( ULAZ ) 10"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("MT") & " " & r("Broj") & " " & r("NazivTvrtke") & " " & Format(r("Uk"), "0")).ToArray())
+        End Using
+    End Sub
+
 End Class
