@@ -456,7 +456,7 @@ Partial Public Class frmSyncDB
                 Dim UsporedbaOK As Integer = -1
 
                 If dtS.Rows.Count > 0 And dtP.Rows.Count > 0 Then
-                    If dtP.Rows(0)("UkBroj") <> dtS.Rows(0)("UkBroj") Or dtP.Rows(0)("NV") <> dtS.Rows(0)("NV") Or dtP.Rows(0)("UkArtikala") <> dtS.Rows(0)("UkArtikala") Or dtP.Rows(0)("UkKolicina") <> dtS.Rows(0)("UkKolicina") Then
+                    If dtP.Rows(0)("UkBroj") <> dtS.Rows(0)("UkBroj") Or dtP.Rows(0)("NV") <> dtS.Rows(0)("NV") Or dtP.Rows(0)("UkArtikala") <> dtS.Rows(0)("UkArtikala") Or dtP.Rows(0)("UkKolicina") <> dtS.Rows(0)("UkKolicina") Or dtP.Rows(0)("MPV") <> dtS.Rows(0)("MPV") Then
                         UsporedbaOK = 1
                     Else
                         UsporedbaOK = 0
@@ -769,7 +769,7 @@ Partial Public Class frmSyncDB
                 Dim UsporedbaOK As Integer = -1
 
                 If dtS.Rows.Count > 0 And dtP.Rows.Count > 0 Then
-                    If dtP.Rows(0)("UkBroj") <> dtS.Rows(0)("UkBroj") Or dtP.Rows(0)("NV") <> dtS.Rows(0)("NV") Or dtP.Rows(0)("UkArtikala") <> dtS.Rows(0)("UkArtikala") Or dtP.Rows(0)("UkKolicina") <> dtS.Rows(0)("UkKolicina") Or dtP.Rows(0)("MPV") <> dtS.Rows(0)("MPV") Then
+                    If dtP.Rows(0)("UkBroj") <> dtS.Rows(0)("UkBroj") Or dtP.Rows(0)("NV") <> dtS.Rows(0)("NV") Or dtP.Rows(0)("UkArtikala") <> dtS.Rows(0)("UkArtikala") Or dtP.Rows(0)("UkKolicina") <> dtS.Rows(0)("UkKolicina") Or dtP.Rows(0)("MPV") <> dtS.Rows(0)("MPV") Or dtP.Rows(0)("NV2") <> dtS.Rows(0)("NV2") Then
                         UsporedbaOK = 1
                     Else
                         UsporedbaOK = 0
@@ -1097,7 +1097,7 @@ Partial Public Class frmSyncDB
                 Dim UsporedbaOK As Integer = -1
 
                 If dtS.Rows.Count > 0 And dtP.Rows.Count > 0 Then
-                    If dtP.Rows(0)("UkBroj") <> dtS.Rows(0)("UkBroj") Or dtP.Rows(0)("NV") <> dtS.Rows(0)("NV") Or dtP.Rows(0)("UkArtikala") <> dtS.Rows(0)("UkArtikala") Or dtP.Rows(0)("UkKolicina") <> dtS.Rows(0)("UkKolicina") Then
+                    If dtP.Rows(0)("UkBroj") <> dtS.Rows(0)("UkBroj") Or dtP.Rows(0)("NV") <> dtS.Rows(0)("NV") Or dtP.Rows(0)("UkArtikala") <> dtS.Rows(0)("UkArtikala") Or dtP.Rows(0)("UkKolicina") <> dtS.Rows(0)("UkKolicina") Or dtP.Rows(0)("MPV") <> dtS.Rows(0)("MPV") Then
                         UsporedbaOK = 1
                     Else
                         UsporedbaOK = 0
