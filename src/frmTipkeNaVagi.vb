@@ -61,7 +61,9 @@ Public Class frmTipkeNaVagi
             ' A scale change redraws its keys at once.
             btnPrikazi_Click(sender, e) 'učitaj tipke
         Catch ex As Exception
-
+            For Y As Integer = 1 To Me.MyControlArray.Count
+                Me.MyControlArray.Remove()
+            Next
         End Try
     End Sub
 
@@ -76,7 +78,7 @@ Public Class frmTipkeNaVagi
             Try
                 ' Has its own Try so that a failing Remove only stops the clearing and the rebuild
                 ' still runs.
-                For Y = 1 To 96
+                For Y = 1 To Me.MyControlArray.Count
                     Me.MyControlArray.Remove()
                 Next
             Catch ex As Exception
@@ -88,6 +90,12 @@ Public Class frmTipkeNaVagi
                 iBroj = 33
             ElseIf nudBrojTipki.Value = 32 Then
                 iBroj = 9
+            ElseIf nudBrojTipki.Value = 80 Then
+                iBroj = 57
+            ElseIf nudBrojTipki.Value = 96 Then
+                iBroj = 73
+            ElseIf nudBrojTipki.Value = 120 Then
+                iBroj = 97
             End If
             Dim myFont As Font = New Font("Arial Narrow", 10, FontStyle.Bold)
 
@@ -136,7 +144,8 @@ Tipka_postoji:
             Next
             trSpojeni = Nothing
         Catch myEx As Exception
-
+            Poruka(myEx.Message)
+            Application.DoEvents()
         End Try
     End Sub
 
