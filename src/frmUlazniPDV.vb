@@ -20,7 +20,7 @@ Public Class frmUlazniPDV
 
         'Odredivanje datuma dospijeca
         dtNaknada = SelectResult("Select DatumDospijecaRacuna from PrimkeG where ID=" & IDDokumenta, Nothing, True)
-        If dtNaknada.Rows.Count = 0 Then
+        If dtNaknada.Rows.Count = 0 OrElse IsDBNull(dtNaknada.Rows(0)("DatumDospijecaRacuna")) Then
             Dim dtOdgoda = SelectResult("select Adresar.Odgoda from Adresar where ID = " & PartnerID, Nothing, True)
             If dtOdgoda.Rows.Count = 0 Then
                 dtpDatum.Value = DateSerial(1900, 1, 1)
@@ -60,7 +60,8 @@ Public Class frmUlazniPDV
             Me.ShowDialog()
 
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message, ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return Nothing
         End Try
 
         ' mbCancel is only set by the two buttons, and Escape and F5 route to them. ControlBox is
@@ -99,7 +100,7 @@ Public Class frmUlazniPDV
     Public Sub Kontrola()
         '' kontrola 
 
-        Dim sngTmp As Single = 0
+        Dim sngTmp As Decimal = 0
         For ib As Integer = 0 To DataGridView1.RowCount - 1
             sngTmp = sngTmp + DataGridView1.Rows(ib).Cells("Osnovica").Value + DataGridView1.Rows(ib).Cells("Porez").Value
         Next
@@ -110,7 +111,7 @@ Public Class frmUlazniPDV
         ' since its Osnovica holds the fee. Example: base 100 + tax 25 + fee 0.50 = 125.50, which
         ' turns green only if the gross is also 125.50. lblBrutto.Text carries group separators
         ' from its format and is parsed back with the current culture.
-        If Math.Round(sngTmp, 2) <> Math.Round(0 + lblBrutto.Text, 2) Then
+        If Math.Round(sngTmp, 2) <> Math.Round(CDec(lblBrutto.Text), 2) Then
             lblBrutto.ForeColor = Color.Red
             Label4.ForeColor = Color.Red
         Else
@@ -148,10 +149,11 @@ Public Class frmUlazniPDV
             tmpCommand.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message, ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
-        ' The result is treated as saved even if the statements above failed.
+        ' The result is treated as saved once the statements above have run.
         mbCancel = False
         Me.Close()
     End Sub
@@ -293,20 +295,19 @@ Public Class frmUlazniPDV
         dt = SelectResult("Select DatumDospijecaRacuna from PrimkeG where ID=" & lblID.Text, Nothing, True)
         If dt.Rows.Count = 0 Then
             dtpDatum.Value = DateSerial(1900, 1, 1)
-        Else
+        ElseIf Not IsDBNull(dt.Rows(0)("DatumDospijecaRacuna")) Then
             dtpDatum.Value = dt.Rows(0)("DatumDospijecaRacuna")
         End If
     End Sub
     Private Sub DataGridView1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso DataGridView1.SelectedRows.Count > 0 Then
             Dim myCommand As New SqlCommand("", myConnection)
             Dim sSQL As String = ""
             Try
                 Select Case lblVrsta.Text
                     Case "1"
-                        ' The delete uses the rate currently in nudStopa, not the highlighted row,
-                        ' so a row must be clicked first to load its rate.
-                        sSQL = "Delete from PrimkePretPorez where ID=" & lblID.Text & " and Stopa=" & Replace(nudStopa.Value, ",", ".")
+                        ' The delete uses the rate of the highlighted row.
+                        sSQL = "Delete from PrimkePretPorez where ID=" & lblID.Text & " and Stopa=" & Replace(DataGridView1.SelectedRows(0).Cells("Stopa").Value, ",", ".")
                 End Select
 
                 myCommand.CommandText = sSQL
@@ -314,14 +315,14 @@ Public Class frmUlazniPDV
 
                 Select Case lblVrsta.Text
                     Case "1"
-                        ' This reload leaves out the fee row, so the check below no longer counts
+                        ' This reload includes the fee row, so the check below still counts
                         ' the fee.
-                        DataGridView1.DataSource = SelectResult("select Stopa,Osnovica,Porez from PrimkePretPorez where ID=" & lblID.Text & " and Stopa<>-1 order by Stopa", Nothing, True)
+                        DataGridView1.DataSource = SelectResult("select Stopa,Osnovica,Porez from PrimkePretPorez where ID=" & lblID.Text & " order by Stopa", Nothing, True)
                         Kontrola()
                 End Select
 
             Catch ex As Exception
-
+                XtraMessageBox.Show(ex.Message, ml_string(538, "Greška"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
@@ -458,8 +459,8 @@ Public Class frmUlazniPDV
 
                 Select Case lblVrsta.Text
                     Case "1"
-                        ' This reload leaves out the fee row as well.
-                        DataGridView1.DataSource = SelectResult("select Stopa,Osnovica,Porez from PrimkePretPorez where ID=" & lblID.Text & " and Stopa <> -1 order by Stopa", Nothing, True)
+                        ' This reload includes the fee row as well.
+                        DataGridView1.DataSource = SelectResult("select Stopa,Osnovica,Porez from PrimkePretPorez where ID=" & lblID.Text & " order by Stopa", Nothing, True)
                         Kontrola()
                 End Select
 
