@@ -113,7 +113,7 @@ Public Class frmUnosUlaznogRacuna
         Try
 
 
-            ' Any exception, such as a NULL column, stops the copy at that field and is ignored.
+            ' Any exception, such as a NULL column, stops the copy at that field and is reported.
             ' Fields after it keep their previous values.
             Dim dt As DataTable = Nothing
             dt = SelectResult("Select * from UreIre where Ura=1 and MT=" & cboMT.SelectedValue & " and Godina =" & nudGodina.Value & " and Broj=" & nudUlBroj.Value, Nothing, True)
@@ -136,7 +136,7 @@ Public Class frmUnosUlaznogRacuna
                 NoviUnos()
             End If
         Catch ex As Exception
-
+            Poruka("GREŠKA ! " & vbCrLf & ex.Message)
         End Try
     End Sub
 
@@ -279,8 +279,8 @@ Public Class frmUnosUlaznogRacuna
                                           & "Iznos,Placeno,ZiroRn,PNB1,PNB2,DatumKnjizenja,IDVanjski) VALUES (" _
                                           & "@MT,@Godina,1,@Broj,@Partner,@Datum,@Dospijece,@BrRacuna,@Opis,@PDV," _
                                           & "@Iznos,0,@ZiroRn,@PNB1,@PNB2,@DatumKnjizenja,@IDVanjski)"
-                ' These three parameters are added per branch because their values differ. The
-                ' INSERT stores the text as typed, while the UPDATE appends one space.
+                ' These three parameters are added per branch. Both statements store the text as
+                ' typed.
                 cmd.Parameters.AddWithValue("@Opis", txtNapomena.Text)
                 cmd.Parameters.AddWithValue("@ZiroRn", txtZiroRacun.Text)
                 cmd.Parameters.AddWithValue("@PNB1", txtPNB1.Text)
@@ -299,9 +299,9 @@ Public Class frmUnosUlaznogRacuna
                                "DatumKnjizenja = @DatumKnjizenja, " & _
                                "IDVanjski = @IDVanjski " & _
                                "where Ura=1 and MT=@MT and Godina=@Godina and Broj = @Broj"
-                cmd.Parameters.AddWithValue("@Opis", txtNapomena.Text & " ")
-                cmd.Parameters.AddWithValue("@ZiroRn", txtZiroRacun.Text & " ")
-                cmd.Parameters.AddWithValue("@PNB1", txtPNB1.Text & " ")
+                cmd.Parameters.AddWithValue("@Opis", txtNapomena.Text)
+                cmd.Parameters.AddWithValue("@ZiroRn", txtZiroRacun.Text)
+                cmd.Parameters.AddWithValue("@PNB1", txtPNB1.Text)
 
             End If
             ' SqlClient binds parameters by name, so adding the shared ones after the branch
@@ -486,7 +486,7 @@ Public Class frmUnosUlaznogRacuna
     ''' </summary>
     Private Sub dgvRacuni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvRacuni.Click
         Try
-            If dgvRacuni.RowCount = 0 Then Exit Sub
+            If dgvRacuni.RowCount = 0 OrElse dgvRacuni.SelectedRows.Count = 0 Then Exit Sub
             ' Disabling the number field keeps its GotFocus and LostFocus handlers from
             ' renumbering or reloading the loaded invoice.
             nudUlBroj.Enabled = False
@@ -514,7 +514,7 @@ Public Class frmUnosUlaznogRacuna
             ' Any exception above leaves the form partly filled and the buttons unchanged.
             btnSpremi.Enabled = True
         Catch ex As Exception
-
+            Poruka("GREŠKA ! " & vbCrLf & ex.Message)
         End Try
 
     End Sub
