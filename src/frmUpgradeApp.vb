@@ -76,7 +76,7 @@ Public Class frmUpgradeApp
                 psi.UserName = wyupdate_username
                 psi.Password = wyupdate_password_ss
                 psi.FileName = "wyUpdate.exe"
-                psi.Arguments = "/skipinfo -updatepath=" + LokacijaUpdate
+                psi.Arguments = "/skipinfo -updatepath=""" + LokacijaUpdate + """"
                 psi.UseShellExecute = False
                 psi.RedirectStandardOutput = True
                 psi.RedirectStandardInput = True
@@ -88,7 +88,7 @@ Public Class frmUpgradeApp
                 End
             Else
                 psi.FileName = "wyUpdate.exe"
-                psi.Arguments = "/skipinfo -updatepath=" + LokacijaUpdate
+                psi.Arguments = "/skipinfo -updatepath=""" + LokacijaUpdate + """"
                 psi.UseShellExecute = False
                 psi.RedirectStandardOutput = True
                 psi.RedirectStandardInput = True
