@@ -53,13 +53,14 @@ Public Class frmUvoznik
 
         Dim sSql As String = ""
         Dim myCommand As New SqlClient.SqlCommand("", myConnection)
+        Dim spremljeniID As Decimal = nudID.Value
         Try
             ' An ID of 0 means a new importer, so it is inserted; any other ID renames that row.
             If nudID.Value = 0 Then
-                sSql = " INSERT INTO Uvoznik (Naziv) Values (@Naziv)"
+                sSql = " INSERT INTO Uvoznik (Naziv) Values (@Naziv); SELECT SCOPE_IDENTITY()"
                 myCommand.CommandText = sSql
                 myCommand.Parameters.AddWithValue("@Naziv", txtNaziv.Text)
-                myCommand.ExecuteNonQuery()
+                spremljeniID = CDec(myCommand.ExecuteScalar())
             Else
                 sSql = "UPDATE Uvoznik SET Naziv=@Naziv where ID=@ID"
                 myCommand.CommandText = sSql
@@ -80,9 +81,9 @@ Public Class frmUvoznik
                 poruka_radim(False, ml_string(3297, "AŽURIRAM UDALJENU LOKACIJU !"), "")
                 Application.DoEvents()
 
-                ' This reads nudID, so the form fields must not be reset until after this copy. A
+                ' This uses the saved row's ID, so the form fields must not be reset until after this copy. A
                 ' failed copy only shows a message; the local save stays.
-                If KopirajMaticnePodatkeUDrugeBaze(12, nudID.Value) = False Then
+                If KopirajMaticnePodatkeUDrugeBaze(12, spremljeniID) = False Then
                     Poruka(ml_string(3298, "GREŠKA PRI SPREMANJU PODATAKA !")) : Application.DoEvents()
                 Else
                     Poruka(ml_string(3299, "PODACI USPJEŠNO KOPIRANI NA UDALJENE LOKACIJE !")) : Application.DoEvents()
