@@ -24,7 +24,7 @@ Public Class frmVKDefinicija
         cboVRD.DisplayMember = "vk_opis_vd"
         cboVRD.ValueMember = "vk_vrste_dok"
         ' This fires cboVRD_SelectedIndexChanged, which fills the file name and loads the grid.
-        cboVRD.SelectedIndex = 0
+        If dtVRD.Rows.Count > 0 Then cboVRD.SelectedIndex = 0
 
         ' Each sentinel select yields one row per row in config, so these lists assume config
         ' holds a single row.
@@ -75,7 +75,7 @@ Public Class frmVKDefinicija
         Dim dt As DataTable = SelectResult("select naziv_datoteke from vkvrstedok where vk_vrste_dok='" & cboVRD.SelectedValue.ToString.Replace("'", "''") & "'", Nothing, True)
         If dt.Rows.Count > 0 Then
             txtDatoteke.Text = If(IsDBNull(dt.Rows(0).Item("naziv_datoteke")), "", dt.Rows(0).Item("naziv_datoteke"))
-            GridFilaj()
+            If cboTipVK.SelectedValue IsNot Nothing Then GridFilaj()
         Else
             txtDatoteke.Text = ""
         End If
@@ -145,7 +145,22 @@ Public Class frmVKDefinicija
         ' The grid's own prompt is turned off so the user confirms only once.
         e.DisplayPromptMsg = False
         If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(5828, "Želite li izbisati stavku "), ml_string(5829, "Usluge"), MessageBoxButtons.YesNo) = DialogResult.Yes Then
-            AzurDefiniciju(sender, True)
+            Dim ids As New List(Of Integer)
+            For Each r As Infragistics.Win.UltraWinGrid.UltraGridRow In e.Rows
+                If Not r.IsAddRow AndAlso Not r Is gridShema.ActiveRow AndAlso Not IsDBNull(r.Cells("id_knjizenje").Value) Then ids.Add(r.Cells("id_knjizenje").Value)
+            Next
+            Try
+                For Each delId As Integer In ids
+                    Dim cmdDel As New System.Data.SqlClient.SqlCommand("DELETE from dbo.VanjskaKnjizenja where id_knjizenje=@id", myConnection)
+                    cmdDel.Parameters.AddWithValue("@id", delId)
+                    cmdDel.ExecuteNonQuery()
+                Next
+            Catch exDel As Exception
+                DevExpress.XtraEditors.XtraMessageBox.Show(exDel.Message, ml_string(5827, "Definicija vrste knjiženja"), MessageBoxButtons.OK)
+                e.Cancel = True
+                Exit Sub
+            End Try
+            If Array.IndexOf(e.Rows, gridShema.ActiveRow) >= 0 Then AzurDefiniciju(sender, True)
         Else
             e.Cancel = True
         End If
@@ -164,7 +179,7 @@ Public Class frmVKDefinicija
         Else
             id = rv3.Cells("id_knjizenje").Value()
         End If
-        ' Any failure is swallowed, and the grid is then not reloaded.
+        ' Any failure is reported to the user, and the grid is then not reloaded.
         Try
             If Not _brisi Then
                 ' New rows default porez_id to -1, the "all rates" entry, which is not 0, so the
@@ -231,12 +246,12 @@ Public Class frmVKDefinicija
             comm.CommandText = sql
             ' myConnection must already be open here.
             comm.Connection = myConnection
-            comm.ExecuteNonQuery()
+            If sql <> "" Then comm.ExecuteNonQuery()
             ' Reloading brings in the id_knjizenje the database gave a new row, so later edits
             ' update instead of inserting again.
             GridFilaj()
         Catch expl As Exception
-
+            DevExpress.XtraEditors.XtraMessageBox.Show(expl.Message, ml_string(5827, "Definicija vrste knjiženja"), MessageBoxButtons.OK)
         End Try
     End Sub
 
