@@ -138,7 +138,7 @@ Public Class frmVanjskoKnjizenje
 
 
         'plaćanja
-        tblPP = Pregled_vk_pp(Me.cboMT.SelectedValue, 0, Not rbPPsRepkom.Checked, dtpDatumOd.Value, dtpDatumDo.Value)
+        tblPP = Pregled_vk_pp(Me.cboMT.SelectedValue, 0, Not rbPPsRepkom.Checked, aOd, aDo)
         ' Ispis and IspisHP read the grids' DataSource directly as report data. Until this runs,
         ' the grids have no data to print.
         dgvPP.DataSource = tblPP
@@ -146,10 +146,10 @@ Public Class frmVanjskoKnjizenje
 
         'PDVovi
         If Me.chkRazdvoji_HP.Checked Then
-            tblPdv = Pregled_vk_pdv_HP(Me.cboMT.SelectedValue, 0, Not rbPPsRepkom.Checked, dtpDatumOd.Value, dtpDatumDo.Value)
+            tblPdv = Pregled_vk_pdv_HP(Me.cboMT.SelectedValue, 0, Not rbPPsRepkom.Checked, aOd, aDo)
             dgvPDV.DataSource = tblPdv
         Else
-            tblPdv = Pregled_vk_pdv(Me.cboMT.SelectedValue, 0, Not rbPPsRepkom.Checked, dtpDatumOd.Value, dtpDatumDo.Value)
+            tblPdv = Pregled_vk_pdv(Me.cboMT.SelectedValue, 0, Not rbPPsRepkom.Checked, aOd, aDo)
             dgvPDV.DataSource = tblPdv
         End If
 
@@ -311,10 +311,11 @@ Public Class frmVanjskoKnjizenje
             End With
 
             ' The wait form is closed on both success and failure. Errors while building the
-            ' report are swallowed, so a failed print shows no viewer and no message.
+            ' report are shown to the user in a message box.
             frmRadim.Close()
         Catch ex As Exception
             frmRadim.Close()
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(6512, "PREGLED REALIZACIJE ZA VANJSKO KNJIŽENJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
