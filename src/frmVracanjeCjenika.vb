@@ -31,6 +31,8 @@ Public Class frmVracanjeCjenika
     Private Sub cboMT_SelectedValueChanged(sender As System.Object, e As System.EventArgs) Handles cboMT.SelectedValueChanged
         Try
             cboKasa.DataSource = SelectResult("Select BrBrivovik,NazivBrivovik from Brivovik where MT=" & cboMT.SelectedValue & " order by BrBrivovik", Nothing, True)
+            ' A failed query gives Nothing, which empties the list.
+            If cboKasa.DataSource Is Nothing AndAlso cboMT.SelectedValue IsNot Nothing Then Poruka(MLString.ml_string(3811, "GREŠKA !"))
 
             cboKasa.DisplayMember = "NazivBrivovik"
             cboKasa.ValueMember = "BrBrivovik"
