@@ -8,6 +8,7 @@ Public Class frmVrstaDeklaracije
     ''' Set before the dialog opens and cleared only by Enter or Ispis; any other close cancels.
     ''' </summary>
     Dim mbCancel As Boolean
+    Dim mbLabelPrinter As Boolean
 
     Private Sub btnOdustani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOdustani.Click
         mbCancel = True
@@ -85,6 +86,7 @@ Public Class frmVrstaDeklaracije
     Public Function VrstaDeklaracije(Optional ByVal IspisNaLabelPrinter As Boolean = False) As Integer
         Try
             ' These visibility settings are made before ShowDialog, so Load and Shown see them.
+            mbLabelPrinter = IspisNaLabelPrinter
             If Not IspisNaLabelPrinter Then
                 rb6.Visible = False
                 rb7.Visible = False
@@ -149,6 +151,7 @@ Public Class frmVrstaDeklaracije
         ElseIf GetSetting("Bratenex", "OM", "VrstaDeklaracije", "1") = "7" Then
             rb7.Checked = True
         End If
+        If Not mbLabelPrinter And (rb6.Checked Or rb7.Checked) Then rb1.Checked = True
 
         If GetSetting("Bratenex", "OM", "DatamaxEmark2", "0") = "1" Then
             chkDatamaxMark2.Checked = True
