@@ -93,9 +93,9 @@ Public Class frmVrstaPlacanjaKontoMT
         Else
 
             Try
-                ' The row is located by the cost centre now chosen in the combo and the payment
-                ' type, not by IdVrpKonto, which only picks this branch over the insert.
-                StrCommand = " UPDATE VrstePlacanja_KontaMT SET konto=@konto where MT=" & cboMT.SelectedValue & " and IDPlacanja=" & IDplacanjaX
+                ' The row is located by IdVrpKonto, the row selected in the grid, and takes the
+                ' cost centre now chosen in the combo.
+                StrCommand = " UPDATE VrstePlacanja_KontaMT SET MT=" & cboMT.SelectedValue & ",konto=@konto where id_konto_vrp_mt=" & IdVrpKonto & " and IDPlacanja=" & IDplacanjaX
                 myCmd.CommandText = StrCommand
                 myCmd.Parameters.Clear()
                 myCmd.Parameters.AddWithValue("@konto", txtKonto.Text)
