@@ -49,6 +49,15 @@ Public Class frmVrstePlacanja
             chkAktivno.Checked = dt.Rows(0)("Aktivno")
             nudIDPlacanjaVanjski.Value = dt.Rows(0)("IDPlacanjaVanjski")
             txtVanjskiID.Text = dt.Rows(0)("VanjskiID")
+            cboVrsta.SelectedIndex = dt.Rows(0)("Vrsta")
+            chkIdentifikacija.Checked = dt.Rows(0)("ObaveznaIdentifikacija")
+            txtNazivEFT.Text = dt.Rows(0)("NazivEFT")
+            txtGrupa.Text = dt.Rows(0)("Grupa")
+            chkSlanjeUPU.Checked = dt.Rows(0)("SlanjeUPU")
+            chkMultiPlusCard.Checked = dt.Rows(0)("MultiPlusCard")
+            chkNaknadnoFakturiranje.Checked = dt.Rows(0)("naknadno_fakturiranje")
+            txtKonto.Text = dt.Rows(0)("konto")
+            If cboVrsta.SelectedIndex = 0 Or cboVrsta.SelectedIndex = 1 Then chkSlanjeUPU.Checked = True
             nudID.Enabled = False
         Catch ex As Exception
             Poruka(MLString.ml_string(5837, "GREŠKA PRI PRIKAZU VRSTE PLAĆANJA !"))
@@ -219,9 +228,9 @@ Public Class frmVrstePlacanja
             Exit Sub
         Else
 
-            If nudID.Value = 0 Then
-                ' A zero ID checks one right, and any other ID checks the other, before anything
-                ' is written.
+            If nudID.Enabled = True Then
+                ' A new record checks one right, and an existing record checks the other, before
+                ' anything is written.
                 If DozvolaOK(36, gUserID, True) = False Then
                     Exit Sub
                 End If
@@ -360,6 +369,7 @@ Public Class frmVrstePlacanja
                     sqlComm.Parameters.AddWithValue("@Konto", txtKonto.Text)
                     'Execute Query
                     sqlComm.ExecuteNonQuery()
+                    If Len(lblSlika.Text) > 0 Then SpremanjeSlike(nudID.Value)
 
                     ' The local row is already written when the copy starts. If the copy fails,
                     ' only a message is shown; the local change stays and the form still resets
@@ -499,6 +509,7 @@ Public Class frmVrstePlacanja
                 btnBrisi.Enabled = False
                 btnSpremi.Enabled = False
                 btnNoviUnos.Enabled = False
+                gbSlika.Enabled = False
             Else
                 btnBrisi.Enabled = True
                 btnSpremi.Enabled = True
@@ -579,6 +590,7 @@ Public Class frmVrstePlacanja
         btnNoviUnos.Enabled = False
         btnOdustani.Enabled = True
         txtVanjskiID.Clear()
+        lblSlika.Text = ""
         chkSlanjeUPU.Checked = False
 
         nudID.Enabled = True
@@ -669,7 +681,7 @@ Public Class frmVrstePlacanja
                 If OpenFileDialog1.CheckFileExists And OpenFileDialog1.CheckPathExists Then
                     lblSlika.Text = OpenFileDialog1.FileName
                     PictureBox1.Image = New Bitmap(lblSlika.Text)
-                    SpremanjeSlike(nudID.Value)
+                    If nudID.Enabled = False Then SpremanjeSlike(nudID.Value)
                 End If
             End If
         End If
