@@ -87,6 +87,8 @@ Public Class frmZemljaPodrijetla
             Me.txtNaziv.Focus()
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3822, "GREŠKA PRI SPREMANJU PODATAKA") & vbNewLine & vbNewLine & ex.Message, ml_string(5885, "ZEMLJA PODRIJETLA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            cm.Dispose()
         End Try
 
     End Sub
@@ -128,6 +130,8 @@ Public Class frmZemljaPodrijetla
 
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3414, "GREŠKA PRI BRISANJU") & vbNewLine & vbNewLine & ex.Message, ml_string(3412, "BRISANJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            cm.Dispose()
         End Try
 
 
@@ -144,9 +148,11 @@ Public Class frmZemljaPodrijetla
     Private Sub dgv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgv.Click
         If Me.dgv.RowCount = 0 Then Exit Sub
         Try
-            ' A failure while reading the row is ignored; a field already set keeps its new value.
-            Me.nudID.Value = Me.dgv.SelectedRows(0).Cells("ID").Value
-            Me.txtNaziv.Text = Me.dgv.SelectedRows(0).Cells("Naziv").Value
+            ' A failure while reading the row is ignored; both values are read before either field is set.
+            Dim id As Object = Me.dgv.SelectedRows(0).Cells("ID").Value
+            Dim naziv As String = Me.dgv.SelectedRows(0).Cells("Naziv").Value
+            Me.nudID.Value = id
+            Me.txtNaziv.Text = naziv
         Catch ex As Exception
 
         End Try
