@@ -54,7 +54,7 @@ Public Class frm_artikli_podbrojkase
             ' The edited text is split on commas and the stored list is rebuilt from it, so
             ' "12,ab,7" stores 12 and 7, and an emptied cell leaves the article with no
             ' sub-numbers.
-            rekviziti = Split(Me.dgv_podbroj.SelectedCells(0).Value, ",")
+            rekviziti = Split(Convert.ToString(Me.dgv_podbroj.SelectedCells(0).Value), ",")
             komanda.CommandText = "delete from cjenik_podbroj where mt=@mt and kasa=@kasa and idartikla=@idartikla"
             komanda.Parameters.AddWithValue("@mt", lbl_mt.Tag)
             komanda.Parameters.AddWithValue("@kasa", lbl_kasa.Tag)
