@@ -79,7 +79,7 @@ Public Class frm_b2b_det
     Private Sub DataGridView1_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         ' The index counts columns in the designer's AddRange order, so adding or reordering
         ' columns there moves it.
-        If e.ColumnIndex = 17 Then
+        If e.ColumnIndex = 17 AndAlso e.RowIndex >= 0 Then
             mapiranje()
         End If
     End Sub
