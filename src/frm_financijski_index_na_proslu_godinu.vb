@@ -95,6 +95,7 @@ Public Class frm_financijski_index_na_proslu_godinu
             ' The busy indicator is closed on failure. The call after End Try runs as well, so it
             ' is closed twice.
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message)
 
         End Try
 
@@ -149,11 +150,12 @@ Public Class frm_financijski_index_na_proslu_godinu
     End Sub
 
     ''' <summary>
-    ''' Item sales report with sales shares. It uses the same parameters, but without a Try block.
+    ''' Item sales report with sales shares. It uses the same parameters and the same error handling.
     ''' </summary>
     Private Sub btn_prodaja_artikala_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_prodaja_artikala.Click
 
         modSmartOffice.poruka_radim(False, "", "")
+        Try
 
         Dim sqlpar(5) As SqlParameter
 
@@ -216,6 +218,12 @@ Public Class frm_financijski_index_na_proslu_godinu
 
         frmCR.WindowState = FormWindowState.Maximized
         frmCR.Show()
+        Catch ex As Exception
+            poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message)
+        End Try
+
+        poruka_radim(True, "", "")
     End Sub
 
     ''' <summary>
@@ -290,6 +298,7 @@ Public Class frm_financijski_index_na_proslu_godinu
 
         Catch ex As Exception
             poruka_radim(True, "", "")
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message)
 
         End Try
 
