@@ -123,6 +123,7 @@ Partial Class frm_grupe_konta
     '
     Me.nud_id.Enabled = False
     Me.nud_id.Location = New System.Drawing.Point(122, 15)
+    Me.nud_id.Maximum = Integer.MaxValue
     Me.nud_id.Name = "nud_id"
     Me.nud_id.Size = New System.Drawing.Size(80, 21)
     Me.nud_id.TabIndex = 0
