@@ -30,23 +30,32 @@ Public Class frm_grupe_konta
     If moj_msgbox("Jeste li sigurni ?", "Spremanje", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = MsgBoxResult.No Then Exit Sub
 
     Dim r As New SqlClient.SqlCommand("", myConnection)
+    Dim t As SqlClient.SqlTransaction = Nothing
     Try
+      t = myConnection.BeginTransaction()
+      r.Transaction = t
       ' A Tag of "0" saves kind 0 into the MP and VP columns; any other Tag saves kind 1, putting
       ' the same two boxes into the cost and stock columns.
-      If Me.Tag = "0" Then
+      If Me.nud_id.Value <> 0 Then
+        ' An existing group (id is an identity) is updated in place, so it keeps its id.
+        r.CommandText = "update grupe_konta set naziv=@naziv, " & If(Me.Tag = "0", "konto_mp=@konto_mp, konto_vp=@konto_vp", "konto_trosak=@konto_mp, konto_zaliha=@konto_vp") & " where id=@id"
+      ElseIf Me.Tag = "0" Then
         ' One batch deletes the row with this id and inserts a new one; the insert sets no id.
         r.CommandText = "delete from grupe_konta where id=" & CStr(Me.nud_id.Value) + "; insert into grupe_konta (naziv, vrsta, konto_mp, konto_vp) values (@naziv,0,@konto_mp,@konto_vp)"
       Else
         r.CommandText = "delete from grupe_konta where id=" & CStr(Me.nud_id.Value) + "; insert into grupe_konta (naziv, vrsta, konto_trosak, konto_zaliha) values (@naziv,1,@konto_mp,@konto_vp)"
       End If
+      r.Parameters.AddWithValue("@id", Me.nud_id.Value)
       r.Parameters.AddWithValue("@naziv", Me.txt_naziv_konta.Text)
       r.Parameters.AddWithValue("@konto_mp", Me.txt_konto_mp_trosak.Text)
       r.Parameters.AddWithValue("@konto_vp", txt_konto_vp_zaliha.Text)
       r.ExecuteNonQuery()
+      t.Commit()
 
       ' The form closes only after a successful save and stays open on error.
       Me.Close()
     Catch ex As Exception
+      If t IsNot Nothing AndAlso t.Connection IsNot Nothing Then t.Rollback()
       moj_msgbox(ex.Message, "Uuuups", MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
     End Try
   End Sub
