@@ -63,7 +63,7 @@ Public Class frm_izdatnica
             ' The article is assumed to exist. An empty result would throw on Rows(0).
             dt = SelectResult("Select Naziv,Nazivjmj from artikli left join jmj on artikli.jmj=jmj.IDJMJ where artikli.id = " & nudIDArtikla.Value, Nothing, True)
             txtNazivArtikla.Text = dt.Rows(0).Item("Naziv")
-            txtJMJ.Text = dt.Rows(0).Item("NazivJMJ")
+            txtJMJ.Text = "" & dt.Rows(0).Item("NazivJMJ")
             ' The 23:59:59 time includes every movement on the document date in the stock and
             ' price lookup.
             dt = mStanjeINCNaDanNEW(cboMT.SelectedValue,
@@ -457,6 +457,9 @@ Public Class frm_izdatnica
 
         ElseIf e.KeyCode = Keys.Delete Then
 
+            If dgv_izdatnica.SelectedRows.Count = 0 Then Exit Sub
+            If (Not DozvolaOK(386L, gUserID, True)) Then Exit Sub
+
             If dokument_zakljucen() = True Then
                 Exit Sub
             End If
@@ -634,6 +637,7 @@ Public Class frm_izdatnica
 
             ' Lines are removed before the header in the same batch.
             sql = " delete from IzdatniceS where id=" & nudID.Value & " ; " _
+                    & " delete from ambalaza_inventar where vrsta_dokumenta=6 and id_dokumenta=" & nudID.Value & " ; " _
                     & " delete from IzdatniceG where id=" & nudID.Value
 
             cmd = New SqlCommand(sql, myConnection)
@@ -857,6 +861,7 @@ Public Class frm_izdatnica
 
         Dim Tran_proces As SqlClient.SqlTransaction = Nothing
         Dim dt_sql As New DataTable
+        Dim stari_id As Decimal = nudID.Value
 
         Try
             ' The arrays grow with each row, so index i always matches row i of odabir.
@@ -904,8 +909,8 @@ Public Class frm_izdatnica
                 cmd.Parameters.AddWithValue("@userorg", gUserName)
                 cmd.ExecuteNonQuery()
                 cmd.Parameters.Clear()
-                ' nudID is set before commit. If a later step fails and rolls back, the field
-                ' still holds the new ID.
+                ' nudID is set before commit. If a later step fails and rolls back, the catch
+                ' restores the previous value.
                 nudID.Value = id
 
             Else
@@ -942,6 +947,8 @@ Public Class frm_izdatnica
             Catch ex1 As Exception
 
             End Try
+            nudID.Value = stari_id
+            XtraMessageBox.Show(ex.Message, "ambalaza_inventar", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
