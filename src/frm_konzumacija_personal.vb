@@ -59,7 +59,7 @@ Public Class frm_konzumacija_personal
     ''' </summary>
     Private Sub dg_grupe_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg_grupe.RowEnter
 
-        prikazi_artikle()
+        Me.BeginInvoke(New MethodInvoker(AddressOf prikazi_artikle))
 
     End Sub
 
@@ -204,7 +204,7 @@ Public Class frm_konzumacija_personal
         If dg_artikli.SelectedRows.Count = 0 Then Exit Sub
 
         txt_naziv_artikla.Tag = dg_artikli.SelectedRows(0).Cells("id_artikla").Value
-        txt_naziv_artikla.Text = dg_artikli.SelectedRows(0).Cells("naziv").Value
+        txt_naziv_artikla.Text = dg_artikli.SelectedRows(0).Cells("naziv").Value.ToString()
         ' Same range rule as the group quantity: 0 to 100 for quantity, and 0 to 100 with two
         ' decimals for price.
         nud_kolicina_artikla.Value = dg_artikli.SelectedRows(0).Cells("kolicina").Value
