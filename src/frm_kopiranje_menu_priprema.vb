@@ -38,7 +38,8 @@ Public Class frm_kopiranje_menu_priprema
         dtNew.Columns.Add(column)
         column = New DataColumn("VrijediOd", GetType(DateTime))
         dtNew.Columns.Add(column)
-        If Not mbCancel Then
+        ' With no cost centre chosen (text that matches no entry, or no active one), OK counts as Cancel.
+        If Not mbCancel AndAlso cboMT.SelectedValue IsNot Nothing Then
             Dim row As DataRow = dtNew.NewRow
             row("MT") = cboMT.SelectedValue
             row("VrijediOd") = dtpVrijediOd.EditValue
