@@ -55,8 +55,12 @@ Public Class frm_log_normativa
         params(0) = New SqlParameter("@mt", SqlDbType.Int)
         params(0).Value = cboMT.SelectedValue
         params(1) = New SqlParameter("@idArtikla", SqlDbType.Int)
-        ' txt_artikl must hold an integer id; other text makes CInt throw.
-        params(1).Value = CInt(txt_artikl.Text)
+        ' txt_artikl must hold an integer id; other text is rejected.
+        Dim iArtikl As Integer
+        If Not Integer.TryParse(txt_artikl.Text, iArtikl) Then
+            Poruka("Artikl ???") : Exit Sub
+        End If
+        params(1).Value = iArtikl
         params(2) = New SqlParameter("@od_datuma", SqlDbType.DateTime)
         ' Formatting pins the times so the range spans whole days whatever time the editors hold.
         params(2).Value = Format(dtpOd.EditValue, "yyyy-MM-dd 00:00:00")
@@ -96,6 +100,13 @@ Public Class frm_log_normativa
             ' A pair without "*" makes Niz2(1) throw.
             Dim Niz() As String = dt.Rows(i).Item("normativ").ToString.Split(",")
             For j As Integer = 0 To Niz.Length - 1
+                If j > 0 Then
+                    dt_Podaci.Rows.Add(dr_Podaci)
+                    Dim sPeriod As String = dr_Podaci.Item("period").ToString
+                    dr_Podaci = dt_Podaci.NewRow
+                    dr_Podaci.Item("rb") = i
+                    dr_Podaci.Item("period") = sPeriod
+                End If
                 Dim Niz2() As String = Niz(j).ToString.Split("*")
 
                 For k As Integer = 0 To Niz2.Length - 1
