@@ -1,7 +1,7 @@
 Public Class frm_odabir_ambalaze
     ''' <summary>
-    ''' Set only by the two buttons, so it starts False and keeps its last value if this instance is
-    ''' shown again.
+    ''' Set to True before the dialog is shown and to False only by the OK button, so closing the
+    ''' window any other way counts as cancel.
     ''' </summary>
     Private _cancel As Boolean
 
@@ -43,6 +43,7 @@ Public Class frm_odabir_ambalaze
         dg.ClearSelection()
         ' Blocks until a button closes the form; the grid keeps the edited values, which are read
         ' below.
+        _cancel = True
         Me.ShowDialog()
         Dim odabrano_dt As New DataTable, columnID As New DataColumn("id", GetType(Long)), columnNaziv As New DataColumn("naziv", GetType(String)), _
               columnUlaz As New DataColumn("ulaz", GetType(Decimal)), columnIzlaz As New DataColumn("izlaz", GetType(Decimal)), _
@@ -58,6 +59,8 @@ Public Class frm_odabir_ambalaze
                 For i As Integer = 0 To dg.RowCount - 1
                     ' A cell whose text cannot be read as a number throws here; the Catch shows
                     ' the error and the caller gets Nothing, the same result as on cancel.
+                    If IsDBNull(dg.Rows(i).Cells("ulaz").Value) Then dg.Rows(i).Cells("ulaz").Value = 0
+                    If IsDBNull(dg.Rows(i).Cells("izlaz").Value) Then dg.Rows(i).Cells("izlaz").Value = 0
                     If dg.Rows(i).Cells("ulaz").Value <> 0 Or dg.Rows(i).Cells("izlaz").Value <> 0 Then
                         novired = odabrano_dt.NewRow()
                         novired("id") = dg.Rows(i).Cells("id").Value
