@@ -2,6 +2,7 @@ Imports System.Data.SqlClient
 
 Public Class frm_pregled_prodaje_po_grupama
     Dim load_completed As Boolean = False
+    Dim prikaz_po_artiklima As Boolean = False
     Private Sub btnOdustani_Click(sender As System.Object, e As System.EventArgs) Handles btnOdustani.Click
         Me.Close()
     End Sub
@@ -42,9 +43,10 @@ Public Class frm_pregled_prodaje_po_grupama
             ' Grid columns bind by DataPropertyName, so the procedure's result column names must
             ' match them.
             dg.DataSource = SelectFromSP("promet_po_grupama", parameters, Nothing)
+            prikaz_po_artiklima = chk_po_artiklima.Checked
 
         Catch ex As Exception
-
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, MLString.ml_string(2298, "Pregled realizacije robno"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -199,9 +201,8 @@ Public Class frm_pregled_prodaje_po_grupama
             Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportClass
             rpt = Nothing
 
-            ' The report layout follows the checkbox at print time, not at the time the grid was
-            ' filled.
-            If chk_po_artiklima.Checked Then
+            ' The report layout follows the checkbox as it was when the grid was last filled.
+            If prikaz_po_artiklima Then
 
                 rpt = New rpt_pregled_po_grupama
             Else
