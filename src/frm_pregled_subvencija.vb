@@ -108,6 +108,7 @@ Public Class frm_pregled_subvencija
             ' The busy message is closed on failure too, so the call at the start is always
             ' matched.
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
