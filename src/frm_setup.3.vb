@@ -16,7 +16,7 @@ Partial Public Class frm_setup
                 nudKratkaSifra.Value = DTOper.Rows(0)("KratkaSifra")
             End If
         Catch ex As Exception
-
+            Poruka(ex.Message)
         End Try
 
 
