@@ -74,6 +74,10 @@ Public Class frm_spajanje_artikala
         If moj_msgbox("Jeste li sigurni ?", "Spajanje artikala", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = MsgBoxResult.No Then
             Exit Sub
         End If
+        If Val(txt_idOK.Text) = Val(txt_idNOK.Text) Then
+            moj_msgbox("Greška pri spajanju artikala !", "Spajanje", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            Exit Sub
+        End If
         Dim sqlComand As New System.Data.SqlClient.SqlCommand("", myConnection)
         Dim mt() As String = Split(btnNormativ.Tag, ",")
         Dim newidNorm As Long = -1
@@ -103,6 +107,7 @@ Public Class frm_spajanje_artikala
             For i = 0 To UBound(mt)
                 sqlComand.Parameters("@mt").Value = CLng(mt(i))
 
+                If oldidNorma <> -1 Then
                 ' Ingredients go first because they are found through the kept product's NormG
                 ' rows for this cost centre.
                 sqlComand.CommandText = "delete from NormS where IdNorm in (select IDNorm from NormG where MT=@mt and idartikla=@idOK)"
@@ -122,12 +127,13 @@ Public Class frm_spajanje_artikala
                         " select " & newidNorm & ",IdSastojka, NormativNeto, NormativBruto" & _
                         " from NormS where idNorm=" & oldidNorma
                 sqlComand.ExecuteNonQuery()
+                End If
 
                 sqlComand.CommandText = "insert into spajanje_artikala (id_OK, id_NOK, mt_norm) values (@idOK,@idNOK,@mt)"
                 sqlComand.ExecuteNonQuery()
                 ' The kept product's price for this cost centre is replaced by a copy of the old
                 ' product's row.
-                sqlComand.CommandText = "if exists(select IDArtikla from Cjenik where IDArtikla=@idOK and MT=@mt) delete from cjenik where idartikla=@idOK and mt= @mt"
+                sqlComand.CommandText = "if exists(select IDArtikla from Cjenik where IDArtikla=@idNOK and MT=@mt) delete from cjenik where idartikla=@idOK and mt= @mt"
                 sqlComand.ExecuteNonQuery()
                 sqlComand.CommandText = "insert into cjenik (mt,kasa,idartikla,mpc1,mpc2,mpc3,mpc4,mpc5,nc,rabat,userkreiranja,datumkreiranja,aktivan,otvorenacijena) select @mt,kasa,@idOK,mpc1,mpc2,mpc3,mpc4,mpc5,nc,rabat,'spajanje artikala',getdate(),aktivan,otvorenacijena from cjenik where mt=@mt and idartikla=@idNOK"
                 sqlComand.ExecuteNonQuery()
