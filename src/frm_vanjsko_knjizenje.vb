@@ -84,8 +84,10 @@ Public Class frm_vanjsko_knjizenje
             frmCR.CrystalReportViewer1.ReportSource = rpt
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True, "", "")
         Catch ex As Exception
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -122,6 +124,7 @@ Public Class frm_vanjsko_knjizenje
         ' When nothing comes back, the earlier figures, grids and stored tables are left as they
         ' were.
         If IsNothing(ds) Then
+            poruka_radim(True, "", "")
             Exit Sub
         End If
 
