@@ -20,6 +20,7 @@ Module modAccess
 
         Dim rs As New ADODB.Recordset
         Cn.Open("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & mSmartOfficeTalvenor & "\SmartOffice.mdb;Jet OLEDB:Database Password=YOUR_PASSWORD;")
+        Try
         ' The restriction array is catalog, schema, table, column, so only the columns of the
         ' Config table are listed.
         Rsschema = Cn.OpenSchema(SchemaEnum.adSchemaColumns, New Object() _
@@ -52,9 +53,11 @@ Module modAccess
             Rsschema.MoveNext()
         Loop
 
-        rs.Close()
-        Rsschema.Close()
-        Cn.Close()
+        Finally
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
+            If Rsschema.State = ObjectStateEnum.adStateOpen Then Rsschema.Close()
+            Cn.Close()
+        End Try
 
     End Sub
 
