@@ -49,13 +49,12 @@ Partial Module modPOSIspisi
             dtS = SelectResult("Select PDVOslID from RacuniG where ID=" & IDRačuna)
         End If
 
-        ' This assumes the header row exists. If it is missing, Rows(0) throws, and the catch
-        ' returns "".
-        Razina = CInt(dtS.Rows(0)("PDVOslID"))
-
         dt2 = Nothing
 
         Try
+            ' This assumes the header row exists. If it is missing, Rows(0) throws, and the catch
+            ' returns "".
+            Razina = CInt(dtS.Rows(0)("PDVOslID"))
             If Virman = True Then
                 ' isnull makes the payment sum 0 when there are no payments, so dt2 always has one
                 ' usable row.
