@@ -162,10 +162,11 @@ Partial Module modPOSIspisi
 
             TblBrivovik = modSmartOffice.SelectResultThread("Select * From Brivovik Where MT=" & mMT & " AND BrBrivovik=" & mKasa)
             If TblBrivovik.Rows.Count <> 0 Then
-                ' The ID is only set when POSPrinterID is not null. Otherwise myPrinter.ID keeps
+                ' The ID is only set when the selected printer column is not null. Otherwise myPrinter.ID keeps
                 ' whatever it held before, and that printer's row is loaded.
-                If Not IsDBNull(TblBrivovik.Rows(0).Item("POSPrinterID")) Then
-                    myPrinter.ID = IIf(mPrinter = 1, TblBrivovik.Rows(0).Item("POSPrinterID"), TblBrivovik.Rows(0).Item("POSPrinterID2"))
+                Dim KolonaPrintera As String = If(mPrinter = 1, "POSPrinterID", "POSPrinterID2")
+                If Not IsDBNull(TblBrivovik.Rows(0).Item(KolonaPrintera)) Then
+                    myPrinter.ID = TblBrivovik.Rows(0).Item(KolonaPrintera)
                 End If
 
                 TblPrinteri = modSmartOffice.SelectResultThread("SELECT * from POSPrinteri where IDPrintera=" & myPrinter.ID)
@@ -282,7 +283,7 @@ Partial Module modPOSIspisi
                 Next
             Else
                 ' ubaci init
-                If UBound(Init) > 0 Then
+                If UBound(Init) > 0 OrElse Init(0) <> "" Then
                     Pomoćna = ""
                     For i = 0 To UBound(Init)
                         Pomoćna = Pomoćna & Chr(Init(i))
