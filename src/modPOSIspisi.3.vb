@@ -337,9 +337,9 @@ Partial Module modPOSIspisi
                         " SELECT Dostavljaci.Ime  FROM RacuniG LEFT JOIN  Dostavljaci ON RacuniG.Dostavljac = Dostavljaci.ID  where RacuniG.ID = " &
                         IDRačuna, Nothing, True)
                 End If
-                ' "Dostavljač: " is 12 characters. The padding uses Chr(0) rather than spaces, so
-                ' NUL characters go to the printer.
-                myText = myText & "Dostavljač: " & rs.Rows(0).Item("Ime").ToString.PadLeft(myPrinter.ZnakovaUredu - 12, Chr(0)) &
+                ' "Dostavljač: " is 12 characters. The padding uses spaces, so the name ends at
+                ' the right edge.
+                myText = myText & "Dostavljač: " & rs.Rows(0).Item("Ime").ToString.PadLeft(myPrinter.ZnakovaUredu - 12, " "c) &
                          vbLf
             End If
             rs = Nothing
