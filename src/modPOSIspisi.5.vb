@@ -35,11 +35,11 @@ Partial Module modPOSIspisi
 
                     Dim upit As String = "Obračun prema naplaćenoj naknadi, po čl.197 st.4 Pravilnika o PDV-u"
 
-                    ' CInt rounds to the nearest whole number, so BrojSkokova is the number of
-                    ' full-width lines. For example, 70 characters on a 32-character line gives 2:
+                    ' Math.Ceiling rounds up, so BrojSkokova is the number of lines, the last one
+                    ' possibly shorter. For example, 70 characters on a 32-character line gives 3:
                     ' characters 1-32, then 33-64, then the 6 left over.
                     If Len(upit) > myPrinter.ZnakovaUredu Then
-                        Dim BrojSkokova As Integer = CInt(Len(upit) / myPrinter.ZnakovaUredu)
+                        Dim BrojSkokova As Integer = CInt(Math.Ceiling(Len(upit) / myPrinter.ZnakovaUredu))
 
                         Dim i As Integer
                         For i = 0 To BrojSkokova - 1
@@ -140,7 +140,7 @@ Partial Module modPOSIspisi
                         ' example, 70 characters at width 32 gives lines of 32, 32 and 6
                         ' characters.
                         If Len(upit) > myPrinter.ZnakovaUredu Then
-                            Dim BrojSkokova As Integer = CInt(Len(upit) / myPrinter.ZnakovaUredu)
+                            Dim BrojSkokova As Integer = CInt(Math.Ceiling(Len(upit) / myPrinter.ZnakovaUredu))
 
                             Dim i As Integer
                             For i = 0 To BrojSkokova - 1
@@ -241,7 +241,7 @@ Partial Module modPOSIspisi
                             Dim upit As String = ml_string(5138, "Obračun prema naplaćenoj naknadi, po čl.197 st.4 Pravilnika o PDV-u")
 
                             If Len(upit) > myPrinter.ZnakovaUredu Then
-                                Dim BrojSkokova As Integer = CInt(Len(upit) / myPrinter.ZnakovaUredu)
+                                Dim BrojSkokova As Integer = CInt(Math.Ceiling(Len(upit) / myPrinter.ZnakovaUredu))
 
                                 Dim i As Integer
                                 For i = 0 To BrojSkokova - 1
