@@ -46,7 +46,7 @@ Partial Module modPOSIspisi
 
                             Dim sVrstaObracuna As String = MLString.ml_string(5138, "Obračun prema naplaćenoj naknadi, po čl.197 st.4 Pravilnika o PDV-u")
                             If Len(sVrstaObracuna) > myPrinter.ZnakovaUredu Then
-                                Dim k As Integer = CInt(Len(sVrstaObracuna) / myPrinter.ZnakovaUredu)
+                                Dim k As Integer = (Len(sVrstaObracuna) + myPrinter.ZnakovaUredu - 1) \ myPrinter.ZnakovaUredu
                                 For i As Integer = 0 To (k - 1)
                                     If i = 0 Then
                                         tmpString += POS_Sredina(Mid(sVrstaObracuna, 1, myPrinter.ZnakovaUredu), False, myPrinter.ZnakovaUredu) & vbLf
@@ -54,10 +54,9 @@ Partial Module modPOSIspisi
                                         tmpString += POS_Sredina(Mid(sVrstaObracuna, myPrinter.ZnakovaUredu * i + 1, myPrinter.ZnakovaUredu), False, myPrinter.ZnakovaUredu) & vbLf
                                         Dim iPreostalo As Integer = 0
                                         iPreostalo = Len(sVrstaObracuna) - myPrinter.ZnakovaUredu * k
-                                        ' The leftover characters go to p directly and are not
-                                        ' added to the returned string.
+                                        ' The leftover characters are added to the returned string.
                                         If iPreostalo > 0 Then
-                                            p.Print(Right(sVrstaObracuna, iPreostalo))
+                                            tmpString += POS_Sredina(Right(sVrstaObracuna, iPreostalo), False, myPrinter.ZnakovaUredu) & vbLf
                                         End If
                                     Else
                                         tmpString += POS_Sredina(Mid(sVrstaObracuna, myPrinter.ZnakovaUredu * i + 1, myPrinter.ZnakovaUredu), False, myPrinter.ZnakovaUredu) & vbLf
