@@ -80,8 +80,8 @@ Partial Module modPOSIspisi
                 Else
                     If Zakljuceni Then
                         ' SELECT * must supply every column the loop reads (UkIznos, Opis1-Opis5,
-                        ' PDVStopa, PPStopa, Popust). A missing one raises, and the Catch returns
-                        ' an empty string.
+                        ' PDVStopa, PPStopa, Popust). A missing one raises, and the Catch passes
+                        ' the exception on to the caller.
                         dt = SelectResult("SELECT * FROM MprStavke WHERE ID=" & IDRačuna & Sit & " and BrStavke=" & BrStavke)
                     Else
                         dt = SelectResult("SELECT * FROM RacuniS WHERE ID=" & IDRačuna & Sit & " and BrStavke=" & BrStavke)
@@ -255,7 +255,7 @@ Partial Module modPOSIspisi
                         ' From 40 columns up the fixed part is 10+3+10+3+2 = 28 characters, and
                         ' VPV is padded to fill the rest. At 40 columns VPV gets 12 characters.
                         ' The narrow layout uses 7+3+8+1+2 = 21, so widths below 21 make PadLeft
-                        ' throw and the function returns an empty string.
+                        ' throw and the exception reaches the caller.
                         If myPrinter.ZnakovaUredu >= 40 Then
                             Result = Result & Format(dt.Rows(i).Item("Kolicina"), "#,##0.000").ToString.PadLeft(10) & " x " & Format(VPC, "#,##0.00").ToString.PadLeft(10) & "   " & TxtNazivArtikla.ToString.PadRight(2) & Format(VPV, "#,##0.00").PadLeft(myPrinter.ZnakovaUredu - 28) & vbLf
                             If dt.Rows(i).Item("Popust") <> 0 Then
@@ -274,7 +274,7 @@ Partial Module modPOSIspisi
                     Else
                         ' The slip layout puts the name in 40 columns plus a space before the same
                         ' 28-character block. VPV is padded to ZnakovaUredu-69, so a slip line
-                        ' narrower than 69 characters throws and yields an empty string.
+                        ' narrower than 69 characters throws to the caller.
                         Result = Result & Mid(Artikl, 1, 40).ToString.PadRight(40, " ") & " " & Format(dt.Rows(i).Item("Kolicina"), "#,##0.000").ToString.PadLeft(10) & " x " & Format(VPC, "#,##0.00").ToString.PadLeft(10) & "   " & TxtNazivArtikla.ToString.PadRight(2) & Format(VPV, "#,##0.00").PadLeft(myPrinter.ZnakovaUredu - 41 - 28) & vbLf
                         Result = Result & IIf(UistStavka <> "", Mid(UistStavka, 1, myPrinter.ZnakovaUredu) & vbLf, "")
                         Result = Result & IIf(Brojač <> "", Mid(Brojač, 1, myPrinter.ZnakovaUredu) & vbLf, "")
@@ -416,9 +416,9 @@ Partial Module modPOSIspisi
             Return Result
 
         Catch ex As Exception
-            ' Any failure, including a failed query or a negative pad width, returns an empty
-            ' string, the same result as the non-raw path.
-            Return ""
+            ' Any failure, including a failed query or a negative pad width, is passed on to
+            ' the caller, so it is not mistaken for the empty string of the non-raw path.
+            Throw
         End Try
 
     End Function
