@@ -2,8 +2,8 @@ Partial Module modPOSIspisi
 
     ''' <summary>
     ''' Builds the raw-printer text for a bill's item lines, with tax marks, quantities, prices,
-    ''' discounts and slip page breaks. It returns an empty string on the non-raw path and on any
-    ''' error.
+    ''' discounts and slip page breaks. It returns an empty string on the non-raw path, and any
+    ''' error is passed on to the caller.
     ''' </summary>
     Private Function IspisStavkeRačuna(ByVal IDRačuna As Long, Optional ByVal BrStavke As Integer = 99999, Optional ByVal Zbirno As Boolean = False, Optional ByVal Zakljuceni As Boolean = False, Optional ByVal DetaljnoStavkeTekst As String = "", Optional ByVal OslobodjenoPoreza As Boolean = False) As String
         ' Non-raw printers print the items through IspisStavkeRačunaWIN, and this function then
@@ -203,7 +203,7 @@ Partial Module modPOSIspisi
                             ' Slip printers get the name in a fixed 40-character field on the same
                             ' line as the figures, so the total is padded to width - 41 - 26; at
                             ' 80 characters that leaves 13. Below 67 characters the pad width is
-                            ' negative, PadLeft throws, and the catch returns an empty string.
+                            ' negative, PadLeft throws, and the exception reaches the caller.
                             If RsStavke.Rows(CounterRedova).Item("Popust") = 100 Then
                                 tekst2 = tekst2 & Mid(tekstRn, 1, 40).ToString.PadRight(40, " ") & " " & Format(RsStavke.Rows(CounterRedova)("Kolicina"), "#,##0.000").ToString.PadLeft(10) & " x " & Format(RsStavke.Rows(CounterRedova)("MPC"), "#,##0.00").ToString.PadLeft(8) & "   " & dPDV.ToString.PadRight(2) & Format(RsStavke.Rows(CounterRedova)("Kolicina") * RsStavke.Rows(CounterRedova)("MPC"), "#,##0.00").ToString.PadLeft(myPrinter.ZnakovaUredu - 41 - 26) & vbLf
                                 tekst2 = tekst2 & IIf(tekstStanica <> "", Mid(tekstStanica, 1, myPrinter.ZnakovaUredu) & vbLf, "")
@@ -345,9 +345,9 @@ Partial Module modPOSIspisi
             Return tekst2
 
         Catch ex As Exception
-            ' Any failure discards the text built so far and returns an empty string, so the
-            ' caller gets no item lines rather than an exception.
-            Return ""
+            ' Any failure discards the text built so far and passes the exception on, so the
+            ' caller does not print a bill without its item lines.
+            Throw
         End Try
 
     End Function

@@ -189,27 +189,34 @@ Partial Module modPOSIspisi
         Klijent_U_PoslDanu = True
 
 
-        If Platni_U_Virmanu Then
-            sLine = sLine & POSIspis(
-                  IspisStavkeRačuna_Virman(
-                  IDRačuna,
-                  99999,
-                  Klijent_U_PoslDanu,
-                  Zakljuceni,
-                  OslobodjenoPoreza), True
-                )
+        ' A failed item build raises here: the receipt is not sent without its items.
+        Try
+            If Platni_U_Virmanu Then
+                sLine = sLine & POSIspis(
+                      IspisStavkeRačuna_Virman(
+                      IDRačuna,
+                      99999,
+                      Klijent_U_PoslDanu,
+                      Zakljuceni,
+                      OslobodjenoPoreza), True
+                    )
 
-        Else
-            sLine = sLine & POSIspis(
-               IspisStavkeRačuna(
-               IDRačuna,
-               99999,
-               Klijent_U_PoslDanu,
-               Zakljuceni,
-               StavkeDetaljnoTekst,
-               OslobodjenoPoreza), True
-           )
-        End If
+            Else
+                sLine = sLine & POSIspis(
+                   IspisStavkeRačuna(
+                   IDRačuna,
+                   99999,
+                   Klijent_U_PoslDanu,
+                   Zakljuceni,
+                   StavkeDetaljnoTekst,
+                   OslobodjenoPoreza), True
+               )
+            End If
+        Catch ex As Exception
+            DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(5954, "Greška pri ispisu računa !") & vbCrLf & ex.Message,
+                                                       ml_string(2407, "Ispis računa"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
 
 
         sLine = sLine & POSIspis(
