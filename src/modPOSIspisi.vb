@@ -60,7 +60,7 @@ Partial Module modPOSIspisi
         mMT = MT
         mKasa = Kasa
 
-        InitBrivovik(1)
+        InitBrivovik(mPrinter)
 
         Dim mSlogGlava As DataTable = Nothing
         Dim mOperater As DataTable = Nothing
@@ -82,8 +82,8 @@ Partial Module modPOSIspisi
         Else
             mSlogGlava = SelectResult("Select Datum, BrojR1,Kupac,Operater,ParagonBrRacun from RacuniG where ID=" & CStr(IDRačuna), Nothing, True)
         End If
-        ' This runs before the row-count check further down, so an unknown bill ID raises here
-        ' instead of returning quietly.
+        ' An unknown bill ID returns quietly here, as the row-count check further down does.
+        If mSlogGlava.Rows.Count = 0 Then Exit Sub
         mOperater = SelectResult("Select ImeOperatera,ImeOper,PrezimeOper from Operateri where ID=" & mSlogGlava.Rows(0)("Operater"), Nothing, True)
         'Uhvati operatera
         If mOperater.Rows.Count > 0 Then
@@ -351,8 +351,8 @@ Partial Module modPOSIspisi
 
         'promijeni prinfter ukoliko je slip
         If Not IsNothing(myPrinter.ESCslip) Then
-            ' With a slip sequence set, mPrinter flips between 1 and 2. The InitBrivovik(1) that
-            ' follows still runs after either branch.
+            ' With a slip sequence set, mPrinter flips between 1 and 2, and the next receipt
+            ' starts on that printer.
             If mPrinter = 1 Then
                 mPrinter = 2
                 InitBrivovik(2)
@@ -360,8 +360,6 @@ Partial Module modPOSIspisi
                 mPrinter = 1
                 InitBrivovik(1)
             End If
-
-            InitBrivovik(1)
         End If
     End Sub
 
@@ -497,12 +495,16 @@ Partial Module modPOSIspisi
                 End Using
             End Try
 
-            ' A failed send is only appended to RAWError.talvenor with the error and length. The caller
-            ' gets "" either way.
+            ' A failed send is appended to RAWError.talvenor with the error and length and shown to
+            ' the user. The caller gets "" either way.
             If Not myPrint.PrintRawData(TekstIspisa, vbNullString, mIzbaci, False, 0, 0, False, vbNullString, vbNullString, mError, mPrinjtlen) Then
                 Using sw As New StreamWriter(mSmartOfficeTalvenor & "\RAWError.talvenor", True)
                     sw.Write(DateTime.Now & vbTab & mError & vbTab & mPrinjtlen & vbCrLf)
                 End Using
+                DevExpress.XtraEditors.XtraMessageBox.Show(
+                    ml_string(5957, "GREŠKA POSIspis !") & vbCrLf & vbCrLf & mError,
+                    ml_string(5958, "POSIspis"),
+                    MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
             myPrint = Nothing
