@@ -98,7 +98,7 @@ Partial Module modSmartOffice
                     If Mtble.Rows.Count > 0 Then
                         DTIZNOS = SelectResult("Select sum(kolicina*mpc) as IznosS from ProizvodnjaS where IDGlave=" & mIDSas, Nothing, True)
                         DTNORM = SelectResult("Select sum(kolicina*NormativNetto*mpc) as IznosN from ProizvodnjaN where ID=" & mIDSas, Nothing, True)
-                        If DTIZNOS.Rows.Count = 0 Then
+                        If DTIZNOS.Rows.Count = 0 OrElse IsDBNull(DTIZNOS.Rows(0)("IznosS")) Then
                             IznosS = 0
                             IznosN = 0
                         Else
@@ -118,7 +118,7 @@ Partial Module modSmartOffice
                     If Mtble.Rows.Count > 0 Then
                         DTIZNOS = SelectResult("Select sum(kolicina*mpc) as IznosS from ProizvodnjaS where IDGlave=" & mIDSas, Nothing, True)
                         DTNORM = SelectResult("Select sum(kolicina*NormativNetto*mpc) as IznosN from ProizvodnjaN where ID=" & mIDSas, Nothing, True)
-                        If DTIZNOS.Rows.Count = 0 Then
+                        If DTIZNOS.Rows.Count = 0 OrElse IsDBNull(DTIZNOS.Rows(0)("IznosS")) Then
                             IznosS = 0
                             IznosN = 0
                         Else
