@@ -95,6 +95,7 @@ Partial Module modSmartOffice
 
                     If DTArtNemaCj.Rows.Count = 0 Then
                         DTArtNemaCj = Nothing
+                        SqlCon.Close()
                         Return True
                     Else
                         Dim Brojac As Int32 = 0
@@ -152,6 +153,7 @@ Partial Module modSmartOffice
                             frmArtikliBezKalkulacije.mOtpremnoBezKalk = mMT
                             frmArtikliBezKalkulacije.mDatumDokBezKalk = mVrDatZakljApp
                             frmArtikliBezKalkulacije.ShowDialog()
+                            SqlCon.Close()
                             Return True
                         End If
                     End If
