@@ -173,7 +173,7 @@ Partial Module modSmartOffice
                         ' The amount is quantity times retail price summed, e.g. 3 × 4.50 + 2 ×
                         ' 10.00 = 33.50. Closing posts it as -33.50 under type 3.
                         DtKP = SelectResult("Select sum(kolicina*mpc) as Iznos from OtpisS where IDGlave=" & mIDOtpisa, Nothing, True)
-                        If DtKP.Rows.Count = 0 Then
+                        If DtKP.Rows.Count = 0 OrElse IsDBNull(DtKP.Rows(0)("Iznos")) Then
                             mUkupanIznosOtpisa = 0
                         Else
                             mUkupanIznosOtpisa = DtKP.Rows(0)("Iznos")
@@ -188,7 +188,7 @@ Partial Module modSmartOffice
                     DtOtpisG = SelectResult("Select MT,Godina,DatumZaklj,BrojOtpisa from OtpisG where ID=" & mIDOtpisa, Nothing, True)
                     If DtOtpisG.Rows.Count > 0 Then
                         DtKP = SelectResult("Select sum(kolicina*mpc) as Iznos from OtpisS where IDGlave=" & mIDOtpisa, Nothing, True)
-                        If DtKP.Rows.Count = 0 Then
+                        If DtKP.Rows.Count = 0 OrElse IsDBNull(DtKP.Rows(0)("Iznos")) Then
                             mUkupanIznosOtpisa = 0
                         Else
                             mUkupanIznosOtpisa = DtKP.Rows(0)("Iznos")
