@@ -239,7 +239,7 @@ Partial Module modSmartOffice
             res = True
         Catch ex As Exception
             ' Rollback undoes the header updates made through mcommand.
-            tran.Rollback()
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
             mconnection.Close()
             If Not Storno Then
                 If Not Otpremnica Then
@@ -358,10 +358,12 @@ Partial Module modSmartOffice
                     If PB_udaljeno <> PB_lokalno Then
                         XtraMessageBox.Show(MLString.ml_string(3705, "OIB UDALJENE KONEKCIJE NE ODGOVARA OIB-u LOKACIJE S KOJE SE ŠALJU PODACI.") & vbCrLf & vbCrLf & MLString.ml_string(3706, "OIB lokalno: ") & PB_lokalno & vbCrLf & MLString.ml_string(3707, "OIB udaljeno: ") & PB_udaljeno, MLString.ml_string(3142, "DIREKTNA KOMUNIKACIJA"), Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Application.DoEvents()
+                        con.Close() : con2.Close()
                         Return Nothing
                     ElseIf IDDB_udaljeno <> IDDB_LOK Then
                         XtraMessageBox.Show(MLString.ml_string(3708, "ID BAZE UDALJENE KONEKCIJE NE ODGOVARA ID BAZE LOKACIJE NA KOJU SE ŠALJU PODACI.") & vbCrLf & vbCrLf & MLString.ml_string(3709, "IDDB lokalno: ") & IDDB_LOK & vbCrLf & MLString.ml_string(3710, "IDDB udaljeno: ") & IDDB_udaljeno, MLString.ml_string(3142, "DIREKTNA KOMUNIKACIJA"), Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Application.DoEvents()
+                        con.Close() : con2.Close()
                         Return Nothing
                     Else
                         ' The connection is returned open, and the caller owns it and must
@@ -369,6 +371,7 @@ Partial Module modSmartOffice
                         Return IIf(iWhichConnection = 1, con, con2)
                     End If
                 Catch ex As Exception
+                    con.Close() : con2.Close()
                     Return Nothing
                 End Try
             End If
