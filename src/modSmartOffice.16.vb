@@ -95,10 +95,13 @@ Partial Module modSmartOffice
                                     sdCon = ProvjeriSpajanje(MT, rsUdBazeOff.Rows(ir).Item("IDDB"))
                                     If IsNothing(sdCon) = False Then
                                         If sdCon.State = ConnectionState.Open Then
-                                            UpdateUdaljeno = Slanje_Kalkulacije(sdCon, MT, rsUdBazeOff.Rows(ir).Item("IDDB"), IDKalkulacije)
-                                            If sdCon.State <> ConnectionState.Closed Then
-                                                sdCon.Close()
-                                            End If
+                                            Try
+                                                UpdateUdaljeno = Slanje_Kalkulacije(sdCon, MT, rsUdBazeOff.Rows(ir).Item("IDDB"), IDKalkulacije)
+                                            Finally
+                                                If sdCon.State <> ConnectionState.Closed Then
+                                                    sdCon.Close()
+                                                End If
+                                            End Try
                                         End If
                                     Else
                                         UpdateUdaljeno = False
@@ -148,10 +151,9 @@ Partial Module modSmartOffice
                                             UpdateUdaljeno = False
                                         End If
                                         If UpdateUdaljeno = False Then
-                                            ' These earlier databases were already activated and
-                                            ' marked, and rollback deletes the calculation from
-                                            ' them.
-                                            For j As Integer = 0 To ir - 1
+                                            ' Every database was already sent the calculation, and
+                                            ' rollback deletes it from all of them.
+                                            For j As Integer = 0 To rsUdBazeOff.Rows.Count - 1
                                                 sdCon = Nothing
                                                 sdCon = ProvjeriSpajanje(MT, rsUdBazeOff.Rows(j).Item("IDDB"))
                                                 If IsNothing(sdCon) = False Then
@@ -295,17 +297,26 @@ Partial Module modSmartOffice
                             If IsNothing(sdCon) = False Then
                                 If sdCon.State = ConnectionState.Open Then
                                     UpdateUdaljeno = Aktiviraj_Kalkulaciju(sdCon, MT, OvaBaza.IDDB_GLAVNADB, IDKalkulacije, DatumT, False)
-                                    StaviStatusNaKalkulaciju(sdCon, IDKalkulacije, 1, 2)
+                                    If UpdateUdaljeno = True Then
+                                        StaviStatusNaKalkulaciju(sdCon, IDKalkulacije, 1, 2)
+                                    End If
 
                                     If sdCon.State <> ConnectionState.Closed Then
                                         sdCon.Close()
+                                    End If
+                                    If UpdateUdaljeno = False Then
+                                        Return False
                                     End If
                                     If Aktiviraj_Kalkulaciju(myConnection, MT, OvaBaza.IDDB, IDKalkulacije, DatumT, IIf(DictPostavkeRadaMT(MT).MT_KALKTRG = True, True, False)) = False Then
                                         Return False
                                     Else
                                         StaviStatusNaKalkulaciju(myConnection, IDKalkulacije, 1, 2)
                                     End If
+                                Else
+                                    Return False
                                 End If
+                            Else
+                                Return False
                             End If
                         End If
 
