@@ -202,6 +202,10 @@ Partial Module modSmartOffice
         ' At least one row must match, and only the first is used. Rows with Centrala=1 or without
         ' SlanjeDirektnaKomunikacija=1 are never chosen.
         UdaljeneKonekcijeKasa = SelectResult("Select * from UdaljeneKonekcije where SlanjeDirektnaKomunikacija = 1 and MT = " & MT & " and BrBrivovik = " & Kasa & " and Centrala = 0", Nothing, True)
+        If UdaljeneKonekcijeKasa Is Nothing OrElse UdaljeneKonekcijeKasa.Rows.Count = 0 Then
+            XtraMessageBox.Show(ml_string(3668, "NE MOGU SE SPOJITI NA MT: ") & MT & vbNewLine & ml_string(3669, "KASA: ") & Kasa, ml_string(5149, "PROMJENA KUPCA"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return False
+        End If
 
         Dim SqlConnection1 As New SqlClient.SqlConnection
         Dim SqlConnection2 As New SqlClient.SqlConnection
@@ -307,6 +311,9 @@ Partial Module modSmartOffice
         Catch ex As Exception
             XtraMessageBox.Show(ml_string(6245, "GREŠKA PRI AŽURIRANJU KUPCA NA BLAGAJNI") & vbNewLine & vbNewLine & ex.Message, ml_string(5149, "PROMJENA KUPCA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
+        Finally
+            If SqlConnection1.State = ConnectionState.Open Then SqlConnection1.Close()
+            If SqlConnection2.State = ConnectionState.Open Then SqlConnection2.Close()
         End Try
 
     End Function
