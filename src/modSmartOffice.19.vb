@@ -96,7 +96,7 @@ Partial Module modSmartOffice
                 If UlazZagl = True Then
                     Datum = DatumZakljDok(2, Datum, ("U"), ZaglDop)
                 Else
-                    Datum = DatumZakljDok(6, Datum, ("U"), ZaglDop)
+                    Datum = DatumZakljDok(6, Datum, ("U"), ZaglOtp)
                 End If
             Else
                 If UlazZagl = True Then
