@@ -35,8 +35,8 @@ Partial Module modSmartOffice
         Dim i As Integer
         Dim mKonekcija1OK As Boolean
         Dim cmd As SqlClient.SqlCommand
-        Dim K1 As SqlClient.SqlConnection
-        Dim K2 As SqlClient.SqlConnection
+        Dim K1 As SqlClient.SqlConnection = Nothing
+        Dim K2 As SqlClient.SqlConnection = Nothing
         ' Reused for every local read. Each SelectResultThread result replaces the previous one
         ' before its row count is checked.
         Dim rsF As DataTable = Nothing
@@ -675,8 +675,12 @@ Partial Module modSmartOffice
             ' Catches failures outside the inner Try blocks, such as reading the branch list,
             ' beginning the transaction or committing. sSQLKonekcija holds the last connection
             ' string built, so the message names whichever server, main or backup, was being used.
-            XtraMessageBox.Show((ml_string(6126, "GREŠKA PRI KOPIRANJU MATIČNIH PODATAKA NA DRUGE LOKACIJE !") & vbCrLf & ml_string(3766, "Konekcija: ") & sSQLKonekcija & vbCrLf & ex.Message), ml_string(6127, "KOPIRANJE MATIČNIH PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            XtraMessageBox.Show((ml_string(6126, "GREŠKA PRI KOPIRANJU MATIČNIH PODATAKA NA DRUGE LOKACIJE !") & vbCrLf & ml_string(3766, "Konekcija: ") & Split(sSQLKonekcija, ";Persist Security Info")(0) & vbCrLf & ex.Message), ml_string(6127, "KOPIRANJE MATIČNIH PODATAKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
+        Finally
+            ' Closing rolls back any transaction that was not committed.
+            If K1 IsNot Nothing AndAlso K1.State = ConnectionState.Open Then K1.Close()
+            If K2 IsNot Nothing AndAlso K2.State = ConnectionState.Open Then K2.Close()
         End Try
 
     End Function
