@@ -55,17 +55,17 @@ Partial Module modSmartOffice
 
         dtTemp = New DataTable
 
-        cnSQL.Open()
-        cmd.Connection = cnSQL
-        cmd.CommandText = "Select Max(Broj) as Br from KalkulacijeG where Godina=" & Godina & " and MT=" & NovoMT
-        dr = cmd.ExecuteReader
-        dtTemp.Load(dr)
-
-        ' Max returns NULL when no calculation exists yet for this year and cost centre, so
-        ' numbering starts at 1.
-        If IsDBNull(dtTemp.Rows(0)("Br")) Then BrojKalkulacije = 0 Else BrojKalkulacije = dtTemp.Rows(0)("Br")
-
         Try
+            cnSQL.Open()
+            cmd.Connection = cnSQL
+            cmd.CommandText = "Select Max(Broj) as Br from KalkulacijeG where Godina=" & Godina & " and MT=" & NovoMT
+            dr = cmd.ExecuteReader
+            dtTemp.Load(dr)
+
+            ' Max returns NULL when no calculation exists yet for this year and cost centre, so
+            ' numbering starts at 1.
+            If IsDBNull(dtTemp.Rows(0)("Br")) Then BrojKalkulacije = 0 Else BrojKalkulacije = dtTemp.Rows(0)("Br")
+
             ProzivoljanDefaultniURF = 1
             ' The new ID is built from the 5-digit cost centre, the last two digits of the header
             ' year, a fixed 1 and the 10-digit number. For example, MT 12, year 2024 and number 43
@@ -204,7 +204,10 @@ Partial Module modSmartOffice
             If cnSQL.State = ConnectionState.Open Then cnSQL.Close()
 
         Catch ex As Exception
-            t_sql.Rollback()
+            Try
+                If t_sql IsNot Nothing AndAlso t_sql.Connection IsNot Nothing Then t_sql.Rollback()
+            Catch
+            End Try
             KopirajKalkulaciju = 0
             If cnSQL.State = ConnectionState.Open Then cnSQL.Close()
             DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(6257, "Greška kod kopiranja kalkulacije na željena mjesta troška."))
