@@ -134,7 +134,7 @@ Partial Module modSmartOffice
 
                 With processInfo1
                     .FileName = "cmd"  'ime prozesa koji se izvršava
-                    .Arguments = "/c " + Komanda2  'parametri
+                    .Arguments = "/c " + Komanda + "&" + Komanda2  'parametri
                     .UseShellExecute = True
                     .CreateNoWindow = False
                     .WorkingDirectory = "C:\Vaga"
@@ -239,7 +239,7 @@ Partial Module modSmartOffice
                             Dim PluTekst As String
                             ' The price is MPC times 100 padded to 8, so 12.50 becomes 00001250.
                             ' Records are written with no line break between them.
-                            PluTekst = dt.Rows(ii)("SifraNaVagi").ToString.PadLeft(8, "0"c) & Lgth2 & "74000D2080" & Replace((Convert.ToDouble(dt.Rows(ii)("MPC")) * 100).ToString.PadLeft(8, "0"c), ",", "") & "110528" & Mid(dt.Rows(ii)("SifraNaVagi"), 1, 5).ToString.PadLeft(5, "0"c) & "0000001000000000000000100000000FFFFFFFFFF07" & Len1.PadLeft("2", "0"c) & Text1 & "0D07" & Len2.PadLeft("2", "0"c) & Text2 & "0C00"
+                            PluTekst = dt.Rows(ii)("SifraNaVagi").ToString.PadLeft(8, "0"c) & Lgth2 & "74000D2080" & Replace(Format(Convert.ToDecimal(dt.Rows(ii)("MPC")) * 100, "#00").PadLeft(8, "0"c), ",", "") & "110528" & Mid(dt.Rows(ii)("SifraNaVagi"), 1, 5).ToString.PadLeft(5, "0"c) & "0000001000000000000000100000000FFFFFFFFFF07" & StringLen1.PadLeft(2, "0"c) & Text1 & "0D07" & StringLen2.PadLeft(2, "0"c) & Text2 & "0C00"
                             OMS.Write(PluTekst)
 
                         Next
