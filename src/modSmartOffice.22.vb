@@ -47,10 +47,6 @@ Partial Module modSmartOffice
             For i = 1 To Len(hexstring)
                 If Mid$(hexstring, i, 2) = "8E" Then Mid$(hexstring, i, 2) = "A6" & hexstring
             Next
-            ' Both 8A and, further down, 9A map to E7, so the output cannot tell these two apart.
-            For j = 1 To Len(hexstring)
-                If Mid$(hexstring, j, 2) = "8A" Then Mid$(hexstring, j, 2) = "E7" & hexstring
-            Next
             For k = 1 To Len(hexstring)
                 If Mid$(hexstring, k, 2) = "D0" Then Mid$(hexstring, k, 2) = "D1" & hexstring
             Next
@@ -76,6 +72,10 @@ Partial Module modSmartOffice
             Next
             For R = 1 To Len(hexstring)
                 If Mid$(hexstring, R, 2) = "E6" Then Mid$(hexstring, R, 2) = "86" & hexstring
+            Next
+            ' 8A runs after the E6 to 86 step, so its result E6 is not turned into 86.
+            For j = 1 To Len(hexstring)
+                If Mid$(hexstring, j, 2) = "8A" Then Mid$(hexstring, j, 2) = "E6" & hexstring
             Next
             ' Codes below 16 give a single digit. They are padded so every character takes exactly
             ' two digits.
@@ -300,7 +300,7 @@ Partial Module modSmartOffice
         ' An empty table returns Nothing.
         For idx = 0 To dt.Rows.Count - 1
             value = dv.Item(idx).Item(dc)
-            If value > max Then max = value
+            If max Is Nothing OrElse value > max Then max = value
         Next idx
 
         Return max
