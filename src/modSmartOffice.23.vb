@@ -3,8 +3,7 @@ Partial Module modSmartOffice
     ''' <summary>
     ''' Returns a one-row table with the net quantity (Ulaz minus Izlaz) for receipts, outbound
     ''' transfers, write-offs and returns of one article at one location. Returns Nothing when no
-    ''' document matches and on any exception, so callers cannot tell an empty result from a
-    ''' failure.
+    ''' document matches; any exception is passed on to the caller.
     ''' </summary>
     Public Function IzracunUkupneNabave(ByVal MT As Integer, ByVal IDArtikla As Int64, ByVal OdDatuma As Date, ByVal DoDatuma As Date) As DataTable
 
@@ -167,13 +166,13 @@ Partial Module modSmartOffice
             Return mDataTable
 
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
     ''' <summary>
-    ''' Opens its own connection with the connection string of myConnection, so myConnection must be
-    ''' set first. Any failure is swallowed and the caller is not told.
+    ''' Runs the setting on myConnection, so myConnection must be set and open first. Any failure is
+    ''' swallowed and the caller is not told.
     ''' </summary>
     Public Sub mIdentityON(ByVal TableName As String)
         Dim strsql As String = ""
@@ -187,7 +186,7 @@ Partial Module modSmartOffice
             strsql = " SET IDENTITY_INSERT " & TableName & " ON "
 
             myExec.CommandText = strsql
-            myExec.Connection = SqlConnect_temp
+            myExec.Connection = myConnection
 
             myExec.ExecuteNonQuery()
 
@@ -204,7 +203,7 @@ Partial Module modSmartOffice
     End Sub
 
     ''' <summary>
-    ''' Opens and closes its own connection in the same way as mIdentityON, and swallows errors
+    ''' Runs the setting on myConnection in the same way as mIdentityON, and swallows errors
     ''' likewise.
     ''' </summary>
     Public Sub mIdentityOFF(ByVal TableName As String)
@@ -219,7 +218,7 @@ Partial Module modSmartOffice
             strsql = " SET IDENTITY_INSERT " & TableName & " OFF "
 
             myExec.CommandText = strsql
-            myExec.Connection = SqlConnect_temp
+            myExec.Connection = myConnection
 
             myExec.ExecuteNonQuery()
 
