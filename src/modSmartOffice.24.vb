@@ -250,12 +250,11 @@ Partial Module modSmartOffice
                 Try
                     ' For INVENTURA and INVENTURA USKLAĐENJE rows, Ulaz holds the counted quantity
                     ' (KolicinaPoslije), so the saldo is reset to that count instead of being
-                    ' accumulated. For ordinary rows whose day is before OdDatuma, Ulaz minus
+                    ' accumulated. For ordinary rows, Ulaz minus
                     ' Izlaz is added to the running stock. The test compares the Dok text from the
                     ' query, so renaming a label there changes this branch.
                     If DS_Pom.Rows(i)("Dok") <> "INVENTURA" And DS_Pom.Rows(i)("Dok") <> "POČETNO STANJE" _
-                    And DS_Pom.Rows(i)("Dok") <> "INVENTURA USKLAĐENJE" _
-                    And DS_Pom.Rows(i)("Datum1") < OdDatuma Then
+                    And DS_Pom.Rows(i)("Dok") <> "INVENTURA USKLAĐENJE" Then
                         KolicinaTrenutna = KolicinaTrenutna + DS_Pom.Rows(i)("Ulaz") - DS_Pom.Rows(i)("Izlaz")
                     Else
                         KolicinaTrenutna = DS_Pom.Rows(i)("Ulaz")
