@@ -76,9 +76,10 @@ Partial Module modSmartOffice
     End Function
     Public Function SrediUREIRE(ByVal MT As Integer, ByVal Godina As Integer, ByVal BrojDokumenta As Int64, ByVal VrstaDokumenta As Integer, ByVal Partner As Int64, ByVal Datum As Date, ByVal Dospijece As Date, ByVal PDVIznos As Decimal, ByVal BruttoIznos As Decimal, ByVal Storno As Boolean, ByVal Opis As String, ByVal Odfakturiraj As Boolean) As Boolean
         Dim Ura As Integer = 0
+        Dim sqlCon As SqlConnection = Nothing
         Try
             Dim sqlCommandStr As String = ""
-            Dim sqlCon As New SqlConnection(myConnection.ConnectionString)
+            sqlCon = New SqlConnection(myConnection.ConnectionString)
             Dim SQLcmd As New SqlCommand(sqlCommandStr, sqlCon)
             Dim dtUreIre As DataTable = Nothing
             sqlCon.Open()
@@ -122,6 +123,7 @@ Partial Module modSmartOffice
         Catch ex As Exception
             ' Any failure, including a failed open or lookup, is reported only through the False
             ' result.
+            If sqlCon IsNot Nothing Then sqlCon.Close()
             Return False
         End Try
 
@@ -316,12 +318,12 @@ Partial Module modSmartOffice
         End Try
     End Function
     Public Function SelectResultORA(ByVal SQL_Query As String) As DataTable
+        Dim cmd As New System.Data.OracleClient.OracleCommand
+        Dim myreader As System.Data.OracleClient.OracleDataReader = Nothing
         Try
             ' Any error returns Nothing, so callers must test for Nothing. A successful result is
             ' also kept in SelectResultDTORA.
             SelectResultDTORA = Nothing
-            Dim cmd As New System.Data.OracleClient.OracleCommand
-            Dim myreader As System.Data.OracleClient.OracleDataReader
             SelectResultDTORA = New DataTable("mTable")
             ' Uses the shared connection, which must have been opened by ConnectDBORA.
             cmd.Connection = mORAConnection
@@ -335,6 +337,8 @@ Partial Module modSmartOffice
             cmd.Dispose()
             cmd = Nothing
         Catch ex As Exception
+            If myreader IsNot Nothing Then myreader.Close()
+            If cmd IsNot Nothing Then cmd.Dispose()
             Return Nothing
         End Try
     End Function
