@@ -131,7 +131,7 @@ da1:
                 If result.Rows.Count > 0 Then
                     Dim stPoruka As String = ""
                     For ii As Int32 = 0 To result.Rows.Count - 1
-                        stPoruka = "MT: " & result.Rows(ii)("MT") & vbTab & "Kasa: " & result.Rows(ii)("Kasa")
+                        stPoruka &= "MT: " & result.Rows(ii)("MT") & vbTab & "Kasa: " & result.Rows(ii)("Kasa") & vbNewLine
                     Next
                     XtraMessageBox.Show(ml_string(6279, "Artikl se nalazi u cjeniku priprema !") & vbNewLine & vbNewLine & stPoruka, ml_string(3412, "BRISANJE"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Provjeri = False
@@ -142,7 +142,7 @@ da1:
                 If result.Rows.Count > 0 Then
                     Dim stPoruka As String = ""
                     For ii As Int32 = 0 To result.Rows.Count - 1
-                        stPoruka = ml_string(3667, "MT: ") & result.Rows(ii)("MT") & vbTab & ml_string(3631, "Kasa: ") & result.Rows(ii)("Kasa")
+                        stPoruka &= ml_string(3667, "MT: ") & result.Rows(ii)("MT") & vbTab & ml_string(3631, "Kasa: ") & result.Rows(ii)("Kasa") & vbNewLine
                     Next
                     XtraMessageBox.Show(ml_string(6280, "Artikl se nalazi u cjeniku !") & vbNewLine & vbNewLine & stPoruka, ml_string(3412, "BRISANJE"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Provjeri = False
@@ -161,7 +161,7 @@ kf:
                     ' renumbering need these values.
                     dtArtikliEAN = SelectResult("Select EAN from EAN where IDArtikla = " & mIDArtikla, Nothing, True)
                     Dim dtKalkulacije As New DataTable
-                    dtKalkulacije = SelectResult("Select ID, RB from KalkulacijeS where IDArtikla=" & mIDArtikla & " group by ID", Nothing, True)
+                    dtKalkulacije = SelectResult("Select ID, RB from KalkulacijeS where IDArtikla=" & mIDArtikla & " group by ID, RB", Nothing, True)
                     ' myConnection must already be open. SelectResult takes no transaction, so the
                     ' reads above are not part of it.
                     myTrans = myConnection.BeginTransaction
