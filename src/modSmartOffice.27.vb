@@ -105,7 +105,7 @@ Partial Module modSmartOffice
             If result = True Then
                 mTable = SelectResult("Select IDArtikla from KalkulacijeS where IDArtikla=" & mIDArtikla & " group by IDArtikla", Nothing, True)
                 If mTable.Rows.Count > 0 Then
-                    result = True
+                    result = False
                 Else
                     ' The preparation price list is checked before the live price list, so at most
                     ' one message box is shown. Rows are grouped by MT, Kasa and all five MPC
@@ -193,6 +193,11 @@ Partial Module modSmartOffice
             If mTable.Rows.Count = 0 Then Return 0
             Return mTable.Rows(0).Item("Saldo")
         Catch ex As Exception
+            Try
+                cmd.CommandText = "DROP TABLE #TempStanje1"
+                cmd.ExecuteNonQuery()
+            Catch
+            End Try
             Return 0
         End Try
     End Function
@@ -401,7 +406,7 @@ Partial Module modSmartOffice
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
     End Sub
     Function ZadnjaMpcTRG(ByVal mMT As Integer, ByVal mDatumDo As Date, ByVal mIDArtikla As Int64) As DataTable
@@ -456,6 +461,8 @@ Partial Module modSmartOffice
             Return dt
         Catch ex As Exception
             Return Nothing
+        Finally
+            localConnection1.Close()
         End Try
     End Function
 End Module
