@@ -143,7 +143,7 @@ Partial Module modSmartOffice
                               " VALUES " & _
                                 "(" & nRet & "," & I + 1 & "," & _
                                 dtTemp.Rows(I).Item("IDArtikla") & ", " & _
-                                Replace(mySaldo, ",", ".") & "," & Replace(mySaldo, ",", ".") & "," & Replace(myNC, ",", ".") & "," & Replace(((myEtPC - myAmbalaza) / (1 + myPdv / 100)) - myNC / myNC, ",", ".") & "," & Replace(((myEtPC - myAmbalaza) / (1 + myPdv / 100)) - myNC, ",", ".") & "," & Replace(myPorez, ",", ".") & "," & Replace(myPdv, ",", ".") & "," & Replace(myEtPC * (myPdv / (100 + myPdv)), ",", ".") & "," & Replace(myAmbalaza, ",", ".") & "," & Replace(myEtPC, ",", ".") & ",@EAN)"
+                                Replace(mySaldo, ",", ".") & "," & Replace(mySaldo, ",", ".") & "," & Replace(myNC, ",", ".") & "," & Replace((((myEtPC - myAmbalaza) / (1 + myPdv / 100)) - myNC) / myNC * 100, ",", ".") & "," & Replace(((myEtPC - myAmbalaza) / (1 + myPdv / 100)) - myNC, ",", ".") & "," & Replace(myPorez, ",", ".") & "," & Replace(myPdv, ",", ".") & "," & Replace(myEtPC * (myPdv / (100 + myPdv)), ",", ".") & "," & Replace(myAmbalaza, ",", ".") & "," & Replace(myEtPC, ",", ".") & ",@EAN)"
                         End If
 
                         obj.Parameters.Clear()
@@ -193,6 +193,8 @@ Partial Module modSmartOffice
 
         Catch ex As Exception
             XtraMessageBox.Show(MLString.ml_string(6286, "GREŠKA PRI KREIRANJU POČETNOG STANJA") & vbNewLine & ex.Message, MLString.ml_string(6287, "KREIRANJE POČETNOG STANJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            obj.Dispose()
         End Try
 
     End Sub
