@@ -50,6 +50,7 @@ Partial Module modSmartOffice
         Dim dtStanje As DataTable = Nothing
         Dim dtInventura As DataTable = Nothing
         Dim IDInventure As Long = 0
+        Dim tran As SqlTransaction = Nothing
 
         Try
             poruka_radim(False, "", "")
@@ -99,6 +100,8 @@ Partial Module modSmartOffice
                         ' result leaves any existing opening balance untouched and shows no
                         ' message.
                         dtInventura = SelectResult("Select * from InventuraG where BrInventure=0 and MT=" & MT & " and Godina=" & Godina & " and VrstaInventure=1 and VrstaSkladista='U'", Nothing, True)
+                        tran = myConnection.BeginTransaction()
+                        sqlNaredba.Transaction = tran
                         If dtInventura.Rows.Count <> 0 Then
                             ' An existing opening balance is replaced rather than duplicated. Its
                             ' lines are deleted before the header that they reference by ID.
@@ -181,7 +184,7 @@ Partial Module modSmartOffice
                         insertSQL = "INSERT INTO InventuraS " & _
                     " (ID, BrStavke, IDArtikla, KolicinaPrije, KolicinaPoslije, NC, Marza, MarzaIznos, PDVID, PDVStopa, PDVIznos, Ambalaza, MPC) " & _
                     " VALUES " & _
-                        "(" & IDInventure & "," & I + 1 & "," & dtStanje.Rows(I)("IDArtikla") & ", " & Replace(CStr(kolicina), ",", ".") & "," & Replace(CStr(kolicina), ",", ".") & ",0,0,0," & porez & "," & Replace(CStr(porez_p), ",", ".") & ",0,0,0)"
+                        "(" & IDInventure & "," & I + 1 & "," & dtStanje.Rows(I)("IDArtikla") & ", " & Replace(CStr(kolicina), ",", ".") & "," & Replace(CStr(kolicina), ",", ".") & ",0,0,0," & porez & "," & Replace(CStr(porez_p), ",", ".") & ",0," & Replace(CStr(Ambalaza), ",", ".") & "," & Replace(CStr(MPC), ",", ".") & ")"
 
                         sqlNaredba.CommandText = insertSQL
                         sqlNaredba.ExecuteNonQuery()
@@ -189,18 +192,23 @@ Partial Module modSmartOffice
                         insertSQL = "INSERT INTO InventuraS " & _
                     " (ID, BrStavke, IDArtikla, KolicinaPrije, KolicinaPoslije, NC, Marza, MarzaIznos, PDVID, PDVStopa, PDVIznos, Ambalaza, MPC) " & _
                     " VALUES " & _
-                        "(" & IDInventure & "," & I + 1 & "," & dtStanje.Rows(I)("IDArtikla") & ", " & Replace(CStr(kolicina), ",", ".") & "," & Replace(CStr(kolicina), ",", ".") & "," & Replace(CStr(nc), ",", ".") & ",0,0," & porez & "," & Replace(CStr(porez_p), ",", ".") & ",0,0,0)"
+                        "(" & IDInventure & "," & I + 1 & "," & dtStanje.Rows(I)("IDArtikla") & ", " & Replace(CStr(kolicina), ",", ".") & "," & Replace(CStr(kolicina), ",", ".") & "," & Replace(CStr(nc), ",", ".") & ",0,0," & porez & "," & Replace(CStr(porez_p), ",", ".") & ",0," & Replace(CStr(Ambalaza), ",", ".") & "," & Replace(CStr(MPC), ",", ".") & ")"
 
                         sqlNaredba.CommandText = insertSQL
                         sqlNaredba.ExecuteNonQuery()
                     End If
                 Next
+                tran.Commit()
+                tran = Nothing
 
+                poruka_radim(True, "", "")
                 DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(6288, "POČETNO STANJE ZA UGOSTITELJSKE ARTIKLE USPJEŠNO KREIRANO"), ml_string(6140, "POČETNO STANJE"), MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
+            poruka_radim(True, "", "")
 
 
         Catch ex As Exception
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
             poruka_radim(True, "", "")
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(6286, "GREŠKA PRI KREIRANJU POČETNOG STANJA") & vbNewLine & ex.Message, ml_string(6287, "KREIRANJE POČETNOG STANJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
