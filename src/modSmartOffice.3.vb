@@ -19,6 +19,7 @@ Partial Module modSmartOffice
         ' VrstaDokumenta selects the document kind: 1 receipt, 3 or 4 transfer, 5 write-off, 6
         ' return, 9 delivery note, 10 recipe, 11 quote, 12 price-change record, 13 shrinkage. Any
         ' other value skips straight to the shared Show.
+        Dim prethodniIzvor As Object = frmCR.CrystalReportViewer1.ReportSource
         Select Case VrstaDokumenta
             'PRIMKA
             Case 1
@@ -1158,13 +1159,14 @@ Partial Module modSmartOffice
 
         End Select
 
-        ' This shared Show runs for every document kind. That includes the branches that already
-        ' showed the viewer, the shrinkage branch that prints through DevExpress instead of this
-        ' viewer, and every Exit Select taken when a header row is missing. In those last cases
-        ' the viewer opens with whatever ReportSource it already held, because nothing in the
-        ' branch replaced it.
-        frmCR.WindowState = FormWindowState.Maximized
-        frmCR.Show()
+        ' This shared Show runs only when the branch gave the viewer a new ReportSource. That
+        ' includes the branches that already showed the viewer. The shrinkage branch, which
+        ' prints through DevExpress, an unknown kind, and every Exit Select taken when a header
+        ' row is missing leave the viewer untouched.
+        If frmCR.CrystalReportViewer1.ReportSource IsNot prethodniIzvor Then
+            frmCR.WindowState = FormWindowState.Maximized
+            frmCR.Show()
+        End If
 
 
     End Sub
