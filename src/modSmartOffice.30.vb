@@ -32,6 +32,7 @@ Partial Module modSmartOffice
         End If
 
         If IDinvG_2 = 0 Then
+            Dim trans As SqlTransaction = Nothing
             Try
                 poruka_radim(False)
                 ' Lets the form repaint before the long stored-procedure call blocks the UI
@@ -112,6 +113,8 @@ Partial Module modSmartOffice
                     ' "000122311000000001", which is stored as 122311000000001. A cost centre
                     ' longer than 5 digits lengthens the string, because PadLeft never truncates.
                     IDinvG_2 = MT.ToString.PadLeft(5, "0") & Mid(Godina - 1, 3, 2).PadLeft(2, "0") & sklad & "1" & BrInv.ToString.PadLeft(9, "0")
+                    trans = myConnection.BeginTransaction()
+                    myInsert.Transaction = trans
                     SQL = "SET IDENTITY_INSERT InventuraG ON; INSERT INTO InventuraG " & _
                                 "(ID,Godina, MT, BrInventure, VrstaInventure, Datum,DatumZaklj, Napomena, IznosPrije, IznosPoslije, Zakljuceno, Storno, VrstaSkladista, UserOrg, DatumOrg, ExportZaklj,ExportStorno, Z,UserZaklj,RealDatumZaklj) " & _
                                 "VALUES (" & IDinvG_2 & "," & Godina - 1 & "," & MT & "," & BrInv & ",1,'" & datum & "','" & datum & "','ZAKLJUČNA INVENTURA',0,0,1,0,'" & Replace(VrstaSklad, "'", "''") & "','" & Replace(My.User.Name, "'", "''") & "','" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "',0,0," & 0 & ",'" & Replace(My.User.Name, "'", "''") & "','" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "'); SET IDENTITY_INSERT InventuraG OFF "
@@ -183,9 +186,20 @@ Partial Module modSmartOffice
                             myInsert.ExecuteNonQuery()
                         End If
                     Next
+                    trans.Commit()
+                    myInsert.Transaction = Nothing
+                    trans = Nothing
                 End If
 
             Catch ex As Exception
+                If trans IsNot Nothing Then
+                    Try
+                        trans.Rollback()
+                    Catch
+                    End Try
+                    myInsert.Transaction = Nothing
+                    trans = Nothing
+                End If
                 poruka_radim(True)
                 XtraMessageBox.Show(ml_string(6289, "GREŠKA PRI KREIRANJU ZAVRŠEN INVENTURE ") & vbCrLf & ex.Message, ml_string(6287, "KREIRANJE POČETNOG STANJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ' Resetting to zero skips the opening-balance step. It also makes the "no closing
