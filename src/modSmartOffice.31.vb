@@ -323,7 +323,7 @@ Partial Module modSmartOffice
             Return PDV
         End If
         Try
-            dtPDV = SelectResultThread("Select ID from PoreziPDV where Stopa=" & Stopa)
+            dtPDV = SelectResultThread("Select ID from PoreziPDV where Stopa=" & Stopa.ToString(System.Globalization.CultureInfo.InvariantCulture))
             If dtPDV.Rows.Count > 0 Then
                 PDV = dtPDV.Rows(0)("ID")
             Else
