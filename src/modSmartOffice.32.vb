@@ -68,12 +68,12 @@ Partial Module modSmartOffice
     ''' mSQL. Any failure returns Nothing.
     ''' </summary>
     Function SelectResultPovezanoPoduzece(ByVal IDPovezanihPoduzeca As Long, ByVal mSQL As String) As DataTable
+        Dim lvConnection As New SqlClient.SqlConnection
+        Dim lvConnection2 As New SqlClient.SqlConnection
         Try
             Dim dtPovezanaP As DataTable
             Dim sql As String
             Dim sqlIDDB As String
-            Dim lvConnection As New SqlClient.SqlConnection
-            Dim lvConnection2 As New SqlClient.SqlConnection
 
             dtPovezanaP = Nothing
 
@@ -175,6 +175,9 @@ Partial Module modSmartOffice
             poruka_radim(True, "", "")
             DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(3811, "GREŠKA !") & vbCrLf & vbCrLf & mSQL & vbCrLf & vbCrLf & ex.Message, "SelectResultPovezanoPoduzece", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return Nothing
+        Finally
+            lvConnection.Dispose()
+            lvConnection2.Dispose()
         End Try
 
     End Function
@@ -221,6 +224,8 @@ Partial Module modSmartOffice
             emlAttachment.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            mailObj.Dispose()
         End Try
     End Sub
 
@@ -233,7 +238,6 @@ Partial Module modSmartOffice
                 ff = FreeFile()
                 FileOpen(ff, sFile, OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.LockReadWrite)
                 FileClose(ff)
-                File.Delete(sFile)
             Catch
                 Return True
             End Try
