@@ -167,6 +167,10 @@ Partial Module modSmartOffice
             Return DateSerial(1900, 1, 1)
         End Try
 
+        ' The inventory of that day is cancelled or of another storage kind, so the times of a day
+        ' without an inventory apply: kinds 1-3 at 00:00:01-03, kinds 4-6 at 23:59:58-56.
+        Return CDate(Format$(DatumDokumenta, "yyyy-MM-dd") & If(Dokument <= 3, " 00:00:0" & Dokument, " 23:59:" & (62 - Dokument))).AddMilliseconds(brRedova)
+
     End Function
 
     ''' <summary>
