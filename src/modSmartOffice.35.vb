@@ -45,10 +45,10 @@ Partial Module modSmartOffice
                 Command.ExecuteNonQuery()
             End If
 
-            ' Stays False when any step throws; the exception is swallowed.
+            ' Stays False when any step throws; the exception is written to the trace output.
             res = True
         Catch ex As Exception
-
+            System.Diagnostics.Trace.WriteLine("AzurirajMenuDesignerPriprema: " & ex.ToString())
         End Try
         Return res
 
@@ -117,7 +117,7 @@ Partial Module modSmartOffice
 
             Return dtAmbalaze
         Catch ex As Exception
-
+            System.Diagnostics.Trace.WriteLine("prikaz_ambalaze: " & ex.ToString())
             Return Nothing
         End Try
 
