@@ -149,7 +149,7 @@ Partial Module modSmartOffice
         Try
             ' If no rate matches or the query fails, this returns 0. When several rows share the
             ' rate, the ID of the first returned row is used.
-            tmpDT = SelectResult("Select ID from PoreziPDV where Stopa = " & mStopa)
+            tmpDT = SelectResult("Select ID from PoreziPDV where Stopa = " & mStopa.ToString(System.Globalization.CultureInfo.InvariantCulture))
             Return tmpDT.Rows(0)("ID")
         Catch ex As Exception
             Return 0
@@ -314,7 +314,7 @@ Partial Module modSmartOffice
     End Function
     Public Function SelectResult(ByVal SQL_Query As String, Optional ByVal mConn As SqlConnection = Nothing, Optional ByVal ClosemConn As Boolean = True) As DataTable
         Dim tmpCmd As New SqlCommand
-        Dim tmpDatareader As SqlDataReader
+        Dim tmpDatareader As SqlDataReader = Nothing
         Try
             ' The result is also published through SelectResultDT. Each call puts a fresh table
             ' there, so a table returned earlier stays intact, but the field only holds the latest
@@ -352,6 +352,7 @@ Partial Module modSmartOffice
             End If
             Return SelectResultDT
         Catch ex As Exception
+            If Not IsNothing(tmpDatareader) Then tmpDatareader.Close()
             If Not IsNothing(mConn) Then
                 If mConn.State <> ConnectionState.Closed Then mConn.Close()
             End If
