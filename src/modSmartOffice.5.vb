@@ -217,16 +217,21 @@ Partial Module modSmartOffice
                     Else
                         Saldo = Saldo + Zaduzenje - Razduzenje
                     End If
-                    tSql = "Update KnjigaPopisa set Datum = '" & Format(Datum, "yyyy-MM-dd HH:mm:ss") & "', NazivDokumenta='" & Replace(Mid(tNazivDokumenta, 1, 100), "'", "''") & "', BrojDokumenta=" & BrojDok & ", Zaduzenje=" & Replace(Zaduzenje, ",", ".") & ", Razduzenje=" & Replace(Razduzenje, ",", ".") & ", Saldo=" & Replace(Saldo, ",", ".") & "WHERE MT=" & MT & " and Godina=" & Godina & " and VrstaDok=" & VrstaDokumenta & " and IDDok=" & IDDokumenta
+                    tSql = "Update KnjigaPopisa set Datum = '" & Format(Datum, If(VrstaDokumenta = 1 Or VrstaDokumenta = 7 Or VrstaDokumenta = 8, "yyyy-MM-dd 23:59:59", "yyyy-MM-dd HH:mm:ss")) & "', NazivDokumenta='" & Replace(Mid(tNazivDokumenta, 1, 100), "'", "''") & "', BrojDokumenta=" & BrojDok & ", Zaduzenje=" & Replace(Zaduzenje, ",", ".") & ", Razduzenje=" & Replace(Razduzenje, ",", ".") & ", Saldo=" & Replace(Saldo, ",", ".") & "WHERE MT=" & MT & " and Godina=" & Godina & " and VrstaDok=" & VrstaDokumenta & " and IDDok=" & IDDokumenta
                     myCommand.CommandText = tSql
                     myCommand.ExecuteNonQuery()
                     ' Rekalkulacija saldo
                     tDatasetKP = SelectResult("Select * from KnjigaPopisa where MT=" & MT & " and Godina=" & Godina & " and RB > " & xRBr & " order by RB ASC", Nothing, True)
                     ' Each later row's Saldo is rebuilt in RB order as the running Saldo plus its
-                    ' Zaduzenje minus its Razduzenje. The row is addressed as xRBr+i+1, so this
+                    ' Zaduzenje minus its Razduzenje, and a type 1 row resets it to its Zaduzenje.
+                    ' The row is addressed as xRBr+i+1, so this
                     ' relies on RB numbers after xRBr running without gaps.
                     For i = 0 To tDatasetKP.Rows.Count - 1
-                        Saldo = Saldo + tDatasetKP.Rows(i).Item("Zaduzenje") - tDatasetKP.Rows(i).Item("Razduzenje")
+                        If tDatasetKP.Rows(i).Item("VrstaDok") = 1 Then
+                            Saldo = tDatasetKP.Rows(i).Item("Zaduzenje")
+                        Else
+                            Saldo = Saldo + tDatasetKP.Rows(i).Item("Zaduzenje") - tDatasetKP.Rows(i).Item("Razduzenje")
+                        End If
                         tSql = "Update KnjigaPopisa set Saldo=" & Replace(Saldo, ",", ".") & " Where MT=" & MT & " and Godina=" & Godina & " and RB=" & xRBr + i + 1
                         myCommand.CommandText = tSql
                         myCommand.ExecuteNonQuery()
