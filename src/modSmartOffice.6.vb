@@ -109,6 +109,7 @@ Partial Module modSmartOffice
                 ' A trade receipt with no items returns True without being marked closed.
                 If Primka.Rows.Count = 0 Then
                     Primka = Nothing
+                    myConnection.Close()
                     Return True
                 End If
                 Dim brojacMS As Integer = 0
@@ -153,6 +154,7 @@ Partial Module modSmartOffice
                     frmArtikliBezKalkulacije.mDopremnoBezKalk = mMTPrimke
                     frmArtikliBezKalkulacije.mOtpremnoBezKalk = mMTPrimke
                     frmArtikliBezKalkulacije.mDatumDokBezKalk = mDatumZaklj
+                    myConnection.Close()
                     frmArtikliBezKalkulacije.ShowDialog()
                     ' True is returned here without the header being updated, so for a trade
                     ' receipt a True result does not prove the receipt was closed; it stays open
