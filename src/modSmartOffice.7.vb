@@ -170,6 +170,8 @@ Partial Module modSmartOffice
             DataTempProiz = SelectResult("select Datum,VrstaSkladista from KalkulacijeProizvG where ID=" & mIDKalkulacije, Nothing, True)
             ' An unknown calculation ID returns False with no message shown.
             If DataTempProiz.Rows.Count = 0 Then
+                mSQLTrans.Rollback()
+                cnPoslovi.Close()
                 Return False
             End If
 
@@ -189,6 +191,8 @@ Partial Module modSmartOffice
             PostojiInven = PostojiInventura(mDatumZaklj, mMT, CStr(DataTempProiz.Rows(0)("VrstaSkladista")))
 
             If PostojiInven = True Then
+                mSQLTrans.Rollback()
+                cnPoslovi.Close()
                 XtraMessageBox.Show(ml_string(4167, "Datum zaključenja dokumenta ne može biti prije već zaključene inventure!"), ml_string(4168, "Provjera da li postoji zaključena inventura"), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 Return False
             End If
