@@ -98,8 +98,8 @@ Partial Module modSmartOffice
                             Next
 
                             ' Second phase. This runs only after every remote database has
-                            ' accepted the copy. A failed activation at position i deletes the
-                            ' copies from positions 0 to i-1 and abandons the close.
+                            ' accepted the copy. A failed activation at any position deletes the
+                            ' copies from all positions and abandons the close.
                             If blnAktiviranoNaCentrali Then
                                 For i = 0 To TempDT.Rows.Count - 1
                                     ServerConnection = ProvjeriSpajanje(mMT, TempDT.Rows(i).Item("IDDB"))
@@ -116,7 +116,7 @@ Partial Module modSmartOffice
                                     End If
 
                                     If Not blnAktiviranoNaCentrali Then
-                                        For k = 0 To i - 1
+                                        For k = 0 To TempDT.Rows.Count - 1
                                             ServerConnection = ProvjeriSpajanje(mMT, TempDT.Rows(k).Item("IDDB"))
                                             If Not IsNothing(ServerConnection) Then
                                                 If ServerConnection.State = ConnectionState.Open Then
@@ -206,7 +206,7 @@ Partial Module modSmartOffice
                                     End If
 
                                     If Not blnAktiviranoNaCentrali Then
-                                        For k = 0 To i - 1
+                                        For k = 0 To TempDT.Rows.Count - 1
                                             ServerConnection = ProvjeriSpajanje(mMT, TempDT.Rows(k).Item("IDDB"))
                                             If Not IsNothing(ServerConnection) Then
                                                 If ServerConnection.State = ConnectionState.Open Then
@@ -263,7 +263,11 @@ Partial Module modSmartOffice
                                     Return False
                                 End If
                                 StaviStatusNaRucniZapisnik(myConnection, mIDZapisnik, 1, 2)
+                            Else
+                                Return False
                             End If
+                        Else
+                            Return False
                         End If
 
                     End If
