@@ -263,7 +263,7 @@ Partial Module modSmartOffice
 
             ' Runs last, so the record is stamped only when every price row above succeeded in the
             ' same transaction.
-            strSQL = "UPDATE ZapisnikG SET DatumZaklj='" & Format(DatumZaklj, "yyyy-MM-dd HH:mm:ss") & "',RealDatumZaklj='" & Format(DatumZaklj, "yyyy-MM-dd HH:mm:ss") & "',UserZaklj='" & Replace(myUserName, "'", "''") & "' where ID=" & IDZapisnika
+            strSQL = "UPDATE ZapisnikG SET DatumZaklj='" & Format(DatumZaklj, "yyyy-MM-dd HH:mm:ss") & "',RealDatumZaklj='" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "',UserZaklj='" & Replace(myUserName, "'", "''") & "' where ID=" & IDZapisnika
             sqlcommandTrans.CommandText = strSQL
             sqlcommandTrans.ExecuteNonQuery()
 
