@@ -120,7 +120,9 @@ Partial Module modSmartOffice
 
         If GetSetting("Bratenex", "OM", "RFIDCitac", "0") = "7" Then
             ' With setting "7" the text is read as hexadecimal before the bit conversion.
-            mTekst = Val("&H" & mTekst)
+            Dim mHex As Double = Val("&H" & mTekst)
+            If mHex < 0 Then mHex += 4294967296.0
+            mTekst = mHex
         End If
 
         mTekst = DecimalToBinary(mTekst)
@@ -182,6 +184,7 @@ Partial Module modSmartOffice
 
 
                 Loop Until myPitanje = "NE ŽELIM PROMJENU STOPE"
+                Exit Sub
 
             End If
 
@@ -390,7 +393,7 @@ DecToBin_Error:
         End If 'If mydt.Rows.Count > 0 Then
 
 
-        If db_version > mydt.Rows(0).Item("DB") Then
+        If mydt.Rows.Count = 0 OrElse db_version > mydt.Rows(0).Item("DB") Then
             poruka_radim(False, "Molim pričekajte...", "Ažuriram bazu podataka")
 
             UpdateBaze(False, Nothing)
