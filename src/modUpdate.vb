@@ -21,6 +21,7 @@ Module modUpdate
                     Else
                         RazlikaVremena = Convert.ToDateTime(GetSetting(My.Application.Info.AssemblyName, "Param", "ZadnjaUpgradeProvjera", ""))
                     End If
+                    mTimeOutProvjere = CInt(GetSetting(My.Application.Info.AssemblyName, "Param", "TimeOutProvjere", "0"))
                     If DateDiff(DateInterval.Minute, RazlikaVremena, DateTime.Now) < mTimeOutProvjere Then Exit Sub
                 End If
             End If
@@ -110,6 +111,7 @@ Module modUpdate
                         End If
                     Else
                         Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Vdo", NazivApp & "Ver", "")
+                        If ConnectUpdateApp.State = ConnectionState.Open Then ConnectUpdateApp.Close()
                         Exit Sub
                     End If
                 End If
