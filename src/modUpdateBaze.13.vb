@@ -303,8 +303,17 @@ Partial Module modUpdateBaze
         ' constraint is re-added.
         Try
 
-            ' Type 'D' limits the lookup to default constraints.
+            varS = " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS " & _
+                       "WHERE TABLE_NAME = 'Adresar' AND COLUMN_NAME = 'PTT') " & _
+                       "EXEC('UPDATE Adresar SET PTT = '''' WHERE PTT IS NULL')"
+
+            myCommand.CommandText = varS
+            myCommand.ExecuteNonQuery()
+
+            ' Type 'D' limits the lookup to default constraints. The default stays while any
+            ' value is longer than 50 characters.
             varS = " IF  EXISTS (SELECT * FROM dbo.sysobjects WHERE id = OBJECT_ID(N'[DF_Adresar_PTT]') AND type = 'D') " & _
+                       "AND NOT EXISTS (SELECT * FROM Adresar WHERE LEN(PTT) > 50) " & _
                        "BEGIN " & _
                        "ALTER TABLE [dbo].[Adresar] DROP CONSTRAINT [DF_Adresar_PTT] " & _
                        "END"
@@ -312,8 +321,8 @@ Partial Module modUpdateBaze
             myCommand.CommandText = varS
             myCommand.ExecuteNonQuery()
 
-            ' This fails if any row holds NULL in PTT or a value longer than 50 characters. In
-            ' that case the default dropped above is not re-added in this run.
+            ' This fails if any row holds a value longer than 50 characters. In that case the
+            ' default was not dropped above and stays in place.
             varS = " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS " & _
                        "WHERE TABLE_NAME = 'Adresar' AND COLUMN_NAME = 'PTT') " & _
                        "BEGIN " & _
@@ -344,6 +353,13 @@ Partial Module modUpdateBaze
         ' This has its own Try, so AdresarEvidencijski is still attempted when the Adresar change
         ' fails. The three steps follow the same drop, alter and re-add order.
         Try
+            varS = " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS " & _
+                       "WHERE TABLE_NAME = 'AdresarEvidencijski' AND COLUMN_NAME = 'PTT') " & _
+                       "EXEC('UPDATE AdresarEvidencijski SET PTT = '''' WHERE PTT IS NULL')"
+
+            myCommand.CommandText = varS
+            myCommand.ExecuteNonQuery()
+
             varS = " IF  EXISTS (SELECT * FROM dbo.sysobjects WHERE id = OBJECT_ID(N'[DF_AdresarEvidencijski_PTT]') AND type = 'D') " & _
                        "BEGIN " & _
                        "ALTER TABLE [dbo].AdresarEvidencijski DROP CONSTRAINT [DF_AdresarEvidencijski_PTT] " & _
@@ -563,7 +579,7 @@ Partial Module modUpdateBaze
 
     ''' <summary>
     ''' Creates the UskladjenjeSankaG and UskladjenjeSankaS tables and their defaults inside one
-    ''' Try, so every step depends on the ones before it.
+    ''' Try. Apart from the header defaults, every step depends on the ones before it.
     ''' </summary>
     Private Sub UskladjenjeSankova_tbl(Optional ByVal myConnection As SqlConnection = Nothing)
 
@@ -602,11 +618,13 @@ Partial Module modUpdateBaze
                        "ALTER TABLE [dbo].[UskladjenjeSankaG] ADD  CONSTRAINT [DF_UskladjenjeSankaG_Datum]  DEFAULT ((0)) FOR [Datum]; " & _
                        "ALTER TABLE [dbo].[UskladjenjeSankaG] ADD  CONSTRAINT [DF_UskladjenjeSankaG_UserZaklj]  DEFAULT ('') FOR [UserZaklj]"
 
-            ' On a rerun with UskladjenjeSankaG already present, this batch errors and control
-            ' leaves the Try. UskladjenjeSankaS is then created only in a run where this batch
-            ' succeeds.
-            myCommand.CommandText = varS
-            myCommand.ExecuteNonQuery()
+            ' On a rerun with UskladjenjeSankaG already present, this batch errors. Its own Try
+            ' absorbs that, so UskladjenjeSankaS is still created.
+            Try
+                myCommand.CommandText = varS
+                myCommand.ExecuteNonQuery()
+            Catch ex As System.Exception
+            End Try
 
             'STAVKE USKLADJIVANJA SANKOVA
             varS = " IF NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES " & _
