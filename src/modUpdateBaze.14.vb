@@ -226,9 +226,12 @@ Partial Module modUpdateBaze
                   " ALTER TABLE [dbo].[AmbalazaG] ADD  CONSTRAINT [DF_AmbalazaG_UserOtklj]  DEFAULT ('') FOR [UserOtklj];" & _
                   " ALTER TABLE [dbo].[AmbalazaG] ADD  CONSTRAINT [DF_AmbalazaG_SmartCommStatus]  DEFAULT ((0)) FOR [SmartCommStatus]"
             com.CommandText = sQuery
-            com.ExecuteNonQuery()
-            ' Reached only if every statement above succeeds. Once the AmbalazaG constraints
-            ' exist, the batch above throws and this CREATE is skipped on that run. The key (ID,
+            Try
+                com.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
+            ' Reached even when the AmbalazaG constraints already exist and the batch above
+            ' throws, since that batch has its own Try. The key (ID,
             ' BrStavke) allows one row per BrStavke per header ID.
             sQuery = " IF NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'AmbalazaS' ) " & _
                      " CREATE TABLE [dbo].[AmbalazaS]( " & _
