@@ -44,9 +44,10 @@ Partial Module modUpdateBaze
             cmd.ExecuteNonQuery()
             
             ' When NovcanikG already exists, its named constraints exist too, so this batch raises
-            ' an error. Control then leaves this Try before the NovcanikS statements below. The
+            ' an error. The inner Try discards it, so the NovcanikS statements below still run. The
             ' RacuniG and MPRGlava columns sit in their own Try blocks, so they are still
             ' attempted.
+            Try
             SQL = " ALTER TABLE [dbo].[NovcanikG] ADD  CONSTRAINT [DF_NovcanikG_ID]  DEFAULT ((0)) FOR [ID]" & _
             "; ALTER TABLE [dbo].[NovcanikG] ADD  CONSTRAINT [DF_NovcanikG_MT]  DEFAULT ((0)) FOR [MT]" & _
             "; ALTER TABLE [dbo].[NovcanikG] ADD  CONSTRAINT [DF_NovcanikG_Kasa]  DEFAULT ((0)) FOR [Kasa]" & _
@@ -60,6 +61,8 @@ Partial Module modUpdateBaze
           
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
 
             ' The key is ID plus IDPlacanja, so each ID holds at most one row per IDPlacanja, and
             ' a duplicate insert fails. Iznos numeric(18, 2) holds 16 integer digits and 2
@@ -433,7 +436,7 @@ Partial Module modUpdateBaze
 
     ''' <summary>
     ''' Both tables and their defaults are created under one Try, so the first failure ends the
-    ''' step.
+    ''' step, except a failure adding the InventuraSankSBrivovikG defaults, which has its own Try.
     ''' </summary>
     Private Sub InventuraSankSBrivovik(Optional ByVal myConnection As SqlClient.SqlConnection = Nothing)
         Dim SQL As String = ""
@@ -474,8 +477,9 @@ Partial Module modUpdateBaze
 
             ' Only these columns get defaults. ID, MT, BrBrivovik, Sank, Broj and Godina have none, so
             ' every insert must supply them. When the table already exists, these named
-            ' constraints exist too, and the error ends this Try before the InventuraSankSBrivovikS
-            ' statements.
+            ' constraints exist too, and the inner Try discards the error so the
+            ' InventuraSankSBrivovikS statements still run.
+            Try
             SQL = " ALTER TABLE [dbo].[InventuraSankSBrivovikG] ADD  CONSTRAINT [DF_InventuraSankSBrivovikG_Napomena]  DEFAULT ('') FOR [Napomena]" & _
             "; ALTER TABLE [dbo].[InventuraSankSBrivovikG] ADD  CONSTRAINT [DF_InventuraSankSBrivovikG_Zakljuceno]  DEFAULT ((0)) FOR [Zakljuceno]" & _
             "; ALTER TABLE [dbo].[InventuraSankSBrivovikG] ADD  CONSTRAINT [DF_InventuraSankSBrivovikG_DatumZaklj]  DEFAULT ((0)) FOR [DatumZaklj]" & _
@@ -486,6 +490,8 @@ Partial Module modUpdateBaze
           
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
 
             ' Popis numeric(18,3) keeps three decimals, e.g. 2.125. The key ID plus IDArtikla
             ' allows one row per IDArtikla for each ID.
