@@ -220,8 +220,8 @@ Partial Module modUpdateBaze
         End Try
     End Sub
     ''' <summary>
-    ''' Creates AdresarDostava and AdresarDostavaDodatno in one Try. If the first CREATE throws, for
-    ''' example because the table already exists, the second table and its defaults are never
+    ''' Creates AdresarDostava and AdresarDostavaDodatno in one Try, each only if missing. If the
+    ''' first CREATE throws, the second table and its defaults are never
     ''' created.
     ''' </summary>
     Public Sub AdresarDostava(Optional ByVal myConnection As SqlClient.SqlConnection = Nothing)
@@ -232,7 +232,8 @@ Partial Module modUpdateBaze
         Try
             ' ID is an identity column, yet the clustered key also includes MT, Kasa and
             ' BrojTelefona. A new key column would widen every index on this table.
-            Naredba = " CREATE TABLE [dbo].[AdresarDostava]( " & _
+            Naredba = " IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'AdresarDostava' ) " & _
+                      " CREATE TABLE [dbo].[AdresarDostava]( " & _
                                         "	[ID] [bigint] IDENTITY(1,1) NOT NULL, " & _
                                         "	[MT] [int] NOT NULL, " & _
                                         "	[Kasa] [int] NOT NULL, " & _
@@ -250,7 +251,8 @@ Partial Module modUpdateBaze
 
             ' Keyed on (ID, ID2, MT, Kasa) with no foreign key, so nothing forces an
             ' AdresarDostava row to exist for it.
-            Naredba = " CREATE TABLE [dbo].[AdresarDostavaDodatno]( " & _
+            Naredba = " IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'AdresarDostavaDodatno' ) " & _
+                      " CREATE TABLE [dbo].[AdresarDostavaDodatno]( " & _
                                         "	[ID] [bigint] NOT NULL, " & _
                                         "	[ID2] [bigint] NOT NULL, " & _
                                         "	[MT] [int] NOT NULL, " & _
