@@ -292,8 +292,8 @@ Partial Module modUpdateBaze
     End Sub
 
     ''' <summary>
-    ''' Creates InventuraSankG and InventuraSankS with their default constraints. Only the first run
-    ''' on a database gets past the unguarded CREATE.
+    ''' Creates InventuraSankG and InventuraSankS with their default constraints. Each step is
+    ''' skipped when its table or constraint already exists, so a later run completes an earlier one.
     ''' </summary>
     Public Sub InventuraSanka(Optional ByVal myConnection As SqlClient.SqlConnection = Nothing)
         Dim mySQL As String = ""
@@ -301,10 +301,9 @@ Partial Module modUpdateBaze
         myCommand = New SqlClient.SqlCommand("", myConnection, mTransaction)
         myCommand.CommandTimeout = 0
         Try
-            ' Neither CREATE here is guarded. Once InventuraSankG exists, this statement throws
-            ' and the shared Catch skips everything after it. So InventuraSankS and all default
-            ' constraints are created only on the run that first creates InventuraSankG.
-            mySQL = " CREATE TABLE [dbo].[InventuraSankG](" & _
+            ' Each CREATE and each default constraint is guarded by an existence check, so a run
+            ' that stopped partway is completed by the next run.
+            mySQL = "IF OBJECT_ID(N'[dbo].[InventuraSankG]', N'U') IS NULL CREATE TABLE [dbo].[InventuraSankG](" & _
                     " 	[ID] [bigint] NOT NULL," & _
                     " 	[MT] [int] NOT NULL," & _
                     " 	[Sank] [int] NOT NULL," & _
@@ -328,15 +327,15 @@ Partial Module modUpdateBaze
             ' The columns are NOT NULL and get their defaults only here, after CREATE TABLE. If
             ' this batch fails, inserts that omit DatumZaklj, UserZaklj or Napomena fail. A
             ' DatumZaklj of 0 means 1900-01-01.
-            mySQL = "ALTER TABLE [dbo].[InventuraSankG] ADD  CONSTRAINT [DF_InventuraSankG_DatumZaklj]  DEFAULT ((0)) FOR [DatumZaklj];" & _
-                    " ALTER TABLE [dbo].[InventuraSankG] ADD  CONSTRAINT [DF_InventuraSankG_UserZaklj]  DEFAULT ('') FOR [UserZaklj];" & _
-                    " ALTER TABLE [dbo].[InventuraSankG] ADD  CONSTRAINT [DF_InventuraSankG_Napomena]  DEFAULT ('') FOR [Napomena]"
+            mySQL = "IF OBJECT_ID(N'[dbo].[DF_InventuraSankG_DatumZaklj]', N'D') IS NULL ALTER TABLE [dbo].[InventuraSankG] ADD  CONSTRAINT [DF_InventuraSankG_DatumZaklj]  DEFAULT ((0)) FOR [DatumZaklj];" & _
+                    " IF OBJECT_ID(N'[dbo].[DF_InventuraSankG_UserZaklj]', N'D') IS NULL ALTER TABLE [dbo].[InventuraSankG] ADD  CONSTRAINT [DF_InventuraSankG_UserZaklj]  DEFAULT ('') FOR [UserZaklj];" & _
+                    " IF OBJECT_ID(N'[dbo].[DF_InventuraSankG_Napomena]', N'D') IS NULL ALTER TABLE [dbo].[InventuraSankG] ADD  CONSTRAINT [DF_InventuraSankG_Napomena]  DEFAULT ('') FOR [Napomena]"
             myCommand.CommandText = mySQL
             myCommand.ExecuteNonQuery()
 
             ' The key is ID, BrStavke and IDArtikla with IGNORE_DUP_KEY OFF. Inserting the same
             ' triple twice raises an error instead of dropping the row.
-            mySQL = " CREATE TABLE [dbo].[InventuraSankS](" & _
+            mySQL = "IF OBJECT_ID(N'[dbo].[InventuraSankS]', N'U') IS NULL CREATE TABLE [dbo].[InventuraSankS](" & _
                     " 	[ID] [bigint] NOT NULL," & _
                     " 	[BrStavke] [int] NOT NULL," & _
                     " 	[IDArtikla] [bigint] NOT NULL," & _
@@ -358,15 +357,15 @@ Partial Module modUpdateBaze
             myCommand.ExecuteNonQuery()
 
             ' These seven ALTERs run as one batch; T-SQL accepts them one after another without
-            ' semicolons. The DF_ names can exist only once per database. That holds because this
-            ' batch is reached only when InventuraSankS was just created.
-            mySQL = " ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Kolicina]  DEFAULT ((0)) FOR [Kolicina]" & _
-                    " ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Ulaz]  DEFAULT ((0)) FOR [Ulaz]" & _
-                    " ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Izlaz]  DEFAULT ((0)) FOR [Izlaz]" & _
-                    " ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Prodano]  DEFAULT ((0)) FOR [Prodano]" & _
-                    " ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Stanje]  DEFAULT ((0)) FOR [Stanje]" & _
-                    " ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Popis]  DEFAULT ((0)) FOR [Popis]" & _
-                    " ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Razlika]  DEFAULT ((0)) FOR [Razlika]"
+            ' semicolons. The DF_ names can exist only once per database, so each ALTER runs only
+            ' when its constraint is still missing.
+            mySQL = " IF OBJECT_ID(N'[dbo].[DF_InventuraSankS_Kolicina]', N'D') IS NULL ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Kolicina]  DEFAULT ((0)) FOR [Kolicina]" & _
+                    " IF OBJECT_ID(N'[dbo].[DF_InventuraSankS_Ulaz]', N'D') IS NULL ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Ulaz]  DEFAULT ((0)) FOR [Ulaz]" & _
+                    " IF OBJECT_ID(N'[dbo].[DF_InventuraSankS_Izlaz]', N'D') IS NULL ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Izlaz]  DEFAULT ((0)) FOR [Izlaz]" & _
+                    " IF OBJECT_ID(N'[dbo].[DF_InventuraSankS_Prodano]', N'D') IS NULL ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Prodano]  DEFAULT ((0)) FOR [Prodano]" & _
+                    " IF OBJECT_ID(N'[dbo].[DF_InventuraSankS_Stanje]', N'D') IS NULL ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Stanje]  DEFAULT ((0)) FOR [Stanje]" & _
+                    " IF OBJECT_ID(N'[dbo].[DF_InventuraSankS_Popis]', N'D') IS NULL ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Popis]  DEFAULT ((0)) FOR [Popis]" & _
+                    " IF OBJECT_ID(N'[dbo].[DF_InventuraSankS_Razlika]', N'D') IS NULL ALTER TABLE [dbo].[InventuraSankS] ADD  CONSTRAINT [DF_InventuraSankS_Razlika]  DEFAULT ((0)) FOR [Razlika]"
             myCommand.CommandText = mySQL
             myCommand.ExecuteNonQuery()
         Catch ex As System.Exception
