@@ -463,7 +463,7 @@ Partial Module modUpdateBaze
             ' With no column named, this check is true when the table has no columns at all, which
             ' means it does not exist. The eleven starter rows are inserted only in the same run
             ' that creates the table, so later edits are never overwritten.
-            sSQL = "IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'slip_template' ) " & _
+            sSQL = "IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'slip_template' ) BEGIN " & _
                 "CREATE TABLE [dbo].[slip_template]( " & vbLf & _
                 "[id] [int] IDENTITY(1,1) NOT NULL, " & vbLf & _
                 "[oznaka] [nvarchar](50) NOT NULL, " & vbLf & _
@@ -488,7 +488,8 @@ Partial Module modUpdateBaze
                 " select 'TOTAL', 'Iznos računa',1,60,'UKUPNO: ',1,0 UNION ALL" & _
                 " select 'NAPOMENA', 'Napomena',1,60,'',1,0 UNION ALL" & _
                 " select 'STAVKE', 'Početak stavaka',1,60,'',1,0 UNION ALL" & _
-                " select 'NASTAVAK', 'Tekst nastavka',1,60,'--Nastavak na slijedećoj stranici--',1,0 "
+                " select 'NASTAVAK', 'Tekst nastavka',1,60,'--Nastavak na slijedećoj stranici--',1,0 " & _
+                " END"
             comm.CommandText = sSQL
             comm.ExecuteNonQuery()
 
@@ -539,6 +540,7 @@ Partial Module modUpdateBaze
             TABELE = SelectResult(sSQL, Nothing, True)
 
             For i = 0 To TABELE.Rows.Count - 1
+                Try
 
                 ' The parameter list is cleared on each pass. Otherwise AddWithValue would add a
                 ' second @tabela and the command would fail.
@@ -560,6 +562,9 @@ Partial Module modUpdateBaze
                 comm.ExecuteNonQuery()
 
 
+                Catch exTabela As Exception
+                    'ova tabela se preskace, ostale se nastavljaju
+                End Try
             Next
 
         Catch Ex As Exception
