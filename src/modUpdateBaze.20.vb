@@ -197,9 +197,8 @@ Partial Module modUpdateBaze
 
             Dim DT As DataTable = Nothing
             Dim bHasPorez2 As Boolean = False
-            ' A Nothing result or any exception here is read as "Porez2 missing". A probe that
-            ' fails for another reason also leads to the UPDATE below, which overwrites existing
-            ' Porez2 values with Porez.
+            ' A Nothing result or any exception here is read as "Porez2 missing", and is then
+            ' confirmed against INFORMATION_SCHEMA before the UPDATE below may run.
             Try
                 DT = SelectResult("Select TOP (1) Porez2 from Artikli", Nothing, True)
                 If IsNothing(DT) Then
@@ -210,6 +209,11 @@ Partial Module modUpdateBaze
             Catch ex As Exception
                 bHasPorez2 = False
             End Try
+
+            If Not bHasPorez2 Then
+                Cmd.CommandText = "SELECT COUNT(*) FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Artikli' AND COLUMN_NAME = 'Porez2'"
+                bHasPorez2 = CInt(Cmd.ExecuteScalar()) > 0
+            End If
 
             strSQL = "IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Artikli' AND COLUMN_NAME = 'Porez2') " & _
                      " ALTER TABLE Artikli ADD Porez2 int NOT NULL DEFAULT 0"
@@ -450,6 +454,7 @@ Partial Module modUpdateBaze
             ' Checking sys.indexes first means a missing index raises no error. This step has its
             ' own Try so the create below is still attempted when the drop fails.
             strSQL = " IF  EXISTS (SELECT * FROM sys.indexes WHERE object_id = OBJECT_ID(N'[dbo].[InventuraG]') AND name = N'IX_InventuraG') " & _
+                      "AND NOT EXISTS (SELECT [MT] FROM [dbo].[InventuraG] GROUP BY [MT], [Godina], [BrInventure], [VrstaSkladista], [VrstaInventure] HAVING COUNT(*) > 1) " & _
                       "DROP INDEX [IX_InventuraG] ON [dbo].[InventuraG] WITH ( ONLINE = OFF )"
             Cmd.CommandText = strSQL
             Cmd.ExecuteNonQuery()
@@ -460,8 +465,8 @@ Partial Module modUpdateBaze
 
         Try
             ' Recreated as UNIQUE. If existing InventuraG rows already repeat the five key
-            ' columns, the create fails silently. The drop above has already run, so the table is
-            ' then left without IX_InventuraG. With IGNORE_DUP_KEY = OFF, later duplicate inserts
+            ' columns, the create fails silently. The drop above is skipped in that case, so the
+            ' earlier IX_InventuraG stays. With IGNORE_DUP_KEY = OFF, later duplicate inserts
             ' raise an error instead of being skipped.
             strSQL = " CREATE UNIQUE NONCLUSTERED INDEX [IX_InventuraG] ON [dbo].[InventuraG] " & _
                      " (" & vbTab & _
