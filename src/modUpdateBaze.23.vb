@@ -68,7 +68,7 @@ Partial Module modUpdateBaze
                 ' it, up to the next dot, form mSubVerzija ("12").
                 For i = 1 To Len(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + CStr(mServer2 + mBaza2), ""))
                     If Mid(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + CStr(mServer2 + mBaza2), ""), i, 1) = "." Then
-                        For j = i + 1 To Len(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + CStr(mServer2 + mBaza2), "")) - i
+                        For j = i + 1 To Len(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + CStr(mServer2 + mBaza2), ""))
                             If Mid(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + CStr(mServer2 + mBaza2), ""), j, 1) = "." Then
                                 Exit For
                             Else
@@ -85,7 +85,7 @@ Partial Module modUpdateBaze
                 If mVerzija = "" Then mVerzija = 0
                 ' The rebuild runs only when the recorded last version is older than the database
                 ' version in Config. If nothing was recorded, both parts default to 0.
-                If mVerzija < Dijelovi(0) Or (mVerzija = Dijelovi(0) And mSubVerzija < Dijelovi(1)) Then NovaVerzija = True
+                If Val(mVerzija) < Val(Dijelovi(0)) Or (Val(mVerzija) = Val(Dijelovi(0)) And Val(mSubVerzija) < Val(Dijelovi(1))) Then NovaVerzija = True
                 If NovaVerzija = False Then Exit Sub
 
             Catch ex As Exception
