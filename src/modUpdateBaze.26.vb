@@ -230,14 +230,18 @@ Partial Module modUpdateBaze
         mySQLUpdate.CommandTimeout = 0
         Try
             ' The guard lets the drop be skipped when no PK_Placanja exists, so the add below
-            ' still runs.
+            ' still runs. The drop is also skipped when a key column is nullable or a
+            ' combination of the six columns repeats, so the old key stays in place.
             sSQL = " IF  EXISTS (SELECT * FROM sys.indexes WHERE object_id = OBJECT_ID(N'[dbo].[Placanja]') AND name = N'PK_Placanja')" & _
+                    " AND NOT EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'[dbo].[Placanja]') AND is_nullable = 1" & _
+                    " AND name IN (N'MT', N'Godina', N'Ura', N'Broj', N'RB', N'VrstaDokumenta'))" & _
+                    " AND NOT EXISTS (SELECT 1 FROM [dbo].[Placanja] GROUP BY [MT], [Godina], [Ura], [Broj], [RB], [VrstaDokumenta] HAVING COUNT(*) > 1)" & _
                     " ALTER TABLE [dbo].[Placanja] DROP CONSTRAINT [PK_Placanja]"
             mySQLUpdate.CommandText = sSQL
             mySQLUpdate.ExecuteNonQuery()
-            ' Adding the key needs all six columns NOT NULL and every combination unique. If the
-            ' add fails after the drop succeeded, Placanja is left without a primary key and the
-            ' error is hidden.
+            ' Adding the key needs all six columns NOT NULL and every combination unique. When
+            ' they are not, the drop above was skipped, so the add fails against the existing
+            ' key and the error is hidden.
             sSQL = " ALTER TABLE [dbo].[Placanja] ADD  CONSTRAINT [PK_Placanja] PRIMARY KEY CLUSTERED " & _
                     "( [MT] ASC," & _
                     " [Godina] ASC," & _
