@@ -45,7 +45,7 @@ Partial Module modUpdateBaze
             mSQL = "SET IDENTITY_INSERT dbo.VanjskiInterface_Templ ON; INSERT INTO dbo.VanjskiInterface_Templ ( id_vi_templ,naziv_vi_templ , vrsta , smjer ,file_tip ) VALUES  ( 5,'mStart' , 2 ,3 ,0 ) ;SET IDENTITY_INSERT dbo.VanjskiInterface_Templ OFF "
             cmd.CommandText = mSQL : cmd.ExecuteNonQuery()
 
-            mSQL = "DELETE FROM MT MT_VanjskiInterface WHERE id_vi_templ > 5"
+            mSQL = "DELETE FROM MT_VanjskiInterface WHERE id_vi_templ > 5"
             cmd.CommandText = mSQL : cmd.ExecuteNonQuery()
 
         Catch ex As Exception
