@@ -455,6 +455,7 @@ Public Class frmVanjskoKnjizenje
             frmRadim.Close()
         Catch ex As Exception
             frmRadim.Close()
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, ml_string(6512, "PREGLED REALIZACIJE ZA VANJSKO KNJIŽENJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
