@@ -236,4 +236,26 @@ Public Class DialogTests
         End Using
     End Sub
 
+    ''' <summary>Ulazni PDV: Delete removes the highlighted rate, and the grid and the returned table keep the refund fee.</summary>
+    <Fact>
+    Public Sub UlazniPDVBriseOznacenuStopu()
+        Using cn = Baza("CREATE TABLE PrimkePretPorez (ID bigint NOT NULL, Stopa numeric(18, 2) NOT NULL, Osnovica numeric(18, 2) NOT NULL, Porez numeric(18, 2) NOT NULL)",
+                        "CREATE TABLE PrimkeG (ID bigint NOT NULL, DatumDospijecaRacuna datetime NOT NULL DEFAULT 0)",
+                        "CREATE TABLE Adresar (ID bigint NOT NULL, Odgoda int NOT NULL DEFAULT 0)",
+                        "INSERT INTO PrimkeG (ID, DatumDospijecaRacuna) VALUES (5, '2026-04-30')",
+                        "INSERT INTO PrimkePretPorez (ID, Stopa, Osnovica, Porez) VALUES (5, -1, 0.5, 0), (5, 13, 100, 13), (5, 25, 100, 25)")
+            Dim dt As DataTable
+            Using frm As New frmUlazniPDV
+                AddHandler frm.Shown, Sub(s, e)
+                                          frm.DataGridView1.CurrentCell = frm.DataGridView1.Rows(1).Cells("Stopa")
+                                          GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm.DataGridView1, {New KeyEventArgs(Keys.Delete)})
+                                          frm.btnSpremi.PerformClick()
+                                      End Sub
+                dt = frm.UlazniPDV(1, 5, 125.5, #4/1/2026#, 0)
+            End Using
+            Assert.Equal("-1;25", Popis(cn, "SELECT CAST(Stopa AS int) FROM PrimkePretPorez WHERE ID=5 ORDER BY Stopa"))
+            Assert.Equal({-1D, 25D}, dt.Rows.Cast(Of DataRow)().Select(Function(r) CDec(r("Stopa"))).ToArray())
+        End Using
+    End Sub
+
 End Class
