@@ -1234,4 +1234,28 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>Unos ulaznih računa: an invoice picked in the list and saved again keeps its note as typed.</summary>
+    <Fact>
+    Public Sub UnosUlaznihRacunaSavedAgainKeepsTheNote()
+        NaEkranu(Of frmUnosUlaznogRacuna)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                f.btnNoviUnos.PerformClick()
+                f.cboDobavljac.SelectedValue = partner
+                f.txtBrojRacuna.Text = "R-78"
+                f.txtNapomena.Text = "ROBA"
+                f.btnSpremi.PerformClick()
+                Dim g = f.dgvRacuni
+                g.CurrentCell = g.Rows(0).Cells("Broj")
+                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, {EventArgs.Empty})
+                f.btnSpremi.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Dim r As DataTable = Tablica("SELECT Opis FROM UreIre WHERE Ura = 1")
+                Assert.True(r.Rows.Count = 1, ishod.ToString())
+                Assert.Equal("ROBA", CStr(r.Rows(0)("Opis")))
+            End Sub)
+    End Sub
+
 End Class
