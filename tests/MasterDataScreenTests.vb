@@ -356,4 +356,21 @@ Public Class MasterDataScreenTests
         Assert.Equal(1D, f.nudRB.Value)
     End Sub
 
+    ''' <summary>Konta vrste plaćanja po MT: a row picked in the grid, given another MT and account, is that row saved with them.</summary>
+    <Fact>
+    Public Sub VrstaPlacanjaKontoMT_PickedRowTakesTheNewMT()
+        GetType(modUpdateBaze).GetMethod("VrstePlacanja_KontaMT", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, New Object() {mConn})
+        Run("IF NOT EXISTS (SELECT * FROM MT WHERE MT=58) INSERT INTO MT (MT, NazivMT, Aktivan) VALUES (58, 'MT 58', 1)")
+        Run("INSERT INTO VrstePlacanja_KontaMT (MT, IDPlacanja, konto) VALUES (1, 58, '1200')")
+        Dim f = Otvori(New frmVrstaPlacanjaKontoMT(58, "KARTICE"))
+        f.dgvKonta.CurrentCell = f.dgvKonta.Rows(0).Cells("konto")
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.dgvKonta, {EventArgs.Empty})
+        f.cboMT.SelectedValue = 58L
+        f.txtKonto.Text = "1250"
+        f.btnSpremi.PerformClick()
+        Assert.Empty(mDialogs)
+        Dim dt = Table("Select MT, konto from VrstePlacanja_KontaMT where IDPlacanja=58")
+        Assert.Equal({"58 1250"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("MT") & " " & r("konto")).ToArray())
+    End Sub
+
 End Class
