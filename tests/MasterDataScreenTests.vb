@@ -373,4 +373,17 @@ Public Class MasterDataScreenTests
         Assert.Equal({"58 1250"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("MT") & " " & r("konto")).ToArray())
     End Sub
 
+    ''' <summary>Tipke na vagi: a scale of 80 keys shows one button for each of its keys, 1 to 80.</summary>
+    <Fact>
+    Public Sub TipkeNaVagi_ScaleOf80KeysNumbersEachKeyOnce()
+        Run("INSERT INTO VagaPostavke (Naziv, MT, Aktivno, BrojTipki) VALUES ('VAGA 80', 1, 1, 2)")
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
+        Dim f = Otvori(New frmTipkeNaVagi())
+        ' The scale picked in its list, as the user picks it.
+        f.cboVaga.SelectedIndex = -1
+        f.cboVaga.SelectedIndex = 0
+        Dim tipke = f.Controls.OfType(Of Button)().Where(Function(b) TypeOf b.Tag Is Integer).Select(Function(b) CInt(b.Tag)).OrderBy(Function(t) t).ToArray()
+        Assert.Equal(Enumerable.Range(1, 80).ToArray(), tipke)
+    End Sub
+
 End Class
