@@ -879,7 +879,7 @@ Public Class frmVrstePlacanja
             Exit Sub
         Else
 
-            If nudID.Value = 0 Then
+            If nudID.Enabled = True Then
                 If DozvolaOK(36, gUserID, True) = False Then
                     Exit Sub
                 End If
