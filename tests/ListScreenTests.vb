@@ -306,4 +306,40 @@ Public Class ListScreenTests
         Assert.True(prije = Tablica("SELECT * FROM ZemljaPodrijetla").Rows.Count, Obavijesti())
     End Sub
 
+    ''' <summary>Vrste plaćanja: an existing ID typed on a new entry and saved keeps that row's type, group and account.</summary>
+    <Fact>
+    Public Sub VrstePlacanja_AnExistingIdTypedOnANewEntryIsSavedWithItsOwnFields()
+        SaveSetting("Bratenex", "OM", "Aplikacija", "0")
+        Izvrsi("INSERT INTO VrstePlacanja (ID, Naziv, Vrsta, NazivEFT, Grupa, Konto, Aktivno, SlanjeUPU) VALUES (50, 'KARTICA', 1, 'EFT', 'KARTICE', '1200', 1, 1)")
+        Dim f = Otvori(New frmVrstePlacanja())
+        f.btnNoviUnos.PerformClick()
+        f.nudID.Value = 50
+        GetType(Control).GetMethod("OnLostFocus", Zasticeni).Invoke(f.nudID, {EventArgs.Empty})
+        f.btnSpremi.PerformClick()
+        Application.DoEvents()
+        Dim dt = Tablica("SELECT Vrsta, Grupa, Konto FROM VrstePlacanja WHERE ID = 50")
+        Assert.True("KARTICE" = CStr(dt.Rows(0)("Grupa")), Obavijesti())
+        Assert.Equal(1, CInt(dt.Rows(0)("Vrsta")))
+        Assert.Equal("1200", CStr(dt.Rows(0)("Konto")))
+    End Sub
+
+    ''' <summary>Grupe konta: an existing group saved with a new name keeps its id (articles point to it).</summary>
+    <Fact>
+    Public Sub GrupeKonta_SavingAnExistingGroupKeepsItsId()
+        Izvrsi("INSERT INTO grupe_konta (naziv, vrsta, konto_mp, konto_vp) VALUES ('PIĆE', 0, '7500', '7600')")
+        Dim id = CInt(Tablica("SELECT id FROM grupe_konta WHERE naziv = 'PIĆE'").Rows(0)(0))
+        Dim f = Otvori(New frm_grupe_konta())
+        f.Tag = "0"
+        f.nud_id.Value = id
+        f.txt_naziv_konta.Text = "PIĆE I SOKOVI"
+        f.txt_konto_mp_trosak.Text = "7500"
+        f.txt_konto_vp_zaliha.Text = "7610"
+        f.btn_spremi.PerformClick()
+        Application.DoEvents()
+        Dim dt = Tablica("SELECT naziv, konto_vp FROM grupe_konta WHERE id = " & id)
+        Assert.True(dt.Rows.Count = 1, Obavijesti())
+        Assert.Equal("PIĆE I SOKOVI", CStr(dt.Rows(0)("naziv")))
+        Assert.Equal("7610", CStr(dt.Rows(0)("konto_vp")))
+    End Sub
+
 End Class
