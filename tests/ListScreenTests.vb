@@ -342,4 +342,19 @@ Public Class ListScreenTests
         Assert.Equal("7610", CStr(dt.Rows(0)("konto_vp")))
     End Sub
 
+    ''' <summary>Izdatnica: deleting an open note deletes its packaging too, so a later note with its number and ID starts without it.</summary>
+    <Fact>
+    Public Sub Izdatnica_DeletingANoteDeletesItsPackaging()
+        Izvrsi("INSERT INTO IzdatniceG (id, mt, godina, broj, datum, napomena, zakljuceno, storno) VALUES (1260000000077, 1, 2026, 77, '2026-03-10', '', 0, 0)")
+        Izvrsi("INSERT INTO ambalaza_inventar (vrsta_dokumenta, id_dokumenta, id_artikla, vrsta_artikla, ulaz, izlaz, nc, pdv_id, pdv_stopa, mpc) VALUES (6, 1260000000077, 1, 1, 0, 2, 0, 1, 25, 0)")
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
+        Dim f = Otvori(New frm_izdatnica())
+        f.nudGodina.Value = 2026
+        f.nudBroj.Value = 77
+        f.btnBriši.PerformClick()
+        Application.DoEvents()
+        Assert.True(Tablica("SELECT * FROM IzdatniceG WHERE id = 1260000000077").Rows.Count = 0, Obavijesti())
+        Assert.Equal(0, Tablica("SELECT * FROM ambalaza_inventar WHERE vrsta_dokumenta = 6 AND id_dokumenta = 1260000000077").Rows.Count)
+    End Sub
+
 End Class
