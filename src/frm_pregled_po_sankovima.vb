@@ -72,6 +72,7 @@ Public Class frm_pregled_po_sankovima
         Dim dsPromet As DataSet, id_racuna_zakljucenih As String = "", dtIDzakljucenih As DataTable
         Dim izbog_greske(0) As String
 
+        If cboKasa.SelectedValue Is Nothing Then Exit Sub
         'napunjavam id-ove zakljucenih računa
         If rbNezakljuceni.Checked Then 'ako je nezaclucene
             ' "value = -1" is true for every row when the all option is chosen, which turns that
