@@ -644,4 +644,94 @@ Partial Public Class StoredProcedureTests
                     End Sub)
     End Sub
 
+    ''' <summary>Spajanje artikala with the same product in both boxes keeps that product and its price.</summary>
+    <Fact>
+    Public Sub MergingAProductWithItselfKeepsIt()
+        NaPunojBazi(
+            Sub()
+                Dim id As Long = Artikl("SPOJ-ISTI", 0, 0)
+                Izvrsi("INSERT INTO Cjenik (MT, IDArtikla, Kasa, MPC1) VALUES (31, " & id & ", 1, 10)")
+                Dim f As New frm_spajanje_artikala()
+                Try
+                    f.Show()
+                    f.txt_idOK.Text = CStr(id)
+                    f.txt_idNOK.Text = CStr(id)
+                    f.btnNormativ.Tag = "31"
+                    Ishod.Prati(Sub() f.Button1.PerformClick(), 0, DialogResult.Yes)
+                    Assert.Equal(1, modSmartOffice.SelectResult("SELECT ID FROM Artikli WHERE ID = " & id, Nothing, True).Rows.Count)
+                    Assert.Equal(1, modSmartOffice.SelectResult("SELECT MPC1 FROM Cjenik WHERE MT = 31 AND IDArtikla = " & id, Nothing, True).Rows.Count)
+                Finally
+                    f.Close()
+                    f.Dispose()
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Merging a product that has no template recipe and no price at the MT keeps the kept product's
+    ''' recipe and price there; the merged product is gone.
+    ''' </summary>
+    <Fact>
+    Public Sub MergingAProductWithoutRecipeOrPriceKeepsThoseOfTheKeptOne()
+        NaPunojBazi(
+            Sub()
+                Dim ok As Long = Artikl("SPOJ-OK", 3, 0)
+                Dim nok As Long = Artikl("SPOJ-NOK", 3, 0)
+                Dim sok As Long = Artikl("SPOJ-SOK", 2, 0)
+                Izvrsi("INSERT INTO NormG (idartikla, MT, vrsta, aktivan) VALUES (" & ok & ", 32, 'U', 1)")
+                Izvrsi("INSERT INTO NormS (idNorm, idsastojka, NormativNeto, NormativBruto) SELECT MAX(idNorm), " & sok & ", 0.2, 0.25 FROM NormG")
+                Izvrsi("INSERT INTO Cjenik (MT, IDArtikla, Kasa, MPC1) VALUES (32, " & ok & ", 1, 10)")
+                Dim f As New frm_spajanje_artikala()
+                Try
+                    f.Show()
+                    f.txt_idOK.Text = CStr(ok)
+                    f.txt_idNOK.Text = CStr(nok)
+                    f.btnNormativ.Tag = "32"
+                    Ishod.Prati(Sub() f.Button1.PerformClick(), 0, DialogResult.Yes)
+                    Assert.Equal(0, modSmartOffice.SelectResult("SELECT ID FROM Artikli WHERE ID = " & nok, Nothing, True).Rows.Count)
+                    Assert.Equal(1, modSmartOffice.SelectResult("SELECT s.idsastojka FROM NormG g INNER JOIN NormS s ON g.idNorm = s.idNorm WHERE g.MT = 32 AND g.idartikla = " & ok, Nothing, True).Rows.Count)
+                    Assert.Equal(10D, CDec(modSmartOffice.SelectResult("SELECT MPC1 FROM Cjenik WHERE MT = 32 AND IDArtikla = " & ok, Nothing, True).Rows(0)("MPC1")))
+                Finally
+                    f.Close()
+                    f.Dispose()
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>Pregled prometa po šankovima of an MT without registers shows nothing and raises no error.</summary>
+    <Fact>
+    Public Sub PrometPoSankovimaOfAnMTWithoutRegistersRaisesNoError()
+        NaPunojBazi(
+            Sub()
+                Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan) VALUES (33, 'MT 33', 1)")
+                Dim f As New frm_pregled_po_sankovima()
+                Try
+                    f.Show()
+                    f.cboMT.SelectedValue = 33L
+                    f.rbZakljuceni.Checked = True
+                    Assert.Null(f.cboKasa.SelectedValue)
+                    f.btnPrikazi.PerformClick()
+                Finally
+                    f.Close()
+                    f.Dispose()
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>The packaging picker closed with its close box returns Nothing, as its cancel button does.</summary>
+    <Fact>
+    Public Sub PackagingPickerClosedByItsCloseBoxIsACancel()
+        NaPunojBazi(
+            Sub()
+                Dim f As New frm_odabir_ambalaze()
+                Dim odabir As DataTable = New DataTable()
+                Try
+                    Ishod.Prati(Sub() odabir = f.odabir_ambalaze(1, 1, 34), 0, DialogResult.Cancel)
+                    Assert.Null(odabir)
+                Finally
+                    f.Dispose()
+                End Try
+            End Sub)
+    End Sub
+
 End Class
