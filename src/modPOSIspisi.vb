@@ -365,9 +365,9 @@ Partial Module modPOSIspisi
 
     Private Sub SamoInit()
         Try
-            ' A one-byte Init is not sent. Init left as Nothing makes UBound throw, and the empty
-            ' Catch swallows that, so nothing prints.
-            If UBound(Init) > 0 Then
+            ' Init left as Nothing makes UBound throw, and the empty Catch swallows that, so
+            ' nothing prints.
+            If UBound(Init) > 0 OrElse Init(0) <> "" Then
                 Dim mTextozaInit As String = ""
                 For i As Integer = 0 To UBound(Init)
                     mTextozaInit = mTextozaInit & Chr(Init(i))
