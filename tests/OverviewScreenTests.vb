@@ -637,4 +637,30 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Raw receipt header of an R-2 invoice to a customer on a 48-character printer: the legal note is printed whole, its tail on a second line.</summary>
+    <Fact>
+    Public Sub RawR2InvoiceHeaderOnA48CharacterPrinterKeepsTheWholeLegalNote()
+        NovaBaza()
+        Izvrsi("INSERT INTO Adresar (NazivTvrtke, Kupac) VALUES ('KUPAC D', 1)")
+        Dim modul As Type = GetType(modPOSIspisi)
+        Dim privatno = Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic
+        Dim polja = {"mRawIspis", "myPrinter", "Prije_01072013"}
+        Dim stare = polja.Select(Function(ime) modul.GetField(ime, privatno).GetValue(Nothing)).ToArray()
+        Dim staraR12 As Integer = modSmartOffice.mR12
+        Try
+            Dim nove As Object() = {True, New modPOSIspisi.ESC_Sekvence With {.ZnakovaUredu = 48}, False}
+            For i As Integer = 0 To 2
+                modul.GetField(polja(i), privatno).SetValue(Nothing, nove(i))
+            Next
+            modSmartOffice.mR12 = 2
+            Dim zaglavlje = CStr(modul.GetMethod("ZaglavljeR1_virman", privatno).Invoke(Nothing, {Id("SELECT ID FROM Adresar WHERE NazivTvrtke = 'KUPAC D'"), 1L}))
+            Assert.Contains("Pravilnika o PDV-u", zaglavlje)
+        Finally
+            For i As Integer = 0 To 2
+                modul.GetField(polja(i), privatno).SetValue(Nothing, stare(i))
+            Next
+            modSmartOffice.mR12 = staraR12
+        End Try
+    End Sub
+
 End Class
