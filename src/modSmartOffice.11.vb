@@ -208,7 +208,7 @@ Partial Module modSmartOffice
                     DTK = SelectResult("Select MT,Godina,DatumZaklj,BrojPovrata from PovratG where ID=" & mIDPovrata, Nothing, True)
                     If DTK.Rows.Count > 0 Then
                         DTI = SelectResult("Select sum(kolicina*mpc) as Iznos from PovratS where IDGlave=" & mIDPovrata, Nothing, True)
-                        If DTI.Rows.Count = 0 Then
+                        If DTI.Rows.Count = 0 OrElse IsDBNull(DTI.Rows(0)("Iznos")) Then
                             IznosPovrata = 0
                         Else
                             IznosPovrata = DTI.Rows(0)("Iznos")
@@ -221,7 +221,7 @@ Partial Module modSmartOffice
                     DTK = SelectResult("Select MT,Godina,DatumZaklj,BrojPovrata from PovratG where ID=" & mIDPovrata, Nothing, True)
                     If DTK.Rows.Count > 0 Then
                         DTI = SelectResult("Select sum(kolicina*mpc) as Iznos from PovratS where IDGlave=" & mIDPovrata, Nothing, True)
-                        If DTI.Rows.Count = 0 Then
+                        If DTI.Rows.Count = 0 OrElse IsDBNull(DTI.Rows(0)("Iznos")) Then
                             IznosPovrata = 0
                         Else
                             IznosPovrata = DTI.Rows(0)("Iznos")
