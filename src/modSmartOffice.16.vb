@@ -250,7 +250,7 @@ Partial Module modSmartOffice
                                             UpdateUdaljeno = False
                                         End If
                                         If UpdateUdaljeno = False Then
-                                            For j As Integer = 0 To ir - 1
+                                            For j As Integer = 0 To rsUdBazeOff.Rows.Count - 1
                                                 sdCon = Nothing
                                                 sdCon = ProvjeriSpajanje(MT, rsUdBazeOff.Rows(j).Item("IDDB"))
                                                 If IsNothing(sdCon) = False Then
@@ -274,17 +274,26 @@ Partial Module modSmartOffice
                                         If IsNothing(sdCon) = False Then
                                             If sdCon.State = ConnectionState.Open Then
                                                 UpdateUdaljeno = Aktiviraj_Kalkulaciju(sdCon, MT, OvaBaza.IDDB_GLAVNADB, IDKalkulacije, DatumT, False)
-                                                StaviStatusNaKalkulaciju(sdCon, IDKalkulacije, 1, 2)
+                                                If UpdateUdaljeno = True Then
+                                                    StaviStatusNaKalkulaciju(sdCon, IDKalkulacije, 1, 2)
+                                                End If
 
                                                 If sdCon.State <> ConnectionState.Closed Then
                                                     sdCon.Close()
+                                                End If
+                                                If UpdateUdaljeno = False Then
+                                                    Return False
                                                 End If
                                                 If Aktiviraj_Kalkulaciju(myConnection, MT, OvaBaza.IDDB, IDKalkulacije, DatumT, True) = False Then
                                                     Return False
                                                 Else
                                                     StaviStatusNaKalkulaciju(myConnection, IDKalkulacije, 1, 2)
                                                 End If
+                                            Else
+                                                Return False
                                             End If
+                                        Else
+                                            Return False
                                         End If
                                     End If
                                 End If
