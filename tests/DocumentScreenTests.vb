@@ -1258,4 +1258,25 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A trade production document with no lines, closed as the incoming data screen closes it:
+    ''' the sum of its lines is null, which is no value to post, not an error after the header was
+    ''' closed.
+    ''' </summary>
+    <Fact>
+    Public Sub PreradaClosesADocumentWithoutLinesWithoutAnError()
+        Dim zakljucen As Boolean = False
+        NaEkranu(Of frmPrerada)(
+            Sub(f)
+                Izvrsi("INSERT INTO ProizvodnjaG (MT, Godina, BrojProizvodnje, VrstaSkladista, Datum, Z) VALUES (1, " & Date.Today.Year & ", 1, 'T', '" & Format(Date.Today, "yyyy-MM-dd") & "', 1)")
+            End Sub,
+            Sub(f, partner)
+                zakljucen = modSmartOffice.ZakljuciSastavnicu(CLng(Vrijednost("SELECT MAX(ID) FROM ProizvodnjaG")), False, True, 1)
+            End Sub,
+            Sub(ishod)
+                Assert.True(zakljucen, ishod.ToString())
+                Assert.True(CBool(Vrijednost("SELECT Zakljuceno FROM ProizvodnjaG")))
+            End Sub)
+    End Sub
+
 End Class
