@@ -516,4 +516,19 @@ Partial Public Class StoredProcedureTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' AzurirajNC from the start of the year: 10 received, 5 sold, 10 received leave 15 in stock;
+    ''' the sale counts though it lies after the start.
+    ''' </summary>
+    <Fact>
+    Public Sub AzurirajNCCountsTheSalesAfterItsStartInTheStock()
+        NovaBaza()
+        Dim id As Long = NoviArtikl("SOK")
+        Primka(id, "2026-03-01 10:00:00", 10, 5)
+        Prodaja(id, "2026-03-02 12:00:00", 5)
+        Primka(id, "2026-03-03 10:00:00", 10, 8)
+        Dim dt As DataTable = modSmartOffice.AzurirajNC(1, id, New Date(2026, 1, 1), New Date(2026, 12, 31))
+        Assert.Equal(15D, CDec(dt.Rows(0)("Saldo")))
+    End Sub
+
 End Class
