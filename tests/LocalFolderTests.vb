@@ -91,4 +91,16 @@ Public Class LocalFolderTests
         End Try
     End Sub
 
+    ''' <summary>FileInUse only asks: a file that nobody holds open is still there afterwards.</summary>
+    <Fact>
+    Public Sub FileInUseKeepsAFileThatIsNotOpen()
+        Dim datoteka As String = IO.Path.GetTempFileName()
+        Try
+            Assert.False(modSmartOffice.FileInUse(datoteka))
+            Assert.True(IO.File.Exists(datoteka))
+        Finally
+            IO.File.Delete(datoteka)
+        End Try
+    End Sub
+
 End Class
