@@ -365,7 +365,7 @@ Partial Module modSmartOffice
 
     Public Function SelectFromSP(ByVal spname As String, ByVal arPar As SqlParameter(), Optional ByVal mSQLConn As SqlConnection = Nothing) As DataTable
         Dim tmpCmd As New SqlCommand
-        Dim tmpDatareader As SqlDataReader
+        Dim tmpDatareader As SqlDataReader = Nothing
         Dim tmpDataTableRet As DataTable
         Try
             tmpDataTableRet = New DataTable("mTable")
@@ -394,6 +394,7 @@ Partial Module modSmartOffice
             Return tmpDataTableRet
         Catch ex As Exception
             Try
+                If Not IsNothing(tmpDatareader) Then tmpDatareader.Close()
                 tmpCmd.Parameters.Clear()
                 tmpCmd.Dispose()
             Catch ex1 As Exception
@@ -405,7 +406,7 @@ Partial Module modSmartOffice
     End Function
     Public Function SelectDSFromSP(ByVal spname As String, ByVal arPar As SqlParameter(), ByVal mTables() As String, Optional ByVal mSQLConn As SqlConnection = Nothing) As DataSet
         Dim tmpCmd As New SqlCommand
-        Dim tmpDatareader As SqlDataReader
+        Dim tmpDatareader As SqlDataReader = Nothing
         Dim tmpDataSetRet As DataSet
         Try
             tmpDataSetRet = New DataSet
@@ -431,6 +432,7 @@ Partial Module modSmartOffice
             Return tmpDataSetRet
         Catch ex As Exception
             Try
+                If Not IsNothing(tmpDatareader) Then tmpDatareader.Close()
                 tmpCmd.Parameters.Clear()
                 tmpCmd.Dispose()
             Catch ex1 As Exception
