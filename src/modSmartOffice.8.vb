@@ -236,7 +236,11 @@ Partial Module modSmartOffice
                                                 Return False
                                             End If
                                             StaviStatusNaRucniZapisnik(myConnection, mIDZapisnik, 1, 2)
+                                        Else
+                                            Return False
                                         End If
+                                    Else
+                                        Return False
                                     End If
                                 End If
                             End If
