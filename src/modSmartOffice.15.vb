@@ -153,8 +153,9 @@ Partial Module modSmartOffice
             End If
 
             ' Runs last, so the costing is marked closed only after every price row has been
-            ' written. Both dates get DatumZaklj, and UserZaklj takes myUserName, not gUserName.
-            sSQL = "UPDATE KalkulacijeG SET DatumZaklj='" & Format(DatumZaklj, "yyyy-MM-dd HH:mm:ss") & "',RealDatumZaklj='" & Format(DatumZaklj, "yyyy-MM-dd HH:mm:ss") & "',UserZaklj=@myUserName where ID=" & IDKalkulacije
+            ' written. RealDatumZaklj takes the moment of closing, and UserZaklj takes myUserName,
+            ' not gUserName.
+            sSQL = "UPDATE KalkulacijeG SET DatumZaklj='" & Format(DatumZaklj, "yyyy-MM-dd HH:mm:ss") & "',RealDatumZaklj='" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "',UserZaklj=@myUserName where ID=" & IDKalkulacije
             sqlcommand.CommandText = sSQL
             sqlcommand.ExecuteNonQuery()
 
