@@ -146,10 +146,11 @@ Partial Module modSmartOffice
 
                 End If
 
-                ' Every other document takes stock out, so the quantity is subtracted. Balance 5
-                ' with a line of 8 gives 5 - 8 = -3, and the item is listed.
+                ' Every other document takes stock out, so the item's quantity over all its rows
+                ' (a delivery note has one from OtpremnicaS and one from OtpremnicaN) is
+                ' subtracted. Balance 5 with a line of 8 gives 5 - 8 = -3, and the item is listed.
                 If vrstadok <> "PRM" And vrstadok <> "MSU" And vrstadok <> "KAL" Then
-                    If predMjera - Primkes.Rows(j)("Kolicina") < 0 Then
+                    If predMjera - Primkes.Compute("SUM(Kolicina)", "idartikla=" & Primkes.Rows(j)("idartikla")) < 0 Then
                         Dim dr As DataRow
                         dr = DTnew.NewRow()
                         dr("EAN") = Primkes.Rows(j)("EAN")
