@@ -292,7 +292,7 @@ Partial Module modSmartOffice
         Dim DT As DataTable = Nothing
 
         Try
-            cmd.CommandText = "create table #norm (idNorm int, idNormS int, idSastojka int, NormativBrutto decimal, neormativNetto decimal, idArtikla int, mt int, vrstanorm int, naziv nvarchar(50), nazivArtikla nvarChar(50))"
+            cmd.CommandText = "create table #norm (idNorm int, idNormS int, idSastojka int, NormativBrutto decimal, normativNetto decimal, idArtikla int, mt int, vrstanorm int, naziv nvarchar(50), nazivArtikla nvarChar(50))"
             cmd.ExecuteNonQuery()
 
             ' One norm lookup per selected row, read from column "id_artikla". Rows whose lookup
@@ -300,10 +300,12 @@ Partial Module modSmartOffice
             For i = 0 To _odabrani_artikli.Rows.Count - 1
                 DT = DajNorm(MT, _odabrani_artikli.Rows(i)("id_artikla"))
                 If Not IsNothing(DT) Then
-                    cmd.CommandText = " insert into #norm (idNorm, idNormS, idSastojka, NormativBrutto, normativNetto, idArtikla, mt, vrstaNorm, naziv, nazivArtikla) values (" & DT.Rows(i)("idnorm") & "," & DT.Rows(i)("idnormS") & _
-                    "," & DT.Rows(i)("idSastojka") & "," & _odabrani_artikli * DT.Rows(i)("NormativBrutto") & "," & _odabrani_artikli * DT.Rows(i)("NormativNetto") & "," & DT.Rows(i)("idArtikla") & _
-                    "," & DT.Rows(i)("mt") & "," & DT.Rows(i)("vrstaNorm") & ",'" & Replace(Convert.ToString(DT.Rows(i)("naziv")), "'", "''") & "','" & Replace(Convert.ToString(DT.Rows(i)("nazivArtikla")), "'", "''") & "')"
-                    cmd.ExecuteNonQuery()
+                    For k As Integer = 0 To DT.Rows.Count - 1
+                        cmd.CommandText = " insert into #norm (idNorm, idNormS, idSastojka, NormativBrutto, normativNetto, idArtikla, mt, vrstaNorm, naziv, nazivArtikla) values (" & DT.Rows(k)("idnorm") & "," & DT.Rows(k)("idnormS") & _
+                        "," & DT.Rows(k)("idSastojka") & "," & _odabrani_artikli * DT.Rows(k)("NormativBrutto") & "," & _odabrani_artikli * DT.Rows(k)("NormativNetto") & "," & DT.Rows(k)("idArtikla") & _
+                        "," & DT.Rows(k)("mt") & "," & DT.Rows(k)("vrstaNorm") & ",'" & Replace(Convert.ToString(DT.Rows(k)("naziv")), "'", "''") & "','" & Replace(Convert.ToString(DT.Rows(k)("nazivArtikla")), "'", "''") & "')"
+                        cmd.ExecuteNonQuery()
+                    Next
                 End If
             Next
 
