@@ -374,7 +374,7 @@ Partial Module modSmartOffice
                 ' Saving replaces the header: the old one is deleted, then a new active one is
                 ' inserted with the current user and the server time.
                 If mIdNorm <> 0 Then
-                    sqlCmd.CommandText = "Delete from NormG where IdNorm=" & mIdNorm
+                    sqlCmd.CommandText = "DELETE from NormS where IdNorm=" & mIdNorm & " ; Delete from NormG where IdNorm=" & mIdNorm
                     sqlCmd.ExecuteNonQuery()
                 End If
                 sqlCmd.CommandText = " INSERT INTO dbo.NormG( idartikla ,MT ,vrsta ,aktivan ,UserOrg ,DatumOrg )  " & _
