@@ -112,12 +112,12 @@ Module modSmartPregledi
                     " where MprGlava.MT=" & MT & " and MprGlava.Datum between '" & Format(datum_od, "yyyy-MM-dd") & "' and '" & Format(datum_do, "yyyy-MM-dd 23:59:59") & "'" & _
                     " Group by CAST(FLOOR(CAST(MprGlava.Datum AS FLOAT )) AS DATETIME), Godina order by CAST(FLOOR(CAST(MprGlava.Datum AS FLOAT )) AS DATETIME)", Nothing, True)
                 Else
-                    ' Per-closing mode groups by Z as well as by day and Godina, and is ordered by
-                    ' Z. Later queries identify the closing by the pair Z and Godina together,
-                    ' never by Z alone.
-                    dtw = SelectResult(" select Z,CAST(FLOOR(CAST(MprGlava.Datum AS FLOAT )) AS DATETIME) as Dat, sum(MprStavke.kolicina*MprStavke.mpc *(1-MprStavke.Popust/100) * (1-MprGlava.Popust/100)) as Izn, Godina from MprGlava Inner join MprStavke on MprGlava.ID=MprStavke.ID " & _
+                    ' Per-closing mode groups by Z and Godina, takes the first day of the closing
+                    ' as Dat, and is ordered by Z. Later queries identify the closing by the pair
+                    ' Z and Godina together, never by Z alone.
+                    dtw = SelectResult(" select Z,MIN(CAST(FLOOR(CAST(MprGlava.Datum AS FLOAT )) AS DATETIME)) as Dat, sum(MprStavke.kolicina*MprStavke.mpc *(1-MprStavke.Popust/100) * (1-MprGlava.Popust/100)) as Izn, Godina from MprGlava Inner join MprStavke on MprGlava.ID=MprStavke.ID " & _
                     " where MprGlava.MT=" & MT & " and MprGlava.Kasa=" & kasa & " and MprGlava.Datum between '" & Format(datum_od, "yyyy-MM-dd") & "' and '" & Format(datum_do, "yyyy-MM-dd 23:59:59") & "'" & _
-                    " Group by MprGlava.Z, CAST(FLOOR(CAST(MprGlava.Datum AS FLOAT )) AS DATETIME), Godina order by MprGlava.Z ", Nothing, True)
+                    " Group by MprGlava.Z, Godina order by MprGlava.Z ", Nothing, True)
                 End If
 
             Else
@@ -138,13 +138,13 @@ Module modSmartPregledi
                 Else
                     ' The per-closing counterpart: Z passes through the inner select so the outer
                     ' query can group and order by it.
-                    dtw = SelectResult("SELECT x.Z, x.Dat, sum(MprStavke.kolicina*MprStavke.mpc *(1-MprStavke.Popust/100) * (1-x.Popust/100)) as Izn, x.Godina FROM MprStavke" & _
+                    dtw = SelectResult("SELECT x.Z, MIN(x.Dat) as Dat, sum(MprStavke.kolicina*MprStavke.mpc *(1-MprStavke.Popust/100) * (1-x.Popust/100)) as Izn, x.Godina FROM MprStavke" & _
                     " INNER JOIN (select MPRGlava.id, MPRGlava.Z,CAST(FLOOR(CAST(MprGlava.Datum AS FLOAT )) AS DATETIME) as Dat, MPRGlava.Godina, MprGlava.Popust " & _
                     " from MPRGlava inner join MPRPlacanja on MPRGlava.ID=MPRPlacanja.ID " & _
                     " inner join VrstePlacanja on MPRPlacanja.IDPlacanja=VrstePlacanja.ID" & _
                     " where(VrstePlacanja.Vrsta <> 2 and MPRGlava.Datum BETWEEN '" & Format(datum_od, "yyyy-MM-dd") & "' and '" & Format(datum_do, "yyyy-MM-dd 23:59:59") & "' and MPRGlava.MT=" & MT & " and MprGlava.Kasa=" & kasa & ")" & _
                     " group by MPRGlava.ID,MPRGlava.Z,MPRGlava.Datum,MPRGlava.Godina, MprGlava.Popust ) X" & _
-                    " on MprStavke.ID=X.ID group by x.Z, x.Dat, x.Godina order by x.Z", Nothing, True)
+                    " on MprStavke.ID=X.ID group by x.Z, x.Godina order by x.Z", Nothing, True)
                 End If
 
             End If
