@@ -188,17 +188,17 @@ Module modSmartPregledi
                     If kasa = 0 Then
                         stkomanda = " SELECT sum(MPRStavke.Iznos) as Iznos " & _
                     " FROM MprStavke INNER JOIN  MPRGlava on MPRGlava.ID = MPRStavke.ID " & _
-                    " INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID" & _
+                    " where MPRGlava.ID in (select MprPlacanja.ID from MprPlacanja" & _
                     " INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID " & _
-                    " where VrstePlacanja.Vrsta <> 2 " & _
+                    " where VrstePlacanja.Vrsta <> 2) " & _
                     " and MPRGlava.BezPoreza=1 " & _
                     " and MPRGlava.MT=" & MT & " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "'"
                     Else
                         stkomanda = " SELECT sum(MPRStavke.Iznos) as Iznos " & _
                     " FROM MprStavke INNER JOIN  MPRGlava on MPRGlava.ID = MPRStavke.ID " & _
-                    " INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID" & _
+                    " where MPRGlava.ID in (select MprPlacanja.ID from MprPlacanja" & _
                     " INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID " & _
-                    " where VrstePlacanja.Vrsta <> 2 " & _
+                    " where VrstePlacanja.Vrsta <> 2) " & _
                     " and MPRGlava.BezPoreza=1 " & _
                     " and MPRGlava.MT=" & MT & " and MprGlava.Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina")
                     End If
@@ -239,18 +239,18 @@ Module modSmartPregledi
                         stkomanda = " SELECT sum(MPRPorezi.IznosPoreza) as IznPor" & _
                         " FROM MprPorezi INNER JOIN MPRGlava on " & _
                         " MPRGlava.ID = MprPorezi.ID inner join mprstavke on mprstavke.id = MprPorezi.id and mprstavke.brstavke = mprporezi.brstavke " & _
-                        " INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID" & _
+                        " where MPRGlava.ID in (select MprPlacanja.ID from MprPlacanja" & _
                         " INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID " & _
-                        " where VrstePlacanja.Vrsta <> 2 " & _
+                        " where VrstePlacanja.Vrsta <> 2) " & _
                         " and mprglava.MT =" & MT & _
                         " and MPRGlava.Datum BETWEEN '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd") & "' and '" & Format(Convert.ToDateTime(dtw.Rows(i)("Dat")), "yyyy-MM-dd 23:59:59") & "' And MPRGlava.BezPoreza = 1"
                     Else
                         stkomanda = " SELECT sum(MPRPorezi.IznosPoreza) as IznPor" & _
                               " FROM MprPorezi INNER JOIN MPRGlava on " & _
                               " MPRGlava.ID = MprPorezi.ID inner join mprstavke on mprstavke.id = MprPorezi.id and mprstavke.brstavke = mprporezi.brstavke " & _
-                              " INNER JOIN MprPlacanja on MprGlava.ID=MprPlacanja.ID" & _
+                              " where MPRGlava.ID in (select MprPlacanja.ID from MprPlacanja" & _
                               " INNER JOIN VrstePlacanja on MprPlacanja.IDPlacanja=VrstePlacanja.ID " & _
-                              " where VrstePlacanja.Vrsta <> 2 " & _
+                              " where VrstePlacanja.Vrsta <> 2) " & _
                               " and mprglava.MT =" & MT & " and MprGlava.Kasa=" & kasa & " and Z=" & dtw.Rows(i)("Z") & " and Godina=" & dtw.Rows(i)("Godina") & " And MPRGlava.BezPoreza = 1"
                     End If
                     dtporezi_bez = SelectResult(stkomanda, Nothing, True)
