@@ -1279,4 +1279,34 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A calculation posted to the stock ledger again after a later inventory (type 1) and a
+    ''' write-off: the rebuilt balances start again from the inventory's amount.
+    ''' </summary>
+    <Fact>
+    Public Sub SrediKPRepostedDocumentKeepsTheLaterInventoryAsTheNewBalance()
+        NovaBaza()
+        Assert.True(SrediKP(1, 2026, New Date(2026, 3, 1, 10, 0, 0), 1, 2, 11, 100D, 0D))
+        Assert.True(SrediKP(1, 2026, New Date(2026, 3, 2), 1, 1, 12, 50D, 0D))
+        Assert.True(SrediKP(1, 2026, New Date(2026, 3, 3, 10, 0, 0), 1, 3, 13, 0D, 10D))
+
+        Assert.True(SrediKP(1, 2026, New Date(2026, 3, 1, 10, 0, 0), 1, 2, 11, 120D, 0D))
+
+        Assert.Equal(120D, CDec(Vrijednost("SELECT Saldo FROM KnjigaPopisa WHERE RB = 1")))
+        Assert.Equal(50D, CDec(Vrijednost("SELECT Saldo FROM KnjigaPopisa WHERE RB = 2")))
+        Assert.Equal(40D, CDec(Vrijednost("SELECT Saldo FROM KnjigaPopisa WHERE RB = 3")))
+    End Sub
+
+    ''' <summary>
+    ''' A receipt closed on a day whose only full inventory is cancelled gets the time of a day
+    ''' without an inventory, not an empty date.
+    ''' </summary>
+    <Fact>
+    Public Sub DatumZakljDokOnADayWithACancelledInventoryStartsTheDay()
+        NovaBaza()
+        Izvrsi("INSERT INTO InventuraG (Godina, MT, BrInventure, VrstaInventure, Datum, Zakljuceno, Storno, VrstaSkladista) VALUES (2026, 1, 1, 1, '2026-03-10 08:00:00', 0, 1, 'U')")
+
+        Assert.Equal(New Date(2026, 3, 10, 0, 0, 1), DatumZakljDok(1, Datum, "U", 1))
+    End Sub
+
 End Class
