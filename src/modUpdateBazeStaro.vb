@@ -601,9 +601,10 @@ Partial Module modUpdateBazeStaro
         myCommand.CommandTimeout = 0
 
         Try
-            ' The drop happens before the create. If the create then fails, InventuraG stays with
-            ' no IX_InventuraG index at all until a later run succeeds.
+            ' The drop happens before the create. It is skipped while existing rows repeat the
+            ' four key columns, so the create cannot succeed and the old IX_InventuraG stays.
             SQLcmd = " IF  EXISTS (SELECT * FROM sys.indexes WHERE object_id = OBJECT_ID(N'[dbo].[InventuraG]') AND name = N'IX_InventuraG') " & _
+                     " AND NOT EXISTS (SELECT [MT] FROM [dbo].[InventuraG] GROUP BY [MT], [Godina], [BrInventure], [VrstaSkladista] HAVING COUNT(*) > 1) " & _
                      " DROP INDEX [IX_InventuraG] ON [dbo].[InventuraG] WITH ( ONLINE = OFF )"
             myCommand.CommandText = SQLcmd
             myCommand.ExecuteNonQuery()
