@@ -361,6 +361,7 @@ Partial Module modUpdateBaze
             myCommand.ExecuteNonQuery()
 
             varS = " IF  EXISTS (SELECT * FROM dbo.sysobjects WHERE id = OBJECT_ID(N'[DF_AdresarEvidencijski_PTT]') AND type = 'D') " & _
+                       "AND NOT EXISTS (SELECT * FROM AdresarEvidencijski WHERE LEN(PTT) > 50) " & _
                        "BEGIN " & _
                        "ALTER TABLE [dbo].AdresarEvidencijski DROP CONSTRAINT [DF_AdresarEvidencijski_PTT] " & _
                        "END"
