@@ -490,7 +490,7 @@ Partial Module modSmartOffice
             ' otherwise it comes from the registry. PrimkeG is matched on the calculation's ID.
             If OvaBaza.ImaUdaljeneKonekcije Then
                 If DictPostavkeRadaMT(MT).MT_PRIMKAKALKULACIJA Or mDeviznaKalkulacija Then
-                    SQLstring = "Update PrimkeG SET Zakljuceno=1,SmartCommStatus=" & SmartCommStatus & ",DatumZaklj='" & Format(DDATTmp, "yyyy-MM-dd HH:mm:ss") & "', UserZaklj=@UserZaklj,RealDatumZaklj='" & Format(DDATTmp, "yyyy-MM-dd HH:mm:ss") & "' WHERE ID=" & IDKalkulacije
+                    SQLstring = "Update PrimkeG SET Zakljuceno=1,SmartCommStatus=" & SmartCommStatus & ",DatumZaklj='" & Format(DDATTmp, "yyyy-MM-dd HH:mm:ss") & "', UserZaklj=@UserZaklj,RealDatumZaklj='" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE ID=" & IDKalkulacije
                     SQLCmd.CommandText = SQLstring
                     SQLCmd.Parameters.Clear()
                     ' The closing user is My.User.Name, while the price-change record stores
@@ -500,7 +500,7 @@ Partial Module modSmartOffice
                 End If
             Else
                 If VB.GetSetting("Bratenex", "OM", "PrimkaKalkulacija", "0") = "1" Or mDeviznaKalkulacija = True Then
-                    SQLstring = "Update PrimkeG SET Zakljuceno=1,SmartCommStatus=" & SmartCommStatus & ",DatumZaklj='" & Format(DDATTmp, "yyyy-MM-dd HH:mm:ss") & "', UserZaklj=@UserZaklj,RealDatumZaklj='" & Format(DDATTmp, "yyyy-MM-dd HH:mm:ss") & "' WHERE ID=" & IDKalkulacije
+                    SQLstring = "Update PrimkeG SET Zakljuceno=1,SmartCommStatus=" & SmartCommStatus & ",DatumZaklj='" & Format(DDATTmp, "yyyy-MM-dd HH:mm:ss") & "', UserZaklj=@UserZaklj,RealDatumZaklj='" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE ID=" & IDKalkulacije
                     SQLCmd.CommandText = SQLstring
                     SQLCmd.Parameters.Clear()
                     SQLCmd.Parameters.AddWithValue("@UserZaklj", If(My.User.Name, ""))
@@ -534,7 +534,7 @@ Partial Module modSmartOffice
                     rs16 = SelectResult("Select MT,Godina,DatumZaklj,BrojPrimke from PrimkeG where ID=" & IDKalkulacije, Nothing, True)
                     If rs16.Rows.Count > 0 Then
                         rs17 = SelectResult("Select sum(kolicina*mpc) as Iznos from PrimkeS where IDGlave=" & IDKalkulacije, Nothing, True)
-                        If rs17.Rows.Count = 0 Then
+                        If rs17.Rows.Count = 0 OrElse IsDBNull(rs17.Rows(0).Item("Iznos")) Then
                             tmpIznosKnjiz = 0
 
                         Else
@@ -551,7 +551,7 @@ Partial Module modSmartOffice
                     rs16 = SelectResult("Select MT,Godina,DatumZaklj,BrojPrimke from PrimkeG where ID=" & IDKalkulacije, Nothing, True)
                     If rs16.Rows.Count > 0 Then
                         rs17 = SelectResult("Select sum(kolicina*mpc) as Iznos from PrimkeS where IDGlave=" & IDKalkulacije, Nothing, True)
-                        If rs17.Rows.Count = 0 Then
+                        If rs17.Rows.Count = 0 OrElse IsDBNull(rs17.Rows(0).Item("Iznos")) Then
                             tmpIznosKnjiz = 0
 
                         Else
