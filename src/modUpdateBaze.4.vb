@@ -446,15 +446,18 @@ Partial Module modUpdateBaze
             cmd.ExecuteNonQuery()
 
             ' There is no existence check here. Once these defaults exist, this batch raises on
-            ' later runs, and the NormS step below is not reached in that call. The value 0 as a
-            ' datetime default converts to the datetime base date.
+            ' later runs; its own Try discards that, so the NormS step below is still reached. The
+            ' value 0 as a datetime default converts to the datetime base date.
             upd = _
                 "ALTER TABLE [dbo].[NormG] ADD  CONSTRAINT [DF_NormG_UserOrg]  DEFAULT ('') FOR [UserOrg] ; " & vbLf & _
                 "ALTER TABLE [dbo].[NormG] ADD  CONSTRAINT [DF_NormG_DatumOrg]  DEFAULT ((0)) FOR [DatumOrg] ; " & vbLf & _
                 "ALTER TABLE [dbo].[NormG] ADD  CONSTRAINT [DF_NormG_UserLast]  DEFAULT ('') FOR [UserLast]; " & vbLf & _
                 "ALTER TABLE [dbo].[NormG] ADD  CONSTRAINT [DF_NormG_DatumLast]  DEFAULT ((0)) FOR [DatumLast] "
             cmd.CommandText = upd
-            cmd.ExecuteNonQuery()
+            Try
+                cmd.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
 
             upd = _
                 " IF NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'NormS' ) " & _
