@@ -445,7 +445,10 @@ Partial Module modUpdateBaze
                      " ALTER TABLE [dbo].[NarGlava] ADD  CONSTRAINT [DF_NarGlava_SmartIFaceStatus]  DEFAULT ((0)) FOR [SmartIFaceStatus];" & _
                      " ALTER TABLE [dbo].[NarGlava] ADD  CONSTRAINT [DF_NarGlava_SmartIFaceID]  DEFAULT ((0)) FOR [SmartIFaceID]"
             myCmd.CommandText = vQuery
-            myCmd.ExecuteNonQuery()
+            Try
+                myCmd.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
 
             vQuery = " IF NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'NarStavke' ) " & _
                      " CREATE TABLE [dbo].[NarStavke](" & _
