@@ -1,9 +1,9 @@
 Partial Module modUpdateBaze
 
     ''' <summary>
-    ''' Creates the bar handover header (ZaduzenjeSankaG) and item (ZaduzenjeSankaS) tables. All
-    ''' steps share one Try, so the first failing step skips the rest. Where ZaduzenjeSankaG already
-    ''' exists, the CREATE fails and the item table is never created here.
+    ''' Creates the bar handover header (ZaduzenjeSankaG) and item (ZaduzenjeSankaS) tables. The
+    ''' header steps have their own Try, so where ZaduzenjeSankaG already exists its CREATE fails
+    ''' and the item table is still created when missing.
     ''' </summary>
     Public Sub ZaduzenjeSanka(Optional ByVal myConnection As SqlClient.SqlConnection = Nothing)
         Dim Cmd As System.Data.SqlClient.SqlCommand
@@ -18,6 +18,7 @@ Partial Module modUpdateBaze
         Cmd.CommandTimeout = 0
 
         Try
+            Try
             strSQL = " CREATE TABLE [dbo].[ZaduzenjeSankaG]( " & _
                     "[ID] [bigint] IDENTITY(1,1) NOT NULL, " & _
                     "[MT] [bigint] NOT NULL, " & _
@@ -79,11 +80,14 @@ Partial Module modUpdateBaze
                     ")WITH (PAD_INDEX  = OFF, STATISTICS_NORECOMPUTE  = OFF, SORT_IN_TEMPDB = OFF, IGNORE_DUP_KEY = OFF, DROP_EXISTING = OFF, ONLINE = OFF, ALLOW_ROW_LOCKS  = ON, ALLOW_PAGE_LOCKS  = ON) ON [PRIMARY]"
             Cmd.CommandText = strSQL
             Cmd.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
 
             ' ID has no IDENTITY and no default, and no foreign key ties it to ZaduzenjeSankaG, so
             ' the inserting code has to supply it. BrStavke has no default either, and the pair
             ' (ID, BrStavke) must be unique.
-            strSQL = " CREATE TABLE [dbo].[ZaduzenjeSankaS]( " & _
+            strSQL = " IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'ZaduzenjeSankaS' ) " & _
+                     " CREATE TABLE [dbo].[ZaduzenjeSankaS]( " & _
                      "[ID] [bigint] NOT NULL, " & _
                      "[BrStavke] [int] NOT NULL, " & _
                      "[IDArtikla] [bigint] NOT NULL, " & _
