@@ -408,8 +408,8 @@ Partial Module modUpdateBaze
 
     ''' <summary>
     ''' Creates the report catalogue table and the three tables that group reports and assign groups
-    ''' to operators. Existing tables are left unchanged, because their CREATE fails and the error
-    ''' is swallowed.
+    ''' to operators. Existing tables are left unchanged: the Pregledi CREATE fails and the error
+    ''' is swallowed, and the group tables are created only when missing.
     ''' </summary>
     Public Sub KreiranjePregleda(Optional ByVal myConnection As SqlConnection = Nothing)
         Dim sSQL As String = ""
@@ -449,14 +449,15 @@ Partial Module modUpdateBaze
 
         End Try
 
-        ' One Try covers all three group tables here. If PreglediGrupe already exists, its CREATE
-        ' fails, and PreglediOper and PreglediGrupePregledi are not attempted in this run even
-        ' when they are missing.
+        ' One Try covers all three group tables here. Each CREATE and the default run only when
+        ' missing, so a run creates PreglediOper and PreglediGrupePregledi when PreglediGrupe
+        ' already exists.
         Try
 
             ' IDGrupe is not an identity column, so every insert must supply the group number
             ' itself.
-            sSQL = " CREATE TABLE [dbo].[PreglediGrupe]( " & _
+            sSQL = " IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'PreglediGrupe' ) " & _
+                   " CREATE TABLE [dbo].[PreglediGrupe]( " & _
                    "[IDGrupe] [int] NOT NULL, " & _
                    "[NazivGrupe] [nvarchar](200) NOT NULL, " & _
                    "CONSTRAINT [PK_PreglediGrupe_1] PRIMARY KEY CLUSTERED " & _
@@ -467,13 +468,14 @@ Partial Module modUpdateBaze
             myCommand.CommandText = sSQL
             myCommand.ExecuteNonQuery()
 
-            sSQL = " ALTER TABLE [dbo].[PreglediGrupe] ADD  CONSTRAINT [DF_PreglediGrupe_NazivGrupe]  DEFAULT ('') FOR [NazivGrupe]"
+            sSQL = " IF OBJECT_ID(N'[dbo].[DF_PreglediGrupe_NazivGrupe]', N'D') IS NULL ALTER TABLE [dbo].[PreglediGrupe] ADD  CONSTRAINT [DF_PreglediGrupe_NazivGrupe]  DEFAULT ('') FOR [NazivGrupe]"
             myCommand.CommandText = sSQL
             myCommand.ExecuteNonQuery()
 
             ' The composite key lets an operator appear once per group while belonging to any
             ' number of groups. IDOper is bigint, while the group IDs are int.
-            sSQL = " CREATE TABLE [dbo].[PreglediOper]( " & _
+            sSQL = " IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'PreglediOper' ) " & _
+                   " CREATE TABLE [dbo].[PreglediOper]( " & _
                    "[IDGrupe] [int] NOT NULL, " & _
                    "[IDOper] [bigint] NOT NULL, " & _
                    "CONSTRAINT [PK_PreglediOper_1] PRIMARY KEY CLUSTERED " & _
@@ -489,7 +491,8 @@ Partial Module modUpdateBaze
             ' The composite key allows a report to be placed in a group only once, though the same
             ' report may sit in several groups. No foreign key to Pregledi is declared, which
             ' keeps the TRUNCATE in Pregledi permitted.
-            sSQL = " CREATE TABLE [dbo].[PreglediGrupePregledi]( " & _
+            sSQL = " IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'PreglediGrupePregledi' ) " & _
+                   " CREATE TABLE [dbo].[PreglediGrupePregledi]( " & _
                    "[IDGrupe] [int] NOT NULL, " & _
                    "[IDPregleda] [int] NOT NULL, " & _
                    "CONSTRAINT [PK_PreglediGrupePregledi] PRIMARY KEY CLUSTERED " & _
