@@ -268,7 +268,8 @@ Partial Module modUpdateBaze
         Try
             ' ID is not IDENTITY, so each insert must supply it. The primary key rejects a
             ' repeated ID.
-            sSQL = " CREATE TABLE [dbo].[LoyalityPrometG](" & _
+            sSQL = " IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'LoyalityPrometG' ) " & _
+                    " CREATE TABLE [dbo].[LoyalityPrometG](" & _
                     " [ID] [bigint] NOT NULL," & _
                     " [Kartica] [nvarchar](100) NOT NULL," & _
                     " [MT] [bigint] NOT NULL," & _
@@ -280,9 +281,10 @@ Partial Module modUpdateBaze
                     " ) ON [PRIMARY]"
             mySQLUpdate.CommandText = sSQL
             mySQLUpdate.ExecuteNonQuery()
-            ' This shares the Try with LoyalityPrometG, so it is created only in a run where
-            ' LoyalityPrometG was also created. It has no key.
-            sSQL = " CREATE TABLE [dbo].[LoyalityPrometS](" & _
+            ' This shares the Try with LoyalityPrometG; both CREATEs run only for a missing table,
+            ' so a later run creates it when LoyalityPrometG already exists. It has no key.
+            sSQL = " IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'LoyalityPrometS' ) " & _
+                    " CREATE TABLE [dbo].[LoyalityPrometS](" & _
                     " [ID] [bigint] NOT NULL," & _
                     " [IDArtikla] [bigint] NOT NULL," & _
                     " [Kolicina] [numeric](18, 3) NOT NULL," & _
