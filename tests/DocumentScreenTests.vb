@@ -1309,4 +1309,27 @@ Public Class DocumentScreenTests
         Assert.Equal(New Date(2026, 3, 10, 0, 0, 1), DatumZakljDok(1, Datum, "U", 1))
     End Sub
 
+    ''' <summary>
+    ''' A foreign-currency calculation with no lines, closed as the incoming data screen closes it:
+    ''' the sum of its receipt's lines is null, which is no value to post, not an error after the
+    ''' receipt was closed.
+    ''' </summary>
+    <Fact>
+    Public Sub DeviznaKalkulacijaClosesWithoutLinesWithoutAnError()
+        Dim zakljucen As Boolean = False
+        Dim id As Long = CLng("00001" & Format(Date.Today, "yy") & "1" & "1".PadLeft(10, "0"c))
+        NaEkranu(Of frmPrimkaKalkulacijaDev)(
+            Sub(f)
+                Izvrsi("SET IDENTITY_INSERT KalkulacijeG ON; INSERT INTO KalkulacijeG (ID, MT, Godina, Broj, Datum, Zakljuceno, Storno, DeviznaKalk) VALUES (" & id & ", 1, " & Date.Today.Year & ", 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 1); SET IDENTITY_INSERT KalkulacijeG OFF")
+                Izvrsi("SET IDENTITY_INSERT PrimkeG ON; INSERT INTO PrimkeG (ID, MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, Z) VALUES (" & id & ", 1, " & Date.Today.Year & ", 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'T', 1); SET IDENTITY_INSERT PrimkeG OFF")
+            End Sub,
+            Sub(f, partner)
+                zakljucen = modSmartOffice.ZakljuciKalkulaciju(id, True)
+            End Sub,
+            Sub(ishod)
+                Assert.True(zakljucen, ishod.ToString())
+                Assert.True(CBool(Vrijednost("SELECT Zakljuceno FROM PrimkeG")))
+            End Sub)
+    End Sub
+
 End Class
