@@ -158,9 +158,10 @@ Public Class frmUvoznik
 
         Try
             ' The grid allows only one selected full row. A failed read is ignored, and the fields
-            ' keep their earlier values.
+            ' keep their earlier values: the name is read before either field is set.
+            Dim naziv As String = CStr(dgv.SelectedRows(0).Cells("Naziv").Value)
             nudID.Value = CDec(dgv.SelectedRows(0).Cells("ID").Value)
-            txtNaziv.Text = CStr(dgv.SelectedRows(0).Cells("Naziv").Value)
+            txtNaziv.Text = naziv
         Catch ex As Exception
 
         End Try
