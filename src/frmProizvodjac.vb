@@ -49,6 +49,7 @@ Public Class frmProizvodjac
 
         Dim Query As String = ""
         Dim vcmd As New SqlClient.SqlCommand("", myConnection)
+        Dim spremljeniID As Decimal = nudID.Value
 
         Try
 
@@ -56,9 +57,9 @@ Public Class frmProizvodjac
             ' picked from the grid.
             If nudID.Value = 0 Then
                 Query = " INSERT INTO Proizvodjac (Naziv) " & _
-                        "Values ('" & Replace(txtNaziv.Text, "'", "''") & "')"
+                        "Values ('" & Replace(txtNaziv.Text, "'", "''") & "'); SELECT SCOPE_IDENTITY()"
                 vcmd.CommandText = Query
-                vcmd.ExecuteNonQuery()
+                spremljeniID = CDec(vcmd.ExecuteScalar())
             Else
                 Query = "UPDATE Proizvodjac SET Naziv='" & Replace(txtNaziv.Text, "'", "''") & "' where ID=" & nudID.Value
                 vcmd.CommandText = Query
@@ -74,9 +75,8 @@ Public Class frmProizvodjac
                 Call poruka_radim(True, "", "")
                 Call poruka_radim(False, ml_string(3297, "AŽURIRAM UDALJENU LOKACIJU !"), "")
                 Application.DoEvents()
-                ' This runs before the ID is reset below, so it passes the edited ID, or 0 after
-                ' an insert.
-                If Not KopirajMaticnePodatkeUDrugeBaze(10, Convert.ToInt64(nudID.Value)) Then
+                ' This runs before the ID is reset below, so it passes the saved row's ID.
+                If Not KopirajMaticnePodatkeUDrugeBaze(10, Convert.ToInt64(spremljeniID)) Then
                     Call Poruka(ml_string(3298, "GREŠKA PRI SPREMANJU PODATAKA !"))
                     Application.DoEvents()
                 Else
@@ -150,8 +150,10 @@ Public Class frmProizvodjac
         If dgv.RowCount = 0 Then Exit Sub
 
         Try
+            ' Both values are read before either field is set.
+            Dim naziv As String = dgv.SelectedRows(0).Cells("Naziv").Value
             nudID.Value = dgv.SelectedRows(0).Cells("ID").Value
-            txtNaziv.Text = dgv.SelectedRows(0).Cells("Naziv").Value
+            txtNaziv.Text = naziv
         Catch ex As Exception
 
         End Try
