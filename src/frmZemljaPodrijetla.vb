@@ -47,14 +47,15 @@ Public Class frmZemljaPodrijetla
         Dim s As String
         s = ""
         Dim cm As New SqlClient.SqlCommand("", myConnection)
+        Dim spremljeniID As Decimal = Me.nudID.Value
         Try
             ' An ID of 0 marks a new entry; a nonzero ID comes from the row picked in the grid and
             ' turns the save into an update.
             If Me.nudID.Value = 0 Then
-                s = " INSERT INTO ZemljaPodrijetla (Naziv) Values (@Naziv)"
+                s = " INSERT INTO ZemljaPodrijetla (Naziv) Values (@Naziv); SELECT SCOPE_IDENTITY()"
                 cm.CommandText = s
                 cm.Parameters.AddWithValue("@Naziv", Me.txtNaziv.Text)
-                cm.ExecuteNonQuery()
+                spremljeniID = CDec(cm.ExecuteScalar())
             Else
                 s = "UPDATE ZemljaPodrijetla SET Naziv=@Naziv where ID=@ID"
                 cm.CommandText = s
@@ -72,7 +73,7 @@ Public Class frmZemljaPodrijetla
                 Call poruka_radim(True, "", "")
                 Call poruka_radim(False, ml_string(3297, "AŽURIRAM UDALJENU LOKACIJU !"), "")
                 Application.DoEvents()
-                If Not KopirajMaticnePodatkeUDrugeBaze(11, Me.nudID.Value) Then
+                If Not KopirajMaticnePodatkeUDrugeBaze(11, spremljeniID) Then
                     Poruka(ml_string(3298, "GREŠKA PRI SPREMANJU PODATAKA !"))
                     Application.DoEvents()
                 Else
@@ -81,7 +82,7 @@ Public Class frmZemljaPodrijetla
                 End If
                 Call poruka_radim(True, "", "")
             End If
-            ' The reset must stay after the copy step, because that step reads nudID.Value.
+            ' The reset must stay after the copy step, because that step uses the saved row's ID.
             Me.nudID.Value = 0
             Me.txtNaziv.Clear()
             Me.txtNaziv.Focus()
