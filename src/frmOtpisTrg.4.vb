@@ -167,6 +167,8 @@ Partial Public Class frmOtpisTrg
                 cmdOtpis.CommandText = "Delete FROM OtpisS WHERE IDGlave=@ID"
                 cmdOtpis.Parameters.AddWithValue("@ID", nudIDOtp.Value)
                 cmdOtpis.ExecuteNonQuery()
+                cmdOtpis.CommandText = "Delete FROM ambalaza_inventar WHERE vrsta_dokumenta=3 and id_dokumenta=@ID"
+                cmdOtpis.ExecuteNonQuery()
                 cmdOtpis.CommandText = "Delete FROM OtpisG WHERE ID=@ID"
                 cmdOtpis.ExecuteNonQuery()
                 ' Clears the item entry, then reloads the header and the (now empty) item list.
