@@ -32,9 +32,11 @@ Partial Public Class frmOtpisUGO
             Dim Komanda As SqlClient.SqlCommand = New SqlClient.SqlCommand("", myConnection)
             Try
                 ' Items go first, so no OtpisS rows are left with an IDGlave whose OtpisG header
-                ' is already gone. Both statements reuse the single @IDGlave parameter.
+                ' is already gone. All three statements reuse the single @IDGlave parameter.
                 Komanda.CommandText = "Delete FROM OtpisS WHERE IDGlave=@IDGlave"
                 Komanda.Parameters.AddWithValue("@IDGlave", nudIDOtp.Value)
+                Komanda.ExecuteNonQuery()
+                Komanda.CommandText = "Delete FROM ambalaza_inventar WHERE vrsta_dokumenta=3 and id_dokumenta=@IDGlave"
                 Komanda.ExecuteNonQuery()
                 Komanda.CommandText = "Delete FROM OtpisG WHERE ID=@IDGlave"
                 Komanda.ExecuteNonQuery()
