@@ -33,9 +33,12 @@ Partial Public Class frmPovratUGO
 
             Try
                 ' Items are removed before their header, and the same @IDGlave parameter is reused
-                ' by the second statement.
+                ' by the statements after it.
                 cmdTemp.CommandText = "Delete FROM PovratS WHERE IDGlave=@IDGlave"
                 cmdTemp.Parameters.AddWithValue("@IDGlave", nudIDPov.Value)
+                cmdTemp.ExecuteNonQuery()
+
+                cmdTemp.CommandText = "Delete FROM ambalaza_inventar WHERE vrsta_dokumenta=2 and id_dokumenta=@IDGlave"
                 cmdTemp.ExecuteNonQuery()
 
                 cmdTemp.CommandText = "Delete FROM PovratG WHERE ID=@IDGlave"
