@@ -245,9 +245,13 @@ Partial Public Class frmPovratnicaTrg
 
             Try
                 ' Items are deleted before the header, so no PovratS row is left pointing at a
-                ' removed PovratG row. The two deletes run as separate commands.
+                ' removed PovratG row. The deletes run as separate commands.
                 mycmd.CommandText = "Delete FROM PovratS WHERE IDGlave=" & nudIDPov.Value
                 mycmd.ExecuteNonQuery()
+                mycmd.CommandText = "Delete FROM ambalaza_inventar WHERE vrsta_dokumenta=2 and id_dokumenta=@ID"
+                mycmd.Parameters.AddWithValue("@ID", CLng(nudIDPov.Value))
+                mycmd.ExecuteNonQuery()
+                mycmd.Parameters.Clear()
                 mycmd.CommandText = "Delete FROM PovratG WHERE ID=" & nudIDPov.Value
                 mycmd.ExecuteNonQuery()
 
