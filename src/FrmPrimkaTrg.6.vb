@@ -160,7 +160,7 @@ Partial Public Class frmPrimkaTrg
                 Try
                     .Connection = myConnection
 
-                    ' Both deletes share one transaction, so a failure in either one leaves the
+                    ' The deletes share one transaction, so a failure in any one leaves the
                     ' items and the header in place together.
                     _myTrans = myConnection.BeginTransaction
                     ' Assign transaction object for a pending local transaction
@@ -170,6 +170,9 @@ Partial Public Class frmPrimkaTrg
                     ' Items are removed before the header, so no item rows are left that point to
                     ' a header that is gone.
                     .CommandText = "Delete FROM PrimkeS WHERE IDGlave=@ID"
+                    .ExecuteNonQuery()
+
+                    .CommandText = "Delete FROM ambalaza_inventar WHERE vrsta_dokumenta=1 and id_dokumenta=@ID"
                     .ExecuteNonQuery()
 
                     .CommandText = "Delete FROM PrimkeG WHERE ID=@ID"
