@@ -54,6 +54,11 @@ Partial Public Class frmPrimkaUGO
                 Naredba2.CommandText = "Delete FROM PrimkeS WHERE IDGlave=" & nudIDPrimke.Value
                 Naredba2.ExecuteNonQuery()
 
+                Naredba2.CommandText = "Delete FROM ambalaza_inventar WHERE vrsta_dokumenta=1 and id_dokumenta=@ID"
+                Naredba2.Parameters.AddWithValue("@ID", CLng(nudIDPrimke.Value))
+                Naredba2.ExecuteNonQuery()
+                Naredba2.Parameters.Clear()
+
                 Naredba2.CommandText = "Delete FROM PrimkeG WHERE ID=" & nudIDPrimke.Value
                 Naredba2.ExecuteNonQuery()
 
