@@ -149,6 +149,7 @@ Partial Public Class frmMedjuskladisnicaTrg
                 ' Lines are deleted before the header, inside one transaction, so no line is left
                 ' pointing at a deleted header and a failure removes neither.
                 cmd.CommandText = "Delete FROM MedjuSklS WHERE IDGlave=@ID" : cmd.ExecuteNonQuery()
+                cmd.CommandText = "Delete FROM ambalaza_inventar WHERE vrsta_dokumenta=4 and id_dokumenta=@ID" : cmd.ExecuteNonQuery()
                 cmd.CommandText = "Delete FROM MedjuSklG WHERE ID=@ID" : cmd.ExecuteNonQuery()
                 trans.Commit() : Obrisano = True
                 NovaStavka() : PrikaziMedjuSkl() : PrikaziStavke() : cboOtpremno.Select()
