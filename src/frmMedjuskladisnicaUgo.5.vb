@@ -130,6 +130,11 @@ Partial Public Class frmMedjuskladisnicaUgo
                 cmd.CommandText = "Delete FROM MedjusklS WHERE IDGlave=" & nudIDMed.Value
                 cmd.ExecuteNonQuery()
 
+                cmd.CommandText = "Delete FROM ambalaza_inventar WHERE vrsta_dokumenta=4 and id_dokumenta=@ID"
+                cmd.Parameters.AddWithValue("@ID", CLng(nudIDMed.Value))
+                cmd.ExecuteNonQuery()
+                cmd.Parameters.Clear()
+
                 cmd.CommandText = "Delete FROM MedjusklG WHERE ID=" & nudIDMed.Value
                 cmd.ExecuteNonQuery()
 
