@@ -1332,4 +1332,22 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>Primka ugo: deleting an open receipt deletes its packaging too, so a later receipt with its number and ID starts without it.</summary>
+    <Fact>
+    Public Sub PrimkaUGODeletingAReceiptDeletesItsPackaging()
+        NaEkranu(Of frmPrimkaUGO)(
+            Sub(f)
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, Z) VALUES (1, " & Date.Today.Year & ", 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'U', 1)")
+                Izvrsi("INSERT INTO ambalaza_inventar (vrsta_dokumenta, id_dokumenta, id_artikla, vrsta_artikla, ulaz, izlaz, nc, pdv_id, pdv_stopa, mpc) SELECT 1, MAX(ID), " & Artikl("S1") & ", 1, 2, 0, 0, 1, 25, 0 FROM PrimkeG")
+            End Sub,
+            Sub(f, partner)
+                f.nudBroj.Value = 1
+                f.btnBriši.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Assert.True(CInt(Vrijednost("SELECT COUNT(*) FROM PrimkeG")) = 0, ishod.ToString())
+                Assert.Equal(0, CInt(Vrijednost("SELECT COUNT(*) FROM ambalaza_inventar")))
+            End Sub)
+    End Sub
+
 End Class
