@@ -47,14 +47,15 @@ Public Class frmZemljaPodrijetla
         Dim s As String
         s = ""
         Dim cm As New SqlClient.SqlCommand("", myConnection)
+        Dim spremljeniID As Decimal = Me.nudID.Value
         Try
             ' An ID of 0 marks a new entry; a nonzero ID comes from the row picked in the grid and
             ' turns the save into an update.
             If Me.nudID.Value = 0 Then
-                s = " INSERT INTO ZemljaPodrijetla (Naziv) Values (@Naziv)"
+                s = " INSERT INTO ZemljaPodrijetla (Naziv) Values (@Naziv); SELECT SCOPE_IDENTITY()"
                 cm.CommandText = s
                 cm.Parameters.AddWithValue("@Naziv", Me.txtNaziv.Text)
-                cm.ExecuteNonQuery()
+                spremljeniID = CDec(cm.ExecuteScalar())
             Else
                 s = "UPDATE ZemljaPodrijetla SET Naziv=@Naziv where ID=@ID"
                 cm.CommandText = s
@@ -72,7 +73,7 @@ Public Class frmZemljaPodrijetla
                 Call poruka_radim(True, "", "")
                 Call poruka_radim(False, ml_string(3297, "AŽURIRAM UDALJENU LOKACIJU !"), "")
                 Application.DoEvents()
-                If Not KopirajMaticnePodatkeUDrugeBaze(11, Me.nudID.Value) Then
+                If Not KopirajMaticnePodatkeUDrugeBaze(11, spremljeniID) Then
                     Poruka(ml_string(3298, "GREŠKA PRI SPREMANJU PODATAKA !"))
                     Application.DoEvents()
                 Else
@@ -81,12 +82,14 @@ Public Class frmZemljaPodrijetla
                 End If
                 Call poruka_radim(True, "", "")
             End If
-            ' The reset must stay after the copy step, because that step reads nudID.Value.
+            ' The reset must stay after the copy step, because that step uses the saved row's ID.
             Me.nudID.Value = 0
             Me.txtNaziv.Clear()
             Me.txtNaziv.Focus()
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3822, "GREŠKA PRI SPREMANJU PODATAKA") & vbNewLine & vbNewLine & ex.Message, ml_string(5885, "ZEMLJA PODRIJETLA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            cm.Dispose()
         End Try
 
     End Sub
@@ -128,6 +131,8 @@ Public Class frmZemljaPodrijetla
 
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3414, "GREŠKA PRI BRISANJU") & vbNewLine & vbNewLine & ex.Message, ml_string(3412, "BRISANJE"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            cm.Dispose()
         End Try
 
 
@@ -144,9 +149,11 @@ Public Class frmZemljaPodrijetla
     Private Sub dgv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgv.Click
         If Me.dgv.RowCount = 0 Then Exit Sub
         Try
-            ' A failure while reading the row is ignored; a field already set keeps its new value.
-            Me.nudID.Value = Me.dgv.SelectedRows(0).Cells("ID").Value
-            Me.txtNaziv.Text = Me.dgv.SelectedRows(0).Cells("Naziv").Value
+            ' A failure while reading the row is ignored; both values are read before either field is set.
+            Dim id As Object = Me.dgv.SelectedRows(0).Cells("ID").Value
+            Dim naziv As String = Me.dgv.SelectedRows(0).Cells("Naziv").Value
+            Me.nudID.Value = id
+            Me.txtNaziv.Text = naziv
         Catch ex As Exception
 
         End Try

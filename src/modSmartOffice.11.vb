@@ -95,6 +95,7 @@ Partial Module modSmartOffice
 
                     If DTArtNemaCj.Rows.Count = 0 Then
                         DTArtNemaCj = Nothing
+                        SqlCon.Close()
                         Return True
                     Else
                         Dim Brojac As Int32 = 0
@@ -152,6 +153,7 @@ Partial Module modSmartOffice
                             frmArtikliBezKalkulacije.mOtpremnoBezKalk = mMT
                             frmArtikliBezKalkulacije.mDatumDokBezKalk = mVrDatZakljApp
                             frmArtikliBezKalkulacije.ShowDialog()
+                            SqlCon.Close()
                             Return True
                         End If
                     End If
@@ -206,7 +208,7 @@ Partial Module modSmartOffice
                     DTK = SelectResult("Select MT,Godina,DatumZaklj,BrojPovrata from PovratG where ID=" & mIDPovrata, Nothing, True)
                     If DTK.Rows.Count > 0 Then
                         DTI = SelectResult("Select sum(kolicina*mpc) as Iznos from PovratS where IDGlave=" & mIDPovrata, Nothing, True)
-                        If DTI.Rows.Count = 0 Then
+                        If DTI.Rows.Count = 0 OrElse IsDBNull(DTI.Rows(0)("Iznos")) Then
                             IznosPovrata = 0
                         Else
                             IznosPovrata = DTI.Rows(0)("Iznos")
@@ -219,7 +221,7 @@ Partial Module modSmartOffice
                     DTK = SelectResult("Select MT,Godina,DatumZaklj,BrojPovrata from PovratG where ID=" & mIDPovrata, Nothing, True)
                     If DTK.Rows.Count > 0 Then
                         DTI = SelectResult("Select sum(kolicina*mpc) as Iznos from PovratS where IDGlave=" & mIDPovrata, Nothing, True)
-                        If DTI.Rows.Count = 0 Then
+                        If DTI.Rows.Count = 0 OrElse IsDBNull(DTI.Rows(0)("Iznos")) Then
                             IznosPovrata = 0
                         Else
                             IznosPovrata = DTI.Rows(0)("Iznos")

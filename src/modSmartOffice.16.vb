@@ -95,10 +95,13 @@ Partial Module modSmartOffice
                                     sdCon = ProvjeriSpajanje(MT, rsUdBazeOff.Rows(ir).Item("IDDB"))
                                     If IsNothing(sdCon) = False Then
                                         If sdCon.State = ConnectionState.Open Then
-                                            UpdateUdaljeno = Slanje_Kalkulacije(sdCon, MT, rsUdBazeOff.Rows(ir).Item("IDDB"), IDKalkulacije)
-                                            If sdCon.State <> ConnectionState.Closed Then
-                                                sdCon.Close()
-                                            End If
+                                            Try
+                                                UpdateUdaljeno = Slanje_Kalkulacije(sdCon, MT, rsUdBazeOff.Rows(ir).Item("IDDB"), IDKalkulacije)
+                                            Finally
+                                                If sdCon.State <> ConnectionState.Closed Then
+                                                    sdCon.Close()
+                                                End If
+                                            End Try
                                         End If
                                     Else
                                         UpdateUdaljeno = False
@@ -148,10 +151,9 @@ Partial Module modSmartOffice
                                             UpdateUdaljeno = False
                                         End If
                                         If UpdateUdaljeno = False Then
-                                            ' These earlier databases were already activated and
-                                            ' marked, and rollback deletes the calculation from
-                                            ' them.
-                                            For j As Integer = 0 To ir - 1
+                                            ' Every database was already sent the calculation, and
+                                            ' rollback deletes it from all of them.
+                                            For j As Integer = 0 To rsUdBazeOff.Rows.Count - 1
                                                 sdCon = Nothing
                                                 sdCon = ProvjeriSpajanje(MT, rsUdBazeOff.Rows(j).Item("IDDB"))
                                                 If IsNothing(sdCon) = False Then
@@ -248,7 +250,7 @@ Partial Module modSmartOffice
                                             UpdateUdaljeno = False
                                         End If
                                         If UpdateUdaljeno = False Then
-                                            For j As Integer = 0 To ir - 1
+                                            For j As Integer = 0 To rsUdBazeOff.Rows.Count - 1
                                                 sdCon = Nothing
                                                 sdCon = ProvjeriSpajanje(MT, rsUdBazeOff.Rows(j).Item("IDDB"))
                                                 If IsNothing(sdCon) = False Then
@@ -272,17 +274,26 @@ Partial Module modSmartOffice
                                         If IsNothing(sdCon) = False Then
                                             If sdCon.State = ConnectionState.Open Then
                                                 UpdateUdaljeno = Aktiviraj_Kalkulaciju(sdCon, MT, OvaBaza.IDDB_GLAVNADB, IDKalkulacije, DatumT, False)
-                                                StaviStatusNaKalkulaciju(sdCon, IDKalkulacije, 1, 2)
+                                                If UpdateUdaljeno = True Then
+                                                    StaviStatusNaKalkulaciju(sdCon, IDKalkulacije, 1, 2)
+                                                End If
 
                                                 If sdCon.State <> ConnectionState.Closed Then
                                                     sdCon.Close()
+                                                End If
+                                                If UpdateUdaljeno = False Then
+                                                    Return False
                                                 End If
                                                 If Aktiviraj_Kalkulaciju(myConnection, MT, OvaBaza.IDDB, IDKalkulacije, DatumT, True) = False Then
                                                     Return False
                                                 Else
                                                     StaviStatusNaKalkulaciju(myConnection, IDKalkulacije, 1, 2)
                                                 End If
+                                            Else
+                                                Return False
                                             End If
+                                        Else
+                                            Return False
                                         End If
                                     End If
                                 End If
@@ -295,17 +306,26 @@ Partial Module modSmartOffice
                             If IsNothing(sdCon) = False Then
                                 If sdCon.State = ConnectionState.Open Then
                                     UpdateUdaljeno = Aktiviraj_Kalkulaciju(sdCon, MT, OvaBaza.IDDB_GLAVNADB, IDKalkulacije, DatumT, False)
-                                    StaviStatusNaKalkulaciju(sdCon, IDKalkulacije, 1, 2)
+                                    If UpdateUdaljeno = True Then
+                                        StaviStatusNaKalkulaciju(sdCon, IDKalkulacije, 1, 2)
+                                    End If
 
                                     If sdCon.State <> ConnectionState.Closed Then
                                         sdCon.Close()
+                                    End If
+                                    If UpdateUdaljeno = False Then
+                                        Return False
                                     End If
                                     If Aktiviraj_Kalkulaciju(myConnection, MT, OvaBaza.IDDB, IDKalkulacije, DatumT, IIf(DictPostavkeRadaMT(MT).MT_KALKTRG = True, True, False)) = False Then
                                         Return False
                                     Else
                                         StaviStatusNaKalkulaciju(myConnection, IDKalkulacije, 1, 2)
                                     End If
+                                Else
+                                    Return False
                                 End If
+                            Else
+                                Return False
                             End If
                         End If
 
@@ -470,7 +490,7 @@ Partial Module modSmartOffice
             ' otherwise it comes from the registry. PrimkeG is matched on the calculation's ID.
             If OvaBaza.ImaUdaljeneKonekcije Then
                 If DictPostavkeRadaMT(MT).MT_PRIMKAKALKULACIJA Or mDeviznaKalkulacija Then
-                    SQLstring = "Update PrimkeG SET Zakljuceno=1,SmartCommStatus=" & SmartCommStatus & ",DatumZaklj='" & Format(DDATTmp, "yyyy-MM-dd HH:mm:ss") & "', UserZaklj=@UserZaklj,RealDatumZaklj='" & Format(DDATTmp, "yyyy-MM-dd HH:mm:ss") & "' WHERE ID=" & IDKalkulacije
+                    SQLstring = "Update PrimkeG SET Zakljuceno=1,SmartCommStatus=" & SmartCommStatus & ",DatumZaklj='" & Format(DDATTmp, "yyyy-MM-dd HH:mm:ss") & "', UserZaklj=@UserZaklj,RealDatumZaklj='" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE ID=" & IDKalkulacije
                     SQLCmd.CommandText = SQLstring
                     SQLCmd.Parameters.Clear()
                     ' The closing user is My.User.Name, while the price-change record stores
@@ -480,7 +500,7 @@ Partial Module modSmartOffice
                 End If
             Else
                 If VB.GetSetting("Bratenex", "OM", "PrimkaKalkulacija", "0") = "1" Or mDeviznaKalkulacija = True Then
-                    SQLstring = "Update PrimkeG SET Zakljuceno=1,SmartCommStatus=" & SmartCommStatus & ",DatumZaklj='" & Format(DDATTmp, "yyyy-MM-dd HH:mm:ss") & "', UserZaklj=@UserZaklj,RealDatumZaklj='" & Format(DDATTmp, "yyyy-MM-dd HH:mm:ss") & "' WHERE ID=" & IDKalkulacije
+                    SQLstring = "Update PrimkeG SET Zakljuceno=1,SmartCommStatus=" & SmartCommStatus & ",DatumZaklj='" & Format(DDATTmp, "yyyy-MM-dd HH:mm:ss") & "', UserZaklj=@UserZaklj,RealDatumZaklj='" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE ID=" & IDKalkulacije
                     SQLCmd.CommandText = SQLstring
                     SQLCmd.Parameters.Clear()
                     SQLCmd.Parameters.AddWithValue("@UserZaklj", If(My.User.Name, ""))
@@ -514,7 +534,7 @@ Partial Module modSmartOffice
                     rs16 = SelectResult("Select MT,Godina,DatumZaklj,BrojPrimke from PrimkeG where ID=" & IDKalkulacije, Nothing, True)
                     If rs16.Rows.Count > 0 Then
                         rs17 = SelectResult("Select sum(kolicina*mpc) as Iznos from PrimkeS where IDGlave=" & IDKalkulacije, Nothing, True)
-                        If rs17.Rows.Count = 0 Then
+                        If rs17.Rows.Count = 0 OrElse IsDBNull(rs17.Rows(0).Item("Iznos")) Then
                             tmpIznosKnjiz = 0
 
                         Else
@@ -531,7 +551,7 @@ Partial Module modSmartOffice
                     rs16 = SelectResult("Select MT,Godina,DatumZaklj,BrojPrimke from PrimkeG where ID=" & IDKalkulacije, Nothing, True)
                     If rs16.Rows.Count > 0 Then
                         rs17 = SelectResult("Select sum(kolicina*mpc) as Iznos from PrimkeS where IDGlave=" & IDKalkulacije, Nothing, True)
-                        If rs17.Rows.Count = 0 Then
+                        If rs17.Rows.Count = 0 OrElse IsDBNull(rs17.Rows(0).Item("Iznos")) Then
                             tmpIznosKnjiz = 0
 
                         Else

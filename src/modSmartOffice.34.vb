@@ -146,10 +146,11 @@ Partial Module modSmartOffice
 
                 End If
 
-                ' Every other document takes stock out, so the quantity is subtracted. Balance 5
-                ' with a line of 8 gives 5 - 8 = -3, and the item is listed.
+                ' Every other document takes stock out, so the item's quantity over all its rows
+                ' (a delivery note has one from OtpremnicaS and one from OtpremnicaN) is
+                ' subtracted. Balance 5 with a line of 8 gives 5 - 8 = -3, and the item is listed.
                 If vrstadok <> "PRM" And vrstadok <> "MSU" And vrstadok <> "KAL" Then
-                    If predMjera - Primkes.Rows(j)("Kolicina") < 0 Then
+                    If predMjera - Primkes.Compute("SUM(Kolicina)", "idartikla=" & Primkes.Rows(j)("idartikla")) < 0 Then
                         Dim dr As DataRow
                         dr = DTnew.NewRow()
                         dr("EAN") = Primkes.Rows(j)("EAN")
@@ -291,7 +292,7 @@ Partial Module modSmartOffice
         Dim DT As DataTable = Nothing
 
         Try
-            cmd.CommandText = "create table #norm (idNorm int, idNormS int, idSastojka int, NormativBrutto decimal, neormativNetto decimal, idArtikla int, mt int, vrstanorm int, naziv nvarchar(50), nazivArtikla nvarChar(50))"
+            cmd.CommandText = "create table #norm (idNorm int, idNormS int, idSastojka int, NormativBrutto decimal, normativNetto decimal, idArtikla int, mt int, vrstanorm int, naziv nvarchar(50), nazivArtikla nvarChar(50))"
             cmd.ExecuteNonQuery()
 
             ' One norm lookup per selected row, read from column "id_artikla". Rows whose lookup
@@ -299,10 +300,12 @@ Partial Module modSmartOffice
             For i = 0 To _odabrani_artikli.Rows.Count - 1
                 DT = DajNorm(MT, _odabrani_artikli.Rows(i)("id_artikla"))
                 If Not IsNothing(DT) Then
-                    cmd.CommandText = " insert into #norm (idNorm, idNormS, idSastojka, NormativBrutto, normativNetto, idArtikla, mt, vrstaNorm, naziv, nazivArtikla) values (" & DT.Rows(i)("idnorm") & "," & DT.Rows(i)("idnormS") & _
-                    "," & DT.Rows(i)("idSastojka") & "," & _odabrani_artikli * DT.Rows(i)("NormativBrutto") & "," & _odabrani_artikli * DT.Rows(i)("NormativNetto") & "," & DT.Rows(i)("idArtikla") & _
-                    "," & DT.Rows(i)("mt") & "," & DT.Rows(i)("vrstaNorm") & ",'" & Replace(Convert.ToString(DT.Rows(i)("naziv")), "'", "''") & "','" & Replace(Convert.ToString(DT.Rows(i)("nazivArtikla")), "'", "''") & "')"
-                    cmd.ExecuteNonQuery()
+                    For k As Integer = 0 To DT.Rows.Count - 1
+                        cmd.CommandText = " insert into #norm (idNorm, idNormS, idSastojka, NormativBrutto, normativNetto, idArtikla, mt, vrstaNorm, naziv, nazivArtikla) values (" & DT.Rows(k)("idnorm") & "," & DT.Rows(k)("idnormS") & _
+                        "," & DT.Rows(k)("idSastojka") & "," & _odabrani_artikli * DT.Rows(k)("NormativBrutto") & "," & _odabrani_artikli * DT.Rows(k)("NormativNetto") & "," & DT.Rows(k)("idArtikla") & _
+                        "," & DT.Rows(k)("mt") & "," & DT.Rows(k)("vrstaNorm") & ",'" & Replace(Convert.ToString(DT.Rows(k)("naziv")), "'", "''") & "','" & Replace(Convert.ToString(DT.Rows(k)("nazivArtikla")), "'", "''") & "')"
+                        cmd.ExecuteNonQuery()
+                    Next
                 End If
             Next
 
@@ -371,7 +374,7 @@ Partial Module modSmartOffice
                 ' Saving replaces the header: the old one is deleted, then a new active one is
                 ' inserted with the current user and the server time.
                 If mIdNorm <> 0 Then
-                    sqlCmd.CommandText = "Delete from NormG where IdNorm=" & mIdNorm
+                    sqlCmd.CommandText = "DELETE from NormS where IdNorm=" & mIdNorm & " ; Delete from NormG where IdNorm=" & mIdNorm
                     sqlCmd.ExecuteNonQuery()
                 End If
                 sqlCmd.CommandText = " INSERT INTO dbo.NormG( idartikla ,MT ,vrsta ,aktivan ,UserOrg ,DatumOrg )  " & _

@@ -149,7 +149,7 @@ Partial Module modSmartOffice
         Try
             ' If no rate matches or the query fails, this returns 0. When several rows share the
             ' rate, the ID of the first returned row is used.
-            tmpDT = SelectResult("Select ID from PoreziPDV where Stopa = " & mStopa)
+            tmpDT = SelectResult("Select ID from PoreziPDV where Stopa = " & mStopa.ToString(System.Globalization.CultureInfo.InvariantCulture))
             Return tmpDT.Rows(0)("ID")
         Catch ex As Exception
             Return 0
@@ -314,7 +314,7 @@ Partial Module modSmartOffice
     End Function
     Public Function SelectResult(ByVal SQL_Query As String, Optional ByVal mConn As SqlConnection = Nothing, Optional ByVal ClosemConn As Boolean = True) As DataTable
         Dim tmpCmd As New SqlCommand
-        Dim tmpDatareader As SqlDataReader
+        Dim tmpDatareader As SqlDataReader = Nothing
         Try
             ' The result is also published through SelectResultDT. Each call puts a fresh table
             ' there, so a table returned earlier stays intact, but the field only holds the latest
@@ -352,6 +352,7 @@ Partial Module modSmartOffice
             End If
             Return SelectResultDT
         Catch ex As Exception
+            If Not IsNothing(tmpDatareader) Then tmpDatareader.Close()
             If Not IsNothing(mConn) Then
                 If mConn.State <> ConnectionState.Closed Then mConn.Close()
             End If
@@ -364,7 +365,7 @@ Partial Module modSmartOffice
 
     Public Function SelectFromSP(ByVal spname As String, ByVal arPar As SqlParameter(), Optional ByVal mSQLConn As SqlConnection = Nothing) As DataTable
         Dim tmpCmd As New SqlCommand
-        Dim tmpDatareader As SqlDataReader
+        Dim tmpDatareader As SqlDataReader = Nothing
         Dim tmpDataTableRet As DataTable
         Try
             tmpDataTableRet = New DataTable("mTable")
@@ -393,6 +394,7 @@ Partial Module modSmartOffice
             Return tmpDataTableRet
         Catch ex As Exception
             Try
+                If Not IsNothing(tmpDatareader) Then tmpDatareader.Close()
                 tmpCmd.Parameters.Clear()
                 tmpCmd.Dispose()
             Catch ex1 As Exception
@@ -404,7 +406,7 @@ Partial Module modSmartOffice
     End Function
     Public Function SelectDSFromSP(ByVal spname As String, ByVal arPar As SqlParameter(), ByVal mTables() As String, Optional ByVal mSQLConn As SqlConnection = Nothing) As DataSet
         Dim tmpCmd As New SqlCommand
-        Dim tmpDatareader As SqlDataReader
+        Dim tmpDatareader As SqlDataReader = Nothing
         Dim tmpDataSetRet As DataSet
         Try
             tmpDataSetRet = New DataSet
@@ -430,6 +432,7 @@ Partial Module modSmartOffice
             Return tmpDataSetRet
         Catch ex As Exception
             Try
+                If Not IsNothing(tmpDatareader) Then tmpDatareader.Close()
                 tmpCmd.Parameters.Clear()
                 tmpCmd.Dispose()
             Catch ex1 As Exception

@@ -1,9 +1,9 @@
 Partial Module modUpdateBaze
 
     ''' <summary>
-    ''' Creates the bar handover header (ZaduzenjeSankaG) and item (ZaduzenjeSankaS) tables. All
-    ''' steps share one Try, so the first failing step skips the rest. Where ZaduzenjeSankaG already
-    ''' exists, the CREATE fails and the item table is never created here.
+    ''' Creates the bar handover header (ZaduzenjeSankaG) and item (ZaduzenjeSankaS) tables. The
+    ''' header steps have their own Try, so where ZaduzenjeSankaG already exists its CREATE fails
+    ''' and the item table is still created when missing.
     ''' </summary>
     Public Sub ZaduzenjeSanka(Optional ByVal myConnection As SqlClient.SqlConnection = Nothing)
         Dim Cmd As System.Data.SqlClient.SqlCommand
@@ -18,6 +18,7 @@ Partial Module modUpdateBaze
         Cmd.CommandTimeout = 0
 
         Try
+            Try
             strSQL = " CREATE TABLE [dbo].[ZaduzenjeSankaG]( " & _
                     "[ID] [bigint] IDENTITY(1,1) NOT NULL, " & _
                     "[MT] [bigint] NOT NULL, " & _
@@ -79,11 +80,14 @@ Partial Module modUpdateBaze
                     ")WITH (PAD_INDEX  = OFF, STATISTICS_NORECOMPUTE  = OFF, SORT_IN_TEMPDB = OFF, IGNORE_DUP_KEY = OFF, DROP_EXISTING = OFF, ONLINE = OFF, ALLOW_ROW_LOCKS  = ON, ALLOW_PAGE_LOCKS  = ON) ON [PRIMARY]"
             Cmd.CommandText = strSQL
             Cmd.ExecuteNonQuery()
+            Catch ex As Exception
+            End Try
 
             ' ID has no IDENTITY and no default, and no foreign key ties it to ZaduzenjeSankaG, so
             ' the inserting code has to supply it. BrStavke has no default either, and the pair
             ' (ID, BrStavke) must be unique.
-            strSQL = " CREATE TABLE [dbo].[ZaduzenjeSankaS]( " & _
+            strSQL = " IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'ZaduzenjeSankaS' ) " & _
+                     " CREATE TABLE [dbo].[ZaduzenjeSankaS]( " & _
                      "[ID] [bigint] NOT NULL, " & _
                      "[BrStavke] [int] NOT NULL, " & _
                      "[IDArtikla] [bigint] NOT NULL, " & _
@@ -197,9 +201,8 @@ Partial Module modUpdateBaze
 
             Dim DT As DataTable = Nothing
             Dim bHasPorez2 As Boolean = False
-            ' A Nothing result or any exception here is read as "Porez2 missing". A probe that
-            ' fails for another reason also leads to the UPDATE below, which overwrites existing
-            ' Porez2 values with Porez.
+            ' A Nothing result or any exception here is read as "Porez2 missing", and is then
+            ' confirmed against INFORMATION_SCHEMA before the UPDATE below may run.
             Try
                 DT = SelectResult("Select TOP (1) Porez2 from Artikli", Nothing, True)
                 If IsNothing(DT) Then
@@ -210,6 +213,11 @@ Partial Module modUpdateBaze
             Catch ex As Exception
                 bHasPorez2 = False
             End Try
+
+            If Not bHasPorez2 Then
+                Cmd.CommandText = "SELECT COUNT(*) FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Artikli' AND COLUMN_NAME = 'Porez2'"
+                bHasPorez2 = CInt(Cmd.ExecuteScalar()) > 0
+            End If
 
             strSQL = "IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Artikli' AND COLUMN_NAME = 'Porez2') " & _
                      " ALTER TABLE Artikli ADD Porez2 int NOT NULL DEFAULT 0"
@@ -450,6 +458,7 @@ Partial Module modUpdateBaze
             ' Checking sys.indexes first means a missing index raises no error. This step has its
             ' own Try so the create below is still attempted when the drop fails.
             strSQL = " IF  EXISTS (SELECT * FROM sys.indexes WHERE object_id = OBJECT_ID(N'[dbo].[InventuraG]') AND name = N'IX_InventuraG') " & _
+                      "AND NOT EXISTS (SELECT [MT] FROM [dbo].[InventuraG] GROUP BY [MT], [Godina], [BrInventure], [VrstaSkladista], [VrstaInventure] HAVING COUNT(*) > 1) " & _
                       "DROP INDEX [IX_InventuraG] ON [dbo].[InventuraG] WITH ( ONLINE = OFF )"
             Cmd.CommandText = strSQL
             Cmd.ExecuteNonQuery()
@@ -460,8 +469,8 @@ Partial Module modUpdateBaze
 
         Try
             ' Recreated as UNIQUE. If existing InventuraG rows already repeat the five key
-            ' columns, the create fails silently. The drop above has already run, so the table is
-            ' then left without IX_InventuraG. With IGNORE_DUP_KEY = OFF, later duplicate inserts
+            ' columns, the create fails silently. The drop above is skipped in that case, so the
+            ' earlier IX_InventuraG stays. With IGNORE_DUP_KEY = OFF, later duplicate inserts
             ' raise an error instead of being skipped.
             strSQL = " CREATE UNIQUE NONCLUSTERED INDEX [IX_InventuraG] ON [dbo].[InventuraG] " & _
                      " (" & vbTab & _

@@ -230,14 +230,18 @@ Partial Module modUpdateBaze
         mySQLUpdate.CommandTimeout = 0
         Try
             ' The guard lets the drop be skipped when no PK_Placanja exists, so the add below
-            ' still runs.
+            ' still runs. The drop is also skipped when a key column is nullable or a
+            ' combination of the six columns repeats, so the old key stays in place.
             sSQL = " IF  EXISTS (SELECT * FROM sys.indexes WHERE object_id = OBJECT_ID(N'[dbo].[Placanja]') AND name = N'PK_Placanja')" & _
+                    " AND NOT EXISTS (SELECT * FROM sys.columns WHERE object_id = OBJECT_ID(N'[dbo].[Placanja]') AND is_nullable = 1" & _
+                    " AND name IN (N'MT', N'Godina', N'Ura', N'Broj', N'RB', N'VrstaDokumenta'))" & _
+                    " AND NOT EXISTS (SELECT 1 FROM [dbo].[Placanja] GROUP BY [MT], [Godina], [Ura], [Broj], [RB], [VrstaDokumenta] HAVING COUNT(*) > 1)" & _
                     " ALTER TABLE [dbo].[Placanja] DROP CONSTRAINT [PK_Placanja]"
             mySQLUpdate.CommandText = sSQL
             mySQLUpdate.ExecuteNonQuery()
-            ' Adding the key needs all six columns NOT NULL and every combination unique. If the
-            ' add fails after the drop succeeded, Placanja is left without a primary key and the
-            ' error is hidden.
+            ' Adding the key needs all six columns NOT NULL and every combination unique. When
+            ' they are not, the drop above was skipped, so the add fails against the existing
+            ' key and the error is hidden.
             sSQL = " ALTER TABLE [dbo].[Placanja] ADD  CONSTRAINT [PK_Placanja] PRIMARY KEY CLUSTERED " & _
                     "( [MT] ASC," & _
                     " [Godina] ASC," & _
@@ -264,7 +268,8 @@ Partial Module modUpdateBaze
         Try
             ' ID is not IDENTITY, so each insert must supply it. The primary key rejects a
             ' repeated ID.
-            sSQL = " CREATE TABLE [dbo].[LoyalityPrometG](" & _
+            sSQL = " IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'LoyalityPrometG' ) " & _
+                    " CREATE TABLE [dbo].[LoyalityPrometG](" & _
                     " [ID] [bigint] NOT NULL," & _
                     " [Kartica] [nvarchar](100) NOT NULL," & _
                     " [MT] [bigint] NOT NULL," & _
@@ -276,9 +281,10 @@ Partial Module modUpdateBaze
                     " ) ON [PRIMARY]"
             mySQLUpdate.CommandText = sSQL
             mySQLUpdate.ExecuteNonQuery()
-            ' This shares the Try with LoyalityPrometG, so it is created only in a run where
-            ' LoyalityPrometG was also created. It has no key.
-            sSQL = " CREATE TABLE [dbo].[LoyalityPrometS](" & _
+            ' This shares the Try with LoyalityPrometG; both CREATEs run only for a missing table,
+            ' so a later run creates it when LoyalityPrometG already exists. It has no key.
+            sSQL = " IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'LoyalityPrometS' ) " & _
+                    " CREATE TABLE [dbo].[LoyalityPrometS](" & _
                     " [ID] [bigint] NOT NULL," & _
                     " [IDArtikla] [bigint] NOT NULL," & _
                     " [Kolicina] [numeric](18, 3) NOT NULL," & _

@@ -1234,4 +1234,120 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>Unos ulaznih računa: an invoice picked in the list and saved again keeps its note as typed.</summary>
+    <Fact>
+    Public Sub UnosUlaznihRacunaSavedAgainKeepsTheNote()
+        NaEkranu(Of frmUnosUlaznogRacuna)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                f.btnNoviUnos.PerformClick()
+                f.cboDobavljac.SelectedValue = partner
+                f.txtBrojRacuna.Text = "R-78"
+                f.txtNapomena.Text = "ROBA"
+                f.btnSpremi.PerformClick()
+                Dim g = f.dgvRacuni
+                g.CurrentCell = g.Rows(0).Cells("Broj")
+                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, {EventArgs.Empty})
+                f.btnSpremi.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Dim r As DataTable = Tablica("SELECT Opis FROM UreIre WHERE Ura = 1")
+                Assert.True(r.Rows.Count = 1, ishod.ToString())
+                Assert.Equal("ROBA", CStr(r.Rows(0)("Opis")))
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A trade production document with no lines, closed as the incoming data screen closes it:
+    ''' the sum of its lines is null, which is no value to post, not an error after the header was
+    ''' closed.
+    ''' </summary>
+    <Fact>
+    Public Sub PreradaClosesADocumentWithoutLinesWithoutAnError()
+        Dim zakljucen As Boolean = False
+        NaEkranu(Of frmPrerada)(
+            Sub(f)
+                Izvrsi("INSERT INTO ProizvodnjaG (MT, Godina, BrojProizvodnje, VrstaSkladista, Datum, Z) VALUES (1, " & Date.Today.Year & ", 1, 'T', '" & Format(Date.Today, "yyyy-MM-dd") & "', 1)")
+            End Sub,
+            Sub(f, partner)
+                zakljucen = modSmartOffice.ZakljuciSastavnicu(CLng(Vrijednost("SELECT MAX(ID) FROM ProizvodnjaG")), False, True, 1)
+            End Sub,
+            Sub(ishod)
+                Assert.True(zakljucen, ishod.ToString())
+                Assert.True(CBool(Vrijednost("SELECT Zakljuceno FROM ProizvodnjaG")))
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A calculation posted to the stock ledger again after a later inventory (type 1) and a
+    ''' write-off: the rebuilt balances start again from the inventory's amount.
+    ''' </summary>
+    <Fact>
+    Public Sub SrediKPRepostedDocumentKeepsTheLaterInventoryAsTheNewBalance()
+        NovaBaza()
+        Assert.True(SrediKP(1, 2026, New Date(2026, 3, 1, 10, 0, 0), 1, 2, 11, 100D, 0D))
+        Assert.True(SrediKP(1, 2026, New Date(2026, 3, 2), 1, 1, 12, 50D, 0D))
+        Assert.True(SrediKP(1, 2026, New Date(2026, 3, 3, 10, 0, 0), 1, 3, 13, 0D, 10D))
+
+        Assert.True(SrediKP(1, 2026, New Date(2026, 3, 1, 10, 0, 0), 1, 2, 11, 120D, 0D))
+
+        Assert.Equal(120D, CDec(Vrijednost("SELECT Saldo FROM KnjigaPopisa WHERE RB = 1")))
+        Assert.Equal(50D, CDec(Vrijednost("SELECT Saldo FROM KnjigaPopisa WHERE RB = 2")))
+        Assert.Equal(40D, CDec(Vrijednost("SELECT Saldo FROM KnjigaPopisa WHERE RB = 3")))
+    End Sub
+
+    ''' <summary>
+    ''' A receipt closed on a day whose only full inventory is cancelled gets the time of a day
+    ''' without an inventory, not an empty date.
+    ''' </summary>
+    <Fact>
+    Public Sub DatumZakljDokOnADayWithACancelledInventoryStartsTheDay()
+        NovaBaza()
+        Izvrsi("INSERT INTO InventuraG (Godina, MT, BrInventure, VrstaInventure, Datum, Zakljuceno, Storno, VrstaSkladista) VALUES (2026, 1, 1, 1, '2026-03-10 08:00:00', 0, 1, 'U')")
+
+        Assert.Equal(New Date(2026, 3, 10, 0, 0, 1), DatumZakljDok(1, Datum, "U", 1))
+    End Sub
+
+    ''' <summary>
+    ''' A foreign-currency calculation with no lines, closed as the incoming data screen closes it:
+    ''' the sum of its receipt's lines is null, which is no value to post, not an error after the
+    ''' receipt was closed.
+    ''' </summary>
+    <Fact>
+    Public Sub DeviznaKalkulacijaClosesWithoutLinesWithoutAnError()
+        Dim zakljucen As Boolean = False
+        Dim id As Long = CLng("00001" & Format(Date.Today, "yy") & "1" & "1".PadLeft(10, "0"c))
+        NaEkranu(Of frmPrimkaKalkulacijaDev)(
+            Sub(f)
+                Izvrsi("SET IDENTITY_INSERT KalkulacijeG ON; INSERT INTO KalkulacijeG (ID, MT, Godina, Broj, Datum, Zakljuceno, Storno, DeviznaKalk) VALUES (" & id & ", 1, " & Date.Today.Year & ", 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 1); SET IDENTITY_INSERT KalkulacijeG OFF")
+                Izvrsi("SET IDENTITY_INSERT PrimkeG ON; INSERT INTO PrimkeG (ID, MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, Z) VALUES (" & id & ", 1, " & Date.Today.Year & ", 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'T', 1); SET IDENTITY_INSERT PrimkeG OFF")
+            End Sub,
+            Sub(f, partner)
+                zakljucen = modSmartOffice.ZakljuciKalkulaciju(id, True)
+            End Sub,
+            Sub(ishod)
+                Assert.True(zakljucen, ishod.ToString())
+                Assert.True(CBool(Vrijednost("SELECT Zakljuceno FROM PrimkeG")))
+            End Sub)
+    End Sub
+
+    ''' <summary>Primka ugo: deleting an open receipt deletes its packaging too, so a later receipt with its number and ID starts without it.</summary>
+    <Fact>
+    Public Sub PrimkaUGODeletingAReceiptDeletesItsPackaging()
+        NaEkranu(Of frmPrimkaUGO)(
+            Sub(f)
+                Izvrsi("INSERT INTO PrimkeG (MT, Godina, BrojPrimke, Datum, Zakljuceno, Storno, VrstaSkladista, Z) VALUES (1, " & Date.Today.Year & ", 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', 0, 0, 'U', 1)")
+                Izvrsi("INSERT INTO ambalaza_inventar (vrsta_dokumenta, id_dokumenta, id_artikla, vrsta_artikla, ulaz, izlaz, nc, pdv_id, pdv_stopa, mpc) SELECT 1, MAX(ID), " & Artikl("S1") & ", 1, 2, 0, 0, 1, 25, 0 FROM PrimkeG")
+            End Sub,
+            Sub(f, partner)
+                f.nudBroj.Value = 1
+                f.btnBriši.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Assert.True(CInt(Vrijednost("SELECT COUNT(*) FROM PrimkeG")) = 0, ishod.ToString())
+                Assert.Equal(0, CInt(Vrijednost("SELECT COUNT(*) FROM ambalaza_inventar")))
+            End Sub)
+    End Sub
+
 End Class
