@@ -384,8 +384,8 @@ Partial Module modUpdateBaze
         Try
             ' Header rows come from Normativi with vrsta 'U' and from NormativiS with vrsta 'P',
             ' one per IDArtikla because of GROUP BY. Each NormS row takes its idNorm by joining on
-            ' idartikla. For example, three Normativi rows for one article give one NormG row and
-            ' three NormS rows, when NormG holds no other row for that article.
+            ' idartikla, mt -1 and its vrsta. For example, three Normativi rows for one article give
+            ' one NormG row and three NormS rows.
             upd = _
                 "IF NOT EXISTS (SELECT * FROM dbo.NormG WHERE mt=-1) " & vbLf & _
                 "BEGIN " & vbLf & _
@@ -397,7 +397,7 @@ Partial Module modUpdateBaze
                 "INSERT INTO dbo.NormS( idNorm ,idsastojka ,NormativNeto ,NormativBruto) " & vbLf & _
                 "SELECT ng.idNorm,n.IDSastojka,n.NormativNeto,n.NormativBruto " & vbLf & _
                 "FROM dbo.Normativi n " & vbLf & _
-                "LEFT JOIN dbo.NormG ng ON n.IDArtikla=ng.idartikla " & vbLf & _
+                "LEFT JOIN dbo.NormG ng ON n.IDArtikla=ng.idartikla AND ng.mt=-1 AND ng.vrsta='U' " & vbLf & _
                 "INSERT INTO dbo.NormG( idartikla ,MT ,vrsta ,aktivan , " & vbLf & _
                 "UserOrg ,DatumOrg) " & vbLf & _
                 "SELECT IDArtikla,-1,'P',1,'update',GETDATE() " & vbLf & _
@@ -406,7 +406,7 @@ Partial Module modUpdateBaze
                 "INSERT INTO dbo.NormS( idNorm ,idsastojka ,NormativNeto ,NormativBruto) " & vbLf & _
                 "SELECT ng.idNorm,n.IDSastojka,n.NormativNeto,n.NormativBruto " & vbLf & _
                 "FROM dbo.NormativiS n " & vbLf & _
-                "LEFT JOIN dbo.NormG ng ON n.IDArtikla=ng.idartikla " & vbLf & _
+                "LEFT JOIN dbo.NormG ng ON n.IDArtikla=ng.idartikla AND ng.mt=-1 AND ng.vrsta='P' " & vbLf & _
                 "END "
             cmd.CommandText = upd
             cmd.ExecuteNonQuery()
@@ -608,7 +608,7 @@ Partial Module modUpdateBaze
             cmd.CommandText = upd
             cmd.ExecuteNonQuery()
             upd = _
-               " ALTER TABLE RacuniS ALTER COLUMN gantner_id int NOT NULL DEFAULT 0 "
+               " ALTER TABLE MprStavke ALTER COLUMN gantner_id int NOT NULL DEFAULT 0 "
             cmd.CommandText = upd
             cmd.ExecuteNonQuery()
         Catch ex As Exception
