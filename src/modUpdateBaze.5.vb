@@ -390,7 +390,7 @@ Partial Module modUpdateBaze
         Try
             ' numeric(18,5) keeps 13 digits before the point and 5 after, so 9999999999999.99999
             ' is the largest value. Existing NULLs or larger values make the ALTER COLUMN fail,
-            ' and the Catch then also skips re-adding the default below.
+            ' and the Catch then re-adds the default if none is bound to the column.
             mUpit = " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'OtpremnicaN' AND COLUMN_NAME = 'Kolicina') " & _
                     " declare @default_name varchar(256) " & _
                     "(select @default_name = [name] from sys.default_constraints " & _
@@ -409,7 +409,16 @@ Partial Module modUpdateBaze
             mCMD.CommandText = mUpit
             mCMD.ExecuteNonQuery()
         Catch ex As Exception
+            Try
+                mUpit = " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'OtpremnicaN' AND COLUMN_NAME = 'Kolicina') " & _
+                        " AND NOT EXISTS (SELECT * FROM sys.default_constraints WHERE parent_object_id = object_id('OtpremnicaN') " & _
+                        " AND col_name(parent_object_id, parent_column_id) = 'Kolicina') " & _
+                        "BEGIN ALTER TABLE OtpremnicaN ADD  CONSTRAINT [DF_OtpremnicaN_Kolicina10]  DEFAULT (0) FOR [Kolicina] END"
+                mCMD.CommandText = mUpit
+                mCMD.ExecuteNonQuery()
+            Catch ex2 As Exception
 
+            End Try
         End Try
 
         ' This is a separate Try so that a failure on OtpremnicaN does not stop the same change on
@@ -431,7 +440,16 @@ Partial Module modUpdateBaze
             mCMD.CommandText = mUpit
             mCMD.ExecuteNonQuery()
         Catch ex As Exception
+            Try
+                mUpit = " IF EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'VPRNorm' AND COLUMN_NAME = 'Kolicina') " & _
+                        " AND NOT EXISTS (SELECT * FROM sys.default_constraints WHERE parent_object_id = object_id('VPRNorm') " & _
+                        " AND col_name(parent_object_id, parent_column_id) = 'Kolicina') " & _
+                        "BEGIN ALTER TABLE VPRNorm ADD  CONSTRAINT [DF_VPRNorm_Kolicina10]  DEFAULT (0) FOR [Kolicina] END"
+                mCMD.CommandText = mUpit
+                mCMD.ExecuteNonQuery()
+            Catch ex2 As Exception
 
+            End Try
         End Try
 
     End Sub
