@@ -396,7 +396,7 @@ Partial Friend Module modUpdateBaze
             Dim myCommand As SqlCommand = New SqlCommand("", myConnection, mTransaction)
             myCommand.CommandTimeout = 0
 
-            SQL = "if not exists (Select * from LoyalityCardOwner) " & _
+            SQL = "if not exists (Select * from LoyalityCardOwner) BEGIN " & _
                   "INSERT INTO dbo.LoyalityCardOwner" & _
                   "( NazivLoyKorisnik ,PTT ,Grad ,Adresakorisnika ,EmailKorisnika" & _
                   " ,OIBKorisnika ,Aktivan ,RazlogNeaktivnosti ,Napomena ,VlasnikID)" & _
@@ -405,7 +405,7 @@ Partial Friend Module modUpdateBaze
                   "OIBKorisnika,aktivan,MAX(RazlogNeaktivnosti),MAX(Napomena),0 FROM" & _
                   " dbo.LoyalityCard GROUP BY OIBKorisnika,NazivKorisnika,Aktivan ; UPDATE dbo.LoyalityCard" & _
                   " SET KorisnikID=lco.LoyKorisnikID FROM dbo.LoyalityCard lc LEFT JOIN dbo.LoyalityCardOwner lco" & _
-                  " ON lc.OIBKorisnika=lco.OIBKorisnika AND lc.NazivKorisnika=lco.NazivLoyKorisnik AND lc.Aktivan=lco.Aktivan "
+                  " ON lc.OIBKorisnika=lco.OIBKorisnika AND lc.NazivKorisnika=lco.NazivLoyKorisnik AND lc.Aktivan=lco.Aktivan END "
             myCommand.CommandText = SQL
             myCommand.ExecuteNonQuery()
         Catch ex As Exception
