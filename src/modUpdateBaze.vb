@@ -751,6 +751,7 @@ Partial Module modUpdateBaze
         Try
             xs = "IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Narudzbe' AND COLUMN_NAME = 'stol_old') " &
                 " ALTER TABLE narudzbe ADD stol_old INT NOT NULL DEFAULT -1 " &
+                " IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'Narudzbe' AND COLUMN_NAME = 'vip_time') " &
                 " ALTER TABLE narudzbe ADD vip_time datetime NOT NULL DEFAULT '1900-01-01'"
 
             Try
@@ -762,6 +763,7 @@ Partial Module modUpdateBaze
 
             xs = "IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'NarudzbeCook' AND COLUMN_NAME = 'stol_old') " &
                " ALTER TABLE NarudzbeCook ADD stol_old INT NOT NULL DEFAULT -1 " &
+               " IF  NOT EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'NarudzbeCook' AND COLUMN_NAME = 'vip_time') " &
                " ALTER TABLE NarudzbeCook ADD vip_time datetime NOT NULL DEFAULT '1900-01-01'"
 
             Try
