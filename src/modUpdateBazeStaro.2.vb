@@ -240,12 +240,12 @@ Partial Module modUpdateBazeStaro
     End Sub
 
     ''' <summary>
-    ''' No CommandTimeout is set here, so the ADO.NET default of 30 seconds applies, unlike the
-    ''' methods that set 0.
+    ''' CommandTimeout is set to 0 here, like the other methods, so a long ALTER is not cut off.
     ''' </summary>
     Public Sub Narucivanje(Optional ByVal myConnection As SqlClient.SqlConnection = Nothing)
         Dim mySup As String = ""
         Dim myCommand As New SqlClient.SqlCommand("", myConnection)
+        myCommand.CommandTimeout = 0
 
         ' All five changes share one Try. If one throws, the ones after it are not attempted in
         ' this run. Each is retried on the next call because it has its own existence check.
