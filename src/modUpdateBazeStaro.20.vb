@@ -370,9 +370,9 @@ Partial Module modUpdateBazeStaro
             r = cmd.ExecuteScalar()
 
             ' r holds 'IMA' only when Grupa already existed. On the run that adds the column, the
-            ' ALTER returns no row and r is Nothing, so the Normativi delete is skipped then. It
-            ' runs on every later call.
-            If Not r = Nothing Then
+            ' ALTER returns no row and r is Nothing, so the Normativi delete runs only then. It
+            ' is skipped on every later call.
+            If r Is Nothing Then
 
                 cmd.CommandText = "Delete from Normativi where idArtikla in (Select ID from Artikli where Vrsta=4)"
                 cmd.ExecuteNonQuery()
