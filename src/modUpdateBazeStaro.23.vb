@@ -273,7 +273,7 @@ Partial Module modUpdateBazeStaro
             "WHERE TABLE_NAME = 'VPRStavke' " & _
             "AND COLUMN_NAME = 'JMJ') " & _
             " ALTER TABLE VPRStavke WITH NOCHECK ADD CONSTRAINT " & _
-            "DF_VPRStavke_JMJ DEFAULT ((0)) FOR JMJ "
+            "DF_VPRStavke_JMJ DEFAULT ('') FOR JMJ "
             myCommand.CommandText = sSql
             myCommand.ExecuteNonQuery()
         Catch ex As Exception
