@@ -14,7 +14,7 @@ Partial Module modUpdateBazeStaro
         myCommand.CommandTimeout = 0
 
         ' If any unguarded step in this block fails, control jumps to the outer catch. Every later
-        ' step is then skipped, including the Godina fill at the end.
+        ' step is then skipped, including the new key.
         Try
 
             SQLCommand = " IF  EXISTS (SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'ZalihaArhiva' AND COLUMN_NAME = 'ID') " & _
@@ -57,6 +57,13 @@ Partial Module modUpdateBazeStaro
             myCommand.CommandText = SQLCommand
             myCommand.ExecuteNonQuery()
 
+            ' Runs on every call, but it touches only rows still at 0. Those are the rows that got
+            ' the column default when Godina was added. It comes before the new key, which
+            ' Godina 0 on every row would make fail on duplicates.
+            SQLCommand = "UPDATE ZalihaArhiva SET GODINA = DATEPART(year, Datum) where Godina=0"
+            myCommand.CommandText = SQLCommand
+            myCommand.ExecuteNonQuery()
+
             ' This statement is not guarded, so on every later run the key already exists and the
             ' error is swallowed here. It must follow adding Godina, because the new key leads
             ' with that column.
@@ -74,12 +81,6 @@ Partial Module modUpdateBazeStaro
             Catch ex As Exception
 
             End Try
-
-            ' Runs on every call, but it touches only rows still at 0. Those are the rows that got
-            ' the column default when Godina was added.
-            SQLCommand = "UPDATE ZalihaArhiva SET GODINA = DATEPART(year, Datum) where Godina=0"
-            myCommand.CommandText = SQLCommand
-            myCommand.ExecuteNonQuery()
 
         Catch ex As Exception
 
