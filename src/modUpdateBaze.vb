@@ -675,7 +675,12 @@ Partial Module modUpdateBaze
         NarudzbeMalaPorcija(myConnection)
 
         'verzije za opcije
-        OpcijeSOSP(myConnection)
+        ' A failure is rolled back and shown, and the steps below still run.
+        Try
+            OpcijeSOSP(myConnection)
+        Catch ex As Exception
+            XtraMessageBox.Show("Err: OpcijeSOSP", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
 
         ' Runs after all table steps and before the procedures are rebuilt.
         _obrisi_HOT_tablice(myConnection)

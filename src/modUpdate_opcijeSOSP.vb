@@ -9,9 +9,9 @@ Module modUpdate_opcijeSOSP
     ''' transaction. If mConnection is given, it replaces the shared myConnection and stays in place
     ''' after this returns, so later code using myConnection also works on the passed connection.
     ''' The connection must already be open, because no Open call is made here. A failure inside the
-    ''' Try rolls back every step and is not rethrown, so the caller cannot tell a completed rebuild
-    ''' from one that was undone. A failure to start the transaction happens before the Try and does
-    ''' reach the caller.
+    ''' Try rolls back every step and is then rethrown, so the caller can tell a completed rebuild
+    ''' from one that was undone. A failure to start the transaction happens before the Try and also
+    ''' reaches the caller.
     ''' </summary>
     Public Sub OpcijeSOSP(Optional ByVal mConnection As SqlClient.SqlConnection = Nothing)
         Dim sSQL As String = ""
@@ -621,10 +621,11 @@ Module modUpdate_opcijeSOSP
             SQLTran.Commit()
         Catch ex As Exception
             ' This undoes both truncations and both inserts, leaving the previous rows and
-            ' identity seed as they were before the call. The exception is neither rethrown nor
-            ' reported, so execution returns to the caller as if the call had finished. The
+            ' identity seed as they were before the call. The exception is then rethrown, so the
+            ' caller sees that the rebuild did not finish. The
             ' connection stays open, and if one was passed in it remains assigned to myConnection.
-            SQLTran.Rollback()
+            If SQLTran.Connection IsNot Nothing Then SQLTran.Rollback()
+            Throw
         End Try
 
     End Sub
