@@ -10,7 +10,9 @@ Module mod_download_app
             Dim rFile As New StreamReader(client.OpenRead("http://www.update-server.example/_update/" & My.Application.Info.AssemblyName.ToUpper & My.Application.Info.Version.Major.ToString & "_ver.txt"))
 
             Dim sLine As String = rFile.ReadToEnd()
+            rFile.Close()
             Dim prvi_niz() As String = Split(sLine, ".")
+            client.Dispose()
             client = Nothing
             If prvi_niz.Length < 4 Then
                 _Upd()
