@@ -117,6 +117,7 @@ Module mod_ispisi
         ' table fails while #ispis still exists.
         cmdTemp.CommandText = "create table #ispis (" & kolone_temp_tbl & ")"
         cmdTemp.ExecuteNonQuery()
+        Try
 
         query_insert_1 = ""
 
@@ -164,9 +165,10 @@ Module mod_ispisi
         Next
 
         res = SelectResult("select * from #ispis")
-
+        Finally
         cmdTemp.CommandText = "drop table #ispis"
         cmdTemp.ExecuteNonQuery()
+        End Try
 
 
         ' Only the report building is guarded. Failures in the temp-table steps above reach the
@@ -435,7 +437,7 @@ Module mod_ispisi
     ''' <summary>
     ''' Loads wholesale invoice id_racuna with its customer, cost centre and items, and shows it in
     ''' frmCR in the kuna layout (rptVPRacun) or the foreign-currency layout (rptVPRacunDevizni).
-    ''' Any failure only clears the busy indicator: no message appears and no report is shown.
+    ''' Any failure clears the busy indicator and shows an error message; no report is shown.
     ''' </summary>
     Public Sub IspisVPRacun(ByVal id_racuna As Long)
         Dim brivovik As DataTable = Nothing
@@ -565,7 +567,7 @@ Module mod_ispisi
 
             Dim Naziv As String
             ' The customer comes from Adresar by PartnerID. A missing partner throws here and ends
-            ' in the silent Catch.
+            ' in the final Catch.
             Naziv = brivovik.Rows(0)("NazivTvrtke")
             Dim Ulica As String
             Ulica = brivovik.Rows(0)("Adresa")
@@ -796,7 +798,7 @@ Module mod_ispisi
                     rbc.PageHeaderSection1.SectionFormat.EnableSuppress = True
                     ' Heights are whole-number settings multiplied by 566.929133858, so "2" gives
                     ' about 1133.86. A setting that is not an integer throws, and the outer Catch
-                    ' ends printing without a message.
+                    ' ends printing with an error message.
                     rbc.Section2.Height = Convert.ToInt32(GetSetting("Bratenex", "OM", "VisinaMemoranduma", "2")) * 566.929133858
                     rbc.PageFooterSection2.Height = Convert.ToInt32(GetSetting("Bratenex", "OM", "VisinaMemorandumaFooter", "0")) * 566.929133858
                 Else
@@ -934,13 +936,13 @@ Module mod_ispisi
             Else ' FAKTURA U STRANOJ VALUTI
 
                 ' The foreign-currency taxes come from VPRStavkeValuta by VAT rate only, with base
-                ' Σ kolicina × VPC. RabatIznos is not subtracted here, and consumption tax is not
+                ' Σ kolicina × (VPC − RabatIznos). Consumption tax is not
                 ' listed.
                 Dim VPRGlavaPorezi As DataTable
 
                 Dim rbc As New rptVPRacunDevizni
 
-                VPRGlavaPorezi = SelectResult("select PDVStopa as Stopa, sum(kolicina*VPC) as Osnovica, sum(kolicina*PDVIznos) as IznosPoreza from VPRStavkeValuta where id=" & id_racuna & " group by PDVStopa")
+                VPRGlavaPorezi = SelectResult("select PDVStopa as Stopa, sum(kolicina*(VPC-RabatIznos)) as Osnovica, sum(kolicina*PDVIznos) as IznosPoreza from VPRStavkeValuta where id=" & id_racuna & " group by PDVStopa")
                 rbc.Subreports("subrptPorezi").SetDataSource(VPRGlavaPorezi)
 
                 rbc.Subreports("subrptLogo").SetDataSource(LogoR)
@@ -1178,7 +1180,7 @@ Module mod_ispisi
             poruka_radim(True)
         Catch ex As Exception
             poruka_radim(True)
-
+            XtraMessageBox.Show(MLstring.ml_string(4978, "GREŠKA PRI ISPISU") & vbCrLf & vbCrLf & ex.Message, MLString.ml_string(5247, "R A Č U N"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 #End Region
@@ -1447,6 +1449,7 @@ Module mod_ispisi
 
             frmCR.WindowState = FormWindowState.Maximized
             frmCR.Show()
+            poruka_radim(True)
 
         Catch ex As Exception
             poruka_radim(True)
