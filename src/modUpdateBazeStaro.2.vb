@@ -287,12 +287,12 @@ Partial Module modUpdateBazeStaro
     End Sub
 
     ''' <summary>
-    ''' No CommandTimeout is set here, so the ADO.NET default of 30 seconds applies to every ALTER
-    ''' below.
+    ''' CommandTimeout is set to 0 here, like the other methods, so a long ALTER is not cut off.
     ''' </summary>
     Public Sub LoyalityKartice(Optional ByVal myConnection As SqlClient.SqlConnection = Nothing)
         Dim mySup As String = ""
         Dim myCommand As New SqlClient.SqlCommand("", myConnection)
+        myCommand.CommandTimeout = 0
 
         ' The first six changes share one Try, so a failure stops the rest of this group.
         ' SviArtikli and Predracun have their own Try blocks and are still attempted.
