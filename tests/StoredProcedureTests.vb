@@ -405,6 +405,21 @@ Partial Public Class StoredProcedureTests
         Assert.Equal(7.5D, CDec(ds.Tables(1).Rows(0)("iznos_poreza")))
     End Sub
 
+    ''' <summary>Obračun blagajne's print: one that fails on an empty amount leaves the next print on the connection working.</summary>
+    <Fact>
+    Public Sub ObracunBlagajnePrintsAgainAfterAFailedPrint()
+        NovaBaza()
+        Dim dt As New DataTable()
+        dt.Columns.Add("z", GetType(Integer))
+        dt.Columns.Add("dat", GetType(Date))
+        dt.Columns.Add("brutto", GetType(Decimal))
+        dt.Rows.Add(1, New Date(2026, 3, 3), DBNull.Value)
+        Assert.ThrowsAny(Of Exception)(Function() ispis_obracuna_s_blagajne(dt, New Date(2026, 3, 1), New Date(2026, 3, 31), "", "", False))
+        dt.Rows(0)("brutto") = 23.8D
+        Dim rpt As rpt_pregled_obracuna = ispis_obracuna_s_blagajne(dt, New Date(2026, 3, 1), New Date(2026, 3, 31), "", "", False)
+        Assert.Equal(23.8D, CDec(rpt.Tables(0).Rows(0)("A")))
+    End Sub
+
     ''' <summary>Subvencionirana prehrana lists the receipts paid in part with the subsidy, with the card's holder.</summary>
     <Fact>
     Public Sub SubvencijaListsTheReceiptsPaidWithTheSubsidy()
