@@ -1097,6 +1097,44 @@ Public Class DocumentScreenTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A foreign-currency invoice printed in its currency: the tax base is net of the discount (2 × (100 − 10)), as
+    ''' its lines are; with its partner gone the print says why it shows nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub DevizniVpRacunPrintsTheTaxBaseNetOfTheDiscount()
+        Dim id As Long
+        Dim kupac As Long
+        Dim devize As Boolean = modSmartOffice.mDevizniRac_Devize
+        modSmartOffice.mDevizniRac_Devize = True
+        Try
+            NaEkranu(Of frmRacun_Virman)(
+                Sub(f)
+                End Sub,
+                Sub(f, partner)
+                    kupac = partner
+                    Izvrsi("INSERT INTO VPRGlava (MT, Godina, Broj, BrojFakture, GodinaFakture, Datum, DatumFakture, DatumZaklj, Dospijece, PartnerID, Valuta, Tecaj, Zakljuceno) VALUES (1, 2026, 1, 1, 2026, '2026-03-10', '2026-03-10', '2026-03-10', '2026-03-25', " & partner & ", 2, 7.5, 1)")
+                    id = CLng(Vrijednost("SELECT MAX(ID) FROM VPRGlava"))
+                    ' As the screen writes it: the discount and the VAT a piece.
+                    Izvrsi("INSERT INTO VPRStavkeValuta (ID, BrStavke, IDArtikla, Kolicina, VPC, Rabat, RabatIznos, FakturnaCijena, PDVID, PDVStopa, PDVIznos) VALUES (" & id & ", 1, " & Artikl("S1") & ", 2, 100, 10, 10, 90, 1, 25, 22.5)")
+                End Sub,
+                Sub(ishod)
+                    ' No to "ISPIS U KUNAMA ?": the invoice's currency.
+                    Dim ispis As Ishod = Ishod.Prati(Sub() IspisVPRacun(id))
+                    Dim rpt = CType(SmartOffice.My.MyProject.Forms.frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+                    SmartOffice.My.MyProject.Forms.frmCR.Close()
+                    Dim porez As DataRow = rpt.Subreports("subrptPorezi").Tables(0).Rows(0)
+                    Assert.True(180D = CDec(porez("Osnovica")), ispis.ToString())
+                    Assert.Equal(45D, CDec(porez("IznosPoreza")))
+                    Izvrsi("DELETE FROM Adresar WHERE ID = " & kupac)
+                    ispis = Ishod.Prati(Sub() IspisVPRacun(id))
+                    Assert.Contains(ispis.Poruke, Function(p) p.Contains("GREŠKA PRI ISPISU"))
+                End Sub)
+        Finally
+            modSmartOffice.mDevizniRac_Devize = devize
+        End Try
+    End Sub
+
     ''' <summary>Stanje šankova of the main store: the year's stored counts are offered newest first, under NOVA INVENTURA.</summary>
     <Fact>
     Public Sub StanjePodsankovaOffersTheStoredCountsNewestFirst()
