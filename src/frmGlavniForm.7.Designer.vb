@@ -1,4 +1,0 @@
-Partial Class frmGlavniForm
-    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
-
-End Class
