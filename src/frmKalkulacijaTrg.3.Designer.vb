@@ -1,6 +1,0 @@
-Imports DevExpress.XtraEditors
-
-Partial Class frmKalkulacijaTrg
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmKalkulacijaTrg
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
