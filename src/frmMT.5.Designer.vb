@@ -1,4 +1,0 @@
-Partial Class frmMT
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
