@@ -1,4 +1,0 @@
-Partial Class frmPrimkaUGO_DEV
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
