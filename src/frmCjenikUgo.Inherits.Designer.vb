@@ -1,4 +1,0 @@
-Partial Class frmCjenikUgo
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmPregledRacuna
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmProvjeraUlaznihRacuna
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
