@@ -3,7 +3,7 @@ Imports SmartOffice
 Imports Xunit
 
 ''' <summary>
-''' The documents and batch tools of the main window (issue 16), each through its own save or run
+''' The documents and batch tools of the main window, each through its own save or run
 ''' code on a new database of the SQL Server stand-in made from the schema script. The columns and
 ''' tables that UpdateBaze adds for a real customer are added here as it adds them.
 ''' </summary>

@@ -5,11 +5,11 @@ Imports SmartOffice
 Imports Xunit
 
 ''' <summary>
-''' The events of issue 8 that were joined to their handlers: each test opens the screen on a
+''' The events that were joined to their handlers: each test opens the screen on a
 ''' catalog of the SQL Server stand-in (schema script plus UpdateBaze, as a customer's database is)
 ''' and raises one joined event as a user would: a click, the form's Load through Show, a key sent
 ''' into the control's own OnKeyDown, a control losing the focus. The identifier screen's buttons
-''' (issue 32) are clicked the same way, through the grid's own OnCellContentClick.
+''' are clicked the same way, through the grid's own OnCellContentClick.
 ''' </summary>
 <RestoresProgramGlobals>
 Public Class JoinedEventTests

@@ -5,7 +5,7 @@ Imports SmartOffice
 Imports Xunit
 
 ''' <summary>
-''' The lists of issue 25 under Mono, where a ComboBox selects only an item of the value's own type
+''' The lists under Mono, where a ComboBox selects only an item of the value's own type
 ''' and a list filled in SelectedValueChanged is not filled again when ValueMember is set: one
 ''' screen for each way a value reaches a list (a literal, a row of another table, a setting
 ''' string, a list filled from another list), on a catalog of the schema script plus UpdateBaze.

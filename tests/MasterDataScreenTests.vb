@@ -5,7 +5,7 @@ Imports Xunit
 Imports SmartOffice
 
 ''' <summary>
-''' The master-data editors of issue 14: each test fills one screen's fields and saves through the
+''' The master-data editors: each test fills one screen's fields and saves through the
 ''' screen's own code against the SQL Server stand-in, then reads the table back. The catalog is
 ''' made from src/Baza/SmartOffice.sql plus the UpdateBaze steps that create the tables the script
 ''' leaves to it.

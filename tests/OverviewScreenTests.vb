@@ -3,7 +3,7 @@ Imports SmartOffice
 Imports Xunit
 
 ''' <summary>
-''' The overviews, transfers and messages of the main window (issue 17), each through its own query
+''' The overviews, transfers and messages of the main window, each through its own query
 ''' code on a new database of the SQL Server stand-in made from the schema script.
 ''' </summary>
 <RestoresProgramGlobals>

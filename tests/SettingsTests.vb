@@ -4,7 +4,7 @@ Imports SmartOffice
 Imports Xunit
 
 ''' <summary>
-''' Issue 13: the settings of section "OM" are written under one application name and read
+''' The settings of section "OM" are written under one application name and read
 ''' under the same one everywhere. A setting copied from the local connection list (SmartOffice.mdb)
 ''' by ReadAccess reaches a screen whose read asked another name before (frmArtikliTrg read the
 ''' scale kind under "Petar").

@@ -5,7 +5,7 @@ Imports SmartOffice
 Imports Xunit
 
 ''' <summary>
-''' The procedures of issue 21 (bookkeeping exports, arrived documents, loyalty card, invoicing of
+''' The procedures (bookkeeping exports, arrived documents, loyalty card, invoicing of
 ''' VI sales, student meal import) through the screens and functions that call them, on a catalog
 ''' made from the schema script and upgraded by UpdateBaze (which creates them with the tables
 ''' they read). Each test keeps to its own MT.

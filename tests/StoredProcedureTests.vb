@@ -126,7 +126,7 @@ Partial Public Class StoredProcedureTests
         Assert.Equal(13.76D, CDec(dt.Rows(0)("pretpizn")))
     End Sub
 
-    ' ---- The sales overviews, normatives and their procedures (issue 21) ----
+    ' ---- The sales overviews, normatives and their procedures ----
 
     ''' <summary>
     ''' Two departments, SOK (Odjel 1, PDV 25 %, drink) and JELO (Odjel 2, PDV 13 %, food), and

@@ -2256,7 +2256,7 @@ GO
 INSERT INTO Odjeli (ID, Naziv, Aktivan, UserORG, DatumOrg) VALUES (1, 'Odjel 1', 1, 'admin', GETDATE())
 GO
 
--- Stand-ins for the data of outside systems that no table of this program holds (issue 21).
+-- Stand-ins for the data of outside systems that no table of this program holds.
 -- SC_Racuni stands in for the student-card system's meal records, which daj_realizaciju_xica
 -- reads (Uvoz studentske prehrane) and the import marks imported: one row per article of a meal,
 -- idMenu the outside article number of the menu a component row belongs to (0 for an item).
