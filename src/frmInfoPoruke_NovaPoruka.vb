@@ -243,7 +243,7 @@ Public Class frmInfoPoruke_NovaPoruka
                         myCommand.Parameters.Clear()
                         myCommand.Parameters.AddWithValue("@MTSaljeNaziv", cboSalje.Text)
                         myCommand.Parameters.AddWithValue("@MTPrimaNaziv", dgv.Rows(j).Cells.Item("NazivMT").Value.ToString)
-                        myCommand.Parameters.AddWithValue("@Kreirao", CStr(gUserName))
+                        myCommand.Parameters.AddWithValue("@Kreirao", gUserName)
                         myCommand.Parameters.AddWithValue("@PredmetPoruke", txtNaslov.Text)
                         myCommand.Parameters.AddWithValue("@Poruka", txtPoruka.Text)
                         myCommand.ExecuteNonQuery()
@@ -270,7 +270,7 @@ Public Class frmInfoPoruke_NovaPoruka
                 & ", DaniUTjednu=" _
                 & DaniUTjednu & ", SmartCommStatus=0 where ID=" _
                 & nudID.Value
-                myCommand.Parameters.AddWithValue("@Kreirao", CStr(gUserName))
+                myCommand.Parameters.AddWithValue("@Kreirao", gUserName)
                 myCommand.Parameters.AddWithValue("@PredmetPoruke", txtNaslov.Text)
                 myCommand.Parameters.AddWithValue("@Poruka", txtPoruka.Text)
                 myCommand.ExecuteNonQuery()
@@ -344,7 +344,7 @@ Public Class frmInfoPoruke_NovaPoruka
                     & ", DatumCitanja='" _
                     & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") _
                     & "' where ID=" & nudID.Value
-                    myCommand.Parameters.AddWithValue("@Procitao", CStr(gUserName))
+                    myCommand.Parameters.AddWithValue("@Procitao", gUserName)
                     myCommand.ExecuteNonQuery()
 
                     If myConn.State = ConnectionState.Open Then myConn.Close()
@@ -371,7 +371,7 @@ Public Class frmInfoPoruke_NovaPoruka
                     & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") _
                     & "' where ID=" & nudID.Value
             UpdateProcitano.CommandText = mCommandText
-            UpdateProcitano.Parameters.AddWithValue("@Procitao", CStr(gUserName))
+            UpdateProcitano.Parameters.AddWithValue("@Procitao", gUserName)
             UpdateProcitano.ExecuteNonQuery()
         End If
         frmInfoPoruke.Prikazi()

@@ -243,7 +243,7 @@ Public Class frmInventuraPriprema
                 sUpit = "INSERT INTO InventuraS  " + _
                             "(ID, BrStavke, IDArtikla, KolicinaPrije, KolicinaPoslije, NC, Marza, " + _
                                   "MarzaIznos, PDVID, PDVStopa, PDVIznos, Ambalaza, MPC, EAN) " + _
-                           " VALUES (" & mIDInvS.ToString & "," & (CInt(j) + 1).ToString & "," & dt.Rows(j).Item("IDArtikla").ToString & ", " & _
+                           " VALUES (" & mIDInvS.ToString & "," & (j + 1).ToString & "," & dt.Rows(j).Item("IDArtikla").ToString & ", " & _
                            Replace(mSaldoP, ",", ".") & "," & If(chkKolPoslije.Checked = True, If(mSaldoP < 0, 0, Replace(mSaldoP, ",", ".")), 0) & "," & _
                            Replace(mNCP, ",", ".") & ",0,0," & _
                            mPorezP.ToString & "," & Replace(mPDV_PP, ",", ".") & ",0," & Replace(mPDV_IznosP, ",", ".") & "," & Replace(mMPCP, ",", ".") & ",'" & Replace(mEAN, "'", "''") & "')"

@@ -208,11 +208,11 @@ Public Class frmIspisCjenika
                 ' RB is assigned once, from the row count at the moment of adding.
                 mStr(0) = CType(dgvCjenik.RowCount + 1, String)
                 mStr(1) = txtEAN.Text
-                mStr(2) = CType(mNazivArtikla, String)
+                mStr(2) = mNazivArtikla
                 ' The MPC cell holds formatted text, not a number. Later it is copied into Decimal
                 ' columns and checked with IsNumeric.
-                mStr(3) = Format(CType(mMPC, Decimal), "#,##0.00").ToString()
-                mStr(4) = CType(mJMJ, String)
+                mStr(3) = Format(mMPC, "#,##0.00").ToString()
+                mStr(4) = mJMJ
                 mStr(5) = mTekstNapomena
                 ' The quantity is read when the row is added and is not reset afterwards, so the
                 ' next scanned article reuses it unless it is changed.
@@ -224,7 +224,7 @@ Public Class frmIspisCjenika
                 ' Velicina starts empty. The flagged type 6 layouts print it as entered in the
                 ' grid.
                 mStr(9) = ""
-                mStr(10) = Format(CType(mMPC, Decimal), "#,##0.00").ToString()
+                mStr(10) = Format(mMPC, "#,##0.00").ToString()
 
                 dgvCjenik.Rows.Add(mStr)
 

@@ -250,7 +250,7 @@ Partial Public Class frmIsporuke
                 com.CommandText = SQLin
                 com.Parameters.AddWithValue("@Registracija", txtRegistracija.Text)
                 com.Parameters.AddWithValue("@Opis", txtOpis.Text)
-                com.Parameters.AddWithValue("@UserName", CStr(gUserName))
+                com.Parameters.AddWithValue("@UserName", gUserName)
                 nudID.Value = com.ExecuteScalar
             Else
                 ' Broj is not part of the UPDATE, so editing the number of an existing shipment
@@ -272,7 +272,7 @@ Partial Public Class frmIsporuke
                 com.CommandText = SQLin
                 com.Parameters.AddWithValue("@Registracija", txtRegistracija.Text)
                 com.Parameters.AddWithValue("@Opis", txtOpis.Text)
-                com.Parameters.AddWithValue("@UserName", CStr(gUserName))
+                com.Parameters.AddWithValue("@UserName", gUserName)
                 com.ExecuteNonQuery()
             End If
 
@@ -371,7 +371,7 @@ Partial Public Class frmIsporuke
             ' and when.
             SQLin = "UPDATE Isporuke SET Status=3, UserStorno=@UserName, DatumStorno='" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' where ID=" & nudID.Value
             com.CommandText = SQLin
-            com.Parameters.AddWithValue("@UserName", CStr(gUserName))
+            com.Parameters.AddWithValue("@UserName", gUserName)
             com.ExecuteNonQuery()
 
             ' The argument is evaluated before Postavi resets nudID to 0, so the cancelled

@@ -78,7 +78,7 @@ Partial Public Class frmMedjuskladisnicaTrg
             r.SetParameterValue("mMB", MLString.ml_string(15, "OIB:"))
 
             ' Footer stamps the program version, machine name, user name and print time.
-            r.SetParameterValue("rptInfo", MLString.ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & CStr(Format(Date.Now, "dd.MM.yyyy HH:mm:ss")))
+            r.SetParameterValue("rptInfo", MLString.ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
 
             r.SetParameterValue("Otpremno", cboOtpremno.Text)
             r.SetParameterValue("Dopremno", cboDopremno.Text)

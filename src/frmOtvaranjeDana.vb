@@ -90,7 +90,7 @@ Public Class frmOtvaranjeDana
         cmd.Parameters.Add("@DatumOtvaranja", SqlDbType.DateTime).Value = Date.Now
         ' A day not yet closed carries 1900-01-01, as the import from Access writes it.
         cmd.Parameters.Add("@DatumZatvaranja", SqlDbType.DateTime).Value = DateSerial(1900, 1, 1)
-        cmd.Parameters.AddWithValue("@UserOtvaranja", CStr(gUserName))
+        cmd.Parameters.AddWithValue("@UserOtvaranja", gUserName)
         cmd.Parameters.AddWithValue("@Godina", Datum.Year)
         cmd.ExecuteNonQuery()
 

@@ -171,8 +171,8 @@ Public Class frmPregled_jutrodannoc
         rpt.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & _
             My.User.Name & ", " & Format$(Date.Now, "dd.MM.yyyy HH:mm:ss"))
 
-        rpt.SetParameterValue("DatumOd", CDate(dtpOd.Value))
-        rpt.SetParameterValue("DatumDo", CDate(dtpDo.Value))
+        rpt.SetParameterValue("DatumOd", dtpOd.Value)
+        rpt.SetParameterValue("DatumDo", dtpDo.Value)
 
 
         frmCR.WindowState = FormWindowState.Maximized

@@ -360,7 +360,7 @@ SljedeciArtikl:
                                     "^GB75,38,2^FS" & vbCrLf & _
                                     "^AS" & vbCrLf & _
                                     "^FT20,570" & vbCrLf & _
-                                    "^FD SLO " & Format(CDec(MPC_SLO), "#,##0.00").PadLeft(11) & " EUR^FS" & vbCrLf & _
+                                    "^FD SLO " & Format(MPC_SLO, "#,##0.00").PadLeft(11) & " EUR^FS" & vbCrLf & _
                                     "^FT20,575" & vbCrLf & _
                                     "^GB75,38,2^FS" & vbCrLf & _
                                     "^FO20,610" & vbCrLf & _

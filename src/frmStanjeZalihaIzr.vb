@@ -269,7 +269,7 @@ Public Class frmStanjeZalihaIzr
                 r.SetParameterValue("mUkupnoOdjel", ml_string(6811, "Ukupno odjel:"))
                 r.SetParameterValue("mSveukupno", ml_string(6538, "Sveukupno:"))
 
-                r.SetParameterValue("MT", CStr(cboMT.Text))
+                r.SetParameterValue("MT", cboMT.Text)
                 r.SetParameterValue("NazivKorisnika", mNazivKorisnika)
                 r.SetParameterValue("AdresaKorisnika", mAdresaKorisnika)
                 r.SetParameterValue("Tel", mTelefon)
@@ -283,9 +283,9 @@ Public Class frmStanjeZalihaIzr
                 r.SetParameterValue("mMB", ml_string(15, "OIB:"))
                 r.SetParameterValue("rptInfo", ml_string(3339, " SmartOffice Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
 
-                r.SetParameterValue("MT", CStr(cboMT.Text))
+                r.SetParameterValue("MT", cboMT.Text)
 
-                r.SetParameterValue("Datum", CDate(dtpDatumDo.Value))
+                r.SetParameterValue("Datum", dtpDatumDo.Value)
 
                 ' Catering has no retail price, so its MPC columns are shrunk to width 0. Crystal
                 ' widths are in twips.

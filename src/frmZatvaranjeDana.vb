@@ -67,7 +67,7 @@ Public Class frmZatvaranjeDana
         Dim cmd As New SqlClient.SqlCommand("UPDATE Z SET Otvoreno=0, DatumZatvaranja=@DatumZatvaranja, UserZatvaranja=@UserZatvaranja WHERE MT=@MT AND Otvoreno=1", myConnection)
         cmd.Parameters.AddWithValue("@MT", MT)
         cmd.Parameters.Add("@DatumZatvaranja", SqlDbType.DateTime).Value = Date.Now
-        cmd.Parameters.AddWithValue("@UserZatvaranja", CStr(gUserName))
+        cmd.Parameters.AddWithValue("@UserZatvaranja", gUserName)
         If cmd.ExecuteNonQuery() = 0 Then Return False
         LOG(MT, 0, "ZATVARANJE DANA")
         Return True

@@ -66,18 +66,18 @@ Partial Module modUpdateBaze
                 ' Reads the last version recorded for this server and database pair, for example
                 ' "5.12.3". Characters before the first dot form mVerzija ("5"). Characters after
                 ' it, up to the next dot, form mSubVerzija ("12").
-                For i = 1 To Len(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + CStr(mServer2 + mBaza2), ""))
-                    If Mid(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + CStr(mServer2 + mBaza2), ""), i, 1) = "." Then
-                        For j = i + 1 To Len(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + CStr(mServer2 + mBaza2), ""))
-                            If Mid(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + CStr(mServer2 + mBaza2), ""), j, 1) = "." Then
+                For i = 1 To Len(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + mServer2 + mBaza2, ""))
+                    If Mid(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + mServer2 + mBaza2, ""), i, 1) = "." Then
+                        For j = i + 1 To Len(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + mServer2 + mBaza2, ""))
+                            If Mid(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + mServer2 + mBaza2, ""), j, 1) = "." Then
                                 Exit For
                             Else
-                                mSubVerzija = mSubVerzija + Mid(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + CStr(mServer2 + mBaza2), ""), j, 1)
+                                mSubVerzija = mSubVerzija + Mid(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + mServer2 + mBaza2, ""), j, 1)
                             End If
                         Next
                         Exit For
                     Else
-                        mVerzija = mVerzija + Mid(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + CStr(mServer2 + mBaza2), ""), i, 1)
+                        mVerzija = mVerzija + Mid(GetSetting(modSmartOffice.myEXEname, "Temp", "LastVer" + mServer2 + mBaza2, ""), i, 1)
                     End If
                 Next
 

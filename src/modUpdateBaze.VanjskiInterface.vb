@@ -338,7 +338,7 @@ Public Class cls_oib_validator
             End If
 
 
-            If (cd = (CType(oib, String))(10)) Then
+            If (cd = oib(10)) Then
                 Return True
             End If
             Return False
