@@ -309,34 +309,34 @@ Partial Public Class frmPregledRacunaTekstil
                 Dim rd0 As New rptRacuniKopija
                 ' The subreports get their data before the main report. dtLogo may be Nothing here
                 ' when no logo is configured or it was discarded above.
-                DirectCast(rd0, ReportDocument).Subreports("subrptplacanjenaracunu").SetDataSource(dtPlacanja)
-                DirectCast(rd0, ReportDocument).Subreports("subrptporezi").SetDataSource(dtPorezi)
-                DirectCast(rd0, ReportDocument).Subreports("subrptRacuniKopijaLogoDok").SetDataSource(dtLogo)
+                rd0.Subreports("subrptplacanjenaracunu").SetDataSource(dtPlacanja)
+                rd0.Subreports("subrptporezi").SetDataSource(dtPorezi)
+                rd0.Subreports("subrptRacuniKopijaLogoDok").SetDataSource(dtLogo)
 
-                DirectCast(rd0, ReportDocument).SetDataSource(dtStavke)
+                rd0.SetDataSource(dtStavke)
                 frmCR.CrystalReportViewer1.ReportSource = rd0
-                DirectCast(rd0, ReportDocument).SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mFiskalniBrRN", ml_string(6642, "Fiskalni broj računa:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mBlagajna", ml_string(2151, "Blagajna:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mDatum", ml_string(96, "Datum:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mDatumIsporuke", ml_string(1628, "Datum isporuke:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mDatumDospijeca", ml_string(5988, "Datum dospijeća:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mDjelatnik", ml_string(1681, "Djelatnik:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mRB", ml_string(6643, "rb"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mNazivArtikla", ml_string(6644, "naziv artikla"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mKolicina", ml_string(6645, "količina"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mPopust", ml_string(6646, "popust %"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mMPC", ml_string(6647, "mpc"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mAmbalaza", ml_string(6648, "ambalaža"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mOsnovica", ml_string(6649, "osnovica"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mStopa", ml_string(2893, "stopa"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mIznosPoreza", ml_string(6650, "iznos poreza"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mIznos", ml_string(6651, "iznos"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mUkupanIznosStavki", ml_string(6652, "ukupan iznos stavki:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mPopustNaCijeliRN", ml_string(6653, "popust na cijeli račun %:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mIznosPopustaNaCijeliRN", ml_string(6654, "iznos popusta na cijeli račun:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mUkupanIznos", ml_string(6655, "ukupan iznos:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mFakturirao", ml_string(6656, "fakturirao:"))
+                rd0.SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
+                rd0.SetParameterValue("mFiskalniBrRN", ml_string(6642, "Fiskalni broj računa:"))
+                rd0.SetParameterValue("mBlagajna", ml_string(2151, "Blagajna:"))
+                rd0.SetParameterValue("mDatum", ml_string(96, "Datum:"))
+                rd0.SetParameterValue("mDatumIsporuke", ml_string(1628, "Datum isporuke:"))
+                rd0.SetParameterValue("mDatumDospijeca", ml_string(5988, "Datum dospijeća:"))
+                rd0.SetParameterValue("mDjelatnik", ml_string(1681, "Djelatnik:"))
+                rd0.SetParameterValue("mRB", ml_string(6643, "rb"))
+                rd0.SetParameterValue("mNazivArtikla", ml_string(6644, "naziv artikla"))
+                rd0.SetParameterValue("mKolicina", ml_string(6645, "količina"))
+                rd0.SetParameterValue("mPopust", ml_string(6646, "popust %"))
+                rd0.SetParameterValue("mMPC", ml_string(6647, "mpc"))
+                rd0.SetParameterValue("mAmbalaza", ml_string(6648, "ambalaža"))
+                rd0.SetParameterValue("mOsnovica", ml_string(6649, "osnovica"))
+                rd0.SetParameterValue("mStopa", ml_string(2893, "stopa"))
+                rd0.SetParameterValue("mIznosPoreza", ml_string(6650, "iznos poreza"))
+                rd0.SetParameterValue("mIznos", ml_string(6651, "iznos"))
+                rd0.SetParameterValue("mUkupanIznosStavki", ml_string(6652, "ukupan iznos stavki:"))
+                rd0.SetParameterValue("mPopustNaCijeliRN", ml_string(6653, "popust na cijeli račun %:"))
+                rd0.SetParameterValue("mIznosPopustaNaCijeliRN", ml_string(6654, "iznos popusta na cijeli račun:"))
+                rd0.SetParameterValue("mUkupanIznos", ml_string(6655, "ukupan iznos:"))
+                rd0.SetParameterValue("mFakturirao", ml_string(6656, "fakturirao:"))
                 ' Company details are printed as text either when the company name is wanted and
                 ' the logo-plus-text mode is off, or when the name is off and logo-plus-text is
                 ' on. The first case hides PageHeaderSection5 and the second shows it. In any
@@ -345,60 +345,60 @@ Partial Public Class frmPregledRacunaTekstil
                 If GetSetting("Bratenex", "OM", "IspisiNazivFirmeNaA4", "1") = "1" And GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "0" Then
                     rd0.PageHeaderSection5.SectionFormat.EnableSuppress = True
                     rd0.Section2.SectionFormat.EnableSuppress = True
-                    DirectCast(rd0, ReportDocument).SetParameterValue("NazivKorisnika", mNazivKorisnika)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("AdresaKorisnika", mAdresaKorisnika)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Tel", mTelefon)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Fax", mFax)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Ziro", mZiro)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("MB", mMB)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("OIB", mOIB)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mTel", ml_string(89, "Telefon:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mFax", ml_string(23, "Fax:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mZiro", ml_string(1298, "Žiro račun:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mMB", ml_string(3393, "MB:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mOIB", ml_string(15, "OIB:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mIban", ml_string(1295, "IBAN:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mSwift", ml_string(4211, "SWIFT:"))
+                    rd0.SetParameterValue("NazivKorisnika", mNazivKorisnika)
+                    rd0.SetParameterValue("AdresaKorisnika", mAdresaKorisnika)
+                    rd0.SetParameterValue("Tel", mTelefon)
+                    rd0.SetParameterValue("Fax", mFax)
+                    rd0.SetParameterValue("Ziro", mZiro)
+                    rd0.SetParameterValue("MB", mMB)
+                    rd0.SetParameterValue("OIB", mOIB)
+                    rd0.SetParameterValue("mTel", ml_string(89, "Telefon:"))
+                    rd0.SetParameterValue("mFax", ml_string(23, "Fax:"))
+                    rd0.SetParameterValue("mZiro", ml_string(1298, "Žiro račun:"))
+                    rd0.SetParameterValue("mMB", ml_string(3393, "MB:"))
+                    rd0.SetParameterValue("mOIB", ml_string(15, "OIB:"))
+                    rd0.SetParameterValue("mIban", ml_string(1295, "IBAN:"))
+                    rd0.SetParameterValue("mSwift", ml_string(4211, "SWIFT:"))
                     ' Up to three IBANs are joined with commas, skipping empty ones. For example,
                     ' values "A", "" and "C" give "A,C". SWIFT codes are joined the same way.
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Iban", mIban & IIf(Len(mIban2) > 0, "," & mIban2, "") & IIf(Len(mIban3) > 0, "," & mIban3, ""))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Swift", mSwift & IIf(Len(mSwift2) > 0, "," & mSwift2, "") & IIf(Len(mSwift3) > 0, "," & mSwift3, ""))
+                    rd0.SetParameterValue("Iban", mIban & IIf(Len(mIban2) > 0, "," & mIban2, "") & IIf(Len(mIban3) > 0, "," & mIban3, ""))
+                    rd0.SetParameterValue("Swift", mSwift & IIf(Len(mSwift2) > 0, "," & mSwift2, "") & IIf(Len(mSwift3) > 0, "," & mSwift3, ""))
                 ElseIf GetSetting("Bratenex", "OM", "IspisiNazivFirmeNaA4", "1") = "0" And GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "1" Then
                     rd0.PageHeaderSection5.SectionFormat.EnableSuppress = False
                     rd0.Section2.SectionFormat.EnableSuppress = True
-                    DirectCast(rd0, ReportDocument).SetParameterValue("NazivKorisnika", mNazivKorisnika)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("AdresaKorisnika", mAdresaKorisnika)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Tel", mTelefon)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Fax", mFax)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Ziro", mZiro)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("MB", mMB)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("OIB", mOIB)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mTel", ml_string(89, "Telefon:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mFax", ml_string(23, "Fax:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mZiro", ml_string(1298, "Žiro račun:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mMB", ml_string(3393, "MB:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mOIB", ml_string(15, "OIB:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mIban", ml_string(1295, "IBAN:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mSwift", ml_string(4211, "SWIFT:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Iban", mIban & IIf(Len(mIban2) > 0, "," & mIban2, "") & IIf(Len(mIban3) > 0, "," & mIban3, ""))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Swift", mSwift & IIf(Len(mSwift2) > 0, "," & mSwift2, "") & IIf(Len(mSwift3) > 0, "," & mSwift3, ""))
+                    rd0.SetParameterValue("NazivKorisnika", mNazivKorisnika)
+                    rd0.SetParameterValue("AdresaKorisnika", mAdresaKorisnika)
+                    rd0.SetParameterValue("Tel", mTelefon)
+                    rd0.SetParameterValue("Fax", mFax)
+                    rd0.SetParameterValue("Ziro", mZiro)
+                    rd0.SetParameterValue("MB", mMB)
+                    rd0.SetParameterValue("OIB", mOIB)
+                    rd0.SetParameterValue("mTel", ml_string(89, "Telefon:"))
+                    rd0.SetParameterValue("mFax", ml_string(23, "Fax:"))
+                    rd0.SetParameterValue("mZiro", ml_string(1298, "Žiro račun:"))
+                    rd0.SetParameterValue("mMB", ml_string(3393, "MB:"))
+                    rd0.SetParameterValue("mOIB", ml_string(15, "OIB:"))
+                    rd0.SetParameterValue("mIban", ml_string(1295, "IBAN:"))
+                    rd0.SetParameterValue("mSwift", ml_string(4211, "SWIFT:"))
+                    rd0.SetParameterValue("Iban", mIban & IIf(Len(mIban2) > 0, "," & mIban2, "") & IIf(Len(mIban3) > 0, "," & mIban3, ""))
+                    rd0.SetParameterValue("Swift", mSwift & IIf(Len(mSwift2) > 0, "," & mSwift2, "") & IIf(Len(mSwift3) > 0, "," & mSwift3, ""))
                 Else
-                    DirectCast(rd0, ReportDocument).SetParameterValue("NazivKorisnika", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("AdresaKorisnika", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Tel", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Fax", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Ziro", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("MB", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("OIB", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mTel", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mFax", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mZiro", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mMB", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mOIB", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mIban", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mSwift", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Iban", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Swift", "")
+                    rd0.SetParameterValue("NazivKorisnika", "")
+                    rd0.SetParameterValue("AdresaKorisnika", "")
+                    rd0.SetParameterValue("Tel", "")
+                    rd0.SetParameterValue("Fax", "")
+                    rd0.SetParameterValue("Ziro", "")
+                    rd0.SetParameterValue("MB", "")
+                    rd0.SetParameterValue("OIB", "")
+                    rd0.SetParameterValue("mTel", "")
+                    rd0.SetParameterValue("mFax", "")
+                    rd0.SetParameterValue("mZiro", "")
+                    rd0.SetParameterValue("mMB", "")
+                    rd0.SetParameterValue("mOIB", "")
+                    rd0.SetParameterValue("mIban", "")
+                    rd0.SetParameterValue("mSwift", "")
+                    rd0.SetParameterValue("Iban", "")
+                    rd0.SetParameterValue("Swift", "")
                 End If
                 ' This runs after the company-header block and overrides its section visibility.
                 ' With a memorandum on, the pre-printed area in Section2 is shown and the text
@@ -430,83 +430,83 @@ Partial Public Class frmPregledRacunaTekstil
                         rd0.PageHeaderSection5.SectionFormat.EnableSuppress = False
                     End If
                 End If
-                DirectCast(rd0, ReportDocument).SetParameterValue("MT", mNazivMT)
+                rd0.SetParameterValue("MT", mNazivMT)
                 ' The footer line records the program version (major.minor.build), machine name,
                 ' Windows user and print time. Two prints of the same receipt therefore differ
                 ' here.
-                DirectCast(rd0, ReportDocument).SetParameterValue("rptInfo", ml_string(5135, " SmartPOS Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
+                rd0.SetParameterValue("rptInfo", ml_string(5135, " SmartPOS Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
 
                 'Nastavak setiranja paramtera od vrha
-                DirectCast(rd0, ReportDocument).SetParameterValue("Blagajna", mNazivKasa)
+                rd0.SetParameterValue("Blagajna", mNazivKasa)
                 ' The MT's postcode and city prefix the printed date. PTT "10000" and Grad
                 ' "Zagreb" give "10000 Zagreb," followed by the date and time.
-                DirectCast(rd0, ReportDocument).SetParameterValue("Datum", mOIBkupca2 & "," & Format(mdatum, "dd.MM.yyyy HH:mm:ss"))
+                rd0.SetParameterValue("Datum", mOIBkupca2 & "," & Format(mdatum, "dd.MM.yyyy HH:mm:ss"))
                 ' The due date is the receipt date plus Odgoda days. A receipt on the 10th with
                 ' Odgoda 15 falls due on the 25th. Only Vrsta 3 customers set Odgoda, so every
                 ' other receipt falls due on its own date.
-                DirectCast(rd0, ReportDocument).SetParameterValue("DatumValute", Format(mdatum.AddDays(mPoreznoOslobodjenje), "dd.MM.yyyy"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("DatumIsporuke", Format(mdatum, "dd.MM.yyyy HH:mm:ss"))
+                rd0.SetParameterValue("DatumValute", Format(mdatum.AddDays(mPoreznoOslobodjenje), "dd.MM.yyyy"))
+                rd0.SetParameterValue("DatumIsporuke", Format(mdatum, "dd.MM.yyyy HH:mm:ss"))
                 ' The printed number combines the receipt number with the MT and register selected
                 ' in the combos, not values read from the receipt row. Receipt 125 on MT 2,
                 ' register 1 prints as "125-2-1".
-                DirectCast(rd0, ReportDocument).SetParameterValue("Broj", mBrRacuna & "-" & mMT & "-" & mKasa)
-                DirectCast(rd0, ReportDocument).SetParameterValue("NazivKupca", mdid)
-                DirectCast(rd0, ReportDocument).SetParameterValue("AdresaKupca", mAdresa)
-                DirectCast(rd0, ReportDocument).SetParameterValue("GradKupca", mPtt)
-                DirectCast(rd0, ReportDocument).SetParameterValue("MBKupca", mmbupniv)
-                DirectCast(rd0, ReportDocument).SetParameterValue("OIBKupca", spupniv)
-                DirectCast(rd0, ReportDocument).SetParameterValue("Djelatnik", mBlagajnik)
+                rd0.SetParameterValue("Broj", mBrRacuna & "-" & mMT & "-" & mKasa)
+                rd0.SetParameterValue("NazivKupca", mdid)
+                rd0.SetParameterValue("AdresaKupca", mAdresa)
+                rd0.SetParameterValue("GradKupca", mPtt)
+                rd0.SetParameterValue("MBKupca", mmbupniv)
+                rd0.SetParameterValue("OIBKupca", spupniv)
+                rd0.SetParameterValue("Djelatnik", mBlagajnik)
                 ' The parameter is cleared first so it always has a value. Crystal Reports prompts
                 ' for any parameter left unset. It stays blank when mSUSPDV is not 0.
-                DirectCast(rd0, ReportDocument).SetParameterValue("NijeUSusPDV", "")
+                rd0.SetParameterValue("NijeUSusPDV", "")
                 ' Register customers get "R - 2" and the paid-fee note only after the cut-off and
                 ' only when mR12 is 2. Receipts without a customer never show R - 2: both of their
                 ' post-cut-off branches leave R1 and NapomenaR2 blank.
                 If mNijeUsuspdv = True Then
-                    DirectCast(rd0, ReportDocument).SetParameterValue("ImeOperatera", "")
+                    rd0.SetParameterValue("ImeOperatera", "")
                     If mSUSPDV = 0 Then
                         If Prije_01072013 = True Then
-                            DirectCast(rd0, ReportDocument).SetParameterValue("NijeUSusPDV", ml_string(5136, "Obveznik nije u sustavu PDV-a sukladno članku 22.st.1. Zakona o PDV-u"))
+                            rd0.SetParameterValue("NijeUSusPDV", ml_string(5136, "Obveznik nije u sustavu PDV-a sukladno članku 22.st.1. Zakona o PDV-u"))
                         Else
-                            DirectCast(rd0, ReportDocument).SetParameterValue("NijeUSusPDV", ml_string(5137, "Poduzetnik nije u sustavu PDV-a prema čl. 90. Zakona o PDV-u, PDV nije obračunat"))
+                            rd0.SetParameterValue("NijeUSusPDV", ml_string(5137, "Poduzetnik nije u sustavu PDV-a prema čl. 90. Zakona o PDV-u, PDV nije obračunat"))
                         End If
                     End If
                     If Prije_01072013 = True Then
-                        DirectCast(rd0, ReportDocument).SetParameterValue("R1", ml_string(5158, "R - 1"))
-                        DirectCast(rd0, ReportDocument).SetParameterValue("NapomenaR2", "")
+                        rd0.SetParameterValue("R1", ml_string(5158, "R - 1"))
+                        rd0.SetParameterValue("NapomenaR2", "")
                     Else
                         If mR12 = 2 Then
-                            DirectCast(rd0, ReportDocument).SetParameterValue("R1", ml_string(5159, "R - 2"))
-                            DirectCast(rd0, ReportDocument).SetParameterValue("NapomenaR2", ml_string(5138, "Obračun prema naplaćenoj naknadi, po čl.197 st.4 Pravilnika o PDV-u"))
+                            rd0.SetParameterValue("R1", ml_string(5159, "R - 2"))
+                            rd0.SetParameterValue("NapomenaR2", ml_string(5138, "Obračun prema naplaćenoj naknadi, po čl.197 st.4 Pravilnika o PDV-u"))
                         Else
-                            DirectCast(rd0, ReportDocument).SetParameterValue("R1", "")
-                            DirectCast(rd0, ReportDocument).SetParameterValue("NapomenaR2", "")
+                            rd0.SetParameterValue("R1", "")
+                            rd0.SetParameterValue("NapomenaR2", "")
                         End If
                     End If
-                    DirectCast(rd0, ReportDocument).SetParameterValue("VrstaRacuna", ml_string(5139, "KOPIJA RAČUNA"))
+                    rd0.SetParameterValue("VrstaRacuna", ml_string(5139, "KOPIJA RAČUNA"))
                 Else
-                    DirectCast(rd0, ReportDocument).SetParameterValue("ImeOperatera", "")
+                    rd0.SetParameterValue("ImeOperatera", "")
                     If mSUSPDV = 0 Then
                         If Prije_01072013 = True Then
-                            DirectCast(rd0, ReportDocument).SetParameterValue("NijeUSusPDV", ml_string(5136, "Obveznik nije u sustavu PDV-a sukladno članku 22.st.1. Zakona o PDV-u"))
+                            rd0.SetParameterValue("NijeUSusPDV", ml_string(5136, "Obveznik nije u sustavu PDV-a sukladno članku 22.st.1. Zakona o PDV-u"))
                         Else
-                            DirectCast(rd0, ReportDocument).SetParameterValue("NijeUSusPDV", ml_string(5137, "Poduzetnik nije u sustavu PDV-a prema čl. 90. Zakona o PDV-u, PDV nije obračunat"))
+                            rd0.SetParameterValue("NijeUSusPDV", ml_string(5137, "Poduzetnik nije u sustavu PDV-a prema čl. 90. Zakona o PDV-u, PDV nije obračunat"))
                         End If
                     End If
                     If Prije_01072013 = True Then
-                        DirectCast(rd0, ReportDocument).SetParameterValue("R1", "R - 1")
-                        DirectCast(rd0, ReportDocument).SetParameterValue("NapomenaR2", "")
+                        rd0.SetParameterValue("R1", "R - 1")
+                        rd0.SetParameterValue("NapomenaR2", "")
                     End If
                     If Prije_01072013 = False Then
                         If mR12 = 2 Then
-                            DirectCast(rd0, ReportDocument).SetParameterValue("R1", "")
-                            DirectCast(rd0, ReportDocument).SetParameterValue("NapomenaR2", "")
+                            rd0.SetParameterValue("R1", "")
+                            rd0.SetParameterValue("NapomenaR2", "")
                         Else
-                            DirectCast(rd0, ReportDocument).SetParameterValue("R1", "")
-                            DirectCast(rd0, ReportDocument).SetParameterValue("NapomenaR2", "")
+                            rd0.SetParameterValue("R1", "")
+                            rd0.SetParameterValue("NapomenaR2", "")
                         End If
                     End If
-                    DirectCast(rd0, ReportDocument).SetParameterValue("VrstaRacuna", ml_string(5139, "KOPIJA RAČUNA"))
+                    rd0.SetParameterValue("VrstaRacuna", ml_string(5139, "KOPIJA RAČUNA"))
                 End If
                 If mObveznikPdv = True Then
                     Dim dtPO As DataTable
@@ -515,33 +515,33 @@ Partial Public Class frmPregledRacunaTekstil
                     dtPO = SelectResult("Select Opis from PDVOslobodjenja where ID=" & mPorezID, Nothing, True)
                     Dim mOpis As String = ""
                     If dtPO.Rows.Count > 0 Then mOpis = dtPO.Rows(0).Item("Opis")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("BezPoreza", mOpis)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("BrojUgovora", mbrugovora)
+                    rd0.SetParameterValue("BezPoreza", mOpis)
+                    rd0.SetParameterValue("BrojUgovora", mbrugovora)
                 Else
-                    DirectCast(rd0, ReportDocument).SetParameterValue("BezPoreza", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("BrojUgovora", "")
+                    rd0.SetParameterValue("BezPoreza", "")
+                    rd0.SetParameterValue("BrojUgovora", "")
                 End If
                 ' VisiblePorezi is 1 or 0 rather than a Boolean, matching how the report reads it.
-                If dtPorezi.Rows.Count > 0 Then DirectCast(rd0, ReportDocument).SetParameterValue("VisiblePorezi", 1) Else DirectCast(rd0, ReportDocument).SetParameterValue("VisiblePorezi", 0)
-                DirectCast(rd0, ReportDocument).SetParameterValue("Footer1", mfootereins1)
-                DirectCast(rd0, ReportDocument).SetParameterValue("Footer2", mfootereins2)
-                DirectCast(rd0, ReportDocument).SetParameterValue("Footer3", mfootereins3)
-                DirectCast(rd0, ReportDocument).SetParameterValue("PopustRacun", mPopust)
-                DirectCast(rd0, ReportDocument).SetParameterValue("PodaciORegi", mDatumLogo)
+                If dtPorezi.Rows.Count > 0 Then rd0.SetParameterValue("VisiblePorezi", 1) Else rd0.SetParameterValue("VisiblePorezi", 0)
+                rd0.SetParameterValue("Footer1", mfootereins1)
+                rd0.SetParameterValue("Footer2", mfootereins2)
+                rd0.SetParameterValue("Footer3", mfootereins3)
+                rd0.SetParameterValue("PopustRacun", mPopust)
+                rd0.SetParameterValue("PodaciORegi", mDatumLogo)
                 ' The fiscal codes and Paragon number get their labels only when present, so an
                 ' unfiscalised receipt prints no empty "ZKI:" line. The Vrsta 3 branch always
                 ' blanks all three.
-                DirectCast(rd0, ReportDocument).SetParameterValue("ZKI", IIf(mZKI <> "", ml_string(5160, "ZKI: ") & mZKI, ""))
-                DirectCast(rd0, ReportDocument).SetParameterValue("JIR", IIf(mJIR <> "", ml_string(5161, "JIR: ") & mJIR, ""))
-                DirectCast(rd0, ReportDocument).SetParameterValue("Paragon", IIf(mParagon <> "", ml_string(5162, "Paragon: ") & mParagon, ""))
+                rd0.SetParameterValue("ZKI", IIf(mZKI <> "", ml_string(5160, "ZKI: ") & mZKI, ""))
+                rd0.SetParameterValue("JIR", IIf(mJIR <> "", ml_string(5161, "JIR: ") & mJIR, ""))
+                rd0.SetParameterValue("Paragon", IIf(mParagon <> "", ml_string(5162, "Paragon: ") & mParagon, ""))
                 ' The phone number from a delivery record is appended after a space. When there is
                 ' no phone number, the name ends with a trailing space.
-                DirectCast(rd0, ReportDocument).SetParameterValue("NazivKupcaNap", mNazivKupacNap & " " & mpupniv)
-                DirectCast(rd0, ReportDocument).SetParameterValue("AdresaKupcaNap", mAdresaKupacNap)
-                DirectCast(rd0, ReportDocument).SetParameterValue("GradKupcaNap", mPostaNap)
-                DirectCast(rd0, ReportDocument).SetParameterValue("OIBKupcaNap", mOIBkupcaNap)
-                DirectCast(rd0, ReportDocument).SetParameterValue("NapomenaKupacNap", mNapomenaKupacNap)
-                DirectCast(rd0, ReportDocument).SetParameterValue("Napomena", mNapomena)
+                rd0.SetParameterValue("NazivKupcaNap", mNazivKupacNap & " " & mpupniv)
+                rd0.SetParameterValue("AdresaKupcaNap", mAdresaKupacNap)
+                rd0.SetParameterValue("GradKupcaNap", mPostaNap)
+                rd0.SetParameterValue("OIBKupcaNap", mOIBkupcaNap)
+                rd0.SetParameterValue("NapomenaKupacNap", mNapomenaKupacNap)
+                rd0.SetParameterValue("Napomena", mNapomena)
                 frmCR.WindowState = FormWindowState.Maximized
                 frmCR.ShowDialog()
                 frmCR.CrystalReportViewer1.ReportSource = Nothing
@@ -549,88 +549,88 @@ Partial Public Class frmPregledRacunaTekstil
                 rd0.Dispose()
             ElseIf mImaKupca Then
                 Dim rd0 As New rptRacuniKopija
-                DirectCast(rd0, ReportDocument).Subreports("subrptplacanjenaracunu").SetDataSource(dtPlacanja)
-                DirectCast(rd0, ReportDocument).Subreports("subrptporezi").SetDataSource(dtPorezi)
-                DirectCast(rd0, ReportDocument).Subreports("subrptRacuniKopijaLogoDok").SetDataSource(dtLogo)
-                DirectCast(rd0, ReportDocument).SetDataSource(dtStavke)
+                rd0.Subreports("subrptplacanjenaracunu").SetDataSource(dtPlacanja)
+                rd0.Subreports("subrptporezi").SetDataSource(dtPorezi)
+                rd0.Subreports("subrptRacuniKopijaLogoDok").SetDataSource(dtLogo)
+                rd0.SetDataSource(dtStavke)
                 frmCR.CrystalReportViewer1.ReportSource = rd0
-                DirectCast(rd0, ReportDocument).SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mFiskalniBrRN", ml_string(6642, "Fiskalni broj računa:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mBlagajna", ml_string(2151, "Blagajna:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mDatum", ml_string(96, "Datum:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mDatumIsporuke", ml_string(1628, "Datum isporuke:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mDatumDospijeca", ml_string(5988, "Datum dospijeća:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mDjelatnik", ml_string(1681, "Djelatnik:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mRB", ml_string(6643, "rb"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mNazivArtikla", ml_string(6644, "naziv artikla"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mKolicina", ml_string(6645, "količina"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mPopust", ml_string(6646, "popust %"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mMPC", ml_string(6647, "mpc"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mAmbalaza", ml_string(6648, "ambalaža"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mOsnovica", ml_string(6649, "osnovica"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mStopa", ml_string(2893, "stopa"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mIznosPoreza", ml_string(6650, "iznos poreza"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mIznos", ml_string(6651, "iznos"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mUkupanIznosStavki", ml_string(6652, "ukupan iznos stavki:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mPopustNaCijeliRN", ml_string(6653, "popust na cijeli račun %:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mIznosPopustaNaCijeliRN", ml_string(6654, "iznos popusta na cijeli račun:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mUkupanIznos", ml_string(6655, "ukupan iznos:"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("mFakturirao", ml_string(6656, "fakturirao:"))
+                rd0.SetParameterValue("mMT", ml_string(55, "Mjesto troška:"))
+                rd0.SetParameterValue("mFiskalniBrRN", ml_string(6642, "Fiskalni broj računa:"))
+                rd0.SetParameterValue("mBlagajna", ml_string(2151, "Blagajna:"))
+                rd0.SetParameterValue("mDatum", ml_string(96, "Datum:"))
+                rd0.SetParameterValue("mDatumIsporuke", ml_string(1628, "Datum isporuke:"))
+                rd0.SetParameterValue("mDatumDospijeca", ml_string(5988, "Datum dospijeća:"))
+                rd0.SetParameterValue("mDjelatnik", ml_string(1681, "Djelatnik:"))
+                rd0.SetParameterValue("mRB", ml_string(6643, "rb"))
+                rd0.SetParameterValue("mNazivArtikla", ml_string(6644, "naziv artikla"))
+                rd0.SetParameterValue("mKolicina", ml_string(6645, "količina"))
+                rd0.SetParameterValue("mPopust", ml_string(6646, "popust %"))
+                rd0.SetParameterValue("mMPC", ml_string(6647, "mpc"))
+                rd0.SetParameterValue("mAmbalaza", ml_string(6648, "ambalaža"))
+                rd0.SetParameterValue("mOsnovica", ml_string(6649, "osnovica"))
+                rd0.SetParameterValue("mStopa", ml_string(2893, "stopa"))
+                rd0.SetParameterValue("mIznosPoreza", ml_string(6650, "iznos poreza"))
+                rd0.SetParameterValue("mIznos", ml_string(6651, "iznos"))
+                rd0.SetParameterValue("mUkupanIznosStavki", ml_string(6652, "ukupan iznos stavki:"))
+                rd0.SetParameterValue("mPopustNaCijeliRN", ml_string(6653, "popust na cijeli račun %:"))
+                rd0.SetParameterValue("mIznosPopustaNaCijeliRN", ml_string(6654, "iznos popusta na cijeli račun:"))
+                rd0.SetParameterValue("mUkupanIznos", ml_string(6655, "ukupan iznos:"))
+                rd0.SetParameterValue("mFakturirao", ml_string(6656, "fakturirao:"))
                 If GetSetting("Bratenex", "OM", "IspisiNazivFirmeNaA4", "1") = "1" And GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "0" Then
                     rd0.PageHeaderSection5.SectionFormat.EnableSuppress = True
                     rd0.Section2.SectionFormat.EnableSuppress = True
-                    DirectCast(rd0, ReportDocument).SetParameterValue("NazivKorisnika", mNazivKorisnika)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("AdresaKorisnika", mAdresaKorisnika)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Tel", mTelefon)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Fax", mFax)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Ziro", mZiro)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("MB", mMB)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("OIB", mOIB)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mTel", ml_string(89, "Telefon:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mFax", ml_string(23, "Fax:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mZiro", ml_string(1298, "Žiro račun:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mMB", ml_string(3393, "MB:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mOIB", ml_string(15, "OIB:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mIban", ml_string(1295, "IBAN:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mSwift", ml_string(4211, "SWIFT:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Iban", mIban & IIf(Len(mIban2) > 0, "," & mIban2, "") & IIf(Len(mIban3) > 0, "," & mIban3, ""))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Swift", mSwift & IIf(Len(mSwift2) > 0, "," & mSwift2, "") & IIf(Len(mSwift3) > 0, "," & mSwift3, ""))
+                    rd0.SetParameterValue("NazivKorisnika", mNazivKorisnika)
+                    rd0.SetParameterValue("AdresaKorisnika", mAdresaKorisnika)
+                    rd0.SetParameterValue("Tel", mTelefon)
+                    rd0.SetParameterValue("Fax", mFax)
+                    rd0.SetParameterValue("Ziro", mZiro)
+                    rd0.SetParameterValue("MB", mMB)
+                    rd0.SetParameterValue("OIB", mOIB)
+                    rd0.SetParameterValue("mTel", ml_string(89, "Telefon:"))
+                    rd0.SetParameterValue("mFax", ml_string(23, "Fax:"))
+                    rd0.SetParameterValue("mZiro", ml_string(1298, "Žiro račun:"))
+                    rd0.SetParameterValue("mMB", ml_string(3393, "MB:"))
+                    rd0.SetParameterValue("mOIB", ml_string(15, "OIB:"))
+                    rd0.SetParameterValue("mIban", ml_string(1295, "IBAN:"))
+                    rd0.SetParameterValue("mSwift", ml_string(4211, "SWIFT:"))
+                    rd0.SetParameterValue("Iban", mIban & IIf(Len(mIban2) > 0, "," & mIban2, "") & IIf(Len(mIban3) > 0, "," & mIban3, ""))
+                    rd0.SetParameterValue("Swift", mSwift & IIf(Len(mSwift2) > 0, "," & mSwift2, "") & IIf(Len(mSwift3) > 0, "," & mSwift3, ""))
                 ElseIf GetSetting("Bratenex", "OM", "IspisiNazivFirmeNaA4", "1") = "0" And GetSetting("Bratenex", "OM", "LogoDokPlusTekst", "0") = "1" Then
                     rd0.PageHeaderSection5.SectionFormat.EnableSuppress = False
                     rd0.Section2.SectionFormat.EnableSuppress = True
-                    DirectCast(rd0, ReportDocument).SetParameterValue("NazivKorisnika", mNazivKorisnika)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("AdresaKorisnika", mAdresaKorisnika)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Tel", mTelefon)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Fax", mFax)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Ziro", mZiro)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("MB", mMB)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("OIB", mOIB)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mTel", ml_string(89, "Telefon:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mFax", ml_string(23, "Fax:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mZiro", ml_string(1298, "Žiro račun:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mMB", ml_string(3393, "MB:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mOIB", ml_string(15, "OIB:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mIban", ml_string(1295, "IBAN:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mSwift", ml_string(4211, "SWIFT:"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Iban", mIban & IIf(Len(mIban2) > 0, "," & mIban2, "") & IIf(Len(mIban3) > 0, "," & mIban3, ""))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Swift", mSwift & IIf(Len(mSwift2) > 0, "," & mSwift2, "") & IIf(Len(mSwift3) > 0, "," & mSwift3, ""))
+                    rd0.SetParameterValue("NazivKorisnika", mNazivKorisnika)
+                    rd0.SetParameterValue("AdresaKorisnika", mAdresaKorisnika)
+                    rd0.SetParameterValue("Tel", mTelefon)
+                    rd0.SetParameterValue("Fax", mFax)
+                    rd0.SetParameterValue("Ziro", mZiro)
+                    rd0.SetParameterValue("MB", mMB)
+                    rd0.SetParameterValue("OIB", mOIB)
+                    rd0.SetParameterValue("mTel", ml_string(89, "Telefon:"))
+                    rd0.SetParameterValue("mFax", ml_string(23, "Fax:"))
+                    rd0.SetParameterValue("mZiro", ml_string(1298, "Žiro račun:"))
+                    rd0.SetParameterValue("mMB", ml_string(3393, "MB:"))
+                    rd0.SetParameterValue("mOIB", ml_string(15, "OIB:"))
+                    rd0.SetParameterValue("mIban", ml_string(1295, "IBAN:"))
+                    rd0.SetParameterValue("mSwift", ml_string(4211, "SWIFT:"))
+                    rd0.SetParameterValue("Iban", mIban & IIf(Len(mIban2) > 0, "," & mIban2, "") & IIf(Len(mIban3) > 0, "," & mIban3, ""))
+                    rd0.SetParameterValue("Swift", mSwift & IIf(Len(mSwift2) > 0, "," & mSwift2, "") & IIf(Len(mSwift3) > 0, "," & mSwift3, ""))
                 Else
-                    DirectCast(rd0, ReportDocument).SetParameterValue("NazivKorisnika", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("AdresaKorisnika", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Tel", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Fax", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Ziro", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("MB", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("OIB", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mTel", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mFax", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mZiro", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mMB", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mOIB", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mIban", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("mSwift", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Iban", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("Swift", "")
+                    rd0.SetParameterValue("NazivKorisnika", "")
+                    rd0.SetParameterValue("AdresaKorisnika", "")
+                    rd0.SetParameterValue("Tel", "")
+                    rd0.SetParameterValue("Fax", "")
+                    rd0.SetParameterValue("Ziro", "")
+                    rd0.SetParameterValue("MB", "")
+                    rd0.SetParameterValue("OIB", "")
+                    rd0.SetParameterValue("mTel", "")
+                    rd0.SetParameterValue("mFax", "")
+                    rd0.SetParameterValue("mZiro", "")
+                    rd0.SetParameterValue("mMB", "")
+                    rd0.SetParameterValue("mOIB", "")
+                    rd0.SetParameterValue("mIban", "")
+                    rd0.SetParameterValue("mSwift", "")
+                    rd0.SetParameterValue("Iban", "")
+                    rd0.SetParameterValue("Swift", "")
                 End If
                 If GetSetting("Bratenex", "OM", "IspisNaMemorandum", "0") = "1" Then
                     rd0.PageHeaderSection5.SectionFormat.EnableSuppress = True
@@ -649,76 +649,76 @@ Partial Public Class frmPregledRacunaTekstil
                         rd0.PageHeaderSection5.SectionFormat.EnableSuppress = False
                     End If
                 End If
-                DirectCast(rd0, ReportDocument).SetParameterValue("MT", mNazivMT)
-                DirectCast(rd0, ReportDocument).SetParameterValue("rptInfo", ml_string(5135, " SmartPOS Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("Blagajna", mNazivKasa)
-                DirectCast(rd0, ReportDocument).SetParameterValue("Datum", mOIBkupca2 & "," & Format(mdatum, "dd.MM.yyyy HH:mm:ss"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("DatumValute", Format(mdatum.AddDays(mPoreznoOslobodjenje), "dd.MM.yyyy"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("DatumIsporuke", Format(mdatum, "dd.MM.yyyy HH:mm:ss"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("Broj", mBrRacuna & "-" & mMT & "-" & mKasa)
-                DirectCast(rd0, ReportDocument).SetParameterValue("NazivKupca", mdid)
-                DirectCast(rd0, ReportDocument).SetParameterValue("AdresaKupca", mAdresa)
-                DirectCast(rd0, ReportDocument).SetParameterValue("GradKupca", mPtt)
-                DirectCast(rd0, ReportDocument).SetParameterValue("MBKupca", mmbupniv)
-                DirectCast(rd0, ReportDocument).SetParameterValue("OIBKupca", spupniv)
-                DirectCast(rd0, ReportDocument).SetParameterValue("Djelatnik", mBlagajnik)
+                rd0.SetParameterValue("MT", mNazivMT)
+                rd0.SetParameterValue("rptInfo", ml_string(5135, " SmartPOS Ver:") & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build & ", " & My.Computer.Name & ", " & My.User.Name & ", " & Format(Date.Now, "dd.MM.yyyy HH:mm:ss"))
+                rd0.SetParameterValue("Blagajna", mNazivKasa)
+                rd0.SetParameterValue("Datum", mOIBkupca2 & "," & Format(mdatum, "dd.MM.yyyy HH:mm:ss"))
+                rd0.SetParameterValue("DatumValute", Format(mdatum.AddDays(mPoreznoOslobodjenje), "dd.MM.yyyy"))
+                rd0.SetParameterValue("DatumIsporuke", Format(mdatum, "dd.MM.yyyy HH:mm:ss"))
+                rd0.SetParameterValue("Broj", mBrRacuna & "-" & mMT & "-" & mKasa)
+                rd0.SetParameterValue("NazivKupca", mdid)
+                rd0.SetParameterValue("AdresaKupca", mAdresa)
+                rd0.SetParameterValue("GradKupca", mPtt)
+                rd0.SetParameterValue("MBKupca", mmbupniv)
+                rd0.SetParameterValue("OIBKupca", spupniv)
+                rd0.SetParameterValue("Djelatnik", mBlagajnik)
                 ' Unlike the first branch, the Vrsta 3 copy fills ImeOperatera with the cashier's
                 ' name.
-                DirectCast(rd0, ReportDocument).SetParameterValue("ImeOperatera", mBlagajnik)
-                If dtPorezi.Rows.Count > 0 Then DirectCast(rd0, ReportDocument).SetParameterValue("VisiblePorezi", 1) Else DirectCast(rd0, ReportDocument).SetParameterValue("VisiblePorezi", 0)
+                rd0.SetParameterValue("ImeOperatera", mBlagajnik)
+                If dtPorezi.Rows.Count > 0 Then rd0.SetParameterValue("VisiblePorezi", 1) Else rd0.SetParameterValue("VisiblePorezi", 0)
                 If mObveznikPdv = True Then
                     Dim dtPO As DataTable
                     dtPO = SelectResult("Select Opis from PDVOslobodjenja where ID=" & mPorezID, Nothing, True)
                     Dim mOpis As String = ""
                     If dtPO.Rows.Count > 0 Then mOpis = dtPO.Rows(0).Item("Opis")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("BezPoreza", mOpis)
-                    DirectCast(rd0, ReportDocument).SetParameterValue("BrojUgovora", mbrugovora)
+                    rd0.SetParameterValue("BezPoreza", mOpis)
+                    rd0.SetParameterValue("BrojUgovora", mbrugovora)
                 Else
-                    DirectCast(rd0, ReportDocument).SetParameterValue("BezPoreza", "")
-                    DirectCast(rd0, ReportDocument).SetParameterValue("BrojUgovora", "")
+                    rd0.SetParameterValue("BezPoreza", "")
+                    rd0.SetParameterValue("BrojUgovora", "")
                 End If
                 ' In this branch, a non-zero mSUSPDV clears the VAT note explicitly, because
                 ' nothing earlier in the branch sets it.
                 If mSUSPDV = 0 Then
                     If Prije_01072013 = True Then
-                        DirectCast(rd0, ReportDocument).SetParameterValue("NijeUSusPDV", ml_string(5136, "Obveznik nije u sustavu PDV-a sukladno članku 22.st.1. Zakona o PDV-u"))
+                        rd0.SetParameterValue("NijeUSusPDV", ml_string(5136, "Obveznik nije u sustavu PDV-a sukladno članku 22.st.1. Zakona o PDV-u"))
                     Else
-                        DirectCast(rd0, ReportDocument).SetParameterValue("NijeUSusPDV", ml_string(5137, "Poduzetnik nije u sustavu PDV-a prema čl. 90. Zakona o PDV-u, PDV nije obračunat"))
+                        rd0.SetParameterValue("NijeUSusPDV", ml_string(5137, "Poduzetnik nije u sustavu PDV-a prema čl. 90. Zakona o PDV-u, PDV nije obračunat"))
                     End If
                 Else
-                    DirectCast(rd0, ReportDocument).SetParameterValue("NijeUSusPDV", "")
+                    rd0.SetParameterValue("NijeUSusPDV", "")
                 End If
-                DirectCast(rd0, ReportDocument).SetParameterValue("Footer1", mfootereins1)
-                DirectCast(rd0, ReportDocument).SetParameterValue("Footer2", mfootereins2)
-                DirectCast(rd0, ReportDocument).SetParameterValue("Footer3", mfootereins3)
-                DirectCast(rd0, ReportDocument).SetParameterValue("PopustRacun", mPopust)
-                DirectCast(rd0, ReportDocument).SetParameterValue("PodaciORegi", mDatumLogo)
+                rd0.SetParameterValue("Footer1", mfootereins1)
+                rd0.SetParameterValue("Footer2", mfootereins2)
+                rd0.SetParameterValue("Footer3", mfootereins3)
+                rd0.SetParameterValue("PopustRacun", mPopust)
+                rd0.SetParameterValue("PodaciORegi", mDatumLogo)
                 If Prije_01072013 = True Then
-                    DirectCast(rd0, ReportDocument).SetParameterValue("R1", ml_string(5158, "R - 1"))
-                    DirectCast(rd0, ReportDocument).SetParameterValue("NapomenaR2", "")
+                    rd0.SetParameterValue("R1", ml_string(5158, "R - 1"))
+                    rd0.SetParameterValue("NapomenaR2", "")
                 End If
                 If Prije_01072013 = False Then
                     If mR12 = 2 Then
-                        DirectCast(rd0, ReportDocument).SetParameterValue("R1", ml_string(5159, "R - 2"))
-                        DirectCast(rd0, ReportDocument).SetParameterValue("NapomenaR2", ml_string(5138, "Obračun prema naplaćenoj naknadi, po čl.197 st.4 Pravilnika o PDV-u"))
+                        rd0.SetParameterValue("R1", ml_string(5159, "R - 2"))
+                        rd0.SetParameterValue("NapomenaR2", ml_string(5138, "Obračun prema naplaćenoj naknadi, po čl.197 st.4 Pravilnika o PDV-u"))
                     Else
-                        DirectCast(rd0, ReportDocument).SetParameterValue("R1", "")
-                        DirectCast(rd0, ReportDocument).SetParameterValue("NapomenaR2", "")
+                        rd0.SetParameterValue("R1", "")
+                        rd0.SetParameterValue("NapomenaR2", "")
                     End If
 
                 End If
                 ' The heading is built from two translated strings, and the separating space
                 ' belongs to the first one.
-                DirectCast(rd0, ReportDocument).SetParameterValue("VrstaRacuna", ml_string(5140, "KOPIJA ") & ml_string(5141, "OTPREMNICA / RAČUN"))
-                DirectCast(rd0, ReportDocument).SetParameterValue("ZKI", "")
-                DirectCast(rd0, ReportDocument).SetParameterValue("JIR", "")
-                DirectCast(rd0, ReportDocument).SetParameterValue("Paragon", "")
-                DirectCast(rd0, ReportDocument).SetParameterValue("NazivKupcaNap", mNazivKupacNap & " " & mpupniv)
-                DirectCast(rd0, ReportDocument).SetParameterValue("AdresaKupcaNap", mAdresaKupacNap)
-                DirectCast(rd0, ReportDocument).SetParameterValue("GradKupcaNap", mPostaNap)
-                DirectCast(rd0, ReportDocument).SetParameterValue("OIBKupcaNap", mOIBkupcaNap)
-                DirectCast(rd0, ReportDocument).SetParameterValue("NapomenaKupacNap", mNapomenaKupacNap)
-                DirectCast(rd0, ReportDocument).SetParameterValue("Napomena", mNapomena)
+                rd0.SetParameterValue("VrstaRacuna", ml_string(5140, "KOPIJA ") & ml_string(5141, "OTPREMNICA / RAČUN"))
+                rd0.SetParameterValue("ZKI", "")
+                rd0.SetParameterValue("JIR", "")
+                rd0.SetParameterValue("Paragon", "")
+                rd0.SetParameterValue("NazivKupcaNap", mNazivKupacNap & " " & mpupniv)
+                rd0.SetParameterValue("AdresaKupcaNap", mAdresaKupacNap)
+                rd0.SetParameterValue("GradKupcaNap", mPostaNap)
+                rd0.SetParameterValue("OIBKupcaNap", mOIBkupcaNap)
+                rd0.SetParameterValue("NapomenaKupacNap", mNapomenaKupacNap)
+                rd0.SetParameterValue("Napomena", mNapomena)
                 frmCR.WindowState = FormWindowState.Maximized
                 frmCR.ShowDialog()
                 frmCR.CrystalReportViewer1.ReportSource = Nothing
