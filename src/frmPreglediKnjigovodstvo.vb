@@ -181,9 +181,7 @@ Public Class frmPreglediKnjigovodstvo
                     Dim dt2 As DataTable = ds.Tables(2)
 
                     ' chk_pp_na_repku is read only by this report.
-                    Dim rpt_vk As rpt_vanjsko_knjizenje = ispis_vanjsko_knjizenje(dt0, dt1, dt2, chk_pdv_na_repku.Checked, chk_pp_na_repku.Checked, cboMT.Text, dtpDatumOd.Value, dtpDatumDo.Value)
-
-                    rptReport = rpt_vk
+                    rptReport = ispis_vanjsko_knjizenje(dt0, dt1, dt2, chk_pdv_na_repku.Checked, chk_pp_na_repku.Checked, cboMT.Text, dtpDatumOd.Value, dtpDatumDo.Value)
                     rpt_out_vanjsko_file = System.IO.Path.GetTempPath() & rptReport.GetClassName.Substring(rptReport.GetClassName.IndexOf(".") + 1) & "_" & Format(Date.Now, "dd_MM_yyyy") & ".pdf"
                     Dim _DiskOpt As New CrystalDecisions.Shared.DiskFileDestinationOptions
                     Dim _PDFFormatOpts As New CrystalDecisions.Shared.PdfRtfWordFormatOptions
@@ -249,8 +247,7 @@ Public Class frmPreglediKnjigovodstvo
                 Dim UkOsnovica2013 As Decimal = 0
                 Dim Ukporez2013 As Decimal = 0
 
-                Dim rpt_pp As rptPregledPPObrazac2015 = ispis_pp_obrasca(DajPPPodatkeZa2015(MT, pp_na_repku, Datumod, datumdo, obrazac_na_repku, imeMT, UkOsnovica2013, Ukporez2013, 0), imeMT, cboMT.SelectedValue, cboMT.Text, dtpDatumOd.Value, dtpDatumDo.Value)
-                rptReport = rpt_pp
+                rptReport = ispis_pp_obrasca(DajPPPodatkeZa2015(MT, pp_na_repku, Datumod, datumdo, obrazac_na_repku, imeMT, UkOsnovica2013, Ukporez2013, 0), imeMT, cboMT.SelectedValue, cboMT.Text, dtpDatumOd.Value, dtpDatumDo.Value)
 
                 rpt_pp_obrazac_file = System.IO.Path.GetTempPath() & rptReport.GetClassName.Substring(rptReport.GetClassName.IndexOf(".") + 1) & "_" & Format(Date.Now, "dd_MM_yyyy") & ".pdf"
                 Dim _DiskOpt As New CrystalDecisions.Shared.DiskFileDestinationOptions

@@ -243,12 +243,7 @@ Partial Module modSmartOffice
         paramsSQL(8) = New SqlParameter("@hrana_pice", SqlDbType.Int)
         paramsSQL(8).Value = xHranaPice
 
-        Dim dtStanjeNC As DataTable
-        dtStanjeNC = Nothing
-
-        dtStanjeNC = SelectFromSP("StanjeiNCnaDanNew", paramsSQL, Nothing)
-
-        Return dtStanjeNC
+        Return SelectFromSP("StanjeiNCnaDanNew", paramsSQL, Nothing)
 
     End Function
     ''' <summary>

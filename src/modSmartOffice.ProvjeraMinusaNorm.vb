@@ -269,11 +269,7 @@ Partial Module modSmartOffice
             params(1) = New SqlClient.SqlParameter("@idartikla", SqlDbType.BigInt)
             params(1).Value = mIDArtikla
 
-            Dim DT As DataTable = Nothing
-
-            DT = SelectFromSP("DajNorm", params, Nothing)
-
-            Return DT
+            Return SelectFromSP("DajNorm", params, Nothing)
 
         Catch ex As Exception
             Return Nothing

@@ -277,9 +277,7 @@ Partial Module modSmartOffice
             ' This uses mVrstaNC for @tip_nc, while the stock functions use mStanjeArtikala. The
             ' two globals can select different purchase-price methods.
             param(3).Value = mVrstaNC
-            Dim mTable As DataTable = Nothing
-            mTable = SelectFromSP("DajNCArtikla", param, Nothing)
-            Return mTable
+            Return SelectFromSP("DajNCArtikla", param, Nothing)
 
         Catch ex As Exception
             Return Nothing
