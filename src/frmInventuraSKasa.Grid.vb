@@ -8,7 +8,7 @@ Partial Public Class frmInventuraSKasa
 
         ' Every branch filters on RTMT and returns the same column names, which the colouring loop
         ' below relies on.
-        If RTVrstaDokumenta = 7 Then
+        If RTVrstaDokumenta = RTDokument.InventuraSBrivovik Then
             If Not Zbirno Then
                 If lblInvTRG.Text = "1" Then
                     If cboKasa.SelectedValue = 0 And cboLista.SelectedIndex = 0 Then

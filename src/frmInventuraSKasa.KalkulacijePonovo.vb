@@ -25,7 +25,7 @@ Partial Public Class frmInventuraSKasa
             Dim dss As DataTable = Nothing
             ' Only document type 7 filters by register and list; otherwise only rows with KASA = 0
             ' are rechecked.
-            If RTVrstaDokumenta = 7 Then
+            If RTVrstaDokumenta = RTDokument.InventuraSBrivovik Then
                 ' A value or index of 0 in either combo means no filter on that field.
                 If cboKasa.SelectedValue = 0 And cboLista.SelectedIndex = 0 Then
                     ds = SelectResult("Select IDArtikla from TMP_InventuraSBrivovik where MT = " & RTMT & " and TMP_InventuraSBrivovik.KASA > 0 group by IDArtikla", Nothing, True)

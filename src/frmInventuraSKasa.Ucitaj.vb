@@ -33,7 +33,7 @@ Partial Public Class frmInventuraSKasa
         poruka_radim(False, "", "")
         Application.DoEvents()
 
-        If RTVrstaDokumenta = 0 Then 'SKLADISTE
+        If RTVrstaDokumenta = RTDokument.Inventura Then 'SKLADISTE
             Try
                 sSQL = " SELECT TMP_InventuraSBrivovik.MT,TMP_InventuraSBrivovik.KASA,TMP_InventuraSBrivovik.BrListe,TMP_InventuraSBrivovik.IDArtikla,TMP_InventuraSBrivovik.EAN, sum(TMP_InventuraSBrivovik.KolicinaZbirno*Kolicina) as Kolicina" & _
                    " FROM TMP_InventuraSBrivovik INNER JOIN InventuraS ON TMP_InventuraSBrivovik.IDArtikla = InventuraS.IDartikla" & _
@@ -69,7 +69,7 @@ Partial Public Class frmInventuraSKasa
             End Try
             poruka_radim(True, "", "")
 
-        ElseIf RTVrstaDokumenta = 2 Then 'PRIMKE
+        ElseIf RTVrstaDokumenta = RTDokument.Primka Then 'PRIMKE
 
             Dim NovaSifra As Long
             Dim brojac As Long = ZBO_Z(RTMT)
@@ -223,7 +223,7 @@ Partial Public Class frmInventuraSKasa
             End Try
             poruka_radim(True, "", "")
 
-        ElseIf RTVrstaDokumenta = 4 Then 'MEDJUSKLADISNICA IZLAZ
+        ElseIf RTVrstaDokumenta = RTDokument.MedjuskladisnicaIzlaz Then 'MEDJUSKLADISNICA IZLAZ
             Dim NovaSifra As Long
             Dim brojac As Long = ZBO_Z(RTMT)
             Dim RBrStavke As Integer = 0
@@ -390,7 +390,7 @@ Partial Public Class frmInventuraSKasa
             End Try
             poruka_radim(True, "", "")
 
-        ElseIf RTVrstaDokumenta = 7 Then 'INVENTURA ULAZ
+        ElseIf RTVrstaDokumenta = RTDokument.InventuraSBrivovik Then 'INVENTURA ULAZ
 
             Try
                 'TRG

@@ -333,7 +333,7 @@ Public Class frmInventuraUnosUGO
             Poruka(ml_string(4100, "ODABERITE PRIPREMLJENI DOKUMENT INVENTURE !"))
             Exit Sub
         End If
-        RTVrstaDokumenta = 7
+        RTVrstaDokumenta = RTDokument.InventuraSBrivovik
         RTMT = cboMT.SelectedValue
         frmInventuraSKasa.lblInvTRG.Text = "0"
         frmInventuraSKasa.MdiParent = frmGlavniForm

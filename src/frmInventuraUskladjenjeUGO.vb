@@ -1062,7 +1062,7 @@ Public Class frmInventuraUskladjenjeUGO
                 XtraMessageBox.Show(ml_string(4128, "Podaci s RT-a uspješno preneseni ! "), ml_string(4164, "Inventura usklađenje"), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 ' These shared values are set before frmInventuraSKasa opens, which reads them.
-                RTVrstaDokumenta = 1
+                RTVrstaDokumenta = RTDokument.InventuraUskladjenje
                 RTMT = cboMT.SelectedValue
                 frmInventuraSKasa.Show()
 

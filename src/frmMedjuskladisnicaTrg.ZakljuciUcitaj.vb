@@ -247,7 +247,7 @@ Partial Public Class frmMedjuskladisnicaTrg
             Cursor = Cursors.Default
             ' In this single-line If, both assignments after Then run only for incoming, and both
             ' after Else only for outgoing. Type 3 is incoming, type 4 is outgoing.
-            If chkUlaz.Checked = True Then RTVrstaDokumenta = 3 : RTMT = cboDopremno.SelectedValue Else RTVrstaDokumenta = 4 : RTMT = cboOtpremno.SelectedValue
+            If chkUlaz.Checked = True Then RTVrstaDokumenta = RTDokument.MedjuskladisnicaUlaz : RTMT = cboDopremno.SelectedValue Else RTVrstaDokumenta = RTDokument.MedjuskladisnicaIzlaz : RTMT = cboOtpremno.SelectedValue
             frmInventuraSKasa.chkKonsignacija.Checked = chkKonsignacija.Checked
             frmInventuraSKasa.MdiParent = frmGlavniForm
             frmInventuraSKasa.Show()
@@ -347,10 +347,10 @@ Partial Public Class frmMedjuskladisnicaTrg
                 Cursor = Cursors.Default
                 XtraMessageBox.Show(ml_string(4128, "Podaci s RT-a uspješno preneseni ! "), ml_string(4539, "Međuskladišnica"), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 If chkUlaz.Checked = True Then
-                    RTVrstaDokumenta = 3
+                    RTVrstaDokumenta = RTDokument.MedjuskladisnicaUlaz
                     RTMT = cboDopremno.SelectedValue
                 Else
-                    RTVrstaDokumenta = 4
+                    RTVrstaDokumenta = RTDokument.MedjuskladisnicaIzlaz
                     RTMT = cboOtpremno.SelectedValue
                 End If
 

@@ -179,7 +179,7 @@ Partial Public Class frmOtpisTrg
             XtraMessageBox.Show(ml_string(4128, "Podaci s RT-a uspješno preneseni ! "), ml_string(580, "Otpis"), MessageBoxButtons.OK, MessageBoxIcon.Information)
             ' frmInventuraSKasa reads RTVrstaDokumenta and RTMT to know which document type and
             ' location to build from the imported data.
-            RTVrstaDokumenta = 6 ' Otpis
+            RTVrstaDokumenta = RTDokument.Otpis ' Otpis
             RTMT = cboMT.SelectedValue
 
             frmInventuraSKasa.Show()

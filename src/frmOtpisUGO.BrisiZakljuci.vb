@@ -318,7 +318,7 @@ Partial Public Class frmOtpisUGO
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4128, "Podaci s RT-a uspješno preneseni ! "), ml_string(580, "Otpis"), MessageBoxButtons.OK, MessageBoxIcon.Information)
             ' The document type and location are passed through these globals, so they must be set
             ' before frmInventuraSKasa is shown.
-            RTVrstaDokumenta = 6 'Otpis 
+            RTVrstaDokumenta = RTDokument.Otpis 'Otpis 
             RTMT = cboMT.SelectedValue
 
             frmInventuraSKasa.Show()

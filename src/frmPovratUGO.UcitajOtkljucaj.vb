@@ -119,7 +119,7 @@ Partial Public Class frmPovratUGO
             Me.Cursor = Cursors.Default
             XtraMessageBox.Show(MLString.ml_string(4128, "Podaci s RT-a uspješno preneseni ! "), MLString.ml_string(1997, "Povrat"), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-            RTVrstaDokumenta = 5
+            RTVrstaDokumenta = RTDokument.Povratnica
             RTMT = cboMT.SelectedValue
             frmInventuraSKasa.Show()
         Else

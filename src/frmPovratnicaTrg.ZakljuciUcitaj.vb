@@ -312,7 +312,7 @@ Partial Public Class frmPovratnicaTrg
             XtraMessageBox.Show(ml_string(4128, "Podaci s RT-a uspješno preneseni ! "), ml_string(1997, "Povrat"), MessageBoxButtons.OK, MessageBoxIcon.Information)
             ' These globals are set before frmInventuraSKasa is shown, and the consignment flag is
             ' copied onto that form.
-            RTVrstaDokumenta = 5
+            RTVrstaDokumenta = RTDokument.Povratnica
             RTMT = cboMT.SelectedValue
             My.Forms.frmInventuraSKasa.chkKonsignacija.Checked = Me.chkKonsignacija.Checked
             My.Forms.frmInventuraSKasa.Show()

@@ -270,7 +270,7 @@ Partial Public Class frmPrimkaTrg
             MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.No Then
 
             Me.Cursor = Cursors.Default
-            RTVrstaDokumenta = 2
+            RTVrstaDokumenta = RTDokument.Primka
             RTMT = cboMT.SelectedValue
 
             frmInventuraSKasa.chkKonsignacija.Checked = chkKonsignacija.Checked
@@ -399,7 +399,7 @@ Partial Public Class frmPrimkaTrg
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4128, "Podaci s RT-a uspješno preneseni ! "), ml_string(1995, "Primka"), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             ' After a successful import, the pulled items open for review as document type 2.
-            RTVrstaDokumenta = 2
+            RTVrstaDokumenta = RTDokument.Primka
             RTMT = cboMT.SelectedValue
 
             frmInventuraSKasa.chkKonsignacija.Checked = chkKonsignacija.Checked
