@@ -148,7 +148,7 @@ Partial Public Class frmPonuda
     End Sub
 
     Private Sub btnIspis_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIspis.Click
-        If mDrzava = 2 Then 'Slovenia
+        If mDrzava = Drzave.Slovenija Then 'Slovenia
             IspisPonuda_SLO()
         Else
             IspisPonuda()

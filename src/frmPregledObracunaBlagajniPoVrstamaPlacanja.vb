@@ -1179,7 +1179,7 @@ Public Class frmPregledObracunaBlagajniPoVrstamaPlacanja
             ' both report classes must declare all of those names. An undeclared name makes
             ' SetParameterValue throw, and the Catch below then ends the print without opening the
             ' viewer.
-            If mDrzava = 2 Then
+            If mDrzava = Drzave.Slovenija Then
                 rpt = New rptPregledObracunaBlagajnePoVrstamaPlacanja_SLO
             Else
                 rpt = New rptPregledObracunaBlagajnePoVrstamaPlacanja
@@ -1227,7 +1227,7 @@ Public Class frmPregledObracunaBlagajniPoVrstamaPlacanja
                 rpt.SetParameterValue("mOIB", ml_string(3302, "PIB:"))
                 rpt.SetParameterValue("mZiro", ml_string(1298, "Žiro račun:"))
                 rpt.SetParameterValue("mMB", ml_string(3393, "MB:"))
-            ElseIf mDrzava = 2 Then
+            ElseIf mDrzava = Drzave.Slovenija Then
                 rpt.SetParameterValue("mOIB", ml_string(4343, "DŠ:"))
                 rpt.SetParameterValue("mZiro", ml_string(5043, "TTR:"))
                 rpt.SetParameterValue("mMB", ml_string(4853, "MŠ:"))

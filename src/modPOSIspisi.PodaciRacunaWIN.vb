@@ -76,7 +76,7 @@ Partial Module modPOSIspisi
                 POSDesno(AdrKupac + "," + Format(Podaci.Rows(0).Item("DatumRacuna"), "dd.MM.yyyy"))
                 ' When mDrzava = 2, only the time is printed. Otherwise the time is followed by
                 ' the delivery date and the due date.
-                If mDrzava = 2 Then
+                If mDrzava = Drzave.Slovenija Then
                     p.Write(MLString.ml_string(5986, "Ura:"))
                     POSDesno(Podaci.Rows(0).Item("Sat"))
                 Else
@@ -158,7 +158,7 @@ Partial Module modPOSIspisi
                 Else
                     ' The table line is printed only when mDrzava = 2 and the receipt is not for
                     ' delivery.
-                    If mDrzava = 2 Then
+                    If mDrzava = Drzave.Slovenija Then
                         p.Print(MLString.ml_string(5977, "Miza:") & dt.Rows(0).Item("Stol").ToString)
                     End If
                 End If
@@ -185,7 +185,7 @@ Partial Module modPOSIspisi
                 ' A card with RucniOdabir set prints only the holder's name and validity date,
                 ' with no address or tax number.
                 If Podaci.Rows(0).Item("RucniOdabir") = True Then
-                    If mDrzava = 2 Then
+                    If mDrzava = Drzave.Slovenija Then
                         p.Print(MLString.ml_string(5991, "KARTICA VELJA DO: ") & Format(Podaci.Rows(0).Item("VrijediDo"), "dd.MM.yyyy"))
                     Else
                         p.Print(MLString.ml_string(5980, "KARTICA VRIJEDI DO: ") & Format(Podaci.Rows(0).Item("VrijediDo"), "dd.MM.yyyy"))
@@ -193,7 +193,7 @@ Partial Module modPOSIspisi
                 Else
                     p.Print(Podaci.Rows(0).Item("AdresaKorisnika"))
                     p.Print(Podaci.Rows(0).Item("PTT") & " " & Podaci.Rows(0).Item("Grad"))
-                    If mDrzava = 2 Then
+                    If mDrzava = Drzave.Slovenija Then
                         p.Print(MLString.ml_string(5981, "DDV ID: ") & Podaci.Rows(0).Item("OIBKorisnika"))
                         p.Print(MLString.ml_string(5991, "KARTICA VELJA DO: ") & Format(Podaci.Rows(0).Item("VrijediDo"), "dd.MM.yyyy"))
                     Else
@@ -211,7 +211,7 @@ Partial Module modPOSIspisi
                 End If
                 ' Points are printed only for a positive balance on a card that collects points.
                 If UkupnoBodova > 0 And Podaci.Rows(0).Item("SkupljaBodove") = True Then
-                    If mDrzava = 2 Then
+                    If mDrzava = Drzave.Slovenija Then
                         p.Print(MLString.ml_string(5992, "SKUPAJ TOČKIH: ") & Podaci.Rows(0).Item("UkupnoBodova"))
                     Else
                         p.Print(MLString.ml_string(5983, "UKUPNO SAKUPLJENIH BODOVA: ") & Podaci.Rows(0).Item("UkupnoBodova"))
@@ -228,7 +228,7 @@ Partial Module modPOSIspisi
             If Podaci.Rows.Count > 0 Then
                 p.Print(MLString.ml_string(5984, "KARTICA:"))
                 p.Print(Podaci.Rows(0).Item("Ime"))
-                If mDrzava = 2 Then
+                If mDrzava = Drzave.Slovenija Then
                     p.Print(MLString.ml_string(5991, "KARTICA VELJA DO: ") & Format(Podaci.Rows(0).Item("VrijediDo"), "dd.MM.yyyy"))
                 Else
                     p.Print(MLString.ml_string(5980, "KARTICA VRIJEDI DO: ") & Format(Podaci.Rows(0).Item("VrijediDo"), "dd.MM.yyyy"))

@@ -73,7 +73,7 @@ Partial Module modPOSIspisi
             p.Print()
             ' mDrzava 2 uses the "Stranka" and "DDV ID" labels and prints only PB. Any other value
             ' prints both MB and OIB.
-            If mDrzava = 2 Then
+            If mDrzava = Drzave.Slovenija Then
                 p.Write(ml_string(5996, "Stranka :"))
             Else
                 p.Write(ml_string(2133, "Kupac :"))
@@ -90,7 +90,7 @@ Partial Module modPOSIspisi
             p.CurrentX = 1000
             p.Print(dt.Rows(0).Item("Drzava"))
 
-            If mDrzava = 2 Then
+            If mDrzava = Drzave.Slovenija Then
                 p.Write(ml_string(5997, "DDV ID:"))
                 p.CurrentX = 1000
                 p.Print(dt.Rows(0).Item("PB"))
@@ -171,7 +171,7 @@ Partial Module modPOSIspisi
 
             IspisniString &= vbLf
 
-            If mDrzava = 2 Then
+            If mDrzava = Drzave.Slovenija Then
                 ' The 8 characters taken off match the width of the label in front. At 40
                 ' characters per line, the name is cut to 32 characters so it stays on one line.
                 IspisniString &= ml_string(5998, "Stranka:") & Mid(dt.Rows(0).Item("Naziv"), 1, myPrinter.ZnakovaUredu - 8) & vbLf
@@ -190,7 +190,7 @@ Partial Module modPOSIspisi
             End If
             IspisniString &= "        " & dt.Rows(0).Item("Drzava") & vbLf
 
-            If mDrzava = 2 Then
+            If mDrzava = Drzave.Slovenija Then
                 IspisniString &= ml_string(5981, "DDV ID: ") & dt.Rows(0).Item("PB") & vbLf & vbLf
             Else
                 ' The MB and OIB labels are padded to 8 characters to keep the same value column.
@@ -272,7 +272,7 @@ Partial Module modPOSIspisi
                 p.Print()
                 ' Resetting CurrentX to 0 puts the label at the left margin after the title lines.
                 p.CurrentX = 0
-                If mDrzava = 2 Then
+                If mDrzava = Drzave.Slovenija Then
                     p.Write(ml_string(6004, "Stranka : "))
                 Else
                     p.Write(ml_string(5999, "Kupac : "))
@@ -287,7 +287,7 @@ Partial Module modPOSIspisi
                 p.Print(dt.Rows(0).Item("PTT") & " " & dt.Rows(0).Item("Grad"))
                 p.CurrentX = 1000
                 p.Print(dt.Rows(0).Item("Drzava"))
-                If mDrzava = 2 Then
+                If mDrzava = Drzave.Slovenija Then
                     p.CurrentX = 0
                     p.Write(ml_string(5997, "DDV ID:"))
                     p.CurrentX = 1000
