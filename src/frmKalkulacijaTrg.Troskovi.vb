@@ -232,7 +232,7 @@ Partial Public Class frmKalkulacijaTrg
         If oTable.Rows(0)("Storno") = True Then XtraMessageBox.Show(ml_string(4309, "DOKUMENT JE STORNIRAN, NE MOŽETE MJENJATI DOKUMENT"), ml_string(4308, "ULAZNI PDV"), MessageBoxButtons.OK, MessageBoxIcon.Information) : Exit Sub
 
 
-        oTable = frmUlazniPDV.UlazniPDV(1, Me.nudIDPrimke.Value, Me.nudIznosRacuna.Value, Me.dtpDatum.Value, cboDobavljac.SelectedValue)
+        oTable = frmUlazniPDV.UlazniPDV(ev_IDDOK.PS, Me.nudIDPrimke.Value, Me.nudIznosRacuna.Value, Me.dtpDatum.Value, cboDobavljac.SelectedValue)
         If IsNothing(oTable) Then Exit Sub
 
     End Sub

@@ -23,7 +23,7 @@ Partial Public Class frmPregledRacunaTekstil
     End Sub
 
     Private Sub btnRekapitulacijaRacuna_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRekapitulacijaRacuna.Click
-        If Not DozvolaOK(172, gUserID, True) Then Exit Sub
+        If Not DozvolaOK(TipDozvole.RekapitulacijaRacunaPoNaplatnomMjestu, gUserID, True) Then Exit Sub
 
         Try
             poruka_radim(False, "", "")

@@ -32,7 +32,7 @@ Partial Public Class frmPrimkaTrg
             XtraMessageBox.Show(ml_string(4309, "DOKUMENT JE STORNIRAN, NE MOŽETE MJENJATI DOKUMENT"), ml_string(4308, "ULAZNI PDV"), MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        t = frmUlazniPDV.UlazniPDV(1, nudIDPrimke.Value, nudBruttoIznosDokumenta.Value, dtpDatum.Value, cboDobavljac.SelectedValue)
+        t = frmUlazniPDV.UlazniPDV(ev_IDDOK.PS, nudIDPrimke.Value, nudBruttoIznosDokumenta.Value, dtpDatum.Value, cboDobavljac.SelectedValue)
         If IsNothing(t) Then
 
         End If

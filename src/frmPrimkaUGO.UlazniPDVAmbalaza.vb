@@ -27,7 +27,7 @@ Partial Public Class frmPrimkaUGO
 
         ' The gross total is passed as Single, so it carries less precision than the Decimal on
         ' the form.
-        dtDok = frmUlazniPDV.UlazniPDV(1, CLng(nudIDPrimke.Value), CSng(nudBruttoIznosDokumenta.Value), dtpDatum.Value, CLng(0 + txt_dobavljac.Text))
+        dtDok = frmUlazniPDV.UlazniPDV(ev_IDDOK.PS, CLng(nudIDPrimke.Value), CSng(nudBruttoIznosDokumenta.Value), dtpDatum.Value, CLng(0 + txt_dobavljac.Text))
         If IsNothing(dtDok) Then
         Else
         End If
