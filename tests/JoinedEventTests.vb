@@ -345,6 +345,33 @@ Public Class JoinedEventTests
         Assert.True(f.rbNeaktivan.Checked AndAlso Not f.rbAktivan.Checked)
     End Sub
 
+    ''' <summary>
+    ''' A reader whose prefix is set as the second one (the first left empty): saving a new card
+    ''' stores the number without that prefix.
+    ''' </summary>
+    <Fact>
+    Public Sub LoyalityCard_SpremiStripsTheSecondPrefixWhenTheFirstIsEmpty()
+        SaveSetting("Bratenex", "OM", "MSRPrefix", "")
+        SaveSetting("Bratenex", "OM", "MSRPrefix2", "%B")
+        Dim f = Otvori(New frmLoyalityCard())
+        f.txtKartica.Text = "%B4455"
+        f.txtKorisnik.Text = "Ana"
+        f.btnSpremi.Enabled = True
+        f.btnSpremi.PerformClick()
+        Assert.Equal(1, Tablica("SELECT Kartica FROM LoyalityCard WHERE Kartica = '4455'").Rows.Count)
+        Assert.Equal(0, Tablica("SELECT Kartica FROM LoyalityCard WHERE Kartica = '%B4455'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub LoyalityCard_PostaviStripsTheSecondPrefixWhenTheFirstIsEmpty()
+        SaveSetting("Bratenex", "OM", "MSRPrefix", "")
+        SaveSetting("Bratenex", "OM", "MSRPrefix2", "%B")
+        Dim f = Otvori(New frmLoyalityCard())
+        f.txtKartica.Text = "%B6677"
+        f.Postavi()
+        Assert.Equal("6677", f.txtKartica.Text)
+    End Sub
+
     <Fact>
     Public Sub PovratUGO_LoadListsTheSuppliers()
         Dim f = Otvori(New frmPovratUGO())
