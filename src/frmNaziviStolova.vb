@@ -90,9 +90,8 @@ Public Class frmNaziviStolova
 
     Private Sub DataGridView1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.Click
 
-        ' Only a click in column 0 asks to delete the row, and by the grid's column order that is
-        ' the Stol column. Reordering the columns moves this trigger.
-        If DataGridView1.CurrentCellAddress.X = 0 Then
+        ' Only a click in the Brisi (delete button) column asks to delete the row.
+        If DataGridView1.CurrentCellAddress.X = Brisi.Index Then
             If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(3349, "Jeste li sigurni ?"), ml_string(4676, "Brisanje stola"), MessageBoxButtons.YesNo, MessageBoxIcon.Error) = DialogResult.No Then Exit Sub
 
             Dim myCommand As SqlCommand = New SqlCommand("", myConnection)

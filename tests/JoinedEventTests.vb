@@ -372,6 +372,33 @@ Public Class JoinedEventTests
         Assert.Equal("6677", f.txtKartica.Text)
     End Sub
 
+    ''' <summary>
+    ''' A click on a table's number only picks the table; a click on its delete button, answered
+    ''' Yes, deletes it.
+    ''' </summary>
+    <Fact>
+    Public Sub NaziviStolova_OnlyTheDeleteButtonDeletesTheTable()
+        Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (57, 'KASA 57', 1); INSERT INTO StoloviNaziv_Def (MT, Kasa, Stol, Naziv) VALUES (1, 57, 5, 'TERASA 5')")
+        Try
+            Dim f = Otvori(New frmNaziviStolova())
+            f.cboMT.SelectedValue = 1L
+            ' The till is picked anew, so that its tables are listed.
+            f.cboKasa.SelectedIndex = -1
+            f.cboKasa.SelectedValue = 57
+            Application.DoEvents()
+            mOdgovor = DialogResult.Yes
+            f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells("Stol")
+            Podigni(f.DataGridView1, "OnClick", EventArgs.Empty)
+            Assert.Empty(mPoruke)
+            Assert.Equal(1, Tablica("SELECT Stol FROM StoloviNaziv_Def WHERE MT = 1 AND Kasa = 57").Rows.Count)
+            f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells("Brisi")
+            Podigni(f.DataGridView1, "OnClick", EventArgs.Empty)
+            Assert.Equal(0, Tablica("SELECT Stol FROM StoloviNaziv_Def WHERE MT = 1 AND Kasa = 57").Rows.Count)
+        Finally
+            Izvrsi("DELETE FROM StoloviNaziv_Def WHERE Kasa = 57; DELETE FROM Brivovik WHERE BrBrivovik = 57")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub PovratUGO_LoadListsTheSuppliers()
         Dim f = Otvori(New frmPovratUGO())
