@@ -17,31 +17,34 @@ Public Class frmRepkaKartice
     Private Sub txtSifra_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSifra.LostFocus
         Dim intBrojkartice As Long
         Dim strString1, strString2 As String
+        ' Only a code typed since the last conversion is converted: Modified is read before the
+        ' prefix and suffix steps below set the text.
+        Dim bUpisano As Boolean = txtSifra.Modified
 
         ' Only one prefix is removed, with the three settings tried in order. The suffix step
         ' below works the same way on the end of the text.
         If GetSetting("Bratenex", "OM", "MSRPrefix", "") <> "" Or GetSetting("Bratenex", "OM", "MSRPrefix2", "") <> "" Or GetSetting("Bratenex", "OM", "MSRPrefix3", "") <> "" Then
-            If Mid(txtSifra.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix", "") Then
+            If GetSetting("Bratenex", "OM", "MSRPrefix", "") <> "" And Mid(txtSifra.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix", "") Then
                 txtSifra.Text = Mid(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRPrefix", "")) + 1)
-            ElseIf Mid(txtSifra.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix2", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix2", "") Then
+            ElseIf GetSetting("Bratenex", "OM", "MSRPrefix2", "") <> "" And Mid(txtSifra.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix2", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix2", "") Then
                 txtSifra.Text = Mid(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRPrefix2", "")) + 1)
             ElseIf Mid(txtSifra.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix3", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix3", "") Then
                 txtSifra.Text = Mid(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRPrefix3", "")) + 1)
             End If
         End If
         If GetSetting("Bratenex", "OM", "MSRSufix", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix2", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix3", "") <> "" Then
-            If Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix", ""))) = GetSetting("Bratenex", "OM", "MSRSufix", "") Then
+            If GetSetting("Bratenex", "OM", "MSRSufix", "") <> "" And Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix", ""))) = GetSetting("Bratenex", "OM", "MSRSufix", "") Then
                 ' This removes the matched suffix from the end. For example, "1234?" with the
                 ' suffix "?" becomes "1234".
                 txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix", "")))
-            ElseIf Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix2", ""))) = GetSetting("Bratenex", "OM", "MSRSufix2", "") Then
+            ElseIf GetSetting("Bratenex", "OM", "MSRSufix2", "") <> "" And Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix2", ""))) = GetSetting("Bratenex", "OM", "MSRSufix2", "") Then
                 txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix2", "")))
             ElseIf Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix3", ""))) = GetSetting("Bratenex", "OM", "MSRSufix3", "") Then
                 txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix3", "")))
             End If
         End If
 
-        If Len(txtSifra.Text) > 0 Then
+        If Len(txtSifra.Text) > 0 And bUpisano Then
             ' The reader-type conversions run only on LostFocus. The save handler repeats the
             ' prefix and suffix stripping but not these conversions.
             If GetSetting("Bratenex", "OM", "RFIDCitac", "0") = "6" Or GetSetting("Bratenex", "OM", "RFIDCitac", "0") = "7" Then 'Nova kartica sa SC blagajne
@@ -66,6 +69,7 @@ Public Class frmRepkaKartice
                     txtSifra.Text = strString2
                 End If
             End If
+            txtSifra.Modified = False
         End If
 
         Try
@@ -273,18 +277,18 @@ Public Class frmRepkaKartice
         Dim cmm As New SqlClient.SqlCommand("", myConnection)
         Try
             If GetSetting("Bratenex", "OM", "MSRPrefix", "") <> "" Or GetSetting("Bratenex", "OM", "MSRPrefix2", "") <> "" Or GetSetting("Bratenex", "OM", "MSRPrefix3", "") <> "" Then
-                If Mid(txtSifra.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix", "") Then
+                If GetSetting("Bratenex", "OM", "MSRPrefix", "") <> "" And Mid(txtSifra.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix", "") Then
                     txtSifra.Text = Mid(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRPrefix", "")) + 1)
-                ElseIf Mid(txtSifra.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix2", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix2", "") Then
+                ElseIf GetSetting("Bratenex", "OM", "MSRPrefix2", "") <> "" And Mid(txtSifra.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix2", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix2", "") Then
                     txtSifra.Text = Mid(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRPrefix2", "")) + 1)
                 ElseIf Mid(txtSifra.Text, 1, Len(GetSetting("Bratenex", "OM", "MSRPrefix3", ""))) = GetSetting("Bratenex", "OM", "MSRPrefix3", "") Then
                     txtSifra.Text = Mid(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRPrefix3", "")) + 1)
                 End If
             End If
             If GetSetting("Bratenex", "OM", "MSRSufix", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix2", "") <> "" Or GetSetting("Bratenex", "OM", "MSRSufix3", "") <> "" Then
-                If Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix", ""))) = GetSetting("Bratenex", "OM", "MSRSufix", "") Then
+                If GetSetting("Bratenex", "OM", "MSRSufix", "") <> "" And Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix", ""))) = GetSetting("Bratenex", "OM", "MSRSufix", "") Then
                     txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix", "")))
-                ElseIf Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix2", ""))) = GetSetting("Bratenex", "OM", "MSRSufix2", "") Then
+                ElseIf GetSetting("Bratenex", "OM", "MSRSufix2", "") <> "" And Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix2", ""))) = GetSetting("Bratenex", "OM", "MSRSufix2", "") Then
                     txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix2", "")))
                 ElseIf Microsoft.VisualBasic.Right(txtSifra.Text, Len(GetSetting("Bratenex", "OM", "MSRSufix3", ""))) = GetSetting("Bratenex", "OM", "MSRSufix3", "") Then
                     txtSifra.Text = Mid(txtSifra.Text, 1, Len(txtSifra.Text) - Len(GetSetting("Bratenex", "OM", "MSRSufix3", "")))

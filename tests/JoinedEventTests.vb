@@ -399,6 +399,24 @@ Public Class JoinedEventTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' An HID reader's code (hex) typed and left is converted once; entering and leaving the field
+    ''' again keeps the converted code.
+    ''' </summary>
+    <Fact>
+    Public Sub RepkaKartice_LeavingTheCodeAgainKeepsTheConvertedCode()
+        SaveSetting("Bratenex", "OM", "RFIDCitac", "3")
+        Dim f = Otvori(New frmRepkaKartice())
+        f.btnNoviUnos.PerformClick()
+        ' As typing leaves it: the text and its Modified flag.
+        f.txtSifra.Text = "1A"
+        f.txtSifra.Modified = True
+        Podigni(f.txtSifra, "OnLostFocus", EventArgs.Empty)
+        Assert.Equal("26", f.txtSifra.Text)
+        Podigni(f.txtSifra, "OnLostFocus", EventArgs.Empty)
+        Assert.Equal("26", f.txtSifra.Text)
+    End Sub
+
     <Fact>
     Public Sub PovratUGO_LoadListsTheSuppliers()
         Dim f = Otvori(New frmPovratUGO())
