@@ -88,9 +88,9 @@ Public Class frmPregledPoSmjenamaFin
                 ' shift.
                 pomPlacanja = SelectResult(" Select a.Datum, a.NazivPlacanja,sum(a.IznosPlacanja) AS IznosPlacanja, a.Kasa, a.Smjena" _
                                  & " from (SELECT CONVERT(VARCHAR(10), MPRGlava.Datum, 120)as Datum, " _
-                                 & " VrstePlacanja.Naziv as NazivPlacanja, SUM(MPRStavke.Iznos) AS IznosPlacanja, MPRGlava.Kasa, MPRGlava.Smjena" _
+                                 & " VrstePlacanja.Naziv as NazivPlacanja, SUM(MPRPlacanja.Iznos) AS IznosPlacanja, MPRGlava.Kasa, MPRGlava.Smjena" _
                                  & " FROM MPRGlava INNER JOIN " _
-                                 & " MPRPlacanja ON MPRGlava.ID = MPRPlacanja.ID INNER JOIN MPRStavke on MPRGlava.ID=MPRStavke.ID" _
+                                 & " MPRPlacanja ON MPRGlava.ID = MPRPlacanja.ID" _
                                  & " INNER JOIN" _
                                  & " VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID" _
                                  & " WHERE MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" _
@@ -102,9 +102,9 @@ Public Class frmPregledPoSmjenamaFin
             Else
                 pomPlacanja = SelectResult(" Select a.Datum, a.NazivPlacanja,sum(a.IznosPlacanja) AS IznosPlacanja, a.Kasa, a.Smjena" _
                                   & " from (SELECT CONVERT(VARCHAR(10), MPRGlava.Datum, 120)as Datum, " _
-                                  & " VrstePlacanja.Naziv as NazivPlacanja, SUM(MPRStavke.Iznos) AS IznosPlacanja, MPRGlava.Kasa, MPRGlava.Smjena" _
+                                  & " VrstePlacanja.Naziv as NazivPlacanja, SUM(MPRPlacanja.Iznos) AS IznosPlacanja, MPRGlava.Kasa, MPRGlava.Smjena" _
                                   & " FROM MPRGlava INNER JOIN " _
-                                  & " MPRPlacanja ON MPRGlava.ID = MPRPlacanja.ID INNER JOIN MPRStavke on MPRGlava.ID=MPRStavke.ID" _
+                                  & " MPRPlacanja ON MPRGlava.ID = MPRPlacanja.ID" _
                                   & " INNER JOIN" _
                                   & " VrstePlacanja ON MPRPlacanja.IDPlacanja = VrstePlacanja.ID" _
                                   & " WHERE MPRGlava.Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd 23:59:59") & "'" _

@@ -121,6 +121,26 @@ Public Class OverviewScreenTests
         Assert.Equal(12D, CDec(dt.Rows(1)("Iznos")))
     End Sub
 
+    ''' <summary>Pregledi > Fin. pregled po smjenama: a receipt of two lines paid in cash and by card credits each payment type with its own amount.</summary>
+    <Fact>
+    Public Sub PregledPoSmjenamaFinCreditsEachPaymentTypeOfASplitReceiptWithItsOwnAmount()
+        NovaBaza()
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Izvrsi("INSERT INTO MPRStavke (ID, Kolicina, IDArtikla, BrStavke, MPC, Iznos, NazivArtikla) SELECT MAX(ID), 1, " & Artikl("S2") & ", 2, 3, 3, 'S2' FROM MPRGlava")
+        Izvrsi("UPDATE MPRPlacanja SET Iznos = 6")
+        Izvrsi("INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum) SELECT MAX(ID), 2, 7, '2026-03-02 12:00:00' FROM MPRGlava")
+
+        Using pregled As New frmPregledPoSmjenamaFin
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 1L
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dgv2.DataSource, DataTable)
+            Assert.Equal({"Gotovina 6", "Kartice 7"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("NazivPlacanja") & " " & Format(r("IznosPlacanja"), "0.##")).OrderBy(Function(x) x).ToArray())
+        End Using
+    End Sub
+
     <Fact>
     Public Sub PregledStornoRacunaListsTheCancellingReceiptsAndTheirLines()
         NovaBaza()
