@@ -102,7 +102,7 @@ Public Class frmStanjeSkladista
                      "SELECT #Temp2.IDArtikla,0 AS Donos,#Temp2.Ulaz,#Temp2.Izlaz,#Temp2.Prodano FROM #Temp2)z " &
                      "GROUP BY z.idartikla) Y on x.idArtikla=Y.IDArtikla) Art " &
                      "Left Join " &
-                     "(Select IDArtikla, Zaliha as Razlika from InventuraSkladista left join InventuraSkladistaZaliha on InventuraSkladista.MT=InventuraSkladistaZaliha.MT ) Inv On Art.IDArtikla=Inv.IDArtikla " &
+                     "(Select IDArtikla, Zaliha as Razlika from InventuraSkladista left join InventuraSkladistaZaliha on InventuraSkladista.MT=InventuraSkladistaZaliha.MT where InventuraSkladista.MT = @p0 ) Inv On Art.IDArtikla=Inv.IDArtikla " &
                      " group by Art.IDArtikla, Art.NazivArtikla, Art.Odjel, Art.JMJ, Art.Hrana,  Art.Donos, Art.Ulaz, Art.Izlaz, Art.Prodano, Inv.Razlika" & sort
 
         ' The indexes 0 to 11 follow the grid column order set in the designer: IDArtikla,
@@ -111,7 +111,7 @@ Public Class frmStanjeSkladista
         ' The UNION ALL and GROUP BY add carried stock and movements into one row per article.
         ' Articles with neither come through the left join with NULL. The loop below shows those
         ' as 0.
-        PosljednjeStanje = SelectResult(strSqlDat, Nothing, True)
+        PosljednjeStanje = SelectResultPar(strSqlDat, cboMT.SelectedValue)
 
 
         ' The progress value runs from 0 to count - 1 and is reset after the loop.

@@ -201,6 +201,25 @@ Public Class OverviewScreenTests
         Assert.Equal(5D, CDec(dt.Rows(0)("MPC")))
     End Sub
 
+    ''' <summary>Pregledi > Voditelj > Stanje skladišta: the differences saved for an article in two cost centres give one row with the chosen cost centre's difference.</summary>
+    <Fact>
+    Public Sub StanjeSkladistaShowsOnlyTheChosenCostCentresSavedDifference()
+        NovaBaza()
+        mod_sql_procedures.KreirajSQLProcedure(True)
+        modUpdateBaze.InventuraSkladistaZaliha(modSmartOffice.myConnection)
+        Izvrsi("INSERT INTO Z (Z, MT, Datum, DatumOtvaranja, DatumZatvaranja, Godina) VALUES (9, 1, '2026-03-01', '2026-03-01', '2026-03-01 22:00:00', 2026)")
+        Izvrsi("INSERT INTO InventuraSkladista (MT, DatumZaklj) VALUES (1, '2026-02-01'), (2, '2026-02-01')")
+        Izvrsi("INSERT INTO InventuraSkladistaZaliha (MT, IDArtikla, Zaliha) VALUES (1, " & Artikl("S1") & ", -2), (2, " & Artikl("S1") & ", 5)")
+
+        Using stanje As New frmStanjeSkladista
+            stanje.Show()
+            stanje.cboMT.SelectedValue = 1L
+            stanje.btnPrikazi.PerformClick()
+            Dim redovi = stanje.DataGridView2.Rows.Cast(Of DataGridViewRow).Where(Function(r) CLng(r.Cells("IDArtikla").Value) = Artikl("S1")).ToArray()
+            Assert.Equal({"-2"}, redovi.Select(Function(r) Format(r.Cells("Razlika").Value, "0.##")).ToArray())
+        End Using
+    End Sub
+
     ''' <summary>A second catalog from the schema script, as a remote location; its row in UdaljeneKonekcije.</summary>
     Private Shared Function UdaljenaBaza(citajZalihu As Boolean) As SqlConnection
         Dim cs As New SqlConnectionStringBuilder(TestDatabase.Start(Skripta()))
