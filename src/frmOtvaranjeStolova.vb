@@ -209,8 +209,8 @@ Public Class frmOtvaranjeStolova
     End Sub
 
     ''' <summary>
-    ''' The group ID is read from the selected row of dgv, not from nudID, so a group row must be
-    ''' selected before this is called.
+    ''' The group ID is read from nudID, which keeps the group after a save reloads dgv and clears
+    ''' its selection.
     ''' </summary>
     Private Sub UcitajPredefPorukeArtikle()
         Dim dt As DataTable = Nothing
@@ -218,7 +218,7 @@ Public Class frmOtvaranjeStolova
             dt = SelectResult("Select OtvaranjeStolaS.IDArtikla as IDPredef, PredefPoruke.Poruka as NazivPredef, " & _
                                            "OtvaranjeStolaS.Printer as PrinterPredef,OtvaranjeStolaS.BrStavke as BrStavkePredef " & _
                                            "from OtvaranjeStolaS inner join PredefPoruke on PredefPoruke.ID = OtvaranjeStolaS.IDArtikla " & _
-                                           "where OtvaranjeStolaS.ID = " & dgv.SelectedRows(0).Cells("ID").Value & " and OtvaranjeStolaS.Vrsta = 1" & " order by BrStavke", Nothing, True)
+                                           "where OtvaranjeStolaS.ID = " & Me.nudID.Value & " and OtvaranjeStolaS.Vrsta = 1" & " order by BrStavke", Nothing, True)
             Me.dgvPredefPoruke.DataSource = dt
             Me.dgvPredefPoruke.ClearSelection()
         Catch ex As Exception
@@ -232,7 +232,7 @@ Public Class frmOtvaranjeStolova
             dt = SelectResult("Select OtvaranjeStolaS.IDArtikla, Artikli.Naziv as NazivArtikla," & _
                                            "OtvaranjeStolaS.Printer as PrinterArtikla,OtvaranjeStolaS.BrStavke as BrStavkeArtikli " & _
                                            "from OtvaranjeStolaS inner join Artikli on Artikli.ID = OtvaranjeStolaS.IDArtikla " & _
-                                           "where OtvaranjeStolaS.ID = " & dgv.SelectedRows(0).Cells("ID").Value & " and OtvaranjeStolaS.Vrsta = 2" & " order by BrStavke", Nothing, True)
+                                           "where OtvaranjeStolaS.ID = " & Me.nudID.Value & " and OtvaranjeStolaS.Vrsta = 2" & " order by BrStavke", Nothing, True)
             Me.dgvArtikli.DataSource = dt
             Me.dgvArtikli.ClearSelection()
 

@@ -284,6 +284,24 @@ Public Class ListScreenTests
         Assert.Equal("", f.FindPrinteri("1,0,3,0,0"))
     End Sub
 
+    ''' <summary>Otvaranje stolova: a group clicked and saved (the list reloads with no row selected) then takes a predefined message, which its grid shows.</summary>
+    <Fact>
+    Public Sub OtvaranjeStolova_AMessageAddedAfterSavingTheGroupIsShown()
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
+        Izvrsi("INSERT INTO OtvaranjeStolaG (MT, Naziv) VALUES (1, 'GRUPA STOL')")
+        Izvrsi("INSERT INTO PredefPoruke (Poruka) VALUES ('BEZ LEDA')")
+        Dim poruka As Long = CLng(Tablica("SELECT MAX(ID) FROM PredefPoruke").Rows(0)(0))
+        Dim f = Otvori(New frmOtvaranjeStolova())
+        f.dgv.ClearSelection()
+        f.dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Naziv").Value) = "GRUPA STOL").Selected = True
+        GetType(Control).GetMethod("OnClick", Zasticeni).Invoke(f.dgv, {EventArgs.Empty})
+        f.btnSpremi.PerformClick()
+        Application.DoEvents()
+        GetType(frmOtvaranjeStolova).GetMethod("SpremiArtikl", Zasticeni).Invoke(f, {True, poruka, "1"})
+        Application.DoEvents()
+        Assert.True(CType(f.dgvPredefPoruke.DataSource, DataTable).Rows.Count = 1, Obavijesti())
+    End Sub
+
     ''' <summary>Save on an empty Proizvođač screen (no name, no row picked) writes no blank manufacturer.</summary>
     <Fact>
     Public Sub Proizvodjac_SaveWithNoNameAndNoRowWritesNothing()
