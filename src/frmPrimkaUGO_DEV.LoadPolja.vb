@@ -416,9 +416,8 @@ Partial Public Class frmPrimkaUGO_DEV
             ' The discount is applied to the line amount. For example, 12.50 * 12 units * (1 -
             ' 10/100) = 135.00.
             nudIznos.Value = (nudCijenaJMJ.Value * (nudKolicinaJMJ.Value) * (1 - (nudRabat.Value / 100)))
-            ' VAT uses the undiscounted unit price. For example, 12 * 25 * 12.50 / 100 = 37.50,
-            ' not 25% of 135.00.
-            nudPDV.Value = (nudKolicinaJMJ.Value * nudPDVP.Value * nudCijenaJMJ.Value) / 100
+            ' VAT is taken on the discounted line amount. For example, 25% of 135.00 = 33.75.
+            nudPDV.Value = (nudKolicinaJMJ.Value * nudPDVP.Value * nudCijenaJMJ.Value * (1 - (nudRabat.Value / 100))) / 100
         End If
     End Sub
 
