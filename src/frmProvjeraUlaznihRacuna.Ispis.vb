@@ -147,6 +147,7 @@ Partial Public Class frmProvjeraUlaznihRacuna
             poruka_radim(True)
             XtraMessageBox.Show(ml_string(5508, "Greška pri učitavanju zadnjeg ulaznog računa"), ml_string(2615, "Provjera ulaznih računa"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        poruka_radim(True)
     End Sub
     Private Sub rbPeriod_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbPeriod.CheckedChanged
 

@@ -94,6 +94,7 @@ Public Class frm_kalo
             nudIDKala.Value = idDok
 
 
+            poruka_radim(True, "", "")
             Poruka("Podaci spremljeni !")
 
         Catch ex As Exception

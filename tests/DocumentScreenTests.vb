@@ -990,6 +990,33 @@ Public Class DocumentScreenTests
     End Sub
 
     ''' <summary>
+    ''' Devizna primka ugo: a line of 12 at 10.00 (rate 1) with a 10 % discount and 25 % VAT comes
+    ''' to 108.00, and its VAT is taken on that amount: 27.00.
+    ''' </summary>
+    <Fact>
+    Public Sub PrimkaUGODevLineVatIsOnTheDiscountedAmount()
+        Dim iznos, pdv As Decimal
+        NaEkranu(Of frmPrimkaUGO_DEV)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                f.nudTecaj.Value = 1
+                f.nudCijena_Valuta.Value = 10
+                f.nudUdioJMJ.Value = 1
+                f.nudKolicina.Value = 12
+                f.nudPDVP.Value = 25
+                f.nudRabat.Value = 10
+                GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.nudRabat, {EventArgs.Empty})
+                iznos = f.nudIznos.Value
+                pdv = f.nudPDV.Value
+            End Sub,
+            Sub(ishod)
+                Assert.True(iznos = 108D, ishod.ToString() & " Iznos " & iznos)
+                Assert.Equal(27D, pdv)
+            End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Primka ugo with the purchase price change warning on (10 %): a line added to a saved receipt
     ''' after the supplier field was cleared is saved, with no exception.
     ''' </summary>
@@ -1054,6 +1081,49 @@ Public Class DocumentScreenTests
                 Assert.Equal(0D, povrat)
                 Assert.Equal(20D, ukupno)
             End Sub)
+    End Sub
+
+    ''' <summary>Provjera ulaznih računa: Ispis with no invoice loaded (ID 0 finds no row) prints nothing and takes the wait form down.</summary>
+    <Fact>
+    Public Sub ProvjeraUlaznihRacunaPrintOfNoInvoiceClosesTheWaitForm()
+        Dim radim As Boolean
+        Try
+            NaEkranu(Of frmProvjeraUlaznihRacuna)(
+                Sub(f)
+                End Sub,
+                Sub(f, partner)
+                    f.btnIspis.PerformClick()
+                    radim = DevExpress.XtraSplashScreen.SplashScreenManager.Default IsNot Nothing
+                End Sub,
+                Sub(ishod)
+                    Assert.False(radim, ishod.ToString())
+                End Sub)
+        Finally
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+        End Try
+    End Sub
+
+    ''' <summary>Obračun kala: a document saved without an error takes the wait form down.</summary>
+    <Fact>
+    Public Sub KaloSaveClosesTheWaitForm()
+        Dim radim As Boolean
+        Try
+            NaEkranu(Of frm_kalo)(
+                Sub(f)
+                End Sub,
+                Sub(f, partner)
+                    f.dtpPeriodDo.Value = Date.Today
+                    f.dtpDatum.Value = Date.Today
+                    f.btnSpremi.PerformClick()
+                    radim = DevExpress.XtraSplashScreen.SplashScreenManager.Default IsNot Nothing
+                End Sub,
+                Sub(ishod)
+                    Assert.True(CInt(Vrijednost("SELECT COUNT(*) FROM KaloG")) = 1, ishod.ToString())
+                    Assert.False(radim)
+                End Sub)
+        Finally
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+        End Try
     End Sub
 
     <Fact>
