@@ -60,8 +60,7 @@ Public Class frmOdabirEmailAdrese
                 XtraMessageBox.Show(ml_string(4694, "Nema odabranih primatelja !!"), ml_string(1659, "Odabir primatelja mail-a"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
                 Dim mNaslov As String = _mSubject
-                ' SendMail takes one list of addresses, so the copies go with the recipients.
-                SendMail(_mBody, _mEmailTo + If(_mEmailCC <> "", "," + _mEmailCC, ""), mNaslov, _mfilename, False)
+                SendMail(_mBody, _mEmailTo, mNaslov, _mfilename, False, _mEmailCC)
 
                 DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()

@@ -166,11 +166,11 @@ Partial Module modSmartOffice
 
     ''' <summary>
     ''' Sends a message with the files in Datoteke (paths separated by ";") attached, through the
-    ''' same mail server and sender as EmailSlanje, copying the operator (gUserEmail) and blind
+    ''' same mail server and sender as EmailSlanje, copying the operator (gUserEmail) and Kopija and blind
     ''' copying the firm's address (mEmailAdresa). PrikaziPoruku also confirms a sent message; a
     ''' failure is always shown.
     ''' </summary>
-    Public Sub SendMail(ByVal Tijelo As String, ByVal Prima As String, ByVal Naslov As String, ByVal Datoteke As String, ByVal PrikaziPoruku As Boolean)
+    Public Sub SendMail(ByVal Tijelo As String, ByVal Prima As String, ByVal Naslov As String, ByVal Datoteke As String, ByVal PrikaziPoruku As Boolean, Optional ByVal Kopija As String = "")
         Dim mailObj As New System.Net.Mail.MailMessage
         Dim SmtpMail As New System.Net.Mail.SmtpClient("mail.reports.example")
         Try
@@ -178,6 +178,7 @@ Partial Module modSmartOffice
                 .From = New System.Net.Mail.MailAddress("slanje_prometa@reports.example", "SMART REPORT (" & mNazivKorisnika & ")", System.Text.Encoding.UTF8)
                 .To.Add(Prima)
                 If gUserEmail <> "" Then .CC.Add(gUserEmail)
+                If Kopija <> "" Then .CC.Add(Kopija)
                 If mEmailAdresa <> "" Then .Bcc.Add(mEmailAdresa)
                 .Subject = Naslov
                 .Body = Tijelo
