@@ -5,8 +5,7 @@ Partial Public Class frmPrimkaUGO
     ''' <summary>
     ''' The entered price is per pack and is split into units by UdioJMJ; the discount is taken off
     ''' the line amount. For example, 75.00 with 6 units a pack gives 12.50 a unit, and 2 packs at
-    ''' 10 % give 12 units and Iznos 135.00. VAT is taken on the undiscounted unit price times the
-    ''' units. IzracunajPoIznosu works the other way, from the amount.
+    ''' 10 % give 12 units and Iznos 135.00. VAT is taken on that discounted amount. IzracunajPoIznosu works the other way, from the amount.
     ''' </summary>
     Private Sub Izracunaj()
         If nudUdioJMJ.Value = Nothing Then
@@ -17,7 +16,7 @@ Partial Public Class frmPrimkaUGO
             nudCijenaJMJ.Value = nudCijena.Value / nudUdioJMJ.Value
             nudKolicinaJMJ.Value = nudKolicina.Value * nudUdioJMJ.Value
             nudIznos.Value = (nudCijenaJMJ.Value * (nudKolicinaJMJ.Value) * (1 - (nudRabat.Value / 100)))
-            nudPDV.Value = (nudKolicinaJMJ.Value * nudPDVP.Value * nudCijenaJMJ.Value) / 100
+            nudPDV.Value = (nudKolicinaJMJ.Value * nudPDVP.Value * nudCijenaJMJ.Value * (1 - (nudRabat.Value / 100))) / 100
         End If
     End Sub
 

@@ -1017,6 +1017,31 @@ Public Class DocumentScreenTests
     End Sub
 
     ''' <summary>
+    ''' Primka ugo: the same line, its VAT taken on the discounted amount.
+    ''' </summary>
+    <Fact>
+    Public Sub PrimkaUGOLineVatIsOnTheDiscountedAmount()
+        Dim iznos, pdv As Decimal
+        NaEkranu(Of frmPrimkaUGO)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                f.nudUdioJMJ.Value = 1
+                f.nudCijena.Value = 10
+                f.nudKolicina.Value = 12
+                f.nudPDVP.Value = 25
+                f.nudRabat.Value = 10
+                GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.nudRabat, {EventArgs.Empty})
+                iznos = f.nudIznos.Value
+                pdv = f.nudPDV.Value
+            End Sub,
+            Sub(ishod)
+                Assert.True(iznos = 108D, ishod.ToString() & " Iznos " & iznos)
+                Assert.Equal(27D, pdv)
+            End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Primka ugo with the purchase price change warning on (10 %): a line added to a saved receipt
     ''' after the supplier field was cleared is saved, with no exception.
     ''' </summary>
