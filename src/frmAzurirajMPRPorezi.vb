@@ -67,6 +67,10 @@ Public Class frmAzurirajMPRPorezi
         ' range is not cut off.
         cmd.CommandTimeout = 0
         Try
+            Call New SqlCommand("BEGIN TRAN", myConnection).ExecuteNonQuery()
+            ' The delete and the inserts below run in one transaction, so a failure puts the old
+            ' tax lines back.
+            Call New SqlCommand("BEGIN TRAN", myConnection).ExecuteNonQuery()
             ' -1 is the "all registers" row added in the load handler. Any other value restricts
             ' both the delete and the select to that register.
             If cboKasa.SelectedValue = -1 Then
@@ -206,10 +210,12 @@ Public Class frmAzurirajMPRPorezi
                     Application.DoEvents()
                 Next
             End If
+            Call New SqlCommand("COMMIT", myConnection).ExecuteNonQuery()
             pbAzuriranje.Visible = False
         Catch ex As Exception
-            ' The catch only reports the message. Lines already deleted or inserted before the
-            ' exception stay as they are.
+            ' The catch rolls back the delete and the lines inserted before the exception, and
+            ' reports the message.
+            If myConnection.State = ConnectionState.Open Then Call New SqlCommand("IF @@TRANCOUNT > 0 ROLLBACK", myConnection).ExecuteNonQuery()
             pbAzuriranje.Visible = False
             XtraMessageBox.Show(ex.Message, MLString.ml_string(3542, "Greška pri ažuriranju MPRPorezi"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
@@ -234,6 +240,7 @@ Public Class frmAzurirajMPRPorezi
         cmd = New SqlCommand("", myConnection)
         cmd.CommandTimeout = 0
         Try
+            Call New SqlCommand("BEGIN TRAN", myConnection).ExecuteNonQuery()
             If cboKasa.SelectedValue = -1 Then
                 upit = "Delete from RacuniPorezi where id in (Select ID from RacuniG where MT=@MT and datum between @DatumOd and @DatumDo and BezPoreza = 0)"
                 cmd.CommandText = upit
@@ -330,8 +337,10 @@ Public Class frmAzurirajMPRPorezi
                     Application.DoEvents()
                 Next
             End If
+            Call New SqlCommand("COMMIT", myConnection).ExecuteNonQuery()
             pbAzuriranje.Visible = False
         Catch ex As Exception
+            If myConnection.State = ConnectionState.Open Then Call New SqlCommand("IF @@TRANCOUNT > 0 ROLLBACK", myConnection).ExecuteNonQuery()
             pbAzuriranje.Visible = False
             XtraMessageBox.Show(ex.Message, MLString.ml_string(3544, "Greška pri ažuriranju RacuniPorezi"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
@@ -357,6 +366,7 @@ Public Class frmAzurirajMPRPorezi
         cmd = New SqlCommand("", myConnection)
         cmd.CommandTimeout = 0
         Try
+            Call New SqlCommand("BEGIN TRAN", myConnection).ExecuteNonQuery()
             If cboKasa.SelectedValue = -1 Then
                 upit = "Delete from mprporezi where id in (Select ID from MprGlava where MT=@MT and datum between @DatumOd and @DatumDo and BezPoreza = 0)"
                 cmd.CommandText = upit
@@ -459,8 +469,10 @@ Public Class frmAzurirajMPRPorezi
                     Application.DoEvents()
                 Next
             End If
+            Call New SqlCommand("COMMIT", myConnection).ExecuteNonQuery()
             pbAzuriranje.Visible = False
         Catch ex As Exception
+            If myConnection.State = ConnectionState.Open Then Call New SqlCommand("IF @@TRANCOUNT > 0 ROLLBACK", myConnection).ExecuteNonQuery()
             pbAzuriranje.Visible = False
             XtraMessageBox.Show(ex.Message, MLString.ml_string(3542, "Greška pri ažuriranju MPRPorezi"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
