@@ -51,6 +51,9 @@ Public Class frmKopirajKalkulacije
 
         Try
             Try
+                ' The deletes and the copy below run in one transaction, so a failure puts the
+                ' target's calculations back.
+                Call New SqlClient.SqlCommand("BEGIN TRAN", myConnection).ExecuteNonQuery()
                 ' Item lines are deleted first because the subquery finds them through the
                 ' target's headers. Once the headers are gone, their lines can no longer be found
                 ' this way.
@@ -62,6 +65,7 @@ Public Class frmKopirajKalkulacije
                 cmd.CommandText = Sql
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                If myConnection.State = ConnectionState.Open Then Call New SqlClient.SqlCommand("IF @@TRANCOUNT > 0 ROLLBACK", myConnection).ExecuteNonQuery()
                 DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4418, "GREŠKA PRI BRISANJU KALKULACIJA ZA MT: ") & cboNaMT.SelectedValue & vbCrLf & vbCrLf & ex.Message, "SmartOffice", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
 
                 prog1.Value = 0
@@ -125,6 +129,7 @@ Public Class frmKopirajKalkulacije
                 cmd.CommandText = Sql
                 cmd.ExecuteNonQuery()
             Next
+            Call New SqlClient.SqlCommand("COMMIT", myConnection).ExecuteNonQuery()
 
             prog1.Value = 0
             prog1.Visible = False
@@ -136,6 +141,7 @@ Public Class frmKopirajKalkulacije
 
             DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4419, "KALKULACIJE USPJEŠNO KOPIRANE"), "SmartOffice", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information)
         Catch ex As Exception
+            If myConnection.State = ConnectionState.Open Then Call New SqlClient.SqlCommand("IF @@TRANCOUNT > 0 ROLLBACK", myConnection).ExecuteNonQuery()
             DevExpress.XtraEditors.XtraMessageBox.Show(MLString.ml_string(4420, "GREŠKA PRI KOPIRANJU KALKULACIJA.") + vbCrLf + vbCrLf + ex.Message, "SmartOffice", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
 
             prog1.Value = 0
