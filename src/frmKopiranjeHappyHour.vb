@@ -176,7 +176,9 @@ Public Class frmKopiranjeHappyHour
 
                         ' Targets are replaced, not merged. All rows for this cost center and
                         ' register are deleted before the source rows are inserted. This runs only
-                        ' after the source is confirmed to be non-empty.
+                        ' after the source is confirmed to be non-empty. The delete and the inserts
+                        ' of one register run in one transaction, so a failure puts its rows back.
+                        Call New SqlCommand("BEGIN TRAN", myConnection).ExecuteNonQuery()
                         myQuery = "DELETE FROM HH WHERE MT = " & cboMTNa.SelectedValue & " AND Kasa = " & dgvBrivovik.Rows(i).Cells("BrBrivovik").Value
                         myCommand.CommandText = myQuery
                         myCommand.ExecuteNonQuery()
@@ -220,6 +222,7 @@ Public Class frmKopiranjeHappyHour
                             myCommand.ExecuteNonQuery()
 
                         Next
+                        Call New SqlCommand("COMMIT", myConnection).ExecuteNonQuery()
 
                     End If
 
@@ -232,6 +235,7 @@ Public Class frmKopiranjeHappyHour
             Poruka(MLString.ml_string(3632, "KOPIRANJE USPJEŠNO !"))
 
         Catch ex As Exception
+            If myConnection.State = ConnectionState.Open Then Call New SqlCommand("IF @@TRANCOUNT > 0 ROLLBACK", myConnection).ExecuteNonQuery()
             lblPricekajte.Visible = False
             lblProgArtikli.Visible = False
             prog.Visible = False
