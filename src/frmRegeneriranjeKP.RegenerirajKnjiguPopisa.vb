@@ -45,24 +45,28 @@ Partial Public Class frmRegeneriranjeKP
                     ' value; before the first such row, Saldo is just the sum of this year's
                     ' movements.
                     Dim pUkSaldo As Decimal = 0
-                    pCmdI.CommandText = "Delete from KnjigaPopisa where MT=" & cboMT.SelectedValue & " and Godina =" & nudGodina.Value
-                    pCmdI.ExecuteNonQuery()
-                    ' Two deletes are needed. The first removes rows filed under the year whatever
-                    ' their Datum. This one removes rows dated inside the year whatever their
-                    ' Godina. The read-back after posting filters on Datum only, so leftovers from
-                    ' either side would be mixed into the new balance. Format treats ':' as the
-                    ' current culture's time separator, so the upper bound reads 23:59:59 only
-                    ' where that separator is ':'.
-                    pCmdI.CommandText = "Delete from KnjigaPopisa where MT=" & cboMT.SelectedValue & " and Datum between '" & _
-                                        Format(DateSerial(nudGodina.Value, 1, 1), "yyyy-MM-dd") & "' and '" & _
-                                        Format(DateSerial(nudGodina.Value, 12, 31), "yyyy-MM-dd 23:59:59") & "'"
-                    pCmdI.ExecuteNonQuery()
+                    ' KnjigaPopisa holds no article, so a rebuild for one article keeps the year's rows:
+                    ' SrediKP below replaces the rows of the documents it posts again.
+                    If nudIDArtikla.Value = 0 Then
+                        pCmdI.CommandText = "Delete from KnjigaPopisa where MT=" & cboMT.SelectedValue & " and Godina =" & nudGodina.Value
+                        pCmdI.ExecuteNonQuery()
+                        ' Two deletes are needed. The first removes rows filed under the year whatever
+                        ' their Datum. This one removes rows dated inside the year whatever their
+                        ' Godina. The read-back after posting filters on Datum only, so leftovers from
+                        ' either side would be mixed into the new balance. Format treats ':' as the
+                        ' current culture's time separator, so the upper bound reads 23:59:59 only
+                        ' where that separator is ':'.
+                        pCmdI.CommandText = "Delete from KnjigaPopisa where MT=" & cboMT.SelectedValue & " and Datum between '" & _
+                                            Format(DateSerial(nudGodina.Value, 1, 1), "yyyy-MM-dd") & "' and '" & _
+                                            Format(DateSerial(nudGodina.Value, 12, 31), "yyyy-MM-dd 23:59:59") & "'"
+                        pCmdI.ExecuteNonQuery()
+                    End If
                     Dim pS_Artikal As String = ""
                     ' The article filter is appended only to the queries inside this all-locations
                     ' loop, and not to the two production queries. The single-location branch
                     ' below builds its queries without it. Since the read-back takes every book
-                    ' row of the year, a filtered rebuild leaves a book containing only that
-                    ' article's postings.
+                    ' row of the year, a filtered rebuild keeps the other documents' rows, and the
+                    ' documents it posts again carry only that article's amounts.
                     If nudIDArtikla.Value <> 0 Then pS_Artikal = " and IDArtikla=" & nudIDArtikla.Value
                     'PRIMKE ---------------------------------------------------------------------------------------------------------------------------------------------
                     lblStatus.Text = "PRIMKE"
@@ -457,8 +461,8 @@ Partial Public Class frmRegeneriranjeKP
                         Next
                     End If
                     ' This branch is taken only when no location so far has posted a document. The
-                    ' deletes have already run, so this location's book for the year stays empty
-                    ' and the loop moves on.
+                    ' deletes have already run (without an article), so this location's book for
+                    ' the year stays empty and the loop moves on.
                     If pKreirano = False Then
                         lblStatus.Text = "REGENERIRANJE KNJIGE POPISA ZAVRŠENO !"
                         Application.DoEvents()
