@@ -572,6 +572,117 @@ Public Class MainWindowJobsTests
     End Sub
 
     ''' <summary>
+    ''' Ažuriranje MPRPorezi: an insert that fails midway (a receipt with two lines numbered 1,
+    ''' where a tax line is unique per line and kind) leaves the receipt's old tax lines as they were.
+    ''' </summary>
+    <Fact>
+    Public Sub MprPorezi_AFailedRebuildKeepsTheOldTaxLines()
+        Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
+        Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
+        mStart.Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (1, 'KASA 1', 1); INSERT INTO Artikli (Porez, PP) VALUES (1, 0); " &
+                      "INSERT INTO MPRGlava (Datum, MT, Kasa, BezPoreza) VALUES ('" & Format(Date.Today, "yyyy-MM-dd") & " 12:00:00', 1, 1, 0); " &
+                      "INSERT INTO MPRStavke (ID, BrStavke, Kolicina, MPC, IDArtikla) SELECT (SELECT MAX(ID) FROM MPRGlava), 1, 1, 10, (SELECT MAX(ID) FROM Artikli) UNION ALL SELECT (SELECT MAX(ID) FROM MPRGlava), 1, 2, 10, (SELECT MAX(ID) FROM Artikli); " &
+                      "INSERT INTO MprPorezi (ID, BrStavke, VrstaPoreza, PorezID, Osnovica, Stopa, IznosPoreza) SELECT MAX(ID), 1, 0, 1, 999, 25, 249.75 FROM MPRGlava; " &
+                      "CREATE UNIQUE INDEX UQ_MprPorezi_Test ON MprPorezi (ID, BrStavke, VrstaPoreza)")
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_azur_mprporezi.PerformClick())
+        Try
+            Dim porezi As frmAzurirajMPRPorezi = ishod.Forme.OfType(Of frmAzurirajMPRPorezi)().Single()
+            porezi.cboMT.SelectedIndex = 0
+            porezi.cboKasa.SelectedIndex = 0
+            Dim azuriranje As Ishod = Ishod.Prati(Sub() porezi.btnAzuriraj2.PerformClick(), 300, DialogResult.Yes)
+            mIzlaz.WriteLine(azuriranje.ToString())
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM MprPorezi"))
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM MprPorezi WHERE Osnovica = 999"))
+        Finally
+            ishod.Zatvori()
+            mStart.Izvrsi("DROP INDEX UQ_MprPorezi_Test ON MprPorezi; DELETE FROM MprPorezi; DELETE FROM MPRStavke; DELETE FROM MPRGlava; DELETE FROM Artikli; DELETE FROM Brivovik")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Kopiranje kalkulacija: a copy that fails midway (two closed calculations of the source with
+    ''' the same year and number give the same new ID) leaves the target's calculations as they were.
+    ''' </summary>
+    <Fact>
+    Public Sub KopirajKalkulacije_AFailedCopyKeepsTheTargetsCalculations()
+        Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
+        Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
+        mStart.Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan, Vrsta) VALUES (2, 'MT 2', 1, 3); " &
+                      "INSERT INTO KalkulacijeG (MT, Godina, Broj, Zakljuceno) VALUES (1, 2026, 5, 1), (1, 2026, 5, 1), (2, 2026, 9, 1); " &
+                      "INSERT INTO KalkulacijeS (ID, RB, IDArtikla) SELECT ID, 1, 1 FROM KalkulacijeG")
+        Dim kopiranje As New frmKopirajKalkulacije
+        Dim ishod As Ishod = Ishod.Prati(Sub() kopiranje.Show())
+        Try
+            kopiranje.cboSMT.SelectedValue = 1L
+            kopiranje.cboNaMT.SelectedValue = 2L
+            Dim kopija As Ishod = Ishod.Prati(Sub() kopiranje.btnKopiraj.PerformClick(), 300, DialogResult.Yes)
+            mIzlaz.WriteLine(kopija.ToString())
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM KalkulacijeG WHERE MT = 2"))
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM KalkulacijeG WHERE MT = 2 AND Broj = 9"))
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM KalkulacijeS WHERE ID IN (SELECT ID FROM KalkulacijeG WHERE MT = 2)"))
+        Finally
+            ishod.Zatvori()
+            kopiranje.Dispose()
+            mStart.Izvrsi("DELETE FROM KalkulacijeS; DELETE FROM KalkulacijeG; DELETE FROM MT WHERE MT = 2")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Kopiranje happy hour opcija: a copy that fails midway on a register (the source register has
+    ''' one scheme from two times of one day, and the copy starts each at midnight, where a scheme's
+    ''' start is unique per register) leaves that register's rows as they were.
+    ''' </summary>
+    <Fact>
+    Public Sub HappyHourCopy_AFailedCopyKeepsTheTargetRegistersRows()
+        Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
+        Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
+        mStart.Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (1, 'KASA 1', 1), (2, 'KASA 2', 1); " &
+                      "INSERT INTO HH (ID, MT, Kasa, Aktivan, DatumOd, DatumDo) VALUES (7, 1, 1, 1, '2026-01-01 08:00:00', '2026-12-31'), (7, 1, 1, 1, '2026-01-01 16:00:00', '2026-12-31'), (5, 1, 2, 1, '2026-01-01', '2026-12-31'); " &
+                      "CREATE UNIQUE INDEX UQ_HH_Test ON HH (ID, MT, Kasa, DatumOd)")
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_happy_hour_kopiranje.PerformClick())
+        Try
+            Dim hh As frmKopiranjeHappyHour = ishod.Forme.OfType(Of frmKopiranjeHappyHour)().Single()
+            hh.cboMTSa.SelectedValue = 1L
+            hh.cboKasaSa.SelectedValue = 1
+            hh.cboMTNa.SelectedValue = 1L
+            GetType(frmKopiranjeHappyHour).GetMethod("cboMTNa_SelectedIndexChanged", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(hh, {hh.cboMTNa, EventArgs.Empty})
+            Dim kasa2 As DataGridViewRow = hh.dgvBrivovik.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("BrBrivovik").Value) = 2)
+            kasa2.Cells("OdabirKasa").Value = True
+            Dim kopija As Ishod = Ishod.Prati(Sub() hh.btnKopiraj.PerformClick(), 300, DialogResult.Yes)
+            mIzlaz.WriteLine(kopija.ToString())
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM HH WHERE MT = 1 AND Kasa = 2"))
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM HH WHERE MT = 1 AND Kasa = 2 AND ID = 5"))
+        Finally
+            ishod.Zatvori()
+            mStart.Izvrsi("DROP INDEX UQ_HH_Test ON HH; DELETE FROM HH; DELETE FROM Brivovik")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Ažuriranje knjige popisa for all MTs with an article number set: the article has no
+    ''' documents, and the book's other rows of the year stay.
+    ''' </summary>
+    <Fact>
+    Public Sub KnjigaPopisa_ARebuildForOneArticleKeepsTheOtherRows()
+        Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
+        Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
+        mStart.Izvrsi("INSERT INTO KnjigaPopisa (MT, Godina, RB, Datum, NazivDokumenta, BrojDokumenta, Zaduzenje, Razduzenje, Saldo, VrstaDok, IDDok) VALUES (1, " & Date.Today.Year & ", 1, '" & Date.Today.Year & "-01-02', 'KALKULACIJA', 3, 100, 0, 100, 2, 999)")
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_azuriranje_knjige_popisa.PerformClick())
+        Try
+            Dim kp As frmRegeneriranjeKP = ishod.Forme.OfType(Of frmRegeneriranjeKP)().Single()
+            kp.cboMT.SelectedIndex = 0
+            kp.nudIDArtikla.Value = 77777
+            Dim obnova As Ishod = Ishod.Prati(Sub() kp.btnKnjigaPopisa.PerformClick(), 300, DialogResult.Yes)
+            mIzlaz.WriteLine(obnova.ToString())
+            Assert.Empty(obnova.Greske)
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM KnjigaPopisa WHERE MT = 1 AND IDDok = 999"))
+        Finally
+            ishod.Zatvori()
+            mStart.Izvrsi("DELETE FROM KnjigaPopisa")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Happy hour kreiranje: a scheme clicked, then the next one highlighted and deleted with
     ''' Delete (answered Yes): the highlighted scheme goes with its items and activations, the
     ''' clicked one stays.
