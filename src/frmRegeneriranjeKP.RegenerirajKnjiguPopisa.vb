@@ -47,20 +47,18 @@ Partial Public Class frmRegeneriranjeKP
                     Dim pUkSaldo As Decimal = 0
                     ' KnjigaPopisa holds no article, so a rebuild for one article keeps the year's rows:
                     ' SrediKP below replaces the rows of the documents it posts again.
-                    If nudIDArtikla.Value = 0 Then
-                        pCmdI.CommandText = "Delete from KnjigaPopisa where MT=" & cboMT.SelectedValue & " and Godina =" & nudGodina.Value
-                        pCmdI.ExecuteNonQuery()
-                        ' Two deletes are needed. The first removes rows filed under the year whatever
-                        ' their Datum. This one removes rows dated inside the year whatever their
-                        ' Godina. The read-back after posting filters on Datum only, so leftovers from
-                        ' either side would be mixed into the new balance. Format treats ':' as the
-                        ' current culture's time separator, so the upper bound reads 23:59:59 only
-                        ' where that separator is ':'.
-                        pCmdI.CommandText = "Delete from KnjigaPopisa where MT=" & cboMT.SelectedValue & " and Datum between '" & _
-                                            Format(DateSerial(nudGodina.Value, 1, 1), "yyyy-MM-dd") & "' and '" & _
-                                            Format(DateSerial(nudGodina.Value, 12, 31), "yyyy-MM-dd 23:59:59") & "'"
-                        pCmdI.ExecuteNonQuery()
-                    End If
+                    pCmdI.CommandText = "Delete from KnjigaPopisa where MT=" & cboMT.SelectedValue & " and Godina =" & nudGodina.Value
+                    If nudIDArtikla.Value = 0 Then pCmdI.ExecuteNonQuery()
+                    ' Two deletes are needed. The first removes rows filed under the year whatever
+                    ' their Datum. This one removes rows dated inside the year whatever their
+                    ' Godina. The read-back after posting filters on Datum only, so leftovers from
+                    ' either side would be mixed into the new balance. Format treats ':' as the
+                    ' current culture's time separator, so the upper bound reads 23:59:59 only
+                    ' where that separator is ':'.
+                    pCmdI.CommandText = "Delete from KnjigaPopisa where MT=" & cboMT.SelectedValue & " and Datum between '" & _
+                                        Format(DateSerial(nudGodina.Value, 1, 1), "yyyy-MM-dd") & "' and '" & _
+                                        Format(DateSerial(nudGodina.Value, 12, 31), "yyyy-MM-dd 23:59:59") & "'"
+                    If nudIDArtikla.Value = 0 Then pCmdI.ExecuteNonQuery()
                     Dim pS_Artikal As String = ""
                     ' The article filter is appended only to the queries inside this all-locations
                     ' loop, and not to the two production queries. The single-location branch
