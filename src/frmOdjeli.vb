@@ -457,6 +457,10 @@ Public Class frmOdjeli
             Application.DoEvents()
             Exit Sub
         End If
+        ' Delete runs only on a loaded department, so it takes the right to change one (15), as save does.
+        If Not DozvolaOK(15&, gUserID, True) Then
+            Exit Sub
+        End If
         If DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4702, "Jeste li sigurni da želite brisati podatke za odjel ?"), ml_string(320, "Odjeli"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
 
 

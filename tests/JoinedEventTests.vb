@@ -598,6 +598,35 @@ Public Class JoinedEventTests
         Assert.Equal(1, CInt(Tablica("SELECT COUNT(*) FROM Odjeli WHERE Naziv = 'SLASTICE'").Rows(0)(0)))
     End Sub
 
+    ''' <summary>Odjeli: an operator with the right to add departments (14) but not to change them (15) deletes none.</summary>
+    <Fact>
+    Public Sub Odjeli_DeleteWithoutTheRightToChangeKeepsTheDepartment()
+        Izvrsi("INSERT INTO Odjeli (ID, Naziv, StraniNaziv, TipkaTekst, Sort, VanjskiID, Aktivan) VALUES (41, 'PECIVA', '', '', 0, '', 1)")
+        Izvrsi("INSERT INTO OperateriOpcije (IDOper, IDOpcijeOper) VALUES (8, 14)")
+        modSmartOffice.gUserID = 8
+        Dim f = Otvori(New frmOdjeli())
+        f.dgOdjeli.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("OdjelID").Value) = 41).Selected = True
+        f.Prikažiodjel()
+        Assert.Equal(41D, f.nudOdjelID.Value)
+        mOdgovor = DialogResult.Yes
+        Podigni(f.btnBrisi, "OnClick", EventArgs.Empty)
+        Assert.Equal(1, CInt(Tablica("SELECT COUNT(*) FROM Odjeli WHERE ID = 41").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Adresar: an operator with neither the right to add (17) nor to change (18) partners deletes none.</summary>
+    <Fact>
+    Public Sub Adresar_DeleteWithoutTheRightToChangeKeepsThePartner()
+        Izvrsi("INSERT INTO Adresar (NazivTvrtke) VALUES ('PARTNER ZA BRISANJE')")
+        Dim id = CLng(Tablica("SELECT ID FROM Adresar WHERE NazivTvrtke = 'PARTNER ZA BRISANJE'").Rows(0)(0))
+        modSmartOffice.gUserID = 9
+        Dim f = Otvori(New frmAdresar())
+        f.Prikazi(id)
+        Assert.Equal(CDec(id), f.nudID.Value)
+        mOdgovor = DialogResult.Yes
+        Podigni(f.btnBriši, "OnClick", EventArgs.Empty)
+        Assert.Equal(1, CInt(Tablica("SELECT COUNT(*) FROM Adresar WHERE ID = " & id).Rows(0)(0)))
+    End Sub
+
     ''' <summary>Odabir opcija gastro artikala closed by its window's close box: no group is chosen.</summary>
     <Fact>
     Public Sub OpcijeOdabir_ClosingTheWindowChoosesNoGroup()
