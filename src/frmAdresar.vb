@@ -895,6 +895,10 @@ Public Class frmAdresar
             Poruka(ml_string(3287, "MATIČNI PODACI SE DEFINIRAJU NA GLAVNOJ BAZI PODATAKA!"))
             Exit Sub
         End If
+        ' Delete takes the right to change a partner (18), as save does for a saved one.
+        If Not DozvolaOK(18, gUserID, True) Then
+            Exit Sub
+        End If
 
         If XtraMessageBox.Show(ml_string(3304, "Jeste li sigurni da želite obrisati partnera/kupca ?"), ml_string(560, "Adresar"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then Exit Sub
 
