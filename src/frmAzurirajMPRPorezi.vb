@@ -67,7 +67,6 @@ Public Class frmAzurirajMPRPorezi
         ' range is not cut off.
         cmd.CommandTimeout = 0
         Try
-            Call New SqlCommand("BEGIN TRAN", myConnection).ExecuteNonQuery()
             ' The delete and the inserts below run in one transaction, so a failure puts the old
             ' tax lines back.
             Call New SqlCommand("BEGIN TRAN", myConnection).ExecuteNonQuery()
