@@ -59,8 +59,8 @@ Public Class frmOdabirEmailAdrese
             If _mEmailTo = "" Then
                 XtraMessageBox.Show(ml_string(4694, "Nema odabranih primatelja !!"), ml_string(1659, "Odabir primatelja mail-a"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
-                Dim mNaslov As String = "Podaci [" + mNazivKorisnika + "]"
-                SendMail(_mBody, _mEmailTo, mNaslov, _mfilename, False)
+                Dim mNaslov As String = _mSubject
+                SendMail(_mBody, _mEmailTo, mNaslov, _mfilename, False, _mEmailCC)
 
                 DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()

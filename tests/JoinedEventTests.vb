@@ -345,6 +345,78 @@ Public Class JoinedEventTests
         Assert.True(f.rbNeaktivan.Checked AndAlso Not f.rbAktivan.Checked)
     End Sub
 
+    ''' <summary>
+    ''' A reader whose prefix is set as the second one (the first left empty): saving a new card
+    ''' stores the number without that prefix.
+    ''' </summary>
+    <Fact>
+    Public Sub LoyalityCard_SpremiStripsTheSecondPrefixWhenTheFirstIsEmpty()
+        SaveSetting("Bratenex", "OM", "MSRPrefix", "")
+        SaveSetting("Bratenex", "OM", "MSRPrefix2", "%B")
+        Dim f = Otvori(New frmLoyalityCard())
+        f.txtKartica.Text = "%B4455"
+        f.txtKorisnik.Text = "Ana"
+        f.btnSpremi.Enabled = True
+        f.btnSpremi.PerformClick()
+        Assert.Equal(1, Tablica("SELECT Kartica FROM LoyalityCard WHERE Kartica = '4455'").Rows.Count)
+        Assert.Equal(0, Tablica("SELECT Kartica FROM LoyalityCard WHERE Kartica = '%B4455'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub LoyalityCard_PostaviStripsTheSecondPrefixWhenTheFirstIsEmpty()
+        SaveSetting("Bratenex", "OM", "MSRPrefix", "")
+        SaveSetting("Bratenex", "OM", "MSRPrefix2", "%B")
+        Dim f = Otvori(New frmLoyalityCard())
+        f.txtKartica.Text = "%B6677"
+        f.Postavi()
+        Assert.Equal("6677", f.txtKartica.Text)
+    End Sub
+
+    ''' <summary>
+    ''' A click on a table's number only picks the table; a click on its delete button, answered
+    ''' Yes, deletes it.
+    ''' </summary>
+    <Fact>
+    Public Sub NaziviStolova_OnlyTheDeleteButtonDeletesTheTable()
+        Izvrsi("INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (57, 'KASA 57', 1); INSERT INTO StoloviNaziv_Def (MT, Kasa, Stol, Naziv) VALUES (1, 57, 5, 'TERASA 5')")
+        Try
+            Dim f = Otvori(New frmNaziviStolova())
+            f.cboMT.SelectedValue = 1L
+            ' The till is picked anew, so that its tables are listed.
+            f.cboKasa.SelectedIndex = -1
+            f.cboKasa.SelectedValue = 57
+            Application.DoEvents()
+            mOdgovor = DialogResult.Yes
+            f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells("Stol")
+            Podigni(f.DataGridView1, "OnClick", EventArgs.Empty)
+            Assert.Empty(mPoruke)
+            Assert.Equal(1, Tablica("SELECT Stol FROM StoloviNaziv_Def WHERE MT = 1 AND Kasa = 57").Rows.Count)
+            f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells("Brisi")
+            Podigni(f.DataGridView1, "OnClick", EventArgs.Empty)
+            Assert.Equal(0, Tablica("SELECT Stol FROM StoloviNaziv_Def WHERE MT = 1 AND Kasa = 57").Rows.Count)
+        Finally
+            Izvrsi("DELETE FROM StoloviNaziv_Def WHERE Kasa = 57; DELETE FROM Brivovik WHERE BrBrivovik = 57")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' An HID reader's code (hex) typed and left is converted once; entering and leaving the field
+    ''' again keeps the converted code.
+    ''' </summary>
+    <Fact>
+    Public Sub RepkaKartice_LeavingTheCodeAgainKeepsTheConvertedCode()
+        SaveSetting("Bratenex", "OM", "RFIDCitac", "3")
+        Dim f = Otvori(New frmRepkaKartice())
+        f.btnNoviUnos.PerformClick()
+        ' As typing leaves it: the text and its Modified flag.
+        f.txtSifra.Text = "1A"
+        f.txtSifra.Modified = True
+        Podigni(f.txtSifra, "OnLostFocus", EventArgs.Empty)
+        Assert.Equal("26", f.txtSifra.Text)
+        Podigni(f.txtSifra, "OnLostFocus", EventArgs.Empty)
+        Assert.Equal("26", f.txtSifra.Text)
+    End Sub
+
     <Fact>
     Public Sub PovratUGO_LoadListsTheSuppliers()
         Dim f = Otvori(New frmPovratUGO())
@@ -524,6 +596,35 @@ Public Class JoinedEventTests
         mOdgovor = DialogResult.Yes
         Podigni(f.btnSpremi, "OnClick", EventArgs.Empty)
         Assert.Equal(1, CInt(Tablica("SELECT COUNT(*) FROM Odjeli WHERE Naziv = 'SLASTICE'").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Odjeli: an operator with the right to add departments (14) but not to change them (15) deletes none.</summary>
+    <Fact>
+    Public Sub Odjeli_DeleteWithoutTheRightToChangeKeepsTheDepartment()
+        Izvrsi("INSERT INTO Odjeli (ID, Naziv, StraniNaziv, TipkaTekst, Sort, VanjskiID, Aktivan) VALUES (41, 'PECIVA', '', '', 0, '', 1)")
+        Izvrsi("INSERT INTO OperateriOpcije (IDOper, IDOpcijeOper) VALUES (8, 14)")
+        modSmartOffice.gUserID = 8
+        Dim f = Otvori(New frmOdjeli())
+        f.dgOdjeli.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("OdjelID").Value) = 41).Selected = True
+        f.Prikažiodjel()
+        Assert.Equal(41D, f.nudOdjelID.Value)
+        mOdgovor = DialogResult.Yes
+        Podigni(f.btnBrisi, "OnClick", EventArgs.Empty)
+        Assert.Equal(1, CInt(Tablica("SELECT COUNT(*) FROM Odjeli WHERE ID = 41").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Adresar: an operator with neither the right to add (17) nor to change (18) partners deletes none.</summary>
+    <Fact>
+    Public Sub Adresar_DeleteWithoutTheRightToChangeKeepsThePartner()
+        Izvrsi("INSERT INTO Adresar (NazivTvrtke) VALUES ('PARTNER ZA BRISANJE')")
+        Dim id = CLng(Tablica("SELECT ID FROM Adresar WHERE NazivTvrtke = 'PARTNER ZA BRISANJE'").Rows(0)(0))
+        modSmartOffice.gUserID = 9
+        Dim f = Otvori(New frmAdresar())
+        f.Prikazi(id)
+        Assert.Equal(CDec(id), f.nudID.Value)
+        mOdgovor = DialogResult.Yes
+        Podigni(f.btnBriši, "OnClick", EventArgs.Empty)
+        Assert.Equal(1, CInt(Tablica("SELECT COUNT(*) FROM Adresar WHERE ID = " & id).Rows(0)(0)))
     End Sub
 
     ''' <summary>Odabir opcija gastro artikala closed by its window's close box: no group is chosen.</summary>

@@ -121,6 +121,26 @@ Public Class OverviewScreenTests
         Assert.Equal(12D, CDec(dt.Rows(1)("Iznos")))
     End Sub
 
+    ''' <summary>Pregledi > Fin. pregled po smjenama: a receipt of two lines paid in cash and by card credits each payment type with its own amount.</summary>
+    <Fact>
+    Public Sub PregledPoSmjenamaFinCreditsEachPaymentTypeOfASplitReceiptWithItsOwnAmount()
+        NovaBaza()
+        Racun(1, "2026-03-02 12:00:00", "S1", 2, 5, 1)
+        Izvrsi("INSERT INTO MPRStavke (ID, Kolicina, IDArtikla, BrStavke, MPC, Iznos, NazivArtikla) SELECT MAX(ID), 1, " & Artikl("S2") & ", 2, 3, 3, 'S2' FROM MPRGlava")
+        Izvrsi("UPDATE MPRPlacanja SET Iznos = 6")
+        Izvrsi("INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum) SELECT MAX(ID), 2, 7, '2026-03-02 12:00:00' FROM MPRGlava")
+
+        Using pregled As New frmPregledPoSmjenamaFin
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 1L
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = KrajOzujka
+            pregled.btnPrikazi.PerformClick()
+            Dim dt As DataTable = CType(pregled.dgv2.DataSource, DataTable)
+            Assert.Equal({"Gotovina 6", "Kartice 7"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("NazivPlacanja") & " " & Format(r("IznosPlacanja"), "0.##")).OrderBy(Function(x) x).ToArray())
+        End Using
+    End Sub
+
     <Fact>
     Public Sub PregledStornoRacunaListsTheCancellingReceiptsAndTheirLines()
         NovaBaza()
@@ -179,6 +199,25 @@ Public Class OverviewScreenTests
         Assert.Equal("SOK", dt.Rows(0)("Naziv"))
         Assert.Equal(7D, CDec(dt.Rows(0)("Kolicina")))
         Assert.Equal(5D, CDec(dt.Rows(0)("MPC")))
+    End Sub
+
+    ''' <summary>Pregledi > Voditelj > Stanje skladišta: the differences saved for an article in two cost centres give one row with the chosen cost centre's difference.</summary>
+    <Fact>
+    Public Sub StanjeSkladistaShowsOnlyTheChosenCostCentresSavedDifference()
+        NovaBaza()
+        mod_sql_procedures.KreirajSQLProcedure(True)
+        modUpdateBaze.InventuraSkladistaZaliha(modSmartOffice.myConnection)
+        Izvrsi("INSERT INTO Z (Z, MT, Datum, DatumOtvaranja, DatumZatvaranja, Godina) VALUES (9, 1, '2026-03-01', '2026-03-01', '2026-03-01 22:00:00', 2026)")
+        Izvrsi("INSERT INTO InventuraSkladista (MT, DatumZaklj) VALUES (1, '2026-02-01'), (2, '2026-02-01')")
+        Izvrsi("INSERT INTO InventuraSkladistaZaliha (MT, IDArtikla, Zaliha) VALUES (1, " & Artikl("S1") & ", -2), (2, " & Artikl("S1") & ", 5)")
+
+        Using stanje As New frmStanjeSkladista
+            stanje.Show()
+            stanje.cboMT.SelectedValue = 1L
+            stanje.btnPrikazi.PerformClick()
+            Dim redovi = stanje.DataGridView2.Rows.Cast(Of DataGridViewRow).Where(Function(r) CLng(r.Cells("IDArtikla").Value) = Artikl("S1")).ToArray()
+            Assert.Equal({"-2"}, redovi.Select(Function(r) Format(r.Cells("Razlika").Value, "0.##")).ToArray())
+        End Using
     End Sub
 
     ''' <summary>A second catalog from the schema script, as a remote location; its row in UdaljeneKonekcije.</summary>
