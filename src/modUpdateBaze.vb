@@ -25,11 +25,12 @@ Partial Module modUpdateBaze
         ' step runs.
         Dim tmpDT As DataTable = SelectResult("select * from SmartVerzije", Nothing, True)
         ' Only the first eight characters of the executable name, upper-cased, choose which
-        ' version column is checked. Any other name leaves pokreni_sve as passed.
+        ' version column is checked; its major number (before the first dot of "major.minor.build")
+        ' is compared. Any other name leaves pokreni_sve as passed.
         If Mid(myEXEname.ToUpper, 1, 8) = "SMARTPOS" Then
-            If CInt(Mid(tmpDT.Rows(0)("SP"), 1, 1)) < 11 Or pokreni_sve = True Then pokreni_sve = True
+            If CInt(Split(tmpDT.Rows(0)("SP"), ".")(0)) < 11 Or pokreni_sve = True Then pokreni_sve = True
         ElseIf Mid(myEXEname.ToUpper, 1, 8) = "SMARTOFF" Then
-            If CInt(Mid(tmpDT.Rows(0)("SO"), 1, 1)) < 8 Or pokreni_sve = True Then pokreni_sve = True
+            If CInt(Split(tmpDT.Rows(0)("SO"), ".")(0)) < 8 Or pokreni_sve = True Then pokreni_sve = True
         End If
 
         xs = ""
