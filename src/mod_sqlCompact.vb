@@ -36,7 +36,7 @@ Module mod_sqlCompact
         If cn.State = ConnectionState.Closed Then cn.Open()
 
         ' The copy below runs on every call, not only when the database was just created. Config
-        ' has no key on id, so a repeated run adds a second copy of each row.
+        ' has no key on id, so the copy first empties it and a repeated run leaves one copy of each row.
         Dim myCat As ADODB.Connection
         myCat = New ADODB.Connection
         Dim tbl_userInfo As ADODB.Recordset
@@ -49,6 +49,8 @@ Module mod_sqlCompact
             ' 3 and 1 are the ADO values for a static cursor and a read-only lock; the source rows
             ' are only read forward once.
             oRs.Open("Select * from Config ", myCat, 3, 1)
+            cm.CommandText = "DELETE FROM Config"
+            cm.ExecuteNonQuery()
             Dim my_SQL As String = ""
             While Not oRs.EOF
                 ' The source column "user" fills the target column "username". Text values go
@@ -181,7 +183,7 @@ Module mod_sqlCompact
 
         If cn.State = ConnectionState.Closed Then cn.Open()
 
-        Dim sql As String = "select * from Config"
+        Dim sql As String = "select * from CoolPeople"
 
         Try
 

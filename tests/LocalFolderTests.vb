@@ -91,6 +91,50 @@ Public Class LocalFolderTests
         End Try
     End Sub
 
+    ''' <summary>SmartOffice.sdf made again from the local connection list holds each connection once.</summary>
+    <Fact>
+    Public Sub CreateCompactDatabaseAgainKeepsOneCopyOfEachConnection()
+        mSmartOfficeTalvenor = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "smart-" & Guid.NewGuid().ToString("N"))).FullName
+        Dim acc As New ADODB.Connection
+        acc.Open("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & mSmartOfficeTalvenor & "\SmartOffice.mdb;")
+        acc.Execute(IO.File.ReadAllText(Datoteka("src", "Baza", "SmartOffice.mdb.sql")))
+        For Each stupac In {"TSDC", "radniDir", "ArtiklUCjenik", "cjenik_podbroj"}
+            acc.Execute("ALTER TABLE Config ADD " & stupac & " int DEFAULT 0")
+        Next
+        acc.Execute("INSERT INTO Config (ID) VALUES (1)")
+        acc.Close()
+        Ishod.Prati(Sub()
+                        mod_sqlCompact.CreateCompactDatabase()
+                        mod_sqlCompact.CreateCompactDatabase()
+                    End Sub).Zatvori()
+        Dim cn As New System.Data.SqlServerCe.SqlCeConnection("DataSource=""" & mSmartOfficeTalvenor & "\SmartOffice.sdf""")
+        cn.Open()
+        Dim redovi = New System.Data.SqlServerCe.SqlCeCommand("select id from Config", cn).ExecuteResultSet(System.Data.SqlServerCe.ResultSetOptions.Scrollable)
+        Assert.True(redovi.Read())
+        Assert.False(redovi.Read())
+        cn.Close()
+    End Sub
+
+    ''' <summary>The rows LoadTable puts into SmartOffice.sdf of the working folder are read back without an error.</summary>
+    <Fact>
+    Public Sub ReadRecordsReadsTheRowsOfLoadTable()
+        Dim radni As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "smart-" & Guid.NewGuid().ToString("N"))).FullName
+        Try
+            Dim cs As String = "DataSource=""SmartOffice.sdf""; Password='x'"
+            Call New System.Data.SqlServerCe.SqlCeEngine(cs).CreateDatabase()
+            Dim ishod As Ishod = Ishod.Prati(Sub()
+                                                 mod_sqlCompact.CreateTable(cs)
+                                                 mod_sqlCompact.LoadTable()
+                                                 mod_sqlCompact.ReadRecords()
+                                             End Sub)
+            ishod.Zatvori()
+            Assert.Empty(ishod.Poruke)
+        Finally
+            Environment.CurrentDirectory = radni
+        End Try
+    End Sub
+
     ''' <summary>FileInUse only asks: a file that nobody holds open is still there afterwards.</summary>
     <Fact>
     Public Sub FileInUseKeepsAFileThatIsNotOpen()
