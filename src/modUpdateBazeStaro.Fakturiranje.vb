@@ -10,11 +10,11 @@ Partial Module modUpdateBazeStaro
 
         ' The connection is used as given and is never opened or closed here, so the caller passes
         ' an open connection and keeps ownership. With Nothing, the first ExecuteNonQuery throws,
-        ' the Catch swallows it, and the schema is left unchanged.
+        ' the Catch shows it, and the schema is left unchanged.
         myCommand_ = New SqlClient.SqlCommand("", myConnection)
         ' Zero means no time limit, since ALTER on large tables and the year UPDATE can run long.
         myCommand_.CommandTimeout = 0
-        ' Any exception ends the method with no report. Each ExecuteNonQuery commits on its own,
+        ' Any exception ends the method and is shown. Each ExecuteNonQuery commits on its own,
         ' so earlier steps stay applied, and the guards let a later run pick up where this one
         ' stopped.
         Try
@@ -302,15 +302,15 @@ Partial Module modUpdateBazeStaro
 
 
         Catch ex As Exception
-
+            XtraMessageBox.Show("GREŠKA PRI AŽURIRANJU BAZE." & vbCrLf & ex.Message, "UPDATE BAZE", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
 
     ''' <summary>
     ''' Creates Artikli_Pretvorba and adds IDArtiklaUlaz to ProizvodnjaS and MedjusklS. It has its
-    ''' own command and Try, so a failure here leaves Fakturiranje's work in place and silently
-    ''' skips the later steps of this method.
+    ''' own command and Try, so a failure here leaves Fakturiranje's work in place, skips the later
+    ''' steps of this method and is shown.
     ''' </summary>
     Public Sub Artikli_Pretvorba(Optional ByVal myConnection As SqlClient.SqlConnection = Nothing)
 
@@ -348,7 +348,7 @@ Partial Module modUpdateBazeStaro
             myCommand_.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            XtraMessageBox.Show("GREŠKA PRI AŽURIRANJU BAZE." & vbCrLf & ex.Message, "UPDATE BAZE", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -356,7 +356,7 @@ Partial Module modUpdateBazeStaro
 
     ''' <summary>
     ''' Adds RealDatumZaklj and RealDatumStorno, in pairs, to each stock document head table. An
-    ''' error stops the remaining tables without a report. A rerun completes them, since columns
+    ''' error stops the remaining tables and is shown. A rerun completes them, since columns
     ''' already added are skipped.
     ''' </summary>
     Public Sub RealDatum(Optional ByVal myConnection As SqlClient.SqlConnection = Nothing)
@@ -453,7 +453,7 @@ Partial Module modUpdateBazeStaro
 
 
         Catch ex As Exception
-
+            XtraMessageBox.Show("GREŠKA PRI AŽURIRANJU BAZE." & vbCrLf & ex.Message, "UPDATE BAZE", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
