@@ -278,8 +278,10 @@ Partial Module modUpdateBazeStaro
 
         ' Truncating before inserting makes each run leave exactly the five listed rows, so the
         ' fixed IDs below never collide with old rows. TRUNCATE fails on a table referenced by a
-        ' foreign key; then none of the inserts in this block run.
+        ' foreign key; then none of the inserts in this block run, the transaction puts back the
+        ' rows already removed, and the error is shown.
         Try
+            Call New SqlClient.SqlCommand("BEGIN TRAN", myConnection).ExecuteNonQuery()
             instruction = "TRUNCATE TABLE Jezici"
             SqlKomanda.CommandText = instruction
             SqlKomanda.ExecuteNonQuery()
@@ -304,8 +306,11 @@ Partial Module modUpdateBazeStaro
                           " INSERT INTO Drzave ( ID, Drzava ) Values ( 4, 'US - United States')"
             SqlKomanda.CommandText = instruction
             SqlKomanda.ExecuteNonQuery()
+            Call New SqlClient.SqlCommand("COMMIT", myConnection).ExecuteNonQuery()
 
         Catch ex As Exception
+            If myConnection IsNot Nothing AndAlso myConnection.State = ConnectionState.Open Then Call New SqlClient.SqlCommand("IF @@TRANCOUNT > 0 ROLLBACK", myConnection).ExecuteNonQuery()
+            XtraMessageBox.Show("GREŠKA PRI AŽURIRANJU BAZE." & vbCrLf & ex.Message, "UPDATE BAZE", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
