@@ -717,4 +717,27 @@ Public Class MainWindowJobsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Ažuriranje IRE: a closed wholesale invoice of 3 at 10.00 with 2.50 tax per unit is stored
+    ''' with its amount 37.50 and its tax 7.50.
+    ''' </summary>
+    <Fact>
+    Public Sub AzurirajIRE_AWholesaleInvoiceStoresTheTaxOfItsWholeQuantity()
+        Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
+        Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
+        mStart.Izvrsi("INSERT INTO VPRGlava (MT, Godina, Broj, PartnerID, Zakljuceno, Storno, Datum) VALUES (1, " & Date.Today.Year & ", 1, 1, 1, 0, '" & Format(Date.Today, "yyyy-MM-dd") & "'); " &
+                      "INSERT INTO VPRStavke (ID, BrStavke, Kolicina, PDVIznos, FakturnaCijena) SELECT MAX(ID), 1, 3, 2.5, 10 FROM VPRGlava")
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_azuriranje_ira.PerformClick())
+        Try
+            Dim ire As frmAzurirajIRE = ishod.Forme.OfType(Of frmAzurirajIRE)().Single()
+            ire.cboMT.SelectedValue = 1L
+            Dim azuriranje As Ishod = Ishod.Prati(Sub() ire.btnAzuriraj.PerformClick(), 300, DialogResult.Yes)
+            mIzlaz.WriteLine(azuriranje.ToString())
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM UreIre WHERE VrstaDokumenta = 1 AND Iznos = 37.5 AND PDV = 7.5"))
+        Finally
+            ishod.Zatvori()
+            mStart.Izvrsi("DELETE FROM UreIre; DELETE FROM VPRStavke; DELETE FROM VPRGlava")
+        End Try
+    End Sub
+
 End Class
