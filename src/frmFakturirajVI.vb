@@ -128,6 +128,9 @@ Public Class frmFakturirajVI
                     Exit Sub
                 End If
                 Try
+                    ' The deletes and the new invoices below run in one transaction, so a failure puts
+                    ' the old invoices back. MprGlava is read within it, on myConnection.
+                    Call New SqlCommand("BEGIN TRAN", myConnection).ExecuteNonQuery()
                     sqlsql = "DELETE FROM MPRPlacanja where ID in ( Select ID from MPRGlava where MT=" & MT &
                     " and BrojR1<>0 and Kupac=" & mIDPartnera &
                     " and MTFakture<>0 and Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") &
@@ -162,6 +165,7 @@ Public Class frmFakturirajVI
                     cmdcmd.CommandText = sqlsql
                     cmdcmd.ExecuteNonQuery()
                 Catch ex As Exception
+                    If myConnection.State = ConnectionState.Open Then Call New SqlCommand("IF @@TRANCOUNT > 0 ROLLBACK", myConnection).ExecuteNonQuery()
                     XtraMessageBox.Show(MLString.ml_string(3800, "GREŠKA PRI BRISANJU VEĆ FAKTURIRANIH RAČUNA U ZADANOM PERIODU ZA KUPCA ") + lblKupac.Text + vbCrLf & vbCrLf & ex.Message, MLString.ml_string(3382, "GREŠKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End Try
@@ -174,6 +178,7 @@ Public Class frmFakturirajVI
                         Exit Sub
                     End If
                     Try
+                        Call New SqlCommand("BEGIN TRAN", myConnection).ExecuteNonQuery()
                         sqlsql = "DELETE FROM MPRPlacanja where ID in ( Select ID from MPRGlava where MT=" & MT &
                         " and BrojR1<>0 and Kupac=" & mIDPartnera &
                         " and MTFakture<>0 and Datum between '" & Format(dtpDatumOd.Value, "yyyy-MM-dd 00:00:00") &
@@ -208,11 +213,14 @@ Public Class frmFakturirajVI
                         cmdcmd.CommandText = sqlsql
                         cmdcmd.ExecuteNonQuery()
                     Catch ex As Exception
+                        If myConnection.State = ConnectionState.Open Then Call New SqlCommand("IF @@TRANCOUNT > 0 ROLLBACK", myConnection).ExecuteNonQuery()
                         XtraMessageBox.Show(MLString.ml_string(3800, "GREŠKA PRI BRISANJU VEĆ FAKTURIRANIH RAČUNA U ZADANOM PERIODU ZA KUPCA ") + lblKupac.Text + vbCrLf & vbCrLf & ex.Message, MLString.ml_string(3382, "GREŠKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit Sub
                     End Try
                 End If
             End If
+            ' Where nothing was deleted, the transaction starts here.
+            Call New SqlCommand("IF @@TRANCOUNT = 0 BEGIN TRAN", myConnection).ExecuteNonQuery()
 
             Dim Dan As Date
             Dim Brojevi() As Object
@@ -246,7 +254,7 @@ Public Class frmFakturirajVI
                 TRacuniG = Nothing
                 TRacuniG = modSmartOffice.SelectResultThread("Select Max(BrojR1) as R1 from RacuniG where Godina=" & Year(ZBO_Datum(MT)) & " and MT=" & MT)
                 If IsDBNull(TRacuniG.Rows(0)("R1")) Then
-                    TRacuniG = modSmartOffice.SelectResultThread("Select Max(BrojR1) as R1 from MprGlava where Godina=" & Year(ZBO_Datum(MT)) & " and MT=" & MT)
+                    TRacuniG = modSmartOffice.SelectResult("Select Max(BrojR1) as R1 from MprGlava where Godina=" & Year(ZBO_Datum(MT)) & " and MT=" & MT, Nothing, True)
 
                     If IsDBNull(TRacuniG.Rows(0)("R1")) Then
                         Br = 1
@@ -255,7 +263,7 @@ Public Class frmFakturirajVI
                     End If
                 Else
                     If TRacuniG.Rows(0)("R1") = 0 Then
-                        TRacuniG = modSmartOffice.SelectResultThread("Select Max(BrojR1) as R1 from MprGlava where Godina=" & Year(ZBO_Datum(MT)) & " and  MT=" & MT)
+                        TRacuniG = modSmartOffice.SelectResult("Select Max(BrojR1) as R1 from MprGlava where Godina=" & Year(ZBO_Datum(MT)) & " and  MT=" & MT, Nothing, True)
                         If IsDBNull(TRacuniG.Rows(0)("R1")) Then
                             Br = 1
                         Else
@@ -274,7 +282,7 @@ Public Class frmFakturirajVI
                 End If
                 If BrFakture = 1 Then
                     sql = "SELECT MAX(BrRacuna) AS Broj FROM MprGlava WHERE MT = " & MT & " AND Kasa = " & mKasaID & " and Godina=" & Dan.Year
-                    TBrRacuna = modSmartOffice.SelectResultThread(sql)
+                    TBrRacuna = modSmartOffice.SelectResult(sql, Nothing, True)
                     If IsDBNull(TBrRacuna.Rows(0)("Broj")) Then
                         BrFakture = 1
                     Else
@@ -363,12 +371,14 @@ Public Class frmFakturirajVI
                 Next
 IdiNaSljedeciDan:
             Next
+            Call New SqlCommand("COMMIT", myConnection).ExecuteNonQuery()
             XtraMessageBox.Show(MLString.ml_string(3802, "VIRMANSKI RAČUNI USPJEŠNO KREIRANI"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
             frmPregledVirmanskihRacuna.rbNefakturirano.Checked = True
             frmPregledVirmanskihRacuna.PrikaziNew(0)
             frmPregledVirmanskihRacuna.SrediGrid()
             Me.Close()
         Catch ex As Exception
+            If myConnection.State = ConnectionState.Open Then Call New SqlCommand("IF @@TRANCOUNT > 0 ROLLBACK", myConnection).ExecuteNonQuery()
             XtraMessageBox.Show(MLString.ml_string(3803, "VIRMANSKI RAČUNI NISU KREIRANI") + vbCrLf & vbCrLf & ex.Message, MLString.ml_string(3382, "GREŠKA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -380,7 +390,7 @@ IdiNaSljedeciDan:
 
         Try
             sql = "SELECT MAX(Z) AS Max FROM MprGlava WHERE MT = " & myTable.Rows(0)("mt") & " AND Kasa = " & cboKasaZaFakturu.SelectedValue & " and godina=" & Godina
-            tabela = modSmartOffice.SelectResultThread(sql)
+            tabela = modSmartOffice.SelectResult(sql, Nothing, True)
 
             If IsDBNull(tabela.Rows(0)("Max")) Then
                 zadnji = 0

@@ -740,4 +740,40 @@ Public Class MainWindowJobsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Fakturiranje VI: making the month's invoices again for a customer fails at a line whose
+    ''' article has no tax set; the customer's earlier invoice stays and no new one is left.
+    ''' </summary>
+    <Fact>
+    Public Sub FakturirajVI_AFailedRunKeepsTheEarlierInvoice()
+        Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
+        Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
+        mStart.Izvrsi("UPDATE Z SET Otvoreno=1 WHERE Z=1 AND MT=1; INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (1, 'KASA 1', 1); INSERT INTO VrstePlacanja (ID, Vrsta) VALUES (9, 3); " &
+                      "INSERT INTO MPRGlava (Datum, MT, Kasa, Godina, Kupac, BrojR1, MTFakture) VALUES ('" & Format(Date.Today, "yyyy-MM-dd") & " 12:00:00', 1, 1, " & Date.Today.Year & ", 1, 5, 1)")
+        Dim kupac As New DataTable
+        For Each c In {"NazivMT", "NazivTvrtke", "Stol", "Porez", "Rabat", "MT", "KasaFaktura", "KasaCjenika", "Operater", "IDPartner"}
+            kupac.Columns.Add(c)
+        Next
+        kupac.Rows.Add("MT 1", "KUPAC 1", 1, 1, 0, 1, 1, 1, 1, 1)
+        Dim stavke As New DataTable
+        For Each c In {"MT", "Datum", "IDArtikla", "Naziv", "Kolicina", "Rabat", "MPC", "Iznos", "Vrsta", "Ambalaza", "Porez", "Porez2", "PP"}
+            stavke.Columns.Add(c, If(c = "Datum", GetType(Date), If(c = "Naziv", GetType(String), GetType(Decimal))))
+        Next
+        stavke.Rows.Add(1, Date.Today, 1, "KAVA", 2, 0, 10, 20, 0, 0, 0, 0, 0)
+        Dim fakturiranje As New frmFakturirajVI(kupac)
+        Dim ishod As Ishod = Ishod.Prati(Sub() fakturiranje.Show())
+        Try
+            fakturiranje.dgv.DataSource = stavke
+            Dim racuni As Ishod = Ishod.Prati(Sub() fakturiranje.btnKreirajRacune.PerformClick(), 300, DialogResult.Yes)
+            mIzlaz.WriteLine(racuni.ToString())
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM MPRGlava"))
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM MPRGlava WHERE BrojR1 = 5"))
+            Assert.Equal(0, Broj("SELECT COUNT(*) FROM MPRStavke"))
+        Finally
+            ishod.Zatvori()
+            fakturiranje.Dispose()
+            mStart.Izvrsi("DELETE FROM MPRPlacanja; DELETE FROM MPRNorm; DELETE FROM MPRStavke; DELETE FROM MPRGlava; DELETE FROM VrstePlacanja WHERE ID = 9; DELETE FROM Brivovik")
+        End Try
+    End Sub
+
 End Class
