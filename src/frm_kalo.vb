@@ -37,6 +37,9 @@ Public Class frm_kalo
 
 
             MyCommand = New SqlClient.SqlCommand("", myConnection)
+            ' The header, the delete and the inserts below run in one transaction, so a failure
+            ' puts the document back as it was.
+            Call New SqlClient.SqlCommand("BEGIN TRAN", myConnection).ExecuteNonQuery()
 
             MySql = ""
             idDok = 0
@@ -88,6 +91,7 @@ Public Class frm_kalo
                 MyCommand.CommandText = MySql
                 MyCommand.ExecuteNonQuery()
             Next
+            Call New SqlClient.SqlCommand("COMMIT", myConnection).ExecuteNonQuery()
 
             ' nudIDKala holds the current document ID. Closing, printing and header update all act
             ' on it.
@@ -98,6 +102,7 @@ Public Class frm_kalo
             Poruka("Podaci spremljeni !")
 
         Catch ex As Exception
+            If myConnection.State = ConnectionState.Open Then Call New SqlClient.SqlCommand("IF @@TRANCOUNT > 0 ROLLBACK", myConnection).ExecuteNonQuery()
             poruka_radim(True, "", "")
             XtraMessageBox.Show("Error" & vbLf & ex.Message, "Uuups", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

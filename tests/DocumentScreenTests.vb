@@ -1151,6 +1151,31 @@ Public Class DocumentScreenTests
         End Try
     End Sub
 
+    ''' <summary>Obračun kala: a save whose second item has no consumption fails and leaves the saved items as they were.</summary>
+    <Fact>
+    Public Sub KaloSaveThatFailsKeepsTheSavedItems()
+        Dim stavke As New DataTable()
+        For Each c In {"idartikla", "idkala", "utrosak", "postotak", "kalo", "porez"}
+            stavke.Columns.Add(c)
+        Next
+        NaEkranu(Of frm_kalo)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                f.dtpPeriodDo.Value = Date.Today
+                f.dtpDatum.Value = Date.Today
+                stavke.Rows.Add(Artikl("S1"), 1, "10", "2", "0.2", 1)
+                f.dg_kalo.DataSource = stavke
+                f.btnSpremi.PerformClick()
+                stavke.Rows(0)("kalo") = "0.5"
+                stavke.Rows.Add(Artikl("S2"), 1, "", "2", "0.2", 1)
+                f.btnSpremi.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Assert.True(0.2D = CDec(Vrijednost("SELECT SUM(Kolicina) FROM KaloS")), ishod.ToString())
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub DevizniVpRacunWritesItsDeliveryNoteLineAtTheSameRateAsTheInvoiceLine()
         Dim id As Long
