@@ -26,10 +26,10 @@ Module modRT
         ' Here RTIzlaz is read as the full path of one export file, not a folder.
         direktorij = GetSetting("Bratenex", "OM", "RTIzlaz", "D:\Marin\Formula")
 
+        Dim readerS As IO.StreamReader = Nothing
         Try
             If IO.File.Exists(direktorij) Then ' Da li postoji file
 
-                Dim readerS As IO.StreamReader
 
                 Dim strLine As String
 
@@ -242,6 +242,8 @@ Module modRT
             End If
         Catch ex As Exception
             Return False
+        Finally
+            If readerS IsNot Nothing Then readerS.Close()
         End Try
 
 
@@ -265,6 +267,7 @@ Module modRT
         ' Here RTIzlaz names a folder, and every *.txt file in it is read.
         direktorij = GetSetting("Bratenex", "OM", "RTIzlaz", "D:\Marin\Formula")
 
+        Dim readerS As IO.StreamReader = Nothing
         Try
             Dim retD As IO.DirectoryInfo
             Dim aryFi As IO.FileInfo()
@@ -275,7 +278,6 @@ Module modRT
             ' nothing and returns True.
             If IO.Directory.Exists(direktorij) Then ' Da li postoji DirectoryIO
 
-                Dim readerS As IO.StreamReader
 
                 Dim strLine As String
 
@@ -438,6 +440,8 @@ Module modRT
             End If
         Catch ex As Exception
             Return False
+        Finally
+            If readerS IsNot Nothing Then readerS.Close()
         End Try
 
 
@@ -460,10 +464,10 @@ Module modRT
         godina = Date.Now.Year
         direktorij = GetSetting("Bratenex", "OM", "RTIzlaz", "D:\Marin\Formula")
 
+        Dim readerS As IO.StreamReader = Nothing
         Try
             If IO.File.Exists(direktorij) Then ' Da li postoji file 
 
-                Dim readerS As IO.StreamReader
 
                 Dim strLine As String
 
@@ -649,6 +653,8 @@ Module modRT
 
         Catch ex As Exception
             Return False
+        Finally
+            If readerS IsNot Nothing Then readerS.Close()
         End Try
 
     End Function
@@ -671,10 +677,10 @@ Module modRT
         godina = Date.Now.Year
         direktorij = GetSetting("Bratenex", "OM", "RTIzlaz", "D:\Marin\Formula")
 
+        Dim readerS As IO.StreamReader = Nothing
         Try
             If IO.File.Exists(direktorij) Then ' Da li postoji file 
 
-                Dim readerS As IO.StreamReader
 
                 Dim strLine As String
 
@@ -845,6 +851,8 @@ Module modRT
             End If
         Catch ex As Exception
             Return False
+        Finally
+            If readerS IsNot Nothing Then readerS.Close()
         End Try
 
     End Function
@@ -869,10 +877,10 @@ Module modRT
         ' has this name, so it is not read twice.
         direktorij = mSmartOfficeTalvenor & "\PT-90\GET\Dok.txt"
 
+        Dim readerS As IO.StreamReader = Nothing
         Try
             If IO.File.Exists(direktorij) Then
 
-                Dim readerS As IO.StreamReader
 
                 Dim strLine As String
 
@@ -1048,6 +1056,8 @@ Module modRT
 
         Catch ex As Exception
             Return False
+        Finally
+            If readerS IsNot Nothing Then readerS.Close()
         End Try
     End Function
 

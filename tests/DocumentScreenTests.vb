@@ -1176,6 +1176,21 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>Terminal import (Formula nova): a line without a quantity fails the import and leaves the file closed.</summary>
+    <Fact>
+    Public Sub FormulaNovaThatFailsClosesTheFile()
+        Dim datoteka As String = IO.Path.GetTempFileName()
+        Try
+            IO.File.WriteAllText(datoteka, "3850001" & vbCrLf)
+            SaveSetting("Bratenex", "OM", "RTIzlaz", datoteka)
+            SaveSetting("Bratenex", "OM", "RTVerzija", "1")
+            Assert.False(modRT.FormulaNova(1))
+            IO.File.WriteAllText(datoteka, "3850001      1" & vbCrLf)
+        Finally
+            IO.File.Delete(datoteka)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DevizniVpRacunWritesItsDeliveryNoteLineAtTheSameRateAsTheInvoiceLine()
         Dim id As Long
