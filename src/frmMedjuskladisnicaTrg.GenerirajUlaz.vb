@@ -162,6 +162,9 @@ Partial Public Class frmMedjuskladisnicaTrg
             "@UserOrg,'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "'," & _
             ZBO_Z(cboDopremno.SelectedValue) & ",0,0," & nudIDMed.Value & ") ; SET IDENTITY_INSERT MedjuSklG OFF "
 
+            ' The header and the lines below run in one transaction, so a failure leaves no
+            ' incomplete document behind.
+            Call New SqlClient.SqlCommand("BEGIN TRAN", myConnection).ExecuteNonQuery()
             cmBrGlave.CommandText = GlavaBRKomanda
             cmBrGlave.Parameters.AddWithValue("@Napomena", txtNapomena.Text)
             ' UserOrg records the current Windows user name.
@@ -187,11 +190,13 @@ Partial Public Class frmMedjuskladisnicaTrg
                 cmBrGlave.CommandText = StavkeKomanda
                 cmBrGlave.ExecuteNonQuery()
             Next
+            Call New SqlClient.SqlCommand("COMMIT", myConnection).ExecuteNonQuery()
             ' The document is closed only after the header and all lines have been inserted. The
             ' lines need the header's ID to exist first.
             ZakljuciMedjuskladisnicu(LongBRDok, False, True, chkKonsignacija.Checked)
 
         Catch ex As Exception
+            If myConnection.State = ConnectionState.Open Then Call New SqlClient.SqlCommand("IF @@TRANCOUNT > 0 ROLLBACK", myConnection).ExecuteNonQuery()
             nudSpremanje = False
             DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(4575, "GREŠKA PRI KREIRANJU TRGOVAČKOG MEĐUSKLADIŠNOG ULAZA"), ml_string(4570, "TRGOVAČKA MEĐUSKLADIŠNICA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
