@@ -110,7 +110,7 @@ Module modVI_Postavke
         Dim dt_stat As New DataTable
         '1. Popunjavam header
         dt_Template = NapuniPristigleVI_glave(0)
-        If dt_Template.Rows.Count > 0 Then VI_Dohvati_Jupiter_H = True
+        If dt_Template IsNot Nothing AndAlso dt_Template.Rows.Count > 0 Then VI_Dohvati_Jupiter_H = True
     End Function
     Public Function VI_Dohvati_proxy_H(ByVal clVI As clsVanjskiInterface) As Boolean
         VI_Dohvati_proxy_H = False
@@ -120,7 +120,7 @@ Module modVI_Postavke
         Dim dt_stat As New DataTable
         '1. Popunjavam header
         dt_Template = NapuniPristigleVI_glave(0)
-        If dt_Template.Rows.Count > 0 Then VI_Dohvati_proxy_H = True
+        If dt_Template IsNot Nothing AndAlso dt_Template.Rows.Count > 0 Then VI_Dohvati_proxy_H = True
         Return VI_Dohvati_proxy_H
     End Function
     Public Sub VI_Dohvat_SmartB2B(ByVal clVI As clsVanjskiInterface)

@@ -521,6 +521,17 @@ Partial Public Class StoredProcedureTests
             End Sub)
     End Sub
 
+    ''' <summary>With no MT to ask for, the outside system's heads are none and the check says so instead of failing.</summary>
+    <Fact>
+    Public Sub VIProxyHeadsOfNoMTAreNone()
+        NaPunojBazi(
+            Sub()
+                modSmartOffice.OvaBaza.MTOveBaze = Nothing
+                SaveSetting("Bratenex", "OM", "DefMT", "")
+                Assert.False(modVI_Postavke.VI_Dohvati_proxy_H(Nothing))
+            End Sub)
+    End Sub
+
     ''' <summary>
     ''' The loyalty card goes to the loyalty server as XML of its row, and the invoicing of VI sales
     ''' reads per day what the partner sold of the supplier's articles, mapped to the supplier's
