@@ -91,9 +91,8 @@ Partial Public Class frmLoyalityCard
 
             If rbLoyalityCard.Checked = True And Not txtKorisnik.Text = "" Then
                 If dtLoyOwner.Rows.Count > 0 Then
-                    ' Takes the owner ID from column index 2 of the selected owner grid row. This
-                    ' assumes that row is the owner whose name is in txtKorisnik.
-                    id_vlasnika = Me.dgLoyalityOwner.SelectedRows.Item(0).Cells(2).Value
+                    ' Takes the ID of the owner whose name is in txtKorisnik.
+                    id_vlasnika = dtLoyOwner.Rows(0).Item("LoyKorisnikID")
                     sqlCommand = " UPDATE LoyalityCardOwner set PTT=" & Me.nudPTT.Value & ", Grad=@Grad, AdresaKorisnika=@Adresa, EmailKorisnika=@Email, OIBKorisnika=@OIB where LoyKorisnikID=" & id_vlasnika
 
                     command.CommandText = sqlCommand

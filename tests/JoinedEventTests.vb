@@ -372,6 +372,23 @@ Public Class JoinedEventTests
         Assert.Equal("6677", f.txtKartica.Text)
     End Sub
 
+    ''' <summary>A new card for an owner already on file, with no owner row selected in the grid, is saved and linked to that owner.</summary>
+    <Fact>
+    Public Sub LoyalityCard_ANewCardOfAKnownOwnerIsLinkedToThatOwner()
+        Izvrsi("INSERT INTO LoyalityCardOwner (NazivLoyKorisnik, PTT, Grad, Adresakorisnika, EmailKorisnika, OIBKorisnika, Aktivan, RazlogNeaktivnosti, Napomena, VlasnikID) VALUES ('Vlasnik 49', '', '', '', '', '', 1, '', '', 0)")
+        Dim vlasnik = CLng(Tablica("SELECT LoyKorisnikID FROM LoyalityCardOwner WHERE NazivLoyKorisnik = 'Vlasnik 49'").Rows(0)(0))
+        Dim f = Otvori(New frmLoyalityCard())
+        f.btnNoviUnos.PerformClick()
+        f.txtKartica.Text = "4949"
+        f.txtKorisnik.Text = "Vlasnik 49"
+        f.dgLoyalityOwner.ClearSelection()
+        f.btnSpremi.PerformClick()
+        Dim dt = Tablica("SELECT KorisnikID FROM LoyalityCard WHERE Kartica = '4949'")
+        Assert.True(dt.Rows.Count = 1, String.Join(" | ", mPoruke))
+        Assert.Equal(vlasnik, CLng(dt.Rows(0)(0)))
+    End Sub
+
+
     ''' <summary>
     ''' A click on a table's number only picks the table; a click on its delete button, answered
     ''' Yes, deletes it.
