@@ -57,8 +57,7 @@ Partial Public Class frmLoyalityCard
             End If
 
         End If
-        ' Nothing is left selected. dgLoyality_Click reads SelectedRows(0), so it relies on the
-        ' user having selected a row.
+        ' Nothing is left selected. dgLoyality_Click does nothing until the user selects a row.
         dgLoyalityOwner.ClearSelection()
         dgLoyalityCard.ClearSelection()
     End Sub
@@ -332,7 +331,7 @@ Partial Public Class frmLoyalityCard
         End Try
     End Sub
     Private Sub dgLoyality_Click(sender As Object, e As EventArgs) Handles dgLoyalityCard.Click
-        If dgLoyalityCard.RowCount = 0 Then Exit Sub
+        If dgLoyalityCard.SelectedRows.Count = 0 Then Exit Sub
         ' Closes the reader port before a card picked from the grid is loaded.
         CloseMySerialPort()
         txtKartica.Text = dgLoyalityCard.SelectedRows(0).Cells("Kartica").Value

@@ -388,6 +388,17 @@ Public Class JoinedEventTests
         Assert.Equal(vlasnik, CLng(dt.Rows(0)(0)))
     End Sub
 
+    ''' <summary>A click on the group list while no group is selected (as after it is loaded) leaves the form as it is.</summary>
+    <Fact>
+    Public Sub LoyalityCard_AClickOnTheCardGridWithNoRowSelectedChangesNothing()
+        Izvrsi("INSERT INTO LoyalityCard (Kartica, NazivKorisnika, Aktivan, IsGrupa) VALUES ('G50', 'GRUPA 50', 1, 1)")
+        Dim f = Otvori(New frmLoyalityCard())
+        f.rbLoyalityGrupe.Checked = True
+        Application.DoEvents()
+        f.dgLoyalityCard.ClearSelection()
+        Podigni(f.dgLoyalityCard, "OnClick", EventArgs.Empty)
+        Assert.Equal("", f.txtKartica.Text)
+    End Sub
 
     ''' <summary>
     ''' A click on a table's number only picks the table; a click on its delete button, answered
