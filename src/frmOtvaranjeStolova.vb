@@ -393,6 +393,11 @@ Public Class frmOtvaranjeStolova
         ' Column index 2 is the printer button column, the third column added to each grid. An
         ' empty result means no printer was chosen, and nothing is saved.
         If e.ColumnIndex = 2 Then
+            If Not OvaBaza.IsGlavna Then
+                Poruka(MLString.ml_string(3287, "MATIČNI PODACI SE DEFINIRAJU NA GLAVNOJ BAZI PODATAKA!"))
+                Application.DoEvents()
+                Exit Sub
+            End If
             Dim PrinterStr As String = frmOtvaranjeStolovaPrinteri.FindPrinteri(CStr(dgvPredefPoruke.SelectedRows(0).Cells("PrinterPredef").Value))
             If PrinterStr = "" Then Exit Sub
 
@@ -456,6 +461,11 @@ Public Class frmOtvaranjeStolova
     End Sub
     Private Sub dgvArtikli_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvArtikli.CellContentClick
         If e.ColumnIndex = 2 Then
+            If Not OvaBaza.IsGlavna Then
+                Poruka(MLString.ml_string(3287, "MATIČNI PODACI SE DEFINIRAJU NA GLAVNOJ BAZI PODATAKA!"))
+                Application.DoEvents()
+                Exit Sub
+            End If
             Dim PrinterStr As String = frmOtvaranjeStolovaPrinteri.FindPrinteri(CStr(dgvArtikli.SelectedRows(0).Cells("PrinterArtikla").Value))
             If PrinterStr = "" Then Exit Sub
 

@@ -302,6 +302,37 @@ Public Class ListScreenTests
         Assert.True(CType(f.dgvPredefPoruke.DataSource, DataTable).Rows.Count = 1, Obavijesti())
     End Sub
 
+    ''' <summary>Otvaranje stolova on a database that is not the main one: the printer button of a message writes no printer.</summary>
+    <Fact>
+    Public Sub OtvaranjeStolova_ThePrinterButtonChangesNothingOffTheMainDatabase()
+        SaveSetting("Bratenex", "OM", "DefMT", "1")
+        Izvrsi("INSERT INTO OtvaranjeStolaG (MT, Naziv) VALUES (1, 'GRUPA PRINTER')")
+        Izvrsi("INSERT INTO PredefPoruke (Poruka) VALUES ('BEZ SOLI')")
+        Izvrsi("INSERT INTO OtvaranjeStolaS (ID, BrStavke, IDArtikla, Vrsta, Printer) SELECT (SELECT ID FROM OtvaranjeStolaG WHERE Naziv = 'GRUPA PRINTER'), 1, MAX(ID), 1, '1,0,0,0,0' FROM PredefPoruke")
+        Dim f = Otvori(New frmOtvaranjeStolova())
+        f.dgv.ClearSelection()
+        f.dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Naziv").Value) = "GRUPA PRINTER").Selected = True
+        GetType(Control).GetMethod("OnClick", Zasticeni).Invoke(f.dgv, {EventArgs.Empty})
+        f.dgvPredefPoruke.Rows(0).Selected = True
+        ' Printer 2 is chosen in the printer dialog, if it opens.
+        Dim sat As New Timer With {.Interval = 50}
+        AddHandler sat.Tick, Sub()
+                                 For Each d In Application.OpenForms.OfType(Of frmOtvaranjeStolovaPrinteri)().Where(Function(x) x.Visible).ToList()
+                                     d.nudPrinter1.Value = 2
+                                     d.btnOdaberi.PerformClick()
+                                 Next
+                             End Sub
+        sat.Start()
+        mOvaBaza.IsGlavna = False
+        Try
+            GetType(DataGridView).GetMethod("OnCellContentClick", Zasticeni).Invoke(f.dgvPredefPoruke, {New DataGridViewCellEventArgs(2, 0)})
+        Finally
+            mOvaBaza.IsGlavna = True
+            sat.Dispose()
+        End Try
+        Assert.Equal("1,0,0,0,0", CStr(Tablica("SELECT Printer FROM OtvaranjeStolaS s INNER JOIN OtvaranjeStolaG g ON g.ID = s.ID WHERE g.Naziv = 'GRUPA PRINTER'").Rows(0)(0)))
+    End Sub
+
     ''' <summary>Save on an empty Proizvođač screen (no name, no row picked) writes no blank manufacturer.</summary>
     <Fact>
     Public Sub Proizvodjac_SaveWithNoNameAndNoRowWritesNothing()
