@@ -121,6 +121,10 @@ Partial Module modSmartOffice
             ElseIf vrstadok = "MSU" Or vrstadok = "MSI" Then
                 Primkes = SelectResult(" Select MIN(MedjusklS.EAN) as EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(MedjusklS.Kolicina) as Kolicina,MedjusklS.IDArtikla from MedjusklS inner " &
                 "join Artikli on Artikli.ID = MedjusklS.IDArtikla where MedjusklS.IDGlave = " & iddok & " group by Artikli.Naziv,MedjusklS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
+            ElseIf vrstadok = "KALO" Then
+                ' Shrinkage lines have no EAN.
+                Primkes = SelectResult(" Select '' as EAN, case when Artikli.Sifra <> '' then Artikli.Naziv + '( ' + Artikli.Sifra + ' )' else Artikli.Naziv end as Naziv, SUM(KaloS.Kolicina) as Kolicina,KaloS.IDArtikla from KaloS inner " &
+                "join Artikli on Artikli.ID = KaloS.IDArtikla where KaloS.IDGlave = " & iddok & " group by Artikli.Naziv,KaloS.IDArtikla,Artikli.Sifra order by Artikli.Naziv", Nothing, True)
             End If
 
 

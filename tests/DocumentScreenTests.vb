@@ -1407,6 +1407,30 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A shrinkage document (Obračun kala) of 2 of an article with no stock, checked as its close
+    ''' checks it with negative catering stock not allowed: the article is listed and the close stops.
+    ''' </summary>
+    <Fact>
+    Public Sub KaloCloseChecksItsLinesForNegativeStock()
+        Dim dozvoljeno As Boolean = True
+        NaEkranu(Of frm_kalo)(
+            Sub(f)
+                SaveSetting("Bratenex", "OM", "NedozvoljenOdlazakUminusUGO", "1")
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('BRAŠNO', 2, 1, 'K1', 1, 1, 0, 0)")
+                Izvrsi("INSERT INTO KaloG (ID, Godina, MT, BrojKala, Datum, Napomena, Zakljuceno, Storno, VrstaSkladista) VALUES (5, " & Date.Today.Year & ", 1, 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', '', 0, 0, 'U')")
+                Izvrsi("INSERT INTO KaloS (IDGlave, BrStavke, IDArtikla, VrstaKala, utrosak, postotakKala, Kolicina, NC) VALUES (5, 1, " & Artikl("K1") & ", 1, 100, 2, 2, 1.25)")
+            End Sub,
+            Sub(f, partner)
+                dozvoljeno = ProvjeraMinusaDokumenta(1, Date.Now, "KALO", 5, 1, "U")
+            End Sub,
+            Sub(ishod)
+                SmartOffice.My.MyProject.Forms.frmArtikliUMinusu = Nothing
+                Assert.False(dozvoljeno, ishod.ToString())
+                Assert.Contains("frmArtikliUMinusu", ishod.Otvoreno)
+            End Sub)
+    End Sub
+
     ''' <summary>Unos ulaznih računa: an invoice picked in the list and saved again keeps its note as typed.</summary>
     <Fact>
     Public Sub UnosUlaznihRacunaSavedAgainKeepsTheNote()
