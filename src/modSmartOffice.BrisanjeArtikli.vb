@@ -99,7 +99,7 @@ Partial Module modSmartOffice
 #End Region
 
 #Region "Norm"
-                result = SelectResult("Select IDSastojka from NormS where IDSastojka=" & mIDArtikla & " group by IDSastojka", Nothing, True)
+                result = SelectResult("Select IDSastojka from NormS where IDSastojka=" & mIDArtikla & " and IdNorm in (Select IdNorm from NormG where vrsta='U') group by IDSastojka", Nothing, True)
                 ' If the product is an ingredient in a recipe, the user decides. Yes keeps
                 ' Provjeri True and continues. No goes to kf, where the refusal message is shown.
                 If result.Rows.Count > 0 Then
@@ -108,7 +108,7 @@ Partial Module modSmartOffice
                     Provjeri = False : GoTo kf
                 End If
 da:
-                result = SelectResult("Select IDSastojka from NormS where IDSastojka=" & mIDArtikla & " group by IDSastojka", Nothing, True)
+                result = SelectResult("Select IDSastojka from NormS where IDSastojka=" & mIDArtikla & " and IdNorm in (Select IdNorm from NormG where vrsta='P') group by IDSastojka", Nothing, True)
                 If result.Rows.Count > 0 Then
                     Dim answer = DevExpress.XtraEditors.XtraMessageBox.Show(ml_string(6278, "ARTIKL SE NALAZI U NORMATIVU PROIZVODNIH ARTIKALA") & vbNewLine & vbNewLine & ml_string(6277, "ŽELITE LI BRISATI ARTIKL?"), ml_string(3618, "BRISANJE ARTIKALA"), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                     If answer = Windows.Forms.DialogResult.Yes Then Provjeri = True : GoTo da1

@@ -1431,6 +1431,28 @@ Public Class DocumentScreenTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Deleting an article that is an ingredient of a sales recipe only, answered Yes: the user is
+    ''' asked about the sales recipe, not again about a production recipe, and the article is deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub BrisanjeArtiklaAsksAboutProductionRecipesOnlyForThem()
+        NaEkranu(Of frmArtikliUgo)(
+            Sub(f)
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez) VALUES ('PALAČINKA', 0, 1, 'P1', 1, 1)")
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez) VALUES ('BRAŠNO', 2, 1, 'Z1', 1, 1)")
+                Izvrsi("INSERT INTO NormG (idartikla, MT, vrsta, aktivan) VALUES (" & Artikl("P1") & ", -1, 'U', 1)")
+                Izvrsi("INSERT INTO NormS (idNorm, IDSastojka, NormativNeto, NormativBruto) SELECT MAX(idNorm), " & Artikl("Z1") & ", 0.2, 0.25 FROM NormG")
+            End Sub,
+            Sub(f, partner)
+                modSmartOffice.BrisanjeArtikli(Artikl("Z1"))
+            End Sub,
+            Sub(ishod)
+                Assert.True(CInt(Vrijednost("SELECT COUNT(*) FROM Artikli WHERE Sifra = 'Z1'")) = 0, ishod.ToString())
+                Assert.DoesNotContain(ishod.Poruke, Function(p) p.Contains("PROIZVODNIH"))
+            End Sub)
+    End Sub
+
     ''' <summary>Unos ulaznih računa: an invoice picked in the list and saved again keeps its note as typed.</summary>
     <Fact>
     Public Sub UnosUlaznihRacunaSavedAgainKeepsTheNote()
