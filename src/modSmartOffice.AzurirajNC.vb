@@ -294,6 +294,9 @@ Partial Module modSmartOffice
             ' with a pending local transaction unless the command is enlisted in it.
             dtComm.Transaction = transakcija
             Dim ii As Integer
+            ' The card loop above left the final stock here; the averages start from the seeded
+            ' stock, which sumaUlaz still holds.
+            KolicinaTrenutna = sumaUlaz
             For ii = 0 To tblKartica.Rows.Count - 1
 
                 IDDok = tblKartica.Rows(ii)("ID")

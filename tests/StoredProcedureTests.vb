@@ -546,4 +546,18 @@ Partial Public Class StoredProcedureTests
         Assert.Equal(15D, CDec(dt.Rows(0)("Saldo")))
     End Sub
 
+    ''' <summary>
+    ''' AzurirajNC of 10 received at 5.00 and 10 at 8.00: the moving average starts from no stock
+    ''' and gives (10 * 5 + 10 * 8) / 20 = 6.5.
+    ''' </summary>
+    <Fact>
+    Public Sub AzurirajNCAveragesFromTheStockBeforeEachReceipt()
+        NovaBaza()
+        Dim id As Long = NoviArtikl("SOK")
+        Primka(id, "2026-03-01 10:00:00", 10, 5)
+        Primka(id, "2026-03-02 10:00:00", 10, 8)
+        Dim dt As DataTable = modSmartOffice.AzurirajNC(1, id, New Date(2026, 1, 1), New Date(2026, 12, 31))
+        Assert.Equal(6.5D, CDec(dt.Rows(0)("NC")))
+    End Sub
+
 End Class
