@@ -1151,6 +1151,46 @@ Public Class DocumentScreenTests
         End Try
     End Sub
 
+    ''' <summary>Obračun kala: a save whose second item has no consumption fails and leaves the saved items as they were.</summary>
+    <Fact>
+    Public Sub KaloSaveThatFailsKeepsTheSavedItems()
+        Dim stavke As New DataTable()
+        For Each c In {"idartikla", "idkala", "utrosak", "postotak", "kalo", "porez"}
+            stavke.Columns.Add(c)
+        Next
+        NaEkranu(Of frm_kalo)(
+            Sub(f)
+            End Sub,
+            Sub(f, partner)
+                f.dtpPeriodDo.Value = Date.Today
+                f.dtpDatum.Value = Date.Today
+                stavke.Rows.Add(Artikl("S1"), 1, "10", "2", "0.2", 1)
+                f.dg_kalo.DataSource = stavke
+                f.btnSpremi.PerformClick()
+                stavke.Rows(0)("kalo") = "0.5"
+                stavke.Rows.Add(Artikl("S2"), 1, "", "2", "0.2", 1)
+                f.btnSpremi.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Assert.True(0.2D = CDec(Vrijednost("SELECT SUM(Kolicina) FROM KaloS")), ishod.ToString())
+            End Sub)
+    End Sub
+
+    ''' <summary>Terminal import (Formula nova): a line without a quantity fails the import and leaves the file closed.</summary>
+    <Fact>
+    Public Sub FormulaNovaThatFailsClosesTheFile()
+        Dim datoteka As String = IO.Path.GetTempFileName()
+        Try
+            IO.File.WriteAllText(datoteka, "3850001" & vbCrLf)
+            SaveSetting("Bratenex", "OM", "RTIzlaz", datoteka)
+            SaveSetting("Bratenex", "OM", "RTVerzija", "1")
+            Assert.False(modRT.FormulaNova(1))
+            IO.File.WriteAllText(datoteka, "3850001      1" & vbCrLf)
+        Finally
+            IO.File.Delete(datoteka)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DevizniVpRacunWritesItsDeliveryNoteLineAtTheSameRateAsTheInvoiceLine()
         Dim id As Long
@@ -1364,6 +1404,52 @@ Public Class DocumentScreenTests
                 SmartOffice.My.MyProject.Forms.frmArtikliUMinusu = Nothing
                 Assert.False(CBool(Vrijednost("SELECT Zakljuceno FROM PrimkeG WHERE BrojPrimke = 2")), ishod.ToString())
                 Assert.Contains("frmArtikliUMinusu", ishod.Otvoreno)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A shrinkage document (Obračun kala) of 2 of an article with no stock, checked as its close
+    ''' checks it with negative catering stock not allowed: the article is listed and the close stops.
+    ''' </summary>
+    <Fact>
+    Public Sub KaloCloseChecksItsLinesForNegativeStock()
+        Dim dozvoljeno As Boolean = True
+        NaEkranu(Of frm_kalo)(
+            Sub(f)
+                SaveSetting("Bratenex", "OM", "NedozvoljenOdlazakUminusUGO", "1")
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez, PP, Ambalaza) VALUES ('BRAŠNO', 2, 1, 'K1', 1, 1, 0, 0)")
+                Izvrsi("INSERT INTO KaloG (ID, Godina, MT, BrojKala, Datum, Napomena, Zakljuceno, Storno, VrstaSkladista) VALUES (5, " & Date.Today.Year & ", 1, 1, '" & Format(Date.Today, "yyyy-MM-dd") & "', '', 0, 0, 'U')")
+                Izvrsi("INSERT INTO KaloS (IDGlave, BrStavke, IDArtikla, VrstaKala, utrosak, postotakKala, Kolicina, NC) VALUES (5, 1, " & Artikl("K1") & ", 1, 100, 2, 2, 1.25)")
+            End Sub,
+            Sub(f, partner)
+                dozvoljeno = ProvjeraMinusaDokumenta(1, Date.Now, "KALO", 5, 1, "U")
+            End Sub,
+            Sub(ishod)
+                SmartOffice.My.MyProject.Forms.frmArtikliUMinusu = Nothing
+                Assert.False(dozvoljeno, ishod.ToString())
+                Assert.Contains("frmArtikliUMinusu", ishod.Otvoreno)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Deleting an article that is an ingredient of a sales recipe only, answered Yes: the user is
+    ''' asked about the sales recipe, not again about a production recipe, and the article is deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub BrisanjeArtiklaAsksAboutProductionRecipesOnlyForThem()
+        NaEkranu(Of frmArtikliUgo)(
+            Sub(f)
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez) VALUES ('PALAČINKA', 0, 1, 'P1', 1, 1)")
+                Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel, Porez) VALUES ('BRAŠNO', 2, 1, 'Z1', 1, 1)")
+                Izvrsi("INSERT INTO NormG (idartikla, MT, vrsta, aktivan) VALUES (" & Artikl("P1") & ", -1, 'U', 1)")
+                Izvrsi("INSERT INTO NormS (idNorm, IDSastojka, NormativNeto, NormativBruto) SELECT MAX(idNorm), " & Artikl("Z1") & ", 0.2, 0.25 FROM NormG")
+            End Sub,
+            Sub(f, partner)
+                modSmartOffice.BrisanjeArtikli(Artikl("Z1"))
+            End Sub,
+            Sub(ishod)
+                Assert.True(CInt(Vrijednost("SELECT COUNT(*) FROM Artikli WHERE Sifra = 'Z1'")) = 0, ishod.ToString())
+                Assert.DoesNotContain(ishod.Poruke, Function(p) p.Contains("PROIZVODNIH"))
             End Sub)
     End Sub
 

@@ -717,4 +717,63 @@ Public Class MainWindowJobsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Ažuriranje IRE: a closed wholesale invoice of 3 at 10.00 with 2.50 tax per unit is stored
+    ''' with its amount 37.50 and its tax 7.50.
+    ''' </summary>
+    <Fact>
+    Public Sub AzurirajIRE_AWholesaleInvoiceStoresTheTaxOfItsWholeQuantity()
+        Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
+        Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
+        mStart.Izvrsi("INSERT INTO VPRGlava (MT, Godina, Broj, PartnerID, Zakljuceno, Storno, Datum) VALUES (1, " & Date.Today.Year & ", 1, 1, 1, 0, '" & Format(Date.Today, "yyyy-MM-dd") & "'); " &
+                      "INSERT INTO VPRStavke (ID, BrStavke, Kolicina, PDVIznos, FakturnaCijena) SELECT MAX(ID), 1, 3, 2.5, 10 FROM VPRGlava")
+        Dim ishod As Ishod = Ishod.Prati(Sub() mStart.Glavni.bb_azuriranje_ira.PerformClick())
+        Try
+            Dim ire As frmAzurirajIRE = ishod.Forme.OfType(Of frmAzurirajIRE)().Single()
+            ire.cboMT.SelectedValue = 1L
+            Dim azuriranje As Ishod = Ishod.Prati(Sub() ire.btnAzuriraj.PerformClick(), 300, DialogResult.Yes)
+            mIzlaz.WriteLine(azuriranje.ToString())
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM UreIre WHERE VrstaDokumenta = 1 AND Iznos = 37.5 AND PDV = 7.5"))
+        Finally
+            ishod.Zatvori()
+            mStart.Izvrsi("DELETE FROM UreIre; DELETE FROM VPRStavke; DELETE FROM VPRGlava")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fakturiranje VI: making the month's invoices again for a customer fails at a line whose
+    ''' article has no tax set; the customer's earlier invoice stays and no new one is left.
+    ''' </summary>
+    <Fact>
+    Public Sub FakturirajVI_AFailedRunKeepsTheEarlierInvoice()
+        Threading.Thread.CurrentThread.CurrentCulture = mStart.Kultura
+        Threading.Thread.CurrentThread.CurrentUICulture = mStart.KulturaSucelja
+        mStart.Izvrsi("UPDATE Z SET Otvoreno=1 WHERE Z=1 AND MT=1; INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (1, 'KASA 1', 1); INSERT INTO VrstePlacanja (ID, Vrsta) VALUES (9, 3); " &
+                      "INSERT INTO MPRGlava (Datum, MT, Kasa, Godina, Kupac, BrojR1, MTFakture) VALUES ('" & Format(Date.Today, "yyyy-MM-dd") & " 12:00:00', 1, 1, " & Date.Today.Year & ", 1, 5, 1)")
+        Dim kupac As New DataTable
+        For Each c In {"NazivMT", "NazivTvrtke", "Stol", "Porez", "Rabat", "MT", "KasaFaktura", "KasaCjenika", "Operater", "IDPartner"}
+            kupac.Columns.Add(c)
+        Next
+        kupac.Rows.Add("MT 1", "KUPAC 1", 1, 1, 0, 1, 1, 1, 1, 1)
+        Dim stavke As New DataTable
+        For Each c In {"MT", "Datum", "IDArtikla", "Naziv", "Kolicina", "Rabat", "MPC", "Iznos", "Vrsta", "Ambalaza", "Porez", "Porez2", "PP"}
+            stavke.Columns.Add(c, If(c = "Datum", GetType(Date), If(c = "Naziv", GetType(String), GetType(Decimal))))
+        Next
+        stavke.Rows.Add(1, Date.Today, 1, "KAVA", 2, 0, 10, 20, 0, 0, 0, 0, 0)
+        Dim fakturiranje As New frmFakturirajVI(kupac)
+        Dim ishod As Ishod = Ishod.Prati(Sub() fakturiranje.Show())
+        Try
+            fakturiranje.dgv.DataSource = stavke
+            Dim racuni As Ishod = Ishod.Prati(Sub() fakturiranje.btnKreirajRacune.PerformClick(), 300, DialogResult.Yes)
+            mIzlaz.WriteLine(racuni.ToString())
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM MPRGlava"))
+            Assert.Equal(1, Broj("SELECT COUNT(*) FROM MPRGlava WHERE BrojR1 = 5"))
+            Assert.Equal(0, Broj("SELECT COUNT(*) FROM MPRStavke"))
+        Finally
+            ishod.Zatvori()
+            fakturiranje.Dispose()
+            mStart.Izvrsi("DELETE FROM MPRPlacanja; DELETE FROM MPRNorm; DELETE FROM MPRStavke; DELETE FROM MPRGlava; DELETE FROM VrstePlacanja WHERE ID = 9; DELETE FROM Brivovik")
+        End Try
+    End Sub
+
 End Class
