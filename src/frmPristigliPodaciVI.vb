@@ -94,7 +94,7 @@ Public Class frmPristigliPodaciVI
             If oRow.Cells.Item("potpun_dok").Value = 0 Then
                 Rezultat = CMessageBox.Show(ml_string(5493, "Želite li odbaciti poslani dokument"), ml_string(5494, "Povezivanje artikala!"), MessageBoxButtons.YesNo)
                 If Rezultat = DialogResult.Yes Then
-                    OdbaciVIDok(CLng(oRow.Cells.Item("DokumentiGlaID").Value))
+                    OdbaciVIDok(CLng(oRow.Cells.Item("DokumentiGlaID").Value), CLng(oRow.Cells.Item("MT").Value))
                     ' The reload keeps whichever filter is currently selected.
                     Me.grdPristigliVI.DataSource = NapuniPristigleVI_glave(If(rbNovi.Checked = True, 0, If(rbOdbijeni.Checked = True, -1, 1)))
                 End If
@@ -112,7 +112,7 @@ Public Class frmPristigliPodaciVI
         ElseIf e.Cell.Column.Key = "odbaci" Then
             Rezultat = CMessageBox.Show(ml_string(5493, "Želite li odbaciti poslani dokument"), ml_string(5494, "Povezivanje artikala!"), MessageBoxButtons.YesNo)
             If Rezultat = DialogResult.Yes Then
-                OdbaciVIDok(CLng(oRow.Cells.Item("DokumentiGlaID").Value))
+                OdbaciVIDok(CLng(oRow.Cells.Item("DokumentiGlaID").Value), CLng(oRow.Cells.Item("MT").Value))
                 Me.grdPristigliVI.DataSource = NapuniPristigleVI_glave(If(rbNovi.Checked = True, 0, If(rbOdbijeni.Checked = True, -1, 1)))
             End If
         End If
@@ -146,17 +146,18 @@ Public Class frmPristigliPodaciVI
         Me.Close()
     End Sub
 
-    Private Sub OdbaciVIDok(ByVal _id As Long)
+    Private Sub OdbaciVIDok(ByVal _id As Long, ByVal _MT As Long)
         Dim PostavkeParams(1) As SqlParameter
         Dim PostavkeCommands As New SqlCommand
 
         Dim NazivVIbaze As String = ""
-        ' Every entry is scanned and the last match wins. Here any key starting with "SmartProxy"
-        ' matches, whatever its MT, unlike the per-MT lookup used when creating.
+        ' As when creating, the "JUPITER - UVOZ" entry takes precedence over the document MT's
+        ' "SmartProxy;MT<MT>" entry.
         For Each _vi In mVIIMPORT
             If _vi.Key = "JUPITER - UVOZ" Then
                 NazivVIbaze = mVIIMPORT("JUPITER - UVOZ").Baza
-            ElseIf Strings.Left(_vi.Key, 10) = "SmartProxy" Then
+                Exit For
+            ElseIf _vi.Key = "SmartProxy;MT" & _MT.ToString Then
                 NazivVIbaze = _vi.Value.Baza
             End If
         Next

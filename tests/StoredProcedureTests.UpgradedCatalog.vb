@@ -508,7 +508,7 @@ Partial Public Class StoredProcedureTests
                     Assert.Equal(2D, CDec(primka.Rows(0)("NC")))
                     Assert.Equal(2.4D, CDec(primka.Rows(0)("RabatIznos")))
 
-                    tip.GetMethod("OdbaciVIDok", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {CLng(drugi)})
+                    tip.GetMethod("OdbaciVIDok", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {CLng(drugi), 23L})
                     Dim stanje As DataTable = modSmartOffice.SelectResult("SELECT BrojDok, Preuzeto FROM DokumentiGla ORDER BY BrojDok", Nothing, True)
                     Assert.Equal(1, CInt(stanje.Rows(0)("Preuzeto")))
                     Assert.Equal(-1, CInt(stanje.Rows(1)("Preuzeto")))
@@ -517,6 +517,27 @@ Partial Public Class StoredProcedureTests
                     f.Close()
                     f.Dispose()
                     modSmartOffice.mVIIMPORT = stari
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>A document of an MT with no proxy entry of its own is not rejected through another MT's proxy.</summary>
+    <Fact>
+    Public Sub ArrivedDocumentIsNotRejectedThroughAnotherMTsProxy()
+        Dim stari As Dictionary(Of String, clsVanjskiInterface) = modSmartOffice.mVIIMPORT
+        NaPunojBazi(
+            Sub()
+                Izvrsi("INSERT INTO DokumentiGla (VrstaDok, BrojDok, DatumDok, OIB, TargetMT, Skladiste, Preuzeto) VALUES ('02', 'VI-3', '2026-05-06', '1', 23, 'U', 0)")
+                Dim id As Long = CLng(modSmartOffice.SelectResult("SELECT DokumentiGlaId FROM DokumentiGla WHERE BrojDok = 'VI-3'", Nothing, True).Rows(0)(0))
+                modSmartOffice.mVIIMPORT = New Dictionary(Of String, clsVanjskiInterface) From {{"SmartProxy;MT24", New clsVanjskiInterface() With {.Baza = "proxy24"}}}
+                Try
+                    Using f As New frmPristigliPodaciVI()
+                        GetType(frmPristigliPodaciVI).GetMethod("OdbaciVIDok", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {id, 23L})
+                    End Using
+                    Assert.Equal(0, CInt(modSmartOffice.SelectResult("SELECT Preuzeto FROM DokumentiGla WHERE BrojDok = 'VI-3'", Nothing, True).Rows(0)(0)))
+                Finally
+                    modSmartOffice.mVIIMPORT = stari
+                    Izvrsi("DELETE FROM DokumentiGla WHERE BrojDok = 'VI-3'")
                 End Try
             End Sub)
     End Sub
