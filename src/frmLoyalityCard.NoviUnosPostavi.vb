@@ -77,8 +77,15 @@ Partial Public Class frmLoyalityCard
                 ElseIf GetSetting("Bratenex", "OM", "RFIDCitac", "0") = "3" Then
                     Dim _pom As String = txtKartica.Text
                     ' Parses the text as hexadecimal, so "1A2B" becomes 6699. Input that is not
-                    ' valid hex throws here, and no handler catches it.
-                    Dim _pom1 As Long = CType("&H" & _pom.ToString, Long)
+                    ' valid hex asks for the card number again, as empty input does.
+                    Dim _pom1 As Long
+                    Try
+                        _pom1 = CType("&H" & _pom.ToString, Long)
+                    Catch ex As Exception
+                        Poruka(MLString.ml_string(4491, "UPIŠITE BROJ LOYALITY KARTICE"))
+                        txtKartica.Focus()
+                        Exit Sub
+                    End Try
                     txtKartica.Text = _pom1
                 ElseIf GetSetting("Bratenex", "OM", "RFIDCitac", "0") = "4" Then
                     Dim _pom As String = txtKartica.Text

@@ -388,6 +388,17 @@ Public Class JoinedEventTests
         Assert.Equal(vlasnik, CLng(dt.Rows(0)(0)))
     End Sub
 
+    ''' <summary>Reader mode 3 (HID): a card number that is not hex asks for the number again and keeps the box open.</summary>
+    <Fact>
+    Public Sub LoyalityCard_ACardNumberThatIsNotHexIsAskedForAgain()
+        SaveSetting("Bratenex", "OM", "RFIDCitac", "3")
+        Dim f = Otvori(New frmLoyalityCard())
+        f.btnNoviUnos.PerformClick()
+        f.txtKartica.Text = "12G4"
+        Podigni(f.txtKartica, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.True(f.txtKartica.Enabled)
+    End Sub
+
     ''' <summary>A click on the group list while no group is selected (as after it is loaded) leaves the form as it is.</summary>
     <Fact>
     Public Sub LoyalityCard_AClickOnTheCardGridWithNoRowSelectedChangesNothing()
