@@ -90,8 +90,15 @@ Partial Public Class frmLoyalityCard
                 ElseIf GetSetting("Bratenex", "OM", "RFIDCitac", "0") = "4" Then
                     Dim _pom As String = txtKartica.Text
                     ' Converts a decimal number to hex text, so "6699" becomes "1A2B". Non-numeric
-                    ' input throws.
-                    Dim _pom1 As String = Hex(_pom)
+                    ' input asks for the card number again, as empty input does.
+                    Dim _pom1 As String
+                    Try
+                        _pom1 = Hex(_pom)
+                    Catch ex As Exception
+                        Poruka(MLString.ml_string(4491, "UPIŠITE BROJ LOYALITY KARTICE"))
+                        txtKartica.Focus()
+                        Exit Sub
+                    End Try
                     ' Odd-length hex gets a leading zero to keep whole byte pairs, so "4095" gives
                     ' "FFF", which is stored as "0FFF".
                     If Len(_pom1) / 2 <> (Len(_pom1) \ 2) Then

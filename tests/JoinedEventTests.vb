@@ -399,6 +399,17 @@ Public Class JoinedEventTests
         Assert.True(f.txtKartica.Enabled)
     End Sub
 
+    ''' <summary>Reader mode 4 (EM): a card number that is not numeric asks for the number again and keeps the box open.</summary>
+    <Fact>
+    Public Sub LoyalityCard_ACardNumberThatIsNotNumericIsAskedForAgain()
+        SaveSetting("Bratenex", "OM", "RFIDCitac", "4")
+        Dim f = Otvori(New frmLoyalityCard())
+        f.btnNoviUnos.PerformClick()
+        f.txtKartica.Text = "12A4"
+        Podigni(f.txtKartica, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.True(f.txtKartica.Enabled)
+    End Sub
+
     ''' <summary>A click on the group list while no group is selected (as after it is loaded) leaves the form as it is.</summary>
     <Fact>
     Public Sub LoyalityCard_AClickOnTheCardGridWithNoRowSelectedChangesNothing()
