@@ -11,8 +11,13 @@ Public Class frmPristigliPodaciVI
 
     Private Sub frmPristigliPodaci_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Filter values are 0 = new, 1 = taken over and -1 = rejected. The loaded table must
-        ' contain the "provjera" and "odbaci" columns, or the lines below throw.
+        ' contain the "provjera" and "odbaci" columns, or the lines below throw. A failed stored
+        ' procedure gives no table: the user is told and the columns are left as they are.
         Me.grdPristigliVI.DataSource = NapuniPristigleVI_glave(0)
+        If Me.grdPristigliVI.DataSource Is Nothing Then
+            Poruka(ml_string(3406, "GREŠKA PRI UČITAVANJU PODATAKA !"))
+            Exit Sub
+        End If
         With Me.grdPristigliVI.DisplayLayout.Bands(0)
             .Columns("provjera").Style = Infragistics.Win.UltraWinGrid.ColumnStyle.Button
             .Columns("provjera").ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle.Always

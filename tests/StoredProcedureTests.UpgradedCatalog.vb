@@ -542,6 +542,20 @@ Partial Public Class StoredProcedureTests
             End Sub)
     End Sub
 
+    ''' <summary>Arrived documents: when their stored procedure fails the screen says so instead of failing to open.</summary>
+    <Fact>
+    Public Sub ArrivedDocumentsScreenSaysSoWhenTheListFails()
+        NaPunojBazi(
+            Sub()
+                modSmartOffice.myConnection = New SqlConnection()
+                Dim f As New frmPristigliPodaciVI()
+                Dim ishod As Ishod = Ishod.Prati(Sub() f.Show(), 100)
+                f.Dispose()
+                ishod.Zatvori()
+                Assert.True(ishod.Greske.Count = 0 AndAlso ishod.Poruke.Any(Function(m) m.Contains("UČITAVANJU")), ishod.ToString())
+            End Sub)
+    End Sub
+
     ''' <summary>With no MT to ask for, the outside system's heads are none and the check says so instead of failing.</summary>
     <Fact>
     Public Sub VIProxyHeadsOfNoMTAreNone()
