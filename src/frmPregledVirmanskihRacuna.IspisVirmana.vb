@@ -280,11 +280,10 @@ Partial Public Class frmPregledVirmanskihRacuna
                     ' The unit price before discount is worked back from the line. With taxes and
                     ' mSUSPDV 1 or 2 it is osnovica / (1 - popust/100) / kolicina, so 80 / 0.8 / 2
                     ' = 50. Otherwise it is mpc / (1 - popust/100), so 40 / 0.8 = 50. A popust of
-                    ' 100 or a kolicina of 0 divides by zero, which throws and ends in the catch
-                    ' with no report.
-                    dr("vpc") = dt3.Rows(i)("osnovica") / (1 - (dt3.Rows(i)("popust") / 100)) / dt3.Rows(i)("kolicina")
+                    ' 100, or here a kolicina of 0, leaves nothing to work back from, so vpc is 0.
+                    dr("vpc") = If(dt3.Rows(i)("popust") = 100 Or dt3.Rows(i)("kolicina") = 0, 0, dt3.Rows(i)("osnovica") / (1 - (dt3.Rows(i)("popust") / 100)) / dt3.Rows(i)("kolicina"))
                 Else
-                    dr("vpc") = dt3.Rows(i)("mpc") / (1 - (dt3.Rows(i)("popust") / 100))
+                    dr("vpc") = If(dt3.Rows(i)("popust") = 100, 0, dt3.Rows(i)("mpc") / (1 - (dt3.Rows(i)("popust") / 100)))
                 End If
 
                 'EAN

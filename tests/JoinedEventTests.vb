@@ -738,6 +738,34 @@ Public Class JoinedEventTests
         End Try
     End Sub
 
+    ''' <summary>Pregled virmanskih računa: an invoice with a line given away whole (100 % discount) is still shown.</summary>
+    <Fact>
+    Public Sub PregledVirmanskihRacuna_AnInvoiceWithAFreeLineIsShown()
+        Dim danas As String = Format(Date.Today, "yyyy-MM-dd") & " 10:00:00"
+        Izvrsi("INSERT INTO VrstePlacanja (ID, Naziv, Vrsta, Aktivno) VALUES (94, 'VIRMAN', 3, 1); INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (94, 'KASA 94', 1)")
+        Izvrsi("INSERT INTO MPRGlava (Datum, MT, Kasa, Godina, BrRacuna, DatumRacuna, Sat) VALUES ('" & danas & "', 1, 94, " & Date.Today.Year & ", 1, '" & danas & "', '" & danas & "')")
+        Dim id = CLng(Tablica("SELECT MAX(ID) FROM MPRGlava").Rows(0)(0))
+        Izvrsi("INSERT INTO MPRStavke (ID, Kolicina, IDArtikla, BrStavke, MPC, Popust, Iznos, NazivArtikla) VALUES (" & id & ", 1, " & Artikl("S1") & ", 1, 0, 100, 0, 'SOK'); INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum) VALUES (" & id & ", 94, 0, '" & danas & "')")
+        Dim stavke As DataTable = Nothing
+        ' The report opens modal: its lines are read and it is closed once it shows.
+        Dim sat As New Timer With {.Interval = 20}
+        AddHandler sat.Tick, Sub()
+                                 For Each cr In Application.OpenForms.OfType(Of frmCR)().Where(Function(x) x.Visible).ToList()
+                                     sat.Stop()
+                                     stavke = CType(cr.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).Tables(0)
+                                     cr.Close()
+                                 Next
+                             End Sub
+        sat.Start()
+        Try
+            Otvori(New frmPregledVirmanskihRacuna()).IspisVirmanaSBrivovik(id, False, True, False)
+            Assert.Equal(1, stavke.Rows.Count)
+        Finally
+            sat.Dispose()
+            Izvrsi("DELETE FROM MPRPlacanja WHERE ID = " & id & "; DELETE FROM MPRStavke WHERE ID = " & id & "; DELETE FROM MPRGlava WHERE ID = " & id & "; DELETE FROM VrstePlacanja WHERE ID = 94; DELETE FROM Brivovik WHERE BrBrivovik = 94")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub RacunVirman_ANewLineAfterAGapInTheNumbersTakesTheNumberAfterTheLast()
         Izvrsi("INSERT INTO VPRGlava (MT, Godina, Broj, Datum) VALUES (1, 2026, 93, '2026-03-10')")
