@@ -115,6 +115,25 @@ Public Class LocalFolderTests
         cn.Close()
     End Sub
 
+    ''' <summary>A connection whose numeric settings are empty (Null) is still copied into SmartOffice.sdf.</summary>
+    <Fact>
+    Public Sub CreateCompactDatabaseCopiesAConnectionWithEmptyNumbers()
+        mSmartOfficeTalvenor = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "smart-" & Guid.NewGuid().ToString("N"))).FullName
+        Dim acc As New ADODB.Connection
+        acc.Open("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & mSmartOfficeTalvenor & "\SmartOffice.mdb;")
+        acc.Execute(IO.File.ReadAllText(Datoteka("src", "Baza", "SmartOffice.mdb.sql")))
+        For Each stupac In {"TSDC", "radniDir", "ArtiklUCjenik", "cjenik_podbroj"}
+            acc.Execute("ALTER TABLE Config ADD " & stupac & " int")
+        Next
+        acc.Execute("INSERT INTO Config (ID) VALUES (1)")
+        acc.Close()
+        Ishod.Prati(Sub() mod_sqlCompact.CreateCompactDatabase()).Zatvori()
+        Dim cn As New System.Data.SqlServerCe.SqlCeConnection("DataSource=""" & mSmartOfficeTalvenor & "\SmartOffice.sdf""")
+        cn.Open()
+        Assert.True(New System.Data.SqlServerCe.SqlCeCommand("select id from Config", cn).ExecuteResultSet(System.Data.SqlServerCe.ResultSetOptions.Scrollable).Read())
+        cn.Close()
+    End Sub
+
     ''' <summary>The rows LoadTable puts into SmartOffice.sdf of the working folder are read back without an error.</summary>
     <Fact>
     Public Sub ReadRecordsReadsTheRowsOfLoadTable()
