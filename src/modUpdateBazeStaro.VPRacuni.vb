@@ -2,10 +2,10 @@ Partial Module modUpdateBazeStaro
 
 
     ''' <summary>
-    ''' Applies the wholesale invoice schema changes over myConnection. Each Try block swallows its
-    ''' own errors, so a failing group never stops the later groups. myConnection must be open: with
-    ''' Nothing or a closed connection, every ExecuteNonQuery throws and all work is skipped without
-    ''' notice.
+    ''' Applies the wholesale invoice schema changes over myConnection. Each Try block catches its
+    ''' own errors, so a failing group never stops the later groups; the column changes show theirs,
+    ''' the other groups swallow them. myConnection must be open: with Nothing or a closed
+    ''' connection, every ExecuteNonQuery throws and all work is skipped.
     ''' </summary>
     Private Sub VPRacuni(Optional ByVal myConnection As SqlClient.SqlConnection = Nothing)
         Dim sSql As String
@@ -19,8 +19,8 @@ Partial Module modUpdateBazeStaro
         myCommand.CommandTimeout = 0
 
         ' All eight ALTER batches share this one Try. An exception in any of them jumps to the
-        ' empty Catch, so the batches after it in this block are not run and the caller is told
-        ' nothing.
+        ' Catch, so the batches after it in this block are not run, and the error is shown. The
+        ' batches can all run again, so a later run picks up the ones skipped.
         Try
             ' VPRGlava - promjena deklaracije napomene
             sSql = " IF EXISTS (SELECT * " & _
@@ -277,6 +277,7 @@ Partial Module modUpdateBazeStaro
             myCommand.CommandText = sSql
             myCommand.ExecuteNonQuery()
         Catch ex As Exception
+            XtraMessageBox.Show("GREŠKA PRI AŽURIRANJU BAZE." & vbCrLf & ex.Message, "UPDATE BAZE", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
        
