@@ -54,7 +54,7 @@ Public Class frm_knjiga_prometa_ugo
         rptForm.SetParameterValue("Period", "Period: " & Format(dtpDatumOd.Value, "dd.MM.yyyy") & " - " & Format(dtpDatumDo.Value, "dd.MM.yyyy"))
 
         Dim tblMT As DataTable
-        tblMT = SelectResult("Select * from MT where MT=" & Val(GetSetting("Bratenex", "OM", "DefMT", "0")), Nothing, True)
+        tblMT = SelectResult("Select * from MT where MT=" & Val(cboMT.SelectedValue), Nothing, True)
         rptForm.SetParameterValue("MT", "Naziv poslovnice: " & tblMT.Rows(0).Item("NazivMT").ToString.Trim & vbCrLf & _
             "Adresa poslovnice: " & tblMT.Rows(0).Item("Adresa").ToString.Trim & ", " & tblMT.Rows(0).Item("PTT").ToString.Trim & " " & tblMT.Rows(0).Item("Grad").ToString.Trim)
 

@@ -560,4 +560,20 @@ Partial Public Class StoredProcedureTests
         Assert.Equal(6.5D, CDec(dt.Rows(0)("NC")))
     End Sub
 
+    ''' <summary>Knjiga prometa ugostiteljstvo for MT 2 with no default MT saved: the report is headed with MT 2.</summary>
+    <Fact>
+    Public Sub KnjigaPrometaUgoIsHeadedWithTheChosenMT()
+        NovaBaza()
+        Izvrsi("INSERT INTO MT (MT, NazivMT, Aktivan) VALUES (2, 'MT 2', 1)")
+        SaveSetting("Bratenex", "OM", "DefMT", "0")
+        Using knjiga As New frm_knjiga_prometa_ugo
+            knjiga.Show()
+            knjiga.cboMT.SelectedValue = 2L
+            Dim ishod As Ishod = Ishod.Prati(Sub() knjiga.btnOK.PerformClick())
+            Assert.True(ishod.Greske.Count = 0, ishod.ToString())
+            Dim ispis = CType(SmartOffice.My.MyProject.Forms.frmCR.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+            Assert.Contains("MT 2", CStr(ispis.DataDefinition.ParameterFields.Single(Function(p) p.Name = "MT").CurrentValue))
+        End Using
+    End Sub
+
 End Class
