@@ -862,8 +862,9 @@ SljedeciRedak:
                 frmCR.Show()
             End If
         Catch ex As Exception
-            ' Failures outside the label-printer branches end here with no message shown.
+            ' Failures outside the label-printer branches end here.
             poruka_radim(True, "", "")
+            XtraMessageBox.Show(MLString.ml_string(4978, "GREŠKA PRI ISPISU") & vbNewLine & vbNewLine & ex.Message, MLString.ml_string(4187, "ISPIS DEKLARACIJA"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

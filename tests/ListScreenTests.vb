@@ -198,6 +198,25 @@ Public Class ListScreenTests
         Assert.Equal({CLng(Tablica("SELECT ID FROM Artikli WHERE Sifra = 'OA'").Rows(0)(0))}, ispis.Tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CLng(r("IDArtikla"))).ToArray())
     End Sub
 
+    ''' <summary>Deklaracije of the first kind with a row's quantity cleared in the grid: the failed print is reported.</summary>
+    <Fact>
+    Public Sub IspisCjenika_AFailedDeclarationPrintIsReported()
+        Dim f = Otvori(New frmIspisCjenika())
+        f.dgvCjenik.Rows.Add("1", "3850001", "SOK", "10.00", "kom", "", "", "1", "0", "", "10.00")
+        Dim izbor = SmartOffice.My.MyProject.Forms.frmVrstaDeklaracije
+        Using sat As New Timer With {.Interval = 50}
+            AddHandler sat.Tick, Sub()
+                                     If Not izbor.Visible Then Return
+                                     sat.Stop()
+                                     izbor.rb1.Checked = True
+                                     izbor.btnIspis.PerformClick()
+                                 End Sub
+            sat.Start()
+            f.btnDeklaracije.PerformClick()
+        End Using
+        Assert.Contains("GREŠKA PRI ISPISU", Obavijesti())
+    End Sub
+
     ''' <summary>Selects the grid's row whose cell in column stupac holds vrijednost and clicks the grid, as the user picks a row.</summary>
     Private Shared Sub KlikniRed(g As DataGridView, stupac As String, vrijednost As Object)
         Dim red = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells(stupac).Value.ToString() = vrijednost.ToString())
