@@ -5,6 +5,9 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class frmPregledUraIra
 
+    ''' <summary>The cost centre of the invoice clicked last, which its payments are keyed to.</summary>
+    Private mMTSel As Long
+
     ''' <summary>
     ''' Setting DataSource and the date pickers fires their change handlers, so BrisiPrikaz runs
     ''' while the form loads.
@@ -114,7 +117,7 @@ Public Class frmPregledUraIra
             query = " SELECT UreIre.Godina, UreIre.Broj, Adresar.NazivTvrtke, UreIre.Datum, " & _
             "UreIre.Dospijece, UreIre.Iznos, UreIre.Placeno, UreIre.Iznos-UreIre.Placeno as Otvoreno, " & _
             "UreIre.ZiroRn, UreIre.PNB1, UreIre.PNB2, UreIre.BrRacuna, UreIre.Opis, " & _
-            " UreIre.DatumKnjizenja, UreIre.IDVanjski, UreIre.VrstaDokumenta as VrstaDok, " & _
+            " UreIre.DatumKnjizenja, UreIre.IDVanjski, UreIre.VrstaDokumenta as VrstaDok, UreIre.MT, " & _
             "case when UreIre.Iznos-UreIre.Placeno <> 0 then 0 else x.DatumPlacanja end as DatumZakljRacuna " & _
                   "from (Select placanja.Broj,MAX(placanja.Datum) as DatumPlacanja,placanja.VrstaDokumenta,placanja.Godina " & _
                   "from Placanja where placanja.Ura=" & IIf(rbUlazni.Checked = True, 1, 0) & PrikazujPredRacune & " group by placanja.Broj,placanja.VrstaDokumenta,placanja.Godina)x" & _
@@ -130,7 +133,7 @@ Public Class frmPregledUraIra
                 query = " SELECT UreIre.Godina, UreIre.Broj, Adresar.NazivTvrtke, UreIre.Datum, " & _
                 "UreIre.Dospijece, UreIre.Iznos, UreIre.Placeno, UreIre.Iznos-UreIre.Placeno as Otvoreno, " & _
                 "UreIre.ZiroRn, UreIre.PNB1, UreIre.PNB2, UreIre.BrRacuna, UreIre.Opis, " & _
-                " UreIre.DatumKnjizenja, UreIre.IDVanjski, UreIre.VrstaDokumenta as VrstaDok, " & _
+                " UreIre.DatumKnjizenja, UreIre.IDVanjski, UreIre.VrstaDokumenta as VrstaDok, UreIre.MT, " & _
                 "case when UreIre.Iznos-UreIre.Placeno <> 0 then 0 else x.DatumPlacanja end as DatumZakljRacuna " & _
                   "from (Select placanja.Broj,MAX(placanja.Datum) as DatumPlacanja,placanja.VrstaDokumenta,placanja.Godina " & _
                   "from Placanja where placanja.Ura=" & IIf(rbUlazni.Checked = True, 1, 0) & PrikazujPredRacune & " group by placanja.Broj,placanja.VrstaDokumenta,placanja.Godina)x" & _
@@ -144,7 +147,7 @@ Public Class frmPregledUraIra
                 query = " SELECT UreIre.Godina, UreIre.Broj, Adresar.NazivTvrtke, UreIre.Datum, " & _
                 "UreIre.Dospijece, UreIre.Iznos, UreIre.Placeno, UreIre.Iznos-UreIre.Placeno as Otvoreno, " & _
                 "UreIre.ZiroRn, UreIre.PNB1, UreIre.PNB2, UreIre.BrRacuna, UreIre.Opis, " & _
-                " UreIre.DatumKnjizenja, UreIre.IDVanjski, UreIre.VrstaDokumenta as VrstaDok, " & _
+                " UreIre.DatumKnjizenja, UreIre.IDVanjski, UreIre.VrstaDokumenta as VrstaDok, UreIre.MT, " & _
                 "case when UreIre.Iznos-UreIre.Placeno <> 0 then 0 else x.DatumPlacanja end as DatumZakljRacuna " & _
                   "from (Select placanja.Broj,MAX(placanja.Datum) as DatumPlacanja,placanja.VrstaDokumenta,placanja.Godina " & _
                   "from Placanja where placanja.Ura=" & IIf(rbUlazni.Checked = True, 1, 0) & PrikazujPredRacune & " group by placanja.Broj,placanja.VrstaDokumenta,placanja.Godina)x" & _
@@ -161,6 +164,7 @@ Public Class frmPregledUraIra
 
         dt = SelectResult(query, Nothing, True)
         dgvFrmMain.DataSource = dt
+        dgvFrmMain.Columns("MT").Visible = False
         'Ispuni totale za req datume
         For Br = 0 To dgvFrmMain.Rows.Count - 1
             ukupIznos = ukupIznos + dgvFrmMain.Rows(Br).Cells("Iznos").Value
@@ -226,9 +230,10 @@ Public Class frmPregledUraIra
         Next
         If izabraoSam = False Then Exit Sub
 
-        ' The payments shown are those of the clicked invoice under the cost centre currently
-        ' chosen in cboMT.
-        PrikazPlacanja(cboMT.SelectedValue, CInt(dgvFrmMain.SelectedRows(0).Cells("Godina").Value), dgvFrmMain.SelectedRows(0).Cells("Broj").Value, rbUlazni.Checked, CInt(dgvFrmMain.SelectedRows(0).Cells("VrstaDok").Value.ToString()))
+        ' The payments shown, added, changed and deleted are those of the clicked invoice under
+        ' its own cost centre, whichever cost centre cboMT shows.
+        mMTSel = dgvFrmMain.SelectedRows(0).Cells("MT").Value
+        PrikazPlacanja(mMTSel, CInt(dgvFrmMain.SelectedRows(0).Cells("Godina").Value), dgvFrmMain.SelectedRows(0).Cells("Broj").Value, rbUlazni.Checked, CInt(dgvFrmMain.SelectedRows(0).Cells("VrstaDok").Value.ToString()))
 
         btnIznos.Text = dgvFrmMain.SelectedRows(0).Cells("Iznos").Value.ToString
         btnZiro.Text = dgvFrmMain.SelectedRows(0).Cells("ZiroRn").Value.ToString
@@ -300,7 +305,7 @@ Public Class frmPregledUraIra
             ' The next RB is the highest existing RB plus 1, or 1 for the first payment. Rows come
             ' back sorted by RB DESC, so row 0 holds the highest. Example: RB 1, 2 and 4 gives 5.
             ' Gaps left by deletes are never refilled.
-            query = "SELECT * FROM Placanja WHERE MT = " & cboMT.SelectedValue & " AND Godina = " & _
+            query = "SELECT * FROM Placanja WHERE MT = " & mMTSel & " AND Godina = " & _
             lblGodinaSel.Text & " AND " & "Broj = " & lblBrojSel.Text & " AND Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " and VrstaDokumenta = " & lblVrstaDok.Text & " ORDER BY RB DESC"
             dt = SelectResult(query, Nothing, True)
 
@@ -312,7 +317,7 @@ Public Class frmPregledUraIra
 
             ' Prvo dodaj placanje
             query = "INSERT INTO Placanja (MT, Godina, Broj, Ura, Datum, Iznos, Napomena, RB, VrstaDokumenta) VALUES (" & _
-            cboMT.SelectedValue & "," & lblGodinaSel.Text & "," & lblBrojSel.Text & "," & IIf(rbUlazni.Checked = True, 1, 0) & _
+            mMTSel & "," & lblGodinaSel.Text & "," & lblBrojSel.Text & "," & IIf(rbUlazni.Checked = True, 1, 0) & _
             ",'" & Format(dtpDatumPlacanja.Value, "yyyy-MM-dd") & "'," & Replace(nudIznosPlacanja.Value, ",", ".") & _
             ",@Napomena," & nudRBPlacanja.Value & "," & lblVrstaDok.Text & ")"
             command.CommandText = query
@@ -321,13 +326,13 @@ Public Class frmPregledUraIra
 
             ' sada pitaj jos jednom koliko je vec placeno .. godina broj ura 
             query = "SELECT SUM(Iznos) AS Placeno FROM Placanja" & _
-            " WHERE MT = " & cboMT.SelectedValue & " AND Godina = " & lblGodinaSel.Text & " AND Broj = " & lblBrojSel.Text & " AND Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " and VrstaDokumenta=" & lblVrstaDok.Text
+            " WHERE MT = " & mMTSel & " AND Godina = " & lblGodinaSel.Text & " AND Broj = " & lblBrojSel.Text & " AND Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " and VrstaDokumenta=" & lblVrstaDok.Text
 
             dt = SelectResult(query, Nothing, True)
             Dim iznos As Decimal
             iznos = IIf(IsDBNull(dt.Rows(0).Item("Placeno")), 0, dt.Rows(0).Item("Placeno"))
             ' sada formiraj query
-            query = "UPDATE UreIre SET Placeno = " & Replace(iznos, ",", ".") & " WHERE MT = " & cboMT.SelectedValue & " AND " & _
+            query = "UPDATE UreIre SET Placeno = " & Replace(iznos, ",", ".") & " WHERE MT = " & mMTSel & " AND " & _
             "Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " AND Godina = " & lblGodinaSel.Text & " AND Broj = " & lblBrojSel.Text & " and VrstaDokumenta=" & lblVrstaDok.Text
 
             ' Updateaj Placeno za Uru / Iru
@@ -338,7 +343,7 @@ Public Class frmPregledUraIra
             Prikaz()
             ' Prikaz reloads only the invoice grid, so the payments grid is reloaded separately
             ' afterwards.
-            PrikazPlacanja(cboMT.SelectedValue, lblGodinaSel.Text, lblBrojSel.Text, rbUlazni.Checked, lblVrstaDok.Text)
+            PrikazPlacanja(mMTSel, lblGodinaSel.Text, lblBrojSel.Text, rbUlazni.Checked, lblVrstaDok.Text)
 
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message)
@@ -359,7 +364,7 @@ Public Class frmPregledUraIra
             Dim query As String = ""
             ' daj mi sumu placanja iz ura ure plus vrstadok
             query = "SELECT SUM(Iznos) AS Placeno FROM Placanja" & _
-            " WHERE MT = " & cboMT.SelectedValue & " AND Godina = " & lblGodinaSel.Text & " AND Broj = " & lblBrojSel.Text & " AND Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " and VrstaDokumenta=" & lblVrstaDok.Text
+            " WHERE MT = " & mMTSel & " AND Godina = " & lblGodinaSel.Text & " AND Broj = " & lblBrojSel.Text & " AND Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " and VrstaDokumenta=" & lblVrstaDok.Text
             dt = SelectResult(query, Nothing, True)
             iznos = CDec(IIf(IsDBNull(dt.Rows(0).Item("Placeno")), 0, dt.Rows(0).Item("Placeno")))
             nudIznosPlacanja.Value = btnIznos.Text - Convert.ToDouble(iznos)
@@ -386,7 +391,7 @@ Public Class frmPregledUraIra
             query = "UPDATE Placanja SET " & _
             "Datum = '" & Format(dtpDatumPlacanja.Value, "yyyy-MM-dd") & "', " & _
             "Iznos = " & Replace(nudIznosPlacanja.Value, ",", ".") & ",Napomena = @Napomena" & _
-            " WHERE MT = " & cboMT.SelectedValue & _
+            " WHERE MT = " & mMTSel & _
             " AND Godina = " & lblGodinaSel.Text & " AND Broj = " & lblBrojSel.Text & " AND RB = " & nudRBPlacanja.Value & " AND Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " and VrstaDokumenta=" & lblVrstaDok.Text
 
             command.CommandText = query
@@ -395,12 +400,12 @@ Public Class frmPregledUraIra
 
             ' sada pitaj jos jednom koliko je vec placeno .. godina broj ura 
             query = "SELECT SUM(Iznos) AS Placeno FROM Placanja" & _
-            " WHERE MT = " & cboMT.SelectedValue & " AND Godina = " & lblGodinaSel.Text & " AND Broj = " & lblBrojSel.Text & " AND Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " and VrstaDokumenta=" & lblVrstaDok.Text
+            " WHERE MT = " & mMTSel & " AND Godina = " & lblGodinaSel.Text & " AND Broj = " & lblBrojSel.Text & " AND Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " and VrstaDokumenta=" & lblVrstaDok.Text
 
             dt = SelectResult(query, Nothing, True)
             iznos = CDec(IIf(IsDBNull(dt.Rows(0).Item("Placeno")), 0, dt.Rows(0).Item("Placeno")))
             ' sada formiraj query
-            query = "UPDATE UreIre SET Placeno = " & Replace(iznos, ",", ".") & " WHERE MT = " & cboMT.SelectedValue & " AND " & _
+            query = "UPDATE UreIre SET Placeno = " & Replace(iznos, ",", ".") & " WHERE MT = " & mMTSel & " AND " & _
             "Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " AND Godina = " & lblGodinaSel.Text & " AND Broj = " & lblBrojSel.Text & " and VrstaDokumenta=" & lblVrstaDok.Text
 
             ' Updateaj Placeno za Uru / Iru
@@ -416,7 +421,7 @@ Public Class frmPregledUraIra
             lblGodinaSel.Text = godinaSel
             lblBrojSel.Text = brojSel
             lblVrstaDok.Text = vrstaSel
-            PrikazPlacanja(cboMT.SelectedValue, lblGodinaSel.Text, lblBrojSel.Text, rbUlazni.Checked, lblVrstaDok.Text)
+            PrikazPlacanja(mMTSel, lblGodinaSel.Text, lblBrojSel.Text, rbUlazni.Checked, lblVrstaDok.Text)
         Catch ex As Exception
         End Try
     End Sub
@@ -432,18 +437,18 @@ Public Class frmPregledUraIra
 
         Try
             ' Obriši placanje
-            query = "DELETE FROM Placanja WHERE MT = " & cboMT.SelectedValue & _
+            query = "DELETE FROM Placanja WHERE MT = " & mMTSel & _
             " AND Godina = " & lblGodinaSel.Text & " AND Broj = " & lblBrojSel.Text & " AND Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " AND RB = " & nudRBPlacanja.Value & " and VrstaDokumenta=" & lblVrstaDok.Text
             command.CommandText = query
             command.ExecuteNonQuery()
 
             ' sada pitaj jos jednom koliko je vec placeno .. godina broj ura 
             query = "SELECT SUM(Iznos) AS Placeno FROM Placanja" & _
-            " WHERE MT = " & cboMT.SelectedValue & " AND Godina = " & lblGodinaSel.Text & " AND Broj = " & lblBrojSel.Text & " AND Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " and VrstaDokumenta=" & lblVrstaDok.Text
+            " WHERE MT = " & mMTSel & " AND Godina = " & lblGodinaSel.Text & " AND Broj = " & lblBrojSel.Text & " AND Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " and VrstaDokumenta=" & lblVrstaDok.Text
             dt = SelectResult(query, Nothing, True)
             iznos = CDec(IIf(IsDBNull(dt.Rows(0).Item("Placeno")), 0, dt.Rows(0).Item("Placeno")))
             ' sada formiraj query
-            query = "UPDATE UreIre SET Placeno = " & Replace(iznos, ",", ".") & " WHERE MT = " & cboMT.SelectedValue & " AND " & _
+            query = "UPDATE UreIre SET Placeno = " & Replace(iznos, ",", ".") & " WHERE MT = " & mMTSel & " AND " & _
                    "Ura = " & IIf(rbUlazni.Checked = True, 1, 0) & " AND Godina = " & lblGodinaSel.Text & " AND Broj = " & lblBrojSel.Text & " and VrstaDokumenta=" & lblVrstaDok.Text
 
             ' Updateaj Placeno za Uru / Iru
@@ -452,7 +457,7 @@ Public Class frmPregledUraIra
 
             ' Prikaži podatke ..
             Prikaz()
-            PrikazPlacanja(cboMT.SelectedValue, lblGodinaSel.Text, lblBrojSel.Text, rbUlazni.Checked, lblVrstaDok.Text)
+            PrikazPlacanja(mMTSel, lblGodinaSel.Text, lblBrojSel.Text, rbUlazni.Checked, lblVrstaDok.Text)
         Catch ex As Exception
         End Try
 

@@ -702,4 +702,25 @@ Public Class OverviewScreenTests
         End Try
     End Sub
 
+    ''' <summary>URE/IRE with no cost centre chosen (all of them): a payment added to an invoice of MT 2 is kept under MT 2 and paid on that invoice.</summary>
+    <Fact>
+    Public Sub PregledUraIraForAllCostCentresPaysTheInvoiceUnderItsOwnMT()
+        NovaBaza()
+        Izvrsi("ALTER TABLE Placanja ADD VrstaDokumenta int NOT NULL DEFAULT 0")
+        Izvrsi("INSERT INTO UreIre (MT, Godina, VrstaDokumenta, Ura, Broj, Partner, Datum, Dospijece, Iznos) SELECT 2, 2026, 4, 1, 7, ID, '2026-03-02', '2026-03-02', 100 FROM Adresar WHERE NazivTvrtke = 'DOB A'")
+        SaveSetting("Bratenex", "OM", "DefMT", "0")
+        Using pregled As New frmPregledUraIra
+            pregled.Show()
+            pregled.rbUlazni.Checked = True
+            pregled.dtpOd.Value = Ozujak
+            pregled.dtpDo.Value = KrajOzujka
+            pregled.btnPrikaz.PerformClick()
+            pregled.dgvFrmMain.Rows(0).Selected = True
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(pregled.dgvFrmMain, {EventArgs.Empty})
+            pregled.nudIznosPlacanja.Value = 40
+            Dim ishod As Ishod = Ishod.Prati(Sub() pregled.btnNovoPlacanje.PerformClick())
+            Assert.True(40L = Id("SELECT Placeno FROM UreIre") AndAlso 2L = Id("SELECT MT FROM Placanja"), ishod.ToString())
+        End Using
+    End Sub
+
 End Class
