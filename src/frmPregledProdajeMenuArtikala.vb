@@ -182,6 +182,11 @@ Public Class frmPregledProdajeMenuArtikala
     Private Sub btnPrikazi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrikazi.Click
 
         Dim DTT As DataTable = Nothing
+        ' The cost-centre groups entry (0) shows the cost centres ticked in the picker; with none
+        ' ticked, or the picker cancelled, nothing is shown.
+        Dim mMT As String = cboMT.SelectedValue
+        If mMT = "0" Then mMT = frmFindMT.FindMT(999, 0L)
+        If mMT = "" Then Exit Sub
 
         Try
 
@@ -193,7 +198,7 @@ Public Class frmPregledProdajeMenuArtikala
             DTT = SelectResult(" SELECT mt,nazivmt,nazivmenu,nazivart,kolartikla FROM (" & _
                                 "SELECT 1 AS red,rg.mt,MAX(mt.NazivMT ) NazivMT,rs.IDArtikla idmenu ,MAX(a.Naziv) NazivMenu,SUM(rs.Kolicina ) KolMenu ,'' NazivArt,SUM(rs.Kolicina ) KolArtikla  " & _
                     " FROM dbo.MPRStavke  rs LEFT JOIN dbo.MPRGlava rg ON rs.id=rg.id LEFT JOIN dbo.Artikli a ON rs.IDArtikla =a.id LEFT JOIN dbo.MT ON rg.mt=mt.mt" & _
-                    " WHERE (RG.MT=" & cboMT.SelectedValue & " OR " & cboMT.SelectedValue & " =-1) AND rg.Datum BETWEEN '" & Format(dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "' AND a.Vrsta =4 AND (rs.IDArtikla = " & nudIDArtikla.Value & " OR " & nudIDArtikla.Value & " =0) " & _
+                    " WHERE (RG.MT IN (" & mMT & ") OR " & cboMT.SelectedValue & " =-1) AND rg.Datum BETWEEN '" & Format(dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "' AND a.Vrsta =4 AND (rs.IDArtikla = " & nudIDArtikla.Value & " OR " & nudIDArtikla.Value & " =0) " & _
                     "GROUP BY rg.mt,rs.IDArtikla  " & _
                     "UNION ALL " & _
                     "SELECT 2 AS red,rg.mt,MAX(mt.NazivMT ) NazivMT,rm.IDMenu idmenu,'' NazivMenu,null KolMenu ,MAX(a.Naziv) NazivArt,SUM(case when rs.kolicina<0 then -rs.Kolicina else rs.Kolicina end * rm.kolicina) KolArtikla  " & _
@@ -203,7 +208,7 @@ Public Class frmPregledProdajeMenuArtikala
                     "LEFT JOIN dbo.Artikli am ON rM.IDMenu  =am.id " & _
                     "LEFT JOIN dbo.Artikli a ON rm.IDArtikla =a.id " & _
                     "LEFT JOIN dbo.MT ON rg.mt=mt.mt " & _
-                    "WHERE (RG.MT=" & cboMT.SelectedValue & " OR " & cboMT.SelectedValue & " =-1) AND rg.Datum BETWEEN '" & Format(dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "' AND (rm.IDMenu = " & nudIDArtikla.Value & " OR " & nudIDArtikla.Value & " =0) " & _
+                    "WHERE (RG.MT IN (" & mMT & ") OR " & cboMT.SelectedValue & " =-1) AND rg.Datum BETWEEN '" & Format(dtpDatumOd.Value, "yyyy-MM-dd HH:mm:ss") & "' and '" & Format(dtpDatumDo.Value, "yyyy-MM-dd HH:mm:ss") & "' AND (rm.IDMenu = " & nudIDArtikla.Value & " OR " & nudIDArtikla.Value & " =0) " & _
                     "GROUP BY rg.mt,rm.IDMenu ,rm.IDArtikla HAVING SUM(rs.Kolicina )>0) x " & _
                     "ORDER BY mt,idmenu,red,nazivart ", Nothing, True)
 

@@ -723,4 +723,28 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Prodaja menu artikala for the cost-centre groups entry: the sales of the cost centres ticked in the picker are shown.</summary>
+    <Fact>
+    Public Sub ProdajaMenuArtikalaForTheGroupsEntryShowsTheTickedCostCentres()
+        NovaBaza()
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel) VALUES ('MENU', 4, 1, 'M1', 1)")
+        Racun(2, "2026-03-02 12:00:00", "M1", 1, 10, 1)
+        Dim izbor = SmartOffice.My.MyProject.Forms.frmFindMT
+        Using pregled As New frmPregledProdajeMenuArtikala, sat As New Timer With {.Interval = 50}
+            AddHandler sat.Tick, Sub()
+                                     If Not izbor.Visible Then Return
+                                     sat.Stop()
+                                     izbor.chkOznaciSve.Checked = True
+                                     izbor.btnOdaberi.PerformClick()
+                                 End Sub
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 0L
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = KrajOzujka
+            sat.Start()
+            pregled.btnPrikazi.PerformClick()
+            Assert.Equal(1, pregled.dgv.RowCount)
+        End Using
+    End Sub
+
 End Class
