@@ -128,12 +128,15 @@ Public Class frmOperateri
                     Dim myHEX As String
                     Dim myString As String
                     myString = txtSifra.Text
-                    myHEX = Hex(myString)
-                    If Not Len(myHEX) / 2 = Len(myHEX) \ 2 Then 'pogniz ide 0 ispred
-                        txtSifra.Text = "0" & myHEX
-                    Else
-                        txtSifra.Text = myHEX
-                    End If
+                    Try
+                        myHEX = Hex(myString)
+                        If Not Len(myHEX) / 2 = Len(myHEX) \ 2 Then 'pogniz ide 0 ispred
+                            txtSifra.Text = "0" & myHEX
+                        Else
+                            txtSifra.Text = myHEX
+                        End If
+                    Catch ex As Exception
+                    End Try
                 End If
             End If
             SendKeys.Send(vbTab)

@@ -467,6 +467,18 @@ Public Class JoinedEventTests
         Assert.Equal("26", f.txtSifra.Text)
     End Sub
 
+    ''' <summary>Reader mode 4 (EM): an operator's code that is not numeric is left as typed, as in mode 3.</summary>
+    <Fact>
+    Public Sub Operateri_ACodeThatIsNotNumericIsLeftAsTyped()
+        SaveSetting("Bratenex", "OM", "RFIDCitac", "4")
+        Dim f = Otvori(New frmOperateri())
+        ' Its closing refreshes the operator list of the MT screen, which the main window opens.
+        Otvori(SmartOffice.My.MyProject.Forms.frmMTBrivovikPPOper)
+        f.txtSifra.Text = "12A4"
+        Podigni(f.txtSifra, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal("12A4", f.txtSifra.Text)
+    End Sub
+
     <Fact>
     Public Sub PovratUGO_LoadListsTheSuppliers()
         Dim f = Otvori(New frmPovratUGO())
