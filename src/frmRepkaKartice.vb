@@ -53,21 +53,27 @@ Public Class frmRepkaKartice
                 strString1 = txtSifra.Text
                 ' The HID reader gives a hex string, and the "&H" prefix makes the conversion to
                 ' Long read it as hex. For example, "1A" gives 26 and "00FF" gives 255, so leading
-                ' zeros are lost.
-                intBrojkartice = "&H" + strString1.ToString
-                txtSifra.Text = intBrojkartice
+                ' zeros are lost. Text that is not hex is left as typed.
+                Try
+                    intBrojkartice = "&H" + strString1.ToString
+                    txtSifra.Text = intBrojkartice
+                Catch ex As Exception
+                End Try
             ElseIf GetSetting("Bratenex", "OM", "RFIDCitac", "0") = "4" Then 'EM Micro RD-screen
                 strString1 = txtSifra.Text
                 ' Hex turns the numeric text into hex digits, and an odd length gets a leading
                 ' "0". For example, "10" gives "A", which becomes "0A", while "4096" gives "1000"
-                ' unchanged.
-                strString2 = Hex(strString1)
-                ' Len / 2 and Len \ 2 differ only when the length is odd.
-                If (Len(strString2) / 2) <> (Len(strString2) \ 2) Then
-                    txtSifra.Text = "0" + strString2
-                Else
-                    txtSifra.Text = strString2
-                End If
+                ' unchanged. Text that is not a number is left as typed.
+                Try
+                    strString2 = Hex(strString1)
+                    ' Len / 2 and Len \ 2 differ only when the length is odd.
+                    If (Len(strString2) / 2) <> (Len(strString2) \ 2) Then
+                        txtSifra.Text = "0" + strString2
+                    Else
+                        txtSifra.Text = strString2
+                    End If
+                Catch ex As Exception
+                End Try
             End If
             txtSifra.Modified = False
         End If

@@ -467,6 +467,18 @@ Public Class JoinedEventTests
         Assert.Equal("26", f.txtSifra.Text)
     End Sub
 
+    ''' <summary>Reader mode 4 (EM): a code that is not numeric is left as typed.</summary>
+    <Fact>
+    Public Sub RepkaKartice_ACodeThatIsNotNumericIsLeftAsTyped()
+        SaveSetting("Bratenex", "OM", "RFIDCitac", "4")
+        Dim f = Otvori(New frmRepkaKartice())
+        f.btnNoviUnos.PerformClick()
+        f.txtSifra.Text = "12A4"
+        f.txtSifra.Modified = True
+        Podigni(f.txtSifra, "OnLostFocus", EventArgs.Empty)
+        Assert.Equal("12A4", f.txtSifra.Text)
+    End Sub
+
     ''' <summary>Reader mode 4 (EM): an operator's code that is not numeric is left as typed, as in mode 3.</summary>
     <Fact>
     Public Sub Operateri_ACodeThatIsNotNumericIsLeftAsTyped()
