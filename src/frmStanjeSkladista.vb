@@ -585,10 +585,10 @@ Public Class frmStanjeSkladista
             Dim novoStanje As Decimal = 0
             Try
                 ' InputBox returns an empty string on Cancel. Convert.ToDecimal then throws, so
-                ' Cancel, empty or non-numeric input all end up as a count of 0.
+                ' Cancel, empty or non-numeric input leave the row's count as it was.
                 novoStanje = Convert.ToDecimal(InputBox(ml_string(5707, "Popis za ") & DataGridView2.Rows(DataGridView2.CurrentCell.RowIndex).Cells("NazivArtikla").Value, ml_string(5708, "Novo stanje"), ""))
             Catch ex As Exception
-                novoStanje = 0
+                Exit Sub
             End Try
             If IsNumeric(novoStanje) Then
                 ' From here on the cell holds formatted text, for example 1234.5 becomes

@@ -220,6 +220,28 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Stanje skladišta: Enter on a row, then Cancel in the input box, leaves the row's count (book stock 0, saved difference -2) as it was.</summary>
+    <Fact>
+    Public Sub StanjeSkladistaCancelledCountKeepsTheRowsCount()
+        NovaBaza()
+        mod_sql_procedures.KreirajSQLProcedure(True)
+        modUpdateBaze.InventuraSkladistaZaliha(modSmartOffice.myConnection)
+        Izvrsi("INSERT INTO Z (Z, MT, Datum, DatumOtvaranja, DatumZatvaranja, Godina) VALUES (9, 1, '2026-03-01', '2026-03-01', '2026-03-01 22:00:00', 2026)")
+        Izvrsi("INSERT INTO InventuraSkladista (MT, DatumZaklj) VALUES (1, '2026-02-01')")
+        Izvrsi("INSERT INTO InventuraSkladistaZaliha (MT, IDArtikla, Zaliha) VALUES (1, " & Artikl("S1") & ", -2)")
+
+        Using stanje As New frmStanjeSkladista
+            stanje.Show()
+            stanje.cboMT.SelectedValue = 1L
+            stanje.btnPrikazi.PerformClick()
+            Dim red = stanje.DataGridView2.Rows.Cast(Of DataGridViewRow).Single(Function(r) CLng(r.Cells("IDArtikla").Value) = Artikl("S1"))
+            stanje.DataGridView2.CurrentCell = red.Cells("NazivArtikla")
+            Dim unos As Ishod = Ishod.Prati(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(stanje.DataGridView2, New Object() {New KeyEventArgs(Keys.Enter)}), odgovor:=DialogResult.Cancel)
+            Assert.Contains(unos.Forme, Function(f) f.Text = "Novo stanje")
+            Assert.Equal(-2D, CDec(red.Cells("Popis").Value))
+        End Using
+    End Sub
+
     ''' <summary>A second catalog from the schema script, as a remote location; its row in UdaljeneKonekcije.</summary>
     Private Shared Function UdaljenaBaza(citajZalihu As Boolean) As SqlConnection
         Dim cs As New SqlConnectionStringBuilder(TestDatabase.Start(Skripta()))
