@@ -123,8 +123,10 @@ Public Class frm_kalo
             mparams(2).Value = Format(dtpPeriodDo.Value, "yyyy-MM-dd HH:mm:ss")
 
 
-            ' Any failure here leaves the grid as it was, with no message.
+            ' SelectFromSP returns Nothing when the procedure fails: the grid is then empty and
+            ' the failure is shown.
             dg_kalo.DataSource = SelectFromSP("obracun_kala", mparams, Nothing)
+            If dg_kalo.DataSource Is Nothing Then XtraMessageBox.Show(ml_string(3303, "GREŠKA PRI PRIKAZU !"), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
 
         End Try

@@ -1151,6 +1151,21 @@ Public Class DocumentScreenTests
         End Try
     End Sub
 
+    ''' <summary>Obračun kala: a calculation whose procedure fails says so.</summary>
+    <Fact>
+    Public Sub KaloCalculationThatFailsShowsAnError()
+        NaEkranu(Of frm_kalo)(
+            Sub(f)
+                Izvrsi("DROP PROCEDURE obracun_kala")
+            End Sub,
+            Sub(f, partner)
+                f.btnIzracunaj.PerformClick()
+            End Sub,
+            Sub(ishod)
+                Assert.Contains(ishod.Poruke, Function(p) p.Contains("GREŠKA PRI PRIKAZU"))
+            End Sub)
+    End Sub
+
     ''' <summary>Obračun kala: a save whose second item has no consumption fails and leaves the saved items as they were.</summary>
     <Fact>
     Public Sub KaloSaveThatFailsKeepsTheSavedItems()
