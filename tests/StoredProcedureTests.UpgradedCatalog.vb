@@ -552,7 +552,7 @@ Partial Public Class StoredProcedureTests
                 Dim ishod As Ishod = Ishod.Prati(Sub() f.Show(), 100)
                 f.Dispose()
                 ishod.Zatvori()
-                Assert.True(ishod.Greske.Count = 0 AndAlso ishod.Poruke.Any(Function(m) m.Contains("UČITAVANJU")), ishod.ToString())
+                Assert.True(ishod.Greske.Count = 0 AndAlso Application.OpenForms.OfType(Of frmPoruka)().Any(Function(p) p.lblPoruka.Text.Contains("UČITAVANJU")), ishod.ToString())
             End Sub)
     End Sub
 
