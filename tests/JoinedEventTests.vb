@@ -388,24 +388,18 @@ Public Class JoinedEventTests
         Assert.Equal(vlasnik, CLng(dt.Rows(0)(0)))
     End Sub
 
-    ''' <summary>Reader mode 3 (HID): a card number that is not hex asks for the number again and keeps the box open.</summary>
-    <Fact>
-    Public Sub LoyalityCard_ACardNumberThatIsNotHexIsAskedForAgain()
-        SaveSetting("Bratenex", "OM", "RFIDCitac", "3")
+    ''' <summary>
+    ''' A card number that the reader mode cannot convert (mode 3, HID: not hex; mode 4, EM: not
+    ''' numeric) asks for the number again and keeps the box open.
+    ''' </summary>
+    <Theory>
+    <InlineData("3", "12G4")>
+    <InlineData("4", "12A4")>
+    Public Sub LoyalityCard_ACardNumberTheReaderCannotConvertIsAskedForAgain(citac As String, kartica As String)
+        SaveSetting("Bratenex", "OM", "RFIDCitac", citac)
         Dim f = Otvori(New frmLoyalityCard())
         f.btnNoviUnos.PerformClick()
-        f.txtKartica.Text = "12G4"
-        Podigni(f.txtKartica, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-        Assert.True(f.txtKartica.Enabled)
-    End Sub
-
-    ''' <summary>Reader mode 4 (EM): a card number that is not numeric asks for the number again and keeps the box open.</summary>
-    <Fact>
-    Public Sub LoyalityCard_ACardNumberThatIsNotNumericIsAskedForAgain()
-        SaveSetting("Bratenex", "OM", "RFIDCitac", "4")
-        Dim f = Otvori(New frmLoyalityCard())
-        f.btnNoviUnos.PerformClick()
-        f.txtKartica.Text = "12A4"
+        f.txtKartica.Text = kartica
         Podigni(f.txtKartica, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Assert.True(f.txtKartica.Enabled)
     End Sub
