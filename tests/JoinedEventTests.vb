@@ -388,6 +388,22 @@ Public Class JoinedEventTests
         Assert.Equal(vlasnik, CLng(dt.Rows(0)(0)))
     End Sub
 
+    ''' <summary>
+    ''' A card number that the reader mode cannot convert (mode 3, HID: not hex; mode 4, EM: not
+    ''' numeric) asks for the number again and keeps the box open.
+    ''' </summary>
+    <Theory>
+    <InlineData("3", "12G4")>
+    <InlineData("4", "12A4")>
+    Public Sub LoyalityCard_ACardNumberTheReaderCannotConvertIsAskedForAgain(citac As String, kartica As String)
+        SaveSetting("Bratenex", "OM", "RFIDCitac", citac)
+        Dim f = Otvori(New frmLoyalityCard())
+        f.btnNoviUnos.PerformClick()
+        f.txtKartica.Text = kartica
+        Podigni(f.txtKartica, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.True(f.txtKartica.Enabled)
+    End Sub
+
     ''' <summary>A click on the group list while no group is selected (as after it is loaded) leaves the form as it is.</summary>
     <Fact>
     Public Sub LoyalityCard_AClickOnTheCardGridWithNoRowSelectedChangesNothing()
@@ -443,6 +459,30 @@ Public Class JoinedEventTests
         Assert.Equal("26", f.txtSifra.Text)
         Podigni(f.txtSifra, "OnLostFocus", EventArgs.Empty)
         Assert.Equal("26", f.txtSifra.Text)
+    End Sub
+
+    ''' <summary>Reader mode 4 (EM): a code that is not numeric is left as typed.</summary>
+    <Fact>
+    Public Sub RepkaKartice_ACodeThatIsNotNumericIsLeftAsTyped()
+        SaveSetting("Bratenex", "OM", "RFIDCitac", "4")
+        Dim f = Otvori(New frmRepkaKartice())
+        f.btnNoviUnos.PerformClick()
+        f.txtSifra.Text = "12A4"
+        f.txtSifra.Modified = True
+        Podigni(f.txtSifra, "OnLostFocus", EventArgs.Empty)
+        Assert.Equal("12A4", f.txtSifra.Text)
+    End Sub
+
+    ''' <summary>Reader mode 4 (EM): an operator's code that is not numeric is left as typed, as in mode 3.</summary>
+    <Fact>
+    Public Sub Operateri_ACodeThatIsNotNumericIsLeftAsTyped()
+        SaveSetting("Bratenex", "OM", "RFIDCitac", "4")
+        Dim f = Otvori(New frmOperateri())
+        ' Its closing refreshes the operator list of the MT screen, which the main window opens.
+        Otvori(SmartOffice.My.MyProject.Forms.frmMTBrivovikPPOper)
+        f.txtSifra.Text = "12A4"
+        Podigni(f.txtSifra, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal("12A4", f.txtSifra.Text)
     End Sub
 
     <Fact>
@@ -713,6 +753,34 @@ Public Class JoinedEventTests
             Assert.False(CBool(red.Cells("Odabir").Value))
         Finally
             Izvrsi("DELETE FROM MPRPlacanja WHERE ID = " & id & "; DELETE FROM MPRStavke WHERE ID = " & id & "; DELETE FROM MPRGlava WHERE ID = " & id & "; DELETE FROM VrstePlacanja WHERE ID = 93; DELETE FROM Adresar WHERE NazivTvrtke = 'Kupac virman'")
+        End Try
+    End Sub
+
+    ''' <summary>Pregled virmanskih računa: an invoice with a line given away whole (100 % discount) is still shown.</summary>
+    <Fact>
+    Public Sub PregledVirmanskihRacuna_AnInvoiceWithAFreeLineIsShown()
+        Dim danas As String = Format(Date.Today, "yyyy-MM-dd") & " 10:00:00"
+        Izvrsi("INSERT INTO VrstePlacanja (ID, Naziv, Vrsta, Aktivno) VALUES (94, 'VIRMAN', 3, 1); INSERT INTO Brivovik (BrBrivovik, NazivBrivovik, MT) VALUES (94, 'KASA 94', 1)")
+        Izvrsi("INSERT INTO MPRGlava (Datum, MT, Kasa, Godina, BrRacuna, DatumRacuna, Sat) VALUES ('" & danas & "', 1, 94, " & Date.Today.Year & ", 1, '" & danas & "', '" & danas & "')")
+        Dim id = CLng(Tablica("SELECT MAX(ID) FROM MPRGlava").Rows(0)(0))
+        Izvrsi("INSERT INTO MPRStavke (ID, Kolicina, IDArtikla, BrStavke, MPC, Popust, Iznos, NazivArtikla) VALUES (" & id & ", 1, " & Artikl("S1") & ", 1, 0, 100, 0, 'SOK'); INSERT INTO MPRPlacanja (ID, IDPlacanja, Iznos, Datum) VALUES (" & id & ", 94, 0, '" & danas & "')")
+        Dim stavke As DataTable = Nothing
+        ' The report opens modal: its lines are read and it is closed once it shows.
+        Dim sat As New Timer With {.Interval = 20}
+        AddHandler sat.Tick, Sub()
+                                 For Each cr In Application.OpenForms.OfType(Of frmCR)().Where(Function(x) x.Visible).ToList()
+                                     sat.Stop()
+                                     stavke = CType(cr.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).Tables(0)
+                                     cr.Close()
+                                 Next
+                             End Sub
+        sat.Start()
+        Try
+            Otvori(New frmPregledVirmanskihRacuna()).IspisVirmanaSBrivovik(id, False, True, False)
+            Assert.Equal(1, stavke.Rows.Count)
+        Finally
+            sat.Dispose()
+            Izvrsi("DELETE FROM MPRPlacanja WHERE ID = " & id & "; DELETE FROM MPRStavke WHERE ID = " & id & "; DELETE FROM MPRGlava WHERE ID = " & id & "; DELETE FROM VrstePlacanja WHERE ID = 94; DELETE FROM Brivovik WHERE BrBrivovik = 94")
         End Try
     End Sub
 

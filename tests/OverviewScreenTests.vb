@@ -220,6 +220,28 @@ Public Class OverviewScreenTests
         End Using
     End Sub
 
+    ''' <summary>Stanje skladišta: Enter on a row, then Cancel in the input box, leaves the row's count (book stock 0, saved difference -2) as it was.</summary>
+    <Fact>
+    Public Sub StanjeSkladistaCancelledCountKeepsTheRowsCount()
+        NovaBaza()
+        mod_sql_procedures.KreirajSQLProcedure(True)
+        modUpdateBaze.InventuraSkladistaZaliha(modSmartOffice.myConnection)
+        Izvrsi("INSERT INTO Z (Z, MT, Datum, DatumOtvaranja, DatumZatvaranja, Godina) VALUES (9, 1, '2026-03-01', '2026-03-01', '2026-03-01 22:00:00', 2026)")
+        Izvrsi("INSERT INTO InventuraSkladista (MT, DatumZaklj) VALUES (1, '2026-02-01')")
+        Izvrsi("INSERT INTO InventuraSkladistaZaliha (MT, IDArtikla, Zaliha) VALUES (1, " & Artikl("S1") & ", -2)")
+
+        Using stanje As New frmStanjeSkladista
+            stanje.Show()
+            stanje.cboMT.SelectedValue = 1L
+            stanje.btnPrikazi.PerformClick()
+            Dim red = stanje.DataGridView2.Rows.Cast(Of DataGridViewRow).Single(Function(r) CLng(r.Cells("IDArtikla").Value) = Artikl("S1"))
+            stanje.DataGridView2.CurrentCell = red.Cells("NazivArtikla")
+            Dim unos As Ishod = Ishod.Prati(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(stanje.DataGridView2, New Object() {New KeyEventArgs(Keys.Enter)}), odgovor:=DialogResult.Cancel)
+            Assert.Contains(unos.Forme, Function(f) f.Text = "Novo stanje")
+            Assert.Equal(-2D, CDec(red.Cells("Popis").Value))
+        End Using
+    End Sub
+
     ''' <summary>A second catalog from the schema script, as a remote location; its row in UdaljeneKonekcije.</summary>
     Private Shared Function UdaljenaBaza(citajZalihu As Boolean) As SqlConnection
         Dim cs As New SqlConnectionStringBuilder(TestDatabase.Start(Skripta()))
@@ -700,6 +722,51 @@ Public Class OverviewScreenTests
             Next
             modSmartOffice.mR12 = staraR12
         End Try
+    End Sub
+
+    ''' <summary>URE/IRE with no cost centre chosen (all of them): a payment added to an invoice of MT 2 is kept under MT 2 and paid on that invoice.</summary>
+    <Fact>
+    Public Sub PregledUraIraForAllCostCentresPaysTheInvoiceUnderItsOwnMT()
+        NovaBaza()
+        Izvrsi("ALTER TABLE Placanja ADD VrstaDokumenta int NOT NULL DEFAULT 0")
+        Izvrsi("INSERT INTO UreIre (MT, Godina, VrstaDokumenta, Ura, Broj, Partner, Datum, Dospijece, Iznos) SELECT 2, 2026, 4, 1, 7, ID, '2026-03-02', '2026-03-02', 100 FROM Adresar WHERE NazivTvrtke = 'DOB A'")
+        SaveSetting("Bratenex", "OM", "DefMT", "0")
+        Using pregled As New frmPregledUraIra
+            pregled.Show()
+            pregled.rbUlazni.Checked = True
+            pregled.dtpOd.Value = Ozujak
+            pregled.dtpDo.Value = KrajOzujka
+            pregled.btnPrikaz.PerformClick()
+            pregled.dgvFrmMain.Rows(0).Selected = True
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(pregled.dgvFrmMain, {EventArgs.Empty})
+            pregled.nudIznosPlacanja.Value = 40
+            Dim ishod As Ishod = Ishod.Prati(Sub() pregled.btnNovoPlacanje.PerformClick())
+            Assert.True(40L = Id("SELECT Placeno FROM UreIre") AndAlso 2L = Id("SELECT MT FROM Placanja"), ishod.ToString())
+        End Using
+    End Sub
+
+    ''' <summary>Prodaja menu artikala for the cost-centre groups entry: the sales of the cost centres ticked in the picker are shown.</summary>
+    <Fact>
+    Public Sub ProdajaMenuArtikalaForTheGroupsEntryShowsTheTickedCostCentres()
+        NovaBaza()
+        Izvrsi("INSERT INTO Artikli (Naziv, Vrsta, Aktivan, Sifra, Odjel) VALUES ('MENU', 4, 1, 'M1', 1)")
+        Racun(2, "2026-03-02 12:00:00", "M1", 1, 10, 1)
+        Dim izbor = SmartOffice.My.MyProject.Forms.frmFindMT
+        Using pregled As New frmPregledProdajeMenuArtikala, sat As New Timer With {.Interval = 50}
+            AddHandler sat.Tick, Sub()
+                                     If Not izbor.Visible Then Return
+                                     sat.Stop()
+                                     izbor.chkOznaciSve.Checked = True
+                                     izbor.btnOdaberi.PerformClick()
+                                 End Sub
+            pregled.Show()
+            pregled.cboMT.SelectedValue = 0L
+            pregled.dtpDatumOd.Value = Ozujak
+            pregled.dtpDatumDo.Value = KrajOzujka
+            sat.Start()
+            pregled.btnPrikazi.PerformClick()
+            Assert.Equal(1, pregled.dgv.RowCount)
+        End Using
     End Sub
 
 End Class
